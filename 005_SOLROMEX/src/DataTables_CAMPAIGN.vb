@@ -1,0 +1,2 @@
+Partial Class DataTables_CAMP
+End Class

@@ -1,0 +1,49 @@
+Partial Class frm_BACK_OFFICE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnArtiklRacuni As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapAvansa As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraButton2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacijaPoGrupamaArtikala As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacijaPoArtiklimaPP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapSklDoc As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekap_R1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btbRUC As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacijaPoArtiklima As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapUtrzak As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnIventura As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnStanjeSkladista As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnZapisnik_o_PromjeniCijena As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnKnjigaPopisa As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArtNeuskl As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDnevnikSkladista As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnStanjeSkladistaNoNabPrice As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapMT As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnKnjigaNormativa As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekSklArt As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panPoslovniProstor As System.Windows.Forms.Panel
+    Friend WithEvents btnListaPoslovniProstori As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblPoslovniProstor As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblSkladiste As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnListaSkladista As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRekapGrupArtByDjelatnik_Click As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArtikliNalozi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapArtikala_RN As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBoxMAIN As PictureBox
+    Friend WithEvents lbl_Maloprodaja_Name As Label
+    Friend WithEvents ClientArea_Fill_Panel As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRekap_norm_racuni As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacijaPoArtiklimaGroup As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekap_norm_otpremnice As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnOdrzavanje As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblBaza As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnBaze As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+End Class

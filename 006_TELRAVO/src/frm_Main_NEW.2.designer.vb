@@ -1,0 +1,56 @@
+Partial Class frm_Main_NEW
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tslUser As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblUser As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents panLogin As System.Windows.Forms.Panel
+    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents chk_savePassword As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_M1_OM As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panWork As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel_Toolba As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblProgram As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblUpute As System.Windows.Forms.LinkLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tslServer As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents bwReminder As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btn_M1_KAMP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_CRM As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblLogOff As System.Windows.Forms.LinkLabel
+    Friend WithEvents btn_M1_PUT As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents desktopAlert As Infragistics.Win.Misc.UltraDesktopAlert
+    Friend WithEvents UltraToolbarsManager1 As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents _Panel_Buttons_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _Panel_Buttons_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _Panel_Buttons_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents panWork_Fill_Panel As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents btn_M1_VP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Panel_Toolbar As System.Windows.Forms.Panel
+    Friend WithEvents pan_MOD_All As System.Windows.Forms.Panel
+    Friend WithEvents btn_M1_PROJ As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_SER As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_CLAN As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_ROB As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnProizvodnja As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panLoginStripe As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents btn_M1_BL As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_SERV As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M1_MP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan_MOD_Servis As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_M2_MP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M2_SERV As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M2_OM As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M2_CRM As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M2_ROB As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_M2_VP As Infragistics.Win.Misc.UltraButton
+End Class

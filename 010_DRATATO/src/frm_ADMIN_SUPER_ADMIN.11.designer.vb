@@ -1,0 +1,49 @@
+Partial Class frm_ADMIN_SUPER_ADMIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rbFIN_CJENIK_TIP_DISCOUNT As RadioButton
+    Friend WithEvents GroupBox11 As GroupBox
+    Friend WithEvents btnTest_SER_EQUIPMENT_MODE_ONLINE_CONN_STRING As Button
+    Friend WithEvents Label34 As Label
+    Friend WithEvents btnSER_EQUIPMENT_MODE_ONLINE_CONN_STRING As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblSER_EQUIPMENT_MODE_ONLINE_CONN_STRING As Label
+    Friend WithEvents cbSER_EQUIPMENT_MODE_IS_OFFLINE As CheckBox
+    Friend WithEvents cbSER_EQUIPMENT_MODE As CheckBox
+    Friend WithEvents cb_FIN_EXPORT_OTHER_ERP As CheckBox
+    Friend WithEvents cbRV_MODULE_ACTIVE As CheckBox
+    Friend WithEvents cbRS_MODULE_SMJENE_ACTIVE As CheckBox
+    Friend WithEvents statQR_CODE_POS_WIDTH As Label
+    Friend WithEvents btnQR_CODE_POS_WIDTH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblQR_CODE_POS_WIDTH As Label
+    Friend WithEvents cbSER_MODULE_OPTOMETRIJA As CheckBox
+    Friend WithEvents cbFIN_MONRY_PAYMENT_ACTIVE As CheckBox
+    Friend WithEvents cbFIN_ISPIS_AMBALAZA_ONLY_ON_DEMAND As CheckBox
+    Friend WithEvents GroupBox12 As GroupBox
+    Friend WithEvents btnTest_SN_SNACK_SERVICE As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents btnSN_SNACK_SERVICE_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblEXTERNAL_SN_SNACK_SERVICE_PATH As Label
+    Friend WithEvents btnTest_SN_SNACK_DB As Button
+    Friend WithEvents Label11 As Label
+    Friend WithEvents btnSN_SNACK_DB_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblEXTERNAL_SN_SNACK_DB_PATH As Label
+    Friend WithEvents GroupBox13 As GroupBox
+    Friend WithEvents rbSER_OPIS_OPTION_1 As RadioButton
+    Friend WithEvents rbSER_OPIS_OPTION_0 As RadioButton
+    Friend WithEvents cb_SYS_BACKUP_SKIP_INFO As CheckBox
+    Friend WithEvents btnDownload As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnAutoZPC As Button
+    Friend WithEvents UltraButton7 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbSET_SMS_ACTIVATED As CheckBox
+    Friend WithEvents UltraButton8 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbMEM_HAVE_LOYALTY As CheckBox
+    Friend WithEvents cmbWEW_SHOP_TYPE As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents GroupBox14 As GroupBox
+    Friend WithEvents btnTest_SWING_CONN As Button
+    Friend WithEvents Label36 As Label
+    Friend WithEvents btnSWING_CONN_SET As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lbl_SWING_CONN_STR As Label
+    Friend WithEvents btnSER_STATUS_CHECK_URL As Button
+    Friend WithEvents lblSER_STATUS_CHECK_URL As TextBox
+    Friend WithEvents Label37 As Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class frm_ADMIN_SUPER_ADMIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbREZ_TYPE As CheckBox
+    Friend WithEvents btnRezervacijaPartner As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cb_RM_OBLIGATORY_FILD_INSERT As CheckBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Label40 As Label
+    Friend WithEvents lbl_RM_OBLIGATORY_FILD_NAME As Label
+    Friend WithEvents UltraButton9 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbFIN_PROFITNI_CENTAR_IRA_OTPREMNICA_MANDATOTY As CheckBox
+    Friend WithEvents GroupBox15 As GroupBox
+    Friend WithEvents btnTest_NAVA_CONN As Button
+    Friend WithEvents Label39 As Label
+    Friend WithEvents btnNAVA_CONN_SET As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lbl_NAVA_CONN_STR As Label
+    Friend WithEvents cbSER_PRINT_HEADER As CheckBox
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label41 As Label
+    Friend WithEvents lblSER_NALAZ_ANAMNEZA_HEADER_TEXT As Label
+    Friend WithEvents btnSER_NALAZ_ANAMNEZA_HEADER_TEXT As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cb_BASE_CONVERSION_SHOW_INFO As CheckBox
+    Friend WithEvents btn_DATE_LOCKED_FROM As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lbl_DATE_LOCKED_FROM As Label
+    Friend WithEvents Label42 As Label
+    Friend WithEvents cbSER_PRINT_TITLE_NALAZ As CheckBox
+    Friend WithEvents cbBASE_CHECK_CONTACT_NAZIV As CheckBox
+    Friend WithEvents UltraTabPageControl8 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Label43 As Label
+    Friend WithEvents btnSER_NALAZ_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblSER_NALAZ_PATH As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnSER_NALAZ_PATH_DEL As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cb_RM_HIDE_IZDATNICA_NC As CheckBox
+    Friend WithEvents cbFIN_ARTIKLI_GRUPA_OBLIGATORY As CheckBox
+    Friend WithEvents btnSR_API As Button
+    Friend WithEvents cbFIN_HAVE_NAPOJNICE As CheckBox
+    Friend WithEvents CBFIN_UPLATNICA_ART_OPIS_PRINT As CheckBox
+    Friend WithEvents cbBASE_CONTACT_MOBILE_E164_CHECK As CheckBox
+    Friend WithEvents cbBASE_CHECK_CONTACT_PHONE As CheckBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents UltraButton10 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblEXTERNAL_CARD_APP_RENVORIA As Label
+    Friend WithEvents cbWOOCOMERCE_WARHOUSE_SINC As CheckBox
+    Friend WithEvents cbFIS_ACTIVE As CheckBox
+    Friend WithEvents btnNetAcces As Button
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnTest_FIN_LAST_YEAR_CON_STR As System.Windows.Forms.Button
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents btnFIN_LAST_YEAR_CON_STR As Infragistics.Win.Misc.UltraButton
+End Class

@@ -1,0 +1,50 @@
+Partial Class frm_ADMIN_SUPER_ADMIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblFIN_FISKAL_ACTIVE As System.Windows.Forms.Label
+    Friend WithEvents btnFISKAL_CHANGE As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnList_DB As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraButton1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbPonudeMaloprodaja As System.Windows.Forms.CheckBox
+    Friend WithEvents cbRezervacije As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAllowChangeNotFiskalBill As System.Windows.Forms.CheckBox
+    Friend WithEvents cbExport_MICRONIC As System.Windows.Forms.CheckBox
+    Friend WithEvents cbMP_MPC_CHANGE_FOR_USLUGA As System.Windows.Forms.CheckBox
+    Friend WithEvents cbMP_REKAPITULACIJA_UTRZAKA_FOOL As System.Windows.Forms.CheckBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents cbPRO_NORMATIV_OPERACIJA As System.Windows.Forms.CheckBox
+    Friend WithEvents cbTEST_MODE As System.Windows.Forms.CheckBox
+    Friend WithEvents cb_SYS_YEAR_CLOSED_ALLOW_EDIT As System.Windows.Forms.CheckBox
+    Friend WithEvents cb_SYS_YEAR_CLOSED As System.Windows.Forms.CheckBox
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents cbOPCIJA_BRZOG_ZATVARANJA_RACUNA As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAUTO_BACKUP As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAUTO_BACKUP_PATH As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnAUTO_BACKUP_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblDROPBOX_FOLDER As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnDROPBOX_FOLDER As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As Label
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan6 As Panel
+    Friend WithEvents Label21 As Label
+    Friend WithEvents btnImageDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnImageADD As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents PictureBoxMAIN As PictureBox
+    Friend WithEvents OpenFileDialog_Image As OpenFileDialog
+    Friend WithEvents UltraTabPageControl6 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents panDodatneOpcije As Panel
+    Friend WithEvents lblTitle5 As Label
+    Friend WithEvents lblTitle2 As Label
+    Friend WithEvents lblTitle1 As Label
+    Friend WithEvents cbAUTENTICATE_BY_SIFRA As CheckBox
+    Friend WithEvents cbSER_CAN_BILLED_NALOG_CHANGE As CheckBox
+    Friend WithEvents btnMERLIN As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnBackup_DB As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbMALOPRODAJA_EXPLORER_BAR As CheckBox
+    Friend WithEvents Label23 As Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class dsArtikliRacun
+
+
+End Class

@@ -1,0 +1,2 @@
+Partial Public Class dsBILL_ZAGLAVLJE
+End Class

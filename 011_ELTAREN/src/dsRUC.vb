@@ -1,0 +1,2 @@
+Partial Class dsRUC
+End Class

@@ -1,0 +1,2 @@
+Partial Class dsRacuniLista
+End Class

@@ -1,0 +1,2 @@
+Partial Class dsRadniList
+End Class

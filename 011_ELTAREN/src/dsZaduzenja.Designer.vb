@@ -1,0 +1,6 @@
+Option Strict Off
+Option Explicit On
+
+Public Class dsZaduzenja
+
+End Class

@@ -1,0 +1,67 @@
+Partial Class frm_ADMIN_LOCAL_FINANCE
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblSO_STATUS_DEFAULT As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblTitle3 As System.Windows.Forms.Label
+    Friend WithEvents cb_NALOG_CLOSE_AFTER_FACTURE As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents cmbArticleType As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtAeticleMjera As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnCancelType As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnListProfitniCentri As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lbl_FIN_MT_DEFAULT As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents neEUR_Default As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cb_FIN_RM_ASK_PAKIRANJE As System.Windows.Forms.CheckBox
+    Private WithEvents cb_FIN_SHOW_BILJESKA As System.Windows.Forms.CheckBox
+    Friend WithEvents cbFIN_NO_PP_IN_REKAPITULACIJA_UTRZAKA As System.Windows.Forms.CheckBox
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan6 As System.Windows.Forms.Panel
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents lbl_SO_STATUS_ID_GLS_AFTER_NALJEPNICE As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListSO_Statusa_2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lbl_SO_GLS_PATH As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btn_SO_GLS_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lbl_SO_STATUS_ID_GLS_AFTER_UPLATE_IMPORT As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListSO_Statusa3 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabPageControl5 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan7 As System.Windows.Forms.Panel
+    Friend WithEvents lbl_FIN_ERACUN_PATH As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btn_FIN_ERACUN_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmbFIN_ERACUN_TYPE As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents panERN_PASS_VISIBLE As System.Windows.Forms.Panel
+    Friend WithEvents txtFIN_ERACUN_USERNAME As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtFIN_ERACUN_PASSWORD As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Private WithEvents cbFIN_ERACUN_ASK_FOR_ATTACHMENTS As System.Windows.Forms.CheckBox
+    Friend WithEvents txtFIN_BARCODE_WEIGT_TEMPLATE As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Protected Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents btnTaxCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cmbTAX As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents panToken As System.Windows.Forms.Panel
+    Friend WithEvents txtFIN_ERACUN_API_TOKEN As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents neNumberCopy As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents UltraTabPageControl6 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan8 As System.Windows.Forms.Panel
+    Friend WithEvents gbTouch As System.Windows.Forms.GroupBox
+    Friend WithEvents rbHorizontal As System.Windows.Forms.RadioButton
+    Friend WithEvents rbVertical As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_mp_gui_alatna_traka As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_mp_gui_pos_touch As System.Windows.Forms.RadioButton
+    Friend WithEvents rb_mp_gui_pos As System.Windows.Forms.RadioButton
+    Friend WithEvents neNumberCopyMonri As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cmbPoslProc As Infragistics.Win.UltraWinEditors.UltraComboEditor
+End Class

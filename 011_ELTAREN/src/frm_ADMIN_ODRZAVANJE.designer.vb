@@ -1,0 +1,50 @@
+Partial Class frm_ADMIN_ODRZAVANJE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents gbAutoBackup As System.Windows.Forms.GroupBox
+    Friend WithEvents btnKnjigovodstvo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblDROPBOX_FOLDER As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnDROPBOX_FOLDER As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblAUTO_BACKUP_PATH As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnAUTO_BACKUP_PATH As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents cbAUTO_BACKUP As System.Windows.Forms.CheckBox
+    Friend WithEvents lblOdrzavanjeInfo As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnProvjeraSklasiste As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRemote As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEXPORT_DeltaOmega As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnMPC_GROUP_CHANGE As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEXPORT_Pantheon As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtFTP_PASSWORD As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtFTP_USERNAME As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtFTP_SERVER As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnKARD_CHANGE As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDB_REINDEX As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEXPORT_Synesis As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ddPRODUX_GROUP_ACTIONS As Infragistics.Win.Misc.UltraDropDownButton
+    Friend WithEvents UltraToolbarsManager1 As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents pan1_Fill_Panel As System.Windows.Forms.Panel
+    Friend WithEvents frm_ADMIN_ODRZAVANJE_Fill_Panel As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_1_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_2_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_3_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_4_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_5_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_6_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_7_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_8_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents btnInfo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_9_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_10_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _frm_ADMIN_ODRZAVANJE_Toolbars_Dock_Area_11_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+End Class

@@ -1,0 +1,55 @@
+Partial Class frm_FIN_Bill_MP
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnStorn As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents lblPDV As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnCoppy As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPlacanja As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSendMail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreview As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnListPaymentType As Infragistics.Win.Misc.UltraButton
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statCompany As System.Windows.Forms.Label
+    Friend WithEvents statContact As System.Windows.Forms.Label
+    Friend WithEvents dtDateDelivered As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents dtDateValuta As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents dtDateDocument As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents lblBROJ_RACUNA As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblUserFactured As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+End Class

@@ -1,0 +1,57 @@
+Partial Class frm_FIN_SellerOrder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents statCompany As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dtOrderDate As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statContact As System.Windows.Forms.Label
+    Friend WithEvents btnAvans As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtDatePlanedEnd As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnListStatusi As Infragistics.Win.Misc.UltraButton
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnRacuni As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreview As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents btnSkladisniDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDostavljenoFacturirano As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnFakDostRobe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArtInOut As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabControl2 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtDescription As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan5 As Panel
+End Class

@@ -1,0 +1,60 @@
+Partial Class frm_FIN_Bill_MP
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblPaymentType As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblSkladiste As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtDescription As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnPrint_A4 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrint_POS As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnNP_Detail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnMembershipCard As Infragistics.Win.Misc.UltraButton
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblMembershipCard As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnPP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPP2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panPP As System.Windows.Forms.Panel
+    Friend WithEvents lblPP As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblBillType As System.Windows.Forms.Label
+    Friend WithEvents panAvans As System.Windows.Forms.Panel
+    Friend WithEvents lblAvans As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents UltraTabControl2 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan5 As System.Windows.Forms.Panel
+    Friend WithEvents lblPonuda As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblSellerOrder As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblServisniNalog As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents btnDiscount As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panPN As System.Windows.Forms.Panel
+    Friend WithEvents lblPovratnaNaknada As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lbl_RACUN_INFO As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblRezervacija As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListaSkladista As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRUC As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnAutoImport As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreviewEUR As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrijenos As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblStavka As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents btnListSO As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSNList As Infragistics.Win.Misc.UltraButton
+
+    Friend WithEvents btnListProfitniCentri As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblProfitniCentar As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class frm_INSERT_OPTIONS
+    Inherits System.Windows.Forms.Form
+
+End Class

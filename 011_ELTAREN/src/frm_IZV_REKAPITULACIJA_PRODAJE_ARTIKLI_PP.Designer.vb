@@ -1,0 +1,55 @@
+Partial Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents btnFind As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panDate As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cbDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnPrint As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panSelect As System.Windows.Forms.Panel
+    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents rbGrupa As System.Windows.Forms.RadioButton
+    Friend WithEvents rbBezGrupiranja As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPrint_POS As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cmbArticleType As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents panPoslovniProstor As System.Windows.Forms.Panel
+    Friend WithEvents btnListaPoslovniProstori As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblPoslovniProstor As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents rbGrupaMain As System.Windows.Forms.RadioButton
+    Friend WithEvents btnExportExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter2 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents cbGrupaArtikala As System.Windows.Forms.CheckBox
+    Friend WithEvents panGroup As System.Windows.Forms.Panel
+    Friend WithEvents btnListGrupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbPoslovniProstor As System.Windows.Forms.CheckBox
+    Private WithEvents cb_POS_PRINT_TWO_ROWS As System.Windows.Forms.CheckBox
+    Friend WithEvents panCompanyKupac As System.Windows.Forms.Panel
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbCompanyKupac As System.Windows.Forms.CheckBox
+    Friend WithEvents panCompanyDobavljac As System.Windows.Forms.Panel
+    Friend WithEvents btnListCompDobavljac As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbCompanyDobavljac As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFilter As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panNU As System.Windows.Forms.Panel
+    Friend WithEvents btnListaNU As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblOznaka_NU As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents cbNaplatniUredjaj As System.Windows.Forms.CheckBox
+    Friend WithEvents lblCompanyDobavljac As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompanyKupac As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblGrupa As Infragistics.Win.Misc.UltraLabel
+End Class

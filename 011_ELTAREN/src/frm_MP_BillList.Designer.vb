@@ -1,0 +1,56 @@
+Partial Class frm_MP_BillList
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents btnFind As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panCompany As System.Windows.Forms.Panel
+    Friend WithEvents cbCompany As System.Windows.Forms.CheckBox
+    Friend WithEvents panDate As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cbDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnPrint As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panSelect As System.Windows.Forms.Panel
+    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panUser As System.Windows.Forms.Panel
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbUser As System.Windows.Forms.CheckBox
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panNacinPlacanja As System.Windows.Forms.Panel
+    Friend WithEvents btnListNacinPlacanja As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbNacinPlacanja As System.Windows.Forms.CheckBox
+    Friend WithEvents btnExportExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents panPoslovniProstor As Panel
+    Friend WithEvents btnListaPoslovniProstori As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbPoslovniProstor As System.Windows.Forms.CheckBox
+    Friend WithEvents lblOznaka_PP As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNacinPlacanja As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblUserAssign As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblResult As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents cbFiskalizacijaDetail As System.Windows.Forms.CheckBox
+    Friend WithEvents cbNaknadnoDostavljeni As System.Windows.Forms.CheckBox
+    Friend WithEvents cbR1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint_POS As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbContact As System.Windows.Forms.CheckBox
+    Friend WithEvents panContact As System.Windows.Forms.Panel
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents bwPrint As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
+End Class

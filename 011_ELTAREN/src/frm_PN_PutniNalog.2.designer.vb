@@ -1,0 +1,67 @@
+Partial Class frm_PN_PutniNalog
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents ttTip As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnListVozila As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnListCompanies As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents btnPrint As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCoppy As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPN As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPutniRacun As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tb As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents grdIAkontacija As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents panTroskovi As System.Windows.Forms.Panel
+    Friend WithEvents lblTrosTOTAL As System.Windows.Forms.Label
+    Friend WithEvents lblTrosOstalo As System.Windows.Forms.Label
+    Friend WithEvents lblTrosPrijevoz As System.Windows.Forms.Label
+    Friend WithEvents lblTrosDnevnice As System.Windows.Forms.Label
+    Friend WithEvents lblTrosAkontacija As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteAkontacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetailAkontacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnAddAkontacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+
+End Class

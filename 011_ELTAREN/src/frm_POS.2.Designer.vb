@@ -1,0 +1,56 @@
+Partial Class frm_POS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents lbl_Maloprodaja_Name As System.Windows.Forms.Label
+    Friend WithEvents btnR1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnKontrolniCentar As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnNapojnice As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArtikli As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnLogin As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnNP As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_Zakljucak As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Panel_Iznos As System.Windows.Forms.Panel
+    Friend WithEvents lbl_discount As System.Windows.Forms.Label
+    Friend WithEvents lbl_discount_stat As System.Windows.Forms.Label
+    Friend WithEvents lbl_iznos_bez_popusta_static As System.Windows.Forms.Label
+    Friend WithEvents lbl_Price_BezPopusta As System.Windows.Forms.Label
+    Friend WithEvents lbl_napomena As System.Windows.Forms.Label
+    Friend WithEvents lblPDV As System.Windows.Forms.Label
+    Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblPaymentType As System.Windows.Forms.Label
+    Friend WithEvents lbl_nap_posl_prostor_settings As System.Windows.Forms.Label
+    Friend WithEvents lbl_nap_uredaj_settings As System.Windows.Forms.Label
+    Friend WithEvents lbl_certifikat_settings As System.Windows.Forms.Label
+    Friend WithEvents lbl_fiskalizacija_settings As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteAll As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblCompany As System.Windows.Forms.Label
+    Friend WithEvents lblSkladiste As System.Windows.Forms.Label
+    Friend WithEvents lbl_NivoCijena As System.Windows.Forms.Label
+    Friend WithEvents btnParagon As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnNapomena As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnLadica As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnMembership As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblMembershipCard As System.Windows.Forms.Label
+    Friend WithEvents btnKontakt As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnBillList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblContact As System.Windows.Forms.Label
+    Friend WithEvents btnDiscount As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnUsluge As Infragistics.Win.Misc.UltraButton
+End Class

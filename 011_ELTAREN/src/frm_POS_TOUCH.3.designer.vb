@@ -1,0 +1,57 @@
+Partial Class frm_POS_TOUCH
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel_UTC_1 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_2 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_3 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl5 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_4 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl6 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_5 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_6 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl8 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_7 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl9 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_8 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl10 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_9 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl11 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_10 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl12 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_11 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl13 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_12 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl14 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_13 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl15 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_14 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl16 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_15 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl17 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_16 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl18 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_17 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl19 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_18 As System.Windows.Forms.Panel
+    Friend WithEvents UltraTabPageControl20 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_19 As System.Windows.Forms.Panel
+    Friend WithEvents panIznosTotal As System.Windows.Forms.Panel
+    Friend WithEvents panel_list_vertical As Panel
+    Friend WithEvents btn_list_vertical_1 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_list_vertical_2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_list_vertical_3 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_list_vertical_5 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btn_list_vertical_4 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panel_list_horizontal As System.Windows.Forms.Panel
+    Friend WithEvents panTitle As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtSearch As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnSaveStavke As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabPageControl21 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents Panel_UTC_20 As Panel
+    Friend WithEvents UltraTabPageControl22 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+End Class

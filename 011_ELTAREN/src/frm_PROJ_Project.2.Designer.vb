@@ -1,0 +1,57 @@
+Partial Class frm_PROJ_Project
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statCampaign As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle3 As System.Windows.Forms.Label
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnPrint As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnUserDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnUserDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnUserADD As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents grdUsers As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents Pan4 As System.Windows.Forms.Panel
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnADD As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListPrihodi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListRashodi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents btnFaze As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttTip As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cbHitno As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrihRas As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblUserAssign As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents lblHitno As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnGant As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRekapitulacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents dtStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAPOSTILLE As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtNumCopy As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents lblStatus As Infragistics.Win.Misc.UltraLabel
+End Class

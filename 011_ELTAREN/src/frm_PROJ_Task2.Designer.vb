@@ -1,0 +1,63 @@
+Partial Class frm_PROJ_Task2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents dtDatePlanedEnd As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents statMilestone As System.Windows.Forms.Label
+    Friend WithEvents statDesc As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents statTranslator As System.Windows.Forms.Label
+    Friend WithEvents btn_KorisnikList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents lblOdobrenje As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PonistiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnOdobri As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnOdobriCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents dtDatePlanedStart As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents statStart As System.Windows.Forms.Label
+    Friend WithEvents statReported As System.Windows.Forms.Label
+    Friend WithEvents statPlaned As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtDateFinished As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents btnListPrihodi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListRashodi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnListTaskUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents txtDescription As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents lbl_KorDodjeljen As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListJournalItems As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblDateOdobrenja As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents numDonePercentage As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents lblProject As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statProject As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statStatus As System.Windows.Forms.Label
+    Friend WithEvents btnListStatus As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents bwFileCount As System.ComponentModel.BackgroundWorker
+    Friend WithEvents gbOdobrenje As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTip As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statType As System.Windows.Forms.Label
+    Friend WithEvents btnListTip As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblLangTo As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statTargetLanguage As System.Windows.Forms.Label
+    Friend WithEvents btnListLangTo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblLangFrom As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statOrginLanguage As System.Windows.Forms.Label
+    Friend WithEvents btnListLangFrom As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents neKarticeDelivered As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents neKarticePlaned As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents btnCoppy As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents neKarticeFactured As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents statBilled As System.Windows.Forms.Label
+
+End Class

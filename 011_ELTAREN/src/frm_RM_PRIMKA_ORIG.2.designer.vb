@@ -1,0 +1,56 @@
+Partial Class frm_RM_PRIMKA_ORIG
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents statCompany As System.Windows.Forms.Label
+    Friend WithEvents btnListaSkladista As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dtDateDocument As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents sc2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblTitle5 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtDateDobavljac As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents statContact As System.Windows.Forms.Label
+    Friend WithEvents lblDocLabel As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblSKLADISTA As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDobavljacLabel As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents sc3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblTitle6 As System.Windows.Forms.Label
+    Friend WithEvents grdZavisni As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents btnRedistribute As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents sc4 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lblStornedByDocument As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblStornedDocument As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDiscount As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As ToolTip
+    Friend WithEvents lblUL_RN_IZNOS As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label8 As Label
+    Friend WithEvents lblUL_RN_LABEL As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label7 As Label
+End Class

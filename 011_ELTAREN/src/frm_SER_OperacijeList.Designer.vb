@@ -1,0 +1,57 @@
+Partial Class frm_SER_OperacijeList
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents btnFind As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panCompany As System.Windows.Forms.Panel
+    Friend WithEvents cbCompany As System.Windows.Forms.CheckBox
+    Friend WithEvents panDate As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cbDate As System.Windows.Forms.CheckBox
+    Friend WithEvents dtEnd As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtStart As System.Windows.Forms.DateTimePicker
+    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panSelect As System.Windows.Forms.Panel
+    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panUser As System.Windows.Forms.Panel
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbUser As System.Windows.Forms.CheckBox
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panStatus As System.Windows.Forms.Panel
+    Friend WithEvents btnListStatusi As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbStatus As System.Windows.Forms.CheckBox
+    Friend WithEvents btnExportExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents panVrsta As System.Windows.Forms.Panel
+    Friend WithEvents btnListVrste As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbVrsta As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbComplete As System.Windows.Forms.ComboBox
+    Friend WithEvents panKontakt As System.Windows.Forms.Panel
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbKontakt As System.Windows.Forms.CheckBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents panVozilo As System.Windows.Forms.Panel
+    Friend WithEvents btnListVozila As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents cbVozilo As System.Windows.Forms.CheckBox
+    Friend WithEvents bwPrint As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblVozilo As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblVrsta As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblUserAssign As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblResult As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtPartner As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents cbFinishedParantOperations As CheckBox
+    Friend WithEvents panTehnologija As Panel
+End Class

@@ -1,0 +1,54 @@
+Partial Class frm_SER_ServisniNalog_AUTO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblUserAssigned As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNalogStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNalogType As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnOffer As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreviewServisniNlog As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblStatusDate As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents btnDostavljenoFacturirano As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSkladisniDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnListVozila As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents dtDatePickUP As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents dtDateObavjesti As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents dtDateFinished As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents lblPredmetServisa As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lbl_SER_STAT_STANJE_BROJILA As System.Windows.Forms.Label
+    Friend WithEvents neKM As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents btnListRadnje As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSaveSN As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnRUC As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents bwFileCount As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnIzdatnica As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents dtDateRokIsporuke As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtPredmetServisa As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnNarudzbe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPlacanja As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabControl2 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtNapomena As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtNapomena_INTERNA As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnInfo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnHistory As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblOprema As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnListOptema As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statSER_OPREMA As System.Windows.Forms.Label
+    Friend WithEvents UltraTextEditor1 As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnRadnje As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnImport As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnExcel As Infragistics.Win.Misc.UltraButton
+End Class

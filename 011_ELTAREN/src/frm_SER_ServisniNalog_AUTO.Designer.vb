@@ -1,0 +1,57 @@
+Partial Class frm_SER_ServisniNalog_AUTO
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents statCompany As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dtDatePrijem As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statContact As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnCoppy As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnListNalogType As Infragistics.Win.Misc.UltraButton
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreviewPrimka As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents statSER_PREDMET_BR_SASIJE As System.Windows.Forms.Label
+    Friend WithEvents statSER_PREDMET_MODEL As System.Windows.Forms.Label
+    Friend WithEvents lbl_SER_STAT_SERVIS_OBJECT As System.Windows.Forms.Label
+    Friend WithEvents lblTitle3 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle2 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents btnListNalogStatus As Infragistics.Win.Misc.UltraButton
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtOpisKvara As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtVoziloSasija As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtVoziloModel As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblBill As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblPonuda As Infragistics.Win.Misc.UltraLabel
+End Class

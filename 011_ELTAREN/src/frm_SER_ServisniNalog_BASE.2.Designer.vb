@@ -1,0 +1,54 @@
+Partial Class frm_SER_ServisniNalog_BASE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblBill As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblPonuda As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblUserAssigned As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNalogStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblNalogType As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents btnPrintPreviewServisniNlog As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statSER_DATE_DELIVERY As System.Windows.Forms.Label
+    Friend WithEvents dtDatePickUP As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents lblStatusDate As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents statSER_DATUM_STATUSA As System.Windows.Forms.Label
+    Friend WithEvents btnDostavljenoFacturirano As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSkladisniDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListRadnje As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnListPred As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents txtLokacija As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents statSER_LOKACIJA As System.Windows.Forms.Label
+    Friend WithEvents UltraTabControl2 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtPrijemniBroj As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents statSER_PRIJEMNI_BROJ As System.Windows.Forms.Label
+    Friend WithEvents txtNapomena As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtNapomena_INTERNA As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents bwFileCount As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents dtDateRokIsporuke As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnNarudzbe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnInfo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnHistory As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnIzdatnica As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents btnRadnje As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCoppy As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnRacuni As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnAkcije As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrint_POS As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnRekapitulacija As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblOrganizationUnit As Infragistics.Win.Misc.UltraLabel
+End Class

@@ -1,0 +1,60 @@
+Partial Class frm_SER_ServisniNalog_BASE
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents statFIN_RACUN As System.Windows.Forms.Label
+    Friend WithEvents statBASE_COMPANY As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statSER_DATE_PRIJEM As System.Windows.Forms.Label
+    Friend WithEvents dtDatePrijem As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statBASE_Contact As System.Windows.Forms.Label
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents grdStavke As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents statSER_DATE_NOTIFICATION As System.Windows.Forms.Label
+    Friend WithEvents dtDateObavjesti As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents statFIN_PONUDA As Label
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statSER_DODJELJEN As Label
+    Friend WithEvents btnListNalogType As Infragistics.Win.Misc.UltraButton
+    Private WithEvents statSER_NALOG_VRSTA As Label
+    Friend WithEvents statSER_DATE_END As Label
+    Friend WithEvents dtDateFinished As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnPrintPreviewPrimka As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents statSER_PRILOZI As Label
+    Friend WithEvents statSER_SERIJSKI_BROJ As Label
+    Friend WithEvents statSER_PREDMET_MODEL As Label
+    Friend WithEvents statSER_PREDMET As Label
+    Friend WithEvents lblTitle3 As Label
+    Friend WithEvents lblTitle2 As Label
+    Friend WithEvents lblTitle1 As Label
+    Friend WithEvents btnListNalogStatus As Infragistics.Win.Misc.UltraButton
+    Private WithEvents statSER_NALOG_STATUS As Label
+    Friend WithEvents statSER_DATE_BUY As Label
+    Friend WithEvents dtPredmetKupnja As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents txtOpisKvara As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtPredmetDodaci As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtPredmetSerijskiBroj As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtPredmetModel As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents txtPredmetServisa As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_SER_ServisniNalog_OPERACIJE
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Private WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Private WithEvents UltraTextEditor1 As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Private WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Private WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Private WithEvents btnAddGUEST As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnDeleteGUEST As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnDetailGUEST As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnListPred As Infragistics.Win.Misc.UltraButton
+    Private WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents lblCompany As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents txtPredmetServisa As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Private WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnListComp As Infragistics.Win.Misc.UltraButton
+    Private WithEvents dtDatePrijem As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Private WithEvents lblSO As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents lblPredmetServisa As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents btnListRN As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnSettings_Operacija As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnAdd_Operacija As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnDelete_Operacija As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnDetail_Operacija As Infragistics.Win.Misc.UltraButton
+    Private WithEvents grdOperacije As Infragistics.Win.UltraWinGrid.UltraGrid
+    Private WithEvents grdJournals As Infragistics.Win.UltraWinGrid.UltraGrid
+    Private WithEvents lblParentSN As Infragistics.Win.Misc.UltraLabel
+    Private WithEvents btnDokumenti As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnRekapitulacija As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnDokumentiIspis As Infragistics.Win.Misc.UltraButton
+    Private WithEvents dtDateRokIsporuke As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Private WithEvents btnProvjera As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnNarudzbe As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnPlanedRelesed As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Private WithEvents txtPartnerNarudzbaBroj As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Private WithEvents UltraTabControl1 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Private WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Private WithEvents UltraTabSharedControlsPage2 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Private WithEvents UltraTabSharedControlsPage3 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Private WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Private WithEvents txtNapomena As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Private WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Private WithEvents txtNapomena_INTERNA As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents neCount As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Private WithEvents btnURA As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnRacuni As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnAkcije As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnInfo As Infragistics.Win.Misc.UltraButton
+    Private WithEvents btnHistory As Infragistics.Win.Misc.UltraButton
+End Class

@@ -1,0 +1,56 @@
+Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pan3 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle4 As System.Windows.Forms.Label
+    Friend WithEvents bwFileSave As System.ComponentModel.BackgroundWorker
+    Friend WithEvents pan2 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnEdit As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents pan4 As System.Windows.Forms.Panel
+    Friend WithEvents panMain As System.Windows.Forms.Panel
+    Friend WithEvents cmsCoppy As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsCoppyCancel As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents KopirajToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CancelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGridSettings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnArticleList As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ttInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents btnPrintNalaz As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDokumenti As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents bwFileCount As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDetail As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnExcel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+    Friend WithEvents btnInfo As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabControl2 As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage5 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage6 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabSharedControlsPage7 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl7 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtNapomena As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents txtNapomena_INTERNA As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents lblNalogStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents lblContact As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents txtOpis As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents btnListNalogStatus As Infragistics.Win.Misc.UltraButton
+    Private WithEvents statSER_NALOG_STATUS As System.Windows.Forms.Label
+    Friend WithEvents lblTitle1 As System.Windows.Forms.Label
+    Friend WithEvents statSER_DATE_PRIJEM As System.Windows.Forms.Label
+    Friend WithEvents btnListContacts As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents statBASE_Contact As System.Windows.Forms.Label
+    Friend WithEvents btnListNalogType As Infragistics.Win.Misc.UltraButton
+    Private WithEvents statSER_NALOG_VRSTA As System.Windows.Forms.Label
+    Friend WithEvents btnListUsers As Infragistics.Win.Misc.UltraButton
+End Class
