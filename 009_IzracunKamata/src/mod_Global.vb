@@ -482,7 +482,7 @@ Public Module mod_Global
             ' the row's TRAZ_DATUM_PLACANJA, while this loop stops on the datPlacanja argument.
             While (datStop < datPlacanja)
                 datStart = datStop.AddDays(1)
-                GetStopa(datStart, iTipStranke, datStop, dStopa)
+                If Not GetStopa(datStart, iTipStranke, datStop, dStopa) Then Exit While
                 SetTrazbinaKamataByStopa(datStart, iRowINDEX, dStopa, datStop, m_dtKamate, oRowTraz, bOnSaldoTrenutni)
                 If datStop.Equals(Date.MinValue) Then Exit While
             End While
@@ -526,7 +526,7 @@ Public Module mod_Global
 
             While (datStop < datPlacanja)
                 datStart2 = datStop.AddDays(1)
-                GetStopa(datStart2, If(isPravna = False, 0, 1), datStop, dStopa)
+                If Not GetStopa(datStart2, If(isPravna = False, 0, 1), datStop, dStopa) Then Exit While
                 SetTrazbinaKamataByStopa(datStart2, iRowINDEX, dStopa, datStop, m_dtKamate, oRowTraz, bOnSaldoTrenutni)
                 If datStop.Equals(Date.MinValue) Then Exit While
             End While

@@ -539,7 +539,7 @@ Public Module mod_GUI
     ''' Band 0 only, and the column is always made visible; link, summary and highlight styling are
     ''' left as they are.
     ''' </summary>
-    Public Sub GridSettingsColumns(ByRef oGrid As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal ColumnName As String, ByVal ColumsCaptation As String, ByVal width As Integer, ByVal Visibleposition As Integer, ByVal H_align As Infragistics.Win.HAlign, ByVal FORMAT As String)
+    Public Sub GridSettingsColumns(ByRef oGrid As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal ColumnName As String, ByVal ColumsCaptation As String, ByVal width As Integer, Optional ByVal Visibleposition As Integer = 0, Optional ByVal H_align As Infragistics.Win.HAlign = Infragistics.Win.HAlign.Default, Optional ByVal FORMAT As String = Nothing)
         Try
             If Not oGrid.DisplayLayout.Bands(0).Columns.Exists(ColumnName) Then Exit Sub
             oGrid.DisplayLayout.Bands(0).Columns(ColumnName).Hidden = False

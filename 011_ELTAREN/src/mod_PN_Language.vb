@@ -64,50 +64,6 @@ Module mod_PN_Language
 
 #End Region
 
-#Region "LICENSE"
-
-    Public var_frm_lic_caption As String
-    Public var_frm_lic_string_stat1 As String
-    Public var_frm_lic_string_stat2 As String
-    Public var_frm_lic_string_stat3 As String
-    Public var_frm_lic_string_stat4 As String
-    Public var_frm_lic_string_stat5 As String
-    Public var_frm_lic_string_stat7 As String
-    Public var_frm_lic_mod_main As String
-    Public var_frm_lic_mod_crm As String
-    Public var_frm_lic_mod_task As String
-    Public var_frm_lic_mod_finance As String
-    Public var_frm_lic_mod_campaign As String
-    Public var_frm_lic_mod_materials As String
-
-    Public var_frm_lic_mod_production As String
-    Public var_frm_lic_mod_PM As String
-    Public var_frm_lic_string_warning As String
-    Public var_frm_lic_string_btn_close As String
-    ''' <summary>
-    ''' Status words shown per licensed module; keep the two values distinct so registered and
-    ''' unregistered modules can be told apart.
-    ''' </summary>
-    Public var_frm_lic_string_REGISTERED As String
-    Public var_frm_lic_string_NOTREGISTERED As String
-
-    Public var_frm_lic_insert_stat1 As String
-    Public var_frm_lic_insert_stat2 As String
-    Public var_frm_lic_insert_stat3 As String
-    Public var_frm_lic_insert_stat4 As String
-    Public var_frm_lic_insert_btn_OK As String
-    Public var_frm_lic_insert_btn_CANCEL As String
-    Public var_frm_lic_insert_caption As String
-    ''' <summary>
-    ''' Not assigned by lang_SetLanguageCROATIAN.
-    ''' </summary>
-    Public var_frm_lic_insert_cap01 As String
-    Public var_frm_lic_insert_cap02 As String
-    Public var_frm_lic_insert_msg01 As String
-    Public var_frm_lic_insert_msg02 As String
-    Public var_frm_lic_insert_msg03 As String
-
-#End Region
 
     '#########################################################################################################################
     '   UTILS
@@ -541,51 +497,6 @@ Module mod_PN_Language
 
         var_frm_about_caption = "O programu"
         '===========================================================================================================================
-        '--------------------- LICENCA-----------------------------------
-
-        var_frm_lic_caption = "Licenca"
-
-        var_frm_lic_string_stat1 = "Broj računala:"
-        var_frm_lic_string_stat2 = "Aktivacijski kod:"
-        var_frm_lic_string_stat3 = "Program je registriran na ime:"
-        var_frm_lic_string_stat4 = "UPOZORENJE"
-        var_frm_lic_string_stat5 = "Registrirani moduli"
-        var_frm_lic_string_stat7 = "Potpuni broj računala:"
-
-        var_frm_lic_mod_main = "Osnovni modul:"
-        var_frm_lic_mod_crm = "CRM modul:"
-        var_frm_lic_mod_task = "Menadžment zadataka:"
-        var_frm_lic_mod_finance = "Financijski modul:"
-        var_frm_lic_mod_campaign = "Modul kampanja:"
-        var_frm_lic_mod_materials = "Modul materijala:"
-
-        var_frm_lic_mod_production = "Modul proizvodnje:"
-        var_frm_lic_mod_PM = "Modul održavanja pogona:"
-
-        var_frm_lic_string_warning = "Licencu programa i aktivacijski kod izdaje tvrtka Primjer softver d.o.o. za svakog korisnika ovog programa za računalo. Ilegalno kopiranje programa ili mijenjanje bilo kojeg dijela može prouzročiti zaustavljanje rada programa i Primjer softver d.o.o. nije odgovoran za štetu prouzročenu ovakvom akcijom."
-
-        var_frm_lic_string_btn_close = "Zatvori"
-
-        var_frm_lic_string_REGISTERED = "REGISTRIRAN"
-        var_frm_lic_string_NOTREGISTERED = "NIJE REGISTRIRAN"
-
-        '- - - - - - - - ------------------------ - - - - - -- - - - - - - - - - - - - - -
-
-        var_frm_lic_insert_stat1 = "Program nije registriran i daljnje učitavanje je zaustavljeno. Unesite aktivacijski kod koji ste dobili od tvrtke Primjer softver d.o.o."
-        var_frm_lic_insert_stat2 = "Broj računala"
-        var_frm_lic_insert_stat3 = "Aktivacijski kod"
-        var_frm_lic_insert_stat4 = "Ime"
-
-        var_frm_lic_insert_btn_OK = "Prihvati"
-        var_frm_lic_insert_btn_CANCEL = "Odustani"
-
-        var_frm_lic_insert_caption = "Registracija"
-
-        ' Texts for the three activation outcomes: rejected code, success, and missing user or
-        ' company name.
-        var_frm_lic_insert_msg01 = "Aktivacijski kod nije valjan. Molim, pokušajte ponovo ili kontaktirajte Primjer softver d.o.o."
-        var_frm_lic_insert_msg02 = "Program uspješno aktiviran. Zahvaljujemo što koristite PRODUX_PUTNI_NALOG."
-        var_frm_lic_insert_msg03 = "Greška u postupku aktivacije. Unesite ime korisnika ili tvrtke."
 
     End Sub
 

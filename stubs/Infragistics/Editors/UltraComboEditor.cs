@@ -1,0 +1,147 @@
+// Stand-in for Infragistics.Win.UltraWinEditors.UltraComboEditor: a ComboBox showing Items (ValueListItems) or a DataSource (DisplayMember/ValueMember) whose Value is the selected data value.
+using System;
+using System.Collections;
+using System.ComponentModel;
+using System.Data;
+using System.Windows.Forms;
+
+namespace Infragistics.Win.UltraWinEditors
+{
+    public class UltraComboEditor : TextEditorControlBase
+    {
+        readonly ValueListItemsCollection items = new ValueListItemsCollection();
+        object dataSource; string displayMember, valueMember;
+        DropDownStyle dropDownStyle; bool readOnly, filling;
+        AutoCompleteMode autoComplete;
+        object lastValue;
+
+        public UltraComboEditor() : base(new ComboBox { DropDownStyle = ComboBoxStyle.DropDown, IntegralHeight = false })
+        {
+            items.Changed += (s, e) => FillItems();
+            Box.SelectedIndexChanged += (s, e) => { if (!filling) RaiseIfChanged(); };
+            Box.TextChanged += (s, e) => { if (!filling && Box.SelectedIndex < 0) RaiseIfChanged(); };
+        }
+        ComboBox Box => (ComboBox)Inner;
+
+        public event EventHandler ValueChanged;
+        protected virtual void OnValueChanged(EventArgs e) { if (!Initializing) ValueChanged?.Invoke(this, e); }
+        void RaiseIfChanged() { var v = Value; if (Equals(v, lastValue)) return; lastValue = v; OnValueChanged(EventArgs.Empty); }
+
+        /// <summary>The list items; when a DataSource is bound, a snapshot of its rows as items.</summary>
+        public ValueListItemsCollection Items
+        {
+            get
+            {
+                if (dataSource == null) return items;
+                var snap = new ValueListItemsCollection();
+                for (int i = 0; i < Box.Items.Count; i++) snap.Add(ItemAt(i));
+                return snap;
+            }
+        }
+
+        void FillItems()
+        {
+            if (dataSource != null) return;
+            var v = Value;
+            filling = true;
+            try { Box.BeginUpdate(); Box.Items.Clear(); foreach (var it in items) Box.Items.Add(it); Box.EndUpdate(); }
+            finally { filling = false; }
+            SelectValue(v);
+        }
+
+        public object DataSource
+        {
+            get => dataSource;
+            set
+            {
+                filling = true;
+                try
+                {
+                    dataSource = value;
+                    Box.DataSource = null; Box.Items.Clear();
+                    if (value != null)
+                    {
+                        Box.DataSource = value is IListSource || value is IList ? value : null;
+                        if (!string.IsNullOrEmpty(displayMember)) Box.DisplayMember = displayMember;
+                        if (!string.IsNullOrEmpty(valueMember)) Box.ValueMember = valueMember;
+                    }
+                    else foreach (var it in items) Box.Items.Add(it);
+                    Box.SelectedIndex = -1; Box.Text = "";
+                }
+                finally { filling = false; }
+                lastValue = Value;
+            }
+        }
+        public string DisplayMember { get => displayMember; set { displayMember = value; if (dataSource != null) try { Box.DisplayMember = value; } catch (ArgumentException) { } } }
+        public string ValueMember { get => valueMember; set { valueMember = value; if (dataSource != null) try { Box.ValueMember = value; } catch (ArgumentException) { } } }
+
+        ValueListItem ItemAt(int i)
+        {
+            if (i < 0 || i >= Box.Items.Count) return null;
+            var o = Box.Items[i];
+            if (o is ValueListItem vi) return vi;
+            object dv = o;
+            if (!string.IsNullOrEmpty(valueMember) && o is DataRowView r && r.Row.Table.Columns.Contains(valueMember)) dv = r[valueMember];
+            return new ValueListItem(dv, Box.GetItemText(o));
+        }
+
+        public int SelectedIndex { get => Box.SelectedIndex; set => Box.SelectedIndex = value < Box.Items.Count ? value : -1; }
+        public ValueListItem SelectedItem => ItemAt(Box.SelectedIndex);
+
+        /// <summary>Data value of the selected item; without a selection, the typed text. Nothing and DBNull clear the selection.</summary>
+        public object Value
+        {
+            get { var it = SelectedItem; return it != null ? it.DataValue : Box.Text; }
+            set { SelectValue(value); RaiseIfChanged(); }
+        }
+
+        void SelectValue(object value)
+        {
+            bool wasFilling = filling; filling = true;
+            try
+            {
+                if (value == null || value is DBNull) { Box.SelectedIndex = -1; Box.Text = ""; return; }
+                for (int i = 0; i < Box.Items.Count; i++)
+                {
+                    var dv = ItemAt(i).DataValue;
+                    if (Equals(dv, value) || (dv != null && Convert.ToString(dv) == Convert.ToString(value))) { Box.SelectedIndex = i; return; }
+                }
+                Box.SelectedIndex = -1;
+                if (Box.DropDownStyle != ComboBoxStyle.DropDownList) Box.Text = Convert.ToString(value);
+            }
+            finally { filling = wasFilling; }
+        }
+
+        public override string Text
+        {
+            get => Box.Text;
+            set
+            {
+                if (Box.DropDownStyle == ComboBoxStyle.DropDownList) { int i = Box.FindStringExact(value ?? ""); Box.SelectedIndex = i; }
+                else Box.Text = value ?? "";
+            }
+        }
+
+        public DropDownStyle DropDownStyle
+        {
+            get => dropDownStyle;
+            set { dropDownStyle = value; var t = Box.Text; Box.DropDownStyle = value == DropDownStyle.DropDownList ? ComboBoxStyle.DropDownList : ComboBoxStyle.DropDown; if (value != DropDownStyle.DropDownList) Box.Text = t; }
+        }
+        public AutoCompleteMode AutoCompleteMode
+        {
+            get => autoComplete;
+            set
+            {
+                autoComplete = value;
+                Box.AutoCompleteMode = value == AutoCompleteMode.Append ? System.Windows.Forms.AutoCompleteMode.Append : value == AutoCompleteMode.Suggest ? System.Windows.Forms.AutoCompleteMode.Suggest : value == AutoCompleteMode.SuggestAppend ? System.Windows.Forms.AutoCompleteMode.SuggestAppend : System.Windows.Forms.AutoCompleteMode.None;
+                Box.AutoCompleteSource = Box.AutoCompleteMode == System.Windows.Forms.AutoCompleteMode.None ? AutoCompleteSource.None : AutoCompleteSource.ListItems;
+            }
+        }
+        public int MaxLength { get => Box.MaxLength; set => Box.MaxLength = value; }
+        public override bool ReadOnly { get => readOnly; set { readOnly = value; Box.Enabled = !value; } }
+        public ButtonDisplayStyle DropDownButtonDisplayStyle { get; set; }
+        public bool DroppedDown { get => Box.DroppedDown; set => Box.DroppedDown = value; }
+        public override void EndInit() { base.EndInit(); lastValue = Value; }
+        public void SelectAll() { if (Box.DropDownStyle != ComboBoxStyle.DropDownList) Box.SelectAll(); }
+    }
+}

@@ -1,0 +1,694 @@
+// Stand-in for Infragistics.Win.UltraWinGrid.UltraGrid: a DataGridView bound to the DataSource, with caption, filter row and summary footer, raising the grid's events.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Data;
+using System.Drawing;
+using System.Linq;
+using System.Windows.Forms;
+
+namespace Infragistics.Win.UltraWinGrid
+{
+    public class UltraGrid : UserControl, ISupportInitialize
+    {
+        internal readonly DataGridView Dgv = new DataGridView();
+        internal readonly Panel Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false };
+        readonly Panel filterPanel = new Panel { Dock = DockStyle.Top, Height = 22, Visible = false };
+        readonly Label caption = new Label { Dock = DockStyle.Top, Height = 20, TextAlign = ContentAlignment.MiddleCenter, Visible = false };
+        readonly Dictionary<UltraGridColumn, TextBox> filters = new Dictionary<UltraGridColumn, TextBox>();
+        readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
+        readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
+        Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
+        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn; int updateDepth;
+        UltraGridRow template, lastActiveRow;
+
+        public UltraGrid()
+        {
+            DisplayLayout = new UltraGridLayout(this);
+            Rows = new RowsCollection(this); Selected = new Selected(this); ActiveRowScrollRegion = new RowScrollRegion(this);
+            Dgv.Dock = DockStyle.Fill; Dgv.AutoGenerateColumns = false; Dgv.AllowUserToAddRows = false; Dgv.AllowUserToDeleteRows = false;
+            Dgv.AllowUserToResizeRows = false; Dgv.EnableHeadersVisualStyles = false; Dgv.BackgroundColor = SystemColors.Window;
+            Dgv.RowHeadersWidth = 22; Dgv.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect;
+            Controls.Add(Dgv); Controls.Add(Footer); Controls.Add(filterPanel); Controls.Add(caption);
+            Dgv.CellFormatting += OnCellFormatting; Dgv.CellParsing += OnCellParsing; Dgv.CellBeginEdit += OnCellBeginEdit;
+            Dgv.EditingControlShowing += OnEditingControlShowing; Dgv.CellValueChanged += OnCellValueChanged; Dgv.CellContentClick += OnCellContentClick;
+            Dgv.CurrentCellChanged += OnCurrentCellChanged; Dgv.RowValidating += OnRowValidating; Dgv.SelectionChanged += (s, e) => AfterSelectChange?.Invoke(this, new AfterSelectChangeEventArgs(typeof(UltraGridRow)));
+            Dgv.DataError += OnDataError; Dgv.CellEndEdit += (s, e) => AfterExitEditMode?.Invoke(this, EventArgs.Empty); Dgv.Sorted += OnSorted;
+            Dgv.DataBindingComplete += (s, e) => { foreach (var r in rows.Values) SyncRowVisible(r); ApplyFilters(null, false); };
+            Dgv.KeyDown += (s, e) => OnKeyDown(e); Dgv.KeyPress += (s, e) => OnKeyPress(e); Dgv.KeyUp += (s, e) => OnKeyUp(e);
+            Dgv.Click += (s, e) => OnClick(e); Dgv.DoubleClick += (s, e) => OnDoubleClick(e); Dgv.GotFocus += (s, e) => OnGotFocus(e);
+            Dgv.MouseDown += (s, e) => OnMouseDown(Shift(e)); Dgv.MouseUp += (s, e) => OnMouseUp(Shift(e)); Dgv.MouseClick += (s, e) => OnMouseClick(Shift(e));
+            Dgv.MouseDoubleClick += (s, e) => OnMouseDoubleClick(Shift(e)); Dgv.MouseMove += (s, e) => OnMouseMove(Shift(e));
+            Dgv.Scroll += (s, e) => LayoutStrips(); Dgv.ColumnWidthChanged += (s, e) => LayoutStrips(); Dgv.ColumnDisplayIndexChanged += (s, e) => LayoutStrips();
+            Dgv.Resize += (s, e) => LayoutStrips(); Dgv.Layout += (s, e) => LayoutStrips();
+            Footer.Paint += PaintFooter;
+        }
+
+        MouseEventArgs Shift(MouseEventArgs e) => new MouseEventArgs(e.Button, e.Clicks, e.X + Dgv.Left, e.Y + Dgv.Top, e.Delta);
+
+        #region public object model
+        public UltraGridLayout DisplayLayout { get; }
+        public RowsCollection Rows { get; }
+        public Selected Selected { get; }
+        public RowScrollRegion ActiveRowScrollRegion { get; }
+        public DefaultableBoolean UseOsThemes { get; set; }
+        public new bool Focused => ContainsFocus;
+        public new bool Focus() => Dgv.Focus();
+        public override string Text { get => base.Text; set { base.Text = value; UpdateChrome(); } }
+
+        public object DataSource { get => dataSource; set { dataSource = value; Bind(); } }
+        public string DataMember { get => dataMember; set { dataMember = value ?? ""; if (dataSource != null) Bind(); } }
+        public void SetDataBinding(object source, string member) { dataSource = source; dataMember = member ?? ""; Bind(); }
+
+        public event EventHandler<InitializeLayoutEventArgs> InitializeLayout;
+        public event EventHandler<InitializeRowEventArgs> InitializeRow;
+        public event EventHandler<InitializeGroupByRowEventArgs> InitializeGroupByRow;
+        public event EventHandler<InitializeTemplateAddRowEventArgs> InitializeTemplateAddRow;
+        public event EventHandler<CancelableLogicalPrintPageEventArgs> InitializeLogicalPrintPage;
+        public event EventHandler<CellEventArgs> ClickCellButton, AfterCellUpdate, CellChange, AfterCellListCloseUp;
+        public event EventHandler<CancelableCellEventArgs> BeforeCellUpdate;
+        public event EventHandler AfterCellActivate, AfterRowActivate, AfterExitEditMode;
+        public event CancelEventHandler BeforeRowDeactivate;
+        public event EventHandler<AfterSelectChangeEventArgs> AfterSelectChange;
+        public event EventHandler<AfterRowFilterChangedEventArgs> AfterRowFilterChanged;
+        public event EventHandler<BandEventArgs> AfterSortChange;
+        public event EventHandler<AfterBandHiddenChangedEventArgs> AfterBandHiddenChanged;
+        public event EventHandler<CellDataErrorEventArgs> CellDataError;
+        public event EventHandler<ErrorEventArgs> Error;
+
+        public UltraGridRow ActiveRow
+        {
+            get
+            {
+                var c = Dgv.CurrentCell;
+                if (c == null || c.RowIndex < 0) return null;
+                return Dgv.Rows[c.RowIndex].IsNewRow ? TemplateRow : RowAt(c.RowIndex);
+            }
+            set
+            {
+                if (value == null) { Try(() => Dgv.CurrentCell = null); return; }
+                var r = value.DgvRow;
+                if (r == null || !r.Visible) return;
+                var ci = Dgv.CurrentCell != null && Dgv.Columns[Dgv.CurrentCell.ColumnIndex].Visible ? Dgv.CurrentCell.ColumnIndex : FirstVisibleColumn();
+                if (ci >= 0) Try(() => Dgv.CurrentCell = r.Cells[ci]);
+            }
+        }
+
+        public UltraGridCell ActiveCell
+        {
+            get
+            {
+                var c = Dgv.CurrentCell; var row = ActiveRow; var col = c == null ? null : ColumnOf(Dgv.Columns[c.ColumnIndex]);
+                return row == null || col == null ? null : row.Cells[col];
+            }
+            set
+            {
+                if (value == null) { Try(() => Dgv.CurrentCell = null); return; }
+                var c = value.DgvCell;
+                if (c != null && c.Visible) Try(() => Dgv.CurrentCell = c);
+            }
+        }
+
+        /// <summary>Ends the edit in progress and commits the active row to the data source.</summary>
+        public void UpdateData()
+        {
+            Try(() => Dgv.EndEdit());
+            Try(() => cm?.EndCurrentEdit());
+        }
+
+        public void BeginUpdate() { if (updateDepth++ == 0) Dgv.SuspendLayout(); }
+        public void EndUpdate() { if (updateDepth > 0 && --updateDepth == 0) { Dgv.ResumeLayout(); Dgv.Invalidate(); } }
+        public void SuspendRowSynchronization() { }
+        public void ResumeRowSynchronization() { }
+        public new void Refresh() { Dgv.Invalidate(); Footer.Invalidate(); base.Refresh(); }
+
+        public bool PerformAction(UltraGridAction action) => PerformAction(action, false, false);
+        public bool PerformAction(UltraGridAction action, bool shift, bool ctrl)
+        {
+            var cur = Dgv.CurrentCell;
+            switch (action)
+            {
+                case UltraGridAction.ExitEditMode: return !Dgv.IsCurrentCellInEditMode || Dgv.EndEdit();
+                case UltraGridAction.EnterEditMode: case UltraGridAction.EnterEditModeAndDropdown: return cur != null && Dgv.BeginEdit(true);
+                case UltraGridAction.CommitRow: case UltraGridAction.Update: case UltraGridAction.CommitRowIfCellChangesExist: UpdateData(); return true;
+                case UltraGridAction.UndoCell: Dgv.CancelEdit(); return true;
+                case UltraGridAction.CancelRowEdit: Dgv.CancelEdit(); Try(() => cm?.CancelCurrentEdit()); return true;
+                case UltraGridAction.NextRow: case UltraGridAction.BelowRow: case UltraGridAction.BelowCell: return MoveRow(cur, +1);
+                case UltraGridAction.PrevRow: case UltraGridAction.AboveRow: case UltraGridAction.AboveCell: return MoveRow(cur, -1);
+                case UltraGridAction.FirstRowInBand: case UltraGridAction.FirstRowInGrid: return GoRow(VisibleRows().FirstOrDefault(), cur);
+                case UltraGridAction.LastRowInBand: case UltraGridAction.LastRowInGrid: return GoRow(VisibleRows().LastOrDefault(), cur);
+                case UltraGridAction.NextCell: case UltraGridAction.NextCellByTab: return MoveCell(cur, +1);
+                case UltraGridAction.PrevCell: case UltraGridAction.PrevCellByTab: return MoveCell(cur, -1);
+                case UltraGridAction.FirstCellInRow: case UltraGridAction.FirstColInBand: case UltraGridAction.FirstColumn:
+                    { var ci = FirstVisibleColumn(); if (cur == null || ci < 0) return false; Dgv.CurrentCell = Dgv.Rows[cur.RowIndex].Cells[ci]; return true; }
+                case UltraGridAction.AddNew: case UltraGridAction.AddNewRow: case UltraGridAction.AppendRow: return AddNewRow() != null;
+                case UltraGridAction.DeleteRows: { var sel = Selected.Rows.Cast<UltraGridRow>().ToList(); if (sel.Count == 0 && ActiveRow != null) sel.Add(ActiveRow); foreach (var r in sel) DeleteRow(r); return sel.Count > 0; }
+                case UltraGridAction.SelectAll: Dgv.SelectAll(); return true;
+                case UltraGridAction.SelectText: if (Dgv.EditingControl is TextBox tb) tb.SelectAll(); return true;
+                case UltraGridAction.ToggleCellSel: if (cur != null) cur.Selected = !cur.Selected; return true;
+                case UltraGridAction.DeactivateCell: return Dgv.EndEdit();
+                case UltraGridAction.ToggleEditMode: return Dgv.IsCurrentCellInEditMode ? Dgv.EndEdit() : cur != null && Dgv.BeginEdit(true);
+                default: return true; // ActivateCell, CloseDropDownList, ActivateFixedAddRowCell, AppendCharacter: the state is already there
+            }
+        }
+
+        public void BeginInit() { initializing = true; }
+        public void EndInit() { initializing = false; if (dataSource != null) Bind(); else ApplyBehaviour(); }
+        #endregion
+
+        #region binding and rows
+        void Bind()
+        {
+            if (initializing) return;
+            binding = true;
+            try
+            {
+                UpdateData();
+                if (bindingList != null) bindingList.ListChanged -= OnListChanged;
+                rows.Clear(); indexMap = null; template = null; lastActiveRow = null; cm = null; list = null; bindingList = null;
+                foreach (var f in filters.Values) f.Text = "";
+                object src = dataSource; string member = dataMember;
+                if (src is DataViewManager dvm && member == "" && dvm.DataSet.Tables.Count > 0) member = dvm.DataSet.Tables[0].TableName;
+                if (src is DataSet ds && member == "" && ds.Tables.Count > 0) member = ds.Tables[0].TableName;
+                var band = DisplayLayout.Bands[0];
+                Dgv.DataSource = null;
+                if (src == null) { RebuildColumns(); return; }
+                list = ListBindingHelper.GetList(src, member) as IList;
+                bindingList = list as IBindingList;
+                band.Key = member != "" ? member.Split('.').Last() : (list is DataView dv ? dv.Table?.TableName : list is DataTable dt ? dt.TableName : "") ?? "";
+                band.Columns.Sync(ItemProperties(list));
+                DisplayLayout.Bands.SetChildBands(ChildBands(src, member));
+                band.SortedColumns.List.Clear();
+                RebuildColumns();
+                Dgv.DataMember = member; Dgv.DataSource = src;
+                cm = BindingContext?[src, member] as CurrencyManager;
+                if (list == null && cm != null) { list = cm.List; bindingList = list as IBindingList; }
+                if (bindingList != null) bindingList.ListChanged += OnListChanged;
+                columnsDirty = false;
+                InitializeLayout?.Invoke(this, new InitializeLayoutEventArgs(DisplayLayout));
+                if (columnsDirty) RebuildColumns();
+                ApplyColumns(); ApplyOrder(true); ApplyBehaviour();
+                if (Dgv.AllowUserToAddRows) InitializeTemplateAddRow?.Invoke(this, new InitializeTemplateAddRowEventArgs(TemplateRow));
+                for (int i = 0; i < ListCount; i++) RaiseInitializeRow(RowAt(i), false);
+            }
+            finally { binding = false; UpdateChrome(); }
+        }
+
+        static PropertyDescriptorCollection ItemProperties(IList l)
+        {
+            if (l is ITypedList tl) return tl.GetItemProperties(null);
+            if (l != null && l.Count > 0 && l[0] != null) return TypeDescriptor.GetProperties(l[0]);
+            var t = l?.GetType().GetInterfaces().FirstOrDefault(i => i.IsGenericType && i.GetGenericTypeDefinition() == typeof(IList<>))?.GetGenericArguments()[0];
+            return t != null ? TypeDescriptor.GetProperties(t) : new PropertyDescriptorCollection(null);
+        }
+
+        IEnumerable<KeyValuePair<string, PropertyDescriptorCollection>> ChildBands(object src, string member)
+        {
+            DataTable t = list is DataView v ? v.Table : null;
+            if (t == null) yield break;
+            foreach (DataRelation rel in t.ChildRelations)
+                yield return new KeyValuePair<string, PropertyDescriptorCollection>(rel.RelationName, ((ITypedList)rel.ChildTable.DefaultView).GetItemProperties(null));
+        }
+
+        void OnListChanged(object sender, ListChangedEventArgs e)
+        {
+            if (e.ListChangedType != ListChangedType.ItemChanged) indexMap = null;
+            if (binding) return;
+            if (e.ListChangedType == ListChangedType.ItemAdded && e.NewIndex >= 0 && e.NewIndex < ListCount) RaiseInitializeRow(RowAt(e.NewIndex), false);
+            else if (e.ListChangedType == ListChangedType.ItemChanged && e.NewIndex >= 0 && e.NewIndex < ListCount) RaiseInitializeRow(RowAt(e.NewIndex), true);
+            else if (e.ListChangedType == ListChangedType.Reset) { var keep = new HashSet<object>(Enumerable.Range(0, ListCount).Select(i => KeyOf(list[i]))); foreach (var k in rows.Keys.Where(k => !keep.Contains(k)).ToList()) rows.Remove(k); }
+            else if (e.ListChangedType == ListChangedType.ItemDeleted) { var keep = new HashSet<object>(Enumerable.Range(0, ListCount).Select(i => KeyOf(list[i]))); foreach (var k in rows.Keys.Where(k => !keep.Contains(k)).ToList()) rows.Remove(k); }
+            Footer.Invalidate();
+        }
+
+        void RaiseInitializeRow(UltraGridRow row, bool reinit)
+        {
+            if (inInitRow || row == null) return;
+            inInitRow = true;
+            try { InitializeRow?.Invoke(this, new InitializeRowEventArgs(row, reinit)); } finally { inInitRow = false; }
+        }
+
+        static object KeyOf(object item) => item is DataRowView v ? v.Row : item;
+        internal int ListCount => list?.Count ?? 0;
+        internal UltraGridRow RowAt(int i)
+        {
+            if (list == null || i < 0 || i >= list.Count) return null;
+            var item = list[i]; var k = KeyOf(item);
+            if (k == null) return null;
+            if (!rows.TryGetValue(k, out var r)) rows[k] = r = new UltraGridRow(this, item);
+            else r.Item = item;
+            return r;
+        }
+        internal UltraGridRow RowFromDgvIndex(int i) => i >= 0 && i < Dgv.Rows.Count && Dgv.Rows[i].IsNewRow ? TemplateRow : RowAt(i);
+        internal int IndexOf(UltraGridRow row)
+        {
+            if (list == null || row.Item == null) return -1;
+            if (indexMap == null) { indexMap = new Dictionary<object, int>(); for (int i = 0; i < list.Count; i++) { var k = KeyOf(list[i]); if (k != null && !indexMap.ContainsKey(k)) indexMap[k] = i; } }
+            return indexMap.TryGetValue(KeyOf(row.Item), out var idx) ? idx : -1;
+        }
+        internal UltraGridRow TemplateRow => template ?? (template = new UltraGridRow(this, null, true));
+
+        internal UltraGridRow AddNewRow()
+        {
+            if (cm == null) return null;
+            UpdateData();
+            if (!Try(() => cm.AddNew())) return null;
+            var row = RowAt(cm.Position);
+            if (row != null) { ActiveRow = row; RaiseInitializeRow(row, false); }
+            return row;
+        }
+
+        internal bool DeleteRow(UltraGridRow row)
+        {
+            int i = row.Index;
+            if (i < 0) return false;
+            Try(() => Dgv.EndEdit());
+            return Try(() => { if (row.Item is DataRowView v) v.Delete(); else list.RemoveAt(i); });
+        }
+
+        internal object GetCellValue(UltraGridRow row, UltraGridColumn col)
+        {
+            if (col.Unbound || row.Item == null || col.Property == null)
+                return row.UnboundValues.TryGetValue(col.Key, out var v) ? v : null;
+            return col.Property.GetValue(row.Item);
+        }
+
+        internal void SetCellValue(UltraGridRow row, UltraGridColumn col, object value, bool raise)
+        {
+            if (row.IsTemplate && !col.Unbound)
+            {   // a value put into the template add row starts a new row
+                var nr = AddNewRow();
+                if (nr == null) return;
+                row = nr;
+            }
+            if (col.Unbound || col.Property == null) { row.UnboundValues[col.Key] = value; row.Refresh(); }
+            else
+            {
+                if (value == null || value is string s && s.Length == 0 && col.DataType != typeof(string)) value = DBNull.Value;
+                if (value != DBNull.Value && row.Item is DataRowView && col.DataType != typeof(object) && !col.DataType.IsInstanceOfType(value))
+                    value = Convert.ChangeType(value, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
+                if (row.Item is DataRowView || value != DBNull.Value) col.Property.SetValue(row.Item, value);
+            }
+            if (raise) RaiseAfterCellUpdate(row.Cells[col]);
+        }
+
+        void RaiseAfterCellUpdate(UltraGridCell cell)
+        {
+            if (inCellUpdate) return;
+            inCellUpdate = true;
+            try { AfterCellUpdate?.Invoke(this, new CellEventArgs(cell)); } finally { inCellUpdate = false; }
+            Footer.Invalidate();
+        }
+
+        internal string FormatValue(UltraGridColumn col, object value)
+        {
+            if (value == null || value is DBNull) return "";
+            if (col.ValueList is ValueList vl) { var t = vl.FindText(value); if (t != null) return t; }
+            if (!string.IsNullOrEmpty(col.Format) && value is IFormattable f) { try { return f.ToString(col.Format, null); } catch (FormatException) { } }
+            if (value is DateTime d && d.TimeOfDay == TimeSpan.Zero && string.IsNullOrEmpty(col.Format)) return d.ToShortDateString();
+            return Convert.ToString(value);
+        }
+        #endregion
+
+        #region applying the layout to the DataGridView
+        internal UltraGridColumn ColumnOf(DataGridViewColumn c) => c?.Tag as UltraGridColumn;
+        int FirstVisibleColumn() => Dgv.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).Select(c => c.Index).DefaultIfEmpty(-1).First();
+
+        internal void ColumnsChanged(UltraGridBand band) { if (band.Index != 0) return; if (binding) { columnsDirty = true; return; } RebuildColumns(); ApplyColumns(); ApplyOrder(); }
+
+        void RebuildColumns()
+        {
+            var cur = Dgv.CurrentCell; int ri = cur?.RowIndex ?? -1; string ck = ColumnOf(cur?.OwningColumn)?.Key;
+            Dgv.Columns.Clear();
+            foreach (var col in Ordered())
+            {
+                DataGridViewColumn dc;
+                if (col.IsButton) dc = new DataGridViewButtonColumn();
+                else if (col.Style == ColumnStyle.Link || col.Style == ColumnStyle.URL) dc = new DataGridViewLinkColumn();
+                else if ((col.DataType == typeof(bool) || col.DataType == typeof(bool?)) && col.ValueList == null) dc = new DataGridViewCheckBoxColumn { ThreeState = false };
+                else dc = new DataGridViewTextBoxColumn();
+                dc.Name = col.Key; dc.Tag = col; dc.DataPropertyName = col.Unbound ? "" : col.Key; dc.HeaderText = col.Header.Caption;
+                col.Col = dc;
+                Dgv.Columns.Add(dc);
+            }
+            if (ri >= 0 && ck != null && ri < Dgv.Rows.Count && Dgv.Columns.Contains(ck) && Dgv.Columns[ck].Visible) Try(() => Dgv.CurrentCell = Dgv.Rows[ri].Cells[ck]);
+        }
+
+        internal void ApplyColumns()
+        {
+            foreach (var c in DisplayLayout.Bands[0].Columns.List) ApplyColumn(c);
+            Dgv.AutoSizeColumnsMode = DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+            LayoutStrips();
+        }
+
+        internal void ApplyColumn(UltraGridColumn col)
+        {
+            var dc = col.Col;
+            if (dc == null || dc.DataGridView != Dgv) return;
+            dc.HeaderText = col.Header.Caption;
+            if (dc.Visible != !col.Hidden) Try(() => dc.Visible = !col.Hidden);
+            if (col.WidthSet) { if (DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns) dc.FillWeight = Math.Max(1, col.Width); else dc.Width = Math.Max(5, col.Width); }
+            var o = DisplayLayout.Override;
+            dc.ReadOnly = col.CellActivation != Activation.AllowEdit && !col.IsButton || o.CellClickAction == CellClickAction.RowSelect && !col.IsButton;
+            dc.SortMode = o.HeaderClickAction == HeaderClickAction.Select ? DataGridViewColumnSortMode.NotSortable : col.IsButton ? DataGridViewColumnSortMode.NotSortable : DataGridViewColumnSortMode.Automatic;
+            dc.DefaultCellStyle.WrapMode = col.CellMultiLine == DefaultableBoolean.True ? DataGridViewTriState.True : DataGridViewTriState.NotSet;
+            var ha = col.Header.PeekAppearance;
+            if (ha != null && ha.TextHAlign != HAlign.Default) dc.HeaderCell.Style.Alignment = ToAlign(ha.TextHAlign);
+            LayoutStrips();
+        }
+
+        /// <summary>Band 0's columns in header order (VisiblePosition); the DataGridView gets its columns in this order.</summary>
+        List<UltraGridColumn> Ordered() => DisplayLayout.Bands[0].Columns.List.Select((c, i) => new { c, i })
+            .OrderBy(x => x.c.Header.PositionSet ? x.c.Header.VisiblePosition : int.MaxValue).ThenBy(x => x.i).Select(x => x.c).ToList();
+
+        internal void ApplyOrder(bool force = false)
+        {
+            var want = Ordered();
+            var have = Dgv.Columns.Cast<DataGridViewColumn>().Select(ColumnOf).ToList();
+            if (want.SequenceEqual(have)) return;
+            if (binding && !force) { columnsDirty = true; return; }
+            RebuildColumns(); ApplyColumns();
+        }
+
+        internal void ApplyBehaviour()
+        {
+            var o = DisplayLayout.Override;
+            Dgv.SelectionMode = o.CellClickAction == CellClickAction.RowSelect ? DataGridViewSelectionMode.FullRowSelect : DataGridViewSelectionMode.RowHeaderSelect;
+            Dgv.MultiSelect = o.SelectTypeRow != SelectType.Single && o.SelectTypeRow != SelectType.SingleAutoDrag && o.SelectTypeRow != SelectType.None;
+            var add = o.AllowAddNew;
+            Dgv.AllowUserToAddRows = dataSource != null && (add == AllowAddNew.TemplateOnBottom || add == AllowAddNew.TemplateOnTop || add == AllowAddNew.TemplateOnTopWithTabRepeat || add == AllowAddNew.FixedAddRowOnBottom || add == AllowAddNew.FixedAddRowOnTop || add == AllowAddNew.RepeatFixedLastRow) && (bindingList?.AllowNew ?? false);
+            Dgv.AllowUserToDeleteRows = o.AllowDelete == DefaultableBoolean.True;
+            Dgv.RowHeadersVisible = o.RowSelectors != DefaultableBoolean.False;
+            Dgv.AllowUserToResizeColumns = o.AllowColSizing != AllowColSizing.None;
+            if (o.DefaultRowHeight > 0) Dgv.RowTemplate.Height = o.DefaultRowHeight;
+            Dgv.ColumnHeadersDefaultCellStyle.WrapMode = o.WrapHeaderText == DefaultableBoolean.True || DisplayLayout.Bands[0].ColHeaderLines > 1 ? DataGridViewTriState.True : DataGridViewTriState.False;
+            ApplyHeaderStyle();
+        }
+
+        internal void AppearanceChanged(object sender, EventArgs e)
+        {
+            fonts.Clear();
+            ApplyHeaderStyle();
+            Dgv.Invalidate(); Footer.Invalidate();
+        }
+
+        void ApplyHeaderStyle()
+        {
+            var h = DisplayLayout.Override.Peek("header");
+            var st = Dgv.ColumnHeadersDefaultCellStyle;
+            if (h != null) { Layer(st, h, false); Layer(Dgv.RowHeadersDefaultCellStyle, DisplayLayout.Override.Peek("rowsel") ?? h, false); }
+            var la = DisplayLayout.PeekAppearance;
+            if (la != null && la.BackColor.A == 255) Dgv.BackgroundColor = la.BackColor;
+            var ca = DisplayLayout.PeekCaptionAppearance;
+            if (ca != null && ca.BackColor.A == 255) caption.BackColor = ca.BackColor;
+            if (ca != null && !ca.ForeColor.IsEmpty) caption.ForeColor = ca.ForeColor;
+        }
+
+        static DataGridViewContentAlignment ToAlign(HAlign h) => h == HAlign.Right ? DataGridViewContentAlignment.MiddleRight : h == HAlign.Center ? DataGridViewContentAlignment.MiddleCenter : DataGridViewContentAlignment.MiddleLeft;
+
+        void Layer(DataGridViewCellStyle st, Appearance a, bool selection)
+        {
+            if (a == null) return;
+            if (a.BackColor.A == 255) { if (selection) st.SelectionBackColor = a.BackColor; else st.BackColor = a.BackColor; }
+            if (a.ForeColor.A == 255) { if (selection) st.SelectionForeColor = a.ForeColor; else st.ForeColor = a.ForeColor; }
+            if (!selection && a.TextHAlign != HAlign.Default) st.Alignment = ToAlign(a.TextHAlign);
+            if (a.HasFont && !selection)
+            {
+                var baseFont = st.Font ?? Dgv.Font; var k = Tuple.Create(a, baseFont);
+                if (!fonts.TryGetValue(k, out var f)) fonts[k] = f = a.FontData.Apply(baseFont);
+                st.Font = f;
+            }
+        }
+
+        void OnCellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
+        {
+            if (e.RowIndex < 0 || e.ColumnIndex < 0) return;
+            var col = ColumnOf(Dgv.Columns[e.ColumnIndex]);
+            var row = RowFromDgvIndex(e.RowIndex);
+            if (col == null || row == null) return;
+            object v = col.Unbound ? GetCellValue(row, col) : e.Value;
+            if (!(Dgv.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) { e.Value = FormatValue(col, v); e.FormattingApplied = true; }
+            else if (col.Unbound) { e.Value = v is bool b && b; e.FormattingApplied = true; }
+            var o = DisplayLayout.Override; var st = e.CellStyle;
+            Layer(st, o.Peek("row"), false);
+            if (e.RowIndex % 2 == 1) Layer(st, o.Peek("alt"), false);
+            Layer(st, o.Peek("cell"), false);
+            Layer(st, col.PeekCellAppearance, false);
+            Layer(st, row.PeekAppearance, false);
+            Layer(st, row.Cells.Peek(col)?.PeekAppearance, false);
+            var sel = o.Peek("sel") ?? o.Peek("active");
+            Layer(st, sel, true);
+            var dr = Dgv.Rows[e.RowIndex];
+            if (dr.Selected && sel != null && sel.HasFont) Layer(st, sel, false);
+            else if (!dr.Selected && Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex == e.RowIndex) Layer(st, o.Peek("active"), false);
+        }
+
+        void OnCellParsing(object sender, DataGridViewCellParsingEventArgs e)
+        {
+            var col = ColumnOf(Dgv.Columns[e.ColumnIndex]);
+            if (col == null || !(e.Value is string text)) return;
+            if (col.ValueList is ValueList vl)
+            {
+                int idx = -1; var v = vl.GetValue(text, ref idx);
+                if (idx >= 0) { vl.SelectedItemIndex = idx; e.Value = v; e.ParsingApplied = true; pendingListPick = true; return; }
+            }
+            if (text.Length == 0 && col.DataType != typeof(string)) { e.Value = DBNull.Value; e.ParsingApplied = true; }
+        }
+
+        void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
+        {
+            var row = RowFromDgvIndex(e.RowIndex); var col = ColumnOf(Dgv.Columns[e.ColumnIndex]);
+            if (row == null || col == null) return;
+            var cell = row.Cells[col];
+            if (cell.Activation != Activation.AllowEdit && !cell.IgnoreRowColActivation) e.Cancel = true;
+        }
+
+        void OnEditingControlShowing(object sender, DataGridViewEditingControlShowingEventArgs e)
+        {
+            var c = e.Control;
+            c.TextChanged -= EditorTextChanged; c.TextChanged += EditorTextChanged;
+            c.KeyDown -= EditorKeyDown; c.KeyDown += EditorKeyDown;
+            c.KeyPress -= EditorKeyPress; c.KeyPress += EditorKeyPress;
+            var col = ColumnOf(Dgv.CurrentCell?.OwningColumn);
+            if (c is TextBox tb)
+            {
+                if (col?.ValueList is ValueList vl)
+                {
+                    var src = new AutoCompleteStringCollection(); src.AddRange(vl.ValueListItems.Select(i => i.DisplayText).ToArray());
+                    tb.AutoCompleteCustomSource = src; tb.AutoCompleteSource = AutoCompleteSource.CustomSource; tb.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend;
+                }
+                else tb.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.None;
+            }
+        }
+        void EditorTextChanged(object sender, EventArgs e) { var c = ActiveCell; if (c != null && Dgv.IsCurrentCellInEditMode) CellChange?.Invoke(this, new CellEventArgs(c)); }
+        void EditorKeyDown(object sender, KeyEventArgs e) => OnKeyDown(e);
+        void EditorKeyPress(object sender, KeyPressEventArgs e) => OnKeyPress(e);
+
+        void OnCellValueChanged(object sender, DataGridViewCellEventArgs e)
+        {
+            if (binding || e.RowIndex < 0 || e.ColumnIndex < 0) return;
+            var col = ColumnOf(Dgv.Columns[e.ColumnIndex]); var row = RowFromDgvIndex(e.RowIndex);
+            if (col == null || row == null) return;
+            if (col.Unbound) row.UnboundValues[col.Key] = Dgv.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
+            if (!(row.Item is DataRowView v && v.IsNew)) Try(() => cm?.EndCurrentEdit());
+            var cell = row.Cells[col];
+            RaiseAfterCellUpdate(cell);
+            if (pendingListPick) { pendingListPick = false; AfterCellListCloseUp?.Invoke(this, new CellEventArgs(cell)); }
+        }
+
+        void OnCellContentClick(object sender, DataGridViewCellEventArgs e)
+        {
+            if (e.RowIndex < 0 || e.ColumnIndex < 0) return;
+            var col = ColumnOf(Dgv.Columns[e.ColumnIndex]); var row = RowFromDgvIndex(e.RowIndex);
+            if (col != null && row != null && col.IsButton) ClickCellButton?.Invoke(this, new CellEventArgs(row.Cells[col]));
+        }
+
+        void OnCurrentCellChanged(object sender, EventArgs e)
+        {
+            if (binding) return;
+            AfterCellActivate?.Invoke(this, EventArgs.Empty);
+            var r = ActiveRow;
+            if (r != lastActiveRow) { lastActiveRow = r; if (r != null) AfterRowActivate?.Invoke(this, EventArgs.Empty); }
+        }
+
+        void OnRowValidating(object sender, DataGridViewCellCancelEventArgs e)
+        {
+            if (binding || BeforeRowDeactivate == null) return;
+            var a = new CancelEventArgs(); BeforeRowDeactivate(this, a); e.Cancel = a.Cancel;
+        }
+
+        void OnDataError(object sender, DataGridViewDataErrorEventArgs e)
+        {
+            e.ThrowException = false;
+            var row = RowFromDgvIndex(e.RowIndex); var col = e.ColumnIndex >= 0 ? ColumnOf(Dgv.Columns[e.ColumnIndex]) : null;
+            var cde = new CellDataErrorEventArgs(false);
+            CellDataError?.Invoke(this, cde);
+            if (cde.RaiseErrorEvent)
+            {
+                var ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception));
+                Error?.Invoke(this, ee);
+                if (!ee.Cancel && Error == null && CellDataError == null) MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
+            }
+            if (cde.RestoreOriginalValue && !cde.StayInEditMode) Dgv.CancelEdit();
+            e.Cancel = cde.StayInEditMode;
+        }
+
+        void OnSorted(object sender, EventArgs e)
+        {
+            var band = DisplayLayout.Bands[0];
+            foreach (var c in band.SortedColumns.List) c.SetSortIndicator(SortIndicator.None);
+            band.SortedColumns.List.Clear();
+            var col = ColumnOf(Dgv.SortedColumn);
+            if (col != null) { band.SortedColumns.List.Add(col); col.SetSortIndicator(Dgv.SortOrder == SortOrder.Descending ? SortIndicator.Descending : SortIndicator.Ascending); }
+            indexMap = null;
+            foreach (var r in rows.Values) SyncRowVisible(r);
+            AfterSortChange?.Invoke(this, new BandEventArgs(band));
+        }
+
+        internal void ApplySort()
+        {
+            var band = DisplayLayout.Bands[0];
+            if (binding || list == null) return;
+            if (bindingList != null && bindingList.SupportsSorting)
+            {
+                if (band.SortedColumns.Count == 0) { Try(() => bindingList.RemoveSort()); }
+                else if (list is DataView dv)
+                    dv.Sort = string.Join(", ", band.SortedColumns.List.Select(c => "[" + c.Key + "]" + (c.SortIndicator == SortIndicator.Descending ? " DESC" : "")));
+                else { var c = band.SortedColumns.List.Last(); var p = c.Property; if (p != null) Try(() => bindingList.ApplySort(p, c.SortIndicator == SortIndicator.Descending ? ListSortDirection.Descending : ListSortDirection.Ascending)); }
+                indexMap = null;
+                foreach (var r in rows.Values) SyncRowVisible(r);
+            }
+        }
+
+        internal void SyncRowVisible(UltraGridRow row)
+        {
+            var r = row.DgvRow;
+            if (r == null || r.IsNewRow) return;
+            bool vis = !row.HiddenFlag && !row.FilteredOut;
+            if (r.Visible == vis) return;
+            if (!vis && Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex == r.Index)
+            {
+                var next = Dgv.Rows.Cast<DataGridViewRow>().FirstOrDefault(x => x.Index != r.Index && x.Visible && !x.IsNewRow);
+                var ci = FirstVisibleColumn();
+                Try(() => Dgv.CurrentCell = next != null && ci >= 0 ? next.Cells[ci] : null);
+            }
+            if (!Try(() => r.Visible = vis) && cm != null)
+            {
+                cm.SuspendBinding(); Try(() => r.Visible = vis); cm.ResumeBinding();
+            }
+        }
+
+        IEnumerable<DataGridViewRow> VisibleRows() => Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible && !r.IsNewRow);
+        bool GoRow(DataGridViewRow r, DataGridViewCell cur)
+        {
+            if (r == null) return false;
+            var ci = cur != null && Dgv.Columns[cur.ColumnIndex].Visible ? cur.ColumnIndex : FirstVisibleColumn();
+            if (ci < 0) return false;
+            return Try(() => Dgv.CurrentCell = r.Cells[ci]);
+        }
+        bool MoveRow(DataGridViewCell cur, int dir)
+        {
+            var vis = Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible).ToList();
+            if (vis.Count == 0) return false;
+            if (cur == null) return GoRow(dir > 0 ? vis.First() : vis.Last(), null);
+            int i = vis.FindIndex(r => r.Index == cur.RowIndex) + dir;
+            return i >= 0 && i < vis.Count && GoRow(vis[i], cur);
+        }
+        bool MoveCell(DataGridViewCell cur, int dir)
+        {
+            if (cur == null) return GoRow(VisibleRows().FirstOrDefault(), null);
+            var cols = Dgv.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).ToList();
+            int i = cols.FindIndex(c => c.Index == cur.ColumnIndex) + dir;
+            if (i >= 0 && i < cols.Count) return Try(() => Dgv.CurrentCell = Dgv.Rows[cur.RowIndex].Cells[cols[i].Index]);
+            var vis = Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible).ToList();
+            int ri = vis.FindIndex(r => r.Index == cur.RowIndex) + dir;
+            if (ri < 0 || ri >= vis.Count || cols.Count == 0) return false;
+            return Try(() => Dgv.CurrentCell = vis[ri].Cells[(dir > 0 ? cols.First() : cols.Last()).Index]);
+        }
+
+        static bool Try(Action a) { try { a(); return true; } catch (InvalidOperationException) { return false; } catch (ArgumentException) { return false; } catch (IndexOutOfRangeException) { return false; } }
+        #endregion
+
+        #region caption, filter row and summary footer
+        internal void UpdateChrome()
+        {
+            caption.Text = Text;
+            caption.Visible = DisplayLayout.CaptionVisible == DefaultableBoolean.True || DisplayLayout.CaptionVisible == DefaultableBoolean.Default && !string.IsNullOrEmpty(Text);
+            var o = DisplayLayout.Override;
+            bool filterRow = o.FilterUIType == FilterUIType.FilterRow && o.AllowRowFiltering != DefaultableBoolean.False;
+            if (!filterRow && filterRowOn) ClearFilters();
+            filterPanel.Visible = filterRowOn = filterRow;
+            Footer.Visible = DisplayLayout.Bands[0].Summaries.Count > 0;
+            LayoutStrips();
+        }
+
+        void LayoutStrips()
+        {
+            if (filterRowOn)
+            {
+                foreach (var col in DisplayLayout.Bands[0].Columns.List)
+                {
+                    if (!filters.TryGetValue(col, out var tb))
+                    {
+                        filters[col] = tb = new TextBox { BorderStyle = BorderStyle.FixedSingle, Tag = col };
+                        tb.TextChanged += (s, e) => ApplyFilters(col, true);
+                        filterPanel.Controls.Add(tb);
+                    }
+                    var dc = col.Col;
+                    var rect = ColRect(dc);
+                    tb.Visible = rect.Width > 0;
+                    if (tb.Visible) tb.SetBounds(rect.X + Dgv.Left, 1, rect.Width, filterPanel.Height - 2);
+                }
+            }
+            Footer.Invalidate();
+        }
+
+        Rectangle ColRect(DataGridViewColumn dc)
+        {
+            if (dc == null || dc.DataGridView != Dgv || !dc.Visible) return Rectangle.Empty;
+            try { return Dgv.GetColumnDisplayRectangle(dc.Index, false); } catch (ArgumentException) { return Rectangle.Empty; }
+        }
+
+        internal void ClearFilters()
+        {
+            foreach (var tb in filters.Values) tb.Text = "";
+            ApplyFilters(null, true);
+        }
+
+        void ApplyFilters(UltraGridColumn changed, bool raise)
+        {
+            if (list == null) return;
+            var active = filters.Where(f => f.Value.Text.Length > 0 && f.Key.Band.Columns.List.Contains(f.Key)).ToList();
+            bool contains = DisplayLayout.Override.FilterOperatorDefaultValue == FilterOperatorDefaultValue.Contains;
+            for (int i = 0; i < ListCount; i++)
+            {
+                var row = RowAt(i);
+                bool match = active.All(f =>
+                {
+                    var t = FormatValue(f.Key, GetCellValue(row, f.Key));
+                    return contains ? t.IndexOf(f.Value.Text, StringComparison.CurrentCultureIgnoreCase) >= 0 : t.StartsWith(f.Value.Text, StringComparison.CurrentCultureIgnoreCase);
+                });
+                if (row.FilteredOut != !match) { row.FilteredOut = !match; SyncRowVisible(row); }
+            }
+            Footer.Invalidate();
+            if (raise) AfterRowFilterChanged?.Invoke(this, new AfterRowFilterChangedEventArgs(changed));
+        }
+
+        void PaintFooter(object sender, PaintEventArgs e)
+        {
+            foreach (var s in DisplayLayout.Bands[0].Summaries.List)
+            {
+                var rect = ColRect(s.SourceColumn?.Col);
+                if (rect.Width <= 0) continue;
+                var a = s.Appearance; var font = a.HasFont ? a.FontData.Apply(Font) : Font;
+                var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | (a.TextHAlign == HAlign.Left ? TextFormatFlags.Left : a.TextHAlign == HAlign.Center ? TextFormatFlags.HorizontalCenter : TextFormatFlags.Right);
+                TextRenderer.DrawText(e.Graphics, s.Text, font, new Rectangle(rect.X + Dgv.Left, 0, rect.Width - 2, Footer.Height), a.ForeColor.IsEmpty ? ForeColor : a.ForeColor, flags);
+            }
+        }
+        #endregion
+
+        protected override void OnEnter(EventArgs e) { base.OnEnter(e); if (!Dgv.ContainsFocus) Dgv.Focus(); }
+        protected override void OnFontChanged(EventArgs e) { fonts.Clear(); base.OnFontChanged(e); }
+    }
+}
