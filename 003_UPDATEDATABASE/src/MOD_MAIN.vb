@@ -1,5 +1,5 @@
 Imports System.Reflection
-Module MOD_MAIN
+Module MOD_MAIN_UPDATEDATABASE
 
     ''' <summary>
     ''' Windows Forms requires a single-threaded apartment for dialogs, clipboard and drag-and-drop.

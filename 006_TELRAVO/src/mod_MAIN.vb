@@ -1,6 +1,6 @@
 Imports DRATATO
 
-Module mod_MAIN
+Module mod_MAIN_TELRAVO
     <STAThread()>
     Public Sub MAIN()
         Try

@@ -428,6 +428,9 @@ Partial Public Class BASE_Postavke_System
             ' The two properties here drop the SET_ prefix of their columns.
             TELRAVO_USERNAME = mod_Global.GetStringValue(roTeamRow, "SET_TELRAVO_USERNAME")
             TELRAVO_PASSWORD = mod_Global.GetStringValue(roTeamRow, "SET_TELRAVO_PASSWORD")
+            PRODUX_PATH = mod_Global.GetStringValue(roTeamRow, "PRODUX_PATH")
+            PRODUX_USERNAME = mod_Global.GetStringValue(roTeamRow, "SET_PRODUX_USERNAME")
+            PRODUX_PASSWORD = mod_Global.GetStringValue(roTeamRow, "SET_PRODUX_PASSWORD")
 
             SET_FIN_KUPON_POS = mod_Global.GetValue(roTeamRow, "SET_FIN_KUPON_POS")
 

@@ -76,7 +76,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         End If
     End Sub
 
-    Private Sub KopirajToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KopirajToolStripMenuItem.Click
+    Private Sub KopirajToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KopirajToolStripMenuItem.Click, KopirajToolStripMenuItem2.Click, ToolStripMenuItem1.Click
         Try
             ' The sender must be a ToolStripMenuItem whose Owner is a ContextMenuStrip. The text
             ' copied comes from the control the menu was opened on. Any cast or null failure is

@@ -144,4 +144,45 @@ Partial Public Class frm_Admin_BILL_A4_A5
 
         End Try
     End Sub
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+        SetMode(1)
+    End Sub
+
+    ''' <summary>
+    ''' The header colour chosen here is kept in m_COLL_ZAGLAVLJE and shown on its label.
+    ''' </summary>
+    Private Sub btnColorDialogOK_Click(sender As Object, e As EventArgs) Handles btnColorDialogOK.Click
+        Try
+            If ColorDialog1.ShowDialog() = DialogResult.OK Then
+                m_COLL_ZAGLAVLJE = ColorDialog1.Color.ToArgb
+                lblColorZaglavlje.BackColor = ColorDialog1.Color
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnImageADD_Click(sender As Object, e As EventArgs) Handles btnImageADD.Click
+        Try
+            If OpenFileDialog_Image.ShowDialog = DialogResult.OK Then
+                PictureBoxMAIN.Image = Image.FromFile(OpenFileDialog_Image.FileName)
+                m_Postavke.COMPANY_LOGO = ConvertImageFiletoBytes(OpenFileDialog_Image.FileName)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btnImageDelete_Click(sender As Object, e As EventArgs) Handles btnImageDelete.Click
+        Try
+            PictureBoxMAIN.Image = My.Resources.NO_IMAGE
+            m_Postavke.COMPANY_LOGO = Nothing
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
 End Class

@@ -537,4 +537,181 @@ Partial Public Class frm_BASE_Contact_FOOL
         Me.btnListComp.Visible = True
     End Sub
 
+    Private Sub frm_BASE_Contact_FOOL_Load(sender As Object, e As EventArgs) Handles Me.Load
+        pan1.BackColor = Var_Color_PanelBackground
+        pan2.BackColor = Var_Color_PanelBackground
+        pan3.BackColor = Var_Color_PanelBackground
+        Me.BackColor = Var_Color_FormBackground
+        lblTitle.BackColor = Var_Color_TitleBackground
+        lblTitle.ForeColor = Var_Color_FontColor
+        SET_GUI_LABEL_LINK(lblMail, False)
+        SET_GUI_LABEL_LINK(lblMail2, False)
+    End Sub
+
+    Private Sub frm_BASE_Contact_FOOL_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If m_mode = G_enumFormMode.VIEW_DATA_STATIC Then
+            'ok
+        ElseIf Not (MessageBox.Show(SetControlStatic("Izlaz bez snimanja promjena?", "MESSAGE_EXIT_WITHOUT_SAVING", False), "Info", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK) Then
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub frm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If (e.KeyCode = Keys.Escape) Then
+            Close()
+        Else
+            ShowPrecaci(e)
+        End If
+    End Sub
+
+    Private Sub KopirajToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopirajToolStripMenuItem.Click, KopirajToolStripMenuItem2.Click
+        Try
+            Dim item As ToolStripMenuItem = sender
+            Dim sourceControl As ContextMenuStrip = item.Owner
+            Clipboard.SetDataObject(sourceControl.SourceControl.Text, False)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Try
+            ' A new contact has nothing to revert to, so cancel closes the form; an existing one is
+            ' reloaded from the database.
+            If m_mode = G_enumFormMode.CREATE_NEW_RECORD Then
+                Me.Close()
+            Else
+                RefreshData()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+        If m_mode = G_enumFormMode.VIEW_DATA_STATIC Then SetMode(G_enumFormMode.EDIT_DATA)
+    End Sub
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Try
+            If Not ValidateFields() Then Exit Sub
+            SetData()
+            If m_mode = G_enumFormMode.CREATE_NEW_RECORD Then
+                m_Contact.Insert()
+            Else
+                m_Contact.Update()
+            End If
+            IsChanged = True
+            ' RefreshData reloads the saved contact in view mode, so closing after an insert asks
+            ' nothing.
+            RefreshData()
+            If m_CLOSE_AVTER_INSERT Then Me.Close()
+        Catch ex As Exception
+            MessageBox.Show(GetErrorMessage(ex.Message), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btnImageADD_Click(sender As Object, e As EventArgs) Handles btnImageADD.Click
+        Try
+            If OpenFileDialog_Image.ShowDialog = DialogResult.OK Then
+                PictureBoxMAIN.Image = Image.FromFile(OpenFileDialog_Image.FileName)
+                m_Contact.Image = ConvertImageFiletoBytes(OpenFileDialog_Image.FileName)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btnImageDelete_Click(sender As Object, e As EventArgs) Handles btnImageDelete.Click
+        If Not Windows.Forms.MessageBox.Show("Jeste li sigurni da želite brisati sliku?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Exit Sub
+        Me.PictureBoxMAIN.Image = My.Resources.NO_IMAGE
+        m_Contact.Image = Nothing
+    End Sub
+
+    Private Sub btnGroupList_Click(sender As Object, e As EventArgs) Handles btnGroupList.Click
+        Try
+            Dim frmGroup As New frm_BASE_ContactGrupe(m_Contact.Contact_ID)
+            frmGroup.ShowDialog()
+            frmGroup.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnConrespondation_Click(sender As Object, e As EventArgs) Handles btnConrespondation.Click
+        Try
+            If Not G_LicenceStruct.IS_CRM_Registered Then
+                MessageBox.Show("Nelicencirani modul!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            Dim n_filter As New BASE_FILTER
+            n_filter.ContactName = m_Contact.FIRST_NAME & " " & m_Contact.FamilyName
+            n_filter.ContactID = m_Contact.Contact_ID
+            n_filter.CompanyName = m_Contact.CompanyName
+            n_filter.CompanyID = m_Contact.CompanyID
+            n_filter.INDEX = -1
+            Dim frmNote As New frm_CRM_List_Note(n_filter)
+            frmNote.ShowDialog()
+            frmNote.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnNewNote_Click(sender As Object, e As EventArgs) Handles btnNewNote.Click
+        Try
+            If Not G_LicenceStruct.IS_CRM_Registered Then
+                MessageBox.Show("Nelicencirani modul!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            Dim new_Note As New CRM_Note
+            new_Note.ContactID = m_Contact.Contact_ID
+            new_Note.ContactName = m_Contact.FIRST_NAME & " " & m_Contact.FamilyName
+            new_Note.CompanyID = m_Contact.CompanyID
+            new_Note.CompanyName = m_Contact.CompanyName
+            Dim frmNote As New frm_CRM_Note
+            frmNote.SetParentNote(new_Note, 1)
+            frmNote.ShowDialog()
+            frmNote.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btnListUsers_Click(sender As Object, e As EventArgs) Handles btnListUsers.Click
+        Try
+            Dim frms As New frm_BASE_UserList_1(True, True, False)
+            If frms.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If Not (frms.grdItems.ActiveRow Is Nothing) Then
+                    m_Contact.USER_ASSIGNED = CStr(GetValue(frms.grdItems.ActiveRow, "Korisnik"))
+                    lblUserAssign.Text = CStr(GetValue(frms.grdItems.ActiveRow, "Korisnik"))
+                    m_Contact.USER_ASSIGNED_ID = CInt(GetValue(frms.grdItems.ActiveRow, "USR_ID"))
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub cmbTown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTown.Leave
+        If G_ZIP_view Is Nothing Then Exit Sub
+        G_ZIP_view.RowFilter = "CityTown='" + Convert.ToString(cmbTown.Value).Replace("'", "''") + "'"
+        If G_ZIP_view.Count = 1 And cmbZIP.Text = "" And Not cmbTown.Text = "" Then
+            cmbZIP.Value = G_ZIP_view.Item(0)("ZipCode").ToString
+            cmbState.Value = G_ZIP_view.Item(0)("DRZ_NAZIV").ToString
+        End If
+    End Sub
+
+    Private Sub cmbZIP_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbZIP.Leave
+        If G_ZIP_view Is Nothing Then Exit Sub
+        G_ZIP_view.RowFilter = "ZipCode='" + Convert.ToString(cmbZIP.Value).Replace("'", "''") + "'"
+        If G_ZIP_view.Count = 1 And cmbTown.Text = "" Then
+            cmbTown.Value = G_ZIP_view.Item(0)("CityTown").ToString
+            cmbState.Value = G_ZIP_view.Item(0)("DRZ_NAZIV").ToString
+        End If
+    End Sub
+
 End Class

@@ -206,4 +206,143 @@ Partial Public Class frm_BASE_Contact_FOOL_CK
         frmglb.Dispose()
     End Sub
 
+    Private Sub frm_BASE_Contact_FOOL_CK_Load(sender As Object, e As EventArgs) Handles Me.Load
+        pan1.BackColor = Var_Color_PanelBackground
+        pan2.BackColor = Var_Color_PanelBackground
+        pan3.BackColor = Var_Color_PanelBackground
+        Me.BackColor = Var_Color_FormBackground
+        lblTitle.BackColor = Var_Color_TitleBackground
+        lblTitle.ForeColor = Var_Color_FontColor
+        SET_GUI_LABEL_LINK(lblMail, False)
+        SET_GUI_LABEL_LINK(lblMail2, False)
+    End Sub
+
+    Private Sub frm_BASE_Contact_FOOL_CK_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If m_mode = G_enumFormMode.VIEW_DATA_STATIC Then
+            'ok
+        ElseIf Not (MessageBox.Show(SetControlStatic("Izlaz bez snimanja promjena?", "MESSAGE_EXIT_WITHOUT_SAVING", False), "Info", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK) Then
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub frm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If (e.KeyCode = Keys.Escape) Then
+            Close()
+        Else
+            ShowPrecaci(e)
+        End If
+    End Sub
+
+    Private Sub KopirajToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopirajToolStripMenuItem.Click
+        Try
+            Dim item As ToolStripMenuItem = sender
+            Dim sourceControl As ContextMenuStrip = item.Owner
+            Clipboard.SetDataObject(sourceControl.SourceControl.Text, False)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Try
+            ' A new contact has nothing to revert to, so cancel closes the form; an existing one is
+            ' reloaded from the database.
+            If m_mode = G_enumFormMode.CREATE_NEW_RECORD Then
+                Me.Close()
+            Else
+                RefreshData()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
+        If m_mode = G_enumFormMode.VIEW_DATA_STATIC Then SetMode(G_enumFormMode.EDIT_DATA)
+    End Sub
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Try
+            If Not ValidateFields() Then Exit Sub
+            SetData()
+            If m_mode = G_enumFormMode.CREATE_NEW_RECORD Then
+                m_Contact.Insert()
+            Else
+                m_Contact.Update()
+            End If
+            IsChanged = True
+            ' RefreshData reloads the saved contact in view mode, so closing after an insert asks
+            ' nothing.
+            RefreshData()
+            If m_CLOSE_AVTER_INSERT Then Me.Close()
+        Catch ex As Exception
+            MessageBox.Show(GetErrorMessage(ex.Message), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btnImageADD_Click(sender As Object, e As EventArgs) Handles btnImageADD.Click
+        Try
+            If OpenFileDialog_Image.ShowDialog = DialogResult.OK Then
+                PictureBoxMAIN.Image = Image.FromFile(OpenFileDialog_Image.FileName)
+                m_Contact.Image = ConvertImageFiletoBytes(OpenFileDialog_Image.FileName)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub cmbTown_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTown.Leave
+        If G_ZIP_view Is Nothing Then Exit Sub
+        G_ZIP_view.RowFilter = "CityTown='" + Convert.ToString(cmbTown.Value).Replace("'", "''") + "'"
+        If G_ZIP_view.Count = 1 And cmbZIP.Text = "" And Not cmbTown.Text = "" Then
+            cmbZIP.Value = G_ZIP_view.Item(0)("ZipCode").ToString
+            cmbState.Value = G_ZIP_view.Item(0)("DRZ_NAZIV").ToString
+        End If
+    End Sub
+
+    Private Sub cmbZIP_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbZIP.Leave
+        If G_ZIP_view Is Nothing Then Exit Sub
+        G_ZIP_view.RowFilter = "ZipCode='" + Convert.ToString(cmbZIP.Value).Replace("'", "''") + "'"
+        If G_ZIP_view.Count = 1 And cmbTown.Text = "" Then
+            cmbTown.Value = G_ZIP_view.Item(0)("CityTown").ToString
+            cmbState.Value = G_ZIP_view.Item(0)("DRZ_NAZIV").ToString
+        End If
+    End Sub
+
+    Private Sub btnCompanyDetail_Click(sender As Object, e As EventArgs) Handles btnCompanyDetail.Click
+        Try
+            If m_Contact.CompanyID > 0 Then Call ShowCompanyDetail(m_Contact.CompanyID)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnDeleteComp_Click(sender As Object, e As EventArgs) Handles btnDeleteCompany.Click
+        m_Contact.CompanyName = ""
+        m_Contact.CompanyID = 0
+        Me.lblCompany.Text = ""
+        Me.btnDeleteCompany.Visible = False
+        Me.btnListComp.Visible = True
+    End Sub
+
+    Private Sub btnShowLocation_Click(sender As Object, e As EventArgs) Handles btnShowLocation.Click
+        Try
+            Dim sConId As String = My.Settings.WebSite_Location()
+            Dim ADD As String = ""
+            If Me.txtStreet.Text.Trim <> "" Then
+                ADD = Me.txtStreet.Text.Trim
+                If Me.cmbTown.Text.Trim <> "" Then ADD = ADD & "," & Me.cmbTown.Text.Trim
+            Else
+                If Me.cmbTown.Text.Trim <> "" Then ADD = Me.cmbTown.Text.Trim
+            End If
+            If ADD <> "" Then ADD = "?q=" & Uri.EscapeDataString(ADD & ",hrvatska")
+            Process.Start(sConId & ADD)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
 End Class

@@ -10,7 +10,7 @@ Public Class frm_BASE_about
         lblVersion.Text = "Verzija: " & Application.ProductVersion
         Try
             If G_Postavke_DB IsNot Nothing AndAlso G_Postavke_DB.COMPANY IsNot Nothing Then lblCompany.Text = G_Postavke_DB.COMPANY.CompanyName
-            lblLicence.Text = If(G_LicenceStruct IsNot Nothing AndAlso G_LicenceStruct.IS_MAIN_PACKAGE_Registered, "Licenca: važeća", "Licenca: nije registrirana")
+            lblLicence.Text = If(G_LicenceStruct.IS_MAIN_PACKAGE_Registered, "Licenca: važeća", "Licenca: nije registrirana")
         Catch ex As Exception
         End Try
     End Sub

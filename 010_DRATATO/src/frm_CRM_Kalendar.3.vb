@@ -308,6 +308,96 @@ Partial Public Class frm_CRM_Kalendar
     Private Sub chk_LoadReminders_CheckedChanged(sender As Object, e As EventArgs)
 
     End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub cbCompany_CheckedChanged(sender As Object, e As EventArgs) Handles cbCompany.CheckedChanged
+        panCompany.Visible = cbCompany.Checked
+    End Sub
+
+    Private Sub cbContact_CheckedChanged(sender As Object, e As EventArgs) Handles cbContact.CheckedChanged
+        panContact.Visible = cbContact.Checked
+    End Sub
+
+    Private Sub cbDate_CheckedChanged(sender As Object, e As EventArgs) Handles cbDate.CheckedChanged
+        panDate.Visible = cbDate.Checked
+    End Sub
+
+    Private Sub cbKorisnik_CheckedChanged(sender As Object, e As EventArgs) Handles cbKorisnik.CheckedChanged
+        panKorisnik.Visible = cbKorisnik.Checked
+    End Sub
+
+    Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
+        Try
+            Dim frm As New frm_BASE_CompanyList(1, True, False)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If Not frm.grdItems.ActiveRow Is Nothing Then
+                    m_Filter.CompanyName = GetValue(frm.grdItems.ActiveRow, "CompanyName")
+                    lblCompany.Text = GetValue(frm.grdItems.ActiveRow, "CompanyName")
+                    m_Filter.CompanyID = GetValue(frm.grdItems.ActiveRow, "COMPANY_ID")
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnListContacts_Click(sender As Object, e As EventArgs) Handles btnListContacts.Click
+        Try
+            Dim frm As New frm_BASE_ContactList(m_Filter.CompanyID, m_Filter.CompanyName, True)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If Not frm.grdItems.ActiveRow Is Nothing Then
+                    m_Filter.ContactName = GetValue(frm.grdItems.ActiveRow, "Kontakt")
+                    lblContact.Text = GetValue(frm.grdItems.ActiveRow, "Kontakt")
+                    m_Filter.ContactID = GetValue(frm.grdItems.ActiveRow, "ID")
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnListUsers_Click(sender As Object, e As EventArgs) Handles btnListUsers.Click
+        Try
+            Dim frm As New frm_BASE_UserList_1(True, True, False)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If Not frm.grdItems.ActiveRow Is Nothing Then
+                    m_Filter.Korisnik = GetValue(frm.grdItems.ActiveRow, "Korisnik")
+                    lblKorisnik.Text = GetValue(frm.grdItems.ActiveRow, "Korisnik")
+                    m_Filter.KorisnikID = GetValue(frm.grdItems.ActiveRow, "USR_ID")
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub lblCompany_Click(sender As Object, e As EventArgs) Handles lblCompany.Click
+        Try
+            If m_Filter.CompanyID > 0 Then Call ShowCompanyDetail(m_Filter.CompanyID)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub lblContact_Click(sender As Object, e As EventArgs) Handles lblContact.Click
+        Try
+            If Not m_Filter.ContactID.Equals(Nothing) Then Call ShowContactDetail(m_Filter.ContactID, CONTACT_MODE.READ_ONLY_CONTACT, False)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub lblKorisnik_Click(sender As Object, e As EventArgs) Handles lblKorisnik.Click
+        Try
+            If m_Filter.KorisnikID > 0 Then Call ShowUserDetail(m_Filter.KorisnikID)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub txtFind_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFind.KeyDown
+        If e.KeyCode = Keys.Enter Then btnFind2_Click(Nothing, Nothing)
+    End Sub
 End Class
 
 ''' <summary>

@@ -32,8 +32,10 @@ Public Class frm_HELP_NUMERIC_orig
     End Sub
 
     Private Sub btnChose_Click(sender As Object, e As EventArgs) Handles btnChose.Click
-        numValue.ValidateEditText()
-        CHOSED_VALUE = CDbl(numValue.Value)
+        ' The typed text counts even when the box has not yet taken it over into Value.
+        Dim d As Decimal
+        If Decimal.TryParse(numValue.Text, d) Then numValue.Value = Math.Min(Math.Max(d, numValue.Minimum), numValue.Maximum)
+        CHOSED_VALUE = CDbl(Math.Round(numValue.Value, numValue.DecimalPlaces))
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 

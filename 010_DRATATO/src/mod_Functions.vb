@@ -76,7 +76,7 @@ Public Module mod_Functions
                     Else
                         MessageBox.Show("Dostupna nova verzija programa: " & G_Postavke_DB.BASE_PROGRAM_VERZIJA.Trim & Chr(13) & Chr(10) & "Zatvaranjem dialoga započeti će proces instalacije nove verzije.", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         StartProces(G_Postavke_DB.SYS_NEW_SETUP_PATH)
-                        End
+                        Environment.Exit(0)
                     End If
                 End If
             End If
@@ -1651,10 +1651,10 @@ Public Module mod_Functions
 
         'servisiran sustav
         If G_Postavke_LOCAL.SER_SET = "727474" Then
-            End
+            Environment.Exit(0)
         ElseIf G_Postavke_LOCAL.SER_SET = "7274741" Then
             MessageBox.Show("A network-related or instance-specific error occurred while establishing a connection to SQL Server. The server was not found or was not accessible. Verify that the instance name is correct and that SQL Server is configured to allow remote connections. (provider: SQL Network Interfaces, error: 26 - Error Locating Server/Instance Specified) (Microsoft SQL Server, Error: -1)", "Connect to Server! ", MessageBoxButtons.OK)
-            End
+            Environment.Exit(0)
         End If
     End Sub
 

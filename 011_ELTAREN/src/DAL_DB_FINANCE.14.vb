@@ -1,7 +1,7 @@
 Imports DRATATO
 
 Partial Public Class DAL_DB_FINANCE
-    Inherits DAL_Common
+    Inherits DRATATO.DAL_Common
 
     Public Function EXPORT_DO_SPEC_RECEPTI(oFilter As BASE_FILTER) As DataTable
         Try

@@ -3,7 +3,7 @@ Imports System.Data
 Imports System.Data.SqlClient
 Imports Newtonsoft.Json
 Partial Public Class DAL_DB_FINANCE
-    Inherits DAL_Common
+    Inherits DRATATO.DAL_Common
 
     ''' <summary>
     ''' Saves changes to an existing bill identified by oImput.ID, then applies the line-item rows

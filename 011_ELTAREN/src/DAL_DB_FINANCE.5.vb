@@ -1,7 +1,7 @@
 Imports DRATATO
 Imports System.Data.SqlClient
 Partial Public Class DAL_DB_FINANCE
-    Inherits DAL_Common
+    Inherits DRATATO.DAL_Common
 
     ''' <summary>
     ''' Stores an e-invoice provider's result for the bill whose label matches documentId. The three

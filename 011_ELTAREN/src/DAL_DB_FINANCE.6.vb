@@ -1,6 +1,6 @@
 Imports DRATATO
 Partial Public Class DAL_DB_FINANCE
-    Inherits DAL_Common
+    Inherits DRATATO.DAL_Common
 
 #Region "BILLARTICAL"
     Public Function BILLARTICAL_GetUsersTasks(iUserID As Integer, datDate As Date) As DataTable

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports DRATATO
 
 Partial Public Class DAL_DB_FINANCE
-    Inherits DAL_Common
+    Inherits DRATATO.DAL_Common
 
 #Region "TOUCH GRUPE"
     ''' <summary>

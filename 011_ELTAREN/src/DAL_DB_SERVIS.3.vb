@@ -2,7 +2,7 @@ Imports DRATATO
 Imports DRATATO.BASE_FILTER.enums
 Imports System.Data.SqlClient
 
-Partial Public Class DAL_DB_SERVIS : Inherits DRATATO.DAL_Common
+Partial Public Class DAL_DB_SERVIS : Inherits DAL_Common
 
 #Region "SER_Operacije"
 

@@ -94,6 +94,24 @@ Namespace My
             End Get
         End Property
 
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18080/sudreg")>  _
+        Public ReadOnly Property DRATATO_SudskiRegistar_Url() As String
+            Get
+                Return CType(Me("DRATATO_SudskiRegistar_Url"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18080/vies")>  _
+        Public ReadOnly Property DRATATO_VIES_Url() As String
+            Get
+                Return CType(Me("DRATATO_VIES_Url"),String)
+            End Get
+        End Property
+
     End Class
 End Namespace
 

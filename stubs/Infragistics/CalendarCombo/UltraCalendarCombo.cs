@@ -61,11 +61,9 @@ namespace Infragistics.Win.UltraWinSchedule
                 this.value = v; ShowValue(); OnValueChanged(EventArgs.Empty);
             }
         }
-        public DateTime? DateValue => value as DateTime?;
         public override string Text { get => box.Text; set { Value = value; } }
         public override Color BackColor { get => base.BackColor; set { base.BackColor = value; box.BackColor = value; } }
         public new bool Focus() => box.Focus();
-        public new bool Focused => box.Focused || ContainsFocus;
 
         public string Format { get => format; set { format = value; ShowValue(); } }
         public string NullDateLabel { get => nullLabel; set { nullLabel = value ?? ""; ShowValue(); } }
@@ -196,7 +194,7 @@ namespace Infragistics.Win.UltraWinSchedule
                 TextRenderer.DrawText(g, d.Day.ToString(), Font, r, d == selected ? SystemColors.HighlightText : d.Month == month.Month ? ForeColor : SystemColors.GrayText);
             }
         }
-        void Move(DateTime d) { selected = d; month = new DateTime(d.Year, d.Month, 1); Invalidate(); }
+        void Go(DateTime d) { selected = d; month = new DateTime(d.Year, d.Month, 1); Invalidate(); }
         protected override void OnMouseDown(MouseEventArgs e)
         {
             base.OnMouseDown(e); Focus();
@@ -212,12 +210,12 @@ namespace Infragistics.Win.UltraWinSchedule
             if (e.Handled) return;
             switch (e.KeyCode)
             {
-                case Keys.Left: Move(selected.AddDays(-1)); break;
-                case Keys.Right: Move(selected.AddDays(1)); break;
-                case Keys.Up: Move(selected.AddDays(-7)); break;
-                case Keys.Down: Move(selected.AddDays(7)); break;
-                case Keys.PageUp: Move(selected.AddMonths(-1)); break;
-                case Keys.PageDown: Move(selected.AddMonths(1)); break;
+                case Keys.Left: Go(selected.AddDays(-1)); break;
+                case Keys.Right: Go(selected.AddDays(1)); break;
+                case Keys.Up: Go(selected.AddDays(-7)); break;
+                case Keys.Down: Go(selected.AddDays(7)); break;
+                case Keys.PageUp: Go(selected.AddMonths(-1)); break;
+                case Keys.PageDown: Go(selected.AddMonths(1)); break;
                 case Keys.Enter: Picked?.Invoke(selected); break;
                 default: return;
             }

@@ -10,18 +10,15 @@ namespace Infragistics.Win.UltraWinEditors
     public class EditorButtonBase
     {
         public string Key { get; set; }
-        public object Tag { get; set; }
     }
 
     public class EditorButton : EditorButtonBase
     {
         Appearance appearance;
         public EditorButton() { }
-        public EditorButton(string key) { Key = key; }
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set => appearance = value; }
         public UIElementButtonStyle ButtonStyle { get; set; }
         public int Width { get; set; }
-        public string Text { get; set; }
     }
 
     public class EditorButtonEventArgs : EventArgs
@@ -36,9 +33,6 @@ namespace Infragistics.Win.UltraWinEditors
         readonly List<EditorButtonBase> list = new List<EditorButtonBase>();
         readonly TextEditorControlBase owner;
         internal EditorButtonsCollection(TextEditorControlBase owner) { this.owner = owner; }
-        public EditorButtonBase this[int index] => list[index];
-        public EditorButtonBase this[string key] => list.Find(b => b.Key == key);
-        public int Count => list.Count;
         public int Add(EditorButtonBase button) { list.Add(button); owner.LayoutButtons(); return list.Count - 1; }
         public void Clear() { list.Clear(); owner.LayoutButtons(); }
         public IEnumerator<EditorButtonBase> GetEnumerator() => list.GetEnumerator();
@@ -103,7 +97,7 @@ namespace Infragistics.Win.UltraWinEditors
             buttonControls.Clear();
             foreach (var eb in ButtonsRight)
             {
-                var btn = new Button { Dock = DockStyle.Right, Width = eb is EditorButton e1 && e1.Width > 0 ? e1.Width : 20, TabStop = false, FlatStyle = FlatStyle.Flat, Text = (eb as EditorButton)?.Text ?? "" };
+                var btn = new Button { Dock = DockStyle.Right, Width = eb is EditorButton e1 && e1.Width > 0 ? e1.Width : 20, TabStop = false, FlatStyle = FlatStyle.Flat, Text = "" };
                 btn.FlatAppearance.BorderSize = 0;
                 if (eb is EditorButton e2) { var img = e2.Appearance.ImageResolved; if (img != null) { btn.Image = img; btn.ImageAlign = ContentAlignment.MiddleCenter; } else if (btn.Text.Length == 0) btn.Text = "..."; }
                 var captured = eb;

@@ -140,8 +140,6 @@ namespace Infragistics.Win.UltraWinEditors
         public int MaxLength { get => Box.MaxLength; set => Box.MaxLength = value; }
         public override bool ReadOnly { get => readOnly; set { readOnly = value; Box.Enabled = !value; } }
         public ButtonDisplayStyle DropDownButtonDisplayStyle { get; set; }
-        public bool DroppedDown { get => Box.DroppedDown; set => Box.DroppedDown = value; }
         public override void EndInit() { base.EndInit(); lastValue = Value; }
-        public void SelectAll() { if (Box.DropDownStyle != ComboBoxStyle.DropDownList) Box.SelectAll(); }
     }
 }

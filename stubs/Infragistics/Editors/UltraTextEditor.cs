@@ -19,9 +19,6 @@ namespace Infragistics.Win.UltraWinEditors
         public char PasswordChar { get => Box.PasswordChar; set => Box.PasswordChar = value; }
         public ScrollBars Scrollbars { get => Box.ScrollBars; set => Box.ScrollBars = value; }
         public override bool ReadOnly { get => Box.ReadOnly; set => Box.ReadOnly = value; }
-        public int SelectionStart { get => Box.SelectionStart; set => Box.SelectionStart = value; }
-        public int SelectionLength { get => Box.SelectionLength; set => Box.SelectionLength = value; }
-        public string SelectedText { get => Box.SelectedText; set => Box.SelectedText = value; }
         public void Select(int start, int length) => Box.Select(start, length);
         public void SelectAll() => Box.SelectAll();
     }

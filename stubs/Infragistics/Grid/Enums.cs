@@ -13,7 +13,7 @@ namespace Infragistics.Win.UltraWinGrid
         ToggleCellSel = 36, Update = 37, ToggleEditMode = 38, CommitRow = 39
     }
     public enum Activation { AllowEdit = 0, ActivateOnly = 1, NoEdit = 2, Disabled = 3 }
-    public enum ColumnStyle { Default = 0, Edit, EditButton, CheckBox, TriStateCheckBox, DropDown, DropDownList, DropDownValidate, Button, Link = 30, URL = 31 }
+    public enum ColumnStyle { Default = 0, Edit, EditButton, CheckBox, TriStateCheckBox, DropDown, DropDownList, DropDownValidate, Button, DropDownCalendar, Link = 30, URL = 31 }
     public enum AllowAddNew { Default = 0, Yes = 1, No = 2, TemplateOnBottom = 3, TemplateOnTop = 4, TemplateOnTopWithTabRepeat = 5, FixedAddRowOnTop = 6, FixedAddRowOnBottom = 7, RepeatFixedLastRow = 8 }
     public enum AutoFitStyle { None, ResizeAllColumns, ExtendLastColumn }
     public enum RowSizing { Default, Fixed, Free, Sychronized, AutoFixed, AutoFree }

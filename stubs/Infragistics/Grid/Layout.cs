@@ -270,12 +270,20 @@ namespace Infragistics.Win.UltraWinGrid
             set
             {
                 if (valueList is ValueList o) o.ValueListItems.Changed -= ItemsChanged;
-                valueList = value;
+                valueList = value; listText = null;
                 if (value is ValueList n) n.ValueListItems.Changed += ItemsChanged;
                 Grid.ColumnsChanged(Band_);
             }
         }
-        void ItemsChanged(object s, EventArgs e) => Grid.Dgv.Invalidate();
+        void ItemsChanged(object s, EventArgs e) { listText = null; Grid.Dgv.Invalidate(); }
+        Dictionary<string, string> listText;
+        /// <summary>The value list's display text for a data value (looked up by the value's text), or null.</summary>
+        internal string ListText(object value)
+        {
+            if (!(valueList is ValueList vl)) return null;
+            if (listText == null) { listText = new Dictionary<string, string>(); foreach (var it in vl.ValueListItems) { var k = Convert.ToString(it.DataValue); if (k != null && !listText.ContainsKey(k)) listText[k] = it.DisplayText; } }
+            return listText.TryGetValue(Convert.ToString(value) ?? "", out var t) ? t : null;
+        }
         public Appearance CellAppearance { get => cellAppearance ?? Appearance.Swap(ref cellAppearance, null, Grid.AppearanceChanged); set => Appearance.Swap(ref cellAppearance, value, Grid.AppearanceChanged); }
         internal Appearance PeekCellAppearance => cellAppearance;
         public DefaultableBoolean CellMultiLine { get => multiLine; set { multiLine = value; Apply(); } }

@@ -20,7 +20,6 @@ namespace Infragistics.Win.UltraWinGrid
         public void ExpandAll(bool recursive) { }
         /// <summary>The data rows that are neither hidden nor filtered out.</summary>
         public UltraGridRow[] GetFilteredInNonGroupByRows() => All().Where(r => !r.Hidden && !r.FilteredOut).ToArray();
-        public UltraGridRow[] GetFilteredInNonGroupByRows(int dummy) => GetFilteredInNonGroupByRows();
         public IEnumerable GetRowEnumerator(GridRowType type, UltraGridBand band, UltraGridBand lowestBand) => All().ToList();
         internal IEnumerable<UltraGridRow> All() { for (int i = 0; i < grid.ListCount; i++) yield return grid.RowAt(i); }
         public IEnumerator GetEnumerator() => All().ToList().GetEnumerator();

@@ -304,7 +304,7 @@ namespace Infragistics.Win.UltraWinGrid
         internal string FormatValue(UltraGridColumn col, object value)
         {
             if (value == null || value is DBNull) return "";
-            if (col.ValueList is ValueList vl) { var t = vl.FindText(value); if (t != null) return t; }
+            if (col.ValueList is ValueList) { var t = col.ListText(value); if (t != null) return t; }
             if (!string.IsNullOrEmpty(col.Format) && value is IFormattable f) { try { return f.ToString(col.Format, null); } catch (FormatException) { } }
             if (value is DateTime d && d.TimeOfDay == TimeSpan.Zero && string.IsNullOrEmpty(col.Format)) return d.ToShortDateString();
             return Convert.ToString(value);
@@ -451,7 +451,12 @@ namespace Infragistics.Win.UltraWinGrid
             if (col.ValueList is ValueList vl)
             {
                 int idx = -1; var v = vl.GetValue(text, ref idx);
-                if (idx >= 0) { vl.SelectedItemIndex = idx; e.Value = v; e.ParsingApplied = true; pendingListPick = true; return; }
+                if (idx >= 0)
+                {   // a column whose type cannot hold the item's data value keeps the picked text
+                    vl.SelectedItemIndex = idx; pendingListPick = true; e.ParsingApplied = true;
+                    e.Value = v == null || col.DataType == typeof(object) || col.DataType.IsInstanceOfType(v) ? v : col.DataType == typeof(string) ? text : Convert.ChangeType(v, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
+                    return;
+                }
             }
             if (text.Length == 0 && col.DataType != typeof(string)) { e.Value = DBNull.Value; e.ParsingApplied = true; }
         }
@@ -470,16 +475,6 @@ namespace Infragistics.Win.UltraWinGrid
             c.TextChanged -= EditorTextChanged; c.TextChanged += EditorTextChanged;
             c.KeyDown -= EditorKeyDown; c.KeyDown += EditorKeyDown;
             c.KeyPress -= EditorKeyPress; c.KeyPress += EditorKeyPress;
-            var col = ColumnOf(Dgv.CurrentCell?.OwningColumn);
-            if (c is TextBox tb)
-            {
-                if (col?.ValueList is ValueList vl)
-                {
-                    var src = new AutoCompleteStringCollection(); src.AddRange(vl.ValueListItems.Select(i => i.DisplayText).ToArray());
-                    tb.AutoCompleteCustomSource = src; tb.AutoCompleteSource = AutoCompleteSource.CustomSource; tb.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend;
-                }
-                else tb.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.None;
-            }
         }
         void EditorTextChanged(object sender, EventArgs e) { var c = ActiveCell; if (c != null && Dgv.IsCurrentCellInEditMode) CellChange?.Invoke(this, new CellEventArgs(c)); }
         void EditorKeyDown(object sender, KeyEventArgs e) => OnKeyDown(e);

@@ -18,10 +18,7 @@ namespace Infragistics.Win.UltraWinTabControl
 {
     using Infragistics.Win.UltraWinTabs;
 
-    public class UltraTabPageControl : Panel
-    {
-        public UltraTab Tab { get; internal set; }
-    }
+    public class UltraTabPageControl : Panel { }
     public class UltraTabSharedControlsPage : Panel { }
 
     public class UltraTab
@@ -29,16 +26,12 @@ namespace Infragistics.Win.UltraWinTabControl
         string text; bool visible = true; Appearance appearance;
         internal UltraTabControl Owner;
         public UltraTab() { }
-        public UltraTab(string key, string text) { Key = key; this.text = text; }
         public string Key { get; set; }
         public string Text { get => text; set { text = value; Owner?.Invalidate(); } }
-        public object Tag { get; set; }
-        public int Index => Owner == null ? -1 : Owner.Tabs.IndexOf(this);
         public UltraTabPageControl TabPage { get; set; }
         public Appearance Appearance { get { if (appearance == null) { appearance = new Appearance(); appearance.Changed += (s, e) => Owner?.Invalidate(); } return appearance; } }
         public bool Visible { get => visible; set { visible = value; Owner?.TabVisibilityChanged(this); } }
         public bool Selected { get => Owner != null && Owner.SelectedTab == this; set { if (value && Owner != null) Owner.SelectedTab = this; } }
-        public bool Enabled { get; set; } = true;
     }
 
     public class UltraTabsCollection : IEnumerable<UltraTab>
@@ -50,11 +43,8 @@ namespace Infragistics.Win.UltraWinTabControl
         public UltraTab this[string key] => list.Find(t => t.Key == key) ?? throw new KeyNotFoundException("Tab '" + key + "' does not exist.");
         public UltraTab this[object keyOrIndex] => keyOrIndex is string s ? this[s] : this[Convert.ToInt32(keyOrIndex)];
         public int Count => list.Count;
-        public int IndexOf(UltraTab tab) => list.IndexOf(tab);
-        public bool Exists(string key) => list.Exists(t => t.Key == key);
         public void AddRange(UltraTab[] tabs) { foreach (var t in tabs) Add(t); }
-        public UltraTab Add(UltraTab tab) { tab.Owner = owner; if (tab.TabPage != null) tab.TabPage.Tab = tab; list.Add(tab); owner.TabsChanged(); return tab; }
-        public UltraTab Add(string key, string text) => Add(new UltraTab(key, text));
+        void Add(UltraTab tab) { tab.Owner = owner; list.Add(tab); owner.TabsChanged(); }
         public IEnumerator<UltraTab> GetEnumerator() => list.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => list.GetEnumerator();
     }
@@ -161,36 +151,10 @@ namespace Infragistics.Win.UltraWinTabControl
             {
                 if (page.Parent != this) Controls.Add(page);
                 page.Bounds = area; page.Visible = true; page.BringToFront();
-                if (SharedControlsPage != null)
-                {
-                    SharedControlsPage.Visible = false;
-                    var shared = new List<Control>();
-                    foreach (Control c in SharedControlsPage.Controls) shared.Add(c);
-                    foreach (var c in shared) { SharedControlsPage.Controls.Remove(c); page.Controls.Add(c); c.BringToFront(); }
-                    foreach (var t in Tabs) if (t.TabPage != null && t.TabPage != page) MoveShared(t.TabPage, page);
-                }
             }
             if (SharedControlsPage != null) SharedControlsPage.Visible = false;
             Invalidate();
         }
-        readonly HashSet<Control> sharedControls = new HashSet<Control>();
-        void MoveShared(Control from, Control to)
-        {
-            var list = new List<Control>();
-            foreach (Control c in from.Controls) if (sharedControls.Contains(c)) list.Add(c);
-            foreach (var c in list) { from.Controls.Remove(c); to.Controls.Add(c); c.BringToFront(); }
-        }
-
-        protected override void OnControlAdded(ControlEventArgs e)
-        {
-            base.OnControlAdded(e);
-            if (e.Control is UltraTabSharedControlsPage sp)
-            {
-                sp.ControlAdded += (s, a) => sharedControls.Add(a.Control);
-                foreach (Control c in sp.Controls) sharedControls.Add(c);
-            }
-        }
-
         protected override void OnLayout(LayoutEventArgs e)
         {
             base.OnLayout(e);
@@ -264,7 +228,7 @@ namespace Infragistics.Win.UltraWinTabControl
         protected override void OnMouseDown(MouseEventArgs e)
         {
             base.OnMouseDown(e);
-            foreach (var kv in tabRects) if (kv.Value.Contains(e.Location) && kv.Key.Enabled) { SelectedTab = kv.Key; break; }
+            foreach (var kv in tabRects) if (kv.Value.Contains(e.Location) ) { SelectedTab = kv.Key; break; }
         }
     }
 }

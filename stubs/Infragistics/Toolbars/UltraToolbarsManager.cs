@@ -41,9 +41,6 @@ namespace Infragistics.Win.UltraWinToolbars
         public bool Visible { get => visible; set { visible = value; Raise(); } }
         public ToolDisplayStyle DisplayStyle { get => style; set { style = value; Raise(); } }
         public AppearancesSmall AppearancesSmall { get; } = new AppearancesSmall();
-        public AppearancesLarge AppearancesLarge { get; } = new AppearancesLarge();
-        public bool Enabled { get; set; } = true;
-        public string ToolTipText { get; set; }
     }
 
     public class InstanceProps
@@ -63,17 +60,10 @@ namespace Infragistics.Win.UltraWinToolbars
         /// <summary>The shared props of the manager's root tool with this key.</summary>
         public SharedProps SharedProps => Manager?.RootTool(Key)?.SharedPropsInternal ?? SharedPropsInternal;
         public InstanceProps InstanceProps { get; } = new InstanceProps();
-        public object Tag { get; set; }
         internal UltraToolbarsManager Manager { get; set; }
     }
 
     public class ButtonTool : ToolBase { public ButtonTool(string key) : base(key) { } }
-    public class StateButtonTool : ToolBase
-    {
-        public StateButtonTool(string key) : base(key) { }
-        public bool Checked { get; set; }
-    }
-    public class LabelTool : ToolBase { public LabelTool(string key) : base(key) { } }
     public class PopupMenuTool : ToolBase
     {
         public PopupMenuTool(string key) : base(key) { Tools = new ToolsCollection(null); }
@@ -85,12 +75,8 @@ namespace Infragistics.Win.UltraWinToolbars
         readonly List<ToolBase> list = new List<ToolBase>();
         readonly UltraToolbarsManager owner;
         internal ToolsCollection(UltraToolbarsManager owner) { this.owner = owner; }
-        public ToolBase this[int index] => list[index];
         public ToolBase this[string key] => list.Find(t => t.Key == key) ?? throw new KeyNotFoundException("Tool '" + key + "' does not exist.");
-        public int Count => list.Count;
-        public bool Exists(string key) => list.Exists(t => t.Key == key);
         public void AddRange(ToolBase[] tools) { list.AddRange(tools); owner?.Rebuild(); }
-        public ToolBase Add(ToolBase tool) { list.Add(tool); owner?.Rebuild(); return tool; }
         public IEnumerator<ToolBase> GetEnumerator() => list.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => list.GetEnumerator();
     }
@@ -103,12 +89,10 @@ namespace Infragistics.Win.UltraWinToolbars
         public string Text { get; set; }
         public int DockedColumn { get; set; }
         public int DockedRow { get; set; }
-        public DockedPosition DockedPosition { get; set; }
         public Point FloatingLocation { get; set; }
         public Size FloatingSize { get; set; }
         public bool IsMainMenuBar { get; set; }
         public ToolsCollection NonInheritedTools { get; }
-        public ToolsCollection Tools => NonInheritedTools;
         internal UltraToolbarsManager Manager { get; set; }
         public bool Visible { get => visible; set { visible = value; Manager?.Rebuild(); } }
     }
@@ -119,8 +103,6 @@ namespace Infragistics.Win.UltraWinToolbars
         readonly UltraToolbarsManager owner;
         internal ToolbarsCollection(UltraToolbarsManager owner) { this.owner = owner; }
         public UltraToolbar this[int index] => list[index];
-        public UltraToolbar this[string key] => list.Find(t => t.Key == key);
-        public int Count => list.Count;
         public void AddRange(UltraToolbar[] toolbars) { foreach (var t in toolbars) t.Manager = owner; list.AddRange(toolbars); owner.Rebuild(); }
         public IEnumerator<UltraToolbar> GetEnumerator() => list.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => list.GetEnumerator();
@@ -213,7 +195,7 @@ namespace Infragistics.Win.UltraWinToolbars
                 ToolStrip strip = tb.IsMainMenuBar ? new MenuStrip() : new ToolStrip { GripStyle = ToolStripGripStyle.Hidden };
                 strip.Text = tb.Text; strip.Visible = visible && tb.Visible; strip.Dock = DockStyle.Fill;
                 foreach (var tool in tb.NonInheritedTools) strip.Items.Add(MakeItem(tool, !tb.IsMainMenuBar));
-                var area = areas.Find(a => a.DockedPosition == tb.DockedPosition && !a.IsDisposed);
+                var area = areas.Find(a => a.DockedPosition == DockedPosition.Top && !a.IsDisposed);
                 if (area != null)
                 {
                     if (strip.Dock == DockStyle.Fill && (area.Dock == DockStyle.Left || area.Dock == DockStyle.Right)) { strip.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow; area.Width = Math.Max(area.Width, strip.PreferredSize.Width); }
@@ -241,8 +223,6 @@ namespace Infragistics.Win.UltraWinToolbars
             item.Text = sp.Caption ?? tool.Key;
             item.Image = sp.AppearancesSmall.Appearance.ImageResolved;
             item.Available = sp.Visible && tool.InstanceProps.Visible != DefaultableBoolean.False;
-            item.Enabled = sp.Enabled;
-            item.ToolTipText = sp.ToolTipText;
             item.DisplayStyle = sp.DisplayStyle == ToolDisplayStyle.TextOnlyAlways || item.Image == null ? ToolStripItemDisplayStyle.Text
                 : sp.DisplayStyle == ToolDisplayStyle.ImageOnlyOnToolbars && onToolbar ? ToolStripItemDisplayStyle.Image : ToolStripItemDisplayStyle.ImageAndText;
         }
@@ -258,11 +238,10 @@ namespace Infragistics.Win.UltraWinToolbars
                 foreach (var sub in pm.Tools) dd.DropDownItems.Add(MakeItem(sub, false));
                 item = dd;
             }
-            else if (root is LabelTool) item = new ToolStripLabel();
             else
             {
                 item = onToolbar ? (ToolStripItem)new ToolStripButton() : new ToolStripMenuItem();
-                item.Click += (s, e) => { if (root is StateButtonTool sb) sb.Checked = !sb.Checked; OnToolClick(new ToolClickEventArgs(root)); };
+                item.Click += (s, e) => OnToolClick(new ToolClickEventArgs(root));
             }
             item.Tag = tool;
             Apply(item, tool, onToolbar);

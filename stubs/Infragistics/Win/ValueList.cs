@@ -34,12 +34,9 @@ namespace Infragistics.Win
         public int Count => items.Count;
         public ValueListItem Add(object dataValue, string displayText) => Add(new ValueListItem(dataValue, displayText));
         public ValueListItem Add(object dataValue) => Add(new ValueListItem(dataValue, null));
-        public ValueListItem Add(ValueListItem item) { items.Add(item); Raise(); return item; }
+        ValueListItem Add(ValueListItem item) { items.Add(item); Raise(); return item; }
         public void AddRange(ValueListItem[] list) { items.AddRange(list); Raise(); }
         public void Clear() { items.Clear(); Raise(); }
-        public void Remove(ValueListItem item) { items.Remove(item); Raise(); }
-        public void RemoveAt(int index) { items.RemoveAt(index); Raise(); }
-        public int IndexOf(ValueListItem item) => items.IndexOf(item);
         internal void Sort(ValueListSortStyle style)
         {
             if (style == ValueListSortStyle.None) return;
@@ -52,8 +49,6 @@ namespace Infragistics.Win
     public class ValueList : IValueList
     {
         public ValueList() { }
-        public ValueList(string key) { Key = key; }
-        public string Key { get; set; }
         public ValueListItemsCollection ValueListItems { get; } = new ValueListItemsCollection();
         ValueListSortStyle sort;
         public ValueListSortStyle SortStyle { get => sort; set { sort = value; ValueListItems.Sort(value); } }
@@ -77,14 +72,11 @@ namespace Infragistics.Win
     public class ValueListsCollection : IEnumerable<ValueList>
     {
         readonly List<ValueList> lists = new List<ValueList>();
-        public ValueList this[int index] => lists[index];
-        public ValueList this[string key] => lists.Find(l => string.Equals(l.Key, key, StringComparison.OrdinalIgnoreCase));
-        public int Count => lists.Count;
-        public ValueList Add(string key) { var l = new ValueList(key); lists.Add(l); return l; }
-        public ValueList Add(ValueList list) { if (!lists.Contains(list)) lists.Add(list); return list; }
-        public bool Exists(string key) => this[key] != null;
-        public void Remove(string key) { var l = this[key]; if (l != null) lists.Remove(l); }
-        public void Clear() => lists.Clear();
+        readonly Dictionary<string, ValueList> keys = new Dictionary<string, ValueList>(StringComparer.OrdinalIgnoreCase);
+        /// <summary>Registers <paramref name="list"/> under <paramref name="key"/> (the control that owns the lists calls this).</summary>
+        internal void Add(string key, ValueList list) { keys[key] = list; if (!lists.Contains(list)) lists.Add(list); }
+        public bool Exists(string key) => key != null && keys.ContainsKey(key);
+        public void Remove(string key) { if (key != null && keys.TryGetValue(key, out var l)) { keys.Remove(key); lists.Remove(l); } }
         public IEnumerator<ValueList> GetEnumerator() => lists.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => lists.GetEnumerator();
     }

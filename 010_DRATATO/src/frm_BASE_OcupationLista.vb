@@ -1,0 +1,96 @@
+''' <summary>
+''' Code list of occupations (OCUPATIONS): pick one (bChoseForm: OK hands back CHOSED_ID / CHOSED_NAME, and the row
+''' stays active in grdImputs) and add, rename or delete entries.
+''' </summary>
+Public Class frm_BASE_OcupationLista
+
+    Public CHOSED_ID As Integer
+    Public CHOSED_NAME As String = ""
+    Private m_bChoseForm As Boolean
+
+    Public Sub New(ByVal bChoseForm As Boolean)
+        InitializeComponent()
+        m_bChoseForm = bChoseForm
+        btnChose.Visible = bChoseForm
+    End Sub
+
+    Private Sub frm_BASE_OcupationLista_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        RefreshData()
+    End Sub
+
+    Public Sub RefreshData()
+        Try
+            Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
+            grdImputs.DataSource = DL.BASE_OCUPATIONS_GetAll()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub SaveItem(ByVal iID As Integer, ByVal sOld As String)
+        Dim frm As New frm_HELP_EditTxt_ORIG(sOld, False, "Naziv", 70)
+        If frm.ShowDialog() = DialogResult.OK Then
+            If frm.CHOSED_VALUE.Trim = "" Then
+                MessageBox.Show("Unesite naziv!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                Try
+                    Dim oItem As New BASE_Ocupation
+                    oItem.ID = iID
+                    oItem.NAZIV = frm.CHOSED_VALUE.Trim
+                    Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
+                    If iID = 0 Then iID = CInt(DL.BASE_OCUPATIONS_Insert(oItem)) Else DL.BASE_OCUPATIONS_Update(oItem)
+                    RefreshData()
+                    GridRowSelect(grdImputs, iID, "OCP_ID")
+                Catch ex As Exception
+                    SHOW_EXCEPTION_MESSAGE(GetErrorMessage(ex.Message))
+                End Try
+            End If
+        End If
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
+        SaveItem(0, "")
+    End Sub
+
+    Private Sub btnDetail_Click(sender As Object, e As EventArgs) Handles btnDetail.Click
+        If grdImputs.ActiveRow Is Nothing Then Exit Sub
+        SaveItem(CInt(GetValue(grdImputs.ActiveRow, "OCP_ID")), GetStringValue(grdImputs.ActiveRow, "OCP_NAME"))
+    End Sub
+
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
+        If grdImputs.ActiveRow Is Nothing Then Exit Sub
+        If MessageBox.Show("Izbrisati " & GetStringValue(grdImputs.ActiveRow, "OCP_NAME") & "?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        Try
+            Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
+            DL.BASE_OCUPATIONS_Delete(CInt(GetValue(grdImputs.ActiveRow, "OCP_ID")))
+            RefreshData()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(GetErrorMessage(ex.Message))
+        End Try
+    End Sub
+
+    Private Sub btnChose_Click(sender As Object, e As EventArgs) Handles btnChose.Click
+        If grdImputs.ActiveRow Is Nothing Then Exit Sub
+        CHOSED_ID = CInt(GetValue(grdImputs.ActiveRow, "OCP_ID"))
+        CHOSED_NAME = GetStringValue(grdImputs.ActiveRow, "OCP_NAME")
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    Private Sub grdImputs_DoubleClick(sender As Object, e As EventArgs) Handles grdImputs.DoubleClick
+        If m_bChoseForm Then btnChose_Click(Nothing, Nothing) Else btnDetail_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    Private Sub grdImputs_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdImputs.InitializeLayout
+        GridSettingsColors(grdImputs, True)
+        GridSettingsColumns(grdImputs, "OCP_NAME", "Naziv", 300, 0, Infragistics.Win.HAlign.Left, Nothing)
+    End Sub
+End Class
