@@ -35,8 +35,8 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
             If Not G_Postavke_LOCAL Is Nothing Then
                 With G_Postavke_LOCAL
-                    If CheckString(.ConnectionString) <> "" Then lblConnectionString.Text = .ConnectionString
-                    lblLogDirectory.Text = CheckString(.LogDirectory)
+                    If Txt(.ConnectionString) <> "" Then lblConnectionString.Text = .ConnectionString
+                    lblLogDirectory.Text = Txt(.LogDirectory)
                     cbPonudeMaloprodaja.Checked = .MP_HAVE_PONUDE
                     cbRezervacije.Checked = .HAVE_RESERVATIONS
                     cbAllowChangeNotFiskalBill.Checked = .ALLOW_CHANGE_NOT_FISKALIZED_BILL
@@ -48,8 +48,8 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     cbUSE_PN_OPTION.Checked = .USE_PN_OPTION
                     cbOPCIJA_BRZOG_ZATVARANJA_RACUNA.Checked = .OPCIJA_BRZOG_ZATVARANJA_RACUNA
                     cbAUTO_BACKUP.Checked = .AUTO_BACKUP
-                    lblAUTO_BACKUP_PATH.Text = CheckString(.AUTO_BACKUP_PATH)
-                    lblDROPBOX_FOLDER.Text = CheckString(.DROPBOX_FOLDER)
+                    lblAUTO_BACKUP_PATH.Text = Txt(.AUTO_BACKUP_PATH)
+                    lblDROPBOX_FOLDER.Text = Txt(.DROPBOX_FOLDER)
                     cbFIN_ALLOW_DATE_DOCUMENT_EDIT.Checked = .FIN_ALLOW_DATE_DOCUMENT_EDIT
                     cbAUTENTICATE_BY_SIFRA.Checked = .AUTENTICATE_BY_SIFRA
                     cbSER_CAN_BILLED_NALOG_CHANGE.Checked = .SER_CAN_BILLED_NALOG_CHANGE
@@ -80,19 +80,19 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     cbSER_STAR_FORM_OPERACIJE_ACTIVITY.Checked = .SER_STAR_FORM_OPERACIJE_ACTIVITY
                     cb_DO_BANKA_ZATVARANJA_UI_RACUNA.Checked = .DO_BANKA_ZATVARANJA_UI_RACUNA
                     cb_FIN_EXPORT_OTHER_ERP.Checked = .FIN_EXPORT_OTHER_ERP
-                    lblEXTERN_DELTA_OMEGA.Text = CheckString(.EXTERN_DELTA_OMEGA)
-                    lblEXTERN_CASE_BLUE.Text = CheckString(.EXTERN_CASE_BLUE)
-                    lblEXTERN_PRODUX.Text = CheckString(.EXTERN_PRODUX)
-                    lblEXTERN_MYSQL_WEB_SHOP.Text = CheckString(.EXTERN_MYSQL_WEB_SHOP)
-                    lblEXTERNAL_CARD_APP_RENVORIA.Text = CheckString(.EXTERNAL_CARD_APP_RENVORIA)
-                    lblEXTERNAL_SN_SNACK_DB_PATH.Text = CheckString(.EXTERNAL_SN_SNACK_DB_PATH)
-                    lblEXTERNAL_SN_SNACK_SERVICE_PATH.Text = CheckString(.EXTERNAL_SN_SNACK_SERVICE_PATH)
-                    lbl_NAVA_CONN_STR.Text = CheckString(.EXTERN_NAVA)
-                    lbl_SWING_CONN_STR.Text = CheckString(.EXTERN_SWING)
-                    lbl_FIN_SQL_ART_SCRIPT.Text = CheckString(.FIN_SQL_ART_SCRIPT)
-                    txtWEB_URL.Text = CheckString(.WOOCOMERCE_URL)
-                    txtWEB_KEY.Text = CheckString(.WOOCOMERCE_KEY)
-                    txtWEB_SECRET.Text = CheckString(.WOOCOMERCE_SECRET)
+                    lblEXTERN_DELTA_OMEGA.Text = Txt(.EXTERN_DELTA_OMEGA)
+                    lblEXTERN_CASE_BLUE.Text = Txt(.EXTERN_CASE_BLUE)
+                    lblEXTERN_PRODUX.Text = Txt(.EXTERN_PRODUX)
+                    lblEXTERN_MYSQL_WEB_SHOP.Text = Txt(.EXTERN_MYSQL_WEB_SHOP)
+                    lblEXTERNAL_CARD_APP_RENVORIA.Text = Txt(.EXTERNAL_CARD_APP_RENVORIA)
+                    lblEXTERNAL_SN_SNACK_DB_PATH.Text = Txt(.EXTERNAL_SN_SNACK_DB_PATH)
+                    lblEXTERNAL_SN_SNACK_SERVICE_PATH.Text = Txt(.EXTERNAL_SN_SNACK_SERVICE_PATH)
+                    lbl_NAVA_CONN_STR.Text = Txt(.EXTERN_NAVA)
+                    lbl_SWING_CONN_STR.Text = Txt(.EXTERN_SWING)
+                    lbl_FIN_SQL_ART_SCRIPT.Text = Txt(.FIN_SQL_ART_SCRIPT)
+                    txtWEB_URL.Text = Txt(.WOOCOMERCE_URL)
+                    txtWEB_KEY.Text = Txt(.WOOCOMERCE_KEY)
+                    txtWEB_SECRET.Text = Txt(.WOOCOMERCE_SECRET)
                     SetComboIndex(cmbDisplayMode, .DISPLAY_START_FORM_INDEX)
                     SetComboIndex(cmbGUI_COLOR, .BASE_GUI_COLOR)
                     SetComboIndex(cmb_SER_NALOG_TYPE, .SER_NALOG_TYPE_INDEX)
@@ -110,6 +110,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         End Try
         LoadDBSettings()
     End Sub
+
+    Private Function Txt(oValue As Object) As String
+        If oValue Is Nothing OrElse oValue Is DBNull.Value Then Return ""
+        Return oValue.ToString
+    End Function
 
     Private Sub SetComboIndex(cmb As Infragistics.Win.UltraWinEditors.UltraComboEditor, iIndex As Integer)
         If iIndex >= 0 AndAlso iIndex < cmb.Items.Count Then cmb.SelectedIndex = iIndex
@@ -179,22 +184,22 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 cb_RM_OBLIGATORY_FILD_INSERT.Checked = .RM_OBLIGATORY_FILD_INSERT
                 cb_SYS_BACKUP_SKIP_INFO.Checked = .SYS_BACKUP_SKIP_INFO
                 chk_FIN_HAVE_ERACUN.Checked = .FIN_HAVE_ERACUN
-                rbSER_OPIS_OPTION_0.Checked = (CheckInteger(.SER_OPIS_OPTION) = 0)
+                rbSER_OPIS_OPTION_0.Checked = (.SER_OPIS_OPTION = 0)
                 rbSER_OPIS_OPTION_1.Checked = Not rbSER_OPIS_OPTION_0.Checked
-                lblSER_NALAZ_PATH.Text = CheckString(.SER_NALAZ_PATH)
-                lblSER_NALOZI_PATH.Text = CheckString(.SER_NALOZI_PATH)
-                lblSYS_NEW_SETUP_PATH.Text = CheckString(.SYS_NEW_SETUP_PATH)
-                lblRM_OB_IZJAVA_PRODAVATELJA.Text = CheckString(.RM_OB_IZJAVA_PRODAVATELJA)
-                lblSER_NALAZ_ANAMNEZA_HEADER_TEXT.Text = CheckString(.SER_NALAZ_ANAMNEZA_HEADER_TEXT)
-                lblSER_EQUIPMENT_MODE_ONLINE_CONN_STRING.Text = CheckString(.SER_EQUIPMENT_MODE_ONLINE_CONN_STRING)
-                lblSER_STATUS_CHECK_URL.Text = CheckString(.SER_STATUS_CHECK_URL)
-                lblFIN_MAX_COUNT.Text = CheckInteger(.FIN_MAX_COUNT).ToString
-                lblQR_CODE_POS_WIDTH.Text = CheckInteger(.QR_CODE_POS_WIDTH).ToString
-                lblFIN_MAX_ANUAL_INCOME.Text = CheckString(.FIN_MAX_ANUAL_INCOME)
-                lbl_RM_OBLIGATORY_FILD_NAME.Text = CheckString(.RM_OBLIGATORY_FILD_NAME)
-                lbl_DATE_LOCKED_FROM.Text = If(CheckDate(.DATE_LOCKED_FROM) Is DBNull.Value, "", CStr(.DATE_LOCKED_FROM))
-                lblEXTERN_TELRAVO.Text = CheckString(.FIN_LAST_YEAR_CON_STR)
-                txtFIN_LAST_YEAR_CON_STR.Text = CheckString(.FIN_LAST_YEAR_CON_STR)
+                lblSER_NALAZ_PATH.Text = Txt(.SER_NALAZ_PATH)
+                lblSER_NALOZI_PATH.Text = Txt(.SER_NALOZI_PATH)
+                lblSYS_NEW_SETUP_PATH.Text = Txt(.SYS_NEW_SETUP_PATH)
+                lblRM_OB_IZJAVA_PRODAVATELJA.Text = Txt(.RM_OB_IZJAVA_PRODAVATELJA)
+                lblSER_NALAZ_ANAMNEZA_HEADER_TEXT.Text = Txt(.SER_NALAZ_ANAMNEZA_HEADER_TEXT)
+                lblSER_EQUIPMENT_MODE_ONLINE_CONN_STRING.Text = Txt(.SER_EQUIPMENT_MODE_ONLINE_CONN_STRING)
+                lblSER_STATUS_CHECK_URL.Text = Txt(.SER_STATUS_CHECK_URL)
+                lblFIN_MAX_COUNT.Text = Txt(.FIN_MAX_COUNT)
+                lblQR_CODE_POS_WIDTH.Text = Txt(.QR_CODE_POS_WIDTH)
+                lblFIN_MAX_ANUAL_INCOME.Text = Txt(.FIN_MAX_ANUAL_INCOME)
+                lbl_RM_OBLIGATORY_FILD_NAME.Text = Txt(.RM_OBLIGATORY_FILD_NAME)
+                lbl_DATE_LOCKED_FROM.Text = If(.DATE_LOCKED_FROM = Date.MinValue, "", .DATE_LOCKED_FROM.ToShortDateString)
+                lblEXTERN_TELRAVO.Text = Txt(.FIN_LAST_YEAR_CON_STR)
+                txtFIN_LAST_YEAR_CON_STR.Text = Txt(.FIN_LAST_YEAR_CON_STR)
                 If Not .SER_PREDMET_IMAGE_BYTE_ARR Is Nothing Then
                     PictureBoxMAIN.Image = BytesToImage(.SER_PREDMET_IMAGE_BYTE_ARR)
                 Else

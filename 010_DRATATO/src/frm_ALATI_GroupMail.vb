@@ -62,7 +62,7 @@ Public Class frm_ALATI_GroupMail
 
     Private Sub btnRemoveContact_Click(sender As Object, e As EventArgs) Handles btnRemoveContact.Click
         If grdContacts.ActiveRow Is Nothing Then Exit Sub
-        m_dtContacts.Rows.Remove(CType(grdContacts.ActiveRow.ListObject, DataRowView).Row)
+        grdContacts.ActiveRow.Delete(False)
         grdContacts.DataSource = m_dtContacts
         lblCount.Text = CStr(m_dtContacts.Rows.Count)
     End Sub

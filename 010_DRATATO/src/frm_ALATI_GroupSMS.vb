@@ -48,7 +48,7 @@ Public Class frm_ALATI_GroupSMS
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
         If grdItems.ActiveRow Is Nothing Then Exit Sub
-        m_dtItems.Rows.Remove(CType(grdItems.ActiveRow.ListObject, DataRowView).Row)
+        grdItems.ActiveRow.Delete(False)
         grdItems.DataSource = m_dtItems
         lblCount.Text = CStr(m_dtItems.Rows.Count)
     End Sub

@@ -73,7 +73,7 @@ Public Class frm_ALATI_Naljepnice_2_4
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
         If grdItems.ActiveRow Is Nothing Then Exit Sub
-        m_dtItems.Rows.Remove(CType(grdItems.ActiveRow.ListObject, DataRowView).Row)
+        grdItems.ActiveRow.Delete(False)
         grdItems.DataSource = m_dtItems
         lblCount.Text = CStr(m_dtItems.Rows.Count)
     End Sub
@@ -143,11 +143,15 @@ Public Class frm_ALATI_Naljepnice_2_4
             MessageBox.Show("Nema primatelja za ispis!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Using dlg As New PrintPreviewDialog
-            dlg.Document = CreatePrintDocument()
-            dlg.WindowState = FormWindowState.Maximized
-            dlg.ShowDialog()
-        End Using
+        Try
+            Using dlg As New PrintPreviewDialog
+                dlg.Document = CreatePrintDocument()
+                dlg.WindowState = FormWindowState.Maximized
+                dlg.ShowDialog()
+            End Using
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click

@@ -25,6 +25,8 @@
         Me.btnCANCEL = New Infragistics.Win.Misc.UltraButton()
         Me.btnOK = New Infragistics.Win.Misc.UltraButton()
         Me.btnMonri = New Infragistics.Win.Misc.UltraButton()
+        Me.btnAdd = New Infragistics.Win.Misc.UltraButton()
+        Me.btnDelete = New Infragistics.Win.Misc.UltraButton()
         Me.pan1 = New System.Windows.Forms.Panel()
         Me.pan2 = New System.Windows.Forms.Panel()
         Me.panFind = New System.Windows.Forms.Panel()
@@ -100,6 +102,24 @@
         Me.btnMonri.Text = "Kartica (Monri)"
         Me.btnMonri.Visible = False
         '
+        'btnAdd
+        '
+        Me.btnAdd.Location = New System.Drawing.Point(6, 8)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(70, 28)
+        Me.btnAdd.TabIndex = 4
+        Me.btnAdd.Text = "Dodaj"
+        Me.btnAdd.Visible = False
+        '
+        'btnDelete
+        '
+        Me.btnDelete.Location = New System.Drawing.Point(80, 8)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(70, 28)
+        Me.btnDelete.TabIndex = 5
+        Me.btnDelete.Text = "Briši"
+        Me.btnDelete.Visible = False
+        '
         'pan1
         '
         Me.pan1.Controls.Add(Me.grdItems)
@@ -114,6 +134,8 @@
         Me.pan2.Controls.Add(Me.btnCANCEL)
         Me.pan2.Controls.Add(Me.btnOK)
         Me.pan2.Controls.Add(Me.btnMonri)
+        Me.pan2.Controls.Add(Me.btnAdd)
+        Me.pan2.Controls.Add(Me.btnDelete)
         Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.pan2.Name = "pan2"
         Me.pan2.Size = New System.Drawing.Size(350, 44)
@@ -124,7 +146,7 @@
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCANCEL
-        Me.ClientSize = New System.Drawing.Size(360, 400)
+        Me.ClientSize = New System.Drawing.Size(460, 420)
         Me.Controls.Add(Me.pan1)
         Me.Controls.Add(Me.pan2)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
@@ -148,6 +170,8 @@
     Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnMonri As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
     Friend WithEvents pan1 As System.Windows.Forms.Panel
     Friend WithEvents pan2 As System.Windows.Forms.Panel
     Friend WithEvents panFind As System.Windows.Forms.Panel

@@ -76,7 +76,7 @@ Partial Class frm_HELP_EditTxt_ORIG
 
     End Sub
     Friend WithEvents lblCaption As System.Windows.Forms.Label
-    Friend WithEvents txtIMPUT As System.Windows.Forms.TextBox
+    Public WithEvents txtIMPUT As System.Windows.Forms.TextBox
     Friend WithEvents btnChose As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnCancel As Infragistics.Win.Misc.UltraButton
 End Class

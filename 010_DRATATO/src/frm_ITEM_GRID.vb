@@ -45,7 +45,7 @@ Public Class frm_ITEM_GRID
         If grdItems.Selected.Rows.Count > 0 Then
             Dim dtSel As DataTable = M_DT.Clone()
             For Each oRow As Infragistics.Win.UltraWinGrid.UltraGridRow In grdItems.Selected.Rows
-                dtSel.ImportRow(CType(oRow.ListObject, DataRowView).Row)
+                dtSel.ImportRow(M_DT.DefaultView(oRow.Index).Row)
             Next
             M_DT = dtSel
         End If
@@ -54,7 +54,8 @@ Public Class frm_ITEM_GRID
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         If grdItems.ActiveRow Is Nothing Then Exit Sub
-        M_DT.Rows.Remove(CType(grdItems.ActiveRow.ListObject, DataRowView).Row)
+        grdItems.ActiveRow.Delete(False)
+        M_DT.AcceptChanges()
         grdItems.DataSource = M_DT
         lblCount.Text = CStr(M_DT.Rows.Count)
     End Sub

@@ -1,7 +1,8 @@
 Imports DRATATO
 
 ''' <summary>
-''' Articles (ARTIKLI): the list, lookup by code, and FIN_Artical's load, insert and update.
+''' Articles (ARTIKLI) and their groups (ARTIKAL_GRUPE): lists, lookups, and FIN_Artical's and
+''' FIN_ArticalGrupa's load, insert, update and delete.
 ''' </summary>
 Partial Public Class DAL_DB_FINANCE
 
@@ -43,6 +44,91 @@ Partial Public Class DAL_DB_FINANCE
         End Try
         Return DT
     End Function
+
+    Public Function ARTIKALGRUPE_GetByID(ByVal iID As Integer) As DataTable
+        Dim DT As New DataTable
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_GetByID"
+            InitializeCommand()
+            AddParameter("@AG_ID", SqlDbType.Int, 15, iID)
+            FillDataTable(DT)
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+        Return DT
+    End Function
+
+    ''' <summary>The id of the group of that name; 0 when there is none.</summary>
+    Public Function ARTIKALGRUPE_GetByName(ByVal sName As String) As Integer
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_GetByName"
+            InitializeCommand()
+            AddParameter("@AG_NAME", SqlDbType.NVarChar, 100, CheckString(sName))
+            Return ExecuteScalar()
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+    End Function
+
+    ''' <summary>The id of the group with that code prefix, made (named after the prefix) when none has it.</summary>
+    Public Function ARTIKALGRUPE_GetOrCreateBySifraPrefix(ByVal sPrefix As String) As Integer
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_GetOrCreateBySifraPrefix"
+            InitializeCommand()
+            AddParameter("@AG_SIFRA_PREFIX", SqlDbType.NVarChar, 20, CheckString(sPrefix))
+            Return ExecuteScalar()
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+    End Function
+
+    Public Function ARTIKALGRUPE_Insert(ByVal oImput As FIN_ArticalGrupa) As Integer
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_Insert"
+            InitializeCommand()
+            AddGrupaParameters(oImput)
+            Return ExecuteScalar()
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+    End Function
+
+    Public Function ARTIKALGRUPE_Update(ByVal oImput As FIN_ArticalGrupa) As Integer
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_Update"
+            InitializeCommand()
+            AddParameter("@AG_ID", SqlDbType.Int, 15, oImput.ID)
+            AddGrupaParameters(oImput)
+            Return ExecuteStoredProcedure()
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+    End Function
+
+    Public Function ARTIKALGRUPE_Delete(ByVal iID As Integer) As Integer
+        Try
+            Command = Nothing
+            SQL = "FIN_ARTIKALGRUPE_Delete"
+            InitializeCommand()
+            AddParameter("@AG_ID", SqlDbType.Int, 15, iID)
+            Return ExecuteStoredProcedure()
+        Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
+        End Try
+    End Function
+
+    Private Sub AddGrupaParameters(ByVal o As FIN_ArticalGrupa)
+        AddParameter("@AG_NAME", SqlDbType.NVarChar, 100, o.NAZIV)
+        AddParameter("@AG_AGM_ID", SqlDbType.Int, 15, CheckInteger(o.NAD_GRUPA_ID))
+        AddParameter("@AG_KNT_ID", SqlDbType.Int, 15, CheckInteger(o.KONTO_ID))
+        AddParameter("@AG_SIFRA_PREFIX", SqlDbType.NVarChar, 20, CheckString(o.SIFRA_PREFIX))
+        AddParameter("@AG_COLOR", SqlDbType.Int, 15, o.COLOR)
+    End Sub
 
     Public Function FIN_ARTIKLI_GetBySifra(ByVal sSifra As String) As DataTable
         Dim DT As New DataTable

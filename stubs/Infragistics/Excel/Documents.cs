@@ -6,13 +6,10 @@ using ClosedXML.Excel;
 
 namespace Infragistics.Documents.Excel
 {
-    public enum WorkbookFormat { Excel97To2003, Excel2007 }
-
     public class Workbook
     {
         internal readonly XLWorkbook Book = new XLWorkbook();
         public Workbook() { Worksheets = new WorksheetCollection(this); }
-        public Workbook(WorkbookFormat format) : this() { }
         public WorksheetCollection Worksheets { get; }
         /// <summary>Writes the workbook as an Office Open XML spreadsheet, whatever the file's extension.</summary>
         public void Save(string fileName)
@@ -20,7 +17,6 @@ namespace Infragistics.Documents.Excel
             if (Book.Worksheets.Count == 0) Book.Worksheets.Add("Sheet1");
             using (var ms = new MemoryStream()) { Book.SaveAs(ms); File.WriteAllBytes(fileName, ms.ToArray()); }
         }
-        public void Save(Stream stream) => Book.SaveAs(stream);
     }
 
     public class WorksheetCollection
@@ -28,8 +24,6 @@ namespace Infragistics.Documents.Excel
         readonly Workbook book;
         internal WorksheetCollection(Workbook b) { book = b; }
         public Worksheet Add(string name) => new Worksheet(book, book.Book.Worksheets.Add(SafeName(name)));
-        public int Count => book.Book.Worksheets.Count;
-        public Worksheet this[int index] => new Worksheet(book, book.Book.Worksheet(index + 1));
         static string SafeName(string n)
         {
             n = string.IsNullOrEmpty(n) ? "Sheet1" : n;
@@ -41,11 +35,10 @@ namespace Infragistics.Documents.Excel
     public class Worksheet
     {
         internal readonly IXLWorksheet Sheet;
-        internal Worksheet(Workbook b, IXLWorksheet s) { Workbook = b; Sheet = s; Rows = new WorksheetRowCollection(this); Columns = new WorksheetColumnCollection(this); }
+        internal Worksheet(Workbook b, IXLWorksheet s) { Workbook = b; Sheet = s; Rows = new WorksheetRowCollection(this); }
         public Workbook Workbook { get; }
         public string Name => Sheet.Name;
         public WorksheetRowCollection Rows { get; }
-        public WorksheetColumnCollection Columns { get; }
     }
 
     public class WorksheetRowCollection
@@ -67,21 +60,6 @@ namespace Infragistics.Documents.Excel
         readonly Worksheet sheet; readonly int row;
         internal WorksheetCellCollection(Worksheet s, int r) { sheet = s; row = r; }
         public WorksheetCell this[int index] => new WorksheetCell(sheet.Sheet.Cell(row + 1, index + 1));
-    }
-
-    public class WorksheetColumnCollection
-    {
-        readonly Worksheet sheet;
-        internal WorksheetColumnCollection(Worksheet s) { sheet = s; }
-        public WorksheetColumn this[int index] => new WorksheetColumn(sheet.Sheet.Column(index + 1));
-    }
-
-    public class WorksheetColumn
-    {
-        readonly IXLColumn col;
-        internal WorksheetColumn(IXLColumn c) { col = c; }
-        /// <summary>Width in 1/256 of a character, as Excel's binary format counts it.</summary>
-        public int Width { get => (int)(col.Width * 256); set => col.Width = value / 256.0; }
     }
 
     public class Cell
@@ -116,7 +94,6 @@ namespace Infragistics.Documents.Excel
     public interface IWorksheetCellFormat
     {
         IWorkbookFont Font { get; }
-        string FormatString { get; set; }
     }
 
     public class CellFormat : IWorksheetCellFormat
@@ -124,7 +101,6 @@ namespace Infragistics.Documents.Excel
         readonly IXLStyle style;
         internal CellFormat(IXLStyle s) { style = s; }
         public IWorkbookFont Font => new WorkbookFont(style.Font);
-        public string FormatString { get => style.NumberFormat.Format; set => style.NumberFormat.Format = value; }
     }
 
     public interface IWorkbookFont
@@ -132,7 +108,6 @@ namespace Infragistics.Documents.Excel
         Color Color { get; set; }
         /// <summary>Font height in twips (1/20 point).</summary>
         int Height { get; set; }
-        bool Bold { get; set; }
     }
 
     class WorkbookFont : IWorkbookFont
@@ -141,6 +116,5 @@ namespace Infragistics.Documents.Excel
         internal WorkbookFont(IXLFont font) { f = font; }
         public Color Color { get => f.FontColor.Color; set => f.FontColor = XLColor.FromColor(value); }
         public int Height { get => (int)(f.FontSize * 20); set => f.FontSize = value / 20.0; }
-        public bool Bold { get => f.Bold; set => f.Bold = value; }
     }
 }

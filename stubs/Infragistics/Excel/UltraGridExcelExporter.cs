@@ -30,8 +30,6 @@ namespace Infragistics.Win.UltraWinGrid.ExcelExport
             return wb;
         }
 
-        public Workbook Export(UltraGrid grid, Workbook workbook) { Export(grid, workbook.Worksheets.Add("Sheet" + (workbook.Worksheets.Count + 1)), 0, 0); return workbook; }
-        public Workbook Export(UltraGrid grid, Worksheet worksheet) => Export(grid, worksheet, 0, 0);
 
         /// <summary>Writes the header row at (row, column) (zero-based), the rows below it and a row of the band's sums.</summary>
         public Workbook Export(UltraGrid grid, Worksheet worksheet, int startRow, int startColumn)
@@ -58,7 +56,7 @@ namespace Infragistics.Win.UltraWinGrid.ExcelExport
                     var col = cols[j]; var v = row.Cells[col].Value; var cell = ws.Cell(r, startColumn + 1 + j);
                     if (col.ValueList != null && v != null && !(v is DBNull)) { cell.Value = grid.FormatValue(col, v); continue; }
                     cell.Value = Cell.ToXL(v);
-                    if (v is DateTime) cell.Style.DateFormat.Format = string.IsNullOrEmpty(col.Format) ? "dd.mm.yyyy" : col.Format.Replace("M", "m").Replace("mm:", "MM:").ToLowerInvariant();
+                    if (v is DateTime) cell.Style.DateFormat.Format = string.IsNullOrEmpty(col.Format) ? "dd.mm.yyyy" : col.Format.ToLowerInvariant();
                     else if (!string.IsNullOrEmpty(col.Format) && cell.Value.IsNumber && col.Format.IndexOfAny(new[] { '#', '0' }) >= 0) cell.Style.NumberFormat.Format = col.Format;
                 }
             }

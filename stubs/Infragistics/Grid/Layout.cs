@@ -131,7 +131,6 @@ namespace Infragistics.Win.UltraWinGrid
         internal readonly List<UltraGridBand> List = new List<UltraGridBand>();
         internal BandsCollection(UltraGridLayout l) { layout = l; List.Add(new UltraGridBand(l, 0, "")); }
         public UltraGridBand this[int index] => List[index];
-        public UltraGridBand this[string key] => List.FirstOrDefault(b => string.Equals(b.Key, key, StringComparison.OrdinalIgnoreCase)) ?? throw new ArgumentException("Key not found: " + key);
         public int Count => List.Count;
         public BandEnumerator GetEnumerator() => new BandEnumerator(List);
         IEnumerator IEnumerable.GetEnumerator() => GetEnumerator();

@@ -37,16 +37,12 @@ namespace Infragistics.Win.UltraWinGrid
         public object ListObject => Item;
         public UltraGridBand Band => Grid.DisplayLayout.Bands[0];
         public int Index => IsTemplate ? -1 : Grid.IndexOf(this);
-        public int ListIndex => Index;
         public CellsCollection Cells => cells ?? (cells = new CellsCollection(this));
         public Appearance Appearance { get => appearance ?? Appearance.Swap(ref appearance, null, Grid.AppearanceChanged); set => Appearance.Swap(ref appearance, value, Grid.AppearanceChanged); }
         internal Appearance PeekAppearance => appearance;
         internal DataGridViewRow DgvRow { get { if (IsTemplate) return Grid.Dgv.AllowUserToAddRows ? Grid.Dgv.Rows[Grid.Dgv.NewRowIndex] : null; int i = Index; return i >= 0 && i < Grid.Dgv.Rows.Count ? Grid.Dgv.Rows[i] : null; } }
         public bool IsAddRow => IsTemplate || Item is DataRowView v && v.IsNew;
-        public bool IsTemplateAddRow => IsTemplate;
         public bool IsGroupByRow => false;
-        public bool IsFilterRow => false;
-        public bool IsDataRow => !IsTemplate;
         internal bool HiddenFlag;
         public bool Hidden { get => HiddenFlag; set { HiddenFlag = value; Grid.SyncRowVisible(this); } }
         public int Height { get => DgvRow?.Height ?? 0; set { var r = DgvRow; if (r != null) r.Height = value; } }
@@ -57,13 +53,10 @@ namespace Infragistics.Win.UltraWinGrid
         }
         public bool Activate() { Grid.ActiveRow = this; return Grid.ActiveRow == this; }
         public bool Delete(bool displayPrompt = true) => Grid.DeleteRow(this);
-        public bool Delete() => Delete(true);
         public UltraGridRow GetChild(ChildRow which) => null;
-        public bool HasChild() => false;
         public void PerformAutoSize() { var i = Index; if (i >= 0 && i < Grid.Dgv.Rows.Count) Grid.Dgv.AutoResizeRow(i); }
         public void RefreshSortPosition() { }
-        public void Refresh() => Grid.Dgv.InvalidateRow(Math.Max(0, Index));
-        public void Update() => Grid.UpdateData();
+        internal void Refresh() => Grid.Dgv.InvalidateRow(Math.Max(0, Index));
     }
 
     /// <summary>Group-by rows are not built (the grid shows group-by as a plain sort); the type is here for the handlers.</summary>
@@ -126,8 +119,6 @@ namespace Infragistics.Win.UltraWinGrid
                 return Row.Grid.FormatValue(Column, Value);
             }
         }
-        public string GetText(object mask) => Text;
-        public void CancelUpdate() { if (IsInEditMode) Row.Grid.Dgv.CancelEdit(); }
     }
 
     public class Selected
@@ -143,8 +134,6 @@ namespace Infragistics.Win.UltraWinGrid
         List<UltraGridRow> Current() => grid.Dgv.SelectedRows.Cast<DataGridViewRow>().Where(r => !r.IsNewRow).OrderBy(r => r.Index).Select(r => grid.RowAt(r.Index)).ToList();
         public UltraGridRow this[int index] => Current()[index];
         public int Count => Current().Count;
-        public void Clear() => grid.Dgv.ClearSelection();
-        public void Add(UltraGridRow row) => row.Selected = true;
         public IEnumerator GetEnumerator() => Current().GetEnumerator();
     }
 }

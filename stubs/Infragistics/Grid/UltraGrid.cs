@@ -10,12 +10,46 @@ using System.Windows.Forms;
 
 namespace Infragistics.Win.UltraWinGrid
 {
+    /// <summary>Text cell whose edited text the grid turns into the value (value lists, empty = null).</summary>
+    class GridTextCell : DataGridViewTextBoxCell
+    {
+        public override object ParseFormattedValue(object formattedValue, DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter)
+        {
+            var grid = DataGridView?.Parent as UltraGrid;
+            if (grid != null && ColumnIndex >= 0 && grid.TryParse(ColumnIndex, formattedValue, out var v)) return v;
+            return base.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter);
+        }
+    }
+
+    /// <summary>The grid's DataGridView: Enter ends the edit and stays on the row (it does not move down), and reaches the grid's KeyDown also while editing.</summary>
+    class GridView : DataGridView
+    {
+        internal UltraGrid Owner;
+        protected override bool ProcessDialogKey(Keys keyData)
+        {
+            if ((keyData & Keys.KeyCode) == Keys.Enter && (keyData & (Keys.Control | Keys.Alt)) == 0 && Owner != null)
+            {
+                var e = new KeyEventArgs(keyData);
+                Owner.RaiseKeyDown(e);
+                if (!e.Handled && IsCurrentCellInEditMode) EndEdit();
+                return true;
+            }
+            return base.ProcessDialogKey(keyData);
+        }
+        protected override bool ProcessDataGridViewKey(KeyEventArgs e)
+        {
+            if (e.KeyCode == Keys.Enter && !e.Control && !e.Alt) { if (IsCurrentCellInEditMode) EndEdit(); return true; }
+            return base.ProcessDataGridViewKey(e);
+        }
+    }
+
     public class UltraGrid : UserControl, ISupportInitialize
     {
-        internal readonly DataGridView Dgv = new DataGridView();
+        internal readonly DataGridView Dgv = new GridView();
         internal readonly Panel Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false };
         readonly Panel filterPanel = new Panel { Dock = DockStyle.Top, Height = 22, Visible = false };
         readonly Label caption = new Label { Dock = DockStyle.Top, Height = 20, TextAlign = ContentAlignment.MiddleCenter, Visible = false };
+        readonly ListBox dropList = new ListBox { Visible = false, IntegralHeight = false, TabStop = false };
         readonly Dictionary<UltraGridColumn, TextBox> filters = new Dictionary<UltraGridColumn, TextBox>();
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
@@ -25,16 +59,18 @@ namespace Infragistics.Win.UltraWinGrid
 
         public UltraGrid()
         {
+            ((GridView)Dgv).Owner = this;
             DisplayLayout = new UltraGridLayout(this);
             Rows = new RowsCollection(this); Selected = new Selected(this); ActiveRowScrollRegion = new RowScrollRegion(this);
             Dgv.Dock = DockStyle.Fill; Dgv.AutoGenerateColumns = false; Dgv.AllowUserToAddRows = false; Dgv.AllowUserToDeleteRows = false;
             Dgv.AllowUserToResizeRows = false; Dgv.EnableHeadersVisualStyles = false; Dgv.BackgroundColor = SystemColors.Window;
             Dgv.RowHeadersWidth = 22; Dgv.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect;
-            Controls.Add(Dgv); Controls.Add(Footer); Controls.Add(filterPanel); Controls.Add(caption);
-            Dgv.CellFormatting += OnCellFormatting; Dgv.CellParsing += OnCellParsing; Dgv.CellBeginEdit += OnCellBeginEdit;
+            Controls.Add(Dgv); Controls.Add(Footer); Controls.Add(filterPanel); Controls.Add(caption); Controls.Add(dropList);
+            dropList.MouseClick += (s, e) => PickFromList(); dropList.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) PickFromList(); else if (e.KeyCode == Keys.Escape) dropList.Visible = false; };
+            Dgv.CellFormatting += OnCellFormatting; Dgv.CellBeginEdit += OnCellBeginEdit;
             Dgv.EditingControlShowing += OnEditingControlShowing; Dgv.CellValueChanged += OnCellValueChanged; Dgv.CellContentClick += OnCellContentClick;
             Dgv.CurrentCellChanged += OnCurrentCellChanged; Dgv.RowValidating += OnRowValidating; Dgv.SelectionChanged += (s, e) => AfterSelectChange?.Invoke(this, new AfterSelectChangeEventArgs(typeof(UltraGridRow)));
-            Dgv.DataError += OnDataError; Dgv.CellEndEdit += (s, e) => AfterExitEditMode?.Invoke(this, EventArgs.Empty); Dgv.Sorted += OnSorted;
+            Dgv.DataError += OnDataError; Dgv.CellEndEdit += (s, e) => { dropList.Visible = false; AfterExitEditMode?.Invoke(this, EventArgs.Empty); }; Dgv.Sorted += OnSorted;
             Dgv.DataBindingComplete += (s, e) => { foreach (var r in rows.Values) SyncRowVisible(r); ApplyFilters(null, false); };
             Dgv.KeyDown += (s, e) => OnKeyDown(e); Dgv.KeyPress += (s, e) => OnKeyPress(e); Dgv.KeyUp += (s, e) => OnKeyUp(e);
             Dgv.Click += (s, e) => OnClick(e); Dgv.DoubleClick += (s, e) => OnDoubleClick(e); Dgv.GotFocus += (s, e) => OnGotFocus(e);
@@ -59,7 +95,6 @@ namespace Infragistics.Win.UltraWinGrid
 
         public object DataSource { get => dataSource; set { dataSource = value; Bind(); } }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; if (dataSource != null) Bind(); } }
-        public void SetDataBinding(object source, string member) { dataSource = source; dataMember = member ?? ""; Bind(); }
 
         public event EventHandler<InitializeLayoutEventArgs> InitializeLayout;
         public event EventHandler<InitializeRowEventArgs> InitializeRow;
@@ -67,7 +102,6 @@ namespace Infragistics.Win.UltraWinGrid
         public event EventHandler<InitializeTemplateAddRowEventArgs> InitializeTemplateAddRow;
         public event EventHandler<CancelableLogicalPrintPageEventArgs> InitializeLogicalPrintPage;
         public event EventHandler<CellEventArgs> ClickCellButton, AfterCellUpdate, CellChange, AfterCellListCloseUp;
-        public event EventHandler<CancelableCellEventArgs> BeforeCellUpdate;
         public event EventHandler AfterCellActivate, AfterRowActivate, AfterExitEditMode;
         public event CancelEventHandler BeforeRowDeactivate;
         public event EventHandler<AfterSelectChangeEventArgs> AfterSelectChange;
@@ -285,10 +319,11 @@ namespace Infragistics.Win.UltraWinGrid
             if (col.Unbound || col.Property == null) { row.UnboundValues[col.Key] = value; row.Refresh(); }
             else
             {
-                if (value == null || value is string s && s.Length == 0 && col.DataType != typeof(string)) value = DBNull.Value;
-                if (value != DBNull.Value && row.Item is DataRowView && col.DataType != typeof(object) && !col.DataType.IsInstanceOfType(value))
+                bool table = row.Item is DataRowView;
+                if (value == null || value is DBNull || value is string s && s.Length == 0 && col.DataType != typeof(string)) value = table ? DBNull.Value : null;
+                else if (col.DataType != typeof(object) && !col.DataType.IsInstanceOfType(value))
                     value = Convert.ChangeType(value, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
-                if (row.Item is DataRowView || value != DBNull.Value) col.Property.SetValue(row.Item, value);
+                col.Property.SetValue(row.Item, value);
             }
             if (raise) RaiseAfterCellUpdate(row.Cells[col]);
         }
@@ -327,7 +362,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (col.IsButton) dc = new DataGridViewButtonColumn();
                 else if (col.Style == ColumnStyle.Link || col.Style == ColumnStyle.URL) dc = new DataGridViewLinkColumn();
                 else if ((col.DataType == typeof(bool) || col.DataType == typeof(bool?)) && col.ValueList == null) dc = new DataGridViewCheckBoxColumn { ThreeState = false };
-                else dc = new DataGridViewTextBoxColumn();
+                else dc = new DataGridViewTextBoxColumn { CellTemplate = new GridTextCell() };
                 dc.Name = col.Key; dc.Tag = col; dc.DataPropertyName = col.Unbound ? "" : col.Key; dc.HeaderText = col.Header.Caption;
                 col.Col = dc;
                 Dgv.Columns.Add(dc);
@@ -339,6 +374,9 @@ namespace Infragistics.Win.UltraWinGrid
         {
             foreach (var c in DisplayLayout.Bands[0].Columns.List) ApplyColumn(c);
             Dgv.AutoSizeColumnsMode = DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+            var sizing = DisplayLayout.Override.RowSizing;
+            bool autoRows = (sizing == RowSizing.AutoFree || sizing == RowSizing.AutoFixed) && DisplayLayout.Bands[0].Columns.List.Any(c => c.CellMultiLine == DefaultableBoolean.True && !c.Hidden);
+            Dgv.AutoSizeRowsMode = autoRows ? DataGridViewAutoSizeRowsMode.DisplayedCells : DataGridViewAutoSizeRowsMode.None;
             LayoutStrips();
         }
 
@@ -444,21 +482,25 @@ namespace Infragistics.Win.UltraWinGrid
             else if (!dr.Selected && Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex == e.RowIndex) Layer(st, o.Peek("active"), false);
         }
 
-        void OnCellParsing(object sender, DataGridViewCellParsingEventArgs e)
+        /// <summary>Turns edited text into the cell value: value-list texts become their item, empty text DBNull (the grid's text cells call this).</summary>
+        internal bool TryParse(int columnIndex, object formatted, out object value)
         {
-            var col = ColumnOf(Dgv.Columns[e.ColumnIndex]);
-            if (col == null || !(e.Value is string text)) return;
+            value = null;
+            var col = ColumnOf(Dgv.Columns[columnIndex]);
+            if (col == null || !(formatted is string text)) return false;
             if (col.ValueList is ValueList vl)
             {
                 int idx = -1; var v = vl.GetValue(text, ref idx);
+                if (idx < 0 && text.Length > 0) { idx = ListMatches(col, text).Select(i => i.Item2).DefaultIfEmpty(-1).First(); v = vl.GetValue(idx); }
                 if (idx >= 0)
                 {   // a column whose type cannot hold the item's data value keeps the picked text
-                    vl.SelectedItemIndex = idx; pendingListPick = true; e.ParsingApplied = true;
-                    e.Value = v == null || col.DataType == typeof(object) || col.DataType.IsInstanceOfType(v) ? v : col.DataType == typeof(string) ? text : Convert.ChangeType(v, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
-                    return;
+                    vl.SelectedItemIndex = idx; pendingListPick = true;
+                    value = v == null || col.DataType == typeof(object) || col.DataType.IsInstanceOfType(v) ? v : col.DataType == typeof(string) ? text : Convert.ChangeType(v, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
+                    return true;
                 }
             }
-            if (text.Length == 0 && col.DataType != typeof(string)) { e.Value = DBNull.Value; e.ParsingApplied = true; }
+            if (text.Length == 0 && col.DataType != typeof(string)) { value = DBNull.Value; return true; }
+            return false;
         }
 
         void OnCellBeginEdit(object sender, DataGridViewCellCancelEventArgs e)
@@ -475,9 +517,54 @@ namespace Infragistics.Win.UltraWinGrid
             c.TextChanged -= EditorTextChanged; c.TextChanged += EditorTextChanged;
             c.KeyDown -= EditorKeyDown; c.KeyDown += EditorKeyDown;
             c.KeyPress -= EditorKeyPress; c.KeyPress += EditorKeyPress;
+            dropList.Visible = false;
+            if (ColumnOf(Dgv.CurrentCell?.OwningColumn) is UltraGridColumn col && col.IsCombo && Dgv.CurrentCell.ColumnIndex >= 0) ShowList(col, "");
         }
-        void EditorTextChanged(object sender, EventArgs e) { var c = ActiveCell; if (c != null && Dgv.IsCurrentCellInEditMode) CellChange?.Invoke(this, new CellEventArgs(c)); }
+
+        /// <summary>Items of the column's value list whose text starts with (or, for Contains, holds) <paramref name="text"/>.</summary>
+        IEnumerable<Tuple<ValueListItem, int>> ListMatches(UltraGridColumn col, string text)
+        {
+            if (!(col.ValueList is ValueList vl)) yield break;
+            bool contains = col.AutoSuggestFilterMode == AutoSuggestFilterMode.Contains;
+            for (int i = 0; i < vl.ValueListItems.Count; i++)
+            {
+                var t = vl.ValueListItems[i].DisplayText ?? "";
+                if (contains ? t.IndexOf(text, StringComparison.CurrentCultureIgnoreCase) >= 0 : t.StartsWith(text, StringComparison.CurrentCultureIgnoreCase)) yield return Tuple.Create(vl.ValueListItems[i], i);
+            }
+        }
+
+        /// <summary>Shows the drop-down of a value-list cell under the cell being edited, narrowed to <paramref name="text"/>.</summary>
+        void ShowList(UltraGridColumn col, string text)
+        {
+            dropList.BeginUpdate(); dropList.Items.Clear();
+            foreach (var m in ListMatches(col, text).Take(500)) dropList.Items.Add(m.Item1);
+            dropList.EndUpdate();
+            var cell = Dgv.CurrentCell;
+            if (cell == null || dropList.Items.Count == 0) { dropList.Visible = false; return; }
+            var r = Dgv.GetCellDisplayRectangle(cell.ColumnIndex, cell.RowIndex, false);
+            var top = Dgv.Top + r.Bottom; var h = Math.Min(160, dropList.ItemHeight * dropList.Items.Count + 4);
+            if (top + h > ClientSize.Height && Dgv.Top + r.Top - h >= 0) top = Dgv.Top + r.Top - h;
+            dropList.SetBounds(Dgv.Left + r.Left, top, Math.Max(r.Width, 180), h);
+            dropList.Tag = col; dropList.Visible = true; dropList.BringToFront();
+        }
+
+        void PickFromList()
+        {
+            if (!(dropList.SelectedItem is ValueListItem it) || Dgv.EditingControl == null) return;
+            Dgv.EditingControl.Text = it.DisplayText;
+            dropList.Visible = false;
+            Dgv.EndEdit();
+            Dgv.Focus();
+        }
+        void EditorTextChanged(object sender, EventArgs e)
+        {
+            var c = ActiveCell;
+            if (c == null || !Dgv.IsCurrentCellInEditMode) return;
+            if (c.Column.IsCombo && sender is Control ed && ed.Focused) ShowList(c.Column, ed.Text);
+            CellChange?.Invoke(this, new CellEventArgs(c));
+        }
         void EditorKeyDown(object sender, KeyEventArgs e) => OnKeyDown(e);
+        internal void RaiseKeyDown(KeyEventArgs e) => OnKeyDown(e);
         void EditorKeyPress(object sender, KeyPressEventArgs e) => OnKeyPress(e);
 
         void OnCellValueChanged(object sender, DataGridViewCellEventArgs e)

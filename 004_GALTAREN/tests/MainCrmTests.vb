@@ -1,0 +1,198 @@
+Imports System.Data.SqlClient
+Imports System.Runtime.CompilerServices
+Imports Infragistics.Win.UltraWinExplorerBar
+
+''' <summary>
+''' A fresh database through the SQL stand-in, made from SQL_DATA as 003 makes it (files in name
+''' order, batches split at GO lines, failed files run again, up to three passes).
+''' </summary>
+Public Class CrmDatabase
+    Public ReadOnly ConnString As String
+
+    Public Sub New()
+        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
+        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ crm_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Using p As Process = Process.Start(psi)
+            Dim sOut As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
+        End Using
+        Using oConn As New SqlConnection(ConnString)
+            oConn.Open()
+            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
+            For iPass As Integer = 1 To 3
+                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
+                If lFiles.Count = 0 Then Exit For
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean
+        Dim bOK As Boolean = True
+        Dim sBatch As New Text.StringBuilder
+        For Each sLine As String In File.ReadAllLines(sFile).Concat({"GO"})
+            If sLine.Trim().ToUpper() = "GO" Then
+                If sBatch.Length > 0 Then
+                    Try
+                        Using oCmd As New SqlCommand(sBatch.ToString(), oConn)
+                            oCmd.ExecuteNonQuery()
+                        End Using
+                    Catch ex As SqlException
+                        bOK = False
+                    End Try
+                End If
+                sBatch.Clear()
+            ElseIf sLine.Trim() <> "" Then
+                sBatch.Append(sLine.Trim() & vbCrLf)
+            End If
+        Next
+        Return bOK
+    End Function
+
+    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
+        Return sPath
+    End Function
+End Class
+
+''' <summary>
+''' The CRM program's main window behind the licence check: the tests set up what the splash sets
+''' up after a good check (settings, connection, DB_SETTINGS, licence flags) and drive the window
+''' through its login page and side-bar menu.
+''' </summary>
+Public Class MainCrmTests
+    Implements IClassFixture(Of CrmDatabase)
+
+    Private ReadOnly m_DB As CrmDatabase
+
+    Public Sub New(ByVal oDB As CrmDatabase)
+        m_DB = oDB
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "crm_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
+        G_Korisnik_Logged = Nothing
+        G_IsLogged = False
+    End Sub
+
+    Private Sub StartBehindLicenceCheck(ByVal bCRM As Boolean)
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.ConnectionString = m_DB.ConnString
+        G_Postavke_LOCAL.Save()
+        G_Postavke_LOCAL = Nothing
+        G_ConString = Nothing
+        mod_Functions.LoadPostavkeLocal()
+        Assert.True(mod_Functions.LoadPostavkeDB())
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_CRM_Registered = bCRM}
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    ''' <summary>Clicks the side-bar entry of the given key, as the user does.</summary>
+    Private Shared Sub ClickMenu(ByVal frm As frm_Main_CRM, ByVal sKey As String)
+        Dim exBar As Control = Find(Of Control)(frm, "exBar")
+        Dim lButtons As New List(Of Button)
+        Dim Walk As Action(Of Control) = Sub(c)
+                                             For Each x As Control In c.Controls
+                                                 If TypeOf x Is Button AndAlso TypeOf x.Tag Is UltraExplorerBarItem AndAlso CType(x.Tag, UltraExplorerBarItem).Key = sKey Then lButtons.Add(CType(x, Button))
+                                                 Walk(x)
+                                             Next
+                                         End Sub
+        Walk(exBar)
+        Assert.Single(lButtons)
+        lButtons(0).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step and answers each message box it shows with its first button (OK); returns the
+    ''' captions of the boxes seen.
+    ''' </summary>
+    Private Shared Function AnswerMessageBoxes(ByVal oStep As Action) As List(Of String)
+        Dim lCaptions As New List(Of String)
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.GetType().Name.Contains("MessageBox") Then
+                                            lCaptions.Add(f.Text)
+                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK)
+                                            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            oStep()
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+        End Try
+        Return lCaptions
+    End Function
+
+    ''' <summary>
+    ''' Program start: the login page fills the window, the seeded user logs in, the welcome page and
+    ''' menu appear, the calendar and the partner list open from the menu (once each), and the
+    ''' confirmed exit raises CRM_FormClosed.
+    ''' </summary>
+    <Fact>
+    Public Sub LogsInAndOpensTheCalendarAndPartnersFromTheMenu()
+        StartBehindLicenceCheck(True)
+        Dim iClosed As Integer = 0
+        Dim frm As frm_Main_CRM = Nothing
+        Assert.Empty(AnswerMessageBoxes(Sub() frm = New frm_Main_CRM))
+        Using frm
+            AddHandler frm.CRM_FormClosed, Sub() iClosed += 1
+            frm.Show()
+            Dim oLogin As Form = frm.GetIstance(GetType(frm_Login))
+            Assert.NotNull(oLogin)
+            Assert.False(Find(Of Control)(frm, "exBar").Visible)
+
+            Find(Of TextBox)(oLogin, "txtUserName").Text = "admin"
+            Find(Of MaskedTextBox)(oLogin, "txtPassword").Text = "admin"
+            Assert.Empty(AnswerMessageBoxes(Sub() Find(Of Button)(oLogin, "btnOK").PerformClick()))
+
+            Assert.NotNull(G_Korisnik_Logged)
+            Assert.True(Find(Of Control)(frm, "exBar").Visible)
+            Assert.Null(frm.GetIstance(GetType(frm_Login)))
+            Assert.NotNull(frm.GetIstance(GetType(frm_BASE_WELCOME)))
+            Assert.Equal(G_Korisnik_Logged.LAST_NAME & " " & G_Korisnik_Logged.FIRST_NAME & " ", frm.Controls.OfType(Of StatusStrip).First.Items("tslUser").Text)
+
+            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
+            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_CRM_Kalendar))
+
+            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "COMPANIES")))
+            Dim oList As frm_BASE_CompanyList = frm.MdiChildren.OfType(Of frm_BASE_CompanyList).Single
+            Assert.True(oList.Visible)
+            Assert.Equal(DockStyle.Fill, oList.Dock)
+
+            Assert.Equal({"Upit"}, AnswerMessageBoxes(Sub() ClickMenu(frm, "IZLAZ")).ToArray())
+            Assert.Equal(1, iClosed)
+            Assert.True(frm.var_IsFormCLOSE_OK)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Without the CRM licence a page is refused with "Nelicencirani modul!" and nothing opens;
+    ''' with a user already logged (the launcher's tile) no login page is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub WithoutTheCrmLicenceNoPageOpens()
+        StartBehindLicenceCheck(False)
+        G_Korisnik_Logged = New BASE_User(1)
+        Dim frm As frm_Main_CRM = Nothing
+        Assert.Empty(AnswerMessageBoxes(Sub() frm = New frm_Main_CRM))
+        Using frm
+            frm.Show()
+            Assert.Null(frm.GetIstance(GetType(frm_Login)))
+            Assert.NotNull(frm.GetIstance(GetType(frm_BASE_WELCOME)))
+            Dim lCaptions As List(Of String) = AnswerMessageBoxes(Sub() frm.ShowPage("KALENDAR"))
+            Assert.Equal({"Info"}, lCaptions.ToArray())
+            Assert.Empty(frm.MdiChildren.OfType(Of frm_CRM_Kalendar))
+            frm.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,99 @@
+Imports System.Windows.Forms
+Imports Infragistics.Win.UltraWinExplorerBar
+
+''' <summary>
+''' The base module's main window as the launcher's tile opens it (a user already logged), behind
+''' the licence check: its side-bar menu opens the partner, user and code-list pages.
+''' </summary>
+Public Class MainBaseTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_DB As StartDatabase
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        m_DB = oDB
+        G_ConString = oDB.ConnString
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
+        Assert.True(mod_Functions.LoadPostavkeDB())
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True}
+        G_Korisnik_Logged = New BASE_User(1)
+    End Sub
+
+    Private Shared Sub ClickMenu(ByVal frm As frm_Main_Base, ByVal sKey As String)
+        Dim lButtons As New List(Of Button)
+        Dim Walk As Action(Of Control) = Sub(c)
+                                             For Each x As Control In c.Controls
+                                                 If TypeOf x Is Button AndAlso TypeOf x.Tag Is UltraExplorerBarItem AndAlso CType(x.Tag, UltraExplorerBarItem).Key = sKey Then lButtons.Add(CType(x, Button))
+                                                 Walk(x)
+                                             Next
+                                         End Sub
+        Walk(frm.Controls.Find("exBar", True)(0))
+        Assert.Single(lButtons)
+        lButtons(0).PerformClick()
+    End Sub
+
+    ''' <summary>Runs a step, closing each message box it shows; returns their captions.</summary>
+    Private Shared Function MessageBoxesOf(ByVal oStep As Action) As List(Of String)
+        Dim lCaptions As New List(Of String)
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.GetType().Name.Contains("MessageBox") Then
+                                            lCaptions.Add(f.Text)
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            oStep()
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+        End Try
+        Return lCaptions
+    End Function
+
+    <Fact>
+    Public Sub OpensThePagesOfItsMenuOnceEach()
+        Dim frm As frm_Main_Base = Nothing
+        Assert.Empty(MessageBoxesOf(Sub() frm = New frm_Main_Base))
+        Using frm
+            frm.Show()
+            Assert.Null(frm.GetIstance(GetType(frm_Login)))
+            Assert.NotNull(frm.GetIstance(GetType(frm_BASE_WELCOME)))
+            For Each sKey As String In {"COMPANIES", "CONTACTS", "USERS", "ORG_UNITS", "OCCUPATIONS", "USERS"}
+                Assert.Empty(MessageBoxesOf(Sub() ClickMenu(frm, sKey)))
+            Next
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_UserList_1))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_CompanyList))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_ContactList))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_OrganisationUnitLista))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_OcupationLista))
+            frm.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A user without the user-administration right is refused the users page; without the base
+    ''' licence the partner page is refused too. Nothing opens.
+    ''' </summary>
+    <Fact>
+    Public Sub RefusesPagesWithoutTheRightOrTheLicence()
+        G_Korisnik_Logged = New BASE_User With {.ID = 1, .IsAdmin = False, .USR_CAN_ADMINISTRATE_USERS = False}
+        Dim frm As frm_Main_Base = Nothing
+        Assert.Empty(MessageBoxesOf(Sub() frm = New frm_Main_Base))
+        Using frm
+            frm.Show()
+            Assert.Equal({"Info"}, MessageBoxesOf(Sub() ClickMenu(frm, "USERS")).ToArray())
+            Assert.Equal({"Info"}, MessageBoxesOf(Sub() ClickMenu(frm, "ADMIN")).ToArray())
+            G_LicenceStruct.IS_MAIN_PACKAGE_Registered = False
+            Assert.Equal({"Info"}, MessageBoxesOf(Sub() ClickMenu(frm, "COMPANIES")).ToArray())
+            Assert.Empty(frm.MdiChildren.OfType(Of frm_BASE_UserList_1))
+            Assert.Empty(frm.MdiChildren.OfType(Of frm_BASE_CompanyList))
+            frm.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
+End Class
