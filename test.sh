@@ -5,4 +5,4 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 if [ -f stubs/SqlServer/start-services.sh ]; then bash stubs/SqlServer/start-services.sh; fi
 dotnet build Suite.sln -nologo -clp:NoSummary
-xvfb-run -a dotnet test Suite.sln --no-build -nologo
+xvfb-run -a dotnet test Suite.sln --no-build -nologo --blame-hang-timeout 5m

@@ -14,6 +14,25 @@ CREATE TABLE IF NOT EXISTS SELLERORDER_STATUSES (
 )
 GO
 
+-- Fiscal payment types: the sign the tax authority's bill message carries for a payment type (PAYMENT_TYPES.PAY_PTF_ID).
+-- A fixed code list (G cash, K card, T transfer, C cheque, O other; code treats PTF_ID 3 as the transfer account).
+CREATE TABLE IF NOT EXISTS PAYMENT_TYPES_FISKAL (
+    PTF_ID INT NOT NULL PRIMARY KEY,
+    PTF_NAME VARCHAR(50) NOT NULL,
+    PTF_OZNAKA VARCHAR(1) NOT NULL
+)
+GO
+
+INSERT IGNORE INTO PAYMENT_TYPES_FISKAL (PTF_ID, PTF_NAME, PTF_OZNAKA) VALUES
+    (1, 'Gotovina', 'G'), (2, 'Kartice', 'K'), (3, 'Transakcijski račun', 'T'), (4, 'Ček', 'C'), (5, 'Ostalo', 'O')
+GO
+
+CREATE OR REPLACE PROCEDURE BASE_PAYMENTTYPES_FISKAL_GetAll()
+BEGIN
+    SELECT * FROM PAYMENT_TYPES_FISKAL ORDER BY PTF_ID;
+END
+GO
+
 -- ---------------------------------------------------------------- article groups
 CREATE OR REPLACE PROCEDURE FIN_ARTIKALGRUPE_GetAll()
 BEGIN

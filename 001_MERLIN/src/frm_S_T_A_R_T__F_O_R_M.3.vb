@@ -284,13 +284,13 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
     End Sub
     Private Sub grdItems_InitializeLayout(sender As Object, e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
         Try
-            GridSettingsColors(grdItems)
+            DRATATO.mod_GUI.GridSettingsColors(grdItems)
             ' Column keys must match the names the delete and copy workers write into M_DT_RESULT.
-            GridSettingsColumns(grdItems, "TABLICA", "TABLICA", 100, 0, Infragistics.Win.HAlign.Left, Nothing, False, True)
-            GridSettingsColumns(grdItems, "COUNT", "BR. REDAKA", 50, 1, Infragistics.Win.HAlign.Left, Nothing, False, True)
-            GridSettingsColumns(grdItems, "COPY_COUNT", "BR. REDAKA - PRENESENO", 50, 2, Infragistics.Win.HAlign.Left, Nothing, False, True)
-            GridSettingsColumns(grdItems, "OPIS_GRESKE", "GREŠKA", 250, 3, Infragistics.Win.HAlign.Left, Nothing, False, True)
-            GridSettingsColumns(grdItems, "STATUS", "STATUS", 100, 4, Infragistics.Win.HAlign.Left, Nothing)
+            DRATATO.mod_GUI.GridSettingsColumns(grdItems, "TABLICA", "TABLICA", 100, 0, Infragistics.Win.HAlign.Left, Nothing, False, True)
+            DRATATO.mod_GUI.GridSettingsColumns(grdItems, "COUNT", "BR. REDAKA", 50, 1, Infragistics.Win.HAlign.Left, Nothing, False, True)
+            DRATATO.mod_GUI.GridSettingsColumns(grdItems, "COPY_COUNT", "BR. REDAKA - PRENESENO", 50, 2, Infragistics.Win.HAlign.Left, Nothing, False, True)
+            DRATATO.mod_GUI.GridSettingsColumns(grdItems, "OPIS_GRESKE", "GREŠKA", 250, 3, Infragistics.Win.HAlign.Left, Nothing, False, True)
+            DRATATO.mod_GUI.GridSettingsColumns(grdItems, "STATUS", "STATUS", 100, 4, Infragistics.Win.HAlign.Left, Nothing)
 
             ' The error column wraps and rows size to their content, so long SQL error messages
             ' can be read in full.

@@ -33,7 +33,7 @@ Module mod_GUI
 
         ' Multiline is read at call time, so set it before calling this or no scrollbar is added.
         If inObj.Multiline Then
-            inObj.Scrollbars = ScrollBars.Vertical
+            inObj.Scrollbars = System.Windows.Forms.ScrollBars.Vertical
         End If
         inObj.ShowOverflowIndicator = True
         ' The control stays enabled and only becomes read-only, so its black text and read-only
@@ -150,12 +150,12 @@ Module mod_GUI
             ' Unlinked columns are reset to the default style and plain black, so re-running with
             ' False undoes the link look.
             If isLinked Then
-                oGrid.DisplayLayout.Bands(0).Columns(ColumnName).Style = ColumnStyle.DropDownCalendar
+                oGrid.DisplayLayout.Bands(0).Columns(ColumnName).Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDownCalendar
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.FontData.Underline = DefaultableBoolean.True
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.FontData.Bold = DefaultableBoolean.True
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.ForeColor = Color.Blue
             Else
-                oGrid.DisplayLayout.Bands(0).Columns(ColumnName).Style = ColumnStyle.Default
+                oGrid.DisplayLayout.Bands(0).Columns(ColumnName).Style = Infragistics.Win.UltraWinGrid.ColumnStyle.Default
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.FontData.Underline = DefaultableBoolean.False
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.FontData.Bold = DefaultableBoolean.False
                 oGrid.DisplayLayout.Bands(0).Columns(ColumnName).CellAppearance.ForeColor = Color.Black

@@ -1,5 +1,5 @@
 Imports System.Reflection
-Module MOD_MAIN_UPDATEDATABASE
+Module MOD_MAIN
 
     ''' <summary>
     ''' Windows Forms requires a single-threaded apartment for dialogs, clipboard and drag-and-drop.

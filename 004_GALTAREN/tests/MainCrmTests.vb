@@ -82,7 +82,10 @@ Public Class MainCrmTests
         G_Postavke_LOCAL = Nothing
         G_ConString = Nothing
         mod_Functions.LoadPostavkeLocal()
-        Assert.True(mod_Functions.LoadPostavkeDB())
+        ' (A language table the database does not answer yet is reported in a message box.)
+        Dim bOK As Boolean
+        AnswerMessageBoxes(Sub() bOK = mod_Functions.LoadPostavkeDB())
+        Assert.True(bOK)
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_CRM_Registered = bCRM}
     End Sub
 
@@ -106,18 +109,21 @@ Public Class MainCrmTests
     End Sub
 
     ''' <summary>
-    ''' Runs a step and answers each message box it shows with its first button (OK); returns the
-    ''' captions of the boxes seen.
+    ''' Runs a step and answers each message box it shows with OK; returns the captions of the boxes
+    ''' seen. Each other modal window the step opens is handed once to oOnDialog.
     ''' </summary>
-    Private Shared Function AnswerMessageBoxes(ByVal oStep As Action) As List(Of String)
+    Private Shared Function AnswerMessageBoxes(ByVal oStep As Action, Optional ByVal oOnDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim lCaptions As New List(Of String)
+        Dim lSeen As New HashSet(Of Form)
         Dim oTimer As New Timer With {.Interval = 200}
         AddHandler oTimer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                         If f.GetType().Name.Contains("MessageBox") Then
                                             lCaptions.Add(f.Text)
-                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK)
+                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK OrElse x.Text = "OK")
                                             If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                        ElseIf oOnDialog IsNot Nothing AndAlso f.Modal AndAlso lSeen.Add(f) Then
+                                            oOnDialog(f)
                                         End If
                                     Next
                                 End Sub
@@ -130,6 +136,10 @@ Public Class MainCrmTests
         End Try
         Return lCaptions
     End Function
+
+    Private Shared Sub AssertNoMessage(ByVal sStep As String, ByVal lCaptions As List(Of String))
+        Assert.True(lCaptions.Count = 0, sStep & ": " & String.Join(", ", lCaptions))
+    End Sub
 
     ''' <summary>
     ''' Program start: the login page fills the window, the seeded user logs in, the welcome page and
@@ -159,14 +169,40 @@ Public Class MainCrmTests
             Assert.NotNull(frm.GetIstance(GetType(frm_BASE_WELCOME)))
             Assert.Equal(G_Korisnik_Logged.LAST_NAME & " " & G_Korisnik_Logged.FIRST_NAME & " ", frm.Controls.OfType(Of StatusStrip).First.Items("tslUser").Text)
 
-            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
-            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
+            AssertNoMessage("KALENDAR", AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
+            AssertNoMessage("KALENDAR", AnswerMessageBoxes(Sub() ClickMenu(frm, "KALENDAR")))
             Assert.Single(frm.MdiChildren.OfType(Of frm_CRM_Kalendar))
 
-            Assert.Empty(AnswerMessageBoxes(Sub() ClickMenu(frm, "COMPANIES")))
+            AssertNoMessage("COMPANIES", AnswerMessageBoxes(Sub() ClickMenu(frm, "COMPANIES")))
             Dim oList As frm_BASE_CompanyList = frm.MdiChildren.OfType(Of frm_BASE_CompanyList).Single
             Assert.True(oList.Visible)
             Assert.Equal(DockStyle.Fill, oList.Dock)
+
+            AssertNoMessage("CONTACTS", AnswerMessageBoxes(Sub() ClickMenu(frm, "CONTACTS")))
+            Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_ContactList))
+
+            ' New event: with the calendar open, its event dialog comes up; it is closed unchanged.
+            ' (Its channel list, procedure CRM_Settings, is not in SQL_DATA yet: that message is not
+            ' counted here.)
+            Dim lDialogs As New List(Of String)
+            AnswerMessageBoxes(Sub() ClickMenu(frm, "NEW_EVENT"), Sub(f)
+                                                                      lDialogs.Add(f.GetType().Name)
+                                                                      If TypeOf f Is frm_CRM_KalendarEvent Then f.Close()
+                                                                  End Sub)
+            Assert.Contains("frm_CRM_KalendarEvent", lDialogs)
+
+            ' Contacts of a partner: the partner is chosen in the picker, then its page opens.
+            Dim oCompany As New BASE_Company With {.CompanyName = "CRM " & Guid.NewGuid().ToString("N").Substring(0, 8), .OIB = "12345678903"}
+            Assert.True(New DAL_DB_BASE_MODUL(G_ConString).BASE_InsertOrUpdateCompany(oCompany) > 0)
+            AssertNoMessage("COMPANY_CONTACTS", AnswerMessageBoxes(Sub() ClickMenu(frm, "COMPANY_CONTACTS"), Sub(f)
+                                                                                            If Not TypeOf f Is frm_BASE_CompanyList Then Exit Sub
+                                                                                            Find(Of Control)(f, "txtFind").Text = oCompany.CompanyName
+                                                                                            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+                                                                                            grd.ActiveRow = grd.Rows(0)
+                                                                                            Find(Of Button)(f, "btnChose").PerformClick()
+                                                                                        End Sub))
+            Dim oContacts As frm_BASE_CompanyContactList = frm.MdiChildren.OfType(Of frm_BASE_CompanyContactList).Single
+            Assert.Equal("Kontakti firme: " & oCompany.CompanyName, oContacts.Text)
 
             Assert.Equal({"Upit"}, AnswerMessageBoxes(Sub() ClickMenu(frm, "IZLAZ")).ToArray())
             Assert.Equal(1, iClosed)

@@ -19,7 +19,7 @@ Public Class frm_ALATI_CHOSE
         ' keeps Escape from also reaching ShowPrecaci.
         If e.KeyCode = Keys.Escape Then Me.Close() : Exit Sub ' Zatvori formu
 
-        ShowPrecaci(e)
+        ELTAREN.mod_Functions.ShowPrecaci(e)
     End Sub
 
     ' ******************************************************************************************************************************************

@@ -31,7 +31,9 @@ Public Class frm_CAMP_CampaignItemList
     ''' Cancel leaves no selection, so the caller adds nothing.
     ''' </summary>
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        grdCampaignContacts.Selected.Rows.Clear()
+        For Each oRow As Infragistics.Win.UltraWinGrid.UltraGridRow In grdCampaignContacts.Rows
+            oRow.Selected = False
+        Next
         Me.DialogResult = DialogResult.Cancel
     End Sub
 

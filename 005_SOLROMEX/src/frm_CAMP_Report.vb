@@ -17,7 +17,7 @@ Public Class frm_CAMP_Report
             Me.Close()
             Exit Sub
         Else
-            Call ShowPrecaci(e)
+            Call ELTAREN.mod_Functions.ShowPrecaci(e)
         End If
     End Sub
     Public Sub New()

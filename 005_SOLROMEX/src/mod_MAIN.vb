@@ -1,6 +1,6 @@
 Imports DRATATO
 
-Module MOD_MAIN_SOLROMEX
+Module MOD_MAIN
 
 
     <STAThread()>

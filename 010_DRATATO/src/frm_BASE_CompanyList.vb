@@ -12,6 +12,8 @@ Public Class frm_BASE_CompanyList
     Public CHOSED_COMPANY_ADDRESS As String = ""
     Public CHOSED_COMPANY_RABAT As Double
     Public CHOSED_COMPANY_ODGODA_PLACANJA As Integer
+    ''' <summary>Head company of the chosen company when it is a site (podružnica), else 0.</summary>
+    Public HEAD_COMPANY_ID As Integer
     Public CHOSED_ROWS As Infragistics.Win.UltraWinGrid.SelectedRowsCollection
 
     Private m_bChoseForm As Boolean
@@ -83,6 +85,7 @@ Public Class frm_BASE_CompanyList
         CHOSED_COMPANY_ADDRESS = (GetStringValue(oRow, "ADDRES_STREET") & ", " & GetStringValue(oRow, "ADDRES_POSTALCODE") & " " & GetStringValue(oRow, "ADDRESS_CITY")).Trim(" "c, ","c)
         CHOSED_COMPANY_RABAT = CDbl(If(GetValue(oRow, "COMP_RABAT"), 0))
         CHOSED_COMPANY_ODGODA_PLACANJA = CInt(If(GetValue(oRow, "COMP_ODGODA_PLACANJA"), 0))
+        HEAD_COMPANY_ID = CInt(If(GetValue(oRow, "HEAD_COMPANY_ID"), 0))
         If grdItems.Selected.Rows.Count = 0 Then oRow.Selected = True
         CHOSED_ROWS = grdItems.Selected.Rows
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -471,7 +471,7 @@ Public Module mod_GUI
 
 #Region "GRID_SETTINGS"
 
-    Public Sub GridSettingsColumns(ByRef oGrid As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal ColumnName As String, ByVal ColumsCaptation As String, ByVal width As Integer, ByVal Visibleposition As Integer, ByVal H_align As Infragistics.Win.HAlign, ByVal FORMAT As String, ByVal isLinked As Boolean, Optional ByVal isVisible As Boolean = True, Optional ByVal iBand As Integer = 0, Optional ByVal bExcludeFromColumnChooser As Boolean = False, Optional ByVal bMultiLine As Boolean = False, Optional ByVal bSumColumn As Boolean = False, Optional ByVal bHighlightColumn As Boolean = False)
+    Public Sub GridSettingsColumns(ByRef oGrid As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal ColumnName As String, ByVal ColumsCaptation As String, ByVal width As Integer, ByVal Visibleposition As Integer, Optional ByVal H_align As Infragistics.Win.HAlign = Infragistics.Win.HAlign.Default, Optional ByVal FORMAT As String = "", Optional ByVal isLinked As Boolean = False, Optional ByVal isVisible As Boolean = True, Optional ByVal iBand As Integer = 0, Optional ByVal bExcludeFromColumnChooser As Boolean = False, Optional ByVal bMultiLine As Boolean = False, Optional ByVal bSumColumn As Boolean = False, Optional ByVal bHighlightColumn As Boolean = False)
         Try
             ' A column missing from the band is skipped without notice, so a misspelt name leaves
             ' the grid unchanged.

@@ -38,6 +38,7 @@ Public Class FIN_Artical
     Public TAX_value As Double
     Public TAX_PNP_VALUE As Double
     Public TAX_IS_PP_MARZA As Boolean
+    Public TAX_NAME As String
 
     Public PRICE As Double
     Public PRICE_EURO As Double
@@ -77,6 +78,8 @@ Public Class FIN_Artical
     Public ART_COUNT_ON_SKLADISTE As Double
     ''' <summary>Packaging rows (FIN_ARTIKLI_AMBALAZA) of the article, when packaging is in use.</summary>
     Public dtAmbalaza As New DataTable
+    ''' <summary>The article's row as the last Refresh read it (the article card's print data source).</summary>
+    Public m_dtArtical As New DataTable
 
     Private m_SkladisteID As Integer
 
@@ -104,6 +107,7 @@ Public Class FIN_Artical
         Dim DAL_DB_FIN__ As New DAL_DB_FINANCE(G_ConString)
         Try
             Dim oTable As DataTable = DAL_DB_FIN__.FIN_ARTIKLI_GetByID(ArticleID, m_SkladisteID)
+            m_dtArtical = oTable
             ' With no matching row every field keeps its earlier value.
             If oTable.Rows.Count > 0 Then SetData(oTable.Rows(0))
 
@@ -153,6 +157,7 @@ Public Class FIN_Artical
         TAX_value = CDbl(GetValue(oRow, "TAX_VALUE"))
         TAX_PNP_VALUE = CDbl(GetValue(oRow, "TAX_PNP_VALUE"))
         TAX_IS_PP_MARZA = CBool(GetValue(oRow, "TAX_IS_PP_MARZA"))
+        TAX_NAME = GetStringValue(oRow, "TAX_NAME")
 
         PRICE = CDbl(GetValue(oRow, "ART_PRICE"))
         PRICE_EURO = CDbl(GetValue(oRow, "ART_PRICE_EURO"))

@@ -334,7 +334,7 @@ Public Class REZ_ResoutceRezervacija
                 Else
                     ' This takes the first key in the collection's own enumeration order. Which
                     ' number is returned depends on how that collection orders its keys.
-                    sBrojZaVratiti = hb_MobilePhones.Keys.Cast(Of Object)(0)
+                    sBrojZaVratiti = hb_MobilePhones.Keys.Cast(Of Object)().ElementAt(0)
                 End If
             Else
                 'dohvatiti broj mobitela od kontakta
@@ -344,7 +344,7 @@ Public Class REZ_ResoutceRezervacija
                     MessageBox.Show("Za kontakt nije vezan nijedan validni broj mobitela!", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return ""
                 Else
-                    sBrojZaVratiti = hb_MobilePhones.Keys.Cast(Of Object)(0)
+                    sBrojZaVratiti = hb_MobilePhones.Keys.Cast(Of Object)().ElementAt(0)
                 End If
             End If
             Return sBrojZaVratiti

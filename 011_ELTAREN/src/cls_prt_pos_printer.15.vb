@@ -1,6 +1,5 @@
 Imports Infragistics.Win.UltraWinSchedule
 Imports System.ComponentModel
-Imports IzracunKamata
 Imports System.Timers
 Imports System.IO.Ports
 Imports System.Drawing.Printing

@@ -118,7 +118,7 @@ Public Class frm_BASE_DB_Get
     ''' Stores the action only. The run starts when the form loads, so call this before Show or
     ''' ShowDialog.
     ''' </summary>
-    Public Sub SetAction(ByVal ActionIndex As Integer, ByVal argument As Object)
+    Public Sub SetAction(ByVal ActionIndex As Integer, Optional ByVal argument As Object = Nothing)
         DBaseActionIndex = ActionIndex
         ArgumentObj = argument
     End Sub

@@ -134,7 +134,7 @@ Public Class frm_FIN_ArticleList
         txtFind.Text = If(sSearchTxt, "")
         m_Loading = False
         SetFilter()
-        txtFind.SelectionStart = txtFind.Text.Length
+        txtFind.Select(txtFind.Text.Length, 0)
     End Sub
 
     Private Sub SetSearchField(ByVal iSearchFild As Integer)
@@ -232,6 +232,7 @@ Public Class frm_FIN_ArticleList
         Try
             If grdItems.ActiveRow Is Nothing Then Exit Sub
             If m_IsChoseForm Then
+                If grdItems.Selected.Rows.Count = 0 Then grdItems.ActiveRow.Selected = True
                 CHOSED_ROWS = grdItems.Selected.Rows
                 CHOSED_ID = CInt(GetValue(grdItems.ActiveRow, "ART_ID"))
                 CHOSED_NAME = GetStringValue(grdItems.ActiveRow, "ART_NAZIV")

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win
-Imports IzracunKamata
 Imports Newtonsoft.Json
 Imports DRATATO
 

@@ -9,7 +9,6 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
     Inherits System.Windows.Forms.Form
 
     Public ISChanged As Boolean = False
-    Private Property m_FRM_LIST_ARTICALS As frm_FIN_ArticleList
     Private ART_LIST_SHOW_FIRST As Boolean = True
     Private FILTER_ACTIVE As Boolean = False
     Private Sub OpenArticalList(Optional ExitAfterSelect As Boolean = False, Optional iSearchFild As Integer = 3, Optional sSearchTxt As String = "")

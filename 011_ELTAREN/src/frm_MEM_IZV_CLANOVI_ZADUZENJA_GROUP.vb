@@ -1,6 +1,5 @@
 Imports DRATATO.mod_GUI
 Imports DRATATO.mod_GlobalDirboard
-Imports IzracunKamata
 
 
 Imports DRATATO.frm_DB_Lista

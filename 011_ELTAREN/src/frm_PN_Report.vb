@@ -1,6 +1,5 @@
 Imports Microsoft.Reporting.WinForms
 Imports DRATATO
-Imports IzracunKamata
 Imports System.Web.Script.Serialization
 Imports Newtonsoft.Json
 

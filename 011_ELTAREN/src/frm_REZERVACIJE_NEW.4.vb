@@ -69,7 +69,6 @@ Partial Public Class frm_REZERVACIJE_NEW
     Private Color_Appointment_Index3_Bc2 As Color = Color.DarkGoldenrod
     Private Color_Appointment_Brush As Brush = Brushes.White
     Private Color_Appointment_Pen As Pen = Pens.Black
-    Private Property ViewStyle As ViewStyleEnum
     Private Cur_Position_Y As Integer = 0
     Private ImageAlignIndex As Integer = 1
     Private v_Rect_FullLine As New RectangleF

@@ -4,7 +4,6 @@ Imports DRATATO.mod_Functions
 Partial Public Class frm_REZERVACIJE_NEW
     Inherits System.Windows.Forms.Form
 
-    Private Property ViewStyle As mod_Global_FIN.ViewStyleEnum
 
 
     ''' <summary>
@@ -405,6 +404,5 @@ Partial Public Class frm_REZERVACIJE_NEW
         End Try
     End Sub
 
-    Public Property AllPropertiesMember As String
 
 End Class

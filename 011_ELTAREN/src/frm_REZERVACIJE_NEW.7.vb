@@ -21,7 +21,6 @@ Partial Public Class frm_REZERVACIJE_NEW
 
     'format printanja
 
-    Private Property ViewStyle As ViewStyleEnum
 
     Private Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         Try

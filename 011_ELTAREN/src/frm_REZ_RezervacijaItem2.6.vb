@@ -7,7 +7,6 @@ Imports DRATATO.mod_Language
 Partial Public Class frm_REZ_RezervacijaItem2
     Inherits System.Windows.Forms.Form
 
-    Private Property m_FRM_LIST_ARTICALS As frm_FIN_ArticleList
 
     Public Sub SetDataGridAppearence()
         Try

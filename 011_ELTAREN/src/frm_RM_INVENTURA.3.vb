@@ -125,7 +125,7 @@ Partial Public Class frm_RM_INVENTURA
             End If
 
             Me.grdItems.DisplayLayout.Bands(0).ColHeaderLines = 2
-            Me.grdItems.DisplayLayout.Bands(0).Columns("DELETE").Style = ColumnStyle.Button
+            Me.grdItems.DisplayLayout.Bands(0).Columns("DELETE").Style = UltraWinGrid.ColumnStyle.Button
             Me.grdItems.DisplayLayout.Bands(0).Columns("DELETE").CellAppearance.FontData.Underline = Infragistics.Win.DefaultableBoolean.True
             Me.grdItems.DisplayLayout.Bands(0).Columns("DELETE").CellAppearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
             Me.grdItems.DisplayLayout.Bands(0).Columns("DELETE").CellAppearance.ForeColor = System.Drawing.Color.Red

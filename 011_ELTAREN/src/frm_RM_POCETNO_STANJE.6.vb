@@ -14,7 +14,6 @@ Partial Public Class frm_RM_POCETNO_STANJE
 
     'Za gridove gdje je potrebno napravit multifiltering
 
-    Private Property m_FRM_LIST_ARTICALS As frm_FIN_ArticleList
     ''' <summary>
     ''' Reverses an existing document: the form is cleared and set to mode 3, the source's header
     ''' values are copied, and every line is re-added with negated quantity and totals so that

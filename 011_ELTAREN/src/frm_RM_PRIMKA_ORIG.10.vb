@@ -11,7 +11,6 @@ Imports Infragistics.Win.ValueListItem
 Imports ELTAREN.mod_PrimkaFunctions
 Imports DRATATO
 Imports BarcodeControl
-Imports IzracunKamata
 
 Partial Public Class frm_RM_PRIMKA_ORIG
     Inherits System.Windows.Forms.Form

@@ -8,7 +8,6 @@ Imports DRATATO
 Imports System.ComponentModel
 Imports Infragistics.Win.Printing
 Imports ELTAREN.mod_Functions
-Imports IzracunKamata
 
 Partial Public Class frm_SER_OperacijeList
     Inherits System.Windows.Forms.Form

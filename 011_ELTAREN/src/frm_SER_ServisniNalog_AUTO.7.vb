@@ -9,7 +9,6 @@ Imports Microsoft.Reporting.WinForms
 Imports WooCommerceNET
 Imports WooCommerceNET.WooCommerce.v2
 Imports DRATATO
-Imports IzracunKamata
 
 Partial Public Class frm_SER_ServisniNalog_AUTO
     Inherits System.Windows.Forms.Form

@@ -282,11 +282,11 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             If grdStavke.DisplayLayout.ValueLists.Exists("SIFRE") Then grdStavke.DisplayLayout.ValueLists.Remove("SIFRE")
 
             ' DropDownValidate limits the cell to entries in the list.
-            grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").Style = ColumnStyle.DropDownValidate
+            grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").Style = UltraWinGrid.ColumnStyle.DropDownValidate
             grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").ValueList = ProductsO
 
 
-            grdStavke.DisplayLayout.Bands(0).Columns("CODE").Style = ColumnStyle.DropDownValidate
+            grdStavke.DisplayLayout.Bands(0).Columns("CODE").Style = UltraWinGrid.ColumnStyle.DropDownValidate
             grdStavke.DisplayLayout.Bands(0).Columns("CODE").ValueList = CodesO
 
 

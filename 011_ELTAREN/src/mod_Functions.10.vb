@@ -1,7 +1,6 @@
 Imports System.Security.Cryptography
 Imports System.Text
 Imports System.Web
-Imports IzracunKamata
 Imports Newtonsoft.Json
 Imports DRATATO
 

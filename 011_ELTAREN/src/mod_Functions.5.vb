@@ -6,7 +6,6 @@ Imports System.Windows.Forms
 Imports DRATATO
 Imports BarcodeControl
 Imports System.Globalization
-Imports IzracunKamata
 
 Partial Public Module mod_Functions
     ''' <summary>

@@ -1203,6 +1203,16 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
+        Friend ReadOnly Property DranoRo_Logo_200x75() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("DranoRo_Logo_200x75", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
         Friend ReadOnly Property MainImage_SERVIS() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("MainImage_SERVIS", resourceCulture)
