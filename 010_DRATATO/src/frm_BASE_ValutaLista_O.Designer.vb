@@ -131,7 +131,7 @@
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Public WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
     Friend WithEvents txtFind As Infragistics.Win.UltraWinEditors.UltraTextEditor
     Friend WithEvents lblFind As System.Windows.Forms.Label
     Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton

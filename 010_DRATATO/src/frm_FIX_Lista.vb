@@ -14,7 +14,7 @@ Public Class frm_FIX_Lista
     Private m_Type As Integer
     Private m_ConStr As String
     Private m_ChoseMode As Boolean
-    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Public WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
     Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
 

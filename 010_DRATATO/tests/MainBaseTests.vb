@@ -10,12 +10,22 @@ Public Class MainBaseTests
 
     Private ReadOnly m_DB As StartDatabase
 
+    ''' <summary>
+    ''' What the splash leaves behind a good check: the local settings file (read again by the main
+    ''' window), the connection, DB_SETTINGS and the licence flag (set here); a user logged in.
+    ''' </summary>
     Public Sub New(ByVal oDB As StartDatabase)
         m_DB = oDB
-        G_ConString = oDB.ConnString
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "base_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
         G_Postavke_LOCAL = New BASE_Postavke_Local
         G_Postavke_LOCAL.ConnectionString = oDB.ConnString
-        Assert.True(mod_Functions.LoadPostavkeDB())
+        G_Postavke_LOCAL.Save()
+        mod_Functions.LoadPostavkeLocal()
+        Dim bOK As Boolean
+        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
+        Assert.True(bOK)
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True}
         G_Korisnik_Logged = New BASE_User(1)
     End Sub
@@ -64,7 +74,8 @@ Public Class MainBaseTests
             Assert.Null(frm.GetIstance(GetType(frm_Login)))
             Assert.NotNull(frm.GetIstance(GetType(frm_BASE_WELCOME)))
             For Each sKey As String In {"COMPANIES", "CONTACTS", "USERS", "ORG_UNITS", "OCCUPATIONS", "USERS"}
-                Assert.Empty(MessageBoxesOf(Sub() ClickMenu(frm, sKey)))
+                Dim lBoxes As List(Of String) = MessageBoxesOf(Sub() ClickMenu(frm, sKey))
+                Assert.True(lBoxes.Count = 0, sKey & ": " & String.Join(", ", lBoxes))
             Next
             Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_UserList_1))
             Assert.Single(frm.MdiChildren.OfType(Of frm_BASE_CompanyList))

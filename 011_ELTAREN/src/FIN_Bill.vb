@@ -59,7 +59,7 @@ Partial Public Class FIN_Bill
     Private m_SO_LABEL As String
     Private m_SO_ID As Integer
     Public SO_DATE_DOCUMENT As Date
-    Public SO_PARTNER_NARUDZBA_BR As String
+    Public Property SO_PARTNER_NARUDZBA_BR As String
     Private m_PAYMENT_TYPE_ID As Integer
     Private m_PAYMENT_TYPE As String
     Private m_BILL_TYPE_ID As Integer
@@ -111,7 +111,7 @@ Partial Public Class FIN_Bill
     Public NAPOJNICA_PAY As String
     Public NAPOJNICA_PAYTYPE_FISKAL_SIGN As String
 
-    Public BL_PARTNER_NARUDZBA_BR As String
+    Public Property BL_PARTNER_NARUDZBA_BR As String
     Public BL_FISK2_PROCES As String
     Public BL_GLN As String
     Public BL_UGOVOR As String
@@ -154,9 +154,9 @@ Partial Public Class FIN_Bill
     Public BL_DESC_NO_PRINT As String
 
     Public BS_ISPIS As String
-    Public BS_ID As Integer
+    Public Property BS_ID As Integer
 
-    Public BL_IS_PP_MARZA As Boolean
+    Public Property BL_IS_PP_MARZA As Boolean
     Public BL_PP_MARZA_TOTAL_IZNOS As Double
     Public BL_PP_MARZA_TOTAL_NABAVA As Double
     Public BL_EUR_TECAJ As Double

@@ -12,4 +12,13 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
         dbShow = 2
     End Enum
 
+    Private Enum eMODE
+        EDIT = 1
+    End Enum
+
+    ''' <summary>Grid kind handed to frm_ITEM_GRID (which shows every kind the same way).</summary>
+    Private Enum eGRID
+        FIN_BILL_AVANS = 1
+    End Enum
+
 End Class

@@ -8,4 +8,13 @@ Partial Public Class frm_FIN_Offer
         ENUM_FORM_MODE_ADD = 3
     End Enum
 
+    ''' <summary>
+    ''' DataActionEdit is the mode in which the offer is shown, saved, and not changed (2): its parts skip the
+    ''' pickers that change the note in it and print / preview only in it (as the "m_mode = 2" branches of the
+    ''' print menu do).
+    ''' </summary>
+    Private Enum DataAction
+        DataActionEdit = 2
+    End Enum
+
 End Class

@@ -8,4 +8,13 @@ Partial Public Class frm_FIN_SellerOrder
         INSERT_MODE = 3
     End Enum
 
+    Private Enum FORM_MODS
+        VIEW = 2
+    End Enum
+
+    ''' <summary>Print index of frm_PUBLIC_print_POS.SetPrintOptions: 11 prints a seller order (PRINT_SO_NALOG).</summary>
+    Private Enum STAVKA_AKTIVNOST
+        PLN = 11
+    End Enum
+
 End Class

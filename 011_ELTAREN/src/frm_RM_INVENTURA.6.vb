@@ -217,7 +217,7 @@ Partial Public Class frm_RM_INVENTURA
                         ' second. Exports made in different seconds therefore get distinct file
                         ' names.
                         Dim FILE_NAME As String = ACTION_DIR & "\IVENTURA_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".pxi"
-                        If ExportToTelravoIventuraDocument(FILE_NAME, frm_Get.ResObj) = True Then
+                        If ExportToProduxIventuraDocument(FILE_NAME, frm_Get.ResObj) = True Then
                             ' The cursor is reset on both outcomes, before any message is shown.
                             Cursor.Current = Cursors.Default
                             MessageBox.Show("File uspjeešno kreiran! Ime file-a:" & vbCrLf & _

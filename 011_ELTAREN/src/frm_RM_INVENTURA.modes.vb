@@ -10,4 +10,20 @@ Partial Public Class frm_RM_INVENTURA
         ADD = 3
     End Enum
 
+    Private Enum DISP_MODE
+        DISP_EDIT = 1
+        DISP_VIEW = 2
+        DISP_ADDNEW = 3
+    End Enum
+
+    Private Enum enumMODE
+        IZMJENA = 1
+        PREGLED = 2
+        NOVI_UNOS = 3
+    End Enum
+
+    ''' <summary>Article name and code lists of the item grid (CreateArticalValueList fills both, by ART_ID).</summary>
+    Private m_Articals As Infragistics.Win.ValueList
+    Private m_Sifra As Infragistics.Win.ValueList
+
 End Class

@@ -357,7 +357,7 @@ Partial Class frm_RM_IZDATNICA_ORIG
                         ' An article not found by code, or one the user rejected, is created from
                         ' the file row, so an import can add new articles to the catalogue.
                         If ART_ID = 0 Then
-                            ART_ID = mod_Functions.CreateNewArticleProduxDoc(_dt.Rows(i))
+                            ART_ID = mod_Functions.CreateNewArticleTelravoDoc(_dt.Rows(i))
                         End If
 
                         AddArticleToGrid(ART_ID, Math.Abs(ART_COUNT), ART_PRICE)

@@ -10,4 +10,10 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
         AddNewDocWithBillArticles = 3
     End Enum
 
+    Private Enum EDIT_MODE
+        EDIT = 1
+        READ = 2
+        [NEW] = 3
+    End Enum
+
 End Class

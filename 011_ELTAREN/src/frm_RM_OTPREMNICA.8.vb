@@ -126,7 +126,7 @@ Partial Public Class frm_RM_OTPREMNICA
 
                 ' The viewer is shown only when RM_ISPIS_OTPREMNICA returns True after filling its
                 ' local report.
-                If frm.RM_ISPIS_OTPREMNICA(frm.rptViewer.LocalReport, m_DODUMENT) Then
+                If frm.RM_ISPIS_OTPREMNICA(frm.rptViewer.LocalReport, m_DODUMENT, False) Then
 
                     frm.ShowDialog()
                     ' A fresh worker is assigned on each preview. Because the field is WithEvents
@@ -153,10 +153,10 @@ Partial Public Class frm_RM_OTPREMNICA
                 Dim frm As New frm_Report
 
 
-                If frm.RM_ISPIS_OTPREMNICA(frm.rptViewer.LocalReport, m_DODUMENT) Then
+                If frm.RM_ISPIS_OTPREMNICA(frm.rptViewer.LocalReport, m_DODUMENT, False) Then
                     Dim _PrintReport As New BASE_PrintReport
 
-                    _PrintReport.PrintReport(frm.rptViewer.LocalReport)
+                    _PrintReport.PrintReport(frm.rptViewer.LocalReport, 1)
 
                 End If
             End If
@@ -385,7 +385,7 @@ Partial Public Class frm_RM_OTPREMNICA
                 ' has one-second resolution, so two exports of the same document within a second
                 ' get the same name.
                 NAZIV_FILE = ODABRANI_DIREKTORIJ & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
-                Export_SkladDoc_ToProduxDocument(NAZIV_FILE, frm.ResObj)
+                Export_SkladDoc_ToTelravoDocument(NAZIV_FILE, frm.ResObj)
 
                 Cursor.Current = Cursors.Default
 

@@ -4,12 +4,12 @@ Partial Public Class frm_RM_PRIMKA_ORIG
     Inherits System.Windows.Forms.Form
 
     Sub SetRow(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow, _
-               ByVal oArticle As FIN_Artical, ByVal bMarza As Boolean, _
-               ByVal bProdajna As Boolean, _
-               ByVal bProdajna_MPC As Boolean, _
-               ByVal bPakiranje As Boolean, _
-               ByVal bPakPrice As Boolean, _
-               ByVal bTotalStavka As Boolean, _
+               Optional ByVal oArticle As FIN_Artical = Nothing, Optional ByVal bMarza As Boolean = False, _
+               Optional ByVal bProdajna As Boolean = False, _
+               Optional ByVal bProdajna_MPC As Boolean = False, _
+               Optional ByVal bPakiranje As Boolean = False, _
+               Optional ByVal bPakPrice As Boolean = False, _
+               Optional ByVal bTotalStavka As Boolean = False, _
                 Optional ByVal dCount As Double = 1)
         Try
             ' Stops AfterCellListCloseUp from reacting while this method writes cells. The

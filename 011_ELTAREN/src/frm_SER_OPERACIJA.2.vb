@@ -61,7 +61,7 @@ Partial Public Class frm_SER_OPERACIJA
     Dim m_FileCount As Int32 = 0
     Dim m_FileCountArtical As Int32 = 0
     Dim FormClose_OK As Boolean = False
-    Dim ISChanged As Boolean = False
+    Public ISChanged As Boolean = False
 
 
     Public Sub LoadStaticStrings()

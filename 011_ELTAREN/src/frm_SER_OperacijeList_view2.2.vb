@@ -39,7 +39,7 @@ Partial Public Class frm_SER_OperacijeList_view2
 
             '******************************************************************************
 
-            SET_GUI_TEXTBOX(txtPartner)
+            SET_GUI_TEXTBOX(txtPartner, True)
             SET_GUI_LABEL_VALUE(lblNalog)
 
             SET_GUI_LABEL_VALUE(lblTehnologija)

@@ -297,7 +297,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             drNew("TOTAL_MPC") = drNew("QUANTITY") * drNew("MPC_RABAT") + 0.0001
                         Else
                             drNew("PRICE") = TmpArt.PRICE
-                            drNew("MPC") = TmpArt.MPC()
+                            drNew("MPC") = TmpArt.MPC
                             drNew("MPC_RABAT") = TmpArt.MPC * (1 - drNew("RABAT") / 100)
                             drNew("TOTAL_MPC") = drNew("QUANTITY") * drNew("MPC_RABAT") + 0.0001
 

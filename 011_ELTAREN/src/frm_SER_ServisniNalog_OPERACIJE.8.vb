@@ -20,7 +20,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             m_retValue = m_frm.OptionChosed
 
             If m_retValue = 1 Then
-                Dim mlist As New frm_ITEM_LIST(True, 16)
+                Dim mlist As New frm_ITEM_LIST(True, 16, False)
                 If mlist.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' A CHOSED_ID of 0 or less means nothing was picked, so the order is not
                     ' touched.
@@ -52,7 +52,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                 End If
                 mlist.Dispose()
             ElseIf m_retValue = 2 Then
-                Dim mlist As New frm_ITEM_LIST(True, 43)
+                Dim mlist As New frm_ITEM_LIST(True, 43, False)
                 If mlist.ShowDialog = Windows.Forms.DialogResult.OK Then
                     If mlist.CHOSED_ID > 0 Then
                         Dim iArt As New FIN_Artical(mlist.CHOSED_ID)

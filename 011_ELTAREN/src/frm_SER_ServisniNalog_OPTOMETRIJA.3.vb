@@ -115,7 +115,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
                         ' One article is loaded per line. Tax values always come from the article
                         ' record, whichever price branch follows.
-                        Dim art_tmp As New FIN_Artical(oSO.dtArticals.Rows(i)("SOA_ART_ID"))
+                        Dim art_tmp As New FIN_Artical(CInt(oSO.dtArticals.Rows(i)("SOA_ART_ID")))
                         'props from database table as is
                         row("PDV") = art_tmp.TAX_value
                         row("PDV_ID") = art_tmp.TAXES_ID
@@ -221,7 +221,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     row("DELETE") = "BRIŠI"
 
 
-                    Dim art_tmp As New FIN_Artical(m_Rezervacija.DT_ARTIKLI.Rows(i)("RA_ART_ID")) 'ne treba cijena odmah s rabatom->treba kao original cijena, a tek se u grupacija računa rabat
+                    Dim art_tmp As New FIN_Artical(CInt(m_Rezervacija.DT_ARTIKLI.Rows(i)("RA_ART_ID"))) 'ne treba cijena odmah s rabatom->treba kao original cijena, a tek se u grupacija računa rabat
                     'props from database table as is
                     row("PDV") = art_tmp.TAX_value
                     row("PDV_ID") = art_tmp.TAXES_ID

@@ -343,7 +343,7 @@ Partial Public Module mod_Functions
     ''' passed in. Errors are swallowed and leave whatever was already assigned.
     ''' </summary>
     Public Sub SetCompany_AutoRabat_PosebniCjenik(ByRef dtCjenik As DataTable, ByRef dRABAT As Double,
-                                                   iCompanyId As Integer, ByRef iCOMPANY_ODGODA As Integer)
+                                                   iCompanyId As Integer, Optional ByRef iCOMPANY_ODGODA As Integer = 0)
         Try
             If iCompanyId > 0 Then
                 Dim KompanijaItem As New DRATATO.BASE_Company(iCompanyId, "")

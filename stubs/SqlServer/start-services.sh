@@ -1,7 +1,10 @@
 #!/usr/bin/env bash
 # Starts what stands in for SQL Server: MariaDB (own datadir, 127.0.0.1, lower_case_table_names=1) and the TDS
 # stand-in in front of it. Idempotent: what this datadir already runs is left running; ports held by other processes
-# are skipped (the next free one is taken). Optional argument: a database name to create if it does not exist.
+# are skipped (the next free one is taken). Runs one at a time per datadir (a lock), so parallel test runs can call it.
+# The stand-in is built per checkout; a running stand-in is restarted only for its own checkout's newer sources,
+# never because another checkout's sources are newer (that would drop the connections of the runs using it).
+# Optional argument: a database name to create if it does not exist.
 # Prints the connection strings on stdout; everything else goes to stderr.
 # Settings: PRODUX_DB_DIR, PRODUX_SQL_PORT (14330), PRODUX_DB_PORT (3306), PRODUX_DB_USER (sa), PRODUX_DB_PASSWORD.
 set -euo pipefail
@@ -12,6 +15,7 @@ DB_USER="${PRODUX_DB_USER:-sa}"
 DB_PASSWORD="${PRODUX_DB_PASSWORD:-StandIn.2026}"
 DB_NAME="${1:-${PRODUX_DB_NAME:-}}"
 mkdir -p "$DIR"
+exec 9>"$DIR/lock"; flock 9
 log() { echo "start-services: $*" >&2; }
 port_open() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 SOCK="$DIR/mysqld.sock"
@@ -45,7 +49,7 @@ EOF
       --skip-test-db > "$DIR/install.log" 2>&1 || { cat "$DIR/install.log" >&2; exit 1; }
   fi
   log "starting MariaDB on 127.0.0.1:$PORT"
-  nohup mariadbd --defaults-file="$DIR/my.cnf" "${RUNAS[@]}" >/dev/null 2>&1 &
+  nohup mariadbd --defaults-file="$DIR/my.cnf" "${RUNAS[@]}" >/dev/null 2>&1 9>&- &
   for _ in $(seq 1 60); do sqlroot -e "SELECT 1" >/dev/null 2>&1 && break; sleep 0.5; done
   sqlroot -e "SELECT 1" >/dev/null || { tail -20 "$DIR/mariadb.log" >&2; exit 1; }
 fi
@@ -61,20 +65,21 @@ EOF
 # ---- the TDS stand-in (the one this folder started; a port another process holds is skipped)
 TDS_PORT="$(cat "$DIR/tds_port" 2>/dev/null || echo "$TDS_PORT")"
 PID="$(cat "$DIR/standin.pid" 2>/dev/null || true)"
-OUT="$DIR/standin"
+OUT="$DIR/standin-$(echo "$HERE" | cksum | cut -d' ' -f1)"
 STALE=""; [ ! -f "$OUT/SqlServer.dll" ] || [ -n "$(find "$HERE" -maxdepth 1 \( -name '*.cs' -o -name '*.csproj' \) -newer "$OUT/SqlServer.dll")" ] && STALE=1
-if ! { [ -z "$STALE" ] && [ -n "$PID" ] && kill -0 "$PID" 2>/dev/null && port_open "$TDS_PORT" && [ "$(cat "$DIR/standin.dbport" 2>/dev/null)" = "$PORT" ]; }; then
+RUNNING=""; [ -n "$PID" ] && kill -0 "$PID" 2>/dev/null && port_open "$TDS_PORT" && [ "$(cat "$DIR/standin.dbport" 2>/dev/null)" = "$PORT" ] && RUNNING=1
+if ! { [ -n "$RUNNING" ] && { [ -z "$STALE" ] || [ "$(cat "$DIR/standin.src" 2>/dev/null || echo "$OUT")" != "$OUT" ]; }; }; then
   [ -n "$PID" ] && kill "$PID" 2>/dev/null && sleep 0.5 || true
   TDS_PORT="${PRODUX_SQL_PORT:-14330}"
   while port_open "$TDS_PORT"; do TDS_PORT=$((TDS_PORT + 1)); done
   if [ -n "$STALE" ]; then
     log "building the stand-in"
-    dotnet build "$HERE/SqlServer.csproj" -c Release -o "$OUT" --artifacts-path "$DIR/standin-build" >"$DIR/standin-build.log" 2>&1 \
+    dotnet build "$HERE/SqlServer.csproj" -c Release -o "$OUT" --artifacts-path "$OUT-build" >"$DIR/standin-build.log" 2>&1 9>&- \
       || { tail -30 "$DIR/standin-build.log" >&2; exit 1; }
   fi
   log "starting the stand-in on 127.0.0.1:$TDS_PORT"
-  SQLSRV_MARIADB_PORT="$PORT" nohup dotnet "$OUT/SqlServer.dll" "$TDS_PORT" >"$DIR/standin.log" 2>&1 &
-  echo $! > "$DIR/standin.pid"; echo "$TDS_PORT" > "$DIR/tds_port"; echo "$PORT" > "$DIR/standin.dbport"
+  SQLSRV_MARIADB_PORT="$PORT" nohup dotnet "$OUT/SqlServer.dll" "$TDS_PORT" >"$DIR/standin.log" 2>&1 9>&- &
+  echo $! > "$DIR/standin.pid"; echo "$TDS_PORT" > "$DIR/tds_port"; echo "$PORT" > "$DIR/standin.dbport"; echo "$OUT" > "$DIR/standin.src"
   for _ in $(seq 1 60); do port_open "$TDS_PORT" && break; sleep 0.5; done
   port_open "$TDS_PORT" || { cat "$DIR/standin.log" >&2; exit 1; }
 fi

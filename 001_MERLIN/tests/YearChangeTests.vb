@@ -1,0 +1,222 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports System.Runtime.CompilerServices
+
+' The program's state is global (G_ConString, My.Settings, the connections of mod_Connections): one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' A database through the SQL stand-in made from SQL_DATA as 003 makes it; the source of a year change is filled with
+''' partners and articles, its codebook still in HRK.
+''' </summary>
+Public Class SourceDatabase
+    Public ReadOnly ConnString As String
+    Public ReadOnly Name As String
+
+    Public Sub New()
+        Me.New("merlin_src_" & Guid.NewGuid().ToString("N").Substring(0, 8), True)
+    End Sub
+
+    Friend Sub New(ByVal sName As String, ByVal bFill As Boolean)
+        Name = sName
+        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
+        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ " & Name)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Using p As Process = Process.Start(psi)
+            Dim sOut As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
+        End Using
+        Using oConn As New SqlConnection(ConnString)
+            oConn.Open()
+            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
+            For iPass As Integer = 1 To 3
+                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
+                If lFiles.Count = 0 Then Exit For
+            Next
+            If Not bFill Then Return
+            Using oCmd As New SqlCommand("INSERT INTO COMPANY (COMPANY_ID, CompanyName, OIB) VALUES (7, 'Alfa d.o.o.', '11111111117'), (12, 'Beta obrt', '22222222228'), (40, 'Gama d.d.', '33333333339');" & vbCrLf &
+                                         "INSERT INTO ARTIKLI (ART_ID, ART_NAZIV, ART_SIFRA, ART_MPC, ART_PRICE) VALUES (5, 'Vijak', 'V-1', 75.345, 60.276), (9, 'Matica', 'M-2', 15.069, 12.0552);" & vbCrLf &
+                                         "UPDATE DB_SETTINGS SET BASE_VALUTA = 'kn', BASE_VALUTA_ISO = 'HRK', SYS_YEAR_CLOSED = 0", oConn)
+                oCmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Shared Function Table(ByVal sConnString As String, ByVal sSQL As String) As DataTable
+        Dim dt As New DataTable
+        Using oConn As New SqlConnection(sConnString), oAdapter As New SqlDataAdapter(sSQL, oConn)
+            oAdapter.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean
+        Dim bOK As Boolean = True
+        Dim sBatch As New Text.StringBuilder
+        For Each sLine As String In File.ReadAllLines(sFile).Concat({"GO"})
+            If sLine.Trim().ToUpper() = "GO" Then
+                If sBatch.Length > 0 Then
+                    Try
+                        Using oCmd As New SqlCommand(sBatch.ToString(), oConn)
+                            oCmd.ExecuteNonQuery()
+                        End Using
+                    Catch ex As SqlException
+                        bOK = False
+                    End Try
+                End If
+                sBatch.Clear()
+            ElseIf sLine.Trim() <> "" Then
+                sBatch.Append(sLine.Trim() & vbCrLf)
+            End If
+        Next
+        Return bOK
+    End Function
+
+    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
+        Return sPath
+    End Function
+End Class
+
+''' <summary>
+''' MERLIN's start form on a source database and a destination database. The steps run through the form's own code:
+''' the connections from its boxes, its delete and copy workers (their DoWork called in turn here: under Mono a
+''' progress dialog closed and disposed by a worker's completion handler does not leave its ShowDialog loop, so the
+''' chained buttons hang), the EUR recalculation of DAL_DB_FIX and the lock button. Message boxes are answered with OK.
+''' </summary>
+Public Class YearChangeTests
+    Implements IClassFixture(Of SourceDatabase)
+
+    Private ReadOnly m_Source As SourceDatabase
+    Private ReadOnly m_Messages As New List(Of String)
+
+    Public Sub New(ByVal oSource As SourceDatabase)
+        m_Source = oSource
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal oParent As Control, ByVal sName As String) As T
+        Return CType(oParent.Controls.Find(sName, True).First(), T)
+    End Function
+
+    Private Sub Answering(ByVal oStep As Action)
+        Dim oTimer As New Timer With {.Interval = 150}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If f.Visible AndAlso f.GetType().Name.Contains("MessageBox") Then
+                                            m_Messages.Add(f.Text)
+                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK)
+                                            If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            oStep()
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Member(ByVal frm As Object, ByVal sName As String) As Object
+        Dim fi As FieldInfo = frm.GetType().GetField(sName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If fi IsNot Nothing Then Return fi.GetValue(frm)
+        Return frm.GetType().GetProperty(sName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(frm)
+    End Function
+
+    ''' <summary>Runs a worker of the form (bwDelete / bwDataCopy) on a table list as its button sets it up; returns the result rows.</summary>
+    Private Function RunWorker(ByVal frm As frm_S_T_A_R_T__F_O_R_M, ByVal sWorker As String, ByVal sTables As String) As DataTable
+        Dim t As Type = frm.GetType()
+        Dim dtResult As DataTable = CreateResult_DataSource()
+        t.GetField("M_DT_RESULT", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, dtResult)
+        t.GetField("_TABLE_LIST", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, sTables.Split(Chr(13)))
+        CType(Member(frm, sWorker), ComponentModel.BackgroundWorker).WorkerReportsProgress = True
+        Answering(Sub() t.GetMethod(sWorker & "_DoWork", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, Nothing}))
+        Return dtResult
+    End Function
+
+    Private Function OpenMerlin(ByVal sDestination As String) As frm_S_T_A_R_T__F_O_R_M
+        Dim frm As New frm_S_T_A_R_T__F_O_R_M(True, m_Source.ConnString)
+        frm.Show()
+        Application.DoEvents()
+        Find(Of TextBox)(frm, "txtDB_Destination").Text = sDestination
+        Assert.True(frm.SetConnectionString_SOURCE(False))
+        Assert.True(frm.SetConnectionString_DESTINATION(False))
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' A new database made from SQL_DATA gets the source's partners, articles and settings (identities kept), is
+    ''' recalculated to EUR, and the source year is locked.
+    ''' </summary>
+    <Fact>
+    Public Sub CopiesTheSourceIntoANewDatabaseAndLocksTheOldYear()
+        Dim oDest As New SourceDatabase("merlin_dst_" & Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin(oDest.Name)
+        Try
+            Dim sTables As String = "COMPANY" & vbCrLf & "ARTIKLI" & vbCrLf & "DB_SETTINGS"
+            Dim dtDelete As DataTable = RunWorker(frm, "bwDelete", sTables)
+            Assert.Equal({"OK", "OK", "OK"}, dtDelete.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STATUS"))).ToArray())
+            Dim dtCopy As DataTable = RunWorker(frm, "bwDataCopy", sTables)
+            Assert.Equal({"COMPANY", "ARTIKLI", "DB_SETTINGS"}, dtCopy.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TABLICA"))).ToArray())
+            Assert.All(dtCopy.Rows.Cast(Of DataRow), Sub(r)
+                                                         Assert.Equal("OK", CStr(r("STATUS")))
+                                                         Assert.Equal(CInt(r("COUNT")), CInt(r("COPY_COUNT")))
+                                                     End Sub)
+            Assert.Empty(m_Messages)
+
+            Dim sCompanies As String = "SELECT COMPANY_ID, CompanyName, OIB FROM COMPANY ORDER BY COMPANY_ID"
+            Dim dtSrc As DataTable = SourceDatabase.Table(m_Source.ConnString, sCompanies)
+            Dim dtDst As DataTable = SourceDatabase.Table(oDest.ConnString, sCompanies)
+            Assert.Equal(3, dtDst.Rows.Count)
+            For i As Integer = 0 To dtSrc.Rows.Count - 1
+                Assert.Equal(dtSrc.Rows(i).ItemArray, dtDst.Rows(i).ItemArray)
+            Next
+
+            ' step 5: the copied settings say HRK, so the new database is recalculated to EUR (the source stays as it is)
+            Assert.True(frm.IS_DEST_HRK_VALUTA())
+            Dim dtRec As DataTable = New MERLIN.DAL_DB_FIX(_CON_DESTINATION).FIX_RECALCULATE_TO_EUR()
+            Assert.Equal(1, CInt(dtRec.Rows(0)("CODE_ID")))
+            Dim dtArt As DataTable = SourceDatabase.Table(oDest.ConnString, "SELECT ART_ID, ART_MPC FROM ARTIKLI ORDER BY ART_ID")
+            Assert.Equal({5, 9}, dtArt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ART_ID"))).ToArray())
+            Assert.Equal(10D, CDec(dtArt.Rows(0)("ART_MPC")))
+            Assert.Equal(2D, CDec(dtArt.Rows(1)("ART_MPC")))
+            Assert.False(frm.IS_DEST_HRK_VALUTA())
+            Assert.Equal(75.345D, CDec(SourceDatabase.Table(m_Source.ConnString, "SELECT ART_MPC FROM ARTIKLI WHERE ART_ID = 5").Rows(0)(0)))
+            Assert.Equal(0, CInt(New MERLIN.DAL_DB_FIX(_CON_DESTINATION).FIX_RECALCULATE_TO_EUR().Rows(0)("CODE_ID")))
+
+            ' the old year is locked, the new one stays open
+            Answering(Sub() Find(Of Button)(frm, "btnLock").PerformClick())
+            Assert.Equal({"Info"}, m_Messages.ToArray())
+            Dim dtSet As DataTable = SourceDatabase.Table(m_Source.ConnString, "SELECT SYS_YEAR_CLOSED, SYS_YEAR_CLOSED_ALLOW_EDIT FROM DB_SETTINGS")
+            Assert.True(CBool(dtSet.Rows(0)(0)))
+            Assert.True(CBool(dtSet.Rows(0)(1)))
+            Assert.False(CBool(SourceDatabase.Table(oDest.ConnString, "SELECT SYS_YEAR_CLOSED FROM DB_SETTINGS").Rows(0)(0)))
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>A copy into a database that does not exist: each table is reported with its error, nothing is thrown.</summary>
+    <Fact>
+    Public Sub ACopyIntoAMissingDatabaseIsReported()
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin("merlin_missing_db")
+        Try
+            Dim dtResult As DataTable = RunWorker(frm, "bwDataCopy", "COMPANY" & vbCrLf & "ARTIKLI")
+            Assert.Equal(2, dtResult.Rows.Count)
+            Assert.All(dtResult.Rows.Cast(Of DataRow), Sub(r)
+                                                           Assert.Equal("GREŠKA", CStr(r("STATUS")))
+                                                           Assert.NotEqual("", CStr(r("OPIS_GRESKE")))
+                                                       End Sub)
+            Assert.Empty(m_Messages)
+            frm.checkAreAllScriptPassed()
+            Assert.False(CBool(Member(frm, "m_ALL_SCRIPTS_PASS")))
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
+End Class
