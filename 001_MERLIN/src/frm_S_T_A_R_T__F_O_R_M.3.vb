@@ -83,10 +83,13 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             bwDataCopy.RunWorkerAsync()
             ' The progress maximum is the number of list entries, counting any blank ones.
             _FRM_PROGRESS = New frm_HELP_PROGRES("", "Prebacivanje podataka zadanih tablica iz izvorne u odredišnu bazu!", 0, _TABLE_LIST.Count, True)
+            Dim oPROGRES As frm_HELP_PROGRES = _FRM_PROGRESS
             If _FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 'User has canceled so we'll cancel the Async job
                 bwDataCopy.CancelAsync()
             End If
+            ' Disposed once its modal loop has ended (under Mono, disposing it inside that loop leaves ShowDialog waiting); after a cancel the completion handler still reads it.
+            If Not bwDataCopy.IsBusy Then oPROGRES.Dispose()
         Catch ex As Exception
 
         End Try
@@ -215,7 +218,6 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
         Try
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()
-                _FRM_PROGRESS.Dispose()
                 ' A run passes only if every result row has STATUS "OK". After a full copy, a
                 ' source in HRK goes on to recalculation, and any other currency goes to the
                 ' document-currency transfer.
@@ -244,7 +246,6 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
         Try
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()
-                _FRM_PROGRESS.Dispose()
                 checkAreAllScriptPassed()
                 If m_ALL_SCRIPTS_PASS Then
                     btnDELETE_DESTINATION_DARA.BackColor = Color.LightGreen
@@ -335,10 +336,13 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             bwDelete.WorkerReportsProgress = True      'Tell the user how the process is going
             bwDelete.RunWorkerAsync()
             _FRM_PROGRESS = New frm_HELP_PROGRES("", "Brisanje podataka iz odredišne baze!", 0, _TABLE_LIST.Count, True)
+            Dim oPROGRES As frm_HELP_PROGRES = _FRM_PROGRESS
             If _FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 'User has canceled so we'll cancel the Async job
                 bwDelete.CancelAsync()
             End If
+            ' Disposed once its modal loop has ended (under Mono, disposing it inside that loop leaves ShowDialog waiting); after a cancel the completion handler still reads it.
+            If Not bwDelete.IsBusy Then oPROGRES.Dispose()
 
 
         Catch ex As Exception

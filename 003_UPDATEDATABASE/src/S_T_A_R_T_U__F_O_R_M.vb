@@ -524,7 +524,6 @@ Public Class S_T_A_R_T_U__F_O_R_M
         Try
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()
-                _FRM_PROGRESS.Dispose()
             End If
             grdItems.ResumeLayout(True)
 
@@ -577,6 +576,8 @@ Public Class S_T_A_R_T_U__F_O_R_M
             If Me._FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 bwPrint.CancelAsync()
             End If
+            ' Disposed once its modal loop has ended: under Mono, disposing it inside that loop leaves ShowDialog waiting.
+            Me._FRM_PROGRESS.Dispose()
             grdItems.ResumeLayout()
 
         Catch ex As Exception

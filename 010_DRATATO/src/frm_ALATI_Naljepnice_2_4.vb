@@ -43,9 +43,10 @@ Public Class frm_ALATI_Naljepnice_2_4
 
     ''' <summary>
     ''' Adds one label for each row: iSource 1 companies, 2 contacts (person, then company),
-    ''' 3 campaign contacts, 4 group members.
+    ''' 3 campaign contacts, 4 group members. bSecondName False (the small 4 x 10 labels) leaves out
+    ''' the second name line (a contact's company).
     ''' </summary>
-    Protected Sub LoadItemsToAdd(ByVal oRows As Infragistics.Win.UltraWinGrid.SelectedRowsCollection, ByVal iSource As Integer)
+    Protected Sub LoadItemsToAdd(ByVal oRows As Infragistics.Win.UltraWinGrid.SelectedRowsCollection, ByVal iSource As Integer, Optional ByVal bSecondName As Boolean = True)
         For Each oRow As Infragistics.Win.UltraWinGrid.UltraGridRow In oRows
             Dim sName As String, sName2 As String
             If iSource = 1 Then
@@ -54,7 +55,7 @@ Public Class frm_ALATI_Naljepnice_2_4
             Else
                 sName = FirstValue(oRow, "Kontakt", "ContactName", "CONTACT_NAME", "CompanyName", "NAZIV")
                 sName2 = FirstValue(oRow, "CompanyName", "COMPANY_NAME")
-                If sName2 = sName Then sName2 = ""
+                If sName2 = sName OrElse Not bSecondName Then sName2 = ""
             End If
             Dim sStreet As String = FirstValue(oRow, "ADDRES_STREET", "PRIMARY_ADDRESS_STREET", "ADDRESS_STREET", "ADRESA")
             Dim sCity As String = (FirstValue(oRow, "ADDRES_POSTALCODE", "PRIMARY_ADDRESS_POSTALCODE", "ADDRESS_POSTALCODE") & " " &

@@ -17,50 +17,82 @@ Partial Class frm_ITEM_LIST
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.lstItems = New System.Windows.Forms.CheckedListBox()
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid()
+        Me.txtFind = New System.Windows.Forms.TextBox()
+        Me.pnlButtons = New System.Windows.Forms.Panel()
+        Me.btnChose = New Infragistics.Win.Misc.UltraButton()
         Me.btnSave = New Infragistics.Win.Misc.UltraButton()
         Me.btnClose = New Infragistics.Win.Misc.UltraButton()
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.pnlButtons.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lstItems
+        'txtFind: typing filters the grid lists
+        '
+        Me.txtFind.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtFind.Name = "txtFind"
+        Me.txtFind.TabIndex = 0
+        '
+        'lstItems (ticked lists), grdItems (choose lists)
         '
         Me.lstItems.CheckOnClick = True
-        Me.lstItems.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lstItems.Location = New System.Drawing.Point(12, 12)
+        Me.lstItems.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lstItems.Name = "lstItems"
-        Me.lstItems.Size = New System.Drawing.Size(300, 300)
+        Me.lstItems.TabIndex = 1
+        Me.grdItems.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdItems.Name = "grdItems"
+        Me.grdItems.TabIndex = 1
         '
-        'btnSave, btnClose
+        'pnlButtons: btnChose, btnSave, btnClose
         '
+        Me.pnlButtons.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pnlButtons.Name = "pnlButtons"
+        Me.pnlButtons.Size = New System.Drawing.Size(324, 44)
+        Me.btnChose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnChose.Location = New System.Drawing.Point(116, 8)
+        Me.btnChose.Name = "btnChose"
+        Me.btnChose.Size = New System.Drawing.Size(96, 28)
+        Me.btnChose.Text = "Odaberi"
         Me.btnSave.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnSave.Location = New System.Drawing.Point(116, 320)
+        Me.btnSave.Location = New System.Drawing.Point(116, 8)
         Me.btnSave.Name = "btnSave"
         Me.btnSave.Size = New System.Drawing.Size(96, 28)
         Me.btnSave.Text = "Spremi"
         Me.btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnClose.Location = New System.Drawing.Point(216, 320)
+        Me.btnClose.Location = New System.Drawing.Point(216, 8)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(96, 28)
         Me.btnClose.Text = "Zatvori"
+        Me.pnlButtons.Controls.Add(Me.btnChose)
+        Me.pnlButtons.Controls.Add(Me.btnSave)
+        Me.pnlButtons.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.grdItems)
         Me.Controls.Add(Me.lstItems)
-        Me.Controls.Add(Me.btnSave)
-        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.txtFind)
+        Me.Controls.Add(Me.pnlButtons)
         Me.Text = "Lista"
         '
         'frm_ITEM_LIST
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(324, 360)
+        Me.ClientSize = New System.Drawing.Size(324, 400)
         Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frm_ITEM_LIST"
         Me.ShowIcon = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.pnlButtons.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
     Friend WithEvents lstItems As System.Windows.Forms.CheckedListBox
+    Public WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents txtFind As System.Windows.Forms.TextBox
+    Friend WithEvents pnlButtons As System.Windows.Forms.Panel
+    Friend WithEvents btnChose As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
 End Class
