@@ -242,7 +242,7 @@ GO
 -- ---------------------------------------------------------------- payment types
 CREATE OR REPLACE PROCEDURE BASE_PAYMENTTYPES_GetAll()
 BEGIN
-    SELECT * FROM PAYMENT_TYPES ORDER BY PAY_ID;
+    SELECT pt.*, f.PTF_OZNAKA FROM PAYMENT_TYPES pt LEFT JOIN PAYMENT_TYPES_FISKAL f ON f.PTF_ID = pt.PAY_PTF_ID ORDER BY pt.PAY_ID;
 END
 GO
 

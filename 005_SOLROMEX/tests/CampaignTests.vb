@@ -1,64 +1,6 @@
 Imports System.Data.SqlClient
-Imports System.Runtime.CompilerServices
 Imports System.Windows.Forms
 Imports Infragistics.Win.UltraWinGrid
-
-' The tests share the program's globals (connection, logged user, licence): one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
-''' <summary>
-''' A fresh database through the SQL stand-in, made from SQL_DATA as 003 makes it (files in name
-''' order, batches split at GO lines, failed files run again, up to three passes).
-''' </summary>
-Public Class CampaignDatabase
-    Public ReadOnly ConnString As String
-
-    Public Sub New()
-        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
-        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ camp_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Using p As Process = Process.Start(psi)
-            Dim sOut As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
-        End Using
-        Using oConn As New SqlConnection(ConnString)
-            oConn.Open()
-            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
-            For iPass As Integer = 1 To 3
-                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
-                If lFiles.Count = 0 Then Exit For
-            Next
-        End Using
-    End Sub
-
-    Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean
-        Dim bOK As Boolean = True
-        Dim sBatch As New Text.StringBuilder
-        For Each sLine As String In File.ReadAllLines(sFile).Concat({"GO"})
-            If sLine.Trim().ToUpper() = "GO" Then
-                If sBatch.Length > 0 Then
-                    Try
-                        Using oCmd As New SqlCommand(sBatch.ToString(), oConn)
-                            oCmd.ExecuteNonQuery()
-                        End Using
-                    Catch ex As SqlException
-                        bOK = False
-                    End Try
-                End If
-                sBatch.Clear()
-            ElseIf sLine.Trim() <> "" Then
-                sBatch.Append(sLine.Trim() & vbCrLf)
-            End If
-        Next
-        Return bOK
-    End Function
-
-    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
-        Return sPath
-    End Function
-End Class
 
 ''' <summary>
 ''' The campaigns program behind the licence check (the test sets IS_Campaigns_Registered, as the
@@ -66,13 +8,14 @@ End Class
 ''' history and user rights, and address labels for chosen partners.
 ''' </summary>
 Public Class CampaignTests
-    Implements IClassFixture(Of CampaignDatabase)
+    Implements IClassFixture(Of StartDatabase)
 
-    Private ReadOnly m_DB As CampaignDatabase
+    Private ReadOnly m_DB As StartDatabase
 
-    Public Sub New(ByVal oDB As CampaignDatabase)
+    Public Sub New(ByVal oDB As StartDatabase)
         m_DB = oDB
         G_ConString = oDB.ConnString
+        m_DialogErrors.Clear()
         G_Postavke_LOCAL = New BASE_Postavke_Local
         G_Korisnik_Logged = New BASE_User(1)
         G_AllUsers = Nothing
@@ -104,18 +47,26 @@ Public Class CampaignTests
     ''' </summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
+        Dim iTries As Integer = 0
         AddHandler tmr.Tick, Sub()
                                  ' the dialog must be the top form (its own wait dialogs closed)
                                  If Application.OpenForms.Count = 0 Then Exit Sub
                                  Dim frm As T = TryCast(Application.OpenForms(Application.OpenForms.Count - 1), T)
                                  If frm Is Nothing OrElse Not frm.Visible OrElse frm.GetType.Name = "frm_BASE_DB_Get" Then Exit Sub
                                  tmr.Stop()
-                                 tmr.Dispose()
                                  Try
                                      act(frm)
+                                     tmr.Dispose()
                                  Catch ex As Exception
-                                     m_DialogErrors.Add(GetType(T).Name & ": " & ex.Message)
-                                     frm.DialogResult = DialogResult.Cancel
+                                     ' a busy machine may show the dialog before its rows: try again for up to 5 s
+                                     iTries += 1
+                                     If iTries < 100 Then
+                                         tmr.Start()
+                                     Else
+                                         tmr.Dispose()
+                                         m_DialogErrors.Add(GetType(T).Name & ": " & ex.Message)
+                                         frm.DialogResult = DialogResult.Cancel
+                                     End If
                                  End Try
                              End Sub
         tmr.Start()

@@ -55,6 +55,9 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     cbSER_CAN_BILLED_NALOG_CHANGE.Checked = .SER_CAN_BILLED_NALOG_CHANGE
                     cbMALOPRODAJA_EXPLORER_BAR.Checked = .MALOPRODAJA_EXPLORER_BAR
                     cbTOUCH_MODE.Checked = .T_O_U_C_H__M_O_D_E
+                    rbHorizontal.Checked = .T_O_U_C_H__HORIZONTAL
+                    rbVertical.Checked = Not .T_O_U_C_H__HORIZONTAL
+                    lblTouchFontOffest.Text = .FIN_TOUCH_FONT_OFFSET.ToString
                     cb_WO_ALLOW_CHANGE.Checked = .WO_ALLOW_CHANGE
                     cb_ODRZAVANJE_ACTIVE.Checked = .ODRZAVANJE_SUSTAVA_ACTIVE
                     cb_MEM_HAVE_ZADUZENJA.Checked = .MEM_HAVE_ZADUZENJA
@@ -184,6 +187,9 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 cb_RM_OBLIGATORY_FILD_INSERT.Checked = .RM_OBLIGATORY_FILD_INSERT
                 cb_SYS_BACKUP_SKIP_INFO.Checked = .SYS_BACKUP_SKIP_INFO
                 chk_FIN_HAVE_ERACUN.Checked = .FIN_HAVE_ERACUN
+                cbFIN_recepti.Checked = .FIN_HAVE_HZZO_RECEPTI
+                rbTipOsnovni.Checked = (.PRO_TYPE_ID <> 2)
+                rbTipTranslate.Checked = (.PRO_TYPE_ID = 2)
                 rbSER_OPIS_OPTION_0.Checked = (.SER_OPIS_OPTION = 0)
                 rbSER_OPIS_OPTION_1.Checked = Not rbSER_OPIS_OPTION_0.Checked
                 lblSER_NALAZ_PATH.Text = Txt(.SER_NALAZ_PATH)
@@ -210,6 +216,100 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
             m_FORM_LOADED = bLoaded
+        End Try
+    End Sub
+
+    Private Sub cbFIN_recepti_CheckedChanged(sender As Object, e As EventArgs) Handles cbFIN_recepti.CheckedChanged
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            SaveDBSetting("FIN_HAVE_HZZO_RECEPTI", cbFIN_recepti.Checked)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>Project type: 1 basic (frm_PROJ_Task1), 2 translation (frm_PROJ_Task2).</summary>
+    Private Sub rbTipOsnovni_CheckedChanged(sender As Object, e As EventArgs) Handles rbTipOsnovni.CheckedChanged
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            SaveDBSetting("PRO_TYPE_ID", If(rbTipOsnovni.Checked, 1, 2))
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub UltraButton6_Click(sender As Object, e As EventArgs) Handles UltraButton6.Click
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            Dim frm As New frm_HELP_NUMERIC_orig("Unesite novu vrijednost!", G_Postavke_DB.FIN_MAX_ANUAL_INCOME, True, 2, False)
+            If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                lblFIN_MAX_ANUAL_INCOME.Text = frm.CHOSED_VALUE.ToString
+                SaveDBSetting("FIN_MAX_ANUAL_INCOME", frm.CHOSED_VALUE)
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btn_DATE_LOCKED_FROM_Click(sender As Object, e As EventArgs) Handles btn_DATE_LOCKED_FROM.Click
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            Dim frm As New frm_HELP_Date_ENTER("Datum zaključavanja", If(G_Postavke_DB.DATE_LOCKED_FROM = Date.MinValue, Now.Date, G_Postavke_DB.DATE_LOCKED_FROM))
+            If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                lbl_DATE_LOCKED_FROM.Text = frm.CHOSED_VALUE.ToShortDateString
+                SaveDBSetting("DATE_LOCKED_FROM", frm.CHOSED_VALUE)
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub UltraButton9_Click(sender As Object, e As EventArgs) Handles UltraButton9.Click
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            Dim fr As New frm_HELP_EditTxt_ORIG(lbl_RM_OBLIGATORY_FILD_NAME.Text, True, "", 500, False, True, False)
+            If (fr.ShowDialog = DialogResult.OK) Then
+                lbl_RM_OBLIGATORY_FILD_NAME.Text = fr.txtIMPUT.Text.Trim
+                SaveDBSetting("RM_OBLIGATORY_FILD_NAME", fr.txtIMPUT.Text.Trim)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    Private Sub btn_LOG_DIRECTORY_Click(sender As Object, e As EventArgs) Handles btn_LOG_DIRECTORY.Click
+        Try
+            Dim fbr = New FolderBrowserDialog
+            If fbr.ShowDialog <> DialogResult.OK OrElse G_Postavke_LOCAL Is Nothing Then Exit Sub
+            lblLogDirectory.Text = fbr.SelectedPath
+            G_Postavke_LOCAL.LogDirectory = fbr.SelectedPath
+            is_PostavkeChanged = True
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+    End Sub
+
+    ''' <summary>Touch screens: groups laid out horizontally or vertically, and the font size offset.</summary>
+    Private Sub rbHorizontal_CheckedChanged(sender As Object, e As EventArgs) Handles rbHorizontal.CheckedChanged, rbVertical.CheckedChanged
+        If (m_FORM_LOADED = False) OrElse G_Postavke_LOCAL Is Nothing Then Exit Sub
+        G_Postavke_LOCAL.T_O_U_C_H__HORIZONTAL = rbHorizontal.Checked
+        is_PostavkeChanged = True
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        Try
+            If G_Postavke_LOCAL Is Nothing Then Exit Sub
+            Dim frm As New frm_HELP_NUMERIC_orig("Unesite novu vrijednost!", G_Postavke_LOCAL.FIN_TOUCH_FONT_OFFSET, False, 0, False)
+            If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                G_Postavke_LOCAL.FIN_TOUCH_FONT_OFFSET = CInt(frm.CHOSED_VALUE)
+                lblTouchFontOffest.Text = G_Postavke_LOCAL.FIN_TOUCH_FONT_OFFSET.ToString
+                is_PostavkeChanged = True
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

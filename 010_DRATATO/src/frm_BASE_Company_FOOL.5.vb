@@ -63,6 +63,7 @@ Partial Public Class frm_BASE_Company_FOOL
                 Dim oDB As New DAL_DB_BASE_MODUL(G_ConString)
                 grdContacts.DataSource = oDB.BASE_Contacts_GetByCompanyID(oCompany.Company_ID)
                 grdItems.DataSource = oDB.BASE_BUSSINES_GetByCompanyID(oCompany.Company_ID)
+                LoadSites()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -78,6 +78,8 @@ Public Class frm_BASE_PaymentTypeista
                 Dim bEdit As Boolean = m_Administration And (oCol.Key = "PAY_NAME" Or oCol.Key = "PAY_IS_FISKAL" Or oCol.Key = "PAY_OPEN_MULTYPAY_FORM" Or oCol.Key = "PAY_IS_ACTIVE")
                 oCol.CellActivation = If(bEdit, Infragistics.Win.UltraWinGrid.Activation.AllowEdit, Infragistics.Win.UltraWinGrid.Activation.NoEdit)
             Next
+            ' GridSettingsColors makes a click select the row; the administration edits cells.
+            If m_Administration Then grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.CellSelect
         Catch ex As Exception
         End Try
     End Sub

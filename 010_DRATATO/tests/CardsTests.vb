@@ -59,6 +59,31 @@ Public Class CardsTests
         Assert.Equal("Kartica 2 d.o.o.", New BASE_Company(iID).CompanyName)
     End Sub
 
+    ' The partner card lists its groups and sites; a group is taken off the partner.
+    <Fact>
+    Public Sub CompanyCardListsGroupsAndSitesAndRemovesAGroup()
+        Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
+        Dim iID As Integer = DL.BASE_InsertOrUpdateCompany(New BASE_Company With {.CompanyName = "Grupe d.o.o."})
+        DL.BASE_InsertOrUpdateCompany(New BASE_Company With {.CompanyName = "Grupe - podružnica Zadar", .HEAD_COMPANY_ID = iID})
+        Dim iGroup As Integer = CInt(Exec("INSERT INTO BUSSINESS (NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Veleprodaja " & iID))
+        DL.BASE_COMPANYBUSSINES_Insert(iID, iGroup)
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_BASE_Company_FOOL(False)
+            frm.Show()
+            frm.LoadData(New BASE_Company(iID))
+            Application.DoEvents()
+            Dim grdSites As Infragistics.Win.UltraWinGrid.UltraGrid = C(frm, "grdCompanys")
+            Assert.Equal("Grupe - podružnica Zadar", GetValue(grdSites.Rows(0), "CompanyName"))
+            Dim grdGroups As Infragistics.Win.UltraWinGrid.UltraGrid = C(frm, "grdItems")
+            Assert.Equal(1, grdGroups.Rows.Count)
+            grdGroups.ActiveRow = grdGroups.Rows(0)
+            C(frm, "btnGroupDelete").PerformClick()
+            Assert.Equal(0, grdGroups.Rows.Count)
+        End Using
+                                    End Sub))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM COMPANY_BUSSINES WHERE COMPANY_ID = @p0", iID)))
+    End Sub
+
     ' A note written on a partner's card is stored and found in the partner's notes.
     <Fact>
     Public Sub CrmNoteIsSavedUnderItsPartner()
@@ -163,5 +188,83 @@ Public Class CardsTests
         End Using
                                     End Sub))
     End Sub
+
+    ' A settings check box of the super-admin screen writes its DB_SETTINGS column at once.
+    <Fact>
+    Public Sub SuperAdminCheckBoxSavesItsSetting()
+        Exec("UPDATE DB_SETTINGS SET FIN_HAVE_HZZO_RECEPTI = 0")
+        Assert.Empty(MessageBoxesOf(Sub() LoadPostavkeDB()))
+        Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+        Using frm As New frm_ADMIN_SUPER_ADMIN
+            frm.Show()
+            Assert.False(C(frm, "cbFIN_recepti").Checked)
+            C(frm, "cbFIN_recepti").Checked = True
+        End Using
+                                                       End Sub)
+        Assert.Equal({"Info"}, lShown)
+        Assert.True(CBool(Exec("SELECT FIN_HAVE_HZZO_RECEPTI FROM DB_SETTINGS")))
+        Assert.True(G_Postavke_DB.FIN_HAVE_HZZO_RECEPTI)
+    End Sub
+
+    ' The bill print settings save the edited header to DB_SETTINGS; Cancel drops an edit.
+    <Fact>
+    Public Sub BillTemplatesSaveAndCancelRestores()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "bill_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_Admin_BILL_A4_A5
+            frm.Show()
+            Assert.False(C(frm, "btnSave").Visible)
+            C(frm, "btnEdit").PerformClick()
+            C(frm, "txtCompanyHeader").Text = "Moja firma, Split"
+            C(frm, "btnSave").PerformClick()
+            Assert.True(C(frm, "btnEdit").Visible)
+            C(frm, "btnEdit").PerformClick()
+            C(frm, "txtCompanyHeader").Text = "Krivo"
+            C(frm, "btnCancel").PerformClick()
+            Assert.Equal("Moja firma, Split", C(frm, "txtCompanyHeader").Text)
+        End Using
+                                    End Sub))
+        Assert.Equal("Moja firma, Split", Exec("SELECT COMPANY_DATA_B1 FROM DB_SETTINGS"))
+        Assert.True(File.Exists(G_ApplicationPath & G_ConfigFile))
+    End Sub
+
+    ' The CRM calendar shows an event read from the database; the toolbar's "Lista" tool shows the list.
+    <Fact>
+    Public Sub CalendarShowsStoredEventsAndTheToolbarSwitchesToTheList()
+        Dim oEv As New CRM_KalendarEvent With {.NASLOV = "Sastanak s kupcem", .OPIS = "Ponuda", .LOKACIJA = "Split",
+            .DATUM_START = Now.Date.AddHours(9), .DATUM_STOP = Now.Date.AddHours(10), .KOR_ID_DODJELJEN = 1}
+        Dim iID As Integer = New DAL_DB_KALENDAR(G_ConString).KALENDAR_Insert(oEv)
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_CRM_Kalendar
+            frm.Show()
+            Application.DoEvents()
+            Dim oInfo As Infragistics.Win.UltraWinSchedule.UltraCalendarInfo = frm.GetType().GetField("_UltraCalendarInfo1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+            Dim oApp = oInfo.Appointments.Cast(Of Infragistics.Win.UltraWinSchedule.Appointment)().Single(Function(a) CType(a.DataKey, KalendarInfo).ID_INT = iID)
+            Assert.StartsWith("Sastanak s kupcem - ", oApp.Subject)
+            Assert.Equal(Now.Date.AddHours(9), oApp.StartDateTime)
+            Assert.False(C(frm, "grdItems").Visible)
+            Dim oTool As ToolStripItem = AllItems(frm).First(Function(t) TypeOf t.Tag Is Infragistics.Win.UltraWinToolbars.ToolBase AndAlso CType(t.Tag, Infragistics.Win.UltraWinToolbars.ToolBase).Key = "Lista")
+            oTool.PerformClick()
+            Assert.True(C(frm, "grdItems").Visible)
+            Assert.False(C(frm, "UltraMonthViewSingle1").Visible)
+        End Using
+                                    End Sub))
+    End Sub
+
+    Private Shared Function AllItems(ByVal c As Control) As IEnumerable(Of ToolStripItem)
+        Dim l As New List(Of ToolStripItem)
+        For Each x As Control In c.Controls
+            If TypeOf x Is ToolStrip Then
+                For Each t As ToolStripItem In CType(x, ToolStrip).Items
+                    l.Add(t)
+                    If TypeOf t Is ToolStripDropDownItem Then l.AddRange(CType(t, ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem))
+                Next
+            End If
+            l.AddRange(AllItems(x))
+        Next
+        Return l
+    End Function
 
 End Class

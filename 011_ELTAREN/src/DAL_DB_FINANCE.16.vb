@@ -92,7 +92,7 @@ Partial Public Class DAL_DB_FINANCE
             AddParameter("@PoslovnaGodina", SqlDbType.Int, 50, oZAG.PoslovnaGodina)
             AddParameter("@VrstaDokumenta", SqlDbType.NVarChar, 6, oZAG.VrstaDokumenta)
             AddParameter("@BrojDokumenta", SqlDbType.NVarChar, 25, oZAG.BrojDokumenta)
-            AddParameter("@PRODUX_DOC_NAME", SqlDbType.NVarChar, 25, oZAG.PRODUX_DOC_NAME)
+            AddParameter("@PRODUX_DOC_NAME", SqlDbType.NVarChar, 25, oZAG.TELRAVO_DOC_NAME)
             AddParameter("@DatumDokumenta", SqlDbType.DateTime, 5, oZAG.DatumDokumenta)
             AddParameter("@SDZ_UUID", SqlDbType.UniqueIdentifier, 50, oZAG.SDZ_UUID)
             AddParameter("@PoslovniPartnerOib", SqlDbType.VarChar, 20, DRATATO.mod_Global.CheckString(oZAG.PoslovniPartnerOib))

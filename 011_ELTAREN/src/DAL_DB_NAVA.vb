@@ -210,7 +210,7 @@ Public Class DAL_DB_NAVA
             ' carry a different company than the one the reads filter on.
             Me.AddParameter("@Poduzece_OIB", SqlDbType.NVarChar, 11, CheckString(oImput.Poduzece_OIB))
             Me.AddParameter("@Source", SqlDbType.NVarChar, 1, CheckString(oImput.Source))
-            Me.AddParameter("@SO_Produx_Poveznica", SqlDbType.NVarChar, 20, CheckString(oImput.SO_Produx_Poveznica))
+            Me.AddParameter("@SO_Produx_Poveznica", SqlDbType.NVarChar, 20, CheckString(oImput.SO_Telravo_Poveznica))
             Me.AddParameter("@StorniraRacun", SqlDbType.NVarChar, 25, CheckString(oImput.StorniraRacun))
 
             UvozPodataka_Insert = Me.ExecuteScalar()

@@ -55,6 +55,8 @@ End Enum
 ''' <summary>frm_BASE_DB_Get action of the order history (items report) of a work order: 1010, HISTORY_SERVISNI_NALOZI_GetByID.</summary>
 Public Enum BASE_DB_Actions
     Get_rXX_serv_nalog_Stavke = 1010
+    SER_GET_SERVISNI_NALOG_MATERIAL_REKAP = 107 ' materials of the order by the recipes (SRV_MATERIALS_BY_NORMATIVS_GetBy_SN_ID)
+    SER_GET_SERVISNI_NALOG_MATERIAL_ORGANIZED = 1002 ' the order's articles (SERVISNINALOZI_ARTICALS_Get_By_Filter)
 End Enum
 
 ''' <summary>frm_BASE_DB_Get actions of the operations work order: 119 recapitulation (SRV_REKAPITULACIJA_NALOGA_GetByFilter), 116 work sheet lines (SERVISNINALOZI_OPERACIJE_GetRadniListData).</summary>

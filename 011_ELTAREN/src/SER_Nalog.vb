@@ -910,7 +910,7 @@ Public Class SER_Nalog
                 ' time down to the second, ending in ".px".
                 strFileName = strPath & "\SN_" & RemoveFileIlegalCharacters(Me.BROJNALOGA.Trim) & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
 
-                Export_SN_ToTelravoDocument(strFileName, frmDb.ResObj)
+                Export_SN_ToProduxDocument(strFileName, frmDb.ResObj)
                 ' The cursor is reset before the message box, so it does not stay busy while the
                 ' message is shown.
                 System.Windows.Forms.Cursor.Current = Cursors.Default

@@ -278,7 +278,7 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
                     ' EXTERN_SWING setting, and writes to the main database through OdalFinance.
                     Dim OdalSWING As New DAL_DB_FINANCE(DRATATO.mod_Global.G_Postavke_LOCAL.EXTERN_SWING)
                     Dim OdalFinance As New DAL_DB_FINANCE(DRATATO.mod_Global.G_ConString)
-                    Dim dtRacuniSwing As DataTable = OdalSWING.TELRAVO_SWING__GetRacuni()
+                    Dim dtRacuniSwing As DataTable = OdalSWING.PRODUX_SWING__GetRacuni()
 
                     ' Each row has its own Try, so a bad row shows one error message and the loop
                     ' goes on. A run with many bad rows opens one dialog per row, and the final

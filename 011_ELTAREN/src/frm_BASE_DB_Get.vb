@@ -299,29 +299,29 @@ Public Class frm_BASE_DB_Get
 
                 Case 510 ''EXPORT_PRODUX_SKLDOC_By_Filter 
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_SKLDOC_By_Filter(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_SKLDOC_By_Filter(ArgumentObj)
 
                 Case 516 ''EXPORT_PRODUX_TO_SWING
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_TO_SWING(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_TO_SWING(ArgumentObj)
 
                 Case 512
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_OFFER_By_Filter(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_OFFER_By_Filter(ArgumentObj)
 
 
                 Case 514'EXPORT_PRODUX_SO_By_Filter
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_SO_By_Filter(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_SO_By_Filter(ArgumentObj)
 
 
                 Case 513'EXPORT_PRODUX_IVENTURA
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_IVENTURA(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_IVENTURA(ArgumentObj)
 
                 Case 515'EXPORT_PRODUX_SN
                     Dim DLFin As New DAL_DB_SKLADISTA(G_ConString)
-                    Me.ResObj = DLFin.EXPORT_PRODUX_SN(ArgumentObj)
+                    Me.ResObj = DLFin.EXPORT_TELRAVO_SN(ArgumentObj)
 
                     'DAL_DB_REZERVACIJA
                 Case 301'RESOURCES_REZERVACIJE_Get_By_Filter
@@ -1306,7 +1306,7 @@ Public Class frm_BASE_DB_Get
                     ' Uses the external connection string from local settings instead of
                     ' G_ConString, so this runs against another database.
                     Dim DL As New DAL_DB_FINANCE(G_Postavke_LOCAL.EXTERN_DELTA_OMEGA)
-                    Me.ResObj = DL.PRODUX_UvozPodataka_DELETE_DAY(ArgumentObj)
+                    Me.ResObj = DL.TELRAVO_UvozPodataka_DELETE_DAY(ArgumentObj)
 
                 Case 9801
                     ' Connects through the external connection string from local settings, not

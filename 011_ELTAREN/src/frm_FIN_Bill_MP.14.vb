@@ -180,7 +180,7 @@ Partial Public Class frm_FIN_Bill_MP
                            End If
                            If ArticlID = 0 Then
                               'dodaj novi artikal 
-                              ArticlID = CreateNewArticleProduxDoc(dt_ARTICL_LIST.Rows(i))
+                              ArticlID = CreateNewArticleTelravoDoc(dt_ARTICL_LIST.Rows(i))
 
                            End If
                            ' Name, unit, taxes and packing come from the local article. Only

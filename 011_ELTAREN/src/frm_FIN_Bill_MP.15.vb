@@ -121,7 +121,7 @@ Partial Public Class frm_FIN_Bill_MP
                     Dim CompanyPostalCode As String = GetValue(_dt.Rows(0), "COMPANY_POSTALCODE")
                     Dim CompanyCountry As String = GetValue(_dt.Rows(0), "COMPANY_COUNTRY")
                     Dim CompanyOIB As String = GetValue(_dt.Rows(0), "COMPANY_OIB")
-                    dt = _DAL_COMMON.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_TELRAVO(CompanyName, CompanyStreet, CompanyPostalCode, CompanyCity, CompanyOIB, CompanyCountry)
+                    dt = _DAL_COMMON.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_PRODUX(CompanyName, CompanyStreet, CompanyPostalCode, CompanyCity, CompanyOIB, CompanyCountry)
                     m_Bill.COMPANY_ID = GetValue(dt.Rows(0), "COMPANY_ID")
                     m_Bill.COMPANY_NAME = GetValue(dt.Rows(0), "CompanyName")
                 End If

@@ -41,7 +41,7 @@ Partial Public Class frm_FIN_Offer
                     ' If the first row has an empty COMPANY_NAME, the offer keeps its current
                     ' company and lblCompany shows it unchanged.
                     If idcomp <> "" Then
-                        oDT = pdal.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_TELRAVO(idcomp, adrcomp, pbrcmp, citycomp, oibcmp, cntrcmp)
+                        oDT = pdal.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_PRODUX(idcomp, adrcomp, pbrcmp, citycomp, oibcmp, cntrcmp)
                         m_Offer.COMPANY_ID = CInt(GetValue(oDT.Rows(0), "COMPANY_ID"))
                         m_Offer.COMPANY_NAME = GetStringValue(oDT.Rows(0), "CompanyName")
                     End If

@@ -411,6 +411,48 @@ Partial Public Class frm_FIN_Offer
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        Try
+            ' Prints the saved offer straight to the printer; btnPrintPreview shows it first.
+            If m_mode = 2 Then
+                Dim rpt As New LocalReport
+                Dim frm As New frm_Report
+                If frm.FIN_ISPIS_Ponuda(rpt, m_Offer, False, False) Then
+                    Dim Printer As New DRATATO.BASE_PrintReport
+                    Printer.PrintReport(rpt, 1)
+                End If
+                frm.Dispose()
+            End If
+        Catch ex As Exception
+            DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+    Private Sub btnAvans_Click(sender As Object, e As EventArgs) Handles btnAvans.Click
+        Try
+            ' A new advance (predujam) bill for the saved offer, with the checks of the other new-bill actions.
+            If m_mode <> 2 Then Exit Sub
+            If G_Postavke_DB.SYS_YEAR_CLOSED Then
+                MessageBox.Show(DRATATO.mod_Language.modPUB_ADMINISTRATE_DOCUMENT_FORBDEN, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            If Not G_LicenceStruct.IS_Prodaja_Registered And Not G_LicenceStruct.IS_Maloprodaja_Registered Then
+                MessageBox.Show("Nelicencirani modul!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            If Not G_Korisnik_Logged.USR_CAN_ADMINISTRATE_BILLS Then
+                MessageBox.Show("Korisnik nema prava za odabranu opciju." & vbNewLine & "Obratite se administratoru!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            Dim frmAvans As New frm_FIN_Avans
+            frmAvans.SetMode(3)
+            frmAvans.LoadOfferData(m_Offer)
+            frmAvans.ShowDialog()
+            If frmAvans.ISChanged Then RefreshData()
+            frmAvans.Dispose()
+        Catch ex As Exception
+            DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
     Private Sub OpenArticalList(Optional ExitAfterSelect As Boolean = False, Optional iSearchFild As Integer = 3, Optional sSearchTxt As String = "")
         Try
             Dim varAllow_ENTER_EDIT As Integer = 4

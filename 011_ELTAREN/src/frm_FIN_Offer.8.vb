@@ -323,7 +323,7 @@ Partial Public Class frm_FIN_Offer
                             ' chooses the offer inside it.
                             Dim fDB As New DAL_DB_SKLADISTA(fOptId)
 
-                            Dim dt As DataTable = fDB.EXPORT_PRODUX_OFFER_By_Filter(fFilter)
+                            Dim dt As DataTable = fDB.EXPORT_TELRAVO_OFFER_By_Filter(fFilter)
 
                             ' The timestamp down to seconds keeps repeated exports from
                             ' overwriting each other in the temp folder.
@@ -331,7 +331,7 @@ Partial Public Class frm_FIN_Offer
 
                             ' The external offer is written to a .px file and read back, so it
                             ' loads through the same LoadToMatchTable path as option 2.
-                            Export_Offer_ToProduxDocument(fPath, dt)
+                            Export_Offer_ToTelravoDocument(fPath, dt)
 
                             _dt = OpenDelimitedFile(fPath, True, ";", 1250)
                             LoadToMatchTable(_dt, True)

@@ -96,7 +96,7 @@ Partial Public Class frm_FIN_Offer
                         Dim dr_Insert As New DAL_DB_BASE_MODUL(G_ConString)
                         ' Finds the customer by OIB or creates it. The offer's customer changes
                         ' only when a row comes back.
-                        Dim dt_Insert = dr_Insert.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_TELRAVO(NAME, STREET, POST_CODE, CITY, OIB, COUNTRY)
+                        Dim dt_Insert = dr_Insert.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_PRODUX(NAME, STREET, POST_CODE, CITY, OIB, COUNTRY)
                         If dt_Insert.Rows.Count > 0 Then
                             m_Offer.COMPANY_ID = GetValue(dt_Insert.Rows(0), "COMPANY_ID")
                             m_Offer.COMPANY_NAME = GetValue(dt_Insert.Rows(0), "CompanyName")
@@ -118,7 +118,7 @@ Partial Public Class frm_FIN_Offer
                         Dim OIB As String = GetStringValue(_dt.Rows(0), "CONTACT_OIB")
 
                         Dim dr_Insert As New DAL_DB_BASE_MODUL(G_ConString)
-                        Dim dt_Insert = dr_Insert.BASE_CONTACT_GetOrInsert_EXTERNAL_TELRAVO(FIRST_NAME, LAST_NAME, STREET, POST_CODE, CITY, COUNTRY, OIB)
+                        Dim dt_Insert = dr_Insert.BASE_CONTACT_GetOrInsert_EXTERNAL_PRODUX(FIRST_NAME, LAST_NAME, STREET, POST_CODE, CITY, COUNTRY, OIB)
                         If dt_Insert.Rows.Count > 0 Then
                             m_Offer.CONTACT_ID = GetValue(dt_Insert.Rows(0), "ID")
                             m_Offer.CONTACT_NAME = GetValue(dt_Insert.Rows(0), "CONTACT_NAME")

@@ -47,7 +47,7 @@ Public Class frm_FIN_OfferList_Administration
         lblResult.Text = m_dtResult.Rows.Count.ToString
     End Sub
 
-    Private Sub btnFind_Click(sender As Object, e As EventArgs) Handles btnFind.Click
+    Public Sub btnFind_Click(sender As Object, e As EventArgs) Handles btnFind.Click
         Try
             LoadData()
         Catch ex As Exception

@@ -176,6 +176,21 @@ Partial Public Class frm_FIN_SellerOrder
         End Try
     End Sub
 
+    Private Sub grdStavke_AfterCellListCloseUp(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles grdStavke.AfterCellListCloseUp
+        ' A pick from a drop-down list is committed at once, so AfterCellUpdate sets the row.
+        If IsBussy Then Exit Sub
+        If e.Cell.ValueListResolved IsNot Nothing AndAlso e.Cell.ValueListResolved.SelectedItemIndex > -1 Then grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode, False, False)
+    End Sub
+
+    Private Sub grdStavke_Error(sender As Object, e As Infragistics.Win.UltraWinGrid.ErrorEventArgs) Handles grdStavke.Error
+        Try
+            ' The bad value is cleared (AfterCellUpdate turns it into 0) and the grid's own dialog is cancelled.
+            e.DataErrorInfo.Cell.Value = ""
+            e.Cancel = True
+        Catch ex As Exception
+        End Try
+    End Sub
+
     Private Sub grdStavke_ClickCellButton(sender As Object, e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles grdStavke.ClickCellButton
         Try
             If e.Cell.Column.Key = "DELETE" Then

@@ -189,6 +189,33 @@ Partial Public Class frm_FIN_SellerOrder
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
+
+    Private Sub btnAvans_Click(sender As Object, e As EventArgs) Handles btnAvans.Click
+        Try
+            ' A new advance (predujam) bill for the saved order, as the Akcije menu's "Novi predujam".
+            If m_mode <> 2 Then Exit Sub
+            If G_Postavke_DB.SYS_YEAR_CLOSED Then
+                MessageBox.Show(modPUB_ADMINISTRATE_DOCUMENT_FORBDEN, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            If Not G_LicenceStruct.IS_Prodaja_Registered And Not G_LicenceStruct.IS_Maloprodaja_Registered Then
+                MessageBox.Show("Nelicencirani modul!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            If Not G_Korisnik_Logged.USR_CAN_ADMINISTRATE_BILLS Then
+                MessageBox.Show("Korisnik nema prava za odabranu opciju." & vbNewLine & "Obratite se administratoru!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            Dim frmAvans As New frm_FIN_Avans
+            frmAvans.SetMode(3)
+            frmAvans.LoadSellerOrderData(m_SellerOrder)
+            frmAvans.ShowDialog()
+            If frmAvans.ISChanged Then RefreshData()
+            frmAvans.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
 #End Region
 
 #Region "CONTECT_MENI COPY PASTE CANCEL"

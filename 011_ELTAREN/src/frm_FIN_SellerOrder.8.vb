@@ -570,7 +570,7 @@ Partial Public Class frm_FIN_SellerOrder
                 ' order apart.
                 Dim _Path As String = _SaveDir & "\SO_" & RemoveFileIlegalCharacters(m_SellerOrder.SO_LABELA.Trim) & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
 
-                Export_SELLER_Order_ToTelravoDocument(_Path, _frmGet.ResObj)
+                Export_SELLER_Order_ToProduxDocument(_Path, _frmGet.ResObj)
 
                 ' Restores the normal cursor before the confirmation message is shown.
                 Cursor.Current = Cursors.Default

@@ -122,7 +122,7 @@ Partial Public Class frm_FIN_SellerOrder
                     strCOMPANY_OIB = DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "COMPANY_OIB")
 
                     Dim dr As New DRATATO.DAL_DB_BASE_MODUL(DRATATO.mod_Global.G_ConString)
-                    dtTemp = dr.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_TELRAVO(strCOMPANY_NAME, strCOMPANY_STREET, strCOMPANY_POSTALCODE,
+                    dtTemp = dr.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_PRODUX(strCOMPANY_NAME, strCOMPANY_STREET, strCOMPANY_POSTALCODE,
                                                           strCOMPANY_CITY, strCOMPANY_OIB, strCOMPANY_COUNTRY)
                     ' COMPANY_ID and the label change only when the lookup returns a row. An empty
                     ' result leaves the previous company in place.
@@ -149,7 +149,7 @@ Partial Public Class frm_FIN_SellerOrder
                     Dim BAR_KOD As String = DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "CONTACT_OIB")
 
                     Dim dr As New DRATATO.DAL_DB_BASE_MODUL(DRATATO.mod_Global.G_ConString)
-                    dtTemp = dr.BASE_CONTACT_GetOrInsert_EXTERNAL_TELRAVO(strCOMPANY_NAME, SIFRA,
+                    dtTemp = dr.BASE_CONTACT_GetOrInsert_EXTERNAL_PRODUX(strCOMPANY_NAME, SIFRA,
                                                                          CONTACT_ADDRESS_STREET, CONTACT_ADDRESS_POSTALCODE,
                                                         CONTACT_ADDRESS_CITY, CONTACT_ADDRESS_COUNTRY, BAR_KOD)
                     If dtTemp.Rows.Count > 0 Then

@@ -94,7 +94,7 @@ Partial Public Class frm_ITEM_LIST
     ''' </summary>
     Sub New(ByVal IsChoseForm As Boolean,
             ByVal iListaTip As Integer,
-            ByVal bShowAdministration As Boolean,
+            Optional ByVal bShowAdministration As Boolean = False,
             Optional ByVal iWidth As Integer = 550,
             Optional ByVal iListaOptions As Integer = 0,
             Optional ByVal iID As Integer = 0,

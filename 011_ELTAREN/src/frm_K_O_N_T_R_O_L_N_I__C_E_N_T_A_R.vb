@@ -173,7 +173,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
         End Try
     End Sub
 
-    Private Sub btnSystemSetingsBase_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSystemSetingsBase_Click(sender As System.Object, e As System.EventArgs) Handles btnFIS.Click
         Try
             Dim x_frm_ADMIN_FISKALIZACIJA_MP As New frm_ADMIN_FISKALIZACIJA_MP
             x_frm_ADMIN_FISKALIZACIJA_MP.ShowDialog()

@@ -779,7 +779,7 @@ Public Class frm_MEM_ClanskaIskaznica
                 ' If the snack-bar call fails, the error is shown and the code carries on.
                 ' NewSaleID then stays 0, and the app sync still runs.
                 Dim DB_SYNC As New DAL_DB_CLANARINE(G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH)
-                NewSaleID = DB_SYNC.SNAC_TELRAVO_SINC_SALE(Me.m_ClanskaIskaznica.IDENTIFICATION, Me.m_ClanskaIskaznica.IS_ACTIVE, Me.m_ClanskaIskaznica.DATE_VALIDITY, Me.m_ClanskaIskaznica.TYPE_ID, Me.m_ClanskaIskaznica.TYPE)
+                NewSaleID = DB_SYNC.FENSAVO_TELRAVO_SINC_SALE(Me.m_ClanskaIskaznica.IDENTIFICATION, Me.m_ClanskaIskaznica.IS_ACTIVE, Me.m_ClanskaIskaznica.DATE_VALIDITY, Me.m_ClanskaIskaznica.TYPE_ID, Me.m_ClanskaIskaznica.TYPE)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

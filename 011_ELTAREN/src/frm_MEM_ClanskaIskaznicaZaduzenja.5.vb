@@ -81,7 +81,7 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                 Dim oDAL As New DAL_DB_CLANARINE(G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH)
                 ' If this throws, iSaleID stays 0, the card-app sync below still runs with sale ID
                 ' "0", and the validity update is skipped.
-                iSaleID = oDAL.SNAC_TELRAVO_SINC_SALE(m_ClanskaIskaznica.IDENTIFICATION, m_ClanskaIskaznica.IS_ACTIVE, m_ClanskaIskaznica.DATE_VALIDITY, m_ClanskaIskaznica.TYPE_ID, m_ClanskaIskaznica.TYPE)
+                iSaleID = oDAL.FENSAVO_TELRAVO_SINC_SALE(m_ClanskaIskaznica.IDENTIFICATION, m_ClanskaIskaznica.IS_ACTIVE, m_ClanskaIskaznica.DATE_VALIDITY, m_ClanskaIskaznica.TYPE_ID, m_ClanskaIskaznica.TYPE)
             Catch ex As Exception
                 MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

@@ -887,7 +887,7 @@ Public Class frm_MEM_ClanskeIskazniceLista
 
                     ' A positive return value is treated as a sale recorded on the point-of-sale
                     ' side. It drives both the app call and the local update below.
-                    iSAC = daoLoc.SNAC_TELRAVO_SINC_SALE(SN_MemIdentifikation, MEM_IS_ACTIVE, MEM_DATE_VALIDITY, MTY_ID, MTY_NAZIV)
+                    iSAC = daoLoc.FENSAVO_TELRAVO_SINC_SALE(SN_MemIdentifikation, MEM_IS_ACTIVE, MEM_DATE_VALIDITY, MTY_ID, MTY_NAZIV)
 
                     Try
                         ' The member app is only called when an app endpoint is configured and the

@@ -20,7 +20,7 @@ Partial Public Class frm_MP_BillList
             For index = 0 To dtAllBills.Rows.Count - 1
                 Dim BillID As Integer = GetValue(dtAllBills.Rows.Item(index), "BL_ID")
 
-                Dim Racun_Original As New DRATATO.FIN_Bill(BillID)
+                Dim Racun_Original As New FIN_Bill(BillID)
                 Dim dtImput As DataTable = CreateAccount_DataSource()
 
 
@@ -50,7 +50,7 @@ Partial Public Class frm_MP_BillList
                     Try
 
                         Dim IDartikla As Integer = Racun_Original.dtArticals.Rows(index1).Item("BA_ART_ID")
-                        Dim ArtiklNOvi As New DRATATO.FIN_Artical(IDartikla)
+                        Dim ArtiklNOvi As New FIN_Artical(IDartikla)
 
                         Dim Row1 As DataRow = dtImput.Rows.Add
                         If ArtiklNOvi.IS_USLUGA = True Then

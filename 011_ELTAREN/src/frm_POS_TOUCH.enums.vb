@@ -16,4 +16,9 @@ Partial Public Class frm_POS_TOUCH
         ENUM_BILL_VP = 11
     End Enum
 
+    ' Tips (napojnice) list of btnNapojnice: frm_BASE_DB_Get action of FIN_IZV_NAPOJNICE, shown read-only in frm_ITEM_GRID.
+    Private Const am_FIN_StavkeNapojnice_GET As Integer = BW.IZV_NAPOJNICE
+    Private Const isb_DETAIL_INFO As Integer = 0
+    Private Const MSG_CAP_ERROR As String = "Greška"
+
 End Class

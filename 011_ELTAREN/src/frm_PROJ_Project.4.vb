@@ -340,7 +340,7 @@ Partial Public Class frm_PROJ_Project
                     frm.Dispose()
                 Else
                     Dim Report As New Microsoft.Reporting.WinForms.LocalReport
-                    frm_BASE_Report.PROJ_ISPIS_Predmet_Detail(Report, ds)
+                    Call New frm_BASE_Report().PROJ_ISPIS_Predmet_Detail(Report, ds)
                     Dim p As New BASE_PrintReport
                     p.PrintReport(Report, 1, "", "")
 

@@ -463,7 +463,7 @@ Partial Public Class frm_PROJ_Project
                     v_Report.Dispose()
                 Else
                     Dim pReport As New Microsoft.Reporting.WinForms.LocalReport
-                    frm_BASE_Report.PROJ_ISPIS_PredmetRekapitulacija_Detail(pReport, v_DataSet)
+                    Call New frm_BASE_Report().PROJ_ISPIS_PredmetRekapitulacija_Detail(pReport, v_DataSet)
                     Dim v_printReport As New BASE_PrintReport
                     v_printReport.PrintReport(pReport, 1, "", "")
                 End If

@@ -27,7 +27,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             Me.btnListMjestoTroska.Visible = True
             Me.btnListStrojevi.Visible = True
             SET_GUI_FORM_CALENDAR_COMBO(Me.dtDateDocument, True)
-            SET_GUI_TEXTBOX(Me.txtDescription, , , False)
+            SET_GUI_TEXTBOX(Me.txtDescription, True, False, False)
             Me.lblBill.Width = Me.lblDateCreated.Width - Me.btnListaSkladista.Width - 5
             Me.lblSN.Width = Me.lblDateCreated.Width - Me.btnListaSkladista.Width - 5
             Me.lblMjestoTroska.Width = Me.lblDocLabel.Width - Me.btnListMjestoTroska.Width - 5

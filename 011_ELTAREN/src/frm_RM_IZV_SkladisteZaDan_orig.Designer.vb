@@ -1,4 +1,4 @@
-Partial Class frm_RM_IZV_SkladisteZaDan_orig
+Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents lblTitle As System.Windows.Forms.Label

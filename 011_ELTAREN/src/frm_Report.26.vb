@@ -67,7 +67,7 @@ Partial Public Class frm_Report
             ' Report Viewer uses DisplayName as the default export file name, so characters that
             ' are illegal in file names are removed. ID 15 gives "NALAZ_15_" followed by the
             ' intake date as yyyy_MM_dd.
-            myReport.DisplayName = mod_Functions.RemoveFileIlegalCharacters(myReport.DisplayName)
+            myReport.DisplayName = DRATATO.mod_Functions.RemoveFileIlegalCharacters(myReport.DisplayName)
 
             Dim CompanyDetailPrint As String = ""
             If oSN.COMPANY_ID = 0 Then
@@ -76,7 +76,7 @@ Partial Public Class frm_Report
                 Dim oBC As New BASE_Company(oSN.COMPANY_ID, "")
                 CompanyDetailPrint = mod_Functions.CreateCompanyDetailPrint(True, oBC, Nothing, False)
             End If
-            myReport.DisplayName = mod_Functions.RemoveFileIlegalCharacters(myReport.DisplayName)
+            myReport.DisplayName = DRATATO.mod_Functions.RemoveFileIlegalCharacters(myReport.DisplayName)
 
             Dim oBCont As BASE_Contact
             Dim contactDetailPrint As String = ""

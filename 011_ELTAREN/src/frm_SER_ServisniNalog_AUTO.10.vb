@@ -82,7 +82,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                         ' This can insert a company record. It runs before the user confirms any
                         ' lines, so cancelling the match dialog later does not undo it.
-                        Dim dtCOMPANY As DataTable = dbContextBase.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_TELRAVO(COMPANY_NAME, COMPANY_STREET, COMPANY_POSTALCODE,
+                        Dim dtCOMPANY As DataTable = dbContextBase.BASE_COMPANY_GetOrInsert_BY_OIB_EXTERNAL_PRODUX(COMPANY_NAME, COMPANY_STREET, COMPANY_POSTALCODE,
                             COMPANY_CITY, COMPANY_OIB_2, COMPANY_COUNTRY)
 
                         ' An empty result leaves the order's company unchanged.
@@ -113,7 +113,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                         ' Like the company lookup, this can insert a contact before the user
                         ' confirms anything.
-                        Dim dtCONTACT As DataTable = dbContextBase.BASE_CONTACT_GetOrInsert_EXTERNAL_TELRAVO(CONTACT_FIRST_NAME, CONTACT_LAST_NAME, CONTAT_ADDRESS_STREET,
+                        Dim dtCONTACT As DataTable = dbContextBase.BASE_CONTACT_GetOrInsert_EXTERNAL_PRODUX(CONTACT_FIRST_NAME, CONTACT_LAST_NAME, CONTAT_ADDRESS_STREET,
                             CONTACT_ADDRESS_POSTALCODE, CONTACT_ADDRESS_CITY, CONTACT_ADDRESS_COUNTRY, CONTACT_OIB)
 
                         If dtCONTACT.Rows.Count > 0 Then

@@ -356,5 +356,85 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
     End Sub
 #End Region
 
+    Private Sub KopirajToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopirajToolStripMenuItem.Click, KopirajToolStripMenuItem2.Click
+        Try
+            Dim mnu As ContextMenuStrip = CType(sender, ToolStripMenuItem).Owner
+            Clipboard.SetDataObject(mnu.SourceControl.Text, False)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub PonistiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CancelToolStripMenuItem.Click
+        If m_mode <> 2 Then
+            Dim mnu As ContextMenuStrip = CType(sender, ToolStripMenuItem).Owner
+            If mnu.SourceControl.Equals(lblCompany) Then
+                m_Nalog.COMPANY_ID = 0
+                lblCompany.Text = ""
+            ElseIf mnu.SourceControl.Equals(lblContact) Then
+                m_Nalog.CONTACT_ID = New Guid
+                lblContact.Text = ""
+            End If
+        End If
+    End Sub
+
+    Private Sub btnListUsers_Click(sender As Object, e As EventArgs) Handles btnListUsers.Click
+        Try
+            Dim frm As New frm_BASE_UserList_1(True, True, False)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.CHOSED_USER_ID > 0 Then
+                m_Nalog.USER_ODRADIO = frm.CHOSED_USER
+                m_Nalog.USR_ID_ODRADIO = frm.CHOSED_USER_ID
+                m_Nalog.OrganisationUnitID = frm.CHOSED_OU_ID
+                m_Nalog.OrganisationUnit = frm.CHOSED_OU
+                lblUserAssigned.Text = frm.CHOSED_USER
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnListNalogType_Click(sender As Object, e As EventArgs) Handles btnListNalogType.Click
+        Try
+            Dim frm As New frm_SER_VrstaLista_ORG(True, True)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.CHOSED_ID > 0 Then
+                m_Nalog.VRSTA = frm.CHOSED_NAME
+                m_Nalog.VRSTA_ID = frm.CHOSED_ID
+                lblNalogType.Text = frm.CHOSED_NAME
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnListNalogStatus_Click(sender As Object, e As EventArgs) Handles btnListNalogStatus.Click
+        Try
+            Dim frm As New frm_SER_StatusLista(True, False, True)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.CHOSED_ID > 0 Then
+                m_Nalog.STATUS = frm.CHOSED_NAME
+                m_Nalog.STATUS_ID = frm.CHOSED_ID
+                lblNalogStatus.Text = frm.CHOSED_NAME
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub lblUserAssigned_Click(sender As Object, e As EventArgs) Handles lblUserAssigned.Click
+        Try
+            ShowUserDetail(m_Nalog.USR_ID_ODRADIO)
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub lblPonuda_Click(sender As Object, e As EventArgs) Handles lblPonuda.Click
+        mod_Functions.ShowOfferDetail(m_Nalog.OFFER_ID)
+    End Sub
+
+    Private Sub lblBill_Click(sender As Object, e As EventArgs) Handles lblBill.Click
+        mod_Functions.ShowBillDetail(m_Nalog.BILL_ID)
+    End Sub
 
 End Class

@@ -685,7 +685,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
 
         Dim frm As New frm_HELP_Date_ENTER("Unesite datum od kojeg želite napraviti sinkronizaciju!", G_Postavke_LOCAL.MEM_SNAC_LAST_UI_SINC)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            m_DT_RESULT = db_clan.SNAC_TELRAVO_SINC_GET_ACTIVITY_LOG(frm.CHOSED_VALUE)
+            m_DT_RESULT = db_clan.FENSAVO_TELRAVO_SINC_GET_ACTIVITY_LOG(frm.CHOSED_VALUE)
         Else
             Exit Sub
         End If

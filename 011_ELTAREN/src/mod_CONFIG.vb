@@ -6,7 +6,7 @@ Imports DRATATO.mod_Global
 Imports DRATATO.mod_Language
 Imports DRATATO.mod_Functions
 
-Module mod_CONFIG
+Public Module mod_CONFIG
 	Sub Init_Config_Maloprodaja()
 		Try
 			' A missing or unreadable file is ignored here and replaced by defaults below. The

@@ -16,10 +16,6 @@ Partial Module mod_Functions
         Return Global.DRATATO.mod_Functions.ShowCompanyDetail(iCompanyID)
     End Function
 
-    Public Function RemoveFileIlegalCharacters(ByVal StringToCheck As String) As String
-        Return Global.DRATATO.mod_Functions.RemoveFileIlegalCharacters(StringToCheck)
-    End Function
-
     Public Function CreateCompanyDetailPrint(ByVal bInclidePhone As Boolean, ByVal myCompany As BASE_Company, Optional ByVal oPodruznica As BASE_Company = Nothing, Optional ByVal b_IS_EUR As Boolean = False) As String
         Return Global.DRATATO.mod_Functions.CreateCompanyDetailPrint(bInclidePhone, myCompany, oPodruznica, b_IS_EUR)
     End Function

@@ -238,7 +238,7 @@ Partial Public Module mod_Functions
                 Dim DAL As New DAL_DB_FINANCE(DRATATO.mod_Global.G_Postavke_LOCAL.EXTERN_SWING)
                 ' The header is inserted first because every line needs its returned id in
                 ' dok_wms_id.
-                Dim wms_id = DAL.TELRAVO_SWING_WMS_IU(wms_hraed)
+                Dim wms_id = DAL.PRODUX_SWING_WMS_IU(wms_hraed)
                 Dim I As Integer
                 For I = 0 To dt.Rows.Count - 1 Step 1
                     Dim wms_item As New cls_SWING_WMS_STAVKA
@@ -269,7 +269,7 @@ Partial Public Module mod_Functions
                     ' Lines with zero quantity are not sent, but the header is written even when
                     ' every line has zero quantity.
                     If wms_item.COUNT <> 0 Then
-                        DAL.TELRAVO_SWING_WMS_STAVKA_IU(wms_item)
+                        DAL.PRODUX_SWING_WMS_STAVKA_IU(wms_item)
                     End If
                 Next
                 If doc_type = 7 Then
@@ -283,7 +283,7 @@ Partial Public Module mod_Functions
                     wms_hraed.SDZ_UUID = System.Guid.Parse(StrReverse(wms_hraed.SDZ_UUID.ToString("N")))
                     wms_hraed.VrstaDokumenta = "I91"
                     'kreiraj zaglavlje! ORGINAL
-                    wms_id = DAL.TELRAVO_SWING_WMS_IU(wms_hraed)
+                    wms_id = DAL.PRODUX_SWING_WMS_IU(wms_hraed)
                     For I = 0 To dt.Rows.Count - 1 Step 1
                         Dim wms_item As New cls_SWING_WMS_STAVKA
                         wms_item.DOC_TYPE_ID = doc_type
@@ -306,7 +306,7 @@ Partial Public Module mod_Functions
                         wms_item.PN = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_PN") * wms_item.COUNT
                         wms_item.TAX_PERCENT = DRATATO.mod_Global.GetValue(dt.Rows(I), "TAX_VALUE")
                         If wms_item.COUNT <> 0 Then
-                            DAL.TELRAVO_SWING_WMS_STAVKA_IU(wms_item)
+                            DAL.PRODUX_SWING_WMS_STAVKA_IU(wms_item)
                         End If
                     Next
                 End If

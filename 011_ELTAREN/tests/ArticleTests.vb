@@ -1,65 +1,8 @@
-Imports System.Data.SqlClient
-Imports System.Runtime.CompilerServices
-
-''' <summary>
-''' A fresh database through the SQL stand-in, made from SQL_DATA as 003 makes it (files in name
-''' order, batches split at GO lines, failed files run again, up to three passes).
-''' </summary>
-Public Class EltarenDatabase
-    Public ReadOnly ConnString As String
-
-    Public Sub New()
-        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
-        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ eltaren_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Using p As Process = Process.Start(psi)
-            Dim sOut As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
-        End Using
-        Using oConn As New SqlConnection(ConnString)
-            oConn.Open()
-            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
-            For iPass As Integer = 1 To 3
-                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
-                If lFiles.Count = 0 Then Exit For
-            Next
-        End Using
-    End Sub
-
-    Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean
-        Dim bOK As Boolean = True
-        Dim sBatch As New Text.StringBuilder
-        For Each sLine As String In File.ReadAllLines(sFile).Concat({"GO"})
-            If sLine.Trim().ToUpper() = "GO" Then
-                If sBatch.Length > 0 Then
-                    Try
-                        Using oCmd As New SqlCommand(sBatch.ToString(), oConn)
-                            oCmd.ExecuteNonQuery()
-                        End Using
-                    Catch ex As SqlException
-                        bOK = False
-                    End Try
-                End If
-                sBatch.Clear()
-            ElseIf sLine.Trim() <> "" Then
-                sBatch.Append(sLine.Trim() & vbCrLf)
-            End If
-        Next
-        Return bOK
-    End Function
-
-    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
-        Return sPath
-    End Function
-End Class
-
 ''' <summary>Articles (FIN_Artical) through ELTAREN's own code against the SQL stand-in.</summary>
 Public Class ArticleTests
-    Implements IClassFixture(Of EltarenDatabase)
+    Implements IClassFixture(Of StartDatabase)
 
-    Public Sub New(ByVal oDB As EltarenDatabase)
+    Public Sub New(ByVal oDB As StartDatabase)
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System

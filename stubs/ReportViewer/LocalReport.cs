@@ -43,7 +43,13 @@ namespace Microsoft.Reporting.WinForms
         public bool IsLandscape { get; }
     }
 
-    public sealed class LocalReport
+    /// <summary>The base of the local report: what callers read through a Report reference.</summary>
+    public abstract class Report
+    {
+        public abstract string DisplayName { get; set; }
+    }
+
+    public sealed class LocalReport : Report
     {
         private readonly List<ReportParameter> parameters = new List<ReportParameter>();
         private string displayName;
@@ -54,7 +60,7 @@ namespace Microsoft.Reporting.WinForms
         public bool EnableExternalImages { get; set; }
 
         /// <summary>Defaults to the report's own name (the template name without namespace and extension).</summary>
-        public string DisplayName
+        public override string DisplayName
         {
             get
             {

@@ -1,0 +1,71 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frm_MP_TiskaciLista
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then components.Dispose()
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid()
+        Me.btnOK = New Infragistics.Win.Misc.UltraButton()
+        Me.btnCANCEL = New Infragistics.Win.Misc.UltraButton()
+        Me.panTop = New System.Windows.Forms.Panel()
+        Me.panBottom = New System.Windows.Forms.Panel()
+        Me.pan1 = New System.Windows.Forms.Panel()
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        Me.grdItems.Name = "grdItems"
+        Me.grdItems.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.grdItems.DisplayLayout.AutoFitStyle = Infragistics.Win.UltraWinGrid.AutoFitStyle.ResizeAllColumns
+        Me.grdItems.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortSingle
+        Me.grdItems.DisplayLayout.Override.SelectTypeRow = Infragistics.Win.UltraWinGrid.SelectType.Single
+        Me.grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
+        Me.pan1.Controls.Add(Me.grdItems)
+        Me.btnCANCEL.Name = "btnCANCEL"
+        Me.btnCANCEL.Text = "Odustani"
+        Me.btnCANCEL.Location = New System.Drawing.Point(414, 8)
+        Me.btnCANCEL.Size = New System.Drawing.Size(100, 28)
+        Me.btnCANCEL.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.panBottom.Controls.Add(Me.btnCANCEL)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Text = "Odaberi"
+        Me.btnOK.Location = New System.Drawing.Point(308, 8)
+        Me.btnOK.Size = New System.Drawing.Size(100, 28)
+        Me.btnOK.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.panBottom.Controls.Add(Me.btnOK)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Size = New System.Drawing.Size(520, 0)
+        Me.panTop.Name = "panTop"
+        Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.panBottom.Size = New System.Drawing.Size(520, 44)
+        Me.panBottom.Name = "panBottom"
+        Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pan1.Padding = New System.Windows.Forms.Padding(5)
+        Me.pan1.Name = "pan1"
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(520, 380)
+        Me.Controls.Add(Me.pan1)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.panBottom)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.KeyPreview = True
+        Me.Name = "frm_MP_TiskaciLista"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Pisači (tiskači)"
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+    End Sub
+    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panTop As System.Windows.Forms.Panel
+    Friend WithEvents panBottom As System.Windows.Forms.Panel
+    Friend WithEvents pan1 As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,88 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' ELTAREN's finance cards (bank transaction, closing of a bill) against the SQL stand-in, through the project's own
+''' classes and the card's own Spremi.
+''' </summary>
+Public Class FinanceTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    ' A bill of 125.00 paid from a bank statement: the transaction and its closing (type 1) are stored; the closing
+    ' card refuses an amount of 0 and saves the corrected amount 125; afterwards neither the bill nor the
+    ' transaction has anything left open.
+    <Fact>
+    Public Sub BillClosingCardRefusesZeroAndSavesTheCorrectedAmount()
+        Dim sLabel As String = "R-" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim iBill As Integer
+        Using oConn As New SqlConnection(G_ConString)
+            oConn.Open()
+            Dim oCmd As New SqlCommand("INSERT INTO BILLS (BL_LABEL, BL_DATE_DOCUMENT, BL_PRICE, BL_PDV) VALUES (@p0, @p1, 100, 25)", oConn)
+            oCmd.Parameters.AddWithValue("@p0", sLabel)
+            oCmd.Parameters.AddWithValue("@p1", New Date(2031, 2, 3))
+            oCmd.ExecuteNonQuery()
+            oCmd = New SqlCommand("SELECT BL_ID FROM BILLS WHERE BL_LABEL = @p0", oConn)
+            oCmd.Parameters.AddWithValue("@p0", sLabel)
+            iBill = CInt(oCmd.ExecuteScalar())
+        End Using
+
+        Dim oTr As New FIN_Transaction
+        oTr.TIP_ID = 1
+        oTr.IZVOD_BROJ = "7"
+        oTr.IZVOD_DATUM = New Date(2031, 2, 5)
+        oTr.DATE_VALUTA = New Date(2031, 2, 5)
+        oTr.IS_UPLATA = True
+        oTr.NAZIV_DUZ_VJER = "Kupac d.o.o."
+        oTr.IZNOS = 125
+        oTr.OPIS_TRANSAKCIJE = "Plaćanje " & sLabel
+        oTr.Insert()
+        Assert.True(oTr.ID > 0)
+        Assert.Equal(125.0, oTr.OTVORENO)
+
+        Dim oZat As New FIN_Zatvaranje
+        oZat.BILL_ID = iBill
+        oZat.TRANSACTION_ID = oTr.ID
+        oZat.ZATVARANJE_ID = 1
+        oZat.IZNOS = 100
+        oZat.DATUM = New Date(2031, 2, 5)
+        oZat.USER_ID = 1
+        oZat.Insert()
+        Assert.True(oZat.ID > 0)
+
+        Dim oLoaded As New FIN_Zatvaranje(oZat.ID)
+        Assert.Equal(sLabel, oLoaded.BILL_NAME)
+        Dim bChanged As Boolean
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Zatvaranje_RN
+                    frm.LoadData(oLoaded)
+                    frm.Show()
+                    Ctl(Of TextBox)(frm, "txtIznos").Text = "0"
+                    Ctl(Of Button)(frm, "btnSave").PerformClick()
+                    Assert.False(frm.ISChanged)
+                    Ctl(Of TextBox)(frm, "txtIznos").Text = "125"
+                    Ctl(Of Button)(frm, "btnSave").PerformClick()
+                    bChanged = frm.ISChanged
+                End Using
+            End Sub)
+        Assert.Equal(1, lShown.Count)
+        Assert.True(bChanged)
+        Assert.Equal(125.0, New FIN_Zatvaranje(oZat.ID).IZNOS)
+        Assert.Equal(0.0, New FIN_Transaction(oTr.ID).OTVORENO)
+
+        Dim oFilter As New BASE_FILTER
+        oFilter.FindString = sLabel
+        Dim dtBills As DataTable = New DAL_DB_FINANCE(G_ConString).BILLS_Get_By_Filter(oFilter)
+        Assert.Equal(1, dtBills.Rows.Count)
+        Assert.Equal(0D, CDec(dtBills.Rows(0)("BILL_OTVOREN")))
+    End Sub
+End Class
