@@ -15,7 +15,7 @@ P=${1:-}; [ -n "${PROJ[$P]:-}" ] || { echo "usage: $0 ${!PROJ[*]}" >&2; exit 2; 
 DB=${PRODUX_DB_NAME:-telravo}
 OUT=$ROOT/.run/$P
 
-eval "$(bash stubs/SqlServer/start-services.sh | grep '^PROJECT_CONNECTION_STRING=')"
+PROJECT_CONNECTION_STRING=$(bash stubs/SqlServer/start-services.sh | sed -n 's/^PROJECT_CONNECTION_STRING=//p')
 CONN=${PROJECT_CONNECTION_STRING/database=master/database=$DB}
 
 # the licence and SMS stand-in on 127.0.0.1:18080 (the settings' web-service addresses)

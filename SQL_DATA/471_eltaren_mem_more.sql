@@ -1321,7 +1321,7 @@ BEGIN
 END
 GO
 
--- Dates filter the charged period's start; INDEX 1 open (unpaid) charges, 2 paid ones, else all.
+-- Oldest first (a group payment closes them in this order). Dates filter the charged period's start; INDEX (sent only when the open/closed filter is on) 0 open (unpaid) charges, 1 paid ones; NULL all.
 CREATE OR REPLACE PROCEDURE MEM_ZADUZENJA_GetFILTER(p_DATE_START DATETIME(3), p_DATE_END DATETIME(3), p_MEM_ID INT, p_MEM_MTY_ID INT,
     p_COMPANY_ID BIGINT, p_INDEX INT, p_FIND_STRING VARCHAR(50))
 BEGIN
@@ -1342,8 +1342,8 @@ BEGIN
           AND (p_DATE_END IS NULL OR z.ZAD_DATE_PERIOD_START <= p_DATE_END)
           AND (IFNULL(p_FIND_STRING, '') = '' OR CONCAT_WS(' ', m.MEM_IDENTIFICATION, c.FIRST_NAME, c.LAST_NAME, z.ZAD_POZIV_NA_BROJ) LIKE CONCAT('%', p_FIND_STRING, '%'))
     ) x
-    WHERE (IFNULL(p_INDEX, 0) = 0 OR (p_INDEX = 1 AND x.OTVORENO > 0) OR (p_INDEX = 2 AND x.OTVORENO <= 0))
-    ORDER BY x.ZAD_DATE_PERIOD_START DESC, x.ZAD_ID DESC;
+    WHERE (p_INDEX IS NULL OR (p_INDEX = 0 AND x.OTVORENO > 0) OR (p_INDEX = 1 AND x.OTVORENO <= 0))
+    ORDER BY x.ZAD_DATE_PERIOD_START, x.ZAD_ID;
 END
 GO
 

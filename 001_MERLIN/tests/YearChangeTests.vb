@@ -1,9 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.Reflection
-Imports System.Runtime.CompilerServices
-
-' The program's state is global (G_ConString, My.Settings, the connections of mod_Connections): one test at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' A database through the SQL stand-in made from SQL_DATA as 003 makes it; the source of a year change is filled with
@@ -19,22 +15,9 @@ Public Class SourceDatabase
 
     Friend Sub New(ByVal sName As String, ByVal bFill As Boolean)
         Name = sName
-        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
-        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ " & Name)
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Using p As Process = Process.Start(psi)
-            Dim sOut As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
-        End Using
+        ConnString = StartDatabase.NewDatabase(Name)
         Using oConn As New SqlConnection(ConnString)
             oConn.Open()
-            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
-            For iPass As Integer = 1 To 3
-                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
-                If lFiles.Count = 0 Then Exit For
-            Next
             If Not bFill Then Return
             Using oCmd As New SqlCommand("INSERT INTO COMPANY (COMPANY_ID, CompanyName, OIB) VALUES (7, 'Alfa d.o.o.', '11111111117'), (12, 'Beta obrt', '22222222228'), (40, 'Gama d.d.', '33333333339');" & vbCrLf &
                                          "INSERT INTO ARTIKLI (ART_ID, ART_NAZIV, ART_SIFRA, ART_MPC, ART_PRICE) VALUES (5, 'Vijak', 'V-1', 75.345, 60.276), (9, 'Matica', 'M-2', 15.069, 12.0552);" & vbCrLf &
@@ -52,31 +35,6 @@ Public Class SourceDatabase
         Return dt
     End Function
 
-    Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean
-        Dim bOK As Boolean = True
-        Dim sBatch As New Text.StringBuilder
-        For Each sLine As String In File.ReadAllLines(sFile).Concat({"GO"})
-            If sLine.Trim().ToUpper() = "GO" Then
-                If sBatch.Length > 0 Then
-                    Try
-                        Using oCmd As New SqlCommand(sBatch.ToString(), oConn)
-                            oCmd.ExecuteNonQuery()
-                        End Using
-                    Catch ex As SqlException
-                        bOK = False
-                    End Try
-                End If
-                sBatch.Clear()
-            ElseIf sLine.Trim() <> "" Then
-                sBatch.Append(sLine.Trim() & vbCrLf)
-            End If
-        Next
-        Return bOK
-    End Function
-
-    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
-        Return sPath
-    End Function
 End Class
 
 ''' <summary>

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Runtime.CompilerServices
 Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
@@ -8,26 +7,10 @@ Imports Infragistics.Win.UltraWinGrid
 ''' </summary>
 Public Class ApplyScriptsTests
 
-    Private Shared Function ThisFile(<CallerFilePath> Optional sPath As String = "") As String
-        Return sPath
-    End Function
-
-    ''' <summary>A new, empty database of the stand-in (start-services.sh makes it).</summary>
-    Private Shared Function NewDatabase(ByVal sRoot As String) As String
-        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ upd_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Using p As Process = Process.Start(psi)
-            Dim sOut As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
-        End Using
-    End Function
-
     <Fact>
     Public Sub AppliesEveryScriptAndReportsTheBrokenOne()
-        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
-        Dim sConn As String = NewDatabase(sRoot)
+        Dim sRoot As String = StartDatabase.Root()
+        Dim sConn As String = StartDatabase.Services("upd_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim sFolder As String = Path.Combine(Path.GetTempPath(), "sql_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(sFolder)
         For Each f As String In Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql")
@@ -57,6 +40,37 @@ Public Class ApplyScriptsTests
             Assert.True(CInt(oCmd.ExecuteScalar()) > 0)
         End Using
         Directory.Delete(sFolder, True)
+    End Sub
+
+    ' The connection string is edited in frm_Edit and kept; an empty edit changes nothing.
+    <Fact>
+    Public Sub EditedConnectionStringIsKeptAndAnEmptyOneIgnored()
+        Dim sConn As String = StartDatabase.Services("upd_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim sNew As String = sConn.Replace("database=", "database=druga_")
+        Dim sTyped As String = sNew
+        Using oAnswer As New Timer With {.Interval = 200}
+            AddHandler oAnswer.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                             If f.GetType().Name = "frm_Edit" AndAlso f.Visible Then
+                                                 f.Controls.Find("txtIMPUT", True)(0).Text = sTyped
+                                                 Dim btnOK As Object = f.Controls.Find("btnOK", True)(0)
+                                                 btnOK.PerformClick()
+                                             End If
+                                         Next
+                                     End Sub
+            oAnswer.Start()
+            Assert.Empty(MessageBoxesOf(Sub()
+            Using frm As New UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M(sConn, StartDatabase.Root())
+                frm.Show()
+                Dim btnEdit As Object = frm.Controls.Find("Button1", True)(0)
+                btnEdit.PerformClick()
+                Assert.Equal(sNew, frm.Controls.Find("lblConnectionStringTest", True)(0).Text)
+                sTyped = "   "
+                btnEdit.PerformClick()
+                Assert.Equal(sNew, frm.Controls.Find("lblConnectionStringTest", True)(0).Text)
+            End Using
+                                        End Sub))
+        End Using
     End Sub
 
 End Class

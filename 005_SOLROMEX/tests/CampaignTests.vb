@@ -43,7 +43,7 @@ Public Class CampaignTests
     End Function
 
     ''' <summary>
-    ''' Runs act on the first open form of type T once it is shown (a modal dialog the code under test opens).
+    ''' Runs act on the first open form of type T once it is shown as a modal dialog (the code under test opens it).
     ''' </summary>
     Private Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
@@ -52,7 +52,7 @@ Public Class CampaignTests
                                  ' the dialog must be the top form (its own wait dialogs closed)
                                  If Application.OpenForms.Count = 0 Then Exit Sub
                                  Dim frm As T = TryCast(Application.OpenForms(Application.OpenForms.Count - 1), T)
-                                 If frm Is Nothing OrElse Not frm.Visible OrElse frm.GetType.Name = "frm_BASE_DB_Get" Then Exit Sub
+                                 If frm Is Nothing OrElse Not frm.Visible OrElse Not frm.Modal OrElse frm.GetType.Name = "frm_BASE_DB_Get" Then Exit Sub
                                  tmr.Stop()
                                  Try
                                      act(frm)

@@ -421,7 +421,7 @@ Partial Public Class frm_BACK_OFFICE
 
             ElseIf _OPTION_CHOSED = 3 Then
 
-                Dim FRM_LOOK As New ELTAREN.frm_ITEM_GRID(37, m_DT_TOTAL, True, True, Nothing, False, False, True, False)
+                Dim FRM_LOOK As New DRATATO.frm_ITEM_GRID(37, m_DT_TOTAL, True, True, Nothing, False, False, True, False)
                 FRM_LOOK.WindowState = FormWindowState.Maximized
                 FRM_LOOK.ShowDialog()
                 FRM_LOOK.Dispose()

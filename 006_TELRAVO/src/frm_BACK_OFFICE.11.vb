@@ -172,7 +172,7 @@ Partial Public Class frm_BACK_OFFICE
             If frm_Progress_0.isOK Then
                 ' CType throws if ResObj is not a DataTable. The outer Catch then reports the
                 ' exception.
-                Dim frm As New ELTAREN.frm_ITEM_GRID(31, CType(frm_Progress_0.ResObj, DataTable), True, False, Nothing, False, False, False, False)
+                Dim frm As New DRATATO.frm_ITEM_GRID(31, CType(frm_Progress_0.ResObj, DataTable), True, False, Nothing, False, False, False, False)
                 frm.ShowDialog()
 
                 frm.Dispose()
@@ -198,7 +198,7 @@ Partial Public Class frm_BACK_OFFICE
             If Not G_Korisnik_Logged.CanViewRecapitulationReports Then Exit Sub
 
             Dim filter As New BASE_FILTER
-            mod_Functions.SetDefaultSkladisteToFilter(filter)
+            ELTAREN.mod_Functions.SetDefaultSkladisteToFilter(filter)
             filter.DateTo = Now
             filter.DateFrom = New Date(Now.Year, Now.Month, 1)
             Dim frm As New ELTAREN.frm_RM_IZV_RekapZaliha(filter, False)
@@ -314,7 +314,7 @@ Partial Public Class frm_BACK_OFFICE
             filter.DateTo = Now
             filter.DateFrom = New Date(Now.Year, Now.Month, 1)
 
-            mod_Functions.SetDefaultSkladisteToFilter(filter)
+            ELTAREN.mod_Functions.SetDefaultSkladisteToFilter(filter)
 
             ' The trailing 3 is passed through unchanged to the recap form.
             Dim frm As New ELTAREN.frm_RM_IZV_RekapUlazaIzlaza(filter, False, 3)

@@ -308,7 +308,7 @@ Partial Public Class frm_Main_NEW
                 Dim m_GetSifraVlasnikPL As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
 
                 If m_GetSifraVlasnikPL.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Dim m_GetUser As New frm_BASE_DB_Get
+                    Dim m_GetUser As New DRATATO.frm_BASE_DB_Get
                     ' The entered code is trimmed, so leading or trailing spaces do not change the
                     ' lookup.
                     m_GetUser.SetAction(123, m_GetSifraVlasnikPL.CHOSED_VALUE.Trim)
@@ -378,7 +378,7 @@ Partial Public Class frm_Main_NEW
             If G_Postavke_LOCAL.AUTENTICATE_BY_SIFRA Then
                 Dim m_GetSifraVlasnikPL As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                 If m_GetSifraVlasnikPL.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Dim m_GetUser As New frm_BASE_DB_Get
+                    Dim m_GetUser As New DRATATO.frm_BASE_DB_Get
                     m_GetUser.SetAction(123, m_GetSifraVlasnikPL.CHOSED_VALUE.Trim)
                     m_GetUser.ShowDialog()
                     If m_GetUser.isOK Then

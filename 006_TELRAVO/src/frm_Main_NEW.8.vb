@@ -64,7 +64,7 @@ Partial Public Class frm_Main_NEW
     Public Sub ShowProjectDetail_(iID As Integer) Handles G_BASE_EVENTS.ShowProjectDetail
         Try
 
-            ELTAREN.MOD_PROJECT_GLOBAL.ShowProjectDetail(iID, Nothing)
+            ELTAREN.MOD_PROJECT_GLOBAL.ShowProjectDetail(iID)
         Catch ex As Exception
 
         End Try
@@ -118,7 +118,7 @@ Partial Public Class frm_Main_NEW
             Dim bIsAdmin As Boolean
             ' Rights 0 returns without opening the list, 2 opens it with admin rights, and any
             ' other value opens it without them.
-            Select Case mod_Global.G_Korisnik_Logged.GetEvidencijaRights(78, 0)
+            Select Case DRATATO.mod_Global.G_Korisnik_Logged.GetEvidencijaRights(78, 0)
                 Case 0
                     Exit Sub
                 Case 2
@@ -126,7 +126,7 @@ Partial Public Class frm_Main_NEW
                 Case Else
             End Select
 
-            Dim myForm As New frm_ITEM_LIST(False, 23, True, 800, 0, oUser.ID, False, bIsAdmin, Nothing, Nothing, "", False, "", False, False)
+            Dim myForm As New ELTAREN.frm_ITEM_LIST(False, 23, True, 800, 0, oUser.ID, False, bIsAdmin, Nothing, Nothing, "", False, "", False, False)
             If myForm.ShowDialog() = DialogResult.OK Then
 
             End If

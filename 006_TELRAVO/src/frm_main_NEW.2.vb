@@ -39,7 +39,7 @@ Partial Public Class frm_Main_NEW
             ' mod_Functions.ShowPrecaci.
             If panLogin.Visible = False Then
                 If Not e.KeyCode = Keys.Escape Then
-                    mod_Functions.ShowPrecaci(e)
+                    ELTAREN.mod_Functions.ShowPrecaci(e)
                 End If
             Else
                 ' While the login panel is visible, only B goes to Mod_Main.ShowPrecaci; other

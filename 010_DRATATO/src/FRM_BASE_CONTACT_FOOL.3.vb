@@ -183,7 +183,7 @@ Partial Public Class frm_BASE_Contact_FOOL
         End Try
     End Sub
 
-    Private Sub btnAkcije_Click(sender As Object, e As EventArgs)
+    Private Sub btnAkcije_Click(sender As Object, e As EventArgs) Handles btnAkcije.Click
         Try
             Dim frmInst = New frm_BASE_ChoseFORM(True)
             frmInst.StartPosition = FormStartPosition.Manual

@@ -33,7 +33,7 @@ Partial Public Class frm_BASE_Company_FOOL
             If grdContacts.ActiveRow Is Nothing Then Exit Sub
             If MessageBox.Show("Obrisati kontakt " & CStr(GetValue(grdContacts.ActiveRow, "Kontakt")) & "?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
             Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
-            DL.BASE_DeleteContact(New Guid(CStr(GetValue(grdContacts.ActiveRow, "ID"))))
+            DL.BASE_DeleteContact(CType(GetValue(grdContacts.ActiveRow, "ID"), Guid))
             grdContacts.DataSource = DL.BASE_Contacts_GetByCompanyID(m_Company.Company_ID)
         Catch ex As Exception
             MessageBox.Show(GetErrorMessage(ex.Message), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)

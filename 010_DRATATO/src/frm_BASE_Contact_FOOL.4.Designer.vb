@@ -106,15 +106,19 @@ Partial Class frm_BASE_Contact_FOOL
         Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.statBASE_CONTACT_DEPARTMENT, Me.statBASE_CONTACT_MOB, Me.cb_staBASE_CONTACT_DO_NOT_CALL, Me.statBASE_CONTACT_OIB, Me.lblTitle_BASE_T_ADDRESS_INFO, Me.statBASE_CONTACT_TEL_PRIVAT, Me.lblTitle_BASE_T_DESCRIPTION, Me.statBASE_CONTACT_NAME})
         Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.statBASE_CONTACT_SURNAME, Me.statBASE_MAIL2, Me.lblTitle_BASE_T_BUSSINES_INFO, Me.statBASE_CONTACT_BIRTHDAY, Me.lblTitle_BASE_T_BASIC_INFO, Me.statBASE_CONTACT_SEX, Me.lblTitle_BASE_T_CONTACT_INFO, Me.statBASE_CONTACT_ASSIGN})
         Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.statBASE_MAIL, Me.statBASE_CONTACT_FAX})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListComp, Me.btnCRM, Me.btnDokumenti, Me.btnAkcije, Me.btnWhatsApp, Me.btnCancel, Me.btnEdit, Me.btnClose})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSave, Me.btnGroupList, Me.btnConrespondation, Me.btnNewNote, Me.btnDetail_Copy, Me.btnImageCapture, Me.btnListUsers, Me.btnImageDelete})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnImageADD, Me.btnShowLocation, Me.btnDeleteCompany})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListComp, Me.btnCRM, Me.btnDokumenti, Me.btnAkcije, Me.btnWhatsApp})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnGroupList, Me.btnConrespondation, Me.btnNewNote, Me.btnDetail_Copy, Me.btnListUsers})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnShowLocation, Me.btnDeleteCompany})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnCancel, Me.btnEdit, Me.btnClose, Me.btnSave, Me.btnImageCapture, Me.btnImageDelete, Me.btnImageADD})
+        Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.pan2.Height = 72
         Me.pan3.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.pan3.Height = 110
         Me.panMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.panMain.AutoScroll = True
         Me.Controls.Add(Me.panMain)
         Me.Controls.Add(Me.pan3)
+        Me.Controls.Add(Me.pan2)
         Me.ClientSize = New System.Drawing.Size(1000, 524)
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -128,7 +128,8 @@ Public Class frm_BASE_DB_Get
                 Case 553 'calendar event insert
                     Dim DLK As New DAL_DB_KALENDAR(G_ConString)
                     Dim oEvent As CRM_KalendarEvent = ArgumentObj
-                    Me.ResObj = New CRM_KalendarEvent(CInt(DLK.KALENDAR_Insert(oEvent)))
+                    oEvent.ID = CInt(DLK.KALENDAR_Insert(oEvent))
+                    Me.ResObj = New CRM_KalendarEvent(oEvent.ID)
                 Case 554 'calendar event update; an event that carries only its ID (calendar's delete) is deleted
                     Dim DLK As New DAL_DB_KALENDAR(G_ConString)
                     Dim oEvent As CRM_KalendarEvent = ArgumentObj

@@ -14,22 +14,9 @@ Public Class StartDatabase
     Public ReadOnly ConnString As String
 
     Public Sub New()
-        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
-        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(sRoot, "stubs", "SqlServer", "start-services.sh") & """ start_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        psi.UseShellExecute = False
-        psi.RedirectStandardOutput = True
-        Using p As Process = Process.Start(psi)
-            Dim sOut As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            ConnString = sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
-        End Using
+        ConnString = NewDatabase("start_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Using oConn As New SqlConnection(ConnString)
             oConn.Open()
-            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(sRoot, "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
-            For iPass As Integer = 1 To 3
-                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
-                If lFiles.Count = 0 Then Exit For
-            Next
             ' The own company of the settings (a fresh database has none, and the start says so).
             Using oCmd As New SqlCommand("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, USER_ACTIVE, USR_IS_ACTIVE) VALUES ('neaktivan', 'lozinka', 'Ivo', 'Ivić', 0, 0);" & vbCrLf &
                                          "INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Vlastita firma d.o.o.', '12345678903');" & vbCrLf &
@@ -38,6 +25,37 @@ Public Class StartDatabase
             End Using
         End Using
     End Sub
+
+    ''' <summary>The connection string of a database of the SQL stand-in (start-services.sh starts the services and makes it).</summary>
+    Public Shared Function Services(ByVal sDatabase As String) As String
+        Dim psi As New ProcessStartInfo("bash", """" & Path.Combine(Root(), "stubs", "SqlServer", "start-services.sh") & """ " & sDatabase)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Using p As Process = Process.Start(psi)
+            Dim sOut As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return sOut.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).First(Function(l) l.StartsWith("PROJECT_CONNECTION_STRING=")).Substring(26).Trim()
+        End Using
+    End Function
+
+    ''' <summary>A new database filled from SQL_DATA as 003 fills it; returns its connection string.</summary>
+    Public Shared Function NewDatabase(ByVal sDatabase As String) As String
+        Dim sConn As String = Services(sDatabase)
+        Using oConn As New SqlConnection(sConn)
+            oConn.Open()
+            Dim lFiles As List(Of String) = Directory.GetFiles(Path.Combine(Root(), "SQL_DATA"), "*.sql").OrderBy(Function(f) f).ToList()
+            For iPass As Integer = 1 To 3
+                lFiles = lFiles.Where(Function(f) Not RunFile(oConn, f)).ToList()
+                If lFiles.Count = 0 Then Exit For
+            Next
+        End Using
+        Return sConn
+    End Function
+
+    ''' <summary>The root of the checkout.</summary>
+    Public Shared Function Root() As String
+        Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
+    End Function
 
     ''' <summary>Runs the batches of one file; False when one of them failed.</summary>
     Private Shared Function RunFile(ByVal oConn As SqlConnection, ByVal sFile As String) As Boolean

@@ -276,7 +276,7 @@ Public Class DAL_DB_NORMATIV
     Public Sub NORMATIVARTIKALS_Update(oImput As PRO_NormativArticalItem)
         Try
             Command = Nothing
-            SQL = "REZ_REZERVACIJE_ARTICALS_Update"
+            SQL = "NORMATIV_ARTIKALS_Update"
             InitializeCommand()
             AddParameter("@NA_ID", SqlDbType.Int, 50, CheckInteger(oImput.ID))
             AddParameter("@NA_NORM_ID", SqlDbType.Int, 50, CheckInteger(oImput.NORNATIV_ID))

@@ -7,12 +7,10 @@
 ''' missing premises/device, then writes the files and reloads the retail premises, device and warehouse.
 ''' </summary>
 Public Class frm_ADMIN_FISKALIZACIJA_MP
-    Inherits frm_ADMIN_SettingsBase
+    Inherits frm_ADMIN_FISKALIZACIJA_BASE
 
     Public Sub New()
-        MyBase.New("Postavke fiskalizacije - maloprodaja")
-        If varConfig_FISKALIZACIJA Is Nothing Then varConfig_FISKALIZACIJA = Init_Config_Default_FISKALIZACIJA()
-        If varConfig_CERTIFIKAT Is Nothing Then Init_Config_CERTIFIKAT()
+        MyBase.New("Postavke fiskalizacije - maloprodaja", "_MP")
         Dim t As Func(Of Object) = Function() varConfig_FISKALIZACIJA
         AddField(Function() G_Postavke_DB, "FIN_FISKAL_ACTIVE", "Fiskalizacija uključena", "FIN_FISKAL_ACTIVE")
         AddField(t, "ID_PoslovnogProstora_MP", "Poslovni prostor (ID)")
@@ -33,27 +31,10 @@ Public Class frm_ADMIN_FISKALIZACIJA_MP
         AddField(t, "KOLICINA_ON_ENTER_PRESS", "Količina na Enter")
         AddField(t, "AUTENTICATE_ON_BILL_CLOSE", "Prijava djelatnika pri zatvaranju računa")
         AddField(t, "POS_BILL_PRINT_COPPY", "Ispis kopije računa")
-        AddAction("Poslovni prostor...", AddressOf btnPP_Click)
-        AddAction("Naplatni uređaj...", AddressOf btnNU_Click)
+        AddPremisesActions()
         AddAction("Način plaćanja...", AddressOf btnPT_Click)
         FinishLayout()
         CType(FieldControl("v_Password"), TextBox).UseSystemPasswordChar = True
-    End Sub
-
-    Private Sub btnPP_Click(sender As Object, e As EventArgs)
-        Dim frm As New frm_FIS_PoslovniProstorLista(True)
-        If frm.ShowDialog() = DialogResult.OK AndAlso frm.CHOSED_ID > 0 Then CType(FieldControl("ID_PoslovnogProstora_MP"), NumericUpDown).Value = frm.CHOSED_ID
-        frm.Dispose()
-    End Sub
-
-    Private Sub btnNU_Click(sender As Object, e As EventArgs)
-        Dim iPP As Integer = CInt(CType(FieldControl("ID_PoslovnogProstora_MP"), NumericUpDown).Value)
-        Dim frm As New frm_FIS_NaplatniUredjajLista(True, New FIS_PoslovniProstor(iPP))
-        If frm.ShowDialog() = DialogResult.OK AndAlso frm.CHOSED_NU_ID > 0 Then
-            CType(FieldControl("ID_NaplIDatnog_Uredaja_MP"), NumericUpDown).Value = frm.CHOSED_NU_ID
-            If frm.CHOSED_PP_ID > 0 Then CType(FieldControl("ID_PoslovnogProstora_MP"), NumericUpDown).Value = frm.CHOSED_PP_ID
-        End If
-        frm.Dispose()
     End Sub
 
     Private Sub btnPT_Click(sender As Object, e As EventArgs)
@@ -62,24 +43,12 @@ Public Class frm_ADMIN_FISKALIZACIJA_MP
         frm.Dispose()
     End Sub
 
-    Protected Overrides Function ValidateData() As String
-        Dim sOznaka As String = FieldControl("v_Oznaka_Slijednosti").Text.Trim.ToUpper
-        If sOznaka <> "" AndAlso sOznaka <> "P" AndAlso sOznaka <> "N" Then Return "Oznaka slijednosti mora biti P (poslovni prostor) ili N (naplatni uređaj)!"
-        FieldControl("v_Oznaka_Slijednosti").Text = sOznaka
-        If CType(FieldControl("FIN_FISKAL_ACTIVE"), CheckBox).Checked Then
-            If CType(FieldControl("ID_PoslovnogProstora_MP"), NumericUpDown).Value <= 0 Then Return "Odaberite poslovni prostor!"
-            If CType(FieldControl("ID_NaplIDatnog_Uredaja_MP"), NumericUpDown).Value <= 0 Then Return "Odaberite naplatni uređaj!"
-        End If
-        Return MyBase.ValidateData()
-    End Function
-
     Protected Overrides Sub SaveTargets()
         With varConfig_FISKALIZACIJA
             .MP_NACIN_PLACANJA = GetPaymentTypeNameByID(.MP_NACIN_PLACANJA_ID)
             .MP_NACIN_PLACANJA_PTF = GetPaymentType_PTF_OZNAKA_ByID(.MP_NACIN_PLACANJA_ID)
         End With
-        modFile_SaveObject_Serialized(varConfig_FISKALIZACIJA, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
-        modFile_SaveObject_Serialized(varConfig_CERTIFIKAT, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_CertifikatSettings)
+        SaveFiles()
         G_POSLOVNI_PROSTOR_MP = New FIS_PoslovniProstor(varConfig_FISKALIZACIJA.ID_PoslovnogProstora_MP)
         G_NAPLATNI_UREDJAJ_MP = New FIS_NaplatniUredjaj(varConfig_FISKALIZACIJA.ID_NaplIDatnog_Uredaja_MP)
         G_MP_SKLADISTE = New RM_Skladiste(varConfig_FISKALIZACIJA.SKLADISTE_MP_ID)

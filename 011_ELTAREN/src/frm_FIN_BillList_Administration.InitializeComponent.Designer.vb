@@ -80,6 +80,7 @@ Partial Class frm_FIN_BillList_Administration
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListUsers, Me.btnListComp, Me.btnListNacinPlacanja, Me.btnExportExcel, Me.btnListNU, Me.btnListaPoslovniProstori})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panCompany, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panUser, Me.panNacinPlacanja})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panNU, Me.panPoslovniProstor, Me.panCLANSKA_ISKAZNICA, Me.panDocument, Me.panBillSpecificarion, Me.panKontakt, Me.panProfitniCentar, Me.panSkladiste})
+        InitializeComponentPart2()
         Me.Controls.Add(Me.panMainArea)
         Me.Controls.Add(Me.panButtonArea)
         Me.ClientSize = New System.Drawing.Size(1000, 572)

@@ -55,9 +55,9 @@ Public Class frm_FIN_CRM
         grdOffers.DataSource = oDB.OFFERS_Get_By_Filter(m_Filter)
         grdOrders.DataSource = oDB.SELLERORDERS_Get_By_Filter(m_Filter)
         Dim dTotal As Double = 0
-        If dtBills.Columns.Contains("BL_PRICE_TOTAL") Then
+        If dtBills.Columns.Contains("BL_TOTAL") Then
             For Each oRow As DataRow In dtBills.Rows
-                If Not IsDBNull(oRow("BL_PRICE_TOTAL")) Then dTotal += CDbl(oRow("BL_PRICE_TOTAL"))
+                If Not IsDBNull(oRow("BL_TOTAL")) Then dTotal += CDbl(oRow("BL_TOTAL"))
             Next
         End If
         lblTotal.Text = "Računa: " & dtBills.Rows.Count & "   ukupno: " & DoubleToString(dTotal) & "   ponuda: " & CType(grdOffers.DataSource, DataTable).Rows.Count & "   narudžbi: " & CType(grdOrders.DataSource, DataTable).Rows.Count

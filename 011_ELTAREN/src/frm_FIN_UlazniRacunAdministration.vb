@@ -1,105 +1,39 @@
-#Region "Imports"
-Imports DRATATO
-Imports DRATATO.mod_Global
-Imports DRATATO.Mod_Main
-#End Region
-
 ''' <summary>
-''' Incoming bills list (FIN_ULAZNIRACUN_Get_By_Filter on the caller's filter plus period and search text): opens
-''' a bill (ShowUlazniRacunDetail), makes a new one (frm_FIN_UlazniRacun), previews the list (FIN_ISPIS_UlazniRacuniLista).
+''' Incoming bills list (FIN_ULAZNIRACUN_Get_By_Filter on the caller's filter plus period and search text): opens a bill
+''' (ShowUlazniRacunDetail), makes a new one (frm_FIN_UlazniRacun), previews the list (FIN_ISPIS_UlazniRacuniLista).
 ''' As a choose form (bIsChoseForm) a double click returns the bill in CHOSED_ID with OK.
 ''' </summary>
 Public Class frm_FIN_UlazniRacunAdministration
+    Inherits frm_FIN_LISTA_BASE
 
-    Private m_Filter As BASE_FILTER
-    Private m_dtResult As DataTable
-    Private m_IsChoseForm As Boolean
-    Public CHOSED_ID As Integer
+    Friend WithEvents btnNew As New Infragistics.Win.Misc.UltraButton With {.Name = "btnNew", .Text = "Novi", .Location = New System.Drawing.Point(316, 8), .Size = New System.Drawing.Size(96, 28)}
+
     Public Sub New(ByVal oFilter As BASE_FILTER, ByVal bIsChoseForm As Boolean)
-        InitializeComponent()
-        m_Filter = oFilter
-        m_IsChoseForm = bIsChoseForm
-        SetDates()
+        MyBase.New()
+        Me.Text = "Ulazni računi"
+        pan2.Controls.Add(btnNew)
+        SetFilter(oFilter, bIsChoseForm, True)
     End Sub
 
-    ''' <summary>Period from the caller's filter; without one, the current year up to today.</summary>
-    Private Sub SetDates()
-        dtFrom.Value = If(m_Filter.DateFrom > dtFrom.MinDate, m_Filter.DateFrom, New Date(Now.Year, 1, 1))
-        dtTo.Value = If(m_Filter.DateTo > dtTo.MinDate, m_Filter.DateTo, Now)
-        txtFind.Text = If(m_Filter.FindString, "")
-    End Sub
-
-    ''' <summary>Takes period and search text into the filter; refuses a period that ends before it starts.</summary>
-    Private Function ReadFilter() As Boolean
-        If dtFrom.Value.Date > dtTo.Value.Date Then
-            MessageBox.Show("Datum od ne može biti veći od datuma do!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Return False
-        End If
-        m_Filter.DateFrom = dtFrom.Value.Date
-        m_Filter.DateTo = DateToMaxHour(dtTo.Value)
-        m_Filter.FindString = txtFind.Text.Trim
-        lblFilter.Text = "Od " & m_Filter.DateFrom.ToString("dd.MM.yyyy.") & " do " & m_Filter.DateTo.ToString("dd.MM.yyyy.") & If(m_Filter.FindString <> "", ", traži: " & m_Filter.FindString, "")
-        Return True
+    Protected Overrides Function LoadList() As DataTable
+        Return New DAL_DB_FINANCE(G_ConString).ULAZNIRACUN_Get_By_Filter(m_Filter)
     End Function
 
-    Private Function SumColumn(ByVal sColumn As String) As Double
-        Dim d As Double = 0
-        If m_dtResult IsNot Nothing AndAlso m_dtResult.Columns.Contains(sColumn) Then
-            For Each oRow As DataRow In m_dtResult.Rows
-                If Not IsDBNull(oRow(sColumn)) Then d += CDbl(oRow(sColumn))
-            Next
-        End If
-        Return d
+    Protected Overrides Function TotalText() As String
+        Return "Računa: " & m_dtResult.Rows.Count & "   ukupno: " & DoubleToString(SumColumn("UR_TOTAL_MPC"))
     End Function
 
-    Private Sub frm_FIN_UlazniRacunAdministration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.BackColor = Var_Color_FormBackground
-        pan1.BackColor = Var_Color_PanelBackground
-        pan2.BackColor = Var_Color_PanelBackground
-        btnFind_Click(Nothing, Nothing)
-    End Sub
+    Protected Overrides Function IdColumn() As String
+        Return "UR_ID"
+    End Function
 
-    Private Sub btnFind_Click(sender As Object, e As EventArgs) Handles btnFind.Click
-        Try
-            If Not ReadFilter() Then Exit Sub
-            m_dtResult = New DAL_DB_FINANCE(G_ConString).ULAZNIRACUN_Get_By_Filter(m_Filter)
-            grdItems.DataSource = m_dtResult
-            lblTotal.Text = "Računa: " & m_dtResult.Rows.Count & "   ukupno: " & DoubleToString(SumColumn("UR_TOTAL_MPC"))
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
+    Protected Overrides Function OpenDetail(ByVal iID As Integer) As Boolean
+        Return ShowUlazniRacunDetail(iID)
+    End Function
 
-    Private Sub OpenActive()
-        If grdItems.ActiveRow Is Nothing Then
-            MessageBox.Show("Odaberite račun!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
-        Dim iID As Integer = GetValue(grdItems.ActiveRow, "UR_ID")
-        If m_IsChoseForm Then
-            CHOSED_ID = iID
-            DialogResult = DialogResult.OK
-        ElseIf ShowUlazniRacunDetail(iID) Then
-            btnFind_Click(Nothing, Nothing)
-            GridRowSelect(grdItems, iID, "UR_ID")
-        End If
-    End Sub
-
-    Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles btnOpen.Click
-        Try
-            OpenActive()
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
-
-    Private Sub grdItems_DoubleClick(sender As Object, e As EventArgs) Handles grdItems.DoubleClick
-        Try
-            If grdItems.ActiveRow IsNot Nothing Then OpenActive()
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
+    Protected Overrides Function PrintList(ByVal frmRep As frm_Report) As Boolean
+        Return frmRep.FIN_ISPIS_UlazniRacuniLista(frmRep.rptViewer.LocalReport, m_dtResult, lblFilter.Text)
+    End Function
 
     Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         Try
@@ -114,24 +48,6 @@ Public Class frm_FIN_UlazniRacunAdministration
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
-    End Sub
-
-    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
-        Try
-            If m_dtResult Is Nothing OrElse m_dtResult.Rows.Count = 0 Then
-                MessageBox.Show("Nema podataka za ispis!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Exit Sub
-            End If
-            Dim frmRep As New frm_Report
-            If frmRep.FIN_ISPIS_UlazniRacuniLista(frmRep.rptViewer.LocalReport, m_dtResult, lblFilter.Text) Then frmRep.ShowDialog()
-            frmRep.Dispose()
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
-
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
-        Me.Close()
     End Sub
 
 End Class

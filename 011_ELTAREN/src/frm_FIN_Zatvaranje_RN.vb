@@ -1,21 +1,15 @@
-#Region "Imports"
-Imports DRATATO
-Imports DRATATO.mod_Global
-Imports DRATATO.Mod_Main
-#End Region
-
 ''' <summary>
-''' Closing of type 1 (bill or incoming bill or service order closed by a bank transaction), opened by ShowZatvaranjeDetail: shows the linked documents and who
-''' entered it; date, amount and description are edited and saved (FIN_Zatvaranje.Update) or the closing is deleted.
-''' ISChanged tells the caller to reload.
+''' Closing of type 1: a bill, incoming bill or service order closed by a bank transaction.
 ''' </summary>
 Public Class frm_FIN_Zatvaranje_RN
+    Inherits frm_FIN_ZATVARANJE_BASE
 
-    Public ISChanged As Boolean = False
-    Public m_Zatvaranje As FIN_Zatvaranje
+    Public Sub New()
+        MyBase.New()
+        Me.Text = "Zatvaranje računa"
+    End Sub
 
-    Public Sub LoadData(ByVal oZat As FIN_Zatvaranje)
-        m_Zatvaranje = oZat
+    Protected Overrides Sub ShowDocuments(ByVal oZat As FIN_Zatvaranje)
         If oZat.BILL_ULAZNI_ID > 0 Then
             lblDoc1.Text = "Ulazni račun: " & If(oZat.BILL_ULAZNI, "")
         ElseIf oZat.SN_ID > 0 Then
@@ -24,51 +18,6 @@ Public Class frm_FIN_Zatvaranje_RN
             lblDoc1.Text = "Račun: " & If(oZat.BILL_NAME, "")
         End If
         lblDoc2.Text = If(oZat.TRANSACTION_ID > 0, "Transakcija: " & oZat.TRANSACTION_ID, "Transakcija: -")
-        lblUser.Text = "Unio: " & If(oZat.USER_NAZIV, "")
-        If oZat.DATUM > dtDatum.MinDate Then dtDatum.Value = oZat.DATUM
-        txtIznos.Text = DoubleToString(oZat.IZNOS)
-        txtOpis.Text = If(oZat.OPIS, "")
-    End Sub
-
-    Private Sub frm_FIN_Zatvaranje_RN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.BackColor = Var_Color_FormBackground
-        pan1.BackColor = Var_Color_PanelBackground
-        pan2.BackColor = Var_Color_PanelBackground
-    End Sub
-
-    ''' <summary>Saves date, amount and description; refuses an amount that is not a positive number.</summary>
-    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        Try
-            Dim dIznos As Double
-            If Not Double.TryParse(txtIznos.Text.Trim, dIznos) OrElse dIznos <= 0 Then
-                MessageBox.Show("Unesite ispravan iznos!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                txtIznos.Focus()
-                Exit Sub
-            End If
-            m_Zatvaranje.DATUM = dtDatum.Value
-            m_Zatvaranje.IZNOS = Math.Round(dIznos, 2)
-            m_Zatvaranje.OPIS = txtOpis.Text.Trim
-            m_Zatvaranje.Update()
-            ISChanged = True
-            Me.Close()
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
-
-    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        Try
-            If MessageBox.Show("Obrisati zatvaranje?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
-            m_Zatvaranje.Delete()
-            ISChanged = True
-            Me.Close()
-        Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
-        End Try
-    End Sub
-
-    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
-        Me.Close()
     End Sub
 
 End Class

@@ -10,6 +10,9 @@ Public Class frm_IZV_IOS
         lblTitle.Text = "IOS - izvod otvorenih stavaka"
         USE_PAYMENT_TYPE = True
         USE_COMPANY = True
+        ' The callers give the day in DateFrom; the list is as at the end of that day (dtEnd).
+        If m_Filter.DateTo.Equals(Date.MinValue) AndAlso Not m_Filter.DateFrom.Equals(Date.MinValue) Then m_Filter.DateTo = m_Filter.DateFrom
+        dtStart.Visible = False
     End Sub
 
     Protected Overrides Function ActionIndex() As Integer

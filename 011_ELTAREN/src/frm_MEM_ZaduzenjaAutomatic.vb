@@ -71,7 +71,6 @@ Public Class frm_MEM_ZaduzenjaAutomatic
             MessageBox.Show("Nema aktivnih članskih iskaznica!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        If MessageBox.Show("Kreirati zaduženja za " & PeriodStart.ToString("MM/yyyy") & " za " & grdItems.Rows.Count & " iskaznica?", "Upit", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim oDAL As New DAL_DB_CLANARINE(G_ConString)
         Dim iSkipped As Integer
         CREATED_COUNT = 0

@@ -128,7 +128,7 @@ Public Class frm_PN_LocoVoznja
     Public Sub SetGUI_ReadOnlyMode()
         Me.CancelToolStripMenuItem.Enabled = False
 
-        SplitContainer1.Panel2Collapsed = True
+        SplitContainer1.Panel2Collapsed = False
         SplitContainer2.Panel2Collapsed = False
         btnEdit.Visible = True
         btnSave.Visible = False

@@ -1,5 +1,4 @@
 Imports Infragistics.Win
-Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Phases of a project (PM_PROJECTPHASES_GetByProjectID). "Dodaj" adds a phase named in the text box,
@@ -11,9 +10,8 @@ Public Class frm_PROJ_PhaseLista
 
     Public Sub New(ByVal iProjectID As Integer)
         InitializeComponent()
+        FinishLayout()
         m_ProjectID = iProjectID
-        btnOK.Visible = False
-        btnCANCEL.Text = "Zatvori"
         SetData()
     End Sub
 
@@ -34,15 +32,8 @@ Public Class frm_PROJ_PhaseLista
         Return True
     End Function
 
-    Private Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
-        Try
-            GridSettingsColors(grdItems, True)
-            For Each oCol As UltraGridColumn In e.Layout.Bands(0).Columns
-                oCol.Hidden = True
-            Next
-            GridSettingsColumns(grdItems, "PF_NAZIV", "Faza", 300, 0, HAlign.Left, Nothing)
-        Catch ex As Exception
-        End Try
+    Protected Overrides Sub SetColumns()
+        GridSettingsColumns(grdItems, "PF_NAZIV", "Faza", 300, 0, HAlign.Left, Nothing)
     End Sub
 
     Private Sub grdItems_AfterRowActivate(ByVal sender As Object, ByVal e As EventArgs) Handles grdItems.AfterRowActivate
@@ -85,10 +76,6 @@ Public Class frm_PROJ_PhaseLista
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.BackColor = Var_Color_FormBackground
-        pan1.BackColor = Var_Color_PanelBackground
-        pan2.BackColor = Var_Color_PanelBackground
-        panFind.BackColor = Var_Color_PanelBackground
         Me.ActiveControl = txtNaziv
     End Sub
 

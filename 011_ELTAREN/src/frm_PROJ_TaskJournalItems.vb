@@ -1,5 +1,4 @@
 Imports Infragistics.Win
-Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Journal (work log) of a task (PM_PROJECTJOURNAL_GetByTaskID) with the total hours of the rows shown.
@@ -9,51 +8,37 @@ Imports Infragistics.Win.UltraWinGrid
 Public Class frm_PROJ_TaskJournalItems
 
     Private m_Task As PROJ_Task
-    Private m_dvImput As DataView
 
     Public Sub New(ByVal oTask As PROJ_Task)
         InitializeComponent()
+        FinishLayout()
         m_Task = oTask
-        btnOK.Visible = False
-        btnCANCEL.Text = "Zatvori"
         Me.Text = "Aktivnosti zadatka - " & oTask.NASLOV
         SetData()
     End Sub
 
     Private Sub SetData(Optional ByVal iSelectID As Integer = 0)
         Try
-            m_dvImput = New DataView(New DAL_DB_PROJECT(G_ConString).PROJECTJOURNAL_GetByTaskID(m_Task.ID))
-            grdItems.DataSource = m_dvImput
-            SetFilter()
+            SetView(New DAL_DB_PROJECT(G_ConString).PROJECTJOURNAL_GetByTaskID(m_Task.ID))
             If iSelectID > 0 Then GridRowSelect(grdItems, iSelectID, "PJ_ID")
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
-    Private Sub SetFilter()
-        If m_dvImput Is Nothing Then Exit Sub
-        Dim sFind As String = txtFind.Text.Trim.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
-        m_dvImput.RowFilter = If(sFind = "", "", "PJ_DESCRIPTION LIKE '%" & sFind & "%' OR USER_NAZIV LIKE '%" & sFind & "%'")
-        Dim dHours As Double
-        For Each oRow As DataRowView In m_dvImput
-            dHours += CDbl(If(IsDBNull(oRow("PJ_HOURS")), 0, oRow("PJ_HOURS")))
-        Next
-        lblTotal.Text = "Ukupno sati: " & dHours.ToString("N2")
-    End Sub
+    Protected Overrides Function FindFilter(ByVal sFind As String) As String
+        Return "PJ_DESCRIPTION LIKE '%" & sFind & "%' OR USER_NAZIV LIKE '%" & sFind & "%'"
+    End Function
 
-    Private Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
-        Try
-            GridSettingsColors(grdItems, True)
-            For Each oCol As UltraGridColumn In e.Layout.Bands(0).Columns
-                oCol.Hidden = True
-            Next
-            GridSettingsColumns(grdItems, "PJ_DATE", "Datum", 90, 0, HAlign.Left, "dd.MM.yyyy")
-            GridSettingsColumns(grdItems, "USER_NAZIV", "Korisnik", 160, 1, HAlign.Left, Nothing)
-            GridSettingsColumns(grdItems, "PJ_HOURS", "Sati", 70, 2, HAlign.Right, "N2")
-            GridSettingsColumns(grdItems, "PJ_DESCRIPTION", "Opis", 300, 3, HAlign.Left, Nothing)
-        Catch ex As Exception
-        End Try
+    Protected Overrides Function TotalText() As String
+        Return "Ukupno sati: " & SumOf("PJ_HOURS").ToString("N2")
+    End Function
+
+    Protected Overrides Sub SetColumns()
+        GridSettingsColumns(grdItems, "PJ_DATE", "Datum", 90, 0, HAlign.Left, "dd.MM.yyyy")
+        GridSettingsColumns(grdItems, "USER_NAZIV", "Korisnik", 160, 1, HAlign.Left, Nothing)
+        GridSettingsColumns(grdItems, "PJ_HOURS", "Sati", 70, 2, HAlign.Right, "N2")
+        GridSettingsColumns(grdItems, "PJ_DESCRIPTION", "Opis", 300, 3, HAlign.Left, Nothing)
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
@@ -91,17 +76,6 @@ Public Class frm_PROJ_TaskJournalItems
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
-    End Sub
-
-    Private Sub txtFind_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFind.TextChanged
-        SetFilter()
-    End Sub
-
-    Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.BackColor = Var_Color_FormBackground
-        pan1.BackColor = Var_Color_PanelBackground
-        pan2.BackColor = Var_Color_PanelBackground
-        panFind.BackColor = Var_Color_PanelBackground
     End Sub
 
 End Class

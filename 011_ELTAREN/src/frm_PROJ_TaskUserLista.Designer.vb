@@ -1,48 +1,12 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frm_PROJ_TaskUserLista
-    Inherits System.Windows.Forms.Form
-
-    'Form overrides dispose to clean up the component list.
-    <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Try
-            If disposing AndAlso components IsNot Nothing Then
-                components.Dispose()
-            End If
-        Finally
-            MyBase.Dispose(disposing)
-        End Try
-    End Sub
-
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
+    Inherits frm_PROJ_BASE_Lista
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container()
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid()
         Me.lblHours = New System.Windows.Forms.Label()
         Me.neHours = New System.Windows.Forms.NumericUpDown() With {.Maximum = 10000}
-        Me.btnCANCEL = New Infragistics.Win.Misc.UltraButton()
-        Me.btnOK = New Infragistics.Win.Misc.UltraButton()
         Me.btnAdd = New Infragistics.Win.Misc.UltraButton()
-        Me.btnDelete = New Infragistics.Win.Misc.UltraButton()
-        Me.pan1 = New System.Windows.Forms.Panel()
-        Me.pan2 = New System.Windows.Forms.Panel()
-        Me.panFind = New System.Windows.Forms.Panel()
-        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.pan1.SuspendLayout()
-        Me.pan2.SuspendLayout()
         Me.panFind.SuspendLayout()
-        Me.SuspendLayout()
-        '
-        'grdItems
-        '
-        Me.grdItems.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.grdItems.DisplayLayout.Override.HeaderClickAction = Infragistics.Win.UltraWinGrid.HeaderClickAction.SortSingle
-        Me.grdItems.DisplayLayout.Override.RowSelectors = Infragistics.Win.DefaultableBoolean.False
-        Me.grdItems.DisplayLayout.Override.SelectTypeRow = Infragistics.Win.UltraWinGrid.SelectType.Single
-        Me.grdItems.Name = "grdItems"
-        Me.grdItems.TabIndex = 1
         '
         'lblHours
         '
@@ -63,10 +27,6 @@
         '
         Me.panFind.Controls.Add(Me.lblHours)
         Me.panFind.Controls.Add(Me.neHours)
-        Me.panFind.Dock = System.Windows.Forms.DockStyle.Top
-        Me.panFind.Name = "panFind"
-        Me.panFind.Size = New System.Drawing.Size(350, 34)
-        Me.panFind.TabIndex = 0
         '
         'btnAdd
         '
@@ -78,77 +38,20 @@
         'btnDelete
         '
         Me.btnDelete.Location = New System.Drawing.Point(106, 8)
-        Me.btnDelete.Name = "btnDelete"
-        Me.btnDelete.Size = New System.Drawing.Size(94, 28)
-        Me.btnDelete.Text = "Obriši"
-        '
-        'btnOK
-        '
-        Me.btnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnOK.Location = New System.Drawing.Point(310, 8)
-        Me.btnOK.Name = "btnOK"
-        Me.btnOK.Size = New System.Drawing.Size(94, 28)
-        Me.btnOK.Text = "Odaberi"
-        '
-        'btnCANCEL
-        '
-        Me.btnCANCEL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnCANCEL.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnCANCEL.Location = New System.Drawing.Point(410, 8)
-        Me.btnCANCEL.Name = "btnCANCEL"
-        Me.btnCANCEL.Size = New System.Drawing.Size(94, 28)
-        Me.btnCANCEL.Text = "Odustani"
-        '
-        'pan1
-        '
-        Me.pan1.Controls.Add(Me.grdItems)
-        Me.pan1.Controls.Add(Me.panFind)
-        Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.pan1.Name = "pan1"
-        Me.pan1.Padding = New System.Windows.Forms.Padding(5)
-        Me.pan1.TabIndex = 0
         '
         'pan2
         '
-        Me.pan2.Controls.Add(Me.btnAdd)
-        Me.pan2.Controls.Add(Me.btnDelete)
-        Me.pan2.Controls.Add(Me.btnCANCEL)
-        Me.pan2.Controls.Add(Me.btnOK)
-        Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pan2.Name = "pan2"
-        Me.pan2.Size = New System.Drawing.Size(520, 44)
-        Me.pan2.TabIndex = 2
+        AddButtons(Me.btnAdd)
         '
         'frm_PROJ_TaskUserLista
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(530, 450)
-        Me.Controls.Add(Me.pan1)
-        Me.Controls.Add(Me.pan2)
-        Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.KeyPreview = True
-        Me.MinimizeBox = False
-        Me.Name = "frm_PROJ_TaskUserLista"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Korisnici zadatka"
-        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panFind.ResumeLayout(False)
         Me.panFind.PerformLayout()
-        Me.pan1.ResumeLayout(False)
-        Me.pan2.ResumeLayout(False)
-        Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
     Friend WithEvents lblHours As System.Windows.Forms.Label
     Friend WithEvents neHours As System.Windows.Forms.NumericUpDown
-    Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton
-    Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
-    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
-    Friend WithEvents pan1 As System.Windows.Forms.Panel
-    Friend WithEvents pan2 As System.Windows.Forms.Panel
-    Friend WithEvents panFind As System.Windows.Forms.Panel
 End Class

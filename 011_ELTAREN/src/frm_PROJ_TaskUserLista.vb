@@ -12,9 +12,8 @@ Public Class frm_PROJ_TaskUserLista
 
     Public Sub New(ByVal oTask As PROJ_Task)
         InitializeComponent()
+        FinishLayout()
         m_Task = oTask
-        btnOK.Visible = False
-        btnCANCEL.Text = "Zatvori"
         Me.Text = "Korisnici zadatka - " & oTask.NASLOV
         neHours.Value = Math.Max(0, Math.Min(neHours.Maximum, oTask.PLANED_HOURS))
         SetData()
@@ -28,18 +27,11 @@ Public Class frm_PROJ_TaskUserLista
         End Try
     End Sub
 
-    Private Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
-        Try
-            GridSettingsColors(grdItems, True)
-            For Each oCol As UltraGridColumn In e.Layout.Bands(0).Columns
-                oCol.Hidden = True
-            Next
-            GridSettingsColumns(grdItems, "USER_NAZIV", "Korisnik", 200, 0, HAlign.Left, Nothing)
-            GridSettingsColumns(grdItems, "PTU_DATE_START", "Od", 90, 1, HAlign.Left, "dd.MM.yyyy")
-            GridSettingsColumns(grdItems, "PTU_DATE_STOP", "Do", 90, 2, HAlign.Left, "dd.MM.yyyy")
-            GridSettingsColumns(grdItems, "PTU_PLANED_HOURS", "Sati", 70, 3, HAlign.Right, Nothing)
-        Catch ex As Exception
-        End Try
+    Protected Overrides Sub SetColumns()
+        GridSettingsColumns(grdItems, "USER_NAZIV", "Korisnik", 200, 0, HAlign.Left, Nothing)
+        GridSettingsColumns(grdItems, "PTU_DATE_START", "Od", 90, 1, HAlign.Left, "dd.MM.yyyy")
+        GridSettingsColumns(grdItems, "PTU_DATE_STOP", "Do", 90, 2, HAlign.Left, "dd.MM.yyyy")
+        GridSettingsColumns(grdItems, "PTU_PLANED_HOURS", "Sati", 70, 3, HAlign.Right, Nothing)
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
@@ -78,13 +70,6 @@ Public Class frm_PROJ_TaskUserLista
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
-    End Sub
-
-    Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.BackColor = Var_Color_FormBackground
-        pan1.BackColor = Var_Color_PanelBackground
-        pan2.BackColor = Var_Color_PanelBackground
-        panFind.BackColor = Var_Color_PanelBackground
     End Sub
 
 End Class

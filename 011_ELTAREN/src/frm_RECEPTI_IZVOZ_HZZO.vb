@@ -9,6 +9,7 @@ Public Class frm_RECEPTI_IZVOZ_HZZO
 
     Public Sub New()
         InitializeComponent()
+        ScaleLayout()
         dtOd.Value = DateSerial(Today.Year, Today.Month, 1).AddMonths(-1)
         dtDo.Value = DateSerial(Today.Year, Today.Month, 1).AddDays(-1)
         chkSamoNeizvezeni.Checked = True

@@ -3,7 +3,7 @@ Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Picker of the warehouse document types (G_SKLADISNI_DOKUMENTI, RM_DOKUMENTI_GetAll: SD_ID, SD_NAZIV,
-''' SD_KOL_POZITIVE) with a search box. OK returns the active row in CHOSED_ID / CHOSED_NAME; callers
+''' SD_IS_ULAZ) with a search box. OK returns the active row in CHOSED_ID / CHOSED_NAME; callers
 ''' open a new document of that type (NewSkladisniDokument) or filter by it.
 ''' </summary>
 Public Class frm_RM_DOKUMENTI_Lista
@@ -54,8 +54,8 @@ Public Class frm_RM_DOKUMENTI_Lista
         If m_dvImput Is Nothing Then Exit Sub
         Dim sFilter As String = ""
         Select Case m_ListaTip
-            Case TIP_ULAZNI : sFilter = "CONVERT(SD_KOL_POZITIVE, 'System.String') IN ('1', 'True')"
-            Case TIP_IZLAZNI : sFilter = "CONVERT(SD_KOL_POZITIVE, 'System.String') NOT IN ('1', 'True')"
+            Case TIP_ULAZNI : sFilter = "CONVERT(SD_IS_ULAZ, 'System.String') IN ('1', 'True')"
+            Case TIP_IZLAZNI : sFilter = "CONVERT(SD_IS_ULAZ, 'System.String') NOT IN ('1', 'True')"
         End Select
         Dim sFind As String = txtFind.Text.Trim.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
         If sFind <> "" Then

@@ -17,6 +17,7 @@ Public Class frm_Recepti_Lista
     ''' <param name="bShowAdministration">Detalji opens the card</param>
     Public Sub New(ByVal oFilter As BASE_FILTER, ByVal bIsChoseForm As Boolean, ByVal bMultiSelect As Boolean, ByVal bShowAdministration As Boolean)
         InitializeComponent()
+        ScaleLayout()
         m_Filter = If(oFilter, New BASE_FILTER)
         m_IsChoseForm = bIsChoseForm
         btnSave.Visible = bIsChoseForm

@@ -34,7 +34,7 @@ Partial Public Class frm_Report
             myReport.ReportPath = ""
             myReport.ReportEmbeddedResource = "ELTAREN.rpt_FIN_JAMSTVO.rdlc"
             FIN_SetDataSources(myReport, "ARTIKLI", oBill.dtArticals, "dtZaglavlje", oBill.dtZaglavlje)
-            FIN_SetHeader(myReport, "Jamstveni list", oBill.OFFER_LABEL, oBill.DATE_DOCUMENT, FIN_Partner(oBill.COMPANY_NAME, oBill.CONTACT_NAME))
+            FIN_SetHeader(myReport, "Jamstveni list", oBill.BROJRACUNA, oBill.DATE_DOCUMENT, FIN_Partner(oBill.COMPANY_NAME, oBill.CONTACT_NAME))
             Return True
         Catch ex As Exception
             MessageBox.Show(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -52,7 +52,7 @@ Partial Public Class frm_Report
             myReport.ReportPath = ""
             myReport.ReportEmbeddedResource = "ELTAREN.rpt_FIN_AMBALAZA.rdlc"
             FIN_SetDataSources(myReport, "AMBALAZA", oBill.dtAmbalaza, "dtZaglavlje", oBill.dtZaglavlje)
-            FIN_SetHeader(myReport, "Ambalaža", oBill.OFFER_LABEL, oBill.DATE_DOCUMENT, FIN_Partner(oBill.COMPANY_NAME, oBill.CONTACT_NAME))
+            FIN_SetHeader(myReport, "Ambalaža", oBill.BROJRACUNA, oBill.DATE_DOCUMENT, FIN_Partner(oBill.COMPANY_NAME, oBill.CONTACT_NAME))
             Return True
         Catch ex As Exception
             MessageBox.Show(If(ex.InnerException IsNot Nothing, ex.InnerException.Message, ex.Message), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -499,7 +499,7 @@ Partial Public Module mod_Functions
             If G_ECHO_PASS = False Then
                 Dim echo As New cls_fis_ws_echo
                 echo.EchoMessage = "TELRAVO ECHO"
-                Dim hostname As String = "https://cis.porezna-uprava.hr:8449/FiskalizacijaService"
+                Dim hostname As String = varConfig_FISKALIZACIJA.v_HostName
                 Dim ifis As New frm_PUBLIC_fiskalizacija_please_wait(hostname, Nothing, WebService_Info.ECHO, echo)
                 ifis.ShowDialog()
 

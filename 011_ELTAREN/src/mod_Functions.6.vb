@@ -39,7 +39,7 @@ Partial Public Module mod_Functions
     ''' <summary>
     ''' Vraca terminal by IP
     ''' </summary>
-    Function GetTerminal_BY_IP(sIP As Integer) As Terminal
+    Function GetTerminal_BY_IP(sIP As String) As Terminal
         Dim terminal As New Terminal
         Try
             Dim vI As Integer

@@ -11,6 +11,8 @@ Public Class FinanceTests
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 9
     End Sub
 
     Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
@@ -84,5 +86,41 @@ Public Class FinanceTests
         Dim dtBills As DataTable = New DAL_DB_FINANCE(G_ConString).BILLS_Get_By_Filter(oFilter)
         Assert.Equal(1, dtBills.Rows.Count)
         Assert.Equal(0D, CDec(dtBills.Rows(0)("BILL_OTVOREN")))
+    End Sub
+
+    ' The bill list administration: the period's bills are listed with their totals and open amounts; the search
+    ' text narrows the list to one bill.
+    <Fact>
+    Public Sub BillListAdministrationListsThePeriodAndNarrowsBySearchText()
+        Dim sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim dDay As New Date(2032, 5, 5, 10, 0, 0)
+        Using oConn As New SqlConnection(G_ConString)
+            oConn.Open()
+            Dim oCmd As New SqlCommand("INSERT INTO BILLS (BL_LABEL, BL_DATE_DOCUMENT, BL_PRICE, BL_PDV) VALUES (@p0, @p2, 100, 25), (@p1, @p2, 40, 10)", oConn)
+            oCmd.Parameters.AddWithValue("@p0", "A-" & sTag)
+            oCmd.Parameters.AddWithValue("@p1", "B-" & sTag)
+            oCmd.Parameters.AddWithValue("@p2", dDay)
+            oCmd.ExecuteNonQuery()
+        End Using
+        Dim oFilter As New BASE_FILTER
+        oFilter.DateFrom = dDay.Date
+        oFilter.DateTo = dDay.Date.AddDays(1).AddSeconds(-1)
+        Dim iAll As Integer = -1, iOne As Integer = -1, dOpen As Decimal = -1
+        MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_BillList_Administration(oFilter, False)
+                    frm.Show()
+                    Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+                    frm.btnFind_Click(Nothing, Nothing)
+                    iAll = grd.Rows.Count
+                    Ctl(Of Control)(frm, "txtFind").Text = "B-" & sTag
+                    frm.btnFind_Click(Nothing, Nothing)
+                    iOne = grd.Rows.Count
+                    dOpen = CDec(CType(grd.DataSource, DataView)(0)("BILL_OTVOREN"))
+                End Using
+            End Sub)
+        Assert.Equal(2, iAll)
+        Assert.Equal(1, iOne)
+        Assert.Equal(50D, dOpen)
     End Sub
 End Class

@@ -1,6 +1,9 @@
+Imports System.Data.SqlClient
+
 ''' <summary>
 ''' Service area jobs through ELTAREN's own forms against a fresh database (StartDatabase): records (evidencije) —
-''' a kind of record and records on a user, saved by their cards. Each form runs inside MessageBoxesOf (ShownBoxes).
+''' a kind of record and records on a user, saved by their cards; an operations work order saved by its card.
+''' Each form runs inside MessageBoxesOf (ShownBoxes).
 ''' </summary>
 Public Class ServiceTests
     Implements IClassFixture(Of StartDatabase)
@@ -9,10 +12,20 @@ Public Class ServiceTests
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
     End Sub
 
     Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Object
         Return frm.Controls.Find(sName, True)(0)
+    End Function
+
+    Private Function Exec(ByVal sSql As String) As Object
+        Using oConn As New SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlCommand(sSql, oConn)
+                Return oCmd.ExecuteScalar()
+            End Using
+        End Using
     End Function
 
     ' A kind of record is made under type 2; two records on the user are saved with it (numbered in turn), a record
@@ -59,5 +72,37 @@ Public Class ServiceTests
         Assert.Equal(2, oFirst.CLASS_ID)
         Assert.Equal(oFirst.BROJ + 1, oSecond.BROJ)
         Assert.Equal("Pregled sluha", oSecond.OPIS)
+    End Sub
+
+    ' The operations work order: Save refuses an order without a subject, then stores it with partner, kind, status
+    ' and worker; Close closes the card.
+    <Fact>
+    Public Sub OperationsWorkOrder_SaveRefusesMissingSubjectThenStores()
+        Dim iComp As Integer = CInt(Exec("INSERT INTO COMPANY (CompanyName) VALUES ('Stolarija d.o.o.'); SELECT LAST_INSERT_ID()"))
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES ('Proizvodnja'); SELECT LAST_INSERT_ID()"))
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES ('Otvoren'); SELECT LAST_INSERT_ID()"))
+        Dim bOK As Boolean
+        Assert.Empty(MessageBoxesOf(Sub() bOK = LoadPostavkeDB()))
+        Dim iID As Integer
+        Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+        Dim frm As New frm_SER_ServisniNalog_OPERACIJE
+        frm.Show()
+        frm.SetMode(3)
+        C(frm, "btnSave").PerformClick()
+        Assert.False(frm.ISChanged)
+        frm.m_Nalog.COMPANY_ID = iComp
+        frm.m_Nalog.VRSTA_ID = iVrsta
+        frm.m_Nalog.STATUS_ID = iStatus
+        frm.m_Nalog.USR_ID_ODRADIO = 1
+        C(frm, "txtPredmetServisa").Text = "Izrada stolova"
+        C(frm, "btnSave").PerformClick()
+        Assert.True(frm.ISChanged)
+        iID = frm.m_Nalog.ID
+        C(frm, "btnClose").PerformClick()
+        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+                                                       End Sub)
+        Assert.Equal({"Info"}, lShown)
+        Assert.True(iID > 0)
+        Assert.Equal(iComp, New SER_Nalog(iID).COMPANY_ID)
     End Sub
 End Class

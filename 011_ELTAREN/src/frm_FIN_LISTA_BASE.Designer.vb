@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frm_FIN_IZV_REKAPITULACIJA_SO
+Partial Class frm_FIN_LISTA_BASE
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -28,6 +28,7 @@ Partial Class frm_FIN_IZV_REKAPITULACIJA_SO
         Me.txtFind = New System.Windows.Forms.TextBox()
         Me.btnFind = New Infragistics.Win.Misc.UltraButton()
         Me.lblTotal = New System.Windows.Forms.Label()
+        Me.btnOpen = New Infragistics.Win.Misc.UltraButton()
         Me.btnPrint = New Infragistics.Win.Misc.UltraButton()
         Me.btnClose = New Infragistics.Win.Misc.UltraButton()
         Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid()
@@ -48,18 +49,19 @@ Partial Class frm_FIN_IZV_REKAPITULACIJA_SO
         Me.txtFind.Location = New System.Drawing.Point(374, 32) : Me.txtFind.Size = New System.Drawing.Size(200, 20) : Me.txtFind.Name = "txtFind"
         Me.btnFind.Location = New System.Drawing.Point(584, 30) : Me.btnFind.Size = New System.Drawing.Size(96, 26) : Me.btnFind.Name = "btnFind" : Me.btnFind.Text = "Traži"
         Me.lblTotal.Location = New System.Drawing.Point(10, 60) : Me.lblTotal.Size = New System.Drawing.Size(760, 18) : Me.lblTotal.Name = "lblTotal"
-        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnClose})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnOpen, Me.btnPrint, Me.btnClose})
         Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom : Me.pan2.Size = New System.Drawing.Size(800, 44) : Me.pan2.Name = "pan2"
-        Me.btnPrint.Location = New System.Drawing.Point(10, 8) : Me.btnPrint.Size = New System.Drawing.Size(96, 28) : Me.btnPrint.Name = "btnPrint" : Me.btnPrint.Text = "Ispis"
-        Me.btnClose.Location = New System.Drawing.Point(112, 8) : Me.btnClose.Size = New System.Drawing.Size(96, 28) : Me.btnClose.Name = "btnClose" : Me.btnClose.Text = "Zatvori"
+        Me.btnOpen.Location = New System.Drawing.Point(10, 8) : Me.btnOpen.Size = New System.Drawing.Size(96, 28) : Me.btnOpen.Name = "btnOpen" : Me.btnOpen.Text = "Otvori"
+        Me.btnPrint.Location = New System.Drawing.Point(112, 8) : Me.btnPrint.Size = New System.Drawing.Size(96, 28) : Me.btnPrint.Name = "btnPrint" : Me.btnPrint.Text = "Ispis"
+        Me.btnClose.Location = New System.Drawing.Point(214, 8) : Me.btnClose.Size = New System.Drawing.Size(96, 28) : Me.btnClose.Name = "btnClose" : Me.btnClose.Text = "Zatvori"
         Me.grdItems.Dock = System.Windows.Forms.DockStyle.Fill : Me.grdItems.Name = "grdItems"
         Me.ClientSize = New System.Drawing.Size(800, 520)
         Me.Controls.Add(Me.grdItems)
         Me.Controls.Add(Me.pan1)
         Me.Controls.Add(Me.pan2)
-        Me.Name = "frm_FIN_IZV_REKAPITULACIJA_SO"
+        Me.Name = "frm_FIN_LISTA_BASE"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Rekapitulacija naloga"
+        Me.Text = "Lista"
         Me.pan1.ResumeLayout(False)
         Me.pan1.PerformLayout()
         Me.pan2.ResumeLayout(False)
@@ -77,6 +79,7 @@ Partial Class frm_FIN_IZV_REKAPITULACIJA_SO
     Friend WithEvents txtFind As System.Windows.Forms.TextBox
     Friend WithEvents btnFind As Infragistics.Win.Misc.UltraButton
     Friend WithEvents lblTotal As System.Windows.Forms.Label
+    Friend WithEvents btnOpen As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnPrint As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
     Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid

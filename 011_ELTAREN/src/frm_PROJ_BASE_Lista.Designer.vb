@@ -1,4 +1,4 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frm_PROJ_IncomLista
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frm_PROJ_BASE_Lista
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -20,9 +20,6 @@
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid()
-        Me.lblFind = New System.Windows.Forms.Label()
-        Me.txtFind = New Infragistics.Win.UltraWinEditors.UltraTextEditor()
-        Me.lblTotal = New System.Windows.Forms.Label()
         Me.btnCANCEL = New Infragistics.Win.Misc.UltraButton()
         Me.btnOK = New Infragistics.Win.Misc.UltraButton()
         Me.btnDelete = New Infragistics.Win.Misc.UltraButton()
@@ -44,33 +41,8 @@
         Me.grdItems.Name = "grdItems"
         Me.grdItems.TabIndex = 1
         '
-        'lblFind
-        '
-        Me.lblFind.Location = New System.Drawing.Point(6, 10)
-        Me.lblFind.AutoSize = True
-        Me.lblFind.Name = "lblFind"
-        Me.lblFind.Text = "Traži:"
-        Me.lblFind.TabIndex = 0
-        '
-        'txtFind
-        '
-        Me.txtFind.Location = New System.Drawing.Point(62, 6)
-        Me.txtFind.Size = New System.Drawing.Size(200, 22)
-        Me.txtFind.Name = "txtFind"
-        Me.txtFind.TabIndex = 1
-        '
-        'lblTotal
-        '
-        Me.lblTotal.Location = New System.Drawing.Point(268, 10)
-        Me.lblTotal.AutoSize = True
-        Me.lblTotal.Name = "lblTotal"
-        Me.lblTotal.TabIndex = 2
-        '
         'panFind
         '
-        Me.panFind.Controls.Add(Me.lblFind)
-        Me.panFind.Controls.Add(Me.txtFind)
-        Me.panFind.Controls.Add(Me.lblTotal)
         Me.panFind.Dock = System.Windows.Forms.DockStyle.Top
         Me.panFind.Name = "panFind"
         Me.panFind.Size = New System.Drawing.Size(534, 34)
@@ -119,10 +91,8 @@
         Me.pan2.Size = New System.Drawing.Size(640, 44)
         Me.pan2.TabIndex = 2
         '
-        'frm_PROJ_IncomLista
+        'frm_PROJ_BASE_Lista
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(650, 450)
         Me.Controls.Add(Me.pan1)
@@ -130,21 +100,16 @@
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.KeyPreview = True
         Me.MinimizeBox = False
-        Me.Name = "frm_PROJ_IncomLista"
+        Me.Name = "frm_PROJ_BASE_Lista"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Prihodi"
         CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panFind.ResumeLayout(False)
-        Me.panFind.PerformLayout()
         Me.pan1.ResumeLayout(False)
         Me.pan2.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
     Friend WithEvents grdItems As Infragistics.Win.UltraWinGrid.UltraGrid
-    Friend WithEvents lblFind As System.Windows.Forms.Label
-    Friend WithEvents txtFind As Infragistics.Win.UltraWinEditors.UltraTextEditor
-    Friend WithEvents lblTotal As System.Windows.Forms.Label
     Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frm_FIN_Zatvaranje_RN
+Partial Class frm_FIN_ZATVARANJE_BASE
     Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -61,7 +61,7 @@ Partial Class frm_FIN_Zatvaranje_RN
         Me.btnDelete.Location = New System.Drawing.Point(210, 8) : Me.btnDelete.Size = New System.Drawing.Size(88, 28) : Me.btnDelete.Name = "btnDelete" : Me.btnDelete.Text = "Briši"
         Me.btnClose.Location = New System.Drawing.Point(304, 8) : Me.btnClose.Size = New System.Drawing.Size(88, 28) : Me.btnClose.Name = "btnClose" : Me.btnClose.Text = "Zatvori"
         '
-        'frm_FIN_Zatvaranje_RN
+        'frm_FIN_ZATVARANJE_BASE
         '
         Me.ClientSize = New System.Drawing.Size(400, 214)
         Me.Controls.Add(Me.pan1)
@@ -69,9 +69,9 @@ Partial Class frm_FIN_Zatvaranje_RN
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frm_FIN_Zatvaranje_RN"
+        Me.Name = "frm_FIN_ZATVARANJE_BASE"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Zatvaranje računa"
+        Me.Text = "Zatvaranje"
         Me.pan1.ResumeLayout(False)
         Me.pan1.PerformLayout()
         Me.pan2.ResumeLayout(False)

@@ -1,0 +1,98 @@
+''' <summary>
+''' The launcher's main window (frm_Main_NEW) behind the licence check: the test sets up what the
+''' splash leaves after a good check (local settings, connection, DB_SETTINGS, licence flags), logs
+''' in through the window's login panel and opens a module tile, whose main window runs on its own
+''' thread as the launcher starts it.
+''' </summary>
+Public Class LauncherTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_DB As StartDatabase
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        m_DB = oDB
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
+        G_Postavke_LOCAL.RemindAlarm = False
+        G_Postavke_LOCAL.Save()
+        mod_Functions.LoadPostavkeLocal()
+        Dim bOK As Boolean
+        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
+        Assert.True(bOK)
+        ' The database is of the running program's version (the login compares the two and asks to
+        ' update the database when the program is newer; here the program is the test host).
+        Dim oVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.ExecutablePath)
+        Using oConn As New SqlClient.SqlConnection(oDB.ConnString), oCmd As New SqlClient.SqlCommand("UPDATE DB_SETTINGS SET BASE_VERZIJA_TELRAVO = @V", oConn)
+            oCmd.Parameters.AddWithValue("@V", oVer.ProductMajorPart & "." & oVer.ProductMinorPart & ".0")
+            oConn.Open()
+            oCmd.ExecuteNonQuery()
+        End Using
+        G_Korisnik_Logged = Nothing
+        G_IsLogged = False
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    ''' <summary>Waits (pumping this thread's messages) until the condition holds or the time is up.</summary>
+    Private Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
+        Dim dEnd As Date = Now.AddSeconds(iSeconds)
+        Do Until oCondition()
+            If Now > dEnd Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub LogsInAndOpensTheCrmTileOnItsThread()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True}
+        Dim frm As TELRAVO.frm_Main_NEW = Nothing
+        Assert.Empty(MessageBoxesOf(Sub() frm = New TELRAVO.frm_Main_NEW))
+        Using frm
+            frm.Show()
+            Assert.True(Find(Of Control)(frm, "panLogin").Visible)
+            Assert.False(Find(Of Control)(frm, "panWork").Visible)
+
+            Find(Of Control)(frm, "txtUserName").Text = "admin"
+            Find(Of Control)(frm, "txtPassword").Text = "admin"
+            Assert.Empty(MessageBoxesOf(Sub() Find(Of Button)(frm, "btnOK").PerformClick()))
+            Assert.NotNull(G_Korisnik_Logged)
+            Assert.True(G_IsLogged, "not logged")
+            Assert.False(Find(Of Control)(frm, "panLogin").Visible)
+            ' The default layout of the local settings: a tile per licensed module.
+            Dim panTiles As Control = Find(Of Control)(frm, "pan_MOD_ACTIVE_MODULES")
+            Assert.True(panTiles.Visible, "tiles not shown")
+            Dim btnCrm As Button = panTiles.Controls.OfType(Of Button).Single(Function(b) b.Text = "CRM")
+
+            ' The CRM tile: the CRM main window opens on the launcher's CRM thread, with the user
+            ' already logged (no login page of its own).
+            Dim iThread As Integer = Threading.Thread.CurrentThread.ManagedThreadId
+            ' The tiles take no focus (AcceptsFocus False), so PerformClick, which only clicks a
+            ' selectable button, does nothing: the mouse click is raised as the mouse raises it.
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(btnCrm, {EventArgs.Empty})
+            Dim oCrm As GALTAREN.frm_Main_CRM = Nothing
+            Assert.True(WaitFor(Function()
+                                    oCrm = Application.OpenForms.OfType(Of GALTAREN.frm_Main_CRM).FirstOrDefault()
+                                    Return oCrm IsNot Nothing AndAlso oCrm.IsHandleCreated AndAlso oCrm.Visible
+                                End Function, 60), "the CRM window did not open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType().Name & "/" & f.Text & "/" & f.Visible)))
+            Dim iCrmThread As Integer = CInt(oCrm.Invoke(Function() Threading.Thread.CurrentThread.ManagedThreadId))
+            Assert.NotEqual(iThread, iCrmThread)
+            Assert.Null(oCrm.Invoke(Function() oCrm.GetIstance(GetType(frm_Login))))
+            Assert.NotNull(oCrm.Invoke(Function() oCrm.GetIstance(GetType(frm_BASE_WELCOME))))
+            Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox") OrElse f.GetType().Name = "ThreadExceptionDialog"))
+
+            oCrm.Invoke(Sub()
+                            oCrm.var_IsFormCLOSE_OK = True
+                            oCrm.Close()
+                        End Sub)
+            Assert.True(WaitFor(Function() Not Application.OpenForms.OfType(Of GALTAREN.frm_Main_CRM).Any(), 30), "the CRM window did not close")
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,88 @@
+''' <summary>
+''' The launcher with every module licensed: after the login each tile of the default layout opens
+''' its module's main window on the tile's own thread (the user already logged, so on its welcome
+''' page), with no message.
+''' </summary>
+Public Class LauncherTilesTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_tiles_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
+        G_Postavke_LOCAL.RemindAlarm = False
+        G_Postavke_LOCAL.Save()
+        mod_Functions.LoadPostavkeLocal()
+        Dim bOK As Boolean
+        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
+        Assert.True(bOK)
+        ' The database is of the running program's version (here the test host's), so the login
+        ' does not ask to update it.
+        Dim oVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.ExecutablePath)
+        Using oConn As New SqlClient.SqlConnection(oDB.ConnString), oCmd As New SqlClient.SqlCommand("UPDATE DB_SETTINGS SET BASE_VERZIJA_TELRAVO = @V", oConn)
+            oCmd.Parameters.AddWithValue("@V", oVer.ProductMajorPart & "." & oVer.ProductMinorPart & ".0")
+            oConn.Open()
+            oCmd.ExecuteNonQuery()
+        End Using
+        G_Korisnik_Logged = Nothing
+        G_IsLogged = False
+    End Sub
+
+    Private Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
+        Dim dEnd As Date = Now.AddSeconds(iSeconds)
+        Do Until oCondition()
+            If Now > dEnd Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    Private Shared Function Boxes() As IEnumerable(Of Form)
+        Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox") OrElse f.GetType().Name = "ThreadExceptionDialog").ToList()
+    End Function
+
+    <Fact>
+    Public Sub EachTileOpensItsModuleOnItsThread()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True,
+            .IS_Campaigns_Registered = True, .IS_Prodaja_Registered = True, .IS_PutniNalozi_Registered = True, .IS_Robno_Registered = True,
+            .IS_Servis_Registered = True, .IS_Blagajna_Registered = True, .IS_Clanarine_Registered = True, .IS_Maloprodaja_Registered = True,
+            .IS_Proizvodnja_Registered = True, .IS_ProjectManagment_Registered = True}
+        Dim dExpected As New Dictionary(Of String, String) From {
+            {"RADNI NALOZI SERVIS", "frm_Main_SERVIS"}, {"PRODAJA", "frm_Main_Prodaja"}, {"POS - MALOPRODAJA", "frm_Main_Maloprodaja"},
+            {"ROBNO", "frm_Main_Robno"}, {"PROIZVODNJA", "frm_Main_Proizvodnja"}, {"BLAGAJNA", "frm_Main_Blagajna"},
+            {"PUTNI NALOZI", "frm_Main_PutniNalozi"}, {"CRM", "frm_Main_CRM"}, {"ČLANARINE", "frm_Main_Clanarine"},
+            {"VOĐENJE PROJEKATA", "frm_Main_ProjektniModul"}, {"KAMPANJE", "frm_Main_Campaign"}, {"OSNOVNI MODUL", "frm_Main_Base"}}
+        Dim frm As New TELRAVO.frm_Main_NEW
+        Using frm
+            frm.Show()
+            frm.Controls.Find("txtUserName", True)(0).Text = "admin"
+            frm.Controls.Find("txtPassword", True)(0).Text = "admin"
+            Assert.Empty(MessageBoxesOf(Sub() CType(frm.Controls.Find("btnOK", True)(0), Button).PerformClick()))
+            Dim lTiles As List(Of Button) = frm.Controls.Find("pan_MOD_ACTIVE_MODULES", True)(0).Controls.OfType(Of Button).ToList()
+            Dim iThread As Integer = Threading.Thread.CurrentThread.ManagedThreadId
+            For Each sTile As String In dExpected.Keys
+                Dim btn As Button = lTiles.Single(Function(b) b.Text.Replace(vbCrLf, " ").Replace(vbLf, " ").Replace(vbCr, " ").Trim() = sTile)
+                ' The tiles take no focus, so the mouse's click is raised (PerformClick skips them).
+                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(btn, {EventArgs.Empty})
+                Dim oMain As Form = Nothing
+                Assert.True(WaitFor(Function()
+                                        oMain = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = dExpected(sTile))
+                                        Return (oMain IsNot Nothing AndAlso oMain.IsHandleCreated AndAlso oMain.Visible) OrElse Boxes().Any()
+                                    End Function, 60), sTile & ": no window")
+                Assert.True(Not Boxes().Any(), sTile & ": " & String.Join(", ", Boxes().Select(Function(f) f.Text)))
+                Assert.NotEqual(iThread, CInt(oMain.Invoke(Function() Threading.Thread.CurrentThread.ManagedThreadId)))
+                Dim oForm As Form = oMain
+                oForm.Invoke(Sub()
+                                 Dim fi As Reflection.FieldInfo = oForm.GetType().GetField("var_IsFormCLOSE_OK")
+                                 If fi IsNot Nothing Then fi.SetValue(oForm, True)
+                                 oForm.Close()
+                             End Sub)
+                Assert.True(WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = dExpected(sTile)), 30), sTile & ": did not close")
+            Next
+        End Using
+    End Sub
+
+End Class

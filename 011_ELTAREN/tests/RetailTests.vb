@@ -1,0 +1,102 @@
+Imports System.Diagnostics
+
+''' <summary>
+''' Retail through ELTAREN's own code against the SQL stand-in: card payments on the card terminal (its stand-in).
+''' </summary>
+Public Class RetailTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_retail_" & Guid.NewGuid().ToString("N").Substring(0, 6)) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    ''' <summary>Starts the card terminal stand-in (stubs/MonriTerminal) on a free port; returns the process and the port.</summary>
+    Private Shared Function StartTerminal(ByRef iPort As Integer) As Process
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        iPort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
+        Dim sOut As String = Path.Combine(Path.GetTempPath(), "monri_terminal_" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        Using pBuild As Process = Process.Start(New ProcessStartInfo("dotnet", "build """ & Path.Combine(sRoot, "stubs", "MonriTerminal", "MonriTerminal.csproj") & """ -o """ & sOut & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            pBuild.StandardOutput.ReadToEnd()
+            pBuild.WaitForExit()
+        End Using
+        Dim psi As New ProcessStartInfo("dotnet", """" & Path.Combine(sOut, "MonriTerminal.dll") & """ " & iPort)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim p As Process = Process.Start(psi)
+        Do
+            Dim sLine As String = p.StandardOutput.ReadLine()
+            If sLine Is Nothing OrElse sLine.Contains("stand-in on") Then Exit Do
+        Loop
+        Return p
+    End Function
+
+    Private Shared Function ThisFile(<Runtime.CompilerServices.CallerFilePath> Optional sPath As String = "") As String
+        Return sPath
+    End Function
+
+    ''' <summary>Runs one card payment of dAmount for a new bill through the connector's Naplati.</summary>
+    Private Shared Function PayByCard(ByVal dAmount As Double) As FIN_Bill
+        Dim oBill As New FIN_Bill
+        Using frm As New frm_MONRY_CONNECTOR(MONRY_COMMAND_INDEX.SALE, dAmount, oBill, 0, Nothing)
+            frm.Show()
+            Ctl(Of Button)(frm, "btnStart").PerformClick()
+        End Using
+        Return oBill
+    End Function
+
+    ' A card sale on the terminal (stand-in over TCP) stores the terminal's transaction and gives the bill the card
+    ' payment type (fiscal sign K); a declined card leaves the bill unpaid; an amount of 0 is refused before the terminal.
+    <Fact>
+    Public Sub CardPaymentOnTheTerminal()
+        Using oConn As New SqlClient.SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlClient.SqlCommand("INSERT IGNORE INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID) VALUES ('Kartice', 1, 2)", oConn)
+                oCmd.ExecuteNonQuery()
+            End Using
+        End Using
+        G_PAYMENT_TYPES = Nothing
+        Dim iPort As Integer
+        Using pTerminal As Process = StartTerminal(iPort)
+            Try
+                G_Postavke_LOCAL.MONRI_IP = "127.0.0.1"
+                G_Postavke_LOCAL.MONRI_PORT = iPort
+                G_Postavke_LOCAL.MONRI_TERMINAL = "T1"
+                Dim oPaid As FIN_Bill = Nothing, oDeclined As FIN_Bill = Nothing, oZero As FIN_Bill = Nothing
+                Dim lShown As List(Of String) = MessageBoxesOf(
+                    Sub()
+                        oZero = PayByCard(0)
+                        oPaid = PayByCard(12.5)
+                        oDeclined = PayByCard(150000)
+                    End Sub)
+                Assert.Equal(1, lShown.Count)
+                Assert.Equal(0, oZero.PAYMENT_TYPE_ID)
+                Assert.True(oPaid.PAYMENT_TYPE_ID > 0)
+                Assert.Equal("K", oPaid.PAYMENT_TYPE_FISKAL_SIGN)
+                Assert.Equal(0, oDeclined.PAYMENT_TYPE_ID)
+
+                Dim oDAL As New DAL_DB_MONRI(G_ConString)
+                Dim dtPaid As DataTable = oDAL.FIN_TRANSACTIONS_MONRI_Get_By_InvoiceNumber("000001")
+                Assert.Equal(1, dtPaid.Rows.Count)
+                Assert.Equal("1250", dtPaid.Rows(0)("TM_AMOUNT").ToString())
+                Assert.Equal("1", dtPaid.Rows(0)("TM_TRANSACTION_STATUS").ToString())
+                Dim dtDeclined As DataTable = oDAL.FIN_TRANSACTIONS_MONRI_Get_By_InvoiceNumber("000002")
+                Assert.Equal("2", dtDeclined.Rows(0)("TM_TRANSACTION_STATUS").ToString())
+            Finally
+                pTerminal.Kill()
+            End Try
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,337 @@
+''' <summary>
+''' Warehouse (robno) jobs through ELTAREN's own forms against the SQL stand-in: a goods receipt raises the stock and
+''' computes purchase prices with its dependent costs, an issue lowers it, and the stock-on-date list and the warehouse
+''' journal (frm_BASE_DB_Get, as their report forms call it) show what the documents made.
+''' </summary>
+Public Class WarehouseTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    Private Shared Function Tag() As String
+        Return Guid.NewGuid().ToString("N").Substring(0, 6)
+    End Function
+
+    Private Shared Function Scalar(ByVal sSql As String) As Object
+        Using oConn As New SqlClient.SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlClient.SqlCommand(sSql, oConn)
+                Return oCmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dNabava As Double, ByVal dMPC As Double) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "W-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE_NABAVA = dNabava,
+                                       .MPC = dMPC, .PRICE = dMPC / 1.25, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    Private Shared Function NewWarehouse() As Integer
+        Dim o As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
+        o.Insert()
+        Return o.ID
+    End Function
+
+    ''' <summary>Stock of an article in a warehouse as the article card reads it (FIN_ARTIKLI_GetByID).</summary>
+    Private Shared Function Stock(ByVal iArt As Integer, ByVal iSkl As Integer) As Double
+        Return New FIN_Artical(iArt, iSkl).ART_COUNT_ON_SKLADISTE
+    End Function
+
+    ''' <summary>
+    ''' The grid stand-in opens a row in the bound list when it moves to the empty add row (SetGUI_EditMode's
+    ''' FirstRowInGrid on a grid without rows); nothing was typed there, so it is dropped as the real grid keeps none.
+    ''' </summary>
+    Private Shared Sub NoOpenAddRow(ByVal frm As Form, ByVal ParamArray aGrids As String())
+        For Each sGrid As String In aGrids
+            Dim o As Object = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, sGrid).DataSource
+            Dim dv As DataView = If(TypeOf o Is DataView, CType(o, DataView), CType(o, DataTable).DefaultView)
+            For Each rv As DataRowView In dv.Cast(Of DataRowView).Where(Function(x) x.IsNew).ToList()
+                rv.CancelEdit()
+            Next
+        Next
+    End Sub
+
+    ''' <summary>A receipt of 10 × iA at 2 and 5 × iB at 4 with 20 of transport costs spread over the items.</summary>
+    Private Shared Function Receipt(ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer, ByVal sBroj As String) As RM_Document
+        Using frm As New frm_RM_PRIMKA_ORIG
+            frm.Show()
+            frm.SetMode(3)
+            frm.SetSkladiste(iSkl)
+            frm.m_DODUMENT.COMPANY_ID = iComp
+            frm.AddArticleToGrid(iA, 10, 2)
+            frm.AddArticleToGrid(iB, 5, 4)
+            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDobavljac").Value = Today
+            Ctl(Of Control)(frm, "txtDobavljacLabel").Text = sBroj
+            Dim oSrc As Object = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdZavisni").DataSource
+            Dim dtZ As DataTable = If(TypeOf oSrc Is DataView, CType(oSrc, DataView).Table, CType(oSrc, DataTable))
+            Dim r As DataRow = dtZ.Rows.Add()
+            r("OPIS") = "Prijevoz"
+            r("PRICE") = 20
+            NoOpenAddRow(frm, "grdStavke", "grdZavisni")
+            frm.RedistributeZvisniTrosak()
+            Ctl(Of Button)(frm, "btnSave").PerformClick()
+            Return If(frm.ISChanged, frm.m_DODUMENT, Nothing)
+        End Using
+    End Function
+
+    ' A receipt of two articles with a dependent cost spread over the items by their value is saved: the stock rises
+    ' by the counts and each item's purchase price includes its share of the cost; a receipt without the supplier's
+    ' document number is refused and stores nothing.
+    <Fact>
+    Public Sub GoodsReceiptRaisesStockWithDependentCosts()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Čavli", 2, 5), iB As Integer = NewArticle("Vijci", 4, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oBez As RM_Document = Nothing, oDoc As RM_Document = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                oBez = Receipt(iSkl, iComp, iA, iB, "")
+                oDoc = Receipt(iSkl, iComp, iA, iB, "R-77/2026")
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Null(oBez)
+        Assert.NotNull(oDoc)
+        Assert.Equal(10.0, Stock(iA, iSkl))
+        Assert.Equal(5.0, Stock(iB, iSkl))
+        Dim oRead As New RM_Document(oDoc.DOC_ZAGLAVLJE_ID)
+        Assert.Equal("R-77/2026", oRead.PARTNER_DOCUMENT_NAZIV)
+        Dim aRows As DataRow() = oRead.dtStavke.Select("", "SDS_ART_ID")
+        Assert.Equal(2, aRows.Length)
+        ' 20 of costs over goods worth 20 + 20: 1 per unit on the first item, 2 on the second.
+        Assert.Equal(1D, CDec(aRows(0)("SDS_PRICE_JED_ZAVISNI")))
+        Assert.Equal(3D, CDec(aRows(0)("SDS_PRICE_JED_TOTAL")))
+        Assert.Equal(6D, CDec(aRows(1)("SDS_PRICE_JED_TOTAL")))
+        Assert.Equal(1, oRead.dtZavisniTroskovi.Rows.Count)
+    End Sub
+
+    ''' <summary>An issue of 4 × iA and 2 × iB to a cost centre (0: none chosen).</summary>
+    Private Shared Function Issue(ByVal iSkl As Integer, ByVal iMT As Integer, ByVal iA As Integer, ByVal iB As Integer) As RM_Document
+        Using frm As New frm_RM_IZDATNICA_ORIG
+            frm.Show()
+            frm.SetMode(3)
+            frm.SetSkladiste(iSkl)
+            ' The items are typed into the grid's rows (the grid stand-in's add row breaks Mono's DataGridView when
+            ' AddArticle opens a second one).
+            Dim dt As DataTable = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").DataSource, DataView).Table
+            For Each a As Object() In {New Object() {iA, 4.0}, New Object() {iB, 2.0}}
+                Dim oArt As New FIN_Artical(CInt(a(0)), iSkl)
+                Dim r As DataRow = dt.NewRow()
+                r("ARTIKAL_ID") = oArt.ArticleID
+                r("NAZIV") = oArt.NAZIV
+                r("OPIS") = oArt.NAZIV
+                r("JED_MJERE") = oArt.MJERA
+                r("QUANTITY") = a(1)
+                r("PRICE_JED_PRODAJNI_MPC") = oArt.MPC
+                r("PDV_ID") = oArt.TAXES_ID
+                r("DELETED") = False
+                dt.Rows.Add(r)
+            Next
+            frm.m_DODUMENT.MJESTO_TROSKA_ID = iMT
+            Ctl(Of Button)(frm, "btnSave").PerformClick()
+            Return If(frm.ISChanged, frm.m_DODUMENT, Nothing)
+        End Using
+    End Function
+
+    ' After a receipt an issue of two articles to a cost centre lowers the stock; the stock-on-date list and the
+    ' warehouse journal and the recapitulation per article (frm_BASE_DB_Get 624 / 601 / 617, as their report forms run
+    ' them) show the stock and both documents;
+    ' an issue without a cost centre is refused.
+    <Fact>
+    Public Sub IssueLowersStockAndReportsShowIt()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Brtve", 1, 5), iB As Integer = NewArticle("Matice", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iMT As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('Radionica " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oBez As RM_Document = Nothing, oIzd As RM_Document = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-1"))
+                oBez = Issue(iSkl, 0, iA, iB)
+                oIzd = Issue(iSkl, iMT, iA, iB)
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Null(oBez)
+        Assert.NotNull(oIzd)
+        Assert.Equal(6.0, Stock(iA, iSkl))
+        Assert.Equal(3.0, Stock(iB, iSkl))
+        ' The issue's purchase prices come from the receipt (2 + 1 of costs, 4 + 2).
+        Dim dal As New DAL_DB_SKLADISTA(G_ConString)
+        dal.RM_SKL_RECALC_NC_BY_ID(New BASE_FILTER With {.ID = oIzd.DOC_ZAGLAVLJE_ID})
+        Dim aIzd As DataRow() = New RM_Document(oIzd.DOC_ZAGLAVLJE_ID).dtStavke.Select("", "SDS_ART_ID")
+        Assert.Equal(New Decimal() {3D, 6D}, aIzd.Select(Function(r) CDec(r("SDS_PRICE_JED_TOTAL"))).ToArray())
+
+        Dim dtStanje As DataTable = RunAction(624, New BASE_FILTER With {.SKLADISTE_ID = iSkl, .DateFrom = Now.AddMinutes(1)})
+        Assert.Equal(6D, CDec(dtStanje.Select("ART_ID = " & iA)(0)("STANJE")))
+        Assert.Equal(3D, CDec(dtStanje.Select("ART_ID = " & iB)(0)("STANJE")))
+        Dim dtDnevnik As DataTable = RunAction(601, New BASE_FILTER With {.SKLADISTE_ID = iSkl, .DateFrom = Today, .DateTo = Now.AddMinutes(1)})
+        Assert.Equal(New Integer() {1, 2}, dtDnevnik.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("SDZ_DOCUMENT_ID"))).OrderBy(Function(x) x).ToArray())
+        ' The recapitulation of ins and outs per article (frm_RM_IZV_RekapUI_GrupiranoPoArtiklu's action 617).
+        Dim dtRekap As DataTable = RunAction(617, New BASE_FILTER With {.SKLADISTE_ID = iSkl, .DateFrom = Today, .DateTo = Now.AddMinutes(1)})
+        Dim oRekA As DataRow = dtRekap.Select("ART_ID = " & iA)(0)
+        Assert.Equal(New Decimal() {10D, 4D, 6D}, {CDec(oRekA("ULAZ")), CDec(oRekA("IZLAZ")), CDec(oRekA("STANJE"))})
+    End Sub
+
+    ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
+    Private Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
+        Using frm As New frm_BASE_DB_Get
+            frm.SetAction(iAction, oFilter)
+            frm.ShowDialog()
+            Assert.True(frm.isOK)
+            Return CType(frm.ResObj, DataTable)
+        End Using
+    End Function
+
+    ' A stock-take of a warehouse starts from its stock list (frm_BASE_DB_Get 625, every article with its book
+    ' stock), the counted quantities are recorded and stored with the differences to the books; a stock-take
+    ' without items is refused.
+    <Fact>
+    Public Sub StockTakeRecordsCountsAndDifferences()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Žarulje", 1, 5), iB As Integer = NewArticle("Kabeli", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oFilter As New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Now.AddMinutes(1)}
+        Dim bPrazna As Boolean = True, bSpremljena As Boolean
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-2"))
+                For Each bLista As Boolean In {False, True}
+                    Using frm As New frm_RM_INVENTURA
+                        frm.Show()
+                        frm.SetMode(3)
+                        If bLista Then
+                            Dim dt As DataTable = RunAction(625, oFilter)
+                            Dim dtOva As DataTable = dt.Clone()
+                            For Each r As DataRow In dt.Select("ART_ID IN (" & iA & ", " & iB & ")")
+                                dtOva.ImportRow(r)
+                            Next
+                            frm.LoadasakladisteData(dtOva, oFilter, False)
+                            frm.SetArtCount(iA, 9)
+                            frm.SetArtCount(iB, 5)
+                        End If
+                        NoOpenAddRow(frm, "grdItems")
+                        Ctl(Of Button)(frm, "btnSave").PerformClick()
+                        If bLista Then bSpremljena = frm.ISChanged Else bPrazna = frm.ISChanged
+                    End Using
+                Next
+            End Sub)
+        ' The refused empty list, then the question whether to load purchase prices (closed: no).
+        Assert.Equal(New String() {"Info", "Upit"}, lShown.ToArray())
+        Assert.False(bPrazna)
+        Assert.True(bSpremljena)
+        Dim dtInv As DataTable = RunAction(628, New BASE_FILTER With {.SKLADISTE_ID = iSkl})
+        Assert.Equal(1, dtInv.Rows.Count)
+        Dim oInv As New RM_Inventura(CInt(dtInv.Rows(0)("SI_ID")))
+        Dim aRows As DataRow() = oInv.dtStavke.Select("", "SIS_ART_ID")
+        Assert.Equal(New Decimal() {10D, 5D}, aRows.Select(Function(r) CDec(r("SIS_COUNT_KNJIGOVOTSTVO"))).ToArray())
+        Assert.Equal(New Decimal() {9D, 5D}, aRows.Select(Function(r) CDec(r("SIS_COUNT_STVARNO"))).ToArray())
+        Assert.Equal(New Decimal() {-1D, 0D}, aRows.Select(Function(r) CDec(r("SIS_COUNT_STVARNO")) - CDec(r("SIS_COUNT_KNJIGOVOTSTVO"))).ToArray())
+    End Sub
+
+    ' A purchase order of two articles to a supplier is saved from frm_RM_PurchaseOrder (an order without a status
+    ' is refused) and turned into a receipt (frm_RM_PRIMKA_ORIG.LoadSO_Articles, as the order's Primka button does):
+    ' the receipt takes the order's items and supplier, and its saving raises the stock.
+    <Fact>
+    Public Sub PurchaseOrderIsSavedAndTurnedIntoAReceipt()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Ploče", 3, 10), iB As Integer = NewArticle("Letve", 1, 4)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iStatus As Integer = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Naručeno " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oBez As FIN_SellerOrder = Nothing, oSO As FIN_SellerOrder = Nothing, oPrimka As RM_Document = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                For Each iSt As Integer In {0, iStatus}
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.m_SellerOrder.COMPANY_ID = iComp
+                        frm.m_SellerOrder.STATUS_ID = iSt
+                        ' The items are typed into the grid's rows; the order's own SetRow fills each from its article.
+                        Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                        NoOpenAddRow(frm, "grdStavke")
+                        Dim dt As DataTable = If(TypeOf grd.DataSource Is DataView, CType(grd.DataSource, DataView).Table, CType(grd.DataSource, DataTable))
+                        For Each a As Object() In {New Object() {iA, 10.0}, New Object() {iB, 20.0}}
+                            Dim r As DataRow = dt.NewRow()
+                            If dt.Columns.Contains("DELETED") Then r("DELETED") = False
+                            dt.Rows.Add(r)
+                            frm.SetRow(grd.Rows(dt.Rows.Count - 1), New FIN_Artical(CInt(a(0))), CDbl(a(1)), True, True, False)
+                        Next
+                        frm.Recalculate()
+                        Ctl(Of Button)(frm, "btnSave").PerformClick()
+                        If iSt = 0 Then oBez = If(frm.ISChanged, frm.m_SellerOrder, Nothing) Else oSO = If(frm.ISChanged, frm.m_SellerOrder, Nothing)
+                    End Using
+                Next
+                Assert.NotNull(oSO)
+                Using frm As New frm_RM_PRIMKA_ORIG
+                    frm.Show()
+                    frm.LoadSO_Articles(New FIN_SellerOrder(oSO.ID))
+                    frm.SetSkladiste(iSkl)
+                    NoOpenAddRow(frm, "grdStavke", "grdZavisni")
+                    Ctl(Of Control)(frm, "txtDobavljacLabel").Text = "R-3"
+                    Ctl(Of Button)(frm, "btnSave").PerformClick()
+                    If frm.ISChanged Then oPrimka = frm.m_DODUMENT
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Null(oBez)
+        Dim oRead As New FIN_SellerOrder(oSO.ID)
+        Assert.True(oRead.SO_IS_NARUDZBA_DOBAVLJACA)
+        Assert.Equal(iComp, oRead.COMPANY_ID)
+        Assert.NotNull(oPrimka)
+        Assert.Equal(oSO.ID, New RM_Document(oPrimka.DOC_ZAGLAVLJE_ID).SO_ID)
+        Assert.Equal(10.0, Stock(iA, iSkl))
+        Assert.Equal(20.0, Stock(iB, iSkl))
+    End Sub
+
+    ' An article swap (type 11) takes 2 of one article out and puts 2 of another in: the stock of the first falls and
+    ' of the second rises; a swap without a warehouse is refused.
+    <Fact>
+    Public Sub ArticleSwapMovesStockBetweenArticles()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Crvena boja", 2, 10), iB As Integer = NewArticle("Plava boja", 4, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim lSaved As New List(Of Boolean)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-4"))
+                For Each iNaSkl As Integer In {0, iSkl}
+                    Using frm As New frm_RM_ZAMJENA_ARTIKALA
+                        frm.Show()
+                        frm.SetMode(3)
+                        If iNaSkl > 0 Then frm.SetSkladiste(iNaSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        ' The items are typed into the grid's rows: out with a negative, in with a positive count.
+                        Dim dt As DataTable = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").DataSource, DataView).Table
+                        For Each a As Object() In {New Object() {iA, -2.0}, New Object() {iB, 2.0}}
+                            Dim oArt As New FIN_Artical(CInt(a(0)), iSkl)
+                            Dim r As DataRow = dt.NewRow()
+                            r("ARTIKAL_ID") = oArt.ArticleID
+                            r("NAZIV") = oArt.NAZIV
+                            r("OPIS") = oArt.NAZIV
+                            r("JED_MJERE") = oArt.MJERA
+                            r("QUANTITY") = a(1)
+                            r("PDV_ID") = oArt.TAXES_ID
+                            r("DELETED") = False
+                            dt.Rows.Add(r)
+                        Next
+                        Ctl(Of Button)(frm, "btnSave").PerformClick()
+                        lSaved.Add(frm.ISChanged)
+                    End Using
+                Next
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
+        Assert.Equal(8.0, Stock(iA, iSkl))
+        Assert.Equal(7.0, Stock(iB, iSkl))
+    End Sub
+End Class
