@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Starts what stands in for SQL Server: MariaDB (own datadir, 127.0.0.1, lower_case_table_names=1) and the TDS
+# Starts what stands in for SQL Server: MariaDB (own datadir and tmpdir, 127.0.0.1, lower_case_table_names=1) and the TDS
 # stand-in in front of it. Idempotent: what this datadir already runs is left running; ports held by other processes
 # are skipped (the next free one is taken). Runs one at a time per datadir (a lock), so parallel test runs can call it.
 # The stand-in is built per checkout; a running stand-in is restarted only for its own checkout's newer sources,
@@ -26,9 +26,11 @@ if ! sqlroot -e "SELECT 1" >/dev/null 2>&1; then
   PORT="${PRODUX_DB_PORT:-$(cat "$DIR/port" 2>/dev/null || echo 3306)}"
   while port_open "$PORT"; do PORT=$((PORT + 1)); done
   echo "$PORT" > "$DIR/port"
+  mkdir -p "$DIR/tmp"
   cat > "$DIR/my.cnf" <<EOF
 [mariadbd]
 datadir=$DIR/data
+tmpdir=$DIR/tmp
 socket=$SOCK
 pid-file=$DIR/mysqld.pid
 log-error=$DIR/mariadb.log
