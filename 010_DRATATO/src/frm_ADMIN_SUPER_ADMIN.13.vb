@@ -83,9 +83,12 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     cbSER_STAR_FORM_OPERACIJE_ACTIVITY.Checked = .SER_STAR_FORM_OPERACIJE_ACTIVITY
                     cb_DO_BANKA_ZATVARANJA_UI_RACUNA.Checked = .DO_BANKA_ZATVARANJA_UI_RACUNA
                     cb_FIN_EXPORT_OTHER_ERP.Checked = .FIN_EXPORT_OTHER_ERP
+                    cbEvidencije.Checked = .HAVE_EVIDENCIJA_MODUL
+                    cbShowQUERY.Checked = .SHOW_SQL_QUERY_IN_DELTA_SYNC
                     lblEXTERN_DELTA_OMEGA.Text = Txt(.EXTERN_DELTA_OMEGA)
                     lblEXTERN_CASE_BLUE.Text = Txt(.EXTERN_CASE_BLUE)
                     lblEXTERN_PRODUX.Text = Txt(.EXTERN_PRODUX)
+                    lblEXTERN_TELRAVO.Text = Txt(.EXTERN_TELRAVO)
                     lblEXTERN_MYSQL_WEB_SHOP.Text = Txt(.EXTERN_MYSQL_WEB_SHOP)
                     lblEXTERNAL_CARD_APP_RENVORIA.Text = Txt(.EXTERNAL_CARD_APP_RENVORIA)
                     lblEXTERNAL_SN_SNACK_DB_PATH.Text = Txt(.EXTERNAL_SN_SNACK_DB_PATH)

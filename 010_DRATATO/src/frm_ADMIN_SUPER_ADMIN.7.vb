@@ -254,7 +254,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
     ''' <summary>
     ''' Per-user options: held in G_Postavke_LOCAL and flagged for the save on closing.
     ''' </summary>
-    Private Sub cbLOCAL_CheckedChanged(sender As Object, e As EventArgs) Handles cbFIN_PONUDA_HAVE_POTVRDA_PREUZ.CheckedChanged, cbLOG_ERROR.CheckedChanged, cbODRZAVANJE_KARTICA_IZMJENA_ACTIVE.CheckedChanged, cbRM_HIDE_IVENTURA_LABEL.CheckedChanged, cbSER_EQUIPMENT_MODE_IS_OFFLINE.CheckedChanged, cbSER_ONLY_USLUGA_ADD_IN_NALOG.CheckedChanged, cbSER_STAR_FORM_OPERACIJE_ACTIVITY.CheckedChanged, cb_DO_BANKA_ZATVARANJA_UI_RACUNA.CheckedChanged, cb_FIN_EXPORT_OTHER_ERP.CheckedChanged
+    Private Sub cbLOCAL_CheckedChanged(sender As Object, e As EventArgs) Handles cbFIN_PONUDA_HAVE_POTVRDA_PREUZ.CheckedChanged, cbLOG_ERROR.CheckedChanged, cbODRZAVANJE_KARTICA_IZMJENA_ACTIVE.CheckedChanged, cbRM_HIDE_IVENTURA_LABEL.CheckedChanged, cbSER_EQUIPMENT_MODE_IS_OFFLINE.CheckedChanged, cbSER_ONLY_USLUGA_ADD_IN_NALOG.CheckedChanged, cbSER_STAR_FORM_OPERACIJE_ACTIVITY.CheckedChanged, cb_DO_BANKA_ZATVARANJA_UI_RACUNA.CheckedChanged, cb_FIN_EXPORT_OTHER_ERP.CheckedChanged, cbEvidencije.CheckedChanged, cbShowQUERY.CheckedChanged
         Try
             If G_Postavke_LOCAL Is Nothing Then
                 MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -269,6 +269,8 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             If sender Is cbSER_STAR_FORM_OPERACIJE_ACTIVITY Then G_Postavke_LOCAL.SER_STAR_FORM_OPERACIJE_ACTIVITY = cbSER_STAR_FORM_OPERACIJE_ACTIVITY.Checked
             If sender Is cb_DO_BANKA_ZATVARANJA_UI_RACUNA Then G_Postavke_LOCAL.DO_BANKA_ZATVARANJA_UI_RACUNA = cb_DO_BANKA_ZATVARANJA_UI_RACUNA.Checked
             If sender Is cb_FIN_EXPORT_OTHER_ERP Then G_Postavke_LOCAL.FIN_EXPORT_OTHER_ERP = cb_FIN_EXPORT_OTHER_ERP.Checked
+            If sender Is cbEvidencije Then G_Postavke_LOCAL.HAVE_EVIDENCIJA_MODUL = cbEvidencije.Checked
+            If sender Is cbShowQUERY Then G_Postavke_LOCAL.SHOW_SQL_QUERY_IN_DELTA_SYNC = cbShowQUERY.Checked
             is_PostavkeChanged = True
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -388,12 +390,15 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
     ''' <summary>
     ''' Per-user connection strings and paths of the outside programs, edited as UltraButton10 does.
     ''' </summary>
-    Private Sub btnLOCAL_TEXT_Click(sender As Object, e As EventArgs) Handles btnNAVA_CONN_SET.Click, btnSWING_CONN_SET.Click, btnSN_SNACK_DB_PATH.Click, btnSN_SNACK_SERVICE_PATH.Click
+    Private Sub btnLOCAL_TEXT_Click(sender As Object, e As EventArgs) Handles btnNAVA_CONN_SET.Click, btnSWING_CONN_SET.Click, btnSN_SNACK_DB_PATH.Click, btnSN_SNACK_SERVICE_PATH.Click, UltraButton4.Click, Button6.Click, UltraButton5.Click
         Try
             Dim lbl As Label = lbl_NAVA_CONN_STR
             If sender Is btnSWING_CONN_SET Then lbl = lbl_SWING_CONN_STR
             If sender Is btnSN_SNACK_DB_PATH Then lbl = lblEXTERNAL_SN_SNACK_DB_PATH
             If sender Is btnSN_SNACK_SERVICE_PATH Then lbl = lblEXTERNAL_SN_SNACK_SERVICE_PATH
+            If sender Is UltraButton4 Then lbl = lblEXTERN_TELRAVO
+            If sender Is Button6 Then lbl = lblEXTERN_PRODUX
+            If sender Is UltraButton5 Then lbl = lblEXTERN_MYSQL_WEB_SHOP
             Dim fr As New frm_HELP_EditTxt_ORIG(lbl.Text, True, "", 500, False, True, False)
             fr.Location = MousePosition
             If (fr.ShowDialog = DialogResult.OK) Then
@@ -405,6 +410,9 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     If sender Is btnSWING_CONN_SET Then G_Postavke_LOCAL.EXTERN_SWING = fr.txtIMPUT.Text
                     If sender Is btnSN_SNACK_DB_PATH Then G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = fr.txtIMPUT.Text
                     If sender Is btnSN_SNACK_SERVICE_PATH Then G_Postavke_LOCAL.EXTERNAL_SN_SNACK_SERVICE_PATH = fr.txtIMPUT.Text
+                    If sender Is UltraButton4 Then G_Postavke_LOCAL.EXTERN_TELRAVO = fr.txtIMPUT.Text
+                    If sender Is Button6 Then G_Postavke_LOCAL.EXTERN_PRODUX = fr.txtIMPUT.Text
+                    If sender Is UltraButton5 Then G_Postavke_LOCAL.EXTERN_MYSQL_WEB_SHOP = fr.txtIMPUT.Text
                     is_PostavkeChanged = True
                 End If
             End If
@@ -430,6 +438,18 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 MessageBox.Show("Povezivanje na bazu podataka nije uspješno!" & vbCrLf & ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>Tests the web shop's MySQL connection string (EXTERN_MYSQL_WEB_SHOP) the same way.</summary>
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        Try
+            Using oConn As New MySql.Data.MySqlClient.MySqlConnection(G_Postavke_LOCAL.EXTERN_MYSQL_WEB_SHOP)
+                oConn.Open()
+            End Using
+            MessageBox.Show("Uspješno povezivanje na bazu podataka!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show("Povezivanje na bazu podataka nije uspješno!" & vbCrLf & ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -110,6 +110,7 @@ Public Class frm_BASE_CompanyList
                 Exit Sub
             End If
             Dim frm As New frm_BASE_Company_FOOL(m_bChoseForm)
+            frm.SetMode(G_enumFormMode.CREATE_NEW_RECORD)
             frm.ShowDialog()
             If frm.IsChanged Then
                 RefreshData()

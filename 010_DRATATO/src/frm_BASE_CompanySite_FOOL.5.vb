@@ -21,10 +21,16 @@ Partial Public Class frm_BASE_CompanySite_FOOL
         btnCancel.Visible = True
         btnListUsers.Visible = True
         btnListDistributer.Visible = True
-        For Each txt As TextBoxBase In New TextBoxBase() {txtWEB, txtMail, txtDescription, txtFAX}
+        ' Every field SetGUI_ReadOnlyMode locks is opened again.
+        For Each txt As TextBoxBase In New TextBoxBase() {txtWEB, txtMail, txtDescription, txtFAX, txtCompanyName, txtStreet, txtTown, txtZIP, txtState, txtStreet_Delivery, txtTown_Delivery, txtZIP_Delivery, txtState_Delivery, txtPhone}
             txt.ReadOnly = False
             txt.BackColor = Var_Color_Mode_Edit
+            txt.Font = Var_Font_Mode_Edit
         Next
+        lblCOMPANY_IS_GDPR.Visible = False
+        cbCOMPANY_IS_GDPR.Visible = True
+        SET_GUI_TEXTBOX(txtPoslovnaJedinica, True, False, False)
+        SET_GUI_TEXTBOX(txtGLN, True, False, False)
         txtMail.Visible = True
         txtWEB.Visible = True
         lblMail.Visible = False

@@ -52,6 +52,28 @@ Partial Public Class frm_BASE_Company_FOOL
         End Try
     End Sub
 
+    ''' <summary>A new site of this partner on the site card, as its head company.</summary>
+    Private Sub btnSiteAdd_Click(sender As Object, e As EventArgs) Handles btnSiteAdd.Click
+        Try
+            If m_Company.Company_ID <= 0 Then Exit Sub
+            Dim frm As New frm_BASE_CompanySite_FOOL
+            frm.SetMode(G_enumFormMode.CREATE_NEW_RECORD)
+            frm.m_Company.HEAD_COMPANY_ID = m_Company.Company_ID
+            frm.m_Company.HeadCompanyName = m_Company.CompanyName
+            frm.lblCompanyMain.Text = m_Company.CompanyName
+            frm.ShowDialog()
+            If frm.IsChanged Then LoadSites()
+            frm.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub btnSiteDetail_Click(sender As Object, e As EventArgs) Handles btnSiteDetail.Click
+        If grdCompanys.ActiveRow Is Nothing Then Exit Sub
+        If ShowCompanyDetail(CInt(GetValue(grdCompanys.ActiveRow, "COMPANY_ID"))) IsNot Nothing Then LoadSites()
+    End Sub
+
     Private Sub LoadSites()
         If m_Company Is Nothing OrElse m_Company.Company_ID <= 0 Then Exit Sub
         grdCompanys.DataSource = New DAL_DB_BASE_MODUL(G_ConString).BASE_COMPANY_GetSites_ByCompanyID(New BASE_FILTER With {.ID = m_Company.Company_ID})
