@@ -535,7 +535,8 @@ BEGIN
 END
 GO
 
--- The order (header with partner, type, status, vehicle and users' names), its items, its operations and their journal.
+-- The order (header with partner, type, status, vehicle and users' names; its bill: the last one made from it that is
+-- neither an advance nor storned), its items, its operations and their journal.
 CREATE OR REPLACE PROCEDURE SRV_SERVISNI_NALOZI_GetByID(IN p_SN_ID INT)
 BEGIN
     SELECT n.*, n.SN_OFF_ID AS OFF_ID, c.CompanyName, c.CompanyName AS PARTNER_NAME,
@@ -544,8 +545,11 @@ BEGIN
         s.SNS_NAME, vz.VZ_MARKA, vz.VZ_MODEL, vz.VZ_REGISTRACIJA, vz.VZ_SASIJA, vz.VZ_MOTOR_KODNA_OZNAKA, so.SO_NAZIV AS STROJ_NAZIV,
         TRIM(CONCAT(IFNULL(uz.FIRST_NAME, ''), ' ', IFNULL(uz.LAST_NAME, ''))) AS USER_ZAPRIMIO, uz.USER_NAME AS USER_ZAPRIMIO_OZNAKA,
         TRIM(CONCAT(IFNULL(uo.FIRST_NAME, ''), ' ', IFNULL(uo.LAST_NAME, ''))) AS USER_ODRADIO, uo.USER_NAME AS USER_ODRADIO_OZNAKA,
-        (SELECT ROUND(SUM(a.SNA_COUNT * a.SNA_MPC_WITH_DISCOUNT), 2) FROM SERVISNINALOZI_ARTIKLI a WHERE a.SNA_SN_ID = n.SN_ID) AS TOTAL_MPC
+        (SELECT ROUND(SUM(a.SNA_COUNT * a.SNA_MPC_WITH_DISCOUNT), 2) FROM SERVISNINALOZI_ARTIKLI a WHERE a.SNA_SN_ID = n.SN_ID) AS TOTAL_MPC,
+        nb.BL_ID, nb.BL_LABEL
     FROM SERVISNINALOZI n
+    LEFT JOIN BILLS nb ON nb.BL_ID = (SELECT MAX(b.BL_ID) FROM BILLS b WHERE b.BL_SN_ID = n.SN_ID AND IFNULL(b.BL_BT_ID, 0) <> 2
+        AND b.BL_ID_STORNED IS NULL AND NOT EXISTS (SELECT 1 FROM BILLS x WHERE x.BL_ID_STORNED = b.BL_ID))
     LEFT JOIN COMPANY c ON c.COMPANY_ID = n.SN_COMPANY_ID
     LEFT JOIN CONTACTS k ON k.ID = n.SN_CONTACT_ID
     LEFT JOIN SERVISNINALOZI_VRSTA v ON v.SNV_ID = n.SN_SNV_ID

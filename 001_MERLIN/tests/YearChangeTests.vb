@@ -96,11 +96,14 @@ Public Class YearChangeTests
 
     Private Function OpenMerlin(ByVal sDestination As String) As frm_S_T_A_R_T__F_O_R_M
         Dim frm As New frm_S_T_A_R_T__F_O_R_M(True, m_Source.ConnString)
-        frm.Show()
-        Application.DoEvents()
-        Find(Of TextBox)(frm, "txtDB_Destination").Text = sDestination
-        Assert.True(frm.SetConnectionString_SOURCE(False))
-        Assert.True(frm.SetConnectionString_DESTINATION(False))
+        ' Answered too: a box of the start (a connection that fails) is counted instead of waiting for a click.
+        Answering(Sub()
+                      frm.Show()
+                      Application.DoEvents()
+                      Find(Of TextBox)(frm, "txtDB_Destination").Text = sDestination
+                      Assert.True(frm.SetConnectionString_SOURCE(False))
+                      Assert.True(frm.SetConnectionString_DESTINATION(False))
+                  End Sub)
         Return frm
     End Function
 

@@ -66,10 +66,12 @@ Public Class BASE_Company
     End Sub
 
     ''' <summary>
-    ''' Loads only the company row (BASE_COMPANY_GetByID without @FOOL). Throws when no company
-    ''' has this ID.
+    ''' Loads only the company row (BASE_COMPANY_GetByID without @FOOL). ID 0 (a document without a
+    ''' company) leaves an empty company, Company_ID 0, as the print routines expect; another ID with no
+    ''' company throws.
     ''' </summary>
     Public Sub New(ByVal iCompanyID As Integer, ByVal sOnlyRow As String)
+        If iCompanyID = 0 Then Return
         Dim oDB As New DAL_DB_BASE_MODUL(G_ConString)
         Try
             Dim dt As DataTable = oDB.COMPANY_GetCompanyRabat(iCompanyID)

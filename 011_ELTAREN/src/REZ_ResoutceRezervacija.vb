@@ -485,6 +485,7 @@ Public Class REZ_ResoutceRezervacija
                     MessageBox.Show("Nije postavljena šifra SMS-a", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End If
+                sMobile = GetMobile()
 
                 sPosiljatelj = Trim(sPosiljatelj) & " - REZERVACIJA"
 

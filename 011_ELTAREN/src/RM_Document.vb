@@ -341,6 +341,7 @@ End Class
 ''' <summary>
 ''' A warehouse with its kind flags and the auto transfer flag that AutoTransfer checks.
 ''' </summary>
+<Serializable()>
 Public Class RM_Skladiste
     Private m_ID As Integer
     Private m_NAZIV As String

@@ -84,6 +84,13 @@ Public Class frm_Admin_SYSTEM_SERVIS
                 CallByName(G_Postavke_DB, CStr(chk.Tag), CallType.Let, chk.Checked)
             Next
             G_Postavke_DB.SER_SKLADISTE_ID = CInt(neSkladiste.Value)
+            ' SER_NALAZ_PATH is no parameter of DB_SETTINGS_Update: stored alone, as frm_ADMIN_SUPER_ADMIN stores it.
+            Using conn As New SqlClient.SqlConnection(G_ConString)
+                Dim cmd As New SqlClient.SqlCommand("UPDATE DB_SETTINGS SET SER_NALAZ_PATH = @SER_NALAZ_PATH", conn)
+                cmd.Parameters.AddWithValue("@SER_NALAZ_PATH", If(G_Postavke_DB.SER_NALAZ_PATH = "", CObj(DBNull.Value), G_Postavke_DB.SER_NALAZ_PATH))
+                conn.Open()
+                cmd.ExecuteNonQuery()
+            End Using
             Dim fDB As New DRATATO.frm_BASE_DB_Get
             fDB.SetAction(12, G_Postavke_DB)
             fDB.ShowDialog()

@@ -19,6 +19,7 @@ Public Class frm_BLG_Transaction_Gotovina
         m_Transaction.IZVOD_DATUM = Now
         m_Transaction.BLAGAJNA_ID = G_Postavke_LOCAL.BLAGAJNA_ID
         m_Transaction.BLAGAJNA = G_Postavke_LOCAL.BLAGAJNA
+        neIznos.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         neIznos.MaskInput = "{double:9.2}"
         ShowData()
     End Sub

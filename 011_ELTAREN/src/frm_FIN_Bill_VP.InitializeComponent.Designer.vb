@@ -101,6 +101,8 @@ Partial Class frm_FIN_Bill_VP
         Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Company", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
         Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
         Me.dtDateDocument = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateDocument", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
+        Me.dtDateValuta = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateValuta", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
+        Me.dtDateDelivered = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateDelivered", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
         Me.statContact = New System.Windows.Forms.Label() With {.Name = "statContact", .Text = "Contact", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
         Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
         Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
@@ -160,7 +162,7 @@ Partial Class frm_FIN_Bill_VP
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label23, Me.Label24, Me.Label13, Me.Label14, Me.lblBL_FISK2_ID, Me.lblBL_FISK2_STATUS, Me.Label15, Me.Label27})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblZastitniKod, Me.Label28, Me.lblJIR, Me.txtParagon, Me.txtPartnerNarudzbaBroj, Me.Label29, Me.cmbPoslProc, Me.stat_PoslovniProces})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBL_FISK2_IS_EXEPTION, Me.txtOtpremnica, Me.Label30, Me.txtPROJEKT, Me.Label31, Me.txtUGOVOR, Me.Label32, Me.txtGLN})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label33, Me.grdStavke})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label33, Me.grdStavke, Me.dtDateValuta, Me.dtDateDelivered})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnNP_Detail, Me.btnListDescriptions, Me.btnPP, Me.btnPP2, Me.btnDiscount, Me.btnPrint_POS, Me.btnPrintHUB3})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnBilSpec, Me.btnRUC, Me.btnPrintPreviewEUR_ENG, Me.btnExcel, Me.btnListSO, Me.btnSNList, Me.btnListProfitniCentri, Me.btn_eRacun})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAkcije, Me.btnAvansList, Me.btnListContacts, Me.btnListComp, Me.btnStorn, Me.btnCoppy, Me.btnSave, Me.btnClose})

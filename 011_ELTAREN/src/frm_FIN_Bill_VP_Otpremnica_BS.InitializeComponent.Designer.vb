@@ -133,6 +133,26 @@ Partial Class frm_FIN_Bill_VP_Otpremnica_BS
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
         Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
         Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 144}
+        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(6, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.btnAvansList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAvansList", .Text = "AvansList", .Location = New System.Drawing.Point(114, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filter", .Location = New System.Drawing.Point(222, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.btnListPoslovnice = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPoslovnice", .Text = "ListPoslovnice", .Location = New System.Drawing.Point(330, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.btnListProfitniCentri = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListProfitniCentri", .Text = "ListProfitniCentri", .Location = New System.Drawing.Point(438, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.btn_eRacun = New Infragistics.Win.Misc.UltraButton() With {.Name = "btn_eRacun", .Text = "eRacun", .Location = New System.Drawing.Point(546, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.UltraButton1 = New Infragistics.Win.Misc.UltraButton() With {.Name = "UltraButton1", .Text = "Excel", .Location = New System.Drawing.Point(654, 106), .Size = New System.Drawing.Size(104, 30)}
+        Me.lblBL_FISK2_ID = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBL_FISK2_ID", .Text = "BL FISK2 ID", .Location = New System.Drawing.Point(8, 520), .Size = New System.Drawing.Size(174, 24)}
+        Me.lblBL_FISK2_STATUS = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBL_FISK2_STATUS", .Text = "BL FISK2 STATUS", .Location = New System.Drawing.Point(188, 520), .Size = New System.Drawing.Size(174, 24)}
+        Me.lblBL_FISK2_IS_EXEPTION = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBL_FISK2_IS_EXEPTION", .Text = "BL FISK2 IS EXEPTION", .Location = New System.Drawing.Point(368, 520), .Size = New System.Drawing.Size(174, 24)}
+        Me.lblProfitniCentar = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblProfitniCentar", .Text = "ProfitniCentar", .Location = New System.Drawing.Point(548, 520), .Size = New System.Drawing.Size(174, 24)}
+        Me.txtPartnerNarudzbaBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPartnerNarudzbaBroj", .Location = New System.Drawing.Point(8, 548), .Size = New System.Drawing.Size(174, 24)}
+        Me.txtOtpremnica = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOtpremnica", .Location = New System.Drawing.Point(188, 548), .Size = New System.Drawing.Size(174, 24)}
+        Me.txtPROJEKT = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPROJEKT", .Location = New System.Drawing.Point(368, 548), .Size = New System.Drawing.Size(174, 24)}
+        Me.txtUGOVOR = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtUGOVOR", .Location = New System.Drawing.Point(548, 548), .Size = New System.Drawing.Size(174, 24)}
+        Me.txtGLN = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtGLN", .Location = New System.Drawing.Point(8, 576), .Size = New System.Drawing.Size(174, 24)}
+        Me.cmbPoslProc = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbPoslProc", .Location = New System.Drawing.Point(188, 576), .Size = New System.Drawing.Size(174, 24)}
+        Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1"}
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBL_FISK2_ID, Me.lblBL_FISK2_STATUS, Me.lblBL_FISK2_IS_EXEPTION, Me.lblProfitniCentar, Me.txtPartnerNarudzbaBroj, Me.txtOtpremnica, Me.txtPROJEKT, Me.txtUGOVOR, Me.txtGLN, Me.cmbPoslProc, Me.UltraTabPageControl1})
+        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAkcije, Me.btnAvansList, Me.btnFilter, Me.btnListPoslovnice, Me.btnListProfitniCentri, Me.btn_eRacun, Me.UltraButton1})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblPonuda, Me.lblSellerOrder, Me.lblServisniNalog, Me.lblBROJ_RACUNA, Me.lblUserFactured, Me.lblCompany, Me.lblContact, Me.lblPaymentType})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtDescription, Me.Label12, Me.lblSkladiste, Me.lbl_RACUN_INFO, Me.lblJIR, Me.lblZastitniKod, Me.Label13, Me.Label14})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label15, Me.txtParagon, Me.lblPovratnaNaknada, Me.Label20, Me.lblAvans, Me.Label19, Me.lblPP, Me.Label16})

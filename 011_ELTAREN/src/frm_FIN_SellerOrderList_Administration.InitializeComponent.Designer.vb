@@ -11,6 +11,9 @@ Partial Class frm_FIN_SellerOrderList_Administration
         Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
         Me.panCompany = New System.Windows.Forms.Panel() With {.Name = "panCompany"}
         Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate"}
+        Me.dtStart = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtStart", .Location = New System.Drawing.Point(4, 4), .Size = New System.Drawing.Size(120, 24)}
+        Me.dtEnd = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtEnd", .Location = New System.Drawing.Point(130, 4), .Size = New System.Drawing.Size(120, 24)}
+        Me.panDate.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtStart, Me.dtEnd})
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
         Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect"}
         Me.panUser = New System.Windows.Forms.Panel() With {.Name = "panUser"}
@@ -20,6 +23,10 @@ Partial Class frm_FIN_SellerOrderList_Administration
         Me.panStatus = New System.Windows.Forms.Panel() With {.Name = "panStatus"}
         Me.panOrgJed = New System.Windows.Forms.Panel() With {.Name = "panOrgJed"}
         Me.panKontakt = New System.Windows.Forms.Panel() With {.Name = "panKontakt"}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(4, 4), .Size = New System.Drawing.Size(174, 24)}
+        Me.panKontakt.Controls.Add(Me.lblContact)
+        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Text = "", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 24}
+        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(874, 40), .Size = New System.Drawing.Size(104, 30)}
         Me.bwWork = New System.ComponentModel.BackgroundWorker()
         Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "Find", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
         Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "Print", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
@@ -48,6 +55,7 @@ Partial Class frm_FIN_SellerOrderList_Administration
         Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "User", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
         Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
         Me.cmbComplete = New System.Windows.Forms.ComboBox() With {.Name = "cmbComplete", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
+        Me.cmbComplete.Items.AddRange(New Object() {"Otvoreni", "Zatvoreni", "Svi"})
         Me.txtSearch = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtSearch", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
         Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
         Me.cbStatus = New System.Windows.Forms.CheckBox() With {.Name = "cbStatus", .Text = "Status", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
@@ -66,7 +74,8 @@ Partial Class frm_FIN_SellerOrderList_Administration
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind, Me.btnPrint, Me.btnClose, Me.btnDelete, Me.btnDetail, Me.btnAdd, Me.btnOK, Me.btnCancel})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListUsers, Me.btnListComp, Me.btnExportExcel, Me.btnStatusLista, Me.btnListOrgJed, Me.btnListContacts, Me.btnFilter})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panCompany, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panUser, Me.SplitContainer2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panStatus, Me.panOrgJed, Me.panKontakt})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panStatus, Me.panOrgJed, Me.panKontakt, Me.lblResult})
+        Me.panButtonArea.Controls.Add(Me.btnAkcije)
         Me.Controls.Add(Me.panMainArea)
         Me.Controls.Add(Me.panButtonArea)
         Me.ClientSize = New System.Drawing.Size(1000, 544)

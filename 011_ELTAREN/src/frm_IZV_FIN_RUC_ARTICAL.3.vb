@@ -264,6 +264,8 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
                 ' that flag, so M_DT_RES may still be changing after this line.
                 bwWORK.CancelAsync()
             End If
+            ' Disposed after its modal loop has ended (disposing it inside RunWorkerCompleted keeps Mono's loop running).
+            _FRM_PROGRESS.Dispose()
 
 
         Catch ex As Exception

@@ -138,7 +138,6 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 		Try
 			If Not _FRM_PROGRESS.IsDisposed Then
 				_FRM_PROGRESS.Close()
-				_FRM_PROGRESS.Dispose()
 				lblResult.Text = m_FilterIspis
 				Me.ActiveControl = grdItems
 			End If

@@ -50,6 +50,18 @@ Partial Class frm_IZV_MP_RekapRac
         Me.lblGrupa = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblGrupa", .Text = "Grupa", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
         Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .Text = "Skladiste", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
         Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(8, 154), .Size = New System.Drawing.Size(480, 260)}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Vrsta računa", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(80, 24)}
+        Me.cmbTip = New System.Windows.Forms.ComboBox() With {.Name = "cmbTip", .DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList, .Location = New System.Drawing.Point(450, 120), .Size = New System.Drawing.Size(272, 24)}
+        Me.cmbTip.Items.AddRange(New Object() {"Svi maloprodajni računi", "R1 računi", "Maloprodajni računi bez R1 računa", "Fiskalizirani računi", "Nefiskalizirani računi", "Računi s popustom"})
+        Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "Poslovni prostor", .Location = New System.Drawing.Point(728, 8), .Size = New System.Drawing.Size(174, 24)}
+        Me.cbNaplatniUredjaj = New System.Windows.Forms.CheckBox() With {.Name = "cbNaplatniUredjaj", .Text = "Naplatni uređaj", .Location = New System.Drawing.Point(728, 36), .Size = New System.Drawing.Size(174, 24)}
+        Me.cbGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikala", .Text = "Grupa artikala", .Location = New System.Drawing.Point(728, 64), .Size = New System.Drawing.Size(174, 24)}
+        Me.cbGrupaArtikalaNO = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikalaNO", .Text = "Bez grupe artikala", .Location = New System.Drawing.Point(728, 92), .Size = New System.Drawing.Size(174, 24)}
+        Me.cbSklasiste = New System.Windows.Forms.CheckBox() With {.Name = "cbSklasiste", .Text = "Skladište", .Location = New System.Drawing.Point(728, 120), .Size = New System.Drawing.Size(174, 24)}
+        Me.panPoslovniProstor = New System.Windows.Forms.Panel() With {.Name = "panPoslovniProstor"}
+        Me.panGroup = New System.Windows.Forms.Panel() With {.Name = "panGroup"}
+        Me.panGroupNO = New System.Windows.Forms.Panel() With {.Name = "panGroupNO"}
+        Me.panSkladiste = New System.Windows.Forms.Panel() With {.Name = "panSkladiste"}
         Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
         Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.lblTitle2, Me.cbCompany, Me.Label8, Me.Label6, Me.cbDate, Me.dtEnd})
@@ -58,6 +70,8 @@ Partial Class frm_IZV_MP_RekapRac
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind, Me.btnPrint, Me.btnClose, Me.btnOK, Me.btnCancel, Me.btnListComp, Me.btnExportExcel, Me.btnDocumentList})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListaPoslovniProstori, Me.btnIzvoz, Me.btnListaNU, Me.btnListGrupeNO, Me.btnListGrupe, Me.btnListaSkladista})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panCompany, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panDocument, Me.panNU})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.cmbTip, Me.cbPoslovniProstor, Me.cbNaplatniUredjaj, Me.cbGrupaArtikala, Me.cbGrupaArtikalaNO, Me.cbSklasiste})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panPoslovniProstor, Me.panGroup, Me.panGroupNO, Me.panSkladiste})
         Me.Controls.Add(Me.panMainArea)
         Me.Controls.Add(Me.panButtonArea)
         Me.ClientSize = New System.Drawing.Size(1000, 516)

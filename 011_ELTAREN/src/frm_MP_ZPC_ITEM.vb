@@ -9,6 +9,8 @@ Public Class frm_MP_ZPC_ITEM
 
     Public Sub New()
         InitializeComponent()
+        neCijenaOld.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
+        neCijenaNew.NumericType = Infragistics.Win.UltraWinEditors.NumericType.Double
         neCijenaOld.MaskInput = "{double:9.2}"
         neCijenaNew.MaskInput = "{double:9.2}"
         neCijenaOld.ReadOnly = True

@@ -274,6 +274,8 @@ Partial Public Class frm_Main_Module
     End Function
 
     Protected Sub ShowAsPage(ByVal frm As Form)
+        ' A docked page is not maximized (a page designed maximized never settles under Mono).
+        frm.WindowState = FormWindowState.Normal
         frm.MdiParent = Me
         frm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
         frm.Dock = DockStyle.Fill

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Main window of the project module (the launchers' project tile): new projects, the users' loads,
-''' the work-diary entries, and the project welcome page.
+''' the detailed financial report of the offers' articles, and the project welcome page.
 ''' </summary>
 Public Class frm_Main_ProjektniModul
     Inherits frm_Main_Module
@@ -9,7 +9,7 @@ Public Class frm_Main_ProjektniModul
     Public Sub New()
         MyBase.New()
         StartModule("PROJEKTI",
-                    "NEW_PROJECT", "Novi projekt", "USER_LOADS", "Opterećenje korisnika", "DNEVNIK", "Dnevnik rada",
+                    "NEW_PROJECT", "Novi projekt", "USER_LOADS", "Opterećenje korisnika", "IZV_PONUDE", "Financijski izvještaj ponuda",
                     "COMPANIES", "Partneri", "CONTACTS", "Kontakti",
                     "FIND", "Traži", "O_PROGRAMU", "O programu", "IZLAZ", "Izlaz")
     End Sub
@@ -33,7 +33,7 @@ Public Class frm_Main_ProjektniModul
                 ShowModal(frm)
             Case "USER_LOADS"
                 ShowChild(GetType(frm_PROJ_USER_LOADS), Function() New frm_PROJ_USER_LOADS(False, Now), bLic, bRight)
-            Case "DNEVNIK"
+            Case "IZV_PONUDE"
                 ShowChild(GetType(frm_IZV_FIN_IZVODI), Function() New frm_IZV_FIN_IZVODI, bLic, bRight)
             Case Else
                 ShowCommonPage(PageName)

@@ -20,6 +20,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
     Private Sub LoadToMatchTable(ByVal dtImput As DataTable)
         If dtImput Is Nothing OrElse dtImput.Rows.Count = 0 OrElse bwWORK.IsBusy Then Exit Sub
         _dt = dtImput
+        ' The grid is unbound while the worker fills the items (RunWorkerCompleted binds it again).
+        grdStavke.DataSource = Nothing
         bwWORK.WorkerReportsProgress = True
         _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Uvoz stavki dokumenta!", 0, _dt.Rows.Count, True)
         bwWORK.RunWorkerAsync()

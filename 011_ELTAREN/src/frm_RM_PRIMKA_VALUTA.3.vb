@@ -53,7 +53,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             oDataRow("RABAT") = 0
             oDataRow("PDV") = oArtikal.TAX_value
             oDataRow("PDV_ID") = oArtikal.TAXES_ID
-
+            oDataRow("PNP") = oArtikal.TAX_PNP_VALUE
 
             oDataRow("PP") = oArtikal.PP_IZNOS
             oDataRow("PN") = oArtikal.POVRATNA_NAKNADA
@@ -71,8 +71,8 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             End If
 
             ' Net selling price from retail price: (MPC - PN) * 100 / (100 + PDV + PNP). E.g. MPC
-            ' 12.50, PN 0, PDV 25, PNP 0 gives 10.00. PNP is not set above, so it uses whatever
-            ' the new row already holds.
+            ' 12.50, PN 0, PDV 25, PNP 0 gives 10.00. PNP is the article's excise rate, set
+            ' with PDV above.
             oDataRow("PRICE_JED_PRODAJNI") = Math.Round(((oDataRow("PRICE_JED_PRODAJNI_MPC") - oDataRow("PN")) * 100) / (100 + oDataRow("PDV") + oDataRow("PNP")), 2)
             oDataRow("PRICE_TOT") = Math.Round(oDataRow("PRICE_RABAT"), 2)
             ' The margin stored on the row comes from this line, net selling price over PRICE_TOT.

@@ -96,6 +96,7 @@ Public Class frm_SER_EQ_EQUIPMENT
 
     ''' <summary>Stores the property values edited in the grid (rows the user changed).</summary>
     Private Sub SavePropertyValues()
+        grdProperties.UpdateData()  ' a value still being typed (the active row's edit) is committed first
         Dim dt As DataTable = TryCast(grdProperties.DataSource, DataTable)
         If dt Is Nothing OrElse Not dt.Columns.Contains("PROPERTY_ID") Then Exit Sub
         For Each oRow As DataRow In dt.Rows

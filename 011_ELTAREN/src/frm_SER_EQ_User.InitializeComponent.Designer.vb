@@ -98,6 +98,7 @@ Partial Class frm_SER_EQ_User
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnShowLocation, Me.btnSave, Me.btnClose, Me.btnCancel, Me.btnEdit, Me.btnListOrganizationUnits, Me.btnListOcupation, Me.btnPay})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnConrespondation, Me.btnEvidencije, Me.btnDokumenti})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Pan4, Me.pan6, Me.pan2, Me.pan1, Me.SplitContainer1, Me.pan3, Me.UltraTabControl1, Me.UltraTabSharedControlsPage1})
+        Me.UltraTabControl1.Tabs.AddRange(New Infragistics.Win.UltraWinTabControl.UltraTab() {New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "TAB_BASE", .Text = "TAB_BASE"}, New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "TAB_DESC", .Text = "TAB_DESC"}})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.UltraTabSharedControlsPage2, Me.UltraTabSharedControlsPage3, Me.UltraTabPageControl1, Me.UltraTabPageControl4, Me.UltraTabPageControl2, Me.Pan5, Me.UltraTabPageControl3})
         Me.Controls.Add(Me.panMainArea)
         Me.Controls.Add(Me.panButtonArea)

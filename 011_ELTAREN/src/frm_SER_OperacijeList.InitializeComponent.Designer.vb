@@ -50,6 +50,7 @@ Partial Class frm_SER_OperacijeList
         Me.cbVrsta = New System.Windows.Forms.CheckBox() With {.Name = "cbVrsta", .Text = "Vrsta", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
         Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
         Me.cmbComplete = New System.Windows.Forms.ComboBox() With {.Name = "cmbComplete", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
+        Me.cmbComplete.Items.AddRange(New Object() {"Otvoreni", "Zatvoreni", "Svi"})
         Me.cbKontakt = New System.Windows.Forms.CheckBox() With {.Name = "cbKontakt", .Text = "Kontakt", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
         Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
         Me.cbVozilo = New System.Windows.Forms.CheckBox() With {.Name = "cbVozilo", .Text = "Vozilo", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}

@@ -15,10 +15,6 @@ Public Class FinanceTests
         G_Postavke_LOCAL.GRID_FONT_SIZE = 9
     End Sub
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     ' A bill of 125.00 paid from a bank statement: the transaction and its closing (type 1) are stored; the closing
     ' card refuses an amount of 0 and saves the corrected amount 125; afterwards neither the bill nor the
     ' transaction has anything left open.

@@ -1,8 +1,9 @@
 Imports Infragistics.Win.UltraWinTabControl
 
 ''' <summary>
-''' For tests that drive the program's forms: a click on a button of a form (on whichever tab page it sits) and
-''' the answer to the modal dialogs (pickers, cards) a step opens.
+''' For tests that drive the program's forms: a click on a button of a form (on whichever tab page it sits),
+''' the answer to the modal dialogs (pickers, cards) a step opens, and what the area tests share: a scalar query,
+''' a control by name, a short unique tag, the messages of the boxes a step shows and a report's PDF as text.
 ''' </summary>
 Public Module FormDriving
 
@@ -47,7 +48,8 @@ Public Module FormDriving
                                                     oAnswer(f)
                                                 Catch ex As Exception
                                                     If oError Is Nothing Then oError = ex
-                                                    f.Dispose()
+                                                    ' Closed, not disposed: under Mono a modal form disposed from outside never leaves its loop.
+                                                    f.Close()
                                                 Finally
                                                     bBusy = False
                                                 End Try
@@ -59,6 +61,50 @@ Public Module FormDriving
         End Using
         If oError IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & oError.Message, oError)
         Return lDone.Count
+    End Function
+
+    Public Function Scalar(ByVal sSql As String) As Object
+        Using oConn As New SqlClient.SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlClient.SqlCommand(sSql, oConn)
+                Return oCmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Public Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
+        Return CType(frm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    Public Function Tag() As String
+        Return Guid.NewGuid().ToString("N").Substring(0, 6)
+    End Function
+
+    ''' <summary>As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text).</summary>
+    Public Function MessagesOf(ByVal oStep As Action) As List(Of String)
+        Dim lShown As New List(Of String)
+        Using oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name.Contains("MessageBox") Then
+                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                lShown.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
+                                                f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            oStep()
+        End Using
+        Return lShown
+    End Function
+
+    ''' <summary>The PDF the report stand-in makes of a report window's report, as text.</summary>
+    Public Function PdfText(ByVal oRep As frm_Report) As String
+        Dim sMime As String = "", sEnc As String = "", sExt As String = ""
+        Dim aStreams As String() = Nothing
+        Dim aWarn As Microsoft.Reporting.WinForms.Warning() = Nothing
+        Return Text.Encoding.GetEncoding(28591).GetString(oRep.rptViewer.LocalReport.Render("PDF", Nothing, sMime, sEnc, sExt, aStreams, aWarn))
     End Function
 
 End Module

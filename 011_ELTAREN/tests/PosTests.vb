@@ -23,34 +23,6 @@ Public Class PosTests
         varConfig_InfoObjPrintMain = Nothing
     End Sub
 
-    ''' <summary>As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text).</summary>
-    Private Shared Function MessagesOf(ByVal oStep As Action) As List(Of String)
-        Dim lShown As New List(Of String)
-        Using oTimer As New Timer With {.Interval = 200}
-            AddHandler oTimer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                            If f.GetType().Name.Contains("MessageBox") Then
-                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                                lShown.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
-                                                f.Close()
-                                            End If
-                                        Next
-                                    End Sub
-            oTimer.Start()
-            oStep()
-        End Using
-        Return lShown
-    End Function
-
-    Private Shared Function Scalar(ByVal sSql As String) As Object
-        Using oConn As New SqlClient.SqlConnection(G_ConString)
-            oConn.Open()
-            Using oCmd As New SqlClient.SqlCommand(sSql, oConn)
-                Return oCmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     Private Function NewArticle(ByVal sNaziv As String, ByVal dMPC As Double) As Integer
         Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "P-" & Guid.NewGuid().ToString("N").Substring(0, 8),
                                        .MJERA = "kom", .TAXES_ID = 1, .PRICE = dMPC / 1.25, .MPC = dMPC, .IS_ROBA = True}
@@ -82,7 +54,7 @@ Public Class PosTests
     End Sub
 
     ''' <summary>Opens the touch till, enters the articles (id, count) and closes the bill; returns the new bill's id (0: none).</summary>
-    Private Shared Function Sell(ByVal aItems As (Integer, Double)()) As Integer
+    Friend Shared Function Sell(ByVal aItems As (Integer, Double)()) As Integer
         G_LAST_BILL_ID = 0
         Using frm As New frm_POS_TOUCH
             frm.Show()
@@ -134,7 +106,7 @@ Public Class PosTests
     End Function
 
     ''' <summary>Starts the tax authority's stand-in (stubs/FiskalizacijaService) on iPort of 127.0.0.1, journal sJournal.</summary>
-    Private Shared Function StartFiscalService(ByVal iPort As Integer, ByVal sJournal As String) As Process
+    Friend Shared Function StartFiscalService(ByVal iPort As Integer, ByVal sJournal As String) As Process
         Dim sRoot As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(ThisFile()), "..", ".."))
         Dim sOut As String = Path.Combine(Path.GetTempPath(), "fiskal_service_" & Guid.NewGuid().ToString("N").Substring(0, 6))
         Using pBuild As Process = Process.Start(New ProcessStartInfo("dotnet", "build """ & Path.Combine(sRoot, "stubs", "FiskalizacijaService", "FiskalizacijaService.csproj") & """ -o """ & sOut & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -149,7 +121,7 @@ Public Class PosTests
         Return p
     End Function
 
-    Private Shared Function FreePort() As Integer
+    Friend Shared Function FreePort() As Integer
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         l.Start()
         Dim iPort As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port

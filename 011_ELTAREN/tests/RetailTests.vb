@@ -15,10 +15,6 @@ Public Class RetailTests
         Directory.CreateDirectory(G_ApplicationPath)
     End Sub
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     ''' <summary>Starts the card terminal stand-in (stubs/MonriTerminal) on a free port; returns the process and the port.</summary>
     Private Shared Function StartTerminal(ByRef iPort As Integer) As Process
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)

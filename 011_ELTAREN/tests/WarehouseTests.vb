@@ -13,23 +13,6 @@ Public Class WarehouseTests
         G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
     End Sub
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
-    Private Shared Function Tag() As String
-        Return Guid.NewGuid().ToString("N").Substring(0, 6)
-    End Function
-
-    Private Shared Function Scalar(ByVal sSql As String) As Object
-        Using oConn As New SqlClient.SqlConnection(G_ConString)
-            oConn.Open()
-            Using oCmd As New SqlClient.SqlCommand(sSql, oConn)
-                Return oCmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dNabava As Double, ByVal dMPC As Double) As Integer
         Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "W-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE_NABAVA = dNabava,
                                        .MPC = dMPC, .PRICE = dMPC / 1.25, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
@@ -63,7 +46,7 @@ Public Class WarehouseTests
     End Sub
 
     ''' <summary>A receipt of 10 × iA at 2 and 5 × iB at 4 with 20 of transport costs spread over the items.</summary>
-    Private Shared Function Receipt(ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer, ByVal sBroj As String) As RM_Document
+    Friend Shared Function Receipt(ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer, ByVal sBroj As String) As RM_Document
         Using frm As New frm_RM_PRIMKA_ORIG
             frm.Show()
             frm.SetMode(3)
@@ -183,7 +166,7 @@ Public Class WarehouseTests
     End Sub
 
     ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
-    Private Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
+    Friend Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get
             frm.SetAction(iAction, oFilter)
             frm.ShowDialog()

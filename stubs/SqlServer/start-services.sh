@@ -43,6 +43,7 @@ collation-server=utf8mb4_croatian_ci
 sql_mode=STRICT_TRANS_TABLES,ERROR_FOR_DIVISION_BY_ZERO,NO_ENGINE_SUBSTITUTION
 log_bin_trust_function_creators=1
 max_allowed_packet=256M
+max_connections=1000
 EOF
   RUNAS=(); [ "$(id -u)" = 0 ] && RUNAS=(--user=root)
   if [ ! -d "$DIR/data/mysql" ]; then

@@ -62,7 +62,8 @@ namespace Infragistics.Win.UltraWinEditors
                     if (value != null)
                     {
                         Box.DataSource = value is IListSource || value is IList ? value : null;
-                        if (!string.IsNullOrEmpty(displayMember)) Box.DisplayMember = displayMember;
+                        var shown = string.IsNullOrEmpty(displayMember) ? valueMember : displayMember;   // without a DisplayMember the values are shown
+                        if (!string.IsNullOrEmpty(shown)) Box.DisplayMember = shown;
                         if (!string.IsNullOrEmpty(valueMember)) Box.ValueMember = valueMember;
                     }
                     else foreach (var it in items) Box.Items.Add(it);
@@ -73,7 +74,8 @@ namespace Infragistics.Win.UltraWinEditors
             }
         }
         public string DisplayMember { get => displayMember; set { displayMember = value; if (dataSource != null) try { Box.DisplayMember = value; } catch (ArgumentException) { } } }
-        public string ValueMember { get => valueMember; set { valueMember = value; if (dataSource != null) try { Box.ValueMember = value; } catch (ArgumentException) { } } }
+        /// <summary>Without a DisplayMember the ValueMember is also what the list shows.</summary>
+        public string ValueMember { get => valueMember; set { valueMember = value; if (dataSource != null) try { Box.ValueMember = value; if (string.IsNullOrEmpty(displayMember)) Box.DisplayMember = value; } catch (ArgumentException) { } } }
 
         ValueListItem ItemAt(int i)
         {

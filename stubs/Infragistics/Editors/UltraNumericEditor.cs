@@ -59,6 +59,8 @@ namespace Infragistics.Win.UltraWinEditors
             get
             {
                 if (numericType == NumericType.Integer) return 0;
+                var token = System.Text.RegularExpressions.Regex.Match(MaskInput, @"\{\w+:-?\d+\.(\d+)\}");   // {double:9.2}: 9 integer, 2 fraction digits
+                if (token.Success) return int.Parse(token.Groups[1].Value);
                 int dot = MaskInput.LastIndexOf('.');
                 if (dot < 0) return mask == null ? 2 : 0;
                 int n = 0; for (int i = dot + 1; i < MaskInput.Length; i++) if (MaskInput[i] == 'n' || MaskInput[i] == '#') n++;

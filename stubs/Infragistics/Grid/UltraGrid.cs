@@ -19,6 +19,13 @@ namespace Infragistics.Win.UltraWinGrid
             if (grid != null && ColumnIndex >= 0 && grid.TryParse(ColumnIndex, formattedValue, out var v)) return v;
             return base.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter);
         }
+        /// <summary>A value typed into the template add row (the DataGridView's new row, which has no data item) goes to the grid, which starts a row for it.</summary>
+        protected override bool SetValue(int rowIndex, object value)
+        {
+            var grid = DataGridView?.Parent as UltraGrid;
+            if (grid != null && rowIndex >= 0 && rowIndex == DataGridView.NewRowIndex && grid.IsBound) return grid.CommitTemplateValue(ColumnIndex, value);
+            return base.SetValue(rowIndex, value);
+        }
     }
 
     /// <summary>The grid's DataGridView: Enter ends the edit and stays on the row (it does not move down), and reaches the grid's KeyDown also while editing.</summary>
@@ -41,6 +48,8 @@ namespace Infragistics.Win.UltraWinGrid
             if (e.KeyCode == Keys.Enter && !e.Control && !e.Alt) { if (IsCurrentCellInEditMode) EndEdit(); return true; }
             return base.ProcessDataGridViewKey(e);
         }
+        /// <summary>Mono adds a data row as soon as the current cell enters the new row; the template add row makes one only when a value is put into it.</summary>
+        protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
     }
 
     public class UltraGrid : UserControl, ISupportInitialize
@@ -54,8 +63,8 @@ namespace Infragistics.Win.UltraWinGrid
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
-        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn; int updateDepth;
-        UltraGridRow template, lastActiveRow;
+        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding; int updateDepth;
+        UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
         public UltraGrid()
         {
@@ -70,7 +79,7 @@ namespace Infragistics.Win.UltraWinGrid
             Dgv.CellFormatting += OnCellFormatting; Dgv.CellBeginEdit += OnCellBeginEdit;
             Dgv.EditingControlShowing += OnEditingControlShowing; Dgv.CellValueChanged += OnCellValueChanged; Dgv.CellContentClick += OnCellContentClick;
             Dgv.CurrentCellChanged += OnCurrentCellChanged; Dgv.RowValidating += OnRowValidating; Dgv.SelectionChanged += (s, e) => AfterSelectChange?.Invoke(this, new AfterSelectChangeEventArgs(typeof(UltraGridRow)));
-            Dgv.DataError += OnDataError; Dgv.CellEndEdit += (s, e) => { dropList.Visible = false; AfterExitEditMode?.Invoke(this, EventArgs.Empty); }; Dgv.Sorted += OnSorted;
+            Dgv.DataError += OnDataError; Dgv.CellEndEdit += OnCellEndEdit; Dgv.Sorted += OnSorted;
             Dgv.DataBindingComplete += (s, e) => { foreach (var r in rows.Values) SyncRowVisible(r); ApplyFilters(null, false); };
             Dgv.KeyDown += (s, e) => OnKeyDown(e); Dgv.KeyPress += (s, e) => OnKeyPress(e); Dgv.KeyUp += (s, e) => OnKeyUp(e);
             Dgv.Click += (s, e) => OnClick(e); Dgv.DoubleClick += (s, e) => OnDoubleClick(e); Dgv.GotFocus += (s, e) => OnGotFocus(e);
@@ -149,6 +158,19 @@ namespace Infragistics.Win.UltraWinGrid
         {
             Try(() => Dgv.EndEdit());
             Try(() => cm?.EndCurrentEdit());
+            SyncRows();
+        }
+
+        /// <summary>
+        /// Mono's DataGridView adds a row for each ItemAdded of the list, and a DataView raises one when a new row is added and
+        /// again when it is committed: the surplus rows are dropped by a reset of the binding (the active cell is kept).
+        /// </summary>
+        void SyncRows()
+        {
+            if (cm == null || binding || Dgv.Rows.Count - (Dgv.AllowUserToAddRows ? 1 : 0) <= ListCount) return;
+            var cell = ActiveCell;
+            Try(() => cm.Refresh());
+            if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell?.Row != cell.Row) ActiveCell = cell;
         }
 
         public void BeginUpdate() { if (updateDepth++ == 0) Dgv.SuspendLayout(); }
@@ -249,6 +271,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             if (e.ListChangedType != ListChangedType.ItemChanged) indexMap = null;
             if (binding) return;
+            if (e.ListChangedType == ListChangedType.ItemAdded && IsHandleCreated) BeginInvoke((Action)SyncRows);
             if (e.ListChangedType == ListChangedType.ItemAdded && e.NewIndex >= 0 && e.NewIndex < ListCount) RaiseInitializeRow(RowAt(e.NewIndex), false);
             else if (e.ListChangedType == ListChangedType.ItemChanged && e.NewIndex >= 0 && e.NewIndex < ListCount) RaiseInitializeRow(RowAt(e.NewIndex), true);
             else if (e.ListChangedType == ListChangedType.Reset) { var keep = new HashSet<object>(Enumerable.Range(0, ListCount).Select(i => KeyOf(list[i]))); foreach (var k in rows.Keys.Where(k => !keep.Contains(k)).ToList()) rows.Remove(k); }
@@ -282,12 +305,46 @@ namespace Infragistics.Win.UltraWinGrid
             return indexMap.TryGetValue(KeyOf(row.Item), out var idx) ? idx : -1;
         }
         internal UltraGridRow TemplateRow => template ?? (template = new UltraGridRow(this, null, true));
+        internal bool IsBound => cm != null;
+
+        /// <summary>
+        /// A value typed into the template add row waits for the end of the edit (the new row has no data item to hold it);
+        /// nothing typed makes no row.
+        /// </summary>
+        internal bool CommitTemplateValue(int columnIndex, object value)
+        {
+            var col = ColumnOf(Dgv.Columns[columnIndex]);
+            if (col != null && !(value == null || value is DBNull || value is string s && s.Length == 0)) { templateCol = col; templateValue = value; }
+            return true;
+        }
+
+        /// <summary>At the end of an edit of the template add row, a typed value starts a new row that becomes the active row; the cell events follow for it.</summary>
+        void OnCellEndEdit(object sender, DataGridViewCellEventArgs e)
+        {
+            dropList.Visible = false;
+            var col = templateCol; var value = templateValue; bool pick = pendingListPick;
+            templateCol = null; templateValue = null;
+            if (col != null)
+            {
+                pendingListPick = false;
+                var row = AddNewRow();
+                if (row != null)
+                {
+                    SetCellValue(row, col, value, false);
+                    ActiveCell = row.Cells[col];
+                    RaiseAfterCellUpdate(row.Cells[col]);
+                    if (pick) AfterCellListCloseUp?.Invoke(this, new CellEventArgs(row.Cells[col]));
+                }
+            }
+            AfterExitEditMode?.Invoke(this, EventArgs.Empty);
+        }
 
         internal UltraGridRow AddNewRow()
         {
             if (cm == null) return null;
             UpdateData();
             if (!Try(() => cm.AddNew())) return null;
+            SyncRows();
             var row = RowAt(cm.Position);
             if (row != null) { ActiveRow = row; RaiseInitializeRow(row, false); }
             return row;
@@ -311,7 +368,12 @@ namespace Infragistics.Win.UltraWinGrid
         internal void SetCellValue(UltraGridRow row, UltraGridColumn col, object value, bool raise)
         {
             if (row.IsTemplate && !col.Unbound)
-            {   // a value put into the template add row starts a new row
+            {   // a value put into the template add row starts a new row; an emptied one makes none (an open editor is cleared)
+                if (value == null || value is DBNull || value is string s0 && s0.Length == 0)
+                {
+                    if (row.Cells[col].IsInEditMode) { codeEdit = true; try { Dgv.EditingControl.Text = ""; } finally { codeEdit = false; } }
+                    return;
+                }
                 var nr = AddNewRow();
                 if (nr == null) return;
                 row = nr;
@@ -355,6 +417,18 @@ namespace Infragistics.Win.UltraWinGrid
         void RebuildColumns()
         {
             var cur = Dgv.CurrentCell; int ri = cur?.RowIndex ?? -1; string ck = ColumnOf(cur?.OwningColumn)?.Key;
+            // Mono's DataGridView keeps the current cell's and first shown column's indexes across Columns.Clear: both are let go first (no row events)
+            if (cur != null && !binding)
+            {
+                rebuilding = true;
+                try
+                {
+                    var fc = FirstVisibleColumn();
+                    if (fc >= 0) Try(() => Dgv.CurrentCell = Dgv.Rows[cur.RowIndex].Cells[fc]);
+                    Try(() => Dgv.CurrentCell = null);
+                }
+                finally { rebuilding = false; }
+            }
             Dgv.Columns.Clear();
             foreach (var col in Ordered())
             {
@@ -558,6 +632,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         void EditorTextChanged(object sender, EventArgs e)
         {
+            if (codeEdit) return;
             var c = ActiveCell;
             if (c == null || !Dgv.IsCurrentCellInEditMode) return;
             if (c.Column.IsCombo && sender is Control ed && ed.Focused) ShowList(c.Column, ed.Text);
@@ -571,7 +646,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             if (binding || e.RowIndex < 0 || e.ColumnIndex < 0) return;
             var col = ColumnOf(Dgv.Columns[e.ColumnIndex]); var row = RowFromDgvIndex(e.RowIndex);
-            if (col == null || row == null) return;
+            if (col == null || row == null || row.IsTemplate) return;
             if (col.Unbound) row.UnboundValues[col.Key] = Dgv.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
             if (!(row.Item is DataRowView v && v.IsNew)) Try(() => cm?.EndCurrentEdit());
             var cell = row.Cells[col];
@@ -588,7 +663,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         void OnCurrentCellChanged(object sender, EventArgs e)
         {
-            if (binding) return;
+            if (binding || rebuilding) return;
             AfterCellActivate?.Invoke(this, EventArgs.Empty);
             var r = ActiveRow;
             if (r != lastActiveRow) { lastActiveRow = r; if (r != null) AfterRowActivate?.Invoke(this, EventArgs.Empty); }
@@ -596,7 +671,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         void OnRowValidating(object sender, DataGridViewCellCancelEventArgs e)
         {
-            if (binding || BeforeRowDeactivate == null) return;
+            if (binding || rebuilding || BeforeRowDeactivate == null) return;
             var a = new CancelEventArgs(); BeforeRowDeactivate(this, a); e.Cancel = a.Cancel;
         }
 
@@ -699,8 +774,10 @@ namespace Infragistics.Win.UltraWinGrid
             caption.Visible = DisplayLayout.CaptionVisible == DefaultableBoolean.True || DisplayLayout.CaptionVisible == DefaultableBoolean.Default && !string.IsNullOrEmpty(Text);
             var o = DisplayLayout.Override;
             bool filterRow = o.FilterUIType == FilterUIType.FilterRow && o.AllowRowFiltering != DefaultableBoolean.False;
-            if (!filterRow && filterRowOn) ClearFilters();
+            bool wasOn = filterRowOn;
             filterPanel.Visible = filterRowOn = filterRow;
+            // cleared after the flag is off: an AfterRowFilterChanged handler that sets Text comes back here
+            if (!filterRow && wasOn) ClearFilters();
             Footer.Visible = DisplayLayout.Bands[0].Summaries.Count > 0;
             LayoutStrips();
         }

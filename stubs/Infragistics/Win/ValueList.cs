@@ -34,7 +34,7 @@ namespace Infragistics.Win
         public int Count => items.Count;
         public ValueListItem Add(object dataValue, string displayText) => Add(new ValueListItem(dataValue, displayText));
         public ValueListItem Add(object dataValue) => Add(new ValueListItem(dataValue, null));
-        ValueListItem Add(ValueListItem item) { items.Add(item); Raise(); return item; }
+        internal ValueListItem Add(ValueListItem item) { items.Add(item); Raise(); return item; }
         public void AddRange(ValueListItem[] list) { items.AddRange(list); Raise(); }
         public void Clear() { items.Clear(); Raise(); }
         internal void Sort(ValueListSortStyle style)

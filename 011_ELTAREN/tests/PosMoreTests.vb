@@ -1,0 +1,403 @@
+''' <summary>
+''' More of the point of sale through ELTAREN's own code against the SQL stand-in: the keyboard till (frm_POS),
+''' the cash-desk book and the POS control centre.
+''' </summary>
+Public Class PosMoreTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_posmore_" & m_sTag) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        G_PAYMENT_TYPES = Nothing
+        G_Articles = Nothing
+        varConfig_InfoObjPrintMain = Nothing
+    End Sub
+
+    Private Function NewArticle(ByVal sNaziv As String, ByVal dMPC As Double) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "K-" & Guid.NewGuid().ToString("N").Substring(0, 8),
+                                       .MJERA = "kom", .TAXES_ID = 1, .PRICE = dMPC / 1.25, .MPC = dMPC, .IS_ROBA = True}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    ''' <summary>The till's settings: its warehouse, cash as the payment type, bills on the POS printer (file mode), no fiscalisation.</summary>
+    Private Sub SetUpTill()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID) VALUES ('Gotovina " & m_sTag & "', 1, 1)")
+        Dim iCash As Integer = CInt(Scalar("SELECT MAX(PAY_ID) FROM PAYMENT_TYPES WHERE PAY_NAME = 'Gotovina " & m_sTag & "'"))
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Blagajna " & m_sTag, .IS_ROBNO = True}
+        oSkl.Insert()
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {
+            .SKLADISTE_MP_ID = oSkl.ID, .MP_NACIN_PLACANJA_ID = iCash, .MP_NACIN_PLACANJA = "Gotovina " & m_sTag,
+            .MP_NACIN_PLACANJA_PTF = "G", .MP_ISPIS_INDEX = 1, .POVRAT_NOVCA = False}
+        G_MP_SKLADISTE = New RM_Skladiste(oSkl.ID)
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+        G_Postavke_DB.COMPANY.OIB = "12345678903"
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = G_Postavke_DB.COMPANY.OIB, .v_oznaka_poslovnog_prostora = "K" & m_sTag,
+            .v_radno_vrijeme = "0-24", .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        G_POSLOVNI_PROSTOR_MP = New FIS_PoslovniProstor(CInt(oPP.ID))
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "2", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        G_NAPLATNI_UREDJAJ_MP = New FIS_NaplatniUredjaj(oNU.ID)
+        Scalar("UPDATE USERS SET USR_OIB = '69435151530' WHERE USR_ID = 1")
+        G_AllUsers = Nothing
+        G_Korisnik_Logged = New BASE_User(1)
+    End Sub
+
+    ' Articles entered on the keyboard till (frm_POS): two picked from the article list, one typed by name into the
+    ' grid's template add row; the bill closed with its button is stored as one retail bill with its items and total
+    ' and printed on the receipt printer's file, and the till starts a new bill. Closing an empty bill is refused.
+    <Fact>
+    Public Sub KeyboardTillSaleIsStoredAndPrinted()
+        SetUpTill()
+        Dim iKruh As Integer = NewArticle("Kruh " & m_sTag, 1.2)
+        Dim iSir As Integer = NewArticle("Sir " & m_sTag, 7.5)
+        NewArticle("Mlijeko " & m_sTag, 0.99)
+        Dim sPrintFile As String = G_ApplicationPath & str_CONFIG_FILE_NAME_Print
+        Dim iEmpty As Integer = -1, iBill As Integer = 0, iRowsAfter As Integer = -1, iListed As Integer = 0, sFilter As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS
+                    frm.Show()
+                    Application.DoEvents()
+                    Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                    G_LAST_BILL_ID = 0
+                    Press(frm, "btn_Zakljucak")
+                    iEmpty = G_LAST_BILL_ID
+                    frm.AddArticle(iKruh, 2.0)
+                    frm.AddArticle(iSir, 1.0)
+                    ' a name typed into the template add row opens the article list on it; its choice is added
+                    grd.ActiveCell = grd.Rows.TemplateAddRow.Cells("NAZIV")
+                    grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
+                    iListed = WhileOpen(Of frm_FIN_ArticleList)(
+                        Sub(f)
+                            sFilter = f.Controls.Find("txtFind", True)(0).Text
+                            Press(f, "btnChose")
+                        End Sub,
+                        Sub() grd.Controls.OfType(Of DataGridView).First().EditingControl.Text = "Mlijeko " & m_sTag)
+                    grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
+                    Application.DoEvents()
+                    Press(frm, "btn_Zakljucak")
+                    iBill = G_LAST_BILL_ID
+                    iRowsAfter = grd.Rows.Count
+                End Using
+            End Sub)
+        Assert.Equal(0, iEmpty)
+        Assert.Contains("Račun nema ni jedan artikal u listi!", lShown)
+        Assert.True(iBill > 0, String.Join(" | ", lShown))
+        Assert.Equal(1, iListed)
+        Assert.Equal("Mlijeko " & m_sTag, sFilter)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal(3, oBill.dtArticals.Rows.Count)
+        Assert.Equal(10.89, Math.Round(oBill.Fisk_total, 2))
+        Assert.Equal(0, iRowsAfter)
+        Assert.True(File.Exists(sPrintFile), "no receipt in " & sPrintFile)
+        Dim sReceipt As String = File.ReadAllText(sPrintFile)
+        Assert.Contains("Mlijeko " & m_sTag, sReceipt)
+        Assert.Contains("Sir " & m_sTag, sReceipt)
+        Assert.Contains("10.89", sReceipt)
+    End Sub
+
+    ''' <summary>Opens the cash desk's pay-in / pay-out card as the cash-desk module does, enters the amount and text, saves.</summary>
+    Private Shared Function CashEntry(ByVal bUplata As Boolean, ByVal dIznos As Double, ByVal sOpis As String) As FIN_Transaction
+        Using frm As New frm_BLG_Transaction_Gotovina
+            frm.m_Transaction.IS_UPLATA = bUplata
+            frm.LoadData(frm.m_Transaction)
+            frm.Show()
+            CType(frm.Controls.Find("neIznos", True)(0), Infragistics.Win.UltraWinEditors.UltraNumericEditor).Value = dIznos
+            frm.Controls.Find("txtOpis", True)(0).Text = sOpis
+            Press(frm, "btnSave")
+            Return If(frm.IsChanged, frm.m_Transaction, Nothing)
+        End Using
+    End Function
+
+    ' The cash-desk book: a pay-in of 150.25 and a pay-out of 40.1 at the local cash desk are stored with their
+    ' decimals, numbered per cash desk, and the cash-desk report of the day shows both; an amount of 0 is refused.
+    <Fact>
+    Public Sub CashDeskBookKeepsTheDecimals()
+        Dim iBlg As Integer = CInt(Scalar("INSERT INTO BLAGAJNE (BLG_NAME) VALUES ('Blagajna " & m_sTag & "'); SELECT LAST_INSERT_ID()"))
+        G_Postavke_LOCAL.BLAGAJNA_ID = iBlg
+        G_Postavke_LOCAL.BLAGAJNA = "Blagajna " & m_sTag
+        Dim oIn As FIN_Transaction = Nothing, oOut As FIN_Transaction = Nothing, oZero As FIN_Transaction = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                oZero = CashEntry(True, 0, "ništa")
+                oIn = CashEntry(True, 150.25, "Polog " & m_sTag)
+                oOut = CashEntry(False, 40.1, "Isplata " & m_sTag)
+            End Sub)
+        Assert.Equal({"Iznos mora biti veći od 0!"}, lShown.ToArray())
+        Assert.Null(oZero)
+        Assert.True(oIn.ID > 0 AndAlso oOut.ID > 0)
+        Assert.Equal(150.25D, CDec(Scalar("SELECT TR_IZNOS FROM TRANSACTIONS WHERE TR_ID = " & oIn.ID)))
+        Dim oRead As New FIN_Transaction(oOut.ID)
+        Assert.Equal(40.1, oRead.IZNOS)
+        Assert.False(oRead.IS_UPLATA)
+        Assert.Equal(iBlg, oRead.BLAGAJNA_ID)
+        ' the cash-desk report of the day (its form's source) lists both, each numbered first of its kind at this desk
+        Dim oFilter As New BASE_FILTER With {.BLAGAJNA_ID = iBlg, .DateFrom = Today, .DateTo = Today.AddDays(1)}
+        Dim dt As DataTable = New DAL_DB_BLAGAJNA(G_ConString).BLG_BLAGAJNICKI_IZVJESTAJ_Get_By_Filter(oFilter).Tables(0)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(150.25D, dt.Rows.Cast(Of DataRow)().Sum(Function(r) CDec(r("UPLATA"))))
+        Assert.Equal(40.1D, dt.Rows.Cast(Of DataRow)().Sum(Function(r) CDec(r("ISPLATA"))))
+        Assert.All(dt.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(1, CInt(r("TR_BLG_BROJ"))))
+    End Sub
+
+    Private Shared Function Fld(Of T As Control)(ByVal frm As Form, ByVal sMember As String) As T
+        Return CType(frm.Controls.Find("fld" & sMember, True)(0), T)
+    End Function
+
+    ' The control centre's fiscal settings (its FIS button): a sequence mark other than P / N is refused; the
+    ' premises, device, warehouse and payment type entered are saved to the settings file, the retail premises,
+    ' device and warehouse reloaded, and the centre marks its settings for reloading. Its retail settings
+    ' refuse a warehouse that does not exist and save one that does.
+    <Fact>
+    Public Sub ControlCentreSavesTheFiscalAndRetailSettings()
+        SetUpTill()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Dućan " & m_sTag, .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim iPP As Integer = G_POSLOVNI_PROSTOR_MP.ID, iNU As Integer = G_NAPLATNI_UREDJAJ_MP.ID
+        G_POSLOVNI_PROSTOR_MP = Nothing
+        G_NAPLATNI_UREDJAJ_MP = Nothing
+        varConfig_MALOPRODAJA = Nothing
+        Dim iFis As Integer = 0, iRetail As Integer = 0, bReload As Boolean = False
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    frm.Show()
+                    Application.DoEvents()
+                    iFis = WhileOpen(Of frm_ADMIN_FISKALIZACIJA_MP)(
+                        Sub(f)
+                            Fld(Of NumericUpDown)(f, "ID_PoslovnogProstora_MP").Value = iPP
+                            Fld(Of NumericUpDown)(f, "ID_NaplIDatnog_Uredaja_MP").Value = iNU
+                            Fld(Of NumericUpDown)(f, "SKLADISTE_MP_ID").Value = oSkl.ID
+                            Fld(Of NumericUpDown)(f, "MP_NACIN_PLACANJA_ID").Value = varConfig_FISKALIZACIJA.MP_NACIN_PLACANJA_ID
+                            Fld(Of TextBox)(f, "v_Oznaka_Slijednosti").Text = "x"
+                            Press(f, "btnSave")
+                            Fld(Of TextBox)(f, "v_Oznaka_Slijednosti").Text = "n"
+                            Press(f, "btnSave")
+                            Press(f, "btnClose")
+                        End Sub, Sub() Press(frm, "btnFIS"))
+                    iRetail = WhileOpen(Of frm_ADMIN_MALOPRODAJA)(
+                        Sub(f)
+                            Fld(Of NumericUpDown)(f, "SKLADISTE_ID").Value = oSkl.ID + 1000
+                            Press(f, "btnSave")
+                            Fld(Of NumericUpDown)(f, "SKLADISTE_ID").Value = oSkl.ID
+                            Press(f, "btnSave")
+                            Press(f, "btnClose")
+                        End Sub, Sub() Press(frm, "btnSetingsFiskalizacija"))
+                    bReload = frm.m_RELOAD_SETTINGS
+                End Using
+            End Sub)
+        Assert.Equal(1, iFis)
+        Assert.Equal(1, iRetail)
+        Assert.Equal({"Oznaka slijednosti mora biti P (poslovni prostor) ili N (naplatni uređaj)!", "Postavljeno!",
+                      "Skladište " & (oSkl.ID + 1000) & " ne postoji!", "Postavljeno!"}, lShown.ToArray())
+        Assert.True(bReload)
+        Dim oFis As cls_settings_fiskalizacija = modFile_GetObject_Deserialized(G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
+        Assert.Equal(iPP, oFis.ID_PoslovnogProstora_MP)
+        Assert.Equal(iNU, oFis.ID_NaplIDatnog_Uredaja_MP)
+        Assert.Equal(oSkl.ID, oFis.SKLADISTE_MP_ID)
+        Assert.Equal("N", oFis.v_Oznaka_Slijednosti)
+        Assert.Equal("Gotovina " & m_sTag, oFis.MP_NACIN_PLACANJA)
+        Assert.Equal("K" & m_sTag, G_POSLOVNI_PROSTOR_MP.v_oznaka_poslovnog_prostora)
+        Assert.Equal(iNU, G_NAPLATNI_UREDJAJ_MP.ID)
+        Assert.Equal("Dućan " & m_sTag, G_MP_SKLADISTE.NAZIV)
+        Dim oRetail As cls_settings_maloprodaja = modFile_GetObject_Deserialized(G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Maloprodaja)
+        Assert.Equal(oSkl.ID, oRetail.SKLADISTE_ID)
+    End Sub
+
+    Private Shared Sub TypeIn(ByVal frm As Form, ByVal sControl As String, ByVal sText As String)
+        frm.Controls.Find(sControl, True)(0).Text = sText
+    End Sub
+
+    ' Registration from the control centre: its premises list opens a new premises card, which refuses an OIB
+    ' that is not 11 digits and stores the corrected one; its device list opens a new device card, which refuses
+    ' a device without premises, takes the premises from the premises picker (found by its marking) and stores it.
+    <Fact>
+    Public Sub ControlCentreRegistersPremisesAndDevice()
+        Dim sOznaka As String = "R" & m_sTag
+        Dim iPP As Integer = 0, iNU As Integer = 0, iPicked As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    frm.Show()
+                    Application.DoEvents()
+                    iPP = WhileOpen(Of frm_FIS_PoslovniProstorLista)(
+                        Sub(l)
+                            WhileOpen(Of frm_FIS_PoslovniProstor)(
+                                Sub(c)
+                                    TypeIn(c, "txtOznaka", sOznaka)
+                                    TypeIn(c, "txtNaziv", "Dućan " & m_sTag)
+                                    TypeIn(c, "txtOIB", "123")
+                                    TypeIn(c, "txtUlica", "Ilica")
+                                    TypeIn(c, "txtKucniBroj", "5")
+                                    TypeIn(c, "txtNaselje", "Zagreb")
+                                    TypeIn(c, "txtRadnoVrijeme", "8-20")
+                                    Press(c, "btnSave")
+                                    TypeIn(c, "txtOIB", "12345678903")
+                                    Press(c, "btnSave")
+                                    If c.Visible Then c.Close() ' a card a failed save leaves open would hold the step
+                                End Sub, Sub() Press(l, "btnNew"))
+                            Press(l, "btnCANCEL")
+                        End Sub, Sub() Press(frm, "btnPP"))
+                    iNU = WhileOpen(Of frm_FIS_NaplatniUredjajLista)(
+                        Sub(l)
+                            WhileOpen(Of frm_FIS_NaplatniUredjaj)(
+                                Sub(c)
+                                    TypeIn(c, "txtOznaka", "7")
+                                    Press(c, "btnSave")
+                                    iPicked = WhileOpen(Of frm_FIS_PoslovniProstorLista)(
+                                        Sub(p)
+                                            TypeIn(p, "txtFind", sOznaka)
+                                            Press(p, "btnOK")
+                                            If p.Visible Then p.Close()
+                                        End Sub, Sub() Press(c, "btnListaPP"))
+                                    Press(c, "btnSave")
+                                    If c.Visible Then c.Close()
+                                End Sub, Sub() Press(l, "btnNew"))
+                            Press(l, "btnCANCEL")
+                        End Sub, Sub() Press(frm, "btnNU"))
+                End Using
+            End Sub)
+        Assert.Equal(1, iPP)
+        Assert.Equal(1, iNU)
+        Assert.Equal(1, iPicked)
+        Assert.Equal({"OIB obveznika mora imati 11 brojki.", "Odaberite poslovni prostor naplatnog uređaja."}, lShown.ToArray())
+        Dim iPPID As Integer = CInt(Scalar("SELECT PP_ID FROM POSLOVNI_PROSTORI WHERE PP_OZNAKA = '" & sOznaka & "'"))
+        Dim oPP As New FIS_PoslovniProstor(iPPID)
+        Assert.Equal("12345678903", oPP.v_oib_obveznika)
+        Assert.Equal("Zagreb", oPP.v_adresa_naselje)
+        Assert.Equal("8-20", oPP.v_radno_vrijeme)
+        Assert.Equal("P", oPP.SLJEDIVOST)
+        Dim iNUID As Integer = CInt(Scalar("SELECT NU_ID FROM NAPLATNI_UREDJAJI WHERE NU_PP_ID = " & iPPID))
+        Dim oNU As New FIS_NaplatniUredjaj(iNUID)
+        Assert.Equal("7", oNU.OZNAKA)
+        Assert.True(oNU.IS_ACTIVE)
+    End Sub
+
+    ' The daily cash report from the control centre: a cancelled date prompt opens nothing; for today it shows the
+    ' premises' two cash bills as one payment-type line with their count and sum, and its print (Ispis) fills the report window with the report's tables.
+    <Fact>
+    Public Sub ControlCentreShowsTheDailyCashReport()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 1.5)
+        Dim iSok As Integer = NewArticle("Sok " & m_sTag, 2.3)
+        Dim iBills As Integer() = Nothing
+        Dim iCancelled As Integer = -1, iReports As Integer = 0, iPrints As Integer = 0, sSources As String = ""
+        Dim dt As DataTable = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                iBills = {PosTests.Sell({(iKava, 2.0), (iSok, 1.0)}), PosTests.Sell({(iSok, 3.0)})}
+                Using frm As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    frm.Show()
+                    Application.DoEvents()
+                    iCancelled = WhileOpen(Of frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG)(
+                        Sub(r) r.Close(),
+                        Sub() WhileOpen(Of frm_HELP_Date_ENTER)(Sub(d) Press(d, "btnCancel"), Sub() Press(frm, "btnDnevniBlagajnickiIzvjestaj")))
+                    WhileOpen(Of frm_HELP_Date_ENTER)(
+                        Sub(d) Press(d, "btnChose"),
+                        Sub() iReports = WhileOpen(Of frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG)(
+                            Sub(r)
+                                Dim grd = CType(r.Controls.Find("grdItems", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                                dt = CType(grd.DataSource, DataTable)
+                                iPrints = WhileOpen(Of frm_Report)(
+                                    Sub(f)
+                                        sSources = String.Join(",", f.rptViewer.LocalReport.DataSources.Select(Function(o) o.Name & ":" & CType(o.Value, DataTable).Rows.Count))
+                                        f.Close()
+                                    End Sub, Sub() Press(r, "btnOK"))
+                                r.Close()
+                            End Sub, Sub() Press(frm, "btnDnevniBlagajnickiIzvjestaj")))
+                End Using
+            End Sub)
+        Assert.True(iBills.All(Function(i) i > 0), String.Join(" | ", lShown))
+        Assert.Equal(0, iCancelled)
+        Assert.Equal(1, iReports)
+        Assert.NotNull(dt)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("Gotovina " & m_sTag, CStr(dt.Rows(0)("PAY_NAME")))
+        Assert.Equal(2, CInt(dt.Rows(0)("BROJ_RACUNA")))
+        Assert.Equal(12.2D, Math.Round(CDec(dt.Rows(0)("IZNOS")), 2))
+        Assert.Equal(1, iPrints)
+        Assert.StartsWith("dt_PT:1,dt_KORISNIK:1,dt_TAXES:", sSources)
+        Assert.Contains("dt_GOTOVINA:1", sSources)
+    End Sub
+
+    ' The scale from the control centre's maintenance screen (Mettler Toledo test): with neither its file nor its COM
+    ' port set the reading is refused; with the file the scale program writes set, the weight in it is shown.
+    ' (Its COM path cannot run under Mono on a pseudo-terminal: Mono's SerialPort.Open sets the RTS line with an ioctl
+    ' a pty refuses, "Inappropriate ioctl for device".)
+    <Fact>
+    Public Sub ScaleWeightIsReadFromItsFile()
+        Dim sFile As String = G_ApplicationPath & "vaga.txt"
+        File.WriteAllText(sFile, "S S      1.256 kg" & vbCrLf)
+        G_Postavke_LOCAL.VAGA_PATH_TXT = ""
+        G_Postavke_LOCAL.PERIFERIJA_VAGA_COM_PORT_NUM = 0
+        Dim dWeight As Double = -1, iScreens As Integer = 0, iScale As Integer = 0, sShown As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    frm.Show()
+                    Application.DoEvents()
+                    iScreens = WhileOpen(Of frm_ADMIN_ODRZAVANJE)(
+                        Sub(m)
+                            iScale = WhileOpen(Of frm_ALATI_VAGA_METTLER_TOLEDO)(
+                                Sub(v)
+                                    Press(v, "btnRead")
+                                    G_Postavke_LOCAL.VAGA_PATH_TXT = sFile
+                                    Press(v, "btnRead")
+                                    dWeight = v.m_Weight
+                                    sShown = v.Controls.Find("lblWeight", True)(0).Text
+                                    v.Close()
+                                End Sub, Sub() Press(m, "ntnVagaMETTLER_TOLEDO"))
+                            m.Close()
+                        End Sub, Sub() Press(frm, "btnOdrzavanje"))
+                End Using
+            End Sub)
+        Assert.Equal(1, iScreens)
+        Assert.Equal(1, iScale)
+        Assert.Equal({"Vaga nije postavljena!"}, lShown.ToArray())
+        Assert.Equal(1.256, dWeight)
+        Assert.Equal(1.256.ToString("N3") & " kg", sShown)
+    End Sub
+
+    ' The echo to the tax authority (StartECHO, run before the first fiscalised bill of a session; no screen of the
+    ' program starts it on its own): with the service unreachable the echo is not marked passed, so the next bill
+    ' tries again; against the service's stand-in it passes, and once passed it is not sent again.
+    <Fact>
+    Public Sub EchoIsRetriedUntilTheServiceAnswers()
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {.v_HostName = "http://127.0.0.1:" & PosTests.FreePort() & "/FiskalizacijaService"}
+        G_ECHO_PASS = False
+        Dim bAfterFail As Boolean = True, bAfterEcho As Boolean = False
+        Dim sJournal As String = G_ApplicationPath & "cis.log"
+        Dim iPort As Integer = PosTests.FreePort()
+        Dim lShown As List(Of String) = MessagesOf(Sub()
+                                                       StartECHO()
+                                                       bAfterFail = G_ECHO_PASS
+                                                   End Sub)
+        Using pService As Process = PosTests.StartFiscalService(iPort, sJournal)
+            Try
+                varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+                lShown.AddRange(MessagesOf(Sub()
+                                               StartECHO()
+                                               bAfterEcho = G_ECHO_PASS
+                                               StartECHO()
+                                           End Sub))
+            Finally
+                pService.Kill()
+            End Try
+        End Using
+        Assert.False(bAfterFail)
+        Assert.True(bAfterEcho, String.Join(" | ", lShown))
+        Dim sSent As String = File.ReadAllText(sJournal)
+        ' one request sent (the journal notes each request "<<" and its answer ">>")
+        Assert.Equal(1, System.Text.RegularExpressions.Regex.Matches(sSent, "<< .*<tns:EchoRequest [^>]*> TELRAVO ECHO<").Count)
+        Assert.Contains("EchoResponse", sSent)
+    End Sub
+
+End Class

@@ -1,0 +1,481 @@
+''' <summary>
+''' Sales through ELTAREN's own forms against the SQL stand-in: an offer saved and turned into a seller order and a
+''' wholesale (VP) bill as the offer's buttons do, an advance for an offer, a retail (MP) bill; each read back with
+''' its totals.
+''' </summary>
+Public Class SalesTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Prodaja_Registered = True}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+    End Sub
+
+    ''' <summary>An article of VP price dPrice with tax 1 (25 %).</summary>
+    Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dPrice As Double) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "S-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = dPrice,
+                                       .MPC = dPrice * 1.25, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    Private Shared Function NewCompany() As Integer
+        Return CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+    End Function
+
+    ' An offer of 2 × 10.00 and 1 × 40.00 with 10 % off the second item, entered through the offer form: a validity
+    ' date before the offer's date is refused; with the date corrected the offer is saved with its number and its
+    ' totals (net 56.00, tax 14.00).
+    <Fact>
+    Public Sub OfferIsSavedWithItsTotals()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Dim iComp As Integer = NewCompany()
+        Dim iRefused As Integer = -1, iOffer As Integer = 0
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1, "", 0, 10)
+                    frm.Recalculate()
+                    Dim dtValid = Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtOfferValidity")
+                    dtValid.Value = Today.AddDays(-1)
+                    Press(frm, "btnSave")
+                    iRefused = If(frm.ISChanged, 1, 0)
+                    dtValid.Value = Today.AddDays(15)
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iOffer = CInt(frm.Text.Substring(4))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(0, iRefused)
+        Assert.True(iOffer > 0)
+        Dim oRead As New FIN_Offer(iOffer)
+        Assert.NotEqual("", oRead.OFFER_LABEL)
+        Assert.Equal(iComp, oRead.COMPANY_ID)
+        Assert.Equal(Today.AddDays(15), oRead.DATE_VALID.Date)
+        Assert.Equal(2, oRead.dtArticals.Rows.Count)
+        Assert.Equal(56.0, oRead.PRICE)
+        Assert.Equal(14.0, oRead.PDV)
+    End Sub
+
+    ''' <summary>Answers a card opened modally by a button: saves it and closes it; a card that did not save is dropped.</summary>
+    Private Shared Sub SaveAndClose(ByVal f As Form)
+        Press(f, "btnSave")
+        If CType(f.GetType().GetField("ISChanged").GetValue(f), Boolean) Then Press(f, "btnClose") Else f.Dispose()
+    End Sub
+
+    ''' <summary>Answers the payment-type picker: the transfer payment type is chosen.</summary>
+    Private Shared Sub PickTransfer(ByVal f As DRATATO.frm_BASE_PaymentTypeista)
+        Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+        grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("PAY_NAME").Value) = "Virman")
+        Press(f, "btnOK")
+    End Sub
+
+    ''' <summary>Answers a bill card: the payment type is chosen from its list, then the bill is saved and closed.</summary>
+    Private Shared Sub SaveBill(ByVal f As Form)
+        WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(f, "btnListPaymentType"))
+        SaveAndClose(f)
+    End Sub
+
+    ''' <summary>The premises and payment device bills are numbered under, wholesale and retail (the own company's OIB); the user's OIB.</summary>
+    Private Shared Sub SetUpPremises()
+        G_Postavke_DB.COMPANY.OIB = "12345678903"
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = G_Postavke_DB.COMPANY.OIB, .v_oznaka_poslovnog_prostora = "VP" & Tag(),
+            .v_radno_vrijeme = "0-24", .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        G_POSLOVNI_PROSTOR_VP = New FIS_PoslovniProstor(CInt(oPP.ID))
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "1", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        G_NAPLATNI_UREDJAJ_VP = New FIS_NaplatniUredjaj(oNU.ID)
+        G_POSLOVNI_PROSTOR_MP = G_POSLOVNI_PROSTOR_VP
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Trgovina " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        G_MP_SKLADISTE = New RM_Skladiste(oSkl.ID)
+        G_VP_SKLADISTE = New RM_Skladiste(oSkl.ID)
+        G_NAPLATNI_UREDJAJ_MP = G_NAPLATNI_UREDJAJ_VP
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {.ID_PoslovnogProstora_VP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_VP = oNU.ID,
+            .ID_PoslovnogProstora_MP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_MP = oNU.ID, .SKLADISTE_MP_ID = oSkl.ID}
+        Scalar("UPDATE USERS SET USR_OIB = '69435151530' WHERE USR_ID = 1")
+        G_AllUsers = Nothing
+    End Sub
+
+    Private Shared Sub NewTransferPaymentType()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID, PAY_IS_ACTIVE) SELECT 'Virman', 0, 3, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM PAYMENT_TYPES WHERE PAY_NAME = 'Virman')")
+        G_PAYMENT_TYPES = Nothing
+    End Sub
+
+    ' The saved offer is turned into a seller order and then into a wholesale bill through the offer's own buttons,
+    ' each card saved as it opens (the bill's payment type chosen from its list): the order and the bill carry the
+    ' offer's two items and totals, the bill gets its number, and the offer shows both.
+    <Fact>
+    Public Sub OfferBecomesOrderAndBill()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Dim iComp As Integer = NewCompany()
+        G_Postavke_DB.FIN_HAVE_SELLER_ORDERS = True
+        G_Postavke_LOCAL.SO_STATUS_ID_POCETNI = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Novi'); SELECT LAST_INSERT_ID()"))
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iOffer As Integer = 0, iOrders As Integer = 0, iBills As Integer = 0
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1, "", 0, 10)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                    iOrders = WhileOpen(Of frm_FIN_SellerOrder)(AddressOf SaveAndClose, Sub() Press(frm, "btnSellerOrder"))
+                    iBills = WhileOpen(Of frm_FIN_Bill_VP)(AddressOf SaveBill, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(1, iOrders)
+        Assert.Equal(1, iBills)
+        Dim oOffer As New FIN_Offer(iOffer)
+        Assert.True(oOffer.SO_ID > 0)
+        Assert.True(oOffer.BILL_ID > 0)
+        Dim oOrder As New FIN_SellerOrder(oOffer.SO_ID)
+        Assert.Equal(iOffer, oOrder.OFFER_ID)
+        Assert.Equal(iComp, oOrder.COMPANY_ID)
+        Assert.Equal(2, oOrder.dtArticals.Rows.Count)
+        Assert.Equal(56.0, oOrder.PRICE)
+        Dim oBill As New FIN_Bill(oOffer.BILL_ID)
+        Assert.NotEqual("", oBill.BROJRACUNA)
+        Assert.Equal(oOffer.BILL_BROJ, oBill.BROJRACUNA)
+        Assert.Equal(iOffer, oBill.OFFER_ID)
+        Assert.Equal(iComp, oBill.COMPANY_ID)
+        Assert.Equal("Virman", oBill.PAYMENT_TYPE)
+        Assert.Equal(2, oBill.dtArticals.Rows.Count)
+        Assert.Equal(56.0, oBill.PRICE)
+        Assert.Equal(14.0, oBill.PDV)
+    End Sub
+
+    ''' <summary>Answers the advance card: the payment type is chosen; an advance of 0 is refused; 125.00 gross is entered
+    ''' (net and tax worked out as on leaving the field) and saved.</summary>
+    Private Shared Sub SaveAdvance(ByVal f As frm_FIN_Avans)
+        WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(f, "btnListPaymentType"))
+        Ctl(Of Control)(f, "txtTOTAL").Text = "0"
+        Press(f, "btnSave")
+        If f.ISChanged Then Throw New Exception("an advance of 0 was saved")
+        Ctl(Of Control)(f, "txtTOTAL").Text = "125"
+        f.CalculateAvans(False)
+        SaveAndClose(f)
+    End Sub
+
+    ' An advance for the saved offer through the offer's own button: an amount of 0 is refused; 125.00 gross at
+    ' 25 % is saved as an advance bill (type 2) of net 100.00 and tax 25.00 with its number, linked to the offer.
+    <Fact>
+    Public Sub AdvanceForAnOffer()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Dim iComp As Integer = NewCompany()
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_DB.DEFAULT_TAX_ID = 1
+        G_Postavke_DB.DEFAULT_TAX = 25
+        Dim iOffer As Integer = 0, iAdvances As Integer = 0
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                    iAdvances = WhileOpen(Of frm_FIN_Avans)(AddressOf SaveAdvance, Sub() Press(frm, "btnAvans"))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(1, iAdvances)
+        Dim oOffer As New FIN_Offer(iOffer)
+        Assert.True(oOffer.AVANS_ID > 0)
+        Dim oAdvance As New FIN_Bill(oOffer.AVANS_ID)
+        Assert.Equal(2, oAdvance.BILL_TYPE_ID)
+        Assert.Equal(oOffer.AVANS_BROJ, oAdvance.BROJRACUNA)
+        Assert.NotEqual("", oAdvance.BROJRACUNA)
+        Assert.Equal(iComp, oAdvance.COMPANY_ID)
+        Assert.Equal(100.0, oAdvance.PRICE)
+        Assert.Equal(25.0, oAdvance.PDV)
+    End Sub
+
+    ' A retail bill of 2 × 12.50 and 1 × 50.00 entered as the article list enters them: without a payment type it is
+    ' refused; with the transfer type chosen from its list it is saved with its number and read back with its totals
+    ' (net 60.00, tax 15.00).
+    <Fact>
+    Public Sub RetailBillIsSavedWithItsTotals()
+        Dim iA As Integer = NewArticle("Žarulja", 10), iB As Integer = NewArticle("Grlo", 40)
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0, bRefused As Boolean = False
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iA, 2)
+                    frm.AddArticle(iB, 1)
+                    Press(frm, "btnSave")
+                    bRefused = Not frm.ISChanged
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.True(bRefused)
+        Assert.True(iBill > 0)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.NotEqual("", oBill.BROJRACUNA)
+        Assert.Equal("Virman", oBill.PAYMENT_TYPE)
+        Assert.Equal(2, oBill.dtArticals.Rows.Count)
+        Assert.Equal(60.0, oBill.PRICE)
+        Assert.Equal(15.0, oBill.PDV)
+    End Sub
+    ' With bills issued together with their delivery note (FIN_HAVE_RACUN_OTPREMNICA) the offer's bill button opens the
+    ' bill-and-delivery-note card: saved with the warehouse of the wholesale settings, the bill carries the offer's two
+    ' items and totals (net 60.00, tax 15.00).
+    <Fact>
+    Public Sub OfferBilledWithDeliveryNote()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Dim iComp As Integer = NewCompany()
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_DB.FIN_HAVE_RACUN_OTPREMNICA = True
+        Dim iOffer As Integer = 0, iBills As Integer = 0
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                    iBills = WhileOpen(Of frm_FIN_Bill_VP_Otpremnica_BS)(AddressOf SaveBill, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(1, iBills)
+        Dim oBill As New FIN_Bill(New FIN_Offer(iOffer).BILL_ID)
+        Assert.True(oBill.ID > 0)
+        Assert.NotEqual("", oBill.BROJRACUNA)
+        Assert.Equal(G_VP_SKLADISTE.ID, oBill.SKLADISTE_ID)
+        Assert.Equal(iComp, oBill.COMPANY_ID)
+        Assert.Equal(2, oBill.dtArticals.Rows.Count)
+        Assert.Equal(60.0, oBill.PRICE)
+        Assert.Equal(15.0, oBill.PDV)
+    End Sub
+
+    ' The saved offer is previewed through its own button (frm_Report, FIN_ISPIS_Ponuda) and then billed: the wholesale
+    ' bill card, saved, is previewed through its button too (FIN_ISPIS_Racun, VP layout). Each PDF holds the document's
+    ' number, its two articles and the customer.
+    <Fact>
+    Public Sub OfferAndItsWholesaleBillArePrinted()
+        Dim sA As String = "Kabel " & Tag(), sB As String = "Utikac " & Tag(), sKupac As String = "Kupac " & Tag()
+        Dim iA As Integer = NewArticle(sA, 10), iB As Integer = NewArticle(sB, 40)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('" & sKupac & "'); SELECT LAST_INSERT_ID()"))
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iOffer As Integer = 0, sOfferPdf As String = "", sBillPdf As String = ""
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = sKupac})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                    Assert.Equal(1, WhileOpen(Of frm_Report)(Sub(f)
+                                                                 sOfferPdf = PdfText(f)
+                                                                 f.Close()
+                                                             End Sub, Sub() Press(frm, "btnPrintPreview")))
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_Bill_VP)(
+                        Sub(f)
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(f, "btnListPaymentType"))
+                            Press(f, "btnSave")
+                            If Not f.ISChanged Then Throw New Exception("the bill was not saved")
+                            Assert.Equal(1, WhileOpen(Of frm_Report)(Sub(r)
+                                                                         sBillPdf = PdfText(r)
+                                                                         r.Close()
+                                                                     End Sub, Sub() Press(f, "btnPrintPreview")))
+                            Press(f, "btnClose")
+                        End Sub, Sub() Press(frm, "btnBill")))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Dim oOffer As New FIN_Offer(iOffer)
+        Assert.StartsWith("%PDF", sOfferPdf)
+        Assert.Contains(oOffer.OFFER_LABEL, sOfferPdf)
+        Assert.Contains(sA, sOfferPdf)
+        Assert.Contains(sB, sOfferPdf)
+        Assert.Contains(sKupac, sOfferPdf)
+        Assert.True(oOffer.BILL_ID > 0)
+        Assert.StartsWith("%PDF", sBillPdf)
+        Assert.Contains(New FIN_Bill(oOffer.BILL_ID).BROJRACUNA, sBillPdf)
+        Assert.Contains(sA, sBillPdf)
+        Assert.Contains(sB, sBillPdf)
+        Assert.Contains(sKupac, sBillPdf)
+    End Sub
+
+    ''' <summary>Runs oStep, answering the save dialog it opens with sPath (the file name typed in, Save clicked).</summary>
+    Private Shared Sub SavingFile(ByVal sPath As String, ByVal oStep As Action)
+        Dim bPicked As Boolean = False
+        WhileOpen(Of Form)(
+            Sub(f)
+                If Not TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f) Is FileDialog Then Exit Sub
+                AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
+                AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                bPicked = True
+            End Sub, oStep)
+        Assert.True(bPicked, "no file dialog")
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ' A retail bill of two articles saved through its card is found in the bill list administration by its number,
+    ' opened from the list (btnDetail: the retail bill card with the saved bill) and previewed there (frm_Report, MP
+    ' layout): the PDF holds the number, both articles and the buyer. The narrowed list is exported to Excel through
+    ' the save dialog: the workbook holds the bill's number.
+    <Fact>
+    Public Sub RetailBillOpenedFromTheBillListIsPrintedAndTheListExported()
+        Dim sA As String = "Zarulja " & Tag(), sB As String = "Grlo " & Tag()
+        Dim iA As Integer = NewArticle(sA, 10), iB As Integer = NewArticle(sB, 40)
+        Dim sKupac As String = "Kupac " & Tag()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB, ADDRES_STREET) VALUES ('" & sKupac & "', '12345678903', 'Ilica 1'); SELECT LAST_INSERT_ID()"))
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0, iOpened As Integer = 0, sPdf As String = "", iOpenedId As Integer = 0, iPrinted As Integer = 0
+        Dim lListed As List(Of Integer) = Nothing
+        Dim sXls As String = Path.Combine(Path.GetTempPath(), "racuni_" & Tag() & ".xls")
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iA, 2)
+                    frm.AddArticle(iB, 1)
+                    ' The buyer as the company picker sets it (the list is searched by the buyer's name).
+                    frm.m_Bill.COMPANY_ID = iComp
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+                If iBill = 0 Then Exit Sub
+                Dim oFilter As New BASE_FILTER With {.DateFrom = Today.AddDays(-1), .DateTo = Today.AddDays(2)}
+                Using frm As New frm_FIN_BillList_Administration(oFilter, False)
+                    frm.Show()
+                    ' The search text (the buyer's name) narrows the list to this bill.
+                    Ctl(Of Control)(frm, "txtFind").Text = sKupac
+                    frm.btnFind_Click(Nothing, Nothing)
+                    Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+                    lListed = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CInt(r.Cells("BL_ID").Value)).ToList()
+                    grd.ActiveRow = grd.Rows(0)
+                    iOpened = WhileOpen(Of frm_FIN_Bill_MP)(
+                        Sub(f)
+                            iOpenedId = f.m_Bill.ID
+                            iPrinted = WhileOpen(Of frm_Report)(Sub(r)
+                                                                    sPdf = PdfText(r)
+                                                                    r.Close()
+                                                                End Sub, Sub() Press(f, "btnPrintPreview"))
+                            f.Close()
+                        End Sub, Sub() Press(frm, "btnDetail"))
+                    SavingFile(sXls, Sub() Press(frm, "btnExportExcel"))
+                End Using
+            End Sub)
+        Assert.True(iBill > 0)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(New List(Of Integer) From {iBill}, lListed)
+        Assert.Equal(1, iPrinted)
+        Assert.Equal(1, iOpened)
+        Assert.Equal(iBill, iOpenedId)
+        Dim sBroj As String = New FIN_Bill(iBill).BROJRACUNA
+        Assert.StartsWith("%PDF", sPdf)
+        Assert.Contains(sBroj, sPdf)
+        Assert.Contains(sA, sPdf)
+        Assert.Contains(sB, sPdf)
+        Assert.Contains(sKupac, sPdf)
+        ' The workbook read back with ClosedXML (the library the Excel stand-in writes with), late bound.
+        Dim lCells As New List(Of String)
+        Try
+            Using oFile As FileStream = File.OpenRead(sXls)
+                Dim oBook As Object = Activator.CreateInstance(Type.GetType("ClosedXML.Excel.XLWorkbook, ClosedXML", True), oFile)
+                For Each oCell As Object In oBook.Worksheet(1).CellsUsed()
+                    lCells.Add(CStr(oCell.GetString()))
+                Next
+                oBook.Dispose()
+            End Using
+        Finally
+            File.Delete(sXls)
+        End Try
+        Assert.Contains(sBroj, lCells)
+        Assert.Contains(lCells, Function(c) c.StartsWith("lblFIND") AndAlso c.Contains(sKupac))
+    End Sub
+
+    ''' <summary>Answers the payment-type picker with the type named sName.</summary>
+    Private Shared Function PickPayment(ByVal sName As String) As Action(Of DRATATO.frm_BASE_PaymentTypeista)
+        Return Sub(f)
+                   Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+                   grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("PAY_NAME").Value) = sName)
+                   Press(f, "btnOK")
+               End Sub
+    End Function
+
+    ' A retail bill of 75.00 paid by a split payment type (PAY_OPEN_MULTYPAY_FORM): saving opens the split card
+    ' (frm_FIN_PaymentTypeMulty); 50.00 by transfer alone is refused (25.00 unallotted, the card stays); with the
+    ' rest in cash the split is taken and the bill is saved with both parts.
+    <Fact>
+    Public Sub RetailBillPaidBySplitPaymentTypes()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Grlo", 40)
+        NewTransferPaymentType()
+        Dim sSplit As String = "Kombinirano " & Tag(), sCash As String = "Gotovina " & Tag()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID, PAY_IS_ACTIVE, PAY_OPEN_MULTYPAY_FORM) VALUES ('" & sSplit & "', 0, 3, 1, 1), ('" & sCash & "', 0, 1, 1, 0)")
+        SetUpPremises()
+        Dim iBill As Integer = 0, iSplits As Integer = 0, bRefused As Boolean = False
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iA, 2)
+                    frm.AddArticle(iB, 1)
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(PickPayment(sSplit), Sub() Press(frm, "btnListPaymentType"))
+                    iSplits = WhileOpen(Of frm_FIN_PaymentTypeMulty)(
+                        Sub(f)
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(PickPayment("Virman"), Sub() Press(f, "btnNP1"))
+                            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(f, "neIznos1").Value = 50.0
+                            Press(f, "btnOK")
+                            bRefused = f.Visible AndAlso f.DialogResult = DialogResult.None
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(PickPayment(sCash), Sub() Press(f, "btnNP2"))
+                            Press(f, "btnOK")
+                        End Sub, Sub() Press(frm, "btnSave"))
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Equal(1, iSplits)
+        Assert.True(bRefused)
+        Assert.True(iBill > 0)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal(75.0, oBill.PRICE + oBill.PDV)
+        Assert.Equal("Virman", GetPaymentTypeNameByID(oBill.BL_NP1_ID))
+        Assert.Equal(50.0, oBill.BL_TOTAL1)
+        Assert.Equal(sCash, GetPaymentTypeNameByID(oBill.BL_NP2_ID))
+        Assert.Equal(25.0, oBill.BL_TOTAL2)
+        Assert.Equal(0.0, oBill.BL_TOTAL3)
+        ' The one box: the refusal of the unallotted 25.00.
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+    End Sub
+End Class

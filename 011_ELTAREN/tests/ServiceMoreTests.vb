@@ -1,0 +1,643 @@
+Imports System.Data.SqlClient
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
+''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
+''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
+''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card. Pickers and cards
+''' the steps open are answered through WhileOpen, message boxes through MessageBoxesOf.
+''' </summary>
+Public Class ServiceMoreTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Maloprodaja_Registered = True}
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_ser_" & m_sTag) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+    End Sub
+
+    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
+        Return frm.Controls.Find(sName, True)(0)
+    End Function
+
+    ''' <summary>A question MessagesOf answers OK (every other box is closed, which answers Cancel / No).</summary>
+    Private m_sAccept As String = Nothing
+
+    ''' <summary>As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text).</summary>
+    Private Function MessagesOf(ByVal oStep As Action) As List(Of String)
+        Dim lShown As New List(Of String)
+        Using oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name.Contains("MessageBox") Then
+                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                lShown.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
+                                                If lShown.Last() = m_sAccept Then f.DialogResult = DialogResult.OK Else f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            Try
+                oStep()
+            Catch ex As Exception
+                Throw New Exception(ex.Message & " [shown: " & String.Join(" | ", lShown) & "]", ex)
+            End Try
+        End Using
+        Return lShown
+    End Function
+
+    ''' <summary>
+    ''' An answer for WhileOpen that cannot leave a modal form open: a failure is noted in m_lErrors and the form is
+    ''' closed, its closing question answered OK (Close ends its ShowDialog; a Dispose inside the modal loop would not
+    ''' under Mono).
+    ''' </summary>
+    Private ReadOnly m_lErrors As New List(Of String)
+    Private Function Safe(Of T As Form)(ByVal oAnswer As Action(Of T)) As Action(Of T)
+        Return Sub(f As T)
+                   Try
+                       oAnswer(f)
+                   Catch ex As Exception
+                       m_lErrors.Add(GetType(T).Name & ": " & ex.Message)
+                       m_sAccept = "Izlaz bez snimanja promjena?"
+                       f.Close()
+                   End Try
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' For a form that loads its data through frm_BASE_DB_Get while it opens (WhileOpen sees it already then): the
+    ''' answer runs once that query's dialog is gone and bLoaded says the data is there (at most ~20 s later), from a
+    ''' timer of its own.
+    ''' </summary>
+    Private Function WhenLoaded(Of T As Form)(ByVal bLoaded As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
+        Return Sub(f As T)
+                   Dim iTicks As Integer = 0
+                   Dim oWait As New Timer With {.Interval = 100}
+                   AddHandler oWait.Tick, Sub()
+                                              iTicks += 1
+                                              If (Application.OpenForms.OfType(Of frm_BASE_DB_Get).Any() OrElse Not bLoaded(f)) AndAlso iTicks < 200 Then Exit Sub
+                                              oWait.Dispose()
+                                              Safe(oAnswer)(f)
+                                          End Sub
+                   oWait.Start()
+               End Sub
+    End Function
+
+    Private Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
+        Using oConn As New SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlCommand(sSql, oConn)
+                For i As Integer = 0 To args.Length - 1
+                    oCmd.Parameters.AddWithValue("@p" & i, args(i))
+                Next
+                Return oCmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Function NewArticle(ByVal sNaziv As String, ByVal dMPC As Double, ByVal bUsluga As Boolean) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "S-" & Guid.NewGuid().ToString("N").Substring(0, 8),
+                                       .MJERA = "kom", .TAXES_ID = 1, .PRICE = dMPC / 1.25, .MPC = dMPC, .IS_ROBA = Not bUsluga, .IS_USLUGA = bUsluga}
+        o.Insert()
+        G_Articles = Nothing
+        Return o.ArticleID
+    End Function
+
+    ''' <summary>The retail settings a bill needs: its warehouse, cash, premises and payment device.</summary>
+    Private Sub SetUpRetail()
+        Exec("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID) VALUES (@p0, 1, 1)", "Gotovina " & m_sTag)
+        Dim iCash As Integer = CInt(Exec("SELECT MAX(PAY_ID) FROM PAYMENT_TYPES WHERE PAY_NAME = @p0", "Gotovina " & m_sTag))
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Salon " & m_sTag, .IS_ROBNO = True}
+        oSkl.Insert()
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {
+            .SKLADISTE_MP_ID = oSkl.ID, .MP_NACIN_PLACANJA_ID = iCash, .MP_NACIN_PLACANJA = "Gotovina " & m_sTag,
+            .MP_NACIN_PLACANJA_PTF = "G", .MP_ISPIS_INDEX = 1, .POVRAT_NOVCA = False}
+        G_MP_SKLADISTE = New RM_Skladiste(oSkl.ID)
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+        G_Postavke_DB.COMPANY.OIB = "12345678903"
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = G_Postavke_DB.COMPANY.OIB, .v_oznaka_poslovnog_prostora = "S" & m_sTag,
+            .v_radno_vrijeme = "0-24", .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        G_POSLOVNI_PROSTOR_MP = New FIS_PoslovniProstor(CInt(oPP.ID))
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "1", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        G_NAPLATNI_UREDJAJ_MP = New FIS_NaplatniUredjaj(oNU.ID)
+        G_PAYMENT_TYPES = Nothing
+        Exec("UPDATE USERS SET USR_OIB = @p0 WHERE USR_ID = 1", "69435151530")
+        G_AllUsers = Nothing
+        G_Korisnik_Logged = New BASE_User(1)
+    End Sub
+
+    ''' <summary>Picks the first row of a list form whose search box finds sFind, with the given button.</summary>
+    Private Shared Sub PickIn(ByVal f As Form, ByVal sFind As String, ByVal sButton As String)
+        C(f, "txtFind").Text = sFind
+        Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
+        Assert.True(grd.Rows.Count > 0, f.GetType().Name & ": nothing found for " & sFind)
+        grd.ActiveRow = grd.Rows(0)
+        Press(f, sButton)
+    End Sub
+
+    ' A salon order: the contact list opens with the new order and a contact is picked; Save without a status is
+    ' refused; with the status it is stored; two articles are added from the article list (2 and 1 pieces); its Bill
+    ' button opens the retail bill with them, saved for cash; a second Bill only offers to open that bill; the client's
+    ' visit history (the salon's report) lists the items with their bill.
+    <Fact>
+    Public Sub SalonOrder_StoredWithItems()
+        Dim sKontakt As String = "Klijentica" & m_sTag
+        Dim sKontaktID As String = Guid.NewGuid().ToString()
+        Exec("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES (@p0, 'Ana', @p1)", sKontaktID, sKontakt)
+        Dim sStatus As String = "Otvoren " & m_sTag
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0)", sStatus)
+        Dim sSisanje As String = "Šišanje " & m_sTag, sSampon As String = "Šampon " & m_sTag
+        NewArticle(sSisanje, 15, True)
+        NewArticle(sSampon, 8.5, False)
+
+        SetUpRetail()
+        Dim iBillsBefore As Integer = CInt(Exec("SELECT COUNT(*) FROM BILLS"))
+        Dim frm As frm_FRIZ_Nalog = Nothing
+        Dim lHistory As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                frm = New frm_FRIZ_Nalog
+                Try
+                    frm.SetMode(3)
+                    Assert.Equal(1, WhileOpen(Of frm_BASE_ContactList)(Safe(Of frm_BASE_ContactList)(Sub(f) PickIn(f, sKontakt, "btnChose")), Sub() frm.Show()))
+                    Press(frm, "btnSave")
+                    Assert.False(frm.ISChanged)
+                    Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sStatus, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                    CType(C(frm, "txtOpisKvara"), Object).Text = "Šišanje i pranje"
+                    Press(frm, "btnSave")
+                    Assert.True(frm.ISChanged)
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Safe(Of frm_FIN_ArticleList)(
+                                 Sub(f)
+                                     CType(C(f, "neCount"), Object).Value = 2
+                                     PickIn(f, sSampon, "btnChose")
+                                     CType(C(f, "neCount"), Object).Value = 1
+                                     PickIn(f, sSisanje, "btnChose")
+                                     Press(f, "btnClose")
+                                 End Sub), Sub() Press(frm, "btnArticleList")))
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_Bill_MP)(Safe(Of frm_FIN_Bill_MP)(
+                                 Sub(f)
+                                     Press(f, "btnSave")
+                                     Assert.True(f.ISChanged)
+                                     If C(f, "btnClose").Visible Then
+                                         Press(f, "btnClose")
+                                     Else
+                                         ' The stored bill is left in edit mode (frm_FIN_Bill_MP.modes.vb, see the report):
+                                         ' its closing question is answered OK.
+                                         m_sAccept = "Izlaz bez snimanja promjena?"
+                                         f.Close()
+                                     End If
+                                 End Sub), Sub() Press(frm, "btnBill")))
+                    Assert.Empty(m_lErrors)
+                    ' Billed once: the Bill button now only offers to open that bill (answered No); no second bill form opens.
+                    Assert.Equal(0, WhileOpen(Of frm_FIN_Bill_MP)(Sub(f)
+                                                                     m_sAccept = "Izlaz bez snimanja promjena?"
+                                                                     f.Close()
+                                                                 End Sub, Sub() Press(frm, "btnBill")))
+                    ' The client's visit history (the salon's report of work done) lists both items with the bill.
+                    Assert.Equal(1, WhileOpen(Of frm_IZV_FRIZ_RADNJE)(WhenLoaded(Of frm_IZV_FRIZ_RADNJE)(Function(f) CType(C(f, "grdItems"), UltraGrid).DataSource IsNot Nothing,
+                                 Sub(f)
+                                     Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
+                                     lHistory = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("ART_NAZIV").Value) & "|" & CStr(r.Cells("BL_LABEL").Value)).ToList()
+                                     f.Close()
+                                 End Sub), Sub() Press(frm, "btnHistoryVisit")))
+                Finally
+                    frm.Dispose()
+                End Try
+            End Sub)
+        Dim iNalog As Integer = CInt(Exec("SELECT MAX(SN_ID) FROM SERVISNINALOZI WHERE SN_CONTACT_ID = @p0", sKontaktID))
+        Dim oNalog As New SER_Nalog(iNalog)
+        Assert.Equal(sKontakt, oNalog.CONTACT_NAME.Split(" "c).Last())
+        Assert.Equal(3, oNalog.TIP_ID)
+        Assert.Equal(2, oNalog.dtArticals.Rows.Count)
+        Assert.Equal({"Odaberite status naloga!", "Iz naloga je već kreiran račun " & oNalog.BILL_LABEL & "!" & vbCrLf & "Želite li ga otvoriti?"},
+                     lShown.Where(Function(s) s <> m_sAccept))
+        Assert.True(oNalog.BILL_ID > 0)
+        Assert.Equal(iBillsBefore + 1, CInt(Exec("SELECT COUNT(*) FROM BILLS")))
+        Dim oBill As New FIN_Bill(oNalog.BILL_ID)
+        Assert.Equal(iNalog, oBill.SERVICE_NALOG_ID)
+        Assert.Equal(2 * 8.5 + 15, oBill.Fisk_total, 2)
+        Assert.Equal({sSampon & "|" & oNalog.BILL_LABEL, sSisanje & "|" & oNalog.BILL_LABEL}, lHistory.OrderBy(Function(x) x).ToArray())
+    End Sub
+
+    ' The operations order (issue 22's joined handlers): partner, kind, status and worker picked through its list
+    ' buttons and saved; Edit then Cancel restores the stored subject; Edit then Save stores the new one.
+    <Fact>
+    Public Sub OperationsOrder_ListsEditCancelAndSave()
+        Dim sFirma As String = "Pilana " & m_sTag, sVrsta As String = "Izrada " & m_sTag, sStatus As String = "U radu " & m_sTag
+        Exec("INSERT INTO COMPANY (CompanyName) VALUES (@p0)", sFirma)
+        Exec("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES (@p0)", sVrsta)
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0)", sStatus)
+        Dim bOK As Boolean
+        MessagesOf(Sub() bOK = LoadPostavkeDB())
+        Dim iID As Integer
+        Dim sCancelled As String = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_ServisniNalog_OPERACIJE
+                    frm.Show()
+                    frm.SetMode(3)
+                    C(frm, "txtPredmetServisa").Text = "Ormar"
+                    Assert.Equal(1, WhileOpen(Of frm_BASE_CompanyList)(Safe(Of frm_BASE_CompanyList)(Sub(f) PickIn(f, sFirma, "btnChose")), Sub() Press(frm, "btnListComp")))
+                    Assert.Equal(1, WhileOpen(Of frm_SER_VrstaLista_ORG)(Safe(Of frm_SER_VrstaLista_ORG)(Sub(f) PickIn(f, sVrsta, "btnOK")), Sub() Press(frm, "btnListNalogType")))
+                    Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sStatus, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                    Assert.Equal(1, WhileOpen(Of frm_BASE_UserList_1)(Safe(Of frm_BASE_UserList_1)(Sub(f) PickIn(f, "admin", "btnChose")), Sub() Press(frm, "btnListUsers")))
+                    Assert.Empty(m_lErrors)
+                    Press(frm, "btnSave")
+                    Assert.True(frm.ISChanged)
+                    iID = frm.m_Nalog.ID
+                    Press(frm, "btnEdit")
+                    C(frm, "txtPredmetServisa").Text = "Komoda"
+                    Press(frm, "btnCancel")
+                    sCancelled = C(frm, "txtPredmetServisa").Text
+                    Press(frm, "btnEdit")
+                    C(frm, "txtPredmetServisa").Text = "Ormar s policama"
+                    Press(frm, "btnSave")
+                    Press(frm, "btnClose")
+                    Assert.False(frm.Visible)
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("Ormar", sCancelled)
+        Dim oNalog As New SER_Nalog(iID)
+        Assert.Equal("Ormar s policama", oNalog.PROIZVOD_OPREMA)
+        Assert.Equal(sVrsta, oNalog.VRSTA)
+        Assert.Equal(sStatus, oNalog.STATUS)
+        Assert.Equal(1, oNalog.USR_ID_ODRADIO)
+        Assert.Equal(sFirma, oNalog.COMPANY_NAME)
+    End Sub
+
+    ' A stored operations order with two items, opened as the program opens it (ShowServisniNalogDetail), billed from
+    ' its actions menu ("Novi račun"): the retail bill takes both items and is saved; the order shows the bill.
+    <Fact>
+    Public Sub OperationsOrder_BilledFromItsActionsMenu()
+        SetUpRetail()
+        Dim iRad As Integer = NewArticle("Rad stolara " & m_sTag, 40, True)
+        Dim iLak As Integer = NewArticle("Lak " & m_sTag, 9.6, False)
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Gotov " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Vrata",
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        For Each a In {(iRad, 3.0, 40.0), (iLak, 2.0, 9.6)}
+            Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = a.Item1, .ARTIKAL_OPIS = New FIN_Artical(a.Item1).NAZIV, .COUNT = a.Item2, .PRICE = a.Item3 / 1.25,
+                                                        .MPC = a.Item3, .MPC_WITH_DISCOUNT = a.Item3, .TAXES_ID = 1, .USER_ID = 1}
+            oItem.Insert()
+        Next
+        Dim iBills As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Safe(Of frm_SER_ServisniNalog_OPERACIJE)(
+                    Sub(frm)
+                        WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                            Sub(f)
+                                Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1)
+                                f.StartActiveRowOption()
+                            End Sub),
+                            Sub() iBills = WhileOpen(Of frm_FIN_Bill_MP)(Safe(Of frm_FIN_Bill_MP)(
+                                Sub(f)
+                                    Assert.Equal(2, CType(C(f, "grdStavke"), UltraGrid).Rows.Count)
+                                    Press(f, "btnSave")
+                                    Assert.True(f.ISChanged)
+                                    m_sAccept = "Izlaz bez snimanja promjena?"
+                                    f.Close()
+                                End Sub), Sub() Press(frm, "btnAkcije")))
+                        Press(frm, "btnClose")
+                    End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+            End Sub)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal(1, iBills)
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Dim oBilled As New SER_Nalog(oNalog.ID)
+        Assert.True(oBilled.BILL_ID > 0, String.Join(" | ", lShown))
+        Dim oBill As New FIN_Bill(oBilled.BILL_ID)
+        Assert.Equal(3 * 40 + 2 * 9.6, oBill.Fisk_total, 2)
+    End Sub
+
+    ' The service journal list finds the work entries of an order's operation (two entries of one worker).
+    <Fact>
+    Public Sub ServiceJournal_ListsTheOperationsEntries()
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Rad " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Stolica",
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim iTeh As Integer = CInt(Exec("INSERT INTO TEHNOLOGIJE (TEH_NAZIV) VALUES (@p0); SELECT LAST_INSERT_ID()", "Brušenje " & m_sTag))
+        Dim iSno As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_OPERACIJE (SNO_SN_ID, SNO_TEH_ID, SNO_OPIS) VALUES (@p0, @p1, 'Sjedalo'); SELECT LAST_INSERT_ID()", oNalog.ID, iTeh))
+        For Each sOpis As String In {"Prvi prolaz " & m_sTag, "Drugi prolaz " & m_sTag}
+            Exec("INSERT INTO SERVISNINALOZI_OPERACIJE_JOURNALS (SNOJ_SNO_ID, SNOJ_DATE_START, SNOJ_DATE_STOP, SNOJ_DATE_CREATED, SNOJ_HOURS, SNOJ_DESCRIPTION, SNOJ_USER_ID, SNOJ_USER_ID_CREATED) " &
+                 "VALUES (@p0, NOW(), NOW(), NOW(), 1.5, @p1, 1, 1)", iSno, sOpis)
+        Next
+        Dim lFound As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_JOURNAL_Lista
+                    frm.Show()
+                    Press(frm, "btnFind")
+                    Dim grd As UltraGrid = CType(C(frm, "grdItems"), UltraGrid)
+                    lFound = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("SNOJ_DESCRIPTION").Value) & "|" & CStr(r.Cells("TEH_NAZIV").Value)).
+                        Where(Function(x) x.Contains(m_sTag & "|")).OrderBy(Function(x) x).ToList()
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal({"Drugi prolaz " & m_sTag & "|Brušenje " & m_sTag, "Prvi prolaz " & m_sTag & "|Brušenje " & m_sTag}, lFound)
+    End Sub
+
+    ' A product's normative on its card: Save without a title is refused; the product and two materials are picked
+    ' from the article list, a material's quantity is changed in the grid and saved. The normative list of the
+    ' product then offers it, and an order for 3 pieces by it asks for 3 x the materials.
+    <Fact>
+    Public Sub ProductNormative_SavedAndUsed()
+        Dim sStol As String = "Stol " & m_sTag, sDaska As String = "Daska " & m_sTag, sVijak As String = "Vijak " & m_sTag
+        Dim iStol As Integer = NewArticle(sStol, 250, False)
+        NewArticle(sDaska, 12, False)
+        NewArticle(sVijak, 0.1, False)
+        Dim oNorm As New MAT_Nornativ With {.NORM_TYPE = 1}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_Normativ_P1(oNorm, 3)
+                    frm.Show()
+                    Press(frm, "btnSave")
+                    Assert.False(frm.ISChanged)
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Safe(Of frm_FIN_ArticleList)(Sub(f) PickIn(f, sStol, "btnChose")), Sub() Press(frm, "btnListArtikal")))
+                    C(frm, "txtNaslov").Text = "Stol hrastov " & m_sTag
+                    For Each sMat As String In {sDaska, sVijak}
+                        Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Safe(Of frm_FIN_ArticleList)(Sub(f) PickIn(f, sMat, "btnChose")), Sub() Press(frm, "btnAddItem")))
+                    Next
+                    Assert.Empty(m_lErrors)
+                    Dim dt As DataTable = CType(CType(C(frm, "grdItems"), UltraGrid).DataSource, DataTable)
+                    Assert.Equal(2, dt.Rows.Count)
+                    Dim drDaska As DataRow = dt.Rows.Cast(Of DataRow).First(Function(r) CStr(r("NAZIV")) = sDaska)
+                    drDaska("QUANTITY") = 4
+                    Press(frm, "btnSave")
+                    Assert.True(frm.ISChanged)
+                End Using
+            End Sub)
+        Assert.Equal({"Upišite naslov normativa."}, lShown)
+        Assert.True(oNorm.ID > 0)
+        Dim oStored As New MAT_Nornativ(oNorm.ID)
+        Assert.Equal(iStol, oStored.ARTIKAL_ID)
+        Assert.Equal(4.0, CDbl(oStored.DT_ARTIKLI.Rows.Cast(Of DataRow).First(Function(r) CStr(r("NAZIV")) = sDaska)("QUANTITY")))
+
+        ' The product's normative list offers it.
+        Dim iChosen As Integer
+        Using frmList As New frm_NormativList(True, New FIN_Artical(iStol), True)
+            frmList.Show()
+            Dim grd As UltraGrid = CType(C(frmList, "grdItems"), UltraGrid)
+            Assert.Equal(1, grd.Rows.Count)
+            Press(frmList, "btnOK")
+            iChosen = frmList.CHOSED_ID
+        End Using
+        Assert.Equal(oNorm.ID, iChosen)
+
+        ' Given to the product, it is used: an order of 3 tables calls for 12 boards and 3 screws.
+        Dim oStol As New FIN_Artical(iStol)
+        oStol.NORMATIV_ID = iChosen
+        oStol.Update()
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES ('Norm'); SELECT LAST_INSERT_ID()"))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 3, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = iStol, .COUNT = 3, .PRICE = 200, .MPC = 250,
+                                                    .MPC_WITH_DISCOUNT = 250, .TAXES_ID = 1, .USER_ID = 1}
+        oItem.Insert()
+        Dim dtMat As DataTable = Nothing
+        Assert.Empty(MessagesOf(Sub() dtMat = oNalog.GET_MATERIJAL_BY_NORMATIV()))
+        Assert.Equal({sDaska & "=12", sVijak & "=3"}, dtMat.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_NAZIV")) & "=" & CDbl(r("ART_AMOUNT"))).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Bills a stored order of the given variant as the program opens it (ShowServisniNalogDetail -> form T, its actions
+    ''' menu "Novi račun" -> the retail bill, saved). First the order has no responsible worker while the settings ask
+    ''' for one: refused with its box, no bill form; with the worker assigned it is billed with its two items.
+    ''' </summary>
+    Private Sub BillFromActionsMenu(Of T As Form)(ByVal iTip As Integer)
+        SetUpRetail()
+        Dim iRad As Integer = NewArticle("Servis " & m_sTag, 30, True)
+        Dim iDio As Integer = NewArticle("Dio " & m_sTag, 12.4, False)
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Gotov " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = iTip, .STATUS_ID = iStatus, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Uređaj " & m_sTag,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        For Each a In {(iRad, 2.0, 30.0), (iDio, 3.0, 12.4)}
+            Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = a.Item1, .ARTIKAL_OPIS = New FIN_Artical(a.Item1).NAZIV, .COUNT = a.Item2, .PRICE = a.Item3 / 1.25,
+                                                        .MPC = a.Item3, .MPC_WITH_DISCOUNT = a.Item3, .TAXES_ID = 1, .USER_ID = 1}
+            oItem.Insert()
+        Next
+        Dim lBills As New List(Of Integer)
+        Dim oBillIt As Action = Sub()
+                                    Assert.Equal(1, WhileOpen(Of T)(Safe(Of T)(
+                                        Sub(frm)
+                                            WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                                                Sub(f)
+                                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1)
+                                                    f.StartActiveRowOption()
+                                                End Sub),
+                                                Sub() lBills.Add(WhileOpen(Of frm_FIN_Bill_MP)(Safe(Of frm_FIN_Bill_MP)(
+                                                    Sub(f)
+                                                        Assert.Equal(2, CType(C(f, "grdStavke"), UltraGrid).Rows.Count)
+                                                        Press(f, "btnSave")
+                                                        Assert.True(f.ISChanged)
+                                                        m_sAccept = "Izlaz bez snimanja promjena?"
+                                                        f.Close()
+                                                    End Sub), Sub() Press(frm, "btnAkcije"))))
+                                            Press(frm, "btnClose")
+                                            If frm.Visible Then
+                                                m_sAccept = "Izlaz bez snimanja promjena?"
+                                                frm.Close()
+                                            End If
+                                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                                End Sub
+        Dim lShown As List(Of String)
+        G_Postavke_DB.SER_ASSIGN_USER_BEFORE_BILL = True
+        Try
+            lShown = MessagesOf(oBillIt)
+            oNalog.USR_ID_ODRADIO = 1
+            oNalog.Update()
+            lShown.AddRange(MessagesOf(oBillIt))
+        Finally
+            G_Postavke_DB.SER_ASSIGN_USER_BEFORE_BILL = False
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({0, 1}, lBills)
+        Assert.Equal({"Obavezan odabir odgovornog korisnika za nalog prilikom izdavanja računa!"}, lShown.Where(Function(s) s <> m_sAccept))
+        Dim oBilled As New SER_Nalog(oNalog.ID)
+        Assert.True(oBilled.BILL_ID > 0, String.Join(" | ", lShown))
+        Dim oBill As New FIN_Bill(oBilled.BILL_ID)
+        Assert.Equal(oNalog.ID, oBill.SERVICE_NALOG_ID)
+        Assert.Equal(2 * 30 + 3 * 12.4, oBill.Fisk_total, 2)
+    End Sub
+
+    ' The base service order (type 1) billed from its actions menu; refused first without a responsible worker.
+    <Fact>
+    Public Sub BaseOrder_BilledFromItsActionsMenu()
+        BillFromActionsMenu(Of frm_SER_ServisniNalog_BASE)(1)
+    End Sub
+
+    ' The car service order (type 2, no vehicle) billed the same way.
+    <Fact>
+    Public Sub AutoOrder_BilledFromItsActionsMenu()
+        BillFromActionsMenu(Of frm_SER_ServisniNalog_AUTO)(2)
+    End Sub
+
+    ' The optometry order (type 6) billed the same way.
+    <Fact>
+    Public Sub OptometryOrder_BilledFromItsActionsMenu()
+        BillFromActionsMenu(Of frm_SER_ServisniNalog_OPTOMETRIJA)(6)
+    End Sub
+
+    ' A prescription (recept) for two aids: the patient is picked from the contact list, the aids from the aids list
+    ' (2 x and 1 x, their amounts asked), the branch comes from the settings; a confirmation number of the wrong form is
+    ' refused, the right one is stored with its items and the split of the total; the prescription list shows it.
+    <Fact>
+    Public Sub Prescription_SavedWithItsAidsAndListed()
+        Dim sKontakt As String = "Pacijent" & m_sTag
+        Dim sKontaktID As String = Guid.NewGuid().ToString()
+        Exec("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES (@p0, 'Iva', @p1)", sKontaktID, sKontakt)
+        Dim sNaocale As String = "Naočale " & m_sTag, sLeca As String = "Leća " & m_sTag
+        Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES (@p0, @p1, 40, 1)", sNaocale, "N" & m_sTag)
+        Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES (@p0, @p1, 10, 1)", sLeca, "L" & m_sTag)
+        G_Postavke_DB.RCPT_DEFAULT_ISPOSTAVA_ID = CInt(Exec("INSERT INTO COMPANY (CompanyName) VALUES (@p0); SELECT LAST_INSERT_ID()", "Ispostava " & m_sTag))
+        G_Postavke_DB.RCPT_DEFAULT_ISPOSTAVA_NAME = "Ispostava " & m_sTag
+        Dim iID As Integer
+        Dim lListed As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                ' Opened as its callers open it (ShowDialog), the steps run once its Load is done. Its Load reads the
+                ' application's databases (G_APP_BAZE) through frm_BASE_DB_Get action 9910 when they are not loaded yet.
+                G_APP_BAZE = Nothing
+                Using frmR As New frm_Recept
+                    frmR.SetMode(3)
+                    Assert.Equal(1, WhileOpen(Of frm_Recept)(WhenLoaded(Of frm_Recept)(Function(f) True,
+                        Sub(frm)
+                            Assert.Equal(1, WhileOpen(Of frm_BASE_ContactList)(Safe(Of frm_BASE_ContactList)(Sub(f) PickIn(f, sKontakt, "btnChose")), Sub() Press(frm, "btnListContacts")))
+                            For Each a In {(sLeca, 2), (sNaocale, 1)}
+                                Dim sAid As String = a.Item1, iCount As Integer = a.Item2
+                                Assert.Equal(1, WhileOpen(Of frm_HELP_NUMERIC_orig)(Safe(Of frm_HELP_NUMERIC_orig)(
+                                    Sub(f)
+                                        CType(C(f, "numValue"), NumericUpDown).Value = iCount
+                                        Press(f, "btnChose")
+                                    End Sub),
+                                    Sub() Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(WhenLoaded(Of frm_ITEM_LIST)(Function(f) CType(C(f, "grdItems"), UltraGrid).Rows.Count > 0,
+                                        Sub(f)
+                                            Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
+                                            Dim r As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).First(Function(x) CStr(x.Cells("PMG_NAZIV").Value) = sAid)
+                                            grd.ActiveRow = r
+                                            r.Selected = True
+                                            Press(f, "btnChose")
+                                        End Sub), Sub() Press(frm, "btnAdd")))))
+                            Next
+                            Assert.Empty(m_lErrors)
+                            C(frm, "txtMATICNI_BROJ_OSIURANIKA").Text = "123456789"
+                            C(frm, "txtPOTVRDA_BROJ").Text = "1234/5"
+                            Press(frm, "btnSave")
+                            Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM RECEPTI WHERE RCPT_CONTACT_ID = @p0", sKontaktID)))
+                            C(frm, "txtPOTVRDA_BROJ").Text = "12/345"
+                            Press(frm, "btnSave")
+                            iID = CInt(Exec("SELECT MAX(RCPT_ID) FROM RECEPTI WHERE RCPT_CONTACT_ID = @p0", sKontaktID))
+                            frm.Close()
+                        End Sub), Sub() frmR.ShowDialog()))
+                    Assert.Empty(m_lErrors)
+                End Using
+                Using frmList As New frm_Recepti_Lista(Nothing, False, False, True)
+                    frmList.Show()
+                    lListed = CType(C(frmList, "grdItems"), UltraGrid).Rows.Cast(Of UltraGridRow).Where(Function(r) CInt(r.Cells("RCPT_ID").Value) = iID).
+                        Select(Function(r) CStr(r.Cells("RCPT_POTVRDA_BROJ").Value)).ToList()
+                End Using
+            End Sub)
+        Assert.Equal({"Neispravan broj potvrde!" & vbNewLine & "N(max3) +  /  + N(max10)"}, lShown.Where(Function(s) s <> m_sAccept))
+        Dim oRecept As New FIN_Recept(iID)
+        Assert.Equal(sKontaktID, oRecept.CONTACT_ID.ToString())
+        Assert.Equal(G_Postavke_DB.RCPT_DEFAULT_ISPOSTAVA_ID, oRecept.ISPOSTAVA_ID)
+        Assert.Equal(2, oRecept.dtStavke.Rows.Count)
+        Assert.Equal(2 * 10 * 1.25 + 40 * 1.25, CDbl(oRecept.IZNOS_TOTAL), 2)
+        Assert.Equal(15.0, CDbl(oRecept.IZNOS_OSIURANE_OSOBE), 2)
+        Assert.Equal(60.0, CDbl(oRecept.IZNOS_OSNOVNO), 2)
+        Assert.Equal({"12/345"}, lListed)
+    End Sub
+
+    ' The equipment card of a stored piece (template with two properties), opened as the program opens it
+    ' (ShowEquipmentDetail): an order that is not a whole number is refused; the additional name, order and both
+    ' property values typed into its grid are stored by Save, which closes the card.
+    <Fact>
+    Public Sub EquipmentCard_StoresNameOrderAndPropertyValues()
+        Dim gTemplate As Guid = Guid.NewGuid(), gSnaga As Guid = Guid.NewGuid(), gSerija As Guid = Guid.NewGuid(), gEQ As Guid = Guid.NewGuid()
+        Exec("INSERT INTO EQUIPMENT_TEMPLATES (ET_ID, ET_NAME, ET_TYPE_ID) VALUES (@p0, @p1, 1)", gTemplate.ToString(), "Motor " & m_sTag)
+        Exec("INSERT INTO EQUIPMENT_TEMPLATE_PROPERTIES (ETP_ID, ETP_ET_ID, ETP_NAME, ETP_ORDER) VALUES (@p0, @p1, 'Snaga', 1), (@p2, @p1, 'Serijski broj', 2)",
+             gSnaga.ToString(), gTemplate.ToString(), gSerija.ToString())
+        Exec("INSERT INTO EQUIPMENT (EQ_ID, EQ_ET_ID, EQ_NAME_ADITIONAL, EQ_USER_ID_CREATED, EQ_DATE_CREATED) VALUES (@p0, @p1, 'lijevi', 1, NOW())", gEQ.ToString(), gTemplate.ToString())
+        Dim bChanged As Boolean
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_EQ_EQUIPMENT)(Safe(Of frm_SER_EQ_EQUIPMENT)(
+                    Sub(f)
+                        Dim grd As UltraGrid = CType(C(f, "grdProperties"), UltraGrid)
+                        Assert.Equal({"Snaga", "Serijski broj"}, grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("PROPERTY_NAME").Value)))
+                        C(f, "txtOrder").Text = "dva"
+                        Press(f, "btnSave")
+                        Assert.True(f.Visible)
+                        C(f, "txtOrder").Text = "2"
+                        C(f, "txtNaziv").Text = "lijevi glavni"
+                        grd.Rows(0).Cells("PROPERTY_VALUE").Value = "450 kW"
+                        grd.Rows(1).Cells("PROPERTY_VALUE").Value = "SN-" & m_sTag
+                        Press(f, "btnSave")
+                        Assert.False(f.Visible)
+                    End Sub), Sub() bChanged = ShowEquipmentDetail(gEQ)))
+            End Sub)
+        Assert.Empty(m_lErrors)
+        Assert.Equal({"Redoslijed nije cijeli broj."}, lShown)
+        Assert.True(bChanged)
+        Dim oEQ As New EQ_Equipment(gEQ)
+        Assert.Equal("lijevi glavni", oEQ.NAME_ADITIONAL)
+        Assert.Equal(2, oEQ.ORDER)
+        Assert.Equal({"Snaga=450 kW", "Serijski broj=SN-" & m_sTag}, oEQ.dtPROPERTIES.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PROPERTY_NAME")) & "=" & CStr(r("PROPERTY_VALUE"))))
+    End Sub
+
+    ' A stored base service order printed from its card as its intake receipt ("Servisna primka", shown before
+    ' printing): the report window gets the order's header, and its PDF names the received subject and the status.
+    <Fact>
+    Public Sub BaseOrder_IntakeReceiptPrinted()
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Zaprimljen " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Perilica " & m_sTag,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim sPdf As String = Nothing
+        Dim iReports As Integer = 0
+        G_Postavke_LOCAL.SER_ASK_ARTICAL_PRINT_ON_BACK = False
+        G_Postavke_LOCAL.SER_SHOW_PRIMKA_NALOG_BEFORE_PRINT = True
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
+                        Sub(frm)
+                            iReports = WhileOpen(Of frm_Report)(Safe(Of frm_Report)(
+                                Sub(oRep)
+                                    Dim sMime As String = "", sEnc As String = "", sExt As String = ""
+                                    Dim aStreams As String() = Nothing
+                                    Dim aWarn As Microsoft.Reporting.WinForms.Warning() = Nothing
+                                    sPdf = Text.Encoding.GetEncoding(28591).GetString(oRep.rptViewer.LocalReport.Render("PDF", Nothing, sMime, sEnc, sExt, aStreams, aWarn))
+                                    oRep.Close()
+                                End Sub), Sub() Press(frm, "btnPrintPreviewPrimka"))
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.SER_SHOW_PRIMKA_NALOG_BEFORE_PRINT = False
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal(1, iReports)
+        Assert.Contains("Perilica " & m_sTag, sPdf)
+        Assert.Contains("Zaprimljen " & m_sTag, sPdf)
+    End Sub
+End Class

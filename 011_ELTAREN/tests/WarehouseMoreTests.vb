@@ -1,0 +1,460 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' More warehouse jobs through ELTAREN's own forms against the SQL stand-in: a goods receipt in a foreign currency
+''' (frm_RM_PRIMKA_VALUTA), a purchase order's grid edits and its print (frm_RM_PurchaseOrder) and its Primka button, the
+''' warehouse journal with the warehouse list, and a stock-take's shortage booked as a document.
+''' </summary>
+Public Class WarehouseMoreTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+    End Sub
+
+    Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dNabava As Double, ByVal dMPC As Double) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "WM-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE_NABAVA = dNabava,
+                                       .MPC = dMPC, .PRICE = dMPC / 1.25, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    Private Shared Function NewWarehouse() As Integer
+        Dim o As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
+        o.Insert()
+        Return o.ID
+    End Function
+
+    Private Shared Function NewCompany() As Integer
+        Return CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+    End Function
+
+    ''' <summary>The rows the grid stand-in opened in the bound list on moving to the empty add row (nothing typed there) are dropped.</summary>
+    Private Shared Sub NoOpenAddRow(ByVal frm As Form, ByVal sGrid As String)
+        Dim o As Object = Ctl(Of UltraGrid)(frm, sGrid).DataSource
+        If o Is Nothing Then Exit Sub
+        Dim dv As DataView = If(TypeOf o Is DataView, CType(o, DataView), CType(o, DataTable).DefaultView)
+        For Each rv As DataRowView In dv.Cast(Of DataRowView).Where(Function(x) x.IsNew).ToList()
+            rv.CancelEdit()
+        Next
+    End Sub
+
+    ' A receipt in a foreign currency: the currency is chosen in the currency list (rate 7.5), two articles are put
+    ' in and their purchase prices typed in that currency (2 and 4); the grid turns them into domestic prices (15 and
+    ' 30). With the second price still 0 the save is refused; once typed, the receipt is stored with its currency and
+    ' rate and the stock rises.
+    <Fact>
+    Public Sub ForeignCurrencyReceiptConvertsPricesAndRaisesStock()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Ležajevi", 10, 50), iB As Integer = NewArticle("Remenje", 20, 100)
+        Dim sVal As String = "V" & Tag().Substring(0, 4)
+        Dim iVal As Integer = CInt(Scalar("INSERT INTO VALUTE (VAL_NAZIV, VAL_TECAJ) VALUES ('" & sVal & "', 7.5); SELECT LAST_INSERT_ID()"))
+        G_Valute = Nothing
+        Dim lSaved As New List(Of Boolean)
+        Dim oDoc As RM_Document = Nothing
+        Dim dPrices As Double() = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_VALUTA
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.m_DODUMENT.COMPANY_ID = iComp
+                    Assert.Equal(1, WhileOpen(Of frm_BASE_ValutaLista_O)(
+                        Sub(f)
+                            Ctl(Of Control)(f, "txtFind").Text = sVal
+                            Press(f, "btnOK")
+                        End Sub,
+                        Sub() Press(frm, "btnListValute")))
+                    Assert.Equal(7.5, CDbl(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neTecaj").Value))
+                    ' The articles as the article list hands them on (ArticleChosed).
+                    frm.AddArticle(iA, 10)
+                    frm.AddArticle(iB, 5)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    grd.Rows(0).Cells("PRICE_JED_VALUTA").Value = 2
+                    grd.Rows(1).Cells("PRICE_JED_VALUTA").Value = 0
+                    Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDobavljac").Value = Today
+                    Ctl(Of Control)(frm, "txtDobavljacLabel").Text = "INV-" & sVal
+                    NoOpenAddRow(frm, "grdZavisni")
+                    Press(frm, "btnSave")
+                    lSaved.Add(frm.ISChanged)
+                    grd.Rows(1).Cells("PRICE_JED_VALUTA").Value = 4
+                    dPrices = {CDbl(grd.Rows(0).Cells("PRICE").Value), CDbl(grd.Rows(1).Cells("PRICE").Value)}
+                    NoOpenAddRow(frm, "grdZavisni")
+                    Press(frm, "btnSave")
+                    lSaved.Add(frm.ISChanged)
+                    oDoc = frm.m_DODUMENT
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
+        Assert.Equal(New Double() {15, 30}, dPrices)
+        Dim oRead As New RM_Document(oDoc.DOC_ZAGLAVLJE_ID)
+        Assert.Equal(iVal, oRead.VALUTA_ID)
+        Assert.Equal(7.5, oRead.VALUTA_TECAJ)
+        Dim aRows As DataRow() = oRead.dtStavke.Select("", "SDS_ART_ID")
+        Assert.Equal(New Decimal() {2D, 4D}, aRows.Select(Function(r) CDec(r("SDS_PRICE_JED_VALUTA"))).ToArray())
+        Assert.Equal(New Decimal() {15D, 30D}, aRows.Select(Function(r) CDec(r("SDS_PRICE_JED_TOTAL"))).ToArray())
+        Assert.Equal(10.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(5.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ' A purchase order's items are typed into its grid (the cell events joined for issue 22): without the articles'
+    ' value list, an article's code typed into a line fills the line from the article, and a quantity typed in
+    ' recomputes the line's total and the order's. A delivery date before the order date is refused; the order saved,
+    ' opened again and printed (Ispis narudžbe) shows both articles in the report window (frm_Report).
+    <Fact>
+    Public Sub PurchaseOrderTypedIntoTheGridIsSavedAndPrinted()
+        Dim iA As Integer = NewArticle("Plocice " & Tag(), 3, 10), iB As Integer = NewArticle("Ljepilo " & Tag(), 5, 20)
+        Dim oA As New FIN_Artical(iA), oB As New FIN_Artical(iB)
+        Dim iComp As Integer = NewCompany()
+        Dim iStatus As Integer = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Naručeno " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        G_Articles = Nothing
+        ' Typed articles are looked up by their code (the setting is put back after).
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        Dim lSaved As New List(Of Boolean)
+        Dim aTotals As Double() = Nothing
+        Dim sNetto As String = "", sPdf As String = ""
+        Dim iSO As Integer
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.m_SellerOrder.COMPANY_ID = iComp
+                        frm.m_SellerOrder.STATUS_ID = iStatus
+                        Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                        NoOpenAddRow(frm, "grdStavke")
+                        Dim dt As DataTable = If(TypeOf grd.DataSource Is DataView, CType(grd.DataSource, DataView).Table, CType(grd.DataSource, DataTable))
+                        For Each a As Object() In {New Object() {oA.SIFRA, 12.0}, New Object() {oB.SIFRA, 4.0}}
+                            Dim r As DataRow = dt.NewRow()
+                            r("DELETED") = False
+                            dt.Rows.Add(r)
+                            Dim oRow As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).First(Function(x) CType(x.ListObject, DataRowView).Row Is r)
+                            oRow.Cells("CODE").Value = a(0)
+                            oRow.Cells("QUANTITY").Value = a(1)
+                        Next
+                        aTotals = {CDbl(grd.Rows(0).Cells("TOTAL").Value), CDbl(grd.Rows(1).Cells("TOTAL").Value)}
+                        sNetto = Ctl(Of Control)(frm, "lblNetto").Text
+                        For Each dKraj As Date In {Today.AddDays(-3), Today.AddDays(7)}
+                            ' A blank row the grid stand-in may have kept from its add row (nothing was typed there) is dropped.
+                            For Each r As DataRow In dt.Select("ARTIKAL_ID IS NULL AND DELETED IS NULL")
+                                dt.Rows.Remove(r)
+                            Next
+                            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDatePlanedEnd").Value = dKraj
+                            Press(frm, "btnSave")
+                            lSaved.Add(frm.ISChanged)
+                        Next
+                        iSO = frm.m_SellerOrder.ID
+                    End Using
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.LoadData(New FIN_SellerOrder(iSO))
+                        Assert.Equal(1, WhileOpen(Of frm_Report)(
+                            Sub(f)
+                                sPdf = PdfText(f)
+                                f.Close()
+                            End Sub,
+                            Sub() Press(frm, "btnPrintPreviewOrder")))
+                    End Using
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = False
+        End Try
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
+        Assert.Equal(New Double() {36, 20}, aTotals)
+        Assert.Equal(56.0, CDbl(sNetto))
+        Dim oRead As New FIN_SellerOrder(iSO)
+        Assert.True(oRead.SO_IS_NARUDZBA_DOBAVLJACA)
+        Assert.Equal(New Decimal() {12D, 4D}, oRead.dtArticals.Select("", "SOA_ART_ID").Select(Function(r) CDec(r("SOA_COUNT"))).ToArray())
+        Assert.StartsWith("%PDF", sPdf)
+        Assert.Contains(oA.NAZIV, sPdf)
+        Assert.Contains(oB.NAZIV, sPdf)
+    End Sub
+
+    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked).</summary>
+    Private Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
+        Dim bPicked As Boolean = False
+        WhileOpen(Of Form)(
+            Sub(f)
+                If Not TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f) Is FileDialog Then Exit Sub
+                AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
+                AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                bPicked = True
+            End Sub, oStep)
+        Assert.True(bPicked, "no file dialog")
+    End Sub
+
+    Private Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    ' The items of a receipt imported from another program's document (btnAutoImport, a .px file): the supplier is found
+    ' by its OIB and the supplier document's number and date are taken; a known article (same code and name) is matched
+    ' and one the warehouse does not know is created. The receipt saved raises both stocks. A file without items adds
+    ' nothing.
+    <Fact>
+    Public Sub ReceiptItemsAreImportedFromADocumentFile()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim sOIB As String = (10000000000L + New Random().Next(1, 999999999)).ToString()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Dobavljač " & Tag() & "', '" & sOIB & "'); SELECT LAST_INSERT_ID()"))
+        Dim oA As New FIN_Artical(NewArticle("Spojnice " & Tag(), 2, 10))
+        Dim sNovi As String = "Zakovice " & Tag(), sNoviSifra As String = "WN-" & Tag()
+        Dim sHead As String = "COMPANY_OIB;DOC_LABEL;DOC_DATE;ART_SIFRA;ART_NAZIV;ART_MJERA;PRICE_NABAVA;STAVKA_COUNT;STAVKA_PRODAJNI_MPC;ART_GROUP;DOBAVLJAC;PROIZVODJAC;UVOZNIK"
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "primka_" & Tag() & ".px"), sPrazna As String = Path.Combine(Path.GetTempPath(), "prazna_" & Tag() & ".px")
+        File.WriteAllLines(sFile, {sHead,
+                                   sOIB & ";U-55/2026;20261201;" & oA.SIFRA & ";" & oA.NAZIV & ";kom;2;8;10;Opće;Dobavljač;Tvornica;Uvoznik",
+                                   sOIB & ";U-55/2026;20261201;" & sNoviSifra & ";" & sNovi & ";kom;3;6;12;Opće;Dobavljač;Tvornica;Uvoznik"}, Text.Encoding.GetEncoding(1250))
+        File.WriteAllLines(sPrazna, {sHead}, Text.Encoding.GetEncoding(1250))
+        Dim iPrazna As Integer = -1, oDoc As RM_Document = Nothing
+        Try
+            Dim lShown As List(Of String) = MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_PRIMKA_ORIG
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                        PickingFile(sPrazna, Sub() Press(frm, "btnAutoImport"))
+                        iPrazna = grd.Rows.Count
+                        PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))
+                        NoOpenAddRow(frm, "grdStavke")
+                        NoOpenAddRow(frm, "grdZavisni")
+                        Press(frm, "btnSave")
+                        If frm.ISChanged Then oDoc = frm.m_DODUMENT
+                    End Using
+                End Sub)
+            Assert.Empty(lShown)
+        Finally
+            File.Delete(sFile)
+            File.Delete(sPrazna)
+        End Try
+        Assert.Equal(0, iPrazna)
+        Assert.NotNull(oDoc)
+        Dim oRead As New RM_Document(oDoc.DOC_ZAGLAVLJE_ID)
+        Assert.Equal(iComp, oRead.COMPANY_ID)
+        Assert.Equal("U-55/2026", oRead.PARTNER_DOCUMENT_NAZIV)
+        Assert.Equal(New Date(2026, 12, 1), oRead.DATE_PARTNER_DOCUMENT.Date)
+        Dim iNovi As Integer = CInt(Scalar("SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = '" & sNoviSifra & "'"))
+        Assert.Equal(sNovi, New FIN_Artical(iNovi).NAZIV)
+        Assert.Equal(8.0, New FIN_Artical(oA.ArticleID, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(6.0, New FIN_Artical(iNovi, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button
+    ' (behind the warehouse licence): the receipt opens with the order's items and supplier, a receipt without the
+    ' supplier's document number is refused, the saved one raises the stock, and on closing it the order takes the
+    ' status set for orders received (SP_ND_STATUS_ID_AFTER_PRIMKA).
+    <Fact>
+    Public Sub PurchaseOrderPrimkaButtonMakesTheReceipt()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Profili " & Tag(), 3, 10), iB As Integer = NewArticle("Kutnici " & Tag(), 1, 4)
+        Dim iStatus As Integer = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Naručeno " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iPrimljeno As Integer = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Zaprimljeno " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oLic As LicenceInformation = G_LicenceStruct
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Robno_Registered = True}
+        ' The status for received orders is a warehouse setting (SKL_POSTAVKE, put back after).
+        Dim oPostavke As New RM_Postavke, iStariND As Integer = oPostavke.STATUS_ID_ND
+        oPostavke.STATUS_ID_ND = iPrimljeno
+        Dim dalPostavke As New DAL_DB_SKL_POSTAVKE(G_ConString)
+        dalPostavke.SKL_POSTAVKE_Update(oPostavke)
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim iSO As Integer, iCompPrimke As Integer, iStavki As Integer
+        Dim lSaved As New List(Of Boolean)
+        Dim oPrimka As RM_Document = Nothing
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.m_SellerOrder.COMPANY_ID = iComp
+                        frm.m_SellerOrder.STATUS_ID = iStatus
+                        Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                        NoOpenAddRow(frm, "grdStavke")
+                        Dim dt As DataTable = If(TypeOf grd.DataSource Is DataView, CType(grd.DataSource, DataView).Table, CType(grd.DataSource, DataTable))
+                        For Each r As DataRow In dt.Select("ARTIKAL_ID IS NULL AND DELETED IS NULL")
+                            dt.Rows.Remove(r)
+                        Next
+                        For Each a As Object() In {New Object() {iA, 10.0}, New Object() {iB, 20.0}}
+                            Dim r As DataRow = dt.NewRow()
+                            r("DELETED") = False
+                            dt.Rows.Add(r)
+                            Dim oRow As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).First(Function(x) CType(x.ListObject, DataRowView).Row Is r)
+                            frm.SetRow(oRow, New FIN_Artical(CInt(a(0))), CDbl(a(1)), True, True, False)
+                        Next
+                        frm.Recalculate()
+                        Press(frm, "btnSave")
+                        Assert.True(frm.ISChanged)
+                        iSO = frm.m_SellerOrder.ID
+                    End Using
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.LoadData(New FIN_SellerOrder(iSO))
+                        Assert.Equal(1, WhileOpen(Of frm_RM_PRIMKA_ORIG)(
+                            Sub(f)
+                                iCompPrimke = f.m_DODUMENT.COMPANY_ID
+                                f.SetSkladiste(iSkl)
+                                NoOpenAddRow(f, "grdStavke")
+                                NoOpenAddRow(f, "grdZavisni")
+                                iStavki = Ctl(Of UltraGrid)(f, "grdStavke").Rows.Count
+                                For Each sBroj As String In {"", "R-PO-" & Tag()}
+                                    Ctl(Of Control)(f, "txtDobavljacLabel").Text = sBroj
+                                    Press(f, "btnSave")
+                                    lSaved.Add(f.ISChanged)
+                                Next
+                                oPrimka = f.m_DODUMENT
+                                Press(f, "btnClose")
+                            End Sub,
+                            Sub() Press(frm, "btnPrimka")))
+                    End Using
+                End Sub)
+        Finally
+            G_LicenceStruct = oLic
+            oPostavke.STATUS_ID_ND = iStariND
+            dalPostavke.SKL_POSTAVKE_Update(oPostavke)
+            G_RM_POSTAVKE = New RM_Postavke
+        End Try
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Equal(iComp, iCompPrimke)
+        Assert.Equal(2, iStavki)
+        Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
+        Assert.Equal(iSO, New RM_Document(oPrimka.DOC_ZAGLAVLJE_ID).SO_ID)
+        Assert.Equal(10.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(20.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(iPrimljeno, New FIN_SellerOrder(iSO).STATUS_ID)
+    End Sub
+
+    ' The warehouse journal screen (the Robno menu's Dokumenti page, frm_RM_DnevnikSkladista_o) lists the documents of the
+    ' period; another warehouse is picked in the warehouse list (frm_RM_SkladisteLista, narrowed by a name typed into
+    ' its search box) and the journal then lists only that warehouse's receipt; a double-click opens the receipt in its
+    ' own form. A period whose start is after its end is refused.
+    <Fact>
+    Public Sub WarehouseJournalListsTheChosenWarehousesDocuments()
+        Dim iSkl1 As Integer = NewWarehouse(), iSkl2 As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim sSkl1 As String = New RM_Skladiste(iSkl1).NAZIV
+        Dim iA As Integer = NewArticle("Pločice " & Tag(), 2, 5), iB As Integer = NewArticle("Fuga " & Tag(), 4, 10)
+        Dim sBroj1 As String = "RJ1-" & Tag(), sBroj2 As String = "RJ2-" & Tag()
+        Dim iNadjeno As Integer = -1, sOtvoreno As String = ""
+        Dim aBrojevi As String() = Nothing, aSvi As String() = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(WarehouseTests.Receipt(iSkl1, iComp, iA, iB, sBroj1))
+                Assert.NotNull(WarehouseTests.Receipt(iSkl2, iComp, iA, iB, sBroj2))
+                G_SKLADISTA = Nothing
+                Using frm As New frm_RM_DnevnikSkladista_o(New BASE_FILTER With {.DateFrom = Today, .DateTo = Today}, False, 3)
+                    frm.Show()
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdItems")
+                    Dim Brojevi As Func(Of String()) = Function() grd.Rows.Cast(Of UltraGridRow).Select(Function(r) GetStringValue(r, "SDZ_PARTNER_DOCUMENT_NAME")).ToArray()
+                    aSvi = Brojevi()
+                    Assert.Equal(1, WhileOpen(Of frm_RM_SkladisteLista)(
+                        Sub(f)
+                            Ctl(Of Control)(f, "txtFind").Text = sSkl1
+                            iNadjeno = Ctl(Of UltraGrid)(f, "grdItems").Rows.Count
+                            Press(f, "btnOK")
+                        End Sub,
+                        Sub() Press(frm, "btnListaSkladista")))
+                    aBrojevi = Brojevi()
+                    Assert.Equal(1, WhileOpen(Of frm_RM_PRIMKA_ORIG)(
+                        Sub(f)
+                            sOtvoreno = f.m_DODUMENT.PARTNER_DOCUMENT_NAZIV
+                            f.Close()
+                        End Sub,
+                        Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty})))
+                    Ctl(Of DateTimePicker)(frm, "dtDate").Value = Today.AddDays(1)
+                    Press(frm, "btnFind")
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Info"}, lShown.ToArray())
+        Assert.Contains(sBroj1, aSvi)
+        Assert.Contains(sBroj2, aSvi)
+        Assert.Equal(1, iNadjeno)
+        Assert.Equal(New String() {sBroj1}, aBrojevi)
+        Assert.Equal(sBroj1, sOtvoreno)
+    End Sub
+
+    ''' <summary>Runs oStep, answering each message box it shows with the button sButton (others closed) and handing each
+    ''' form of type T to oForm; returns the captions of the boxes.</summary>
+    Private Shared Function Answering(Of T As Form)(ByVal sButton As String, ByVal oForm As Action(Of T), ByVal oStep As Action) As List(Of String)
+        Dim lShown As New List(Of String)
+        WhileOpen(Of Form)(
+            Sub(f)
+                If TypeOf f Is T Then
+                    oForm(CType(f, T))
+                ElseIf f.GetType().Name.Contains("MessageBox") Then
+                    lShown.Add(f.Text)
+                    Dim oButton As Button = AllControls(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = sButton)
+                    If oButton Is Nothing Then f.Close() Else oButton.PerformClick()
+                End If
+            End Sub, oStep)
+        Return lShown
+    End Function
+
+    ' A stock-take of a warehouse (counts 9 of a book 10, 5 of a book 5) saved, its shortage is booked from the
+    ' stock-take's own button (Inventurni manjak, question answered Yes): the shortage document takes the one line with
+    ' its difference (1) and, saved, lowers the stock to the count; the surplus button finds no surplus and refuses.
+    <Fact>
+    Public Sub StockTakeShortageIsBookedAsADocument()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Sijalice " & Tag(), 1, 5), iB As Integer = NewArticle("Utičnice " & Tag(), 2, 10)
+        Dim oFilter As New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Now.AddMinutes(1)}
+        Dim bSpremljena As Boolean, bManjak As Boolean
+        Dim aManjak As Double() = Nothing
+        Dim lPitanja As New List(Of String), lVisak As List(Of String) = Nothing
+        Dim lShown As List(Of String) = Nothing, lSpremanje As List(Of String) = Nothing
+        Dim frm As frm_RM_INVENTURA = Nothing
+        Try
+            lShown = MessageBoxesOf(
+                Sub()
+                    Assert.NotNull(WarehouseTests.Receipt(iSkl, iComp, iA, iB, "R-INV-" & Tag()))
+                    frm = New frm_RM_INVENTURA
+                    frm.Show()
+                    frm.SetMode(3)
+                    Dim dt As DataTable = WarehouseTests.RunAction(625, oFilter)
+                    Dim dtOva As DataTable = dt.Clone()
+                    For Each r As DataRow In dt.Select("ART_ID IN (" & iA & ", " & iB & ")")
+                        dtOva.ImportRow(r)
+                    Next
+                    frm.LoadasakladisteData(dtOva, oFilter, False)
+                    frm.SetArtCount(iA, 9)
+                    frm.SetArtCount(iB, 5)
+                    NoOpenAddRow(frm, "grdItems")
+                    Press(frm, "btnSave")
+                    bSpremljena = frm.ISChanged
+                End Sub)
+            ' Outside MessageBoxesOf, whose closing would answer the question No.
+            lPitanja = Answering(Of frm_RM_INVENTURA_MANJAK_ORIG)("Yes",
+                Sub(f)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(f, "grdStavke")
+                    NoOpenAddRow(f, "grdStavke")
+                    aManjak = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("QUANTITY").Value)).ToArray()
+                    lSpremanje = MessageBoxesOf(Sub() Press(f, "btnSave"))
+                    bManjak = f.ISChanged
+                    f.Close()
+                End Sub,
+                Sub() Press(frm, "btnInventurniManjak"))
+            lVisak = MessageBoxesOf(Sub() Press(frm, "btnInventurniVisak"))
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+        ' The stock-take's question whether to load purchase prices (closed: no).
+        Assert.Equal(New String() {"Upit"}, lShown.ToArray())
+        Assert.True(bSpremljena)
+        Assert.Equal(New String() {"Upit"}, lPitanja.ToArray())
+        Assert.Empty(lSpremanje)
+        Assert.Equal(New Double() {1}, aManjak)
+        Assert.True(bManjak)
+        Assert.Equal(New String() {"Info"}, lVisak.ToArray())
+        Assert.Equal(9.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(5.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+End Class

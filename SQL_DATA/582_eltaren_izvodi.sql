@@ -1,0 +1,16 @@
+-- ELTAREN report of bank statements (frm_IZV_FIN_IZVODI): one row per statement (account + statement number)
+-- of TRANSACTIONS, with its date, value date and number of items; year 0 / no dates = no limit.
+
+CREATE OR REPLACE PROCEDURE IZV_FIN_IZVODI(p_YEAR INT, p_DATE_START DATETIME(3), p_DATE_END DATETIME(3))
+BEGIN
+    SELECT t.TR_IZVOD_RACUN, t.TR_BROJ, MAX(t.TR_DATUM) AS TR_DATUM, MAX(t.TR_DATUM_VALUTE) AS TR_DATUM_VALUTE,
+           COUNT(*) AS BR_STAVKI
+    FROM TRANSACTIONS t
+    WHERE t.TR_IZVOD_RACUN IS NOT NULL AND t.TR_IZVOD_RACUN <> ''
+      AND (COALESCE(p_YEAR, 0) = 0 OR YEAR(t.TR_DATUM) = p_YEAR)
+      AND (p_DATE_START IS NULL OR t.TR_DATUM >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR t.TR_DATUM <= p_DATE_END)
+    GROUP BY t.TR_IZVOD_RACUN, t.TR_BROJ
+    ORDER BY t.TR_IZVOD_RACUN, MAX(t.TR_DATUM), t.TR_BROJ;
+END
+GO
