@@ -175,4 +175,60 @@ Public Class MainCrmTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' With a user logged (the launcher's tile), every page of the side bar opens in turn: a docked
+    ''' page becomes an MDI child (disposed before the next), a dialog page or picker is closed once
+    ''' on screen. No message box, no unhandled exception, no step over 30 s (a watchdog then closes
+    ''' the dialogs left open). IZLAZ is the window's own exit, passed at the end.
+    ''' </summary>
+    <Fact>
+    Public Sub OpensEveryPageOfItsMenu()
+        StartBehindLicenceCheck(True)
+        G_Korisnik_Logged = New BASE_User(1)
+        Dim lFaults As New List(Of String)
+        Dim sCurrent As String = ""
+        Dim dStart As Date = Now
+        Dim oUnhandled As Threading.ThreadExceptionEventHandler = Sub(o, e) lFaults.Add(sCurrent & ": unhandled " & e.Exception.GetType().Name & " " & e.Exception.Message)
+        Dim frm As frm_Main_CRM = Nothing
+        Assert.Empty(AnswerMessageBoxes(Sub() frm = New frm_Main_CRM))
+        AddHandler Application.ThreadException, oUnhandled
+        Dim oWatch As New Timer With {.Interval = 1000}
+        AddHandler oWatch.Tick, Sub()
+                                    If Now.Subtract(dStart).TotalSeconds < 30 Then Exit Sub
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                        f.Close()
+                                    Next
+                                End Sub
+        oWatch.Start()
+        Try
+            Using frm
+                frm.Show()
+                Dim lKeys As List(Of String) = Find(Of UltraExplorerBar)(frm, "exBar").Groups(0).Items.Cast(Of UltraExplorerBarItem).Select(Function(i) i.Key).Where(Function(k) k <> "IZLAZ").ToList()
+                Assert.NotEmpty(lKeys)
+                For Each sKey As String In lKeys
+                    sCurrent = sKey
+                    dStart = Now
+                    Dim lDialogs As New List(Of String)
+                    Dim lShown As List(Of String) = AnswerMessageBoxes(Sub() ClickMenu(frm, sKey), Sub(f)
+                                                                                                        lDialogs.Add(f.GetType().Name)
+                                                                                                        f.Close()
+                                                                                                    End Sub)
+                    Dim lPages As List(Of Form) = frm.MdiChildren.Where(Function(c) Not TypeOf c Is frm_BASE_WELCOME).ToList()
+                    Dim sPage As String = sKey & String.Concat(lDialogs.Select(Function(n) " (" & n & ")")) & String.Concat(lPages.Select(Function(c) " [" & c.GetType().Name & "]"))
+                    lShown.AddRange(AnswerMessageBoxes(Sub() lPages.ForEach(Sub(c) c.Dispose())))
+                    If lShown.Count > 0 Then lFaults.Add(sPage & ": " & String.Join(", ", lShown))
+                    If lDialogs.Count = 0 AndAlso lPages.Count = 0 Then lFaults.Add(sPage & ": nothing opened")
+                    If Not frm.Enabled Then lFaults.Add(sPage & ": the main window is left disabled")
+                    If Now.Subtract(dStart).TotalSeconds >= 30 Then lFaults.Add(sPage & ": did not return within 30 s")
+                Next
+                Assert.True(lFaults.Count = 0, String.Join(" | ", lFaults))
+                Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).Select(Function(f) f.GetType().Name))
+                Assert.Equal({"Upit"}, AnswerMessageBoxes(Sub() ClickMenu(frm, "IZLAZ")).ToArray())
+            End Using
+        Finally
+            oWatch.Dispose()
+            RemoveHandler Application.ThreadException, oUnhandled
+        End Try
+    End Sub
+
 End Class

@@ -313,4 +313,92 @@ Public Class CampaignTests
             frm.var_IsFormCLOSE_OK = True
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Every page of the main window's side bar (keys read from the window, ODJAVA last, IZLAZ left to
+    ''' the window's own exit) opens in turn, as a user goes through them: the new campaign's card is
+    ''' saved under a name, so the campaign pickers of history and report have it to choose, and the item
+    ''' list and report they open are closed; every other dialog is closed once on screen; docked pages
+    ''' are disposed before the next. Any message box, unhandled exception or step over 30 s is a fault.
+    ''' </summary>
+    <Fact>
+    Public Sub MainWindowOpensEveryPageOfItsMenuWithoutAFault()
+        Dim lFaults As New List(Of String)
+        Dim sCurrent As String = ""
+        Dim dStart As Date = Now
+        Dim sName As String = "Menu " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim lDialogs As New List(Of String)
+        Dim oUnhandled As Threading.ThreadExceptionEventHandler = Sub(o, e) lFaults.Add(sCurrent & ": unhandled " & e.Exception.GetType().Name & " " & e.Exception.Message)
+        Dim All As Func(Of Control, IEnumerable(Of Control)) = Function(c) c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+        Dim tmr As New Timer With {.Interval = 150}
+        Dim bBusy As Boolean = False
+        AddHandler tmr.Tick, Sub()
+                                 If bBusy Then Exit Sub
+                                 Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                 If f Is Nothing OrElse f.GetType().Name = "frm_BASE_DB_Get" Then Exit Sub
+                                 bBusy = True
+                                 Try
+                                     If f.GetType().Name.Contains("MessageBox") Then
+                                         Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                         lFaults.Add(sCurrent & ": " & f.Text & If(fi Is Nothing, "", " """ & CStr(fi.GetValue(f)) & """"))
+                                         f.Close()
+                                     ElseIf Now.Subtract(dStart).TotalSeconds >= 30 Then
+                                         lFaults.Add(sCurrent & ": " & f.GetType().Name & " still open after 30 s")
+                                         f.Close()
+                                     ElseIf TypeOf f Is SOLROMEX.frm_CAMP_Campaign AndAlso Not lDialogs.Contains(f.GetType().Name) Then
+                                         lDialogs.Add(f.GetType().Name)
+                                         Find(Of TextBox)(f, "txtNaziv").Text = sName
+                                         Find(Of Button)(f, "btnSave").PerformClick()
+                                         f.Close()
+                                     ElseIf TypeOf f Is SOLROMEX.frm_CAMP_CampaignsList Then
+                                         lDialogs.Add(f.GetType().Name)
+                                         Dim grd As UltraGrid = Find(Of UltraGrid)(f, "grdStavke")
+                                         Dim oRow As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).FirstOrDefault(Function(r) CStr(r.Cells("CMP_NAME").Value) = sName)
+                                         If oRow Is Nothing Then
+                                             lFaults.Add(sCurrent & ": the campaign saved is not in the picker")
+                                             f.Close()
+                                         Else
+                                             grd.ActiveRow = oRow
+                                             Find(Of Button)(f, "btnChose").PerformClick()
+                                         End If
+                                     Else
+                                         lDialogs.Add(f.GetType().Name)
+                                         f.Close()
+                                     End If
+                                 Finally
+                                     bBusy = False
+                                 End Try
+                             End Sub
+        AddHandler Application.ThreadException, oUnhandled
+        Try
+            Using frm As New SOLROMEX.frm_Main_Campaign
+                frm.Show()
+                tmr.Start()
+                Dim lKeys As List(Of String) = Find(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBar)(frm, "exBar").Groups.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarGroup).
+                    SelectMany(Function(g) g.Items.Cast(Of Infragistics.Win.UltraWinExplorerBar.UltraExplorerBarItem)).Select(Function(i) i.Key).
+                    Where(Function(k) k <> "IZLAZ").OrderBy(Function(k) k = "ODJAVA").ToList()
+                Assert.Contains("ODJAVA", lKeys)
+                For Each sKey As String In lKeys
+                    sCurrent = sKey
+                    dStart = Now
+                    lDialogs.Clear()
+                    frm.ShowPage(sKey)
+                    Dim lPages As List(Of Form) = frm.MdiChildren.Where(Function(c) Not TypeOf c Is SOLROMEX.frm_CAMP_WELCOME).ToList()
+                    If sKey = "WELLCOME" Then lPages = frm.MdiChildren.ToList()
+                    If lDialogs.Count = 0 AndAlso lPages.Count = 0 Then lFaults.Add(sKey & ": nothing opened")
+                    If Not frm.Enabled Then lFaults.Add(sKey & ": the main window is left disabled")
+                    If sKey <> "WELLCOME" AndAlso sKey <> "ODJAVA" Then lPages.ForEach(Sub(c) c.Dispose())
+                    If sKey = "POVIJEST" Then Assert.Contains("frm_CAMP_CampaignItemList", lDialogs)
+                    If sKey = "IZVJESTAJ" Then Assert.Contains("frm_CAMP_Report", lDialogs)
+                Next
+                Application.DoEvents()
+                Assert.True(lFaults.Count = 0, String.Join(" | ", lFaults))
+                Assert.NotNull(frm.GetIstance(GetType(frm_Login)))
+                frm.var_IsFormCLOSE_OK = True
+            End Using
+        Finally
+            tmr.Dispose()
+            RemoveHandler Application.ThreadException, oUnhandled
+        End Try
+    End Sub
 End Class

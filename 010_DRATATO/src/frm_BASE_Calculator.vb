@@ -3,6 +3,7 @@ Public Class frm_BASE_Calculator
     Private Sub frm_BASE_Calculator_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close keeps this instance alive, so the next Show brings back the same
         ' display and memory.
+        If Me.Modal Then Exit Sub ' shown as a dialog (each caller disposes it after): Mono leaves the owner disabled after a hidden dialog
         e.Cancel = True
         Me.Hide()
     End Sub

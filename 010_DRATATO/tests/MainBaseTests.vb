@@ -107,4 +107,61 @@ Public Class MainBaseTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Every page of the side bar (keys read from the window; IZLAZ is the window's own exit) opens in
+    ''' turn: a docked page becomes an MDI child, disposed before the next; a dialog page or picker is
+    ''' closed once on screen. Any message box, unhandled exception or dialog still open after 30 s
+    ''' (then closed) is a fault.
+    ''' </summary>
+    <Fact>
+    Public Sub OpensEveryPageOfItsMenuWithoutAFault()
+        Dim lFaults As New List(Of String)
+        Dim lDialogs As New List(Of String)
+        Dim sCurrent As String = ""
+        Dim dStart As Date = Now
+        Dim oUnhandled As Threading.ThreadExceptionEventHandler = Sub(o, e) lFaults.Add(sCurrent & ": unhandled " & e.Exception.GetType().Name & " " & e.Exception.Message)
+        Dim tmr As New Timer With {.Interval = 150}
+        AddHandler tmr.Tick, Sub()
+                                 Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                 If f Is Nothing OrElse f.GetType().Name = "frm_BASE_DB_Get" Then Exit Sub
+                                 If f.GetType().Name.Contains("MessageBox") Then
+                                     Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                     lFaults.Add(sCurrent & ": " & f.Text & If(fi Is Nothing, "", " """ & CStr(fi.GetValue(f)) & """"))
+                                 ElseIf Now.Subtract(dStart).TotalSeconds >= 30 Then
+                                     lFaults.Add(sCurrent & ": " & f.GetType().Name & " still open after 30 s")
+                                 Else
+                                     lDialogs.Add(f.GetType().Name)
+                                 End If
+                                 f.Close()
+                             End Sub
+        Dim frm As frm_Main_Base = Nothing
+        Assert.Empty(MessageBoxesOf(Sub() frm = New frm_Main_Base))
+        AddHandler Application.ThreadException, oUnhandled
+        Try
+            Using frm
+                frm.Show()
+                tmr.Start()
+                Dim lKeys As List(Of String) = CType(frm.Controls.Find("exBar", True)(0), UltraExplorerBar).Groups.Cast(Of UltraExplorerBarGroup).
+                    SelectMany(Function(g) g.Items.Cast(Of UltraExplorerBarItem)).Select(Function(i) i.Key).Where(Function(k) k <> "IZLAZ").ToList()
+                Assert.NotEmpty(lKeys)
+                For Each sKey As String In lKeys
+                    sCurrent = sKey
+                    dStart = Now
+                    lDialogs.Clear()
+                    ClickMenu(frm, sKey)
+                    Dim lPages As List(Of Form) = frm.MdiChildren.Where(Function(c) Not TypeOf c Is frm_BASE_WELCOME).ToList()
+                    If lDialogs.Count = 0 AndAlso lPages.Count = 0 Then lFaults.Add(sKey & ": nothing opened")
+                    If Not frm.Enabled Then lFaults.Add(sKey & ": the main window is left disabled")
+                    lPages.ForEach(Sub(c) c.Dispose())
+                Next
+                Application.DoEvents()
+                Assert.True(lFaults.Count = 0, String.Join(" | ", lFaults))
+                frm.var_IsFormCLOSE_OK = True
+            End Using
+        Finally
+            tmr.Dispose()
+            RemoveHandler Application.ThreadException, oUnhandled
+        End Try
+    End Sub
+
 End Class

@@ -50,6 +50,7 @@ Partial Class frm_IZV_FIN_SO_ARTIKLI_POJED
         Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Date", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
         Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
         Me.cmbComplete = New System.Windows.Forms.ComboBox() With {.Name = "cmbComplete", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
+        Me.cmbComplete.Items.AddRange(New Object() {"Otvoreni", "Zatvoreni", "Svi"})
         Me.cbStatus = New System.Windows.Forms.CheckBox() With {.Name = "cbStatus", .Text = "Status", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
         Me.lblOrgJed = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOrgJed", .Text = "OrgJed", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
         Me.cbOrgJed = New System.Windows.Forms.CheckBox() With {.Name = "cbOrgJed", .Text = "OrgJed", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}

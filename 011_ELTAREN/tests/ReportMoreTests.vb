@@ -638,4 +638,139 @@ Public Class ReportMoreTests
             If frm IsNot Nothing Then frm.Dispose()
         End Try
     End Sub
+    ' An advance of 250.00 gross at 25 % entered on the advance card for a customer (payment type from its list) and
+    ' saved; the card's Print Preview hands it to frm_Report (FIN_ISPIS_Avans) and the report stand-in's PDF holds the
+    ' advance's number, amount and customer. The card's file-save worker that follows the preview is waited for.
+    <Fact>
+    Public Sub AdvancePrintedFromItsCard()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Prodaja_Registered = True}
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID, PAY_IS_ACTIVE) SELECT 'Virman', 0, 3, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM PAYMENT_TYPES WHERE PAY_NAME = 'Virman')")
+        G_PAYMENT_TYPES = Nothing
+        ' Premises and payment device the bill is numbered under (the own company's OIB), the user's OIB.
+        G_Postavke_DB.COMPANY.OIB = "12345678903"
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = G_Postavke_DB.COMPANY.OIB, .v_oznaka_poslovnog_prostora = "AV" & Tag(),
+            .v_radno_vrijeme = "0-24", .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "1", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        G_POSLOVNI_PROSTOR_VP = New FIS_PoslovniProstor(CInt(oPP.ID))
+        G_NAPLATNI_UREDJAJ_VP = New FIS_NaplatniUredjaj(oNU.ID)
+        G_POSLOVNI_PROSTOR_MP = G_POSLOVNI_PROSTOR_VP
+        G_NAPLATNI_UREDJAJ_MP = G_NAPLATNI_UREDJAJ_VP
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {.ID_PoslovnogProstora_VP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_VP = oNU.ID,
+            .ID_PoslovnogProstora_MP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_MP = oNU.ID}
+        Scalar("UPDATE USERS SET USR_OIB = '69435151530' WHERE USR_ID = 1")
+        G_AllUsers = Nothing
+        G_Postavke_DB.DEFAULT_TAX_ID = 1
+        G_Postavke_DB.DEFAULT_TAX = 25
+        Dim sCustomer As String = "Predujam Kupac " & Tag()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('" & sCustomer & "'); SELECT LAST_INSERT_ID()"))
+
+        Dim sPdf As String = Nothing, iBill As Integer = 0, iPreviews As Integer = 0
+        ' A folder for bills is set: after the preview the card's worker saves the advance's PDF there.
+        Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "avans-" & Tag())
+        IO.Directory.CreateDirectory(sDir)
+        G_Postavke_DB.FIN_BILL_PATH = sDir
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using f As New frm_FIN_Avans
+                    f.Show()
+                    f.LoadOfferData(New FIN_Offer With {.COMPANY_ID = iComp, .COMPANY_NAME = sCustomer, .OFFER_LABEL = ""})
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(
+                        Sub(p)
+                            Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(p, "grdItems")
+                            grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("PAY_NAME").Value) = "Virman")
+                            Press(p, "btnOK")
+                        End Sub, Sub() Press(f, "btnListPaymentType"))
+                    Ctl(Of Control)(f, "txtTOTAL").Text = "250"
+                    f.CalculateAvans(False)
+                    Press(f, "btnSave")
+                    If Not f.ISChanged Then Exit Sub
+                    iBill = f.m_Bill.ID
+                    iPreviews = WhileOpen(Of frm_Report)(Sub(r)
+                                                             sPdf = PdfText(r)
+                                                             r.Close()
+                                                         End Sub, Sub() Press(f, "btnPrintPreview"))
+                    Dim bw As ComponentModel.BackgroundWorker = CType(f.GetType().GetField("_bwFileSave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ComponentModel.BackgroundWorker)
+                    Dim tEnd As Date = Now.AddSeconds(30)
+                    While bw.IsBusy AndAlso Now < tEnd
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(20)
+                    End While
+                    Assert.False(bw.IsBusy)
+                End Using
+            End Sub)
+        G_Postavke_DB.FIN_BILL_PATH = ""
+        Assert.Empty(lShown)
+        Assert.True(iBill > 0)
+        Assert.Equal(1, iPreviews)
+        Dim oAdvance As New FIN_Bill(iBill)
+        Assert.Equal(2, oAdvance.BILL_TYPE_ID)
+        Assert.Equal(200.0, oAdvance.PRICE)
+        Assert.Equal(50.0, oAdvance.PDV)
+        Assert.StartsWith("%PDF", sPdf)
+        ' The stand-in writes each report parameter as its name followed by its value.
+        Dim Param = Function(sName As String) Text.RegularExpressions.Regex.Match(sPdf, "\(" & sName & "\) Tj ET\s*BT [^(]*\(([^)]*)\)").Groups(1).Value
+        Assert.Equal(oAdvance.BROJRACUNA, Param("R_number"))
+        Assert.Equal(sCustomer, Param("BUYER"))
+        Assert.Equal("250", Param("AvansTOTAL"))
+        Assert.Equal("200", Param("Avans_netto"))
+        Assert.Equal("50", Param("AvansPDV"))
+        Dim sSaved As String = IO.Directory.GetFiles(sDir).Single()
+        Assert.EndsWith("RN_" & oAdvance.BROJRACUNA & "_" & sCustomer.Replace(" ", "_") & ".PDF", sSaved)
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(sSaved))
+        IO.Directory.Delete(sDir, True)
+    End Sub
+    ' Orders by article (frm_IZV_FIN_SO_ARTIKLI_POJED, action 725): two seller orders of January 2063 (2 x 50 at 25 % and
+    ' 1 x 20 at 13 % less 10 % on the 10th, 3 x 10 at 25 % on the 20th), one of 2064 and a supplier's order stay out. The
+    ' period on the screen gives each line with its amount without and with tax; a shorter period keeps the 20th's line.
+    <Fact>
+    Public Sub OrdersByArticle()
+        Exec("INSERT INTO TAXES (TAX_NAME, TAX_VALUE) VALUES ('S25-63', 25), ('S13-63', 13);" & vbCrLf &
+             "INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES ('SA63', 'Artikl SA63'), ('SB63', 'Artikl SB63'), ('SC63', 'Artikl SC63');" & vbCrLf &
+             "INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Narucitelj 63 d.o.o.', '63000000001');" & vbCrLf &
+             "INSERT INTO SELLERORDERS (SO_LABEL, SO_COMPANY_ID, SO_DATE_DOCUMENT, SO_IS_NARUDZBA_DOBAVLJACA) VALUES" &
+             " ('1-N-63', (SELECT COMPANY_ID FROM COMPANY WHERE OIB = '63000000001'), '2063-01-10 10:00', 0), ('2-N-63', NULL, '2063-01-20 10:00', 0)," &
+             " ('3-N-64', NULL, '2064-01-20 10:00', 0), ('4-D-63', NULL, '2063-01-20 11:00', 1);" & vbCrLf &
+             "INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT, SOA_TAX_ID) VALUES" &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '1-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SA63'), 2, 50, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '1-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SB63'), 1, 20, 10, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S13-63'))," &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '2-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 3, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '3-N-64'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 7, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '4-D-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 5, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))")
+        Dim frm As frm_IZV_FIN_SO_ARTIKLI_POJED = Nothing
+        Try
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Nothing
+            Dim Find = Sub(dFrom As Date, dTo As Date)
+                           Ctl(Of CheckBox)(frm, "cbDate").Checked = True
+                           Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtStart").Value = dFrom
+                           Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtEnd").Value = dTo
+                           Press(frm, "btnFind")
+                       End Sub
+            Assert.Empty(MessagesOf(Sub()
+                                        frm = New frm_IZV_FIN_SO_ARTIKLI_POJED(New BASE_FILTER, False)
+                                        frm.Show()
+                                        Find(New Date(2063, 1, 1), New Date(2063, 12, 31))
+                                    End Sub))
+            grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+            Dim dt As DataTable = CType(grd.DataSource, DataTable)
+            Assert.Equal(3, grd.Rows.Count)
+            Assert.Equal("Broj stavki u listi: 3", grd.Text)
+            Assert.Equal(6.0, Total(dt, "SOA_COUNT"), 2)
+            Assert.Equal(148.0, Total(dt, "TOTAL"), 2)
+            Assert.Equal(182.84, Total(dt, "TOTAL_BRUTO"), 2)
+            Dim rB As DataRow = dt.Select("ART_SIFRA = 'SB63'").Single()
+            Assert.Equal("1-N-63", CStr(rB("SO_LABEL")))
+            Assert.Equal("Narucitelj 63 d.o.o.", CStr(rB("PARTNER")))
+            Assert.Equal(20.34, CDbl(rB("TOTAL_BRUTO")), 2)
+
+            Assert.Empty(MessagesOf(Sub() Find(New Date(2063, 1, 15), New Date(2063, 1, 31))))
+            dt = CType(grd.DataSource, DataTable)
+            Dim rC As DataRow = dt.Rows.Cast(Of DataRow).Single()
+            Assert.Equal("SC63", CStr(rC("ART_SIFRA")))
+            Assert.Equal(37.5, CDbl(rC("TOTAL_BRUTO")), 2)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+    End Sub
 End Class

@@ -478,4 +478,88 @@ Public Class SalesTests
         ' The one box: the refusal of the unallotted 25.00.
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
     End Sub
+    ''' <summary>Runs a step answering every message box it shows with OK (the bill card's "leave without saving?"
+    ''' too); returns the boxes' texts other than that question.</summary>
+    Private Shared Function AnsweredOk(ByVal oStep As Action) As List(Of String)
+        Dim lShown As New List(Of String)
+        Using oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name.Contains("MessageBox") Then
+                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                Dim sText As String = If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+                                                If Not sText.StartsWith("Izlaz bez snimanja") Then lShown.Add(sText)
+                                                f.DialogResult = DialogResult.OK
+                                            End If
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            oStep()
+        End Using
+        Return lShown
+    End Function
+
+    ' An advance for the saved offer is closed on the offer's final bill as the forms run it under the fiscal rules: the
+    ' wholesale bill that would take the open advance (125.00) is refused ("storno the advance first") and not saved;
+    ' the advance, opened on its card, is storned through its button (-125.00, linked to the advance); the offer's
+    ' bill, now carrying no advance, is saved paid by transfer (net 60.00, tax 15.00) and the storno gets the bill as
+    ' the one that paid it.
+    <Fact>
+    Public Sub AdvanceIsStornedAndClosedOnTheOffersBill()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Dim iComp As Integer = NewCompany()
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_DB.DEFAULT_TAX_ID = 1
+        G_Postavke_DB.DEFAULT_TAX = 25
+        Dim iOffer As Integer = 0, iRefusedBill As Integer = -1, iAdvance As Integer = 0, iStorno As Integer = 0, iBills As Integer = 0
+        Dim lShown As List(Of String) = AnsweredOk(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.AddArticleToGrid(iB, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                    WhileOpen(Of frm_FIN_Avans)(AddressOf SaveAdvance, Sub() Press(frm, "btnAvans"))
+                    WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                      WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(f, "btnListPaymentType"))
+                                                      Press(f, "btnSave")
+                                                      Press(f, "btnCancel")
+                                                  End Sub, Sub() Press(frm, "btnBill"))
+                    iRefusedBill = New FIN_Offer(iOffer).BILL_ID
+                    iAdvance = New FIN_Offer(iOffer).AVANS_ID
+                    Using fa As New frm_FIN_Avans
+                        fa.Show()
+                        fa.LoadData(New FIN_Bill(iAdvance))
+                        Press(fa, "btnStorn")
+                        Press(fa, "btnSave")
+                        If fa.ISChanged Then iStorno = fa.m_Bill.ID
+                    End Using
+                    iBills = WhileOpen(Of frm_FIN_Bill_VP)(AddressOf SaveBill, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Unesite iznos avansa!", "Nije dozvoljeno storniranje avansa kroz završni račun kod fiskalizacije FI i F2!" & vbNewLine &
+                                   "Potrebno je prethodno stornirati avans!"}, lShown.ToArray())
+        Assert.Equal(0, iRefusedBill)
+        Dim oOffer As New FIN_Offer(iOffer)
+        Assert.True(iStorno > 0)
+        Dim oStorno As New FIN_Bill(iStorno)
+        Assert.Equal(2, oStorno.BILL_TYPE_ID)
+        Assert.Equal(iAdvance, oStorno.BILLL_ID_STORNED)
+        Assert.Equal(-100.0, oStorno.PRICE)
+        Assert.Equal(-25.0, oStorno.PDV)
+        Assert.Equal(1, iBills)
+        Assert.True(oOffer.BILL_ID > 0)
+        Dim oBill As New FIN_Bill(oOffer.BILL_ID)
+        Assert.NotEqual("", oBill.BROJRACUNA)
+        Assert.Equal(60.0, oBill.PRICE)
+        Assert.Equal(15.0, oBill.PDV)
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM BILLS_AVANSI WHERE BAV_BL_ID = " & oBill.ID)))
+        Assert.Equal(oBill.ID, oStorno.BL_ID_PAIDBYAVANS)
+        Assert.Equal(0, New FIN_Bill(iAdvance).BL_ID_PAIDBYAVANS)
+    End Sub
+
 End Class

@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card. Pickers and cards
+''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued. Pickers and cards
 ''' the steps open are answered through WhileOpen, message boxes through MessageBoxesOf.
 ''' </summary>
 Public Class ServiceMoreTests
@@ -639,5 +639,162 @@ Public Class ServiceMoreTests
         Assert.Equal(1, iReports)
         Assert.Contains("Perilica " & m_sTag, sPdf)
         Assert.Contains("Zaprimljen " & m_sTag, sPdf)
+    End Sub
+
+    ' The machine editor (frm_SER_Stroj) as the machines list (frm_ITEM_LIST 16) opens it: Add, a name without a type
+    ' is refused ("Odaberite vrstu!"), the type is picked from the types list (18) and Save stores the machine, which
+    ' the list then shows and selects; Detail reopens it read-only with its stored values, Edit / Save changes it.
+    <Fact>
+    Public Sub Machine_CreatedFromItsListReopenedAndChanged()
+        Exec("INSERT INTO STROJEVIOPREMA_TIP (SOT_NAZIV) VALUES (@p0)", "Tokarilica " & m_sTag)
+        Dim sNaziv As String = "Stroj " & m_sTag
+        Dim lSeen As New List(Of String)
+        Dim iSelected As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frmList As New frm_ITEM_LIST(False, 16, True)
+                    frmList.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_Stroj)(Safe(Of frm_SER_Stroj)(
+                        Sub(f)
+                            C(f, "txtNaziv").Text = sNaziv
+                            C(f, "txtSerijskiBroj").Text = "SB-1"
+                            C(f, "txtOznaka").Text = "T1"
+                            Press(f, "btnSave")
+                            Assert.True(f.Visible)
+                            WhileOpen(Of frm_ITEM_LIST)(Sub(p)
+                                                            If p Is frmList Then Exit Sub
+                                                            CType(C(p, "grdItems"), UltraGrid).ActiveRow = CType(C(p, "grdItems"), UltraGrid).Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("SOT_NAZIV").Value) = "Tokarilica " & m_sTag)
+                                                            Press(p, "btnChose")
+                                                        End Sub, Sub() Press(f, "btnListVrsta"))
+                            CType(C(f, "nePriceNabava"), Infragistics.Win.UltraWinEditors.UltraNumericEditor).Value = 1250.5
+                            Press(f, "btnSave")
+                            lSeen.Add(C(f, "labVrsta").Text)
+                            Press(f, "btnClose")
+                        End Sub), Sub() Press(frmList, "btnAdd")))
+                    iSelected = CInt(CType(C(frmList, "grdItems"), UltraGrid).ActiveRow.Cells("SO_ID").Value)
+                    Assert.Equal(1, WhileOpen(Of frm_SER_Stroj)(Safe(Of frm_SER_Stroj)(
+                        Sub(f)
+                            lSeen.Add(C(f, "txtNaziv").Text & "|" & C(f, "txtSerijskiBroj").Text & "|" & C(f, "labVrsta").Text & "|" & C(f, "btnSave").Visible)
+                            Press(f, "btnEdit")
+                            C(f, "txtNapomena").Text = "servis svakih 500 h"
+                            C(f, "txtSerijskiBroj").Text = "SB-2"
+                            Press(f, "btnSave")
+                            Press(f, "btnClose")
+                        End Sub), Sub() Press(frmList, "btnDetail")))
+                End Using
+            End Sub)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({"Odaberite vrstu!"}, lShown)
+        Assert.Equal({"Tokarilica " & m_sTag, sNaziv & "|SB-1|Tokarilica " & m_sTag & "|False"}, lSeen)
+        Dim oStroj As New SER_STROJEVIOPREMA(iSelected)
+        Assert.Equal(sNaziv, oStroj.SO_NAZIV)
+        Assert.Equal("SB-2", oStroj.SO_SERIJSKI_BROJ)
+        Assert.Equal("T1", oStroj.SO_OZNAKA)
+        Assert.Equal("servis svakih 500 h", oStroj.SO_NAPOMENA)
+        Assert.Equal("Tokarilica " & m_sTag, oStroj.SOT_NAZIV)
+        Assert.Equal(1250.5, CDbl(oStroj.SO_PRICE_NABAVA), 2)
+    End Sub
+
+    ' The status of a stored base order changed on its card (ShowServisniNalogDetail): Edit, a status picked from the
+    ' status list and Cancel leave the stored status; picked again and saved, the card shows the new status with
+    ' today's status date and the order stores both; a later Save that keeps the status keeps its date.
+    <Fact>
+    Public Sub BaseOrder_StatusChangedOnItsCard()
+        Dim sStari As String = "Zaprimljen " & m_sTag, sNovi As String = "Na čekanju " & m_sTag
+        Dim iStari As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", sStari))
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0)", sNovi)
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Popravak " & m_sTag))
+        Dim iOU As Integer = CInt(Exec("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Servis " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .STATUS_ID = iStari, .VRSTA_ID = iVrsta, .OrganisationUnitID = iOU, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .PROIZVOD_OPREMA = "Bušilica " & m_sTag, .OPIS_KVARA = "ne radi", .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Exec("UPDATE SERVISNINALOZI SET SN_DATUM_STATUSA = @p0 WHERE SN_ID = @p1", Today.AddDays(-3).AddHours(9), oNalog.ID)
+        Dim lSeen As New List(Of String)
+        Dim dStatus As Date
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
+                    Sub(frm)
+                        lSeen.Add(C(frm, "lblNalogStatus").Text)
+                        Press(frm, "btnEdit")
+                        Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sNovi, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                        lSeen.Add(C(frm, "lblNalogStatus").Text)
+                        Press(frm, "btnCancel")
+                        lSeen.Add(C(frm, "lblNalogStatus").Text)
+                        Assert.Equal(iStari, New SER_Nalog(oNalog.ID).STATUS_ID)
+                        Press(frm, "btnEdit")
+                        Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sNovi, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                        Press(frm, "btnSave")
+                        Assert.True(frm.ISChanged)
+                        lSeen.Add(C(frm, "lblNalogStatus").Text & "|" & C(frm, "lblStatusDate").Text.Contains(Today.ToString("dd.MM.yyyy")) & "|" & C(frm, "btnEdit").Visible)
+                        dStatus = New SER_Nalog(oNalog.ID).DATE_STATUSA
+                        Press(frm, "btnEdit")
+                        C(frm, "txtOpisKvara").Text = "ne radi, mijenja se prekidač"
+                        Press(frm, "btnSave")
+                        Press(frm, "btnClose")
+                    End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+            End Sub)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal({sStari, sNovi, sStari, sNovi & "|True|True"}, lSeen)
+        Assert.Equal(Today, dStatus.Date)
+        Dim oStored As New SER_Nalog(oNalog.ID)
+        Assert.Equal(sNovi, oStored.STATUS)
+        Assert.Equal("ne radi, mijenja se prekidač", oStored.OPIS_KVARA)
+        Assert.Equal(dStatus, oStored.DATE_STATUSA)
+    End Sub
+
+    ' With the setting that all goods must leave the warehouse before a final status (SER_CHECK_ROBA_ON_FINAL_STATUS), a
+    ' stored base order with 2 pieces of goods and a service cannot be saved in its final status while only 1 piece was
+    ' issued on its documents (refused with its box, the old status stays stored); once the second piece is issued, the
+    ' same Save stores the final status. The service item is not counted.
+    <Fact>
+    Public Sub BaseOrder_FinalStatusRefusedUntilItsGoodsAreIssued()
+        Dim sStari As String = "U radu " & m_sTag, sKraj As String = "Završen " & m_sTag
+        Dim iStari As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", sStari))
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME, SNS_IS_FINAL) VALUES (@p0, 1)", sKraj)
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Popravak " & m_sTag))
+        Dim iOU As Integer = CInt(Exec("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Servis " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .STATUS_ID = iStari, .VRSTA_ID = iVrsta, .OrganisationUnitID = iOU, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .PROIZVOD_OPREMA = "Pumpa " & m_sTag, .OPIS_KVARA = "curi", .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim iBrtva As Integer = NewArticle("Brtva " & m_sTag, 4, False)
+        For Each a In {(NewArticle("Rad " & m_sTag, 30, True), 1.0, 30.0), (iBrtva, 2.0, 4.0)}
+            Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = a.Item1, .ARTIKAL_OPIS = New FIN_Artical(a.Item1).NAZIV, .COUNT = a.Item2, .PRICE = a.Item3 / 1.25,
+                                                        .MPC = a.Item3, .MPC_WITH_DISCOUNT = a.Item3, .TAXES_ID = 1, .USER_ID = 1}
+            oItem.Insert()
+        Next
+        Dim iSkl As Integer = CInt(Exec("INSERT INTO SKLADISTA (SKL_NAME, SKL_IS_ROBNO) VALUES (@p0, 1); SELECT LAST_INSERT_ID()", "Servisno " & m_sTag))
+        Dim oIssue As Action = Sub()
+                                   Dim iDoc As Integer = CInt(Exec("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_SN_ID, SDZ_DATE_DOCUMENT) VALUES (@p0, 2, @p1, NOW()); SELECT LAST_INSERT_ID()", iSkl, oNalog.ID))
+                                   Exec("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT) VALUES (@p0, @p1, 1)", iDoc, iBrtva)
+                               End Sub
+        oIssue()
+        Dim iRefused As Integer = -1
+        Dim lShown As List(Of String)
+        G_Postavke_DB.SER_CHECK_ROBA_ON_FINAL_STATUS = True
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
+                        Sub(frm)
+                            Press(frm, "btnEdit")
+                            Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sKraj, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                            Press(frm, "btnSave")
+                            Assert.False(frm.ISChanged)
+                            iRefused = New SER_Nalog(oNalog.ID).STATUS_ID
+                            oIssue()
+                            Press(frm, "btnSave")
+                            Assert.True(frm.ISChanged)
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub)
+        Finally
+            G_Postavke_DB.SER_CHECK_ROBA_ON_FINAL_STATUS = False
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({"Kod prebacivanja naloga u krajnji status sav materijal mora biti razdužen sa skladišta!"}, lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal(iStari, iRefused)
+        Assert.Equal(sKraj, New SER_Nalog(oNalog.ID).STATUS)
     End Sub
 End Class
