@@ -39,7 +39,7 @@ Public Class LauncherTests
     End Function
 
     ''' <summary>Waits (pumping this thread's messages) until the condition holds or the time is up.</summary>
-    Private Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
+    Friend Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
         Dim dEnd As Date = Now.AddSeconds(iSeconds)
         Do Until oCondition()
             If Now > dEnd Then Return False

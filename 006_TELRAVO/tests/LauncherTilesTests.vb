@@ -30,16 +30,6 @@ Public Class LauncherTilesTests
         G_IsLogged = False
     End Sub
 
-    Private Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
-        Dim dEnd As Date = Now.AddSeconds(iSeconds)
-        Do Until oCondition()
-            If Now > dEnd Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(100)
-        Loop
-        Return True
-    End Function
-
     Private Shared Function Boxes() As IEnumerable(Of Form)
         Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox") OrElse f.GetType().Name = "ThreadExceptionDialog").ToList()
     End Function
@@ -68,7 +58,7 @@ Public Class LauncherTilesTests
                 ' The tiles take no focus, so the mouse's click is raised (PerformClick skips them).
                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(btn, {EventArgs.Empty})
                 Dim oMain As Form = Nothing
-                Assert.True(WaitFor(Function()
+                Assert.True(LauncherTests.WaitFor(Function()
                                         oMain = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = dExpected(sTile))
                                         Return (oMain IsNot Nothing AndAlso oMain.IsHandleCreated AndAlso oMain.Visible) OrElse Boxes().Any()
                                     End Function, 60), sTile & ": no window")
@@ -80,7 +70,7 @@ Public Class LauncherTilesTests
                                  If fi IsNot Nothing Then fi.SetValue(oForm, True)
                                  oForm.Close()
                              End Sub)
-                Assert.True(WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = dExpected(sTile)), 30), sTile & ": did not close")
+                Assert.True(LauncherTests.WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = dExpected(sTile)), 30), sTile & ": did not close")
             Next
         End Using
     End Sub
