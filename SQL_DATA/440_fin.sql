@@ -609,6 +609,17 @@ BEGIN
     LEFT JOIN ARTIKLI a ON a.ART_ID = ba.BA_ART_ID
     LEFT JOIN TAXES t ON t.TAX_ID = ba.BA_TAX_ID
     WHERE ba.BA_BL_ID = p_BL_ID ORDER BY ba.BA_ORDER, ba.BA_ID;
+    -- FIN_Bill reads the further sets by position: 2 advances taken on the bill, 3 packaging (none kept per bill),
+    -- 4 card transactions (by the bill's fiscal UUID), 5 the advance bills it paid (BL_ID_PAIDBYAVANS).
+    SELECT bav.*, t.TAX_VALUE, t.TAX_PNP_VALUE, av.BL_LABEL, av.BL_EUR_TECAJ
+    FROM BILLS_AVANSI bav
+    LEFT JOIN TAXES t ON t.TAX_ID = bav.BAV_TAX_ID
+    LEFT JOIN BILLS av ON av.BL_ID = bav.BAV_AVANS_ID
+    WHERE bav.BAV_BL_ID = p_BL_ID;
+    SELECT ba.* FROM BILLS_ARTIKLI ba WHERE 1 = 0;
+    SELECT m.* FROM FIN_TRANSACTIONS_MONRI m JOIN BILLS b ON b.BL_ID = p_BL_ID WHERE m.TM_BILL_UUID = b.BL_FIS_UUID;
+    SELECT av.BL_ID, av.BL_LABEL, av.BL_DATE_DOCUMENT, av.BL_PRICE, av.BL_PDV, av.BL_AVANS
+    FROM BILLS av WHERE av.BL_ID_PAIDBYAVANS = p_BL_ID AND av.BL_BT_ID = 2 ORDER BY av.BL_ID;
 END
 GO
 

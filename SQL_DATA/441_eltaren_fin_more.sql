@@ -748,12 +748,14 @@ END
 GO
 
 -- Header, lines, document counts (bills made from the order), service orders of its lines (none: service orders carry no
--- order line yet). Links of areas without tables here (work order, recipe, currency, cost centre) come back empty.
+-- order line yet), its latest work order. Links of areas without tables here (recipe, currency, cost centre) come back empty.
 CREATE OR REPLACE PROCEDURE FIN_SELLERORDER_GetByID(p_SO_ID INT)
 BEGIN
     SELECT so.*, c.CompanyName AS COMPANY_NAME, c.OIB AS COMPANY_OIB, CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME) AS CONTACT_NAME,
         CONCAT_WS(' ', uc.FIRST_NAME, uc.LAST_NAME) AS USER_CREATED, CONCAT_WS(' ', ur.FIRST_NAME, ur.LAST_NAME) AS USER_RESPONSABLE,
-        sos.SOS_NAZIV, sos.SOS_IS_FINAL, o.OFF_LABEL, sn.SN_LABEL, NULL AS PROFITNI_CENTAR_NAZIV, NULL AS VAL_NAZIV, NULL AS WO_ID, NULL AS WO_LABEL,
+        sos.SOS_NAZIV, sos.SOS_IS_FINAL, o.OFF_LABEL, sn.SN_LABEL, NULL AS PROFITNI_CENTAR_NAZIV, NULL AS VAL_NAZIV,
+        (SELECT MAX(w.WO_ID) FROM WO_WORKORDERS w WHERE w.WO_SO_ID = so.SO_ID) AS WO_ID,
+        (SELECT w.WO_LABEL FROM WO_WORKORDERS w WHERE w.WO_SO_ID = so.SO_ID ORDER BY w.WO_ID DESC LIMIT 1) AS WO_LABEL,
         NULL AS RCPT_ID, NULL AS RCPT_LABEL, so.SO_PRICE + so.SO_PDV AS SO_TOTAL,
         (SELECT COUNT(*) FROM BILLS b WHERE b.BL_SO_ID = so.SO_ID AND COALESCE(b.BL_AVANS, 0) = 0) AS BILL_COUNT_NO_AVANS, NULL AS COMP_ODGODA_PLACANJA
     FROM SELLERORDERS so
@@ -778,7 +780,8 @@ BEGIN
 END
 GO
 
--- The order list: partner, status, year / period, user, text, supplier orders (SO_IS_NARUDZBA_DOBAVLJACA), service order.
+-- The order list: partner, status, open / closed (INDEX 0 / 1: the status is not / is final; any other INDEX: all), year / period,
+-- user, text, supplier orders (SO_IS_NARUDZBA_DOBAVLJACA), service order.
 CREATE OR REPLACE PROCEDURE FIN_SELLERORDER_Get_By_Filter(p_COMPANY_ID BIGINT, p_CONTACT_ID CHAR(36), p_STATUS_ID INT, p_YEAR INT, p_DATE_START DATETIME(3),
     p_DATE_END DATETIME(3), p_USR_ID INT, p_INDEX INT, p_FIND_STRING VARCHAR(50), p_ORG_UNIT INT, p_SO_IS_NARUDZBA_DOBAVLJACA BOOLEAN, p_SN_ID INT)
 BEGIN
@@ -801,6 +804,7 @@ BEGIN
       AND (COALESCE(p_USR_ID, 0) = 0 OR so.SO_USR_ID_CREATED = p_USR_ID OR so.SO_USR_ID_RESPONSABLE = p_USR_ID)
       AND so.SO_IS_NARUDZBA_DOBAVLJACA = COALESCE(p_SO_IS_NARUDZBA_DOBAVLJACA, 0)
       AND (COALESCE(p_SN_ID, 0) = 0 OR so.SO_SN_ID = p_SN_ID)
+      AND (COALESCE(p_INDEX, 2) NOT IN (0, 1) OR COALESCE(sos.SOS_IS_FINAL, 0) = p_INDEX)
       AND (COALESCE(p_FIND_STRING, '') = '' OR so.SO_LABEL LIKE CONCAT('%', p_FIND_STRING, '%') OR so.SO_NAME LIKE CONCAT('%', p_FIND_STRING, '%')
            OR c.CompanyName LIKE CONCAT('%', p_FIND_STRING, '%') OR so.SO_PARTNER_NARUDZBA_BR LIKE CONCAT('%', p_FIND_STRING, '%'))
     ORDER BY so.SO_DATE_DOCUMENT DESC, so.SO_ID DESC;
@@ -862,7 +866,8 @@ BEGIN
 END
 GO
 
--- Order lines of the period (recapitulation of orders): partner, status, year / period, user, text, group, article, cost centre.
+-- Order lines of the period (recapitulation of orders): partner, status, open / closed (INDEX 0 / 1: the status is not / is final;
+-- any other INDEX: all), year / period, user, text, group, article, cost centre.
 CREATE OR REPLACE PROCEDURE FIN_SELLERORDERARTICALS_Get_By_Filter(p_COMPANY_ID BIGINT, p_STATUS_ID BIGINT, p_YEAR INT, p_DATE_START DATETIME(3),
     p_DATE_END DATETIME(3), p_USR_ID BIGINT, p_INDEX INT, p_FIND_STRING VARCHAR(50), p_ORG_UNIT INT, p_SO_IS_NARUDZBA_DOBAVLJACA BOOLEAN,
     p_GROUP_ID INT, p_ART_ID INT, p_COMPANY_ID_DOBAVLJAC BIGINT, p_MT_ID INT, p_ART_GROUP_MAIN_ID INT)
@@ -884,6 +889,7 @@ BEGIN
     WHERE (COALESCE(p_COMPANY_ID, 0) = 0 OR so.SO_COMPANY_ID = p_COMPANY_ID)
       AND (COALESCE(p_COMPANY_ID_DOBAVLJAC, 0) = 0 OR a.ART_DOBAVLJAC_ID = p_COMPANY_ID_DOBAVLJAC)
       AND (COALESCE(p_STATUS_ID, 0) = 0 OR so.SO_SOS_ID = p_STATUS_ID)
+      AND (COALESCE(p_INDEX, 2) NOT IN (0, 1) OR COALESCE(sos.SOS_IS_FINAL, 0) = p_INDEX)
       AND (COALESCE(p_YEAR, 0) = 0 OR YEAR(so.SO_DATE_DOCUMENT) = p_YEAR)
       AND (p_DATE_START IS NULL OR so.SO_DATE_DOCUMENT >= p_DATE_START)
       AND (p_DATE_END IS NULL OR so.SO_DATE_DOCUMENT <= p_DATE_END)

@@ -148,4 +148,31 @@ Public Class BASE_Company
         Return Mod_SMS.GetValidMobiles(Me.PHONE, bWithCountryPrefix, bOnlyCroatian)
     End Function
 
+    ''' <summary>
+    ''' The partner's document folder, built as BASE_Contact.GetDocumentPath builds a contact's: the
+    ''' documents path (or TELRAVO_PATH\FIRME\), the name when BASE_ADD_COMPANYNAME_TO_DOCUMENT_FOLDER_NAME
+    ''' is set, and the ID; created when missing. "" when no path is set; on a failure to create it,
+    ''' the error message.
+    ''' </summary>
+    Public Function GetDocumentPath() As String
+        Dim sPath As String
+        If G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim <> "" Then
+            sPath = G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim
+            If Not sPath.EndsWith("\") Then sPath += "\"
+        ElseIf G_Postavke_DB.TELRAVO_PATH.Trim <> "" Then
+            sPath = G_Postavke_DB.TELRAVO_PATH.Trim
+            If Not sPath.EndsWith("\") Then sPath += "\"
+            sPath += "FIRME\"
+        Else
+            Return ""
+        End If
+        If G_Postavke_DB.BASE_ADD_COMPANYNAME_TO_DOCUMENT_FOLDER_NAME Then sPath += RemoveFileIlegalCharacters(CompanyName) + "_"
+        sPath += Company_ID.ToString
+        If DirectoryExists(sPath) = False Then
+            Dim result As ResultStruct = CreateDirectory(sPath)
+            If result.iCodeID = -1 Then Return result.sMessage
+        End If
+        Return sPath
+    End Function
+
 End Class

@@ -316,4 +316,52 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         End Try
     End Sub
 
+    ''' <summary>Mail text to the partner of a reservation ([PARTNER] is replaced by its name): DB_SETTINGS.MAIL_REZERVACIJA_PARTNER.</summary>
+    Private Sub btnRezervacijaPartner_Click(sender As Object, e As EventArgs) Handles btnRezervacijaPartner.Click
+        Try
+            If (m_FORM_LOADED = False) Then Exit Sub
+            Dim fr As New frm_HELP_EditTxt_ORIG(Txt(G_Postavke_DB.MAIL_REZERVACIJA_PARTNER), True, btnRezervacijaPartner.Text, 4000, False, True, False)
+            If (fr.ShowDialog = DialogResult.OK) Then SaveDBSetting("MAIL_REZERVACIJA_PARTNER", fr.txtIMPUT.Text.Trim)
+            fr.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
+    Private Sub UltraButton8_Click(sender As Object, e As EventArgs) Handles UltraButton8.Click
+        MessageBox.Show("TeamViewer ID: " & GetTeamViewerId().ToString, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
+        StartProces("http://www.download.example/preuzimanje?id=150")
+    End Sub
+
+    ''' <summary>Tests that the snack program's database file / service path set above exists.</summary>
+    Private Sub btnTest_SN_SNACK_Click(sender As Object, e As EventArgs) Handles btnTest_SN_SNACK_DB.Click, btnTest_SN_SNACK_SERVICE.Click
+        Try
+            Dim sPath As String = Txt(If(sender Is btnTest_SN_SNACK_DB, G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH, G_Postavke_LOCAL.EXTERNAL_SN_SNACK_SERVICE_PATH)).Trim
+            If sPath <> "" AndAlso (IO.File.Exists(sPath) OrElse IO.Directory.Exists(sPath)) Then
+                MessageBox.Show("Putanja je dostupna!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Else
+                MessageBox.Show("Putanja nije dostupna!" & vbCrLf & sPath, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>SEND LOG: the error log (where mod_Log.ErrorFileWrite writes it) goes to the mail program as an attachment.</summary>
+    Private Sub UltraButton7_Click(sender As Object, e As EventArgs) Handles UltraButton7.Click
+        Try
+            Dim sDir As String = If(IO.Directory.Exists(Txt(G_Postavke_LOCAL.LogDirectory)), G_Postavke_LOCAL.LogDirectory, G_ApplicationPath & "\log")
+            Dim oMail As New BASE_MAPI
+            If oMail.AddAttachment(sDir & "\DRATATO_errorLog.txt") Then
+                oMail.SendMailPopup("LOG", "")
+            Else
+                MessageBox.Show("Log datoteka ne postoji!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
 End Class

@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 Partial Public Class frm_ADMIN_SUPER_ADMIN
     Inherits System.Windows.Forms.Form
 
-    Private Sub UltraButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton2.Click
+    Private Sub UltraButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UltraButton2.Click, lblEXTERN_DELTA_OMEGA.Click
         Try
             Dim oIMPUT As New frm_HELP_EditTxt_ORIG(Me.lblEXTERN_DELTA_OMEGA.Text, True, "", 500, False, True, False)
             oIMPUT.Location = MousePosition
@@ -444,7 +444,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         End Try
     End Sub
 
-    Private Sub pan6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pan6.Paint
+    Private Sub pan6_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pan6.Paint, pan5.Paint, panDodatneOpcije.Paint
 
     End Sub
 

@@ -73,6 +73,7 @@ Partial Public Class frm_BASE_CompanySite_FOOL
                 Dim oDB As New DAL_DB_BASE_MODUL(G_ConString)
                 grdContacts.DataSource = oDB.BASE_Contacts_GetByCompanyID(oCompany.Company_ID)
                 grdItems.DataSource = oDB.BASE_BUSSINES_GetByCompanyID(oCompany.Company_ID)
+                CheckFiles()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+Imports DRATATO.Tests.PartnerCardTests
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Windows.Forms
@@ -22,22 +22,6 @@ Public Class JobsTests
         Assert.Empty(MessageBoxesOf(Sub() bOK = LoadPostavkeDB()))
         Assert.True(bOK)
     End Sub
-
-    Private Shared Function C(ByVal frm As Control, ByVal sName As String) As Object
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
-    Private Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
-        Using oConn As New SqlConnection(G_ConString)
-            oConn.Open()
-            Using oCmd As New SqlCommand(sSql, oConn)
-                For i As Integer = 0 To args.Length - 1
-                    oCmd.Parameters.AddWithValue("@p" & i, args(i))
-                Next
-                Return oCmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     ''' <summary>
     ''' While the step runs, answers each shown dialog of type T once: oAct returns True when it has
@@ -148,7 +132,7 @@ Public Class JobsTests
             oRow.Cells("VALUE").Value = True
             Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
         End Using
-        Dim iID As Integer = CInt(Exec("SELECT USR_ID FROM USERS WHERE USER_NAME = @p0", sUser))
+        Dim iID As Integer = CInt(Scalar("SELECT USR_ID FROM USERS WHERE USER_NAME = @p0", sUser))
         Dim oUser As New BASE_User(iID)
         Assert.Equal("Marko Marić", oUser.NAZIV)
         Assert.Equal(iOcp, oUser.OCUPATION_ID)
@@ -170,8 +154,8 @@ Public Class JobsTests
             Assert.True(frm.IsChanged)
             Assert.Equal(sPath, C(frm, "txtBASE_COMPANY_DOCUMENTS").Text)
         End Using
-        Assert.Equal(sPath, Exec("SELECT BASE_COMPANY_DOCUMENTS FROM DB_SETTINGS"))
-        Assert.Equal(45, CInt(Exec("SELECT FIN_BILL_VALUTA FROM DB_SETTINGS")))
+        Assert.Equal(sPath, Scalar("SELECT BASE_COMPANY_DOCUMENTS FROM DB_SETTINGS"))
+        Assert.Equal(45, CInt(Scalar("SELECT FIN_BILL_VALUTA FROM DB_SETTINGS")))
     End Sub
 
     ' The backup of the backup-info screen: refused for a non-admin without a backup folder; for the
@@ -182,7 +166,7 @@ Public Class JobsTests
         Dim sRoot As String = Path.Combine(Path.GetTempPath(), "backup_" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Dim sDropbox As String = Path.Combine(sRoot, "dropbox")
         Directory.CreateDirectory(sDropbox)
-        Exec("UPDATE DB_SETTINGS SET SYS_DATE_BACKUP_LOCAL = NULL, SYS_DATE_BACKUP_NETWORK = NULL")
+        Scalar("UPDATE DB_SETTINGS SET SYS_DATE_BACKUP_LOCAL = NULL, SYS_DATE_BACKUP_NETWORK = NULL")
         G_APP_EXIT = False
         Try
             G_Korisnik_Logged = New BASE_User With {.ID = 2, .IsAdmin = False}
@@ -205,8 +189,8 @@ Public Class JobsTests
             Using oZip As New ICSharpCode.SharpZipLib.Zip.ZipFile(sZip)
                 Assert.Equal(New FileInfo(sBak).Length, oZip(0).Size)
             End Using
-            Assert.IsType(Of Date)(Exec("SELECT SYS_DATE_BACKUP_LOCAL FROM DB_SETTINGS"))
-            Assert.IsType(Of Date)(Exec("SELECT SYS_DATE_BACKUP_NETWORK FROM DB_SETTINGS"))
+            Assert.IsType(Of Date)(Scalar("SELECT SYS_DATE_BACKUP_LOCAL FROM DB_SETTINGS"))
+            Assert.IsType(Of Date)(Scalar("SELECT SYS_DATE_BACKUP_NETWORK FROM DB_SETTINGS"))
         Finally
             G_Korisnik_Logged = New BASE_User(1)
             G_Postavke_LOCAL.DROPBOX_FOLDER = ""
@@ -378,7 +362,7 @@ Public Class JobsTests
             Assert.Equal(0, grdSites.Rows.Count)
         End Using
         Assert.Equal(0, DL.BASE_Contacts_GetByCompanyID(iID).Rows.Count)
-        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM COMPANY WHERE COMPANY_ID = @p0", iSite)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM COMPANY WHERE COMPANY_ID = @p0", iSite)))
     End Sub
 
     ' A new appointment of the CRM calendar needs a title; with title and type it is stored and shown;

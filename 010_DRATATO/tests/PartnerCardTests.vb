@@ -20,11 +20,11 @@ Public Class PartnerCardTests
         G_Postavke_DB.SYS_YEAR_CLOSED = False
     End Sub
 
-    Private Shared Function C(ByVal frm As Control, ByVal sName As String) As Object
+    Friend Shared Function C(ByVal frm As Control, ByVal sName As String) As Object
         Return frm.Controls.Find(sName, True)(0)
     End Function
 
-    Private Shared Function Scalar(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
+    Friend Shared Function Scalar(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
         Using oConn As New SqlConnection(G_ConString)
             oConn.Open()
             Using oCmd As New SqlCommand(sSql, oConn)
@@ -176,6 +176,72 @@ Public Class PartnerCardTests
         Assert.Equal(iID, oSite.HEAD_COMPANY_ID)
     End Sub
 
+    ' Super-admin's "SEND LOG": with no error log it says so; the log of the log folder goes into a
+    ' mail draft as an attachment.
+    <Fact>
+    Public Sub SuperAdminSendsTheErrorLogByMail()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "slog_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sDir)
+        Dim sMark As String = Guid.NewGuid().ToString("N").Substring(0, 12)
+        Dim sOutbox As String = Path.Combine(Path.GetTempPath(), "outbox")
+        Directory.CreateDirectory(sOutbox)
+        Dim aBefore() As String = Directory.GetFiles(sOutbox, "*.eml")
+        G_Postavke_LOCAL.LogDirectory = sDir
+        Try
+            Using frm As New frm_ADMIN_SUPER_ADMIN
+                frm.Show()
+                Assert.Equal({"Info"}, MessageBoxesOf(Sub() Click(C(frm, "UltraButton7"))).ToArray())
+                File.WriteAllText(Path.Combine(sDir, "DRATATO_errorLog.txt"), sMark)
+                Assert.Empty(MessageBoxesOf(Sub() Click(C(frm, "UltraButton7"))))
+            End Using
+            Dim sB64 As String = Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(sMark))
+            Dim sDraft As String = Assert.Single(Directory.GetFiles(sOutbox, "*.eml").Except(aBefore).Where(Function(f) File.ReadAllText(f).Contains(sB64) OrElse File.ReadAllText(f).Contains(sMark)))
+            Assert.Contains("DRATATO_errorLog.txt", File.ReadAllText(sDraft))
+            File.Delete(sDraft)
+        Finally
+            G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+            Directory.Delete(sDir, True)
+        End Try
+    End Sub
+
+    ' The site card's "Dokumenti": the files of the partner's folder (documents path\ID) are counted
+    ' on the button, the button opens their list; with no documents path set it says so.
+    <Fact>
+    Public Sub SiteCardCountsAndOpensItsDocuments()
+        Dim DL As New DAL_DB_BASE_MODUL(G_ConString)
+        Dim iSite As Integer = DL.BASE_InsertOrUpdateCompany(New BASE_Company With {.CompanyName = "Dokumenti " & Guid.NewGuid().ToString("N").Substring(0, 6)})
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "cdoc_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(sDir, iSite.ToString))
+        File.WriteAllText(Path.Combine(sDir, iSite.ToString, "ugovor.txt"), "x")
+        Dim sOld As String = G_Postavke_DB.BASE_COMPANY_DOCUMENTS
+        G_Postavke_DB.BASE_COMPANY_DOCUMENTS = sDir
+        Try
+            Using f As New frm_BASE_CompanySite_FOOL
+                f.Show()
+                f.LoadData(New BASE_Company(iSite))
+                Dim sw As Stopwatch = Stopwatch.StartNew()
+                While C(f, "btnDokumenti").Text <> "Dokumenti (1)" AndAlso sw.Elapsed.TotalSeconds < 30
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                End While
+                Assert.Equal("Dokumenti (1)", C(f, "btnDokumenti").Text)
+                Dim iShown As Integer = -1
+                Assert.Empty(MessageBoxesOf(Sub()
+                    Answering(Of frm_Base_DocumentLista)(Sub(d)
+                                                             iShown = d.grdItems.Rows.Count
+                                                             d.Close()
+                                                         End Sub, Sub() C(f, "btnDokumenti").PerformClick())
+                                            End Sub))
+                Assert.Equal(1, iShown)
+                G_Postavke_DB.BASE_COMPANY_DOCUMENTS = ""
+                Assert.Equal({"Info"}, MessageBoxesOf(Sub() C(f, "btnDokumenti").PerformClick()).ToArray())
+            End Using
+        Finally
+            G_Postavke_DB.BASE_COMPANY_DOCUMENTS = sOld
+            Directory.Delete(sDir, True)
+        End Try
+    End Sub
+
     ''' <summary>Raises a button's Click though its page of the screen is not shown (as after the super-admin login).</summary>
     Private Shared Sub Click(ByVal oButton As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oButton, {EventArgs.Empty})
@@ -207,6 +273,53 @@ Public Class PartnerCardTests
             Assert.Equal("Server=127.0.0.1;Database=telravo", oSaved.EXTERN_TELRAVO)
             Assert.True(oSaved.HAVE_EVIDENCIJA_MODUL)
         Finally
+            G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        End Try
+    End Sub
+
+    ' Super-admin's "eMAIL PARTNERU ZA REZERVACIJU": the mail text is stored in DB_SETTINGS and read
+    ' back into the settings; a cancelled edit stores nothing.
+    <Fact>
+    Public Sub SuperAdminStoresTheReservationMailText()
+        Dim sText As String = "Poštovani [PARTNER], " & Guid.NewGuid().ToString("N")
+        Using frm As New frm_ADMIN_SUPER_ADMIN
+            frm.Show()
+            Assert.Equal({"Info"}, MessageBoxesOf(Sub()
+                Answering(Of frm_HELP_EditTxt_ORIG)(Sub(f)
+                                                        C(f, "txtIMPUT").Text = sText
+                                                        C(f, "btnChose").PerformClick()
+                                                    End Sub, Sub() Click(C(frm, "btnRezervacijaPartner")))
+                                  End Sub).ToArray())
+            Assert.Equal(sText, Scalar("SELECT MAIL_REZERVACIJA_PARTNER FROM DB_SETTINGS"))
+            Assert.Equal(sText, G_Postavke_DB.MAIL_REZERVACIJA_PARTNER)
+            Assert.Empty(MessageBoxesOf(Sub()
+                Answering(Of frm_HELP_EditTxt_ORIG)(Sub(f)
+                                                        Assert.Equal(sText, C(f, "txtIMPUT").Text)
+                                                        C(f, "txtIMPUT").Text = "odbačeno"
+                                                        C(f, "btnCancel").PerformClick()
+                                                    End Sub, Sub() Click(C(frm, "btnRezervacijaPartner")))
+                        End Sub))
+            Assert.Equal(sText, Scalar("SELECT MAIL_REZERVACIJA_PARTNER FROM DB_SETTINGS"))
+        End Using
+    End Sub
+
+    ' The snack program's two "Test" buttons: a path that exists is reported as reachable, a
+    ' missing or empty one as an error.
+    <Fact>
+    Public Sub SuperAdminTestsTheSnackProgramPaths()
+        Dim sFile As String = Path.GetTempFileName()
+        Try
+            G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = sFile
+            G_Postavke_LOCAL.EXTERNAL_SN_SNACK_SERVICE_PATH = sFile & ".nema"
+            Using frm As New frm_ADMIN_SUPER_ADMIN
+                frm.Show()
+                Assert.Equal({"Info"}, MessageBoxesOf(Sub() Click(C(frm, "btnTest_SN_SNACK_DB"))).ToArray())
+                Assert.Equal({"Greška"}, MessageBoxesOf(Sub() Click(C(frm, "btnTest_SN_SNACK_SERVICE"))).ToArray())
+                G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = ""
+                Assert.Equal({"Greška"}, MessageBoxesOf(Sub() Click(C(frm, "btnTest_SN_SNACK_DB"))).ToArray())
+            End Using
+        Finally
+            File.Delete(sFile)
             G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
         End Try
     End Sub

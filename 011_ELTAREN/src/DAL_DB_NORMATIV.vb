@@ -36,7 +36,7 @@ Public Class DAL_DB_NORMATIV
             InitializeCommand()
             AddParameter("@ART_ID", SqlDbType.Int, 25, CheckInteger(oFilter.ARTIKL_NORM_ID))
             AddParameter("@NORM_ARTIKAL_ID", SqlDbType.Int, 25, CheckInteger(oFilter.ARTIKL_ID))
-            AddParameter("@FIND_STRING", SqlDbType.NVarChar, 5, CheckString(oFilter.FindString))
+            AddParameter("@FIND_STRING", SqlDbType.NVarChar, 50, CheckString(oFilter.FindString))
             AddParameter("@NormativAsignedToArtical", SqlDbType.Int, 25, CheckInteger(oFilter.NormativAsignedToArtical))
             FillDataTable(NORMATIVS_GetByFilter)
         Catch ex As Exception

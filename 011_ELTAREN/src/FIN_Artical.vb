@@ -103,6 +103,21 @@ Public Class FIN_Artical
         SetData(oRow)
     End Sub
 
+    ''' <summary>The article whose code is sSifra (bBySifra: found by code, as the bill's fixed-code articles are);
+    ''' with no such code ArticleID stays 0.</summary>
+    Public Sub New(ByVal sSifra As String, ByVal bBySifra As Boolean)
+        Dim DAL_DB_FIN__ As New DAL_DB_FINANCE(G_ConString)
+        Try
+            Dim oTable As DataTable = DAL_DB_FIN__.FIN_ARTIKLI_GetBySifra(sSifra)
+            If oTable.Rows.Count > 0 Then
+                ArticleID = CInt(GetValue(oTable.Rows(0), "ART_ID"))
+                Refresh()
+            End If
+        Finally
+            DAL_DB_FIN__.Dispose()
+        End Try
+    End Sub
+
     Public Sub Refresh()
         Dim DAL_DB_FIN__ As New DAL_DB_FINANCE(G_ConString)
         Try

@@ -24,9 +24,10 @@ Partial Public Class FIN_Bill
 
             ' Closing or disposing an already disposed form would throw, and the Catch would then
             ' skip the message box.
+            ' Closed only: Send_E_RACUN's ShowDialog then returns (a modal form disposed from outside never leaves
+            ' its loop under Mono).
             If _FRM_PROGRESS_ROTOR.IsDisposed = False Then
                 _FRM_PROGRESS_ROTOR.Close()
-                _FRM_PROGRESS_ROTOR.Dispose()
 
             End If
 

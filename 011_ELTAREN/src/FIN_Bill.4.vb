@@ -455,6 +455,8 @@ Partial Public Class FIN_Bill
             ' warehouse that differs from it. Otherwise nothing moves.
             If Me.SKLADISTE_ID = 0 Then Exit Sub
 
+            ' Loaded here, not through the loading dialog that IsSkladisteAutotransfer_BySklad_ID opens: a form on this worker thread breaks Mono's WinForms.
+            If G_SKLADISTA Is Nothing Then G_SKLADISTA = StockData.MAT_SKLADISTE_GetAll()
             If Not IsSkladisteAutotransfer_BySklad_ID(Me.SKLADISTE_ID) Then Exit Sub
             ' Settings are loaded on first use, and this can happen on the worker thread.
             If G_RM_POSTAVKE Is Nothing Then Load_Postavke_RM()

@@ -263,6 +263,8 @@ Public Class RM_Document
             ' already in.
             If Me.DOCUMENT_ID <> 3 Then Exit Sub
             If Me.SKLADISTE_ID = 0 Then Exit Sub
+            ' Loaded here, not through the loading dialog that IsSkladisteAutotransfer_BySklad_ID opens: a form on this worker thread breaks Mono's WinForms.
+            If G_SKLADISTA Is Nothing Then G_SKLADISTA = oDB.MAT_SKLADISTE_GetAll()
             If IsSkladisteAutotransfer_BySklad_ID(Me.SKLADISTE_ID) = False Then Exit Sub
             ' Settings load on first use, so the default goods warehouse is known even if nothing
             ' has loaded them yet.

@@ -458,9 +458,10 @@ Partial Public Class frm_FIN_Avans
     End Sub
 
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
+        ' Save asks (overwrite?) and tells through MessageBoxes: the worker hands the save to the form's thread and waits.
+        Me.Invoke(New MethodInvoker(Sub()
         Try
-            ' The PDF is written only when a bill path is configured. This runs on the background
-            ' worker, not the UI thread.
+            ' The PDF is written only when a bill path is configured.
             If G_Postavke_DB.FIN_BILL_PATH.Trim <> "" Then
                 Dim v_file As New BASE_PrintReport
                 v_file.Save(m_frmRep.rptViewer.LocalReport, FileType.PDF, G_Postavke_DB.FIN_BILL_PATH, False)
@@ -468,6 +469,7 @@ Partial Public Class frm_FIN_Avans
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
+                                    End Sub))
     End Sub
 
     Private Sub btnCoppy_Click(sender As Object, e As EventArgs)

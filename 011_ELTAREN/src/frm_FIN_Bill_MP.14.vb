@@ -372,7 +372,9 @@ Partial Public Class frm_FIN_Bill_MP
 
                            If TIP <> 4 Then
                               ' Interest on every claim and cost is summed into one amount, from
-                              ' the due date to the closing date.
+                              ' the due date to the closing date (009 ends each slice at the row's
+                              ' TRAZ_DATUM_PLACANJA).
+                              dtBill.Rows(i).Item("TRAZ_DATUM_PLACANJA") = Datum_ZATVARANJA
                               KamatNaSveDo += IzracunKamata.mod_Global.GetKamataIznos(IS_FIRMA, Datum_VALUTA, Datum_ZATVARANJA, 0, G_Postavke_LOCAL.EXTERN_CASE_BLUE, dtBill.Rows(i), False)
 
                               Dim newRow_VP As DataRow

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Card of a business premises of the fiscalisation (FIS_PoslovniProstor): marking, name, the taxpayer's OIB,
 ''' address or other type of premises, working hours, start date, the software maker's OIB, the numbering
-''' (sljedivost P per premises / N per device) and closing mark. Snimi stores it and sets ISChanged.
+''' (sljedivost P per premises / N per device) and closing mark. Snimi stores it and sets ISChanged; with
+''' fiscalisation on it also registers the premises with the tax authority.
 ''' </summary>
 Public Class frm_FIS_PoslovniProstor
 
@@ -76,10 +77,29 @@ Public Class frm_FIS_PoslovniProstor
             End With
             If Val(m_Prostor.ID) > 0 Then m_Prostor.Update() Else m_Prostor.Insert()
             ISChanged = True
+            If G_Postavke_DB.FIN_FISKAL_ACTIVE Then SendToTaxAuthority()
             Me.Close()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Registers the stored premises with the tax authority (PoslovniProstorZahtjev, signed with the company
+    ''' certificate) through the fiscalisation wait dialog; a failed send or the service's error is shown, the
+    ''' premises stays stored.
+    ''' </summary>
+    Private Sub SendToTaxAuthority()
+        m_Prostor.v_datum_slanja_string = Get_String_DateTime_ForService(m_Prostor.v_datum_slanja_date)
+        m_Prostor.v_datum_pocetka_primjene_string = Get_String_Date_ForService(m_Prostor.v_datum_pocetka_primjene_date)
+        Dim fis As New frm_PUBLIC_fiskalizacija_please_wait(varConfig_FISKALIZACIJA.v_HostName, G_CERTIFIKAT, WebService_Info.POSLOVNI_PROSTOR_PODACI, m_Prostor)
+        fis.ShowDialog()
+        If fis.Var_ErrorDescription <> "" Then
+            MessageBox.Show(str_UC_Touch_Kon_FiskError_SYS_ERROR & " : " & fis.Var_ErrorDescription, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ElseIf Not String.IsNullOrEmpty(m_Prostor.Fisk_greska) Then
+            MessageBox.Show(m_Prostor.Fisk_greska, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+        fis.Dispose()
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

@@ -112,7 +112,7 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 					' receives the index, not a percentage.
 					bwWORK.ReportProgress(0, x)
 				Catch ex As Exception
-					Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+					Me.Invoke(New Action(Of String)(AddressOf Mod_Main.SHOW_EXCEPTION_MESSAGE), ex.Message)
 				End Try
 			Next
 		Catch ex As Exception

@@ -229,7 +229,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                     bwWORK.ReportProgress(0, iROW)
 
                 Catch ex As Exception
-                    DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Me.Invoke(New Action(Of String)(AddressOf DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE), ex.Message)
                 End Try
 
             Next

@@ -309,7 +309,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                     ' what the progress form shows.
                     bwWORK.ReportProgress(0, i)
                 Catch ex As Exception
-                    Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Me.Invoke(New Action(Of String)(AddressOf Mod_Main.SHOW_EXCEPTION_MESSAGE), ex.Message)
                 End Try
             Next
 

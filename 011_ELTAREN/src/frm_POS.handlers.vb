@@ -32,6 +32,7 @@ Partial Public Class frm_POS
             End If
             If InsertAndFiskalBill(m_Bill, True) = False Then Exit Sub
             G_LAST_BILL_ID = m_Bill.ID
+            ISChanged = True
             If varConfig_FISKALIZACIJA.MP_ISPIS_INDEX = 0 Then
                 m_frmRep = New frm_Report
                 If m_frmRep.FIN_ISPIS_Racun(m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) Then m_frmRep.ShowDialog() Else ShowBillDetail(m_Bill.ID)

@@ -29,9 +29,9 @@ Public Module FormDriving
     End Sub
 
     ''' <summary>
-    ''' Runs oStep; each form of type T it opens is handed to oAnswer once it is on screen (the answer closes a
-    ''' modal one). Returns how many were answered. An answer that fails closes its form, so the step ends, and
-    ''' its error is thrown after the step.
+    ''' Runs oStep; each form of type T it opens is handed to oAnswer once it is on screen and loaded (no loading
+    ''' dialog frm_BASE_DB_Get open; the answer closes a modal one). Returns how many were answered. An answer that
+    ''' fails closes its form, its exit question answered OK, so the step ends, and its error is thrown after the step.
     ''' </summary>
     Public Function WhileOpen(Of T As Form)(ByVal oAnswer As Action(Of T), ByVal oStep As Action) As Integer
         Dim lDone As New List(Of Form)
@@ -39,7 +39,7 @@ Public Module FormDriving
         Dim oError As Exception = Nothing
         Using oTimer As New Timer With {.Interval = 100}
             AddHandler oTimer.Tick, Sub()
-                                        If bBusy Then Exit Sub
+                                        If bBusy OrElse Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "frm_BASE_DB_Get") Then Exit Sub
                                         For Each f As T In Application.OpenForms.OfType(Of T).ToList()
                                             If f.Visible AndAlso Not lDone.Contains(f) Then
                                                 lDone.Add(f)
@@ -49,8 +49,10 @@ Public Module FormDriving
                                                 Catch ex As Exception
                                                     If oError Is Nothing Then oError = ex
                                                     ' Closed, not disposed: under Mono a modal form disposed from outside never leaves its loop.
+                                                    m_bAcceptAll = True
                                                     f.Close()
                                                 Finally
+                                                    m_bAcceptAll = False
                                                     bBusy = False
                                                 End Try
                                             End If
@@ -62,6 +64,9 @@ Public Module FormDriving
         If oError IsNot Nothing Then Throw New Exception(GetType(T).Name & ": " & oError.Message, oError)
         Return lDone.Count
     End Function
+
+    ''' <summary>While a failed answer's form closes, MessagesOf answers every box OK.</summary>
+    Private m_bAcceptAll As Boolean
 
     Public Function Scalar(ByVal sSql As String) As Object
         Using oConn As New SqlClient.SqlConnection(G_ConString)
@@ -80,16 +85,20 @@ Public Module FormDriving
         Return Guid.NewGuid().ToString("N").Substring(0, 6)
     End Function
 
-    ''' <summary>As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text).</summary>
-    Public Function MessagesOf(ByVal oStep As Action) As List(Of String)
+    ''' <summary>
+    ''' As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text). A box whose
+    ''' message is sAccept is answered OK; the others are closed (Cancel or No).
+    ''' </summary>
+    Public Function MessagesOf(ByVal oStep As Action, Optional ByVal sAccept As String = Nothing) As List(Of String)
         Dim lShown As New List(Of String)
         Using oTimer As New Timer With {.Interval = 200}
             AddHandler oTimer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                             If f.GetType().Name.Contains("MessageBox") Then
                                                 Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                                lShown.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
-                                                f.Close()
+                                                Dim sText As String = If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+                                                lShown.Add(sText)
+                                                If m_bAcceptAll OrElse sText = sAccept Then f.DialogResult = DialogResult.OK Else f.Close()
                                             End If
                                         Next
                                     End Sub

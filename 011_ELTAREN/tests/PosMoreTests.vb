@@ -1,6 +1,7 @@
 ''' <summary>
-''' More of the point of sale through ELTAREN's own code against the SQL stand-in: the keyboard till (frm_POS),
-''' the cash-desk book and the POS control centre.
+''' More of the point of sale through ELTAREN's own code against the SQL stand-in: the keyboard till (frm_POS), the
+''' vertical touch till, the cash-desk book, the POS control centre, the premises' registration and the later signing
+''' of unsigned bills against the tax authority's stand-in.
 ''' </summary>
 Public Class PosMoreTests
     Implements IClassFixture(Of StartDatabase)
@@ -48,11 +49,15 @@ Public Class PosMoreTests
         Scalar("UPDATE USERS SET USR_OIB = '69435151530' WHERE USR_ID = 1")
         G_AllUsers = Nothing
         G_Korisnik_Logged = New BASE_User(1)
+        ' The warehouses loaded here: else a bill's auto-transfer thread (FIN_Bill.AutoTransfer) loads them through
+        ' frm_BASE_DB_Get shown on that thread, which under Mono can end in Application.Exit and a box no test answers.
+        If G_SKLADISTA Is Nothing Then G_SKLADISTA = New DAL_DB_SKLADISTA(G_ConString).MAT_SKLADISTE_GetAll()
     End Sub
 
     ' Articles entered on the keyboard till (frm_POS): two picked from the article list, one typed by name into the
     ' grid's template add row; the bill closed with its button is stored as one retail bill with its items and total
-    ' and printed on the receipt printer's file, and the till starts a new bill. Closing an empty bill is refused.
+    ' and printed on the receipt printer's file, the till marks itself changed (its caller then refreshes an open bill
+    ' list) and starts a new bill. Closing an empty bill is refused.
     <Fact>
     Public Sub KeyboardTillSaleIsStoredAndPrinted()
         SetUpTill()
@@ -61,6 +66,7 @@ Public Class PosMoreTests
         NewArticle("Mlijeko " & m_sTag, 0.99)
         Dim sPrintFile As String = G_ApplicationPath & str_CONFIG_FILE_NAME_Print
         Dim iEmpty As Integer = -1, iBill As Integer = 0, iRowsAfter As Integer = -1, iListed As Integer = 0, sFilter As String = ""
+        Dim bChanged As Boolean = False
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_POS
@@ -85,12 +91,14 @@ Public Class PosMoreTests
                     Application.DoEvents()
                     Press(frm, "btn_Zakljucak")
                     iBill = G_LAST_BILL_ID
+                    bChanged = frm.ISChanged
                     iRowsAfter = grd.Rows.Count
                 End Using
             End Sub)
         Assert.Equal(0, iEmpty)
         Assert.Contains("Račun nema ni jedan artikal u listi!", lShown)
         Assert.True(iBill > 0, String.Join(" | ", lShown))
+        Assert.True(bChanged)
         Assert.Equal(1, iListed)
         Assert.Equal("Mlijeko " & m_sTag, sFilter)
         Dim oBill As New FIN_Bill(iBill)
@@ -330,8 +338,9 @@ Public Class PosMoreTests
 
     ' The scale from the control centre's maintenance screen (Mettler Toledo test): with neither its file nor its COM
     ' port set the reading is refused; with the file the scale program writes set, the weight in it is shown.
-    ' (Its COM path cannot run under Mono on a pseudo-terminal: Mono's SerialPort.Open sets the RTS line with an ioctl
-    ' a pty refuses, "Inappropriate ioctl for device".)
+    ' (Its COM path, port "COM<n>", opens the file COM<n> of the working directory under Mono, so a link to a device
+    ' serves; but Mono's SerialPort.Open always sets the DTR line through ioctl TIOCMGET, which a Linux pseudo-terminal
+    ' refuses ("Inappropriate ioctl for device"), whatever the port's settings: it needs a real serial device.)
     <Fact>
     Public Sub ScaleWeightIsReadFromItsFile()
         Dim sFile As String = G_ApplicationPath & "vaga.txt"
@@ -398,6 +407,188 @@ Public Class PosMoreTests
         ' one request sent (the journal notes each request "<<" and its answer ">>")
         Assert.Equal(1, System.Text.RegularExpressions.Regex.Matches(sSent, "<< .*<tns:EchoRequest [^>]*> TELRAVO ECHO<").Count)
         Assert.Contains("EchoResponse", sSent)
+    End Sub
+
+    ''' <summary>Fills a new premises card (frm_FIS_PoslovniProstor) and saves it; returns the stored premises' id (0: none).</summary>
+    Private Function SavePremises(ByVal sOznaka As String) As Integer
+        Using frm As New frm_FIS_PoslovniProstor
+            frm.LoadData(New FIS_PoslovniProstor With {.IS_ACTIVE = True})
+            frm.Show()
+            TypeIn(frm, "txtOznaka", sOznaka)
+            TypeIn(frm, "txtOIB", "12345678903")
+            TypeIn(frm, "txtUlica", "Ilica")
+            TypeIn(frm, "txtKucniBroj", "5")
+            TypeIn(frm, "txtNaselje", "Zagreb")
+            TypeIn(frm, "txtRadnoVrijeme", "8-20")
+            Press(frm, "btnSave")
+        End Using
+        Return CInt(If(Scalar("SELECT MAX(PP_ID) FROM POSLOVNI_PROSTORI WHERE PP_OZNAKA = '" & sOznaka & "'"), 0))
+    End Function
+
+    ' Registration with the tax authority: with fiscalisation on, a premises saved on its card is sent to the tax
+    ' authority's stand-in signed with the company certificate (its marking, OIB, address and working hours in the
+    ' request, the service's answer without error); with the service unreachable the premises is stored all the
+    ' same and the failed send is shown.
+    <Fact>
+    Public Sub PremisesCardRegistersThePremisesWithTheTaxAuthority()
+        Dim sJournal As String = G_ApplicationPath & "cis.log"
+        Dim iPort As Integer = PosTests.FreePort()
+        Dim iSent As Integer = 0, iUnsent As Integer = 0
+        Dim lShown As New List(Of String), lFailed As New List(Of String)
+        PosTests.MakeTestCertificate()
+        Try
+            Init_Config_GetCertificate()
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = True
+            varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+            Using pService As Process = PosTests.StartFiscalService(iPort, sJournal)
+                Try
+                    varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+                    lShown = MessagesOf(Sub() iSent = SavePremises("S" & m_sTag))
+                Finally
+                    pService.Kill()
+                End Try
+            End Using
+            varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & PosTests.FreePort() & "/FiskalizacijaService"
+            lFailed = MessagesOf(Sub() iUnsent = SavePremises("U" & m_sTag))
+        Finally
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+            G_CERTIFIKAT = Nothing
+        End Try
+        Assert.Empty(lShown)
+        Assert.True(iSent > 0)
+        Dim sSent As String = File.ReadAllText(sJournal)
+        Dim oRequest = System.Text.RegularExpressions.Regex.Match(sSent, "<< (.*PoslovniProstorZahtjev.*)\n>> (.*)")
+        Assert.True(oRequest.Success, sSent)
+        Dim sRequest As String = oRequest.Groups(1).Value, sAnswer As String = oRequest.Groups(2).Value
+        Assert.Contains("<tns:OznPoslProstora>S" & m_sTag & "</tns:OznPoslProstora>", sRequest)
+        Assert.Contains("<tns:Oib>12345678903</tns:Oib>", sRequest)
+        Assert.Contains("<tns:Naselje>Zagreb</tns:Naselje>", sRequest)
+        Assert.Contains("<tns:RadnoVrijeme>8-20</tns:RadnoVrijeme>", sRequest)
+        Assert.Contains("SignatureValue", sRequest)
+        Assert.Contains("PoslovniProstorOdgovor", sAnswer)
+        Assert.DoesNotContain("Greska", sAnswer)
+        Assert.True(iUnsent > 0)
+        Assert.Single(lFailed, Function(m) m.StartsWith("Sistemska greška! : "))
+    End Sub
+
+    ' Bills the tax authority did not get are signed later: with the service unreachable two cash bills are stored
+    ' unsigned; the retail reports' list of unsigned bills of the till's premises holds both. Potpiši while the
+    ' service is still away signs none (both counted as errors, both listed again); once it answers, both are sent
+    ' as late delivery, get their JIR and leave the list.
+    <Fact>
+    Public Sub UnsignedBillsAreSignedLater()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 1.5)
+        Dim iSok As Integer = NewArticle("Sok " & m_sTag, 2.3)
+        Dim sJournal As String = G_ApplicationPath & "cis.log"
+        Dim iPort As Integer = PosTests.FreePort()
+        Dim iBills As Integer() = Nothing, iLists As Integer = 0, iListed As Integer = -1, iLeft As Integer = -1, iAfter As Integer = -1
+        Dim lShown As New List(Of String), lSign As New List(Of String)
+        PosTests.MakeTestCertificate()
+        Try
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = True
+            varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & PosTests.FreePort() & "/FiskalizacijaService"
+            lShown = MessagesOf(Sub() iBills = {PosTests.Sell({(iKava, 2.0)}), PosTests.Sell({(iSok, 1.0), (iKava, 1.0)})})
+            Using pService As Process = PosTests.StartFiscalService(iPort, sJournal)
+                Try
+                    lSign = MessagesOf(
+                        Sub()
+                            Using frm As New frm_IZV_CHOSE_MALOPRODAJA
+                                frm.Show()
+                                Application.DoEvents()
+                                iLists = WhileOpen(Of frm_FIS_UnsignedBills)(
+                                    Sub(f)
+                                        Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+                                        iListed = grd.Rows.Count
+                                        Press(f, "btnOK")
+                                        iLeft = grd.Rows.Count
+                                        varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+                                        Press(f, "btnOK")
+                                        iAfter = grd.Rows.Count
+                                        f.Close()
+                                    End Sub, Sub() Press(frm, "btnUnsignedBills"))
+                            End Using
+                        End Sub)
+                Finally
+                    pService.Kill()
+                End Try
+            End Using
+        Finally
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+            G_CERTIFIKAT = Nothing
+        End Try
+        Assert.True(iBills.All(Function(i) i > 0), String.Join(" | ", lShown))
+        Assert.Equal(1, iLists)
+        Assert.Equal(2, iListed)
+        Assert.Equal(2, iLeft)
+        Assert.Equal(0, iAfter)
+        Assert.Equal({"Obrađeno računa: 2" & vbNewLine & "Potpisano: 0" & vbNewLine & "Greške: 2",
+                      "Obrađeno računa: 2" & vbNewLine & "Potpisano: 2" & vbNewLine & "Greške: 0"}, lSign.ToArray())
+        Dim sSent As String = File.ReadAllText(sJournal)
+        For Each iBill As Integer In iBills
+            Dim oBill As New FIN_Bill(iBill)
+            Assert.Matches("^[0-9a-f]{8}-[0-9a-f]{4}-", oBill.Fisk_fis_jir)
+            Assert.Contains(oBill.Fisk_zastitni_kod, sSent)
+            Assert.Contains(oBill.Fisk_fis_jir, sSent)
+        Next
+        Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(sSent, "<tns:NakDost>true</tns:NakDost>").Count)
+    End Sub
+
+    ' The vertical touch till (frm_POS_TOUCH_VERTIKAL): two articles entered; for a company outside the VAT system
+    ' closing the bill with VAT is refused and nothing is stored; the payment type changed with its button (NP) to
+    ' a card type picked from the payment-type list; the bill closed with its button is stored as one retail bill
+    ' paid by card (fiscal sign K) with both items and its total and printed on the receipt printer's file.
+    <Fact>
+    Public Sub VerticalTillSaleIsPaidByCard()
+        SetUpTill()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID) VALUES ('Kartica " & m_sTag & "', 1, 2)")
+        Dim iCard As Integer = CInt(Scalar("SELECT MAX(PAY_ID) FROM PAYMENT_TYPES WHERE PAY_NAME = 'Kartica " & m_sTag & "'"))
+        Dim iKruh As Integer = NewArticle("Kruh " & m_sTag, 1.2)
+        Dim iSir As Integer = NewArticle("Sir " & m_sTag, 7.5)
+        Dim sPrintFile As String = G_ApplicationPath & str_CONFIG_FILE_NAME_Print
+        Dim iRefused As Integer = -1, iBill As Integer = 0, iPicked As Integer = 0, sShownType As String = ""
+        Dim bInPdv As Boolean = G_Postavke_DB.FIN_IS_IN_PDV
+        Dim lShown As New List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Using frm As New frm_POS_TOUCH_VERTIKAL
+                        frm.Show()
+                        Application.DoEvents()
+                        frm.AddArticle(iKruh, 2.0)
+                        frm.AddArticle(iSir, 1.0)
+                        G_LAST_BILL_ID = 0
+                        G_Postavke_DB.FIN_IS_IN_PDV = False
+                        Press(frm, "btn_Zakljucak")
+                        iRefused = G_LAST_BILL_ID
+                        G_Postavke_DB.FIN_IS_IN_PDV = True
+                        iPicked = WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(
+                            Sub(f)
+                                TypeIn(f, "txtFind", "Kartica " & m_sTag)
+                                Press(f, "btnOK")
+                            End Sub, Sub() Press(frm, "btn_H5_NP"))
+                        sShownType = frm.Controls.Find("lblPaymentType", True)(0).Text
+                        Press(frm, "btn_Zakljucak")
+                        iBill = G_LAST_BILL_ID
+                    End Using
+                End Sub)
+        Finally
+            G_Postavke_DB.FIN_IS_IN_PDV = bInPdv
+        End Try
+        Assert.Equal(0, iRefused)
+        Assert.Contains("Postavljeno da firma nije u sustavu pdv-a, a obračunat PDV!!!", lShown)
+        Assert.Equal(1, iPicked)
+        Assert.Equal("Kartica " & m_sTag, sShownType)
+        Assert.True(iBill > 0, String.Join(" | ", lShown))
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal(iCard, oBill.PAYMENT_TYPE_ID)
+        Assert.Equal("K", oBill.Fisk_fis_np)
+        Assert.Equal(2, oBill.dtArticals.Rows.Count)
+        Assert.Equal(9.9, Math.Round(oBill.Fisk_total, 2))
+        Dim sReceipt As String = File.ReadAllText(sPrintFile)
+        Assert.Contains("Kruh " & m_sTag, sReceipt)
+        Assert.Contains("Sir " & m_sTag, sReceipt)
+        Assert.Contains("9.90", sReceipt)
     End Sub
 
 End Class

@@ -133,7 +133,7 @@ Public Class PosTests
     ''' A test signing certificate (RSA, self-signed) in the certificate file the program reads, with its password. Mono's
     ''' System.Security.Cryptography has no CertificateRequest, so openssl makes it (a PKCS#12 Mono reads: SHA1/3DES).
     ''' </summary>
-    Private Shared Sub MakeTestCertificate()
+    Friend Shared Sub MakeTestCertificate()
         Dim sPem As String = G_ApplicationPath & "test-cert.pem"
         Dim sPfx As String = G_ApplicationPath & str_CONFIG_FILE_NAME_Certifikat
         For Each sArgs As String In {"req -x509 -newkey rsa:2048 -nodes -days 2 -subj ""/CN=Test blagajna/O=Test d.o.o."" -keyout """ & sPem & """ -out """ & sPem & ".crt""",
@@ -157,41 +157,46 @@ Public Class PosTests
         MakeTestCertificate()
         G_Postavke_DB.FIN_FISKAL_ACTIVE = True
         G_ECHO_PASS = False
-        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 1.5)
-        Dim iSok As Integer = NewArticle("Sok " & m_sTag, 2.3)
-        Dim sJournal As String = G_ApplicationPath & "cis.log"
-        Dim iPort As Integer = FreePort()
-        Dim iSigned As Integer = 0, iUnsigned As Integer = 0
-        Dim lShown As List(Of String)
-        Using pService As Process = StartFiscalService(iPort, sJournal)
-            Try
-                varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
-                lShown = MessagesOf(Sub() iSigned = Sell({(iKava, 2.0), (iSok, 1.0)}))
-            Finally
-                pService.Kill()
-            End Try
-        End Using
-        Assert.True(iSigned > 0, String.Join(" | ", lShown))
-        ' (a question about earlier unsigned bills of other tests may come up on opening the till; no fiscal error may)
-        Assert.False(lShown.Any(Function(m) m.ToLower().Contains("greš")), String.Join(" | ", lShown))
-        Dim oSigned As New FIN_Bill(iSigned)
-        Assert.Equal(5.3, Math.Round(oSigned.Fisk_total, 2))
-        Assert.Matches("^[0-9a-f]{8}-[0-9a-f]{4}-", oSigned.Fisk_fis_jir)
-        Assert.Matches("^[0-9a-f]{32}$", oSigned.Fisk_zastitni_kod)
-        Dim sSent As String = File.ReadAllText(sJournal)
-        Assert.Contains("EchoRequest", sSent)
-        Assert.Contains(oSigned.Fisk_zastitni_kod, sSent)
-        Assert.Contains(oSigned.Fisk_fis_jir, sSent)
+        Try
+            Dim iKava As Integer = NewArticle("Kava " & m_sTag, 1.5)
+            Dim iSok As Integer = NewArticle("Sok " & m_sTag, 2.3)
+            Dim sJournal As String = G_ApplicationPath & "cis.log"
+            Dim iPort As Integer = FreePort()
+            Dim iSigned As Integer = 0, iUnsigned As Integer = 0
+            Dim lShown As List(Of String)
+            Using pService As Process = StartFiscalService(iPort, sJournal)
+                Try
+                    varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+                    lShown = MessagesOf(Sub() iSigned = Sell({(iKava, 2.0), (iSok, 1.0)}))
+                Finally
+                    pService.Kill()
+                End Try
+            End Using
+            Assert.True(iSigned > 0, String.Join(" | ", lShown))
+            ' (a question about earlier unsigned bills of other tests may come up on opening the till; no fiscal error may)
+            Assert.False(lShown.Any(Function(m) m.ToLower().Contains("greš")), String.Join(" | ", lShown))
+            Dim oSigned As New FIN_Bill(iSigned)
+            Assert.Equal(5.3, Math.Round(oSigned.Fisk_total, 2))
+            Assert.Matches("^[0-9a-f]{8}-[0-9a-f]{4}-", oSigned.Fisk_fis_jir)
+            Assert.Matches("^[0-9a-f]{32}$", oSigned.Fisk_zastitni_kod)
+            Dim sSent As String = File.ReadAllText(sJournal)
+            Assert.Contains("EchoRequest", sSent)
+            Assert.Contains(oSigned.Fisk_zastitni_kod, sSent)
+            Assert.Contains(oSigned.Fisk_fis_jir, sSent)
 
-        ' The service is gone: the bill is stored all the same, without a JIR, and the cashier is told.
-        varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & FreePort() & "/FiskalizacijaService"
-        lShown = MessagesOf(Sub() iUnsigned = Sell({(iSok, 3.0)}))
-        Assert.True(iUnsigned > iSigned, String.Join(" | ", lShown))
-        Assert.Single(lShown, Function(m) m.StartsWith("Sistemska greška!") AndAlso m.Contains("SOAP"))
-        Dim oUnsigned As New FIN_Bill(iUnsigned)
-        Assert.Equal(6.9, Math.Round(oUnsigned.Fisk_total, 2))
-        Assert.True(String.IsNullOrEmpty(oUnsigned.Fisk_fis_jir))
-        Assert.Matches("^[0-9a-f]{32}$", oUnsigned.Fisk_zastitni_kod)
+            ' The service is gone: the bill is stored all the same, without a JIR, and the cashier is told.
+            varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & FreePort() & "/FiskalizacijaService"
+            lShown = MessagesOf(Sub() iUnsigned = Sell({(iSok, 3.0)}))
+            Assert.True(iUnsigned > iSigned, String.Join(" | ", lShown))
+            Assert.Single(lShown, Function(m) m.StartsWith("Sistemska greška!") AndAlso m.Contains("SOAP"))
+            Dim oUnsigned As New FIN_Bill(iUnsigned)
+            Assert.Equal(6.9, Math.Round(oUnsigned.Fisk_total, 2))
+            Assert.True(String.IsNullOrEmpty(oUnsigned.Fisk_fis_jir))
+            Assert.Matches("^[0-9a-f]{32}$", oUnsigned.Fisk_zastitni_kod)
+        Finally
+            ' A till opened later with fiscalisation on checks for unsigned bills on a worker thread: switched off again.
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+        End Try
     End Sub
 
 End Class

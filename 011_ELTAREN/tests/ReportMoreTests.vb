@@ -409,6 +409,182 @@ Public Class ReportMoreTests
                End Sub)
     End Sub
 
+    ' Material by the normatives of goods sold and shipped in 2066 (the two REPROMATERIJALA reports): article A's normative
+    ' takes 0.5 of M1 and 2 of M2 a piece, C's 1 of M1; B has none. Bills (InsertLines): A 2, C 3; a bill of 2067 (A 10)
+    ' stays out. Delivery notes: A 4; a receipt (A 5) stays out. Rows per material and normative, totals in ART_COUNT.
+    <Fact>
+    Public Sub MaterialsByNormativesOfBillsAndDeliveryNotes()
+        InsertLines(2066)
+        Exec("INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES ('M1-66', 'Materijal M1-66'), ('M2-66', 'Materijal M2-66');" & vbCrLf &
+             "INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID) SELECT CONCAT('Norma ', ART_SIFRA), ART_ID FROM ARTIKLI WHERE ART_SIFRA IN ('A66', 'C66');" & vbCrLf &
+             "INSERT INTO NORMATIV_ARTIKALS (NA_NORM_ID, NA_ARTIKAL_ID, NA_AMOUNT)" &
+             " SELECT n.NORM_ID, m.ART_ID, 0.5 FROM NORMATIVS n, ARTIKLI m WHERE n.NORM_NAME = 'Norma A66' AND m.ART_SIFRA = 'M1-66'" &
+             " UNION ALL SELECT n.NORM_ID, m.ART_ID, 2 FROM NORMATIVS n, ARTIKLI m WHERE n.NORM_NAME = 'Norma A66' AND m.ART_SIFRA = 'M2-66'" &
+             " UNION ALL SELECT n.NORM_ID, m.ART_ID, 1 FROM NORMATIVS n, ARTIKLI m WHERE n.NORM_NAME = 'Norma C66' AND m.ART_SIFRA = 'M1-66';" & vbCrLf &
+             "INSERT INTO BILLS (BL_LABEL, BL_PRICE, BL_PDV, BL_DATE_DOCUMENT) VALUES ('9-L-67', 500, 125, '2067-01-02 10:00');" & vbCrLf &
+             "INSERT INTO BILLS_ARTIKLI (BA_BL_ID, BA_ART_ID, BA_COUNT, BA_PRICE, BA_DISCOUNT) SELECT (SELECT BL_ID FROM BILLS WHERE BL_LABEL = '9-L-67'), ART_ID, 10, 50, 0 FROM ARTIKLI WHERE ART_SIFRA = 'A66';" & vbCrLf &
+             "INSERT INTO SKLADISTA (SKL_NAME) VALUES ('Skladiste 66');" & vbCrLf &
+             "INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_DATE_DOCUMENT) VALUES" &
+             " ((SELECT SKL_ID FROM SKLADISTA WHERE SKL_NAME = 'Skladiste 66'), 3, '2066-06-01'), ((SELECT SKL_ID FROM SKLADISTA WHERE SKL_NAME = 'Skladiste 66'), 1, '2066-06-02');" & vbCrLf &
+             "INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT)" &
+             " SELECT z.SDZ_ID, a.ART_ID, IF(z.SDZ_DOCUMENT_ID = 3, 4, 5) FROM SKL_DOK_ZAGLAVLJE z, ARTIKLI a WHERE z.SDZ_DATE_DOCUMENT IN ('2066-06-01', '2066-06-02') AND a.ART_SIFRA = 'A66'")
+        Dim Count = Function(dt As DataTable, sMat As String, sNorm As String) CDbl(dt.Select("ART_SIFRA = '" & sMat & "' AND NORM_NAME = '" & sNorm & "'").Single()("ART_COUNT"))
+        Report(Function() New frm_IZV_REKAPITULACIJA_REPROMATERIJALA_PO_NORMATIVIMA_RACUNA(Year(2066), False),
+               Sub(frm)
+                   Assert.Equal(3, frm.ResultTable.Rows.Count)
+                   Assert.Equal(1.0, Count(frm.ResultTable, "M1-66", "Norma A66"), 4)
+                   Assert.Equal(4.0, Count(frm.ResultTable, "M2-66", "Norma A66"), 4)
+                   Assert.Equal(3.0, Count(frm.ResultTable, "M1-66", "Norma C66"), 4)
+                   Assert.Equal(8.0, frm.GetTotal("ART_COUNT"), 4)
+               End Sub)
+        Report(Function() New frm_IZV_REKAPITULACIJA_REPROMATERIJALA_PO_NORMATIVIMA_OTPREMNICA(Year(2066), False),
+               Sub(frm)
+                   Assert.Equal(2, frm.ResultTable.Rows.Count)
+                   Assert.Equal(2.0, Count(frm.ResultTable, "M1-66", "Norma A66"), 4)
+                   Assert.Equal(8.0, Count(frm.ResultTable, "M2-66", "Norma A66"), 4)
+                   Assert.Equal(10.0, frm.GetTotal("ART_COUNT"), 4)
+               End Sub)
+    End Sub
+
+    ' The recapitulation of orders opened from the report screen (frm_IZV_CHOSE_0, RekapSO) lists the closed orders of
+    ' this month: of two orders of today, the one with a final status (2 x 15) and not the open one (1 x 99). A period
+    ' that ends before it starts is refused.
+    <Fact>
+    Public Sub ClosedOrdersRecapFromTheReportScreen()
+        Dim sDay As String = Today.ToString("yyyy-MM-dd")
+        Exec("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV, SOS_IS_FINAL) VALUES ('Otvoren RK', 0), ('Zatvoren RK', 1);" & vbCrLf &
+             "INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES ('RK1', 'Artikl RK1');" & vbCrLf &
+             "INSERT INTO SELLERORDERS (SO_LABEL, SO_DATE_DOCUMENT, SO_IS_NARUDZBA_DOBAVLJACA, SO_SOS_ID) VALUES" &
+             " ('1-RK', '" & sDay & "', 0, (SELECT SOS_ID FROM SELLERORDER_STATUSES WHERE SOS_NAZIV = 'Zatvoren RK'))," &
+             " ('2-RK', '" & sDay & "', 0, (SELECT SOS_ID FROM SELLERORDER_STATUSES WHERE SOS_NAZIV = 'Otvoren RK'));" & vbCrLf &
+             "INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT)" &
+             " SELECT so.SO_ID, a.ART_ID, IF(so.SO_LABEL = '1-RK', 2, 1), IF(so.SO_LABEL = '1-RK', 15, 99), 0 FROM SELLERORDERS so, ARTIKLI a" &
+             " WHERE so.SO_LABEL IN ('1-RK', '2-RK') AND a.ART_SIFRA = 'RK1'")
+        Dim oOldPP As FIS_PoslovniProstor = G_POSLOVNI_PROSTOR_VP
+        G_POSLOVNI_PROSTOR_VP = New FIS_PoslovniProstor With {.ID = "0"}
+        Dim dt As DataTable = Nothing, lShown As List(Of String) = Nothing
+        Try
+            Using frm As New frm_IZV_CHOSE_0
+                frm.Show()
+                lShown = MessagesOf(
+                    Sub()
+                        Assert.Equal(1, WhileOpen(Of frm_FIN_IZV_REKAPITULACIJA_SO)(
+                            Sub(r)
+                                Press(r, "btnFind")
+                                dt = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(r, "grdItems").DataSource, DataTable)
+                                Ctl(Of DateTimePicker)(r, "dtFrom").Value = Ctl(Of DateTimePicker)(r, "dtTo").Value.AddDays(1)
+                                Press(r, "btnFind")
+                                r.Close()
+                            End Sub, Sub() Press(frm, "btnRekapSO")))
+                    End Sub)
+            End Using
+        Finally
+            G_POSLOVNI_PROSTOR_VP = oOldPP
+        End Try
+        Dim rClosed As DataRow = dt.Rows.Cast(Of DataRow).Single()
+        Assert.Equal("1-RK", CStr(rClosed("SO_LABEL")))
+        Assert.Equal(30.0, CDbl(rClosed("SOA_TOTAL")), 2)
+        ' The only box: the refused period.
+        Assert.Equal(New String() {"Datum od ne može biti veći od datuma do!"}, lShown.ToArray())
+    End Sub
+
+    ' From the report screen: the price list (frm_IZV_ARTIKLI) narrowed by a text to two of three articles, printed through
+    ' frm_Report (the PDF holds the two, not the third). The list of blocked partners holds the blocked one with the user
+    ' who blocked it, not the other.
+    <Fact>
+    Public Sub PriceListFromTheReportScreenAndBlockedPartners()
+        Dim s As String = Tag()
+        Exec("INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV, ART_PRICE) VALUES ('C1" & s & "', 'Cjenik prvi " & s & "', 10), ('C2" & s & "', 'Cjenik drugi " & s & "', 20), ('X3', 'Ostali " & s & "', 30);" & vbCrLf &
+             "INSERT INTO COMPANY (CompanyName, COMP_IS_BLOCKED, COMP_USR_ID_BLOCKED) VALUES ('Blokiran " & s & "', 1, 1), ('Slobodan " & s & "', 0, NULL)")
+        Dim dtFound As DataTable = Nothing, sPdf As String = Nothing
+        Using frm As New frm_IZV_CHOSE_0
+            frm.Show()
+            Assert.Empty(MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_IZV_ARTIKLI)(
+                        Sub(r)
+                            Ctl(Of Control)(r, "txtFind").Text = "Cjenik"
+                            Press(r, "btnFind")
+                            dtFound = r.ResultTable
+                            WhileOpen(Of frm_Report)(Sub(rep)
+                                                         sPdf = PdfText(rep)
+                                                         rep.Close()
+                                                     End Sub, Sub() Press(r, "btnPrint"))
+                            r.Close()
+                        End Sub, Sub() Press(frm, "btnArtikliCjenik")))
+                End Sub))
+        End Using
+        Assert.Equal(New String() {"C1" & s, "C2" & s}, dtFound.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA"))).OrderBy(Function(x) x).ToArray())
+        Assert.Contains("Cjenik prvi " & s, sPdf)
+        Assert.Contains("Cjenik drugi " & s, sPdf)
+        Assert.DoesNotContain("Ostali " & s, sPdf)
+        ' Opened as the screen opens it, but not modal: its list loads through frm_BASE_DB_Get while the form loads.
+        Report(Function() New frm_IZV_LISTA_BLOKIRANIH_FIRMI(False),
+               Sub(frm)
+                   Dim rBlocked As DataRow = frm.ResultTable.Select("CompanyName LIKE '%" & s & "'").Single()
+                   Assert.Equal("Blokiran " & s, CStr(rBlocked("CompanyName")))
+                   Assert.Equal(CStr(Exec("SELECT CONCAT_WS(' ', FIRST_NAME, LAST_NAME) FROM USERS WHERE USR_ID = 1")), CStr(rBlocked("USER_BLOCKED")))
+               End Sub)
+    End Sub
+
+    ' Customer price lists (frm_IZV_Cjenici, price lists switched on in the settings): a customer's special price of an
+    ' article and discount on a group. From the report screen a user without the right to administer articles is refused.
+    <Fact>
+    Public Sub CustomerPriceLists()
+        Dim s As String = Tag()
+        Exec("INSERT INTO ARTIKAL_GRUPE (AG_NAME) VALUES ('Grupa " & s & "');" & vbCrLf &
+             "INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV, ART_PRICE) VALUES ('P" & s & "', 'Posebni " & s & "', 10);" & vbCrLf &
+             "INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & s & "');" & vbCrLf &
+             "INSERT INTO CJENICI (CJ_COMPANY_ID, CJ_ART_ID, CJ_ART_GROUP_ID, CJ_PRICE, CJ_DISCOUNT) VALUES" &
+             " ((SELECT COMPANY_ID FROM COMPANY WHERE CompanyName = 'Kupac " & s & "'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'P" & s & "'), NULL, 8.5, 0)," &
+             " ((SELECT COMPANY_ID FROM COMPANY WHERE CompanyName = 'Kupac " & s & "'), NULL, (SELECT AG_ID FROM ARTIKAL_GRUPE WHERE AG_NAME = 'Grupa " & s & "'), 0, 10)")
+        Report(Function() New frm_IZV_Cjenici(New BASE_FILTER, False),
+               Sub(frm)
+                   Dim rows As DataRow() = frm.ResultTable.Select("CompanyName = 'Kupac " & s & "'")
+                   Assert.Equal(2, rows.Length)
+                   Dim rArt As DataRow = rows.Single(Function(r) Not IsDBNull(r("ART_SIFRA")))
+                   Assert.Equal("Posebni " & s, CStr(rArt("ART_NAZIV")))
+                   Assert.Equal(8.5, CDbl(rArt("CJ_PRICE")), 2)
+                   Assert.Equal(10.0, CDbl(rows.Single(Function(r) Not IsDBNull(r("AG_NAME")))("CJ_DISCOUNT")), 2)
+               End Sub)
+        Dim bOld As Boolean = G_Postavke_DB.FIN_HAVE_CJENICI
+        G_Postavke_DB.FIN_HAVE_CJENICI = True
+        G_Korisnik_Logged.USR_CAN_ADMINISTRATE_ARTICALS = False
+        Try
+            Using frm As New frm_IZV_CHOSE_0
+                frm.Show()
+                Assert.Equal(New String() {"Korisnik nema ovlasti administracije artikala." & vbNewLine & "Obratite se administratoru!"},
+                             MessagesOf(Sub() Press(frm, "btnCjenikKupaca")).ToArray())
+                Assert.Empty(Application.OpenForms.OfType(Of frm_IZV_Cjenici)())
+            End Using
+        Finally
+            G_Postavke_DB.FIN_HAVE_CJENICI = bOld
+            G_Korisnik_Logged.USR_CAN_ADMINISTRATE_ARTICALS = True
+        End Try
+    End Sub
+
+    ' The book of norms (frm_IZV_NORMATIVS) narrowed by a text: of a wardrobe's and a table's norm only the wardrobe's,
+    ' with its article; a print of the list holds it.
+    <Fact>
+    Public Sub BookOfNormsNarrowedByText()
+        Dim s As String = Tag()
+        Exec("INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES ('O" & s & "', 'Ormar artikl " & s & "'), ('S" & s & "', 'Stol artikl " & s & "');" & vbCrLf &
+             "INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID) SELECT CONCAT(IF(ART_SIFRA LIKE 'O%', 'Ormar ', 'Stol '), '" & s & "'), ART_ID FROM ARTIKLI WHERE ART_SIFRA IN ('O" & s & "', 'S" & s & "')")
+        Report(Function() New frm_IZV_NORMATIVS(New BASE_FILTER With {.FindString = "Ormar"}, False),
+               Sub(frm)
+                   Dim r As DataRow = frm.ResultTable.Select("NORM_NAME LIKE '%" & s & "'").Single()
+                   Assert.Equal("Ormar " & s, CStr(r("NORM_NAME")))
+                   Assert.Equal("Ormar artikl " & s, CStr(r("ART_NAZIV")))
+                   Dim oRep As frm_Report = Nothing
+                   Assert.Empty(MessageBoxesOf(Sub() oRep = frm.PrepareReport()))
+                   Try
+                       Assert.Contains("Ormar " & s, PdfText(oRep))
+                   Finally
+                       oRep.Dispose()
+                   End Try
+               End Sub)
+    End Sub
+
     ''' <summary>Runs one action of frm_BASE_DB_Get (the report forms' data loader) as the forms do and returns its table.</summary>
     Private Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get
@@ -640,7 +816,8 @@ Public Class ReportMoreTests
     End Sub
     ' An advance of 250.00 gross at 25 % entered on the advance card for a customer (payment type from its list) and
     ' saved; the card's Print Preview hands it to frm_Report (FIN_ISPIS_Avans) and the report stand-in's PDF holds the
-    ' advance's number, amount and customer. The card's file-save worker that follows the preview is waited for.
+    ' advance's number, amount and customer. The card's file-save worker that follows the preview is waited for; a
+    ' second preview asks before overwriting the saved file.
     <Fact>
     Public Sub AdvancePrintedFromItsCard()
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Prodaja_Registered = True}
@@ -666,7 +843,7 @@ Public Class ReportMoreTests
         Dim sCustomer As String = "Predujam Kupac " & Tag()
         Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('" & sCustomer & "'); SELECT LAST_INSERT_ID()"))
 
-        Dim sPdf As String = Nothing, iBill As Integer = 0, iPreviews As Integer = 0
+        Dim sPdf As String = Nothing, iBill As Integer = 0, iPreviews As Integer = 0, sKept As String = Nothing, sSavedPdf As String = Nothing
         ' A folder for bills is set: after the preview the card's worker saves the advance's PDF there.
         Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "avans-" & Tag())
         IO.Directory.CreateDirectory(sDir)
@@ -691,17 +868,28 @@ Public Class ReportMoreTests
                                                              sPdf = PdfText(r)
                                                              r.Close()
                                                          End Sub, Sub() Press(f, "btnPrintPreview"))
-                    Dim bw As ComponentModel.BackgroundWorker = CType(f.GetType().GetField("_bwFileSave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ComponentModel.BackgroundWorker)
-                    Dim tEnd As Date = Now.AddSeconds(30)
-                    While bw.IsBusy AndAlso Now < tEnd
-                        Application.DoEvents()
-                        Threading.Thread.Sleep(20)
-                    End While
-                    Assert.False(bw.IsBusy)
+                    Dim WaitSaved = Sub()
+                                        Dim bw As ComponentModel.BackgroundWorker = CType(f.GetType().GetField("_bwFileSave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ComponentModel.BackgroundWorker)
+                                        Dim tEnd As Date = Now.AddSeconds(30)
+                                        While bw.IsBusy AndAlso Now < tEnd
+                                            Application.DoEvents()
+                                            Threading.Thread.Sleep(20)
+                                        End While
+                                        Assert.False(bw.IsBusy)
+                                    End Sub
+                    WaitSaved()
+                    ' A second preview finds the advance's file: the question whether to overwrite it is shown on the
+                    ' form's thread (not the worker's) and, answered by closing, leaves the file as it is.
+                    sKept = IO.Directory.GetFiles(sDir).Single()
+                    sSavedPdf = IO.File.ReadAllText(sKept)
+                    IO.File.WriteAllText(sKept, "kept")
+                    WhileOpen(Of frm_Report)(Sub(r) r.Close(), Sub() Press(f, "btnPrintPreview"))
+                    WaitSaved()
                 End Using
             End Sub)
         G_Postavke_DB.FIN_BILL_PATH = ""
-        Assert.Empty(lShown)
+        Assert.Equal(New String() {"Već postoji dokument pod istim imenom. Želite li prebrisati staru datoteku?"}, lShown.ToArray())
+        Assert.Equal("kept", IO.File.ReadAllText(sKept))
         Assert.True(iBill > 0)
         Assert.Equal(1, iPreviews)
         Dim oAdvance As New FIN_Bill(iBill)
@@ -716,28 +904,33 @@ Public Class ReportMoreTests
         Assert.Equal("250", Param("AvansTOTAL"))
         Assert.Equal("200", Param("Avans_netto"))
         Assert.Equal("50", Param("AvansPDV"))
-        Dim sSaved As String = IO.Directory.GetFiles(sDir).Single()
-        Assert.EndsWith("RN_" & oAdvance.BROJRACUNA & "_" & sCustomer.Replace(" ", "_") & ".PDF", sSaved)
-        Assert.StartsWith("%PDF", IO.File.ReadAllText(sSaved))
+        Assert.EndsWith("RN_" & oAdvance.BROJRACUNA & "_" & sCustomer.Replace(" ", "_") & ".PDF", sKept)
+        Assert.StartsWith("%PDF", sSavedPdf)
         IO.Directory.Delete(sDir, True)
     End Sub
     ' Orders by article (frm_IZV_FIN_SO_ARTIKLI_POJED, action 725): two seller orders of January 2063 (2 x 50 at 25 % and
     ' 1 x 20 at 13 % less 10 % on the 10th, 3 x 10 at 25 % on the 20th), one of 2064 and a supplier's order stay out. The
     ' period on the screen gives each line with its amount without and with tax; a shorter period keeps the 20th's line.
+    ' The first order's status is not final (open); a third order of the 25th (4 x 10) has a final status: it shows only
+    ' under "Zatvoreni", and "Svi" gives all four lines.
     <Fact>
     Public Sub OrdersByArticle()
         Exec("INSERT INTO TAXES (TAX_NAME, TAX_VALUE) VALUES ('S25-63', 25), ('S13-63', 13);" & vbCrLf &
+             "INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV, SOS_IS_FINAL) VALUES ('U izradi 63', 0), ('Isporuceno 63', 1);" & vbCrLf &
              "INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES ('SA63', 'Artikl SA63'), ('SB63', 'Artikl SB63'), ('SC63', 'Artikl SC63');" & vbCrLf &
              "INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Narucitelj 63 d.o.o.', '63000000001');" & vbCrLf &
              "INSERT INTO SELLERORDERS (SO_LABEL, SO_COMPANY_ID, SO_DATE_DOCUMENT, SO_IS_NARUDZBA_DOBAVLJACA) VALUES" &
              " ('1-N-63', (SELECT COMPANY_ID FROM COMPANY WHERE OIB = '63000000001'), '2063-01-10 10:00', 0), ('2-N-63', NULL, '2063-01-20 10:00', 0)," &
-             " ('3-N-64', NULL, '2064-01-20 10:00', 0), ('4-D-63', NULL, '2063-01-20 11:00', 1);" & vbCrLf &
+             " ('3-N-64', NULL, '2064-01-20 10:00', 0), ('4-D-63', NULL, '2063-01-20 11:00', 1), ('5-N-63', NULL, '2063-01-25 10:00', 0);" & vbCrLf &
+             "UPDATE SELLERORDERS SET SO_SOS_ID = (SELECT SOS_ID FROM SELLERORDER_STATUSES WHERE SOS_NAZIV = 'U izradi 63') WHERE SO_LABEL = '1-N-63';" & vbCrLf &
+             "UPDATE SELLERORDERS SET SO_SOS_ID = (SELECT SOS_ID FROM SELLERORDER_STATUSES WHERE SOS_NAZIV = 'Isporuceno 63') WHERE SO_LABEL = '5-N-63';" & vbCrLf &
              "INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT, SOA_TAX_ID) VALUES" &
              " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '1-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SA63'), 2, 50, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
              " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '1-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SB63'), 1, 20, 10, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S13-63'))," &
              " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '2-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 3, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
              " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '3-N-64'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 7, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
-             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '4-D-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 5, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))")
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '4-D-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SC63'), 5, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))," &
+             " ((SELECT SO_ID FROM SELLERORDERS WHERE SO_LABEL = '5-N-63'), (SELECT ART_ID FROM ARTIKLI WHERE ART_SIFRA = 'SA63'), 4, 10, 0, (SELECT TAX_ID FROM TAXES WHERE TAX_NAME = 'S25-63'))")
         Dim frm As frm_IZV_FIN_SO_ARTIKLI_POJED = Nothing
         Try
             Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Nothing
@@ -763,7 +956,24 @@ Public Class ReportMoreTests
             Assert.Equal("1-N-63", CStr(rB("SO_LABEL")))
             Assert.Equal("Narucitelj 63 d.o.o.", CStr(rB("PARTNER")))
             Assert.Equal(20.34, CDbl(rB("TOTAL_BRUTO")), 2)
+            Assert.Equal("U izradi 63", CStr(rB("SOS_NAZIV")))
 
+            ' Closed orders only, then all.
+            Dim cmbComplete As ComboBox = Ctl(Of ComboBox)(frm, "cmbComplete")
+            Assert.Equal(0, cmbComplete.SelectedIndex)
+            cmbComplete.SelectedIndex = 1
+            Assert.Empty(MessagesOf(Sub() Find(New Date(2063, 1, 1), New Date(2063, 12, 31))))
+            dt = CType(grd.DataSource, DataTable)
+            Dim rClosed As DataRow = dt.Rows.Cast(Of DataRow).Single()
+            Assert.Equal("5-N-63", CStr(rClosed("SO_LABEL")))
+            Assert.Equal(50.0, CDbl(rClosed("TOTAL_BRUTO")), 2)
+            cmbComplete.SelectedIndex = 2
+            Assert.Empty(MessagesOf(Sub() Find(New Date(2063, 1, 1), New Date(2063, 12, 31))))
+            dt = CType(grd.DataSource, DataTable)
+            Assert.Equal(4, dt.Rows.Count)
+            Assert.Equal(232.84, Total(dt, "TOTAL_BRUTO"), 2)
+
+            cmbComplete.SelectedIndex = 0
             Assert.Empty(MessagesOf(Sub() Find(New Date(2063, 1, 15), New Date(2063, 1, 31))))
             dt = CType(grd.DataSource, DataTable)
             Dim rC As DataRow = dt.Rows.Cast(Of DataRow).Single()

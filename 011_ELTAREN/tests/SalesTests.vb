@@ -478,6 +478,174 @@ Public Class SalesTests
         ' The one box: the refusal of the unallotted 25.00.
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
     End Sub
+    ''' <summary>Answers the case list: finds sFind and takes the first case found.</summary>
+    Private Shared Function PickCase(ByVal sFind As String) As Action(Of DRATATO.frm_ITEM_LIST_FIND)
+        Return Sub(f)
+                   Ctl(Of TextBox)(f, "txtFind").Text = sFind
+                   Press(f, "btnFind")
+                   Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+                   grd.ActiveRow = grd.Rows(0)
+                   Press(f, "btnChose")
+               End Sub
+    End Function
+
+    ' A case of the collections program (setting EXTERN_CASE_BLUE: here this database, which holds 009's rates and
+    ' holidays) imported into a retail bill through the bill's import button: a claim of 1000.00 and a cost of 100.00
+    ' (no tax), both due 27.6.2025 and closed 30.9.2025, and a payment (no line). Without the fixed-code articles
+    ' (CB_TRAZ, CB_TROS_0, CB_TROS_PDV, CB_KAM) the import is refused and adds nothing; with them the bill gets the
+    ' claim, the cost and one interest line computed by 009 at the statutory rates for companies (11.15 % to 30.6.,
+    ' 10.15 % from 1.7.; from the day after the due date to the closing date): 26.50 + 2.65 = 29.15; the case's
+    ' party becomes the buyer; the bill is saved with the three lines.
+    <Fact>
+    Public Sub CaseImportedIntoRetailBillWithItsInterest()
+        Dim sTag As String = Tag(), sOIB As String = "9" & CStr(DateTime.Now.Ticks Mod 10000000000L).PadLeft(10, "0"c)
+        Dim iStr As Integer = CInt(Scalar("INSERT INTO KAM_STRANKE (STR_SIFRA, STR_NAZIV, STR_ADRESA, STR_ZIP, STR_MJESTO, STR_OIB, STR_IS_FIRMA) VALUES ('" & sTag & "', 'Dužnik " & sTag & " d.o.o.', 'Ilica 1', '10000', 'Zagreb', '" & sOIB & "', 1); SELECT LAST_INSERT_ID()"))
+        Dim iCase As Integer = CInt(Scalar("INSERT INTO BC_PREDMETI (PRED_BROJ, PRED_NAZIV, PRED_STR_ID) VALUES ('P-" & sTag & "', 'Naplata', " & iStr & "); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO BC_PREDMET_STAVKE (PRED_ID, TIP, TRAZ_NAZIV, TRAZ_DATUM, TRAZ_DATUM_VALUTA, TRAZ_DATUM_ZATVARANJA, TRAZ_SALDO, TAX_VALUE) VALUES " &
+               "(" & iCase & ", 1, 'R-1/2025', '2025-06-12', '2025-06-27', '2025-09-30', 1000, 0), (" & iCase & ", 2, 'Pristojba', '2025-06-12', '2025-06-27', '2025-09-30', 100, 0), " &
+               "(" & iCase & ", 4, 'Uplata', '2025-08-01', '2025-08-01', '2025-08-01', 200, 0)")
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_LOCAL.EXTERN_CASE_BLUE = G_ConString
+        G_Postavke_LOCAL.ConnectionString = G_ConString
+        Dim iLinesRefused As Integer = -1, iLines As Integer = 0, iBill As Integer = 0, sBuyer As String = ""
+        Dim lImport As Action(Of frm_FIN_Bill_MP) =
+            Sub(frm) WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                          c.SelectOption(2)
+                                                          c.StartActiveRowOption()
+                                                      End Sub,
+                                                      Sub() WhileOpen(Of DRATATO.frm_ITEM_LIST_FIND)(PickCase("P-" & sTag), Sub() Press(frm, "btnAutoImport")))
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    lImport(frm)
+                    iLinesRefused = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Count
+                    For Each s As String In {"CB_TRAZ", "CB_TROS_0", "CB_TROS_PDV", "CB_KAM"}
+                        Dim o As New FIN_Artical With {.NAZIV = s, .SIFRA = s, .MJERA = "kom", .TAXES_ID = 4, .IS_USLUGA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+                        o.Insert()
+                    Next
+                    lImport(frm)
+                    iLines = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Count
+                    sBuyer = Ctl(Of Control)(frm, "lblCompany").Text
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Nije postavljen artikal za tražbine (šifra'CB_TRAZ')!" & vbNewLine &
+                                   "Nije postavljen artikal za trroškove koji su oslobiđeni PDV-a (šifra'CB_TROS_0')!" & vbNewLine &
+                                   "Nije postavljen artikal za trroškove (šifra'CB_TROS_PDV')!" & vbNewLine &
+                                   "Nije postavljen artikal za kamate (šifra'CB_KAM')!"}, lShown.ToArray())
+        Assert.Equal(0, iLinesRefused)
+        Assert.Equal(3, iLines)
+        Assert.Equal("Dužnik " & sTag & " d.o.o.", sBuyer)
+        Assert.True(iBill > 0)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal(CInt(Scalar("SELECT COMPANY_ID FROM COMPANY WHERE OIB = '" & sOIB & "'")), oBill.COMPANY_ID)
+        Dim lRows = oBill.dtArticals.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & " " & CDbl(r("TOTAL")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray()
+        Assert.Equal(New String() {"CB_TRAZ 1000.00", "CB_TROS_0 100.00", "CB_KAM 29.15"}, lRows)
+        Assert.Equal(1129.15, oBill.PRICE)
+        Assert.Equal(0.0, oBill.PDV)
+    End Sub
+
+    ''' <summary>Hands the requests to an outside service's host (its address is fixed in the code) to its stand-in on Port.</summary>
+    Private Class ToStandIn
+        Implements Net.IWebRequestCreate
+        Public Shared Port As Integer
+        Public Function Create(ByVal oUri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
+            Return Net.WebRequest.CreateHttp("http://127.0.0.1:" & Port & oUri.PathAndQuery)
+        End Function
+    End Class
+
+    ''' <summary>Builds stubs/sName and starts it on iPort of 127.0.0.1 with journal sJournal (its first line: on air).</summary>
+    Private Shared Function StartStandIn(ByVal sName As String, ByVal iPort As Integer, ByVal sJournal As String) As Process
+        Dim sOut As String = Path.Combine(Path.GetTempPath(), sName & "_" & Tag())
+        Using pBuild As Process = Process.Start(New ProcessStartInfo("dotnet", "build """ & Path.Combine(StartDatabase.Root(), "stubs", sName, sName & ".csproj") & """ -o """ & sOut & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            pBuild.StandardOutput.ReadToEnd()
+            Assert.True(pBuild.WaitForExit(300000), sName & " not built")
+        End Using
+        Dim p As Process = Process.Start(New ProcessStartInfo("dotnet", """" & Path.Combine(sOut, sName & ".dll") & """ " & iPort & " """ & sJournal & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        p.StandardOutput.ReadLine()
+        Return p
+    End Function
+
+    ' A retail bill to a company paid by transfer is sent as an e-invoice from its card (btn_eRacun; intermediary 5,
+    ' test mode: its stand-in stubs/EracunService takes the requests to its host). With an article lacking its product
+    ' classification (KPD) the send is refused and nothing goes out; with the code set, the bill reopened from the
+    ' database is sent: the stand-in receives the UBL invoice with the bill's number and both OIBs, and the bill keeps
+    ' the intermediary's document id; the bill list's status refresh (btnAlati) then stores its status, sent.
+    <Fact>
+    Public Sub RetailBillIsSentAsEInvoice()
+        Dim iA As Integer = NewArticle("Kabel", 10), iB As Integer = NewArticle("Utičnica", 40)
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA_KPD = '27.32.13' WHERE ART_ID = " & iA)
+        Dim sKupac As String = "Kupac " & Tag()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB, ADDRES_STREET, ADDRESS_CITY, ADDRES_POSTALCODE) VALUES ('" & sKupac & "', '69435151530', 'Ilica 1', 'Zagreb', '10000'); SELECT LAST_INSERT_ID()"))
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_DB.FIN_HAVE_ERACUN = True
+        G_Postavke_DB.COMPANY_DATA_B2 = "Društvo upisano u sudski registar"
+        G_Postavke_DB.COMPANY.ACCOUNT_NUMBER = "HR1723600001101234565"
+        G_Postavke_LOCAL.TEST_MODE = True
+        G_Postavke_LOCAL.FIN_ERACUN_TYPE = 5
+        G_Postavke_LOCAL.FIN_ERACUN_API_TOKEN = "token-" & Tag()
+        G_Postavke_LOCAL.FIN_ERACUN_DEFAULT_POSLOVNI_PROCES = "P1"
+        Dim sJournal As String = Path.Combine(Path.GetTempPath(), "eracun_" & Tag() & ".log")
+        ToStandIn.Port = PosTests.FreePort()
+        Net.WebRequest.RegisterPrefix("https://test.eposlovanje.hr/", New ToStandIn)
+        Dim pService As Process = StartStandIn("EracunService", ToStandIn.Port, sJournal)
+        Dim iBill As Integer = 0, bSentRefused As Boolean = False, iDates As Integer = 0
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Using frm As New frm_FIN_Bill_MP
+                        frm.Show()
+                        frm.SetMode(3)
+                        ' The buyer as the company picker sets it (with it the bill becomes wholesale, type 11).
+                        frm.m_Bill.COMPANY_ID = iComp
+                        frm.AddArticle(iA, 2)
+                        frm.AddArticle(iB, 1)
+                        WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                        Press(frm, "btnSave")
+                        If frm.ISChanged Then iBill = frm.m_Bill.ID
+                        Press(frm, "btn_eRacun")
+                        bSentRefused = Not File.Exists(sJournal)
+                    End Using
+                    If iBill = 0 Then Exit Sub
+                    Scalar("UPDATE ARTIKLI SET ART_SIFRA_KPD = '27.33.13' WHERE ART_ID = " & iB)
+                    Using frm As New frm_FIN_Bill_MP
+                        frm.Show()
+                        frm.LoadData(New FIN_Bill(iBill))
+                        Press(frm, "btn_eRacun")
+                    End Using
+                    ' The bill list's status refresh from the proposed date (a week back) reads the intermediary's outbox.
+                    Using frm As New frm_FIN_BillList_Administration(New BASE_FILTER With {.DateFrom = Today.AddDays(-1), .DateTo = Today.AddDays(1)}, False)
+                        frm.Show()
+                        iDates = WhileOpen(Of DRATATO.frm_HELP_DateTime_ENTER)(Sub(f) Press(f, "btnChose"), Sub() Press(frm, "btnAlati"))
+                    End Using
+                End Sub)
+        Finally
+            pService.Kill()
+            pService.Dispose()
+        End Try
+        Assert.True(iBill > 0)
+        Assert.True(bSentRefused)
+        ' The save's question (send the e-invoice now?) is closed unanswered; then the refusal and the send's report.
+        Assert.Equal(New String() {"Želite li pokrenuti opciju slanja eRačuna?", "Svaki artikl MORA imati identifikator klasifikacije artikla iz sheme Klasifikacija proizvoda po djelatnostima: KPD!", "e-Račun uspješno poslan!!"}, lShown.ToArray())
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal("1", oBill.BL_FISK2_ID)
+        Assert.Equal(1, iDates)
+        Assert.Equal("Poslan", oBill.BL_FISK2_STATUS)
+        Dim sSent As String = File.ReadAllText(sJournal)
+        File.Delete(sJournal)
+        Assert.Contains("POST /api/v2/document/send", sSent)
+        Assert.Contains(oBill.BROJRACUNA, sSent)
+        Assert.Contains("69435151530", sSent)
+        Assert.Contains(">> 200 {""id"":1}", sSent)
+    End Sub
+
     ''' <summary>Runs a step answering every message box it shows with OK (the bill card's "leave without saving?"
     ''' too); returns the boxes' texts other than that question.</summary>
     Private Shared Function AnsweredOk(ByVal oStep As Action) As List(Of String)

@@ -5,8 +5,10 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued. Pickers and cards
-''' the steps open are answered through WhileOpen, message boxes through MessageBoxesOf.
+''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
+''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
+''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order. Pickers
+''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
 ''' </summary>
 Public Class ServiceMoreTests
     Implements IClassFixture(Of StartDatabase)
@@ -28,31 +30,11 @@ Public Class ServiceMoreTests
         Return frm.Controls.Find(sName, True)(0)
     End Function
 
-    ''' <summary>A question MessagesOf answers OK (every other box is closed, which answers Cancel / No).</summary>
-    Private m_sAccept As String = Nothing
-
-    ''' <summary>As MessageBoxesOf, but notes each box's message (Mono keeps it in the box form's msgbox_text).</summary>
-    Private Function MessagesOf(ByVal oStep As Action) As List(Of String)
-        Dim lShown As New List(Of String)
-        Using oTimer As New Timer With {.Interval = 200}
-            AddHandler oTimer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                            If f.GetType().Name.Contains("MessageBox") Then
-                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                                lShown.Add(If(fi Is Nothing, f.Text, CStr(fi.GetValue(f))))
-                                                If lShown.Last() = m_sAccept Then f.DialogResult = DialogResult.OK Else f.Close()
-                                            End If
-                                        Next
-                                    End Sub
-            oTimer.Start()
-            Try
-                oStep()
-            Catch ex As Exception
-                Throw New Exception(ex.Message & " [shown: " & String.Join(" | ", lShown) & "]", ex)
-            End Try
-        End Using
-        Return lShown
-    End Function
+    ''' <summary>
+    ''' The closing question of a card left in edit mode: FormDriving.MessagesOf answers it OK, so a card closed
+    ''' after its job (or after a failed answer) leaves its ShowDialog; every other box is closed (Cancel / No).
+    ''' </summary>
+    Private ReadOnly m_sAccept As String = "Izlaz bez snimanja promjena?"
 
     ''' <summary>
     ''' An answer for WhileOpen that cannot leave a modal form open: a failure is noted in m_lErrors and the form is
@@ -66,7 +48,6 @@ Public Class ServiceMoreTests
                        oAnswer(f)
                    Catch ex As Exception
                        m_lErrors.Add(GetType(T).Name & ": " & ex.Message)
-                       m_sAccept = "Izlaz bez snimanja promjena?"
                        f.Close()
                    End Try
                End Sub
@@ -193,14 +174,12 @@ Public Class ServiceMoreTests
                                      Else
                                          ' The stored bill is left in edit mode (frm_FIN_Bill_MP.modes.vb, see the report):
                                          ' its closing question is answered OK.
-                                         m_sAccept = "Izlaz bez snimanja promjena?"
                                          f.Close()
                                      End If
                                  End Sub), Sub() Press(frm, "btnBill")))
                     Assert.Empty(m_lErrors)
                     ' Billed once: the Bill button now only offers to open that bill (answered No); no second bill form opens.
                     Assert.Equal(0, WhileOpen(Of frm_FIN_Bill_MP)(Sub(f)
-                                                                     m_sAccept = "Izlaz bez snimanja promjena?"
                                                                      f.Close()
                                                                  End Sub, Sub() Press(frm, "btnBill")))
                     ' The client's visit history (the salon's report of work done) lists both items with the bill.
@@ -213,7 +192,7 @@ Public Class ServiceMoreTests
                 Finally
                     frm.Dispose()
                 End Try
-            End Sub)
+            End Sub, m_sAccept)
         Dim iNalog As Integer = CInt(Exec("SELECT MAX(SN_ID) FROM SERVISNINALOZI WHERE SN_CONTACT_ID = @p0", sKontaktID))
         Dim oNalog As New SER_Nalog(iNalog)
         Assert.Equal(sKontakt, oNalog.CONTACT_NAME.Split(" "c).Last())
@@ -265,7 +244,7 @@ Public Class ServiceMoreTests
                     Press(frm, "btnClose")
                     Assert.False(frm.Visible)
                 End Using
-            End Sub)
+            End Sub, m_sAccept)
         Assert.Empty(lShown)
         Assert.Equal("Ormar", sCancelled)
         Dim oNalog As New SER_Nalog(iID)
@@ -308,12 +287,11 @@ Public Class ServiceMoreTests
                                     Assert.Equal(2, CType(C(f, "grdStavke"), UltraGrid).Rows.Count)
                                     Press(f, "btnSave")
                                     Assert.True(f.ISChanged)
-                                    m_sAccept = "Izlaz bez snimanja promjena?"
                                     f.Close()
                                 End Sub), Sub() Press(frm, "btnAkcije")))
                         Press(frm, "btnClose")
                     End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
-            End Sub)
+            End Sub, m_sAccept)
         Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
         Assert.Equal(1, iBills)
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
@@ -346,7 +324,7 @@ Public Class ServiceMoreTests
                     lFound = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("SNOJ_DESCRIPTION").Value) & "|" & CStr(r.Cells("TEH_NAZIV").Value)).
                         Where(Function(x) x.Contains(m_sTag & "|")).OrderBy(Function(x) x).ToList()
                 End Using
-            End Sub)
+            End Sub, m_sAccept)
         Assert.Empty(lShown)
         Assert.Equal({"Drugi prolaz " & m_sTag & "|Brušenje " & m_sTag, "Prvi prolaz " & m_sTag & "|Brušenje " & m_sTag}, lFound)
     End Sub
@@ -380,7 +358,7 @@ Public Class ServiceMoreTests
                     Press(frm, "btnSave")
                     Assert.True(frm.ISChanged)
                 End Using
-            End Sub)
+            End Sub, m_sAccept)
         Assert.Equal({"Upišite naslov normativa."}, lShown)
         Assert.True(oNorm.ID > 0)
         Dim oStored As New MAT_Nornativ(oNorm.ID)
@@ -447,12 +425,10 @@ Public Class ServiceMoreTests
                                                         Assert.Equal(2, CType(C(f, "grdStavke"), UltraGrid).Rows.Count)
                                                         Press(f, "btnSave")
                                                         Assert.True(f.ISChanged)
-                                                        m_sAccept = "Izlaz bez snimanja promjena?"
                                                         f.Close()
                                                     End Sub), Sub() Press(frm, "btnAkcije"))))
                                             Press(frm, "btnClose")
                                             If frm.Visible Then
-                                                m_sAccept = "Izlaz bez snimanja promjena?"
                                                 frm.Close()
                                             End If
                                         End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
@@ -460,10 +436,10 @@ Public Class ServiceMoreTests
         Dim lShown As List(Of String)
         G_Postavke_DB.SER_ASSIGN_USER_BEFORE_BILL = True
         Try
-            lShown = MessagesOf(oBillIt)
+            lShown = MessagesOf(oBillIt, m_sAccept)
             oNalog.USR_ID_ODRADIO = 1
             oNalog.Update()
-            lShown.AddRange(MessagesOf(oBillIt))
+            lShown.AddRange(MessagesOf(oBillIt, m_sAccept))
         Finally
             G_Postavke_DB.SER_ASSIGN_USER_BEFORE_BILL = False
         End Try
@@ -553,7 +529,7 @@ Public Class ServiceMoreTests
                     lListed = CType(C(frmList, "grdItems"), UltraGrid).Rows.Cast(Of UltraGridRow).Where(Function(r) CInt(r.Cells("RCPT_ID").Value) = iID).
                         Select(Function(r) CStr(r.Cells("RCPT_POTVRDA_BROJ").Value)).ToList()
                 End Using
-            End Sub)
+            End Sub, m_sAccept)
         Assert.Equal({"Neispravan broj potvrde!" & vbNewLine & "N(max3) +  /  + N(max10)"}, lShown.Where(Function(s) s <> m_sAccept))
         Dim oRecept As New FIN_Recept(iID)
         Assert.Equal(sKontaktID, oRecept.CONTACT_ID.ToString())
@@ -592,7 +568,7 @@ Public Class ServiceMoreTests
                         Press(f, "btnSave")
                         Assert.False(f.Visible)
                     End Sub), Sub() bChanged = ShowEquipmentDetail(gEQ)))
-            End Sub)
+            End Sub, m_sAccept)
         Assert.Empty(m_lErrors)
         Assert.Equal({"Redoslijed nije cijeli broj."}, lShown)
         Assert.True(bChanged)
@@ -630,7 +606,7 @@ Public Class ServiceMoreTests
                                 End Sub), Sub() Press(frm, "btnPrintPreviewPrimka"))
                             Press(frm, "btnClose")
                         End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
-                End Sub)
+                End Sub, m_sAccept)
         Finally
             G_Postavke_LOCAL.SER_SHOW_PRIMKA_NALOG_BEFORE_PRINT = False
         End Try
@@ -682,7 +658,7 @@ Public Class ServiceMoreTests
                             Press(f, "btnClose")
                         End Sub), Sub() Press(frmList, "btnDetail")))
                 End Using
-            End Sub)
+            End Sub, m_sAccept)
         Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
         Assert.Equal({"Odaberite vrstu!"}, lShown)
         Assert.Equal({"Tokarilica " & m_sTag, sNaziv & "|SB-1|Tokarilica " & m_sTag & "|False"}, lSeen)
@@ -733,7 +709,7 @@ Public Class ServiceMoreTests
                         Press(frm, "btnSave")
                         Press(frm, "btnClose")
                     End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
-            End Sub)
+            End Sub, m_sAccept)
         Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
         Assert.Equal({sStari, sNovi, sStari, sNovi & "|True|True"}, lSeen)
@@ -788,7 +764,7 @@ Public Class ServiceMoreTests
                             Assert.True(frm.ISChanged)
                             Press(frm, "btnClose")
                         End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
-                End Sub)
+                End Sub, m_sAccept)
         Finally
             G_Postavke_DB.SER_CHECK_ROBA_ON_FINAL_STATUS = False
         End Try
@@ -796,5 +772,289 @@ Public Class ServiceMoreTests
         Assert.Equal({"Kod prebacivanja naloga u krajnji status sav materijal mora biti razdužen sa skladišta!"}, lShown.Where(Function(s) s <> m_sAccept))
         Assert.Equal(iStari, iRefused)
         Assert.Equal(sKraj, New SER_Nalog(oNalog.ID).STATUS)
+    End Sub
+
+    ' The issue document (izdatnica) of a stored base order from its articles' normatives, through the card's Izdatnica
+    ' button: 2 cabinets whose normative asks for 4 boards and 10 screws each (and a service, which has none) give the
+    ' issue note 8 boards and 20 screws in the service warehouse; Save without a cost centre is refused, with one
+    ' picked it stores the note for the order; the button then opens that note instead of making a second one.
+    <Fact>
+    Public Sub BaseOrder_IssueDocumentFromItsNormatives()
+        Dim sDaska As String = "Daska " & m_sTag, sVijak As String = "Vijak " & m_sTag, sMT As String = "Radiona " & m_sTag
+        Dim iOrmar As Integer = NewArticle("Ormar " & m_sTag, 300, False)
+        Dim iDaska As Integer = NewArticle(sDaska, 12, False), iVijak As Integer = NewArticle(sVijak, 0.1, False)
+        Dim iNorm As Integer = CInt(Exec("INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID, NORM_TYPE) VALUES (@p0, @p1, 1); SELECT LAST_INSERT_ID()", "Ormar " & m_sTag, iOrmar))
+        Exec("INSERT INTO NORMATIV_ARTIKALS (NA_NORM_ID, NA_ARTIKAL_ID, NA_AMOUNT) VALUES (@p0, @p1, 4), (@p0, @p2, 10)", iNorm, iDaska, iVijak)
+        Exec("UPDATE ARTIKLI SET ART_NORMATIV_ID = @p0 WHERE ART_ID = @p1", iNorm, iOrmar)
+        Exec("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES (@p0)", sMT)
+        G_MJESTA_TROSKA = Nothing
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Servisno " & m_sTag, .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "U izradi " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Ormari " & m_sTag,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        For Each a In {(iOrmar, 2.0, 300.0), (NewArticle("Montaža " & m_sTag, 50, True), 1.0, 50.0)}
+            Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = a.Item1, .ARTIKAL_OPIS = New FIN_Artical(a.Item1).NAZIV, .COUNT = a.Item2, .PRICE = a.Item3 / 1.25,
+                                                        .MPC = a.Item3, .MPC_WITH_DISCOUNT = a.Item3, .TAXES_ID = 1, .USER_ID = 1}
+            oItem.Insert()
+        Next
+        Dim lItems As List(Of String) = Nothing
+        Dim iOpened As Integer = -1
+        Dim lShown As List(Of String)
+        Dim iSklOld As Integer = G_Postavke_DB.SER_SKLADISTE_ID
+        Dim bRobno As Boolean = G_LicenceStruct.IS_Robno_Registered
+        G_Postavke_DB.SER_SKLADISTE_ID = oSkl.ID
+        G_LicenceStruct.IS_Robno_Registered = True
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
+                        Sub(frm)
+                            Assert.Equal(1, WhileOpen(Of frm_RM_IZDATNICA_ORIG)(Safe(Of frm_RM_IZDATNICA_ORIG)(
+                                Sub(f)
+                                    lItems = CType(C(f, "grdStavke"), UltraGrid).Rows.Cast(Of UltraGridRow).Where(Function(r) Not r.IsAddRow).
+                                        Select(Function(r) CStr(r.Cells("NAZIV").Value) & "=" & CDbl(r.Cells("QUANTITY").Value)).ToList()
+                                    Press(f, "btnSave")
+                                    Assert.False(f.ISChanged)
+                                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(WhenLoaded(Of frm_ITEM_LIST)(Function(p) CType(C(p, "grdItems"), UltraGrid).Rows.Count > 0,
+                                        Sub(p)
+                                            Dim grd As UltraGrid = CType(C(p, "grdItems"), UltraGrid)
+                                            grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("MT_NAZIV").Value) = sMT)
+                                            Press(p, "btnChose")
+                                        End Sub), Sub() Press(f, "btnListMjestoTroska")))
+                                    Press(f, "btnSave")
+                                    Assert.True(f.ISChanged)
+                                    f.Close()
+                                End Sub), Sub() Press(frm, "btnIzdatnica")))
+                            ' Stored: the button opens the order's note (read through frm_BASE_DB_Get 610), no second one.
+                            iOpened = WhileOpen(Of frm_RM_IZDATNICA_ORIG)(WhenLoaded(Of frm_RM_IZDATNICA_ORIG)(Function(f) True, Sub(f) f.Close()), Sub() Press(frm, "btnIzdatnica"))
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub, m_sAccept)
+        Finally
+            G_Postavke_DB.SER_SKLADISTE_ID = iSklOld
+            G_LicenceStruct.IS_Robno_Registered = bRobno
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({"Unesite mjesto troška!"}, lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal({sDaska & "=8", sVijak & "=20"}, lItems)
+        Assert.Equal(1, iOpened)
+        Dim oStored As New SER_Nalog(oNalog.ID)
+        Assert.True(oStored.IZDATNICA_ID > 0)
+        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_SN_ID = @p0 AND SDZ_DOCUMENT_ID = 2", oNalog.ID)))
+        Dim oDoc As New RM_Document(oStored.IZDATNICA_ID)
+        Assert.Equal(oSkl.ID, oDoc.SKLADISTE_ID)
+        Assert.Equal(sDaska & "=8|" & sVijak & "=20", CStr(Exec("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR '|') " &
+                                                               "FROM SKL_DOK_STAVKE s JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE s.SDS_SDZ_ID = @p0", oStored.IZDATNICA_ID)))
+    End Sub
+
+    ''' <summary>
+    ''' The status of a stored order of the given variant changed on its card (ShowServisniNalogDetail -> form T) while
+    ''' the final status needs all goods issued (SER_CHECK_ROBA_ON_FINAL_STATUS): Edit, the final status picked and
+    ''' Save is refused with sRefusal (2 pieces of goods not issued) and stores nothing; Cancel shows the stored status
+    ''' again; Edit, another status picked and Save stores it with today's status date (it was 3 days old).
+    ''' </summary>
+    Private Sub StatusChangedOnCard(Of T As Form)(ByVal iTip As Integer, ByVal sRefusal As String)
+        Dim sStari As String = "Zaprimljen " & m_sTag, sNovi As String = "Na čekanju " & m_sTag, sKraj As String = "Zatvoren " & m_sTag
+        Dim iStari As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", sStari))
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0)", sNovi)
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME, SNS_IS_FINAL) VALUES (@p0, 1)", sKraj)
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Popravak " & m_sTag))
+        Dim iOU As Integer = CInt(Exec("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Servis " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = iTip, .STATUS_ID = iStari, .VRSTA_ID = iVrsta, .OrganisationUnitID = iOU, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .PROIZVOD_OPREMA = "Predmet " & m_sTag, .OPIS_KVARA = "ne radi", .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim iDio As Integer = NewArticle("Dio " & m_sTag, 8, False)
+        Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = iDio, .ARTIKAL_OPIS = "Dio " & m_sTag, .COUNT = 2, .PRICE = 8 / 1.25,
+                                                    .MPC = 8, .MPC_WITH_DISCOUNT = 8, .TAXES_ID = 1, .USER_ID = 1}
+        oItem.Insert()
+        Exec("UPDATE SERVISNINALOZI SET SN_DATUM_STATUSA = @p0 WHERE SN_ID = @p1", Today.AddDays(-3).AddHours(9), oNalog.ID)
+        Dim lSeen As New List(Of String)
+        Dim iRefused As Integer = -1
+        Dim lShown As List(Of String)
+        G_Postavke_DB.SER_CHECK_ROBA_ON_FINAL_STATUS = True
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of T)(Safe(Of T)(
+                        Sub(frm)
+                            lSeen.Add(C(frm, "lblNalogStatus").Text)
+                            Press(frm, "btnEdit")
+                            Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sKraj, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                            lSeen.Add(C(frm, "lblNalogStatus").Text)
+                            Press(frm, "btnSave")
+                            iRefused = New SER_Nalog(oNalog.ID).STATUS_ID
+                            Press(frm, "btnCancel")
+                            lSeen.Add(C(frm, "lblNalogStatus").Text)
+                            Press(frm, "btnEdit")
+                            Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sNovi, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                            Press(frm, "btnSave")
+                            lSeen.Add(C(frm, "lblNalogStatus").Text & "|" & C(frm, "btnEdit").Visible)
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub, m_sAccept)
+        Finally
+            G_Postavke_DB.SER_CHECK_ROBA_ON_FINAL_STATUS = False
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({sRefusal}, lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal(iStari, iRefused)
+        Assert.Equal({sStari, sKraj, sStari, sNovi & "|True"}, lSeen)
+        Dim oStored As New SER_Nalog(oNalog.ID)
+        Assert.Equal(sNovi, oStored.STATUS)
+        Assert.Equal(Today, oStored.DATE_STATUSA.Date)
+    End Sub
+
+    ' The car order's status on its card: the final status refused while its goods are not issued, Cancel, another saved.
+    <Fact>
+    Public Sub AutoOrder_StatusChangedOnItsCard()
+        StatusChangedOnCard(Of frm_SER_ServisniNalog_AUTO)(2, "Kod prebacivanja naloga u krajnji status sav materijal mora biti razdužen sa skladišta!")
+    End Sub
+
+    ' The operations order's status on its card, the same way.
+    <Fact>
+    Public Sub OperationsOrder_StatusChangedOnItsCard()
+        StatusChangedOnCard(Of frm_SER_ServisniNalog_OPERACIJE)(4, "Kod prebacivanja naloga u krajnji status sav materijal mora biti razdužen sa skladišta!")
+    End Sub
+
+    ' The optometry order's status on its card, the same way.
+    <Fact>
+    Public Sub OptometryOrder_StatusChangedOnItsCard()
+        StatusChangedOnCard(Of frm_SER_ServisniNalog_OPTOMETRIJA)(6, "Kod prebacivanja u krajnji status sav materijal mora biti razdužen sa skladišta!")
+    End Sub
+
+    ' A product's operations normative (type 2) opened from an operations order that makes it, as the card's subject
+    ' label opens it (ShowNormativDetail -> frm_Normativ_P2_Operacije): two technologies are added as operations through
+    ' the technologies list, one's worker hours and workers are changed in the grid; Save with the title cleared is
+    ' refused; with it, the operations are stored with their hours and the technology's hourly price.
+    <Fact>
+    Public Sub OperationsNormative_FromTheOrdersSubject()
+        Dim sRezanje As String = "Rezanje " & m_sTag, sLakiranje As String = "Lakiranje " & m_sTag, sNaslov As String = "Ormar po mjeri " & m_sTag
+        Exec("INSERT INTO TEHNOLOGIJE (TEH_NAZIV, TEH_PRICE_USER_SAT_VPC) VALUES (@p0, 20), (@p1, 35)", sRezanje, sLakiranje)
+        G_TEHNOLOGIJE = Nothing
+        Dim iOrmar As Integer = NewArticle("Ormar " & m_sTag, 400, False)
+        Dim iNorm As Integer = CInt(Exec("INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID, NORM_TYPE) VALUES (@p0, @p1, 2); SELECT LAST_INSERT_ID()", sNaslov, iOrmar))
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "U izradi " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .ART_NORMATIV_ID = iNorm, .ART_COUNT = 2,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim bChanged As Boolean = False
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Safe(Of frm_SER_ServisniNalog_OPERACIJE)(
+                    Sub(frm)
+                        Assert.Equal(1, WhileOpen(Of frm_Normativ_P2_Operacije)(Safe(Of frm_Normativ_P2_Operacije)(
+                            Sub(f)
+                                For Each sTeh As String In {sRezanje, sLakiranje}
+                                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(Safe(Of frm_ITEM_LIST)(
+                                        Sub(p)
+                                            Dim grdT As UltraGrid = CType(C(p, "grdItems"), UltraGrid)
+                                            grdT.ActiveRow = grdT.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("TEH_NAZIV").Value) = sTeh)
+                                            Press(p, "btnChose")
+                                        End Sub), Sub() Press(f, "btnAddItem")))
+                                Next
+                                Dim dt As DataTable = CType(CType(C(f, "grdItems"), UltraGrid).DataSource, DataTable)
+                                Dim drRez As DataRow = dt.Rows.Cast(Of DataRow).First(Function(r) CStr(r("TEH_NAZIV")) = sRezanje)
+                                drRez("NO_HOURS_RADNIK") = 2.5
+                                drRez("NO_USERS_COUNT") = 2
+                                C(f, "txtNaslov").Text = ""
+                                Press(f, "btnSave")
+                                Assert.True(f.Visible)
+                                C(f, "txtNaslov").Text = sNaslov
+                                Press(f, "btnSave")
+                                Assert.False(f.Visible)
+                                bChanged = f.ISChanged
+                            End Sub), Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C(frm, "lblPredmetServisa"), {EventArgs.Empty})))
+                        Press(frm, "btnClose")
+                    End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+            End Sub, m_sAccept)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({"Upišite naslov normativa."}, lShown.Where(Function(s) s <> m_sAccept))
+        Assert.True(bChanged)
+        Dim oStored As New MAT_Nornativ(iNorm)
+        Assert.Equal({sRezanje & "|2.5|2|20", sLakiranje & "|1|1|35"},
+                     oStored.DT_OPERACIJE.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TEH_NAZIV")) & "|" & CDbl(r("NO_HOURS_RADNIK")) & "|" & CDbl(r("NO_USERS_COUNT")) & "|" & CDbl(r("NO_PRICE_SAT_VPC_RADNIK"))))
+
+        ' The normatives list finds it by its whole title (Enter in the search box), not a namesake of the same start.
+        Exec("INSERT INTO NORMATIVS (NORM_NAME, NORM_TYPE) VALUES (@p0, 1)", "Ormar klizni " & m_sTag)
+        Dim lFound As List(Of Integer) = Nothing
+        Assert.Empty(MessagesOf(
+            Sub()
+                Using frmList As New frm_NormativList(True, Nothing, False)
+                    frmList.Show()
+                    C(frmList, "txtFind").Text = sNaslov
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C(frmList, "txtFind"), {New KeyEventArgs(Keys.Enter)})
+                    lFound = CType(C(frmList, "grdItems"), UltraGrid).Rows.Cast(Of UltraGridRow).Select(Function(r) CInt(r.Cells("NORM_ID").Value)).ToList()
+                End Using
+            End Sub, m_sAccept))
+        Assert.Equal({iNorm}, lFound)
+    End Sub
+
+    ' A production work order from a seller order, through the order card's work-order button (frm_FIN_SellerOrder ->
+    ' frm_WO_WorkOrder2): the card takes the order's partner and both articles; Save with the name cleared is refused;
+    ' the status is picked from the work-order statuses, a quantity changed in the grid, and Save stores the work order
+    ' for the seller order with its articles and their total; a second press finds it and makes no other.
+    <Fact>
+    Public Sub WorkOrder_FromASellerOrder()
+        Dim sFirma As String = "Kupac " & m_sTag, sStatus As String = "Lansiran " & m_sTag
+        Dim iComp As Integer = CInt(Exec("INSERT INTO COMPANY (CompanyName) VALUES (@p0); SELECT LAST_INSERT_ID()", sFirma))
+        Exec("INSERT INTO WO_WORKORDERSTATUS (WOS_NAZIV) VALUES (@p0)", sStatus)
+        Dim iStol As Integer = NewArticle("Stol " & m_sTag, 250, False), iStolica As Integer = NewArticle("Stolica " & m_sTag, 60, False)
+        Dim iSO As Integer = CInt(Exec("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_COMPANY_ID, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, @p0, @p1, 1, NOW(), NOW()); SELECT LAST_INSERT_ID()", "NK-" & m_sTag, iComp))
+        Exec("INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_ART_OPIS, SOA_COUNT, SOA_PRICE, SOA_MJERA, SOA_TAX_ID) VALUES (@p0, @p1, 'hrast', 1, 200, 'kom', 1), (@p0, @p2, '', 4, 48, 'kom', 1)", iSO, iStol, iStolica)
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String)
+        Dim bProizvodnja As Boolean = G_LicenceStruct.IS_Proizvodnja_Registered
+        G_LicenceStruct.IS_Proizvodnja_Registered = True
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_SellerOrder)(Safe(Of frm_FIN_SellerOrder)(
+                        Sub(frm)
+                            Assert.Equal(1, WhileOpen(Of frm_WO_WorkOrder2)(Safe(Of frm_WO_WorkOrder2)(
+                                Sub(f)
+                                    Dim grd As UltraGrid = CType(C(f, "grdStavke"), UltraGrid)
+                                    lSeen.Add(C(f, "txtPartner").Text & "|" & String.Join(",", grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value) & "=" & CDbl(r.Cells("QUANTITY").Value))))
+                                    C(f, "txtNaziv").Text = ""
+                                    Press(f, "btnSave")
+                                    Assert.True(f.Visible)
+                                    C(f, "txtNaziv").Text = "Blagovaonica " & m_sTag
+                                    Assert.Equal(1, WhileOpen(Of frm_WO_WorkOrderStatusLista)(Safe(Of frm_WO_WorkOrderStatusLista)(Sub(p) PickIn(p, sStatus, "btnOK")), Sub() Press(f, "btnListStatus")))
+                                    grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ARTIKAL_ID").Value) = iStolica).Cells("QUANTITY").Value = 6
+                                    grd.UpdateData()
+                                    Press(f, "btnSave")
+                                    Assert.False(f.Visible)
+                                End Sub), Sub() Press(frm, "btnWO")))
+                            frm.Close()
+                        End Sub), Sub() ShowSellerOrderDetail(iSO)))
+                End Sub, m_sAccept)
+        Finally
+            G_LicenceStruct.IS_Proizvodnja_Registered = bProizvodnja
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal({"Upišite naziv radnog naloga."}, lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal({sFirma & "|Stol " & m_sTag & "=1,Stolica " & m_sTag & "=4"}, lSeen)
+        Dim iWO As Integer = CInt(Exec("SELECT MAX(WO_ID) FROM WO_WORKORDERS WHERE WO_SO_ID = @p0", iSO))
+        Dim oWO As New WO_WorkOrder(iWO)
+        Assert.Equal("Blagovaonica " & m_sTag, oWO.NAME)
+        Assert.Equal(sStatus, oWO.STATUS)
+        Assert.Equal(iComp, CInt(oWO.COMPANY_ID))
+        Assert.Equal({"Stol " & m_sTag & "=1", "Stolica " & m_sTag & "=6"}, oWO.DT_ARTIKLI.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_NAZIV")) & "=" & CDbl(r("WOA_COUNT"))))
+        Assert.Equal(200 + 6 * 48, CDbl(Exec("SELECT WO_PRICE FROM WO_WORKORDERS WHERE WO_ID = @p0", iWO)), 2)
+        ' A second press finds the stored work order (asks to open it; No) and makes none.
+        Dim lAgain As List(Of String)
+        G_LicenceStruct.IS_Proizvodnja_Registered = True
+        Try
+            lAgain = MessagesOf(Sub() WhileOpen(Of frm_FIN_SellerOrder)(Safe(Of frm_FIN_SellerOrder)(
+                                                    Sub(frm)
+                                                        Press(frm, "btnWO")
+                                                        frm.Close()
+                                                    End Sub), Sub() ShowSellerOrderDetail(iSO)), m_sAccept)
+        Finally
+            G_LicenceStruct.IS_Proizvodnja_Registered = bProizvodnja
+        End Try
+        Assert.True(lAgain.Any(Function(s) s.StartsWith("Već je kreiran radni nalog!")), String.Join(" | ", m_lErrors.Concat(lAgain)))
+        Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM WO_WORKORDERS WHERE WO_SO_ID = @p0", iSO)))
     End Sub
 End Class
