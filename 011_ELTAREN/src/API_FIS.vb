@@ -47,13 +47,12 @@ Public Class API_FIS
             Dim oFRM As New frm_HELP_EditTxt_ORIG("", False, "Provjera ovlaštenja kupca SZB od strane FIS-a. " & vbNewLine & "Skenirajte iskaznicu", 11, False, True, False)
             oFRM.ShowDialog()
             If oFRM.DialogResult <> Windows.Forms.DialogResult.OK Then Return False
-            If oFRM.Text.Trim.Length < 11 Then
+            If oFRM.CHOSED_VALUE.Trim.Length < 11 Then
                 MessageBox.Show("Neispravan OIB. Mora inati 11 karaktera.!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 Return False
             End If
             ' Only the first 11 characters of the trimmed scan are used as the OIB, so a card that
-            ' yields a longer string still verifies. A chosen value shorter than 11 makes
-            ' Substring throw, and the empty Catch then returns False with no message.
+            ' yields a longer string still verifies.
             If FIS_VERIFIKACIJA_SUDIONIKA(oFRM.CHOSED_VALUE.Trim.Substring(0, 11), 2) = True Then
                 oBill.BL_FIS_CUST_OIB = oFRM.CHOSED_VALUE.Trim.Substring(0, 11)
                 ' m_CUSTOMER_LEVEL is set by the successful verification call just above, so it

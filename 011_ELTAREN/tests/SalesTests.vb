@@ -730,4 +730,150 @@ Public Class SalesTests
         Assert.Equal(0, New FIN_Bill(iAdvance).BL_ID_PAIDBYAVANS)
     End Sub
 
+    ''' <summary>Runs oStep with plant-protection sales reported (FIS_ACTIVE, test mode, an API key) to the connector's
+    ''' stand-in stubs/FisSalesService taking its test host's requests, articles iA, iB, iC sold as the catalogue's
+    ''' packagings 7001/8001 (everyone), 7001/8002 (professionals) and 7002/8003 (registration ended); returns the
+    ''' stand-in's journal. Settings and the catalogue cache are restored after.</summary>
+    Private Shared Function WithFisConnector(ByVal iA As Integer, ByVal iB As Integer, ByVal iC As Integer, ByVal oStep As Action) As String
+        Scalar("INSERT INTO FIS_KATALOG (ART_ID, FISK_PPPID, FISK_PRODUCTNAME, FISK_PACKAGING_ID, FISK_PACKAGING_USAGETYPECODE) VALUES (" & iA & ", 7001, 'Fungicid A', 8001, 1), (" &
+               iB & ", 7001, 'Fungicid A', 8002, 2), (" & iC & ", 7002, 'Herbicid B', 8003, 1) ON DUPLICATE KEY UPDATE ART_ID = VALUES(ART_ID)")
+        Dim sJournal As String = Path.Combine(Path.GetTempPath(), "fis_" & Tag() & ".log")
+        ToStandIn.Port = PosTests.FreePort()
+        Net.WebRequest.RegisterPrefix("https://fis-test.mps.hr/", New ToStandIn)
+        Dim bTest As Boolean = G_Postavke_LOCAL.TEST_MODE, sKey As String = G_Postavke_LOCAL.FIS_API_KEY
+        G_Postavke_LOCAL.TEST_MODE = True
+        G_Postavke_LOCAL.FIS_API_KEY = "key-" & Tag()
+        G_Postavke_DB.FIS_ACTIVE = True
+        G_FIS_KATALOG = Nothing
+        Dim pService As Process = StartStandIn("FisSalesService", ToStandIn.Port, sJournal)
+        Try
+            oStep()
+        Finally
+            pService.Kill()
+            pService.Dispose()
+            G_Postavke_DB.FIS_ACTIVE = False
+            G_Postavke_LOCAL.TEST_MODE = bTest
+            G_Postavke_LOCAL.FIS_API_KEY = sKey
+            G_FIS_KATALOG = Nothing
+        End Try
+        If Not File.Exists(sJournal) Then Return ""
+        Dim sSent As String = File.ReadAllText(sJournal)
+        File.Delete(sJournal)
+        Return sSent
+    End Function
+
+    ''' <summary>Answers the customer's card scan with sOIB.</summary>
+    Private Shared Function Scanned(ByVal sOIB As String) As Action(Of DRATATO.frm_HELP_EditTxt_ORIG)
+        Return Sub(f)
+                   Ctl(Of TextBox)(f, "txtIMPUT").Text = sOIB
+                   Press(f, "btnChose")
+               End Sub
+    End Function
+
+    ' Retail bills of plant-protection products under the FIS sales connector. A bill with a product whose registration
+    ' has ended is refused by the connector's product check (the own company as customer) and not saved. A bill of a
+    ' product in two packagings (2 × the bottle anyone may buy, 1 × the canister for professionals): the professional
+    ' packaging asks for the customer's card; a scan shorter than an OIB is refused, an OIB with a wrong check digit is
+    ' refused by the connector, and nothing is saved; with the customer's OIB scanned the connector verifies the
+    ' customer (professional, code 2) and both packagings, the bill is saved, and its sales are reported to the
+    ' connector (transaction "number-year", seller's and customer's OIB, both packagings with count and retail price):
+    ' the bill is marked reported (level 2).
+    <Fact>
+    Public Sub PlantProtectionSaleIsVerifiedAndReportedToFis()
+        Dim iA As Integer = NewArticle("Fungicid A 1 l", 10), iB As Integer = NewArticle("Fungicid A 10 l", 80), iC As Integer = NewArticle("Herbicid B", 5)
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0, bRefused As Boolean = False, iScans As Integer = 0, bExpiredRefused As Boolean = False
+        Dim lShown As List(Of String) = Nothing
+        Dim sSent As String = WithFisConnector(iA, iB, iC,
+            Sub()
+                lShown = MessagesOf(
+                    Sub()
+                        Using frm As New frm_FIN_Bill_MP
+                            frm.Show()
+                            frm.SetMode(3)
+                            frm.AddArticle(iA, 1)
+                            frm.AddArticle(iC, 1)
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                            Press(frm, "btnSave")
+                            bExpiredRefused = Not frm.ISChanged
+                        End Using
+                        Using frm As New frm_FIN_Bill_MP
+                            frm.Show()
+                            frm.SetMode(3)
+                            frm.AddArticle(iA, 2)
+                            frm.AddArticle(iB, 1)
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                            iScans = WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned("4183920"), Sub() Press(frm, "btnSave"))
+                            iScans += WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned("41839206570"), Sub() Press(frm, "btnSave"))
+                            bRefused = Not frm.ISChanged
+                            iScans += WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned("41839206575"), Sub() Press(frm, "btnSave"))
+                            If frm.ISChanged Then iBill = frm.m_Bill.ID
+                        End Using
+                    End Sub)
+            End Sub)
+        Assert.Equal(New String() {"Sredstvu 7002/8003 je istekla registracija.", "Neispravan OIB. Mora inati 11 karaktera.!",
+                                   "Neispravan OIB sudionika 41839206570."}, lShown.ToArray())
+        Assert.True(bExpiredRefused)
+        Assert.True(bRefused)
+        Assert.Equal(3, iScans)
+        Assert.True(iBill > 0)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal("41839206575", oBill.BL_FIS_CUST_OIB)
+        Assert.Equal(2, oBill.BL_FIS_LEVEL)
+        Assert.Equal(2, oBill.dtArticals.Rows.Count)
+        Assert.Contains("POST /fis/fis-sales-connector/api/external/v1/verify/participant" & vbLf & "<< {""oib"":""41839206575"",""type"":""customer""}" & vbLf & ">> 200", sSent)
+        Assert.Contains("<< {""customerOib"":""12345678903"",""products"":[{""pppId"":7001,""packagingId"":8001},{""pppId"":7002,""packagingId"":8003}]}" & vbLf & ">> 400", sSent)
+        Assert.Contains(">> 200 []", sSent.Substring(sSent.LastIndexOf("/verify/product")))
+        Dim sSales As String = sSent.Substring(sSent.IndexOf("/v1/sales"))
+        Assert.Contains("""transactionId"":""" & oBill.BROJRACUNA & "-" & oBill.DATE_DOCUMENT.Year & """", sSales)
+        Assert.Contains("""packagingId"":8001,""oibSeller"":""69435151530"",""oibCustomer"":""41839206575""", sSales)
+        Assert.Contains("""packagingId"":8002,""oibSeller"":""69435151530"",""oibCustomer"":""41839206575""", sSales)
+        Assert.Contains("""quantityPerPackage"":2,""pricePerPackage"":12.5", sSales)
+        Assert.Contains("""quantityPerPackage"":1,""pricePerPackage"":100", sSales)
+        Assert.Contains(">> 200 []", sSales)
+    End Sub
+
+    ' The FIS catalogue fetched from the connector as API_FIS.FIS_KATALOG_GET fetches it (no screen of the program calls
+    ' it; called here from an open window): without an API key the connector refuses it and its message is shown;
+    ' with the key each product packaging is saved through FIS_KATALOG_INSRT_UPDATE behind the progress window, which
+    ' closes when done: an outdated row is updated and keeps its article, the others are added with their usage type
+    ' and registration dates.
+    <Fact>
+    Public Sub FisCatalogueIsLoadedFromTheConnector()
+        Dim iA As Integer = NewArticle("Fungicid A 1 l", 10)
+        Dim bStuck As Boolean = False
+        Dim lShown As List(Of String) = Nothing
+        WithFisConnector(iA, 0, 0,
+            Sub()
+                Scalar("UPDATE FIS_KATALOG SET FISK_PRODUCTNAME = 'Stari naziv', FISK_PACKAGING_USAGETYPECODE = 0 WHERE FISK_PACKAGING_ID = 8001")
+                Scalar("DELETE FROM FIS_KATALOG WHERE FISK_PACKAGING_ID <> 8001")
+                lShown = MessagesOf(
+                    Sub()
+                        Using frm As New Form, oGuard As New Timer With {.Interval = 30000}
+                            frm.Show()
+                            AddHandler oGuard.Tick, Sub()
+                                                        For Each f As Form In Application.OpenForms.OfType(Of DRATATO.frm_HELP_PROGRES).ToList()
+                                                            bStuck = True
+                                                            f.Close()
+                                                        Next
+                                                    End Sub
+                            oGuard.Start()
+                            G_Postavke_LOCAL.FIS_API_KEY = ""
+                            Assert.False(New API_FIS().FIS_KATALOG_GET())
+                            G_Postavke_LOCAL.FIS_API_KEY = "key-" & Tag()
+                            Call New API_FIS().FIS_KATALOG_GET()
+                        End Using
+                    End Sub)
+            End Sub)
+        Assert.Equal(New String() {"Nedostaje API ključ."}, lShown.ToArray())
+        Assert.False(bStuck)
+        Dim Row = Function(iPack As Integer) CStr(Scalar("SELECT CONCAT_WS('|', FISK_PPPID, FISK_PRODUCTNAME, COALESCE(ART_ID, 0), FISK_PACKAGING_TYPE, FISK_PACKAGING_USAGETYPECODE, " &
+                                                        "FISK_PACKAGING_USAGETYPES, FISK_PACKAGING_REGISTRATIONENDDATE, COALESCE(FISK_EXPIRYDATEFORSALEOFSTOCK, '-')) FROM FIS_KATALOG WHERE FISK_PACKAGING_ID = " & iPack))
+        Assert.Equal("7001|Fungicid A|" & iA & "|boca|1|neprofesionalna|2030-01-15|-", Row(8001))
+        Assert.Equal(3L, CLng(Scalar("SELECT COUNT(*) FROM FIS_KATALOG")))
+        Assert.Equal("7001|Fungicid A|0|kanistar|2|profesionalna|2030-01-15|-", Row(8002))
+        Assert.Equal("7002|Herbicid B|0|vreća|1|neprofesionalna|2020-03-01|2021-03-01", Row(8003))
+    End Sub
+
 End Class
