@@ -53,10 +53,6 @@ Public Class YearChangeTests
         m_Source = oSource
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal oParent As Control, ByVal sName As String) As T
-        Return CType(oParent.Controls.Find(sName, True).First(), T)
-    End Function
-
     Private Sub Answering(ByVal oStep As Action)
         Dim oTimer As New Timer With {.Interval = 150}
         AddHandler oTimer.Tick, Sub()

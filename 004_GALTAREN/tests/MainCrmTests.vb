@@ -33,10 +33,6 @@ Public Class MainCrmTests
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_CRM_Registered = bCRM}
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     ''' <summary>Clicks the side-bar entry of the given key, as the user does.</summary>
     Private Shared Sub ClickMenu(ByVal frm As frm_Main_CRM, ByVal sKey As String)
         Dim exBar As Control = Find(Of Control)(frm, "exBar")

@@ -22,10 +22,6 @@ Public Class CampaignTests
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Campaigns_Registered = True}
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     Private Shared Function RunAction(ByVal iAction As SOLROMEX.BW, ByVal oArg As Object) As SOLROMEX.frm_BASE_DB_Get
         Dim frm As New SOLROMEX.frm_BASE_DB_Get
         frm.SetAction(iAction, oArg)

@@ -34,10 +34,6 @@ Public Class LauncherTests
         G_IsLogged = False
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal frm As Control, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     ''' <summary>Waits (pumping this thread's messages) until the condition holds or the time is up.</summary>
     Friend Shared Function WaitFor(ByVal oCondition As Func(Of Boolean), ByVal iSeconds As Integer) As Boolean
         Dim dEnd As Date = Now.AddSeconds(iSeconds)

@@ -13,10 +13,6 @@ Public Class AdminListsTests
         G_Korisnik_Logged = New BASE_User(1)
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
-    End Function
-
     Private Shared Sub Exec(ByVal sSql As String, ByVal ParamArray args() As Object)
         Using oConn As New SqlConnection(G_ConString)
             oConn.Open()

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' For tests that drive forms: runs a step and notes and closes every message box it shows, and
+''' For tests that drive forms: finds a control by name; runs a step and notes and closes every message box it shows, and
 ''' every error dialog the message loop shows for an unhandled exception, so none can block a test
 ''' under Xvfb with nobody to close it. Returns what was shown (box caption; dialog: its texts).
 ''' </summary>
@@ -25,6 +25,11 @@ Public Module ShownBoxes
             oStep()
         End Using
         Return lShown
+    End Function
+
+    ''' <summary>A control of a form (or of a container) by its name, at any depth.</summary>
+    Public Function Find(Of T As Control)(ByVal oParent As Control, ByVal sName As String) As T
+        Return CType(oParent.Controls.Find(sName, True)(0), T)
     End Function
 
 End Module

@@ -37,10 +37,6 @@ Public Class CoreMoreTests
         G_SKLADISTA_LOKACIJE = Nothing
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     Private Shared Function Grid(ByVal frm As Form, Optional ByVal sName As String = "grdItems") As UltraGrid
         Return CType(C(frm, sName), UltraGrid)
     End Function

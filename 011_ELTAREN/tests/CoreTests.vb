@@ -14,10 +14,6 @@ Public Class CoreTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     ''' <summary>Fills the cost centre card and saves; returns whether it was saved.</summary>
     Private Shared Function SaveCard(ByVal oItem As RM_MjestoTroska, ByVal sNaziv As String, ByVal sSifra As String, ByVal bProfitni As Boolean) As Boolean
         Using frm As New frm_MJESTO_TROSKA(12, "Naziv:", "Šifra:")

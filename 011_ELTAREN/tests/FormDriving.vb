@@ -77,8 +77,12 @@ Public Module FormDriving
         End Using
     End Function
 
+    Public Function C(ByVal frm As Form, ByVal sName As String) As Control
+        Return frm.Controls.Find(sName, True)(0)
+    End Function
+
     Public Function Ctl(Of T As Control)(ByVal frm As Form, ByVal sName As String) As T
-        Return CType(frm.Controls.Find(sName, True)(0), T)
+        Return CType(C(frm, sName), T)
     End Function
 
     Public Function Tag() As String

@@ -27,10 +27,6 @@ Public Class MembershipCardTests
         G_ZADUZENJA_TIPOVI = Nothing
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     Private Shared Function Scalar(ByVal sSql As String, ParamArray aValues() As Object) As Object
         Using oConn As New SqlConnection(G_ConString)
             oConn.Open()

@@ -15,10 +15,6 @@ Public Class MembershipTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     <Fact>
     Public Sub AutomaticChargesChargeEachActiveCardOncePerMonth()
         Dim oTip As New MEM_ClanarinaTip With {.NAZIV = "Mjesečna " & Guid.NewGuid().ToString("N").Substring(0, 6), .IZNOS = 30}

@@ -13,10 +13,6 @@ Public Class ProjectTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     <Fact>
     Public Sub ProjectGetsPhasesAndATaskFromItsScreens()
         Dim oProject As New PROJ_Project With {.Title = "Prijevod ugovora", .Date_Start = Now.Date, .Date_End = Now.Date.AddDays(10), .UserAssignedID = 1, .IsActive = True, .TYPE_ID = 1}

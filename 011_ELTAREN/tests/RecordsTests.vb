@@ -13,10 +13,6 @@ Public Class RecordsTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     Private Shared Function Grid(ByVal frm As Form) As Infragistics.Win.UltraWinGrid.UltraGrid
         Return CType(C(frm, "grdItems"), Infragistics.Win.UltraWinGrid.UltraGrid)
     End Function

@@ -16,10 +16,6 @@ Public Class ReservationTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     <Fact>
     Public Sub FreeResourceSearchAndGuestOfAReservation()
         Dim oTip As New RES_Rerource_Type With {.NAZIV = "Apartman " & Guid.NewGuid().ToString("N").Substring(0, 6), .CLASS_ID = 2}

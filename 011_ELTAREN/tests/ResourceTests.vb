@@ -12,10 +12,6 @@ Public Class ResourceTests
         G_Postavke_LOCAL = New BASE_Postavke_Local
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     ' Two rooms of a new type are saved from the card with their location, capacity and description;
     ' an empty name is refused and stores nothing.
     <Fact>

@@ -26,10 +26,6 @@ Public Class ServiceMoreTests
         varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
     End Sub
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     ''' <summary>
     ''' The closing question of a card left in edit mode: FormDriving.MessagesOf answers it OK, so a card closed
     ''' after its job (or after a failed answer) leaves its ShowDialog; every other box is closed (Cancel / No).

@@ -51,10 +51,6 @@ Public Class TravelOrderTests
         End Using
     End Function
 
-    Private Shared Function C(ByVal frm As Form, ByVal sName As String) As Control
-        Return frm.Controls.Find(sName, True)(0)
-    End Function
-
     ''' <summary>The program's own login page: the user logs in and the module loads its settings.</summary>
     Private Shared Function LogIn(ByVal frm As frm_Main_PutniNalozi, ByVal sUser As String, ByVal sPassword As String) As List(Of String)
         Dim oLogin As Form = frm.GetIstance(GetType(frm_PN_Login))
