@@ -34,6 +34,17 @@ Public Class LauncherTilesTests
         Return Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name.Contains("MessageBox") OrElse f.GetType().Name = "ThreadExceptionDialog").ToList()
     End Function
 
+    ''' <summary>A box's caption and message (Mono keeps the message in msgbox_text), or a dialog's caption.</summary>
+    Private Shared Function Shown(ByVal f As Form) As String
+        Return f.Text & " " & CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f))
+    End Function
+
+    ''' <summary>The launcher's module threads (its Thread fields m_Thread_*).</summary>
+    Private Shared Function ModuleThreads(ByVal frm As Form) As IEnumerable(Of Threading.Thread)
+        Return frm.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).
+            Where(Function(fi) fi.FieldType Is GetType(Threading.Thread)).Select(Function(fi) CType(fi.GetValue(frm), Threading.Thread)).Where(Function(t) t IsNot Nothing).ToList()
+    End Function
+
     <Fact>
     Public Sub EachTileOpensItsModuleOnItsThread()
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True,
@@ -62,7 +73,7 @@ Public Class LauncherTilesTests
                                         oMain = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = dExpected(sTile))
                                         Return (oMain IsNot Nothing AndAlso oMain.IsHandleCreated AndAlso oMain.Visible) OrElse Boxes().Any()
                                     End Function, 60), sTile & ": no window")
-                Assert.True(Not Boxes().Any(), sTile & ": " & String.Join(", ", Boxes().Select(Function(f) f.Text)))
+                Assert.True(Not Boxes().Any(), sTile & ": " & String.Join(", ", Boxes().Select(AddressOf Shown)))
                 Assert.NotEqual(iThread, CInt(oMain.Invoke(Function() Threading.Thread.CurrentThread.ManagedThreadId)))
                 Dim oForm As Form = oMain
                 oForm.Invoke(Sub()
@@ -70,7 +81,9 @@ Public Class LauncherTilesTests
                                  If fi IsNot Nothing Then fi.SetValue(oForm, True)
                                  oForm.Close()
                              End Sub)
-                Assert.True(LauncherTests.WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = dExpected(sTile)), 30), sTile & ": did not close")
+                ' The next tile starts once this module's thread has ended (its window gone is not yet its thread done).
+                Assert.True(LauncherTests.WaitFor(Function() Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = dExpected(sTile)) AndAlso
+                                                             Not ModuleThreads(frm).Any(Function(t) t.IsAlive), 30), sTile & ": did not close")
             Next
         End Using
     End Sub
