@@ -155,6 +155,14 @@ Public Class BASE_Company
     ''' the error message.
     ''' </summary>
     Public Function GetDocumentPath() As String
+        Return DocumentFolder("FIRME\", If(G_Postavke_DB.BASE_ADD_COMPANYNAME_TO_DOCUMENT_FOLDER_NAME, RemoveFileIlegalCharacters(CompanyName) + "_", "") & Company_ID.ToString)
+    End Function
+
+    ''' <summary>
+    ''' sFolder under the documents path BASE_COMPANY_DOCUMENTS (or TELRAVO_PATH\sTelravoSub), created when
+    ''' missing. "" when neither path is set; on a failure to create it, the error message.
+    ''' </summary>
+    Friend Shared Function DocumentFolder(ByVal sTelravoSub As String, ByVal sFolder As String) As String
         Dim sPath As String
         If G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim <> "" Then
             sPath = G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim
@@ -162,12 +170,11 @@ Public Class BASE_Company
         ElseIf G_Postavke_DB.TELRAVO_PATH.Trim <> "" Then
             sPath = G_Postavke_DB.TELRAVO_PATH.Trim
             If Not sPath.EndsWith("\") Then sPath += "\"
-            sPath += "FIRME\"
+            sPath += sTelravoSub
         Else
             Return ""
         End If
-        If G_Postavke_DB.BASE_ADD_COMPANYNAME_TO_DOCUMENT_FOLDER_NAME Then sPath += RemoveFileIlegalCharacters(CompanyName) + "_"
-        sPath += Company_ID.ToString
+        sPath += sFolder
         If DirectoryExists(sPath) = False Then
             Dim result As ResultStruct = CreateDirectory(sPath)
             If result.iCodeID = -1 Then Return result.sMessage

@@ -292,27 +292,12 @@ Public Class BASE_User
     ''' created when missing. On a failure to create it, the error message is returned.
     ''' </summary>
     Public Function GetDocumentPath() As String
-        Dim sPath As String = ""
         Try
-            If G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim <> "" Then
-                sPath = G_Postavke_DB.BASE_COMPANY_DOCUMENTS.Trim
-                If Not sPath.EndsWith("\") Then sPath += "\"
-            ElseIf G_Postavke_DB.TELRAVO_PATH.Trim <> "" Then
-                sPath = G_Postavke_DB.TELRAVO_PATH.Trim
-                If Not sPath.EndsWith("\") Then sPath += "\"
-                sPath += "KORISNICI\"
-            Else
-                Return ""
-            End If
-            sPath += "USR_" & ID.ToString
-            If DirectoryExists(sPath) = False Then
-                Dim result As ResultStruct = CreateDirectory(sPath)
-                If result.iCodeID = -1 Then Return result.sMessage
-            End If
+            Return BASE_Company.DocumentFolder("KORISNICI\", "USR_" & ID.ToString)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
-        Return sPath
+        Return ""
     End Function
 
 End Class
