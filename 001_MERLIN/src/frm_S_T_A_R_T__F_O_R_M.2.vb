@@ -75,8 +75,9 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             Me.grdItems.DisplayLayout.Appearance.BackColor = Var_Color_Mode_ReadOnly
             Me.grdItems.Font = Var_Font_Mode_Edit
 
-            ' Settings are copied into the text boxes only when SER_NAZIV is empty.
-            If My.Settings.SER_NAZIV = "" Then
+            ' The saved server (stored after a successful connection test) and databases are
+            ' filled back into the text boxes.
+            If My.Settings.SER_NAZIV <> "" Then
                 Me.txtDB_SOURCE.Text = My.Settings.DB_1
                 Me.txtDB_Destination.Text = My.Settings.DB_2
 

@@ -59,11 +59,10 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                 Exit Sub
             End If
             M_DT_RESULT = CreateResult_DataSource()
-            ' Lines are split on carriage return only, so every name after the first keeps a
-            ' leading line feed, which DoWork removes with Trim. For "A" CR LF "B" the list is "A"
-            ' and LF "B", which becomes "B". A blank line gives an empty name, its query fails,
-            ' and it is recorded as GREŠKA.
-            _TABLE_LIST = txtTABLICE.Text.Split(Chr(13))
+            ' Lines end with CR LF, CR or LF (Mono's text box ends them with LF): "A" LF "B" gives
+            ' "A" and "B". A blank line gives an empty name, its query fails, and it is recorded
+            ' as GREŠKA.
+            _TABLE_LIST = txtTABLICE.Text.Split({vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
             grdItems.DataSource = M_DT_RESULT
             If Not SetConnectionString_SOURCE(True) Then
                 Exit Sub
@@ -321,7 +320,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                 Exit Sub
             End If
             M_DT_RESULT = CreateResult_DataSource()
-            _TABLE_LIST = txtTABLICE.Text.Split(Chr(13))
+            _TABLE_LIST = txtTABLICE.Text.Split({vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
             grdItems.DataSource = M_DT_RESULT
             If Not SetConnectionString_SOURCE(True) Then
                 Exit Sub

@@ -41,7 +41,7 @@ End Class
 ''' MERLIN's start form on a source database and a destination database. The steps run through the form's own code:
 ''' the connections from its boxes, its delete and copy workers (their DoWork called in turn here: under Mono a
 ''' progress dialog closed and disposed by a worker's completion handler does not leave its ShowDialog loop, so the
-''' chained buttons hang), the EUR recalculation of DAL_DB_FIX and the lock button. Message boxes are answered with OK.
+''' chained buttons hang), the EUR recalculation of DAL_DB_FIX and the lock button. Message boxes are answered with OK, questions with Yes.
 ''' </summary>
 Public Class YearChangeTests
     Implements IClassFixture(Of SourceDatabase)
@@ -59,7 +59,7 @@ Public Class YearChangeTests
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                         If f.Visible AndAlso f.GetType().Name.Contains("MessageBox") Then
                                             m_Messages.Add(f.Text)
-                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK)
+                                            Dim b As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK OrElse x.Text.Replace("&", "") = "Yes")
                                             If b IsNot Nothing Then b.PerformClick() Else f.Close()
                                         End If
                                     Next
@@ -173,6 +173,57 @@ Public Class YearChangeTests
         Finally
             frm.Close()
             frm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Steps 3 and 4 from their buttons (questions answered Yes) with the table list typed one a line, as Mono's text box
+    ''' ends lines (LF): each table is emptied in the destination and carried over; the recalculation that follows is
+    ''' refused, the destination not being in HRK.
+    ''' </summary>
+    <Fact>
+    Public Sub StepsThreeAndFourCarryEachTableOfTheListOver()
+        Dim oDest As New SourceDatabase("merlin_dst_" & Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin(oDest.Name)
+        Try
+            Find(Of TextBox)(frm, "txtTABLICE").Text = "COMPANY" & vbLf & "ARTIKLI"
+            Answering(Sub() Find(Of Button)(frm, "btnDELETE_DESTINATION_DARA").PerformClick())
+            Assert.Equal({"Upit", "Upit", "Info"}, m_Messages.ToArray())
+            Dim dtResult As DataTable = CType(Member(frm, "M_DT_RESULT"), DataTable)
+            Assert.Equal({"COMPANY", "ARTIKLI"}, dtResult.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TABLICA"))).ToArray())
+            Assert.All(dtResult.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("OK", CStr(r("STATUS"))))
+            For Each sTable As String In {"COMPANY", "ARTIKLI"}
+                Assert.Equal(SourceDatabase.Table(m_Source.ConnString, "SELECT COUNT(*) FROM " & sTable).Rows(0)(0), SourceDatabase.Table(oDest.ConnString, "SELECT COUNT(*) FROM " & sTable).Rows(0)(0))
+            Next
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>The server, user and password that passed the connection test are filled back at the next start.</summary>
+    <Fact>
+    Public Sub TheServerThatPassedTheTestIsFilledBackAtTheNextStart()
+        Dim oConn As New BASE_ConnectionString(m_Source.ConnString)
+        Dim oSettings As Configuration.ApplicationSettingsBase = GetType(frm_S_T_A_R_T__F_O_R_M).Assembly.GetType("MERLIN.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Try
+            Using frm As New frm_S_T_A_R_T__F_O_R_M()
+                frm.Show()
+                Find(Of Control)(frm, "txtPassword").Text = "2501"
+                Find(Of Button)(frm, "btnOK").PerformClick()
+                Find(Of TextBox)(frm, "txt_server").Text = oConn.Server
+                Find(Of TextBox)(frm, "txt_user").Text = oConn.User
+                Find(Of TextBox)(frm, "txt_pswd").Text = oConn.Password
+                Answering(Sub() Find(Of Button)(frm, "btn_test").PerformClick())
+                Assert.Equal({"Info"}, m_Messages.ToArray())
+            End Using
+            Using frm As New frm_S_T_A_R_T__F_O_R_M()
+                frm.Show()
+                Assert.Equal({oConn.Server, oConn.User, oConn.Password}, {"txt_server", "txt_user", "txt_pswd"}.Select(Function(s) Find(Of TextBox)(frm, s).Text).ToArray())
+            End Using
+        Finally
+            oSettings("SER_NAZIV") = ""
+            oSettings.Save()
         End Try
     End Sub
 

@@ -83,7 +83,7 @@ Public Class CRM_KalendarEvent
             Me.DATUM_START = GetValue(oRow, "KAL_DATUM_START")
             Me.DATUM_STOP = GetValue(oRow, "KAL_DATUM_STOP")
             Me.IS_ALL_DAY_EVENT = GetValue(oRow, "KAL_IS_ALL_DAY_EVENT")
-            Me.IS_REMINDER = GetValue(oRow, "KAL_IS_ALL_DAY_EVENT")
+            Me.IS_REMINDER = GetValue(oRow, "KAL_IS_REMINDER")
             Me.DATUM_PODSJETNIK = GetValue(oRow, "KAL_DATUM_PODSJETNIK")
             Me.DATUM_IZMJENJEN = GetValue(oRow, "KAL_DATUM_IZMJENJEN")
             Me.DATUM_KREIRAN = GetValue(oRow, "KAL_DATUM_KREIRAN")

@@ -47,13 +47,15 @@ Public Class frm_BASE_Report
     End Sub
 
     ''' <summary>
-    ''' Calendar events list (frm_CRM_Kalendar print): the events table and the filter text.
+    ''' Calendar events list (frm_CRM_Kalendar print): the events table (in the order of their dates)
+    ''' and the filter text; with bByUser in the order of the assigned user and the dates.
     ''' </summary>
-    Public Sub Isp_KalendarList(ByRef myReport As Reporting.WinForms.LocalReport, ByVal oDT As DataTable, ByVal sFilter As String)
+    Public Sub Isp_KalendarList(ByRef myReport As Reporting.WinForms.LocalReport, ByVal oDT As DataTable, ByVal sFilter As String, Optional ByVal bByUser As Boolean = False)
         Try
             myReport.ReportEmbeddedResource = "DRATATO.rpt_CRM_KalendarList.rdlc"
             myReport.DisplayName = "Kalendar_Ispis"
             myReport.DataSources.Clear()
+            If bByUser Then oDT = New DataView(oDT, "", "KORISNIK_DODJELJEN, KAL_DATUM_START", DataViewRowState.CurrentRows).ToTable()
             myReport.DataSources.Add(New Reporting.WinForms.ReportDataSource With {.Name = "dsKalendar", .Value = oDT})
             SetHeaderParameters(myReport, If(sFilter, ""))
         Catch ex As Exception

@@ -84,6 +84,7 @@ Partial Public Class frm_CRM_Kalendar
             Dim iPocetakPronalaskaOrg As Integer
             Dim i As Integer
 
+            LoadData()
             If Me.txtFind.Text = "" Then Exit Sub
 
             ' A changed search text restarts the search at index 0. The same text carries on after
@@ -169,7 +170,7 @@ Partial Public Class frm_CRM_Kalendar
                 m_Filter.TIP = oForm.CHOSED_NAME
                 lblTipKalendara.Text = oForm.CHOSED_NAME
                 m_Filter.TIP_ID = oForm.CHOSED_ID
-
+                LoadData()
             End If
 
         Catch ex As Exception
@@ -226,18 +227,22 @@ Partial Public Class frm_CRM_Kalendar
     Private Sub UltraMonthViewSingle1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UltraMonthViewSingle1.Click
 
     End Sub
-    Private Sub btnPrint_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Try
+            ' The grouping: OK by date, Yes by date and the assigned user.
+            Dim oOptions As New frm_CRM_KalendarPrintOptions
+            Dim eGroup As DialogResult = oOptions.ShowDialog()
+            If eGroup <> DialogResult.OK AndAlso eGroup <> DialogResult.Yes Then Exit Sub
             Dim oForm As New frm_BASE_Report()
             ' With preview on, the report goes into the viewer's own LocalReport. Otherwise it is
             ' built in a separate LocalReport and printed without showing the form. Errors on
             ' either path are dropped.
             If My.Settings.ShowReportPreview Then
-                oForm.Isp_KalendarList(oForm.rptViewer.LocalReport, m_dtKalendar, m_FilterIspis)
+                oForm.Isp_KalendarList(oForm.rptViewer.LocalReport, m_dtKalendar, m_FilterIspis, eGroup = DialogResult.Yes)
                 oForm.ShowDialog()
             Else
                 Dim lr As LocalReport = New LocalReport()
-                oForm.Isp_KalendarList(lr, m_dtKalendar, m_FilterIspis)
+                oForm.Isp_KalendarList(lr, m_dtKalendar, m_FilterIspis, eGroup = DialogResult.Yes)
                 Dim oPrint As New cls_PrintReport()
                 oPrint.PrintReport(lr, 1, "", "")
             End If
@@ -305,8 +310,8 @@ Partial Public Class frm_CRM_Kalendar
 
     End Sub
 
-    Private Sub chk_LoadReminders_CheckedChanged(sender As Object, e As EventArgs)
-
+    Private Sub chk_LoadReminders_CheckedChanged(sender As Object, e As EventArgs) Handles chk_LoadReminders.CheckedChanged
+        LoadData()
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
@@ -337,6 +342,7 @@ Partial Public Class frm_CRM_Kalendar
                     m_Filter.CompanyName = GetValue(frm.grdItems.ActiveRow, "CompanyName")
                     lblCompany.Text = GetValue(frm.grdItems.ActiveRow, "CompanyName")
                     m_Filter.CompanyID = GetValue(frm.grdItems.ActiveRow, "COMPANY_ID")
+                    LoadData()
                 End If
             End If
         Catch ex As Exception
@@ -352,6 +358,7 @@ Partial Public Class frm_CRM_Kalendar
                     m_Filter.ContactName = GetValue(frm.grdItems.ActiveRow, "Kontakt")
                     lblContact.Text = GetValue(frm.grdItems.ActiveRow, "Kontakt")
                     m_Filter.ContactID = GetValue(frm.grdItems.ActiveRow, "ID")
+                    LoadData()
                 End If
             End If
         Catch ex As Exception
@@ -367,6 +374,7 @@ Partial Public Class frm_CRM_Kalendar
                     m_Filter.Korisnik = GetValue(frm.grdItems.ActiveRow, "Korisnik")
                     lblKorisnik.Text = GetValue(frm.grdItems.ActiveRow, "Korisnik")
                     m_Filter.KorisnikID = GetValue(frm.grdItems.ActiveRow, "USR_ID")
+                    LoadData()
                 End If
             End If
         Catch ex As Exception

@@ -736,6 +736,7 @@ Public Class frm_CRM_KalendarEvent
                 dDatum = New Date(frm.dtReminder.Value.Year, frm.dtReminder.Value.Month, frm.dtReminder.Value.Day, frm.dtpHour.Value.Hour, frm.dtpHour.Value.Minute, 0)
 
                 Me.m_Appointment.DATUM_PODSJETNIK = dDatum
+                Me.m_Appointment.IS_REMINDER = True
                 Call SetReminderLabel(dDatum)
 
             End If

@@ -420,6 +420,94 @@ Public Class JobsTests
         End Using
     End Sub
 
+    Private Shared Function CalendarIDs(ByVal frm As frm_CRM_Kalendar) As Integer()
+        Dim dt As DataTable = CType(C(frm, "grdItems"), Infragistics.Win.UltraWinGrid.UltraGrid).DataSource
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("KAL_ID"))).ToArray()
+    End Function
+
+    ' The calendar's filters apply: a user picked reloads the list with that user's events, and
+    ' Traži with the event date ticked keeps the events of that period. The print asks for its
+    ' grouping and shows the listed events, by user and date when asked so, with the filter.
+    <Fact>
+    Public Sub CalendarFiltersReloadTheListAndItsPrintShowsThem()
+        Dim DL As New DAL_DB_KALENDAR(G_ConString)
+        Dim iOther As Integer = CInt(Scalar("SELECT USR_ID FROM USERS WHERE USER_NAME = 'neaktivan'"))
+        Dim dDay As Date = Now.Date.AddDays(30)
+        Dim NewEvent = Function(sTitle As String, dStart As Date, iUser As Integer) DL.KALENDAR_Insert(New CRM_KalendarEvent With {.NASLOV = sTitle, .DATUM_START = dStart, .DATUM_STOP = dStart.AddHours(1), .KOR_ID_DODJELJEN = iUser})
+        Dim iMine As Integer = NewEvent("Moj sastanak", dDay.AddHours(9), 1)
+        Dim iOthers As Integer = NewEvent("Tuđi sastanak", dDay.AddHours(11), iOther)
+        Dim iLater As Integer = NewEvent("Kasniji sastanak", dDay.AddDays(20), 1)
+        Using frm As New frm_CRM_Kalendar
+            frm.Show()
+            Application.DoEvents()
+            Assert.Subset(CalendarIDs(frm).ToHashSet(), {iMine, iOthers, iLater}.ToHashSet())
+            C(frm, "cbKorisnik").Checked = True
+            Assert.Empty(MessageBoxesOf(Sub() Answering(Of frm_BASE_UserList_1)(Function(f)
+                                                                                      If f.grdItems.Rows.Count = 0 Then Return False
+                                                                                      GridRowSelect(f.grdItems, 1, "USR_ID")
+                                                                                      C(f, "btnChose").PerformClick()
+                                                                                      Return True
+                                                                                  End Function, Sub() C(frm, "btnListUsers").PerformClick())))
+            Assert.Contains(iLater, CalendarIDs(frm))
+            Assert.DoesNotContain(iOthers, CalendarIDs(frm))
+            C(frm, "cbDate").Checked = True
+            C(frm, "dtStart").Value = dDay
+            C(frm, "dtEnd").Value = dDay
+            C(frm, "btnFind").PerformClick()
+            Assert.Equal({iMine}, CalendarIDs(frm))
+
+            NewEvent("Raniji sastanak", dDay.AddHours(7), iOther)
+            C(frm, "cbKorisnik").Checked = False
+            C(frm, "btnFind").PerformClick()
+            Dim lRows As New List(Of String)
+            Assert.Empty(MessageBoxesOf(Sub() Answering(Of frm_CRM_KalendarPrintOptions)(Function(f)
+                                                                                               C(f, "btnDateKorisnik").PerformClick()
+                                                                                               Return True
+                                                                                           End Function, Sub() Answering(Of frm_BASE_Report)(Function(r)
+                                                                                                                                                  Dim dt As DataTable = CType(C(r, "rptViewer"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value
+                                                                                                                                                  lRows.AddRange(dt.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("KAL_NASLOV"))))
+                                                                                                                                                  Application.DoEvents()
+                                                                                                                                                  lRows.AddRange(AllControls(r).OfType(Of DataGridView).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).Select(Function(x) CStr(x.Cells(x.Cells.Count - 1).FormattedValue)).Where(Function(s) s.StartsWith("Datum")))
+                                                                                                                                                  r.Close()
+                                                                                                                                                  Return True
+                                                                                                                                              End Function, Sub() C(frm, "btnPrint").PerformClick()))))
+            ' the administrator's event first, then the other user's in the order of their times; the viewer shows the filter
+            Assert.Equal({"Moj sastanak", "Raniji sastanak", "Tuđi sastanak", "Datum događaja: " & DateToString(dDay) & " - " & DateToString(dDay)}, lRows.ToArray())
+        End Using
+    End Sub
+
+    ' A reminder set on an event's card is stored as a reminder: it comes back among the due
+    ' reminders, and the calendar shows it when "Podsjetnici" is ticked.
+    <Fact>
+    Public Sub ReminderSetOnTheEventComesBack()
+        Dim oTip As New CRM_KalendarTip With {.NAZIV = "Poziv " & Guid.NewGuid().ToString("N").Substring(0, 6)}
+        oTip.Insert()
+        Dim dStart As Date = Now.Date.AddDays(5).AddHours(10)
+        Dim iID As Integer = New DAL_DB_KALENDAR(G_ConString).KALENDAR_Insert(New CRM_KalendarEvent With {.NASLOV = "Nazvati kupca", .DATUM_START = dStart, .DATUM_STOP = dStart.AddHours(1), .KOR_ID_DODJELJEN = 1, .KALENDAR_TIP_ID = oTip.ID})
+        Dim dReminder As Date = Now.AddMinutes(-5)
+        Using frm As New frm_CRM_KalendarEvent(New CRM_KalendarEvent(iID), CRM_KalendarEvent.ACTION.EDIT)
+            frm.Show()
+            Answering(Of frm_HELP_DateTime_ENTER)(Function(f)
+                                                      C(f, "dtReminder").Value = dReminder.Date
+                                                      C(f, "dtpHour").Value = dReminder
+                                                      C(f, "btnChose").PerformClick()
+                                                      Return True
+                                                  End Function, Sub() Click(C(frm, "btnAddRemKreator")))
+            Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
+        End Using
+        Assert.True(New CRM_KalendarEvent(iID).IS_REMINDER)
+        Dim dtDue As DataTable = New DAL_DB_ZADACI(G_ConString).REMINDERS_GetALL(1, Now, False, 0).Tables(0)
+        Assert.Contains(iID, dtDue.Rows.Cast(Of DataRow).Where(Function(r) CInt(r("TIP")) = TIP_KALENDAR.REMINDER).Select(Function(r) CInt(r("ID"))))
+        Using frm As New frm_CRM_Kalendar
+            frm.Show()
+            Dim oInfo As Infragistics.Win.UltraWinSchedule.UltraCalendarInfo = frm.GetType().GetField("_UltraCalendarInfo1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+            Dim IsReminder = Function(a As Infragistics.Win.UltraWinSchedule.Appointment) CType(a.DataKey, KalendarInfo).TIP_ID = TIP_KALENDAR.REMINDER AndAlso CType(a.DataKey, KalendarInfo).ID_INT = iID
+            Assert.DoesNotContain(oInfo.Appointments.Cast(Of Infragistics.Win.UltraWinSchedule.Appointment), Function(a) IsReminder(a))
+            Assert.Empty(MessageBoxesOf(Sub() C(frm, "chk_LoadReminders").Checked = True))
+            Assert.Contains(oInfo.Appointments.Cast(Of Infragistics.Win.UltraWinSchedule.Appointment), Function(a) IsReminder(a))
+        End Using
+    End Sub
+
     ' The calculator computes what is typed on the keyboard (Enter gives the result), F10 copies the
     ' result; closing only hides it, so the result is still there when it is shown again.
     <Fact>

@@ -243,7 +243,7 @@ Public Class PartnerCardTests
     End Sub
 
     ''' <summary>Raises a button's Click though its page of the screen is not shown (as after the super-admin login).</summary>
-    Private Shared Sub Click(ByVal oButton As Control)
+    Friend Shared Sub Click(ByVal oButton As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oButton, {EventArgs.Empty})
     End Sub
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Reminders of the logged user (REMINDERS_GetALL): calendar entries (TIP 1), notes (TIP 2) due up to now plus
+''' Reminders of the logged user (REMINDERS_GetALL): calendar entries (TIP 2, TIP_KALENDAR.REMINDER), notes (TIP 4) due up to now plus
 ''' the reminder lead time of the local settings, and birthdays (TIP 3) when chosen. "Odbaci" dismisses the
 ''' reminder of the active row (calendar: CRM_KALENDAR_DismissReminder, note: CRM_DismissNoteReminder) and
 ''' reads the list again; birthdays are not dismissed.
@@ -45,10 +45,10 @@ Public Class frm_Reminder_NEW
     ''' <summary>Dismisses the reminder of one row; False for birthdays.</summary>
     Public Function Dismiss(ByVal oRow As DataRow) As Boolean
         Select Case CInt(GetValue(oRow, "TIP"))
-            Case 1
+            Case TIP_KALENDAR.REMINDER
                 Dim DL As New DAL_DB_KALENDAR(G_ConString)
                 DL.KALENDAR_DeleteReminder(CInt(GetValue(oRow, "ID")), G_Korisnik_Logged.ID)
-            Case 2
+            Case TIP_KALENDAR_NOTES.TABLE_ID
                 Dim DL As New DAL_DB_CRM(G_ConString)
                 DL.CRM_DismissNoteReminder(New Guid(GetStringValue(oRow, "ID_G")))
             Case Else
