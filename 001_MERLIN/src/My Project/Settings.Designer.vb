@@ -29,11 +29,10 @@ Namespace My
             End Set
         End Property
 
-        'Not empty: the start form fills its boxes from these settings only while SER_NAZIV is empty, which would
-        'clear the connection a caller hands to the form.
+        'Empty until a connection test passes: the start form fills its boxes from these settings only once one did.
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1,14330")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
         Public Property SER_NAZIV() As String
             Get
                 Return CType(Me("SER_NAZIV"), String)
