@@ -148,10 +148,10 @@ BEGIN
 END
 GO
 
--- Two result sets: the zip codes (Tables(0)) and the countries (Tables(1)) for the address auto-completion.
+-- Two result sets: the zip codes with their country's name (Tables(0)) and the countries (Tables(1)) for the address auto-completion.
 CREATE OR REPLACE PROCEDURE BASE_ZIPCODES_GetAll()
 BEGIN
-    SELECT z.ZipCode, z.CityTown, z.DRZ_CODE FROM ZIPCODES z ORDER BY z.CityTown;
+    SELECT z.ZipCode, z.CityTown, z.DRZ_CODE, d.DRZ_NAZIV FROM ZIPCODES z LEFT JOIN DRZAVE d ON d.DRZ_CODE = z.DRZ_CODE ORDER BY z.CityTown;
     SELECT d.DRZ_ID, d.DRZ_CODE, d.DRZ_NAZIV FROM DRZAVE d ORDER BY d.DRZ_NAZIV;
 END
 GO

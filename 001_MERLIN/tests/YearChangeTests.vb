@@ -126,7 +126,8 @@ Public Class YearChangeTests
             Dim sCompanies As String = "SELECT COMPANY_ID, CompanyName, OIB FROM COMPANY ORDER BY COMPANY_ID"
             Dim dtSrc As DataTable = SourceDatabase.Table(m_Source.ConnString, sCompanies)
             Dim dtDst As DataTable = SourceDatabase.Table(oDest.ConnString, sCompanies)
-            Assert.Equal(3, dtDst.Rows.Count)
+            ' the seeded own company and the three partners
+            Assert.Equal(4, dtDst.Rows.Count)
             For i As Integer = 0 To dtSrc.Rows.Count - 1
                 Assert.Equal(dtSrc.Rows(i).ItemArray, dtDst.Rows(i).ItemArray)
             Next

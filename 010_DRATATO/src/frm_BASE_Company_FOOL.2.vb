@@ -437,6 +437,25 @@ Partial Public Class frm_BASE_Company_FOOL
         mod_GUI.SET_GUI_LABEL_FONT_SIZE(sender)
     End Sub
 
+    ''' <summary>
+    ''' Binds the towns, post codes and countries (loaded once by AutoCompleteCityZipCountry) to the address combos,
+    ''' as the user card does; the texts already shown are kept.
+    ''' </summary>
+    Private Sub SetAutoCompleteCityZipCountry()
+        If cmbZIP.DataSource IsNot Nothing Then Exit Sub
+        AutoCompleteCityZipCountry()
+        Dim sTown As String = cmbTown.Text, sZIP As String = cmbZIP.Text, sState As String = cmbState.Text
+        cmbZIP.DataSource = G_acscZIP
+        cmbZIP.AutoCompleteMode = Infragistics.Win.AutoCompleteMode.Suggest
+        cmbState.DataSource = G_acscCountry
+        cmbState.AutoCompleteMode = Infragistics.Win.AutoCompleteMode.Suggest
+        cmbTown.DataSource = G_acscCity
+        cmbTown.AutoCompleteMode = Infragistics.Win.AutoCompleteMode.Suggest
+        cmbTown.Text = sTown
+        cmbZIP.Text = sZIP
+        cmbState.Text = sState
+    End Sub
+
     Private Sub cmbTown_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbTown.Leave
         If G_ZIP_view Is Nothing Then Exit Sub
         G_ZIP_view.RowFilter = "CityTown='" + Convert.ToString(cmbTown.Value).Replace("'", "''") + "'"

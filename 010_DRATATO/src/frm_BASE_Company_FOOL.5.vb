@@ -71,6 +71,7 @@ Partial Public Class frm_BASE_Company_FOOL
     End Sub
 
     Private Sub SetGUI(ByVal bEdit As Boolean)
+        If bEdit Then SetAutoCompleteCityZipCountry()
         PonistiToolStripMenuItem.Enabled = bEdit
         btnEdit.Visible = Not bEdit
         btnClose.Visible = Not bEdit

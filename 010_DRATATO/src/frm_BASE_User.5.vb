@@ -80,7 +80,7 @@ Partial Public Class frm_BASE_User
             ' Binds the shared lists only once. Later calls return at once because the ZIP combo
             ' already has a source.
             If cmbZIP.DataSource IsNot Nothing Then Exit Sub
-
+            AutoCompleteCityZipCountry()
 
             cmbZIP.DataSource = G_acscZIP
             cmbZIP.AutoCompleteMode = Infragistics.Win.AutoCompleteMode.Suggest

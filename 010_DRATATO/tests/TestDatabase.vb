@@ -17,10 +17,9 @@ Public Class StartDatabase
         ConnString = NewDatabase("start_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Using oConn As New SqlConnection(ConnString)
             oConn.Open()
-            ' The own company of the settings (a fresh database has none, and the start says so).
+            ' The own company of the settings: the seeded placeholder, filled in.
             Using oCmd As New SqlCommand("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, USER_ACTIVE, USR_IS_ACTIVE) VALUES ('neaktivan', 'lozinka', 'Ivo', 'Ivić', 0, 0);" & vbCrLf &
-                                         "INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Vlastita firma d.o.o.', '12345678903');" & vbCrLf &
-                                         "UPDATE DB_SETTINGS SET COMPANY_ID = (SELECT MAX(COMPANY_ID) FROM COMPANY WHERE CompanyName = 'Vlastita firma d.o.o.')", oConn)
+                                         "UPDATE COMPANY SET CompanyName = 'Vlastita firma d.o.o.', OIB = '12345678903' WHERE COMPANY_ID = (SELECT COMPANY_ID FROM DB_SETTINGS)", oConn)
                 oCmd.ExecuteNonQuery()
             End Using
         End Using

@@ -1,0 +1,50 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' A first use on a fresh database made from SQL_DATA (issue 29): the pickers the first jobs stop at offer the
+''' seeded rows.
+''' </summary>
+Public Class FirstUseTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        ' (a box here, as "Nije postavljena firma!" without an own company, would wait for a click)
+        MessagesOf(Sub() G_Postavke_DB = New BASE_Postavke_System)
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        ' lists the pickers keep once loaded (another test's database may have filled them)
+        G_SKLADISTA = Nothing
+        G_SO_Status = Nothing
+        DRATATO.mod_Global.G_PAYMENT_TYPES = Nothing
+    End Sub
+
+    Private Shared Function Rows(ByVal frm As Form, Optional ByVal sGrid As String = "grdItems") As List(Of UltraGridRow)
+        frm.Show()
+        Dim l As List(Of UltraGridRow) = Ctl(Of UltraGrid)(frm, sGrid).Rows.Cast(Of UltraGridRow).ToList()
+        frm.Close()
+        frm.Dispose()
+        Return l
+    End Function
+
+    ' Payment types with their fiscal signs (bill), order statuses (sales and purchase order), a wholesale and a
+    ' retail warehouse, a membership type, resources and reservation statuses, a service order type and status.
+    <Fact>
+    Public Sub ThePickersOfTheFirstJobsOfferRows()
+        Assert.Empty(MessagesOf(
+            Sub()
+                Assert.Equal({"G", "K", "T"}, Rows(New DRATATO.frm_BASE_PaymentTypeista(True, False, False, False, False)).Select(Function(r) CStr(r.Cells("PTF_OZNAKA").Value)).OrderBy(Function(s) s).ToArray())
+                Dim lStatus As List(Of UltraGridRow) = Rows(New frm_FIN_SellerOrderStatusLista(True, True))
+                Assert.Contains(lStatus, Function(r) Not CBool(r.Cells("SOS_IS_FINAL").Value))
+                Assert.Contains(lStatus, Function(r) CBool(r.Cells("SOS_IS_FINAL").Value))
+                Assert.NotEmpty(Rows(New frm_RM_SkladisteLista(True, frm_RM_SkladisteLista.TIP_ROBNO)))
+                Assert.NotEmpty(Rows(New frm_RM_SkladisteLista(True, frm_RM_SkladisteLista.TIP_MALOPRODAJA)))
+                Assert.NotEmpty(Rows(New frm_MEM_ClanarinaTipLista(True), "grdImputs"))
+                Assert.NotEmpty(Rows(New frm_ResourceLista(True, 0, 0, "")))
+                Assert.NotEmpty(Rows(New frm_RezervacijaItemStatusLista(True)))
+                Assert.NotEmpty(Rows(New frm_SER_VrstaLista_ORG(True, False)))
+                Assert.NotEmpty(Rows(New frm_SER_StatusLista(True, False, True)))
+            End Sub))
+    End Sub
+
+End Class
