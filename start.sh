@@ -15,7 +15,8 @@ P=${1:-}; [ -n "${PROJ[$P]:-}" ] || { echo "usage: $0 ${!PROJ[*]}" >&2; exit 2; 
 DB=${PRODUX_DB_NAME:-telravo}
 OUT=$ROOT/.run/$P
 
-PROJECT_CONNECTION_STRING=$(bash stubs/SqlServer/start-services.sh | sed -n 's/^PROJECT_CONNECTION_STRING=//p')
+# without a database name: start-services.sh would create PRODUX_DB_NAME itself, and the check below would not see it as new
+PROJECT_CONNECTION_STRING=$(PRODUX_DB_NAME= bash stubs/SqlServer/start-services.sh | sed -n 's/^PROJECT_CONNECTION_STRING=//p')
 CONN=${PROJECT_CONNECTION_STRING/database=master/database=$DB}
 
 # the licence and SMS stand-in on 127.0.0.1:18080 (the settings' web-service addresses)
@@ -34,7 +35,9 @@ NEW=$(csharp -r:System.Data.dll -e "
   if (System.Convert.ToInt32(n) == 0) { new System.Data.SqlClient.SqlCommand(\"create database [$DB]\", c).ExecuteNonQuery(); System.Console.Write(\"new\"); }")
 if [ "$NEW" = new ] && [ "$P" != UPDATEDATABASE ]; then
   echo "start.sh: database $DB created; 003 UPDATEDATABASE opens now to apply SQL_DATA to it" >&2
-  (cd .run/UPDATEDATABASE && mono UPDATEDATABASE.exe)
+  # 003's own start form, given this database's connection and the SQL_DATA beside it (its MAIN passes the saved settings)
+  (cd .run/UPDATEDATABASE && MONO_PATH=$PWD csharp -r:System.Windows.Forms.dll -r:UPDATEDATABASE.exe -r:DRATATO.dll \
+    -e "new UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M(\"$CONN\", \"$PWD/SQL_DATA/\").ShowDialog();")
 fi
 
 # the local settings file the splash reads (G_ApplicationPath & G_ConfigFile), written by DRATATO's own code
