@@ -83,8 +83,14 @@ Public Class frm_ResourceLista
         End If
     End Sub
 
+    ''' <summary>A picker takes the row; the list opens the resource's card (ShowResourseDetail) and shows it again.</summary>
     Private Sub grdItems_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles grdItems.DoubleClick
-        btnOK_Click(Nothing, Nothing)
+        If m_IsChoseForm Then
+            btnOK_Click(Nothing, Nothing)
+        ElseIf grdItems.ActiveRow IsNot Nothing Then
+            ShowResourseDetail(CInt(GetValue(grdItems.ActiveRow, "RES_ID")))
+            SetData()
+        End If
     End Sub
 
     Private Sub frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

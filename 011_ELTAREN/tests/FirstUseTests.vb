@@ -2,7 +2,7 @@ Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' A first use on a fresh database made from SQL_DATA (issue 29): the pickers the first jobs stop at offer the
-''' seeded rows.
+''' seeded rows, and a resource of the hotel window's list is edited on its card.
 ''' </summary>
 Public Class FirstUseTests
     Implements IClassFixture(Of StartDatabase)
@@ -45,6 +45,30 @@ Public Class FirstUseTests
                 Assert.NotEmpty(Rows(New frm_SER_VrstaLista_ORG(True, False)))
                 Assert.NotEmpty(Rows(New frm_SER_StatusLista(True, False, True)))
             End Sub))
+    End Sub
+
+    ' A double click on a row of the resource list (not a picker) opens the resource's card; the name saved there is
+    ' what the list shows afterwards.
+    <Fact>
+    Public Sub ResourceListOpensTheCardOfARow()
+        Dim oTip As New RES_Rerource_Type With {.NAZIV = "Apartman " & Tag(), .CLASS_ID = 2}
+        oTip.Insert()
+        Dim sOld As String = "Apartman A " & Tag(), sNew As String = "Apartman B " & Tag()
+        Dim oRes As New RES_Resource With {.NAZIV = sOld, .TIP_ID = oTip.ID, .IsActive = True}
+        oRes.Insert()
+        Using frm As New frm_ResourceLista(False, 0, 0, "")
+            frm.Show()
+            Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdItems")
+            grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("RES_NAZIV").Value) = sOld).Activate()
+            Assert.Equal({"Spremljeno!"}, MessagesOf(Sub() Assert.Equal(1, WhileOpen(Of frm_Resource)(
+                Sub(f)
+                    C(f, "txtNaziv").Text = sNew
+                    CType(C(f, "btnSave"), Button).PerformClick()
+                    f.Close()
+                End Sub,
+                Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty})))).ToArray())
+            Assert.Contains(grd.Rows.Cast(Of UltraGridRow), Function(r) CStr(r.Cells("RES_NAZIV").Value) = sNew)
+        End Using
     End Sub
 
 End Class
