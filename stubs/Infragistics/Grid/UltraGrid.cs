@@ -448,6 +448,8 @@ namespace Infragistics.Win.UltraWinGrid
         {
             foreach (var c in DisplayLayout.Bands[0].Columns.List) ApplyColumn(c);
             Dgv.AutoSizeColumnsMode = DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+            // Mono shares the fill width out when columns are added and on a layout, not when they are hidden or weighted
+            if (Dgv.AutoSizeColumnsMode == DataGridViewAutoSizeColumnsMode.Fill) Dgv.PerformLayout();
             var sizing = DisplayLayout.Override.RowSizing;
             bool autoRows = (sizing == RowSizing.AutoFree || sizing == RowSizing.AutoFixed) && DisplayLayout.Bands[0].Columns.List.Any(c => c.CellMultiLine == DefaultableBoolean.True && !c.Hidden);
             Dgv.AutoSizeRowsMode = autoRows ? DataGridViewAutoSizeRowsMode.DisplayedCells : DataGridViewAutoSizeRowsMode.None;
