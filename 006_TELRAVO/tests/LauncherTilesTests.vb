@@ -88,4 +88,25 @@ Public Class LauncherTilesTests
         End Using
     End Sub
 
+    ' A tile's image is sized to the whole tile: its caption is drawn over it, each word of it with room in the tile.
+    <Fact>
+    Public Sub EachTileHasRoomForItsCaption()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True, .IS_Prodaja_Registered = True}
+        Using frm As New TELRAVO.frm_Main_NEW
+            frm.Show()
+            frm.Controls.Find("txtUserName", True)(0).Text = "admin"
+            frm.Controls.Find("txtPassword", True)(0).Text = "admin"
+            Assert.Empty(MessageBoxesOf(Sub() CType(frm.Controls.Find("btnOK", True)(0), Button).PerformClick()))
+            Dim lTiles As List(Of Button) = frm.Controls.Find("pan_MOD_ACTIVE_MODULES", True)(0).Controls.OfType(Of Button).Where(Function(b) b.Text.Trim() <> "").ToList()
+            Assert.Equal(3, lTiles.Count)
+            For Each btn As Button In lTiles
+                Dim iBeside As Integer = If(btn.Image IsNot Nothing AndAlso btn.TextImageRelation <> TextImageRelation.Overlay, btn.Image.Width, 0)
+                Dim iRoom As Integer = btn.ClientSize.Width - btn.Padding.Horizontal - iBeside
+                For Each sWord As String In btn.Text.Split({" "c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+                    Assert.True(TextRenderer.MeasureText(sWord, btn.Font).Width <= iRoom, btn.Text & ": " & iRoom & " px for " & sWord)
+                Next
+            Next
+        End Using
+    End Sub
+
 End Class
