@@ -128,12 +128,14 @@ namespace Infragistics.Win.UltraWinSchedule
                     x += b.Width + 2; h = grid.Height + 28;
                 }
                 panel.Size = new Size(Math.Max(grid.Width, x), h);
-                popup = new ToolStripDropDown { Padding = Padding.Empty, AutoSize = false, Size = panel.Size + new Size(2, 2) };
+                // one drop-down, refilled at each opening and never disposed: Mono keeps a closed drop-down as the keyboard
+                // capture until the next click or focus change dismisses it, and a disposed one there fails every next message
+                if (popup == null) { popup = new ToolStripDropDown { Padding = Padding.Empty, AutoSize = false }; popup.Closed += (s, e) => box.Focus(); }
+                foreach (var old in popup.Items.Cast<ToolStripItem>().ToList()) { popup.Items.Remove(old); old.Dispose(); }
+                popup.Size = panel.Size + new Size(2, 2);
                 popup.Items.Add(new ToolStripControlHost(panel) { Padding = Padding.Empty, Margin = Padding.Empty, AutoSize = false, Size = panel.Size });
-                popup.Opened += (s, e) => grid.Focus();
-                var shown = popup;
-                popup.Closed += (s, e) => { box.Focus(); BeginInvoke((Action)(() => { shown.Dispose(); if (popup == shown) popup = null; })); };
                 popup.Show(this, new Point(0, Height));
+                grid.Focus();
             }
         }
 
