@@ -63,7 +63,7 @@ namespace Infragistics.Win.UltraWinGrid
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
-        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding; int updateDepth;
+        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate; int updateDepth;
         UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
         public UltraGrid()
@@ -245,7 +245,7 @@ namespace Infragistics.Win.UltraWinGrid
                 InitializeLayout?.Invoke(this, new InitializeLayoutEventArgs(DisplayLayout));
                 if (columnsDirty) RebuildColumns();
                 ApplyColumns(); ApplyOrder(true); ApplyBehaviour();
-                if (Dgv.AllowUserToAddRows) InitializeTemplateAddRow?.Invoke(this, new InitializeTemplateAddRowEventArgs(TemplateRow));
+                if (Dgv.AllowUserToAddRows) { initTemplate = true; try { InitializeTemplateAddRow?.Invoke(this, new InitializeTemplateAddRowEventArgs(TemplateRow)); } finally { initTemplate = false; } }
                 for (int i = 0; i < ListCount; i++) RaiseInitializeRow(RowAt(i), false);
             }
             finally { binding = false; UpdateChrome(); }
@@ -327,7 +327,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (col != null)
             {
                 pendingListPick = false;
-                var row = AddNewRow();
+                var row = AddNewRow(true);
                 if (row != null)
                 {
                     SetCellValue(row, col, value, false);
@@ -339,14 +339,17 @@ namespace Infragistics.Win.UltraWinGrid
             AfterExitEditMode?.Invoke(this, EventArgs.Empty);
         }
 
-        internal UltraGridRow AddNewRow()
+        /// <summary>Adds a row to the bound list and makes it the active row; one started from the template add row takes the values its InitializeTemplateAddRow put there.</summary>
+        internal UltraGridRow AddNewRow(bool fromTemplate = false)
         {
             if (cm == null) return null;
             UpdateData();
             if (!Try(() => cm.AddNew())) return null;
             SyncRows();
             var row = RowAt(cm.Position);
-            if (row != null) { ActiveRow = row; RaiseInitializeRow(row, false); }
+            if (row == null) return null;
+            if (fromTemplate) foreach (var kv in TemplateRow.UnboundValues.ToList()) { var c = DisplayLayout.Bands[0].Columns.Find(kv.Key); if (c != null) SetCellValue(row, c, kv.Value, false); }
+            ActiveRow = row; RaiseInitializeRow(row, false);
             return row;
         }
 
@@ -368,13 +371,15 @@ namespace Infragistics.Win.UltraWinGrid
         internal void SetCellValue(UltraGridRow row, UltraGridColumn col, object value, bool raise)
         {
             if (row.IsTemplate && !col.Unbound)
-            {   // a value put into the template add row starts a new row; an emptied one makes none (an open editor is cleared)
+            {   // a value put into the template add row starts a new row; an emptied one makes none (an open editor is cleared);
+                // one its InitializeTemplateAddRow puts there stays the template's value until the user starts a row from it
+                if (initTemplate) { row.UnboundValues[col.Key] = value; return; }
                 if (value == null || value is DBNull || value is string s0 && s0.Length == 0)
                 {
                     if (row.Cells[col].IsInEditMode) { codeEdit = true; try { Dgv.EditingControl.Text = ""; } finally { codeEdit = false; } }
                     return;
                 }
-                var nr = AddNewRow();
+                var nr = AddNewRow(true);
                 if (nr == null) return;
                 row = nr;
             }
@@ -850,6 +855,8 @@ namespace Infragistics.Win.UltraWinGrid
         #endregion
 
         protected override void OnEnter(EventArgs e) { base.OnEnter(e); if (!Dgv.ContainsFocus) Dgv.Focus(); }
+        /// <summary>Leaving the grid commits the active row (a row started in the add row included), as the row change does.</summary>
+        protected override void OnLeave(EventArgs e) { UpdateData(); base.OnLeave(e); }
         protected override void OnFontChanged(EventArgs e) { fonts.Clear(); base.OnFontChanged(e); }
     }
 }
