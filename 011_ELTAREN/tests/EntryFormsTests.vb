@@ -2,7 +2,7 @@ Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Entry screens as a user fills them, where the grid and editor controls carry the input: the goods receipt's
-''' dependent-cost grid.
+''' dependent-cost grid, the offer's item grid.
 ''' </summary>
 Public Class EntryFormsTests
     Implements IClassFixture(Of StartDatabase)
@@ -12,6 +12,7 @@ Public Class EntryFormsTests
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
         G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
     End Sub
 
     Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dNabava As Double, ByVal dMPC As Double) As Integer
@@ -69,6 +70,62 @@ Public Class EntryFormsTests
         Dim oCost As DataRow = Assert.Single(oDoc.dtZavisniTroskovi.Rows.Cast(Of DataRow))
         Assert.True(CBool(oCost("SDZ_PART_OF_BILL")))
         Assert.Equal(6.0, New FIN_Artical(iA, oSkl.ID).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ''' <summary>A left click in the middle of a grid cell (mouse down, up, click on the grid's view).</summary>
+    Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal iRow As Integer, ByVal sColumn As String)
+        Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns(sColumn).Index, iRow, False)
+        Dim a As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each sMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {a})
+        Next
+    End Sub
+
+    ' Two articles put into a new offer as a user does (the name typed into the add row opens the article list, the
+    ' article is chosen there): the grid shows the two lines and the add row, and a quantity typed into the second
+    ' line, then a click on the first, is kept and saved.
+    <Fact>
+    Public Sub OfferKeepsTheQuantityTypedIntoItsSecondLine()
+        Dim aNames As String() = {"Kabel " & Tag(), "Utičnica " & Tag()}
+        For Each sName As String In aNames
+            Dim o As New FIN_Artical With {.NAZIV = sName, .SIFRA = "O-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 10,
+                                           .MPC = 12.5, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+            o.Insert()
+        Next
+        G_Articles = Nothing
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iLines As Integer = 0, iOffer As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    Dim g As DataGridView = Ctl(Of UltraGrid)(frm, "grdStavke").Controls.OfType(Of DataGridView).First()
+                    For Each sName As String In aNames
+                        Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(
+                            Sub(f)
+                                Dim grd As UltraGrid = Ctl(Of UltraGrid)(f, "grdItems")
+                                grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("ART_NAZIV").Value) = sName)
+                                Press(f, "btnChose")
+                            End Sub, Sub() TypeInto(g, g.NewRowIndex, "NAZIV", sName)))
+                        Application.DoEvents()
+                    Next
+                    iLines = g.Rows.Count
+                    ClickCell(g, 1, "QUANTITY")
+                    Assert.True(g.BeginEdit(True))
+                    g.EditingControl.Text = "5"
+                    ClickCell(g, 0, "QUANTITY")
+                    Application.DoEvents()
+                    Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtOfferValidity").Value = Today.AddDays(15)
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iOffer = CInt(frm.Text.Substring(4))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(3, iLines)
+        Assert.True(iOffer > 0)
+        Dim aCounts As Double() = New FIN_Offer(iOffer).dtArticals.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("OA_COUNT"))).OrderBy(Function(d) d).ToArray()
+        Assert.Equal(New Double() {1, 5}, aCounts)
     End Sub
 
 End Class

@@ -337,6 +337,8 @@ namespace Infragistics.Win.UltraWinGrid
                 }
             }
             AfterExitEditMode?.Invoke(this, EventArgs.Empty);
+            // rows the list gained while the cell was edited (a handler adding one) are made even once the edit is over
+            if (IsHandleCreated) BeginInvoke((Action)SyncRows);
         }
 
         /// <summary>Adds a row to the bound list and makes it the active row; one started from the template add row takes the values its InitializeTemplateAddRow put there.</summary>
