@@ -22,6 +22,18 @@ Public Class frm_ADMIN_SettingsBase
         Public Ctl As Control
     End Class
 
+    ''' <summary>
+    ''' A number field that reads what was typed: Mono's NumericUpDown takes the first change of its text after
+    ''' it showed its value for its own, so a number typed over the shown one with one key was read as the old value.
+    ''' </summary>
+    Protected Class NumberField
+        Inherits NumericUpDown
+        Protected Overrides Sub OnTextBoxTextChanged(ByVal source As Object, ByVal e As EventArgs)
+            MyBase.OnTextBoxTextChanged(source, e)
+            UserEdit = True
+        End Sub
+    End Class
+
     Protected m_Fields As New List(Of SettingField)
     Protected panFields As Panel
     Protected panButtons As FlowLayoutPanel
@@ -61,7 +73,7 @@ Public Class frm_ADMIN_SettingsBase
         Else
             panFields.Controls.Add(New Label With {.Text = sCaption & ":", .Location = New Point(10, m_Y + 3), .Size = New Size(250, 22)})
             If t Is GetType(Integer) OrElse t Is GetType(Double) OrElse t Is GetType(Decimal) Then
-                ctl = New NumericUpDown With {.Minimum = -1000000, .Maximum = 1000000000, .DecimalPlaces = If(t Is GetType(Integer), 0, 2), .Location = New Point(264, m_Y), .Size = New Size(120, 24)}
+                ctl = New NumberField With {.Minimum = -1000000, .Maximum = 1000000000, .DecimalPlaces = If(t Is GetType(Integer), 0, 2), .Location = New Point(264, m_Y), .Size = New Size(120, 24)}
             ElseIf t Is GetType(Date) Then
                 ctl = New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "dd.MM.yyyy HH:mm", .Location = New Point(264, m_Y), .Size = New Size(160, 24)}
             Else

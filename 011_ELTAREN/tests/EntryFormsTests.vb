@@ -2,7 +2,7 @@ Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Entry screens as a user fills them, where the grid and editor controls carry the input: the goods receipt's
-''' dependent-cost grid, the offer's item grid.
+''' dependent-cost grid, the offer's item grid, the retail fiscal settings' number fields.
 ''' </summary>
 Public Class EntryFormsTests
     Implements IClassFixture(Of StartDatabase)
@@ -126,6 +126,47 @@ Public Class EntryFormsTests
         Assert.True(iOffer > 0)
         Dim aCounts As Double() = New FIN_Offer(iOffer).dtArticals.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("OA_COUNT"))).OrderBy(Function(d) d).ToArray()
         Assert.Equal(New Double() {1, 5}, aCounts)
+    End Sub
+
+    ''' <summary>Types a number over the one a settings field shows, in one edit of its text (one key, or a paste).</summary>
+    Private Shared Sub TypeNumber(ByVal frm As Form, ByVal sMember As String, ByVal iValue As Integer)
+        Dim oBox As TextBox = C(frm, "fld" & sMember).Controls.OfType(Of TextBox).First()
+        oBox.SelectAll()
+        oBox.SelectedText = iValue.ToString()
+    End Sub
+
+    ' The retail fiscal settings: a warehouse and a payment type typed into their number fields are saved to the
+    ' settings file, and the screen opened again shows them.
+    <Fact>
+    Public Sub FiscalSettingsKeepTheTypedWarehouseAndPaymentType()
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "entry_fis_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Dućan " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim sPay As String = "Kartica " & Tag()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID) VALUES ('" & sPay & "', 1, 1)")
+        Dim iPay As Integer = CInt(Scalar("SELECT MAX(PAY_ID) FROM PAYMENT_TYPES WHERE PAY_NAME = '" & sPay & "'"))
+        G_PAYMENT_TYPES = Nothing
+        Dim aShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_ADMIN_FISKALIZACIJA_MP
+                    frm.Show()
+                    TypeNumber(frm, "SKLADISTE_MP_ID", oSkl.ID)
+                    TypeNumber(frm, "MP_NACIN_PLACANJA_ID", iPay)
+                    Press(frm, "btnSave")
+                End Using
+                Using frm As New frm_ADMIN_FISKALIZACIJA_MP
+                    frm.Show()
+                    aShown = {C(frm, "fldSKLADISTE_MP_ID").Text, C(frm, "fldMP_NACIN_PLACANJA_ID").Text}
+                End Using
+            End Sub)
+        Assert.Equal({"Postavljeno!"}, lShown.ToArray())
+        Dim oFis As cls_settings_fiskalizacija = modFile_GetObject_Deserialized(G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
+        Assert.Equal(oSkl.ID, oFis.SKLADISTE_MP_ID)
+        Assert.Equal(iPay, oFis.MP_NACIN_PLACANJA_ID)
+        Assert.Equal(sPay, oFis.MP_NACIN_PLACANJA)
+        Assert.Equal({oSkl.ID.ToString(), iPay.ToString()}, aShown)
     End Sub
 
 End Class
