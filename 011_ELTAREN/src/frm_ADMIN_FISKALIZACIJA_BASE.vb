@@ -15,7 +15,7 @@ Public Class frm_ADMIN_FISKALIZACIJA_BASE
         MyBase.New(sTitle)
         m_PP = "ID_PoslovnogProstora" & sSuffix
         m_NU = "ID_NaplIDatnog_Uredaja" & sSuffix
-        If varConfig_FISKALIZACIJA Is Nothing Then varConfig_FISKALIZACIJA = Init_Config_Default_FISKALIZACIJA()
+        If varConfig_FISKALIZACIJA Is Nothing Then Load_Postavke_FINANCE()
         If varConfig_CERTIFIKAT Is Nothing Then Init_Config_CERTIFIKAT()
     End Sub
 
@@ -52,9 +52,10 @@ Public Class frm_ADMIN_FISKALIZACIJA_BASE
         Return MyBase.ValidateData()
     End Function
 
-    ''' <summary>Writes the fiscalization and certificate settings files.</summary>
+    ''' <summary>Writes the fiscalization and certificate settings files; the certificate is read again with the saved password.</summary>
     Protected Sub SaveFiles()
         modFile_SaveObject_Serialized(varConfig_FISKALIZACIJA, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
         modFile_SaveObject_Serialized(varConfig_CERTIFIKAT, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_CertifikatSettings)
+        Init_Config_GetCertificate()
     End Sub
 End Class

@@ -26,7 +26,8 @@ Partial Public Class frm_Main_Module
     End Sub
 
     ''' <summary>
-    ''' Called by each module form's constructor once its items are on the bar: the login page or,
+    ''' Called by each module form's constructor once its items are on the bar: the computer's retail and
+    ''' fiscal settings are loaded (as frm_Main_RadniNaloziOperacije loads them), and the login page or,
     ''' with a user already logged (the launcher), the start page become MDI children before Load.
     ''' </summary>
     Protected Sub StartModule(ByVal sModuleName As String, ByVal ParamArray KeysAndTexts() As String)
@@ -41,6 +42,7 @@ Partial Public Class frm_Main_Module
             DRATATO.mod_Functions.LoadPostavkeLocal()
         Catch ex As Exception
         End Try
+        mod_Functions.Load_Postavke_FINANCE(True)
         SetStatusBar()
         SetLoginSettings()
     End Sub
