@@ -29,12 +29,14 @@ Public Class API_FIS
     Dim _RES As FIS_KATALOG_ITEM()
 
     Public Sub New()
-        ' The host is chosen once at construction, so a change to TEST_MODE needs a new instance.
+        ' The host is chosen once at construction, so a change to TEST_MODE needs a new instance; the local setting
+        ' FIS_API_URL, when set, replaces it.
         If G_Postavke_LOCAL.TEST_MODE = True Then
             m_API_URL = "https://fis-test.mps.hr/fis/fis-sales-connector"
         Else
             m_API_URL = "https://fis.mps.hr/fis-sales-connector"
         End If
+        If G_Postavke_LOCAL.FIS_API_URL <> "" Then m_API_URL = G_Postavke_LOCAL.FIS_API_URL
     End Sub
 
     ''' <summary>

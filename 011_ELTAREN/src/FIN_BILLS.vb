@@ -208,6 +208,7 @@ Partial Public Class FIN_Bill
             Else
                 pondi_eracun_end_point = "https://eracun.eposlovanje.hr/api/v2/ereporting/reportdocument"
             End If
+            If G_Postavke_LOCAL.FIN_ERACUN_URL <> "" Then pondi_eracun_end_point = G_Postavke_LOCAL.FIN_ERACUN_URL & "/api/v2/ereporting/reportdocument"
             myHttpWebRequest = HttpWebRequest.Create(pondi_eracun_end_point)
             myHttpWebRequest.ContentType = "application/json"
             ' The stored token is sent as the whole header value. Any scheme prefix must already
@@ -297,6 +298,7 @@ Partial Public Class FIN_Bill
             Else
                 pondi_end_point = "https://eracun.eposlovanje.hr/api/v2/document/send"
             End If
+            If G_Postavke_LOCAL.FIN_ERACUN_URL <> "" Then pondi_end_point = G_Postavke_LOCAL.FIN_ERACUN_URL & "/api/v2/document/send"
 
             Dim myHttpWebRequest As HttpWebRequest = HttpWebRequest.Create(pondi_end_point)
             myHttpWebRequest.ContentType = "application/json"

@@ -2,7 +2,8 @@
 ''' Fiscalization settings of wholesale (veleprodaja) on this computer (varConfig_FISKALIZACIJA, file
 ''' str_CONFIG_FILE_NAME_Fiskalizacija; certificate password in varConfig_CERTIFIKAT): tax-service address,
 ''' sequence mark, business premises, payment device and warehouse of wholesale bills, and whether
-''' fiscalization is on (DB_SETTINGS FIN_FISKAL_ACTIVE). The retail counterpart is frm_ADMIN_FISKALIZACIJA_MP.
+''' fiscalization is on (DB_SETTINGS FIN_FISKAL_ACTIVE); the local addresses of the e-invoice intermediary and of the
+''' FIS sales connector with its key (empty address: the code's own). The retail counterpart is frm_ADMIN_FISKALIZACIJA_MP.
 ''' </summary>
 Public Class frm_ADMIN_FISKALIZACIJA_VEL
     Inherits frm_ADMIN_FISKALIZACIJA_BASE
@@ -17,6 +18,9 @@ Public Class frm_ADMIN_FISKALIZACIJA_VEL
         AddField(t, "ID_NaplIDatnog_Uredaja_VP", "Naplatni uređaj (ID)")
         AddField(t, "SKLADISTE_VP_ID", "Skladište (ID)")
         AddField(Function() varConfig_CERTIFIKAT, "v_Password", "Lozinka certifikata")
+        AddField(Function() G_Postavke_LOCAL, "FIN_ERACUN_URL", "Adresa posrednika eRačuna")
+        AddField(Function() G_Postavke_LOCAL, "FIS_API_URL", "Adresa FIS konektora")
+        AddField(Function() G_Postavke_LOCAL, "FIS_API_KEY", "FIS API ključ")
         AddPremisesActions()
         FinishLayout()
         CType(FieldControl("v_Password"), TextBox).UseSystemPasswordChar = True

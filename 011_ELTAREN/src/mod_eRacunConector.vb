@@ -62,6 +62,7 @@ Public Module mod_eRacunConector
             Else
                 url = "https://eracun.eposlovanje.hr/api/v2/document/send"
             End If
+            If G_Postavke_LOCAL.FIN_ERACUN_URL <> "" Then url = G_Postavke_LOCAL.FIN_ERACUN_URL & "/api/v2/document/send"
 
             Dim oRequest As WebRequest = WebRequest.Create(url)
 
@@ -146,6 +147,7 @@ Public Module mod_eRacunConector
             Else
                 url = "https://eracun.eposlovanje.hr/api/v2/document/outgoing"
             End If
+            If G_Postavke_LOCAL.FIN_ERACUN_URL <> "" Then url = G_Postavke_LOCAL.FIN_ERACUN_URL & "/api/v2/document/outgoing"
             ' A Date compared with Nothing is compared with its default value, 1 January 0001.
             ' Passing that default leaves out the filter and asks for the list with no date bound.
             If dFromDate <> Nothing Then

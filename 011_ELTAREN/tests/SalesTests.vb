@@ -550,15 +550,6 @@ Public Class SalesTests
         Assert.Equal(0.0, oBill.PDV)
     End Sub
 
-    ''' <summary>Hands the requests to an outside service's host (its address is fixed in the code) to its stand-in on Port.</summary>
-    Private Class ToStandIn
-        Implements Net.IWebRequestCreate
-        Public Shared Port As Integer
-        Public Function Create(ByVal oUri As Uri) As Net.WebRequest Implements Net.IWebRequestCreate.Create
-            Return Net.WebRequest.CreateHttp("http://127.0.0.1:" & Port & oUri.PathAndQuery)
-        End Function
-    End Class
-
     ''' <summary>Builds stubs/sName and starts it on iPort of 127.0.0.1 with journal sJournal (its first line: on air).</summary>
     Private Shared Function StartStandIn(ByVal sName As String, ByVal iPort As Integer, ByVal sJournal As String) As Process
         Dim sOut As String = Path.Combine(Path.GetTempPath(), sName & "_" & Tag())
@@ -572,7 +563,7 @@ Public Class SalesTests
     End Function
 
     ' A retail bill to a company paid by transfer is sent as an e-invoice from its card (btn_eRacun; intermediary 5,
-    ' test mode: its stand-in stubs/EracunService takes the requests to its host). With an article lacking its product
+    ' test mode; the local setting of its address points at its stand-in stubs/EracunService). With an article lacking its product
     ' classification (KPD) the send is refused and nothing goes out; with the code set, the bill reopened from the
     ' database is sent: the stand-in receives the UBL invoice with the bill's number and both OIBs, and the bill keeps
     ' the intermediary's document id; the bill list's status refresh (btnAlati) then stores its status, sent.
@@ -592,9 +583,9 @@ Public Class SalesTests
         G_Postavke_LOCAL.FIN_ERACUN_API_TOKEN = "token-" & Tag()
         G_Postavke_LOCAL.FIN_ERACUN_DEFAULT_POSLOVNI_PROCES = "P1"
         Dim sJournal As String = Path.Combine(Path.GetTempPath(), "eracun_" & Tag() & ".log")
-        ToStandIn.Port = PosTests.FreePort()
-        Net.WebRequest.RegisterPrefix("https://test.eposlovanje.hr/", New ToStandIn)
-        Dim pService As Process = StartStandIn("EracunService", ToStandIn.Port, sJournal)
+        Dim iPort As Integer = PosTests.FreePort()
+        G_Postavke_LOCAL.FIN_ERACUN_URL = "http://127.0.0.1:" & iPort
+        Dim pService As Process = StartStandIn("EracunService", iPort, sJournal)
         Dim iBill As Integer = 0, bSentRefused As Boolean = False, iDates As Integer = 0
         Dim lShown As List(Of String)
         Try
@@ -731,21 +722,21 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>Runs oStep with plant-protection sales reported (FIS_ACTIVE, test mode, an API key) to the connector's
-    ''' stand-in stubs/FisSalesService taking its test host's requests, articles iA, iB, iC sold as the catalogue's
+    ''' stand-in stubs/FisSalesService, the local setting of its address pointing there, articles iA, iB, iC sold as the catalogue's
     ''' packagings 7001/8001 (everyone), 7001/8002 (professionals) and 7002/8003 (registration ended); returns the
     ''' stand-in's journal. Settings and the catalogue cache are restored after.</summary>
     Private Shared Function WithFisConnector(ByVal iA As Integer, ByVal iB As Integer, ByVal iC As Integer, ByVal oStep As Action) As String
         Scalar("INSERT INTO FIS_KATALOG (ART_ID, FISK_PPPID, FISK_PRODUCTNAME, FISK_PACKAGING_ID, FISK_PACKAGING_USAGETYPECODE) VALUES (" & iA & ", 7001, 'Fungicid A', 8001, 1), (" &
                iB & ", 7001, 'Fungicid A', 8002, 2), (" & iC & ", 7002, 'Herbicid B', 8003, 1) ON DUPLICATE KEY UPDATE ART_ID = VALUES(ART_ID)")
         Dim sJournal As String = Path.Combine(Path.GetTempPath(), "fis_" & Tag() & ".log")
-        ToStandIn.Port = PosTests.FreePort()
-        Net.WebRequest.RegisterPrefix("https://fis-test.mps.hr/", New ToStandIn)
+        Dim iPort As Integer = PosTests.FreePort()
         Dim bTest As Boolean = G_Postavke_LOCAL.TEST_MODE, sKey As String = G_Postavke_LOCAL.FIS_API_KEY
         G_Postavke_LOCAL.TEST_MODE = True
         G_Postavke_LOCAL.FIS_API_KEY = "key-" & Tag()
+        G_Postavke_LOCAL.FIS_API_URL = "http://127.0.0.1:" & iPort & "/fis/fis-sales-connector"
         G_Postavke_DB.FIS_ACTIVE = True
         G_FIS_KATALOG = Nothing
-        Dim pService As Process = StartStandIn("FisSalesService", ToStandIn.Port, sJournal)
+        Dim pService As Process = StartStandIn("FisSalesService", iPort, sJournal)
         Try
             oStep()
         Finally
@@ -754,6 +745,7 @@ Public Class SalesTests
             G_Postavke_DB.FIS_ACTIVE = False
             G_Postavke_LOCAL.TEST_MODE = bTest
             G_Postavke_LOCAL.FIS_API_KEY = sKey
+            G_Postavke_LOCAL.FIS_API_URL = ""
             G_FIS_KATALOG = Nothing
         End Try
         If Not File.Exists(sJournal) Then Return ""
