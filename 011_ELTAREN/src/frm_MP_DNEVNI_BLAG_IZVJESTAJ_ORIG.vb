@@ -43,7 +43,7 @@ Public Class frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG
 
     Private Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
         Try
-            GridSettingsColors(grdItems, True)
+            GridSettingsColors(grdItems, False)
             For Each oCol As UltraGridColumn In e.Layout.Bands(0).Columns
                 If oCol.DataType Is GetType(Decimal) OrElse oCol.DataType Is GetType(Double) Then
                     oCol.Format = "#,##0.00"

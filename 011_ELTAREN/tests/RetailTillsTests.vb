@@ -164,4 +164,33 @@ Public Class RetailTillsTests
         Assert.Contains("<tns:OznPosPr>T" & m_sTag & "</tns:OznPosPr><tns:OznNapUr>3</tns:OznNapUr>", sSent)
     End Sub
 
+    ' The daily cash report from the cash-desk window for today: its grid shows the premises' two cash bills as one
+    ' payment-type line with their count, as its print does.
+    <Fact>
+    Public Sub DailyReportOfTheCashDeskWindowShowsItsRows()
+        SaveTillSettings("")
+        Load_Postavke_FINANCE(True)
+        Dim iA As Integer = NewArticle("Kava " & m_sTag, 2), iB As Integer = NewArticle("Čaj " & m_sTag, 5)
+        Dim iBills As Integer() = Nothing, iReports As Integer = 0, lRows As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                iBills = {PosTests.Sell({(iA, 1.0), (iB, 1.0)}), PosTests.Sell({(iB, 2.0)})}
+                Using frmMain As New frm_Main_Blagajna
+                    WhileOpen(Of frm_HELP_Date_ENTER)(
+                        Sub(d) Press(d, "btnChose"),
+                        Sub() iReports = WhileOpen(Of frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG)(
+                            Sub(r)
+                                ' what the grid's table shows on screen: the cells of its visible columns
+                                For Each oRow As DataGridViewRow In C(r, "grdItems").Controls.OfType(Of DataGridView).First().Rows
+                                    lRows.Add(String.Join(" ", {"PAY_NAME", "BROJ_RACUNA"}.Where(Function(k) oRow.Cells(k).Visible).Select(Function(k) oRow.Cells(k).FormattedValue.ToString())))
+                                Next
+                                r.Close()
+                            End Sub, Sub() frmMain.ShowPage("DNEVNI_IZVJESTAJ")))
+                End Using
+            End Sub)
+        Assert.True(iBills.All(Function(i) i > 0), String.Join(" | ", lShown))
+        Assert.Equal(1, iReports)
+        Assert.Equal({"Gotovina " & m_sTag & " 2"}, lRows.ToArray())
+    End Sub
+
 End Class
