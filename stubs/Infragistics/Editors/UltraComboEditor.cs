@@ -73,9 +73,19 @@ namespace Infragistics.Win.UltraWinEditors
                 lastValue = Value;
             }
         }
-        public string DisplayMember { get => displayMember; set { displayMember = value; if (dataSource != null) try { Box.DisplayMember = value; } catch (ArgumentException) { } } }
+        public string DisplayMember { get => displayMember; set { displayMember = value; if (dataSource != null) KeepSelection(() => Box.DisplayMember = value); } }
         /// <summary>Without a DisplayMember the ValueMember is also what the list shows.</summary>
-        public string ValueMember { get => valueMember; set { valueMember = value; if (dataSource != null) try { Box.ValueMember = value; if (string.IsNullOrEmpty(displayMember)) Box.DisplayMember = value; } catch (ArgumentException) { } } }
+        public string ValueMember { get => valueMember; set { valueMember = value; if (dataSource != null) KeepSelection(() => { Box.ValueMember = value; if (string.IsNullOrEmpty(displayMember)) Box.DisplayMember = value; }); } }
+
+        /// <summary>Changing a member keeps the selection and raises no ValueChanged (Mono's ComboBox selects its first row on rebinding).</summary>
+        void KeepSelection(Action change)
+        {
+            int i = Box.SelectedIndex; bool wasFilling = filling; filling = true;
+            try { change(); Box.SelectedIndex = i < Box.Items.Count ? i : -1; }
+            catch (ArgumentException) { }
+            finally { filling = wasFilling; }
+            lastValue = Value;
+        }
 
         ValueListItem ItemAt(int i)
         {

@@ -1,0 +1,120 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' Jobs that stopped short (issue 31): an article card saved with its VAT rate, a project getting its tasks, a
+''' wholesale bill printed with its VAT breakdown, reopened and storned, an advance closed on its final bill and
+''' listed by the advance recapitulation; through ELTAREN's own forms against the SQL stand-in.
+''' </summary>
+Public Class BillsAdvancesProjectsTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Prodaja_Registered = True}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+        G_TaxGroups = Nothing
+    End Sub
+
+    ''' <summary>Runs a step answering the box asking sQuestion with Yes, any other box with OK; returns their texts.</summary>
+    Private Shared Function Answered(ByVal sQuestion As String, ByVal oStep As Action) As List(Of String)
+        Dim lShown As New List(Of String)
+        Using oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name.Contains("MessageBox") Then
+                                                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                                Dim sText As String = If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+                                                lShown.Add(sText)
+                                                f.DialogResult = If(sText = sQuestion, DialogResult.Yes, DialogResult.OK)
+                                            End If
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            oStep()
+        End Using
+        Return lShown
+    End Function
+
+    ''' <summary>An article of VP price dPrice with tax iTax (1: 25 %, 2: 13 %).</summary>
+    Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dPrice As Double, ByVal iTax As Integer) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "B-" & Tag(), .MJERA = "kom", .TAXES_ID = iTax, .PRICE = dPrice,
+                                       .MPC = dPrice, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    ''' <summary>A customer, the transfer payment type, the premises and device bills are numbered under, the user's OIB.</summary>
+    Private Shared Function SetUpSales() As Integer
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID, PAY_IS_ACTIVE) SELECT 'Virman', 0, 3, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM PAYMENT_TYPES WHERE PAY_NAME = 'Virman')")
+        G_PAYMENT_TYPES = Nothing
+        G_Postavke_DB.COMPANY.OIB = "12345678903"
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = G_Postavke_DB.COMPANY.OIB, .v_oznaka_poslovnog_prostora = "VP" & Tag(),
+            .v_radno_vrijeme = "0-24", .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        G_POSLOVNI_PROSTOR_VP = New FIS_PoslovniProstor(CInt(oPP.ID))
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "1", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        G_NAPLATNI_UREDJAJ_VP = New FIS_NaplatniUredjaj(oNU.ID)
+        G_POSLOVNI_PROSTOR_MP = G_POSLOVNI_PROSTOR_VP
+        G_NAPLATNI_UREDJAJ_MP = G_NAPLATNI_UREDJAJ_VP
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija With {.ID_PoslovnogProstora_VP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_VP = oNU.ID,
+            .ID_PoslovnogProstora_MP = CInt(oPP.ID), .ID_NaplIDatnog_Uredaja_MP = oNU.ID}
+        Scalar("UPDATE USERS SET USR_OIB = '69435151530' WHERE USR_ID = 1")
+        G_AllUsers = Nothing
+        Return CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+    End Function
+
+    ''' <summary>A saved offer of the articles and counts given in pairs; returns its id.</summary>
+    Private Shared Function SavedOffer(ByVal frm As frm_FIN_Offer, ByVal iComp As Integer, ByVal ParamArray aArticleCount() As Integer) As Integer
+        frm.Show()
+        frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+        For i As Integer = 0 To aArticleCount.Length - 1 Step 2
+            frm.AddArticleToGrid(aArticleCount(i), aArticleCount(i + 1))
+        Next
+        frm.Recalculate()
+        Press(frm, "btnSave")
+        Return CInt(frm.Text.Substring(4))
+    End Function
+
+    ''' <summary>Chooses the transfer payment type on a bill or advance card through its list.</summary>
+    Private Shared Sub PickTransfer(ByVal f As Form)
+        WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(Sub(p)
+                                                           Dim grd = Ctl(Of UltraGrid)(p, "grdItems")
+                                                           grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("PAY_NAME").Value) = "Virman")
+                                                           Press(p, "btnOK")
+                                                       End Sub, Sub() Press(f, "btnListPaymentType"))
+    End Sub
+
+    ' A new article on its card (frm_FIN_Article_NEW): the card's tax list holds the valid rates (the list is filtered
+    ' on TAX_IS_DOCUMENT); without a name it is refused; named, with 13 % chosen, it is saved with that rate.
+    <Fact>
+    Public Sub ArticleIsSavedWithItsVatRate()
+        Dim iSaved As Integer = 0, iRates As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Article_NEW
+                    frm.Show()
+                    frm.SetMode(3)
+                    Dim cmbTax = Ctl(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(frm, "cmbTAX")
+                    iRates = cmbTax.Items.Count
+                    C(frm, "txtSifra").Text = "A-" & Tag()
+                    C(frm, "txtMjera").Text = "kom"
+                    Press(frm, "btnSave")
+                    C(frm, "txtName").Text = "Knjiga"
+                    cmbTax.Value = 2
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iSaved = frm.m_Artical.ArticleID
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Unesite ime artikla!"}, lShown.ToArray())
+        Assert.Equal(4, iRates)
+        Assert.True(iSaved > 0)
+        Dim oRead As New FIN_Artical(iSaved)
+        Assert.Equal("Knjiga", oRead.NAZIV)
+        Assert.Equal(2, oRead.TAXES_ID)
+    End Sub
+
+End Class
