@@ -1,5 +1,5 @@
 ''' <summary>
-''' Main window of the project module (the launchers' project tile): new projects, the users' loads,
+''' Main window of the project module (the launchers' project tile): the project list, new projects, the users' loads,
 ''' the detailed financial report of the offers' articles, and the project welcome page.
 ''' </summary>
 Public Class frm_Main_ProjektniModul
@@ -9,7 +9,7 @@ Public Class frm_Main_ProjektniModul
     Public Sub New()
         MyBase.New()
         StartModule("PROJEKTI",
-                    "NEW_PROJECT", "Novi projekt", "USER_LOADS", "Opterećenje korisnika", "IZV_PONUDE", "Financijski izvještaj ponuda",
+                    "PROJECT_LIST", "Projekti", "NEW_PROJECT", "Novi projekt", "USER_LOADS", "Opterećenje korisnika", "IZV_PONUDE", "Financijski izvještaj ponuda",
                     "COMPANIES", "Partneri", "CONTACTS", "Kontakti",
                     "FIND", "Traži", "O_PROGRAMU", "O programu", "IZLAZ", "Izlaz")
     End Sub
@@ -31,6 +31,8 @@ Public Class frm_Main_ProjektniModul
                 Dim frm As New frm_PROJ_Project
                 frm.SetMode(3)
                 ShowModal(frm)
+            Case "PROJECT_LIST"
+                ShowChild(GetType(frm_PROJ_ProjectLista), Function() New frm_PROJ_ProjectLista, bLic, bRight)
             Case "USER_LOADS"
                 ShowChild(GetType(frm_PROJ_USER_LOADS), Function() New frm_PROJ_USER_LOADS(False, Now), bLic, bRight)
             Case "IZV_PONUDE"

@@ -117,4 +117,53 @@ Public Class BillsAdvancesProjectsTests
         Assert.Equal(2, oRead.TAXES_ID)
     End Sub
 
+    ' A new project on its card with the type a fresh database has (the simple kind, PRO_TYPE_ID 1): without a name it
+    ' is refused; saved with its customer, it is found in the project list (the module's "Projekti") and opened from
+    ' there ("Otvori"), where it gets two tasks through "Dodavanje zadatka" (the simple task card).
+    <Fact>
+    Public Sub ProjectFromTheListGetsTwoTasks()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Naručitelj " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim sName As String = "Prijevod ugovora " & Tag()
+        Dim iProject As Integer = 0, iCards As Integer = 0, iOpened As Integer = 0
+        Dim lListed As List(Of Integer) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_PROJ_Project
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.m_Project.COMPANY_ID = iComp
+                    Press(frm, "btnSave")
+                    C(frm, "txtName").Text = sName
+                    Press(frm, "btnSave")
+                    iProject = frm.m_Project.ID
+                End Using
+                Using frm As New frm_PROJ_ProjectLista
+                    frm.Show()
+                    C(frm, "txtFind").Text = sName
+                    Dim grd = Ctl(Of UltraGrid)(frm, "grdItems")
+                    lListed = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CInt(r.Cells("PROJ_ID").Value)).ToList()
+                    grd.ActiveRow = grd.Rows(0)
+                    iOpened = WhileOpen(Of frm_PROJ_Project)(
+                        Sub(p)
+                            For Each sTask As String In New String() {"Prijevod", "Lektura"}
+                                iCards += WhileOpen(Of frm_PROJ_Task1)(Sub(t)
+                                                                           C(t, "txtNaslov").Text = sTask
+                                                                           Press(t, "btnSave")
+                                                                           t.Close()
+                                                                       End Sub, Sub() Press(p, "btnADD"))
+                            Next
+                            p.Close()
+                        End Sub, Sub() Press(frm, "btnDetail"))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Unesite ime projekta!"}, lShown.ToArray())
+        Assert.True(iProject > 0)
+        Assert.Equal(New List(Of Integer) From {iProject}, lListed)
+        Assert.Equal(1, iOpened)
+        Assert.Equal(2, iCards)
+        Assert.Equal(1L, CLng(Scalar("SELECT PROJ_TYPE_ID FROM PROJECTS WHERE PROJ_ID = " & iProject)))
+        Dim dtTasks As DataTable = New DAL_DB_PROJECT(G_ConString).PROJECTTASKS_GetByProjectID(iProject)
+        Assert.Equal(New String() {"Prijevod", "Lektura"}, dtTasks.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PT_NAZIV"))).ToArray())
+    End Sub
+
 End Class
