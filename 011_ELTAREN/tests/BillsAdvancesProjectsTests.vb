@@ -166,4 +166,54 @@ Public Class BillsAdvancesProjectsTests
         Assert.Equal(New String() {"Prijevod", "Lektura"}, dtTasks.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PT_NAZIV"))).ToArray())
     End Sub
 
+    ' A wholesale bill of 3 × 10.00 at 25 % and 2 × 20.00 at 13 % made from its offer: its print carries the VAT
+    ' breakdown 30.00 / 7.50 and 40.00 / 5.20; reopened as the bill list opens it, its grid shows both lines and 82.70 to pay; storned through its
+    ' button, the storno is saved with the negated totals (-70.00 / -12.70) and both lines.
+    <Fact>
+    Public Sub WholesaleBillPrintsVatBreakdownReopensAndIsStorned()
+        Dim iA As Integer = NewArticle("Kabel", 10, 1), iB As Integer = NewArticle("Knjiga", 20, 2)
+        Dim iComp As Integer = SetUpSales()
+        Dim dtTaxes As DataTable = Nothing, iBill As Integer = 0, iStorno As Integer = 0
+        Dim lTotals As List(Of Double) = Nothing, sToPay As String = ""
+        Dim sStorno As String = "Storniranjem računa biti će poništena sva zatvaranja ukoliko ih je bilo. Želite li nastaviti?"
+        Dim lShown As List(Of String) = Answered(sStorno,
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    Dim iOffer As Integer = SavedOffer(frm, iComp, iA, 3, iB, 2)
+                    WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                      PickTransfer(f)
+                                                      Press(f, "btnSave")
+                                                      WhileOpen(Of frm_Report)(Sub(r)
+                                                                                   dtTaxes = CType(r.rptViewer.LocalReport.DataSources.First(Function(d) d.Name = "dtTaxes").Value, DataTable).Copy()
+                                                                                   r.Close()
+                                                                               End Sub, Sub() Press(f, "btnPrintPreview"))
+                                                      Press(f, "btnClose")
+                                                  End Sub, Sub() Press(frm, "btnBill"))
+                    iBill = New FIN_Offer(iOffer).BILL_ID
+                End Using
+                WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                  lTotals = Ctl(Of UltraGrid)(f, "grdStavke").Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("TOTAL").Value)).ToList()
+                                                  sToPay = C(f, "lblTotal").Text
+                                                  Press(f, "btnStorn")
+                                                  Press(f, "btnSave")
+                                                  If f.ISChanged Then iStorno = f.m_Bill.ID
+                                                  Press(f, "btnClose")
+                                              End Sub, Sub() ELTAREN.mod_Functions.ShowBillDetail(iBill))
+            End Sub)
+        Assert.Equal(New String() {sStorno}, lShown.ToArray())
+        Assert.True(iBill > 0)
+        Assert.Equal(New String() {"25:30.00:7.50", "13:40.00:5.20"},
+                     dtTaxes.Rows.Cast(Of DataRow).OrderByDescending(Function(r) CDbl(r("PDV_postotak"))).Select(
+                        Function(r) CDbl(r("PDV_postotak")) & ":" & CDbl(r("PDV_osnovica")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) &
+                                    ":" & CDbl(r("PDV_iznos")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray())
+        Assert.Equal(New List(Of Double) From {30.0, 40.0}, lTotals)
+        Assert.Equal(DoubleToString(82.7), sToPay)
+        Assert.True(iStorno > 0)
+        Dim oStorno As New FIN_Bill(iStorno)
+        Assert.Equal(iBill, oStorno.BILLL_ID_STORNED)
+        Assert.Equal(-70.0, oStorno.PRICE, 2)
+        Assert.Equal(-12.7, oStorno.PDV, 2)
+        Assert.Equal(2, oStorno.dtArticals.Rows.Count)
+    End Sub
+
 End Class
