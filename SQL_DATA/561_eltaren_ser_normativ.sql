@@ -37,13 +37,14 @@ END
 GO
 
 -- The advance bills of a seller order / offer / reservation / service order (whichever ids are given) that are
--- neither storned nor taken into a final bill yet, as the final bill takes them (BAV_* columns).
+-- neither storned nor taken into a final bill yet, as the final bill takes them (BAV_* columns; BAV_PRICE the gross
+-- amount, BL_AVANS, from which the bill's forms take the advance's tax BAV_PDV off).
 DROP PROCEDURE IF EXISTS FIN_BILL_GET_OPEN_AVANSI
 GO
 CREATE PROCEDURE FIN_BILL_GET_OPEN_AVANSI(IN p_SO_ID INT, IN p_OFF_ID INT, IN p_RR_ID INT, IN p_SN_ID INT)
 BEGIN
     SELECT b.BL_ID AS BAV_AVANS_ID, b.BL_LABEL, b.BL_DATE_DOCUMENT, b.BL_TAX_ID_AVANS AS BAV_TAX_ID,
-        b.BL_PRICE AS BAV_PRICE, b.BL_PDV AS BAV_PDV
+        b.BL_AVANS AS BAV_PRICE, b.BL_PDV AS BAV_PDV
     FROM BILLS b
     WHERE b.BL_BT_ID = 2 AND b.BL_ID_STORNED IS NULL
       AND NOT EXISTS (SELECT 1 FROM BILLS s WHERE s.BL_ID_STORNED = b.BL_ID)

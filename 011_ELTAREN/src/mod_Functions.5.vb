@@ -58,8 +58,8 @@ Partial Public Module mod_Functions
             ' The cashier OIB is required for every bill type, fiscalised or not.
             If GetUser_OIB_ByID(inBill.USR_ID_FACTURED) = "" Then Return modPUB_CloseBill_ERR_EMPTY_OIB_KONOBARA
 
-            ' Any advance row blocks closing; Nothing or an empty table passes.
-            If inBill.dtAVANSI IsNot Nothing Then
+            ' With fiscalisation on, any advance row blocks closing; Nothing or an empty table passes.
+            If G_Postavke_DB.FIN_FISKAL_ACTIVE AndAlso inBill.dtAVANSI IsNot Nothing Then
                 If inBill.dtAVANSI.Rows.Count > 0 Then
                     Return "Nije dozvoljeno storniranje avansa kroz završni račun kod fiskalizacije FI i F2!" & vbNewLine &
                         "Potrebno je prethodno stornirati avans!"

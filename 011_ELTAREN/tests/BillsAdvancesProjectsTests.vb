@@ -216,4 +216,59 @@ Public Class BillsAdvancesProjectsTests
         Assert.Equal(2, oStorno.dtArticals.Rows.Count)
     End Sub
 
+    ' An advance of 25.00 (25 %) for an offer of 40.00 at 25 % and 20.00 at 13 %, fiscalisation off: the offer's final
+    ' bill takes the advance, shows 47.60 to pay (72.60 less the advance's 25.00) and is saved with net 40.00 and tax
+    ' 7.60, the advance closed on it; the advance recapitulation lists the advance of 25.00 as used by that bill.
+    <Fact>
+    Public Sub AdvanceIsClosedOnItsFinalBillAndListed()
+        Dim iA As Integer = NewArticle("Kabel", 40, 1), iB As Integer = NewArticle("Knjiga", 20, 2)
+        Dim iComp As Integer = SetUpSales()
+        G_Postavke_DB.DEFAULT_TAX_ID = 1
+        G_Postavke_DB.DEFAULT_TAX = 25
+        Dim iOffer As Integer = 0, sToPay As String = ""
+        Dim lShown As List(Of String) = Answered("",
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    iOffer = SavedOffer(frm, iComp, iA, 1, iB, 1)
+                    WhileOpen(Of frm_FIN_Avans)(Sub(f)
+                                                    PickTransfer(f)
+                                                    Ctl(Of Control)(f, "txtTOTAL").Text = "25"
+                                                    f.CalculateAvans(False)
+                                                    Press(f, "btnSave")
+                                                    Press(f, "btnClose")
+                                                End Sub, Sub() Press(frm, "btnAvans"))
+                    WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                      PickTransfer(f)
+                                                      sToPay = C(f, "lblTotal").Text
+                                                      Press(f, "btnSave")
+                                                      Press(f, "btnClose")
+                                                  End Sub, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Dim oOffer As New FIN_Offer(iOffer)
+        Assert.True(oOffer.AVANS_ID > 0)
+        Assert.True(oOffer.BILL_ID > 0)
+        Assert.Equal(DoubleToString(47.6), sToPay)
+        Dim oBill As New FIN_Bill(oOffer.BILL_ID)
+        Assert.Equal(40.0, oBill.PRICE, 2)
+        Assert.Equal(7.6, oBill.PDV, 2)
+        Assert.Equal(oOffer.AVANS_ID & ":25.00", CStr(Scalar("SELECT CONCAT(BAV_AVANS_ID, ':', ROUND(BAV_PRICE, 2)) FROM BILLS_AVANSI WHERE BAV_BL_ID = " & oBill.ID)))
+
+        Dim frmReport As frm_IZV_REKAPITULACIJA_AVANSA = Nothing
+        Try
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frmReport = New frm_IZV_REKAPITULACIJA_AVANSA(New BASE_FILTER With {.DateFrom = Today, .DateTo = Today.AddDays(1)}, False)
+                                            frmReport.Show()
+                                        End Sub))
+            Dim r As DataRow = frmReport.ResultTable.Select("BL_ID = " & oOffer.AVANS_ID).Single()
+            Assert.Equal(25.0, CDbl(r("IZNOS")), 2)
+            Assert.Equal(oBill.BROJRACUNA, CStr(r("RACUN_ISKORISTEN")))
+            Assert.Equal(25.0, CDbl(r("ISKORISTENO")), 2)
+            Assert.Equal(0.0, CDbl(r("OTVORENO")), 2)
+        Finally
+            If frmReport IsNot Nothing Then frmReport.Dispose()
+        End Try
+    End Sub
+
 End Class

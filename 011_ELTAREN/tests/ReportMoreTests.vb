@@ -190,8 +190,10 @@ Public Class ReportMoreTests
                    Assert.Equal(120.2, CDbl(frm.ResultTable.Rows(2)("SALDO")), 2)
                End Sub)
 
-        Exec("INSERT INTO BILLS (BL_LABEL, BL_AVANS, BL_PRICE, BL_PDV, BL_DATE_DOCUMENT) VALUES ('1-A-44', 1, 100, 25, '2044-06-01 10:00'), ('2-A-44', 1, 50, 12.5, '2044-06-02 10:00');" & vbCrLf &
-             "INSERT INTO BILLS (BL_LABEL, BL_PRICE, BL_PDV, BL_DATE_DOCUMENT, BL_ID_PAIDBYAVANS) SELECT '3-Z-44', 200, 50, '2044-06-10 10:00', BL_ID FROM BILLS WHERE BL_LABEL = '1-A-44'")
+        ' Advance bills as the advance card saves them (type 2, the gross amount in BL_AVANS); the first taken into a final bill.
+        Exec("INSERT INTO BILLS (BL_LABEL, BL_BT_ID, BL_AVANS, BL_PRICE, BL_PDV, BL_DATE_DOCUMENT) VALUES ('1-A-44', 2, 125, 100, 25, '2044-06-01 10:00'), ('2-A-44', 2, 62.5, 50, 12.5, '2044-06-02 10:00');" & vbCrLf &
+             "INSERT INTO BILLS (BL_LABEL, BL_PRICE, BL_PDV, BL_DATE_DOCUMENT) VALUES ('3-Z-44', 200, 50, '2044-06-10 10:00');" & vbCrLf &
+             "INSERT INTO BILLS_AVANSI (BAV_AVANS_ID, BAV_BL_ID, BAV_PRICE, BAV_PDV) SELECT a.BL_ID, z.BL_ID, 125, 25 FROM BILLS a, BILLS z WHERE a.BL_LABEL = '1-A-44' AND z.BL_LABEL = '3-Z-44'")
         Report(Function() New frm_IZV_REKAPITULACIJA_AVANSA(Year(2044), False),
                Sub(frm)
                    Assert.Equal(2, frm.ResultTable.Rows.Count)

@@ -667,7 +667,8 @@ Public Class SalesTests
         Return lShown
     End Function
 
-    ' An advance for the saved offer is closed on the offer's final bill as the forms run it under the fiscal rules: the
+    ' An advance for the saved offer is closed on the offer's final bill as the forms run it under the fiscal rules
+    ' (fiscalisation on; the transfer payment is not fiscalised): the
     ' wholesale bill that would take the open advance (125.00) is refused ("storno the advance first") and not saved;
     ' the advance, opened on its card, is storned through its button (-125.00, linked to the advance); the offer's
     ' bill, now carrying no advance, is saved paid by transfer (net 60.00, tax 15.00) and the storno gets the bill as
@@ -680,6 +681,7 @@ Public Class SalesTests
         SetUpPremises()
         G_Postavke_DB.DEFAULT_TAX_ID = 1
         G_Postavke_DB.DEFAULT_TAX = 25
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = True
         Dim iOffer As Integer = 0, iRefusedBill As Integer = -1, iAdvance As Integer = 0, iStorno As Integer = 0, iBills As Integer = 0
         Dim lShown As List(Of String) = AnsweredOk(
             Sub()
