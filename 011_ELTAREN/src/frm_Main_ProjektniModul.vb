@@ -32,7 +32,7 @@ Public Class frm_Main_ProjektniModul
                 frm.SetMode(3)
                 ShowModal(frm)
             Case "PROJECT_LIST"
-                ShowChild(GetType(frm_PROJ_ProjectLista), Function() New frm_PROJ_ProjectLista, bLic, bRight)
+                If IsAllowed(bLic, bRight) Then ShowModal(New frm_PROJ_ProjectLista)
             Case "USER_LOADS"
                 ShowChild(GetType(frm_PROJ_USER_LOADS), Function() New frm_PROJ_USER_LOADS(False, Now), bLic, bRight)
             Case "IZV_PONUDE"

@@ -23,12 +23,12 @@ Public Class frm_PROJ_BASE_Lista
         Next
     End Sub
 
-    ''' <summary>Scales the whole layout by the lists' designer values and sets the buttons (btnOK hidden, Zatvori);
+    ''' <summary>Scales the whole layout by the lists' designer values (pixels at 96 dpi) and sets the buttons (btnOK hidden, Zatvori);
     ''' each list calls it once its own controls are placed.</summary>
     Protected Sub FinishLayout()
         Me.SuspendLayout()
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ResumeLayout(False)
         btnOK.Visible = False
         btnCANCEL.Text = "Zatvori"

@@ -1,8 +1,8 @@
 Imports Infragistics.Win
 
 ''' <summary>
-''' The projects the logged user may see (PM_PROJECTS_GetByFILTER through frm_BASE_DB_Get action 800; a user without
-''' the view-all right gets those he is responsible for or assigned to), found by number, name or partner. "Otvori"
+''' The projects the logged user may see (DAL_DB_PROJECT.PROJECTS_GetByFILTER; a user other than an administrator
+''' gets those he is responsible for or assigned to), found by number, name or partner. "Otvori"
 ''' opens the chosen project's card (ShowProjectDetail) and reads the list again.
 ''' </summary>
 Public Class frm_PROJ_ProjectLista
@@ -16,15 +16,11 @@ Public Class frm_PROJ_ProjectLista
     Private Sub SetData()
         Dim oFilter As New BASE_FILTER
         If Not G_Korisnik_Logged.IsAdmin Then oFilter.KorisnikID = G_Korisnik_Logged.ID
-        Dim frmGD As New frm_BASE_DB_Get
-        frmGD.SetAction(800, oFilter)
-        frmGD.ShowDialog()
-        If frmGD.isOK Then
-            SetView(frmGD.ResObj)
-        Else
-            MessageBox.Show(frmGD.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End If
-        frmGD.Dispose()
+        Try
+            SetView(New DAL_DB_PROJECT(G_ConString).PROJECTS_GetByFILTER(oFilter))
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
     End Sub
 
     Protected Overrides Function FindFilter(ByVal sFind As String) As String
