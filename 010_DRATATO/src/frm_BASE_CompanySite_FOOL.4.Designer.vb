@@ -1,111 +1,111 @@
 Partial Class frm_BASE_CompanySite_FOOL
     Inherits System.Windows.Forms.Form
 
-    ' The layout of this card was not kept: the controls are created here in a plain grid,
-    ' fields in the main panel, buttons in the bottom panel.
+    ' The site card: the site's data in pan1 (its name above, its own data on the left, its
+    ' address and delivery address on the right), its contacts and groups in pan3 on the right,
+    ' the card's buttons in pan2 below (Save over Edit and Cancel over Close: the mode shows one
+    ' of each). The view mode sets the window's height to 658, so the card is designed lower.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Me.ClientSize = New System.Drawing.Size(1100, 610)
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.SplitContainer2 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer2"}
+        Me.SplitContainer2 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer2", .Dock = System.Windows.Forms.DockStyle.Fill, .Orientation = System.Windows.Forms.Orientation.Horizontal, .Size = New System.Drawing.Size(380, 566), .SplitterDistance = 300}
         Me.bwFileCount = New System.ComponentModel.BackgroundWorker()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "ContextMenuStrip1"}
         Me.KopirajToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem", .Text = "Kopiraj"}
-        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3"}
+        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3", .Dock = System.Windows.Forms.DockStyle.Right, .Size = New System.Drawing.Size(380, 566)}
         Me.bwCrate = New System.ComponentModel.BackgroundWorker()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Size = New System.Drawing.Size(1100, 44)}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(715, 566), .AutoScroll = True}
+        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(1100, 566)}
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "ContextMenuStrip2"}
         Me.KopirajToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem2", .Text = "Kopiraj"}
         Me.PonistiToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "PonistiToolStripMenuItem", .Text = "Ponisti"}
         Me.tt_INFO = New System.Windows.Forms.ToolTip(Me.components)
-        Me.btnListDistributer = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListDistributer", .Text = "ListDistributer", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnContactDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactDelete", .Text = "ContactDelete", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnContactDetail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactDetail", .Text = "ContactDetail", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnContactAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactAdd", .Text = "ContactAdd", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnGroupDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGroupDelete", .Text = "GroupDelete", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnGroupAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGroupAdd", .Text = "GroupAdd", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDetail_Copy = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDetail_Copy", .Text = "Detail Copy", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnShowLocationDelivery = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnShowLocationDelivery", .Text = "ShowLocationDelivery", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnShowLocation = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnShowLocation", .Text = "ShowLocation", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "ListUsers", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnConrespondation = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnConrespondation", .Text = "Conrespondation", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnNewNote = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNewNote", .Text = "NewNote", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblDistributer = New System.Windows.Forms.Label() With {.Name = "lblDistributer", .Text = "Distributer", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label25 = New System.Windows.Forms.Label() With {.Name = "Label25", .Text = "", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCOMPANY_IS_GDPR = New System.Windows.Forms.CheckBox() With {.Name = "cbCOMPANY_IS_GDPR", .Text = "COMPANY IS GDPR", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCOMPANY_IS_GDPR = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCOMPANY_IS_GDPR", .Text = "COMPANY IS GDPR", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label21 = New System.Windows.Forms.Label() With {.Name = "Label21", .Text = "", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPoslovnaJedinica = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPoslovnaJedinica", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtGLN = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtGLN", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtState_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtState_Delivery", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle5 = New System.Windows.Forms.Label() With {.Name = "lblTitle5", .Text = "Title5", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label15 = New System.Windows.Forms.Label() With {.Name = "Label15", .Text = "", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtDescription = New System.Windows.Forms.TextBox() With {.Name = "txtDescription", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtTown_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtTown_Delivery", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtTown = New System.Windows.Forms.TextBox() With {.Name = "txtTown", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtZIP_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtZIP_Delivery", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = "Title3", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtStreet_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtStreet_Delivery", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtZIP = New System.Windows.Forms.TextBox() With {.Name = "txtZIP", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtStreet = New System.Windows.Forms.TextBox() With {.Name = "txtStreet", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtState = New System.Windows.Forms.TextBox() With {.Name = "txtState", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label16 = New System.Windows.Forms.Label() With {.Name = "Label16", .Text = "", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtCompanyName = New System.Windows.Forms.TextBox() With {.Name = "txtCompanyName", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtFAX = New System.Windows.Forms.TextBox() With {.Name = "txtFAX", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPhone = New System.Windows.Forms.TextBox() With {.Name = "txtPhone", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblWEB = New System.Windows.Forms.LinkLabel() With {.Name = "lblWEB", .Text = "WEB", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblMail = New System.Windows.Forms.LinkLabel() With {.Name = "lblMail", .Text = "Mail", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtMail = New System.Windows.Forms.TextBox() With {.Name = "txtMail", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtWEB = New System.Windows.Forms.TextBox() With {.Name = "txtWEB", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.statCampaign = New System.Windows.Forms.Label() With {.Name = "statCampaign", .Text = "Campaign", .Location = New System.Drawing.Point(188, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserAssign = New System.Windows.Forms.Label() With {.Name = "lblUserAssign", .Text = "UserAssign", .Location = New System.Drawing.Point(368, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(548, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(8, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompanyMain = New System.Windows.Forms.LinkLabel() With {.Name = "lblCompanyMain", .Text = "CompanyMain", .Location = New System.Drawing.Point(188, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label17 = New System.Windows.Forms.Label() With {.Name = "Label17", .Text = "", .Location = New System.Drawing.Point(368, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdContacts = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdContacts", .Location = New System.Drawing.Point(8, 350), .Size = New System.Drawing.Size(360, 200)}
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(378, 350), .Size = New System.Drawing.Size(360, 200)}
+        Me.btnListDistributer = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListDistributer", .Text = "...", .Location = New System.Drawing.Point(322, 341), .Size = New System.Drawing.Size(30, 23), .TabIndex = 26}
+        Me.btnContactDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactDelete", .Text = "Obriši", .Location = New System.Drawing.Point(226, 32), .Size = New System.Drawing.Size(100, 28), .TabIndex = 47}
+        Me.btnContactDetail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactDetail", .Text = "Detalji", .Location = New System.Drawing.Point(120, 32), .Size = New System.Drawing.Size(100, 28), .TabIndex = 46}
+        Me.btnContactAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnContactAdd", .Text = "Novi kontakt", .Location = New System.Drawing.Point(4, 32), .Size = New System.Drawing.Size(110, 28), .TabIndex = 45}
+        Me.btnGroupDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGroupDelete", .Text = "Obriši grupu", .Location = New System.Drawing.Point(120, 6), .Size = New System.Drawing.Size(110, 28), .TabIndex = 50}
+        Me.btnGroupAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGroupAdd", .Text = "Dodaj grupu", .Location = New System.Drawing.Point(4, 6), .Size = New System.Drawing.Size(110, 28), .TabIndex = 49}
+        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(100, 28), .TabIndex = 52}
+        Me.btnDetail_Copy = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDetail_Copy", .Text = "Kopiraj podatke", .Location = New System.Drawing.Point(336, 8), .Size = New System.Drawing.Size(110, 28), .TabIndex = 55}
+        Me.btnShowLocationDelivery = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnShowLocationDelivery", .Text = "Karta", .Location = New System.Drawing.Point(638, 183), .Size = New System.Drawing.Size(60, 23), .TabIndex = 39}
+        Me.btnShowLocation = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnShowLocation", .Text = "Karta", .Location = New System.Drawing.Point(638, 71), .Size = New System.Drawing.Size(60, 23), .TabIndex = 31}
+        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(322, 314), .Size = New System.Drawing.Size(30, 23), .TabIndex = 23}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Location = New System.Drawing.Point(898, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 56}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(998, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 59}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(998, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 58}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmjeni", .Location = New System.Drawing.Point(898, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 57}
+        Me.btnConrespondation = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnConrespondation", .Text = "Korespondencija", .Location = New System.Drawing.Point(114, 8), .Size = New System.Drawing.Size(110, 28), .TabIndex = 53}
+        Me.btnNewNote = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNewNote", .Text = "Nova bilješka", .Location = New System.Drawing.Point(230, 8), .Size = New System.Drawing.Size(100, 28), .TabIndex = 54}
+        Me.lblDistributer = New System.Windows.Forms.Label() With {.Name = "lblDistributer", .Text = "", .Location = New System.Drawing.Point(118, 342), .Size = New System.Drawing.Size(200, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 25}
+        Me.Label25 = New System.Windows.Forms.Label() With {.Name = "Label25", .Text = "GDPR privola:", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 18}
+        Me.cbCOMPANY_IS_GDPR = New System.Windows.Forms.CheckBox() With {.Name = "cbCOMPANY_IS_GDPR", .Text = "", .Location = New System.Drawing.Point(118, 288), .Size = New System.Drawing.Size(60, 21), .TabIndex = 19}
+        Me.lblCOMPANY_IS_GDPR = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCOMPANY_IS_GDPR", .Text = "", .Location = New System.Drawing.Point(118, 288), .Size = New System.Drawing.Size(60, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 20}
+        Me.Label21 = New System.Windows.Forms.Label() With {.Name = "Label21", .Text = "Poslovna jedinica:", .Location = New System.Drawing.Point(8, 126), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 4}
+        Me.txtPoslovnaJedinica = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPoslovnaJedinica", .Location = New System.Drawing.Point(118, 126), .Size = New System.Drawing.Size(120, 21), .TabIndex = 5}
+        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "GLN:", .Location = New System.Drawing.Point(8, 153), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 6}
+        Me.txtGLN = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtGLN", .Location = New System.Drawing.Point(118, 153), .Size = New System.Drawing.Size(160, 21), .TabIndex = 7}
+        Me.txtState_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtState_Delivery", .Location = New System.Drawing.Point(474, 238), .Size = New System.Drawing.Size(160, 21), .TabIndex = 44}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "ADRESA", .Location = New System.Drawing.Point(366, 46), .Size = New System.Drawing.Size(340, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.lblTitle5 = New System.Windows.Forms.Label() With {.Name = "lblTitle5", .Text = "KONTAKTI", .Location = New System.Drawing.Point(4, 8), .Size = New System.Drawing.Size(368, 20), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "Distributer:", .Location = New System.Drawing.Point(8, 342), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 24}
+        Me.Label15 = New System.Windows.Forms.Label() With {.Name = "Label15", .Text = "Ulica:", .Location = New System.Drawing.Point(366, 184), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 37}
+        Me.txtDescription = New System.Windows.Forms.TextBox() With {.Name = "txtDescription", .Location = New System.Drawing.Point(118, 369), .Size = New System.Drawing.Size(235, 21), .TabIndex = 28}
+        Me.txtTown_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtTown_Delivery", .Location = New System.Drawing.Point(538, 211), .Size = New System.Drawing.Size(160, 21), .TabIndex = 42}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "OSNOVNI PODACI", .Location = New System.Drawing.Point(8, 46), .Size = New System.Drawing.Size(345, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Web:", .Location = New System.Drawing.Point(8, 261), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 15}
+        Me.txtTown = New System.Windows.Forms.TextBox() With {.Name = "txtTown", .Location = New System.Drawing.Point(538, 99), .Size = New System.Drawing.Size(160, 21), .TabIndex = 34}
+        Me.txtZIP_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtZIP_Delivery", .Location = New System.Drawing.Point(474, 211), .Size = New System.Drawing.Size(60, 21), .TabIndex = 41}
+        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "Ulica:", .Location = New System.Drawing.Point(366, 72), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 29}
+        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "E-mail:", .Location = New System.Drawing.Point(8, 234), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 12}
+        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = "ADRESA ISPORUKE", .Location = New System.Drawing.Point(366, 158), .Size = New System.Drawing.Size(340, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.txtStreet_Delivery = New System.Windows.Forms.TextBox() With {.Name = "txtStreet_Delivery", .Location = New System.Drawing.Point(474, 184), .Size = New System.Drawing.Size(160, 21), .TabIndex = 38}
+        Me.txtZIP = New System.Windows.Forms.TextBox() With {.Name = "txtZIP", .Location = New System.Drawing.Point(474, 99), .Size = New System.Drawing.Size(60, 21), .TabIndex = 33}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Matična firma:", .Location = New System.Drawing.Point(8, 99), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 2}
+        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "Opis:", .Location = New System.Drawing.Point(8, 369), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 27}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Telefon:", .Location = New System.Drawing.Point(8, 180), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 8}
+        Me.txtStreet = New System.Windows.Forms.TextBox() With {.Name = "txtStreet", .Location = New System.Drawing.Point(474, 72), .Size = New System.Drawing.Size(160, 21), .TabIndex = 30}
+        Me.txtState = New System.Windows.Forms.TextBox() With {.Name = "txtState", .Location = New System.Drawing.Point(474, 126), .Size = New System.Drawing.Size(160, 21), .TabIndex = 36}
+        Me.Label16 = New System.Windows.Forms.Label() With {.Name = "Label16", .Text = "Pošt. broj, grad:", .Location = New System.Drawing.Point(366, 211), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 40}
+        Me.txtCompanyName = New System.Windows.Forms.TextBox() With {.Name = "txtCompanyName", .Location = New System.Drawing.Point(118, 72), .Size = New System.Drawing.Size(235, 21), .TabIndex = 1}
+        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "Država:", .Location = New System.Drawing.Point(366, 126), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 35}
+        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "Zadužen:", .Location = New System.Drawing.Point(8, 315), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 21}
+        Me.txtFAX = New System.Windows.Forms.TextBox() With {.Name = "txtFAX", .Location = New System.Drawing.Point(118, 207), .Size = New System.Drawing.Size(180, 21), .TabIndex = 11}
+        Me.txtPhone = New System.Windows.Forms.TextBox() With {.Name = "txtPhone", .Location = New System.Drawing.Point(118, 180), .Size = New System.Drawing.Size(180, 21), .TabIndex = 9}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Fax:", .Location = New System.Drawing.Point(8, 207), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 10}
+        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "Pošt. broj, grad:", .Location = New System.Drawing.Point(366, 99), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 32}
+        Me.lblWEB = New System.Windows.Forms.LinkLabel() With {.Name = "lblWEB", .Text = "", .Location = New System.Drawing.Point(118, 261), .Size = New System.Drawing.Size(235, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 17}
+        Me.lblMail = New System.Windows.Forms.LinkLabel() With {.Name = "lblMail", .Text = "", .Location = New System.Drawing.Point(118, 234), .Size = New System.Drawing.Size(235, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 14}
+        Me.txtMail = New System.Windows.Forms.TextBox() With {.Name = "txtMail", .Location = New System.Drawing.Point(118, 234), .Size = New System.Drawing.Size(235, 21), .TabIndex = 13}
+        Me.txtWEB = New System.Windows.Forms.TextBox() With {.Name = "txtWEB", .Location = New System.Drawing.Point(118, 261), .Size = New System.Drawing.Size(235, 21), .TabIndex = 16}
+        Me.statCampaign = New System.Windows.Forms.Label() With {.Name = "statCampaign", .Text = "Campaign"}
+        Me.lblUserAssign = New System.Windows.Forms.Label() With {.Name = "lblUserAssign", .Text = "", .Location = New System.Drawing.Point(118, 315), .Size = New System.Drawing.Size(200, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.ContextMenuStrip2, .TabIndex = 22}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(699, 30), .Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Naziv:", .Location = New System.Drawing.Point(8, 72), .Size = New System.Drawing.Size(106, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 0}
+        Me.lblCompanyMain = New System.Windows.Forms.LinkLabel() With {.Name = "lblCompanyMain", .Text = "", .Location = New System.Drawing.Point(118, 99), .Size = New System.Drawing.Size(235, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 3}
+        Me.Label17 = New System.Windows.Forms.Label() With {.Name = "Label17", .Text = "Država:", .Location = New System.Drawing.Point(366, 238), .Size = New System.Drawing.Size(104, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 43}
+        Me.grdContacts = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdContacts", .Location = New System.Drawing.Point(4, 66), .Size = New System.Drawing.Size(368, 230), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 48}
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(4, 40), .Size = New System.Drawing.Size(368, 218), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 51}
         Me.ContextMenuStrip1.Items.Add(Me.KopirajToolStripMenuItem)
         Me.ContextMenuStrip2.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.ContextMenuStrip2.Items.Add(Me.PonistiToolStripMenuItem)
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblDistributer, Me.Label25, Me.cbCOMPANY_IS_GDPR, Me.lblCOMPANY_IS_GDPR, Me.Label21, Me.txtPoslovnaJedinica, Me.Label4, Me.txtGLN})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtState_Delivery, Me.lblTitle2, Me.lblTitle5, Me.Label10, Me.Label15, Me.txtDescription, Me.txtTown_Delivery, Me.lblTitle1})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label8, Me.txtTown, Me.txtZIP_Delivery, Me.Label12, Me.Label7, Me.lblTitle3, Me.txtStreet_Delivery, Me.txtZIP})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.Label11, Me.Label3, Me.txtStreet, Me.txtState, Me.Label16, Me.txtCompanyName, Me.Label14})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label9, Me.txtFAX, Me.txtPhone, Me.Label6, Me.Label13, Me.lblWEB, Me.lblMail, Me.txtMail})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtWEB, Me.statCampaign, Me.lblUserAssign, Me.lblTitle, Me.Label1, Me.lblCompanyMain, Me.Label17, Me.grdContacts})
-        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListDistributer, Me.btnContactDelete, Me.btnContactDetail, Me.btnContactAdd, Me.btnGroupDelete, Me.btnGroupAdd, Me.btnDokumenti, Me.btnDetail_Copy})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnShowLocationDelivery, Me.btnShowLocation, Me.btnListUsers, Me.btnSave, Me.btnClose, Me.btnCancel, Me.btnEdit, Me.btnConrespondation})
-        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnNewNote})
-        Me.pan3.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pan3.Height = 76
-        Me.panMain.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.panMain.AutoScroll = True
-        Me.Controls.Add(Me.panMain)
-        Me.Controls.Add(Me.pan3)
-        Me.ClientSize = New System.Drawing.Size(1000, 660)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.panMain, Me.pan2})
+        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1, Me.pan3})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.Label1, Me.txtCompanyName, Me.Label2, Me.lblCompanyMain, Me.Label21, Me.txtPoslovnaJedinica})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label4, Me.txtGLN, Me.Label3, Me.txtPhone, Me.Label6, Me.txtFAX, Me.Label7, Me.txtMail})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblMail, Me.Label8, Me.txtWEB, Me.lblWEB, Me.Label25, Me.cbCOMPANY_IS_GDPR, Me.lblCOMPANY_IS_GDPR, Me.Label9})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblUserAssign, Me.btnListUsers, Me.Label10, Me.lblDistributer, Me.btnListDistributer, Me.Label11, Me.txtDescription, Me.lblTitle2})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label12, Me.txtStreet, Me.btnShowLocation, Me.Label13, Me.txtZIP, Me.txtTown, Me.Label14, Me.txtState})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle3, Me.Label15, Me.txtStreet_Delivery, Me.btnShowLocationDelivery, Me.Label16, Me.txtZIP_Delivery, Me.txtTown_Delivery, Me.Label17})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtState_Delivery})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.SplitContainer2})
+        Me.SplitContainer2.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle5, Me.btnContactAdd, Me.btnContactDetail, Me.btnContactDelete, Me.grdContacts})
+        Me.SplitContainer2.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnGroupAdd, Me.btnGroupDelete, Me.grdItems})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnDokumenti, Me.btnConrespondation, Me.btnNewNote, Me.btnDetail_Copy, Me.btnSave, Me.btnEdit, Me.btnCancel, Me.btnClose})
+        Me.Text = "Podružnica"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_BASE_CompanySite_FOOL"
