@@ -1,81 +1,81 @@
 Partial Class frm_ADMIN_POS_PRINTER
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The POS printer settings: the title above; in SplitContainer1's left panel GroupBoxMain holds
+    ' the interface and the text print settings, below them at one place the COM/LPT printer's or
+    ' the Windows driver's settings (the interface shows one panel), each beside its label; the right
+    ' panel holds the test print (the edit mode collapses it); pan2 below holds Save over Edit and
+    ' Cancel over Close.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Me.ClientSize = New System.Drawing.Size(800, 540)
         Me._PD = New System.Drawing.Printing.PrintDocument()
-        Me.GroupBoxMain = New System.Windows.Forms.GroupBox() With {.Name = "GroupBoxMain"}
-        Me.panel_windows_printer = New System.Windows.Forms.Panel() With {.Name = "panel_windows_printer"}
-        Me.panel_old_printer = New System.Windows.Forms.Panel() With {.Name = "panel_old_printer"}
-        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.btnTestPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnTestPrint", .Text = "TestPrint", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFontBold2 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontBold2", .Text = "FontBold2", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFontBold1 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontBold1", .Text = "FontBold1", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFontNormal = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontNormal", .Text = "FontNormal", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListPrinters = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPrinters", .Text = "ListPrinters", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnMapaIspisa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnMapaIspisa", .Text = "MapaIspisa", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.lbl_stat_1 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_1", .Text = "stat 1", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_3 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_3", .Text = "stat 3", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_2 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_2", .Text = "stat 2", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.PictureBox_Print = New System.Windows.Forms.PictureBox() With {.Name = "PictureBox_Print", .SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom, .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_pisac_ID = New System.Windows.Forms.Label() With {.Name = "lbl_pisac_ID", .Text = "pisac ID", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_4 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_4", .Text = "stat 4", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_5 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_5", .Text = "stat 5", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_6 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_6", .Text = "stat 6", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_7 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_7", .Text = "stat 7", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_8 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_8", .Text = "stat 8", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_9 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_9", .Text = "stat 9", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_10 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_10", .Text = "stat 10", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_12 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_12", .Text = "stat 12", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_11 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_11", .Text = "stat 11", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_16 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_16", .Text = "stat 16", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_15 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_15", .Text = "stat 15", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_14 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_14", .Text = "stat 14", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_stat_13 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_13", .Text = "stat 13", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_BrojPraznihLinija = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_BrojPraznihLinija", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_kodna_stranica = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_kodna_stranica", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_kasnjenje_tiska = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_kasnjenje_tiska", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_port_nr = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_port_nr", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbSpecCharCorrection = New System.Windows.Forms.CheckBox() With {.Name = "cbSpecCharCorrection", .Text = "SpecCharCorrection", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbPortSpeed = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbPortSpeed", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbSucelje = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbSucelje", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_size_font_bold_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_bold_2", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_font_bold_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_bold_2", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_size_font_bold_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_bold_1", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_font_bold_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_bold_1", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_size_font_normal = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_normal", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.txt_font_normal = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_normal", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbNnazivPrinteraDriver = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbNnazivPrinteraDriver", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSpecCharCorrection = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSpecCharCorrection", .Text = "SpecCharCorrection", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_printer_description = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lbl_printer_description", .Text = "printer description", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPisac_COM_LPT = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPisac_COM_LPT", .Text = "Pisac COM LPT", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtWidth = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtWidth", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtLeftMargin = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtLeftMargin", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_1, Me.lbl_stat_3, Me.lbl_stat_2, Me.PictureBox_Print, Me.lbl_pisac_ID, Me.lbl_stat_4, Me.lbl_stat_5, Me.lbl_stat_6})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_7, Me.lbl_stat_8, Me.lbl_stat_9, Me.lbl_stat_10, Me.lbl_stat_12, Me.lbl_stat_11, Me.lbl_stat_16, Me.lbl_stat_15})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_14, Me.lbl_stat_13, Me.lblTitle, Me.txt_BrojPraznihLinija, Me.txt_kodna_stranica, Me.txt_kasnjenje_tiska, Me.txt_port_nr, Me.cbSpecCharCorrection})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmbPortSpeed, Me.cmbSucelje, Me.txt_size_font_bold_2, Me.txt_font_bold_2, Me.txt_size_font_bold_1, Me.txt_font_bold_1, Me.txt_size_font_normal, Me.txt_font_normal})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmbNnazivPrinteraDriver, Me.lblSpecCharCorrection, Me.lbl_printer_description, Me.lblPisac_COM_LPT, Me.txtWidth, Me.Label1, Me.txtLeftMargin, Me.Label2})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnTestPrint, Me.btnCancel, Me.btnEdit, Me.btnSave, Me.btnClose, Me.btnFontBold2, Me.btnFontBold1, Me.btnFontNormal})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListPrinters, Me.btnMapaIspisa})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.GroupBoxMain, Me.panel_windows_printer, Me.panel_old_printer, Me.SplitContainer1, Me.pan2})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 384)
+        Me.GroupBoxMain = New System.Windows.Forms.GroupBox() With {.Name = "GroupBoxMain", .Text = "Parametri POS pisača za račun", .Location = New System.Drawing.Point(8, 4), .Size = New System.Drawing.Size(590, 448), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)}
+        Me.panel_windows_printer = New System.Windows.Forms.Panel() With {.Name = "panel_windows_printer", .Location = New System.Drawing.Point(12, 184), .Size = New System.Drawing.Size(566, 243)}
+        Me.panel_old_printer = New System.Windows.Forms.Panel() With {.Name = "panel_old_printer", .Location = New System.Drawing.Point(12, 184), .Size = New System.Drawing.Size(566, 81)}
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(800, 460), .FixedPanel = System.Windows.Forms.FixedPanel.Panel2, .SplitterDistance = 606}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Size = New System.Drawing.Size(800, 44)}
+        Me.btnTestPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnTestPrint", .Text = "Ispis test stranice", .Location = New System.Drawing.Point(8, 136), .Size = New System.Drawing.Size(174, 30), .TabIndex = 43}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(698, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 46}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmjeni", .Location = New System.Drawing.Point(598, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 45}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Location = New System.Drawing.Point(598, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 44}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(698, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 47}
+        Me.btnFontBold2 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontBold2", .Text = "...", .Location = New System.Drawing.Point(348, 134), .Size = New System.Drawing.Size(26, 23), .TabIndex = 36}
+        Me.btnFontBold1 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontBold1", .Text = "...", .Location = New System.Drawing.Point(348, 80), .Size = New System.Drawing.Size(26, 23), .TabIndex = 31}
+        Me.btnFontNormal = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFontNormal", .Text = "...", .Location = New System.Drawing.Point(348, 26), .Size = New System.Drawing.Size(26, 23), .TabIndex = 26}
+        Me.btnListPrinters = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPrinters", .Text = "...", .Location = New System.Drawing.Point(388, -1), .Size = New System.Drawing.Size(26, 23), .TabIndex = 16}
+        Me.btnMapaIspisa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnMapaIspisa", .Text = "Mapa ispisa", .Location = New System.Drawing.Point(360, 21), .Size = New System.Drawing.Size(110, 23), .TabIndex = 2}
+        Me.lbl_stat_1 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_1", .Text = "Sučelje:", .Location = New System.Drawing.Point(12, 22), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 0}
+        Me.lbl_stat_3 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_3", .Text = "Tip pisača:", .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 14}
+        Me.lbl_stat_2 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_2", .Text = "Broj porta:", .Location = New System.Drawing.Point(0, 27), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 18}
+        Me.PictureBox_Print = New System.Windows.Forms.PictureBox() With {.Name = "PictureBox_Print", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 120), .SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom}
+        Me.lbl_pisac_ID = New System.Windows.Forms.Label() With {.Name = "lbl_pisac_ID", .Text = "", .Location = New System.Drawing.Point(418, 0), .Size = New System.Drawing.Size(40, 21), .TabIndex = 17}
+        Me.lbl_stat_4 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_4", .Text = "Opis:", .Location = New System.Drawing.Point(12, 49), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 3}
+        Me.lbl_stat_5 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_5", .Text = "Brzina porta:", .Location = New System.Drawing.Point(0, 54), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 20}
+        Me.lbl_stat_6 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_6", .Text = "Kašnjenje (ms):", .Location = New System.Drawing.Point(12, 76), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 5}
+        Me.lbl_stat_7 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_7", .Text = "Kodna stranica:", .Location = New System.Drawing.Point(12, 103), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 7}
+        Me.lbl_stat_8 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_8", .Text = "Korekcija slova:", .Location = New System.Drawing.Point(12, 130), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 9}
+        Me.lbl_stat_9 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_9", .Text = "Broj završnih praznih redova:", .Location = New System.Drawing.Point(12, 157), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 12}
+        Me.lbl_stat_10 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_10", .Text = "Naziv pisača:", .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 22}
+        Me.lbl_stat_12 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_12", .Text = "Veličina fonta:", .Location = New System.Drawing.Point(0, 54), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 27}
+        Me.lbl_stat_11 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_11", .Text = "Font normal:", .Location = New System.Drawing.Point(0, 27), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 24}
+        Me.lbl_stat_16 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_16", .Text = "Veličina fonta:", .Location = New System.Drawing.Point(0, 162), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 37}
+        Me.lbl_stat_15 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_15", .Text = "Font bold 2:", .Location = New System.Drawing.Point(0, 135), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 34}
+        Me.lbl_stat_14 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_14", .Text = "Veličina fonta:", .Location = New System.Drawing.Point(0, 108), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 32}
+        Me.lbl_stat_13 = New System.Windows.Forms.Label() With {.Name = "lbl_stat_13", .Text = "Font bold 1:", .Location = New System.Drawing.Point(0, 81), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 29}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Definiranje POS pisača", .Dock = System.Windows.Forms.DockStyle.Top, .Size = New System.Drawing.Size(800, 36), .Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.txt_BrojPraznihLinija = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_BrojPraznihLinija", .Location = New System.Drawing.Point(196, 157), .Size = New System.Drawing.Size(60, 21), .TabIndex = 13}
+        Me.txt_kodna_stranica = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_kodna_stranica", .Location = New System.Drawing.Point(196, 103), .Size = New System.Drawing.Size(60, 21), .TabIndex = 8}
+        Me.txt_kasnjenje_tiska = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_kasnjenje_tiska", .Location = New System.Drawing.Point(196, 76), .Size = New System.Drawing.Size(60, 21), .TabIndex = 6}
+        Me.txt_port_nr = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_port_nr", .Location = New System.Drawing.Point(184, 27), .Size = New System.Drawing.Size(60, 21), .TabIndex = 19}
+        Me.cbSpecCharCorrection = New System.Windows.Forms.CheckBox() With {.Name = "cbSpecCharCorrection", .Text = "", .Location = New System.Drawing.Point(196, 130), .Size = New System.Drawing.Size(50, 21), .TabIndex = 10}
+        Me.cmbPortSpeed = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbPortSpeed", .Location = New System.Drawing.Point(184, 54), .Size = New System.Drawing.Size(100, 21), .TabIndex = 21}
+        Me.cmbSucelje = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbSucelje", .Location = New System.Drawing.Point(196, 22), .Size = New System.Drawing.Size(160, 21), .TabIndex = 1}
+        Me.txt_size_font_bold_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_bold_2", .Location = New System.Drawing.Point(184, 162), .Size = New System.Drawing.Size(60, 21), .TabIndex = 38}
+        Me.txt_font_bold_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_bold_2", .Location = New System.Drawing.Point(184, 135), .Size = New System.Drawing.Size(160, 21), .TabIndex = 35}
+        Me.txt_size_font_bold_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_bold_1", .Location = New System.Drawing.Point(184, 108), .Size = New System.Drawing.Size(60, 21), .TabIndex = 33}
+        Me.txt_font_bold_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_bold_1", .Location = New System.Drawing.Point(184, 81), .Size = New System.Drawing.Size(160, 21), .TabIndex = 30}
+        Me.txt_size_font_normal = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_size_font_normal", .Location = New System.Drawing.Point(184, 54), .Size = New System.Drawing.Size(60, 21), .TabIndex = 28}
+        Me.txt_font_normal = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txt_font_normal", .Location = New System.Drawing.Point(184, 27), .Size = New System.Drawing.Size(160, 21), .TabIndex = 25}
+        Me.cmbNnazivPrinteraDriver = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbNnazivPrinteraDriver", .Location = New System.Drawing.Point(184, 0), .Size = New System.Drawing.Size(260, 21), .TabIndex = 23}
+        Me.lblSpecCharCorrection = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSpecCharCorrection", .Text = "", .Location = New System.Drawing.Point(196, 130), .Size = New System.Drawing.Size(50, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 11}
+        Me.lbl_printer_description = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lbl_printer_description", .Text = "", .Location = New System.Drawing.Point(196, 49), .Size = New System.Drawing.Size(382, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 4}
+        Me.lblPisac_COM_LPT = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPisac_COM_LPT", .Text = "", .Location = New System.Drawing.Point(184, 0), .Size = New System.Drawing.Size(200, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 15}
+        Me.txtWidth = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtWidth", .Location = New System.Drawing.Point(184, 189), .Size = New System.Drawing.Size(60, 21), .TabIndex = 40}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Širina ispisa:", .Location = New System.Drawing.Point(0, 189), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 39}
+        Me.txtLeftMargin = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtLeftMargin", .Location = New System.Drawing.Point(184, 216), .Size = New System.Drawing.Size(60, 21), .TabIndex = 42}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Lijeva margina:", .Location = New System.Drawing.Point(0, 216), .Size = New System.Drawing.Size(180, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 41}
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.SplitContainer1, Me.pan2, Me.lblTitle})
+        Me.SplitContainer1.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.GroupBoxMain})
+        Me.GroupBoxMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_1, Me.cmbSucelje, Me.btnMapaIspisa, Me.lbl_stat_4, Me.lbl_printer_description, Me.lbl_stat_6, Me.txt_kasnjenje_tiska, Me.lbl_stat_7})
+        Me.GroupBoxMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.txt_kodna_stranica, Me.lbl_stat_8, Me.cbSpecCharCorrection, Me.lblSpecCharCorrection, Me.lbl_stat_9, Me.txt_BrojPraznihLinija, Me.panel_old_printer, Me.panel_windows_printer})
+        Me.panel_old_printer.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_3, Me.lblPisac_COM_LPT, Me.btnListPrinters, Me.lbl_pisac_ID, Me.lbl_stat_2, Me.txt_port_nr, Me.lbl_stat_5, Me.cmbPortSpeed})
+        Me.panel_windows_printer.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_stat_10, Me.cmbNnazivPrinteraDriver, Me.lbl_stat_11, Me.txt_font_normal, Me.btnFontNormal, Me.lbl_stat_12, Me.txt_size_font_normal, Me.lbl_stat_13})
+        Me.panel_windows_printer.Controls.AddRange(New System.Windows.Forms.Control() {Me.txt_font_bold_1, Me.btnFontBold1, Me.lbl_stat_14, Me.txt_size_font_bold_1, Me.lbl_stat_15, Me.txt_font_bold_2, Me.btnFontBold2, Me.lbl_stat_16})
+        Me.panel_windows_printer.Controls.AddRange(New System.Windows.Forms.Control() {Me.txt_size_font_bold_2, Me.Label1, Me.txtWidth, Me.Label2, Me.txtLeftMargin})
+        Me.SplitContainer1.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.PictureBox_Print, Me.btnTestPrint})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSave, Me.btnEdit, Me.btnCancel, Me.btnClose})
+        Me.Text = "POS pisač"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_ADMIN_POS_PRINTER"

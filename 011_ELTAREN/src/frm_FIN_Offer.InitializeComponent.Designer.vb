@@ -1,131 +1,137 @@
 Partial Class frm_FIN_Offer
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
     Private components As System.ComponentModel.IContainer
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The offer: its title above; in panMain SplitContainer1 holds the offer's data (pan1: the
+    ' offer, partner, warehouse, dates and linked documents, each beside its label, the notes on two tabs) over
+    ' its items (pan3: the item buttons and grdStavke), and pan4 on the right the view mode's
+    ' actions (the code shows pan4 and narrows SplitContainer1 in view mode); pan2 below holds
+    ' the totals, Save over Edit and Cancel over Close.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.panPP = New System.Windows.Forms.Panel() With {.Name = "panPP"}
+        Me.ClientSize = New System.Drawing.Size(1180, 720)
+        Me.panPP = New System.Windows.Forms.Panel() With {.Name = "panPP", .Location = New System.Drawing.Point(522, 6), .Size = New System.Drawing.Size(226, 32)}
         Me.bwWORK = New System.ComponentModel.BackgroundWorker()
-        Me.UltraTabControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl1"}
+        Me.UltraTabControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl1", .Location = New System.Drawing.Point(656, 6), .Size = New System.Drawing.Size(351, 200), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 26}
         Me.UltraTabSharedControlsPage1 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage1"}
         Me.UltraTabSharedControlsPage2 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage2"}
         Me.UltraTabSharedControlsPage3 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage3"}
-        Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1"}
-        Me.UltraTabPageControl4 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl4"}
+        Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1", .Location = New System.Drawing.Point(2, 26), .Size = New System.Drawing.Size(347, 172)}
+        Me.UltraTabPageControl4 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl4", .Location = New System.Drawing.Point(2, 26), .Size = New System.Drawing.Size(347, 172)}
         Me.pan6 = New System.Windows.Forms.Panel() With {.Name = "pan6"}
         Me.pan5 = New System.Windows.Forms.Panel() With {.Name = "pan5"}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3"}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(1015, 214)}
+        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(1015, 422)}
         Me.bwFileSave = New System.ComponentModel.BackgroundWorker()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4"}
-        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Size = New System.Drawing.Size(1180, 44)}
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1", .Orientation = System.Windows.Forms.Orientation.Horizontal, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(1015, 640), .FixedPanel = System.Windows.Forms.FixedPanel.Panel1, .SplitterDistance = 214, .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)}
+        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4", .Dock = System.Windows.Forms.DockStyle.Right, .Size = New System.Drawing.Size(160, 640)}
+        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(1180, 640)}
         Me.cmsCoppy = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppy"}
         Me.KopirajToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem", .Text = "Kopiraj"}
         Me.cmsCoppyCancel = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppyCancel"}
         Me.KopirajToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem2", .Text = "Kopiraj"}
         Me.CancelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "CancelToolStripMenuItem", .Text = "Cancel"}
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.panPN = New System.Windows.Forms.Panel() With {.Name = "panPN"}
-        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "ListaSkladista", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPP2 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPP2", .Text = "PP2", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPP = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPP", .Text = "PP", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRUC = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC", .Text = "RUC", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintPreviewEUR_ENG = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewEUR_ENG", .Text = "PrintPreviewEUR ENG", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListDescriptions = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListDescriptions", .Text = "ListDescriptions", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "AutoImport", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSNList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSNList", .Text = "SNList", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnProject = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProject", .Text = "Project", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUpiti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUpiti", .Text = "ListUpiti", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListPrevoditelji = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPrevoditelji", .Text = "ListPrevoditelji", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Excel", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "ListContacts", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "Print", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAvans = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAvans", .Text = "Avans", .Location = New System.Drawing.Point(870, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(6, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(114, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(222, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(330, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "GridSettings", .Location = New System.Drawing.Point(438, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSellerOrder = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSellerOrder", .Text = "SellerOrder", .Location = New System.Drawing.Point(546, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSendMail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSendMail", .Text = "SendMail", .Location = New System.Drawing.Point(654, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintPreview = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreview", .Text = "PrintPreview", .Location = New System.Drawing.Point(762, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "ArticleList", .Location = New System.Drawing.Point(870, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnBill = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnBill", .Text = "Bill", .Location = New System.Drawing.Point(6, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnServis = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnServis", .Text = "Servis", .Location = New System.Drawing.Point(114, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDiscount = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDiscount", .Text = "Discount", .Location = New System.Drawing.Point(222, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Print POS", .Location = New System.Drawing.Point(330, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblOffer = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOffer", .Text = "Offer", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .Text = "Skladiste", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblServisniNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblServisniNalog", .Text = "ServisniNalog", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblProdajniNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblProdajniNalog", .Text = "ProdajniNalog", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblRacun = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblRacun", .Text = "Racun", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblDateValidity = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateValidity", .Text = "DateValidity", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblDateOffer = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateOffer", .Text = "DateOffer", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblRESERVED = New System.Windows.Forms.Label() With {.Name = "lblRESERVED", .Text = "RESERVED", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtOfferValidity = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOfferValidity", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPP = New System.Windows.Forms.Label() With {.Name = "lblPP", .Text = "PP", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_DOC_MV_Type = New System.Windows.Forms.Label() With {.Name = "lbl_DOC_MV_Type", .Text = "DOC MV Type", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblStavka = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStavka", .Text = "Stavka", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUpit = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUpit", .Text = "Upit", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Company", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtOfferDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOfferDate", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.statContact = New System.Windows.Forms.Label() With {.Name = "statContact", .Text = "Contact", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = "Title4", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNetto = New System.Windows.Forms.Label() With {.Name = "lblNetto", .Text = "Netto", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPDV = New System.Windows.Forms.Label() With {.Name = "lblPDV", .Text = "PDV", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTotal = New System.Windows.Forms.Label() With {.Name = "lblTotal", .Text = "Total", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPovratnaNaknada = New System.Windows.Forms.Label() With {.Name = "lblPovratnaNaknada", .Text = "PovratnaNaknada", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "Company", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 322), .Size = New System.Drawing.Size(480, 260)}
+        Me.panPN = New System.Windows.Forms.Panel() With {.Name = "panPN", .Location = New System.Drawing.Point(312, 6), .Size = New System.Drawing.Size(206, 32)}
+        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "...", .Location = New System.Drawing.Point(302, 110), .Size = New System.Drawing.Size(26, 23), .TabIndex = 10}
+        Me.btnPP2 = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPP2", .Text = "...", .Location = New System.Drawing.Point(194, 4), .Size = New System.Drawing.Size(26, 23), .TabIndex = 59}
+        Me.btnPP = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPP", .Text = "Poseban porez", .Location = New System.Drawing.Point(640, 28), .Size = New System.Drawing.Size(100, 26), .TabIndex = 36}
+        Me.btnRUC = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC", .Text = "RUC", .Location = New System.Drawing.Point(200, 28), .Size = New System.Drawing.Size(60, 26), .TabIndex = 31}
+        Me.btnPrintPreviewEUR_ENG = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewEUR_ENG", .Text = "Pregled dok. - EUR", .Location = New System.Drawing.Point(4, 38), .Size = New System.Drawing.Size(148, 28), .TabIndex = 39}
+        Me.btnListDescriptions = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListDescriptions", .Text = "Opisi", .Location = New System.Drawing.Point(4, 358), .Size = New System.Drawing.Size(148, 28), .TabIndex = 49}
+        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "Uvoz", .Location = New System.Drawing.Point(266, 28), .Size = New System.Drawing.Size(70, 26), .TabIndex = 32}
+        Me.btnSNList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSNList", .Text = "...", .Location = New System.Drawing.Point(620, 56), .Size = New System.Drawing.Size(26, 23), .TabIndex = 21}
+        Me.btnProject = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProject", .Text = "Projekt", .Location = New System.Drawing.Point(4, 294), .Size = New System.Drawing.Size(148, 28), .TabIndex = 47}
+        Me.btnListUpiti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUpiti", .Text = "...", .Location = New System.Drawing.Point(620, 29), .Size = New System.Drawing.Size(26, 23), .TabIndex = 18}
+        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(4, 326), .Size = New System.Drawing.Size(148, 28), .TabIndex = 48}
+        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(574, 28), .Size = New System.Drawing.Size(60, 26), .TabIndex = 35}
+        Me.btnListPrevoditelji = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPrevoditelji", .Text = "Prevoditelji", .Location = New System.Drawing.Point(4, 390), .Size = New System.Drawing.Size(148, 28), .TabIndex = 50}
+        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Izvoz u excel", .Location = New System.Drawing.Point(342, 28), .Size = New System.Drawing.Size(100, 26), .TabIndex = 33}
+        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "...", .Location = New System.Drawing.Point(302, 83), .Size = New System.Drawing.Size(26, 23), .TabIndex = 7}
+        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "&Ispiši", .Location = New System.Drawing.Point(4, 70), .Size = New System.Drawing.Size(148, 28), .TabIndex = 40}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(302, 56), .Size = New System.Drawing.Size(26, 23), .TabIndex = 4}
+        Me.btnAvans = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAvans", .Text = "Avans", .Location = New System.Drawing.Point(4, 230), .Size = New System.Drawing.Size(148, 28), .TabIndex = 45}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Location = New System.Drawing.Point(978, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 62}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(1078, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 65}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmjeni", .Location = New System.Drawing.Point(978, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 63}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(1078, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 64}
+        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "Postavke prikaza", .Location = New System.Drawing.Point(448, 28), .Size = New System.Drawing.Size(120, 26), .TabIndex = 34}
+        Me.btnSellerOrder = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSellerOrder", .Text = "Prodajni nalog", .Location = New System.Drawing.Point(4, 166), .Size = New System.Drawing.Size(148, 28), .TabIndex = 43}
+        Me.btnSendMail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSendMail", .Text = "&eMail", .Location = New System.Drawing.Point(4, 134), .Size = New System.Drawing.Size(148, 28), .TabIndex = 42}
+        Me.btnPrintPreview = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreview", .Text = "&Pregled dokumenta", .Location = New System.Drawing.Point(4, 6), .Size = New System.Drawing.Size(148, 28), .TabIndex = 38}
+        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "Artikli (F3)", .Location = New System.Drawing.Point(8, 28), .Size = New System.Drawing.Size(100, 26), .TabIndex = 29}
+        Me.btnBill = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnBill", .Text = "Račun", .Location = New System.Drawing.Point(4, 198), .Size = New System.Drawing.Size(148, 28), .TabIndex = 44}
+        Me.btnServis = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnServis", .Text = "Servisni nalog", .Location = New System.Drawing.Point(4, 262), .Size = New System.Drawing.Size(148, 28), .TabIndex = 46}
+        Me.btnDiscount = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDiscount", .Text = "Popust", .Location = New System.Drawing.Point(114, 28), .Size = New System.Drawing.Size(80, 26), .TabIndex = 30}
+        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Ispis POS", .Location = New System.Drawing.Point(4, 102), .Size = New System.Drawing.Size(148, 28), .TabIndex = 41}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "", .Location = New System.Drawing.Point(122, 84), .Size = New System.Drawing.Size(176, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 6}
+        Me.lblOffer = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOffer", .Text = "", .Location = New System.Drawing.Point(122, 30), .Size = New System.Drawing.Size(206, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 1}
+        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "Ponuda broj:", .Location = New System.Drawing.Point(8, 30), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 0}
+        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .Text = "", .Location = New System.Drawing.Point(122, 111), .Size = New System.Drawing.Size(176, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 9}
+        Me.lblServisniNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblServisniNalog", .Text = "", .Location = New System.Drawing.Point(440, 57), .Size = New System.Drawing.Size(176, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 20}
+        Me.lblProdajniNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblProdajniNalog", .Text = "", .Location = New System.Drawing.Point(440, 84), .Size = New System.Drawing.Size(206, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 23}
+        Me.lblRacun = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblRacun", .Text = "", .Location = New System.Drawing.Point(440, 111), .Size = New System.Drawing.Size(206, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 25}
+        Me.lblDateValidity = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateValidity", .Text = "", .Location = New System.Drawing.Point(226, 138), .Size = New System.Drawing.Size(102, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 15}
+        Me.lblDateOffer = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateOffer", .Text = "", .Location = New System.Drawing.Point(122, 138), .Size = New System.Drawing.Size(100, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 13}
+        Me.lblRESERVED = New System.Windows.Forms.Label() With {.Name = "lblRESERVED", .Text = "", .Location = New System.Drawing.Point(122, 165), .Size = New System.Drawing.Size(206, 21), .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .ForeColor = System.Drawing.Color.Red, .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.dtOfferValidity = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOfferValidity", .Location = New System.Drawing.Point(226, 138), .Size = New System.Drawing.Size(102, 21), .TabIndex = 14}
+        Me.lblPP = New System.Windows.Forms.Label() With {.Name = "lblPP", .Text = "", .Location = New System.Drawing.Point(100, 5), .Size = New System.Drawing.Size(90, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 58}
+        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "Skladište:", .Location = New System.Drawing.Point(8, 111), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 8}
+        Me.lbl_DOC_MV_Type = New System.Windows.Forms.Label() With {.Name = "lbl_DOC_MV_Type", .Text = "", .Location = New System.Drawing.Point(262, 6), .Size = New System.Drawing.Size(66, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleRight}
+        Me.lblStavka = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStavka", .Text = "", .Location = New System.Drawing.Point(316, 4), .Size = New System.Drawing.Size(160, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.lblUpit = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUpit", .Text = "", .Location = New System.Drawing.Point(440, 30), .Size = New System.Drawing.Size(176, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 17}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Datum / vrijedi do:", .Location = New System.Drawing.Point(8, 138), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 11}
+        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Multiline = True, .Location = New System.Drawing.Point(2, 2), .Size = New System.Drawing.Size(343, 168), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 27}
+        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Multiline = True, .Location = New System.Drawing.Point(2, 2), .Size = New System.Drawing.Size(343, 168), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 28}
+        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "Upit:", .Location = New System.Drawing.Point(340, 30), .Size = New System.Drawing.Size(96, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 16}
+        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Firma:", .Location = New System.Drawing.Point(8, 57), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 2}
+        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "Servisni nalog:", .Location = New System.Drawing.Point(340, 57), .Size = New System.Drawing.Size(96, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 19}
+        Me.dtOfferDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOfferDate", .Location = New System.Drawing.Point(122, 138), .Size = New System.Drawing.Size(100, 21), .TabIndex = 12}
+        Me.statContact = New System.Windows.Forms.Label() With {.Name = "statContact", .Text = "Kontakt:", .Location = New System.Drawing.Point(8, 84), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 5}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "", .Dock = System.Windows.Forms.DockStyle.Top, .Size = New System.Drawing.Size(1180, 36), .Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "OSNOVNI PODACI", .Location = New System.Drawing.Point(8, 6), .Size = New System.Drawing.Size(250, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2"}
+        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = "STAVKE", .Location = New System.Drawing.Point(8, 4), .Size = New System.Drawing.Size(300, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Prodajni nalog:", .Location = New System.Drawing.Point(340, 84), .Size = New System.Drawing.Size(96, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 22}
+        Me.lblNetto = New System.Windows.Forms.Label() With {.Name = "lblNetto", .Text = "", .Location = New System.Drawing.Point(72, 11), .Size = New System.Drawing.Size(96, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 52}
+        Me.lblPDV = New System.Windows.Forms.Label() With {.Name = "lblPDV", .Text = "", .Location = New System.Drawing.Point(212, 11), .Size = New System.Drawing.Size(90, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 54}
+        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "Račun:", .Location = New System.Drawing.Point(340, 111), .Size = New System.Drawing.Size(96, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 24}
+        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = ""}
+        Me.lblTotal = New System.Windows.Forms.Label() With {.Name = "lblTotal", .Text = "", .Location = New System.Drawing.Point(808, 11), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 61}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Osnovica:", .Location = New System.Drawing.Point(8, 11), .Size = New System.Drawing.Size(64, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 51}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "PDV:", .Location = New System.Drawing.Point(178, 11), .Size = New System.Drawing.Size(34, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 53}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Povratna naknada:", .Location = New System.Drawing.Point(0, 5), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 55}
+        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "Poseban porez:", .Location = New System.Drawing.Point(0, 5), .Size = New System.Drawing.Size(100, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 57}
+        Me.lblPovratnaNaknada = New System.Windows.Forms.Label() With {.Name = "lblPovratnaNaknada", .Text = "", .Location = New System.Drawing.Point(110, 5), .Size = New System.Drawing.Size(90, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 56}
+        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "Ukupno:", .Location = New System.Drawing.Point(752, 11), .Size = New System.Drawing.Size(56, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .TabIndex = 60}
+        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "", .Location = New System.Drawing.Point(122, 57), .Size = New System.Drawing.Size(176, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 3}
+        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 58), .Size = New System.Drawing.Size(999, 358), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 37}
         Me.cmsCoppy.Items.Add(Me.KopirajToolStripMenuItem)
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 144}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblContact, Me.lblOffer, Me.Label12, Me.lblSkladiste, Me.lblServisniNalog, Me.lblProdajniNalog, Me.lblRacun, Me.lblDateValidity})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblDateOffer, Me.lblRESERVED, Me.dtOfferValidity, Me.lblPP, Me.Label5, Me.lbl_DOC_MV_Type, Me.lblStavka, Me.lblUpit})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label8, Me.txtNapomena, Me.txtNapomena_INTERNA, Me.Label4, Me.statCompany, Me.Label18, Me.dtOfferDate, Me.statContact})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.lblTitle2, Me.lblTitle4, Me.Label1, Me.lblNetto, Me.lblPDV, Me.Label7})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label9, Me.lblTotal, Me.Label6, Me.Label2, Me.Label3, Me.Label11, Me.lblPovratnaNaknada, Me.Label20})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompany, Me.grdStavke})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListaSkladista, Me.btnPP2, Me.btnPP, Me.btnRUC, Me.btnPrintPreviewEUR_ENG, Me.btnListDescriptions, Me.btnAutoImport, Me.btnSNList})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnProject, Me.btnListUpiti, Me.btnAkcije, Me.btnInfo, Me.btnListPrevoditelji, Me.btnExcel, Me.btnListContacts, Me.btnPrint})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListComp, Me.btnAvans, Me.btnSave, Me.btnClose, Me.btnEdit, Me.btnCancel, Me.btnGridSettings, Me.btnSellerOrder})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSendMail, Me.btnPrintPreview, Me.btnArticleList, Me.btnBill, Me.btnServis, Me.btnDiscount, Me.btnPrint_POS})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panPP, Me.UltraTabControl1, Me.UltraTabSharedControlsPage1, Me.UltraTabSharedControlsPage2, Me.UltraTabSharedControlsPage3, Me.UltraTabPageControl1, Me.UltraTabPageControl4, Me.pan6})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan5, Me.pan1, Me.pan3, Me.pan2, Me.SplitContainer1, Me.pan4, Me.panMain, Me.panPN})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 684)
+        Me.UltraTabControl1.Tabs.AddRange(New Infragistics.Win.UltraWinTabControl.UltraTab() {New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "BASE", .Text = "NAPOMENA", .TabPage = Me.UltraTabPageControl1}, New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "INTERNA", .Text = "INTERNA NAPOMENA", .TabPage = Me.UltraTabPageControl4}})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.panMain, Me.pan2, Me.lblTitle})
+        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.SplitContainer1, Me.pan4})
+        Me.SplitContainer1.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1})
+        Me.SplitContainer1.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan3})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle1, Me.Label12, Me.lblOffer, Me.statCompany, Me.lblCompany, Me.btnListComp, Me.statContact, Me.lblContact})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListContacts, Me.Label5, Me.lblSkladiste, Me.btnListaSkladista, Me.Label8, Me.dtOfferDate, Me.lblDateOffer, Me.dtOfferValidity})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblDateValidity, Me.lbl_DOC_MV_Type, Me.lblRESERVED, Me.Label4, Me.lblUpit, Me.btnListUpiti, Me.Label18, Me.lblServisniNalog})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSNList, Me.Label1, Me.lblProdajniNalog, Me.Label7, Me.lblRacun, Me.UltraTabControl1})
+        Me.UltraTabControl1.Controls.AddRange(New System.Windows.Forms.Control() {Me.UltraTabPageControl1, Me.UltraTabPageControl4})
+        Me.UltraTabPageControl1.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNapomena})
+        Me.UltraTabPageControl4.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNapomena_INTERNA})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle4, Me.lblStavka, Me.btnArticleList, Me.btnDiscount, Me.btnRUC, Me.btnAutoImport, Me.btnExcel, Me.btnGridSettings})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnInfo, Me.btnPP, Me.grdStavke})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrintPreview, Me.btnPrintPreviewEUR_ENG, Me.btnPrint, Me.btnPrint_POS, Me.btnSendMail, Me.btnSellerOrder, Me.btnBill, Me.btnAvans})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnServis, Me.btnProject, Me.btnAkcije, Me.btnListDescriptions, Me.btnListPrevoditelji})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.lblNetto, Me.Label2, Me.lblPDV, Me.panPN, Me.panPP, Me.Label20, Me.lblTotal})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnSave, Me.btnEdit, Me.btnCancel, Me.btnClose})
+        Me.panPN.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.lblPovratnaNaknada})
+        Me.panPP.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label11, Me.lblPP, Me.btnPP2})
+        Me.Text = "Ponuda"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_FIN_Offer"

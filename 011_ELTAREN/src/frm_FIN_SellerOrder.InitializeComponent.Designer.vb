@@ -1,142 +1,146 @@
 Partial Class frm_FIN_SellerOrder
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The seller order: its title above; in panMain SplitContainer1 holds the order's data on the
+    ' left (pan1: each field beside its label, the note and the other data on two tabs) and its
+    ' items on the right (pan3; "Prikaži stavke" collapses them to the 450 wide header the code
+    ' sets), pan4 on the right the view mode's actions (the code shows pan4 and narrows
+    ' SplitContainer1 in view mode); pan2 below holds Save over Edit and Cancel over Close.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Me.ClientSize = New System.Drawing.Size(1220, 760)
         Me.GroupBox1 = New System.Windows.Forms.GroupBox() With {.Name = "GroupBox1"}
         Me.bwFileCount = New System.ComponentModel.BackgroundWorker()
-        Me.panPN = New System.Windows.Forms.Panel() With {.Name = "panPN"}
+        Me.panPN = New System.Windows.Forms.Panel() With {.Name = "panPN", .Location = New System.Drawing.Point(8, 6), .Size = New System.Drawing.Size(230, 32)}
         Me.bwWORK = New System.ComponentModel.BackgroundWorker()
-        Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1"}
+        Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1", .Location = New System.Drawing.Point(2, 26), .Size = New System.Drawing.Size(420, 284)}
         Me.pan6 = New System.Windows.Forms.Panel() With {.Name = "pan6"}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3"}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(440, 680), .AutoScroll = True}
+        Me.pan3 = New System.Windows.Forms.Panel() With {.Name = "pan3", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(591, 680)}
         Me.bwFileSave = New System.ComponentModel.BackgroundWorker()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4"}
-        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Size = New System.Drawing.Size(1220, 44)}
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1", .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(1035, 680), .FixedPanel = System.Windows.Forms.FixedPanel.Panel1, .SplitterDistance = 440, .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)}
+        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4", .Dock = System.Windows.Forms.DockStyle.Right, .Size = New System.Drawing.Size(180, 680)}
+        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain", .Dock = System.Windows.Forms.DockStyle.Fill, .Size = New System.Drawing.Size(1220, 680)}
         Me.cmsCoppy = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppy"}
         Me.KopirajToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem", .Text = "Kopiraj"}
         Me.cmsCoppyCancel = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppyCancel"}
         Me.KopirajToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem2", .Text = "Kopiraj"}
         Me.CancelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "CancelToolStripMenuItem", .Text = "Cancel"}
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.UltraTabControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl2"}
+        Me.UltraTabControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl2", .Location = New System.Drawing.Point(8, 360), .Size = New System.Drawing.Size(424, 312), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 30}
         Me.UltraTabSharedControlsPage5 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage5"}
         Me.UltraTabSharedControlsPage6 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage6"}
         Me.UltraTabSharedControlsPage7 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage7"}
         Me.UltraTabPageControl7 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl7"}
-        Me.UltraTabPageControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl2"}
+        Me.UltraTabPageControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl2", .Location = New System.Drawing.Point(2, 26), .Size = New System.Drawing.Size(420, 284)}
         Me.pan5 = New System.Windows.Forms.Panel() With {.Name = "pan5"}
-        Me.btnWO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnWO", .Text = "WO", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSendMail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSendMail", .Text = "SendMail", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListRN = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListRN", .Text = "ListRN", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Print POS", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "AutoImport", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListValute = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListValute", .Text = "ListValute", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnProvjera = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProvjera", .Text = "Provjera", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapitulacija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacija", .Text = "Rekapitulacija", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListProfCent = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListProfCent", .Text = "ListProfCent", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filter", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Excel", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "ListContacts", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAvans = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAvans", .Text = "Avans", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(870, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(6, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(114, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(222, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "ListUsers", .Location = New System.Drawing.Point(330, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListStatusi = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListStatusi", .Text = "ListStatusi", .Location = New System.Drawing.Point(438, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Racuni", .Location = New System.Drawing.Point(546, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "GridSettings", .Location = New System.Drawing.Point(654, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "ArticleList", .Location = New System.Drawing.Point(762, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintPreview = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreview", .Text = "PrintPreview", .Location = New System.Drawing.Point(870, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSkladisniDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSkladisniDokumenti", .Text = "SkladisniDokumenti", .Location = New System.Drawing.Point(6, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDostavljenoFacturirano = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDostavljenoFacturirano", .Text = "DostavljenoFacturirano", .Location = New System.Drawing.Point(114, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFakDostRobe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFakDostRobe", .Text = "FakDostRobe", .Location = New System.Drawing.Point(222, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtInOut = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtInOut", .Text = "ArtInOut", .Location = New System.Drawing.Point(330, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblPonuda = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPonuda", .Text = "Ponuda", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "Company", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatus", .Text = "Status", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSO_LABELA = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSO_LABELA", .Text = "SO LABELA", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserResponsable = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserResponsable", .Text = "UserResponsable", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNaziv = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNaziv", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.nePRINT_NUM = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "nePRINT_NUM", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtMail = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtMail", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cb_StavkeShow = New System.Windows.Forms.CheckBox() With {.Name = "cb_StavkeShow", .Text = "StavkeShow", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblWO = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblWO", .Text = "WO", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPartnerNarudzbaBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPartnerNarudzbaBroj", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lbl_DOC_MV_Type = New System.Windows.Forms.Label() With {.Name = "lbl_DOC_MV_Type", .Text = "DOC MV Type", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPovratnaNaknada = New System.Windows.Forms.Label() With {.Name = "lblPovratnaNaknada", .Text = "PovratnaNaknada", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblRecept = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblRecept", .Text = "Recept", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblValuta = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblValuta", .Text = "Valuta", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.neVALUTA_TECAJ = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neVALUTA_TECAJ", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label23 = New System.Windows.Forms.Label() With {.Name = "Label23", .Text = "", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbIS_VALUTA = New System.Windows.Forms.CheckBox() With {.Name = "cbIS_VALUTA", .Text = "IS VALUTA", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblIS_VALUTA = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblIS_VALUTA", .Text = "IS VALUTA", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_END = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_END", .Text = "SER DATE END", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDateFinished = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateFinished", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSNV_PROF_CENT = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSNV_PROF_CENT", .Text = "SNV PROF CENT", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbPoslProc = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbPoslProc", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Company", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtOrderDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOrderDate", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.statContact = New System.Windows.Forms.Label() With {.Name = "statContact", .Text = "Contact", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(188, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDatePlanedEnd = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePlanedEnd", .Location = New System.Drawing.Point(368, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "", .Location = New System.Drawing.Point(548, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(8, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(188, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "", .Location = New System.Drawing.Point(368, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .Location = New System.Drawing.Point(548, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.stat_PoslovniProces = New System.Windows.Forms.Label() With {.Name = "stat_PoslovniProces", .Text = "PoslovniProces", .Location = New System.Drawing.Point(8, 344), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 378), .Size = New System.Drawing.Size(480, 260)}
+        Me.btnWO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnWO", .Text = "Radni nalog proizvodnje", .Location = New System.Drawing.Point(4, 294), .Size = New System.Drawing.Size(168, 28), .TabIndex = 68}
+        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(4, 102), .Size = New System.Drawing.Size(168, 28), .TabIndex = 62}
+        Me.btnSendMail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSendMail", .Text = "&eMail", .Location = New System.Drawing.Point(4, 70), .Size = New System.Drawing.Size(168, 28), .TabIndex = 61}
+        Me.btnListRN = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListRN", .Text = "Radni nalozi", .Location = New System.Drawing.Point(4, 262), .Size = New System.Drawing.Size(168, 28), .TabIndex = 67}
+        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Ispis POS", .Location = New System.Drawing.Point(4, 38), .Size = New System.Drawing.Size(168, 28), .TabIndex = 60}
+        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(4, 134), .Size = New System.Drawing.Size(168, 28), .TabIndex = 63}
+        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(538, 30), .Size = New System.Drawing.Size(50, 26), .TabIndex = 57}
+        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "Uvoz", .Location = New System.Drawing.Point(162, 30), .Size = New System.Drawing.Size(56, 26), .TabIndex = 53}
+        Me.btnListValute = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListValute", .Text = "...", .Location = New System.Drawing.Point(241, 140), .Size = New System.Drawing.Size(26, 23), .TabIndex = 46}
+        Me.btnProvjera = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProvjera", .Text = "Provjera"}
+        Me.btnRekapitulacija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacija", .Text = "Rekapitulacija", .Location = New System.Drawing.Point(320, 30), .Size = New System.Drawing.Size(96, 26), .TabIndex = 55}
+        Me.btnListProfCent = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListProfCent", .Text = "...", .Location = New System.Drawing.Point(351, 86), .Size = New System.Drawing.Size(26, 23), .TabIndex = 40}
+        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filter", .Location = New System.Drawing.Point(100, 30), .Size = New System.Drawing.Size(56, 26), .TabIndex = 52}
+        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Izvoz u excel", .Location = New System.Drawing.Point(224, 30), .Size = New System.Drawing.Size(90, 26), .TabIndex = 54}
+        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "...", .Location = New System.Drawing.Point(395, 220), .Size = New System.Drawing.Size(26, 23), .TabIndex = 20}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(395, 193), .Size = New System.Drawing.Size(26, 23), .TabIndex = 17}
+        Me.btnAvans = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAvans", .Text = "Avans", .Location = New System.Drawing.Point(4, 166), .Size = New System.Drawing.Size(168, 28), .TabIndex = 64}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Location = New System.Drawing.Point(1018, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 74}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(1118, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 77}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmjeni", .Location = New System.Drawing.Point(1018, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 75}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(1118, 8), .Size = New System.Drawing.Size(94, 28), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 76}
+        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(395, 247), .Size = New System.Drawing.Size(26, 23), .TabIndex = 23}
+        Me.btnListStatusi = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListStatusi", .Text = "...", .Location = New System.Drawing.Point(395, 166), .Size = New System.Drawing.Size(26, 23), .TabIndex = 14}
+        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Računi vezani za nalog", .Location = New System.Drawing.Point(4, 198), .Size = New System.Drawing.Size(168, 28), .TabIndex = 65}
+        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "Postavke prikaza", .Location = New System.Drawing.Point(422, 30), .Size = New System.Drawing.Size(110, 26), .TabIndex = 56}
+        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "Artikli (F3)", .Location = New System.Drawing.Point(8, 30), .Size = New System.Drawing.Size(86, 26), .TabIndex = 51}
+        Me.btnPrintPreview = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreview", .Text = "&Pregled dokumenta", .Location = New System.Drawing.Point(4, 6), .Size = New System.Drawing.Size(168, 28), .TabIndex = 59}
+        Me.btnSkladisniDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSkladisniDokumenti", .Text = "Skladišni dokumenti", .Location = New System.Drawing.Point(4, 230), .Size = New System.Drawing.Size(168, 28), .TabIndex = 66}
+        Me.btnDostavljenoFacturirano = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDostavljenoFacturirano", .Text = "Dostavljeno / fakturirano", .Location = New System.Drawing.Point(4, 326), .Size = New System.Drawing.Size(168, 28), .TabIndex = 69}
+        Me.btnFakDostRobe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFakDostRobe", .Text = "Fakturiraj dostavljeno", .Location = New System.Drawing.Point(4, 358), .Size = New System.Drawing.Size(168, 28), .TabIndex = 70}
+        Me.btnArtInOut = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtInOut", .Text = "Ulaz / izlaz artikala", .Location = New System.Drawing.Point(4, 390), .Size = New System.Drawing.Size(168, 28), .TabIndex = 71}
+        Me.lblPonuda = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPonuda", .Text = "", .Location = New System.Drawing.Point(118, 6), .Size = New System.Drawing.Size(260, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 33}
+        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "Nalog broj:", .Location = New System.Drawing.Point(8, 32), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 1}
+        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "", .Location = New System.Drawing.Point(132, 194), .Size = New System.Drawing.Size(259, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 16}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "", .Location = New System.Drawing.Point(132, 221), .Size = New System.Drawing.Size(259, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 19}
+        Me.lblStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatus", .Text = "", .Location = New System.Drawing.Point(132, 167), .Size = New System.Drawing.Size(259, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 13}
+        Me.lblSO_LABELA = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSO_LABELA", .Text = "", .Location = New System.Drawing.Point(132, 32), .Size = New System.Drawing.Size(290, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 2}
+        Me.lblUserResponsable = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserResponsable", .Text = "", .Location = New System.Drawing.Point(132, 248), .Size = New System.Drawing.Size(259, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 22}
+        Me.txtNaziv = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNaziv", .Location = New System.Drawing.Point(132, 59), .Size = New System.Drawing.Size(290, 21), .TabIndex = 5}
+        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "Naziv:", .Location = New System.Drawing.Point(8, 59), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 4}
+        Me.nePRINT_NUM = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "nePRINT_NUM", .Location = New System.Drawing.Point(132, 329), .Size = New System.Drawing.Size(60, 21), .TabIndex = 29}
+        Me.txtMail = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtMail", .Location = New System.Drawing.Point(132, 302), .Size = New System.Drawing.Size(290, 21), .TabIndex = 27}
+        Me.cb_StavkeShow = New System.Windows.Forms.CheckBox() With {.Name = "cb_StavkeShow", .Text = "Prikaži stavke", .Location = New System.Drawing.Point(304, 5), .Size = New System.Drawing.Size(128, 22), .TabIndex = 0}
+        Me.lblWO = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblWO", .Text = "", .Location = New System.Drawing.Point(118, 33), .Size = New System.Drawing.Size(260, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 35}
+        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "Datum naloga:", .Location = New System.Drawing.Point(8, 86), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 6}
+        Me.txtPartnerNarudzbaBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPartnerNarudzbaBroj", .Location = New System.Drawing.Point(132, 275), .Size = New System.Drawing.Size(290, 21), .TabIndex = 25}
+        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "Planirani završetak:", .Location = New System.Drawing.Point(8, 113), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 8}
+        Me.lbl_DOC_MV_Type = New System.Windows.Forms.Label() With {.Name = "lbl_DOC_MV_Type", .Text = "", .Location = New System.Drawing.Point(232, 6), .Size = New System.Drawing.Size(66, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .TabIndex = 3}
+        Me.lblPovratnaNaknada = New System.Windows.Forms.Label() With {.Name = "lblPovratnaNaknada", .Text = "", .Location = New System.Drawing.Point(120, 5), .Size = New System.Drawing.Size(100, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleRight, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 73}
+        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "Status:", .Location = New System.Drawing.Point(8, 167), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 12}
+        Me.lblRecept = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblRecept", .Text = "", .Location = New System.Drawing.Point(118, 60), .Size = New System.Drawing.Size(260, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppy, .TabIndex = 37}
+        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "Odgovorna osoba:", .Location = New System.Drawing.Point(8, 248), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 21}
+        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "Narudžba partnera:", .Location = New System.Drawing.Point(8, 275), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 24}
+        Me.lblValuta = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblValuta", .Text = "", .Location = New System.Drawing.Point(118, 141), .Size = New System.Drawing.Size(119, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 45}
+        Me.neVALUTA_TECAJ = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neVALUTA_TECAJ", .Location = New System.Drawing.Point(118, 168), .Size = New System.Drawing.Size(150, 21), .TabIndex = 48}
+        Me.Label23 = New System.Windows.Forms.Label() With {.Name = "Label23", .Text = "E-mail za slanje:", .Location = New System.Drawing.Point(8, 302), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 26}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Broj ispisa:", .Location = New System.Drawing.Point(8, 329), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 28}
+        Me.cbIS_VALUTA = New System.Windows.Forms.CheckBox() With {.Name = "cbIS_VALUTA", .Text = "", .Location = New System.Drawing.Point(118, 114), .Size = New System.Drawing.Size(60, 21), .TabIndex = 42}
+        Me.lblIS_VALUTA = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblIS_VALUTA", .Text = "", .Location = New System.Drawing.Point(118, 114), .Size = New System.Drawing.Size(60, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .TabIndex = 43}
+        Me.statSER_DATE_END = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_END", .Text = "Datum završetka:", .Location = New System.Drawing.Point(8, 140), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 10}
+        Me.dtDateFinished = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateFinished", .Location = New System.Drawing.Point(132, 140), .Size = New System.Drawing.Size(120, 21), .TabIndex = 11}
+        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "Ponuda:", .Location = New System.Drawing.Point(4, 6), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 32}
+        Me.lblSNV_PROF_CENT = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSNV_PROF_CENT", .Text = "", .Location = New System.Drawing.Point(118, 87), .Size = New System.Drawing.Size(229, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle, .ContextMenuStrip = Me.cmsCoppyCancel, .TabIndex = 39}
+        Me.cmbPoslProc = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbPoslProc", .Location = New System.Drawing.Point(118, 195), .Size = New System.Drawing.Size(260, 21), .TabIndex = 50}
+        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Firma:", .Location = New System.Drawing.Point(8, 194), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 15}
+        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "Radni nalog:", .Location = New System.Drawing.Point(4, 33), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 34}
+        Me.dtOrderDate = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtOrderDate", .Location = New System.Drawing.Point(132, 86), .Size = New System.Drawing.Size(120, 21), .TabIndex = 7}
+        Me.statContact = New System.Windows.Forms.Label() With {.Name = "statContact", .Text = "Kontakt:", .Location = New System.Drawing.Point(8, 221), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 18}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "", .Dock = System.Windows.Forms.DockStyle.Top, .Size = New System.Drawing.Size(1220, 36), .Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "OSNOVNI PODACI", .Location = New System.Drawing.Point(8, 6), .Size = New System.Drawing.Size(220, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "STAVKE", .Location = New System.Drawing.Point(8, 6), .Size = New System.Drawing.Size(300, 20), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold), .BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Recept:", .Location = New System.Drawing.Point(4, 60), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 36}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Profitni centar:", .Location = New System.Drawing.Point(4, 87), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 38}
+        Me.dtDatePlanedEnd = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePlanedEnd", .Location = New System.Drawing.Point(132, 113), .Size = New System.Drawing.Size(120, 21), .TabIndex = 9}
+        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "U valuti:", .Location = New System.Drawing.Point(4, 114), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 41}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Valuta:", .Location = New System.Drawing.Point(4, 141), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 44}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Tečaj:", .Location = New System.Drawing.Point(4, 168), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 47}
+        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "Povratna naknada:", .Location = New System.Drawing.Point(0, 5), .Size = New System.Drawing.Size(120, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 72}
+        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .Multiline = True, .Location = New System.Drawing.Point(4, 4), .Size = New System.Drawing.Size(412, 276), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 31}
+        Me.stat_PoslovniProces = New System.Windows.Forms.Label() With {.Name = "stat_PoslovniProces", .Text = "Poslovni proces:", .Location = New System.Drawing.Point(4, 195), .Size = New System.Drawing.Size(110, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 49}
+        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 60), .Size = New System.Drawing.Size(575, 612), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 58}
         Me.cmsCoppy.Items.Add(Me.KopirajToolStripMenuItem)
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 144}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblPonuda, Me.Label10, Me.lblCompany, Me.lblContact, Me.lblStatus, Me.lblSO_LABELA, Me.lblUserResponsable, Me.txtNaziv})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label4, Me.nePRINT_NUM, Me.txtMail, Me.cb_StavkeShow, Me.lblWO, Me.Label12, Me.txtPartnerNarudzbaBroj, Me.Label13})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lbl_DOC_MV_Type, Me.lblPovratnaNaknada, Me.Label20, Me.lblRecept, Me.Label14, Me.Label7, Me.lblValuta, Me.neVALUTA_TECAJ})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label23, Me.Label1, Me.cbIS_VALUTA, Me.lblIS_VALUTA, Me.statSER_DATE_END, Me.dtDateFinished, Me.Label9, Me.lblSNV_PROF_CENT})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmbPoslProc, Me.statCompany, Me.Label18, Me.dtOrderDate, Me.statContact, Me.lblTitle, Me.lblTitle1, Me.lblTitle2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.Label2, Me.dtDatePlanedEnd, Me.Label5, Me.Label3, Me.Label8, Me.Label11, Me.txtDescription})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.stat_PoslovniProces, Me.grdStavke})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnWO, Me.btnDokumenti, Me.btnSendMail, Me.btnListRN, Me.btnPrint_POS, Me.btnAkcije, Me.btnInfo, Me.btnAutoImport})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListValute, Me.btnProvjera, Me.btnRekapitulacija, Me.btnListProfCent, Me.btnFilter, Me.btnExcel, Me.btnListContacts, Me.btnListComp})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAvans, Me.btnSave, Me.btnClose, Me.btnEdit, Me.btnCancel, Me.btnListUsers, Me.btnListStatusi, Me.btnRacuni})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnGridSettings, Me.btnArticleList, Me.btnPrintPreview, Me.btnSkladisniDokumenti, Me.btnDostavljenoFacturirano, Me.btnFakDostRobe, Me.btnArtInOut})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.GroupBox1, Me.panPN, Me.UltraTabPageControl1, Me.pan6, Me.pan1, Me.pan3, Me.pan2, Me.SplitContainer1})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan4, Me.panMain, Me.UltraTabControl2, Me.UltraTabSharedControlsPage5, Me.UltraTabSharedControlsPage6, Me.UltraTabSharedControlsPage7, Me.UltraTabPageControl7, Me.UltraTabPageControl2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan5})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 740)
+        Me.UltraTabControl2.Tabs.AddRange(New Infragistics.Win.UltraWinTabControl.UltraTab() {New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "NAPOMENA", .Text = "Napomena", .TabPage = Me.UltraTabPageControl1}, New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "OSTALO", .Text = "Ostalo", .TabPage = Me.UltraTabPageControl2}})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.panMain, Me.pan2, Me.lblTitle})
+        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.SplitContainer1, Me.pan4})
+        Me.SplitContainer1.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1})
+        Me.SplitContainer1.Panel2.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan3})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle1, Me.cb_StavkeShow, Me.Label10, Me.lblSO_LABELA, Me.lbl_DOC_MV_Type, Me.Label4, Me.txtNaziv, Me.Label12})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtOrderDate, Me.Label13, Me.dtDatePlanedEnd, Me.statSER_DATE_END, Me.dtDateFinished, Me.Label20, Me.lblStatus, Me.btnListStatusi})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.statCompany, Me.lblCompany, Me.btnListComp, Me.statContact, Me.lblContact, Me.btnListContacts, Me.Label14, Me.lblUserResponsable})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListUsers, Me.Label7, Me.txtPartnerNarudzbaBroj, Me.Label23, Me.txtMail, Me.Label1, Me.nePRINT_NUM, Me.UltraTabControl2})
+        Me.UltraTabControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.UltraTabPageControl1, Me.UltraTabPageControl2})
+        Me.UltraTabPageControl1.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtDescription})
+        Me.UltraTabPageControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label9, Me.lblPonuda, Me.Label18, Me.lblWO, Me.Label6, Me.lblRecept, Me.Label2, Me.lblSNV_PROF_CENT})
+        Me.UltraTabPageControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListProfCent, Me.Label5, Me.cbIS_VALUTA, Me.lblIS_VALUTA, Me.Label3, Me.lblValuta, Me.btnListValute, Me.Label8})
+        Me.UltraTabPageControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.neVALUTA_TECAJ, Me.stat_PoslovniProces, Me.cmbPoslProc})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle2, Me.btnArticleList, Me.btnFilter, Me.btnAutoImport, Me.btnExcel, Me.btnRekapitulacija, Me.btnGridSettings, Me.btnInfo})
+        Me.pan3.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdStavke})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrintPreview, Me.btnPrint_POS, Me.btnSendMail, Me.btnDokumenti, Me.btnAkcije, Me.btnAvans, Me.btnRacuni, Me.btnSkladisniDokumenti})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListRN, Me.btnWO, Me.btnDostavljenoFacturirano, Me.btnFakDostRobe, Me.btnArtInOut})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.panPN, Me.btnSave, Me.btnEdit, Me.btnCancel, Me.btnClose})
+        Me.panPN.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label11, Me.lblPovratnaNaknada})
+        Me.Text = "Prodajni nalog"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_FIN_SellerOrder"

@@ -974,7 +974,7 @@ Public Class CoreMoreTests
     End Sub
 
     ' The POS printer screen (opened as the program opens it: LoadData, then Edit): the COM interface without a
-    ' port number is refused and nothing is stored; the file interface with the special-character correction and
+    ' printer type is refused and nothing is stored; the file interface with the special-character correction and
     ' 4 empty lines is saved to the printer settings file and shown again. The cash-desk screen takes the cash desk
     ' picked in the cash-desk list and keeps it in the local settings file.
     <Fact>
@@ -1015,7 +1015,7 @@ Public Class CoreMoreTests
                         Press(frm, "btnOK")
                     End Using
                 End Sub, True)
-            Assert.Equal({"Odaberite broj COM porta.", "Promjene uspješno pohranjene."}, lShown.ToArray())
+            Assert.Equal({"Odaberite tip pisača.", "Promjene uspješno pohranjene."}, lShown.ToArray())
             ' Read again from the printer settings file, as the program's start does.
             varConfig_InfoObjPrintMain = CType(modFile_GetObject_Deserialized(sPrinterFile), cls_settings_printer_info)
             Assert.Equal(30, varConfig_InfoObjPrintMain.CurrentPRINTER_INTERFACE)

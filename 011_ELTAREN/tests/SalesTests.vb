@@ -422,7 +422,7 @@ Public Class SalesTests
             File.Delete(sXls)
         End Try
         Assert.Contains(sBroj, lCells)
-        Assert.Contains(lCells, Function(c) c.StartsWith("lblFIND") AndAlso c.Contains(sKupac))
+        Assert.Contains(lCells, Function(c) c.StartsWith("Traži:") AndAlso c.Contains(sKupac))
     End Sub
 
     ''' <summary>Answers the payment-type picker with the type named sName.</summary>

@@ -14,7 +14,9 @@ namespace Infragistics.Win.UltraWinEditors
 
         public object Value { get => Box.Text; set => Box.Text = value == null || value is DBNull ? "" : Convert.ToString(value); }
         public int MaxLength { get => Box.MaxLength; set => Box.MaxLength = value <= 0 ? 32767 : value; }
-        public bool Multiline { get => Box.Multiline; set => Box.Multiline = value; }
+        /// <summary>Mono's TextBox keeps its one-line height when docked before it turns multiline, so the box is given the editor's height.</summary>
+        public bool Multiline { get => Box.Multiline; set { Box.Multiline = value; if (value) Box.Height = ClientSize.Height; } }
+        protected override void OnResize(EventArgs e) { base.OnResize(e); if (Box.Multiline) Box.Height = ClientSize.Height; }
         public bool AcceptsTab { get => Box.AcceptsTab; set => Box.AcceptsTab = value; }
         public char PasswordChar { get => Box.PasswordChar; set => Box.PasswordChar = value; }
         public ScrollBars Scrollbars { get => Box.ScrollBars; set => Box.ScrollBars = value; }
