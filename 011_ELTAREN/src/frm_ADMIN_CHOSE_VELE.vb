@@ -9,10 +9,19 @@ Public Class frm_ADMIN_CHOSE_VELE
 
     Public Sub New()
         AddButton("btnLocalFinance", "Postavke - financije (lokalne)", Function() New frm_ADMIN_LOCAL_FINANCE(False))
-        AddButton("btnSystemFinance", "Postavke - financije (sustav)", Function() New frm_ADMIN_SYSTEM_FINANCE_orig())
+        ' Loaded before it opens, as every other caller does (RefreshData, LoadData): unloaded it shows nothing and cannot save.
+        AddButton("btnSystemFinance", "Postavke - financije (sustav)", Function()
+                                                                          Dim f As New frm_ADMIN_SYSTEM_FINANCE_orig()
+                                                                          f.RefreshData()
+                                                                          Return f
+                                                                      End Function)
         AddButton("btnSkladiste", "Postavke - skladište", Function() New frm_RM_ADMIN_SYSTEM())
         AddButton("btnServis", "Postavke - servis", Function() New frm_ADMIN_LOCAL_SERVIS_ORIG())
-        AddButton("btnPosPrinter", "Postavke - POS pisač", Function() New frm_ADMIN_POS_PRINTER())
+        AddButton("btnPosPrinter", "Postavke - POS pisač", Function()
+                                                                Dim f As New frm_ADMIN_POS_PRINTER()
+                                                                f.LoadData()
+                                                                Return f
+                                                            End Function)
         AddButton("btnOdrzavanje", "Održavanje", Function() New frm_ADMIN_ODRZAVANJE())
         Dim btnClose As New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Size = New Size(260, 40), .Location = New Point(10, 10 + m_Buttons.Count * 46)}
         AddHandler btnClose.Click, Sub() Close()

@@ -12,7 +12,12 @@ Public Class frm_ADMIN_ServisChose1
         AddButton("btnServisSystem", "Postavke - servis (sustav)", Function() New frm_Admin_SYSTEM_SERVIS())
         AddButton("btnProizvodnja", "Postavke - proizvodnja", Function() New frm_ADMIN_PROIZVODNJA_LOCAL())
         AddButton("btnLocalFinance", "Postavke - financije (lokalne)", Function() New frm_ADMIN_LOCAL_FINANCE(False))
-        AddButton("btnSystemFinance", "Postavke - financije (sustav)", Function() New frm_ADMIN_SYSTEM_FINANCE_orig())
+        ' Loaded before it opens, as every other caller does: unloaded it shows nothing and cannot save.
+        AddButton("btnSystemFinance", "Postavke - financije (sustav)", Function()
+                                                                          Dim f As New frm_ADMIN_SYSTEM_FINANCE_orig()
+                                                                          f.RefreshData()
+                                                                          Return f
+                                                                      End Function)
         AddButton("btnOdrzavanje", "Održavanje", Function() New frm_ADMIN_ODRZAVANJE())
         Dim btnClose As New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Size = New Size(260, 40), .Location = New Point(10, 10 + m_Buttons.Count * 46)}
         AddHandler btnClose.Click, Sub() Close()

@@ -50,7 +50,12 @@ Public Class frm_Main_Maloprodaja
             Case "IZVJESTAJI"
                 If IsAllowed(G_LicenceStruct.IS_Maloprodaja_Registered, G_Korisnik_Logged.USR_CAN_VIEW_ALL_BILLS) Then ShowModal(New frm_IZV_CHOSE_MALOPRODAJA)
             Case "ADMIN"
-                If IsAllowed(True, G_Korisnik_Logged.IsAdmin) Then ShowModal(New frm_ADMIN_POS_PRINTER)
+                If IsAllowed(True, G_Korisnik_Logged.IsAdmin) Then
+                    ' Loaded before it opens, as the control centre does.
+                    Dim frmPrinter As New frm_ADMIN_POS_PRINTER
+                    frmPrinter.LoadData()
+                    ShowModal(frmPrinter)
+                End If
             Case Else
                 ShowCommonPage(PageName)
         End Select

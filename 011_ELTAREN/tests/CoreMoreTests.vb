@@ -888,7 +888,7 @@ Public Class CoreMoreTests
     End Sub
 
     ' The finance settings: the local screen keeps its switches and the default unit in the local settings file and
-    ' the POS entry switch in the fiscal settings file; the system screen (opened as the program opens it: RefreshData,
+    ' the POS entry switch in the fiscal settings file; the system screen (opened from the sales settings menu, which loads it first,
     ' then Edit) refuses editing to a user who is no administrator, and for the administrator saves the payment days
     ' and the automatic discount to DB_SETTINGS (action 12). Read again, both screens show the saved values.
     <Fact>
@@ -929,22 +929,26 @@ Public Class CoreMoreTests
                         Assert.True(Chk(frm, "cbEnterKolicina").Checked)
                         Assert.Equal("kom", C(frm, "txtAeticleMjera").Text)
                     End Using
-                    Using frm As New frm_ADMIN_SYSTEM_FINANCE_orig
-                        frm.RefreshData()
-                        frm.Show()
-                        Try
-                            G_Korisnik_Logged.IsAdmin = False
-                            Press(frm, "btnEdit")
-                            Assert.False(C(frm, "btnSave").Visible AndAlso C(frm, "btnSave").Enabled)
-                        Finally
-                            G_Korisnik_Logged.IsAdmin = bAdmin
-                        End Try
-                        G_Korisnik_Logged.IsAdmin = True
-                        Press(frm, "btnEdit")
-                        CType(C(frm, "numBillValuta"), NumericUpDown).Value = iValuta + 7
-                        Chk(frm, "cbFIN_AUTO_RABAT").Checked = True
-                        Press(frm, "btnSave")
-                        G_Korisnik_Logged.IsAdmin = bAdmin
+                    ' Opened from the sales settings menu, as the program opens it.
+                    Using oMenu As New frm_ADMIN_CHOSE_VELE
+                        oMenu.Show()
+                        Assert.Equal(1, WhileOpen(Of frm_ADMIN_SYSTEM_FINANCE_orig)(
+                            Sub(frm)
+                                Try
+                                    G_Korisnik_Logged.IsAdmin = False
+                                    Press(frm, "btnEdit")
+                                    Assert.False(C(frm, "btnSave").Visible AndAlso C(frm, "btnSave").Enabled)
+                                Finally
+                                    G_Korisnik_Logged.IsAdmin = bAdmin
+                                End Try
+                                G_Korisnik_Logged.IsAdmin = True
+                                Press(frm, "btnEdit")
+                                CType(C(frm, "numBillValuta"), NumericUpDown).Value = iValuta + 7
+                                Chk(frm, "cbFIN_AUTO_RABAT").Checked = True
+                                Press(frm, "btnSave")
+                                G_Korisnik_Logged.IsAdmin = bAdmin
+                                Press(frm, "btnClose")
+                            End Sub, Sub() Press(oMenu, "btnSystemFinance")))
                     End Using
                     G_Postavke_DB = New BASE_Postavke_System
                     Using frm As New frm_ADMIN_SYSTEM_FINANCE_orig
