@@ -381,7 +381,7 @@ Partial Class frm_ALATI_CHOSE
         'frm_ALATI_CHOSE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96!, 96!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(468, 239)
         Me.Controls.Add(Me.pan2)
         Me.Controls.Add(Me.pan1)

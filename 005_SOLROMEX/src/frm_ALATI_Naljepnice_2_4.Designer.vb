@@ -28,7 +28,7 @@ Partial Class frm_ALATI_Naljepnice_2_4
         'frm_ALATI_Naljepnice_2_4
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(643, 406)
         Me.Name = "frm_ALATI_Naljepnice_2_4"
         Me.Text = "frm_ALATI_Naljepnice_2_4"

@@ -192,7 +192,7 @@ Partial Public Class frm_BACK_OFFICE
         'frm_BACK_OFFICE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(1048, 749)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.panMain)

@@ -139,7 +139,7 @@
         'frm_BASE_BillTypeLista
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(360, 362)
         Me.Controls.Add(Me.pan2)
         Me.Controls.Add(Me.pan1)

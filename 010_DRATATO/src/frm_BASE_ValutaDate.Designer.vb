@@ -80,7 +80,7 @@
         '
         Me.AcceptButton = Me.btnOK
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(246, 124)
         Me.Controls.Add(Me.pan1)

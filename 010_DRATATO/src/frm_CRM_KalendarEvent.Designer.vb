@@ -737,7 +737,7 @@ Partial Class frm_CRM_KalendarEvent
         'frm_CRM_KalendarEvent
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(667, 525)
         Me.Controls.Add(Me.pan2)
         Me.Controls.Add(Me.pan1)

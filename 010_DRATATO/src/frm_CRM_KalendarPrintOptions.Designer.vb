@@ -99,7 +99,7 @@ Partial Class frm_CRM_KalendarPrintOptions
         'frm_KalendarGroup
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(238, 133)
         Me.Controls.Add(Me.Panel1)

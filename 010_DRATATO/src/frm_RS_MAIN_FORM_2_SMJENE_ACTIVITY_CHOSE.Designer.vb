@@ -226,7 +226,7 @@ Partial Class frm_RS_MAIN_FORM_2_SMJENE_ACTIVITY_CHOSE
         'frm_RS_MAIN_FORM_2_SMJENE_ACTIVITY_CHOSE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(750, 423)
         Me.Controls.Add(Me.pan1)

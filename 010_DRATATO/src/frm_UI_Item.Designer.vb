@@ -728,7 +728,7 @@ Partial Class frm_UI_Item
         'frm_UI_Item
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(667, 525)
         Me.Controls.Add(Me.pan2)
         Me.Controls.Add(Me.pan1)

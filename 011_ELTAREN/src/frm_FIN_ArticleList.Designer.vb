@@ -186,7 +186,7 @@
         'frm_FIN_ArticleList
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(920, 560)
         Me.Controls.Add(Me.grdItems)

@@ -91,7 +91,7 @@
         'frm_FIN_ArticleList_TOUCH
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(900, 600)
         Me.Controls.Add(Me.flpArticles)

@@ -122,7 +122,7 @@
         'frm_FIN_ArtikalGrupa
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(384, 160)
         Me.Controls.Add(Me.pan1)

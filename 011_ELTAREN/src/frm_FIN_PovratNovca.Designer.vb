@@ -106,7 +106,7 @@
         'frm_FIN_PovratNovca
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnClose
         Me.ClientSize = New System.Drawing.Size(314, 194)
         Me.Controls.Add(Me.pan1)

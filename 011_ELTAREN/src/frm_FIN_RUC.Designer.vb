@@ -112,7 +112,7 @@
         'frm_FIN_RUC
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(900, 480)
         Me.Controls.Add(Me.pan1)

@@ -134,7 +134,7 @@
         'frm_PN_TrosOstalo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(460, 182)
         Me.Controls.Add(Me.pan1)

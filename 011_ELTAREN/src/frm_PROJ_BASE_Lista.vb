@@ -28,7 +28,7 @@ Public Class frm_PROJ_BASE_Lista
     Protected Sub FinishLayout()
         Me.SuspendLayout()
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ResumeLayout(False)
         btnOK.Visible = False
         btnCANCEL.Text = "Zatvori"

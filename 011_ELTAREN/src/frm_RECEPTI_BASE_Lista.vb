@@ -13,7 +13,7 @@ Public Class frm_RECEPTI_BASE_Lista
     Protected Sub ScaleLayout()
         Me.SuspendLayout()
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ResumeLayout(False)
     End Sub
 

@@ -62,7 +62,7 @@
         'frm_RM_INVENTURA_IMPORT_BAR_CODE_LIST
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(360, 394)
         Me.Controls.Add(Me.lblInfo)

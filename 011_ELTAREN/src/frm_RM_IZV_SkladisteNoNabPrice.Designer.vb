@@ -130,7 +130,7 @@
         'frm_RM_IZV_SkladisteNoNabPrice
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(620, 500)
         Me.Controls.Add(Me.pan1)

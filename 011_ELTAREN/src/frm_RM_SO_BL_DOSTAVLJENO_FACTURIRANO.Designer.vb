@@ -111,7 +111,7 @@
         'frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(760, 450)
         Me.Controls.Add(Me.pan1)

@@ -68,7 +68,7 @@
         Me.pan2.Controls.Add(Me.btnSave)
         Me.pan2.Controls.Add(Me.btnCANCEL)
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.CancelButton = Me.btnCANCEL
         Me.ClientSize = New System.Drawing.Size(520, 374)
         Me.Controls.Add(Me.grdProperties)
