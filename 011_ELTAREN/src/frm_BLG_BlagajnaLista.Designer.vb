@@ -42,6 +42,7 @@
         Me.grdItems.DisplayLayout.Override.SelectTypeRow = Infragistics.Win.UltraWinGrid.SelectType.Single
         Me.grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
         Me.pan1.Controls.Add(Me.grdItems)
+        Me.panBottom.Size = New System.Drawing.Size(460, 44)
         Me.btnCANCEL.Name = "btnCANCEL"
         Me.btnCANCEL.Text = "Odustani"
         Me.btnCANCEL.Location = New System.Drawing.Point(374, 8)
@@ -76,7 +77,6 @@
         Me.panTop.Size = New System.Drawing.Size(460, 36)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(460, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

@@ -101,6 +101,7 @@
         Me.txtOpis.Multiline = True
         Me.txtOpis.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.panTop.Controls.Add(Me.txtOpis)
+        Me.panBottom.Size = New System.Drawing.Size(560, 44)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Text = "Zatvori"
         Me.btnClose.Location = New System.Drawing.Point(454, 8)
@@ -123,7 +124,6 @@
         Me.panTop.Size = New System.Drawing.Size(560, 196)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(560, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

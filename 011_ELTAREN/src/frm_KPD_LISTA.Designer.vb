@@ -56,6 +56,7 @@
         Me.grdItems.DisplayLayout.Override.SelectTypeRow = Infragistics.Win.UltraWinGrid.SelectType.Single
         Me.grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
         Me.pan1.Controls.Add(Me.grdItems)
+        Me.panBottom.Size = New System.Drawing.Size(820, 44)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Text = "Odustani"
         Me.btnCancel.Location = New System.Drawing.Point(714, 8)
@@ -72,7 +73,6 @@
         Me.panTop.Size = New System.Drawing.Size(820, 40)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(820, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

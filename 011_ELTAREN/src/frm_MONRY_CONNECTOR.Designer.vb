@@ -43,6 +43,7 @@
         Me.txtLog.Multiline = True
         Me.txtLog.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.panTop.Controls.Add(Me.txtLog)
+        Me.panBottom.Size = New System.Drawing.Size(520, 44)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Text = "Zatvori"
         Me.btnClose.Location = New System.Drawing.Point(414, 8)
@@ -65,7 +66,6 @@
         Me.panTop.Size = New System.Drawing.Size(520, 268)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(520, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

@@ -56,6 +56,7 @@
         Me.grdItems.DisplayLayout.Override.SelectTypeRow = Infragistics.Win.UltraWinGrid.SelectType.Single
         Me.grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
         Me.pan1.Controls.Add(Me.grdItems)
+        Me.panBottom.Size = New System.Drawing.Size(760, 44)
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Text = "Zatvori"
         Me.btnClose.Location = New System.Drawing.Point(654, 8)
@@ -72,7 +73,6 @@
         Me.panTop.Size = New System.Drawing.Size(760, 40)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(760, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

@@ -75,6 +75,7 @@
         Me.cbUpdatePrice.Size = New System.Drawing.Size(220, 22)
         Me.cbUpdatePrice.Text = "Promijeni cijenu artikla"
         Me.panTop.Controls.Add(Me.cbUpdatePrice)
+        Me.panBottom.Size = New System.Drawing.Size(520, 44)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Text = "Odustani"
         Me.btnCancel.Location = New System.Drawing.Point(414, 8)
@@ -91,7 +92,6 @@
         Me.panTop.Size = New System.Drawing.Size(520, 130)
         Me.panTop.Name = "panTop"
         Me.panBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.panBottom.Size = New System.Drawing.Size(520, 44)
         Me.panBottom.Name = "panBottom"
         Me.pan1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pan1.Padding = New System.Windows.Forms.Padding(5)

@@ -16,7 +16,7 @@
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.txtText = New System.Windows.Forms.TextBox With {.Name = "txtText", .Multiline = True, .ScrollBars = System.Windows.Forms.ScrollBars.Vertical, .Dock = System.Windows.Forms.DockStyle.Fill}
-        Me.pan2 = New System.Windows.Forms.Panel With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 44}
+        Me.pan2 = New System.Windows.Forms.Panel With {.Name = "pan2", .Dock = System.Windows.Forms.DockStyle.Bottom, .Size = New System.Drawing.Size(600, 44)}
         Me.lblResult = New System.Windows.Forms.Label With {.Name = "lblResult", .Location = New System.Drawing.Point(8, 14), .Size = New System.Drawing.Size(480, 22)}
         Me.btnClose = New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right, .Location = New System.Drawing.Point(494, 8), .Size = New System.Drawing.Size(96, 28)}
         Me.pan2.Controls.Add(Me.lblResult)
