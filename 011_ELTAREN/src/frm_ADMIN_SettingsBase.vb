@@ -41,7 +41,7 @@ Public Class frm_ADMIN_SettingsBase
         btnSave = New Infragistics.Win.Misc.UltraButton With {.Name = "btnSave", .Text = "Spremi", .Size = New Size(104, 30)}
         panButtons.Controls.AddRange(New Control() {btnClose, btnSave})
         Controls.AddRange(New Control() {panFields, panButtons})
-        ClientSize = New Size(620, 120)
+        ClientSize = New Size(660, 120)
         StartPosition = FormStartPosition.CenterParent
         KeyPreview = True
         MinimizeBox = False

@@ -62,17 +62,14 @@ Partial Class frm_FRIZ_KARTOTEKA
         '
         'btnDelete
         '
-        Me.btnDelete.Location = New System.Drawing.Point(847, 117)
         Me.ttInfo.SetToolTip(Me.btnDelete, "Izbriši")
         '
         'btnDetail
         '
-        Me.btnDetail.Location = New System.Drawing.Point(847, 83)
         Me.ttInfo.SetToolTip(Me.btnDetail, "Detalji")
         '
         'btnADD
         '
-        Me.btnADD.Location = New System.Drawing.Point(847, 49)
         Me.ttInfo.SetToolTip(Me.btnADD, "Novi kontakt  (F5 ili Insert)")
         '
         'pan2
@@ -88,7 +85,6 @@ Partial Class frm_FRIZ_KARTOTEKA
         'pan3
         '
         Me.pan3.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(227, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.pan3.Size = New System.Drawing.Size(892, 45)
         '
         'btnClose
         '
@@ -105,7 +101,6 @@ Partial Class frm_FRIZ_KARTOTEKA
         '
         'btnExportExcel
         '
-        Me.btnExportExcel.Location = New System.Drawing.Point(847, 151)
         Me.ttInfo.SetToolTip(Me.btnExportExcel, "Izvoz liste u excel dokument")
         '
         'lblTitle
@@ -115,12 +110,10 @@ Partial Class frm_FRIZ_KARTOTEKA
         '
         'btnGridSettings
         '
-        Me.btnGridSettings.Location = New System.Drawing.Point(847, 185)
         Me.ttInfo.SetToolTip(Me.btnGridSettings, "Postavke vidljivih stupaca stavki")
         '
         'btnFilter
         '
-        Me.btnFilter.Location = New System.Drawing.Point(847, 216)
         '
         'txtFind
         '

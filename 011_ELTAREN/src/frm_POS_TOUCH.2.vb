@@ -91,6 +91,8 @@ Partial Public Class frm_POS_TOUCH
         ' This is set on every load and overrides the designer value, so the button works only
         ' when the membership licence flag is true.
         btn_H8_Membership.Enabled = G_LicenceStruct.IS_Clanarine_Registered
+        ' Mono's auto-scaling sizes this panel (which lays its buttons out) before it scales the buttons once more: laid out again.
+        panel_list_horizontal_Resize(Nothing, Nothing)
         ' Runs last so the form always opens on an empty bill, whatever state the fields were left
         ' in.
         ClearData()

@@ -105,6 +105,8 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
         ' it stays disabled.
         Me.btn_H8_Membership.Enabled = DRATATO.mod_Global.G_LicenceStruct.IS_Clanarine_Registered
 
+        ' Mono's auto-scaling sizes this panel (which lays its buttons out) before it scales the buttons once more: laid out again.
+        panel_list_horizontal_Resize(Nothing, Nothing)
         ' The sale is cleared after setup, so every opening starts with an empty bill.
         ClearData()
 
