@@ -74,13 +74,13 @@ Partial Class frm_CRM_SendMail
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(350, 141)
-        Me.ControlBox = False
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.lblCampaign)
         Me.Controls.Add(Me.PictureBox1)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.ForeColor = System.Drawing.Color.Black
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.ControlBox = False
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frm_CRM_SendMail"

@@ -35,9 +35,9 @@
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(300, 80)
-        Me.ControlBox = False
         Me.Controls.Add(Me.lblMessage)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.ControlBox = False
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frm_PN_DB_Get"

@@ -207,7 +207,6 @@ Partial Class frm_PUBLIC_fiskalizacija_please_wait
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(200, Byte), Integer), CType(CType(214, Byte), Integer), CType(CType(232, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(594, 430)
-        Me.ControlBox = False
         Me.Controls.Add(Me.UltraButton_Cancel)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.lbl_progress_counter)
@@ -225,6 +224,7 @@ Partial Class frm_PUBLIC_fiskalizacija_please_wait
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.ForeColor = System.Drawing.Color.White
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.ControlBox = False
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
         Me.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
