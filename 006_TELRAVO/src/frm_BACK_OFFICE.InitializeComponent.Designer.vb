@@ -176,7 +176,7 @@ Partial Class frm_BACK_OFFICE
         PlaceMainPanels()
     End Sub
 
-    ' That first part also placed the main panels and three groups of report buttons; they are placed
+    ' That first part also placed (and captioned) the main panels and three groups of report buttons; they are placed
     ' here: the login page and the work page fill panMain, the toolbar panel (program links, toolbar)
     ' heads the work page, under it the premises / warehouse / database line and the groups of buttons
     ' (the kept parts give groups 1, 4, 5 and 6 their places; groups 2, 3 and 7 stack their buttons).
@@ -207,6 +207,13 @@ Partial Class frm_BACK_OFFICE
         Me.panPoslovniProstor.Name = "panPoslovniProstor"
         Me.panPoslovniProstor.Dock = System.Windows.Forms.DockStyle.Top
         Me.panPoslovniProstor.Height = 36
+        Me.Label6.Text = "Poslovni prostor:" : Me.Label7.Text = "Skladište:" : Me.Label8.Text = "Baza:" : Me.Label9.Text = "Zaključano do:"
+        For Each c As System.Windows.Forms.Control In New System.Windows.Forms.Control() {Me.Label6, Me.Label7, Me.Label8, Me.Label9}
+            c.AutoSize = True : c.Padding = New System.Windows.Forms.Padding(0, 5, 0, 0)
+        Next
+        For Each c As System.Windows.Forms.Control In New System.Windows.Forms.Control() {Me.btnListaPoslovniProstori, Me.btnListaSkladista, Me.btnBaze, Me.btnLockDocuments}
+            c.Text = "..." : c.Width = 30
+        Next
         Dim flowPP As New System.Windows.Forms.FlowLayoutPanel With {.Name = "flowPoslovniProstor", .Dock = System.Windows.Forms.DockStyle.Fill, .WrapContents = False}
         flowPP.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.lblPoslovniProstor, Me.btnListaPoslovniProstori, Me.Label7, Me.lblSkladiste, Me.btnListaSkladista,
                                                                      Me.Label8, Me.lblBaza, Me.btnBaze, Me.Label9, Me.lblLockDate, Me.btnLockDocuments, Me.lblArhiva})
@@ -219,6 +226,8 @@ Partial Class frm_BACK_OFFICE
         StackButtons(Me.GroupBox2, Me.btnRekapGrupArtByDjelatnik_Click, Me.btnArtikliNalozi, Me.btnRekapArtikala_RN)
         StackButtons(Me.GroupBox3, Me.btnArtiklRacuni, Me.btnRekapitulacijaPoArtiklima, Me.btnRekapitulacijaPoArtiklimaPP, Me.btnRekapitulacijaPoArtiklimaGroup,
                      Me.btnRekapitulacijaPoGrupamaArtikala, Me.btbRUC, Me.btnArtNeuskl, Me.btnDnevnaPromjenaCijena)
+        Me.btnRekapGrupArtByDjelatnik_Click.Text = "Grupe artikala po djelatnicima" : Me.btnArtikliNalozi.Text = "Artikli u radnim nalozima" : Me.btnRekapArtikala_RN.Text = "Usluge / roba u radnim nalozima"
+        Me.btnBlagajna.Text = "Blagajnički izvještaj" : Me.btnPutniNalozi.Text = "Putni nalozi" : Me.btnOdrzavanje.Text = "Održavanje" : Me.btnClose.Text = "Zatvori"
         StackButtons(Me.GroupBox7, Me.btnBlagajna, Me.btnMONRI, Me.btnPutniNalozi, Me.btnOdrzavanje, Me.btnClose)
         panGroups.Controls.AddRange(New System.Windows.Forms.Control() {Me.GroupBox1, Me.GroupBox2, Me.GroupBox3, Me.GroupBox4, Me.GroupBox5, Me.GroupBox6, Me.GroupBox7, Me.PictureBoxMAIN})
         Me.ClientArea_Fill_Panel.ClientArea.Controls.AddRange(New System.Windows.Forms.Control() {panGroups, Me.panPoslovniProstor})
