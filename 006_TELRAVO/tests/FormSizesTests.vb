@@ -1,0 +1,143 @@
+''' <summary>
+''' Every form of the parts opens at its designed size with its buttons on it. Behind the licence check (what the
+''' splash sets up, every module licensed, the administrator logged) each form type of the parts that has a
+''' parameterless constructor is created, shown, checked and closed, and so is the MONRI card dialog (issue 31:
+''' created with the arguments of a status check); every box and dialog a form raises is closed. Not shown: the
+''' splash (frm_PUBLIC_Splashscreen), which is the licence check itself: its stand-in refuses and the splash then
+''' clears the licence that the other forms need.
+''' </summary>
+Public Class FormSizesTests
+    Implements IClassFixture(Of StartDatabase)
+
+    ''' <summary>
+    ''' Buttons that the first commit's own designer places beyond their container (the print button at 579, 210 of
+    ''' the 121-pixel side panel of the travel orders): never on screen in the original either.
+    ''' </summary>
+    Private Shared ReadOnly m_OutsideByDesign As String() = {"frm_PN_LocoVoznja.btnPrint", "frm_PN_PutniNalog.btnPrint"}
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_sizes_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(sDir)
+        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
+        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
+        G_Postavke_LOCAL.RemindAlarm = False
+        G_Postavke_LOCAL.Save()
+        mod_Functions.LoadPostavkeLocal()
+        Dim bOK As Boolean
+        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
+        Assert.True(bOK)
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True,
+            .IS_Campaigns_Registered = True, .IS_Prodaja_Registered = True, .IS_PutniNalozi_Registered = True, .IS_Robno_Registered = True,
+            .IS_Servis_Registered = True, .IS_Blagajna_Registered = True, .IS_Clanarine_Registered = True, .IS_Maloprodaja_Registered = True,
+            .IS_Proizvodnja_Registered = True, .IS_ProjectManagment_Registered = True}
+        G_Korisnik_Logged = New BASE_User(1)
+        G_IsLogged = True
+    End Sub
+
+    Private Shared Function OnScreen(ByVal c As Control) As Drawing.Rectangle
+        Return c.Parent.RectangleToScreen(c.Bounds)
+    End Function
+
+    ''' <summary>
+    ''' True when the middle of a button is not inside the client area of each container up to its form (no click
+    ''' reaches it there; a container that scrolls keeps it reachable: then the container itself is checked).
+    ''' </summary>
+    Private Shared Function Outside(ByVal oButton As Control, ByVal frm As Form) As Boolean
+        Dim r As Drawing.Rectangle = OnScreen(oButton)
+        Dim p As Control = oButton.Parent
+        Do
+            If TypeOf p Is ScrollableControl AndAlso CType(p, ScrollableControl).AutoScroll Then
+                If p Is frm Then Return False
+                r = OnScreen(p)
+            ElseIf Not p.RectangleToScreen(p.ClientRectangle).Contains(r.X + r.Width \ 2, r.Y + r.Height \ 2) Then
+                Return True
+            End If
+            If p Is frm Then Return False
+            p = p.Parent
+        Loop
+    End Function
+
+    Private Shared Function All(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(All(x)))
+    End Function
+
+    <Fact>
+    Public Sub EveryFormOpensAtItsDesignedSizeWithItsButtonsOnIt()
+        ' Mono's Form keeps the client size last given it (by InitializeComponent or the form's code) in
+        ' clientsize_set; auto-scaling changes the size but not that.
+        Dim fiDesigned As Reflection.FieldInfo = GetType(Form).GetField("clientsize_set", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim lTypes As List(Of Type) = {GetType(DRATATO.Mod_Main), GetType(ELTAREN.frm_Report), GetType(GALTAREN.frm_Main_CRM), GetType(SOLROMEX.frm_Main_Campaign),
+                                       GetType(TELRAVO.frm_Main_NEW), GetType(IzracunKamata.KAM_AddOptions), GetType(MERLIN.Form1), GetType(UPDATE_DATABASE.frm_Edit)}.
+            SelectMany(Function(x) x.Assembly.GetTypes()).
+            Where(Function(x) GetType(Form).IsAssignableFrom(x) AndAlso Not x.IsAbstract AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso x IsNot GetType(frm_PUBLIC_Splashscreen)).ToList()
+        lTypes.Add(GetType(ELTAREN.frm_MONRY_CONNECTOR))
+        Dim lFaults As New List(Of String)
+        Dim frm As Form = Nothing
+        Dim dStep As Date
+        ' Closes every box, every dialog a form opens (modal, or still open after 10 s), so none blocks the run.
+        Using oWatch As New Timer With {.Interval = 100}
+            AddHandler oWatch.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f Is frm OrElse Not f.Visible Then Continue For
+                                            If f.Modal OrElse f.GetType().Name.Contains("MessageBox") OrElse f.GetType().Name = "ThreadExceptionDialog" OrElse Now.Subtract(dStep).TotalSeconds > 10 Then
+                                                f.DialogResult = DialogResult.Cancel
+                                                f.Close()
+                                            End If
+                                        Next
+                                    End Sub
+            oWatch.Start()
+            For Each t As Type In lTypes
+                dStep = Now
+                Dim lBefore As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+                Try
+                    frm = If(t Is GetType(ELTAREN.frm_MONRY_CONNECTOR), New ELTAREN.frm_MONRY_CONNECTOR(ELTAREN.MONRY_COMMAND_INDEX.STATUS_CHECK, 0, Nothing, 0, Nothing), CType(Activator.CreateInstance(t), Form))
+                    frm.Show()
+                    Dim dShown As Date = Now
+                    Do While Now.Subtract(dShown).TotalMilliseconds < 200
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(20)
+                    Loop
+                    Dim oDesigned As Drawing.Size = CType(fiDesigned.GetValue(frm), Drawing.Size)
+                    If frm.ClientSize.Width < oDesigned.Width OrElse frm.ClientSize.Height < oDesigned.Height Then lFaults.Add(t.FullName & ": " & frm.ClientSize.ToString() & " < " & oDesigned.ToString())
+                    For Each b As Button In All(frm).OfType(Of Button).Where(Function(x) x.Visible AndAlso Not m_OutsideByDesign.Contains(t.Name & "." & x.Name) AndAlso Outside(x, frm))
+                        lFaults.Add(t.FullName & ": button " & b.Name & " '" & b.Text & "' at " & OnScreen(b).ToString() & ", the form's client area " & frm.RectangleToScreen(frm.ClientRectangle).ToString())
+                    Next
+                Catch ex As Exception
+                    lFaults.Add(t.FullName & ": not shown: " & ex.GetBaseException().Message)
+                Finally
+                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not lBefore.Contains(x)).Concat(If(frm Is Nothing, {}, {frm})).Distinct().ToList()
+                        ' The module windows close without their exit question when var_IsFormCLOSE_OK is set.
+                        f.GetType().GetField("var_IsFormCLOSE_OK")?.SetValue(f, True)
+                        f.Close()
+                        f.Dispose()
+                    Next
+                    frm = Nothing
+                End Try
+            Next
+        End Using
+        Assert.True(lFaults.Count = 0, String.Join(vbLf, lFaults))
+    End Sub
+
+    ''' <summary>
+    ''' The back office after its login (the page the check above does not see): every button of its work page has a
+    ''' caption or an image, and its middle on the page.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBackOfficeButtonsHaveCaptionsOnItsWorkPage()
+        Using frm As New TELRAVO.frm_BACK_OFFICE
+            frm.Show()
+            Find(Of Control)(frm, "txtUserName").Text = "admin"
+            Find(Of Control)(frm, "txtPassword").Text = "admin"
+            MessageBoxesOf(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
+            Assert.True(Find(Of Control)(frm, "panWork").Visible, "not logged in")
+            Dim lButtons As List(Of Button) = All(Find(Of Control)(frm, "panWork")).OfType(Of Button).Where(Function(b) b.Visible).ToList()
+            Dim Describe As Func(Of Button, String) = Function(b) b.Parent.Name & " " & b.Bounds.ToString()
+            Assert.Empty(lButtons.Where(Function(b) b.Text.Trim() = "" AndAlso b.Image Is Nothing AndAlso b.BackgroundImage Is Nothing).Select(Describe))
+            Assert.Empty(lButtons.Where(Function(b) Outside(b, frm)).Select(Describe))
+            frm.var_IsFormCLOSE_OK = True
+            frm.Close()
+        End Using
+    End Sub
+
+End Class
