@@ -31,7 +31,7 @@
         Me.panTop.Controls.Add(Me.lblIznosTxt)
         Me.lblIznos.Name = "lblIznos"
         Me.lblIznos.Location = New System.Drawing.Point(72, 9)
-        Me.lblIznos.Size = New System.Drawing.Size(200, 22)
+        Me.lblIznos.Size = New System.Drawing.Size(200, 28)
         Me.panTop.Controls.Add(Me.lblIznos)
         Me.lblStatus.Name = "lblStatus"
         Me.lblStatus.Location = New System.Drawing.Point(6, 39)
