@@ -1,58 +1,57 @@
-Partial Class frm_IZV_CHOSE_0
+﻿Partial Class frm_IZV_CHOSE_0
+    Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
         Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtiklPonude = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklPonude", .Text = "ArtiklPonude", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtiklRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklRacuni", .Text = "ArtiklRacuni", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaDuznika = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaDuznika", .Text = "ListaDuznika", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListKupaca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListKupaca", .Text = "ListKupaca", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuniPoKorisnicima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoKorisnicima", .Text = "RacuniPoKorisnicima", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuniPoNacPlacanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoNacPlacanja", .Text = "RacuniPoNacPlacanja", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRUC = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC", .Text = "RUC", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnUnsignedBills = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnUnsignedBills", .Text = "UnsignedBills", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapitulacijaPoArtiklima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoArtiklima", .Text = "RekapitulacijaPoArtiklima", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnProdajaPoDanima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProdajaPoDanima", .Text = "ProdajaPoDanima", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapitulacijaPoGrupamaArtikala = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoGrupamaArtikala", .Text = "RekapitulacijaPoGrupamaArtikala", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapAvansa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapAvansa", .Text = "RekapAvansa", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtikliCjenik = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtikliCjenik", .Text = "ArtikliCjenik", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuniPoNacPlacanjaByDay = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoNacPlacanjaByDay", .Text = "RacuniPoNacPlacanjaByDay", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapUtrzaka = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapUtrzaka", .Text = "RekapUtrzaka", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnIOS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIOS", .Text = "IOS", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnKarticaKupca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnKarticaKupca", .Text = "KarticaKupca", .Location = New System.Drawing.Point(870, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnProdajaPoMjesecima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProdajaPoMjesecima", .Text = "ProdajaPoMjesecima", .Location = New System.Drawing.Point(6, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnIRA_GROUP = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIRA_GROUP", .Text = "IRA GROUP", .Location = New System.Drawing.Point(114, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRUC_Artikli_Racuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC_Artikli_Racuni", .Text = "RUC Artikli Racuni", .Location = New System.Drawing.Point(222, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnOtpFakt = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOtpFakt", .Text = "OtpFakt", .Location = New System.Drawing.Point(330, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtSO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtSO", .Text = "ArtSO", .Location = New System.Drawing.Point(438, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDugovanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDugovanja", .Text = "Dugovanja", .Location = New System.Drawing.Point(546, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListBlockedCompanies = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListBlockedCompanies", .Text = "ListBlockedCompanies", .Location = New System.Drawing.Point(654, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnOtvoreniRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOtvoreniRacuni", .Text = "OtvoreniRacuni", .Location = New System.Drawing.Point(762, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnNotFacturedOtpremnice = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNotFacturedOtpremnice", .Text = "NotFacturedOtpremnice", .Location = New System.Drawing.Point(870, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapitulacijaPoArtiklimaGroup = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoArtiklimaGroup", .Text = "RekapitulacijaPoArtiklimaGroup", .Location = New System.Drawing.Point(6, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCjenikKupaca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCjenikKupaca", .Text = "CjenikKupaca", .Location = New System.Drawing.Point(114, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaPologa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPologa", .Text = "ListaPologa", .Location = New System.Drawing.Point(222, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnMultyBills = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnMultyBills", .Text = "MultyBills", .Location = New System.Drawing.Point(330, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapSO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapSO", .Text = "RekapSO", .Location = New System.Drawing.Point(438, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArtiklRacuniUlazni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklRacuniUlazni", .Text = "ArtiklRacuniUlazni", .Location = New System.Drawing.Point(546, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 144}
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnClose, Me.btnArtiklPonude, Me.btnArtiklRacuni, Me.btnListaDuznika, Me.btnListKupaca, Me.btnRacuniPoKorisnicima, Me.btnRacuniPoNacPlacanja, Me.btnRUC})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnUnsignedBills, Me.btnRekapitulacijaPoArtiklima, Me.btnProdajaPoDanima, Me.btnRekapitulacijaPoGrupamaArtikala, Me.btnRekapAvansa, Me.btnArtikliCjenik, Me.btnRacuniPoNacPlacanjaByDay, Me.btnRekapUtrzaka})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnIOS, Me.btnKarticaKupca, Me.btnProdajaPoMjesecima, Me.btnIRA_GROUP, Me.btnRUC_Artikli_Racuni, Me.btnOtpFakt, Me.btnArtSO, Me.btnDugovanja})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListBlockedCompanies, Me.btnOtvoreniRacuni, Me.btnNotFacturedOtpremnice, Me.btnRekapitulacijaPoArtiklimaGroup, Me.btnCjenikKupaca, Me.btnListaPologa, Me.btnMultyBills, Me.btnRekapSO})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnArtiklRacuniUlazni})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1, Me.pan2})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 104)
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnArtiklPonude = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklPonude", .Text = "Artikli po ponudama", .Location = New System.Drawing.Point(288, 10), .Size = New System.Drawing.Size(270, 34), .TabIndex = 1}
+        Me.btnArtiklRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklRacuni", .Text = "Artikli po računima", .Location = New System.Drawing.Point(10, 10), .Size = New System.Drawing.Size(270, 34), .TabIndex = 0}
+        Me.btnListaDuznika = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaDuznika", .Text = "Lista dužnika", .Location = New System.Drawing.Point(10, 290), .Size = New System.Drawing.Size(270, 34), .TabIndex = 21}
+        Me.btnListKupaca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListKupaca", .Text = "Rang lista kupaca", .Location = New System.Drawing.Point(566, 330), .Size = New System.Drawing.Size(270, 34), .TabIndex = 26}
+        Me.btnRacuniPoKorisnicima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoKorisnicima", .Text = "Računi po korisnicima", .Location = New System.Drawing.Point(10, 130), .Size = New System.Drawing.Size(270, 34), .TabIndex = 9}
+        Me.btnRacuniPoNacPlacanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoNacPlacanja", .Text = "Računi po načinu plaćanja", .Location = New System.Drawing.Point(288, 130), .Size = New System.Drawing.Size(270, 34), .TabIndex = 10}
+        Me.btnRUC = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC", .Text = "RUC po računima", .Location = New System.Drawing.Point(10, 170), .Size = New System.Drawing.Size(270, 34), .TabIndex = 12}
+        Me.btnUnsignedBills = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnUnsignedBills", .Text = "Nefiskalizirani računi", .Location = New System.Drawing.Point(288, 370), .Size = New System.Drawing.Size(270, 34), .TabIndex = 28}
+        Me.btnRekapitulacijaPoArtiklima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoArtiklima", .Text = "Rekapitulacija prodaje po artiklima", .Location = New System.Drawing.Point(288, 50), .Size = New System.Drawing.Size(270, 34), .TabIndex = 4}
+        Me.btnProdajaPoDanima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProdajaPoDanima", .Text = "Prodaja po danima", .Location = New System.Drawing.Point(288, 90), .Size = New System.Drawing.Size(270, 34), .TabIndex = 7}
+        Me.btnRekapitulacijaPoGrupamaArtikala = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoGrupamaArtikala", .Text = "Rekapitulacija prodaje po grupama artikala", .Location = New System.Drawing.Point(10, 90), .Size = New System.Drawing.Size(270, 34), .TabIndex = 6}
+        Me.btnRekapAvansa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapAvansa", .Text = "Rekapitulacija avansa", .Location = New System.Drawing.Point(10, 210), .Size = New System.Drawing.Size(270, 34), .TabIndex = 15}
+        Me.btnArtikliCjenik = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtikliCjenik", .Text = "Cjenik artikala", .Location = New System.Drawing.Point(10, 410), .Size = New System.Drawing.Size(270, 34), .TabIndex = 30}
+        Me.btnRacuniPoNacPlacanjaByDay = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuniPoNacPlacanjaByDay", .Text = "Načini plaćanja po danima", .Location = New System.Drawing.Point(566, 130), .Size = New System.Drawing.Size(270, 34), .TabIndex = 11}
+        Me.btnRekapUtrzaka = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapUtrzaka", .Text = "Rekapitulacija utržaka", .Location = New System.Drawing.Point(288, 210), .Size = New System.Drawing.Size(270, 34), .TabIndex = 16}
+        Me.btnIOS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIOS", .Text = "IOS - izvod otvorenih stavki", .Location = New System.Drawing.Point(10, 330), .Size = New System.Drawing.Size(270, 34), .TabIndex = 24}
+        Me.btnKarticaKupca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnKarticaKupca", .Text = "Kartica kupca", .Location = New System.Drawing.Point(288, 330), .Size = New System.Drawing.Size(270, 34), .TabIndex = 25}
+        Me.btnProdajaPoMjesecima = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnProdajaPoMjesecima", .Text = "Prodaja po mjesecima", .Location = New System.Drawing.Point(566, 90), .Size = New System.Drawing.Size(270, 34), .TabIndex = 8}
+        Me.btnIRA_GROUP = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIRA_GROUP", .Text = "Knjiga IRA - grupirano", .Location = New System.Drawing.Point(566, 170), .Size = New System.Drawing.Size(270, 34), .TabIndex = 14}
+        Me.btnRUC_Artikli_Racuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRUC_Artikli_Racuni", .Text = "RUC po artiklima", .Location = New System.Drawing.Point(288, 170), .Size = New System.Drawing.Size(270, 34), .TabIndex = 13}
+        Me.btnOtpFakt = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOtpFakt", .Text = "Otpremljena i fakturirana roba", .Location = New System.Drawing.Point(10, 250), .Size = New System.Drawing.Size(270, 34), .TabIndex = 18}
+        Me.btnArtSO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtSO", .Text = "Artikli po prodajnim nalozima", .Location = New System.Drawing.Point(566, 10), .Size = New System.Drawing.Size(270, 34), .TabIndex = 2}
+        Me.btnDugovanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDugovanja", .Text = "Dugovanja dobavljačima", .Location = New System.Drawing.Point(288, 290), .Size = New System.Drawing.Size(270, 34), .TabIndex = 22}
+        Me.btnListBlockedCompanies = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListBlockedCompanies", .Text = "Lista blokiranih tvrtki", .Location = New System.Drawing.Point(10, 370), .Size = New System.Drawing.Size(270, 34), .TabIndex = 27}
+        Me.btnOtvoreniRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOtvoreniRacuni", .Text = "Otvoreni računi i zaduženja", .Location = New System.Drawing.Point(566, 290), .Size = New System.Drawing.Size(270, 34), .TabIndex = 23}
+        Me.btnNotFacturedOtpremnice = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNotFacturedOtpremnice", .Text = "Nefakturirane otpremnice", .Location = New System.Drawing.Point(288, 250), .Size = New System.Drawing.Size(270, 34), .TabIndex = 19}
+        Me.btnRekapitulacijaPoArtiklimaGroup = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacijaPoArtiklimaGroup", .Text = "Rekapitulacija prodaje po artiklima - grupe", .Location = New System.Drawing.Point(566, 50), .Size = New System.Drawing.Size(270, 34), .TabIndex = 5}
+        Me.btnCjenikKupaca = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCjenikKupaca", .Text = "Cjenici kupaca", .Location = New System.Drawing.Point(288, 410), .Size = New System.Drawing.Size(270, 34), .TabIndex = 31}
+        Me.btnListaPologa = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPologa", .Text = "Lista pologa", .Location = New System.Drawing.Point(566, 370), .Size = New System.Drawing.Size(270, 34), .TabIndex = 29}
+        Me.btnMultyBills = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnMultyBills", .Text = "Zbirni računi ambalaže", .Location = New System.Drawing.Point(566, 250), .Size = New System.Drawing.Size(270, 34), .TabIndex = 20}
+        Me.btnRekapSO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapSO", .Text = "Rekapitulacija naloga", .Location = New System.Drawing.Point(566, 210), .Size = New System.Drawing.Size(270, 34), .TabIndex = 17}
+        Me.btnArtiklRacuniUlazni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArtiklRacuniUlazni", .Text = "Artikli po ulaznim računima", .Location = New System.Drawing.Point(10, 50), .Size = New System.Drawing.Size(270, 34), .TabIndex = 3}
+        Me.panButtonArea = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 0}
+        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 1, .AutoScroll = True}
+        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnClose})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnArtiklRacuni, Me.btnArtiklPonude, Me.btnArtSO, Me.btnArtiklRacuniUlazni, Me.btnRekapitulacijaPoArtiklima, Me.btnRekapitulacijaPoArtiklimaGroup, Me.btnRekapitulacijaPoGrupamaArtikala, Me.btnProdajaPoDanima})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnProdajaPoMjesecima, Me.btnRacuniPoKorisnicima, Me.btnRacuniPoNacPlacanja, Me.btnRacuniPoNacPlacanjaByDay, Me.btnRUC, Me.btnRUC_Artikli_Racuni, Me.btnIRA_GROUP, Me.btnRekapAvansa})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnRekapUtrzaka, Me.btnRekapSO, Me.btnOtpFakt, Me.btnNotFacturedOtpremnice, Me.btnMultyBills, Me.btnListaDuznika, Me.btnDugovanja, Me.btnOtvoreniRacuni})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnIOS, Me.btnKarticaKupca, Me.btnListKupaca, Me.btnListBlockedCompanies, Me.btnUnsignedBills, Me.btnListaPologa, Me.btnArtikliCjenik, Me.btnCjenikKupaca})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.panMainArea, Me.panButtonArea})
+        Me.ClientSize = New System.Drawing.Size(860, 500)
+        Me.Text = "Izvještaji - veleprodaja"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_IZV_CHOSE_0"

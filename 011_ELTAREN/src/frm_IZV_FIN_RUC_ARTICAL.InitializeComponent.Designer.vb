@@ -1,101 +1,105 @@
-Partial Class frm_IZV_FIN_RUC_ARTICAL
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+﻿Partial Class frm_IZV_FIN_RUC_ARTICAL
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.panCompany = New System.Windows.Forms.Panel() With {.Name = "panCompany"}
-        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 1}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Width = 452, .Dock = System.Windows.Forms.DockStyle.Left, .TabIndex = 3, .AutoScroll = True}
+        Me.panCompany = New System.Windows.Forms.Panel() With {.Name = "panCompany", .Visible = False, .Location = New System.Drawing.Point(142, 64), .Size = New System.Drawing.Size(234, 24), .TabIndex = 4}
+        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate", .Visible = False, .Location = New System.Drawing.Point(142, 35), .Size = New System.Drawing.Size(296, 24), .TabIndex = 2}
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect"}
+        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 2}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.panDocument = New System.Windows.Forms.Panel() With {.Name = "panDocument"}
-        Me.panPoslovniProstor = New System.Windows.Forms.Panel() With {.Name = "panPoslovniProstor"}
-        Me.panNadGrupaArtikala = New System.Windows.Forms.Panel() With {.Name = "panNadGrupaArtikala"}
-        Me.panGroup = New System.Windows.Forms.Panel() With {.Name = "panGroup"}
+        Me.panDocument = New System.Windows.Forms.Panel() With {.Name = "panDocument", .Visible = False, .Location = New System.Drawing.Point(142, 151), .Size = New System.Drawing.Size(298, 30), .TabIndex = 10}
+        Me.panPoslovniProstor = New System.Windows.Forms.Panel() With {.Name = "panPoslovniProstor", .Visible = False, .Location = New System.Drawing.Point(142, 186), .Size = New System.Drawing.Size(234, 24), .TabIndex = 12}
+        Me.panNadGrupaArtikala = New System.Windows.Forms.Panel() With {.Name = "panNadGrupaArtikala", .Visible = False, .Location = New System.Drawing.Point(142, 331), .Size = New System.Drawing.Size(234, 24), .TabIndex = 22}
+        Me.panGroup = New System.Windows.Forms.Panel() With {.Name = "panGroup", .Visible = False, .Location = New System.Drawing.Point(142, 360), .Size = New System.Drawing.Size(234, 24), .TabIndex = 24}
         Me.bwWORK = New System.ComponentModel.BackgroundWorker()
-        Me.panNU = New System.Windows.Forms.Panel() With {.Name = "panNU"}
-        Me.panCompanyDobavljac = New System.Windows.Forms.Panel() With {.Name = "panCompanyDobavljac"}
-        Me.panProfitniCentar = New System.Windows.Forms.Panel() With {.Name = "panProfitniCentar"}
-        Me.panSkladiste = New System.Windows.Forms.Panel() With {.Name = "panSkladiste"}
-        Me.panCompanyUvoznik = New System.Windows.Forms.Panel() With {.Name = "panCompanyUvoznik"}
-        Me.panNacinPlacanja = New System.Windows.Forms.Panel() With {.Name = "panNacinPlacanja"}
-        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "Find", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "Print", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "OK", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "ExportExcel", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDocumentList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDocumentList", .Text = "DocumentList", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaPoslovniProstori = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPoslovniProstori", .Text = "ListaPoslovniProstori", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnNadGrupaArtikala = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNadGrupaArtikala", .Text = "NadGrupaArtikala", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListGrupe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListGrupe", .Text = "ListGrupe", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListNU = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNU", .Text = "ListNU", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListCompDobavljac = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompDobavljac", .Text = "ListCompDobavljac", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnColapse = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnColapse", .Text = "Colapse", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExpand = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExpand", .Text = "Expand", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListProfitniCentri = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListProfitniCentri", .Text = "ListProfitniCentri", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "ListaSkladista", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListCompUvoznik = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompUvoznik", .Text = "ListCompUvoznik", .Location = New System.Drawing.Point(870, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListNacinPlacanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNacinPlacanja", .Text = "ListNacinPlacanja", .Location = New System.Drawing.Point(6, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompany = New System.Windows.Forms.CheckBox() With {.Name = "cbCompany", .Text = "Company", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Date", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblDocument = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDocument", .Text = "Document", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbDokument = New System.Windows.Forms.CheckBox() With {.Name = "cbDokument", .Text = "Dokument", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPoslovniProstor = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPoslovniProstor", .Text = "PoslovniProstor", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "PoslovniProstor", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbgRUPU = New System.Windows.Forms.CheckBox() With {.Name = "cbgRUPU", .Text = "gRUPU", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNadGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbNadGrupaArtikala", .Text = "NadGrupaArtikala", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikala", .Text = "GrupaArtikala", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Text = "Result", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.LBLNU = New Infragistics.Win.Misc.UltraLabel() With {.Name = "LBLNU", .Text = "LBLNU", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNU = New System.Windows.Forms.CheckBox() With {.Name = "cbNU", .Text = "NU", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNadGrupaArtikala = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNadGrupaArtikala", .Text = "NadGrupaArtikala", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblGrupa = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblGrupa", .Text = "Grupa", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "Company", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbR1 = New System.Windows.Forms.CheckBox() With {.Name = "cbR1", .Text = "R1", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbShowAdditionalArticalData = New System.Windows.Forms.CheckBox() With {.Name = "cbShowAdditionalArticalData", .Text = "ShowAdditionalArticalData", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompanyDobavljac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyDobavljac", .Text = "CompanyDobavljac", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompanyDobavljac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyDobavljac", .Text = "CompanyDobavljac", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbProfitniCentar = New System.Windows.Forms.CheckBox() With {.Name = "cbProfitniCentar", .Text = "ProfitniCentar", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblProfitniCentar = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblProfitniCentar", .Text = "ProfitniCentar", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .Text = "Skladiste", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbSklasiste = New System.Windows.Forms.CheckBox() With {.Name = "cbSklasiste", .Text = "Sklasiste", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompanyUvoznik = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyUvoznik", .Text = "CompanyUvoznik", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompanyUvoznik = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyUvoznik", .Text = "CompanyUvoznik", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNormativ_nabCjen = New System.Windows.Forms.CheckBox() With {.Name = "cbNormativ_nabCjen", .Text = "Normativ nabCjen", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNacinPlacanja = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNacinPlacanja", .Text = "NacinPlacanja", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNacinPlacanja = New System.Windows.Forms.CheckBox() With {.Name = "cbNacinPlacanja", .Text = "NacinPlacanja", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(8, 266), .Size = New System.Drawing.Size(480, 260)}
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 110}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.lblTitle2, Me.cbCompany, Me.Label8, Me.Label6, Me.cbDate, Me.dtEnd})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtStart, Me.lblDocument, Me.cbDokument, Me.lblPoslovniProstor, Me.cbPoslovniProstor, Me.cbgRUPU, Me.cbNadGrupaArtikala, Me.cbGrupaArtikala})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblResult, Me.LBLNU, Me.cbNU, Me.lblNadGrupaArtikala, Me.lblGrupa, Me.lblCompany, Me.cbR1, Me.cbShowAdditionalArticalData})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompanyDobavljac, Me.cbCompanyDobavljac, Me.cbProfitniCentar, Me.lblProfitniCentar, Me.lblSkladiste, Me.cbSklasiste, Me.lblCompanyUvoznik, Me.cbCompanyUvoznik})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cbNormativ_nabCjen, Me.lblNacinPlacanja, Me.cbNacinPlacanja, Me.grdItems})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind, Me.btnPrint, Me.btnClose, Me.btnOK, Me.btnCancel, Me.btnListComp, Me.btnExportExcel, Me.btnDocumentList})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListaPoslovniProstori, Me.btnNadGrupaArtikala, Me.btnListGrupe, Me.btnListNU, Me.btnListCompDobavljac, Me.btnColapse, Me.btnExpand, Me.btnListProfitniCentri})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListaSkladista, Me.btnListCompUvoznik, Me.btnListNacinPlacanja})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panCompany, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panDocument, Me.panPoslovniProstor})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panNadGrupaArtikala, Me.panGroup, Me.panNU, Me.panCompanyDobavljac, Me.panProfitniCentar, Me.panSkladiste, Me.panCompanyUvoznik, Me.panNacinPlacanja})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 628)
+        Me.panNU = New System.Windows.Forms.Panel() With {.Name = "panNU", .Visible = False, .Location = New System.Drawing.Point(142, 215), .Size = New System.Drawing.Size(234, 24), .TabIndex = 14}
+        Me.panCompanyDobavljac = New System.Windows.Forms.Panel() With {.Name = "panCompanyDobavljac", .Visible = False, .Location = New System.Drawing.Point(142, 93), .Size = New System.Drawing.Size(234, 24), .TabIndex = 6}
+        Me.panProfitniCentar = New System.Windows.Forms.Panel() With {.Name = "panProfitniCentar", .Visible = False, .Location = New System.Drawing.Point(142, 273), .Size = New System.Drawing.Size(234, 24), .TabIndex = 18}
+        Me.panSkladiste = New System.Windows.Forms.Panel() With {.Name = "panSkladiste", .Visible = False, .Location = New System.Drawing.Point(142, 244), .Size = New System.Drawing.Size(234, 24), .TabIndex = 16}
+        Me.panCompanyUvoznik = New System.Windows.Forms.Panel() With {.Name = "panCompanyUvoznik", .Visible = False, .Location = New System.Drawing.Point(142, 122), .Size = New System.Drawing.Size(234, 24), .TabIndex = 8}
+        Me.panNacinPlacanja = New System.Windows.Forms.Panel() With {.Name = "panNacinPlacanja", .Visible = False, .Location = New System.Drawing.Point(142, 302), .Size = New System.Drawing.Size(234, 24), .TabIndex = 20}
+        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "&Traži", .Location = New System.Drawing.Point(142, 505), .Size = New System.Drawing.Size(90, 30), .TabIndex = 29}
+        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "&Ispis", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(415, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 4}
+        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "Odaberi", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "Izvoz u excel", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(115, 30), .TabIndex = 1}
+        Me.btnDocumentList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDocumentList", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnListaPoslovniProstori = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPoslovniProstori", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnNadGrupaArtikala = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNadGrupaArtikala", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListGrupe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListGrupe", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListNU = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNU", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListCompDobavljac = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompDobavljac", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnColapse = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnColapse", .Text = "Sažmi", .Location = New System.Drawing.Point(223, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnExpand = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExpand", .Text = "Proširi", .Location = New System.Drawing.Point(319, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnListProfitniCentri = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListProfitniCentri", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListCompUvoznik = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompUvoznik", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListNacinPlacanja = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNacinPlacanja", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "REZULTATI", .Height = 24, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 4}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "POSTAVKE PRETRAGE", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(390, 22), .TabIndex = 0}
+        Me.cbCompany = New System.Windows.Forms.CheckBox() With {.Name = "cbCompany", .Text = "Kupac", .Location = New System.Drawing.Point(8, 67), .Size = New System.Drawing.Size(130, 21), .TabIndex = 3}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Do:", .Location = New System.Drawing.Point(148, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 2}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Od:", .Location = New System.Drawing.Point(0, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 0}
+        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Razdoblje", .Location = New System.Drawing.Point(8, 38), .Size = New System.Drawing.Size(130, 21), .TabIndex = 1}
+        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(182, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 3}
+        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(34, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 1}
+        Me.lblDocument = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDocument", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbDokument = New System.Windows.Forms.CheckBox() With {.Name = "cbDokument", .Text = "Dokument", .Location = New System.Drawing.Point(8, 154), .Size = New System.Drawing.Size(130, 21), .TabIndex = 9}
+        Me.lblPoslovniProstor = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPoslovniProstor", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "Posl. prostor", .Location = New System.Drawing.Point(8, 189), .Size = New System.Drawing.Size(130, 21), .TabIndex = 11}
+        Me.cbgRUPU = New System.Windows.Forms.CheckBox() With {.Name = "cbgRUPU", .Text = "Grupiraj netransakcijske račune", .Location = New System.Drawing.Point(142, 389), .Size = New System.Drawing.Size(260, 24), .TabIndex = 25}
+        Me.cbNadGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbNadGrupaArtikala", .Text = "Nad grupa artikla", .Location = New System.Drawing.Point(8, 334), .Size = New System.Drawing.Size(130, 21), .TabIndex = 21}
+        Me.cbGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikala", .Text = "Grupa artikla", .Location = New System.Drawing.Point(8, 363), .Size = New System.Drawing.Size(130, 21), .TabIndex = 23}
+        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Height = 40, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 5}
+        Me.LBLNU = New Infragistics.Win.Misc.UltraLabel() With {.Name = "LBLNU", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbNU = New System.Windows.Forms.CheckBox() With {.Name = "cbNU", .Text = "Naplatni uređaj", .Location = New System.Drawing.Point(8, 218), .Size = New System.Drawing.Size(130, 21), .TabIndex = 13}
+        Me.lblNadGrupaArtikala = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNadGrupaArtikala", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblGrupa = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblGrupa", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbR1 = New System.Windows.Forms.CheckBox() With {.Name = "cbR1", .Text = "R1 računi", .Location = New System.Drawing.Point(142, 418), .Size = New System.Drawing.Size(260, 24), .TabIndex = 26}
+        Me.cbShowAdditionalArticalData = New System.Windows.Forms.CheckBox() With {.Name = "cbShowAdditionalArticalData", .Text = "Prikaži dodatne podatke artikla", .Location = New System.Drawing.Point(142, 476), .Size = New System.Drawing.Size(260, 24), .TabIndex = 28}
+        Me.lblCompanyDobavljac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyDobavljac", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbCompanyDobavljac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyDobavljac", .Text = "Dobavljač", .Location = New System.Drawing.Point(8, 96), .Size = New System.Drawing.Size(130, 21), .TabIndex = 5}
+        Me.cbProfitniCentar = New System.Windows.Forms.CheckBox() With {.Name = "cbProfitniCentar", .Text = "Profitni centar", .Location = New System.Drawing.Point(8, 276), .Size = New System.Drawing.Size(130, 21), .TabIndex = 17}
+        Me.lblProfitniCentar = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblProfitniCentar", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbSklasiste = New System.Windows.Forms.CheckBox() With {.Name = "cbSklasiste", .Text = "Skladište", .Location = New System.Drawing.Point(8, 247), .Size = New System.Drawing.Size(130, 21), .TabIndex = 15}
+        Me.lblCompanyUvoznik = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyUvoznik", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbCompanyUvoznik = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyUvoznik", .Text = "Uvoznik", .Location = New System.Drawing.Point(8, 125), .Size = New System.Drawing.Size(130, 21), .TabIndex = 7}
+        Me.cbNormativ_nabCjen = New System.Windows.Forms.CheckBox() With {.Name = "cbNormativ_nabCjen", .Text = "Nabavna cijena iz normativa", .Location = New System.Drawing.Point(142, 447), .Size = New System.Drawing.Size(260, 24), .TabIndex = 27}
+        Me.lblNacinPlacanja = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNacinPlacanja", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbNacinPlacanja = New System.Windows.Forms.CheckBox() With {.Name = "cbNacinPlacanja", .Text = "Način plaćanja", .Location = New System.Drawing.Point(8, 305), .Size = New System.Drawing.Size(130, 21), .TabIndex = 19}
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 6}
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnExportExcel, Me.btnColapse, Me.btnExpand, Me.btnClose})
+        Me.panSelect.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnOK, Me.btnCancel})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle2, Me.cbDate, Me.panDate, Me.cbCompany, Me.panCompany, Me.cbCompanyDobavljac, Me.panCompanyDobavljac, Me.cbCompanyUvoznik})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panCompanyUvoznik, Me.cbDokument, Me.panDocument, Me.cbPoslovniProstor, Me.panPoslovniProstor, Me.cbNU, Me.panNU, Me.cbSklasiste})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panSkladiste, Me.cbProfitniCentar, Me.panProfitniCentar, Me.cbNacinPlacanja, Me.panNacinPlacanja, Me.cbNadGrupaArtikala, Me.panNadGrupaArtikala, Me.cbGrupaArtikala})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panGroup, Me.cbgRUPU, Me.cbR1, Me.cbNormativ_nabCjen, Me.cbShowAdditionalArticalData, Me.btnFind})
+        Me.panDate.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.dtStart, Me.Label8, Me.dtEnd})
+        Me.panCompany.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompany, Me.btnListComp})
+        Me.panCompanyDobavljac.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompanyDobavljac, Me.btnListCompDobavljac})
+        Me.panCompanyUvoznik.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompanyUvoznik, Me.btnListCompUvoznik})
+        Me.panDocument.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblDocument, Me.btnDocumentList})
+        Me.panPoslovniProstor.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblPoslovniProstor, Me.btnListaPoslovniProstori})
+        Me.panNU.Controls.AddRange(New System.Windows.Forms.Control() {Me.LBLNU, Me.btnListNU})
+        Me.panSkladiste.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblSkladiste, Me.btnListaSkladista})
+        Me.panProfitniCentar.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblProfitniCentar, Me.btnListProfitniCentri})
+        Me.panNacinPlacanja.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblNacinPlacanja, Me.btnListNacinPlacanja})
+        Me.panNadGrupaArtikala.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblNadGrupaArtikala, Me.btnNadGrupaArtikala})
+        Me.panGroup.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblGrupa, Me.btnListGrupe})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems, Me.lblResult, Me.lblTitle1, Me.pan1, Me.panSelect, Me.pan2, Me.lblTitle})
+        Me.ClientSize = New System.Drawing.Size(1200, 720)
+        Me.Text = "Obračun razlika u cijeni - artikli"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_IZV_FIN_RUC_ARTICAL"

@@ -1,91 +1,92 @@
-Partial Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+﻿Partial Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 1}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Width = 455, .Dock = System.Windows.Forms.DockStyle.Left, .TabIndex = 3, .AutoScroll = True}
+        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate", .Visible = False, .Location = New System.Drawing.Point(147, 35), .Size = New System.Drawing.Size(296, 24), .TabIndex = 2}
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect"}
+        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 2}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.panPoslovniProstor = New System.Windows.Forms.Panel() With {.Name = "panPoslovniProstor"}
+        Me.panPoslovniProstor = New System.Windows.Forms.Panel() With {.Name = "panPoslovniProstor", .Visible = False, .Location = New System.Drawing.Point(147, 122), .Size = New System.Drawing.Size(234, 24), .TabIndex = 8}
         Me.UltraGridExcelExporter2 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
-        Me.panGroup = New System.Windows.Forms.Panel() With {.Name = "panGroup"}
-        Me.panCompanyKupac = New System.Windows.Forms.Panel() With {.Name = "panCompanyKupac"}
-        Me.panCompanyDobavljac = New System.Windows.Forms.Panel() With {.Name = "panCompanyDobavljac"}
-        Me.panNU = New System.Windows.Forms.Panel() With {.Name = "panNU"}
+        Me.panGroup = New System.Windows.Forms.Panel() With {.Name = "panGroup", .Visible = False, .Location = New System.Drawing.Point(147, 238), .Size = New System.Drawing.Size(234, 24), .TabIndex = 16}
+        Me.panCompanyKupac = New System.Windows.Forms.Panel() With {.Name = "panCompanyKupac", .Visible = False, .Location = New System.Drawing.Point(147, 64), .Size = New System.Drawing.Size(234, 24), .TabIndex = 4}
+        Me.panCompanyDobavljac = New System.Windows.Forms.Panel() With {.Name = "panCompanyDobavljac", .Visible = False, .Location = New System.Drawing.Point(147, 93), .Size = New System.Drawing.Size(234, 24), .TabIndex = 6}
+        Me.panNU = New System.Windows.Forms.Panel() With {.Name = "panNU", .Visible = False, .Location = New System.Drawing.Point(147, 151), .Size = New System.Drawing.Size(234, 24), .TabIndex = 10}
         Me.bwWORK = New System.ComponentModel.BackgroundWorker()
-        Me.panUser = New System.Windows.Forms.Panel() With {.Name = "panUser"}
-        Me.panSkladiste = New System.Windows.Forms.Panel() With {.Name = "panSkladiste"}
-        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "Find", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "Print", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "OK", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Print POS", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaPoslovniProstori = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPoslovniProstori", .Text = "ListaPoslovniProstori", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "ExportExcel", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListGrupe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListGrupe", .Text = "ListGrupe", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListCompDobavljac = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompDobavljac", .Text = "ListCompDobavljac", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filter", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaNU = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaNU", .Text = "ListaNU", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "ListUsers", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "ListaSkladista", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Date", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.rbGrupa = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupa", .Text = "Grupa", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.rbBezGrupiranja = New System.Windows.Forms.RadioButton() With {.Name = "rbBezGrupiranja", .Text = "BezGrupiranja", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbArticleType = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbArticleType", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPoslovniProstor = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPoslovniProstor", .Text = "PoslovniProstor", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.rbGrupaMain = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupaMain", .Text = "GrupaMain", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikala", .Text = "GrupaArtikala", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "PoslovniProstor", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cb_POS_PRINT_TWO_ROWS = New System.Windows.Forms.CheckBox() With {.Name = "cb_POS_PRINT_TWO_ROWS", .Text = "POS PRINT TWO ROWS", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompanyKupac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyKupac", .Text = "CompanyKupac", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompanyDobavljac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyDobavljac", .Text = "CompanyDobavljac", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblOznaka_NU = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOznaka_NU", .Text = "Oznaka NU", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNaplatniUredjaj = New System.Windows.Forms.CheckBox() With {.Name = "cbNaplatniUredjaj", .Text = "NaplatniUredjaj", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompanyDobavljac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyDobavljac", .Text = "CompanyDobavljac", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompanyKupac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyKupac", .Text = "CompanyKupac", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblGrupa = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblGrupa", .Text = "Grupa", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Text = "Result", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbSelectAll = New System.Windows.Forms.CheckBox() With {.Name = "cbSelectAll", .Text = "SelectAll", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbKomisioniArtikli = New System.Windows.Forms.CheckBox() With {.Name = "cbKomisioniArtikli", .Text = "KomisioniArtikli", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbArtikalProizvodnja = New System.Windows.Forms.CheckBox() With {.Name = "cbArtikalProizvodnja", .Text = "ArtikalProizvodnja", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserAssign = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssign", .Text = "UserAssign", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "User", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .Text = "Skladiste", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbSklasiste = New System.Windows.Forms.CheckBox() With {.Name = "cbSklasiste", .Text = "Sklasiste", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbGroupArtikli = New System.Windows.Forms.CheckBox() With {.Name = "cbGroupArtikli", .Text = "GroupArtikli", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(8, 266), .Size = New System.Drawing.Size(480, 260)}
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.lblTitle2, Me.Label8, Me.Label6, Me.cbDate, Me.dtEnd, Me.dtStart})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.rbGrupa, Me.rbBezGrupiranja, Me.cmbArticleType, Me.Label3, Me.lblPoslovniProstor, Me.rbGrupaMain, Me.cbGrupaArtikala, Me.cbPoslovniProstor})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cb_POS_PRINT_TWO_ROWS, Me.cbCompanyKupac, Me.cbCompanyDobavljac, Me.lblOznaka_NU, Me.cbNaplatniUredjaj, Me.lblCompanyDobavljac, Me.lblCompanyKupac, Me.lblGrupa})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblResult, Me.cbSelectAll, Me.cbKomisioniArtikli, Me.cbArtikalProizvodnja, Me.lblUserAssign, Me.cbUser, Me.lblSkladiste, Me.cbSklasiste})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cbGroupArtikli, Me.grdItems})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind, Me.btnPrint, Me.btnClose, Me.btnOK, Me.btnCancel, Me.btnPrint_POS, Me.btnListaPoslovniProstori, Me.btnExportExcel})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListGrupe, Me.btnListComp, Me.btnListCompDobavljac, Me.btnFilter, Me.btnListaNU, Me.btnListUsers, Me.btnListaSkladista})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panPoslovniProstor, Me.panGroup, Me.panCompanyKupac})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panCompanyDobavljac, Me.panNU, Me.panUser, Me.panSkladiste})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 628)
+        Me.panUser = New System.Windows.Forms.Panel() With {.Name = "panUser", .Visible = False, .Location = New System.Drawing.Point(147, 180), .Size = New System.Drawing.Size(234, 24), .TabIndex = 12}
+        Me.panSkladiste = New System.Windows.Forms.Panel() With {.Name = "panSkladiste", .Visible = False, .Location = New System.Drawing.Point(147, 209), .Size = New System.Drawing.Size(234, 24), .TabIndex = 14}
+        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "&Traži", .Location = New System.Drawing.Point(147, 499), .Size = New System.Drawing.Size(90, 30), .TabIndex = 26}
+        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "&Ispis", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(475, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 4}
+        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "Odaberi", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "&Ispis POS", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnListaPoslovniProstori = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaPoslovniProstori", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "Izvoz u excel", .Location = New System.Drawing.Point(198, 6), .Size = New System.Drawing.Size(115, 30), .TabIndex = 2}
+        Me.btnListGrupe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListGrupe", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListCompDobavljac = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListCompDobavljac", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filtriranje redaka", .Location = New System.Drawing.Point(319, 6), .Size = New System.Drawing.Size(150, 30), .TabIndex = 3}
+        Me.btnListaNU = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaNU", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "REZULTATI", .Height = 24, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 4}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "POSTAVKE PRETRAGE", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(400, 22), .TabIndex = 0}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Do:", .Location = New System.Drawing.Point(148, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 2}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Od:", .Location = New System.Drawing.Point(0, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 0}
+        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Razdoblje", .Location = New System.Drawing.Point(8, 38), .Size = New System.Drawing.Size(135, 21), .TabIndex = 1}
+        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(182, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 3}
+        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(34, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 1}
+        Me.rbGrupa = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupa", .Text = "Grupirano po grupama artikala", .Location = New System.Drawing.Point(147, 412), .Size = New System.Drawing.Size(260, 24), .TabIndex = 23}
+        Me.rbBezGrupiranja = New System.Windows.Forms.RadioButton() With {.Name = "rbBezGrupiranja", .Text = "Bez grupiranja", .Location = New System.Drawing.Point(147, 383), .Size = New System.Drawing.Size(260, 24), .TabIndex = 22}
+        Me.cmbArticleType = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbArticleType", .Location = New System.Drawing.Point(147, 267), .Size = New System.Drawing.Size(200, 24), .TabIndex = 18}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Tip artikla:", .Location = New System.Drawing.Point(8, 270), .Size = New System.Drawing.Size(135, 21), .TabIndex = 17}
+        Me.lblPoslovniProstor = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPoslovniProstor", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.rbGrupaMain = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupaMain", .Text = "Grupirano po nad grupama artikala", .Location = New System.Drawing.Point(147, 441), .Size = New System.Drawing.Size(260, 24), .TabIndex = 24}
+        Me.cbGrupaArtikala = New System.Windows.Forms.CheckBox() With {.Name = "cbGrupaArtikala", .Text = "Grupa artikla", .Location = New System.Drawing.Point(8, 241), .Size = New System.Drawing.Size(135, 21), .TabIndex = 15}
+        Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "Posl. prostor", .Location = New System.Drawing.Point(8, 125), .Size = New System.Drawing.Size(135, 21), .TabIndex = 7}
+        Me.cb_POS_PRINT_TWO_ROWS = New System.Windows.Forms.CheckBox() With {.Name = "cb_POS_PRINT_TWO_ROWS", .Text = "POS ispis u dva retka", .Location = New System.Drawing.Point(147, 470), .Size = New System.Drawing.Size(260, 24), .TabIndex = 25}
+        Me.cbCompanyKupac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyKupac", .Text = "Kupac", .Location = New System.Drawing.Point(8, 67), .Size = New System.Drawing.Size(135, 21), .TabIndex = 3}
+        Me.cbCompanyDobavljac = New System.Windows.Forms.CheckBox() With {.Name = "cbCompanyDobavljac", .Text = "Dobavljač", .Location = New System.Drawing.Point(8, 96), .Size = New System.Drawing.Size(135, 21), .TabIndex = 5}
+        Me.lblOznaka_NU = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOznaka_NU", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbNaplatniUredjaj = New System.Windows.Forms.CheckBox() With {.Name = "cbNaplatniUredjaj", .Text = "Naplatni uređaj", .Location = New System.Drawing.Point(8, 154), .Size = New System.Drawing.Size(135, 21), .TabIndex = 9}
+        Me.lblCompanyDobavljac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyDobavljac", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblCompanyKupac = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompanyKupac", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblGrupa = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblGrupa", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Height = 40, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 5}
+        Me.cbSelectAll = New System.Windows.Forms.CheckBox() With {.Name = "cbSelectAll", .Text = "Označi sve", .Location = New System.Drawing.Point(198, 6), .Size = New System.Drawing.Size(96, 24), .TabIndex = 2}
+        Me.cbKomisioniArtikli = New System.Windows.Forms.CheckBox() With {.Name = "cbKomisioniArtikli", .Text = "Komisijski artikli", .Location = New System.Drawing.Point(147, 296), .Size = New System.Drawing.Size(260, 24), .TabIndex = 19}
+        Me.cbArtikalProizvodnja = New System.Windows.Forms.CheckBox() With {.Name = "cbArtikalProizvodnja", .Text = "Artikli iz proizvodnje", .Location = New System.Drawing.Point(147, 325), .Size = New System.Drawing.Size(260, 24), .TabIndex = 20}
+        Me.lblUserAssign = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssign", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "Korisnik", .Location = New System.Drawing.Point(8, 183), .Size = New System.Drawing.Size(135, 21), .TabIndex = 11}
+        Me.lblSkladiste = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSkladiste", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbSklasiste = New System.Windows.Forms.CheckBox() With {.Name = "cbSklasiste", .Text = "Skladište", .Location = New System.Drawing.Point(8, 212), .Size = New System.Drawing.Size(135, 21), .TabIndex = 13}
+        Me.cbGroupArtikli = New System.Windows.Forms.CheckBox() With {.Name = "cbGroupArtikli", .Text = "Grupiraj artikle", .Location = New System.Drawing.Point(147, 354), .Size = New System.Drawing.Size(260, 24), .TabIndex = 21}
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 6}
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnPrint_POS, Me.btnExportExcel, Me.btnFilter, Me.btnClose})
+        Me.panSelect.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnOK, Me.btnCancel, Me.cbSelectAll})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle2, Me.cbDate, Me.panDate, Me.cbCompanyKupac, Me.panCompanyKupac, Me.cbCompanyDobavljac, Me.panCompanyDobavljac, Me.cbPoslovniProstor})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panPoslovniProstor, Me.cbNaplatniUredjaj, Me.panNU, Me.cbUser, Me.panUser, Me.cbSklasiste, Me.panSkladiste, Me.cbGrupaArtikala})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panGroup, Me.Label3, Me.cmbArticleType, Me.cbKomisioniArtikli, Me.cbArtikalProizvodnja, Me.cbGroupArtikli, Me.rbBezGrupiranja, Me.rbGrupa})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.rbGrupaMain, Me.cb_POS_PRINT_TWO_ROWS, Me.btnFind})
+        Me.panDate.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.dtStart, Me.Label8, Me.dtEnd})
+        Me.panCompanyKupac.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompanyKupac, Me.btnListComp})
+        Me.panCompanyDobavljac.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompanyDobavljac, Me.btnListCompDobavljac})
+        Me.panPoslovniProstor.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblPoslovniProstor, Me.btnListaPoslovniProstori})
+        Me.panNU.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblOznaka_NU, Me.btnListaNU})
+        Me.panUser.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblUserAssign, Me.btnListUsers})
+        Me.panSkladiste.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblSkladiste, Me.btnListaSkladista})
+        Me.panGroup.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblGrupa, Me.btnListGrupe})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems, Me.lblResult, Me.lblTitle1, Me.pan1, Me.panSelect, Me.pan2, Me.lblTitle})
+        Me.ClientSize = New System.Drawing.Size(1200, 720)
+        Me.Text = "Rekapitulacija prodaje po artiklima"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP"

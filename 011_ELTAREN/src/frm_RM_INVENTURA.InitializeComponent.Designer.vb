@@ -1,10 +1,11 @@
-Partial Class frm_RM_INVENTURA
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+﻿Partial Class frm_RM_INVENTURA
     Private components As System.ComponentModel.IContainer
+    Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
+    Private panMainArea As System.Windows.Forms.Panel
+    Private panGridButtons As System.Windows.Forms.FlowLayoutPanel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -13,7 +14,7 @@ Partial Class frm_RM_INVENTURA
         Me.bwFileSave = New System.ComponentModel.BackgroundWorker()
         Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4"}
+        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 2}
         Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain"}
         Me.cmsCoppy = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppy"}
         Me.KopirajToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem", .Text = "Kopiraj"}
@@ -27,71 +28,70 @@ Partial Class frm_RM_INVENTURA
         Me.bwImportIventuraOld = New System.ComponentModel.BackgroundWorker()
         Me.UltraToolbarsManager1 = New Infragistics.Win.UltraWinToolbars.UltraToolbarsManager()
         Me.bwImportExcel = New System.ComponentModel.BackgroundWorker()
-        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "ListaSkladista", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "Print", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintDocument = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintDocument", .Text = "PrintDocument", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnInventurniManjak = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInventurniManjak", .Text = "InventurniManjak", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnInventurniVisak = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInventurniVisak", .Text = "InventurniVisak", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "ArticleList", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFIND = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFIND", .Text = "FIND", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExcelExport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcelExport", .Text = "ExcelExport", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintShort = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintShort", .Text = "PrintShort", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnImport", .Text = "Import", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRecalculate_PRICES = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRecalculate_PRICES", .Text = "Recalculate PRICES", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filter", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Company", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDateDocument = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateDocument", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.statUserCreated = New System.Windows.Forms.Label() With {.Name = "statUserCreated", .Text = "UserCreated", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.statDateCreated = New System.Windows.Forms.Label() With {.Name = "statDateCreated", .Text = "DateCreated", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = "Title3", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = "Title4", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblDocLabel = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDocLabel", .Text = "DocLabel", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSKLADISTE = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSKLADISTE", .Text = "SKLADISTE", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblDateCreated = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateCreated", .Text = "DateCreated", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserCreated = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserCreated", .Text = "UserCreated", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblInvVisak = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblInvVisak", .Text = "InvVisak", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblInvManjak = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblInvManjak", .Text = "InvManjak", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.rbGrupa = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupa", .Text = "Grupa", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.rbBerGrupiranja = New System.Windows.Forms.RadioButton() With {.Name = "rbBerGrupiranja", .Text = "BerGrupiranja", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNaziv = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNaziv", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblParcial = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblParcial", .Text = "Parcial", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbParcial = New System.Windows.Forms.CheckBox() With {.Name = "cbParcial", .Text = "Parcial", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.ddIZVOZ = New Infragistics.Win.Misc.UltraDropDownButton() With {.Name = "ddIZVOZ", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Top = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Top", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(8, 238), .Size = New System.Drawing.Size(480, 260)}
+        Me.btnListaSkladista = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaSkladista", .Text = "...", .Location = New System.Drawing.Point(375, 66), .Size = New System.Drawing.Size(26, 24), .TabIndex = 6}
+        Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "&Ispis", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmijeni", .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnPrintDocument = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintDocument", .Text = "Ispis dokumenta", .Location = New System.Drawing.Point(209, 6), .Size = New System.Drawing.Size(129, 30), .TabIndex = 2}
+        Me.btnInventurniManjak = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInventurniManjak", .Text = "Inventurni manjak", .Location = New System.Drawing.Point(344, 6), .Size = New System.Drawing.Size(143, 30), .TabIndex = 3}
+        Me.btnInventurniVisak = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInventurniVisak", .Text = "Inventurni višak", .Location = New System.Drawing.Point(493, 6), .Size = New System.Drawing.Size(136, 30), .TabIndex = 4}
+        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "Lista artikala", .Size = New System.Drawing.Size(122, 30), .TabIndex = 0}
+        Me.btnFIND = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFIND", .Text = "Traži artikl", .Size = New System.Drawing.Size(108, 30), .TabIndex = 1}
+        Me.btnExcelExport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcelExport", .Text = "Izvoz u excel", .Size = New System.Drawing.Size(115, 30), .TabIndex = 5}
+        Me.btnPrintShort = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintShort", .Text = "Ispis liste", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(101, 30), .TabIndex = 1}
+        Me.btnImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnImport", .Text = "Uvoz", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnRecalculate_PRICES = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRecalculate_PRICES", .Text = "Preračunaj cijene", .Size = New System.Drawing.Size(143, 30), .TabIndex = 3}
+        Me.btnFilter = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFilter", .Text = "Filtriranje redaka", .Size = New System.Drawing.Size(150, 30), .TabIndex = 4}
+        Me.statCompany = New System.Windows.Forms.Label() With {.Name = "statCompany", .Text = "Skladište:", .Location = New System.Drawing.Point(8, 69), .Size = New System.Drawing.Size(130, 21), .TabIndex = 4}
+        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "Datum dokumenta:", .Location = New System.Drawing.Point(8, 40), .Size = New System.Drawing.Size(130, 21), .TabIndex = 2}
+        Me.dtDateDocument = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateDocument", .Location = New System.Drawing.Point(142, 37), .Size = New System.Drawing.Size(120, 24), .TabIndex = 3}
+        Me.statUserCreated = New System.Windows.Forms.Label() With {.Name = "statUserCreated", .Text = "Kreirao:", .Location = New System.Drawing.Point(422, 98), .Size = New System.Drawing.Size(150, 21), .TabIndex = 18}
+        Me.statDateCreated = New System.Windows.Forms.Label() With {.Name = "statDateCreated", .Text = "Datum kreiranja:", .Location = New System.Drawing.Point(422, 127), .Size = New System.Drawing.Size(150, 21), .TabIndex = 20}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = ""}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Opis:", .Location = New System.Drawing.Point(8, 127), .Size = New System.Drawing.Size(130, 21), .TabIndex = 9}
+        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = ""}
+        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = ""}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Broj dokumenta:", .Location = New System.Drawing.Point(8, 11), .Size = New System.Drawing.Size(130, 21), .TabIndex = 0}
+        Me.lblDocLabel = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDocLabel", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(142, 8), .Size = New System.Drawing.Size(200, 24), .TabIndex = 1}
+        Me.lblSKLADISTE = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSKLADISTE", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(142, 66), .Size = New System.Drawing.Size(229, 24), .TabIndex = 5}
+        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .AutoSize = False, .Multiline = True, .Location = New System.Drawing.Point(142, 124), .Size = New System.Drawing.Size(260, 50), .TabIndex = 10}
+        Me.lblDateCreated = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblDateCreated", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 124), .Size = New System.Drawing.Size(200, 24), .TabIndex = 21}
+        Me.lblUserCreated = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserCreated", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 95), .Size = New System.Drawing.Size(200, 24), .TabIndex = 19}
+        Me.lblInvVisak = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblInvVisak", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 66), .Size = New System.Drawing.Size(200, 24), .TabIndex = 17}
+        Me.lblInvManjak = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblInvManjak", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 37), .Size = New System.Drawing.Size(200, 24), .TabIndex = 15}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Inventurni manjak:", .Location = New System.Drawing.Point(422, 40), .Size = New System.Drawing.Size(150, 21), .TabIndex = 14}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Inventurni višak:", .Location = New System.Drawing.Point(422, 69), .Size = New System.Drawing.Size(150, 21), .TabIndex = 16}
+        Me.rbGrupa = New System.Windows.Forms.RadioButton() With {.Name = "rbGrupa", .Text = "Grupirano po grupama", .Size = New System.Drawing.Size(166, 24), .TabIndex = 7}
+        Me.rbBerGrupiranja = New System.Windows.Forms.RadioButton() With {.Name = "rbBerGrupiranja", .Text = "Bez grupiranja", .Size = New System.Drawing.Size(124, 24), .TabIndex = 6}
+        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "Naziv:", .Location = New System.Drawing.Point(8, 98), .Size = New System.Drawing.Size(130, 21), .TabIndex = 7}
+        Me.txtNaziv = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNaziv", .Location = New System.Drawing.Point(142, 95), .Size = New System.Drawing.Size(260, 24), .TabIndex = 8}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Djelomična inventura:", .Location = New System.Drawing.Point(422, 11), .Size = New System.Drawing.Size(150, 21), .TabIndex = 11}
+        Me.lblParcial = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblParcial", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 8), .Size = New System.Drawing.Size(50, 24), .TabIndex = 12}
+        Me.cbParcial = New System.Windows.Forms.CheckBox() With {.Name = "cbParcial", .Text = "Da", .Location = New System.Drawing.Point(576, 8), .Size = New System.Drawing.Size(60, 24), .TabIndex = 13}
+        Me.ddIZVOZ = New Infragistics.Win.Misc.UltraDropDownButton() With {.Name = "ddIZVOZ"}
+        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left"}
+        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right"}
+        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom"}
+        Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Top = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Top"}
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 5}
+        Me.panButtonArea = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 1}
+        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 183, .TabIndex = 3}
+        Me.panGridButtons = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panGridButtons", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 4}
         Me.cmsCoppy.Items.Add(Me.KopirajToolStripMenuItem)
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.statCompany, Me.Label18, Me.dtDateDocument, Me.statUserCreated, Me.statDateCreated, Me.lblTitle, Me.lblTitle1, Me.lblTitle2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle3, Me.lblTitle4, Me.Label6, Me.lblDocLabel, Me.lblSKLADISTE, Me.txtDescription, Me.lblDateCreated, Me.lblUserCreated})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblInvVisak, Me.lblInvManjak, Me.Label1, Me.Label2, Me.rbGrupa, Me.rbBerGrupiranja, Me.Label5, Me.txtNaziv})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.lblParcial, Me.cbParcial, Me.ddIZVOZ, Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left, Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right, Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom, Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Top})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListaSkladista, Me.btnPrint, Me.btnSave, Me.btnClose, Me.btnEdit, Me.btnCancel, Me.btnPrintDocument, Me.btnInventurniManjak})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnInventurniVisak, Me.btnArticleList, Me.btnFIND, Me.btnExcelExport, Me.btnPrintShort, Me.btnImport, Me.btnRecalculate_PRICES, Me.btnFilter})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1, Me.pan3, Me.pan2, Me.SplitContainer1, Me.pan4, Me.panMain, Me.SplitContainer2})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 600)
+        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnEdit, Me.btnSave, Me.btnCancel, Me.btnClose})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnPrintShort, Me.btnPrintDocument, Me.btnInventurniManjak, Me.btnInventurniVisak})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.lblDocLabel, Me.Label18, Me.dtDateDocument, Me.statCompany, Me.lblSKLADISTE, Me.btnListaSkladista, Me.Label5})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNaziv, Me.lblTitle2, Me.txtDescription, Me.Label3, Me.lblParcial, Me.cbParcial, Me.Label1, Me.lblInvManjak})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.lblInvVisak, Me.statUserCreated, Me.lblUserCreated, Me.statDateCreated, Me.lblDateCreated})
+        Me.panGridButtons.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnArticleList, Me.btnFIND, Me.btnImport, Me.btnRecalculate_PRICES, Me.btnFilter, Me.btnExcelExport, Me.rbBerGrupiranja, Me.rbGrupa})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems, Me.panGridButtons, Me.panMainArea, Me.pan4, Me.panButtonArea, Me.lblTitle})
+        Me.ClientSize = New System.Drawing.Size(1100, 720)
+        Me.Text = "Inventura"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_RM_INVENTURA"

@@ -1,9 +1,10 @@
-Partial Class frm_Recept
+﻿Partial Class frm_Recept
+    Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+    Private panGridButtons As System.Windows.Forms.FlowLayoutPanel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -23,86 +24,85 @@ Partial Class frm_Recept
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer2"}
         Me.GroupBox1 = New System.Windows.Forms.GroupBox() With {.Name = "GroupBox1"}
-        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "ListContacts", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDelete", .Text = "Delete", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAdd", .Text = "Add", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRN_HZZO_POTVRDA = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRN_HZZO_POTVRDA", .Text = "RN HZZO POTVRDA", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRN_HZZO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRN_HZZO", .Text = "RN HZZO", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListIspostave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListIspostave", .Text = "ListIspostave", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Racuni", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "AutoImport", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRecalculate = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRecalculate", .Text = "Recalculate", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDATUM_NARUDZBE_POMAGALA = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDATUM_NARUDZBE_POMAGALA", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblBill = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBill", .Text = "Bill", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label17 = New System.Windows.Forms.Label() With {.Name = "Label17", .Text = "", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_OSNOVNO = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSNOVNO", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_DOPUNSKO = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_DOPUNSKO", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_TOTAL = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_TOTAL", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtBROJ_DOPUNSKOG_OSIGURANJA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtBROJ_DOPUNSKOG_OSIGURANJA", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtEU_ISKAZNICA_BROJ = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtEU_ISKAZNICA_BROJ", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtIDENTIFIKACIJA_OSIGURANIKA_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtIDENTIFIKACIJA_OSIGURANIKA_1", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtIDENTIFIKACIJA_OSIGURANIKA_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtIDENTIFIKACIJA_OSIGURANIKA_2", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.stat_ART_NAZIV = New System.Windows.Forms.Label() With {.Name = "stat_ART_NAZIV", .Text = "ART NAZIV", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtMATICNI_BROJ_OSIURANIKA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtMATICNI_BROJ_OSIURANIKA", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPOTVRDA_BROJ = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPOTVRDA_BROJ", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_DOPUNSKO_PDV = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_DOPUNSKO_PDV", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_OSNOVNO_PDV = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSNOVNO_PDV", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.neIZNOS_OSIURANE_OSOBE = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSIURANE_OSOBE", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtAKTIVNOST_DOPUNSKO = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtAKTIVNOST_DOPUNSKO", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtAKTIVNOST_OSNOVNO = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtAKTIVNOST_OSNOVNO", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label16 = New System.Windows.Forms.Label() With {.Name = "Label16", .Text = "", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtKATEGORIJA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtKATEGORIJA", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label15 = New System.Windows.Forms.Label() With {.Name = "Label15", .Text = "", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblSO = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSO", .Text = "SO", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDATUM_IZDAVANJA_POMAGALA = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDATUM_IZDAVANJA_POMAGALA", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label19 = New System.Windows.Forms.Label() With {.Name = "Label19", .Text = "", .Location = New System.Drawing.Point(188, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblIspostava = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblIspostava", .Text = "Ispostava", .Location = New System.Drawing.Point(368, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label21 = New System.Windows.Forms.Label() With {.Name = "Label21", .Text = "", .Location = New System.Drawing.Point(548, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "", .Location = New System.Drawing.Point(8, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.neFILE_GODINA = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neFILE_GODINA", .Location = New System.Drawing.Point(188, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.neFILE_BR_DOK = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neFILE_BR_DOK", .Location = New System.Drawing.Point(368, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbOslobodjenje = New System.Windows.Forms.CheckBox() With {.Name = "cbOslobodjenje", .Text = "Oslobodjenje", .Location = New System.Drawing.Point(548, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 350), .Size = New System.Drawing.Size(480, 260)}
+        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "...", .Location = New System.Drawing.Point(430, 8), .Size = New System.Drawing.Size(26, 24), .TabIndex = 2}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmijeni", .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDelete", .Text = "Briši", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAdd", .Text = "Dodaj", .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnRN_HZZO_POTVRDA = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRN_HZZO_POTVRDA", .Text = "Potvrda HZZO", .Size = New System.Drawing.Size(108, 30), .TabIndex = 5}
+        Me.btnRN_HZZO = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRN_HZZO", .Text = "Račun HZZO", .Size = New System.Drawing.Size(94, 30), .TabIndex = 4}
+        Me.btnListIspostave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListIspostave", .Text = "...", .Location = New System.Drawing.Point(430, 95), .Size = New System.Drawing.Size(26, 24), .TabIndex = 10}
+        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "...", .Location = New System.Drawing.Point(430, 66), .Size = New System.Drawing.Size(26, 24), .TabIndex = 7}
+        Me.btnAutoImport = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAutoImport", .Text = "Uvoz iz druge poslovnice", .Size = New System.Drawing.Size(192, 30), .TabIndex = 4, .Visible = False}
+        Me.btnRecalculate = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRecalculate", .Text = "Preračunaj", .Size = New System.Drawing.Size(94, 30), .TabIndex = 3}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Osigurana osoba:", .Location = New System.Drawing.Point(8, 11), .Size = New System.Drawing.Size(185, 21), .TabIndex = 0}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Prodajni nalog:", .Location = New System.Drawing.Point(8, 40), .Size = New System.Drawing.Size(185, 21), .TabIndex = 3}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(197, 8), .Size = New System.Drawing.Size(229, 24), .TabIndex = 1}
+        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .AutoSize = False, .Multiline = True, .Location = New System.Drawing.Point(197, 327), .Size = New System.Drawing.Size(260, 50), .TabIndex = 26}
+        Me.dtDATUM_NARUDZBE_POMAGALA = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDATUM_NARUDZBE_POMAGALA", .Location = New System.Drawing.Point(671, 8), .Size = New System.Drawing.Size(120, 24), .TabIndex = 28}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "POMAGALA", .Size = New System.Drawing.Size(64, 21), .TabIndex = 0, .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.lblBill = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBill", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(197, 66), .Size = New System.Drawing.Size(229, 24), .TabIndex = 6}
+        Me.Label17 = New System.Windows.Forms.Label() With {.Name = "Label17", .Text = "Dopunsko (iznos / PDV):", .Location = New System.Drawing.Point(477, 156), .Size = New System.Drawing.Size(190, 21), .TabIndex = 38}
+        Me.neIZNOS_OSNOVNO = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSNOVNO", .Location = New System.Drawing.Point(671, 124), .Size = New System.Drawing.Size(100, 24), .TabIndex = 36}
+        Me.Label11 = New System.Windows.Forms.Label() With {.Name = "Label11", .Text = "Napomena:", .Location = New System.Drawing.Point(8, 330), .Size = New System.Drawing.Size(185, 21), .TabIndex = 25}
+        Me.neIZNOS_DOPUNSKO = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_DOPUNSKO", .Location = New System.Drawing.Point(671, 153), .Size = New System.Drawing.Size(100, 24), .TabIndex = 39}
+        Me.Label7 = New System.Windows.Forms.Label() With {.Name = "Label7", .Text = "Kategorija:", .Location = New System.Drawing.Point(8, 272), .Size = New System.Drawing.Size(185, 21), .TabIndex = 21}
+        Me.Label4 = New System.Windows.Forms.Label() With {.Name = "Label4", .Text = "Identifikacija osiguranika 2:", .Location = New System.Drawing.Point(8, 185), .Size = New System.Drawing.Size(185, 21), .TabIndex = 15}
+        Me.neIZNOS_TOTAL = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_TOTAL", .Location = New System.Drawing.Point(671, 211), .Size = New System.Drawing.Size(120, 24), .TabIndex = 44}
+        Me.Label12 = New System.Windows.Forms.Label() With {.Name = "Label12", .Text = "Datum narudžbe pomagala:", .Location = New System.Drawing.Point(477, 11), .Size = New System.Drawing.Size(190, 21), .TabIndex = 27}
+        Me.txtBROJ_DOPUNSKOG_OSIGURANJA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtBROJ_DOPUNSKOG_OSIGURANJA", .Location = New System.Drawing.Point(197, 211), .Size = New System.Drawing.Size(200, 24), .TabIndex = 18}
+        Me.txtEU_ISKAZNICA_BROJ = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtEU_ISKAZNICA_BROJ", .Location = New System.Drawing.Point(197, 240), .Size = New System.Drawing.Size(200, 24), .TabIndex = 20}
+        Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Identifikacija osiguranika 1:", .Location = New System.Drawing.Point(8, 156), .Size = New System.Drawing.Size(185, 21), .TabIndex = 13}
+        Me.txtIDENTIFIKACIJA_OSIGURANIKA_1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtIDENTIFIKACIJA_OSIGURANIKA_1", .Location = New System.Drawing.Point(197, 153), .Size = New System.Drawing.Size(200, 24), .TabIndex = 14}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Matični broj osiguranika:", .Location = New System.Drawing.Point(8, 127), .Size = New System.Drawing.Size(185, 21), .TabIndex = 11}
+        Me.txtIDENTIFIKACIJA_OSIGURANIKA_2 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtIDENTIFIKACIJA_OSIGURANIKA_2", .Location = New System.Drawing.Point(197, 182), .Size = New System.Drawing.Size(200, 24), .TabIndex = 16}
+        Me.stat_ART_NAZIV = New System.Windows.Forms.Label() With {.Name = "stat_ART_NAZIV", .Text = "Ukupno:", .Location = New System.Drawing.Point(477, 214), .Size = New System.Drawing.Size(190, 21), .TabIndex = 43}
+        Me.txtMATICNI_BROJ_OSIURANIKA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtMATICNI_BROJ_OSIURANIKA", .Location = New System.Drawing.Point(197, 124), .Size = New System.Drawing.Size(200, 24), .TabIndex = 12}
+        Me.Label5 = New System.Windows.Forms.Label() With {.Name = "Label5", .Text = "Broj dopunskog osiguranja:", .Location = New System.Drawing.Point(8, 214), .Size = New System.Drawing.Size(185, 21), .TabIndex = 17}
+        Me.txtPOTVRDA_BROJ = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPOTVRDA_BROJ", .Location = New System.Drawing.Point(197, 298), .Size = New System.Drawing.Size(200, 24), .TabIndex = 24}
+        Me.neIZNOS_DOPUNSKO_PDV = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_DOPUNSKO_PDV", .Location = New System.Drawing.Point(775, 153), .Size = New System.Drawing.Size(100, 24), .TabIndex = 40}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Broj EU iskaznice:", .Location = New System.Drawing.Point(8, 243), .Size = New System.Drawing.Size(185, 21), .TabIndex = 19}
+        Me.neIZNOS_OSNOVNO_PDV = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSNOVNO_PDV", .Location = New System.Drawing.Point(775, 124), .Size = New System.Drawing.Size(100, 24), .TabIndex = 37}
+        Me.Label9 = New System.Windows.Forms.Label() With {.Name = "Label9", .Text = "Račun:", .Location = New System.Drawing.Point(8, 69), .Size = New System.Drawing.Size(185, 21), .TabIndex = 5}
+        Me.Label10 = New System.Windows.Forms.Label() With {.Name = "Label10", .Text = "Broj potvrde:", .Location = New System.Drawing.Point(8, 301), .Size = New System.Drawing.Size(185, 21), .TabIndex = 23}
+        Me.neIZNOS_OSIURANE_OSOBE = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neIZNOS_OSIURANE_OSOBE", .Location = New System.Drawing.Point(671, 182), .Size = New System.Drawing.Size(120, 24), .TabIndex = 42}
+        Me.Label14 = New System.Windows.Forms.Label() With {.Name = "Label14", .Text = "Aktivnost osnovno:", .Location = New System.Drawing.Point(477, 69), .Size = New System.Drawing.Size(190, 21), .TabIndex = 31}
+        Me.txtAKTIVNOST_DOPUNSKO = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtAKTIVNOST_DOPUNSKO", .Location = New System.Drawing.Point(671, 95), .Size = New System.Drawing.Size(120, 24), .TabIndex = 34}
+        Me.Label13 = New System.Windows.Forms.Label() With {.Name = "Label13", .Text = "Datum izdavanja pomagala:", .Location = New System.Drawing.Point(477, 40), .Size = New System.Drawing.Size(190, 21), .TabIndex = 29}
+        Me.txtAKTIVNOST_OSNOVNO = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtAKTIVNOST_OSNOVNO", .Location = New System.Drawing.Point(671, 66), .Size = New System.Drawing.Size(120, 24), .TabIndex = 32}
+        Me.Label16 = New System.Windows.Forms.Label() With {.Name = "Label16", .Text = "Osnovno (iznos / PDV):", .Location = New System.Drawing.Point(477, 127), .Size = New System.Drawing.Size(190, 21), .TabIndex = 35}
+        Me.txtKATEGORIJA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtKATEGORIJA", .Location = New System.Drawing.Point(197, 269), .Size = New System.Drawing.Size(100, 24), .TabIndex = 22}
+        Me.Label15 = New System.Windows.Forms.Label() With {.Name = "Label15", .Text = "Aktivnost dopunsko:", .Location = New System.Drawing.Point(477, 98), .Size = New System.Drawing.Size(190, 21), .TabIndex = 33}
+        Me.lblSO = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblSO", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(197, 37), .Size = New System.Drawing.Size(260, 24), .TabIndex = 4}
+        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "HZZO datoteka (broj/godina):", .Location = New System.Drawing.Point(477, 243), .Size = New System.Drawing.Size(190, 21), .TabIndex = 45}
+        Me.dtDATUM_IZDAVANJA_POMAGALA = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDATUM_IZDAVANJA_POMAGALA", .Location = New System.Drawing.Point(671, 37), .Size = New System.Drawing.Size(120, 24), .TabIndex = 30}
+        Me.Label19 = New System.Windows.Forms.Label() With {.Name = "Label19", .Text = "Ispostava:", .Location = New System.Drawing.Point(8, 98), .Size = New System.Drawing.Size(185, 21), .TabIndex = 8}
+        Me.lblIspostava = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblIspostava", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(197, 95), .Size = New System.Drawing.Size(229, 24), .TabIndex = 9}
+        Me.Label21 = New System.Windows.Forms.Label() With {.Name = "Label21", .Text = "Iznos osigurane osobe:", .Location = New System.Drawing.Point(477, 185), .Size = New System.Drawing.Size(190, 21), .TabIndex = 41}
+        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = ""}
+        Me.neFILE_GODINA = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neFILE_GODINA", .Location = New System.Drawing.Point(755, 240), .Size = New System.Drawing.Size(80, 24), .TabIndex = 47}
+        Me.neFILE_BR_DOK = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neFILE_BR_DOK", .Location = New System.Drawing.Point(671, 240), .Size = New System.Drawing.Size(80, 24), .TabIndex = 46}
+        Me.cbOslobodjenje = New System.Windows.Forms.CheckBox() With {.Name = "cbOslobodjenje", .Text = "Oslobođen plaćanja", .Location = New System.Drawing.Point(671, 269), .Size = New System.Drawing.Size(152, 24), .TabIndex = 48}
+        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 3}
+        Me.panButtonArea = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 0}
+        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 386, .TabIndex = 1}
+        Me.panGridButtons = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panGridButtons", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 2}
         Me.ContextMenuStrip1.Items.Add(Me.KopirajToolStripMenuItem)
         Me.ContextMenuStrip1.Items.Add(Me.PonistiToolStripMenuItem)
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Label8, Me.lblContact, Me.txtNapomena, Me.dtDATUM_NARUDZBE_POMAGALA, Me.lblTitle1, Me.lblBill, Me.Label17})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.neIZNOS_OSNOVNO, Me.Label11, Me.neIZNOS_DOPUNSKO, Me.Label7, Me.Label4, Me.neIZNOS_TOTAL, Me.Label12, Me.txtBROJ_DOPUNSKOG_OSIGURANJA})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtEU_ISKAZNICA_BROJ, Me.Label3, Me.txtIDENTIFIKACIJA_OSIGURANIKA_1, Me.Label2, Me.txtIDENTIFIKACIJA_OSIGURANIKA_2, Me.stat_ART_NAZIV, Me.txtMATICNI_BROJ_OSIURANIKA, Me.Label5})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtPOTVRDA_BROJ, Me.neIZNOS_DOPUNSKO_PDV, Me.Label6, Me.neIZNOS_OSNOVNO_PDV, Me.Label9, Me.Label10, Me.neIZNOS_OSIURANE_OSOBE, Me.Label14})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtAKTIVNOST_DOPUNSKO, Me.Label13, Me.txtAKTIVNOST_OSNOVNO, Me.Label16, Me.txtKATEGORIJA, Me.Label15, Me.lblSO, Me.Label18})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtDATUM_IZDAVANJA_POMAGALA, Me.Label19, Me.lblIspostava, Me.Label21, Me.Label20, Me.neFILE_GODINA, Me.neFILE_BR_DOK, Me.cbOslobodjenje})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdStavke})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListContacts, Me.btnClose, Me.btnCancel, Me.btnEdit, Me.btnSave, Me.btnDelete, Me.btnAdd, Me.btnRN_HZZO_POTVRDA})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnRN_HZZO, Me.btnListIspostave, Me.btnRacuni, Me.btnAutoImport, Me.btnRecalculate})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan1, Me.pan2, Me.UltraTabControl2, Me.UltraTabSharedControlsPage5, Me.UltraTabSharedControlsPage6, Me.UltraTabSharedControlsPage7, Me.UltraTabPageControl7, Me.UltraTabPageControl1})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.SplitContainer1, Me.SplitContainer2, Me.GroupBox1})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 712)
+        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnEdit, Me.btnSave, Me.btnCancel, Me.btnClose, Me.btnRN_HZZO, Me.btnRN_HZZO_POTVRDA})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.lblContact, Me.btnListContacts, Me.Label8, Me.lblSO, Me.Label9, Me.lblBill, Me.btnRacuni})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label19, Me.lblIspostava, Me.btnListIspostave, Me.Label2, Me.txtMATICNI_BROJ_OSIURANIKA, Me.Label3, Me.txtIDENTIFIKACIJA_OSIGURANIKA_1, Me.Label4})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtIDENTIFIKACIJA_OSIGURANIKA_2, Me.Label5, Me.txtBROJ_DOPUNSKOG_OSIGURANJA, Me.Label6, Me.txtEU_ISKAZNICA_BROJ, Me.Label7, Me.txtKATEGORIJA, Me.Label10})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtPOTVRDA_BROJ, Me.Label11, Me.txtNapomena, Me.Label12, Me.dtDATUM_NARUDZBE_POMAGALA, Me.Label13, Me.dtDATUM_IZDAVANJA_POMAGALA, Me.Label14})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtAKTIVNOST_OSNOVNO, Me.Label15, Me.txtAKTIVNOST_DOPUNSKO, Me.Label16, Me.neIZNOS_OSNOVNO, Me.neIZNOS_OSNOVNO_PDV, Me.Label17, Me.neIZNOS_DOPUNSKO})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.neIZNOS_DOPUNSKO_PDV, Me.Label21, Me.neIZNOS_OSIURANE_OSOBE, Me.stat_ART_NAZIV, Me.neIZNOS_TOTAL, Me.Label18, Me.neFILE_BR_DOK, Me.neFILE_GODINA})
+        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cbOslobodjenje})
+        Me.panGridButtons.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle1, Me.btnAdd, Me.btnDelete, Me.btnRecalculate, Me.btnAutoImport})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdStavke, Me.panGridButtons, Me.panMainArea, Me.panButtonArea})
+        Me.ClientSize = New System.Drawing.Size(1000, 760)
+        Me.Text = "Recept"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_Recept"

@@ -1,87 +1,90 @@
-Partial Class frm_SER_OperacijeList_view2
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+﻿Partial Class frm_SER_OperacijeList_view2
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
-        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1"}
-        Me.panCompany = New System.Windows.Forms.Panel() With {.Name = "panCompany"}
-        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate"}
+        Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 1}
+        Me.pan1 = New System.Windows.Forms.Panel() With {.Name = "pan1", .Width = 459, .Dock = System.Windows.Forms.DockStyle.Left, .TabIndex = 3, .AutoScroll = True}
+        Me.panCompany = New System.Windows.Forms.Panel() With {.Name = "panCompany", .Visible = False, .Location = New System.Drawing.Point(147, 122), .Size = New System.Drawing.Size(234, 24), .TabIndex = 8}
+        Me.panDate = New System.Windows.Forms.Panel() With {.Name = "panDate", .Visible = False, .Location = New System.Drawing.Point(147, 64), .Size = New System.Drawing.Size(296, 24), .TabIndex = 4}
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect"}
-        Me.panUser = New System.Windows.Forms.Panel() With {.Name = "panUser"}
-        Me.panStatus = New System.Windows.Forms.Panel() With {.Name = "panStatus"}
+        Me.panSelect = New System.Windows.Forms.Panel() With {.Name = "panSelect", .Height = 42, .Dock = System.Windows.Forms.DockStyle.Bottom, .TabIndex = 2}
+        Me.panUser = New System.Windows.Forms.Panel() With {.Name = "panUser", .Visible = False, .Location = New System.Drawing.Point(147, 209), .Size = New System.Drawing.Size(234, 24), .TabIndex = 14}
+        Me.panStatus = New System.Windows.Forms.Panel() With {.Name = "panStatus", .Visible = False, .Location = New System.Drawing.Point(147, 238), .Size = New System.Drawing.Size(234, 24), .TabIndex = 16}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.panVrsta = New System.Windows.Forms.Panel() With {.Name = "panVrsta"}
-        Me.panKontakt = New System.Windows.Forms.Panel() With {.Name = "panKontakt"}
-        Me.panVozilo = New System.Windows.Forms.Panel() With {.Name = "panVozilo"}
+        Me.panVrsta = New System.Windows.Forms.Panel() With {.Name = "panVrsta", .Visible = False, .Location = New System.Drawing.Point(147, 267), .Size = New System.Drawing.Size(234, 24), .TabIndex = 18}
+        Me.panKontakt = New System.Windows.Forms.Panel() With {.Name = "panKontakt", .Visible = False, .Location = New System.Drawing.Point(147, 151), .Size = New System.Drawing.Size(234, 24), .TabIndex = 10}
+        Me.panVozilo = New System.Windows.Forms.Panel() With {.Name = "panVozilo", .Visible = False, .Location = New System.Drawing.Point(147, 180), .Size = New System.Drawing.Size(234, 24), .TabIndex = 12}
         Me.bwPrint = New System.ComponentModel.BackgroundWorker()
-        Me.panTehnologija = New System.Windows.Forms.Panel() With {.Name = "panTehnologija"}
-        Me.panNalog = New System.Windows.Forms.Panel() With {.Name = "panNalog"}
-        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "Find", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "OK", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "ListUsers", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListStatusi = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListStatusi", .Text = "ListStatusi", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "ExportExcel", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListVrste = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListVrste", .Text = "ListVrste", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "ListContacts", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListVozila = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListVozila", .Text = "ListVozila", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListTehnologija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListTehnologija", .Text = "ListTehnologija", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListNalog = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalog", .Text = "ListNalog", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnColapse = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnColapse", .Text = "Colapse", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExpand = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExpand", .Text = "Expand", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbCompany = New System.Windows.Forms.CheckBox() With {.Name = "cbCompany", .Text = "Company", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Date", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "User", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbStatus = New System.Windows.Forms.CheckBox() With {.Name = "cbStatus", .Text = "Status", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbVrsta = New System.Windows.Forms.CheckBox() With {.Name = "cbVrsta", .Text = "Vrsta", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cmbComplete = New System.Windows.Forms.ComboBox() With {.Name = "cmbComplete", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbKontakt = New System.Windows.Forms.CheckBox() With {.Name = "cbKontakt", .Text = "Kontakt", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbVozilo = New System.Windows.Forms.CheckBox() With {.Name = "cbVozilo", .Text = "Vozilo", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblVozilo = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblVozilo", .Text = "Vozilo", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblVrsta = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblVrsta", .Text = "Vrsta", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatus", .Text = "Status", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "Company", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserAssign = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssign", .Text = "UserAssign", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Text = "Result", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPartner = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPartner", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTehnologija = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblTehnologija", .Text = "Tehnologija", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbTehnologija = New System.Windows.Forms.CheckBox() With {.Name = "cbTehnologija", .Text = "Tehnologija", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbNalog = New System.Windows.Forms.CheckBox() With {.Name = "cbNalog", .Text = "Nalog", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalog", .Text = "Nalog", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.cbColumnFitWindow = New System.Windows.Forms.CheckBox() With {.Name = "cbColumnFitWindow", .Text = "ColumnFitWindow", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Location = New System.Drawing.Point(8, 238), .Size = New System.Drawing.Size(480, 260)}
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 76}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle, Me.lblTitle1, Me.lblTitle2, Me.cbCompany, Me.Label8, Me.Label6, Me.cbDate, Me.dtEnd})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtStart, Me.cbUser, Me.cbStatus, Me.cbVrsta, Me.Label1, Me.cmbComplete, Me.cbKontakt, Me.Label2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.cbVozilo, Me.lblVozilo, Me.lblContact, Me.lblVrsta, Me.lblStatus, Me.lblCompany, Me.lblUserAssign, Me.lblResult})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtPartner, Me.lblTehnologija, Me.cbTehnologija, Me.cbNalog, Me.lblNalog, Me.cbColumnFitWindow, Me.grdItems})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind, Me.btnClose, Me.btnOK, Me.btnCancel, Me.btnListUsers, Me.btnListComp, Me.btnListStatusi, Me.btnExportExcel})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListVrste, Me.btnListContacts, Me.btnListVozila, Me.btnListTehnologija, Me.btnListNalog, Me.btnColapse, Me.btnExpand})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan2, Me.pan1, Me.panCompany, Me.panDate, Me.SplitContainer1, Me.panSelect, Me.panUser, Me.panStatus})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.panVrsta, Me.panKontakt, Me.panVozilo, Me.panTehnologija, Me.panNalog})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 600)
+        Me.panTehnologija = New System.Windows.Forms.Panel() With {.Name = "panTehnologija", .Visible = False, .Location = New System.Drawing.Point(147, 296), .Size = New System.Drawing.Size(234, 24), .TabIndex = 20}
+        Me.panNalog = New System.Windows.Forms.Panel() With {.Name = "panNalog", .Visible = False, .Location = New System.Drawing.Point(147, 93), .Size = New System.Drawing.Size(234, 24), .TabIndex = 6}
+        Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "&Traži", .Location = New System.Drawing.Point(147, 383), .Size = New System.Drawing.Size(90, 30), .TabIndex = 24}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(319, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "Odaberi", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListStatusi = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListStatusi", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnExportExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExportExcel", .Text = "Izvoz u excel", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(115, 30), .TabIndex = 0}
+        Me.btnListVrste = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListVrste", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListVozila = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListVozila", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListTehnologija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListTehnologija", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnListNalog = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalog", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
+        Me.btnColapse = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnColapse", .Text = "Sažmi", .Location = New System.Drawing.Point(127, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnExpand = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExpand", .Text = "Proširi", .Location = New System.Drawing.Point(223, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "REZULTATI", .Height = 24, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 4}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "POSTAVKE PRETRAGE", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(400, 22), .TabIndex = 0}
+        Me.cbCompany = New System.Windows.Forms.CheckBox() With {.Name = "cbCompany", .Text = "Partner", .Location = New System.Drawing.Point(8, 125), .Size = New System.Drawing.Size(135, 21), .TabIndex = 7}
+        Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Do:", .Location = New System.Drawing.Point(148, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 2}
+        Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Od:", .Location = New System.Drawing.Point(0, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 0}
+        Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Razdoblje", .Location = New System.Drawing.Point(8, 67), .Size = New System.Drawing.Size(135, 21), .TabIndex = 3}
+        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(182, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 3}
+        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(34, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 1}
+        Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "Izvršitelj", .Location = New System.Drawing.Point(8, 212), .Size = New System.Drawing.Size(135, 21), .TabIndex = 13}
+        Me.cbStatus = New System.Windows.Forms.CheckBox() With {.Name = "cbStatus", .Text = "Status", .Location = New System.Drawing.Point(8, 241), .Size = New System.Drawing.Size(135, 21), .TabIndex = 15}
+        Me.cbVrsta = New System.Windows.Forms.CheckBox() With {.Name = "cbVrsta", .Text = "Vrsta", .Location = New System.Drawing.Point(8, 270), .Size = New System.Drawing.Size(135, 21), .TabIndex = 17}
+        Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Aktivnost:", .Location = New System.Drawing.Point(8, 328), .Size = New System.Drawing.Size(135, 21), .TabIndex = 21}
+        Me.cmbComplete = New System.Windows.Forms.ComboBox() With {.Name = "cmbComplete", .Location = New System.Drawing.Point(147, 325), .Size = New System.Drawing.Size(150, 24), .TabIndex = 22}
+        Me.cbKontakt = New System.Windows.Forms.CheckBox() With {.Name = "cbKontakt", .Text = "Kontakt", .Location = New System.Drawing.Point(8, 154), .Size = New System.Drawing.Size(135, 21), .TabIndex = 9}
+        Me.Label2 = New System.Windows.Forms.Label() With {.Name = "Label2", .Text = "Traži:", .Location = New System.Drawing.Point(8, 38), .Size = New System.Drawing.Size(135, 21), .TabIndex = 1}
+        Me.cbVozilo = New System.Windows.Forms.CheckBox() With {.Name = "cbVozilo", .Text = "Predmet", .Location = New System.Drawing.Point(8, 183), .Size = New System.Drawing.Size(135, 21), .TabIndex = 11}
+        Me.lblVozilo = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblVozilo", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblVrsta = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblVrsta", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatus", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblUserAssign = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssign", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.lblResult = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblResult", .Height = 40, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 5}
+        Me.txtPartner = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPartner", .Location = New System.Drawing.Point(147, 35), .Size = New System.Drawing.Size(230, 24), .TabIndex = 2}
+        Me.lblTehnologija = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblTehnologija", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbTehnologija = New System.Windows.Forms.CheckBox() With {.Name = "cbTehnologija", .Text = "Tehnologija", .Location = New System.Drawing.Point(8, 299), .Size = New System.Drawing.Size(135, 21), .TabIndex = 19}
+        Me.cbNalog = New System.Windows.Forms.CheckBox() With {.Name = "cbNalog", .Text = "Radni nalog", .Location = New System.Drawing.Point(8, 96), .Size = New System.Drawing.Size(135, 21), .TabIndex = 5}
+        Me.lblNalog = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalog", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
+        Me.cbColumnFitWindow = New System.Windows.Forms.CheckBox() With {.Name = "cbColumnFitWindow", .Text = "Stupci po širini prozora", .Location = New System.Drawing.Point(147, 354), .Size = New System.Drawing.Size(300, 24), .TabIndex = 23}
+        Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 6}
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnExportExcel, Me.btnColapse, Me.btnExpand, Me.btnClose})
+        Me.panSelect.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnOK, Me.btnCancel})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle2, Me.Label2, Me.txtPartner, Me.cbDate, Me.panDate, Me.cbNalog, Me.panNalog, Me.cbCompany})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panCompany, Me.cbKontakt, Me.panKontakt, Me.cbVozilo, Me.panVozilo, Me.cbUser, Me.panUser, Me.cbStatus})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panStatus, Me.cbVrsta, Me.panVrsta, Me.cbTehnologija, Me.panTehnologija, Me.Label1, Me.cmbComplete, Me.cbColumnFitWindow})
+        Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFind})
+        Me.panDate.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.dtStart, Me.Label8, Me.dtEnd})
+        Me.panNalog.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblNalog, Me.btnListNalog})
+        Me.panCompany.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompany, Me.btnListComp})
+        Me.panKontakt.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblContact, Me.btnListContacts})
+        Me.panVozilo.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblVozilo, Me.btnListVozila})
+        Me.panUser.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblUserAssign, Me.btnListUsers})
+        Me.panStatus.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblStatus, Me.btnListStatusi})
+        Me.panVrsta.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblVrsta, Me.btnListVrste})
+        Me.panTehnologija.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTehnologija, Me.btnListTehnologija})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems, Me.lblResult, Me.lblTitle1, Me.pan1, Me.panSelect, Me.pan2, Me.lblTitle})
+        Me.ClientSize = New System.Drawing.Size(1200, 720)
+        Me.Text = "Lista operacija"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_SER_OperacijeList_view2"

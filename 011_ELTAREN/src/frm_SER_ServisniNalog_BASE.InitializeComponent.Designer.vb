@@ -1,18 +1,19 @@
-Partial Class frm_SER_ServisniNalog_BASE
-    Private panMainArea As System.Windows.Forms.Panel
-    Private panButtonArea As System.Windows.Forms.Panel
+﻿Partial Class frm_SER_ServisniNalog_BASE
+    Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
+    Private panFields As System.Windows.Forms.Panel
+    Private panGridButtons As System.Windows.Forms.FlowLayoutPanel
 
-    ' The layout of this form was not kept: the controls are created here in a plain grid,
-    ' fields in the main area, buttons in a bottom panel.
+    ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
+    ' the label that names it, in their tab order; buttons in a bar.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.UltraTabControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl2"}
+        Me.UltraTabControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabControl() With {.Name = "UltraTabControl2", .Location = New System.Drawing.Point(780, 162), .Size = New System.Drawing.Size(260, 160), .TabIndex = 52}
         Me.UltraTabSharedControlsPage5 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage5"}
         Me.UltraTabSharedControlsPage6 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage6"}
         Me.UltraTabSharedControlsPage7 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage7"}
-        Me.UltraTabPageControl7 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl7"}
-        Me.UltraTabPageControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl2"}
+        Me.UltraTabPageControl7 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl7", .TabIndex = 0}
+        Me.UltraTabPageControl2 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl2", .TabIndex = 1}
         Me.bwFileCount = New System.ComponentModel.BackgroundWorker()
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer2"}
         Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter()
@@ -21,120 +22,125 @@ Partial Class frm_SER_ServisniNalog_BASE
         Me.bwFileSave = New System.ComponentModel.BackgroundWorker()
         Me.pan2 = New System.Windows.Forms.Panel() With {.Name = "pan2"}
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer() With {.Name = "SplitContainer1"}
-        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4"}
-        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain"}
+        Me.pan4 = New System.Windows.Forms.Panel() With {.Name = "pan4", .Width = 190, .Dock = System.Windows.Forms.DockStyle.Right, .TabIndex = 2}
+        Me.panMain = New System.Windows.Forms.Panel() With {.Name = "panMain", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 1}
         Me.cmsCoppy = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppy"}
         Me.KopirajToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem", .Text = "Kopiraj"}
         Me.cmsCoppyCancel = New System.Windows.Forms.ContextMenuStrip(Me.components) With {.Name = "cmsCoppyCancel"}
         Me.KopirajToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "KopirajToolStripMenuItem2", .Text = "Kopiraj"}
         Me.CancelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "CancelToolStripMenuItem", .Text = "Cancel"}
         Me.ttInfo = New System.Windows.Forms.ToolTip(Me.components)
-        Me.btnPrintPreviewServisniNlog = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewServisniNlog", .Text = "PrintPreviewServisniNlog", .Location = New System.Drawing.Point(6, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDostavljenoFacturirano = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDostavljenoFacturirano", .Text = "DostavljenoFacturirano", .Location = New System.Drawing.Point(114, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSkladisniDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSkladisniDokumenti", .Text = "SkladisniDokumenti", .Location = New System.Drawing.Point(222, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListRadnje = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListRadnje", .Text = "ListRadnje", .Location = New System.Drawing.Point(330, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListPred = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPred", .Text = "ListPred", .Location = New System.Drawing.Point(438, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(546, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAdd", .Text = "Add", .Location = New System.Drawing.Point(654, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDelete", .Text = "Delete", .Location = New System.Drawing.Point(762, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnDetail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDetail", .Text = "Detail", .Location = New System.Drawing.Point(870, 4), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnNarudzbe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNarudzbe", .Text = "Narudzbe", .Location = New System.Drawing.Point(6, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(114, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnHistory = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnHistory", .Text = "History", .Location = New System.Drawing.Point(222, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnIzdatnica = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIzdatnica", .Text = "Izdatnica", .Location = New System.Drawing.Point(330, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Excel", .Location = New System.Drawing.Point(438, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRadnje = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRadnje", .Text = "Radnje", .Location = New System.Drawing.Point(546, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCoppy = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCoppy", .Text = "Coppy", .Location = New System.Drawing.Point(654, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Racuni", .Location = New System.Drawing.Point(762, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(870, 38), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "Print POS", .Location = New System.Drawing.Point(6, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnRekapitulacija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacija", .Text = "Rekapitulacija", .Location = New System.Drawing.Point(114, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "ListContacts", .Location = New System.Drawing.Point(222, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "ListComp", .Location = New System.Drawing.Point(330, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "Save", .Location = New System.Drawing.Point(438, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "Close", .Location = New System.Drawing.Point(546, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "Edit", .Location = New System.Drawing.Point(654, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "Cancel", .Location = New System.Drawing.Point(762, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "ListUsers", .Location = New System.Drawing.Point(870, 72), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListNalogType = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalogType", .Text = "ListNalogType", .Location = New System.Drawing.Point(6, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "GridSettings", .Location = New System.Drawing.Point(114, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "ArticleList", .Location = New System.Drawing.Point(222, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnPrintPreviewPrimka = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewPrimka", .Text = "PrintPreviewPrimka", .Location = New System.Drawing.Point(330, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListNalogStatus = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalogStatus", .Text = "ListNalogStatus", .Location = New System.Drawing.Point(438, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.btnListOrganizationUnits = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListOrganizationUnits", .Text = "ListOrganizationUnits", .Location = New System.Drawing.Point(546, 106), .Size = New System.Drawing.Size(104, 30)}
-        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .Text = "Company", .Location = New System.Drawing.Point(8, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblBill = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBill", .Text = "Bill", .Location = New System.Drawing.Point(188, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblPonuda = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPonuda", .Text = "Ponuda", .Location = New System.Drawing.Point(368, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblUserAssigned = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssigned", .Text = "UserAssigned", .Location = New System.Drawing.Point(548, 8), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNalogStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalogStatus", .Text = "NalogStatus", .Location = New System.Drawing.Point(8, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblNalogType = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalogType", .Text = "NalogType", .Location = New System.Drawing.Point(188, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_DELIVERY = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_DELIVERY", .Text = "SER DATE DELIVERY", .Location = New System.Drawing.Point(368, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDatePickUP = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePickUP", .Location = New System.Drawing.Point(548, 36), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblStatusDate = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatusDate", .Text = "StatusDate", .Location = New System.Drawing.Point(8, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATUM_STATUSA = New System.Windows.Forms.Label() With {.Name = "statSER_DATUM_STATUSA", .Text = "SER DATUM STATUSA", .Location = New System.Drawing.Point(188, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtLokacija = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtLokacija", .Location = New System.Drawing.Point(368, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_LOKACIJA = New System.Windows.Forms.Label() With {.Name = "statSER_LOKACIJA", .Text = "SER LOKACIJA", .Location = New System.Drawing.Point(548, 64), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPrijemniBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPrijemniBroj", .Location = New System.Drawing.Point(8, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_PRIJEMNI_BROJ = New System.Windows.Forms.Label() With {.Name = "statSER_PRIJEMNI_BROJ", .Text = "SER PRIJEMNI BROJ", .Location = New System.Drawing.Point(188, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Location = New System.Drawing.Point(368, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Location = New System.Drawing.Point(548, 92), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDateRokIsporuke = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateRokIsporuke", .Location = New System.Drawing.Point(8, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "", .Location = New System.Drawing.Point(188, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Text = "Title", .Location = New System.Drawing.Point(368, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "", .Location = New System.Drawing.Point(548, 120), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblOrganizationUnit = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOrganizationUnit", .Text = "OrganizationUnit", .Location = New System.Drawing.Point(8, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.statFIN_RACUN = New System.Windows.Forms.Label() With {.Name = "statFIN_RACUN", .Text = "FIN RACUN", .Location = New System.Drawing.Point(188, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.statBASE_COMPANY = New System.Windows.Forms.Label() With {.Name = "statBASE_COMPANY", .Text = "BASE COMPANY", .Location = New System.Drawing.Point(368, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_PRIJEM = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_PRIJEM", .Text = "SER DATE PRIJEM", .Location = New System.Drawing.Point(548, 148), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDatePrijem = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePrijem", .Location = New System.Drawing.Point(8, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.statBASE_Contact = New System.Windows.Forms.Label() With {.Name = "statBASE_Contact", .Text = "BASE Contact", .Location = New System.Drawing.Point(188, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = "Title4", .Location = New System.Drawing.Point(368, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_NOTIFICATION = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_NOTIFICATION", .Text = "SER DATE NOTIFICATION", .Location = New System.Drawing.Point(548, 176), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDateObavjesti = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateObavjesti", .Location = New System.Drawing.Point(8, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.statFIN_PONUDA = New System.Windows.Forms.Label() With {.Name = "statFIN_PONUDA", .Text = "FIN PONUDA", .Location = New System.Drawing.Point(188, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DODJELJEN = New System.Windows.Forms.Label() With {.Name = "statSER_DODJELJEN", .Text = "SER DODJELJEN", .Location = New System.Drawing.Point(368, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_NALOG_VRSTA = New System.Windows.Forms.Label() With {.Name = "statSER_NALOG_VRSTA", .Text = "SER NALOG VRSTA", .Location = New System.Drawing.Point(548, 204), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_END = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_END", .Text = "SER DATE END", .Location = New System.Drawing.Point(8, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtDateFinished = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateFinished", .Location = New System.Drawing.Point(188, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_PRILOZI = New System.Windows.Forms.Label() With {.Name = "statSER_PRILOZI", .Text = "SER PRILOZI", .Location = New System.Drawing.Point(368, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_SERIJSKI_BROJ = New System.Windows.Forms.Label() With {.Name = "statSER_SERIJSKI_BROJ", .Text = "SER SERIJSKI BROJ", .Location = New System.Drawing.Point(548, 232), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_PREDMET_MODEL = New System.Windows.Forms.Label() With {.Name = "statSER_PREDMET_MODEL", .Text = "SER PREDMET MODEL", .Location = New System.Drawing.Point(8, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_PREDMET = New System.Windows.Forms.Label() With {.Name = "statSER_PREDMET", .Text = "SER PREDMET", .Location = New System.Drawing.Point(188, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = "Title3", .Location = New System.Drawing.Point(368, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = "Title2", .Location = New System.Drawing.Point(548, 260), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "Title1", .Location = New System.Drawing.Point(8, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_NALOG_STATUS = New System.Windows.Forms.Label() With {.Name = "statSER_NALOG_STATUS", .Text = "SER NALOG STATUS", .Location = New System.Drawing.Point(188, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.statSER_DATE_BUY = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_BUY", .Text = "SER DATE BUY", .Location = New System.Drawing.Point(368, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.dtPredmetKupnja = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtPredmetKupnja", .Location = New System.Drawing.Point(548, 288), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtOpisKvara = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOpisKvara", .Location = New System.Drawing.Point(8, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPredmetDodaci = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetDodaci", .Location = New System.Drawing.Point(188, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPredmetSerijskiBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetSerijskiBroj", .Location = New System.Drawing.Point(368, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPredmetModel = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetModel", .Location = New System.Drawing.Point(548, 316), .Size = New System.Drawing.Size(174, 24)}
-        Me.txtPredmetServisa = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetServisa", .Location = New System.Drawing.Point(8, 344), .Size = New System.Drawing.Size(174, 24)}
-        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .Text = "Contact", .Location = New System.Drawing.Point(188, 344), .Size = New System.Drawing.Size(174, 24)}
-        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 378), .Size = New System.Drawing.Size(480, 260)}
+        Me.btnPrintPreviewServisniNlog = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewServisniNlog", .Text = "Radni nalog - A4", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(178, 30), .TabIndex = 0}
+        Me.btnDostavljenoFacturirano = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDostavljenoFacturirano", .Text = "Dostavljeno / fakturirano", .Location = New System.Drawing.Point(6, 210), .Size = New System.Drawing.Size(178, 30), .TabIndex = 6}
+        Me.btnSkladisniDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSkladisniDokumenti", .Text = "Skladišni dokumenti", .Location = New System.Drawing.Point(6, 176), .Size = New System.Drawing.Size(178, 30), .TabIndex = 5}
+        Me.btnListRadnje = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListRadnje", .Text = "...", .Location = New System.Drawing.Point(1013, 8), .Size = New System.Drawing.Size(26, 24), .TabIndex = 50}
+        Me.btnListPred = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListPred", .Text = "...", .Location = New System.Drawing.Point(367, 95), .Size = New System.Drawing.Size(26, 24), .TabIndex = 10}
+        Me.btnDokumenti = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDokumenti", .Text = "Dokumenti", .Location = New System.Drawing.Point(6, 108), .Size = New System.Drawing.Size(178, 30), .TabIndex = 3}
+        Me.btnAdd = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAdd", .Text = "Dodaj", .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDelete", .Text = "Briši", .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnDetail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDetail", .Text = "Detalji", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnNarudzbe = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnNarudzbe", .Text = "Narudžbe dobavljaču", .Location = New System.Drawing.Point(6, 278), .Size = New System.Drawing.Size(178, 30), .TabIndex = 8}
+        Me.btnInfo = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnInfo", .Text = "Info", .Location = New System.Drawing.Point(6, 516), .Size = New System.Drawing.Size(178, 30), .TabIndex = 15}
+        Me.btnHistory = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnHistory", .Text = "&Povijest", .Location = New System.Drawing.Point(6, 482), .Size = New System.Drawing.Size(178, 30), .TabIndex = 14}
+        Me.btnIzdatnica = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnIzdatnica", .Text = "Izdatnica", .Location = New System.Drawing.Point(6, 244), .Size = New System.Drawing.Size(178, 30), .TabIndex = 7}
+        Me.btnExcel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnExcel", .Text = "Izvoz stavki u excel", .Location = New System.Drawing.Point(6, 448), .Size = New System.Drawing.Size(178, 30), .TabIndex = 13}
+        Me.btnRadnje = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRadnje", .Text = "Radnje", .Location = New System.Drawing.Point(6, 142), .Size = New System.Drawing.Size(178, 30), .TabIndex = 4}
+        Me.btnCoppy = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCoppy", .Text = "&Dupliciraj", .Location = New System.Drawing.Point(6, 414), .Size = New System.Drawing.Size(178, 30), .TabIndex = 12}
+        Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Računi vezani za nalog", .Location = New System.Drawing.Point(6, 312), .Size = New System.Drawing.Size(178, 30), .TabIndex = 9}
+        Me.btnAkcije = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnAkcije", .Text = "Akcije", .Location = New System.Drawing.Point(6, 346), .Size = New System.Drawing.Size(178, 30), .TabIndex = 10}
+        Me.btnPrint_POS = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint_POS", .Text = "&Ispis POS", .Location = New System.Drawing.Point(6, 74), .Size = New System.Drawing.Size(178, 30), .TabIndex = 2}
+        Me.btnRekapitulacija = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRekapitulacija", .Text = "Rekapitulacija naloga", .Location = New System.Drawing.Point(6, 380), .Size = New System.Drawing.Size(178, 30), .TabIndex = 11}
+        Me.btnListContacts = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListContacts", .Text = "...", .Location = New System.Drawing.Point(367, 66), .Size = New System.Drawing.Size(26, 24), .TabIndex = 7}
+        Me.btnListComp = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListComp", .Text = "...", .Location = New System.Drawing.Point(367, 37), .Size = New System.Drawing.Size(26, 24), .TabIndex = 4}
+        Me.btnSave = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnSave", .Text = "&Spremi", .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
+        Me.btnEdit = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnEdit", .Text = "&Izmijeni", .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
+        Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
+        Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(736, 124), .Size = New System.Drawing.Size(26, 24), .TabIndex = 37}
+        Me.btnListNalogType = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalogType", .Text = "...", .Location = New System.Drawing.Point(736, 37), .Size = New System.Drawing.Size(26, 24), .TabIndex = 29}
+        Me.btnGridSettings = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnGridSettings", .Text = "Stupci", .Size = New System.Drawing.Size(90, 30), .TabIndex = 5}
+        Me.btnArticleList = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnArticleList", .Text = "Lista artikala", .Size = New System.Drawing.Size(122, 30), .TabIndex = 4}
+        Me.btnPrintPreviewPrimka = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrintPreviewPrimka", .Text = "Servisna primka - A4", .Location = New System.Drawing.Point(6, 40), .Size = New System.Drawing.Size(178, 30), .TabIndex = 1}
+        Me.btnListNalogStatus = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListNalogStatus", .Text = "...", .Location = New System.Drawing.Point(736, 66), .Size = New System.Drawing.Size(26, 24), .TabIndex = 32}
+        Me.btnListOrganizationUnits = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListOrganizationUnits", .Text = "...", .Location = New System.Drawing.Point(736, 153), .Size = New System.Drawing.Size(26, 24), .TabIndex = 40}
+        Me.lblCompany = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblCompany", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 37), .Size = New System.Drawing.Size(229, 24), .TabIndex = 3}
+        Me.lblBill = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblBill", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 298), .Size = New System.Drawing.Size(260, 24), .TabIndex = 24}
+        Me.lblPonuda = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblPonuda", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 269), .Size = New System.Drawing.Size(260, 24), .TabIndex = 22}
+        Me.lblUserAssigned = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblUserAssigned", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(583, 124), .Size = New System.Drawing.Size(149, 24), .TabIndex = 36}
+        Me.lblNalogStatus = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalogStatus", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(583, 66), .Size = New System.Drawing.Size(149, 24), .TabIndex = 31}
+        Me.lblNalogType = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblNalogType", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(583, 37), .Size = New System.Drawing.Size(149, 24), .TabIndex = 28}
+        Me.statSER_DATE_DELIVERY = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_DELIVERY", .Text = "Datum preuzimanja:", .Location = New System.Drawing.Point(414, 272), .Size = New System.Drawing.Size(165, 21), .TabIndex = 47}
+        Me.dtDatePickUP = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePickUP", .Location = New System.Drawing.Point(583, 269), .Size = New System.Drawing.Size(180, 24), .TabIndex = 48}
+        Me.lblStatusDate = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblStatusDate", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(583, 95), .Size = New System.Drawing.Size(180, 24), .TabIndex = 34}
+        Me.statSER_DATUM_STATUSA = New System.Windows.Forms.Label() With {.Name = "statSER_DATUM_STATUSA", .Text = "Datum statusa:", .Location = New System.Drawing.Point(414, 98), .Size = New System.Drawing.Size(165, 21), .TabIndex = 33}
+        Me.txtLokacija = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtLokacija", .Location = New System.Drawing.Point(134, 211), .Size = New System.Drawing.Size(260, 24), .TabIndex = 18}
+        Me.statSER_LOKACIJA = New System.Windows.Forms.Label() With {.Name = "statSER_LOKACIJA", .Text = "Lokacija:", .Location = New System.Drawing.Point(8, 214), .Size = New System.Drawing.Size(122, 21), .TabIndex = 17}
+        Me.txtPrijemniBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPrijemniBroj", .Location = New System.Drawing.Point(134, 8), .Size = New System.Drawing.Size(160, 24), .TabIndex = 1}
+        Me.statSER_PRIJEMNI_BROJ = New System.Windows.Forms.Label() With {.Name = "statSER_PRIJEMNI_BROJ", .Text = "Prijemni broj:", .Location = New System.Drawing.Point(8, 11), .Size = New System.Drawing.Size(122, 21), .TabIndex = 0}
+        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.dtDateRokIsporuke = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateRokIsporuke", .Location = New System.Drawing.Point(583, 211), .Size = New System.Drawing.Size(180, 24), .TabIndex = 44}
+        Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "Rok isporuke:", .Location = New System.Drawing.Point(414, 214), .Size = New System.Drawing.Size(165, 21), .TabIndex = 43}
+        Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
+        Me.Label18 = New System.Windows.Forms.Label() With {.Name = "Label18", .Text = "Organizacijska jedinica:", .Location = New System.Drawing.Point(414, 156), .Size = New System.Drawing.Size(165, 21), .TabIndex = 38}
+        Me.lblOrganizationUnit = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOrganizationUnit", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(583, 153), .Size = New System.Drawing.Size(149, 24), .TabIndex = 39}
+        Me.statFIN_RACUN = New System.Windows.Forms.Label() With {.Name = "statFIN_RACUN", .Text = "Račun:", .Location = New System.Drawing.Point(8, 301), .Size = New System.Drawing.Size(122, 21), .TabIndex = 23}
+        Me.statBASE_COMPANY = New System.Windows.Forms.Label() With {.Name = "statBASE_COMPANY", .Text = "Partner:", .Location = New System.Drawing.Point(8, 40), .Size = New System.Drawing.Size(122, 21), .TabIndex = 2}
+        Me.statSER_DATE_PRIJEM = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_PRIJEM", .Text = "Datum prijema:", .Location = New System.Drawing.Point(414, 11), .Size = New System.Drawing.Size(165, 21), .TabIndex = 25}
+        Me.dtDatePrijem = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDatePrijem", .Location = New System.Drawing.Point(583, 8), .Size = New System.Drawing.Size(180, 24), .TabIndex = 26}
+        Me.statBASE_Contact = New System.Windows.Forms.Label() With {.Name = "statBASE_Contact", .Text = "Kontakt:", .Location = New System.Drawing.Point(8, 69), .Size = New System.Drawing.Size(122, 21), .TabIndex = 5}
+        Me.lblTitle4 = New System.Windows.Forms.Label() With {.Name = "lblTitle4", .Text = "IZVRŠENI RADOVI", .Size = New System.Drawing.Size(113, 21), .TabIndex = 0, .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.statSER_DATE_NOTIFICATION = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_NOTIFICATION", .Text = "Datum obavijesti:", .Location = New System.Drawing.Point(414, 185), .Size = New System.Drawing.Size(165, 21), .TabIndex = 41}
+        Me.dtDateObavjesti = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateObavjesti", .Location = New System.Drawing.Point(583, 182), .Size = New System.Drawing.Size(180, 24), .TabIndex = 42}
+        Me.statFIN_PONUDA = New System.Windows.Forms.Label() With {.Name = "statFIN_PONUDA", .Text = "Ponuda:", .Location = New System.Drawing.Point(8, 272), .Size = New System.Drawing.Size(122, 21), .TabIndex = 21}
+        Me.statSER_DODJELJEN = New System.Windows.Forms.Label() With {.Name = "statSER_DODJELJEN", .Text = "Odradio:", .Location = New System.Drawing.Point(414, 127), .Size = New System.Drawing.Size(165, 21), .TabIndex = 35}
+        Me.statSER_NALOG_VRSTA = New System.Windows.Forms.Label() With {.Name = "statSER_NALOG_VRSTA", .Text = "Vrsta naloga:", .Location = New System.Drawing.Point(414, 40), .Size = New System.Drawing.Size(165, 21), .TabIndex = 27}
+        Me.statSER_DATE_END = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_END", .Text = "Datum završetka:", .Location = New System.Drawing.Point(414, 243), .Size = New System.Drawing.Size(165, 21), .TabIndex = 45}
+        Me.dtDateFinished = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateFinished", .Location = New System.Drawing.Point(583, 240), .Size = New System.Drawing.Size(180, 24), .TabIndex = 46}
+        Me.statSER_PRILOZI = New System.Windows.Forms.Label() With {.Name = "statSER_PRILOZI", .Text = "Prilozi:", .Location = New System.Drawing.Point(8, 185), .Size = New System.Drawing.Size(122, 21), .TabIndex = 15}
+        Me.statSER_SERIJSKI_BROJ = New System.Windows.Forms.Label() With {.Name = "statSER_SERIJSKI_BROJ", .Text = "Serijski broj:", .Location = New System.Drawing.Point(8, 156), .Size = New System.Drawing.Size(122, 21), .TabIndex = 13}
+        Me.statSER_PREDMET_MODEL = New System.Windows.Forms.Label() With {.Name = "statSER_PREDMET_MODEL", .Text = "Model:", .Location = New System.Drawing.Point(8, 127), .Size = New System.Drawing.Size(122, 21), .TabIndex = 11}
+        Me.statSER_PREDMET = New System.Windows.Forms.Label() With {.Name = "statSER_PREDMET", .Text = "Predmet servisa:", .Location = New System.Drawing.Point(8, 98), .Size = New System.Drawing.Size(122, 21), .TabIndex = 8}
+        Me.lblTitle3 = New System.Windows.Forms.Label() With {.Name = "lblTitle3", .Text = "OPIS KVARA", .Location = New System.Drawing.Point(780, 8), .Size = New System.Drawing.Size(229, 24), .TabIndex = 49, .TextAlign = System.Drawing.ContentAlignment.MiddleLeft}
+        Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = ""}
+        Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = ""}
+        Me.statSER_NALOG_STATUS = New System.Windows.Forms.Label() With {.Name = "statSER_NALOG_STATUS", .Text = "Status naloga:", .Location = New System.Drawing.Point(414, 69), .Size = New System.Drawing.Size(165, 21), .TabIndex = 30}
+        Me.statSER_DATE_BUY = New System.Windows.Forms.Label() With {.Name = "statSER_DATE_BUY", .Text = "Datum kupnje:", .Location = New System.Drawing.Point(8, 243), .Size = New System.Drawing.Size(122, 21), .TabIndex = 19}
+        Me.dtPredmetKupnja = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtPredmetKupnja", .Location = New System.Drawing.Point(134, 240), .Size = New System.Drawing.Size(120, 24), .TabIndex = 20}
+        Me.txtOpisKvara = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOpisKvara", .AutoSize = False, .Multiline = True, .Location = New System.Drawing.Point(780, 36), .Size = New System.Drawing.Size(260, 120), .TabIndex = 51}
+        Me.txtPredmetDodaci = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetDodaci", .Location = New System.Drawing.Point(134, 182), .Size = New System.Drawing.Size(260, 24), .TabIndex = 16}
+        Me.txtPredmetSerijskiBroj = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetSerijskiBroj", .Location = New System.Drawing.Point(134, 153), .Size = New System.Drawing.Size(260, 24), .TabIndex = 14}
+        Me.txtPredmetModel = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetModel", .Location = New System.Drawing.Point(134, 124), .Size = New System.Drawing.Size(260, 24), .TabIndex = 12}
+        Me.txtPredmetServisa = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetServisa", .Location = New System.Drawing.Point(134, 95), .Size = New System.Drawing.Size(229, 24), .TabIndex = 9}
+        Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 66), .Size = New System.Drawing.Size(229, 24), .TabIndex = 6}
+        Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 2}
+        Me.panButtonArea = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 3}
+        Me.panFields = New System.Windows.Forms.Panel() With {.Name = "panFields", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 331, .TabIndex = 0}
+        Me.panGridButtons = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panGridButtons", .Dock = System.Windows.Forms.DockStyle.Top, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 1}
         Me.cmsCoppy.Items.Add(Me.KopirajToolStripMenuItem)
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
-        Me.panMainArea = New System.Windows.Forms.Panel() With {.Name = "panMainArea", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoScroll = True}
-        Me.panButtonArea = New System.Windows.Forms.Panel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 144}
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblCompany, Me.lblBill, Me.lblPonuda, Me.lblUserAssigned, Me.lblNalogStatus, Me.lblNalogType, Me.statSER_DATE_DELIVERY, Me.dtDatePickUP})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblStatusDate, Me.statSER_DATUM_STATUSA, Me.txtLokacija, Me.statSER_LOKACIJA, Me.txtPrijemniBroj, Me.statSER_PRIJEMNI_BROJ, Me.txtNapomena, Me.txtNapomena_INTERNA})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtDateRokIsporuke, Me.Label20, Me.lblTitle, Me.Label18, Me.lblOrganizationUnit, Me.statFIN_RACUN, Me.statBASE_COMPANY, Me.statSER_DATE_PRIJEM})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtDatePrijem, Me.statBASE_Contact, Me.lblTitle4, Me.statSER_DATE_NOTIFICATION, Me.dtDateObavjesti, Me.statFIN_PONUDA, Me.statSER_DODJELJEN, Me.statSER_NALOG_VRSTA})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.statSER_DATE_END, Me.dtDateFinished, Me.statSER_PRILOZI, Me.statSER_SERIJSKI_BROJ, Me.statSER_PREDMET_MODEL, Me.statSER_PREDMET, Me.lblTitle3, Me.lblTitle2})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle1, Me.statSER_NALOG_STATUS, Me.statSER_DATE_BUY, Me.dtPredmetKupnja, Me.txtOpisKvara, Me.txtPredmetDodaci, Me.txtPredmetSerijskiBroj, Me.txtPredmetModel})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtPredmetServisa, Me.lblContact, Me.grdStavke})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrintPreviewServisniNlog, Me.btnDostavljenoFacturirano, Me.btnSkladisniDokumenti, Me.btnListRadnje, Me.btnListPred, Me.btnDokumenti, Me.btnAdd, Me.btnDelete})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnDetail, Me.btnNarudzbe, Me.btnInfo, Me.btnHistory, Me.btnIzdatnica, Me.btnExcel, Me.btnRadnje, Me.btnCoppy})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnRacuni, Me.btnAkcije, Me.btnPrint_POS, Me.btnRekapitulacija, Me.btnListContacts, Me.btnListComp, Me.btnSave, Me.btnClose})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnEdit, Me.btnCancel, Me.btnListUsers, Me.btnListNalogType, Me.btnGridSettings, Me.btnArticleList, Me.btnPrintPreviewPrimka, Me.btnListNalogStatus})
-        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListOrganizationUnits})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.UltraTabControl2, Me.UltraTabSharedControlsPage5, Me.UltraTabSharedControlsPage6, Me.UltraTabSharedControlsPage7, Me.UltraTabPageControl7, Me.UltraTabPageControl2, Me.SplitContainer2, Me.pan1})
-        Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.pan3, Me.pan2, Me.SplitContainer1, Me.pan4, Me.panMain})
-        Me.Controls.Add(Me.panMainArea)
-        Me.Controls.Add(Me.panButtonArea)
-        Me.ClientSize = New System.Drawing.Size(1000, 740)
+        Dim UltraTabControl2_Tab1 As New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "BASE", .Text = "NAPOMENA", .TabPage = Me.UltraTabPageControl7}
+        Dim UltraTabControl2_Tab2 As New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "INTERNA", .Text = "NAPOMENA-INTERNA", .TabPage = Me.UltraTabPageControl2}
+        Me.UltraTabControl2.Tabs.AddRange(New Infragistics.Win.UltraWinTabControl.UltraTab() {UltraTabControl2_Tab1, UltraTabControl2_Tab2})
+        Me.UltraTabControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.UltraTabPageControl7, Me.UltraTabPageControl2})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrintPreviewServisniNlog, Me.btnPrintPreviewPrimka, Me.btnPrint_POS, Me.btnDokumenti, Me.btnRadnje, Me.btnSkladisniDokumenti, Me.btnDostavljenoFacturirano, Me.btnIzdatnica})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnNarudzbe, Me.btnRacuni, Me.btnAkcije, Me.btnRekapitulacija, Me.btnCoppy, Me.btnExcel, Me.btnHistory, Me.btnInfo})
+        Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnEdit, Me.btnSave, Me.btnCancel, Me.btnClose})
+        Me.panMain.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdStavke, Me.panGridButtons, Me.panFields})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.statSER_PRIJEMNI_BROJ, Me.txtPrijemniBroj, Me.statBASE_COMPANY, Me.lblCompany, Me.btnListComp, Me.statBASE_Contact, Me.lblContact, Me.btnListContacts})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.statSER_PREDMET, Me.txtPredmetServisa, Me.btnListPred, Me.statSER_PREDMET_MODEL, Me.txtPredmetModel, Me.statSER_SERIJSKI_BROJ, Me.txtPredmetSerijskiBroj, Me.statSER_PRILOZI})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtPredmetDodaci, Me.statSER_LOKACIJA, Me.txtLokacija, Me.statSER_DATE_BUY, Me.dtPredmetKupnja, Me.statFIN_PONUDA, Me.lblPonuda, Me.statFIN_RACUN})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBill, Me.statSER_DATE_PRIJEM, Me.dtDatePrijem, Me.statSER_NALOG_VRSTA, Me.lblNalogType, Me.btnListNalogType, Me.statSER_NALOG_STATUS, Me.lblNalogStatus})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListNalogStatus, Me.statSER_DATUM_STATUSA, Me.lblStatusDate, Me.statSER_DODJELJEN, Me.lblUserAssigned, Me.btnListUsers, Me.Label18, Me.lblOrganizationUnit})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnListOrganizationUnits, Me.statSER_DATE_NOTIFICATION, Me.dtDateObavjesti, Me.Label20, Me.dtDateRokIsporuke, Me.statSER_DATE_END, Me.dtDateFinished, Me.statSER_DATE_DELIVERY})
+        Me.panFields.Controls.AddRange(New System.Windows.Forms.Control() {Me.dtDatePickUP, Me.lblTitle3, Me.btnListRadnje, Me.txtOpisKvara, Me.UltraTabControl2})
+        Me.UltraTabPageControl7.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNapomena})
+        Me.UltraTabPageControl2.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNapomena_INTERNA})
+        Me.panGridButtons.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle4, Me.btnAdd, Me.btnDetail, Me.btnDelete, Me.btnArticleList, Me.btnGridSettings})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.panMain, Me.panButtonArea, Me.pan4, Me.lblTitle})
+        Me.ClientSize = New System.Drawing.Size(1240, 760)
+        Me.Text = "Servisni nalog"
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "frm_SER_ServisniNalog_BASE"
