@@ -22,7 +22,7 @@
         Me.bwPrint_A4 = New System.ComponentModel.BackgroundWorker()
         Me.btnFind = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFind", .Text = "&Traži", .Location = New System.Drawing.Point(147, 354), .Size = New System.Drawing.Size(90, 30), .TabIndex = 19}
         Me.btnPrint = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnPrint", .Text = "&Ispis", .Location = New System.Drawing.Point(294, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 3}
-        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(919, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 8}
+        Me.btnClose = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnClose", .Text = "&Zatvori", .Location = New System.Drawing.Point(735, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 7}
         Me.btnOK = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnOK", .Text = "Odaberi", .Location = New System.Drawing.Point(6, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 0}
         Me.btnCancel = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnCancel", .Text = "&Odustani", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
         Me.btnListUsers = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListUsers", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
@@ -37,7 +37,7 @@
         Me.btnDetail = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDetail", .Text = "Detalji", .Location = New System.Drawing.Point(102, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 1}
         Me.btnDelete = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnDelete", .Text = "Briši", .Location = New System.Drawing.Point(198, 6), .Size = New System.Drawing.Size(90, 30), .TabIndex = 2}
         Me.btnListaNU = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnListaNU", .Text = "...", .Location = New System.Drawing.Point(204, 0), .Size = New System.Drawing.Size(26, 24), .TabIndex = 1}
-        Me.btnFiskalCheck = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFiskalCheck", .Text = "Provjera fiskalizacije", .Location = New System.Drawing.Point(735, 6), .Size = New System.Drawing.Size(178, 30), .TabIndex = 7}
+        Me.btnFiskalCheck = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnFiskalCheck", .Text = "Provjera fiskalizacije", .Location = New System.Drawing.Point(831, 6), .Size = New System.Drawing.Size(178, 30), .TabIndex = 8}
         Me.cb_POS_PRINT_TWO_ROWS = New System.Windows.Forms.CheckBox() With {.Name = "cb_POS_PRINT_TWO_ROWS", .Text = "POS ispis u dva retka", .Location = New System.Drawing.Point(147, 325), .Size = New System.Drawing.Size(260, 24), .TabIndex = 18}
         Me.lblTitle = New System.Windows.Forms.Label() With {.Name = "lblTitle", .Height = 34, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 0}
         Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = "REZULTATI", .Height = 24, .Dock = System.Windows.Forms.DockStyle.Top, .TabIndex = 4}
@@ -46,8 +46,8 @@
         Me.Label8 = New System.Windows.Forms.Label() With {.Name = "Label8", .Text = "Do:", .Location = New System.Drawing.Point(148, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 2}
         Me.Label6 = New System.Windows.Forms.Label() With {.Name = "Label6", .Text = "Od:", .Location = New System.Drawing.Point(0, 3), .Size = New System.Drawing.Size(30, 21), .TabIndex = 0}
         Me.cbDate = New System.Windows.Forms.CheckBox() With {.Name = "cbDate", .Text = "Datum računa", .Location = New System.Drawing.Point(8, 38), .Size = New System.Drawing.Size(135, 21), .TabIndex = 1}
-        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Location = New System.Drawing.Point(182, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 3}
-        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Location = New System.Drawing.Point(34, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 1}
+        Me.dtEnd = New System.Windows.Forms.DateTimePicker() With {.Name = "dtEnd", .Format = System.Windows.Forms.DateTimePickerFormat.Short, .Location = New System.Drawing.Point(182, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 3}
+        Me.dtStart = New System.Windows.Forms.DateTimePicker() With {.Name = "dtStart", .Format = System.Windows.Forms.DateTimePickerFormat.Short, .Location = New System.Drawing.Point(34, 0), .Size = New System.Drawing.Size(110, 24), .TabIndex = 1}
         Me.cbUser = New System.Windows.Forms.CheckBox() With {.Name = "cbUser", .Text = "Korisnik", .Location = New System.Drawing.Point(8, 125), .Size = New System.Drawing.Size(135, 21), .TabIndex = 7}
         Me.cbNacinPlacanja = New System.Windows.Forms.CheckBox() With {.Name = "cbNacinPlacanja", .Text = "Način plaćanja", .Location = New System.Drawing.Point(8, 154), .Size = New System.Drawing.Size(135, 21), .TabIndex = 9}
         Me.cbPoslovniProstor = New System.Windows.Forms.CheckBox() With {.Name = "cbPoslovniProstor", .Text = "Posl. prostor", .Location = New System.Drawing.Point(8, 183), .Size = New System.Drawing.Size(135, 21), .TabIndex = 11}
@@ -64,8 +64,8 @@
         Me.lblOznaka_NU = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOznaka_NU", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(0, 0), .Size = New System.Drawing.Size(200, 24), .TabIndex = 0}
         Me.cbNU = New System.Windows.Forms.CheckBox() With {.Name = "cbNU", .Text = "Naplatni uređaj", .Location = New System.Drawing.Point(8, 212), .Size = New System.Drawing.Size(135, 21), .TabIndex = 13}
         Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 6}
-        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAdd, Me.btnDetail, Me.btnDelete, Me.btnPrint, Me.btnPrint_POS, Me.btnExportExcel, Me.btnRekapitulacija, Me.btnFiskalCheck})
-        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnClose})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnAdd, Me.btnDetail, Me.btnDelete, Me.btnPrint, Me.btnPrint_POS, Me.btnExportExcel, Me.btnRekapitulacija, Me.btnClose})
+        Me.pan2.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFiskalCheck})
         Me.panSelect.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnOK, Me.btnCancel})
         Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblTitle2, Me.cbDate, Me.panDate, Me.cbCompany, Me.panCompany, Me.cbContact, Me.panContact, Me.cbUser})
         Me.pan1.Controls.AddRange(New System.Windows.Forms.Control() {Me.panUser, Me.cbNacinPlacanja, Me.panNacinPlacanja, Me.cbPoslovniProstor, Me.panPoslovniProstor, Me.cbNU, Me.panNU, Me.cbR1})

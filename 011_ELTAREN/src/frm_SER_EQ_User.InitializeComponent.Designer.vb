@@ -79,7 +79,7 @@
         Me.txtOIB = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOIB", .Location = New System.Drawing.Point(132, 66), .Size = New System.Drawing.Size(150, 24), .TabIndex = 5}
         Me.txtSurname = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtSurname", .Location = New System.Drawing.Point(132, 37), .Size = New System.Drawing.Size(220, 24), .TabIndex = 3}
         Me.txtName = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtName", .Location = New System.Drawing.Point(132, 8), .Size = New System.Drawing.Size(220, 24), .TabIndex = 1}
-        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.txtDescription = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtDescription", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .TabIndex = 0}
         Me.Label21 = New System.Windows.Forms.Label() With {.Name = "Label21", .Text = "E-mail:", .Location = New System.Drawing.Point(372, 243), .Size = New System.Drawing.Size(130, 21), .TabIndex = 43}
         Me.Label22 = New System.Windows.Forms.Label() With {.Name = "Label22", .Text = "E-mail 2:", .Location = New System.Drawing.Point(372, 272), .Size = New System.Drawing.Size(130, 21), .TabIndex = 46}
         Me.cmbTown = New Infragistics.Win.UltraWinEditors.UltraComboEditor() With {.Name = "cmbTown", .Location = New System.Drawing.Point(506, 66), .Size = New System.Drawing.Size(220, 24), .TabIndex = 32}

@@ -83,8 +83,8 @@
         Me.dtDateRokIsporuke = New Infragistics.Win.UltraWinSchedule.UltraCalendarCombo() With {.Name = "dtDateRokIsporuke", .Location = New System.Drawing.Point(583, 182), .Size = New System.Drawing.Size(180, 24), .TabIndex = 39}
         Me.Label20 = New System.Windows.Forms.Label() With {.Name = "Label20", .Text = "Rok isporuke:", .Location = New System.Drawing.Point(414, 185), .Size = New System.Drawing.Size(165, 21), .TabIndex = 38}
         Me.txtPredmetServisa = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtPredmetServisa", .Location = New System.Drawing.Point(134, 66), .Size = New System.Drawing.Size(149, 24), .TabIndex = 8}
-        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
-        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .TabIndex = 0}
+        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .TabIndex = 0}
         Me.lblOprema = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblOprema", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 182), .Size = New System.Drawing.Size(229, 24), .TabIndex = 17}
         Me.statSER_OPREMA = New System.Windows.Forms.Label() With {.Name = "statSER_OPREMA", .Text = "Oprema:", .Location = New System.Drawing.Point(8, 185), .Size = New System.Drawing.Size(122, 21), .TabIndex = 16}
         Me.UltraTextEditor1 = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "UltraTextEditor1"}
@@ -107,7 +107,7 @@
         Me.lblTitle2 = New System.Windows.Forms.Label() With {.Name = "lblTitle2", .Text = ""}
         Me.lblTitle1 = New System.Windows.Forms.Label() With {.Name = "lblTitle1", .Text = ""}
         Me.Label1 = New System.Windows.Forms.Label() With {.Name = "Label1", .Text = "Status naloga:", .Location = New System.Drawing.Point(414, 69), .Size = New System.Drawing.Size(165, 21), .TabIndex = 28}
-        Me.txtOpisKvara = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOpisKvara", .AutoSize = False, .Multiline = True, .Location = New System.Drawing.Point(780, 36), .Size = New System.Drawing.Size(260, 100), .TabIndex = 46}
+        Me.txtOpisKvara = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtOpisKvara", .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .Location = New System.Drawing.Point(780, 36), .Size = New System.Drawing.Size(260, 100), .TabIndex = 46}
         Me.txtVoziloSasija = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtVoziloSasija", .Location = New System.Drawing.Point(134, 124), .Size = New System.Drawing.Size(260, 24), .TabIndex = 13}
         Me.txtVoziloModel = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtVoziloModel", .Location = New System.Drawing.Point(134, 95), .Size = New System.Drawing.Size(260, 24), .TabIndex = 11}
         Me.lblContact = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblContact", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(134, 37), .Size = New System.Drawing.Size(229, 24), .TabIndex = 4}

@@ -46,9 +46,9 @@
         Me.UltraTabSharedControlsPage2 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage2"}
         Me.UltraTabSharedControlsPage3 = New Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage() With {.Name = "UltraTabSharedControlsPage3"}
         Me.UltraTabPageControl1 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl1", .TabIndex = 0}
-        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.txtNapomena = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .TabIndex = 0}
         Me.UltraTabPageControl4 = New Infragistics.Win.UltraWinTabControl.UltraTabPageControl() With {.Name = "UltraTabPageControl4", .TabIndex = 1}
-        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .TabIndex = 0}
+        Me.txtNapomena_INTERNA = New Infragistics.Win.UltraWinEditors.UltraTextEditor() With {.Name = "txtNapomena_INTERNA", .Dock = System.Windows.Forms.DockStyle.Fill, .AutoSize = False, .Multiline = True, .Scrollbars = System.Windows.Forms.ScrollBars.Vertical, .TabIndex = 0}
         Me.neCount = New Infragistics.Win.UltraWinEditors.UltraNumericEditor() With {.Name = "neCount", .Location = New System.Drawing.Point(152, 124), .Size = New System.Drawing.Size(120, 24), .TabIndex = 13}
         Me.btnURA = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnURA", .Text = "Ulazni računi - kooperanti", .Location = New System.Drawing.Point(6, 108), .Size = New System.Drawing.Size(168, 30), .TabIndex = 3}
         Me.btnRacuni = New Infragistics.Win.Misc.UltraButton() With {.Name = "btnRacuni", .Text = "Računi vezani za nalog", .Location = New System.Drawing.Point(6, 142), .Size = New System.Drawing.Size(168, 30), .TabIndex = 4}
