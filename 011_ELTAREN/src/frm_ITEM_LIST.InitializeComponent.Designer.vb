@@ -1,4 +1,4 @@
-﻿Partial Class frm_ITEM_LIST
+Partial Class frm_ITEM_LIST
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside

@@ -1,4 +1,4 @@
-﻿Partial Class frm_IZV_CHOSE_0
+Partial Class frm_IZV_CHOSE_0
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
 

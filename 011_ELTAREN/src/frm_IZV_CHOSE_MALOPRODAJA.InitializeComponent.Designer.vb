@@ -1,4 +1,4 @@
-﻿Partial Class frm_IZV_CHOSE_MALOPRODAJA
+Partial Class frm_IZV_CHOSE_MALOPRODAJA
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
 

@@ -1,4 +1,4 @@
-﻿Partial Class frm_IZV_FIN_RUC_ARTICAL
+Partial Class frm_IZV_FIN_RUC_ARTICAL
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
     ' the label that names it, in their tab order; buttons in a bar.

@@ -1,4 +1,4 @@
-﻿Partial Class frm_IZV_FIN_SO_ARTIKLI_POJED
+Partial Class frm_IZV_FIN_SO_ARTIKLI_POJED
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
     ' the label that names it, in their tab order; buttons in a bar.

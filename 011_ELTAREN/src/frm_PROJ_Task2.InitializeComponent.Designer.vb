@@ -1,4 +1,4 @@
-﻿Partial Class frm_PROJ_Task2
+Partial Class frm_PROJ_Task2
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
 

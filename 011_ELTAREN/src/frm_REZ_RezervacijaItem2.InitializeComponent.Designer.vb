@@ -1,4 +1,4 @@
-﻿Partial Class frm_REZ_RezervacijaItem2
+Partial Class frm_REZ_RezervacijaItem2
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
     Private panStavkeButtons As System.Windows.Forms.FlowLayoutPanel

@@ -1,4 +1,4 @@
-﻿Partial Class frm_RM_ADMIN_SYSTEM
+Partial Class frm_RM_ADMIN_SYSTEM
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
 

@@ -1,4 +1,4 @@
-﻿Partial Class frm_RM_INVENTURA
+Partial Class frm_RM_INVENTURA
     Private components As System.ComponentModel.IContainer
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel

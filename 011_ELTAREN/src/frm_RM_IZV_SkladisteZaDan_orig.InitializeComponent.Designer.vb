@@ -1,4 +1,4 @@
-﻿Partial Class frm_RM_IZV_SkladisteZaDan_orig
+Partial Class frm_RM_IZV_SkladisteZaDan_orig
     Private panResultFilter As System.Windows.Forms.FlowLayoutPanel
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside

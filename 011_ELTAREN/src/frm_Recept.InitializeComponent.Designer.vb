@@ -1,4 +1,4 @@
-﻿Partial Class frm_Recept
+Partial Class frm_Recept
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panMainArea As System.Windows.Forms.Panel
     Private panGridButtons As System.Windows.Forms.FlowLayoutPanel

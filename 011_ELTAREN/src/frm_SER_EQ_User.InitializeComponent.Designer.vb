@@ -1,4 +1,4 @@
-﻿Partial Class frm_SER_EQ_User
+Partial Class frm_SER_EQ_User
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside

@@ -1,4 +1,4 @@
-﻿Partial Class frm_SER_OperacijeList
+Partial Class frm_SER_OperacijeList
 
     ' The layout of this form was not kept: the controls are laid out here in columns, each field beside
     ' the label that names it, in their tab order; buttons in a bar.

@@ -1,4 +1,4 @@
-﻿Partial Class frm_SER_ServisniNalog_BASE
+Partial Class frm_SER_ServisniNalog_BASE
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panFields As System.Windows.Forms.Panel
     Private panGridButtons As System.Windows.Forms.FlowLayoutPanel

@@ -1,4 +1,4 @@
-﻿Partial Class frm_SER_ServisniNalog_OPERACIJE
+Partial Class frm_SER_ServisniNalog_OPERACIJE
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
     Private panFields As System.Windows.Forms.Panel
     Private panOperacijeButtons As System.Windows.Forms.FlowLayoutPanel

@@ -1,4 +1,4 @@
-﻿Partial Class frm_SER_Stroj
+Partial Class frm_SER_Stroj
     Private panMainArea As System.Windows.Forms.Panel
     Private panButtonArea As System.Windows.Forms.FlowLayoutPanel
 
