@@ -120,8 +120,8 @@ Partial Public Class frm_ITEM_LIST
         m_DV = dv
         M_bColumnFilter = bColumnFilter
 
-        ' The optional title defaults to an empty string, which leaves the caption blank.
-        Me.Text = sTitle
+        ' Without a title (the optional one is an empty string) the window keeps the designer's.
+        If sTitle <> "" Then Me.Text = sTitle
 
         ' Exactly one button set is visible. Choose mode offers Chose and Cancel, and plain mode
         ' offers only Close.
