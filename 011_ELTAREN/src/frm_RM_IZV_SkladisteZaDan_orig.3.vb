@@ -215,14 +215,15 @@ Partial Class frm_RM_IZV_SkladisteZaDan_orig
             bwWORK.WorkerSupportsCancellation = True
             bwWORK.WorkerReportsProgress = True
 
+            ' The dialog is given m_dvArtikli.Count, the number of articles left after
+            ' m_FilterString is applied. It exists before the worker starts, whose completion
+            ' closes it.
+            _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Dobavljanje stanja skladišta na " & DateToString(m_Filter.DateFrom, False) & "!", 0, m_dvArtikli.Count, True)
+
             ' The worker is started before the dialog opens. ShowDialog blocks until the dialog
             ' closes, so starting it afterwards would leave the dialog waiting on a worker that
             ' never ran.
             bwWORK.RunWorkerAsync()
-
-            ' The dialog is given m_dvArtikli.Count, the number of articles left after
-            ' m_FilterString is applied.
-            _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Dobavljanje stanja skladišta na " & DateToString(m_Filter.DateFrom, False) & "!", 0, m_dvArtikli.Count, True)
             ' CancelAsync only sets CancellationPending. The work stops when the DoWork handler
             ' next checks that flag, not at this moment.
             If _FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then

@@ -216,6 +216,9 @@ Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
         End Try
     End Sub
     Private Sub bwPrint_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+        ' Under Mono a worker reports to the program's first window thread, also when this form runs on
+        ' a module's thread of its own (the launcher's): it is handed on to this form's thread.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
         Try
             If Not _FRM_PROGRESS Is Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -226,6 +229,7 @@ Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
         End Try
     End Sub
     Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' _FRM_PROGRESS must be assigned before the worker starts. If it is Nothing, the empty
             ' Catch swallows the error and the grid is never bound. If the form was already
