@@ -49,8 +49,10 @@ Partial Public Class frm_RM_INVENTURA
     Private _STATE_ZERO_NO_LOAD As Boolean
     Private _SET_ZATECENO_AS_STVARNO_STANJE As Boolean
     ''' <summary>
-    ''' The worker is started before the modal progress dialog because ShowDialog blocks until the
-    ''' dialog is closed. Cancel only requests a stop. The completion handler closes the dialog.
+    ''' The worker starts once the modal progress dialog is shown (ShowDialog blocks until the dialog is
+    ''' closed). Cancel only requests a stop. The completion handler closes the dialog; under Mono a
+    ''' worker's progress and completion come to the program's first window thread, also when this
+    ''' card runs on a module's thread of the launcher, so both are handed on to the dialog's thread.
     ''' </summary>
     Public Sub LoadLista(dtImput As DataTable, _filter As BASE_FILTER, STATE_ZERO_NO_LOAD As Boolean, SET_ZATECENO_AS_STVARNO_STANJE As Boolean)
         Try
@@ -62,8 +64,8 @@ Partial Public Class frm_RM_INVENTURA
             bwWORK = New BackgroundWorker
             bwWORK.WorkerSupportsCancellation = True
             bwWORK.WorkerReportsProgress = True
-            bwWORK.RunWorkerAsync()
             _FRM_PROGRESS = New frm_HELP_PROGRES("", "Uvoz liste artikala u iventurnu listu ", 0, dtImput.Rows.Count, True)
+            AddHandler _FRM_PROGRESS.Shown, Sub() bwWORK.RunWorkerAsync()
             If _FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 bwWORK.CancelAsync()
             End If
@@ -139,6 +141,7 @@ Partial Public Class frm_RM_INVENTURA
 
     End Sub
     Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
         Try
             If _FRM_PROGRESS IsNot Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -151,6 +154,7 @@ Partial Public Class frm_RM_INVENTURA
         End Try
     End Sub
     Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' Recalculation and grid appearance run only if the progress dialog is not yet
             ' disposed. The grid is rebound in every case.

@@ -4,6 +4,8 @@ Imports Infragistics.Win.UltraWinGrid
 ''' <summary>
 ''' List of the stock-takes (inventure) of a warehouse in a period (frm_BASE_DB_Get 628, RM_IVENTURA_Get_By_Filter).
 ''' In select mode OK hands back the active stock-take in CHOSED_ID (SI_ID); otherwise a double-click opens it.
+''' Nova inventura starts one: the warehouse and articles chosen (frm_RM_INVENTURA_CHOSE), their stock list
+''' (frm_BASE_DB_Get 625) goes into the stock-take card in add mode.
 ''' </summary>
 Public Class frm_RM_INVENTURA_Administration
 
@@ -75,6 +77,31 @@ Public Class frm_RM_INVENTURA_Administration
 
     Private Sub btnFind_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFind.Click
         LoadData()
+    End Sub
+
+    Private Sub btnNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNew.Click
+        Try
+            Dim frmChose As New frm_RM_INVENTURA_CHOSE("Nova inventura", New BASE_FILTER With {.SKLADISTE_ID = m_Filter.SKLADISTE_ID, .SKLADISTE = m_Filter.SKLADISTE, .DateFrom = Now})
+            If frmChose.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dim frm As New frm_RM_INVENTURA
+                frm.SetMode(3)
+                If frmChose.m_ARTICALS_NO_LOAD Then
+                    frm.LoadasakladisteData(New DataTable, frmChose.m_Filter, False)
+                Else
+                    Dim frmGet As New frm_BASE_DB_Get
+                    frmGet.SetAction(625, frmChose.m_Filter)
+                    frmGet.ShowDialog()
+                    If frmGet.isOK Then frm.LoadLista(CType(frmGet.ResObj, DataTable), frmChose.m_Filter, frmChose.m_STATE_ZERO_NO_LOAD, frmChose.m_SET_ZATECENO_AS_STVARNO_STANJE) Else SHOW_EXCEPTION_MESSAGE(frmGet.m_bw_ErrMess)
+                    frmGet.Dispose()
+                End If
+                frm.ShowDialog()
+                If frm.ISChanged Then LoadData()
+                frm.Dispose()
+            End If
+            frmChose.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click

@@ -123,4 +123,64 @@ Public Class StockServiceJobsTests
         Assert.Contains("Sklopka " & s, sPdf)
     End Sub
 
+    ''' <summary>Picks in a list form the row whose column sColumn holds oValue, with the given button.</summary>
+    Private Shared Sub PickRow(ByVal f As Form, ByVal sColumn As String, ByVal oValue As Object, ByVal sButton As String)
+        Dim grd As UltraGrid = Ctl(Of UltraGrid)(f, "grdItems")
+        grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) Equals(r.Cells(sColumn).Value, oValue))
+        Press(f, sButton)
+    End Sub
+
+    ' A new stock-take from the stock-takes list (Nova inventura, on a module's thread as the warehouse module opens
+    ' it): the choice is refused without a warehouse; the warehouse picked and zero stock left out, the card opens in
+    ' add mode with the warehouse's two articles at their book stock (10, 5); counted 9 and 5 it is saved, and the
+    ' list then shows it.
+    <Fact>
+    Public Sub StockTake_StartedFromItsList()
+        Dim s As String = Tag()
+        Dim iA As Integer = NewArticle("Žarulja " & s, 1, 5), iB As Integer = NewArticle("Kabel " & s, 2, 10)
+        Dim iSkl As Integer = StockedWarehouse(iA, iB)
+        Dim lKnjige As List(Of String) = Nothing
+        Dim bSaved As Boolean
+        Dim iListed As Integer
+        Dim lShown As List(Of String) = Nothing
+        OnModuleThread(
+            Sub()
+                lShown = MessagesOf(
+                    Sub()
+                        Using frm As New frm_RM_INVENTURA_Administration(New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište"}, False)
+                            frm.Show()
+                            Dim iChose As Integer
+                            Assert.Equal(1, WhileOpen(Of frm_RM_INVENTURA)(
+                                Sub(c)
+                                    Dim dt As DataTable = CType(Ctl(Of UltraGrid)(c, "grdItems").DataSource, DataView).Table
+                                    lKnjige = dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NAZIV")) & "=" & CDbl(r("QUANTITY_KNJIGOVOTSTVO"))).OrderBy(Function(x) x).ToList()
+                                    c.SetArtCount(iA, 9)
+                                    c.SetArtCount(iB, 5)
+                                    Press(c, "btnSave")
+                                    bSaved = c.ISChanged
+                                    c.Close()
+                                End Sub,
+                                Sub() iChose = WhileOpen(Of frm_RM_INVENTURA_CHOSE)(
+                                    Sub(f)
+                                        f.m_Filter.SKLADISTE_ID = 0
+                                        Press(f, "btnChose")
+                                        Assert.Equal(1, WhileOpen(Of frm_RM_SkladisteLista)(Sub(l) PickRow(l, "SKL_ID", iSkl, "btnOK"), Sub() Press(f, "btnListaSkladista")))
+                                        Ctl(Of CheckBox)(f, "cb_STATE_ZERO").Checked = True
+                                        Press(f, "btnChose")
+                                    End Sub, Sub() Press(frm, "btnNew"))))
+                            Assert.Equal(1, iChose)
+                            iListed = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Count
+                        End Using
+                    End Sub)
+            End Sub)
+        ' The refused choice, then the card's question whether to load purchase prices (closed: no).
+        Assert.Equal({"Odaberite skladište!", "Želite li učitati nabavne cijene?"}, lShown)
+        Assert.Equal({"Kabel " & s & "=5", "Žarulja " & s & "=10"}, lKnjige)
+        Assert.True(bSaved)
+        Assert.Equal(1, iListed)
+        Dim dtInv As DataTable = WarehouseTests.RunAction(628, New BASE_FILTER With {.SKLADISTE_ID = iSkl, .DateFrom = Today, .DateTo = Now.AddMinutes(1)})
+        Dim oInv As New RM_Inventura(CInt(dtInv.Rows(0)("SI_ID")))
+        Assert.Equal(New Decimal() {9D, 5D}, oInv.dtStavke.Select("", "SIS_ART_ID").Select(Function(r) CDec(r("SIS_COUNT_STVARNO"))).ToArray())
+    End Sub
+
 End Class
