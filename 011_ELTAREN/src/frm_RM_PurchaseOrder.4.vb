@@ -132,7 +132,6 @@ Partial Public Class frm_RM_PurchaseOrder
 
             If result = False And message <> "" Then
                 MessageBox.Show(message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                SendKeys.Send("{ENTER}")
             End If
             Return result
         Catch ex As Exception
