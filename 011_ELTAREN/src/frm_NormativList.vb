@@ -5,6 +5,8 @@ Imports Infragistics.Win.UltraWinGrid
 ''' Production normatives (bills of materials). With bOnlyArtical the normatives made for the given
 ''' article are listed (NORMATIVS_GetByArticalID); otherwise all normatives (NORMATIVS_GetByFilter,
 ''' the search box as FIND_STRING), so that one can be given to the article. OK gives CHOSED_ID (NORM_ID).
+''' Novi normativ opens the normative card of the chosen kind (materials or operations) in add mode, for the list's
+''' article if it has one.
 ''' </summary>
 Public Class frm_NormativList
 
@@ -50,6 +52,25 @@ Public Class frm_NormativList
             GridSettingsColumns(grdItems, "ART_NAZIV", "Artikal", 200, 2, HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "NORM_DESCRIPTION", "Opis", 200, 3, HAlign.Left, Nothing)
         Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub btnNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNew.Click
+        Try
+            Dim frmChose As New frm_BASE_ChoseFORM(True)
+            frmChose.ADD_OPTION(1, "Normativ materijala", 0)
+            frmChose.ADD_OPTION(2, "Normativ operacija", 0)
+            If frmChose.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dim oNormativ As New MAT_Nornativ With {.NORM_TYPE = frmChose.OptionChosed}
+                If m_Artical IsNot Nothing Then oNormativ.ARTIKAL_ID = m_Artical.ArticleID : oNormativ.ARTIKAL_NAZIV = m_Artical.NAZIV
+                Dim frm As frm_Normativ_P1 = If(oNormativ.NORM_TYPE = 2, New frm_Normativ_P2_Operacije(oNormativ, 3), New frm_Normativ_P1(oNormativ, 3))
+                frm.ShowDialog()
+                If frm.ISChanged Then SetData()
+                frm.Dispose()
+            End If
+            frmChose.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
