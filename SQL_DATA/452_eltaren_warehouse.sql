@@ -286,3 +286,29 @@ BEGIN
      WHERE s.SIS_SI_ID = p_IVENTURA_ID;
 END
 GO
+
+-- Delivered against invoiced, per article, of a seller order, a bill or a service order (frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO,
+-- frm_BASE_DB_Get 609): KOL_DOSTAVLJENO from the outgoing warehouse documents made for it (for a bill also its own
+-- delivery document BL_SDZ_ID), KOL_FAKTURIRANO from the bills made for it (or the bill itself), ODSTUPANJE the difference.
+CREATE OR REPLACE PROCEDURE RM_OTPREMLJENO_FACTURIRANO_GetBy_FILTER(IN p_SO_ID INT, IN p_BILL_ID INT, IN p_SN_ID INT)
+BEGIN
+    SELECT a.ART_ID, a.ART_SIFRA, a.ART_NAZIV, SUM(x.DOSTAVLJENO) AS KOL_DOSTAVLJENO, SUM(x.FAKTURIRANO) AS KOL_FAKTURIRANO,
+        SUM(x.DOSTAVLJENO) - SUM(x.FAKTURIRANO) AS ODSTUPANJE
+    FROM (
+        SELECT s.SDS_ART_ID AS ART_ID, s.SDS_COUNT AS DOSTAVLJENO, 0 AS FAKTURIRANO
+        FROM SKL_DOK_ZAGLAVLJE z
+        JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID
+        JOIN SKLADISNI_DOKUMENTI d ON d.SD_ID = z.SDZ_DOCUMENT_ID
+        WHERE d.SD_IS_ULAZ = 0 AND (z.SDZ_SO_ID = p_SO_ID OR z.SDZ_SN_ID = p_SN_ID OR z.SDZ_BILL_ID = p_BILL_ID
+            OR z.SDZ_ID = (SELECT b.BL_SDZ_ID FROM BILLS b WHERE b.BL_ID = p_BILL_ID))
+        UNION ALL
+        SELECT ba.BA_ART_ID, 0, ba.BA_COUNT
+        FROM BILLS b
+        JOIN BILLS_ARTIKLI ba ON ba.BA_BL_ID = b.BL_ID
+        WHERE b.BL_SO_ID = p_SO_ID OR b.BL_SN_ID = p_SN_ID OR b.BL_ID = p_BILL_ID
+    ) x
+    JOIN ARTIKLI a ON a.ART_ID = x.ART_ID
+    GROUP BY a.ART_ID, a.ART_SIFRA, a.ART_NAZIV
+    ORDER BY a.ART_NAZIV;
+END
+GO

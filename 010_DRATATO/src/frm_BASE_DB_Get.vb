@@ -157,6 +157,9 @@ Public Class frm_BASE_DB_Get
     End Sub
 
     Private Sub bwMain_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwMain.RunWorkerCompleted
+        ' Under Mono a worker's completion comes to the program's first window thread, also for a dialog of a launcher
+        ' module's own thread: it is handed on to the dialog's thread.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwMain_RunWorkerCompleted), sender, e) : Exit Sub
         isCloseOK = True
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub

@@ -1506,9 +1506,11 @@ Public Class frm_BASE_DB_Get
     End Sub
     ''' <summary>
     ''' Sets OK on any finish, success or failure, since DoWork catches every exception. The caller
-    ''' must read isOK to know which. This runs back on the thread that started the worker.
+    ''' must read isOK to know which. This runs back on the dialog's thread: under Mono a worker's completion comes to
+    ''' the program's first window thread, also for a dialog of a launcher module's own thread, and is handed on.
     ''' </summary>
     Private Sub bwMain_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwMain.RunWorkerCompleted
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwMain_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             isCloseOK = True
             Me.DialogResult = Windows.Forms.DialogResult.OK

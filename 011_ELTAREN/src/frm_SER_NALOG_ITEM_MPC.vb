@@ -56,12 +56,13 @@ Public Class frm_SER_NALOG_ITEM_MPC
         txtOpis2 = AddRow("Dodatni opis:", New TextBox With {.Name = "txtOpis2", .Size = New Size(340, 24)}, y)
         txtOpis2.Enabled = bShowOpis
         neKolicina = AddRow("Količina:", NewNumber("neKolicina", 3, -1000000000), y)
-        neKolicina.Value = CDec(dKolicina)
         neCijena = AddRow("Cijena (MPC):", NewNumber("neCijena", 2, 0), y)
         neRabat = AddRow("Rabat %:", NewNumber("neRabat", 2, 0), y)
         neRabat.Maximum = 100
         chkDodatno = New CheckBox With {.Name = "chkDodatno", .Text = "Dodatni rad", .Location = New Point(118, y), .Size = New Size(200, 24)}
         lblUkupno = New Label With {.Name = "lblUkupno", .Location = New Point(260, y + 4), .Size = New Size(200, 22), .TextAlign = ContentAlignment.MiddleRight}
+        ' Set once the price, discount and total exist: its change shows the total.
+        neKolicina.Value = CDec(dKolicina)
         y += 34
         btnOK = New Infragistics.Win.Misc.UltraButton With {.Name = "btnOK", .Text = "U redu", .Location = New Point(258, y), .Size = New Size(96, 30)}
         btnCancel = New Infragistics.Win.Misc.UltraButton With {.Name = "btnCancel", .Text = "Odustani", .Location = New Point(362, y), .Size = New Size(96, 30)}

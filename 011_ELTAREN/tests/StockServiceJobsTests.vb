@@ -9,11 +9,15 @@ Imports Infragistics.Win.UltraWinGrid
 Public Class StockServiceJobsTests
     Implements IClassFixture(Of StartDatabase)
 
+    ''' <summary>What the splash leaves behind a good check: the local settings file (a module's start reads it again), DB_SETTINGS, a logged user.</summary>
     Public Sub New(ByVal oDB As StartDatabase)
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "stock_service_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8, .ConnectionString = oDB.ConnString}
+        G_Postavke_LOCAL.Save()
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
-        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
     End Sub
 
     Private Shared Function NewArticle(ByVal sNaziv As String, ByVal dNabava As Double, ByVal dMPC As Double) As Integer
@@ -28,6 +32,7 @@ Public Class StockServiceJobsTests
     Private Shared Function StockedWarehouse(ByVal iA As Integer, ByVal iB As Integer) As Integer
         Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
         oSkl.Insert()
+        G_SKLADISTA = Nothing
         Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
         Assert.Empty(MessageBoxesOf(Sub() Assert.NotNull(WarehouseTests.Receipt(oSkl.ID, iComp, iA, iB, "R-" & Tag()))))
         Return oSkl.ID
@@ -181,6 +186,192 @@ Public Class StockServiceJobsTests
         Dim dtInv As DataTable = WarehouseTests.RunAction(628, New BASE_FILTER With {.SKLADISTE_ID = iSkl, .DateFrom = Today, .DateTo = Now.AddMinutes(1)})
         Dim oInv As New RM_Inventura(CInt(dtInv.Rows(0)("SI_ID")))
         Assert.Equal(New Decimal() {9D, 5D}, oInv.dtStavke.Select("", "SIS_ART_ID").Select(Function(r) CDec(r("SIS_COUNT_STVARNO"))).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' For a form that loads as it opens (WhileOpen sees it at once): the answer runs once bReady says so, from a
+    ''' timer of its own (at most ~20 s later).
+    ''' </summary>
+    Private Shared Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
+        Return Sub(f As T)
+                   Dim iTicks As Integer = 0
+                   Dim oWait As New Timer With {.Interval = 100}
+                   AddHandler oWait.Tick, Sub()
+                                              iTicks += 1
+                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
+                                              oWait.Dispose()
+                                              Try
+                                                  oAnswer(f)
+                                              Catch ex As Exception
+                                                  f.Close()
+                                              End Try
+                                          End Sub
+                   oWait.Start()
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' A new service order from a service module's main window as the launcher opens it (its New page, the module's
+    ''' own settings not loaded before: varConfig_FISKALIZACIJA Nothing): partner, type, status, worker and unit as the
+    ''' pickers set them, oType typing the card's own fields; Add puts in two lines (2 and 1 of two articles of the
+    ''' service warehouse, through the item dialog and the article list, with a description), Save stores the order. Returns its ID.
+    ''' </summary>
+    Private Shared Function NewServiceOrder(Of TMain As frm_Main_Module, TCard As Form)(ByVal aArticles As Integer(), ByVal oType As Action(Of TCard), ByVal oSaved As Action(Of TCard)) As Integer
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Servis " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        ' The service warehouse as the service settings store it (the module's start reads the settings again).
+        Scalar("UPDATE DB_SETTINGS SET SER_SKLADISTE_ID = " & oSkl.ID & ", SER_HAVE_OPERACIJE = 0")
+        G_Postavke_DB = New BASE_Postavke_System
+        G_SKLADISTA = Nothing
+        G_Korisnik_Logged.USR_CAN_VIEW_WAREHOUSE_MODUL = True
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Servis_Registered = True, .IS_Robno_Registered = True}
+        varConfig_FISKALIZACIJA = Nothing
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iVrsta As Integer = CInt(Scalar("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES ('Popravak'); SELECT LAST_INSERT_ID()"))
+        Dim iStatus As Integer = CInt(Scalar("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES ('Zaprimljen'); SELECT LAST_INSERT_ID()"))
+        Dim iOU As Integer = CInt(Scalar("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES ('Radiona'); SELECT LAST_INSERT_ID()"))
+        Dim iID As Integer
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As TMain = Activator.CreateInstance(Of TMain)()
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of TCard)(
+                        Sub(crd)
+                            Dim oNalog As SER_Nalog = CType(crd.GetType().GetField("m_Nalog").GetValue(crd), SER_Nalog)
+                            oNalog.COMPANY_ID = iComp
+                            oNalog.VRSTA_ID = iVrsta
+                            oNalog.STATUS_ID = iStatus
+                            oNalog.USR_ID_ODRADIO = 1
+                            oNalog.OrganisationUnitID = iOU
+                            oType(crd)
+                            For Each a As Integer() In {New Integer() {aArticles(0), 2}, New Integer() {aArticles(1), 1}}
+                                Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(
+                                    WhenReady(Of frm_FIN_ArticleList)(Function(l) Ctl(Of UltraGrid)(l, "grdItems").Rows.Count > 0, Sub(l) PickRow(l, "ART_ID", a(0), "btnChose")),
+                                    Sub() Assert.Equal(1, WhileOpen(Of frm_SER_NALOG_ITEM_VPC)(
+                                        WhenReady(Of frm_SER_NALOG_ITEM_VPC)(Function(f) C(f, "txtArtikal").Text <> "",
+                                            Sub(f)
+                                                Ctl(Of NumericUpDown)(f, "neKolicina").Value = a(1)
+                                                C(f, "txtOpis").Text = "Ugradnja"
+                                                Press(f, "btnOK")
+                                            End Sub), Sub() Press(crd, "btnAdd")))))
+                            Next
+                            Press(crd, "btnSave")
+                            iID = oNalog.ID
+                            oSaved(crd)
+                            crd.Close()
+                        End Sub, Sub() frm.ShowPage("NEW_SERVICE_ORDER")))
+                    ' Closed as after a confirmed exit question.
+                    frm.var_IsFormCLOSE_OK = True
+                    frm.Close()
+                End Using
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown.Where(Function(x) x <> "Izlaz bez snimanja promjena?"))
+        Return iID
+    End Function
+
+    ''' <summary>The stored order's fields and its lines (article=count).</summary>
+    Private Shared Function Stored(ByVal iID As Integer) As String
+        Return CStr(Scalar("SELECT CONCAT_WS('|', SN_PROIZVOD_OPREMA, SN_OPIS_KVARA, SN_PROIZVOD_MODEL, SN_PROIZVOD_SERIJSKI_BROJ, DATE(SN_DATUM_PRIJEMA) = CURDATE()) FROM SERVISNINALOZI WHERE SN_ID = " & iID)) & "|" &
+            CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(x.SNA_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SERVISNINALOZI_ARTIKLI x JOIN ARTIKLI a ON a.ART_ID = x.SNA_ART_ID WHERE x.SNA_SN_ID = " & iID))
+    End Function
+
+    ' A service work order (Radni nalog - servis) from the service module's New page: the subject, fault, model and
+    ' serial number typed on the card, two lines added, the order is stored with them.
+    <Fact>
+    Public Sub ServiceOrder_StoredFromTheServiceModule()
+        Dim s As String = Tag()
+        Dim aArt As Integer() = {NewArticle("Ležaj " & s, 8, 12), NewArticle("Remen " & s, 4, 6)}
+        Dim iID As Integer = NewServiceOrder(Of frm_Main_SERVIS, frm_SER_ServisniNalog_BASE)(aArt,
+            Sub(crd)
+                C(crd, "txtPredmetServisa").Text = "Perilica " & s
+                C(crd, "txtOpisKvara").Text = "Ne centrifugira"
+                C(crd, "txtPredmetModel").Text = "WM-7"
+                C(crd, "txtPredmetSerijskiBroj").Text = "SN-1"
+            End Sub, Sub(crd) Return)
+        Assert.True(iID > 0)
+        Assert.Equal("Perilica " & s & "|Ne centrifugira|WM-7|SN-1|1|Ležaj " & s & "=2,Remen " & s & "=1", Stored(iID))
+    End Sub
+
+    ' A car service order from the car-service module's New page: the subject, fault, model and chassis number typed,
+    ' two lines added through Add, the order is stored with them; its delivered-against-invoiced list (DostavljenoFact)
+    ' shows an issue note of 2 of the first article for it, none invoiced.
+    <Fact>
+    Public Sub CarServiceOrder_StoredWithItsFieldsAndLines()
+        Dim s As String = Tag()
+        Dim aArt As Integer() = {NewArticle("Filter ulja " & s, 8, 12), NewArticle("Ulje 5W30 " & s, 4, 6)}
+        ' The car-service kind of order, as the local service settings store it.
+        G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 1
+        G_Postavke_LOCAL.Save()
+        Dim lDostava As List(Of String) = Nothing
+        Dim iID As Integer
+        Try
+            iID = NewServiceOrder(Of frm_Main_AUTO_SERVIS, frm_SER_ServisniNalog_AUTO)(aArt,
+                Sub(crd)
+                    C(crd, "txtPredmetServisa").Text = "Golf " & s
+                    C(crd, "txtOpisKvara").Text = "Mali servis"
+                    C(crd, "txtVoziloModel").Text = "Golf VII"
+                    C(crd, "txtVoziloSasija").Text = "WVW123"
+                End Sub,
+                Sub(crd)
+                    Dim iNalog As Integer = crd.m_Nalog.ID
+                    Dim iDoc As Integer = CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_SN_ID, SDZ_DATE_DOCUMENT) VALUES (" & G_Postavke_DB.SER_SKLADISTE_ID & ", 2, " & iNalog & ", NOW()); SELECT LAST_INSERT_ID()"))
+                    Scalar("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT) VALUES (" & iDoc & ", " & aArt(0) & ", 2)")
+                    Assert.Equal(1, WhileOpen(Of frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO)(
+                        Sub(f)
+                            lDostava = Ctl(Of UltraGrid)(f, "grdItems").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("ART_NAZIV").Value) & "|" &
+                                CDbl(r.Cells("KOL_DOSTAVLJENO").Value) & "|" & CDbl(r.Cells("KOL_FAKTURIRANO").Value) & "|" & CDbl(r.Cells("ODSTUPANJE").Value)).ToList()
+                            f.Close()
+                        End Sub, Sub() Press(crd, "btnDostavljenoFacturirano")))
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 0
+            G_Postavke_LOCAL.Save()
+        End Try
+        Assert.Equal("Golf " & s & "|Mali servis|Golf VII|WVW123|1|Filter ulja " & s & "=2,Ulje 5W30 " & s & "=1", Stored(iID))
+        Assert.Equal({"Filter ulja " & s & "|2|0|2"}, lDostava)
+    End Sub
+
+    ' A new normative from the production module's normatives list (Novi normativ, materials chosen): Save without a
+    ' title is refused; the product and two materials are picked from the article list, a material's quantity is
+    ' changed in the grid and it is saved with them, and the list then shows it.
+    <Fact>
+    Public Sub Normative_CreatedFromItsList()
+        Dim s As String = Tag()
+        Dim iStol As Integer = NewArticle("Stol " & s, 100, 250), iDaska As Integer = NewArticle("Daska " & s, 5, 12), iVijak As Integer = NewArticle("Vijak " & s, 0.1, 0.2)
+        Dim iNorm As Integer
+        Dim lListed As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_NormativList(False, Nothing, False)
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_Normativ_P1)(
+                        Sub(n)
+                            Press(n, "btnSave")
+                            Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Sub(l) PickRow(l, "ART_ID", iStol, "btnChose"), Sub() Press(n, "btnListArtikal")))
+                            C(n, "txtNaslov").Text = "Stol hrastov " & s
+                            For Each iMat As Integer In {iDaska, iVijak}
+                                Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Sub(l) PickRow(l, "ART_ID", iMat, "btnChose"), Sub() Press(n, "btnAddItem")))
+                            Next
+                            Dim dt As DataTable = CType(Ctl(Of UltraGrid)(n, "grdItems").DataSource, DataTable)
+                            dt.Rows.Cast(Of DataRow).First(Function(r) CStr(r("NAZIV")) = "Daska " & s)("QUANTITY") = 4
+                            Press(n, "btnSave")
+                            iNorm = n.m_Normativ.ID
+                        End Sub,
+                        Sub() Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(
+                            Sub(f)
+                                Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1)
+                                f.StartActiveRowOption()
+                            End Sub, Sub() Press(frm, "btnNew")))))
+                    lListed = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Cast(Of UltraGridRow).Where(Function(r) CInt(r.Cells("NORM_ID").Value) = iNorm).
+                        Select(Function(r) CStr(r.Cells("NORM_NAME").Value) & "|" & CStr(r.Cells("ART_NAZIV").Value)).ToList()
+                End Using
+            End Sub)
+        Assert.Equal({"Upišite naslov normativa."}, lShown)
+        Assert.Equal({"Stol hrastov " & s & "|Stol " & s}, lListed)
+        Dim oStored As New MAT_Nornativ(iNorm)
+        Assert.Equal(1, oStored.NORM_TYPE)
+        Assert.Equal({"Daska " & s & "=4", "Vijak " & s & "=1"}, oStored.DT_ARTIKLI.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NAZIV")) & "=" & CDbl(r("QUANTITY"))).OrderBy(Function(x) x).ToArray())
     End Sub
 
 End Class
