@@ -8,7 +8,6 @@ Public Class frm_Main_AUTO_SERVIS
 
     Public Sub New()
         MyBase.New()
-        frm_Main_SERVIS.LoadServisSettings()
         m_WelcomeModul = 5
         StartModule("AUTO SERVIS",
                     "SERVICE_ORDERS", "Radni nalozi", "NEW_SERVICE_ORDER", "Novi radni nalog", "VOZILA", DRATATO.mod_Language.SetControlStatic("Vozila", "SER_PREDMET_MN_NOM", False),

@@ -8,7 +8,6 @@ Public Class frm_Main_SERVIS
 
     Public Sub New()
         MyBase.New()
-        LoadServisSettings()
         m_WelcomeModul = 5
         StartModule("SERVIS",
                     "SERVICE_ORDERS", "Servisni nalozi", "NEW_SERVICE_ORDER", "Novi servisni nalog",
@@ -19,18 +18,6 @@ Public Class frm_Main_SERVIS
 
     Protected Overrides Sub ShowModulePage(ByVal PageName As String)
         If Not ShowServisPage(Me, PageName) Then ShowCommonPage(PageName)
-    End Sub
-
-    ''' <summary>
-    ''' The settings the service cards read (varConfig_FISKALIZACIJA, the certificate, the barcode scanner, the bill
-    ''' layout), loaded as the work-order module's main window (frm_Main_RadniNaloziOperacije) loads them.
-    ''' </summary>
-    Friend Shared Sub LoadServisSettings()
-        mod_CONFIG.Init_Config_CERTIFIKAT()
-        mod_CONFIG.Init_Config_GetCertificate()
-        mod_CONFIG.Init_Config_Fiskalizacija()
-        mod_CONFIG.Init_Config_BARCODE_SCANNER()
-        mod_CONFIG.Init_Config_IZGLED_RACUNA()
     End Sub
 
     ''' <summary>

@@ -8,7 +8,6 @@ Public Class frm_Main_SERVIS_OPTOMETRIJA
 
     Public Sub New()
         MyBase.New()
-        frm_Main_SERVIS.LoadServisSettings()
         m_WelcomeModul = 5
         StartModule("OPTOMETRIJA",
                     "SERVICE_ORDERS", "Nalozi", "NEW_SERVICE_ORDER", "Novi nalog", "RECEPTI", "Recepti",

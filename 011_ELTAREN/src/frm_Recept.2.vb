@@ -142,8 +142,6 @@ Partial Public Class frm_Recept
     Public Function SetData() As Boolean
         SetData = True
         Try
-            ' The fiscal configuration is loaded on first use, before its setting is read.
-            If varConfig_FISKALIZACIJA Is Nothing Then Init_Config_Fiskalizacija()
             If mod_Global_FIN.varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE = True Then
                 Try
                     Dim [oF] As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)

@@ -307,8 +307,6 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             If m_mode = 3 Then
                 ' A new order needs a user code to set who created it. Without this setting, the
                 ' logged-in user is used.
-                ' The fiscal configuration is loaded on first use, before its setting is read.
-                If varConfig_FISKALIZACIJA Is Nothing Then Init_Config_Fiskalizacija()
                 If varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE Then
                     Try
 
