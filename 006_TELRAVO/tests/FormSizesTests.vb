@@ -16,17 +16,7 @@ Public Class FormSizesTests
     Private Shared ReadOnly m_OutsideByDesign As String() = {"frm_PN_LocoVoznja.btnPrint", "frm_PN_PutniNalog.btnPrint"}
 
     Public Sub New(ByVal oDB As StartDatabase)
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_sizes_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(sDir)
-        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
-        G_Postavke_LOCAL = New BASE_Postavke_Local
-        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
-        G_Postavke_LOCAL.RemindAlarm = False
-        G_Postavke_LOCAL.Save()
-        mod_Functions.LoadPostavkeLocal()
-        Dim bOK As Boolean
-        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
-        Assert.True(bOK)
+        LauncherTests.SplashDone(oDB)
         G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_CRM_Registered = True,
             .IS_Campaigns_Registered = True, .IS_Prodaja_Registered = True, .IS_PutniNalozi_Registered = True, .IS_Robno_Registered = True,
             .IS_Servis_Registered = True, .IS_Blagajna_Registered = True, .IS_Clanarine_Registered = True, .IS_Maloprodaja_Registered = True,

@@ -11,6 +11,14 @@ Public Class LauncherTests
 
     Public Sub New(ByVal oDB As StartDatabase)
         m_DB = oDB
+        AtTheLogin(oDB)
+    End Sub
+
+    ''' <summary>
+    ''' What the splash leaves after a good check: a new application folder whose local settings file points at the
+    ''' database, and DB_SETTINGS loaded.
+    ''' </summary>
+    Friend Shared Sub SplashDone(ByVal oDB As StartDatabase)
         Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(sDir)
         G_ApplicationPath = sDir & Path.DirectorySeparatorChar
@@ -22,6 +30,11 @@ Public Class LauncherTests
         Dim bOK As Boolean
         MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
         Assert.True(bOK)
+    End Sub
+
+    ''' <summary>The launcher at its login panel: SplashDone, and nobody logged yet.</summary>
+    Friend Shared Sub AtTheLogin(ByVal oDB As StartDatabase)
+        SplashDone(oDB)
         ' The database is of the running program's version (the login compares the two and asks to
         ' update the database when the program is newer; here the program is the test host).
         Dim oVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.ExecutablePath)

@@ -7,27 +7,7 @@ Public Class LauncherTilesTests
     Implements IClassFixture(Of StartDatabase)
 
     Public Sub New(ByVal oDB As StartDatabase)
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "telravo_tiles_" & Guid.NewGuid().ToString("N").Substring(0, 8))
-        Directory.CreateDirectory(sDir)
-        G_ApplicationPath = sDir & Path.DirectorySeparatorChar
-        G_Postavke_LOCAL = New BASE_Postavke_Local
-        G_Postavke_LOCAL.ConnectionString = oDB.ConnString
-        G_Postavke_LOCAL.RemindAlarm = False
-        G_Postavke_LOCAL.Save()
-        mod_Functions.LoadPostavkeLocal()
-        Dim bOK As Boolean
-        MessageBoxesOf(Sub() bOK = mod_Functions.LoadPostavkeDB())
-        Assert.True(bOK)
-        ' The database is of the running program's version (here the test host's), so the login
-        ' does not ask to update it.
-        Dim oVer As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.ExecutablePath)
-        Using oConn As New SqlClient.SqlConnection(oDB.ConnString), oCmd As New SqlClient.SqlCommand("UPDATE DB_SETTINGS SET BASE_VERZIJA_TELRAVO = @V", oConn)
-            oCmd.Parameters.AddWithValue("@V", oVer.ProductMajorPart & "." & oVer.ProductMinorPart & ".0")
-            oConn.Open()
-            oCmd.ExecuteNonQuery()
-        End Using
-        G_Korisnik_Logged = Nothing
-        G_IsLogged = False
+        LauncherTests.AtTheLogin(oDB)
     End Sub
 
     Private Shared Function Boxes() As IEnumerable(Of Form)
