@@ -55,7 +55,12 @@ Public Class frm_Main_SERVIS
                     frmC.ADD_OPTION(2, "Postavke servisa - lokalno", 0)
                     frmC.ADD_OPTION(99, "Odustani", 0)
                     If frmC.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        If frmC.OptionChosed = 1 Then .ShowModal(New frm_Admin_SYSTEM_SERVIS)
+                        If frmC.OptionChosed = 1 Then
+                            ' Loaded before it opens, as every other caller does: unloaded it shows nothing and saves blanks.
+                            Dim frmS As New frm_Admin_SYSTEM_SERVIS
+                            frmS.RefreshData()
+                            .ShowModal(frmS)
+                        End If
                         If frmC.OptionChosed = 2 Then .ShowModal(New frm_ADMIN_LOCAL_SERVIS_ORIG)
                     End If
                     frmC.Dispose()
