@@ -228,3 +228,28 @@ BEGIN
     ORDER BY a.ART_NAZIV;
 END
 GO
+
+-- The materials of a production order (SN_ART_NORMATIV_ID, SN_ART_COUNT pieces) against what its outgoing warehouse
+-- documents have issued (DAL_DB_SERVIS.SERVISNI_NALOZG_RASPOLOZIVOST_ARTIKALA, frm_BASE_DB_Get action 1005; the issue
+-- document of the order takes ODSTUPANJE_PLAN, or ODSTUPANJE_IZLAZ with a production transit warehouse): per material
+-- the normative's amount times the pieces less the amount issued.
+CREATE OR REPLACE PROCEDURE SRV_RASPOLOZIVOST_ARTIKALA(IN p_SN_ID INT)
+BEGIN
+    SELECT x.ART_ID, SUM(x.PLAN) - SUM(x.IZDANO) AS ODSTUPANJE, SUM(x.PLAN) - SUM(x.IZDANO) AS ODSTUPANJE_IZLAZ,
+        SUM(x.PLAN) - SUM(x.IZDANO) AS ODSTUPANJE_PLAN
+    FROM (
+        SELECT na.NA_ARTIKAL_ID AS ART_ID, na.NA_AMOUNT * IFNULL(NULLIF(sn.SN_ART_COUNT, 0), 1) AS PLAN, 0 AS IZDANO
+        FROM SERVISNINALOZI sn
+        JOIN NORMATIV_ARTIKALS na ON na.NA_NORM_ID = sn.SN_ART_NORMATIV_ID
+        WHERE sn.SN_ID = p_SN_ID
+        UNION ALL
+        SELECT s.SDS_ART_ID, 0, s.SDS_COUNT
+        FROM SKL_DOK_ZAGLAVLJE z
+        JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID
+        JOIN SKLADISNI_DOKUMENTI d ON d.SD_ID = z.SDZ_DOCUMENT_ID
+        WHERE z.SDZ_SN_ID = p_SN_ID AND d.SD_IS_ULAZ = 0
+    ) x
+    GROUP BY x.ART_ID
+    ORDER BY MIN(x.ART_ID);
+END
+GO

@@ -1,0 +1,75 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' A production order's materials issued by its normative: the issue slip's import from the order (the slip's
+''' "Ponovni unos artikala iz naloga" for a production order of a database with operations).
+''' </summary>
+Public Class ProductionIssueTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "production_issue_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8, .ConnectionString = oDB.ConnString}
+        G_Postavke_LOCAL.Save()
+        G_ConString = oDB.ConnString
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Korisnik_Logged.USR_CAN_ADMINISTRATE_WAREHOUSE = True
+    End Sub
+
+    Private Shared Function NewMaterial(ByVal sNaziv As String) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = "P-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 10, .MPC = 12.5,
+                                       .IS_MATERIJAL = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    ' A production order of 2 tables by a normative of 4 boards and 16 screws: the issue slip of the order takes 8 and
+    ' 32 and is stored for the order; imported again after that issue it takes nothing more.
+    <Fact>
+    Public Sub ProductionOrder_IssuesItsNormativesMaterials()
+        Dim s As String = Tag()
+        Dim iDaska As Integer = NewMaterial("Daska " & s), iVijak As Integer = NewMaterial("Vijak " & s)
+        Dim iNorm As Integer = CInt(Scalar("INSERT INTO NORMATIVS (NORM_NAME, NORM_TYPE) VALUES ('Stol " & s & "', 1); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO NORMATIV_ARTIKALS (NA_NORM_ID, NA_ARTIKAL_ID, NA_AMOUNT) VALUES (" & iNorm & ", " & iDaska & ", 4), (" & iNorm & ", " & iVijak & ", 16)")
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .ART_NORMATIV_ID = iNorm, .ART_COUNT = 2, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .COMPANY_ID = CInt(Scalar("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim iMT As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('Proizvodnja " & s & "'); SELECT LAST_INSERT_ID()"))
+        Scalar("UPDATE DB_SETTINGS SET SER_HAVE_OPERACIJE = 1")
+        G_Postavke_DB = New BASE_Postavke_System
+        Dim lLines As New List(Of String)
+        Try
+            Dim lShown As List(Of String) = MessagesOf(
+                Sub()
+                    For Each bFirst As Boolean In {True, False}
+                        Using frm As New frm_RM_IZDATNICA_ORIG
+                            frm.Show()
+                            frm.SetMode(3)
+                            frm.SetSkladiste(1)
+                            ' The order as the slip's order picker sets it.
+                            frm.m_DODUMENT.SERVISNI_NALOG_ID = oNalog.ID
+                            frm.m_DODUMENT.MJESTO_TROSKA_ID = iMT
+                            Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(
+                                Sub(f)
+                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 6)
+                                    f.StartActiveRowOption()
+                                End Sub, Sub() Press(frm, "btnAutoImport")))
+                            Dim dt As DataTable = CType(Ctl(Of UltraGrid)(frm, "grdStavke").DataSource, DataView).Table
+                            lLines.Add(String.Join(",", dt.Rows.Cast(Of DataRow).Where(Function(r) Not CBool(r("DELETED"))).Select(Function(r) CStr(r("NAZIV")) & "=" & CDbl(r("QUANTITY")))))
+                            If bFirst Then Press(frm, "btnSave")
+                        End Using
+                    Next
+                End Sub)
+            Assert.Empty(lShown)
+        Finally
+            Scalar("UPDATE DB_SETTINGS SET SER_HAVE_OPERACIJE = 0")
+            G_Postavke_DB = New BASE_Postavke_System
+        End Try
+        Assert.Equal({"Daska " & s & "=8,Vijak " & s & "=32", ""}, lLines)
+        Assert.Equal("Daska " & s & "=8,Vijak " & s & "=32", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SKL_DOK_STAVKE s JOIN SKL_DOK_ZAGLAVLJE z ON z.SDZ_ID = s.SDS_SDZ_ID JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE z.SDZ_SN_ID = " & oNalog.ID)))
+    End Sub
+
+End Class
