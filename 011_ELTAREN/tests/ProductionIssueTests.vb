@@ -26,7 +26,8 @@ Public Class ProductionIssueTests
     End Function
 
     ' A production order of 2 tables by a normative of 4 boards and 16 screws: the issue slip of the order takes 8 and
-    ' 32 and is stored for the order; imported again after that issue it takes nothing more.
+    ' 32 and is stored for the order; imported again after that issue it takes nothing more. The order's card, its
+    ' warehouse documents list closed, counts that slip on the list's button.
     <Fact>
     Public Sub ProductionOrder_IssuesItsNormativesMaterials()
         Dim s As String = Tag()
@@ -62,13 +63,19 @@ Public Class ProductionIssueTests
                             If bFirst Then Press(frm, "btnSave")
                         End Using
                     Next
+                    Using frm As New frm_SER_ServisniNalog_OPERACIJE
+                        frm.Show()
+                        frm.LoadData(New SER_Nalog(oNalog.ID))
+                        Assert.Equal(1, WhileOpen(Of frm_RM_SO_BL_DOCUMENTI)(Sub(f) f.Close(), Sub() Press(frm, "btnSkladisniDokumenti")))
+                        lLines.Add(C(frm, "btnSkladisniDokumenti").Text)
+                    End Using
                 End Sub)
             Assert.Empty(lShown)
         Finally
             Scalar("UPDATE DB_SETTINGS SET SER_HAVE_OPERACIJE = 0")
             G_Postavke_DB = New BASE_Postavke_System
         End Try
-        Assert.Equal({"Daska " & s & "=8,Vijak " & s & "=32", ""}, lLines)
+        Assert.Equal({"Daska " & s & "=8,Vijak " & s & "=32", "", "Skladišni dokumenti (1)"}, lLines)
         Assert.Equal("Daska " & s & "=8,Vijak " & s & "=32", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SKL_DOK_STAVKE s JOIN SKL_DOK_ZAGLAVLJE z ON z.SDZ_ID = s.SDS_SDZ_ID JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE z.SDZ_SN_ID = " & oNalog.ID)))
     End Sub
 
