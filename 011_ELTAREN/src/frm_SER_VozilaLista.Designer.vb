@@ -24,6 +24,7 @@
         Me.lblFind = New System.Windows.Forms.Label()
         Me.btnCANCEL = New Infragistics.Win.Misc.UltraButton()
         Me.btnOK = New Infragistics.Win.Misc.UltraButton()
+        Me.btnNew = New Infragistics.Win.Misc.UltraButton()
         Me.pan1 = New System.Windows.Forms.Panel()
         Me.pan2 = New System.Windows.Forms.Panel()
         Me.panFind = New System.Windows.Forms.Panel()
@@ -80,6 +81,14 @@
         Me.btnOK.TabIndex = 1
         Me.btnOK.Text = "Odaberi"
         '
+        'btnNew
+        '
+        Me.btnNew.Location = New System.Drawing.Point(6, 8)
+        Me.btnNew.Name = "btnNew"
+        Me.btnNew.Size = New System.Drawing.Size(94, 28)
+        Me.btnNew.TabIndex = 0
+        Me.btnNew.Text = "Novi"
+        '
         'btnCANCEL
         '
         Me.btnCANCEL.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
@@ -103,6 +112,7 @@
         '
         Me.pan2.Controls.Add(Me.btnCANCEL)
         Me.pan2.Controls.Add(Me.btnOK)
+        Me.pan2.Controls.Add(Me.btnNew)
         Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.pan2.Name = "pan2"
         Me.pan2.Size = New System.Drawing.Size(350, 44)
@@ -136,6 +146,7 @@
     Friend WithEvents lblFind As System.Windows.Forms.Label
     Friend WithEvents btnCANCEL As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnOK As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnNew As Infragistics.Win.Misc.UltraButton
     Friend WithEvents pan1 As System.Windows.Forms.Panel
     Friend WithEvents pan2 As System.Windows.Forms.Panel
     Friend WithEvents panFind As System.Windows.Forms.Panel

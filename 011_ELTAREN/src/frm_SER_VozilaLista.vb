@@ -55,6 +55,19 @@ Public Class frm_SER_VozilaLista
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
+    ''' <summary>Novi opens the vehicle card in add mode, for the owner (company, contact) of the list's filter; a saved vehicle is listed.</summary>
+    Private Sub btnNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNew.Click
+        Try
+            Dim frm As New frm_SER_Vozilo
+            frm.LoadData(New cls_Vozilo With {.VLASNIK_COMPANY_ID = m_Filter.CompanyID, .VLASNIK_CONTACT_ID = m_Filter.ContactID})
+            frm.ShowDialog()
+            If frm.ISChanged Then SetData()
+            frm.Dispose()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
+    End Sub
+
     Private Sub txtFind_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtFind.KeyDown, grdItems.KeyDown
         If e.KeyCode = Keys.Enter Then
             If sender Is txtFind Then SetData() Else btnOK_Click(Nothing, Nothing)

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Vehicle / service object card (cls_Vozilo): make, model, registration, chassis and the other data
-''' of the vehicle, with its owner shown. "Spremi" stores the changes (Update) and sets ISChanged;
+''' of the vehicle, with its owner shown. "Spremi" stores the changes (Insert for a new one, else Update) and sets ISChanged;
 ''' a vehicle without registration and without chassis number is refused.
 ''' </summary>
 Public Class frm_SER_Vozilo
@@ -71,7 +71,7 @@ Public Class frm_SER_Vozilo
             m_Vozilo.GODISTE = CInt(neGodiste.Value)
             m_Vozilo.TEHNICKI = If(dtTehnicki.Checked, dtTehnicki.Value.Date, Nothing)
             m_Vozilo.NAPOMENA = txtNapomena.Text.Trim
-            m_Vozilo.Update()
+            If m_Vozilo.ID = 0 Then m_Vozilo.Insert() Else m_Vozilo.Update()
             ISChanged = True
             LoadData(m_Vozilo)
             MessageBox.Show("Spremljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
