@@ -63,6 +63,7 @@ namespace Infragistics.Win.UltraWinGrid
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
+        DataGridViewCell errorBoxCell;
         object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate; int updateDepth;
         UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
@@ -687,6 +688,9 @@ namespace Infragistics.Win.UltraWinGrid
         void OnDataError(object sender, DataGridViewDataErrorEventArgs e)
         {
             e.ThrowException = false;
+            // Mono ends the edit once more when the form is activated again after the error's box (a leave of the grid):
+            // that repeat keeps the edit without a second box, or the box would come back each time it is closed
+            if (errorBoxCell != null && errorBoxCell == Dgv.CurrentCell) { errorBoxCell = null; e.Cancel = true; return; }
             var row = RowFromDgvIndex(e.RowIndex); var col = e.ColumnIndex >= 0 ? ColumnOf(Dgv.Columns[e.ColumnIndex]) : null;
             var cde = new CellDataErrorEventArgs(false);
             CellDataError?.Invoke(this, cde);
@@ -694,7 +698,7 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception));
                 Error?.Invoke(this, ee);
-                if (!ee.Cancel && Error == null && CellDataError == null) MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                if (!ee.Cancel && Error == null && CellDataError == null) { errorBoxCell = Dgv.CurrentCell; MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error); }
             }
             if (cde.RestoreOriginalValue && !cde.StayInEditMode) Dgv.CancelEdit();
             e.Cancel = cde.StayInEditMode;
