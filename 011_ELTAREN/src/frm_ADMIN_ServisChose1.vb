@@ -19,6 +19,9 @@ Public Class frm_ADMIN_ServisChose1
                                                                           Return f
                                                                       End Function)
         AddButton("btnOdrzavanje", "Održavanje", Function() New frm_ADMIN_ODRZAVANJE())
+        ' The technologies and machines lists with their Add / Detail buttons (the operation card only chooses from them).
+        AddButton("btnTehnologije", "Tehnologije", Function() New frm_ITEM_LIST(False, 10, True, 550, 0, 0, False, False, Nothing, Nothing, "Tehnologije"))
+        AddButton("btnStrojevi", "Strojevi i oprema", Function() New frm_ITEM_LIST(False, 16, True, 550, 0, 0, False, False, Nothing, Nothing, "Strojevi i oprema"))
         Dim btnClose As New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Size = New Size(260, 40), .Location = New Point(10, 10 + m_Buttons.Count * 46)}
         AddHandler btnClose.Click, Sub() Close()
         Controls.Add(btnClose)

@@ -184,6 +184,7 @@ Partial Public Class frm_SER_Stroj
 
             ' The active flag is shown as DA in green or NE in red on a label. The checkbox is
             ' only visible in edit mode.
+            cbAktivnost.Checked = M_Stroj.SO_ACTIVE
             If M_Stroj.SO_ACTIVE = True Then
                 lblAktivnost.Text = "DA"
                 lblAktivnost.ForeColor = Color.Green

@@ -615,7 +615,8 @@ Public Class ServiceMoreTests
 
     ' The machine editor (frm_SER_Stroj) as the machines list (frm_ITEM_LIST 16) opens it: Add, a name without a type
     ' is refused ("Odaberite vrstu!"), the type is picked from the types list (18) and Save stores the machine, which
-    ' the list then shows and selects; Detail reopens it read-only with its stored values, Edit / Save changes it.
+    ' the list then shows and selects; Detail reopens it read-only with its stored values, Edit / Save changes it and
+    ' keeps it active.
     <Fact>
     Public Sub Machine_CreatedFromItsListReopenedAndChanged()
         Exec("INSERT INTO STROJEVIOPREMA_TIP (SOT_NAZIV) VALUES (@p0)", "Tokarilica " & m_sTag)
@@ -631,6 +632,7 @@ Public Class ServiceMoreTests
                             C(f, "txtNaziv").Text = sNaziv
                             C(f, "txtSerijskiBroj").Text = "SB-1"
                             C(f, "txtOznaka").Text = "T1"
+                            CType(C(f, "cbAktivnost"), CheckBox).Checked = True
                             Press(f, "btnSave")
                             Assert.True(f.Visible)
                             WhileOpen(Of frm_ITEM_LIST)(Sub(p)
@@ -665,6 +667,40 @@ Public Class ServiceMoreTests
         Assert.Equal("servis svakih 500 h", oStroj.SO_NAPOMENA)
         Assert.Equal("Tokarilica " & m_sTag, oStroj.SOT_NAZIV)
         Assert.Equal(1250.5, CDbl(oStroj.SO_PRICE_NABAVA), 2)
+        Assert.True(oStroj.SO_ACTIVE)
+    End Sub
+
+    ' The work orders' settings menu (frm_ADMIN_ServisChose1) opens the technologies and the machines lists with their
+    ' Add buttons (the operation card only chooses from them, so a fresh database had no way to get either): a
+    ' technology added there is listed; the machines list offers Add too.
+    <Fact>
+    Public Sub SettingsMenu_OpensTheTechnologiesAndMachinesListsToAddTo()
+        Dim sNaziv As String = "Lakiranje " & m_sTag
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frmMenu As New frm_ADMIN_ServisChose1
+                    frmMenu.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(Safe(Of frm_ITEM_LIST)(
+                        Sub(l)
+                            Assert.Equal(1, WhileOpen(Of frm_SER_Tehnologija)(Safe(Of frm_SER_Tehnologija)(
+                                Sub(t)
+                                    C(t, "txtNaziv").Text = sNaziv
+                                    Press(t, "btnSave")
+                                End Sub), Sub() Press(l, "btnAdd")))
+                            lSeen.Add(l.Text & "|" & CType(C(l, "grdItems"), UltraGrid).Rows.Cast(Of UltraGridRow).Any(Function(r) CStr(r.Cells("TEH_NAZIV").Value) = sNaziv))
+                            l.Close()
+                        End Sub), Sub() Press(frmMenu, "btnTehnologije")))
+                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(Safe(Of frm_ITEM_LIST)(
+                        Sub(l)
+                            lSeen.Add(l.Text & "|" & C(l, "btnAdd").Visible)
+                            l.Close()
+                        End Sub), Sub() Press(frmMenu, "btnStrojevi")))
+                End Using
+            End Sub, m_sAccept)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Empty(lShown)
+        Assert.Equal({"Tehnologije|True", "Strojevi i oprema|True"}, lSeen)
     End Sub
 
     ' The status of a stored base order changed on its card (ShowServisniNalogDetail): Edit, a status picked from the
@@ -687,7 +723,7 @@ Public Class ServiceMoreTests
             Sub()
                 Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
                     Sub(frm)
-                        lSeen.Add(C(frm, "lblNalogStatus").Text)
+                        lSeen.Add(C(frm, "lblNalogStatus").Text & "|" & C(frm, "lblOrganizationUnit").Text)
                         Press(frm, "btnEdit")
                         Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sNovi, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
                         lSeen.Add(C(frm, "lblNalogStatus").Text)
@@ -708,7 +744,7 @@ Public Class ServiceMoreTests
             End Sub, m_sAccept)
         Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
-        Assert.Equal({sStari, sNovi, sStari, sNovi & "|True|True"}, lSeen)
+        Assert.Equal({sStari & "|Servis " & m_sTag, sNovi, sStari, sNovi & "|True|True"}, lSeen)
         Assert.Equal(Today, dStatus.Date)
         Dim oStored As New SER_Nalog(oNalog.ID)
         Assert.Equal(sNovi, oStored.STATUS)
