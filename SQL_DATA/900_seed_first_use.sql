@@ -74,6 +74,12 @@ SELECT s.SNS_NAME, s.SNS_IS_FINAL, 1 FROM (SELECT 'Zaprimljen' AS SNS_NAME, 0 AS
 WHERE NOT EXISTS (SELECT 1 FROM SERVISNINALOZI_STATUS o WHERE o.SNS_NAME = s.SNS_NAME)
 GO
 
+-- An open and a final status of a work order's operations (the operation card requires one; no screen makes them).
+INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME, SNS_IS_FINAL, SNS_IS_OPERACIJA_STATUS, SNS_IS_ACTIVE)
+SELECT s.SNS_NAME, s.SNS_IS_FINAL, 1, 1 FROM (SELECT 'U tijeku' AS SNS_NAME, 0 AS SNS_IS_FINAL UNION ALL SELECT 'Završena', 1) s
+WHERE NOT EXISTS (SELECT 1 FROM SERVISNINALOZI_STATUS o WHERE o.SNS_NAME = s.SNS_NAME)
+GO
+
 -- Towns with their post codes (the address cards fill one from the other), and their country.
 INSERT INTO DRZAVE (DRZ_CODE, DRZ_NAZIV, DRZ_EN_NAZIV, DRZ_VAL_ID)
 SELECT 'HR', 'Hrvatska', 'Croatia', 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DRZAVE WHERE DRZ_CODE = 'HR')

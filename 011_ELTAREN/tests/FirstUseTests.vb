@@ -28,7 +28,8 @@ Public Class FirstUseTests
     End Function
 
     ' Payment types with their fiscal signs (bill), order statuses (sales and purchase order), a wholesale and a
-    ' retail warehouse, a membership type, resources and reservation statuses, a service order type and status.
+    ' retail warehouse, a membership type, resources and reservation statuses, a service order type and status, an
+    ' operation status (the operation card's picker).
     <Fact>
     Public Sub ThePickersOfTheFirstJobsOfferRows()
         Assert.Empty(MessagesOf(
@@ -44,6 +45,7 @@ Public Class FirstUseTests
                 Assert.NotEmpty(Rows(New frm_RezervacijaItemStatusLista(True)))
                 Assert.NotEmpty(Rows(New frm_SER_VrstaLista_ORG(True, False)))
                 Assert.NotEmpty(Rows(New frm_SER_StatusLista(True, False, True)))
+                Assert.NotEmpty(Rows(New frm_SER_StatusLista(True, True, True)))
             End Sub))
     End Sub
 
