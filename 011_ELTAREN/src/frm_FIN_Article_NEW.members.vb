@@ -176,4 +176,9 @@ Partial Public Class frm_FIN_Article_NEW
         picART_IMAGE.Image = Nothing
     End Sub
 
+    ''' <summary>Close, offered in the read-only view (SetGUI_ReadOnlyMode), closes the card.</summary>
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
 End Class

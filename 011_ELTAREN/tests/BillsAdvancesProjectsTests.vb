@@ -89,10 +89,11 @@ Public Class BillsAdvancesProjectsTests
     End Sub
 
     ' A new article on its card (frm_FIN_Article_NEW): the card's tax list holds the valid rates (the list is filtered
-    ' on TAX_IS_DOCUMENT); without a name it is refused; named, with 13 % chosen, it is saved with that rate.
+    ' on TAX_IS_DOCUMENT); without a name it is refused; named, with 13 % chosen, it is saved with that rate; its Close
+    ' (Zatvori) then closes the card.
     <Fact>
     Public Sub ArticleIsSavedWithItsVatRate()
-        Dim iSaved As Integer = 0, iRates As Integer = 0
+        Dim iSaved As Integer = 0, iRates As Integer = 0, bClosed As Boolean = False
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_FIN_Article_NEW
@@ -107,6 +108,8 @@ Public Class BillsAdvancesProjectsTests
                     cmbTax.Value = 2
                     Press(frm, "btnSave")
                     If frm.ISChanged Then iSaved = frm.m_Artical.ArticleID
+                    Press(frm, "btnClose")
+                    bClosed = Not frm.Visible
                 End Using
             End Sub)
         Assert.Equal(New String() {"Unesite ime artikla!"}, lShown.ToArray())
@@ -115,6 +118,7 @@ Public Class BillsAdvancesProjectsTests
         Dim oRead As New FIN_Artical(iSaved)
         Assert.Equal("Knjiga", oRead.NAZIV)
         Assert.Equal(2, oRead.TAXES_ID)
+        Assert.True(bClosed)
     End Sub
 
     ' A new project on its card with the type a fresh database has (the simple kind, PRO_TYPE_ID 1): without a name it
