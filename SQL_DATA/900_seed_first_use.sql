@@ -87,3 +87,8 @@ SELECT s.ZipCode, s.CityTown, 'HR' FROM (
     SELECT '35000', 'Slavonski Brod') s
 WHERE NOT EXISTS (SELECT 1 FROM ZIPCODES z WHERE z.ZipCode = s.ZipCode AND z.CityTown = s.CityTown)
 GO
+
+-- The largest quantity a line of a bill or till takes (only the super-administrator's screen sets it): left empty, every
+-- quantity typed is refused "Nedozvoljena količina!" and set back to 1.
+UPDATE DB_SETTINGS SET FIN_MAX_COUNT = 1000 WHERE FIN_MAX_COUNT IS NULL
+GO

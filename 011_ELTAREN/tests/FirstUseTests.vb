@@ -71,4 +71,31 @@ Public Class FirstUseTests
         End Using
     End Sub
 
+    ' A quantity typed into a line of a new bill (3 of an article) is kept: a fresh database's quantity cap
+    ' (DB_SETTINGS.FIN_MAX_COUNT, which only the super-administrator's screen sets) lets it through.
+    <Fact>
+    Public Sub ABillLineKeepsATypedQuantity()
+        Dim oArt As New FIN_Artical With {.NAZIV = "Vijak " & Tag(), .SIFRA = "F-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 10,
+                                          .MPC = 12.5, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        oArt.Insert()
+        Dim dCount As Double = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(oArt.ArticleID, 1)
+                    Dim g As DataGridView = Ctl(Of UltraGrid)(frm, "grdStavke").Controls.OfType(Of DataGridView).First()
+                    g.CurrentCell = g.Rows(0).Cells("QUANTITY")
+                    Assert.True(g.BeginEdit(True))
+                    g.EditingControl.Text = "3"
+                    g.EndEdit()
+                    Application.DoEvents()
+                    dCount = CDbl(Ctl(Of UltraGrid)(frm, "grdStavke").Rows(0).Cells("QUANTITY").Value)
+                End Using
+            End Sub)
+        Assert.DoesNotContain(lShown, Function(s) s.StartsWith("Nedozvoljena količina!"))
+        Assert.Equal(3.0, dCount)
+    End Sub
+
 End Class
