@@ -151,6 +151,10 @@ Partial Class frm_FIN_Bill_VP
         Me.Label33 = New System.Windows.Forms.Label() With {.Name = "Label33", .Text = "GLN isporuke:", .Location = New System.Drawing.Point(8, 302), .Size = New System.Drawing.Size(112, 21), .TextAlign = System.Drawing.ContentAlignment.MiddleLeft, .TabIndex = 25}
         Me.grdStavke = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdStavke", .Location = New System.Drawing.Point(8, 60), .Size = New System.Drawing.Size(651, 500), .Anchor = (System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), .TabIndex = 69}
         Me.cmsCoppy.Items.Add(Me.KopirajToolStripMenuItem)
+        Me.cmbPoslProc.Items.AddRange(New Infragistics.Win.ValueListItem() {New Infragistics.Win.ValueListItem("P1", "P1 Izdavanje računa za isporuke roba i usluga prema narudžbenicama na temelju ugovora"),
+            New Infragistics.Win.ValueListItem("P2", "P2 Periodično izdavanje računa za isporuke roba i usluga na temelju ugovora"), New Infragistics.Win.ValueListItem("P3", "P3 Izdavanje računa za isporuku prema samostalnoj narudžbenici"),
+            New Infragistics.Win.ValueListItem("P7", "P7 Izdavanje računa s referencama na otpremnicu"), New Infragistics.Win.ValueListItem("P9", "P9 Odobrenja ili računi s negativnim iznosima"),
+            New Infragistics.Win.ValueListItem("P10", "P10 Izdavanje korektivnog računa (storniranje/ispravak računa)")})
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
         Me.UltraTabControl2.Tabs.AddRange(New Infragistics.Win.UltraWinTabControl.UltraTab() {New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "BASE", .Text = "NAPOMENA", .TabPage = Me.UltraTabPageControl7}, New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "INTERNA", .Text = "REFERENCE", .TabPage = Me.UltraTabPageControl2}, New Infragistics.Win.UltraWinTabControl.UltraTab() With {.Key = "FISK", .Text = "FISKALIZACIJA", .TabPage = Me.UltraTabPageControl1}})

@@ -168,11 +168,13 @@ Public Class BillsAdvancesProjectsTests
 
     ' A wholesale bill of 3 × 10.00 at 25 % and 2 × 20.00 at 13 % made from its offer: its print carries the VAT
     ' breakdown 30.00 / 7.50 and 40.00 / 5.20; reopened as the bill list opens it, its grid shows both lines and 82.70 to pay; storned through its
-    ' button, the storno is saved with the negated totals (-70.00 / -12.70) and both lines.
+    ' button, the storno is saved with the negated totals (-70.00 / -12.70) and both lines. The bill, to a company
+    ' paid by transfer, keeps the computer's default e-invoice business process (P1) its card chose.
     <Fact>
     Public Sub WholesaleBillPrintsVatBreakdownReopensAndIsStorned()
         Dim iA As Integer = NewArticle("Kabel", 10, 1), iB As Integer = NewArticle("Knjiga", 20, 2)
         Dim iComp As Integer = SetUpSales()
+        G_Postavke_LOCAL.FIN_ERACUN_DEFAULT_POSLOVNI_PROCES = "P1"
         Dim dtTaxes As DataTable = Nothing, iBill As Integer = 0, iStorno As Integer = 0
         Dim lTotals As List(Of Double) = Nothing, sToPay As String = ""
         Dim sStorno As String = "Storniranjem računa biti će poništena sva zatvaranja ukoliko ih je bilo. Želite li nastaviti?"
@@ -206,6 +208,7 @@ Public Class BillsAdvancesProjectsTests
                      dtTaxes.Rows.Cast(Of DataRow).OrderByDescending(Function(r) CDbl(r("PDV_postotak"))).Select(
                         Function(r) CDbl(r("PDV_postotak")) & ":" & CDbl(r("PDV_osnovica")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) &
                                     ":" & CDbl(r("PDV_iznos")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray())
+        Assert.Equal("P1", New FIN_Bill(iBill).BL_FISK2_PROCES)
         Assert.Equal(New List(Of Double) From {30.0, 40.0}, lTotals)
         Assert.Equal(DoubleToString(82.7), sToPay)
         Assert.True(iStorno > 0)
