@@ -29,7 +29,7 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal readonly UltraGrid Grid;
         internal object Item;              // list object (DataRowView ...), null for the template add row
-        internal readonly bool IsTemplate;
+        internal bool IsTemplate;
         internal bool FilteredOut;
         internal readonly Dictionary<string, object> UnboundValues = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         CellsCollection cells; Appearance appearance;

@@ -355,6 +355,17 @@ namespace Infragistics.Win.UltraWinGrid
             return row;
         }
 
+        /// <summary>As in the grid, the template add row a value starts a row from becomes that row (the values code puts into it next go there too); a new template, with its values, takes its place.</summary>
+        UltraGridRow Adopt(UltraGridRow t, UltraGridRow nr)
+        {
+            if (t != template) return nr;
+            template = new UltraGridRow(this, null, true);
+            foreach (var kv in t.UnboundValues) template.UnboundValues[kv.Key] = kv.Value;
+            foreach (var kv in nr.UnboundValues) t.UnboundValues[kv.Key] = kv.Value;
+            t.Item = nr.Item; t.IsTemplate = false; rows[KeyOf(nr.Item)] = t;
+            return t;
+        }
+
         internal bool DeleteRow(UltraGridRow row)
         {
             int i = row.Index;
@@ -383,7 +394,7 @@ namespace Infragistics.Win.UltraWinGrid
                 }
                 var nr = AddNewRow(true);
                 if (nr == null) return;
-                row = nr;
+                row = Adopt(row, nr);
             }
             if (col.Unbound || col.Property == null) { row.UnboundValues[col.Key] = value; row.Refresh(); }
             else

@@ -1,0 +1,73 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' Work order cards as tried on the screen: the service order's item grid, whose new-row line takes a line through
+''' Detalji.
+''' </summary>
+Public Class WorkOrderCardsTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "work_order_cards_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8, .ConnectionString = oDB.ConnString}
+        G_Postavke_LOCAL.Save()
+        G_ConString = oDB.ConnString
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Korisnik_Logged = New BASE_User(1)
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Servis_Registered = True, .IS_Robno_Registered = True}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+    End Sub
+
+    ' A new service order (Radni nalog - servis): the item grid's new-row line clicked, Detalji, an article and 3 pieces
+    ' given in the item dialog; Save stores that one line with its article, count and tax (not a line for each cell the
+    ' dialog's values went into, one of them only the article).
+    <Fact>
+    Public Sub ServiceOrder_LineGivenOnTheNewRowLineThroughDetails()
+        Dim s As String = Tag()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Servis " & s, .IS_ROBNO = True}
+        oSkl.Insert()
+        Scalar("UPDATE DB_SETTINGS SET SER_SKLADISTE_ID = " & oSkl.ID & ", SER_HAVE_OPERACIJE = 0")
+        G_Postavke_DB = New BASE_Postavke_System
+        G_SKLADISTA = Nothing
+        Dim oArt As New FIN_Artical With {.NAZIV = "Ležaj " & s, .SIFRA = "W-" & s, .MJERA = "kom", .TAXES_ID = 1, .PRICE = 8, .MPC = 10, .IS_ROBA = True, .ISACTIVE = True}
+        oArt.Insert()
+        G_Articles = Nothing
+        Dim iID As Integer
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(
+                    Sub(crd)
+                        crd.m_Nalog.COMPANY_ID = CInt(Scalar("SELECT COMPANY_ID FROM DB_SETTINGS"))
+                        crd.m_Nalog.VRSTA_ID = CInt(Scalar("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES ('Popravak'); SELECT LAST_INSERT_ID()"))
+                        crd.m_Nalog.STATUS_ID = CInt(Scalar("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES ('Zaprimljen'); SELECT LAST_INSERT_ID()"))
+                        crd.m_Nalog.USR_ID_ODRADIO = 1
+                        crd.m_Nalog.OrganisationUnitID = CInt(Scalar("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES ('Radiona'); SELECT LAST_INSERT_ID()"))
+                        C(crd, "txtPredmetServisa").Text = "Perilica " & s
+                        C(crd, "txtOpisKvara").Text = "Ne radi"
+                        Dim dgv As DataGridView = Ctl(Of UltraGrid)(crd, "grdStavke").Controls.OfType(Of DataGridView).First()
+                        dgv.CurrentCell = dgv.Rows(dgv.NewRowIndex).Cells.Cast(Of DataGridViewCell).First(Function(x) x.Visible)
+                        Assert.Equal(1, WhileOpen(Of frm_SER_NALOG_ITEM_VPC)(
+                            Sub(f)
+                                f.SetArticle(oArt.ArticleID)
+                                Ctl(Of NumericUpDown)(f, "neKolicina").Value = 3
+                                Press(f, "btnOK")
+                            End Sub, Sub() Press(crd, "btnDetail")))
+                        ' The click on Spremi takes the focus from the grid.
+                        crd.ActiveControl = C(crd, "btnSave")
+                        Press(crd, "btnSave")
+                        iID = crd.m_Nalog.ID
+                        crd.Close()
+                    End Sub, Sub()
+                                 Using frm As New frm_SER_ServisniNalog_BASE
+                                     frm.SetMode(3)
+                                     frm.ShowDialog()
+                                 End Using
+                             End Sub))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown.Where(Function(x) x <> "Izlaz bez snimanja promjena?"))
+        Assert.Equal("Ležaj " & s & "=3|1", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(x.SNA_COUNT), '|', x.SNA_TAX_ID)) FROM SERVISNINALOZI_ARTIKLI x " &
+                                                       "JOIN ARTIKLI a ON a.ART_ID = x.SNA_ART_ID WHERE x.SNA_SN_ID = " & iID)))
+    End Sub
+
+End Class
