@@ -70,4 +70,36 @@ Public Class WorkOrderCardsTests
                                                        "JOIN ARTIKLI a ON a.ART_ID = x.SNA_ART_ID WHERE x.SNA_SN_ID = " & iID)))
     End Sub
 
+    ' A production order by an article's normative (SN_TIP_ID 4) reopened on its card shows its subject, the article with
+    ' the normative; its issue slip, stored for the order and a cost centre, opened as the warehouse documents open it
+    ' shows the order's number and the cost centre.
+    <Fact>
+    Public Sub ProductionOrder_SubjectAndItsIssueSlipsOrderAndCostCentreShown()
+        Dim s As String = Tag()
+        Dim oStol As New FIN_Artical With {.NAZIV = "Stol " & s, .SIFRA = "N-" & s, .MJERA = "kom", .TAXES_ID = 1, .PRICE = 100, .MPC = 125, .ISACTIVE = True}
+        oStol.Insert()
+        Dim iNorm As Integer = CInt(Scalar("INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID, NORM_TYPE) VALUES ('Stol hrastov " & s & "', " & oStol.ArticleID & ", 1); SELECT LAST_INSERT_ID()"))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .ART_NORMATIV_ID = iNorm, .ART_COUNT = 2, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1,
+                                         .COMPANY_ID = CInt(Scalar("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim iMT As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('Proizvodnja " & s & "'); SELECT LAST_INSERT_ID()"))
+        Dim iDoc As Integer = CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_SN_ID, SDZ_MT_ID, SDZ_DATE_DOCUMENT) VALUES (1, 2, " & oNalog.ID & ", " & iMT & ", NOW()); SELECT LAST_INSERT_ID()"))
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(
+                    Sub(f)
+                        lSeen.Add(C(f, "lblPredmetServisa").Text)
+                        f.Close()
+                    End Sub, Sub() ShowServisniNalogDetail(oNalog.ID)))
+                Assert.Equal(1, WhileOpen(Of frm_RM_IZDATNICA_ORIG)(
+                    Sub(f)
+                        lSeen.Add(C(f, "lblSN").Text & "|" & C(f, "lblMjestoTroska").Text)
+                        f.Close()
+                    End Sub, Sub() Show_RM_DocumentDetail(iDoc)))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown.Where(Function(x) x <> "Izlaz bez snimanja promjena?"))
+        Assert.Equal({"Stol " & s & "-" & iNorm, CStr(Scalar("SELECT SN_LABEL FROM SERVISNINALOZI WHERE SN_ID = " & oNalog.ID)) & "|Proizvodnja " & s}, lSeen)
+    End Sub
+
 End Class
