@@ -102,4 +102,24 @@ Public Class WorkOrderCardsTests
         Assert.Equal({"Stol " & s & "-" & iNorm, CStr(Scalar("SELECT SN_LABEL FROM SERVISNINALOZI WHERE SN_ID = " & oNalog.ID)) & "|Proizvodnja " & s}, lSeen)
     End Sub
 
+    ' A new issue slip (Izdatnica): its picker buttons for the warehouse, the order, the cost centre and the import show
+    ' only an icon (a blank placeholder here) on a borderless button, and keep their outline, so a user can find them.
+    <Fact>
+    Public Sub IssueSlip_PickerButtonsOutlined()
+        Dim lFlat As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_IZDATNICA_ORIG
+                    frm.SetMode(3)
+                    frm.Show()
+                    For Each sName As String In {"btnListaSkladista", "btnSNList", "btnListMjestoTroska", "btnAutoImport"}
+                        Dim btn As Button = Ctl(Of Button)(frm, sName)
+                        If btn.Text = "" AndAlso btn.FlatStyle = FlatStyle.Flat AndAlso btn.FlatAppearance.BorderSize = 0 Then lFlat.Add(sName)
+                    Next
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Empty(lFlat)
+    End Sub
+
 End Class

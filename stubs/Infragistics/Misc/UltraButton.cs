@@ -55,8 +55,17 @@ namespace Infragistics.Win.Misc
                 appearance?.ApplyTo(this, imageSize);
                 var state = pressed ? pressedApp ?? hotApp : hot && UseHotTracking != DefaultableBoolean.False ? hotApp : null;
                 if (state != null) { Save(); state.ApplyTo(this, imageSize); }
+                // a borderless button showing neither text nor a visible image (its icon a blank placeholder) keeps its outline, so it can be found
+                if (buttonStyle == UIElementButtonStyle.FlatBorderless || buttonStyle == UIElementButtonStyle.Borderless) FlatAppearance.BorderSize = Text.Length == 0 && Blank(Image) ? 1 : 0;
             }
             finally { applying = false; }
+        }
+
+        static bool Blank(Image img)
+        {
+            if (!(img is Bitmap b)) return img == null;
+            for (int x = 0; x < b.Width && x < 64; x++) for (int y = 0; y < b.Height && y < 64; y++) if (b.GetPixel(x, y).A != 0) return false;
+            return true;
         }
 
         protected override void OnCreateControl() { base.OnCreateControl(); OnLookChanged(this, EventArgs.Empty); }
