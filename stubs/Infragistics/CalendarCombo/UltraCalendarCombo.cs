@@ -47,14 +47,15 @@ namespace Infragistics.Win.UltraWinSchedule
         public event EventHandler ValueChanged;
         protected virtual void OnValueChanged(EventArgs e) { if (!initializing) ValueChanged?.Invoke(this, e); }
 
-        /// <summary>The date (a Date) or Nothing when empty; Nothing, DBNull and "" clear it, a String is parsed.</summary>
+        /// <summary>The date (a Date) or Nothing when empty; Nothing, DBNull, "" and a Date that is Nothing (Date.MinValue, as the
+        /// forms' Date fields hold a NULL column) clear it, a String is parsed.</summary>
         public object Value
         {
             get => value;
             set
             {
                 object v = null;
-                if (value is DateTime d) v = d;
+                if (value is DateTime d) { if (d != DateTime.MinValue) v = d; }
                 else if (value is string s) { if (DateTime.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.None, out var p)) v = p; }
                 else if (value != null && !(value is DBNull)) v = Convert.ToDateTime(value, CultureInfo.CurrentCulture);
                 if (Equals(v, this.value)) { ShowValue(); return; }

@@ -1,0 +1,54 @@
+Imports System.Data.SqlClient
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' Faults seen on the cards when tried on the screen, each through the form that showed it: the machine card's
+''' unset dates, the margin-by-article report's progress window after a search that finds nothing, the worker picker
+''' of the operation card. Cards and pickers are answered through WhileOpen, message boxes through MessagesOf.
+''' </summary>
+Public Class CardsOnScreenTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_sTag As String = Tag()
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+    End Sub
+
+    Private Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
+        Using oConn As New SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlCommand(sSql, oConn)
+                For i As Integer = 0 To args.Length - 1
+                    oCmd.Parameters.AddWithValue("@p" & i, args(i))
+                Next
+                Return oCmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ' The machine card (frm_SER_Stroj, as ShowStroj opens it) of a machine with a purchase date and no other date: the
+    ' purchase date is shown, the unset dates (NULL, held by the machine as an unset Date) are empty, not 01.01.0001.
+    <Fact>
+    Public Sub MachineCard_ShowsItsUnsetDatesEmpty()
+        Dim iStroj As Integer = CInt(Exec("INSERT INTO STROJEVIOPREMA (SO_NAZIV, SO_DATUM_NABAVA, SO_ACTIVE) VALUES (@p0, @p1, 1); SELECT LAST_INSERT_ID()",
+                                          "Preša " & m_sTag, New Date(2024, 3, 5)))
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub() Assert.Equal(1, WhileOpen(Of frm_SER_Stroj)(
+                Sub(f)
+                    lSeen.Add(CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(f, "dtDateNabava").Value).ToString("yyyy-MM-dd"))
+                    For Each s As String In {"dtRazduzenje", "dtZaduzenje", "dtDATUM_NEXT_NADZOR", "dtDATUM_NEXT_VALIDACIJA"}
+                        lSeen.Add(s & "=" & C(f, s).Text)
+                    Next
+                    Press(f, "btnClose")
+                End Sub, Sub() ShowStroj(iStroj))))
+        Assert.Empty(lShown)
+        Assert.Equal({"2024-03-05", "dtRazduzenje=", "dtZaduzenje=", "dtDATUM_NEXT_NADZOR=", "dtDATUM_NEXT_VALIDACIJA="}, lSeen)
+    End Sub
+
+End Class
