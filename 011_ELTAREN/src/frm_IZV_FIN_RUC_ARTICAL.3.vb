@@ -253,12 +253,13 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
             bwWORK.WorkerSupportsCancellation = True
             bwWORK.WorkerReportsProgress = True
 
+            ' The progress range runs from 0 to the row count, so the worker is expected to report
+            ' progress per row of M_DT_RES. It exists before the worker starts, whose completion
+            ' closes it (with no row that can come at once).
+            _FRM_PROGRESS = New frm_HELP_PROGRES("", "Rekapitulacija prodaje po artiklima", 0, M_DT_RES.Rows.Count, True)
             ' The worker has to start before ShowDialog, because ShowDialog blocks this method
             ' until the progress window closes.
             bwWORK.RunWorkerAsync()
-            ' The progress range runs from 0 to the row count, so the worker is expected to report
-            ' progress per row of M_DT_RES.
-            _FRM_PROGRESS = New frm_HELP_PROGRES("", "Rekapitulacija prodaje po artiklima", 0, M_DT_RES.Rows.Count, True)
             If _FRM_PROGRESS.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
                 ' This only sets CancellationPending. The worker stops when its own code checks
                 ' that flag, so M_DT_RES may still be changing after this line.

@@ -119,6 +119,9 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 		End Try
 	End Sub
 	Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+		' Under Mono a worker reports to the program's first window thread, also when this form runs on
+		' a module's thread of its own (the launcher's): it is handed on to this form's thread.
+		If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
 		Try
 			If _FRM_PROGRESS IsNot Nothing Then
 				If Not _FRM_PROGRESS.IsDisposed Then
@@ -134,6 +137,7 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 	''' disposed. The item count below is set either way.
 	''' </summary>
 	Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+		If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
 		'RESULT..
 		Try
 			If Not _FRM_PROGRESS.IsDisposed Then

@@ -51,4 +51,33 @@ Public Class CardsOnScreenTests
         Assert.Equal({"2024-03-05", "dtRazduzenje=", "dtZaduzenje=", "dtDATUM_NEXT_NADZOR=", "dtDATUM_NEXT_VALIDACIJA="}, lSeen)
     End Sub
 
+    ' Margin by article line (frm_IZV_FIN_RUC_ARTICAL) on a module's thread, as the launcher opens the report: Traži over
+    ' a year without bills finds no line, and its progress window closes by itself.
+    <Fact>
+    Public Sub MarginReport_FindingNothingClosesItsProgress()
+        Dim bStuck As Boolean
+        Dim iRows As Integer = -1
+        Dim lShown As List(Of String) = Nothing
+        StockServiceJobsTests.OnModuleThread(
+            Sub()
+                lShown = MessagesOf(
+                    Sub()
+                        bStuck = StockServiceJobsTests.StuckProgress(
+                            Sub()
+                                Using frm As New frm_IZV_FIN_RUC_ARTICAL(New BASE_FILTER With {.DateFrom = New Date(2071, 1, 1), .DateTo = New Date(2071, 12, 31)}, False)
+                                    frm.Show()
+                                    Ctl(Of CheckBox)(frm, "cbDate").Checked = True
+                                    Ctl(Of DateTimePicker)(frm, "dtStart").Value = New Date(2071, 1, 1)
+                                    Ctl(Of DateTimePicker)(frm, "dtEnd").Value = New Date(2071, 12, 31)
+                                    Press(frm, "btnFind")
+                                    iRows = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Count
+                                End Using
+                            End Sub)
+                    End Sub)
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.False(bStuck)
+        Assert.Equal(0, iRows)
+    End Sub
+
 End Class

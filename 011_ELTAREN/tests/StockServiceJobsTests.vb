@@ -39,7 +39,7 @@ Public Class StockServiceJobsTests
     End Function
 
     ''' <summary>Runs oStep; a progress window still open after 30 s is closed and counted as stuck.</summary>
-    Private Shared Function StuckProgress(ByVal oStep As Action) As Boolean
+    Friend Shared Function StuckProgress(ByVal oStep As Action) As Boolean
         Dim bStuck As Boolean = False
         Using oGuard As New Timer With {.Interval = 30000}
             AddHandler oGuard.Tick, Sub()
@@ -59,7 +59,7 @@ Public Class StockServiceJobsTests
     ''' this thread, the program's first window thread, shows a window as the launcher's main window: under Mono every
     ''' worker's completion comes to the first window thread, whichever thread started the worker.
     ''' </summary>
-    Private Shared Sub OnModuleThread(ByVal oStep As Action)
+    Friend Shared Sub OnModuleThread(ByVal oStep As Action)
         Dim oError As Exception = Nothing
         Dim oThread As New Threading.Thread(Sub()
                                                 Try
