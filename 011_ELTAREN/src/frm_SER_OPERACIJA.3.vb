@@ -473,7 +473,7 @@ Partial Public Class frm_SER_OPERACIJA
 
         Try
 
-            Dim oItemList As New frm_ITEM_LIST(True, 14, False, G_VRSTA_RADNOG_NALOGA.OPERACIJA, 0, m_OPERACIJA.TEH_ID, False, False, Nothing, Nothing, "", False, "", False, False)
+            Dim oItemList As New frm_ITEM_LIST(True, 14, False, 550, 0, m_OPERACIJA.TEH_ID, False, False, Nothing, Nothing, "", False, "", False, False)
 
             If (oItemList.ShowDialog() = DialogResult.OK) Then
 

@@ -80,4 +80,33 @@ Public Class CardsOnScreenTests
         Assert.Equal(0, iRows)
     End Sub
 
+    ' The worker picker (frm_ITEM_LIST 14, the workers of the operation's technology) opened from the card of a new
+    ' operation (frm_SER_OPERACIJA in add mode, as the operations order's "add operation" opens it) at no less than its
+    ' designed width.
+    <Fact>
+    Public Sub OperationCard_OpensItsWorkerPickerAtItsDesignedWidth()
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Rad " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Ormar",
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim fiDesigned As Reflection.FieldInfo = GetType(Form).GetField("clientsize_set", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_OPERACIJA(oNalog)
+                    frm.SetMode(3)
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(
+                        Sub(l)
+                            Dim oDesigned As Drawing.Size = CType(fiDesigned.GetValue(l), Drawing.Size)
+                            lSeen.Add(If(l.ClientSize.Width >= oDesigned.Width, "wide", l.ClientSize.Width & " < " & oDesigned.Width))
+                            Press(l, "btnCANCEL")
+                        End Sub, Sub() Press(frm, "btnListUsers")))
+                    frm.Close()
+                End Using
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown.Where(Function(s) s <> "Izlaz bez snimanja promjena?"))
+        Assert.Equal({"wide"}, lSeen)
+    End Sub
+
 End Class
