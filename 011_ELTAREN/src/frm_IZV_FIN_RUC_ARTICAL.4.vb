@@ -141,7 +141,15 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 		'RESULT..
 		Try
 			If Not _FRM_PROGRESS.IsDisposed Then
-				_FRM_PROGRESS.Close()
+				' Closed from a timer's tick: Mono runs a handed-on call inside its modal loop's wait, and a close
+				' made there is seen only at the loop's next message (a mouse move); a tick is such a message.
+				Dim oProgress As frm_HELP_PROGRES = _FRM_PROGRESS
+				Dim oTimer As New Timer With {.Interval = 10}
+				AddHandler oTimer.Tick, Sub()
+											oTimer.Dispose()
+											oProgress.Close()
+										End Sub
+				oTimer.Start()
 				lblResult.Text = m_FilterIspis
 				Me.ActiveControl = grdItems
 			End If

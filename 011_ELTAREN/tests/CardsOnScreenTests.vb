@@ -52,30 +52,27 @@ Public Class CardsOnScreenTests
     End Sub
 
     ' Margin by article line (frm_IZV_FIN_RUC_ARTICAL) on a module's thread, as the launcher opens the report: Traži over
-    ' a year without bills finds no line, and its progress window closes by itself.
+    ' a year without bills finds no line, and its progress window closes by itself (no timer of the test's runs on that
+    ' thread meanwhile: its ticks, as a mouse move on the screen, would end a modal loop left waiting; that wait shows
+    ' on a display with a window manager, as on the screen, not under a bare Xvfb).
     <Fact>
     Public Sub MarginReport_FindingNothingClosesItsProgress()
         Dim bStuck As Boolean
         Dim iRows As Integer = -1
-        Dim lShown As List(Of String) = Nothing
         StockServiceJobsTests.OnModuleThread(
             Sub()
-                lShown = MessagesOf(
+                bStuck = StockServiceJobsTests.StuckProgress(
                     Sub()
-                        bStuck = StockServiceJobsTests.StuckProgress(
-                            Sub()
-                                Using frm As New frm_IZV_FIN_RUC_ARTICAL(New BASE_FILTER With {.DateFrom = New Date(2071, 1, 1), .DateTo = New Date(2071, 12, 31)}, False)
-                                    frm.Show()
-                                    Ctl(Of CheckBox)(frm, "cbDate").Checked = True
-                                    Ctl(Of DateTimePicker)(frm, "dtStart").Value = New Date(2071, 1, 1)
-                                    Ctl(Of DateTimePicker)(frm, "dtEnd").Value = New Date(2071, 12, 31)
-                                    Press(frm, "btnFind")
-                                    iRows = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Count
-                                End Using
-                            End Sub)
+                        Using frm As New frm_IZV_FIN_RUC_ARTICAL(New BASE_FILTER With {.DateFrom = New Date(2071, 1, 1), .DateTo = New Date(2071, 12, 31)}, False)
+                            frm.Show()
+                            Ctl(Of CheckBox)(frm, "cbDate").Checked = True
+                            Ctl(Of DateTimePicker)(frm, "dtStart").Value = New Date(2071, 1, 1)
+                            Ctl(Of DateTimePicker)(frm, "dtEnd").Value = New Date(2071, 12, 31)
+                            Press(frm, "btnFind")
+                            iRows = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Count
+                        End Using
                     End Sub)
             End Sub)
-        Assert.Empty(lShown)
         Assert.False(bStuck)
         Assert.Equal(0, iRows)
     End Sub
