@@ -25,7 +25,7 @@ Public Class frm_Admin_SYSTEM_BASE
         Next
         Dim y As Integer = 14 + m_Paths.Length * 32
         Controls.Add(New Label With {.Text = "Valuta plaćanja računa (dana):", .Location = New Point(10, y + 2), .Size = New Size(200, 22)})
-        neBillValuta = New NumericUpDown With {.Name = "neBillValuta", .Maximum = 3650, .Location = New Point(214, y), .Size = New Size(100, 24)}
+        neBillValuta = New NumberField With {.Name = "neBillValuta", .Maximum = 3650, .Location = New Point(214, y), .Size = New Size(100, 24)}
         btnSave = New Infragistics.Win.Misc.UltraButton With {.Name = "btnSave", .Text = "Spremi", .Location = New Point(382, y + 36), .Size = New Size(96, 30)}
         btnClose = New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Location = New Point(486, y + 36), .Size = New Size(96, 30)}
         Controls.AddRange(New Control() {neBillValuta, btnSave, btnClose})

@@ -16,9 +16,9 @@ Public Class frm_BASE_UserPay
     Public Sub New()
         lblUser = New Label With {.Name = "lblUser", .Location = New Point(10, 10), .Size = New Size(330, 22)}
         Controls.Add(New Label With {.Text = "Plaća:", .Location = New Point(10, 42), .Size = New Size(120, 22)})
-        neSalary = New NumericUpDown With {.Name = "neSalary", .DecimalPlaces = 2, .Maximum = 100000000D, .Location = New Point(140, 40), .Size = New Size(200, 24)}
+        neSalary = New NumberField With {.Name = "neSalary", .DecimalPlaces = 2, .Maximum = 100000000D, .Location = New Point(140, 40), .Size = New Size(200, 24)}
         Controls.Add(New Label With {.Text = "Cijena sata:", .Location = New Point(10, 72), .Size = New Size(120, 22)})
-        neHourPrice = New NumericUpDown With {.Name = "neHourPrice", .DecimalPlaces = 2, .Maximum = 1000000D, .Location = New Point(140, 70), .Size = New Size(200, 24)}
+        neHourPrice = New NumberField With {.Name = "neHourPrice", .DecimalPlaces = 2, .Maximum = 1000000D, .Location = New Point(140, 70), .Size = New Size(200, 24)}
         btnSave = New Infragistics.Win.Misc.UltraButton With {.Name = "btnSave", .Text = "Spremi", .Location = New Point(140, 104), .Size = New Size(96, 30)}
         btnClose = New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Location = New Point(244, 104), .Size = New Size(96, 30)}
         Controls.AddRange(New Control() {lblUser, neSalary, neHourPrice, btnSave, btnClose})

@@ -22,18 +22,6 @@ Public Class frm_ADMIN_SettingsBase
         Public Ctl As Control
     End Class
 
-    ''' <summary>
-    ''' A number field that reads what was typed: Mono's NumericUpDown takes the first change of its text after
-    ''' it showed its value for its own, so a number typed over the shown one with one key was read as the old value.
-    ''' </summary>
-    Protected Class NumberField
-        Inherits NumericUpDown
-        Protected Overrides Sub OnTextBoxTextChanged(ByVal source As Object, ByVal e As EventArgs)
-            MyBase.OnTextBoxTextChanged(source, e)
-            UserEdit = True
-        End Sub
-    End Class
-
     Protected m_Fields As New List(Of SettingField)
     Protected panFields As Panel
     Protected panButtons As FlowLayoutPanel

@@ -30,7 +30,7 @@ Public Class frm_Admin_SYSTEM_SERVIS
         Next
         Dim y As Integer = 14 + m_Paths.Length * 32
         Controls.Add(New Label With {.Text = "Skladište servisa (ID):", .Location = New Point(10, y + 2), .Size = New Size(200, 22)})
-        neSkladiste = New NumericUpDown With {.Name = "neSkladiste", .Maximum = Integer.MaxValue, .Location = New Point(214, y), .Size = New Size(100, 24)}
+        neSkladiste = New NumberField With {.Name = "neSkladiste", .Maximum = Integer.MaxValue, .Location = New Point(214, y), .Size = New Size(100, 24)}
         Controls.Add(neSkladiste)
         y += 34
         For i = 0 To m_Flags.Length - 1

@@ -26,12 +26,12 @@ Public Class frm_SER_JOURNAL
     Public Sub New()
         Dim y As Integer = 12
         lblNalog = AddRow("Nalog:", New Label With {.Name = "lblNalog", .Size = New Size(330, 22)}, y)
-        neOperacija = AddRow("Operacija (ID):", New NumericUpDown With {.Name = "neOperacija", .Maximum = Integer.MaxValue, .Size = New Size(120, 24)}, y)
+        neOperacija = AddRow("Operacija (ID):", New NumberField With {.Name = "neOperacija", .Maximum = Integer.MaxValue, .Size = New Size(120, 24)}, y)
         lblUser = AddRow("Djelatnik:", New Label With {.Name = "lblUser", .Size = New Size(330, 22)}, y)
         dtStart = AddRow("Početak:", New DateTimePicker With {.Name = "dtStart", .Format = DateTimePickerFormat.Custom, .CustomFormat = "dd.MM.yyyy HH:mm", .Size = New Size(160, 24)}, y)
         dtStop = AddRow("Završetak:", New DateTimePicker With {.Name = "dtStop", .Format = DateTimePickerFormat.Custom, .CustomFormat = "dd.MM.yyyy HH:mm", .ShowCheckBox = True, .Size = New Size(160, 24)}, y)
-        neSati = AddRow("Sati:", New NumericUpDown With {.Name = "neSati", .DecimalPlaces = 2, .Maximum = 100000, .Size = New Size(120, 24)}, y)
-        neKolicina = AddRow("Količina:", New NumericUpDown With {.Name = "neKolicina", .DecimalPlaces = 2, .Maximum = 1000000000, .Size = New Size(120, 24)}, y)
+        neSati = AddRow("Sati:", New NumberField With {.Name = "neSati", .DecimalPlaces = 2, .Maximum = 100000, .Size = New Size(120, 24)}, y)
+        neKolicina = AddRow("Količina:", New NumberField With {.Name = "neKolicina", .DecimalPlaces = 2, .Maximum = 1000000000, .Size = New Size(120, 24)}, y)
         txtOpis = AddRow("Opis:", New TextBox With {.Name = "txtOpis", .Multiline = True, .Size = New Size(330, 70)}, y)
         y += 40
         btnDelete = New Infragistics.Win.Misc.UltraButton With {.Name = "btnDelete", .Text = "Briši", .Location = New Point(10, y), .Size = New Size(96, 30)}

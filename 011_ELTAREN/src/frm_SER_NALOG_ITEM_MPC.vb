@@ -83,7 +83,7 @@ Public Class frm_SER_NALOG_ITEM_MPC
     End Function
 
     Private Shared Function NewNumber(sName As String, iDec As Integer, dMin As Decimal) As NumericUpDown
-        Return New NumericUpDown With {.Name = sName, .DecimalPlaces = iDec, .Minimum = dMin, .Maximum = 1000000000, .Size = New Size(120, 24), .TextAlign = HorizontalAlignment.Right}
+        Return New NumberField With {.Name = sName, .DecimalPlaces = iDec, .Minimum = dMin, .Maximum = 1000000000, .Size = New Size(120, 24), .TextAlign = HorizontalAlignment.Right}
     End Function
 
     ''' <summary>3 (enMode.ADD_ITEM) opens the article list as soon as the dialog shows.</summary>

@@ -22,8 +22,8 @@ Public Class frm_SER_Tehnologija
         lblGrupa = New Label With {.Name = "lblGrupa", .Location = New Point(150, 48), .Size = New Size(240, 22), .BorderStyle = BorderStyle.FixedSingle}
         btnGrupa = New Button With {.Name = "btnGrupa", .Text = "...", .Location = New Point(396, 45), .Size = New Size(34, 26)}
         chkActive = New CheckBox With {.Name = "chkActive", .Text = "Aktivna", .Location = New Point(150, 80), .Size = New Size(200, 24), .Checked = True}
-        neVPC = New NumericUpDown With {.Name = "neVPC", .DecimalPlaces = 2, .Maximum = 1000000, .Location = New Point(150, 112), .Size = New Size(120, 24)}
-        neNC = New NumericUpDown With {.Name = "neNC", .DecimalPlaces = 2, .Maximum = 1000000, .Location = New Point(150, 144), .Size = New Size(120, 24)}
+        neVPC = New NumberField With {.Name = "neVPC", .DecimalPlaces = 2, .Maximum = 1000000, .Location = New Point(150, 112), .Size = New Size(120, 24)}
+        neNC = New NumberField With {.Name = "neNC", .DecimalPlaces = 2, .Maximum = 1000000, .Location = New Point(150, 144), .Size = New Size(120, 24)}
         Controls.Add(New Label With {.Text = "Naziv:", .Location = New Point(10, 15), .Size = New Size(135, 22)})
         Controls.Add(New Label With {.Text = "Grupa:", .Location = New Point(10, 50), .Size = New Size(135, 22)})
         Controls.Add(New Label With {.Text = "Cijena sata (VPC):", .Location = New Point(10, 115), .Size = New Size(135, 22)})

@@ -30,7 +30,7 @@ Public Class frm_SER_Vozilo
         Next
         Dim y2 As Integer = 40 + ((m_Fields.Length + 1) \ 2) * 30
         Controls.Add(New Label With {.Text = "Godište:", .Location = New Point(10, y2 + 3), .Size = New Size(110, 22)})
-        neGodiste = New NumericUpDown With {.Name = "neGodiste", .Maximum = 3000, .Location = New Point(122, y2), .Size = New Size(80, 24)}
+        neGodiste = New NumberField With {.Name = "neGodiste", .Maximum = 3000, .Location = New Point(122, y2), .Size = New Size(80, 24)}
         Controls.Add(New Label With {.Text = "Tehnički do:", .Location = New Point(300, y2 + 3), .Size = New Size(110, 22)})
         dtTehnicki = New DateTimePicker With {.Name = "dtTehnicki", .Format = DateTimePickerFormat.Short, .ShowCheckBox = True, .Location = New Point(412, y2), .Size = New Size(160, 24)}
         Controls.Add(New Label With {.Text = "Napomena:", .Location = New Point(10, y2 + 33), .Size = New Size(110, 22)})

@@ -59,4 +59,41 @@ Public Class ServiceSettingsTests
         End Try
     End Sub
 
+    ' The service warehouse typed into its number field (no spin arrow) and Spremi: DB_SETTINGS keeps the typed number.
+    <Fact>
+    Public Sub SystemSettings_StoreTheTypedWarehouse()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Servis " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Servis_Registered = True}
+        Try
+            Dim lShown As List(Of String) = MessagesOf(
+                Sub()
+                    Using frm As New frm_Main_SERVIS
+                        frm.Show()
+                        Assert.Equal(1, WhileOpen(Of frm_Admin_SYSTEM_SERVIS)(
+                            Sub(s)
+                                Dim oBox As TextBox = C(s, "neSkladiste").Controls.OfType(Of TextBox).First()
+                                oBox.SelectAll()
+                                oBox.SelectedText = oSkl.ID.ToString()
+                                Press(s, "btnSave")
+                                s.Close()
+                            End Sub,
+                            Sub() Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(
+                                Sub(f)
+                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1)
+                                    f.StartActiveRowOption()
+                                End Sub, Sub() frm.ShowPage("ADMIN")))))
+                        frm.var_IsFormCLOSE_OK = True
+                        frm.Close()
+                    End Using
+                End Sub, "Izlaz bez snimanja promjena?")
+            Assert.Contains("Postavljeno!", lShown)
+            Assert.Equal(oSkl.ID, CInt(Scalar("SELECT SER_SKLADISTE_ID FROM DB_SETTINGS")))
+        Finally
+            Scalar("UPDATE DB_SETTINGS SET SER_SKLADISTE_ID = NULL")
+            G_Postavke_DB = New BASE_Postavke_System
+        End Try
+    End Sub
+
 End Class
