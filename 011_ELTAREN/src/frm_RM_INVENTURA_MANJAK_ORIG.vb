@@ -254,9 +254,9 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
                             myRow("ARTIKAL_ID") = oInventura.dtStavke.Rows(i).Item("SIS_ART_ID")
                             myRow("CODE") = oInventura.dtStavke.Rows(i).Item("ART_SIFRA")
                             myRow("QUANTITY") = Math.Abs(quantityKnjigovodstveno - quantityStvarno)
-                            ' Shortage lines are valued at the article's purchase price, with no
+                            ' Shortage lines are valued at the purchase price the stock-take read, with no
                             ' discount.
-                            myRow("PRICE") = oArtikal.PRICE_NABAVA
+                            myRow("PRICE") = mod_Global.GetValue(oInventura.dtStavke.Rows(i), "SIS_PRICE_NABAVA")
                             myRow("JED_MJERE") = oArtikal.MJERA
                             myRow("PRICE_JED_PRODAJNI") = oArtikal.PRICE
                             myRow("PRICE_JED_PRODAJNI_MPC") = oArtikal.MPC

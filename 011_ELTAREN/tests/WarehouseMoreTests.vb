@@ -400,14 +400,15 @@ Public Class WarehouseMoreTests
 
     ' A stock-take of a warehouse (counts 9 of a book 10, 5 of a book 5) saved, its shortage is booked from the
     ' stock-take's own button (Inventurni manjak, question answered Yes): the shortage document takes the one line with
-    ' its difference (1) and, saved, lowers the stock to the count; the surplus button finds no surplus and refuses.
+    ' its difference (1) at the purchase price the receipt gave and, saved, lowers the stock to the count; the surplus
+    ' button finds no surplus and refuses.
     <Fact>
     Public Sub StockTakeShortageIsBookedAsADocument()
         Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
         Dim iA As Integer = NewArticle("Sijalice " & Tag(), 1, 5), iB As Integer = NewArticle("Utičnice " & Tag(), 2, 10)
         Dim oFilter As New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Now.AddMinutes(1)}
         Dim bSpremljena As Boolean, bManjak As Boolean
-        Dim aManjak As Double() = Nothing
+        Dim aManjak As Double() = Nothing, aNC As Double() = Nothing, aManjakNC As Double() = Nothing
         Dim lPitanja As New List(Of String), lVisak As List(Of String) = Nothing
         Dim lShown As List(Of String) = Nothing, lSpremanje As List(Of String) = Nothing
         Dim frm As frm_RM_INVENTURA = Nothing
@@ -429,6 +430,7 @@ Public Class WarehouseMoreTests
                     NoOpenAddRow(frm, "grdItems")
                     Press(frm, "btnSave")
                     bSpremljena = frm.ISChanged
+                    aNC = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("ART_NC").Value)).OrderBy(Function(d) d).ToArray()
                 End Sub)
             ' Outside MessageBoxesOf, whose closing would answer the question No.
             lPitanja = Answering(Of frm_RM_INVENTURA_MANJAK_ORIG)("Yes",
@@ -436,6 +438,7 @@ Public Class WarehouseMoreTests
                     Dim grd As UltraGrid = Ctl(Of UltraGrid)(f, "grdStavke")
                     NoOpenAddRow(f, "grdStavke")
                     aManjak = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("QUANTITY").Value)).ToArray()
+                    aManjakNC = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("PRICE").Value)).ToArray()
                     lSpremanje = MessageBoxesOf(Sub() Press(f, "btnSave"))
                     bManjak = f.ISChanged
                     f.Close()
@@ -451,6 +454,9 @@ Public Class WarehouseMoreTests
         Assert.Equal(New String() {"Upit"}, lPitanja.ToArray())
         Assert.Empty(lSpremanje)
         Assert.Equal(New Double() {1}, aManjak)
+        ' Both read the purchase prices of the receipt (3 and 6 with its costs), not the article cards' (1 and 2).
+        Assert.Equal(New Double() {3, 6}, aNC)
+        Assert.Equal(New Double() {3}, aManjakNC)
         Assert.True(bManjak)
         Assert.Equal(New String() {"Info"}, lVisak.ToArray())
         Assert.Equal(9.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
