@@ -90,6 +90,10 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
                     frm.Dispose()
                 Case "FIS2_KPD"
                     KPD_Get_ITEM()
+                Case "FIS2_SETTINGS"
+                    Dim frm As New frm_ADMIN_LOCAL_FINANCE(True)
+                    frm.ShowDialog()
+                    frm.Dispose()
             End Select
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
