@@ -94,6 +94,15 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
                     Dim frm As New frm_ADMIN_LOCAL_FINANCE(True)
                     frm.ShowDialog()
                     frm.Dispose()
+                Case "MONRI_POSTAVKE"
+                    Dim frm As New frm_Admin_MONRI
+                    frm.LoadData()
+                    frm.ShowDialog()
+                    frm.Dispose()
+                Case "MONRI_TRANSAKCIJE"
+                    Dim frm As New frm_IZV_MONRI_Transactions(New BASE_FILTER With {.DateFrom = Now, .DateTo = Now}, False)
+                    frm.ShowDialog()
+                    frm.Dispose()
             End Select
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
