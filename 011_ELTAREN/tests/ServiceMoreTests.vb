@@ -530,6 +530,7 @@ Public Class ServiceMoreTests
         Dim oRecept As New FIN_Recept(iID)
         Assert.Equal(sKontaktID, oRecept.CONTACT_ID.ToString())
         Assert.Equal(G_Postavke_DB.RCPT_DEFAULT_ISPOSTAVA_ID, oRecept.ISPOSTAVA_ID)
+        Assert.Equal("Ispostava " & m_sTag, oRecept.ISPOSTAVA_NAME)
         Assert.Equal(2, oRecept.dtStavke.Rows.Count)
         Assert.Equal(2 * 10 * 1.25 + 40 * 1.25, CDbl(oRecept.IZNOS_TOTAL), 2)
         Assert.Equal(15.0, CDbl(oRecept.IZNOS_OSIURANE_OSOBE), 2)
