@@ -61,11 +61,14 @@ namespace Infragistics.Win.Misc
             finally { applying = false; }
         }
 
-        static bool Blank(Image img)
+        Image blankOf; bool blankIs = true;   // the image Blank last looked at (none at first) and its answer, kept since the look is applied on every hover
+        bool Blank(Image img)
         {
-            if (!(img is Bitmap b)) return img == null;
-            for (int x = 0; x < b.Width && x < 64; x++) for (int y = 0; y < b.Height && y < 64; y++) if (b.GetPixel(x, y).A != 0) return false;
-            return true;
+            if (img == blankOf) return blankIs;
+            blankOf = img; blankIs = true;
+            if (!(img is Bitmap b)) return blankIs = img == null;
+            for (int x = 0; x < b.Width && x < 64; x++) for (int y = 0; y < b.Height && y < 64; y++) if (b.GetPixel(x, y).A != 0) return blankIs = false;
+            return blankIs;
         }
 
         protected override void OnCreateControl() { base.OnCreateControl(); OnLookChanged(this, EventArgs.Empty); }
