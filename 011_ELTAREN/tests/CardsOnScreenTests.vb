@@ -19,23 +19,11 @@ Public Class CardsOnScreenTests
         varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
     End Sub
 
-    Private Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
-        Using oConn As New SqlConnection(G_ConString)
-            oConn.Open()
-            Using oCmd As New SqlCommand(sSql, oConn)
-                For i As Integer = 0 To args.Length - 1
-                    oCmd.Parameters.AddWithValue("@p" & i, args(i))
-                Next
-                Return oCmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ' The machine card (frm_SER_Stroj, as ShowStroj opens it) of a machine with a purchase date and no other date: the
     ' purchase date is shown, the unset dates (NULL, held by the machine as an unset Date) are empty, not 01.01.0001.
     <Fact>
     Public Sub MachineCard_ShowsItsUnsetDatesEmpty()
-        Dim iStroj As Integer = CInt(Exec("INSERT INTO STROJEVIOPREMA (SO_NAZIV, SO_DATUM_NABAVA, SO_ACTIVE) VALUES (@p0, @p1, 1); SELECT LAST_INSERT_ID()",
+        Dim iStroj As Integer = CInt(ServiceMoreTests.Exec("INSERT INTO STROJEVIOPREMA (SO_NAZIV, SO_DATUM_NABAVA, SO_ACTIVE) VALUES (@p0, @p1, 1); SELECT LAST_INSERT_ID()",
                                           "Preša " & m_sTag, New Date(2024, 3, 5)))
         Dim lSeen As New List(Of String)
         Dim lShown As List(Of String) = MessagesOf(
@@ -82,9 +70,9 @@ Public Class CardsOnScreenTests
     ' designed width.
     <Fact>
     Public Sub OperationCard_OpensItsWorkerPickerAtItsDesignedWidth()
-        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Rad " & m_sTag))
+        Dim iStatus As Integer = CInt(ServiceMoreTests.Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Rad " & m_sTag))
         Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Ormar",
-                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+                                         .COMPANY_ID = CInt(ServiceMoreTests.Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
         oNalog.Insert()
         Dim fiDesigned As Reflection.FieldInfo = GetType(Form).GetField("clientsize_set", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim lSeen As New List(Of String)

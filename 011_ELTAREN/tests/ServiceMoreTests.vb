@@ -68,7 +68,7 @@ Public Class ServiceMoreTests
                End Sub
     End Function
 
-    Private Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
+    Friend Shared Function Exec(ByVal sSql As String, ByVal ParamArray args() As Object) As Object
         Using oConn As New SqlConnection(G_ConString)
             oConn.Open()
             Using oCmd As New SqlCommand(sSql, oConn)
