@@ -257,6 +257,8 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
                             ' Shortage lines are valued at the purchase price the stock-take read, with no
                             ' discount.
                             myRow("PRICE") = mod_Global.GetValue(oInventura.dtStavke.Rows(i), "SIS_PRICE_NABAVA")
+                            myRow("PRICE_TOT") = myRow("PRICE")
+                            myRow("TOTAL") = myRow("PRICE") * myRow("QUANTITY")
                             myRow("JED_MJERE") = oArtikal.MJERA
                             myRow("PRICE_JED_PRODAJNI") = oArtikal.PRICE
                             myRow("PRICE_JED_PRODAJNI_MPC") = oArtikal.MPC

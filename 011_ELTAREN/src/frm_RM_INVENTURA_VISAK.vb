@@ -272,6 +272,8 @@ Public Class frm_RM_INVENTURA_VISAK
                             row("QUANTITY") = Math.Abs(SIS_COUNT_STVARNO - SIS_COUNT_KNJIGOVOTSTVO)
 
                             row("PRICE") = oAtrikal.PRICE_NABAVA
+                            row("PRICE_TOT") = row("PRICE")
+                            row("TOTAL") = row("PRICE") * row("QUANTITY")
                             row("JED_MJERE") = oAtrikal.MJERA
                             row("PRICE_JED_PRODAJNI") = oAtrikal.PRICE
                             row("PRICE_JED_PRODAJNI_MPC") = oAtrikal.MPC

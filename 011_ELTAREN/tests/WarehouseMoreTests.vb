@@ -398,10 +398,11 @@ Public Class WarehouseMoreTests
         Return lShown
     End Function
 
-    ' A stock-take of a warehouse (counts 9 of a book 10, 5 of a book 5) saved, its shortage is booked from the
+    ' A stock-take of a warehouse (counts 9 of a book 10, 7 of a book 5) saved, its shortage is booked from the
     ' stock-take's own button (Inventurni manjak, question answered Yes): the shortage document takes the one line with
     ' its difference (1) at the purchase price the receipt gave and, saved, lowers the stock to the count; the surplus
-    ' button finds no surplus and refuses.
+    ' (Inventurni višak) takes the other (2 at the card's purchase price 2) and raises it. Each is stored with its worth
+    ' (3.00, 4.00) and, saved, still shows the stock-take it came from.
     <Fact>
     Public Sub StockTakeShortageIsBookedAsADocument()
         Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
@@ -409,7 +410,7 @@ Public Class WarehouseMoreTests
         Dim oFilter As New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Now.AddMinutes(1)}
         Dim bSpremljena As Boolean, bManjak As Boolean
         Dim aManjak As Double() = Nothing, aNC As Double() = Nothing, aManjakNC As Double() = Nothing
-        Dim lPitanja As New List(Of String), lVisak As List(Of String) = Nothing
+        Dim lPitanja As New List(Of String), lVisak As List(Of String) = Nothing, lLinks As New List(Of String)
         Dim lShown As List(Of String) = Nothing, lSpremanje As List(Of String) = Nothing
         Dim frm As frm_RM_INVENTURA = Nothing
         Try
@@ -426,7 +427,7 @@ Public Class WarehouseMoreTests
                     Next
                     frm.LoadasakladisteData(dtOva, oFilter, False)
                     frm.SetArtCount(iA, 9)
-                    frm.SetArtCount(iB, 5)
+                    frm.SetArtCount(iB, 7)
                     NoOpenAddRow(frm, "grdItems")
                     Press(frm, "btnSave")
                     bSpremljena = frm.ISChanged
@@ -441,10 +442,18 @@ Public Class WarehouseMoreTests
                     aManjakNC = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("PRICE").Value)).ToArray()
                     lSpremanje = MessageBoxesOf(Sub() Press(f, "btnSave"))
                     bManjak = f.ISChanged
+                    lLinks.Add(C(f, "lblInventura").Text)
                     f.Close()
                 End Sub,
                 Sub() Press(frm, "btnInventurniManjak"))
-            lVisak = MessageBoxesOf(Sub() Press(frm, "btnInventurniVisak"))
+            lVisak = Answering(Of frm_RM_INVENTURA_VISAK)("Yes",
+                Sub(f)
+                    NoOpenAddRow(f, "grdStavke")
+                    Press(f, "btnSave")
+                    lLinks.Add(C(f, "lblInventura").Text)
+                    f.Close()
+                End Sub,
+                Sub() Press(frm, "btnInventurniVisak"))
         Finally
             If frm IsNot Nothing Then frm.Dispose()
         End Try
@@ -458,9 +467,13 @@ Public Class WarehouseMoreTests
         Assert.Equal(New Double() {3, 6}, aNC)
         Assert.Equal(New Double() {3}, aManjakNC)
         Assert.True(bManjak)
-        Assert.Equal(New String() {"Info"}, lVisak.ToArray())
+        Assert.Equal(New String() {"Upit"}, lVisak.ToArray())
         Assert.Equal(9.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
-        Assert.Equal(5.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(7.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+        Dim sInv As String = CStr(Scalar("SELECT CONCAT(SI_ID, '/', YEAR(SI_DATE_DOCUMENT)) FROM RM_IVENTURA WHERE SI_SKL_ID = " & iSkl))
+        Assert.Equal(New String() {sInv, sInv}, lLinks.ToArray())
+        Assert.Equal("8:3.00:3.00 9:4.00:4.00", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(z.SDZ_DOCUMENT_ID, ':', ROUND(z.SDZ_PRICE, 2), ':', ROUND(s.SDS_PRICE_STAVKA_TOTAL, 2)) ORDER BY z.SDZ_DOCUMENT_ID SEPARATOR ' ') " &
+                                                            "FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID WHERE z.SDZ_SKL_ID = " & iSkl & " AND z.SDZ_INV_ID IS NOT NULL")))
     End Sub
 
 End Class
