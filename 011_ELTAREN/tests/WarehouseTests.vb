@@ -165,6 +165,41 @@ Public Class WarehouseTests
         Assert.Equal(New Decimal() {10D, 4D, 6D}, {CDec(oRekA("ULAZ")), CDec(oRekA("IZLAZ")), CDec(oRekA("STANJE"))})
     End Sub
 
+    ' After a receipt of 10 × A and 5 × B, a transfer (međuskladišnica) of 4 × A and 2 × B to a second warehouse is
+    ' saved: the in/out recapitulation (frm_RM_IZV_RekapUlazaIzlaza) of the second warehouse shows the transfer coming in
+    ' (6), that of the first the receipt in (15) and the transfer out (6).
+    <Fact>
+    Public Sub TransferIsInTheInOutRecapOfBothWarehouses()
+        Dim iSkl As Integer = NewWarehouse(), iSkl2 As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Vijci", 1, 5), iB As Integer = NewArticle("Podloške", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim bSaved As Boolean, lRekap As New List(Of String)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-MS"))
+                Using frm As New frm_RM_MEDUSKLADISNICA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.SetSkladiste(iSkl2, False)
+                    frm.AddArticle(iA, 4)
+                    frm.AddArticle(iB, 2)
+                    NoOpenAddRow(frm, "grdStavke")
+                    Press(frm, "btnSave")
+                    bSaved = frm.ISChanged
+                End Using
+                For Each iRekapSkl As Integer In {iSkl2, iSkl}
+                    Using frm As New frm_RM_IZV_RekapUlazaIzlaza(New BASE_FILTER With {.SKLADISTE_ID = iRekapSkl, .SKLADISTE = "Skladište", .DateFrom = Today, .DateTo = Now.AddMinutes(1)}, False, 1)
+                        frm.Show()
+                        lRekap.Add(String.Join(" ", frm.ResultTable.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("SD_NAZIV")) & ":" & CDbl(r("ULAZ")) & ":" & CDbl(r("IZLAZ")))))
+                    End Using
+                Next
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.True(bSaved)
+        Assert.Equal(New String() {"Međuskladišnica:6:0", "Primka:15:0 Međuskladišnica:0:6"}, lRekap.ToArray())
+    End Sub
+
     ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
     Friend Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get
