@@ -217,7 +217,7 @@ END
 GO
 
 -- Advance bills (BL_BT_ID 2) of the period: the final bill that used each (its BL_ID_PAIDBYAVANS, or the bill that took it
--- in, BILLS_AVANSI) and what is still open.
+-- in, BILLS_AVANSI, unless that bill is storned: its storno's row gives the advance back) and what is still open.
 -- p_NO_STORNED_AVANS leaves out storned advances and their storno bills; p_INDEX / p_INCLUDE_* have no column of their own here.
 CREATE OR REPLACE PROCEDURE IZV_REKAPITULACIJA_AVANSI(p_INDEX INT, p_DATE_START DATETIME(3), p_DATE_END DATETIME(3), p_PAY_ID INT,
     p_NO_STORNED_AVANS BOOLEAN, p_INCLUDE_ARTICAL_AVANSI BOOLEAN, p_INCLUDE_RACUNI_AVANSI BOOLEAN)
@@ -228,7 +228,8 @@ BEGIN
     FROM (SELECT b.BL_ID, b.BL_LABEL, b.BL_DATE_DOCUMENT, COALESCE(c.CompanyName, b.BL_NAME, '') AS CompanyName, COALESCE(p.PAY_NAME, '') AS PAY_NAME,
                  ROUND(b.BL_PRICE, 2) AS OSNOVICA, ROUND(b.BL_PDV, 2) AS PDV, ROUND(b.BL_PRICE + b.BL_PDV, 2) AS IZNOS,
                  COALESCE((SELECT x.BL_LABEL FROM BILLS x WHERE x.BL_ID = b.BL_ID_PAIDBYAVANS),
-                     (SELECT MIN(x.BL_LABEL) FROM BILLS_AVANSI u JOIN BILLS x ON x.BL_ID = u.BAV_BL_ID WHERE u.BAV_AVANS_ID = b.BL_ID)) AS RACUN_ISKORISTEN
+                     (SELECT MIN(x.BL_LABEL) FROM BILLS_AVANSI u JOIN BILLS x ON x.BL_ID = u.BAV_BL_ID WHERE u.BAV_AVANS_ID = b.BL_ID
+                      AND x.BL_ID_STORNED IS NULL AND NOT EXISTS (SELECT 1 FROM BILLS s WHERE s.BL_ID_STORNED = x.BL_ID))) AS RACUN_ISKORISTEN
           FROM BILLS b LEFT JOIN COMPANY c ON c.COMPANY_ID = b.BL_COMPANY_ID LEFT JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
           WHERE b.BL_BT_ID = 2
             AND IZV_BILL_IN_FILTER(b.BL_ID, p_DATE_START, p_DATE_END, NULL, NULL, NULL, NULL, p_PAY_ID, 0)

@@ -225,7 +225,8 @@ Public Class BillsAdvancesProjectsTests
 
     ' An advance of 25.00 (25 %) for an offer of 40.00 at 25 % and 20.00 at 13 %, fiscalisation off: the offer's final
     ' bill takes the advance, shows 47.60 to pay (72.60 less the advance's 25.00) and is saved with net 40.00 and tax
-    ' 7.60, the advance closed on it; the advance recapitulation lists the advance of 25.00 as used by that bill.
+    ' 7.60, the advance closed on it; the advance recapitulation lists the advance of 25.00 as used by that bill. The
+    ' bill storned through its button (its question answered Yes), the recapitulation lists the advance open again.
     <Fact>
     Public Sub AdvanceIsClosedOnItsFinalBillAndListed()
         Dim iA As Integer = NewArticle("Kabel", 40, 1), iB As Integer = NewArticle("Knjiga", 20, 2)
@@ -276,6 +277,22 @@ Public Class BillsAdvancesProjectsTests
         Finally
             If frmReport IsNot Nothing Then frmReport.Dispose()
         End Try
+
+        Dim iStorno As Integer = 0
+        Answered("Storniranjem računa biti će poništena sva zatvaranja ukoliko ih je bilo. Želite li nastaviti?",
+                 Sub() WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                         Press(f, "btnStorn")
+                                                         Press(f, "btnSave")
+                                                         If f.ISChanged Then iStorno = f.m_Bill.ID
+                                                         Press(f, "btnClose")
+                                                     End Sub, Sub() ELTAREN.mod_Functions.ShowBillDetail(oBill.ID)))
+        Assert.True(iStorno > 0)
+        Using frmStorned As New frm_IZV_REKAPITULACIJA_AVANSA(New BASE_FILTER With {.DateFrom = Today, .DateTo = Today.AddDays(1)}, False)
+            frmStorned.Show()
+            Dim r As DataRow = frmStorned.ResultTable.Select("BL_ID = " & oOffer.AVANS_ID).Single()
+            Assert.Equal("", CStr(r("RACUN_ISKORISTEN")))
+            Assert.Equal(25.0, CDbl(r("OTVORENO")), 2)
+        End Using
     End Sub
 
 End Class
