@@ -1120,7 +1120,7 @@ Public Class frm_BASE_DB_Get
                     Dim dtTable As DataTable
                     Dim DLBase As New DAL_DB_FINANCE(G_ConString)
                     dtTable = DLBase.FIN_ARTIKLI_GetAll()
-                    Me.ResObj = dtTable(ArgumentObj)
+                    G_Articles = dtTable
 
                 Case 705 'FIN_ARTIKLI_STANJE_REZERVACIJA_GetALL
                     Dim dtTable As DataTable

@@ -90,8 +90,8 @@ Public Class StockServiceJobsTests
         Dim iSkl As Integer = StockedWarehouse(iA, iB)
         Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Elektro " & s & "'); SELECT LAST_INSERT_ID()"))
         Scalar("UPDATE ARTIKLI SET ART_DOBAVLJAC_ID = " & iComp & " WHERE ART_ID IN (" & iA & ", " & iB & ")")
-        ' The article table as the article screens load it (the report's own load, frm_BASE_DB_Get 704, hands back none).
-        G_Articles = New DAL_DB_FINANCE(G_ConString).FIN_ARTIKLI_GetAll()
+        ' As in a fresh run no article table is loaded yet: the report's Find loads it (frm_BASE_DB_Get 704).
+        G_Articles = Nothing
         Dim lStanje As New List(Of String)
         Dim sPdf As String = Nothing
         Dim bStuck As Boolean
