@@ -143,9 +143,10 @@ Public Class EntriesTests
 
     <Fact>
     Public Sub QuickEntryRecordsEntryAndExitAndMarksAnInactiveCard()
-        Dim oTip As MEM_ClanarinaTip = NewDayType()
-        Dim oCard As MEM_MembershipCard = NewCard("Maja", oTip.ID, True)
-        Dim oInactive As MEM_MembershipCard = NewCard("Ante", oTip.ID, False)
+        ' Cards of the membership type a new database brings (its allowed hours the whole day).
+        Dim iTip As Integer = CInt(Scalar("SELECT MTY_ID FROM MEM_MEMBERSHIPTYPES WHERE MTY_NAZIV = 'Mjesečna članarina'"))
+        Dim oCard As MEM_MembershipCard = NewCard("Maja", iTip, True)
+        Dim oInactive As MEM_MembershipCard = NewCard("Ante", iTip, False)
         G_POSTAVKE_MEMBERSHIP = New MEM_Postavke_System
 
         Dim dtLog As DataTable = Nothing
