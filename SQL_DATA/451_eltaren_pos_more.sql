@@ -1,7 +1,8 @@
 -- epos (session 2): retail / POS / cash desk / warehouse procedures of the forms written in session 2.
 
--- Bills that must go out as eRačun (fiscalisation 2: dated from 2026, with a company, payment sign T) and are not
--- sent yet (no BL_FISK2_ID, no -ERN- mark in the internal note); frm_FIS2_UnsendBills, mod_Functions.CheckForUnsignedBills.
+-- Bills that must go out as eRačun (fiscalisation 2: dated from 2026, with a company, payment sign T, the firm sending
+-- e-invoices at all: DB_SETTINGS.FIN_HAVE_ERACUN, as the bills' own send checks) and are not sent yet (no BL_FISK2_ID, no
+-- -ERN- mark in the internal note); frm_FIS2_UnsendBills, mod_Functions.CheckForUnsignedBills.
 CREATE OR REPLACE PROCEDURE FIN_BILLS_GetUNSendBills_FISKAL2(IN p_PP_ID INT)
 BEGIN
     SELECT b.BL_ID, b.BL_LABEL, b.BL_NAME, b.BL_DATE_DOCUMENT, b.BL_FIS_TOTAL, b.BL_FISK2_STATUS, b.BL_COMPANY_ID,
@@ -11,7 +12,7 @@ BEGIN
     JOIN PAYMENT_TYPES_FISKAL ptf ON ptf.PTF_ID = p.PAY_PTF_ID
     WHERE ptf.PTF_OZNAKA = 'T' AND COALESCE(b.BL_COMPANY_ID, 0) > 0 AND b.BL_DATE_DOCUMENT >= '2026-01-01'
       AND COALESCE(b.BL_FISK2_ID, '') = '' AND COALESCE(b.BL_DESC_NO_PRINT, '') NOT LIKE '%-ERN-%'
-      AND COALESCE(b.BL_ID_STORNED, 0) = 0
+      AND COALESCE(b.BL_ID_STORNED, 0) = 0 AND (SELECT COALESCE(MAX(d.FIN_HAVE_ERACUN), 0) FROM DB_SETTINGS d) = 1
       AND (p_PP_ID IS NULL OR p_PP_ID = 0 OR b.BL_FIS_OZN_POS_PROS_ID = p_PP_ID)
     ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
 END

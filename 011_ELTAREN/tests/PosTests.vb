@@ -101,6 +101,28 @@ Public Class PosTests
         Assert.Contains("10.89", sReceipt)
     End Sub
 
+    ' With fiscalisation on and e-invoices not used (FIN_HAVE_ERACUN off), a signed retail bill to a company paid by
+    ' transfer is no unsent e-invoice: opening the till asks nothing about e-invoices.
+    <Fact>
+    Public Sub TillOpenAsksAboutNoEInvoicesWhenNoneAreUsed()
+        SetUpTill()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & m_sTag & "'); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO BILLS (BL_LABEL, BL_COMPANY_ID, BL_PAY_ID, BL_DATE_DOCUMENT, BL_FIS_JIR) SELECT 'R-" & m_sTag & "', " & iComp & ", MIN(PAY_ID), NOW(3), 'jir' FROM PAYMENT_TYPES WHERE PAY_PTF_ID = 3")
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = True
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(Sub()
+                                    Using frm As New frm_POS_TOUCH
+                                        frm.Show()
+                                        Application.DoEvents()
+                                    End Using
+                                End Sub)
+        Finally
+            G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+        End Try
+        Assert.DoesNotContain(lShown, Function(m) m.Contains("eRačuni koji nisu poslani"))
+    End Sub
+
     Private Shared Function ThisFile(<Runtime.CompilerServices.CallerFilePath> Optional sPath As String = "") As String
         Return sPath
     End Function
