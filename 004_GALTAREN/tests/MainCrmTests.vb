@@ -227,4 +227,31 @@ Public Class MainCrmTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The super-admin screen as the CRM program opens it (Ctrl+Shift+B), past its login: "MERLIN"
+    ''' (its backup question answered no) opens the year-change tool, "Ažuriranje baze" the database
+    ''' script runner, each the program built beside the CRM program.
+    ''' </summary>
+    <Fact>
+    Public Sub SuperAdminOpensMerlinAndTheDatabaseUpdate()
+        StartBehindLicenceCheck(True)
+        G_ApplicationPath = Path.GetDirectoryName(New Uri(GetType(frm_Main_CRM).Assembly.CodeBase).LocalPath) & Path.DirectorySeparatorChar
+        Dim Click = Sub(c As Control) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Using frm As New frm_ADMIN_SUPER_ADMIN
+            frm.Show()
+            Find(Of Control)(frm, "txtUserName").Text = "superadmin"
+            Find(Of Control)(frm, "txtPassword").Text = "<PASSWORD_PREFIX>" & Now.Day.ToString & Now.Hour.ToString
+            AssertNoMessage("login", AnswerMessageBoxes(Sub() Click(Find(Of Control)(frm, "btnOK"))))
+            Assert.Equal({"Upit"}, AnswerMessageBoxes(Sub() Click(Find(Of Control)(frm, "btnMERLIN"))).ToArray())
+            Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType().FullName = "MERLIN.frm_S_T_A_R_T__F_O_R_M").Dispose()
+            Dim sOpened As String = ""
+            AssertNoMessage("Ažuriranje baze", AnswerMessageBoxes(Sub() Click(Find(Of Control)(frm, "UltraButton1")),
+                                                                  Sub(f)
+                                                                      sOpened = f.GetType().FullName
+                                                                      f.Close()
+                                                                  End Sub))
+            Assert.Equal("UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M", sOpened)
+        End Using
+    End Sub
+
 End Class

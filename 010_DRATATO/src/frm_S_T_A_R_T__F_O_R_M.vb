@@ -21,11 +21,11 @@ Public Class frm_S_T_A_R_T__F_O_R_M
     End Sub
 
     ''' <summary>
-    ''' Creates the form sTypeName of the program sExeName (application folder) with the given
-    ''' constructor arguments.
+    ''' Creates the form sTypeName of the program sExeName (application folder, G_ApplicationPath)
+    ''' with the given constructor arguments.
     ''' </summary>
     Friend Shared Function CreateProgramForm(ByVal sExeName As String, ByVal sTypeName As String, ByVal ParamArray args() As Object) As Form
-        Dim sPath As String = IO.Path.Combine(Application.StartupPath, sExeName)
+        Dim sPath As String = IO.Path.Combine(G_ApplicationPath.TrimEnd("\"c, "/"c), sExeName)
         If Not IO.File.Exists(sPath) Then
             Throw New IO.FileNotFoundException("Program " & sExeName & " nije pronađen u mapi aplikacije.", sPath)
         End If

@@ -297,7 +297,7 @@ Public Class ListFormsTests
     ' The super-admin's MERLIN window needs MERLIN.exe beside the program; without it nothing opens.
     <Fact>
     Public Sub MerlinHandleNeedsTheProgram()
-        If File.Exists(Path.Combine(Application.StartupPath, "MERLIN.exe")) Then Return
+        If File.Exists(Path.Combine(G_ApplicationPath.TrimEnd("\"c, "/"c), "MERLIN.exe")) Then Return
         Assert.Throws(Of FileNotFoundException)(Function() New frm_S_T_A_R_T__F_O_R_M(True, G_ConString))
     End Sub
 End Class
