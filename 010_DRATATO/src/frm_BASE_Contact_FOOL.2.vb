@@ -537,6 +537,24 @@ Partial Public Class frm_BASE_Contact_FOOL
         Me.btnListComp.Visible = True
     End Sub
 
+    ''' <summary>
+    ''' Links the contact to a partner picked from the partner list (SetCompany, which also copies the
+    ''' partner's address when the local setting says so); btnDeleteComp_Click undoes it.
+    ''' </summary>
+    Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
+        Try
+            Dim frm As New frm_BASE_CompanyList(1, True, False)
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.grdItems.ActiveRow IsNot Nothing Then
+                SetCompany(CInt(GetValue(frm.grdItems.ActiveRow, "COMPANY_ID")), CStr(GetValue(frm.grdItems.ActiveRow, "CompanyName")))
+                Me.btnDeleteCompany.Visible = True
+                Me.btnListComp.Visible = False
+            End If
+            frm.Dispose()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     Private Sub frm_BASE_Contact_FOOL_Load(sender As Object, e As EventArgs) Handles Me.Load
         pan1.BackColor = Var_Color_PanelBackground
         pan2.BackColor = Var_Color_PanelBackground

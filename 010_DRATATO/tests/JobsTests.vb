@@ -531,4 +531,33 @@ Public Class JobsTests
         End Using
     End Sub
 
+    ' The company "..." on a contact's card in edit mode picks a partner from the partner list: the
+    ' card shows it with "X" in place of "...", and the contact is stored linked to it.
+    <Fact>
+    Public Sub ContactCardLinksAPartnerPickedFromTheList()
+        Dim sPartner As String = "Veza " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim iID As Integer = New DAL_DB_BASE_MODUL(G_ConString).BASE_InsertOrUpdateCompany(New BASE_Company With {.CompanyName = sPartner})
+        Dim gID As Guid = NewContact("")
+        Using frm As New frm_BASE_Contact_FOOL(False)
+            frm.Show()
+            frm.LoadData(New BASE_Contact(gID), G_enumFormMode.EDIT_DATA)
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            Answering(Of frm_BASE_CompanyList)(Function(f)
+                                                                                   Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = C(f, "grdItems")
+                                                                                   If grd.Rows.Count = 0 Then Return False
+                                                                                   grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(GetValue(r, "CompanyName")) = sPartner)
+                                                                                   C(f, "btnChose").PerformClick()
+                                                                                   Return True
+                                                                               End Function, Sub() C(frm, "btnListComp").PerformClick())
+                                        End Sub))
+            Assert.Equal(sPartner, C(frm, "lblCompany").Text)
+            Assert.True(C(frm, "btnDeleteCompany").Visible)
+            Assert.False(C(frm, "btnListComp").Visible)
+            Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
+        End Using
+        Dim o As New BASE_Contact(gID)
+        Assert.Equal(iID, o.CompanyID)
+        Assert.False(o.IS_PRIVATE)
+    End Sub
+
 End Class
