@@ -560,4 +560,23 @@ Public Class JobsTests
         Assert.False(o.IS_PRIVATE)
     End Sub
 
+    ' A town and a birth place picked from the same list of towns on a contact's card keep their own
+    ' values, and are stored so.
+    <Fact>
+    Public Sub ContactCardKeepsTownAndBirthPlaceApart()
+        AutoCompleteCityZipCountry()
+        Dim gID As Guid = NewContact("")
+        Using frm As New frm_BASE_Contact_FOOL(False)
+            frm.Show()
+            frm.LoadData(New BASE_Contact(gID), G_enumFormMode.EDIT_DATA)
+            C(frm, "cmbBirthdayPlace").Value = "Zagreb"
+            C(frm, "cmbTown").Value = "Split"
+            Assert.Equal("Zagreb", C(frm, "cmbBirthdayPlace").Text)
+            Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
+        End Using
+        Dim o As New BASE_Contact(gID)
+        Assert.Equal("Split", o.Town)
+        Assert.Equal("Zagreb", o.BirthdayPlace)
+    End Sub
+
 End Class

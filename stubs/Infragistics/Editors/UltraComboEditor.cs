@@ -17,6 +17,9 @@ namespace Infragistics.Win.UltraWinEditors
 
         public UltraComboEditor() : base(new ComboBox { DropDownStyle = ComboBoxStyle.DropDown, IntegralHeight = false })
         {
+            // Its own binding context: two combos of a form bound to one list (a card's town and birth place) each keep
+            // their own position, as the real editor's do, instead of sharing the form's CurrencyManager of that list.
+            Box.BindingContext = new BindingContext();
             items.Changed += (s, e) => FillItems();
             Box.SelectedIndexChanged += (s, e) => { if (!filling) RaiseIfChanged(); };
             Box.TextChanged += (s, e) => { if (!filling && Box.SelectedIndex < 0) RaiseIfChanged(); };
