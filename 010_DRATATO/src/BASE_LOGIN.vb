@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The credentials typed on a login screen. LogIn looks the user up and puts the result in
 ''' G_Korisnik_Logged: the user when name and password match, otherwise an empty user whose
-''' CanUserLogin is False.
+''' CanUserLogin is False. A user found also loads the town, post-code and country lists
+''' (AutoCompleteCityZipCountry) before any card that binds them opens.
 ''' </summary>
 Public Class BASE_LOGIN
 
@@ -19,6 +20,7 @@ Public Class BASE_LOGIN
             Dim dt As DataTable = oDB.BASE_USER_GetByCredentials(USER_NAME, PASSWORD)
             If dt.Rows.Count > 0 Then
                 G_Korisnik_Logged = New BASE_User(dt.Rows(0))
+                AutoCompleteCityZipCountry()
             Else
                 G_Korisnik_Logged = New BASE_User
             End If

@@ -579,4 +579,30 @@ Public Class JobsTests
         Assert.Equal("Zagreb", o.BirthdayPlace)
     End Sub
 
+    ' Right after a login through the login page, with no partner or user card opened yet, a new
+    ' contact's card lists the towns (also as birth places) and the countries (also as citizenships).
+    <Fact>
+    Public Sub ContactCardListsTownsAndCountriesRightAfterTheLogin()
+        G_acscCity = Nothing : G_acscZIP = Nothing : G_acscCountry = Nothing : G_ZIP_view = Nothing : G_Country_view = Nothing
+        Assert.Empty(MessageBoxesOf(Sub()
+                                        Using frm As New frm_Login(False)
+                                            frm.Show()
+                                            C(frm, "txtUserName").Text = "admin"
+                                            C(frm, "txtPassword").Text = "admin"
+                                            C(frm, "btnOK").PerformClick()
+                                        End Using
+                                    End Sub))
+        Assert.True(G_IsLogged)
+        Using frm As New frm_BASE_Contact_FOOL(False)
+            frm.Show()
+            frm.SetMode(G_enumFormMode.CREATE_NEW_RECORD)
+            Dim Shown = Function(sCombo As String) CType(C(frm, sCombo), Infragistics.Win.UltraWinEditors.UltraComboEditor).Items.Cast(Of Infragistics.Win.ValueListItem).Select(Function(i) i.DisplayText).ToList()
+            Assert.Contains("Split", Shown("cmbTown"))
+            Assert.Contains("Split", Shown("cmbBirthdayPlace"))
+            Assert.Contains("21000", Shown("cmbZIP"))
+            Assert.Contains("Hrvatska", Shown("cmbState"))
+            Assert.Contains("Hrvatska", Shown("cmbCitizenship"))
+        End Using
+    End Sub
+
 End Class
