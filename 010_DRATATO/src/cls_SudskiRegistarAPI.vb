@@ -7,7 +7,8 @@ Imports Newtonsoft.Json
 Public Class cls_SudskiRegistarAPI
 
     ''' <summary>
-    ''' The register's record of the company with this OIB; Nothing when the register has none.
+    ''' The register's record of the company with this OIB; an empty record when the register has
+    ''' none (the partner card then says "Nema podataka!").
     ''' Connection errors are thrown to the caller.
     ''' </summary>
     Public Function GetCompanyDetailFromSudskiRegistar(ByVal sOIB As String) As CompanyDetail
@@ -15,7 +16,7 @@ Public Class cls_SudskiRegistarAPI
             "/detalji_subjekta?tip_identifikatora=oib&identifikator=" & Uri.EscapeDataString(sOIB.Trim) & "&expand_relations=true"
         Using oClient As New System.Net.Http.HttpClient
             Dim oResponse = oClient.GetAsync(sUrl).Result
-            If oResponse.StatusCode = Net.HttpStatusCode.NotFound Then Return Nothing
+            If oResponse.StatusCode = Net.HttpStatusCode.NotFound Then Return New CompanyDetail
             oResponse.EnsureSuccessStatusCode()
             Return JsonConvert.DeserializeObject(Of CompanyDetail)(oResponse.Content.ReadAsStringAsync().Result)
         End Using

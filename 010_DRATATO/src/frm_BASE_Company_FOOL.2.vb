@@ -125,7 +125,7 @@ Partial Public Class frm_BASE_Company_FOOL
         Return Tuple.Create(zip, city)
     End Function
 
-    Private Sub btnCRM_Click(sender As Object, e As EventArgs)
+    Private Sub btnCRM_Click(sender As Object, e As EventArgs) Handles btnCRM.Click
         Try
             G_BASE_EVENTS.COMPANY_CRM_TRIGER(m_Company)
         Catch ex As Exception
@@ -136,7 +136,7 @@ Partial Public Class frm_BASE_Company_FOOL
     ''' <summary>
     ''' This is an Async Sub, so errors from the awaited VIES call end up in this Try block.
     ''' </summary>
-    Private Async Sub btnSudskiRegistar_Click(sender As Object, e As EventArgs)
+    Private Async Sub btnSudskiRegistar_Click(sender As Object, e As EventArgs) Handles btnCheckCompany.Click
         Try
             Dim chose_form As New frm_BASE_ChoseFORM(True)
 

@@ -605,4 +605,66 @@ Public Class JobsTests
         End Using
     End Sub
 
+    ' "Provjera OIB-a" on a partner's card, "Sudski registar": a malformed OIB is refused; a
+    ' registered one is asked of the court register (its stand-in on 127.0.0.1, at the program's
+    ' setting) and, on the user's OK, fills name, street, town and e-mail. "CRM" hands the partner
+    ' to the launcher's CRM options (G_BASE_EVENTS).
+    <Fact>
+    Public Sub PartnerCardChecksItsOibInTheCourtRegisterAndOpensCrm()
+        Dim sJournal As String = Path.Combine(Path.GetTempPath(), "sudreg_" & Guid.NewGuid().ToString("N") & ".log")
+        Dim oListener As New TcpListener(IPAddress.Loopback, 0)
+        oListener.Start()
+        Dim iPort As Integer = CType(oListener.LocalEndpoint, IPEndPoint).Port
+        oListener.Stop()
+        Dim sService As String = Path.Combine(StartDatabase.Root(), "stubs", "CompanyRegisters")
+        If Not Directory.Exists(Path.Combine(sService, "bin")) Then Process.Start(New ProcessStartInfo("dotnet", "build """ & sService & """") With {.UseShellExecute = False}).WaitForExit()
+        Dim sDll As String = Directory.GetFiles(Path.Combine(sService, "bin"), "CompanyRegisters.dll", SearchOption.AllDirectories).First()
+        Dim oSettings = GetType(frm_BASE_Calculator).Assembly.GetType("DRATATO.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim sUrl As String = oSettings("DRATATO_SudskiRegistar_Url")
+        Dim iID As Integer = New DAL_DB_BASE_MODUL(G_ConString).BASE_InsertOrUpdateCompany(New BASE_Company With {.CompanyName = "Provjera " & Guid.NewGuid().ToString("N").Substring(0, 6)})
+        Using pService As Process = Process.Start(New ProcessStartInfo("dotnet", """" & sDll & """ " & iPort & " """ & sJournal & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Try
+                pService.StandardOutput.ReadLine()
+                oSettings("DRATATO_SudskiRegistar_Url") = "http://127.0.0.1:" & iPort & "/sudreg"
+                Using frm As New frm_BASE_Company_FOOL(False)
+                    frm.Show()
+                    frm.LoadData(New BASE_Company(iID), G_enumFormMode.EDIT_DATA)
+                    Dim Check = Function(sOIB As String) As List(Of String)
+                                    C(frm, "txtOIB").Text = sOIB
+                                    Return MessageBoxesOf(Sub()
+                                                              Answering(Of frm_BASE_ChoseFORM)(Function(f)
+                                                                                                   Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = C(f, "grdItems")
+                                                                                                   If grd.Rows.Count = 0 Then Return False
+                                                                                                   GridRowSelect(grd, 2, "ID")
+                                                                                                   f.StartActiveRowOption()
+                                                                                                   Return True
+                                                                                               End Function,
+                                                              Sub() Answering(Of frm_HELP_EditTxt_ORIG)(Function(f)
+                                                                                                            C(f, "btnChose").PerformClick()
+                                                                                                            Return True
+                                                                                                        End Function, Sub() C(frm, "btnCheckCompany").PerformClick()))
+                                                          End Sub)
+                                End Function
+                    Assert.Equal({"Info"}, Check("1234567890").ToArray())
+                    Assert.Empty(Check("12345678903"))
+                    Assert.Equal("Kvarner servis d.o.o.", C(frm, "txtCompanyName").Text)
+                    Assert.Equal("Riva 4 a", C(frm, "txtStreet").Text)
+                    Assert.Equal("Rijeka", C(frm, "cmbTown").Text)
+                    Assert.Equal("info@kvarner-servis.hr", C(frm, "txtMail").Text)
+                    Assert.Contains("identifikator=12345678903", File.ReadAllText(sJournal))
+                    Dim iCRM As Integer = 0
+                    G_BASE_EVENTS = New cls_BaseEvents
+                    AddHandler G_BASE_EVENTS.ShowCompany_CRM_Options, Sub(iCompany, sName, sOIB) iCRM = iCompany
+                    Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnCRM").PerformClick()))
+                    Assert.Equal(iID, iCRM)
+                End Using
+            Finally
+                oSettings("DRATATO_SudskiRegistar_Url") = sUrl
+                G_BASE_EVENTS = Nothing
+                pService.Kill()
+                File.Delete(sJournal)
+            End Try
+        End Using
+    End Sub
+
 End Class

@@ -96,7 +96,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18080/sudreg")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18470/sudreg")>  _
         Public ReadOnly Property DRATATO_SudskiRegistar_Url() As String
             Get
                 Return CType(Me("DRATATO_SudskiRegistar_Url"),String)
@@ -105,7 +105,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18080/vies")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18470/vies")>  _
         Public ReadOnly Property DRATATO_VIES_Url() As String
             Get
                 Return CType(Me("DRATATO_VIES_Url"),String)
