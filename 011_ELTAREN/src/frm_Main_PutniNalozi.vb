@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Main window of the travel-order module (the PutniNalozi program and the launchers' travel-order
-''' tile): its own login page (frm_PN_Login), new travel orders and local drives, and the module's
-''' settings.
+''' tile): its own login page (frm_PN_Login), the lists of the travel orders and of the local drives, new
+''' ones, and the module's settings.
 ''' </summary>
 Public Class frm_Main_PutniNalozi
     Inherits frm_Main_Module
@@ -12,7 +12,7 @@ Public Class frm_Main_PutniNalozi
     Public Sub New()
         MyBase.New()
         StartModule("PUTNI NALOZI",
-                    "NEW_PN", "Novi putni nalog", "NEW_LOCO", "Nova loko vožnja",
+                    "PN_LIST", "Putni nalozi", "NEW_PN", "Novi putni nalog", "LOCO_LIST", "Loko vožnje", "NEW_LOCO", "Nova loko vožnja",
                     "ADMIN", "Postavke", "O_PROGRAMU", "O programu", "IZLAZ", "Izlaz")
     End Sub
 
@@ -48,6 +48,10 @@ Public Class frm_Main_PutniNalozi
 
     Protected Overrides Sub ShowModulePage(ByVal PageName As String)
         Select Case PageName
+            Case "PN_LIST"
+                ShowChild(GetType(frm_PN_PutniNaloziLista), Function() New frm_PN_PutniNaloziLista(1), G_LicenceStruct.IS_PutniNalozi_Registered, G_Korisnik_Logged.USR_CAN_ADMINISTRATE_PUTNI_NALOG)
+            Case "LOCO_LIST"
+                ShowChild(GetType(frm_PN_LokoVoznjeLista), Function() New frm_PN_LokoVoznjeLista, G_LicenceStruct.IS_PutniNalozi_Registered, G_Korisnik_Logged.USR_CAN_ADMINISTRATE_PUTNI_NALOG)
             Case "NEW_PN"
                 If Not IsYearOpen() OrElse Not IsAllowed(G_LicenceStruct.IS_PutniNalozi_Registered, G_Korisnik_Logged.USR_CAN_ADMINISTRATE_PUTNI_NALOG) Then Exit Sub
                 Dim frm As New frm_PN_PutniNalog

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Wait dialog of the travel-order program that runs one database action on a BackgroundWorker (like
 ''' frm_BASE_DB_Get): 24 advances of an order, 25 costs of an order (DataSets), 26 stores the order's report
-''' text. After ShowDialog the caller reads isOK, ResObj and m_bw_ErrMess.
+''' text, 27 travel orders and 28 local drives by a PN_BASE_FILTER, 29 the local drives' lines for their print (DataTables).
+''' After ShowDialog the caller reads isOK, ResObj and m_bw_ErrMess.
 ''' </summary>
 Public Class frm_PN_DB_Get
 
@@ -31,6 +32,12 @@ Public Class frm_PN_DB_Get
                     ResObj = oDAL.PN_PUTNINALOGTROSKOVI_GetByPN_ID(CInt(ArgumentObj))
                 Case 26 'PN_PUTNINALOG_UpdateIzvjestaj
                     oDAL.PN_PUTNINALOG_UpdateIzvjestaj(CType(ArgumentObj, PN_PutniNalog))
+                Case 27
+                    ResObj = oDAL.PN_PUTNINALOG_Get_By_Filter(CType(ArgumentObj, PN_BASE_FILTER))
+                Case 28
+                    ResObj = oDAL.PN_LOCOVOZNJE_Get_By_Filter(CType(ArgumentObj, PN_BASE_FILTER))
+                Case 29
+                    ResObj = oDAL.PN_LOCOVOZNJE_Get_By_Filter_Ispis(CType(ArgumentObj, PN_BASE_FILTER))
                 Case Else
                     Throw New Exception("Nepoznata akcija: " & DBaseActionIndex.ToString)
             End Select

@@ -268,4 +268,55 @@ Public Class TravelOrderTests
         End Using
     End Sub
 
+    ' The module's two lists find stored travel orders and local drives again (each only its own kind), a row
+    ' opens its card and the travel orders' list prints.
+    <Fact>
+    Public Sub ListsFindTheStoredOrdersAndLocalDrivesAndOpenTheirCards()
+        Using oMain As frm_Main_PutniNalozi = LoggedModule()
+            Dim gKontakt As Guid = Guid.Parse(Exec("SELECT ID FROM CONTACTS WHERE LAST_NAME = @p0", m_Kontakt).ToString())
+            Dim sLabels As New List(Of String)
+            For Each iTip As Integer In {1, 3}
+                Dim oPN As New PN_PutniNalog With {.TIP_ID = iTip, .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .CONTACT_ID = gKontakt, .DATE_PUTNI_NALOG = Now, .ZADATAK = "Posjet " & m_Kontakt}
+                oPN.Insert()
+                sLabels.Add(oPN.LABELA)
+            Next
+            For Each oCase In {New With {.Page = "PN_LIST", .List = GetType(frm_PN_PutniNaloziLista), .Label = sLabels(0), .Other = sLabels(1)},
+                               New With {.Page = "LOCO_LIST", .List = GetType(frm_PN_LokoVoznjeLista), .Label = sLabels(1), .Other = sLabels(0)}}
+                Assert.Empty(MessageBoxesOf(Sub() oMain.ShowPage(oCase.Page)))
+                Dim oList As Form = oMain.GetIstance(oCase.List)
+                Assert.NotNull(oList)
+                Dim oGrid = CType(C(oList, "grdItems"), Infragistics.Win.UltraWinGrid.UltraGrid)
+                Dim lLabels As List(Of String) = oGrid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(GetValue(r, "PN_LABEL"))).ToList()
+                Assert.Contains(oCase.Label, lLabels)
+                Assert.DoesNotContain(oCase.Other, lLabels)
+                oGrid.ActiveRow = oGrid.Rows(lLabels.IndexOf(oCase.Label))
+                Dim sZadatak As String = ""
+                Assert.Empty(MessageBoxesOf(Sub()
+                                                If oCase.Page = "PN_LIST" Then
+                                                    Assert.Equal(1, WhileOpen(Of frm_PN_PutniNalog)(Sub(f)
+                                                                                                        sZadatak = C(f, "txtZadatak").Text
+                                                                                                        f.Close()
+                                                                                                    End Sub, Sub() Press(oList, "btnDetail")))
+                                                Else
+                                                    Assert.Equal(1, WhileOpen(Of frm_PN_LocoVoznja)(Sub(f)
+                                                                                                        sZadatak = C(f, "txtZadatak").Text
+                                                                                                        f.Close()
+                                                                                                    End Sub, Sub() Press(oList, "btnDetail")))
+                                                End If
+                                            End Sub))
+                Assert.Equal("Posjet " & m_Kontakt, sZadatak)
+            Next
+            Dim sPdf As String = ""
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            Assert.Equal(1, WhileOpen(Of frm_PN_Report)(Sub(f)
+                                                                                          sPdf = PdfOf(CType(C(f, "rptViewer"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport)
+                                                                                          f.Close()
+                                                                                      End Sub, Sub() Press(oMain.GetIstance(GetType(frm_PN_PutniNaloziLista)), "btnPrint")))
+                                        End Sub))
+            Assert.Contains(sLabels(0), sPdf)
+            Assert.DoesNotContain(sLabels(1), sPdf)
+            oMain.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
 End Class
