@@ -222,8 +222,8 @@ Public Class frm_PN_Report
     End Function
 
     ''' <summary>
-    ''' Single travel order. Its advances and the settings table are the only data sources, and
-    ''' everything else goes in as parameters.
+    ''' Single travel order. Its advances and the settings table are the data sources (a local drive's also
+    ''' its costs and their total), and everything else goes in as parameters.
     ''' </summary>
     Public Function PN_ISPIS_PutniNalog(ByRef myReport As LocalReport, oPN As PN_PutniNalog) As Boolean
         Try
@@ -264,6 +264,12 @@ Public Class frm_PN_Report
             myReport.DataSources.Add(rds)
 
             Dim parameters As New List(Of ReportParameter)
+
+            ' A local drive's statement (its "Ispis obračuna") also gets its drives and their total.
+            If oPN.TIP_ID = 3 Then
+                myReport.DataSources.Add(New ReportDataSource With {.Name = "dtTroskovi_PN", .Value = oPN.dtTrosak})
+                parameters.Add(New ReportParameter("PN_TROSKOVI", DoubleToString(oPN.dtTrosak.AsEnumerable().Sum(Function(r) CDbl(r("PNT_TOTAL_IZNOS")))), True))
+            End If
 
             ' The report uses this flag to decide on the advances section. If dtAkontacija is
             ' Nothing, this line throws and the function returns False.

@@ -126,9 +126,9 @@ Public Class TravelOrderTests
         End Using
     End Sub
 
-    ' A travel order without an employee is refused; with one it is stored, gets two daily allowances, a
-    ' transport, two other costs and an advance from its dialogs, sums them (costs - advances) and prints its
-    ' expense statement.
+    ' A travel order without an employee is refused; with one it is stored, gets two daily allowances (their
+    ' country stored), a transport, two other costs and an advance from its dialogs, sums them (costs - advances)
+    ' and prints its expense statement.
     <Fact>
     Public Sub TravelOrderSumsItsCostsAndAdvancesAndPrintsTheStatement()
         Using oMain As frm_Main_PutniNalozi = LoggedModule()
@@ -149,6 +149,8 @@ Public Class TravelOrderTests
                 Assert.False(C(frm, "btnSave").Visible)
                 Dim sLabel As String = C(frm, "lblBrojPN").Text
                 Assert.Matches("^\d+/\d{4}$", sLabel)
+                Dim sDrzava As String = "Italija " & Tag()
+                Exec("INSERT INTO DRZAVE (DRZ_CODE, DRZ_NAZIV) VALUES ('IT', @p0)", sDrzava)
 
                 Dim lShown As List(Of String) = MessageBoxesOf(
                     Sub()
@@ -157,6 +159,7 @@ Public Class TravelOrderTests
                                            New With {.Od = New Date(2026, 3, 4, 6, 0, 0), .Do = New Date(2026, 3, 4, 16, 0, 0)}}
                             Dim t = oTrip
                             Assert.Equal(1, WhileOpen(Of frm_PN_TrosDnevnica)(Sub(f)
+                                                                                    C(f, "txtDrzava").Text = sDrzava
                                                                                     CType(C(f, "dtStart"), DateTimePicker).Value = t.Od
                                                                                     CType(C(f, "dtStop"), DateTimePicker).Value = t.Do
                                                                                     C(f, "txtDnevnica").Text = "30"
@@ -193,6 +196,7 @@ Public Class TravelOrderTests
                 Assert.Equal(DoubleToString(159.5), C(frm, "lblTrosakUkupno").Text)
                 Assert.Equal(DoubleToString(-100), C(frm, "lblTrosAkontacija").Text)
                 Assert.Equal(DoubleToString(59.5), C(frm, "lblTrosTOTAL").Text)
+                Assert.Equal(2, CInt(Exec("SELECT COUNT(*) FROM PN_PUTNINALOGTROSKOVI t JOIN PN_PUTNINALOG p ON p.PN_ID = t.PNT_PN_ID JOIN DRZAVE d ON d.DRZ_ID = t.PNT_DRZ_ID WHERE p.PN_LABEL = @p0 AND p.PN_TIP_ID = 1 AND t.PNT_TIP_ID = 1 AND d.DRZ_NAZIV = @p1", sLabel, sDrzava)))
 
                 Dim sPdf As String = ""
                 Assert.Empty(MessageBoxesOf(Sub()
@@ -213,7 +217,7 @@ Public Class TravelOrderTests
     End Sub
 
     ' A local drive without a car is refused; with one it is stored as a local drive and its kilometres (from
-    ' where the car last stopped) are listed by the car and printed.
+    ' where the car last stopped) are listed by the car; its statement prints the drives and their total.
     <Fact>
     Public Sub LocalDriveStoresItsKilometresAndRefusesADriveWithoutACar()
         Using oMain As frm_Main_PutniNalozi = LoggedModule()
@@ -255,14 +259,21 @@ Public Class TravelOrderTests
                 Assert.StartsWith("LV-", CStr(dt.Rows(0)("PN_LABEL")))
 
                 Dim sPdf As String = ""
+                Dim oReport As Microsoft.Reporting.WinForms.LocalReport = Nothing
                 Assert.Empty(MessageBoxesOf(Sub()
                                                 Assert.Equal(1, WhileOpen(Of frm_PN_Report)(Sub(f)
-                                                                                              sPdf = PdfOf(CType(C(f, "rptViewer"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport)
+                                                                                              oReport = CType(C(f, "rptViewer"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
+                                                                                              sPdf = PdfOf(oReport)
                                                                                               f.Close()
                                                                                           End Sub, Sub() Press(frm, "btnPrintLoco")))
                                             End Sub))
                 Assert.Contains(CStr(dt.Rows(0)("PN_LABEL")), sPdf)
                 Assert.Contains(m_Vozilo, sPdf)
+                Dim oDrives = oReport.DataSources.FirstOrDefault(Function(d) d.Name = "dtTroskovi_PN")
+                Assert.NotNull(oDrives)
+                Assert.Equal(2, CType(oDrives.Value, DataTable).Rows.Count)
+                Assert.Contains("PN_TROSKOVI", sPdf)
+                Assert.Contains(DoubleToString(24), sPdf)
             End Using
             oMain.var_IsFormCLOSE_OK = True
         End Using
