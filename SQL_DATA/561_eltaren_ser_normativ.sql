@@ -266,3 +266,23 @@ BEGIN
         (SELECT COUNT(*) FROM SRV_RADNJE WHERE RAD_SN_ID = p_SN_ID) AS RADNJE_COUNT;
 END
 GO
+
+-- The goods check of a production order (frm_SER_IZV_PROVJERA_UI_ROBE, and the order's closing check): one row with what
+-- is left of the order's documents on the transit warehouse of production (counts and purchase value in minus out; a
+-- transfer brings goods in to its second warehouse) and the purchase value of its issue notes, receipts and delivery notes.
+CREATE OR REPLACE PROCEDURE SER_CHECK_PROIZ_NALOG(IN p_SN_ID INT, IN p_SKL_PROIZVODNJA_PROLAZNO INT)
+BEGIN
+    SELECT IFNULL(SUM(CASE WHEN z.SDZ_SKL_ID_2 = p_SKL_PROIZVODNJA_PROLAZNO AND z.SDZ_DOCUMENT_ID = 7 THEN s.SDS_COUNT ELSE 0 END
+                    + CASE WHEN z.SDZ_SKL_ID = p_SKL_PROIZVODNJA_PROLAZNO THEN IF(d.SD_IS_ULAZ, 1, -1) * s.SDS_COUNT ELSE 0 END), 0) AS ODSTUPANJE_COUNT_PROL,
+           IFNULL(SUM((CASE WHEN z.SDZ_SKL_ID_2 = p_SKL_PROIZVODNJA_PROLAZNO AND z.SDZ_DOCUMENT_ID = 7 THEN s.SDS_COUNT ELSE 0 END
+                    + CASE WHEN z.SDZ_SKL_ID = p_SKL_PROIZVODNJA_PROLAZNO THEN IF(d.SD_IS_ULAZ, 1, -1) * s.SDS_COUNT ELSE 0 END)
+                    * IFNULL(s.SDS_PRICE_JED_TOTAL, 0)), 0) AS ODSTUPANJE_NAB_PRICE_PROL,
+           IFNULL(SUM(IF(z.SDZ_DOCUMENT_ID = 2, s.SDS_COUNT * IFNULL(s.SDS_PRICE_JED_TOTAL, 0), 0)), 0) AS NABAVA_IZDATNICA,
+           IFNULL(SUM(IF(z.SDZ_DOCUMENT_ID = 1, s.SDS_COUNT * IFNULL(s.SDS_PRICE_JED_TOTAL, 0), 0)), 0) AS NABAVA_PRIMKA,
+           IFNULL(SUM(IF(z.SDZ_DOCUMENT_ID = 3, s.SDS_COUNT * IFNULL(s.SDS_PRICE_JED_TOTAL, 0), 0)), 0) AS NABAVA_OTPREMNICA
+      FROM SKL_DOK_ZAGLAVLJE z
+      JOIN SKLADISNI_DOKUMENTI d ON d.SD_ID = z.SDZ_DOCUMENT_ID
+      JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID
+     WHERE z.SDZ_SN_ID = p_SN_ID;
+END
+GO

@@ -106,3 +106,14 @@ BEGIN
     SELECT * FROM RM_IVENTURA WHERE SI_ID = p_ID;
 END
 GO
+
+-- The stock-takes that MERLIN's "Početno stanje iz inventure" and "Rekalkulacija inventure" offer (frm_FIX_Lista type 3):
+-- the id first (the list hands it back), the document date that the recalculation offers.
+CREATE OR REPLACE PROCEDURE FIX_SKLAD_DOK_DATA()
+BEGIN
+    SELECT i.SI_ID, i.SI_NAME, i.SI_DATE_DOCUMENT, k.SKL_NAME, i.SI_DESCRIPTION,
+           (SELECT COUNT(*) FROM RM_IVENTURA_STAVKE s WHERE s.SIS_SI_ID = i.SI_ID) AS BROJ_STAVKI
+      FROM RM_IVENTURA i LEFT JOIN SKLADISTA k ON k.SKL_ID = i.SI_SKL_ID
+     ORDER BY i.SI_DATE_DOCUMENT DESC, i.SI_ID DESC;
+END
+GO

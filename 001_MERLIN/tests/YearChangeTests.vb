@@ -202,6 +202,61 @@ Public Class YearChangeTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' "Početno stanje iz inventure" from the PRODUX drop-down: the list of the source's stock-takes (frm_FIX_Lista),
+    ''' the one chosen there gives its counted articles in the result window.
+    ''' </summary>
+    <Fact>
+    Public Sub OpeningStockFromAStockTakeListsItsCountedArticles()
+        Dim iSI As Integer
+        Using oConn As New SqlConnection(m_Source.ConnString)
+            oConn.Open()
+            Using oCmd As New SqlCommand("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_NAME, SI_DATE_DOCUMENT) SELECT MIN(SKL_ID), 'Inventura 12/2030', '2030-12-31' FROM SKLADISTA;" & vbCrLf &
+                                         "SELECT LAST_INSERT_ID()", oConn)
+                iSI = CInt(oCmd.ExecuteScalar())
+            End Using
+            Using oCmd As New SqlCommand("INSERT INTO RM_IVENTURA_STAVKE (SIS_SI_ID, SIS_ART_ID, SIS_COUNT_STVARNO, SIS_MPC) VALUES (@SI, 5, 12, 10), (@SI, 9, 30, 2)", oConn)
+                oCmd.Parameters.AddWithValue("@SI", iSI)
+                oCmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin(m_Source.Name)
+        Dim dtList As DataTable = Nothing, dtResult As DataTable = Nothing
+        Dim oTimer As New Timer With {.Interval = 150}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If Not f.Visible Then Continue For
+                                        If TypeOf f Is frm_FIX_Lista Then
+                                            Dim oList As frm_FIX_Lista = CType(f, frm_FIX_Lista)
+                                            dtList = CType(oList.grdItems.DataSource, DataTable)
+                                            oList.grdItems.ActiveRow = oList.grdItems.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CInt(r.Cells("SI_ID").Value) = iSI)
+                                            CType(Find(Of Control)(oList, "btnOK"), Infragistics.Win.Misc.UltraButton).PerformClick()
+                                        ElseIf f.GetType().Name = "frm_RESULT" Then
+                                            dtResult = CType(Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").DataSource, DataTable)
+                                            f.Close()
+                                        ElseIf f.GetType().Name.Contains("MessageBox") Then
+                                            m_Messages.Add(f.Text)
+                                            f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            Dim oManager As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager = CType(Member(frm, "UltraToolbarsManager1"), Infragistics.Win.UltraWinToolbars.UltraToolbarsManager)
+            ' the tool's click, as the drop-down's menu item raises it
+            frm.GetType().GetMethod("UltraToolbarsManager1_ToolClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {oManager, New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(oManager.Tools("POCETNO_STANJE"))})
+            Assert.Empty(m_Messages)
+            Assert.Equal("Inventura 12/2030", CStr(dtList.Select("SI_ID = " & iSI).Single()("SI_NAME")))
+            Assert.Equal(New String() {"Matica", "Vijak"}, dtResult.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_NAZIV"))).ToArray())
+            Assert.Equal(New Decimal() {30D, 12D}, dtResult.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("KOLICINA"))).ToArray())
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>The server, user and password that passed the connection test are filled back at the next start.</summary>
     <Fact>
     Public Sub TheServerThatPassedTheTestIsFilledBackAtTheNextStart()

@@ -175,6 +175,38 @@ Public Class WarehouseTests
         End Using
     End Function
 
+    ' The back office's recap of issue notes by cost centre (frm_RM_IZV_RekapIzdatnica) with a cost centre's name typed:
+    ' the goods issued to it summed per article, the issue to another cost centre left out.
+    <Fact>
+    Public Sub IssueRecapByCostCentreShowsTheIssuedGoods()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Vijci MT", 1, 5), iB As Integer = NewArticle("Podloške MT", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim sMT As String = "Lakirnica " & Tag()
+        Dim iMT As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('" & sMT & "'); SELECT LAST_INSERT_ID()"))
+        Dim iMT2 As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('Ured " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim frm As frm_RM_IZV_RekapIzdatnica = Nothing
+        Assert.Empty(MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-MT"))
+                Assert.NotNull(Issue(iSkl, iMT, iA, iB))
+                Assert.NotNull(Issue(iSkl, iMT2, iA, iB))
+                frm = New frm_RM_IZV_RekapIzdatnica(New BASE_FILTER With {.DateFrom = Today, .DateTo = Now.AddMinutes(1)}, False, 3, False)
+                frm.Show()
+                Ctl(Of Control)(frm, "txtFind").Text = sMT
+                Assert.True(frm.RunFind())
+            End Sub))
+        Try
+            Dim aRows As DataRow() = frm.ResultTable.Select("", "ART_NAZIV")
+            Assert.Equal(New String() {sMT, sMT}, aRows.Select(Function(r) CStr(r("MT_NAZIV"))).ToArray())
+            Assert.Equal(New Integer() {iB, iA}, aRows.Select(Function(r) CInt(r("ART_ID"))).ToArray())
+            Assert.Equal(New Decimal() {2D, 4D}, aRows.Select(Function(r) CDec(r("IZLAZ"))).ToArray())
+            Assert.Equal(6.0, frm.GetTotal("IZLAZ"))
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
     ' A stock-take of a warehouse starts from its stock list (frm_BASE_DB_Get 625, every article with its book
     ' stock), the counted quantities are recorded and stored with the differences to the books; a stock-take
     ' without items is refused.
