@@ -79,4 +79,56 @@ Public Class ProductionIssueTests
         Assert.Equal("Daska " & s & "=8,Vijak " & s & "=32", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SKL_DOK_STAVKE s JOIN SKL_DOK_ZAGLAVLJE z ON z.SDZ_ID = s.SDS_SDZ_ID JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE z.SDZ_SN_ID = " & oNalog.ID)))
     End Sub
 
+    ' The goods check of production orders (Radni nalozi > "Provjera ulaza / izlaza robe"): an order whose material
+    ' went to the transit warehouse and was all issued from it, with its product received at the issued value, is OK;
+    ' an order that left 2 of 5 on the transit warehouse is marked with what is left.
+    <Fact>
+    Public Sub GoodsCheckOfProductionOrdersMarksWhatIsLeftOnTheTransitWarehouse()
+        Dim s As String = Tag()
+        Dim iMat As Integer = NewMaterial("Lim " & s)
+        Dim iTranzit As Integer = CInt(Scalar("INSERT INTO SKLADISTA (SKL_NAME) VALUES ('Tranzit " & s & "'); SELECT LAST_INSERT_ID()"))
+        Dim aNalog As New List(Of Integer)
+        For i As Integer = 0 To 1
+            Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .COMPANY_ID = CInt(Scalar("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+            oNalog.Insert()
+            aNalog.Add(oNalog.ID)
+        Next
+        ' Order 1: 10 at 2 to the transit warehouse, 10 issued from it, the product received for 20.
+        ' Order 2: 5 at 3 to the transit warehouse, 3 issued from it.
+        For Each a As Object() In {New Object() {aNalog(0), 7, 1, iTranzit, 10, 2}, New Object() {aNalog(0), 2, iTranzit, 0, 10, 2}, New Object() {aNalog(0), 1, 1, 0, 1, 20},
+                                   New Object() {aNalog(1), 7, 1, iTranzit, 5, 3}, New Object() {aNalog(1), 2, iTranzit, 0, 3, 3}}
+            Dim iSDZ As Integer = CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SN_ID, SDZ_DOCUMENT_ID, SDZ_SKL_ID, SDZ_SKL_ID_2, SDZ_DATE_DOCUMENT) VALUES (" &
+                                              a(0) & ", " & a(1) & ", " & a(2) & ", NULLIF(" & a(3) & ", 0), NOW()); SELECT LAST_INSERT_ID()"))
+            Scalar("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT, SDS_PRICE_JED_TOTAL) VALUES (" & iSDZ & ", " & iMat & ", " & a(4) & ", " & a(5) & ")")
+        Next
+        Scalar("UPDATE SKL_POSTAVKE SET SER_SKLAD_ID_TRANZIT_PROIZVODNJA = " & iTranzit)
+        G_RM_POSTAVKE = Nothing
+        Dim dvResult As DataView = Nothing
+        Try
+            ' The menu's filter: this month's open production orders.
+            Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = DateSerial(Now.Year, Now.Month, 1), .DateTo = Now.AddMinutes(1), .TIP_ID = 4, .INDEX = 1}, False)
+                frm.Show()
+                Assert.Empty(MessagesOf(Sub() WhileOpen(Of frm_HELP_PROGRES)(
+                    Sub(f)
+                        ' The worker fills each order's row; the dialog is closed here if it is still up when the last row is done.
+                        Dim dv As DataView = CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView)
+                        Dim oWatch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                        While aNalog.Any(Function(id) IsDBNull(dv.Table.Select("SN_ID = " & id)(0)("STATUS_DESC"))) AndAlso oWatch.ElapsedMilliseconds < 20000
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(20)
+                        End While
+                        If f.Visible Then f.Close()
+                    End Sub, Sub() frm.btnFind_Click(Nothing, EventArgs.Empty))))
+                dvResult = CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView)
+            End Using
+        Finally
+            Scalar("UPDATE SKL_POSTAVKE SET SER_SKLAD_ID_TRANZIT_PROIZVODNJA = NULL")
+            G_RM_POSTAVKE = Nothing
+        End Try
+        Dim r1 As DataRow = dvResult.Table.Select("SN_ID = " & aNalog(0))(0), r2 As DataRow = dvResult.Table.Select("SN_ID = " & aNalog(1))(0)
+        Assert.Equal({"OK", "0", "20", "20"}, {CStr(r1("STATUS")), CStr(r1("ODSTUPANJE_COUNT_PROL")), CStr(r1("NABAVA_IZDATNICA")), CStr(r1("NABAVA_PRIMKA"))})
+        Assert.Equal({"", "Nije razdužena sva roba sa prolaznog skladišta proizvodnje!", "2", "6"},
+                     {CStr(r2("STATUS")), CStr(r2("STATUS_DESC")), CStr(r2("ODSTUPANJE_COUNT_PROL")), CStr(r2("ODSTUPANJE_NAB_PRICE_PROL"))})
+    End Sub
+
 End Class
