@@ -37,7 +37,7 @@ Partial Class frm_ITEM_LIST_FIND
         Me.grdItems.Dock = System.Windows.Forms.DockStyle.Fill
         Me.grdItems.Name = "grdItems"
         Me.pan2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.pan2.Height = 44
+        Me.pan2.Size = New System.Drawing.Size(550, 44)
         Me.pan2.Controls.Add(Me.btnChose)
         Me.pan2.Controls.Add(Me.btnCancel)
         Me.btnChose.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right

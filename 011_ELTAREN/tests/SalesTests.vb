@@ -550,6 +550,72 @@ Public Class SalesTests
         Assert.Equal(0.0, oBill.PDV)
     End Sub
 
+    ''' <summary>Opens the retail bill's case list as its import opens it (Uvoz, the cases option) and answers it with oAnswer.</summary>
+    Private Shared Sub WithCaseList(ByVal oAnswer As Action(Of DRATATO.frm_ITEM_LIST_FIND))
+        SetUpPremises()
+        Dim iLists As Integer
+        MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                         c.SelectOption(2)
+                                                         c.StartActiveRowOption()
+                                                     End Sub,
+                                                     Sub() iLists = WhileOpen(Of DRATATO.frm_ITEM_LIST_FIND)(oAnswer, Sub() Press(frm, "btnAutoImport")))
+                End Using
+            End Sub)
+        Assert.Equal(1, iLists)
+    End Sub
+
+    ' The case list of the retail bill's import with the collections program's database apart from this one
+    ' (EXTERN_CASE_BLUE another database, as the case's lines and interest are read from it): a case of that
+    ' database is found by its number.
+    <Fact>
+    Public Sub CaseListSearchesTheCollectionsDatabase()
+        Dim sTag As String = Tag()
+        Dim sCases As String = StartDatabase.NewDatabase("cases_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Using oConn As New SqlClient.SqlConnection(sCases)
+            oConn.Open()
+            Using oCmd As New SqlClient.SqlCommand("INSERT INTO KAM_STRANKE (STR_SIFRA, STR_NAZIV, STR_IS_FIRMA) VALUES (@s, @n, 1); " &
+                                                   "INSERT INTO BC_PREDMETI (PRED_BROJ, PRED_NAZIV, PRED_STR_ID) VALUES (@b, 'Naplata', LAST_INSERT_ID())", oConn)
+                oCmd.Parameters.AddWithValue("@s", sTag)
+                oCmd.Parameters.AddWithValue("@n", "Dužnik " & sTag)
+                oCmd.Parameters.AddWithValue("@b", "P-" & sTag)
+                oCmd.ExecuteNonQuery()
+            End Using
+        End Using
+        G_Postavke_LOCAL.EXTERN_CASE_BLUE = sCases
+        Dim lFound As New List(Of String)
+        WithCaseList(Sub(f)
+                         Ctl(Of TextBox)(f, "txtFind").Text = "P-" & sTag
+                         Press(f, "btnFind")
+                         For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").Rows
+                             lFound.Add(CStr(r.Cells("PREDMET").Value))
+                         Next
+                         Press(f, "btnCancel")
+                     End Sub)
+        Assert.Equal({"P-" & sTag & " Naplata"}, lFound)
+    End Sub
+
+    ' The same case list as the bill opens it (about 0.8 of the bill's width): Odaberi and Odustani lie inside the
+    ' list's window, at its right edge.
+    <Fact>
+    Public Sub CaseListShowsItsButtons()
+        G_Postavke_LOCAL.EXTERN_CASE_BLUE = G_ConString
+        Dim lOut As New List(Of String)
+        WithCaseList(Sub(f)
+                         For Each sButton As String In {"btnChose", "btnCancel"}
+                             Dim b As Control = C(f, sButton)
+                             Dim r As Drawing.Rectangle = f.RectangleToClient(b.Parent.RectangleToScreen(b.Bounds))
+                             If r.Right > f.ClientSize.Width OrElse r.Left < f.ClientSize.Width - 250 Then lOut.Add(sButton & " " & r.ToString & " of " & f.ClientSize.Width)
+                         Next
+                         Press(f, "btnCancel")
+                     End Sub)
+        Assert.Empty(lOut)
+    End Sub
+
     ''' <summary>Builds stubs/sName and starts it on iPort of 127.0.0.1 with journal sJournal (its first line: on air).</summary>
     Private Shared Function StartStandIn(ByVal sName As String, ByVal iPort As Integer, ByVal sJournal As String) As Process
         Dim sOut As String = Path.Combine(Path.GetTempPath(), sName & "_" & Tag())
