@@ -50,6 +50,17 @@ SELECT s.RES_NAZIV, 1, 1, s.RES_NUMERIC, (SELECT MIN(RT_ID) FROM RES_RESOURCETYP
 WHERE NOT EXISTS (SELECT 1 FROM RES_RESOURCES r WHERE r.RES_NAZIV = s.RES_NAZIV)
 GO
 
+-- A vehicle of the own company (a type of class 1, the car card) for the travel orders and local drives: their vehicle
+-- picker lists the own company's vehicles, and no screen makes a new one.
+INSERT INTO RES_RESOURCETYPES (RT_NAZIV, RT_CLASS_ID)
+SELECT 'Vozila', 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM RES_RESOURCETYPES WHERE RT_NAZIV = 'Vozila')
+GO
+
+INSERT INTO RES_RESOURCES (RES_NAZIV, RES_ACTIVE, RES_IS_RESERVATION, RES_TIP_ID, RES_COMPANY_ID)
+SELECT 'Službeni automobil', 1, 0, (SELECT MIN(RT_ID) FROM RES_RESOURCETYPES WHERE RT_NAZIV = 'Vozila'), (SELECT MAX(COMPANY_ID) FROM DB_SETTINGS) FROM DUAL
+WHERE NOT EXISTS (SELECT 1 FROM RES_RESOURCES WHERE RES_NAZIV = 'Službeni automobil')
+GO
+
 -- Reservation statuses, each with the colour the schedule draws it in (ARGB: light blue, light green, light grey).
 INSERT INTO RESOURCES_REZERVACIJE_STATUSI (RRS_NAME, RRS_HEADER_COLOR)
 SELECT s.RRS_NAME, s.RRS_HEADER_COLOR FROM (
