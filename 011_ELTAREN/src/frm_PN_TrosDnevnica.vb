@@ -95,14 +95,9 @@ Public Class frm_PN_TrosDnevnica
                 Exit Sub
             End If
             m_Trosak.DRZAVA = txtDrzava.Text.Trim
-            ' The country is stored by its id (PNT_DRZ_ID), found by the typed name in the country list; empty: the
+            ' The country is stored by its id (PNT_DRZ_ID), found by the typed name in the country list; none found: the
             ' settings' home country.
             Dim aDrzava() As DataRow = New DAL_DB_BASE_MODUL(G_ConString).BASE_DRZAVE_GetByAll().Select("DRZ_NAZIV = '" & m_Trosak.DRZAVA.Replace("'", "''") & "'")
-            If m_Trosak.DRZAVA <> "" AndAlso aDrzava.Length = 0 Then
-                MessageBox.Show("Država """ & m_Trosak.DRZAVA & """ nije u popisu država.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                txtDrzava.Focus()
-                Exit Sub
-            End If
             m_Trosak.DRZAVA_ID = If(aDrzava.Length > 0, CInt(aDrzava(0)("DRZ_ID")), 0)
             m_Trosak.DateStart = dtStart.Value
             m_Trosak.DateStop = dtStop.Value
