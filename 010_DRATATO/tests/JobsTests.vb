@@ -561,7 +561,8 @@ Public Class JobsTests
     End Sub
 
     ' A town and a birth place picked from the same list of towns on a contact's card keep their own
-    ' values, and are stored so.
+    ' values, and a country picked leaves the citizenship (the same list of countries) empty; all are
+    ' stored so.
     <Fact>
     Public Sub ContactCardKeepsTownAndBirthPlaceApart()
         AutoCompleteCityZipCountry()
@@ -571,12 +572,16 @@ Public Class JobsTests
             frm.LoadData(New BASE_Contact(gID), G_enumFormMode.EDIT_DATA)
             C(frm, "cmbBirthdayPlace").Value = "Zagreb"
             C(frm, "cmbTown").Value = "Split"
+            C(frm, "cmbState").Value = "Hrvatska"
             Assert.Equal("Zagreb", C(frm, "cmbBirthdayPlace").Text)
+            Assert.Equal("", C(frm, "cmbCitizenship").Text)
             Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
         End Using
         Dim o As New BASE_Contact(gID)
         Assert.Equal("Split", o.Town)
         Assert.Equal("Zagreb", o.BirthdayPlace)
+        Assert.Equal("Hrvatska", o.Country)
+        Assert.Equal("", o.Citizenship)
     End Sub
 
     ' Right after a login through the login page, with no partner or user card opened yet, a new

@@ -106,7 +106,7 @@ namespace Infragistics.Win.UltraWinEditors
         /// <summary>Data value of the selected item; without a selection, the typed text. Nothing and DBNull clear the selection.</summary>
         public object Value
         {
-            get { var it = SelectedItem; return it != null ? it.DataValue : Box.Text; }
+            get { var it = SelectedItem; return it != null ? it.DataValue : BoxText; }
             set { SelectValue(value); RaiseIfChanged(); }
         }
 
@@ -127,9 +127,12 @@ namespace Infragistics.Win.UltraWinEditors
             finally { filling = wasFilling; }
         }
 
+        /// <summary>A drop-down list without a selection shows nothing (Mono's ComboBox answers the bound list's current row).</summary>
+        string BoxText => Box.DropDownStyle == ComboBoxStyle.DropDownList && Box.SelectedIndex < 0 ? "" : Box.Text;
+
         public override string Text
         {
-            get => Box.Text;
+            get => BoxText;
             set
             {
                 if (Box.DropDownStyle == ComboBoxStyle.DropDownList) { int i = Box.FindStringExact(value ?? ""); Box.SelectedIndex = i; }
