@@ -49,8 +49,16 @@ Public Class frm_S_T_A_R_T__F_O_R_M
         RaiseEvent ReLoadSettings()
     End Sub
 
+    ''' <summary>
+    ''' Shows the tool; opened from a modal window (the super-admin), it is shown modal over it, since
+    ''' a window manager keeps a modeless window behind the modal one it was opened from.
+    ''' </summary>
     Public Sub Show()
-        m_Form.Show()
+        If Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then
+            m_Form.ShowDialog()
+        Else
+            m_Form.Show()
+        End If
     End Sub
 
     Public Function ShowDialog() As DialogResult
