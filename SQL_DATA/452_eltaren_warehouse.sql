@@ -326,3 +326,69 @@ BEGIN
      ORDER BY MT_NAZIV, ART_NAZIV;
 END
 GO
+-- Delivery notes (document 3) no bill has taken (SDZ_BILL_ID empty, not a bill's own delivery document), with partner,
+-- order and value: the report screen's "Nefakturirane otpremnice".
+CREATE OR REPLACE PROCEDURE RM_IZV_GET_NOT_FACTURED_OTPREMNICE()
+BEGIN
+    SELECT z.SDZ_ID, z.SDZ_LABEL, z.SDZ_DATE_DOCUMENT, k.SKL_NAME, c.CompanyName, CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME) AS CONTACT_NAME,
+           so.SO_LABEL, z.SDZ_DESCRIPTION,
+           (SELECT IFNULL(SUM(s.SDS_PRICE_STAVKA_TOTAL), 0) FROM SKL_DOK_STAVKE s WHERE s.SDS_SDZ_ID = z.SDZ_ID) AS TOTAL_VPC
+      FROM SKL_DOK_ZAGLAVLJE z
+      LEFT JOIN SKLADISTA k ON k.SKL_ID = z.SDZ_SKL_ID
+      LEFT JOIN COMPANY c ON c.COMPANY_ID = z.SDZ_COMPANY_ID
+      LEFT JOIN CONTACTS ct ON ct.ID = z.SDZ_CONTACT_ID
+      LEFT JOIN SELLERORDERS so ON so.SO_ID = z.SDZ_SO_ID
+     WHERE z.SDZ_DOCUMENT_ID = 3 AND z.SDZ_BILL_ID IS NULL AND NOT EXISTS (SELECT 1 FROM BILLS b WHERE b.BL_SDZ_ID = z.SDZ_ID)
+     ORDER BY z.SDZ_DATE_DOCUMENT, z.SDZ_ID;
+END
+GO
+-- A seller order's "Dodavanje kreiranih otpremnica / povratnica kupca": the delivery notes and customer returns
+-- (documents 3, 4) of the order's partner or contact up to p_DATE_TO, of no order and no bill, are tied to the order.
+CREATE OR REPLACE PROCEDURE RM_ASSIGN_NOT_FACTURED_OTPREMNICE_TO_SO(p_DATE_TO DATETIME(3), p_SO_ID INT, p_COMPANY_ID BIGINT, p_CONTACT_ID CHAR(36))
+BEGIN
+    UPDATE SKL_DOK_ZAGLAVLJE z
+       SET z.SDZ_SO_ID = p_SO_ID
+     WHERE z.SDZ_DOCUMENT_ID IN (3, 4) AND z.SDZ_SO_ID IS NULL AND z.SDZ_BILL_ID IS NULL
+       AND ((IFNULL(p_COMPANY_ID, 0) > 0 AND z.SDZ_COMPANY_ID = p_COMPANY_ID) OR (p_CONTACT_ID IS NOT NULL AND z.SDZ_CONTACT_ID = p_CONTACT_ID))
+       AND (p_DATE_TO IS NULL OR z.SDZ_DATE_DOCUMENT <= p_DATE_TO);
+END
+GO
+-- What of a seller order is delivered (its delivery notes less its customer returns) and not invoiced (its bills), per
+-- article: ODSTUPANJE the difference (a bill takes it: "Fakturiranje razlike"; a negative one a customer return), at the
+-- order line's price and discount (else the delivery note's, else the article's price).
+CREATE OR REPLACE PROCEDURE RM_NEFAKTURIRANO_GetBy_SO_ID(p_SO_ID INT)
+BEGIN
+    SELECT a.ART_ID, a.ART_SIFRA, a.ART_NAZIV, SUM(x.DOSTAVLJENO) AS DOSTAVLJENO, SUM(x.FAKTURIRANO) AS FAKTURIRANO,
+           SUM(x.DOSTAVLJENO) - SUM(x.FAKTURIRANO) AS ODSTUPANJE,
+           COALESCE((SELECT MAX(l.SOA_PRICE) FROM SELLERORDERS_ARTIKLI l WHERE l.SOA_SO_ID = p_SO_ID AND l.SOA_ART_ID = a.ART_ID),
+                    MAX(x.PRICE), a.ART_PRICE) AS PRICE_VPC,
+           COALESCE((SELECT MAX(l.SOA_DISCOUNT) FROM SELLERORDERS_ARTIKLI l WHERE l.SOA_SO_ID = p_SO_ID AND l.SOA_ART_ID = a.ART_ID),
+                    MAX(x.DISCOUNT), 0) AS DISCOUNT
+    FROM (
+        SELECT s.SDS_ART_ID AS ART_ID, IF(z.SDZ_DOCUMENT_ID = 4, -s.SDS_COUNT, s.SDS_COUNT) AS DOSTAVLJENO, 0 AS FAKTURIRANO,
+               s.SDS_PRICE_JED_PRODAJNI AS PRICE, s.SDS_DISCOUNT AS DISCOUNT
+        FROM SKL_DOK_ZAGLAVLJE z
+        JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID
+        WHERE z.SDZ_SO_ID = p_SO_ID AND z.SDZ_DOCUMENT_ID IN (3, 4)
+        UNION ALL
+        SELECT ba.BA_ART_ID, 0, ba.BA_COUNT, NULL, NULL
+        FROM BILLS b
+        JOIN BILLS_ARTIKLI ba ON ba.BA_BL_ID = b.BL_ID
+        WHERE b.BL_SO_ID = p_SO_ID
+    ) x
+    JOIN ARTIKLI a ON a.ART_ID = x.ART_ID
+    GROUP BY a.ART_ID, a.ART_SIFRA, a.ART_NAZIV, a.ART_PRICE
+    HAVING SUM(x.DOSTAVLJENO) - SUM(x.FAKTURIRANO) <> 0
+    ORDER BY a.ART_NAZIV;
+END
+GO
+-- The warehouse documents of a seller order (a bill of its delivered goods names them in its description).
+CREATE OR REPLACE PROCEDURE RM_SkladDoc_GetBy_SO_ID(p_SO_ID INT)
+BEGIN
+    SELECT z.SDZ_ID, z.SDZ_LABEL, z.SDZ_DOCUMENT_ID, d.SD_NAZIV, z.SDZ_DATE_DOCUMENT, z.SDZ_DESCRIPTION
+      FROM SKL_DOK_ZAGLAVLJE z
+      JOIN SKLADISNI_DOKUMENTI d ON d.SD_ID = z.SDZ_DOCUMENT_ID
+     WHERE z.SDZ_SO_ID = p_SO_ID
+     ORDER BY z.SDZ_DATE_DOCUMENT, z.SDZ_ID;
+END
+GO

@@ -384,4 +384,56 @@ Public Class WarehouseTests
         Assert.Equal(8.0, Stock(iA, iSkl))
         Assert.Equal(7.0, Stock(iB, iSkl))
     End Sub
+
+    ' A seller order's action "Dodavanje kreiranih otpremnica / povratnica kupca" with today typed ties its partner's delivery
+    ' note of yesterday (3 × A, 2 × B, of no order) to the order and leaves the one of next week; "Fakturiranje razlike
+    ' dostavljeno" then opens a bill of what the order delivered and no bill of it took: 2 × A (1 already billed) and
+    ' 2 × B, at the order line's price and discount for A and the delivery note's price for B.
+    <Fact>
+    Public Sub SellerOrderTakesThePartnersDeliveryNoteAndBillsWhatIsNotInvoiced()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Kutije", 1, 5), iB As Integer = NewArticle("Trake", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Kupac " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iSO As Integer = CInt(Scalar("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_COMPANY_ID, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, 'PN-" & Tag() & "', " & iComp & ", 1, NOW(), NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT, SOA_TAX_ID) VALUES (" & iSO & ", " & iA & ", 3, 6, 10, 1)")
+        Dim aDocs As New List(Of Integer)
+        For Each iDays As Integer In {-1, 7}
+            aDocs.Add(CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_LABEL, SDZ_COMPANY_ID, SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_DATE_DOCUMENT) VALUES ('OTP-" & Tag() & "', " & iComp & ", " & iSkl & ", 3, DATE_ADD(CURDATE(), INTERVAL " & iDays & " DAY)); SELECT LAST_INSERT_ID()")))
+            Scalar("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT, SDS_PRICE_JED_PRODAJNI) VALUES (" & aDocs.Last & ", " & iA & ", 3, 4), (" & aDocs.Last & ", " & iB & ", 2, 8)")
+        Next
+        Dim iBill As Integer = CInt(Scalar("INSERT INTO BILLS (BL_LABEL, BL_COMPANY_ID, BL_SO_ID, BL_DATE_DOCUMENT) VALUES ('R-" & Tag() & "', " & iComp & ", " & iSO & ", NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO BILLS_ARTIKLI (BA_BL_ID, BA_ART_ID, BA_COUNT, BA_PRICE) VALUES (" & iBill & ", " & iA & ", 1, 6)")
+        Dim oLicence As LicenceInformation = G_LicenceStruct
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Prodaja_Registered = True, .IS_Robno_Registered = True}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_SellerOrder)(
+                        Sub(frm)
+                            WhileOpen(Of frm_HELP_Date_ENTER)(
+                                Sub(d) Press(d, "btnChose"),
+                                Sub() WhileOpen(Of frm_BASE_ChoseFORM)(
+                                    Sub(f)
+                                        DRATATO.mod_Functions.GridRowSelect(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems"), 5, "ID")
+                                        f.StartActiveRowOption()
+                                    End Sub, Sub() Press(frm, "btnAkcije")))
+                            WhileOpen(Of frm_FIN_Bill_VP)(
+                                Sub(b)
+                                    lLines.AddRange(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(b, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(
+                                        Function(r) CInt(r.Cells("ARTIKAL_ID").Value) & ":" & CDbl(r.Cells("QUANTITY").Value) & ":" & CDbl(r.Cells("PRICE").Value) & ":" & CDbl(r.Cells("RABAT").Value)))
+                                    b.Close()
+                                End Sub, Sub() Press(frm, "btnFakDostRobe"))
+                            frm.Close()
+                        End Sub, Sub() ShowSellerOrderDetail(iSO)))
+                End Sub, "Izlaz bez snimanja promjena?")
+        Finally
+            G_LicenceStruct = oLicence
+        End Try
+        Assert.DoesNotContain(lShown, Function(s) s.Contains("RM_"))
+        Assert.Equal(New Object() {iSO, DBNull.Value}, aDocs.Select(Function(i) Scalar("SELECT SDZ_SO_ID FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_ID = " & i)).ToArray())
+        Assert.Equal(New String() {iA & ":2:6:10", iB & ":2:8:0"}, lLines.OrderBy(Function(s) CInt(s.Split(":"c)(0))).ToArray())
+    End Sub
 End Class
