@@ -42,6 +42,26 @@ Public Class ApplyScriptsTests
         Directory.Delete(sFolder, True)
     End Sub
 
+    ' The list sorted by RESULT (its header clicked) before the run: the worker's results move rows of the shown grid, and every script still applies.
+    <Fact>
+    Public Sub AppliesEveryScriptWithTheListSortedByResult()
+        Dim sConn As String = StartDatabase.Services("upd_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+        Using frm As New UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M(sConn, Path.Combine(StartDatabase.Root(), "SQL_DATA"))
+            frm.Show()
+            Dim btnLoad As Object = frm.Controls.Find("btnLoad", True)(0)
+            btnLoad.PerformClick()
+            Dim grd As UltraGrid = frm.Controls.Find("grdItems", True)(0)
+            Dim dgv As DataGridView = grd.Controls.OfType(Of DataGridView)().First()
+            dgv.Sort(dgv.Columns("RESULT"), ComponentModel.ListSortDirection.Ascending)
+            Dim btnRun As Object = frm.Controls.Find("Button3", True)(0)
+            btnRun.PerformClick()
+            Assert.All(grd.Rows.Cast(Of UltraGridRow), Sub(r) Assert.Equal("OK", CStr(r.Cells("RESULT").Value)))
+        End Using
+                                                       End Sub)
+        Assert.Equal({"Info"}, lShown)
+    End Sub
+
     ' The connection string is edited in frm_Edit and kept; an empty edit changes nothing.
     <Fact>
     Public Sub EditedConnectionStringIsKeptAndAnEmptyOneIgnored()

@@ -241,7 +241,7 @@ namespace Infragistics.Win.UltraWinGrid
                 Dgv.DataMember = member; Dgv.DataSource = src;
                 cm = BindingContext?[src, member] as CurrencyManager;
                 if (list == null && cm != null) { list = cm.List; bindingList = list as IBindingList; }
-                if (bindingList != null) bindingList.ListChanged += OnListChanged;
+                if (bindingList != null) { TakeChangesOnUiThread(cm, bindingList); bindingList.ListChanged += OnListChanged; }
                 columnsDirty = false;
                 InitializeLayout?.Invoke(this, new InitializeLayoutEventArgs(DisplayLayout));
                 if (columnsDirty) RebuildColumns();
@@ -268,8 +268,21 @@ namespace Infragistics.Win.UltraWinGrid
                 yield return new KeyValuePair<string, PropertyDescriptorCollection>(rel.RelationName, ((ITypedList)rel.ChildTable.DefaultView).GetItemProperties(null));
         }
 
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<CurrencyManager, object> uiThreadManagers = new System.Runtime.CompilerServices.ConditionalWeakTable<CurrencyManager, object>();
+        /// <summary>As the grid takes a bound list's changes made on another thread (a worker writing into the shown table), the list's manager, and the DataGridView after it, gets them on the grid's thread.</summary>
+        void TakeChangesOnUiThread(CurrencyManager m, IBindingList l)
+        {
+            var mi = typeof(CurrencyManager).GetMethod("ListChangedHandler", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+            if (m == null || m.List != l || mi == null || uiThreadManagers.TryGetValue(m, out _)) return;
+            uiThreadManagers.Add(m, null);
+            var h = (ListChangedEventHandler)Delegate.CreateDelegate(typeof(ListChangedEventHandler), m, mi);
+            l.ListChanged -= h;
+            l.ListChanged += (s, e) => { if (IsHandleCreated && InvokeRequired) Invoke(h, s, e); else h(s, e); };
+        }
+
         void OnListChanged(object sender, ListChangedEventArgs e)
         {
+            if (IsHandleCreated && InvokeRequired) { Invoke((ListChangedEventHandler)OnListChanged, sender, e); return; }
             if (e.ListChangedType != ListChangedType.ItemChanged) indexMap = null;
             if (binding) return;
             if (e.ListChangedType == ListChangedType.ItemAdded && IsHandleCreated) BeginInvoke((Action)SyncRows);
