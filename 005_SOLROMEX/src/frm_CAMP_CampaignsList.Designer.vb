@@ -81,6 +81,7 @@ Partial Class frm_CAMP_CampaignsList
         Me.btnNew.Location = New System.Drawing.Point(688, 80)
         Me.btnNew.Size = New System.Drawing.Size(104, 28)
         Me.btnNew.Text = "Nova"
+        Me.btnNew.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.btnNew)
         '
         'btnOpen
@@ -89,6 +90,7 @@ Partial Class frm_CAMP_CampaignsList
         Me.btnOpen.Location = New System.Drawing.Point(688, 114)
         Me.btnOpen.Size = New System.Drawing.Size(104, 28)
         Me.btnOpen.Text = "Otvori"
+        Me.btnOpen.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.btnOpen)
         '
         'btnDelete
@@ -97,6 +99,7 @@ Partial Class frm_CAMP_CampaignsList
         Me.btnDelete.Location = New System.Drawing.Point(688, 148)
         Me.btnDelete.Size = New System.Drawing.Size(104, 28)
         Me.btnDelete.Text = "Izbriši"
+        Me.btnDelete.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.Controls.Add(Me.btnDelete)
         '
         'btnChose

@@ -287,6 +287,23 @@ Public Class CampaignTests
         Assert.Contains("Karlovac", sText)
     End Sub
 
+    ' The campaign list as its main window docks it: Nova, Otvori and Izbriši stand beside the grid, not under it.
+    <Fact>
+    Public Sub CampaignListButtonsStandBesideItsGrid()
+        Using frm As New SOLROMEX.frm_Main_Campaign
+            frm.Show()
+            frm.ShowPage("KAMPANJE")
+            Dim fList As Form = frm.MdiChildren.First(Function(f) TypeOf f Is SOLROMEX.frm_CAMP_CampaignsList)
+            Dim grd As UltraGrid = Find(Of UltraGrid)(fList, "grdStavke")
+            For Each sButton As String In {"btnNew", "btnOpen", "btnDelete"}
+                Dim btn As Button = Find(Of Button)(fList, sButton)
+                Assert.False(btn.Bounds.IntersectsWith(grd.Bounds), sButton)
+                Assert.True(fList.ClientRectangle.Contains(btn.Bounds), sButton)
+            Next
+            frm.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
     ' The main window of a logged user: the welcome page as MDI background; every menu page opens.
     <Fact>
     Public Sub MainWindowOpensEveryPage()
