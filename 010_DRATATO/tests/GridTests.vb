@@ -80,6 +80,48 @@ Public Class GridTests
                                     End Sub))
     End Sub
 
+    ' The user card's rights: DA picked with the mouse from a cell's drop-down is taken; a value typed wrong shows its error box
+    ' once, and the cell goes back to its value.
+    <Fact>
+    Public Sub RightIsPickedFromTheCellsDropDownWithTheMouse()
+        Dim WndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Using frm As New frm_BASE_User
+            frm.LoadData(New BASE_User)
+            frm.SetMode(3)
+            frm.Show()
+            CType(frm.Controls.Find("UltraTabControl1", True)(0), Infragistics.Win.UltraWinTabControl.UltraTabControl).Tabs(1).Selected = True
+            Application.DoEvents()
+            Dim grd As UltraGrid = CType(frm.Controls.Find("grdRights", True)(0), UltraGrid)
+            Dim g As DataGridView = Dgv(grd)
+            Dim oRows As List(Of UltraGridRow) = grd.Rows.Cast(Of UltraGridRow)().ToList()
+            Dim iRow As Integer = oRows.First(Function(r) CStr(GetValue(r, "NAME")) = "USR_CAN_EXPORT_TO_EXCELL").Index
+            g.Focus()
+            g.CurrentCell = CellOf(grd, iRow, "VALUE")
+            g.BeginEdit(True)
+            Dim lst As ListBox = grd.Controls.OfType(Of ListBox)().First(Function(l) l.Visible)
+            Dim oRect As Drawing.Rectangle = lst.GetItemRectangle(lst.Items.Cast(Of Object)().ToList().FindIndex(Function(o) o.ToString() = "DA"))
+            Dim lParam As New IntPtr((oRect.Y + oRect.Height \ 2) * 65536 + oRect.X + 5)
+            For Each iMsg As Integer In {&H201, &H202}
+                WndProc.Invoke(lst, New Object() {Message.Create(lst.Handle, iMsg, New IntPtr(If(iMsg = &H201, 1, 0)), lParam)})
+            Next
+            Application.DoEvents()
+            Assert.Equal(True, GetValue(grd.Rows(iRow), "VALUE"))
+
+            Dim iOther As Integer = oRows.First(Function(x) CStr(GetValue(x, "NAME")) = "USR_IS_ADMIN").Index
+            g.CurrentCell = CellOf(grd, iOther, "VALUE")
+            g.BeginEdit(True)
+            g.EditingControl.Text = "X"
+            ' after the box's OK, the form activated again ends the edit on the DataGridView's leave and on the grid's
+            Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+                                                                grd.PerformAction(UltraGridAction.ExitEditMode)
+                                                                g.EndEdit()
+                                                                grd.UpdateData()
+                                                            End Sub)
+            Assert.Equal({"Error"}, lShown)
+            Assert.Equal(False, GetValue(grd.Rows(iOther), "VALUE"))
+        End Using
+    End Sub
+
     ' The viewer's "save to Excel" writes the grid through the save dialog; the file holds its cells.
     <Fact>
     Public Sub GridIsExportedToExcelThroughTheSaveDialog()

@@ -52,18 +52,23 @@ namespace Infragistics.Win.UltraWinGrid
         protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
     }
 
+    /// <summary>The drop-down of a value-list cell: a click into it does not take the focus, so the cell's edit goes on until the pick ends it.</summary>
+    class DropList : ListBox
+    {
+        public DropList() { SetStyle(ControlStyles.Selectable, false); }
+    }
+
     public class UltraGrid : UserControl, ISupportInitialize
     {
         internal readonly DataGridView Dgv = new GridView();
         internal readonly Panel Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false };
         readonly Panel filterPanel = new Panel { Dock = DockStyle.Top, Height = 22, Visible = false };
         readonly Label caption = new Label { Dock = DockStyle.Top, Height = 20, TextAlign = ContentAlignment.MiddleCenter, Visible = false };
-        readonly ListBox dropList = new ListBox { Visible = false, IntegralHeight = false, TabStop = false };
+        readonly ListBox dropList = new DropList { Visible = false, IntegralHeight = false, TabStop = false };
         readonly Dictionary<UltraGridColumn, TextBox> filters = new Dictionary<UltraGridColumn, TextBox>();
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
-        DataGridViewCell errorBoxCell;
         object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate; int updateDepth;
         UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
@@ -712,19 +717,16 @@ namespace Infragistics.Win.UltraWinGrid
         void OnDataError(object sender, DataGridViewDataErrorEventArgs e)
         {
             e.ThrowException = false;
-            // Mono ends the edit once more when the form is activated again after the error's box (a leave of the grid):
-            // that repeat keeps the edit without a second box, or the box would come back each time it is closed
-            if (errorBoxCell != null && errorBoxCell == Dgv.CurrentCell) { errorBoxCell = null; e.Cancel = true; return; }
             var row = RowFromDgvIndex(e.RowIndex); var col = e.ColumnIndex >= 0 ? ColumnOf(Dgv.Columns[e.ColumnIndex]) : null;
             var cde = new CellDataErrorEventArgs(false);
             CellDataError?.Invoke(this, cde);
-            if (cde.RaiseErrorEvent)
-            {
-                var ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception));
-                Error?.Invoke(this, ee);
-                if (!ee.Cancel && Error == null && CellDataError == null) { errorBoxCell = Dgv.CurrentCell; MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error); }
-            }
+            ErrorEventArgs ee = null;
+            if (cde.RaiseErrorEvent) { ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception)); Error?.Invoke(this, ee); }
+            // the cell's value goes back into the editor that stays open, so the ends of the edit Mono makes when the form is
+            // activated again after the box (the leaves of the grid) take that value, where the refused text brought the box back each time
+            if (cde.RestoreOriginalValue && cde.StayInEditMode && Dgv.EditingControl != null && row != null && col != null) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
             if (cde.RestoreOriginalValue && !cde.StayInEditMode) Dgv.CancelEdit();
+            if (ee != null && !ee.Cancel && Error == null && CellDataError == null) MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
             e.Cancel = cde.StayInEditMode;
         }
 
