@@ -185,4 +185,22 @@ Public Class EntriesTests
         Assert.Empty(lListBoxes)
         Assert.Equal(1, iRows)
     End Sub
+
+    ' The quick entry's grid shows an entry's status light as its image, not as the name of its type.
+    <Fact>
+    Public Sub QuickEntryShowsTheStatusLightAsAnImage()
+        Dim iTip As Integer = CInt(Scalar("SELECT MTY_ID FROM MEM_MEMBERSHIPTYPES WHERE MTY_NAZIV = 'Mjesečna članarina'"))
+        Dim oCard As MEM_MembershipCard = NewCard("Iva", iTip, True)
+        G_POSTAVKE_MEMBERSHIP = New MEM_Postavke_System
+        Dim oShown As Object = Nothing
+        Assert.Empty(MessageBoxesOf(Sub()
+                                        Using frm As New Frm_UI_QUICK
+                                            frm.Show()
+                                            frm.CardDetected(oCard.IDENTIFICATION)
+                                            Dim g As DataGridView = CType(Field(frm, "grdImputs"), Control).Controls.OfType(Of DataGridView)().First()
+                                            oShown = g.Rows(0).Cells("Aktivnost").FormattedValue
+                                        End Using
+                                    End Sub))
+        Assert.IsAssignableFrom(Of Drawing.Image)(oShown)
+    End Sub
 End Class

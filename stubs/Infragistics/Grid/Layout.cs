@@ -286,7 +286,9 @@ namespace Infragistics.Win.UltraWinGrid
         public Appearance CellAppearance { get => cellAppearance ?? Appearance.Swap(ref cellAppearance, null, Grid.AppearanceChanged); set => Appearance.Swap(ref cellAppearance, value, Grid.AppearanceChanged); }
         internal Appearance PeekCellAppearance => cellAppearance;
         public DefaultableBoolean CellMultiLine { get => multiLine; set { multiLine = value; Apply(); } }
-        public Type DataType { get => dataType ?? Property?.PropertyType ?? typeof(object); set => dataType = value; }
+        public Type DataType { get => dataType ?? Property?.PropertyType ?? typeof(object); set { bool img = IsImage; dataType = value; if (IsImage != img) Grid.ColumnsChanged(Band_); } }
+        /// <summary>A column of images (Image, Bitmap) shows its values as images.</summary>
+        internal bool IsImage => typeof(Image).IsAssignableFrom(DataType);
         public SortIndicator SortIndicator
         {
             get => sortIndicator;
