@@ -473,7 +473,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (col.IsButton) dc = new DataGridViewButtonColumn();
                 else if (col.Style == ColumnStyle.Link || col.Style == ColumnStyle.URL) dc = new DataGridViewLinkColumn();
                 else if ((col.DataType == typeof(bool) || col.DataType == typeof(bool?)) && col.ValueList == null) dc = new DataGridViewCheckBoxColumn { ThreeState = false };
-                else if (col.IsImage) dc = new DataGridViewImageColumn { DefaultCellStyle = { NullValue = null } };
+                else if (col.IsImage) dc = new DataGridViewImageColumn();
                 else dc = new DataGridViewTextBoxColumn { CellTemplate = new GridTextCell() };
                 dc.Name = col.Key; dc.Tag = col; dc.DataPropertyName = col.Unbound ? "" : col.Key; dc.HeaderText = col.Header.Caption;
                 col.Col = dc;
@@ -573,6 +573,8 @@ namespace Infragistics.Win.UltraWinGrid
             }
         }
 
+        /// <summary>An image cell without a value shows nothing (Mono's image cell draws a missing-image cross for none).</summary>
+        static readonly Image noImage = new Bitmap(1, 1);
         void OnCellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
         {
             if (e.RowIndex < 0 || e.ColumnIndex < 0) return;
@@ -580,7 +582,7 @@ namespace Infragistics.Win.UltraWinGrid
             var row = RowFromDgvIndex(e.RowIndex);
             if (col == null || row == null) return;
             object v = col.Unbound ? GetCellValue(row, col) : e.Value;
-            if (col.IsImage) { e.Value = v as Image; e.FormattingApplied = true; }
+            if (col.IsImage) { e.Value = v as Image ?? noImage; e.FormattingApplied = true; }
             else if (!(Dgv.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) { e.Value = FormatValue(col, v); e.FormattingApplied = true; }
             else if (col.Unbound) { e.Value = v is bool b && b; e.FormattingApplied = true; }
             var o = DisplayLayout.Override; var st = e.CellStyle;
