@@ -202,6 +202,38 @@ Public Class YearChangeTests
         End Try
     End Sub
 
+    ' The source's table list: a click on a table's name picks its row, and Odaberi puts that table into the list of tables.
+    <Fact>
+    Public Sub ATableClickedInTheSourcesListGoesIntoTheListOfTables()
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin(m_Source.Name)
+        Dim oTimer As New Timer With {.Interval = 150}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If Not f.Visible OrElse Not TypeOf f Is frm_FIX_Lista Then Continue For
+                                        Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = CType(f, frm_FIX_Lista).grdItems
+                                        Dim g As DataGridView = grd.Controls.OfType(Of DataGridView)().First()
+                                        Dim iRow As Integer = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("TABLE_NAME").Value).ToUpper() = "ARTIKLI").Index
+                                        Dim oRect As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns("TABLE_NAME").Index, iRow, False)
+                                        Dim a As New MouseEventArgs(MouseButtons.Left, 1, oRect.X + oRect.Width \ 2, oRect.Y + oRect.Height \ 2, 0)
+                                        For Each sMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                                            GetType(DataGridView).GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, New Object() {a})
+                                        Next
+                                        CType(Find(Of Control)(f, "btnOK"), Infragistics.Win.Misc.UltraButton).PerformClick()
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            Find(Of TextBox)(frm, "txtTABLICE").Text = ""
+            Answering(Sub() Find(Of Button)(frm, "btnTablice_source").PerformClick())
+            Assert.Equal("ARTIKLI", Find(Of TextBox)(frm, "txtTABLICE").Text.ToUpper())
+        Finally
+            oTimer.Stop()
+            oTimer.Dispose()
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' "Početno stanje iz inventure" from the PRODUX drop-down: the list of the source's stock-takes (frm_FIX_Lista),
     ''' the one chosen there gives its counted articles in the result window.

@@ -24,6 +24,7 @@ Public Class frm_FIX_Lista
         m_ConStr = If(sConStr = "", G_ConString, sConStr)
         grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid With {.Name = "grdItems", .Dock = DockStyle.Fill}
         grdItems.DisplayLayout.Override.SelectTypeRow = If(bMultiSelect, Infragistics.Win.UltraWinGrid.SelectType.Extended, Infragistics.Win.UltraWinGrid.SelectType.Single)
+        grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
         Dim pan As New Panel With {.Dock = DockStyle.Bottom, .Height = 40}
         btnOK = New Infragistics.Win.Misc.UltraButton With {.Name = "btnOK", .Text = "Odaberi", .Location = New Point(8, 5), .Size = New Size(96, 30), .Visible = bChoseMode}
         btnClose = New Infragistics.Win.Misc.UltraButton With {.Name = "btnClose", .Text = "Zatvori", .Location = New Point(112, 5), .Size = New Size(96, 30)}
