@@ -52,18 +52,23 @@ namespace Infragistics.Win.UltraWinGrid
         protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
     }
 
+    /// <summary>The drop-down of a value-list cell: a click into it does not take the focus, so the cell's edit goes on until the pick ends it.</summary>
+    class DropList : ListBox
+    {
+        public DropList() { SetStyle(ControlStyles.Selectable, false); }
+    }
+
     public class UltraGrid : UserControl, ISupportInitialize
     {
         internal readonly DataGridView Dgv = new GridView();
         internal readonly Panel Footer = new Panel { Dock = DockStyle.Bottom, Height = 22, Visible = false };
         readonly Panel filterPanel = new Panel { Dock = DockStyle.Top, Height = 22, Visible = false };
         readonly Label caption = new Label { Dock = DockStyle.Top, Height = 20, TextAlign = ContentAlignment.MiddleCenter, Visible = false };
-        readonly ListBox dropList = new ListBox { Visible = false, IntegralHeight = false, TabStop = false };
+        readonly ListBox dropList = new DropList { Visible = false, IntegralHeight = false, TabStop = false };
         readonly Dictionary<UltraGridColumn, TextBox> filters = new Dictionary<UltraGridColumn, TextBox>();
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
-        DataGridViewCell errorBoxCell;
         object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate; int updateDepth;
         UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
@@ -241,7 +246,7 @@ namespace Infragistics.Win.UltraWinGrid
                 Dgv.DataMember = member; Dgv.DataSource = src;
                 cm = BindingContext?[src, member] as CurrencyManager;
                 if (list == null && cm != null) { list = cm.List; bindingList = list as IBindingList; }
-                if (bindingList != null) bindingList.ListChanged += OnListChanged;
+                if (bindingList != null) { TakeChangesOnUiThread(cm, bindingList); bindingList.ListChanged += OnListChanged; }
                 columnsDirty = false;
                 InitializeLayout?.Invoke(this, new InitializeLayoutEventArgs(DisplayLayout));
                 if (columnsDirty) RebuildColumns();
@@ -268,8 +273,21 @@ namespace Infragistics.Win.UltraWinGrid
                 yield return new KeyValuePair<string, PropertyDescriptorCollection>(rel.RelationName, ((ITypedList)rel.ChildTable.DefaultView).GetItemProperties(null));
         }
 
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<CurrencyManager, object> uiThreadManagers = new System.Runtime.CompilerServices.ConditionalWeakTable<CurrencyManager, object>();
+        /// <summary>As the grid takes a bound list's changes made on another thread (a worker writing into the shown table), the list's manager, and the DataGridView after it, gets them on the grid's thread.</summary>
+        void TakeChangesOnUiThread(CurrencyManager m, IBindingList l)
+        {
+            var mi = typeof(CurrencyManager).GetMethod("ListChangedHandler", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+            if (m == null || m.List != l || mi == null || uiThreadManagers.TryGetValue(m, out _)) return;
+            uiThreadManagers.Add(m, null);
+            var h = (ListChangedEventHandler)Delegate.CreateDelegate(typeof(ListChangedEventHandler), m, mi);
+            l.ListChanged -= h;
+            l.ListChanged += (s, e) => { if (IsHandleCreated && InvokeRequired) Invoke(h, s, e); else h(s, e); };
+        }
+
         void OnListChanged(object sender, ListChangedEventArgs e)
         {
+            if (IsHandleCreated && InvokeRequired) { Invoke((ListChangedEventHandler)OnListChanged, sender, e); return; }
             if (e.ListChangedType != ListChangedType.ItemChanged) indexMap = null;
             if (binding) return;
             if (e.ListChangedType == ListChangedType.ItemAdded && IsHandleCreated) BeginInvoke((Action)SyncRows);
@@ -455,6 +473,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (col.IsButton) dc = new DataGridViewButtonColumn();
                 else if (col.Style == ColumnStyle.Link || col.Style == ColumnStyle.URL) dc = new DataGridViewLinkColumn();
                 else if ((col.DataType == typeof(bool) || col.DataType == typeof(bool?)) && col.ValueList == null) dc = new DataGridViewCheckBoxColumn { ThreeState = false };
+                else if (col.IsImage) dc = new DataGridViewImageColumn();
                 else dc = new DataGridViewTextBoxColumn { CellTemplate = new GridTextCell() };
                 dc.Name = col.Key; dc.Tag = col; dc.DataPropertyName = col.Unbound ? "" : col.Key; dc.HeaderText = col.Header.Caption;
                 col.Col = dc;
@@ -554,6 +573,8 @@ namespace Infragistics.Win.UltraWinGrid
             }
         }
 
+        /// <summary>An image cell without a value shows nothing (Mono's image cell draws a missing-image cross for none).</summary>
+        static readonly Image noImage = new Bitmap(1, 1);
         void OnCellFormatting(object sender, DataGridViewCellFormattingEventArgs e)
         {
             if (e.RowIndex < 0 || e.ColumnIndex < 0) return;
@@ -561,7 +582,8 @@ namespace Infragistics.Win.UltraWinGrid
             var row = RowFromDgvIndex(e.RowIndex);
             if (col == null || row == null) return;
             object v = col.Unbound ? GetCellValue(row, col) : e.Value;
-            if (!(Dgv.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) { e.Value = FormatValue(col, v); e.FormattingApplied = true; }
+            if (col.IsImage) { e.Value = v as Image ?? noImage; e.FormattingApplied = true; }
+            else if (!(Dgv.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) { e.Value = FormatValue(col, v); e.FormattingApplied = true; }
             else if (col.Unbound) { e.Value = v is bool b && b; e.FormattingApplied = true; }
             var o = DisplayLayout.Override; var st = e.CellStyle;
             Layer(st, o.Peek("row"), false);
@@ -699,19 +721,16 @@ namespace Infragistics.Win.UltraWinGrid
         void OnDataError(object sender, DataGridViewDataErrorEventArgs e)
         {
             e.ThrowException = false;
-            // Mono ends the edit once more when the form is activated again after the error's box (a leave of the grid):
-            // that repeat keeps the edit without a second box, or the box would come back each time it is closed
-            if (errorBoxCell != null && errorBoxCell == Dgv.CurrentCell) { errorBoxCell = null; e.Cancel = true; return; }
             var row = RowFromDgvIndex(e.RowIndex); var col = e.ColumnIndex >= 0 ? ColumnOf(Dgv.Columns[e.ColumnIndex]) : null;
             var cde = new CellDataErrorEventArgs(false);
             CellDataError?.Invoke(this, cde);
-            if (cde.RaiseErrorEvent)
-            {
-                var ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception));
-                Error?.Invoke(this, ee);
-                if (!ee.Cancel && Error == null && CellDataError == null) { errorBoxCell = Dgv.CurrentCell; MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error); }
-            }
+            ErrorEventArgs ee = null;
+            if (cde.RaiseErrorEvent) { ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception)); Error?.Invoke(this, ee); }
+            // the cell's value goes back into the editor that stays open, so the ends of the edit Mono makes when the form is
+            // activated again after the box (the leaves of the grid) take that value, where the refused text brought the box back each time
+            if (cde.RestoreOriginalValue && cde.StayInEditMode && Dgv.EditingControl != null && row != null && col != null) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
             if (cde.RestoreOriginalValue && !cde.StayInEditMode) Dgv.CancelEdit();
+            if (ee != null && !ee.Cancel && Error == null && CellDataError == null) MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
             e.Cancel = cde.StayInEditMode;
         }
 
