@@ -1303,3 +1303,132 @@ BEGIN
     DELETE FROM WO_WORKORDERARTIKLI WHERE WOA_ID = p_WOA_ID;
 END
 GO
+
+-- ---------------------------------------------------------------- order cards' reports and links (issue 36)
+
+-- The history of an order's subject (the order cards' Povijest, frm_BASE_DB_Get 1010): the items of the other orders of
+-- the same vehicle, or without a vehicle of the same partner, or else of the same contact; newest order first.
+CREATE OR REPLACE PROCEDURE SRV_HISTORY_SERVISNI_NALOZI_GetByID(IN p_SN_ID INT)
+BEGIN
+    SELECT h.SN_ID, h.SN_LABEL, h.SN_DATUM_PRIJEMA, h.SN_KM, vz.VZ_REGISTRACIJA, s.SNS_NAME, ar.ART_SIFRA,
+        IFNULL(a.SNA_ART_OPIS, ar.ART_NAZIV) AS ART_NAZIV, a.SNA_COUNT, a.SNA_MJERA, a.SNA_MPC_WITH_DISCOUNT,
+        ROUND(a.SNA_COUNT * IFNULL(a.SNA_MPC_WITH_DISCOUNT, 0), 2) AS TOTAL_MPC
+    FROM SERVISNINALOZI n
+    JOIN SERVISNINALOZI h ON h.SN_ID <> n.SN_ID AND IF(IFNULL(n.SN_VOZILO_ID, 0) > 0, h.SN_VOZILO_ID = n.SN_VOZILO_ID,
+        IF(IFNULL(n.SN_COMPANY_ID, 0) > 0, h.SN_COMPANY_ID = n.SN_COMPANY_ID, h.SN_CONTACT_ID = n.SN_CONTACT_ID))
+    JOIN SERVISNINALOZI_ARTIKLI a ON a.SNA_SN_ID = h.SN_ID
+    LEFT JOIN ARTIKLI ar ON ar.ART_ID = a.SNA_ART_ID
+    LEFT JOIN VOZILA vz ON vz.VZ_ID = h.SN_VOZILO_ID
+    LEFT JOIN SERVISNINALOZI_STATUS s ON s.SNS_ID = h.SN_SNS_ID
+    WHERE n.SN_ID = p_SN_ID
+    ORDER BY h.SN_ID DESC, IFNULL(a.SNA_ORDER, a.SNA_ID), a.SNA_ID;
+END
+GO
+
+-- The recapitulation of orders (the order cards' and the seller order's Rekapitulacija, frm_BASE_DB_Get 119): per order
+-- of the filter (an order, the orders of a seller order, machine, kind, partner / contact, period of the receive date or,
+-- DATE_INDEX 1, of the finish date) the net sale and purchase value of its items and of its operations (hours of workers
+-- and machines, the operations' articles), the totals and the difference.
+CREATE OR REPLACE PROCEDURE SRV_REKAPITULACIJA_NALOGA_GetByFilter(IN p_SN_ID INT, IN p_STROJ_ID INT, IN p_DATE_START DATETIME(3), IN p_DATE_END DATETIME(3),
+    IN p_TIP_ID INT, IN p_INDEX INT, IN p_CONTACT_ID CHAR(36), IN p_COMPANY_ID INT, IN p_DATE_INDEX INT, IN p_SO_ID INT)
+BEGIN
+    SELECT x.SN_ID, x.SN_LABEL, x.PARTNER_NAME, x.ARTIKLI_VPC, x.ARTIKLI_NC, x.OPERACIJE_VPC, x.OPERACIJE_NC,
+        x.ARTIKLI_VPC + x.OPERACIJE_VPC AS UKUPNO_VPC, x.ARTIKLI_NC + x.OPERACIJE_NC AS UKUPNO_NC,
+        x.ARTIKLI_VPC + x.OPERACIJE_VPC - x.ARTIKLI_NC - x.OPERACIJE_NC AS RAZLIKA
+    FROM (SELECT n.SN_ID, n.SN_LABEL, c.CompanyName AS PARTNER_NAME,
+            IFNULL((SELECT ROUND(SUM(a.SNA_COUNT * IFNULL(a.SNA_PRICE, 0) * (1 - IFNULL(a.SNA_DISCOUNT, 0) / 100)), 2)
+                FROM SERVISNINALOZI_ARTIKLI a WHERE a.SNA_SN_ID = n.SN_ID), 0) AS ARTIKLI_VPC,
+            IFNULL((SELECT ROUND(SUM(a.SNA_COUNT * IFNULL(ar.ART_PRICE_NABAVA, 0)), 2)
+                FROM SERVISNINALOZI_ARTIKLI a JOIN ARTIKLI ar ON ar.ART_ID = a.SNA_ART_ID AND IFNULL(ar.ART_IS_USLUGA, 0) = 0
+                WHERE a.SNA_SN_ID = n.SN_ID), 0) AS ARTIKLI_NC,
+            IFNULL((SELECT ROUND(SUM(IFNULL(o.SNO_HOURS_RADNIK, 0) * IFNULL(o.SNO_PRICE_SAT_VPC_RADNIK, 0) + IFNULL(o.SNO_HOURS_STROJ, 0) * IFNULL(o.SNO_PRICE_SAT_VPC_STROJ, 0)
+                + IFNULL((SELECT SUM(oa.SNOA_COUNT * IFNULL(oa.SNOA_VPC, 0)) FROM SERVISNINALOZI_OPERACIJE_ARTIKLI oa WHERE oa.SNOA_SNO_ID = o.SNO_ID), 0)), 2)
+                FROM SERVISNINALOZI_OPERACIJE o WHERE o.SNO_SN_ID = n.SN_ID), 0) AS OPERACIJE_VPC,
+            IFNULL((SELECT ROUND(SUM(IFNULL(o.SNO_HOURS_RADNIK, 0) * IFNULL(o.SNO_PRICE_SAT_NC_RADNIK, 0) + IFNULL(o.SNO_HOURS_STROJ, 0) * IFNULL(o.SNO_PRICE_SAT_NABAVA_STROJ, 0)
+                + IFNULL((SELECT SUM(oa.SNOA_COUNT * IFNULL(oa.SNOA_NC, 0)) FROM SERVISNINALOZI_OPERACIJE_ARTIKLI oa WHERE oa.SNOA_SNO_ID = o.SNO_ID), 0)), 2)
+                FROM SERVISNINALOZI_OPERACIJE o WHERE o.SNO_SN_ID = n.SN_ID), 0) AS OPERACIJE_NC
+        FROM SERVISNINALOZI n
+        LEFT JOIN COMPANY c ON c.COMPANY_ID = n.SN_COMPANY_ID
+        WHERE (IFNULL(p_SN_ID, 0) = 0 OR n.SN_ID = p_SN_ID)
+          AND (IFNULL(p_SO_ID, 0) = 0 OR n.SN_SO_ID = p_SO_ID)
+          AND (IFNULL(p_STROJ_ID, 0) = 0 OR n.SN_STROJ_ID = p_STROJ_ID)
+          AND (IFNULL(p_TIP_ID, 0) = 0 OR n.SN_TIP_ID = p_TIP_ID)
+          AND (IFNULL(p_COMPANY_ID, 0) = 0 OR n.SN_COMPANY_ID = p_COMPANY_ID)
+          AND (p_CONTACT_ID IS NULL OR p_CONTACT_ID = '00000000-0000-0000-0000-000000000000' OR n.SN_CONTACT_ID = p_CONTACT_ID)
+          AND (p_DATE_START IS NULL OR IF(IFNULL(p_DATE_INDEX, 0) = 1, n.SN_DATUM_ZAVRSETKA, IFNULL(n.SN_DATUM_PRIJEMA, n.SN_DATE_CREATED)) >= p_DATE_START)
+          AND (p_DATE_END IS NULL OR IF(IFNULL(p_DATE_INDEX, 0) = 1, n.SN_DATUM_ZAVRSETKA, IFNULL(n.SN_DATUM_PRIJEMA, n.SN_DATE_CREATED)) <= p_DATE_END)) x
+    ORDER BY x.SN_ID;
+END
+GO
+
+-- The work sheet of an operations order (its print's Radni list, frm_BASE_DB_Get 116), or of one operation (the
+-- operation card's Radni list): its operations with the technology, planned hours, machine, worker and status.
+CREATE OR REPLACE PROCEDURE SERVISNINALOZI_OPERACIJE_GetRadniListData(IN p_SN_ID INT, IN p_SNO_ID INT)
+BEGIN
+    SELECT o.SNO_ID, o.SNO_SN_ID, n.SN_LABEL, o.SNO_LABEL, t.TEH_NAZIV, o.SNO_OPIS, o.SNO_JM, o.SNO_COUNT, o.SNO_HOURS_RADNIK,
+        o.SNO_HOURS_STROJ, o.SNO_USERS_COUNT, so.SO_NAZIV AS STROJ_NAZIV, TRIM(CONCAT(IFNULL(u.FIRST_NAME, ''), ' ', IFNULL(u.LAST_NAME, ''))) AS USER_NAME,
+        o.SNO_DATE_PLAN_START, o.SNO_DATE_PLAN_FINISHED, s.SNS_NAME
+    FROM SERVISNINALOZI_OPERACIJE o
+    JOIN SERVISNINALOZI n ON n.SN_ID = o.SNO_SN_ID
+    LEFT JOIN TEHNOLOGIJE t ON t.TEH_ID = o.SNO_TEH_ID
+    LEFT JOIN STROJEVIOPREMA so ON so.SO_ID = o.SNO_STROJ_ID
+    LEFT JOIN USERS u ON u.USR_ID = o.SNO_USER_ID
+    LEFT JOIN SERVISNINALOZI_STATUS s ON s.SNS_ID = o.SNO_SNS_ID
+    WHERE (IFNULL(p_SNO_ID, 0) = 0 OR o.SNO_ID = p_SNO_ID) AND (IFNULL(p_SN_ID, 0) = 0 OR o.SNO_SN_ID = p_SN_ID)
+      AND (IFNULL(p_SNO_ID, 0) > 0 OR IFNULL(p_SN_ID, 0) > 0)
+    ORDER BY o.SNO_ID;
+END
+GO
+
+-- The articles of a supplier (ART_DOBAVLJAC_ID) planned in the operations of the open orders (status not final), for a
+-- purchase order's import (frm_RM_PurchaseOrder, "Uvoz artikala planiranih u operacijama radnih naloga"): the planned
+-- count, what open purchase orders to suppliers already hold, what the open orders' warehouse documents took out (returns
+-- counted back) and the stock of all warehouses.
+CREATE OR REPLACE PROCEDURE SER_ArtikliToOrderFromOperacije(IN p_COMPANY_ID INT)
+BEGIN
+    SELECT p.ART_ID, a.ART_NAZIV, p.COUNT_TOTAL,
+        IFNULL((SELECT SUM(soa.SOA_COUNT) FROM SELLERORDERS_ARTIKLI soa JOIN SELLERORDERS so ON so.SO_ID = soa.SOA_SO_ID
+            LEFT JOIN SELLERORDER_STATUSES sos ON sos.SOS_ID = so.SO_SOS_ID
+            WHERE soa.SOA_ART_ID = p.ART_ID AND so.SO_IS_NARUDZBA_DOBAVLJACA = 1 AND IFNULL(sos.SOS_IS_FINAL, 0) = 0), 0) AS COUNT_NARUCENO,
+        IFNULL((SELECT SUM(IF(d.SD_IS_ULAZ, -s.SDS_COUNT, s.SDS_COUNT)) FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID
+            JOIN SKLADISNI_DOKUMENTI d ON d.SD_ID = z.SDZ_DOCUMENT_ID JOIN SERVISNINALOZI n ON n.SN_ID = z.SDZ_SN_ID
+            LEFT JOIN SERVISNINALOZI_STATUS ns ON ns.SNS_ID = n.SN_SNS_ID
+            WHERE s.SDS_ART_ID = p.ART_ID AND IFNULL(ns.SNS_IS_FINAL, 0) = 0), 0) AS NALOG_IZDANO,
+        IFNULL((SELECT SUM(v.ULAZ - v.IZLAZ) FROM V_RM_SKL_PROMET v WHERE v.ART_ID = p.ART_ID), 0) AS COUNT_STANJE_ALL_SKLADISTA
+    FROM (SELECT oa.SNOA_ART_ID AS ART_ID, SUM(oa.SNOA_COUNT) AS COUNT_TOTAL
+          FROM SERVISNINALOZI_OPERACIJE_ARTIKLI oa
+          JOIN SERVISNINALOZI_OPERACIJE o ON o.SNO_ID = oa.SNOA_SNO_ID
+          JOIN SERVISNINALOZI n ON n.SN_ID = o.SNO_SN_ID
+          LEFT JOIN SERVISNINALOZI_STATUS ns ON ns.SNS_ID = n.SN_SNS_ID
+          WHERE IFNULL(ns.SNS_IS_FINAL, 0) = 0
+          GROUP BY oa.SNOA_ART_ID) p
+    JOIN ARTIKLI a ON a.ART_ID = p.ART_ID AND IFNULL(a.ART_IS_USLUGA, 0) = 0
+    WHERE IFNULL(p_COMPANY_ID, 0) = 0 OR a.ART_DOBAVLJAC_ID = p_COMPANY_ID
+    ORDER BY a.ART_NAZIV;
+END
+GO
+
+-- The equipment an equipment-mode work order (frm_SER_EQ_WO) is about: one row a piece of equipment linked to the order
+-- by the order's unique id; the order's save adds the picked ones and removes those deleted from its list.
+CREATE TABLE IF NOT EXISTS SERVISNINALOZI_EQUIPMENT (
+    SNE_ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    SNE_SN_ID_U CHAR(36) NOT NULL,
+    SNE_EQ_ID CHAR(36) NOT NULL,
+    SNE_USER_ID INT NULL,
+    SNE_DATE_CREATED DATETIME(3) NULL
+)
+GO
+
+CREATE OR REPLACE PROCEDURE SRV_SERVISNINALOZI_EQUIPMENT_Insert(IN p_SNE_SN_ID_U CHAR(36), IN p_SNE_EQ_ID CHAR(36), IN p_USER_ID INT)
+BEGIN
+    INSERT INTO SERVISNINALOZI_EQUIPMENT (SNE_SN_ID_U, SNE_EQ_ID, SNE_USER_ID, SNE_DATE_CREATED) VALUES (p_SNE_SN_ID_U, p_SNE_EQ_ID, p_USER_ID, NOW(3));
+    SELECT LAST_INSERT_ID() AS SNE_ID;
+END
+GO
+
+CREATE OR REPLACE PROCEDURE SRV_SERVISNINALOZI_EQUIPMENT_Delete(IN p_SNE_SN_ID_U CHAR(36), IN p_SNE_EQ_ID CHAR(36), IN p_USER_ID INT)
+BEGIN
+    DELETE FROM SERVISNINALOZI_EQUIPMENT WHERE SNE_SN_ID_U = p_SNE_SN_ID_U AND SNE_EQ_ID = p_SNE_EQ_ID;
+    SELECT ROW_COUNT();
+END
+GO

@@ -7,7 +7,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
 ''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
 ''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
-''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order. Pickers
+''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order; the car order's history. Pickers
 ''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
 ''' </summary>
 Public Class ServiceMoreTests
@@ -1089,5 +1089,39 @@ Public Class ServiceMoreTests
         End Try
         Assert.True(lAgain.Any(Function(s) s.StartsWith("Već je kreiran radni nalog!")), String.Join(" | ", m_lErrors.Concat(lAgain)))
         Assert.Equal(1, CInt(Exec("SELECT COUNT(*) FROM WO_WORKORDERS WHERE WO_SO_ID = @p0", iSO)))
+    End Sub
+    ' The car order's history (Povijest): two orders of a vehicle and one of another vehicle; the history of the
+    ' vehicle's newer order lists the items of its older one, and nothing of the other vehicle.
+    <Fact>
+    Public Sub AutoOrder_HistoryListsTheVehiclesOtherOrders()
+        Dim iVozilo As Integer = CInt(Exec("INSERT INTO VOZILA (VZ_REGISTRACIJA) VALUES (@p0); SELECT LAST_INSERT_ID()", "ZG-" & m_sTag))
+        Dim iDrugo As Integer = CInt(Exec("INSERT INTO VOZILA (VZ_REGISTRACIJA) VALUES (@p0); SELECT LAST_INSERT_ID()", "ST-" & m_sTag))
+        Dim aNalozi As New List(Of SER_Nalog)
+        For Each iV As Integer In {iVozilo, iDrugo, iVozilo}
+            Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .VOZILO_ID = iV, .USR_ID_CREATED = 1, .DATE_PRIJEM = Now}
+            oNalog.Insert()
+            aNalozi.Add(oNalog)
+        Next
+        Exec("INSERT INTO SERVISNINALOZI_ARTIKLI (SNA_SN_ID, SNA_ART_ID, SNA_ART_OPIS, SNA_COUNT, SNA_MPC_WITH_DISCOUNT) VALUES (@p0, @p2, 'Ulje', 4, 12), (@p0, @p2, 'Filtar', 1, 9), (@p1, @p2, 'Guma', 2, 80)",
+             aNalozi(0).ID, aNalozi(1).ID, NewArticle("Dio " & m_sTag, 10, False))
+        Dim lRows As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_AUTO)(Safe(Of frm_SER_ServisniNalog_AUTO)(
+                    Sub(frm)
+                        Assert.Equal(1, WhileOpen(Of frm_ITEM_GRID)(Safe(Of frm_ITEM_GRID)(
+                            Sub(f)
+                                For Each r As UltraGridRow In CType(C(f, "grdItems"), UltraGrid).Rows
+                                    lRows.Add(CStr(r.Cells("SN_LABEL").Value) & "|" & CStr(r.Cells("ART_NAZIV").Value) & "=" & CDbl(r.Cells("SNA_COUNT").Value))
+                                Next
+                                f.Close()
+                            End Sub), Sub() Press(frm, "btnHistory")))
+                        Press(frm, "btnClose")
+                    End Sub), Sub() ShowServisniNalogDetail(aNalozi(2).ID)))
+            End Sub, m_sAccept)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Dim sLabel As String = New SER_Nalog(aNalozi(0).ID).BROJNALOGA
+        Assert.Equal({sLabel & "|Ulje=4", sLabel & "|Filtar=1"}, lRows)
     End Sub
 End Class
