@@ -336,6 +336,37 @@ Public Class PosMoreTests
         Assert.Contains("dt_GOTOVINA:1", sSources)
     End Sub
 
+    ' The control centre's retail bill list ("Lista računa") finds today's bills of the till's premises: the two bills
+    ' sold on the till are its rows, with their payment type and totals.
+    <Fact>
+    Public Sub ControlCentreListsTheTillsBills()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 1.5)
+        Dim iBills As Integer() = Nothing
+        Dim dt As DataTable = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                iBills = {PosTests.Sell({(iKava, 2.0)}), PosTests.Sell({(iKava, 1.0)})}
+                Using frm As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    frm.Show()
+                    Application.DoEvents()
+                    WhileOpen(Of frm_MP_BillList)(
+                        Sub(l)
+                            Press(l, "btnFind")
+                            Dim grd = CType(l.Controls.Find("grdItems", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                            dt = CType(grd.DataSource, DataView).Table
+                            l.Close()
+                        End Sub, Sub() Press(frm, "btnRacuniList"))
+                End Using
+            End Sub)
+        Assert.True(iBills.All(Function(i) i > 0), String.Join(" | ", lShown))
+        Assert.True(dt IsNot Nothing, String.Join(" | ", lShown))
+        Assert.Equal(iBills, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("BL_ID"))).ToArray())
+        Assert.Equal("Gotovina " & m_sTag, CStr(dt.Rows(0)("PAY_NAME")))
+        Assert.Equal(3.0D, Math.Round(CDec(dt.Rows(0)("BL_FIS_TOTAL")), 2))
+        Assert.Equal(1.5D, Math.Round(CDec(dt.Rows(1)("BL_FIS_TOTAL")), 2))
+    End Sub
+
     ' The scale from the control centre's maintenance screen (Mettler Toledo test): with neither its file nor its COM
     ' port set the reading is refused; with the file the scale program writes set, the weight in it is shown.
     ' (Its COM path, port "COM<n>", opens the file COM<n> of the working directory under Mono, so a link to a device
