@@ -552,3 +552,63 @@ BEGIN
     ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
 END
 GO
+
+-- The bills of the tips list (the vertical touch till's "Napojnice"): the tills' bills of the period at the premises, by
+-- user and device when given.
+CREATE OR REPLACE PROCEDURE BILLS_FOR_NAPOJNICE_GetByFilter(p_USR_ID INT, p_DATE_START DATETIME(3), p_DATE_END DATETIME(3), p_PP_ID INT, p_NU_ID INT)
+BEGIN
+    SELECT b.BL_ID, b.BL_LABEL, b.BL_DATE_DOCUMENT, p.PAY_NAME, CONCAT_WS(' ', u.FIRST_NAME, u.LAST_NAME) AS USER_FACTURED,
+        b.BL_FIS_TOTAL
+    FROM BILLS b
+    LEFT JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+    LEFT JOIN USERS u ON u.USR_ID = COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED)
+    WHERE b.BL_BT_ID IN (7, 8, 11)
+      AND (COALESCE(p_USR_ID, 0) = 0 OR COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED) = p_USR_ID)
+      AND (p_DATE_START IS NULL OR b.BL_DATE_DOCUMENT >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_END)
+      AND (COALESCE(p_PP_ID, 0) = 0 OR b.BL_FIS_OZN_POS_PROS_ID = p_PP_ID)
+      AND (COALESCE(p_NU_ID, 0) = 0 OR b.BL_FIS_OZN_NAP_UREDAJA_ID = p_NU_ID)
+    ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
+END
+GO
+
+-- The back office's takings of a day per fiscal payment type (PTF_ID 1 cash, 2 cards, 3 transfer, 4 cheque), in each of the
+-- group's databases: TOTAL_PRICE is the day's bills' fiscal total.
+CREATE OR REPLACE PROCEDURE IZV_NACINIPLACANJA_FISK(p_DATE_DAY DATETIME(3))
+BEGIN
+    SELECT p.PAY_PTF_ID AS PTF_ID, ptf.PTF_OZNAKA, COUNT(*) AS BROJ_RACUNA, ROUND(SUM(b.BL_FIS_TOTAL), 2) AS TOTAL_PRICE
+    FROM BILLS b
+    JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+    LEFT JOIN PAYMENT_TYPES_FISKAL ptf ON ptf.PTF_ID = p.PAY_PTF_ID
+    WHERE DATE(b.BL_DATE_DOCUMENT) = DATE(p_DATE_DAY)
+    GROUP BY p.PAY_PTF_ID, ptf.PTF_OZNAKA
+    ORDER BY p.PAY_PTF_ID;
+END
+GO
+
+-- The back office's takings of a period per business premises, in each of the group's databases (TOTAL_MPC: the
+-- bills' fiscal total).
+CREATE OR REPLACE PROCEDURE IZV_UTRSCI_TOTAL_PERIOD(p_DATE_START DATETIME(3), p_DATE_END DATETIME(3))
+BEGIN
+    SELECT pp.PP_OZNAKA, COUNT(*) AS BROJ_RACUNA, ROUND(SUM(b.BL_FIS_TOTAL), 2) AS TOTAL_MPC
+    FROM BILLS b
+    JOIN POSLOVNI_PROSTORI pp ON pp.PP_ID = b.BL_FIS_OZN_POS_PROS_ID
+    WHERE (p_DATE_START IS NULL OR b.BL_DATE_DOCUMENT >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_END)
+    GROUP BY pp.PP_ID, pp.PP_OZNAKA
+    ORDER BY pp.PP_OZNAKA;
+END
+GO
+
+-- A partner's open amount on a day (the debt a bill's note tells of): its bills up to that day, without the given bill,
+-- less what was paid on them up to that day.
+CREATE OR REPLACE PROCEDURE IZV_FIN_OTVORENI_IZNOS(p_COMPANY_ID INT, p_DATE_PAYD_TO DATETIME(3), p_WITHOUT_BILL_ID INT)
+BEGIN
+    SELECT ROUND(COALESCE(SUM(b.BL_PRICE + b.BL_PDV + b.BL_PNP + b.BL_PN_IZNOS + b.BL_PP_IZNOS
+        - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
+           WHERE (z.ZAT_BL_ID = b.BL_ID OR z.ZAT_BL_ID_2 = b.BL_ID) AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0), 2) AS OTVORENO
+    FROM BILLS b
+    WHERE b.BL_COMPANY_ID = p_COMPANY_ID AND b.BL_ID <> COALESCE(p_WITHOUT_BILL_ID, 0)
+      AND (p_DATE_PAYD_TO IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_PAYD_TO);
+END
+GO
