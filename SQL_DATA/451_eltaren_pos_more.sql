@@ -600,15 +600,23 @@ BEGIN
 END
 GO
 
--- A partner's open amount on a day (the debt a bill's note tells of): its bills up to that day, without the given bill,
--- less what was paid on them up to that day.
+-- A partner's open amount on a day (the debt a bill's note tells of): its bills paid by bank transfer (fiscal sign T) and its
+-- charges up to that day, without the given bill, less what was paid on them up to that day.
 CREATE OR REPLACE PROCEDURE IZV_FIN_OTVORENI_IZNOS(p_COMPANY_ID INT, p_DATE_PAYD_TO DATETIME(3), p_WITHOUT_BILL_ID INT)
 BEGIN
-    SELECT ROUND(COALESCE(SUM(b.BL_PRICE + b.BL_PDV + b.BL_PNP + b.BL_PN_IZNOS + b.BL_PP_IZNOS
-        - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
-           WHERE (z.ZAT_BL_ID = b.BL_ID OR z.ZAT_BL_ID_2 = b.BL_ID) AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0), 2) AS OTVORENO
-    FROM BILLS b
-    WHERE b.BL_COMPANY_ID = p_COMPANY_ID AND b.BL_ID <> COALESCE(p_WITHOUT_BILL_ID, 0)
-      AND (p_DATE_PAYD_TO IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_PAYD_TO);
+    SELECT ROUND(
+        (SELECT COALESCE(SUM(b.BL_PRICE + b.BL_PDV + b.BL_PNP + b.BL_PN_IZNOS + b.BL_PP_IZNOS
+            - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
+               WHERE (z.ZAT_BL_ID = b.BL_ID OR z.ZAT_BL_ID_2 = b.BL_ID) AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0)
+         FROM BILLS b
+         JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+         JOIN PAYMENT_TYPES_FISKAL ptf ON ptf.PTF_ID = p.PAY_PTF_ID
+         WHERE ptf.PTF_OZNAKA = 'T' AND b.BL_COMPANY_ID = p_COMPANY_ID AND b.BL_ID <> COALESCE(p_WITHOUT_BILL_ID, 0)
+           AND (p_DATE_PAYD_TO IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_PAYD_TO))
+      + (SELECT COALESCE(SUM(d.ZAD_IZNOS
+            - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
+               WHERE z.ZAT_ZAD_ID = d.ZAD_ID AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0)
+         FROM MEM_ZADUZENJA d
+         WHERE d.ZAD_COMPANY_ID = p_COMPANY_ID AND (p_DATE_PAYD_TO IS NULL OR d.ZAD_DATE <= p_DATE_PAYD_TO)), 2) AS OTVORENO;
 END
 GO
