@@ -620,3 +620,26 @@ BEGIN
          WHERE d.ZAD_COMPANY_ID = p_COMPANY_ID AND (p_DATE_PAYD_TO IS NULL OR d.ZAD_DATE <= p_DATE_PAYD_TO)), 2) AS OTVORENO;
 END
 GO
+
+-- The contact of an offer taken over from the other company's database into a retail bill (frm_FIN_Bill_MP, "Uvoz podataka iz
+-- vanjskog PRODUX programa"): the contact with this OIB, else with this first and last name; inserted with the offer's
+-- name and address when there is none. Returns it with its full name.
+CREATE OR REPLACE PROCEDURE BASE_CONTACT_GetOrInsert_EXTERNAL_PRODUX(p_Name VARCHAR(50), p_FamilyName VARCHAR(50), p_OIB VARCHAR(25),
+    p_ADDRES_STREET VARCHAR(50), p_ADDRESS_CITY VARCHAR(50), p_ADDRES_POSTALCODE VARCHAR(25), p_ADDRES_COUNTRY VARCHAR(50))
+BEGIN
+    DECLARE v_ID CHAR(36) DEFAULT NULL;
+    IF COALESCE(p_OIB, '') <> '' THEN
+        SELECT ID INTO v_ID FROM CONTACTS WHERE OIB = p_OIB ORDER BY CreatedOn LIMIT 1;
+    END IF;
+    IF v_ID IS NULL THEN
+        SELECT ID INTO v_ID FROM CONTACTS WHERE FIRST_NAME = p_Name AND LAST_NAME = p_FamilyName ORDER BY CreatedOn LIMIT 1;
+    END IF;
+    IF v_ID IS NULL THEN
+        SET v_ID = UUID();
+        INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME, OIB, PRIMARY_ADDRESS_STREET, PRIMARY_ADDRESS_CITY, PRIMARY_ADDRESS_POSTALCODE,
+            PRIMARY_ADDRESS_COUNTRY, CreatedOn, ModifiedOn)
+        VALUES (v_ID, p_Name, p_FamilyName, NULLIF(p_OIB, ''), p_ADDRES_STREET, p_ADDRESS_CITY, p_ADDRES_POSTALCODE, p_ADDRES_COUNTRY, NOW(3), NOW(3));
+    END IF;
+    SELECT c.*, CONCAT_WS(' ', c.FIRST_NAME, c.LAST_NAME) AS CONTACT_NAME FROM CONTACTS c WHERE c.ID = v_ID;
+END
+GO
