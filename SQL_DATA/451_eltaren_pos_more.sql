@@ -643,3 +643,23 @@ BEGIN
     SELECT c.*, CONCAT_WS(' ', c.FIRST_NAME, c.LAST_NAME) AS CONTACT_NAME FROM CONTACTS c WHERE c.ID = v_ID;
 END
 GO
+
+-- Units of measure and their codes in an e-invoice (UN/ECE Recommendation 20), read by mod_Functions.GetQuantityCode when a
+-- bill is written out as an e-invoice: a line's unit (upper case) gives its code; an unknown unit is sent as H87 (piece).
+CREATE TABLE IF NOT EXISTS QUANTITY_CODES (
+    QS_ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    QS_NAME_HR VARCHAR(20) NOT NULL,
+    QS_QUANTITY_CODE VARCHAR(3) NOT NULL,
+    CONSTRAINT UC_QS_NAME_HR UNIQUE (QS_NAME_HR)
+)
+GO
+INSERT IGNORE INTO QUANTITY_CODES (QS_NAME_HR, QS_QUANTITY_CODE) VALUES
+    ('KOM', 'H87'), ('KG', 'KGM'), ('G', 'GRM'), ('T', 'TNE'), ('L', 'LTR'), ('ML', 'MLT'), ('M', 'MTR'), ('CM', 'CMT'),
+    ('KM', 'KMT'), ('M2', 'MTK'), ('M3', 'MTQ'), ('SAT', 'HUR'), ('H', 'HUR'), ('MIN', 'MIN'), ('DAN', 'DAY'), ('KWH', 'KWH')
+GO
+
+CREATE OR REPLACE PROCEDURE QUANTITY_CODES_GetAll()
+BEGIN
+    SELECT QS_ID, QS_NAME_HR, QS_QUANTITY_CODE FROM QUANTITY_CODES ORDER BY QS_NAME_HR;
+END
+GO
