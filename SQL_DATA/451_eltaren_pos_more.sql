@@ -522,3 +522,144 @@ BEGIN
     ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
 END
 GO
+
+-- The retail bill list (frm_MP_BillList: the till's and the control centre's "Lista računa"): the tills' bills (types 7, 8,
+-- 11), by user, partner, period, payment type (PAY_INDEX), premises, device; only bills delivered later, only R1 bills.
+CREATE OR REPLACE PROCEDURE MP_BILLS_GetByFilter(p_USR_ID INT, p_COMPANY_ID BIGINT, p_CONTACT_ID CHAR(36), p_DATE_START DATETIME(3),
+    p_DATE_END DATETIME(3), p_PAY_INDEX INT, p_PP_ID INT, p_NU_ID INT, p_RACUNI_NAKNADNO_DOSTAVLJENI INT, p_RACUNI_R1 INT)
+BEGIN
+    SELECT b.*, bt.BT_NAME AS TIP, p.PAY_NAME,
+        COALESCE(c.CompanyName, NULLIF(CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME), '')) AS PARTNER_NAME,
+        CONCAT_WS(' ', u.FIRST_NAME, u.LAST_NAME) AS USER_FACTURED, b.BL_FIS_NAKNADNA_DOSTAVA AS NAKNADNA_DOSTAVA,
+        b.BL_FIS_LEVEL AS FISK_TIP, b.BL_PRICE AS PRICE_NETTO
+    FROM BILLS b
+    LEFT JOIN BILL_TYPES bt ON bt.BT_ID = b.BL_BT_ID
+    LEFT JOIN COMPANY c ON c.COMPANY_ID = b.BL_COMPANY_ID
+    LEFT JOIN CONTACTS ct ON ct.ID = b.BL_CONTACT_ID
+    LEFT JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+    LEFT JOIN USERS u ON u.USR_ID = COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED)
+    WHERE b.BL_BT_ID IN (7, 8, 11)
+      AND (COALESCE(p_USR_ID, 0) = 0 OR COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED) = p_USR_ID)
+      AND (COALESCE(p_COMPANY_ID, 0) = 0 OR b.BL_COMPANY_ID = p_COMPANY_ID)
+      AND (p_CONTACT_ID IS NULL OR p_CONTACT_ID = '00000000-0000-0000-0000-000000000000' OR b.BL_CONTACT_ID = p_CONTACT_ID)
+      AND (p_DATE_START IS NULL OR b.BL_DATE_DOCUMENT >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_END)
+      AND (COALESCE(p_PAY_INDEX, 0) = 0 OR b.BL_PAY_ID = p_PAY_INDEX)
+      AND (COALESCE(p_PP_ID, 0) = 0 OR b.BL_FIS_OZN_POS_PROS_ID = p_PP_ID)
+      AND (COALESCE(p_NU_ID, 0) = 0 OR b.BL_FIS_OZN_NAP_UREDAJA_ID = p_NU_ID)
+      AND (COALESCE(p_RACUNI_NAKNADNO_DOSTAVLJENI, 0) = 0 OR b.BL_FIS_NAKNADNA_DOSTAVA = 1)
+      AND (COALESCE(p_RACUNI_R1, 0) = 0 OR b.BL_COMPANY_ID IS NOT NULL)
+    ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
+END
+GO
+
+-- The bills of the tips list (the vertical touch till's "Napojnice"): the tills' bills of the period at the premises, by
+-- user and device when given.
+CREATE OR REPLACE PROCEDURE BILLS_FOR_NAPOJNICE_GetByFilter(p_USR_ID INT, p_DATE_START DATETIME(3), p_DATE_END DATETIME(3), p_PP_ID INT, p_NU_ID INT)
+BEGIN
+    SELECT b.BL_ID, b.BL_LABEL, b.BL_DATE_DOCUMENT, p.PAY_NAME, CONCAT_WS(' ', u.FIRST_NAME, u.LAST_NAME) AS USER_FACTURED,
+        b.BL_FIS_TOTAL
+    FROM BILLS b
+    LEFT JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+    LEFT JOIN USERS u ON u.USR_ID = COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED)
+    WHERE b.BL_BT_ID IN (7, 8, 11)
+      AND (COALESCE(p_USR_ID, 0) = 0 OR COALESCE(b.BL_USR_ID_FACTURED, b.BL_USR_ID_CREATED) = p_USR_ID)
+      AND (p_DATE_START IS NULL OR b.BL_DATE_DOCUMENT >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_END)
+      AND (COALESCE(p_PP_ID, 0) = 0 OR b.BL_FIS_OZN_POS_PROS_ID = p_PP_ID)
+      AND (COALESCE(p_NU_ID, 0) = 0 OR b.BL_FIS_OZN_NAP_UREDAJA_ID = p_NU_ID)
+    ORDER BY b.BL_DATE_DOCUMENT, b.BL_ID;
+END
+GO
+
+-- The back office's takings of a day per fiscal payment type (PTF_ID 1 cash, 2 cards, 3 transfer, 4 cheque), in each of the
+-- group's databases: TOTAL_PRICE is the day's bills' fiscal total.
+CREATE OR REPLACE PROCEDURE IZV_NACINIPLACANJA_FISK(p_DATE_DAY DATETIME(3))
+BEGIN
+    SELECT p.PAY_PTF_ID AS PTF_ID, ptf.PTF_OZNAKA, COUNT(*) AS BROJ_RACUNA, ROUND(SUM(b.BL_FIS_TOTAL), 2) AS TOTAL_PRICE
+    FROM BILLS b
+    JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+    LEFT JOIN PAYMENT_TYPES_FISKAL ptf ON ptf.PTF_ID = p.PAY_PTF_ID
+    WHERE DATE(b.BL_DATE_DOCUMENT) = DATE(p_DATE_DAY)
+    GROUP BY p.PAY_PTF_ID, ptf.PTF_OZNAKA
+    ORDER BY p.PAY_PTF_ID;
+END
+GO
+
+-- The back office's takings of a period per business premises, in each of the group's databases (TOTAL_MPC: the
+-- bills' fiscal total).
+CREATE OR REPLACE PROCEDURE IZV_UTRSCI_TOTAL_PERIOD(p_DATE_START DATETIME(3), p_DATE_END DATETIME(3))
+BEGIN
+    SELECT pp.PP_OZNAKA, COUNT(*) AS BROJ_RACUNA, ROUND(SUM(b.BL_FIS_TOTAL), 2) AS TOTAL_MPC
+    FROM BILLS b
+    JOIN POSLOVNI_PROSTORI pp ON pp.PP_ID = b.BL_FIS_OZN_POS_PROS_ID
+    WHERE (p_DATE_START IS NULL OR b.BL_DATE_DOCUMENT >= p_DATE_START)
+      AND (p_DATE_END IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_END)
+    GROUP BY pp.PP_ID, pp.PP_OZNAKA
+    ORDER BY pp.PP_OZNAKA;
+END
+GO
+
+-- A partner's open amount on a day (the debt a bill's note tells of): its bills paid by bank transfer (fiscal sign T) and its
+-- charges up to that day, without the given bill, less what was paid on them up to that day.
+CREATE OR REPLACE PROCEDURE IZV_FIN_OTVORENI_IZNOS(p_COMPANY_ID INT, p_DATE_PAYD_TO DATETIME(3), p_WITHOUT_BILL_ID INT)
+BEGIN
+    SELECT ROUND(
+        (SELECT COALESCE(SUM(b.BL_PRICE + b.BL_PDV + b.BL_PNP + b.BL_PN_IZNOS + b.BL_PP_IZNOS
+            - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
+               WHERE (z.ZAT_BL_ID = b.BL_ID OR z.ZAT_BL_ID_2 = b.BL_ID) AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0)
+         FROM BILLS b
+         JOIN PAYMENT_TYPES p ON p.PAY_ID = b.BL_PAY_ID
+         JOIN PAYMENT_TYPES_FISKAL ptf ON ptf.PTF_ID = p.PAY_PTF_ID
+         WHERE ptf.PTF_OZNAKA = 'T' AND b.BL_COMPANY_ID = p_COMPANY_ID AND b.BL_ID <> COALESCE(p_WITHOUT_BILL_ID, 0)
+           AND (p_DATE_PAYD_TO IS NULL OR b.BL_DATE_DOCUMENT <= p_DATE_PAYD_TO))
+      + (SELECT COALESCE(SUM(d.ZAD_IZNOS
+            - (SELECT COALESCE(SUM(z.ZAT_IZNOS), 0) FROM ZATVARANJA z
+               WHERE z.ZAT_ZAD_ID = d.ZAD_ID AND (p_DATE_PAYD_TO IS NULL OR z.ZAT_DATUM <= p_DATE_PAYD_TO))), 0)
+         FROM MEM_ZADUZENJA d
+         WHERE d.ZAD_COMPANY_ID = p_COMPANY_ID AND (p_DATE_PAYD_TO IS NULL OR d.ZAD_DATE <= p_DATE_PAYD_TO)), 2) AS OTVORENO;
+END
+GO
+
+-- The contact of an offer taken over from the other company's database into a retail bill (frm_FIN_Bill_MP, "Uvoz podataka iz
+-- vanjskog PRODUX programa"): the contact with this OIB, else with this first and last name; inserted with the offer's
+-- name and address when there is none. Returns it with its full name.
+CREATE OR REPLACE PROCEDURE BASE_CONTACT_GetOrInsert_EXTERNAL_PRODUX(p_Name VARCHAR(50), p_FamilyName VARCHAR(50), p_OIB VARCHAR(25),
+    p_ADDRES_STREET VARCHAR(50), p_ADDRESS_CITY VARCHAR(50), p_ADDRES_POSTALCODE VARCHAR(25), p_ADDRES_COUNTRY VARCHAR(50))
+BEGIN
+    DECLARE v_ID CHAR(36) DEFAULT NULL;
+    IF COALESCE(p_OIB, '') <> '' THEN
+        SELECT ID INTO v_ID FROM CONTACTS WHERE OIB = p_OIB ORDER BY CreatedOn LIMIT 1;
+    END IF;
+    IF v_ID IS NULL THEN
+        SELECT ID INTO v_ID FROM CONTACTS WHERE FIRST_NAME = p_Name AND LAST_NAME = p_FamilyName ORDER BY CreatedOn LIMIT 1;
+    END IF;
+    IF v_ID IS NULL THEN
+        SET v_ID = UUID();
+        INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME, OIB, PRIMARY_ADDRESS_STREET, PRIMARY_ADDRESS_CITY, PRIMARY_ADDRESS_POSTALCODE,
+            PRIMARY_ADDRESS_COUNTRY, CreatedOn, ModifiedOn)
+        VALUES (v_ID, p_Name, p_FamilyName, NULLIF(p_OIB, ''), p_ADDRES_STREET, p_ADDRESS_CITY, p_ADDRES_POSTALCODE, p_ADDRES_COUNTRY, NOW(3), NOW(3));
+    END IF;
+    SELECT c.*, CONCAT_WS(' ', c.FIRST_NAME, c.LAST_NAME) AS CONTACT_NAME FROM CONTACTS c WHERE c.ID = v_ID;
+END
+GO
+
+-- Units of measure and their codes in an e-invoice (UN/ECE Recommendation 20), read by mod_Functions.GetQuantityCode when a
+-- bill is written out as an e-invoice: a line's unit (upper case) gives its code; an unknown unit is sent as H87 (piece).
+CREATE TABLE IF NOT EXISTS QUANTITY_CODES (
+    QS_ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    QS_NAME_HR VARCHAR(20) NOT NULL,
+    QS_QUANTITY_CODE VARCHAR(3) NOT NULL,
+    CONSTRAINT UC_QS_NAME_HR UNIQUE (QS_NAME_HR)
+)
+GO
+INSERT IGNORE INTO QUANTITY_CODES (QS_NAME_HR, QS_QUANTITY_CODE) VALUES
+    ('KOM', 'H87'), ('KG', 'KGM'), ('G', 'GRM'), ('T', 'TNE'), ('L', 'LTR'), ('ML', 'MLT'), ('M', 'MTR'), ('CM', 'CMT'),
+    ('KM', 'KMT'), ('M2', 'MTK'), ('M3', 'MTQ'), ('SAT', 'HUR'), ('H', 'HUR'), ('MIN', 'MIN'), ('DAN', 'DAY'), ('KWH', 'KWH')
+GO
+
+CREATE OR REPLACE PROCEDURE QUANTITY_CODES_GetAll()
+BEGIN
+    SELECT QS_ID, QS_NAME_HR, QS_QUANTITY_CODE FROM QUANTITY_CODES ORDER BY QS_NAME_HR;
+END
+GO
