@@ -119,4 +119,29 @@ Public Class FinanceTests
         Assert.Equal(1, iOne)
         Assert.Equal(50D, dOpen)
     End Sub
+
+    ' A wholesale bill of 125.00 to a partner, opened as the bill list opens it: its "Ispis HUB-3A" prints the payment
+    ' slip with the partner as payer, the own company and its account as payee, the bill's label as reference.
+    <Fact>
+    Public Sub WholesaleBillPrintsItsPaymentSlip()
+        Dim sTag As String = Tag()
+        Scalar("UPDATE COMPANY SET ACCOUNT_NUMBER = 'HR1210010051863000160' WHERE COMPANY_ID = (SELECT COMPANY_ID FROM DB_SETTINGS);" & vbCrLf &
+               "INSERT INTO COMPANY (CompanyName, ADDRES_STREET, ADDRES_POSTALCODE, ADDRESS_CITY) VALUES ('Platitelj " & sTag & "', 'Ilica 1', '10000', 'Zagreb');" & vbCrLf &
+               "INSERT INTO BILLS (BL_LABEL, BL_BT_ID, BL_COMPANY_ID, BL_DATE_DOCUMENT, BL_PRICE, BL_PDV, BL_USR_ID_FACTURED) VALUES ('U-" & sTag & "', 1," &
+               " (SELECT COMPANY_ID FROM COMPANY WHERE CompanyName = 'Platitelj " & sTag & "'), '2033-03-03', 100, 25, 1)")
+        Dim iBill As Integer = CInt(Scalar("SELECT BL_ID FROM BILLS WHERE BL_LABEL = 'U-" & sTag & "'"))
+        Dim dtSlip As DataTable = Nothing
+        MessageBoxesOf(Sub() WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                               WhileOpen(Of frm_Report)(Sub(r)
+                                                                                            dtSlip = CType(r.rptViewer.LocalReport.DataSources.First(Function(d) d.Name = "dsUplatnice").Value, DataView).ToTable()
+                                                                                            r.Close()
+                                                                                        End Sub, Sub() Press(f, "btnPrintHUB3"))
+                                                               f.Close()
+                                                           End Sub, Sub() ELTAREN.mod_Functions.ShowBillDetail(iBill)))
+        Dim oSlip As DataRow = dtSlip.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(125.0, CDbl(oSlip("UPLATNICA_IZNOS")))
+        Assert.Equal("HR1210010051863000160", CStr(oSlip("PRIMATELJ_IBAN")))
+        Assert.Equal("Platitelj " & sTag & ", Ilica 1, 10000 Zagreb", CStr(oSlip("PLATITELJ_LONG")))
+        Assert.Equal("U-" & sTag, CStr(oSlip("PRIMATELJ_POZIV_NA_BROJ")))
+    End Sub
 End Class
