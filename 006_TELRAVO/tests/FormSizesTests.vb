@@ -130,4 +130,41 @@ Public Class FormSizesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The back office's HZZO bills (btnBILLS_HZZO): the bill a prescription was billed with, with the prescription and
+    ''' its basic insurance amount; a bill without a prescription stays out.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBackOfficeListsTheHzzoBills()
+        Dim sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Using oConn As New SqlClient.SqlConnection(G_ConString)
+            oConn.Open()
+            Using oCmd As New SqlClient.SqlCommand("INSERT INTO BILLS (BL_LABEL, BL_DATE_DOCUMENT, BL_PRICE, BL_PDV) VALUES ('H-" & sTag & "', '2034-04-04', 80, 20), ('N-" & sTag & "', '2034-04-04', 8, 2);" & vbCrLf &
+                                                  "INSERT INTO RECEPTI (RCPT_LABEL, RCPT_BILL_ID, RCPT_IZNOS_OSNOVNO) SELECT 'R-" & sTag & "', BL_ID, 70 FROM BILLS WHERE BL_LABEL = 'H-" & sTag & "'", oConn)
+                oCmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim dtShown As DataTable = Nothing
+        Using frm As New TELRAVO.frm_BACK_OFFICE, oTimer As New Timer With {.Interval = 100}
+            frm.Show()
+            Find(Of Control)(frm, "txtUserName").Text = "admin"
+            Find(Of Control)(frm, "txtPassword").Text = "admin"
+            MessageBoxesOf(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As DRATATO.frm_ITEM_GRID In Application.OpenForms.OfType(Of DRATATO.frm_ITEM_GRID).Where(Function(x) x.Visible).ToList()
+                                            dtShown = f.M_DT
+                                            f.Close()
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            Assert.Empty(MessageBoxesOf(Sub() Find(Of Button)(frm, "btnBILLS_HZZO").PerformClick()))
+            frm.var_IsFormCLOSE_OK = True
+            frm.Close()
+        End Using
+        Dim oRow As DataRow = dtShown.Rows.Cast(Of DataRow).Single(Function(r) CStr(r("BL_LABEL")).EndsWith(sTag))
+        Assert.Equal("H-" & sTag, CStr(oRow("BL_LABEL")))
+        Assert.Equal("R-" & sTag, CStr(oRow("RCPT_LABEL")))
+        Assert.Equal(70.0, CDbl(oRow("RCPT_IZNOS_OSNOVNO")))
+    End Sub
+
 End Class
