@@ -5,6 +5,9 @@ Partial Class frm_HELP_PROGRES
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Disposed by its worker's completion while it still waits: under Mono its modal loop would never end, so it
+        ' is ended as closed, and ShowDialog then destroys its window.
+        If disposing AndAlso Me.Modal Then Me.DialogResult = Windows.Forms.DialogResult.Cancel : Exit Sub
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()

@@ -60,6 +60,15 @@ Public Class frm_HELP_PROGRES
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A worker done before this dialog is the active window closes it all the same: Mono drops a Close (WM_CLOSE)
+    ''' while another modal window is still the active one, so the dialog ends as its Cancel does.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = &H10 AndAlso Me.Modal Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        MyBase.WndProc(m)
+    End Sub
+
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
         ' Setting DialogResult closes a modal dialog and returns Cancel.
         Me.DialogResult = Windows.Forms.DialogResult.Cancel

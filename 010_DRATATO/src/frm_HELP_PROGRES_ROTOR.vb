@@ -15,6 +15,14 @@ Public Class frm_HELP_PROGRES_ROTOR
             ProgressBar1.Maximum = iMaximum
             ProgressBar1.Value = Math.Min(iMaximum, CInt(dValue))
         End If
+        ' Its window exists from the start, so a worker's completion can be handed on to its thread before it shows.
+        CreateHandle()
+    End Sub
+
+    ''' <summary>As frm_HELP_PROGRES: a Close of a worker done before this dialog is the active window ends it as Cancel does.</summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = &H10 AndAlso Me.Modal Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        MyBase.WndProc(m)
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

@@ -20,6 +20,8 @@ Partial Public Class FIN_Bill
     ''' is shown.
     ''' </summary>
     Private Sub _BW_ERACUN_SEND_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BW_ERACUN_SEND.RunWorkerCompleted
+        ' Under Mono a worker's completion comes to the program's first window thread: it is handed on to the wait window's.
+        If _FRM_PROGRESS_ROTOR.InvokeRequired Then _FRM_PROGRESS_ROTOR.BeginInvoke(New RunWorkerCompletedEventHandler(AddressOf _BW_ERACUN_SEND_RunWorkerCompleted), sender, e) : Exit Sub
         Try
 
             ' Closing or disposing an already disposed form would throw, and the Catch would then

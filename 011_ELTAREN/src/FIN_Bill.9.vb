@@ -535,12 +535,13 @@ Partial Public Class FIN_Bill
             ' ShowDialog blocks the calling thread until the progress form closes. The result is
             ' read only after that.
             If bUseBackgroundWorker Then
+                ' Made before its worker starts: the worker's completion closes it.
+                _FRM_PROGRESS_ROTOR = New frm_HELP_PROGRES_ROTOR("", "Kreiranje i slanje eRačuna ...", 0, 0, True)
                 _BW_ERACUN_SEND = New System.ComponentModel.BackgroundWorker
                 _BW_ERACUN_SEND.WorkerSupportsCancellation = True
                 _BW_ERACUN_SEND.WorkerReportsProgress = True
                 _BW_ERACUN_SEND.RunWorkerAsync()
 
-                _FRM_PROGRESS_ROTOR = New frm_HELP_PROGRES_ROTOR("", "Kreiranje i slanje eRačuna ...", 0, 0, True)
                 If _FRM_PROGRESS_ROTOR.ShowDialog() = DialogResult.Cancel Then
                     _BW_ERACUN_SEND.CancelAsync()
                 End If

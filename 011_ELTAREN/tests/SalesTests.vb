@@ -703,6 +703,49 @@ Public Class SalesTests
         Assert.Contains(">> 200 {""id"":1}", sSent)
     End Sub
 
+    ' A retail bill to a company paid by transfer, its card on a module's thread as the sales module opens it: with the
+    ' own company's IBAN not set, "eRačun" shows the send's stored error and its wait window closes (it ran on).
+    <Fact>
+    Public Sub EInvoiceWithoutIbanShowsItsError()
+        Dim iA As Integer = NewArticle("Prekidač", 10)
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA_KPD = '27.33.13' WHERE ART_ID = " & iA)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Kupac " & Tag() & "', '69435151530'); SELECT LAST_INSERT_ID()"))
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_Postavke_DB.FIN_HAVE_ERACUN = True
+        G_Postavke_DB.COMPANY_DATA_B2 = "Društvo upisano u sudski registar"
+        G_Postavke_DB.COMPANY.ACCOUNT_NUMBER = ""
+        G_Postavke_LOCAL.FIN_ERACUN_TYPE = 5
+        G_Postavke_LOCAL.FIN_ERACUN_DEFAULT_POSLOVNI_PROCES = "P1"
+        Dim lShown As List(Of String) = Nothing
+        Dim bStuck As Boolean = False
+        StockServiceJobsTests.OnModuleThread(
+            Sub()
+                lShown = MessagesOf(
+                    Sub()
+                        Using frm As New frm_FIN_Bill_MP, oGuard As New Timer With {.Interval = 20000}
+                            AddHandler oGuard.Tick, Sub()
+                                                        oGuard.Stop()
+                                                        For Each f As Form In Application.OpenForms.OfType(Of frm_HELP_PROGRES_ROTOR).ToList()
+                                                            bStuck = True
+                                                            f.DialogResult = DialogResult.Cancel
+                                                        Next
+                                                    End Sub
+                            frm.Show()
+                            frm.SetMode(3)
+                            frm.m_Bill.COMPANY_ID = iComp
+                            frm.AddArticle(iA, 1)
+                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                            Press(frm, "btnSave")
+                            oGuard.Start()
+                            Press(frm, "btn_eRacun")
+                        End Using
+                    End Sub)
+            End Sub)
+        Assert.False(bStuck)
+        Assert.Equal(New String() {"Želite li pokrenuti opciju slanja eRačuna?", "Nije postavljen IBAN firme!"}, lShown.ToArray())
+    End Sub
+
     ''' <summary>Runs a step answering every message box it shows with OK (the bill card's "leave without saving?"
     ''' too); returns the boxes' texts other than that question.</summary>
     Private Shared Function AnsweredOk(ByVal oStep As Action) As List(Of String)
