@@ -553,6 +553,9 @@ Partial Public Class frm_FRIZ_Nalog
             m_Frm.ShowDialog()
             If m_Frm.ISChanged Then
                 ISChanged = True
+                ' The dialog only fills the line: it is stored on this order here, before the order is read again.
+                m_Frm.m_Imput_SN.NALOG_ID = m_Nalog.ID
+                m_Frm.m_Imput_SN.Insert()
                 ' Reloads the order and grid, then selects the new item by SNA_ID. The grid gets
                 ' focus so Enter opens it through grdStavke_KeyDown.
                 m_Nalog.Refresh()

@@ -204,6 +204,40 @@ Public Class ServiceMoreTests
         Assert.Equal({sSampon & "|" & oNalog.BILL_LABEL, sSisanje & "|" & oNalog.BILL_LABEL}, lHistory.OrderBy(Function(x) x).ToArray())
     End Sub
 
+    ' A stored salon order gets a service line through "Dodavanje stavke" (btnAdd): the item dialog's article list
+    ' picks the service, 2 of it are typed, OK; the line is stored on the order and its grid shows it reloaded.
+    <Fact>
+    Public Sub SalonOrder_LineAddedIsStored()
+        Dim sKontakt As String = "Klijent" & m_sTag
+        Dim sKontaktID As String = Guid.NewGuid().ToString()
+        Exec("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES (@p0, 'Iva', @p1)", sKontaktID, sKontakt)
+        Dim sStatus As String = "Naručen " & m_sTag
+        Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0)", sStatus)
+        Dim sFen As String = "Feniranje " & m_sTag
+        NewArticle(sFen, 12, True)
+        Dim iRows As Integer
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FRIZ_Nalog
+                    frm.SetMode(3)
+                    Assert.Equal(1, WhileOpen(Of frm_BASE_ContactList)(Safe(Of frm_BASE_ContactList)(Sub(f) PickIn(f, sKontakt, "btnChose")), Sub() frm.Show()))
+                    Assert.Equal(1, WhileOpen(Of frm_SER_StatusLista)(Safe(Of frm_SER_StatusLista)(Sub(f) PickIn(f, sStatus, "btnOK")), Sub() Press(frm, "btnListNalogStatus")))
+                    Press(frm, "btnSave")
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Safe(Of frm_FIN_ArticleList)(Sub(f) PickIn(f, sFen, "btnChose")),
+                        Sub() Assert.Equal(1, WhileOpen(Of frm_SER_NALOG_ITEM_MPC)(WhenLoaded(Of frm_SER_NALOG_ITEM_MPC)(Function(f) C(f, "txtArtikal").Text <> "",
+                            Sub(f)
+                                Ctl(Of NumericUpDown)(f, "neKolicina").Value = 2
+                                Press(f, "btnOK")
+                            End Sub), Sub() Press(frm, "btnAdd")))))
+                    iRows = Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Count
+                    frm.ISChanged = False
+                End Using
+            End Sub, m_sAccept)
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal(sFen & "=2", CStr(Exec("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(x.SNA_COUNT))) FROM SERVISNINALOZI_ARTIKLI x JOIN ARTIKLI a ON a.ART_ID = x.SNA_ART_ID JOIN SERVISNINALOZI n ON n.SN_ID = x.SNA_SN_ID WHERE n.SN_CONTACT_ID = @p0", sKontaktID)))
+        Assert.Equal(1, iRows)
+    End Sub
+
     ' The operations order (issue 22's joined handlers): partner, kind, status and worker picked through its list
     ' buttons and saved; Edit then Cancel restores the stored subject; Edit then Save stores the new one.
     <Fact>
