@@ -29,6 +29,9 @@ Partial Class frm_MJESTO_TROSKA
         Me.chkProfitni.Size = New System.Drawing.Size(200, 22)
         Me.chkProfitni.Text = "Profitni centar"
         Me.ClientSize = New System.Drawing.Size(442, 204)
+        ' The card's buttons go below its fields, as their bottom anchor would put them (Mono leaves them where the name card had them).
+        Me.btnSave.Top = 164
+        Me.btnClose.Top = 164
         Me.Controls.Add(Me.lblSifra)
         Me.Controls.Add(Me.txtSifra)
         Me.Controls.Add(Me.txtOznaka)

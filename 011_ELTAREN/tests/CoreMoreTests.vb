@@ -363,6 +363,33 @@ Public Class CoreMoreTests
         Assert.Equal({"Mali servis|False", "Zamjena ulja|True"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("SNR_NAME") & "|" & CBool(r("SNR_IS_RADNJA"))).ToArray())
     End Sub
 
+    ' The cost centres (frm_ITEM_LIST 12, card frm_MJESTO_TROSKA): a centre typed with its name and code is stored; the
+    ' card opened again from the list shows both, with its buttons below the code field, not over it.
+    <Fact>
+    Public Sub CostCentreCardShowsItsNameAgain()
+        Dim sNaziv As String = "Radiona " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim lCard As New List(Of String)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_ITEM_LIST(False, 12, True)
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_MJESTO_TROSKA)(Sub(f)
+                                                                        C(f, "txtNaziv").Text = sNaziv
+                                                                        C(f, "txtSifra").Text = "R7"
+                                                                        Press(f, "btnSave")
+                                                                    End Sub, Sub() Press(frm, "btnAdd")))
+                    Assert.Equal(1, WhileOpen(Of frm_MJESTO_TROSKA)(Sub(f)
+                                                                        lCard.Add(C(f, "txtNaziv").Text & "|" & C(f, "txtSifra").Text)
+                                                                        lCard.Add(CStr(C(f, "btnSave").Top >= C(f, "chkProfitni").Bottom))
+                                                                        f.Close()
+                                                                    End Sub, Sub() Press(frm, "btnDetail")))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("R7", CStr(Scalar("SELECT MT_SIFRA_VANJSKA FROM MJESTA_TROSKA WHERE MT_NAZIV = @p0", sNaziv)))
+        Assert.Equal({sNaziv & "|R7", "True"}, lCard.ToArray())
+    End Sub
+
     ' The code list of machine locations (frm_ITEM_LIST 17, names edited in frm_ITEM_NAZIV): two are added, an empty
     ' name is refused, one is renamed from the list and one deleted after the question; the machine types (18) the same way.
     <Fact>
