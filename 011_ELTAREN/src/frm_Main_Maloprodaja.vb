@@ -9,6 +9,7 @@ Public Class frm_Main_Maloprodaja
 
     Private WithEvents m_POS_TOUCH As frm_POS_TOUCH
     Private WithEvents m_POS_TOUCH_VERTIKAL As frm_POS_TOUCH_VERTIKAL
+    Private WithEvents m_POS As frm_POS
 
     Public Sub New()
         MyBase.New()
@@ -27,13 +28,19 @@ Public Class frm_Main_Maloprodaja
         LoginForm()
     End Sub
 
+    ''' <summary>The classic till is a dialog: its Logoff closes it (after its exit question), then the login page shows.</summary>
+    Private Sub POS_Classic_Logoff() Handles m_POS.Logoff
+        m_POS.DialogResult = DialogResult.Abort
+    End Sub
+
     Protected Overrides Sub ShowModulePage(ByVal PageName As String)
         Select Case PageName
             Case "POS"
                 If Not IsYearOpen() OrElse Not IsAllowed(G_LicenceStruct.IS_Maloprodaja_Registered, G_Korisnik_Logged.USR_CAN_ADMINISTRATE_BILLS) Then Exit Sub
                 Dim frm As New frm_POS
+                m_POS = frm
                 frm.SetMode(3)
-                frm.ShowDialog()
+                If frm.ShowDialog() = DialogResult.Abort Then LoginForm()
                 If frm.ISChanged Then
                     Dim frmList As frm_MP_BillList = CType(GetIstance(GetType(frm_MP_BillList)), frm_MP_BillList)
                     If frmList IsNot Nothing Then frmList.btnFind_Click(Nothing, Nothing)

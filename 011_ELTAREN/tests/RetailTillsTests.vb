@@ -103,6 +103,28 @@ Public Class RetailTillsTests
         Assert.Equal(7.0, Math.Round(oBill.Fisk_total, 2))
     End Sub
 
+    ' The classic till's LOGIN key (F12) of the retail window: the till closes after its exit question, the user is logged
+    ' off and the window shows its login page.
+    <Fact>
+    Public Sub ClassicTillLoginKeyLogsOffToTheLoginPage()
+        SaveTillSettings("")
+        SaveCertificate()
+        Dim lShown As List(Of String) = Nothing, bLogin As Boolean = False
+        Using frmMain As New frm_Main_Maloprodaja
+            lShown = MessagesOf(Sub()
+                                    Assert.Equal(1, WhileOpen(Of frm_POS)(Sub(f)
+                                                                              GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.F12)})
+                                                                              Application.DoEvents()
+                                                                              If f.Visible Then f.Close()
+                                                                          End Sub, Sub() frmMain.ShowPage("POS")))
+                                End Sub, "Izlaz bez snimanja promjena?")
+            bLogin = frmMain.GetIstance(GetType(frm_Login)) IsNot Nothing
+        End Using
+        Assert.Equal({"Izlaz bez snimanja promjena?"}, lShown.ToArray())
+        Assert.Null(G_Korisnik_Logged)
+        Assert.True(bLogin)
+    End Sub
+
     ' Fiscalisation switched on in the retail fiscal settings of a program just started: the screen shows the saved
     ' settings (the warehouse), takes the certificate's password and saves; new premises registered at once from its
     ' premises list are sent to the fiscal service's stand-in signed, without error; the next bill of the till is
