@@ -15,6 +15,8 @@ Public Class frm_ADMIN_CHOSE_VELE
                                                                           f.RefreshData()
                                                                           Return f
                                                                       End Function)
+        AddButton("btnFiskalizacija", "Postavke - fiskalizacija prodaja", Function() New frm_ADMIN_FISKALIZACIJA_VEL())
+        AddButton("btnERacun", "Postavke - fiskalizacija 2 (eRačun)", Function() New frm_ADMIN_LOCAL_FINANCE(True))
         AddButton("btnSkladiste", "Postavke - skladište", Function() New frm_RM_ADMIN_SYSTEM())
         AddButton("btnServis", "Postavke - servis", Function() New frm_ADMIN_LOCAL_SERVIS_ORIG())
         AddButton("btnPosPrinter", "Postavke - POS pisač", Function()

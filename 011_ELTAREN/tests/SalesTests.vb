@@ -936,4 +936,41 @@ Public Class SalesTests
         Assert.Equal("7002|Herbicid B|0|vreća|1|neprofesionalna|2020-03-01|2021-03-01", Row(8003))
     End Sub
 
+    ' The sales settings menu (the sales window's Postavke) on a computer with no settings yet: its fiscal settings take the premises
+    ' and the device of wholesale bills, stored in the computer's settings file; the menu also opens the e-invoice page.
+    <Fact>
+    Public Sub SalesSettingsMenuSetsThePremisesAndDeviceOfBills()
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_sales_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        varConfig_FISKALIZACIJA = Nothing
+        Dim oPP As New FIS_PoslovniProstor With {.v_oib_obveznika = "12345678903", .v_oznaka_poslovnog_prostora = "V" & Tag(), .v_radno_vrijeme = "0-24",
+            .v_datum_pocetka_primjene_date = Today, .v_datum_slanja_date = Now, .IS_ACTIVE = True, .SLJEDIVOST = "P"}
+        oPP.Insert()
+        Dim oNU As New FIS_NaplatniUredjaj With {.OZNAKA = "2", .IS_ACTIVE = True, .POSLOVNI_PROSTOR_ID = CInt(oPP.ID)}
+        oNU.Insert()
+        Dim iFis As Integer = 0, iERacun As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                ' The menu the sales window's Postavke page opens.
+                Using m As New frm_ADMIN_CHOSE_VELE
+                    m.Show()
+                    iFis = WhileOpen(Of frm_ADMIN_FISKALIZACIJA_VEL)(
+                        Sub(f)
+                            CType(C(f, "fldID_PoslovnogProstora_VP"), NumericUpDown).Value = CInt(oPP.ID)
+                            CType(C(f, "fldID_NaplIDatnog_Uredaja_VP"), NumericUpDown).Value = oNU.ID
+                            C(f, "fldv_Oznaka_Slijednosti").Text = "P"
+                            Press(f, "btnSave")
+                            Press(f, "btnClose")
+                        End Sub, Sub() Press(m, "btnFiskalizacija"))
+                    iERacun = WhileOpen(Of frm_ADMIN_LOCAL_FINANCE)(Sub(f) f.Close(), Sub() Press(m, "btnERacun"))
+                End Using
+            End Sub)
+        Assert.Equal({"Postavljeno!"}, lShown.ToArray())
+        Assert.Equal(1, iFis)
+        Assert.Equal(1, iERacun)
+        Dim oFis As cls_settings_fiskalizacija = modFile_GetObject_Deserialized(G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
+        Assert.Equal(CInt(oPP.ID), oFis.ID_PoslovnogProstora_VP)
+        Assert.Equal(oNU.ID, oFis.ID_NaplIDatnog_Uredaja_VP)
+    End Sub
+
 End Class
