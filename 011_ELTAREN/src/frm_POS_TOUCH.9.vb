@@ -262,6 +262,16 @@ Partial Public Class frm_POS_TOUCH
 
     End Sub
 
+    ''' <summary>
+    ''' The form scales to the screen's font (AutoScaleMode Font), but Mono's SplitContainer keeps its splitter in the
+    ''' designer's pixels: the fixed top panel is scaled here as its children are, so ZAKLJUČAK (anchored top and bottom)
+    ''' keeps its height under the totals.
+    ''' </summary>
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        MyBase.ScaleControl(factor, specified)
+        SplitContainer1.SplitterDistance = CInt(SplitContainer1.SplitterDistance * factor.Height)
+    End Sub
+
     Public Sub New()
 
         Try

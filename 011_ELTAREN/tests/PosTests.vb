@@ -221,4 +221,18 @@ Public Class PosTests
         End Try
     End Sub
 
+    ' The touch till scaled to the screen's font (its form is designed at 6 x 13): ZAKLJUČAK under the totals keeps at
+    ' least its designed height, below the totals, within its panel.
+    <Fact>
+    Public Sub TouchTillShowsTheClosingButtonWhole()
+        SetUpTill()
+        Using frm As New frm_POS_TOUCH
+            frm.Show()
+            Application.DoEvents()
+            Dim btn As Control = C(frm, "btn_Zakljucak")
+            Assert.True(btn.Height >= 84, "ZAKLJUČAK " & btn.Bounds.ToString())
+            Assert.True(btn.Top >= C(frm, "panIznosTotal").Bottom AndAlso btn.Bottom <= btn.Parent.ClientSize.Height, "ZAKLJUČAK " & btn.Bounds.ToString())
+        End Using
+    End Sub
+
 End Class
