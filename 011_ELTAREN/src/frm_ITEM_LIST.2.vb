@@ -293,6 +293,8 @@ Partial Public Class frm_ITEM_LIST
                     btnRefresh_Click(Nothing, Nothing)
                 End If
             ElseIf m_ListaTip = eLists.MEMBERSHIPS_ALL Then
+                ' The search reads the membership settings (MULTI_UMBRELLA_COMPANIES): loaded first, as action 413 loads them.
+                If G_POSTAVKE_MEMBERSHIP Is Nothing Then G_POSTAVKE_MEMBERSHIP = New MEM_Postavke_System
                 ' The memberships list also reloads when b_MEMBERSHIPS_CHANGED is set, even if the
                 ' cache exists. Or evaluates both operands.
                 If G_MEMBERSHIPS_ALL Is Nothing Or b_MEMBERSHIPS_CHANGED = True Then

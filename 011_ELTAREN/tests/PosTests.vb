@@ -123,6 +123,36 @@ Public Class PosTests
         Assert.DoesNotContain(lShown, Function(m) m.Contains("eRačuni koji nisu poslani"))
     End Sub
 
+    ' The membership button of a till just opened, nothing of the memberships loaded yet (cards, their settings): its list
+    ' shows the cards (a new one among them), no error box.
+    <Fact>
+    Public Sub TillMembershipListShowsTheCardsWhenFirstOpened()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Clanarine_Registered = True}
+        SetUpTill()
+        ELTAREN.mod_Global_FIN.G_MEMBERSHIPS_ALL = Nothing
+        G_POSTAVKE_MEMBERSHIP = Nothing
+        Dim oTip As New MEM_ClanarinaTip With {.NAZIV = "Tip " & m_sTag, .IZNOS = 0}
+        oTip.Insert()
+        Dim gContact As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES ('" & gContact.ToString() & "', 'Iva', 'Kralj')")
+        Dim oCard As New MEM_MembershipCard With {.CONTACT_ID = gContact, .TYPE_ID = oTip.ID, .IDENTIFICATION = "M" & m_sTag, .IS_ACTIVE = True}
+        oCard.Insert()
+        Dim iRows As Integer = -1
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS_TOUCH
+                    frm.Show()
+                    Application.DoEvents()
+                    WhileOpen(Of frm_ITEM_LIST)(Sub(f)
+                                                    iRows = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Count(Function(r) CStr(r.Cells("MEM_IDENTIFICATION").Value) = "M" & m_sTag)
+                                                    f.Close()
+                                                End Sub, Sub() Press(frm, "btn_H8_Membership"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(1, iRows)
+    End Sub
+
     Private Shared Function ThisFile(<Runtime.CompilerServices.CallerFilePath> Optional sPath As String = "") As String
         Return sPath
     End Function
