@@ -104,4 +104,52 @@ Public Class LauncherTests
         End Using
     End Sub
 
+    ' Logged in the launcher: an enquiry stored from its card and opened again makes an offer and a project from its card,
+    ' the launcher opening each on the enquiry's partner (closed unsaved). A new enquiry, not stored yet, offers neither.
+    <Fact>
+    Public Sub EnquiryCardMakesAnOfferAndAProjectOfIt()
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_ProjectManagment_Registered = True}
+        Dim sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim oNote As New CRM_Note With {.CompanyName = "Kupac " & sTag}
+        Using oConn As New SqlClient.SqlConnection(m_DB.ConnString), oCmd As New SqlClient.SqlCommand("INSERT INTO COMPANY (CompanyName) VALUES (@N); SELECT LAST_INSERT_ID()", oConn)
+            oCmd.Parameters.AddWithValue("@N", oNote.CompanyName)
+            oConn.Open()
+            oNote.CompanyID = CInt(oCmd.ExecuteScalar())
+        End Using
+        Dim Click = Sub(f As Form, sName As String) GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(f, sName), {EventArgs.Empty})
+        Dim lSeen As New List(Of String), lForms As New List(Of Form)
+        Using frm As New TELRAVO.frm_Main_NEW, oTimer As New Timer With {.Interval = 200}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name.Contains("MessageBox") Then
+                                                f.DialogResult = DialogResult.OK
+                                            ElseIf (TypeOf f Is ELTAREN.frm_FIN_Offer OrElse TypeOf f Is ELTAREN.frm_PROJ_Project) AndAlso f.Visible AndAlso Not lForms.Contains(f) Then
+                                                lForms.Add(f)
+                                                lSeen.Add(f.GetType().Name & " " & Find(Of Control)(f, "lblCompany").Text)
+                                                f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                                            End If
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            frm.Show()
+            Find(Of Control)(frm, "txtUserName").Text = "admin"
+            Find(Of Control)(frm, "txtPassword").Text = "admin"
+            Find(Of Button)(frm, "btnOK").PerformClick()
+            Using frmCard As New frm_CRM_Note_Upit
+                frmCard.SetParentNote(oNote, 2)
+                frmCard.Show()
+                Assert.False(Find(Of Control)(frmCard, "btnOffer").Visible OrElse Find(Of Control)(frmCard, "btnProject").Visible)
+                Find(Of Control)(frmCard, "txtSubject").Text = "Upit " & sTag
+                Click(frmCard, "btnSave")
+            End Using
+            Using frmCard As New frm_CRM_Note_Upit
+                frmCard.LoadData(New CRM_Note(oNote.NoteID))
+                frmCard.Show()
+                Click(frmCard, "btnOffer")
+                Click(frmCard, "btnProject")
+            End Using
+        End Using
+        Assert.Equal({"frm_FIN_Offer Kupac " & sTag, "frm_PROJ_Project Kupac " & sTag}, lSeen.ToArray())
+    End Sub
+
 End Class

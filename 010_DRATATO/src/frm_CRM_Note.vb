@@ -6,7 +6,7 @@ Public Class frm_CRM_Note
 
     Public m_Note As CRM_Note
     Public IsChanged As Boolean = False
-    Private m_IsNew As Boolean = False
+    Protected m_IsNew As Boolean = False
 
     ''' <summary>A new note for the partner/contact the parent note carries; iTIP is the note type (1 = note).</summary>
     Public Sub SetParentNote(oParent As CRM_Note, iTIP As Integer)
