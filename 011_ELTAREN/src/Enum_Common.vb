@@ -160,9 +160,9 @@ Public Enum ACTION_MODE
     AddWithCopy = 3
 End Enum
 
-''' <summary>CRM enquiry kind 1: an enquiry of a customer.</summary>
+''' <summary>CRM enquiry kind 2: an enquiry of a customer (note kinds 2-4 open on the enquiry card, ShowNoteDetail).</summary>
 Public Enum CRM_UPIT_TYPE
-    UPIT_KORISNIKA = 1
+    UPIT_KORISNIKA = 2
 End Enum
 
 ''' <summary>frm_IZV_FIN_RUC_ARTICAL: 1 the purchase price of recipe articles from their materials.</summary>

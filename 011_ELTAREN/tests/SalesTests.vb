@@ -973,4 +973,34 @@ Public Class SalesTests
         Assert.Equal(oNU.ID, oFis.ID_NaplIDatnog_Uredaja_VP)
     End Sub
 
+    ' An enquiry made from the offer's enquiry picker (Novi upit) is stored as an enquiry: the picker lists it, it is
+    ' chosen for the offer, and it opens again on the enquiry card (ShowNoteDetail: enquiry kinds 2-4).
+    <Fact>
+    Public Sub EnquiryMadeFromTheOfferOpensOnTheEnquiryCard()
+        Dim sSubject As String = "Upit " & Tag()
+        MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = NewCompany(), .CompanyName = "Kupac"})
+                    WhileOpen(Of DRATATO.frm_CRM_List_Upiti)(
+                        Sub(l)
+                            WhileOpen(Of frm_CRM_Note_Upit)(Sub(f)
+                                                                C(f, "txtSubject").Text = sSubject
+                                                                Press(f, "btnSave")
+                                                            End Sub, Sub() Press(l, "btnNew"))
+                            Press(l, "btnChose")
+                        End Sub, Sub() Press(frm, "btnListUpiti"))
+                    Assert.Equal(sSubject, C(frm, "lblUpit").Text)
+                End Using
+            End Sub)
+        Dim gNote As Guid = CType(Scalar("SELECT NOT_ID FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'"), Guid)
+        Dim sCard As String = ""
+        MessagesOf(Sub() WhileOpen(Of frm_CRM_Note)(Sub(f)
+                                                        sCard = f.GetType().Name
+                                                        f.Close()
+                                                    End Sub, Sub() ShowNoteDetail(gNote)))
+        Assert.Equal("frm_CRM_Note_Upit", sCard)
+    End Sub
+
 End Class
