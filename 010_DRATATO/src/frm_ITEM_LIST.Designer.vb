@@ -23,6 +23,14 @@ Partial Class frm_ITEM_LIST
         Me.btnChose = New Infragistics.Win.Misc.UltraButton()
         Me.btnSave = New Infragistics.Win.Misc.UltraButton()
         Me.btnClose = New Infragistics.Win.Misc.UltraButton()
+        Me.panEdit = New System.Windows.Forms.Panel()
+        Me.lblNaziv = New System.Windows.Forms.Label()
+        Me.txtNaziv = New System.Windows.Forms.TextBox()
+        Me.lblOpis = New System.Windows.Forms.Label()
+        Me.txtOpis = New System.Windows.Forms.TextBox()
+        Me.btnAdd = New Infragistics.Win.Misc.UltraButton()
+        Me.btnSaveItem = New Infragistics.Win.Misc.UltraButton()
+        Me.btnDelete = New Infragistics.Win.Misc.UltraButton()
         CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlButtons.SuspendLayout()
         Me.SuspendLayout()
@@ -63,12 +71,50 @@ Partial Class frm_ITEM_LIST
         Me.btnClose.Name = "btnClose"
         Me.btnClose.Size = New System.Drawing.Size(96, 28)
         Me.btnClose.Text = "Zatvori"
+        '
+        'panEdit (list 13 with administration): the active database's name and connection string
+        '
+        Me.panEdit.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.panEdit.Name = "panEdit"
+        Me.panEdit.Size = New System.Drawing.Size(324, 64)
+        Me.lblNaziv.Location = New System.Drawing.Point(8, 8)
+        Me.lblNaziv.Size = New System.Drawing.Size(120, 20)
+        Me.lblNaziv.Text = "Naziv"
+        Me.txtNaziv.Location = New System.Drawing.Point(132, 6)
+        Me.txtNaziv.Name = "txtNaziv"
+        Me.txtNaziv.Size = New System.Drawing.Size(300, 22)
+        Me.lblOpis.Location = New System.Drawing.Point(8, 36)
+        Me.lblOpis.Size = New System.Drawing.Size(120, 20)
+        Me.lblOpis.Text = "Connection string"
+        Me.txtOpis.Location = New System.Drawing.Point(132, 34)
+        Me.txtOpis.Name = "txtOpis"
+        Me.txtOpis.Size = New System.Drawing.Size(440, 22)
+        Me.panEdit.Controls.Add(Me.lblNaziv)
+        Me.panEdit.Controls.Add(Me.txtNaziv)
+        Me.panEdit.Controls.Add(Me.lblOpis)
+        Me.panEdit.Controls.Add(Me.txtOpis)
+        Me.btnAdd.Location = New System.Drawing.Point(8, 8)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(80, 28)
+        Me.btnAdd.Text = "Novi"
+        Me.btnSaveItem.Location = New System.Drawing.Point(92, 8)
+        Me.btnSaveItem.Name = "btnSaveItem"
+        Me.btnSaveItem.Size = New System.Drawing.Size(80, 28)
+        Me.btnSaveItem.Text = "Spremi"
+        Me.btnDelete.Location = New System.Drawing.Point(176, 8)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(80, 28)
+        Me.btnDelete.Text = "Obriši"
+        Me.pnlButtons.Controls.Add(Me.btnAdd)
+        Me.pnlButtons.Controls.Add(Me.btnSaveItem)
+        Me.pnlButtons.Controls.Add(Me.btnDelete)
         Me.pnlButtons.Controls.Add(Me.btnChose)
         Me.pnlButtons.Controls.Add(Me.btnSave)
         Me.pnlButtons.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.grdItems)
         Me.Controls.Add(Me.lstItems)
         Me.Controls.Add(Me.txtFind)
+        Me.Controls.Add(Me.panEdit)
         Me.Controls.Add(Me.pnlButtons)
         Me.Text = "Lista"
         '
@@ -95,4 +141,12 @@ Partial Class frm_ITEM_LIST
     Friend WithEvents btnChose As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnSave As Infragistics.Win.Misc.UltraButton
     Friend WithEvents btnClose As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents panEdit As System.Windows.Forms.Panel
+    Friend WithEvents lblNaziv As System.Windows.Forms.Label
+    Friend WithEvents txtNaziv As System.Windows.Forms.TextBox
+    Friend WithEvents lblOpis As System.Windows.Forms.Label
+    Friend WithEvents txtOpis As System.Windows.Forms.TextBox
+    Friend WithEvents btnAdd As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnSaveItem As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btnDelete As Infragistics.Win.Misc.UltraButton
 End Class

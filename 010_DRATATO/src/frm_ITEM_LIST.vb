@@ -7,6 +7,9 @@
 ''' 25 (sites of company iID): a grid to choose from; OK hands back the active row in CHOSED_ID,
 ''' CHOSED_NAME (database name / account number / site name) and CHOSED_OPIS (a database's
 ''' connection string, an account's name, a site's address); grdItems.ActiveRow stays readable.
+''' List 13 with administration: the active database's name and connection string below the grid;
+''' Novi clears them, Spremi stores them as a new database or over the active one (APP_DB_ITEM),
+''' Obriši deletes the active one; a change empties G_APP_BAZE, so the reports reload it.
 ''' </summary>
 Public Class frm_ITEM_LIST
 
@@ -23,6 +26,8 @@ Public Class frm_ITEM_LIST
     'grid lists: ID column, name column, description column, columns shown, columns searched
     Private m_sIdCol, m_sNameCol, m_sOpisCol As String
     Private m_sShown() As String
+    Private m_bAdmin As Boolean
+    Private m_DbItem As New APP_DB_ITEM
 
     Sub New(ByVal IsChoseForm As Boolean, ByVal iListaTip As Integer, Optional ByVal bShowAdministration As Boolean = False,
             Optional ByVal iWidth As Integer = 550, Optional ByVal iListaOptions As Integer = 0,
@@ -38,6 +43,11 @@ Public Class frm_ITEM_LIST
         txtFind.Visible = Not bTicks
         btnSave.Visible = bTicks AndAlso bShowAdministration
         btnChose.Visible = IsChoseForm AndAlso Not bTicks
+        m_bAdmin = (iListaTip = 13) AndAlso bShowAdministration
+        panEdit.Visible = m_bAdmin
+        btnAdd.Visible = m_bAdmin
+        btnSaveItem.Visible = m_bAdmin
+        btnDelete.Visible = m_bAdmin
         grdItems.DisplayLayout.Override.SelectTypeRow = If(bMultiSelect, Infragistics.Win.UltraWinGrid.SelectType.Extended, Infragistics.Win.UltraWinGrid.SelectType.Single)
     End Sub
 
@@ -81,6 +91,12 @@ Public Class frm_ITEM_LIST
             m_dvItems = New DataView(m_dtItems)
             grdItems.DataSource = m_dvItems
             SetFilter()
+            If m_bAdmin Then
+                For Each oRow As Infragistics.Win.UltraWinGrid.UltraGridRow In grdItems.Rows
+                    If CInt(If(GetValue(oRow, "DB_ID"), 0)) = m_DbItem.ID Then grdItems.ActiveRow = oRow
+                Next
+                ShowActive()
+            End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -176,6 +192,62 @@ Public Class frm_ITEM_LIST
         Try
             SaveData()
             Me.DialogResult = Windows.Forms.DialogResult.OK
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(GetErrorMessage(ex.Message))
+        End Try
+    End Sub
+
+    Private Sub ShowActive()
+        If Not m_bAdmin Then Exit Sub
+        m_DbItem = New APP_DB_ITEM
+        If grdItems.ActiveRow IsNot Nothing Then
+            m_DbItem.ID = CInt(If(GetValue(grdItems.ActiveRow, "DB_ID"), 0))
+            m_DbItem.NAZIV = GetStringValue(grdItems.ActiveRow, "DB_NAZIV")
+            m_DbItem.OPIS = GetStringValue(grdItems.ActiveRow, "DB_CONNECTION_STRING")
+        End If
+        txtNaziv.Text = m_DbItem.NAZIV
+        txtOpis.Text = m_DbItem.OPIS
+    End Sub
+
+    Private Sub grdItems_AfterRowActivate(sender As Object, e As EventArgs) Handles grdItems.AfterRowActivate
+        ShowActive()
+    End Sub
+
+    Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
+        grdItems.ActiveRow = Nothing
+        ShowActive()
+        txtNaziv.Focus()
+    End Sub
+
+    ''' <summary>Stores the fields as a new database (none active) or over the active one.</summary>
+    Public Sub SaveDatabase()
+        If txtNaziv.Text.Trim = "" OrElse txtOpis.Text.Trim = "" Then
+            MessageBox.Show("Unesite naziv i connection string!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
+        m_DbItem.NAZIV = txtNaziv.Text.Trim
+        m_DbItem.OPIS = txtOpis.Text.Trim
+        If m_DbItem.ID = 0 Then m_DbItem.Insert() Else m_DbItem.Update()
+        G_APP_BAZE = Nothing
+        RefreshData()
+    End Sub
+
+    Private Sub btnSaveItem_Click(sender As Object, e As EventArgs) Handles btnSaveItem.Click
+        Try
+            SaveDatabase()
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(GetErrorMessage(ex.Message))
+        End Try
+    End Sub
+
+    Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
+        Try
+            If m_DbItem.ID = 0 Then Exit Sub
+            If MessageBox.Show("Obrisati bazu " & m_DbItem.NAZIV & "?", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
+            m_DbItem.Delete()
+            m_DbItem = New APP_DB_ITEM
+            G_APP_BAZE = Nothing
+            RefreshData()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(GetErrorMessage(ex.Message))
         End Try

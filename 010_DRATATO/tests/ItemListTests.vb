@@ -76,6 +76,28 @@ Public Class ItemListTests
         Assert.Equal(2, lShown.Count)
     End Sub
 
+    ' The back office's databases list (13, with administration) stores a database typed in, refuses
+    ' one without a connection string, and empties G_APP_BAZE so the reports load it again.
+    <Fact>
+    Public Sub DatabaseListAddsADatabase()
+        G_APP_BAZE = New DataTable
+        Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+        Using frm As New frm_ITEM_LIST(True, 13, True, 600, 0, 0, False)
+            frm.Show()
+            Find(Of Infragistics.Win.Misc.UltraButton)(frm, "btnAdd").PerformClick()
+            Find(Of TextBox)(frm, "txtNaziv").Text = "Poslovnica Split"
+            Find(Of Infragistics.Win.Misc.UltraButton)(frm, "btnSaveItem").PerformClick()
+            Find(Of TextBox)(frm, "txtOpis").Text = "Server=localhost;Database=split"
+            Find(Of Infragistics.Win.Misc.UltraButton)(frm, "btnSaveItem").PerformClick()
+            Assert.Equal("Poslovnica Split", GetStringValue(frm.grdItems.ActiveRow, "DB_NAZIV"))
+        End Using
+                                                       End Sub)
+        Assert.Single(lShown)
+        Assert.Null(G_APP_BAZE)
+        Dim oRows() As DataRow = New DAL_DB_BASE_MODUL(G_ConString).APP_DATABASES_GetAll().Select("DB_NAZIV = 'Poslovnica Split'")
+        Assert.Equal("Server=localhost;Database=split", CStr(Assert.Single(oRows)("DB_CONNECTION_STRING")))
+    End Sub
+
     ' A link is added, edited and, unless marked undeletable, deleted.
     <Fact>
     Public Sub LinkListSavesAndDeletesLinks()
