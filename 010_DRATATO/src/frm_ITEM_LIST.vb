@@ -183,7 +183,7 @@ Public Class frm_ITEM_LIST
     Private Sub frm_ITEM_LIST_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
-        ElseIf e.KeyCode = Keys.Enter AndAlso btnChose.Visible Then
+        ElseIf e.KeyCode = Keys.Enter AndAlso btnChose.Visible AndAlso Not panEdit.ContainsFocus Then
             ChoseItem()
         End If
     End Sub
