@@ -200,6 +200,40 @@ Public Class WarehouseTests
         Assert.Equal(New String() {"Međuskladišnica:6:0", "Primka:15:0 Međuskladišnica:0:6"}, lRekap.ToArray())
     End Sub
 
+    ' A transfer's last line given a quantity and Enter pressed (the form moves on to the add row and edits it), then
+    ' saved: the saved transfer shows its two lines, where the grid kept only the add row, painted a red cross on the
+    ' save and the error boxes came back until the program was killed.
+    <Fact>
+    Public Sub TransferSavedAfterEnterOnItsLastLineShowsItsLines()
+        Dim iSkl As Integer = NewWarehouse(), iSkl2 As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Matice", 1, 5), iB As Integer = NewArticle("Zakovice", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iShown As Integer = -1
+        MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-DR"))
+                Using frm As New frm_RM_MEDUSKLADISNICA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.SetSkladiste(iSkl2, False)
+                    frm.AddArticle(iA, 4)
+                    frm.AddArticle(iB, 2)
+                    Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                    Dim dgv As DataGridView = grd.Controls.OfType(Of DataGridView)().First()
+                    grd.Rows(1).Cells("QUANTITY").Activate()
+                    grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
+                    dgv.EditingControl.Text = "3"
+                    GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {New KeyEventArgs(Keys.Enter)})
+                    Application.DoEvents()
+                    Press(frm, "btnSave")
+                    iShown = dgv.Rows.Count
+                End Using
+            End Sub)
+        Assert.Equal(2, iShown)
+        Assert.Equal(3.0, Stock(iB, iSkl2))
+    End Sub
+
     ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
     Friend Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get

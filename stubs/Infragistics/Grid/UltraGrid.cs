@@ -175,6 +175,8 @@ namespace Infragistics.Win.UltraWinGrid
         {
             if (cm == null || binding || Dgv.Rows.Count - (Dgv.AllowUserToAddRows ? 1 : 0) <= ListCount) return;
             var cell = ActiveCell;
+            // the current cell in a row past the list (the add row Mono made a row of) is let go first: reset under it, Mono kept that row alone
+            if (Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex >= ListCount) { Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null); }
             Try(() => cm.Refresh());
             if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell?.Row != cell.Row) ActiveCell = cell;
         }
