@@ -234,6 +234,32 @@ Public Class WarehouseTests
         Assert.Equal(3.0, Stock(iB, iSkl2))
     End Sub
 
+    ' A delivery note's grid selects whole rows on a click (RowSelect); a line's quantity is still typed into its cell (3).
+    <Fact>
+    Public Sub DeliveryNoteLineTakesATypedQuantity()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Brtve", 1, 5), iB As Integer = NewArticle("Spojnice", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oQty As Object = Nothing
+        MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-OT"))
+                Using frm As New frm_RM_OTPREMNICA
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.AddArticle(iA, 1)
+                    Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                    grd.Rows(0).Cells("QUANTITY").Activate()
+                    Assert.True(grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode))
+                    grd.Controls.OfType(Of DataGridView)().First().EditingControl.Text = "3"
+                    grd.UpdateData()
+                    oQty = grd.Rows(0).Cells("QUANTITY").Value
+                End Using
+            End Sub)
+        Assert.Equal(3.0, CDbl(oQty))
+    End Sub
+
     ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
     Friend Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get

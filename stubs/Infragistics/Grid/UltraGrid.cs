@@ -504,7 +504,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (dc.Visible != !col.Hidden) Try(() => dc.Visible = !col.Hidden);
             if (col.WidthSet) { if (DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns) dc.FillWeight = Math.Max(1, col.Width); else dc.Width = Math.Max(5, col.Width); }
             var o = DisplayLayout.Override;
-            dc.ReadOnly = col.CellActivation != Activation.AllowEdit && !col.IsButton || o.CellClickAction == CellClickAction.RowSelect && !col.IsButton;
+            dc.ReadOnly = col.CellActivation != Activation.AllowEdit && !col.IsButton;
             dc.SortMode = o.HeaderClickAction == HeaderClickAction.Select ? DataGridViewColumnSortMode.NotSortable : col.IsButton ? DataGridViewColumnSortMode.NotSortable : DataGridViewColumnSortMode.Automatic;
             dc.DefaultCellStyle.WrapMode = col.CellMultiLine == DefaultableBoolean.True ? DataGridViewTriState.True : DataGridViewTriState.NotSet;
             var ha = col.Header.PeekAppearance;
