@@ -175,6 +175,8 @@ namespace Infragistics.Win.UltraWinGrid
         {
             if (cm == null || binding || Dgv.Rows.Count - (Dgv.AllowUserToAddRows ? 1 : 0) <= ListCount) return;
             var cell = ActiveCell;
+            // the current cell in a row past the list (the add row Mono made a row of) is let go first: reset under it, Mono kept that row alone
+            if (Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex >= ListCount) { Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null); }
             Try(() => cm.Refresh());
             if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell?.Row != cell.Row) ActiveCell = cell;
         }
@@ -502,7 +504,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (dc.Visible != !col.Hidden) Try(() => dc.Visible = !col.Hidden);
             if (col.WidthSet) { if (DisplayLayout.AutoFitStyle == AutoFitStyle.ResizeAllColumns) dc.FillWeight = Math.Max(1, col.Width); else dc.Width = Math.Max(5, col.Width); }
             var o = DisplayLayout.Override;
-            dc.ReadOnly = col.CellActivation != Activation.AllowEdit && !col.IsButton || o.CellClickAction == CellClickAction.RowSelect && !col.IsButton;
+            dc.ReadOnly = col.CellActivation != Activation.AllowEdit && !col.IsButton;
             dc.SortMode = o.HeaderClickAction == HeaderClickAction.Select ? DataGridViewColumnSortMode.NotSortable : col.IsButton ? DataGridViewColumnSortMode.NotSortable : DataGridViewColumnSortMode.Automatic;
             dc.DefaultCellStyle.WrapMode = col.CellMultiLine == DefaultableBoolean.True ? DataGridViewTriState.True : DataGridViewTriState.NotSet;
             var ha = col.Header.PeekAppearance;
