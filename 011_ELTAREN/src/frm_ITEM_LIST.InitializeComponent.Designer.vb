@@ -24,6 +24,7 @@ Partial Class frm_ITEM_LIST
         Me.cbDetail = New System.Windows.Forms.CheckBox() With {.Name = "cbDetail", .Text = "Detalji", .Location = New System.Drawing.Point(386, 6), .Size = New System.Drawing.Size(90, 24), .TabIndex = 2}
         Me.grdItems = New Infragistics.Win.UltraWinGrid.UltraGrid() With {.Name = "grdItems", .Dock = System.Windows.Forms.DockStyle.Fill, .TabIndex = 0}
         Me.panButtonArea = New System.Windows.Forms.FlowLayoutPanel() With {.Name = "panButtonArea", .Dock = System.Windows.Forms.DockStyle.Bottom, .Height = 42, .Padding = New System.Windows.Forms.Padding(3), .TabIndex = 2}
+        Me.grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
         Me.panFind.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtFind, Me.btnClear, Me.cbDetail})
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnChose, Me.btnCANCEL, Me.btnClose})
         Me.SplitContainer1.Panel1.Controls.AddRange(New System.Windows.Forms.Control() {Me.grdItems})

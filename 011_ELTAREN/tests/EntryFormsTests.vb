@@ -73,7 +73,7 @@ Public Class EntryFormsTests
     End Sub
 
     ''' <summary>A left click in the middle of a grid cell (mouse down, up, click on the grid's view).</summary>
-    Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal iRow As Integer, ByVal sColumn As String)
+    Friend Shared Sub ClickCell(ByVal g As DataGridView, ByVal iRow As Integer, ByVal sColumn As String)
         Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns(sColumn).Index, iRow, False)
         Dim a As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
         For Each sMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}

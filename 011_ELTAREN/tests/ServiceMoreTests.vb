@@ -572,6 +572,27 @@ Public Class ServiceMoreTests
         Assert.Equal({"12/345"}, lListed)
     End Sub
 
+    ' The aids list as the prescription opens it: the aid whose cell is clicked is the one Odaberi hands back (a click
+    ' on a cell did not select its row, so the prescription's CHOSED_ROWS(0) failed with "Index was out of range").
+    <Fact>
+    Public Sub PrescriptionAidsList_ClickedRowIsChosen()
+        For Each sAid As String In {"Okvir ", "Staklo "}
+            Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES (@p0, @p1, 40, 1)", sAid & m_sTag, sAid(0) & m_sTag)
+        Next
+        G_POMAGALA = Nothing
+        Using f As New frm_ITEM_LIST(True, 40, True, 750, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
+            f.Show()
+            Application.DoEvents()
+            Dim g As DataGridView = C(f, "grdItems").Controls.OfType(Of DataGridView)().First()
+            For i As Integer = 0 To 1
+                EntryFormsTests.ClickCell(g, i, "PMG_NAZIV")
+                Press(f, "btnChose")
+                Assert.Equal(CStr(g.Rows(i).Cells("PMG_NAZIV").Value), CStr(Assert.Single(f.CHOSED_ROWS.Cast(Of UltraGridRow)).Cells("PMG_NAZIV").Value))
+            Next
+        End Using
+        G_POMAGALA = Nothing
+    End Sub
+
     ' The equipment card of a stored piece (template with two properties), opened as the program opens it
     ' (ShowEquipmentDetail): an order that is not a whole number is refused; the additional name, order and both
     ' property values typed into its grid are stored by Save, which closes the card.
