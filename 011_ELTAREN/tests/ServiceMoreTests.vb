@@ -359,6 +359,22 @@ Public Class ServiceMoreTests
         Assert.Equal({"Drugi prolaz " & m_sTag & "|Brušenje " & m_sTag, "Prvi prolaz " & m_sTag & "|Brušenje " & m_sTag}, lFound)
     End Sub
 
+    ' A stored normative opened on its card as ShowNormativDetail opens it: the materials grid shows code, name, unit
+    ' and quantity under their captions, the rest hidden, and only the quantity can be edited.
+    <Fact>
+    Public Sub NormativeCard_MaterialsGridShowsCaptionsAndEditsOnlyQuantity()
+        Dim oNorm As New MAT_Nornativ With {.NORM_TYPE = 1, .NASLOV = "Polica " & m_sTag}
+        oNorm.Insert()
+        Dim oItem As New PRO_NormativArticalItem With {.NORNATIV_ID = oNorm.ID, .ARTIKAL_ID = NewArticle("Letva " & m_sTag, 3, False), .COUNT = 2}
+        oItem.Insert()
+        Using frm As New frm_Normativ_P1(New MAT_Nornativ(oNorm.ID), 2)
+            frm.Show()
+            Dim lCols As List(Of UltraGridColumn) = CType(C(frm, "grdItems"), UltraGrid).DisplayLayout.Bands(0).Columns.Cast(Of UltraGridColumn).Where(Function(c) Not c.Hidden).OrderBy(Function(c) c.Header.VisiblePosition).ToList()
+            Assert.Equal({"Šifra", "Naziv", "Jed.", "Kol."}, lCols.Select(Function(c) c.Header.Caption))
+            Assert.Equal({"QUANTITY"}, lCols.Where(Function(c) c.CellActivation = Activation.AllowEdit).Select(Function(c) c.Key))
+        End Using
+    End Sub
+
     ' A product's normative on its card: Save without a title is refused; the product and two materials are picked
     ' from the article list, a material's quantity is changed in the grid and saved. The normative list of the
     ' product then offers it, and an order for 3 pieces by it asks for 3 x the materials.
@@ -570,6 +586,27 @@ Public Class ServiceMoreTests
         Assert.Equal(15.0, CDbl(oRecept.IZNOS_OSIURANE_OSOBE), 2)
         Assert.Equal(60.0, CDbl(oRecept.IZNOS_OSNOVNO), 2)
         Assert.Equal({"12/345"}, lListed)
+    End Sub
+
+    ' The aids list as the prescription opens it: the aid whose cell is clicked is the one Odaberi hands back (a click
+    ' on a cell did not select its row, so the prescription's CHOSED_ROWS(0) failed with "Index was out of range").
+    <Fact>
+    Public Sub PrescriptionAidsList_ClickedRowIsChosen()
+        For Each sAid As String In {"Okvir ", "Staklo "}
+            Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES (@p0, @p1, 40, 1)", sAid & m_sTag, sAid(0) & m_sTag)
+        Next
+        G_POMAGALA = Nothing
+        Using f As New frm_ITEM_LIST(True, 40, True, 750, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
+            f.Show()
+            Application.DoEvents()
+            Dim g As DataGridView = C(f, "grdItems").Controls.OfType(Of DataGridView)().First()
+            For i As Integer = 0 To 1
+                EntryFormsTests.ClickCell(g, i, "PMG_NAZIV")
+                Press(f, "btnChose")
+                Assert.Equal(CStr(g.Rows(i).Cells("PMG_NAZIV").Value), CStr(Assert.Single(f.CHOSED_ROWS.Cast(Of UltraGridRow)).Cells("PMG_NAZIV").Value))
+            Next
+        End Using
+        G_POMAGALA = Nothing
     End Sub
 
     ' The equipment card of a stored piece (template with two properties), opened as the program opens it
