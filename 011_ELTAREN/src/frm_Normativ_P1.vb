@@ -25,6 +25,17 @@ Public Class frm_Normativ_P1
         Me.Text = If(oNormativ.ID > 0, "Normativ " & oNormativ.NASLOV, "Novi normativ")
     End Sub
 
+    ''' <summary>Shows the item columns with their captions (the rest hidden); only the quantity is edited.</summary>
+    Protected Overridable Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
+        GridSettingsColors(grdItems, True)
+        grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.EditAndSelectText
+        GridSettingsColumns(grdItems, "CODE", "Šifra", 80, 0)
+        GridSettingsColumns(grdItems, "NAZIV", "Naziv", 250, 1)
+        GridSettingsColumns(grdItems, "JED_MJERE", "Jed.", 40, 2)
+        GridSettingsColumns(grdItems, "QUANTITY", "Kol.", 60, 3, Infragistics.Win.HAlign.Right, "#,##0.00")
+        If grdItems.DisplayLayout.Bands(0).Columns.Exists("QUANTITY") Then grdItems.DisplayLayout.Bands(0).Columns("QUANTITY").CellActivation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit
+    End Sub
+
     Protected Overridable Function ItemsTable() As DataTable
         Return m_Normativ.DT_ARTIKLI
     End Function

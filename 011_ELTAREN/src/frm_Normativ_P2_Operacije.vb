@@ -11,6 +11,19 @@ Public Class frm_Normativ_P2_Operacije
         Me.Text = "Normativ - operacije " & oNormativ.NASLOV
     End Sub
 
+    Protected Overrides Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
+        GridSettingsColors(grdItems, True)
+        grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.EditAndSelectText
+        GridSettingsColumns(grdItems, "TEH_NAZIV", "Tehnologija", 200, 0)
+        GridSettingsColumns(grdItems, "NO_USERS_COUNT", "Broj radnika", 70, 1, Infragistics.Win.HAlign.Right, "#,##0.00")
+        GridSettingsColumns(grdItems, "NO_HOURS_RADNIK", "Sati radnika", 70, 2, Infragistics.Win.HAlign.Right, "#,##0.00")
+        GridSettingsColumns(grdItems, "NO_HOURS_STROJ", "Sati stroja", 70, 3, Infragistics.Win.HAlign.Right, "#,##0.00")
+        GridSettingsColumns(grdItems, "NO_OPIS", "Opis", 200, 4)
+        For Each sCol As String In {"NO_USERS_COUNT", "NO_HOURS_RADNIK", "NO_HOURS_STROJ", "NO_OPIS"}
+            If grdItems.DisplayLayout.Bands(0).Columns.Exists(sCol) Then grdItems.DisplayLayout.Bands(0).Columns(sCol).CellActivation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit
+        Next
+    End Sub
+
     Protected Overrides Function ItemsTable() As DataTable
         Return m_Normativ.DT_OPERACIJE
     End Function

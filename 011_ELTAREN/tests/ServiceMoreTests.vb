@@ -359,6 +359,27 @@ Public Class ServiceMoreTests
         Assert.Equal({"Drugi prolaz " & m_sTag & "|Brušenje " & m_sTag, "Prvi prolaz " & m_sTag & "|Brušenje " & m_sTag}, lFound)
     End Sub
 
+    ' A stored normative opened on its card as ShowNormativDetail opens it: the materials grid shows code, name, unit
+    ' and quantity under their captions, the rest hidden, and only the quantity can be edited.
+    <Fact>
+    Public Sub NormativeCard_MaterialsGridShowsCaptionsAndEditsOnlyQuantity()
+        Dim oNorm As New MAT_Nornativ With {.NORM_TYPE = 1, .NASLOV = "Polica " & m_sTag}
+        oNorm.Insert()
+        Dim oItem As New PRO_NormativArticalItem With {.NORNATIV_ID = oNorm.ID, .ARTIKAL_ID = NewArticle("Letva " & m_sTag, 3, False), .COUNT = 2}
+        oItem.Insert()
+        Using frm As New frm_Normativ_P1(New MAT_Nornativ(oNorm.ID), 2)
+            frm.Show()
+            Dim lCols As List(Of UltraGridColumn) = CType(C(frm, "grdItems"), UltraGrid).DisplayLayout.Bands(0).Columns.Cast(Of UltraGridColumn).Where(Function(c) Not c.Hidden).OrderBy(Function(c) c.Header.VisiblePosition).ToList()
+            Assert.Equal({"Šifra", "Naziv", "Jed.", "Kol."}, lCols.Select(Function(c) c.Header.Caption))
+            Dim g As DataGridView = C(frm, "grdItems").Controls.OfType(Of DataGridView)().First()
+            Assert.Equal({"QUANTITY"}, lCols.Where(Function(c) c.CellActivation = Activation.AllowEdit).Select(Function(c) c.Key))
+            For Each sCol As String In {"NAZIV", "QUANTITY"}
+                EntryFormsTests.ClickCell(g, 0, sCol)
+                Assert.Equal(sCol = "QUANTITY", g.BeginEdit(True))
+            Next
+        End Using
+    End Sub
+
     ' A product's normative on its card: Save without a title is refused; the product and two materials are picked
     ' from the article list, a material's quantity is changed in the grid and saved. The normative list of the
     ' product then offers it, and an order for 3 pieces by it asks for 3 x the materials.
