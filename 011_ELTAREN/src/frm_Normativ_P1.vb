@@ -28,6 +28,7 @@ Public Class frm_Normativ_P1
     ''' <summary>Shows the item columns with their captions (the rest hidden); only the quantity is edited.</summary>
     Protected Overridable Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdItems.InitializeLayout
         GridSettingsColors(grdItems, True)
+        grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.EditAndSelectText
         GridSettingsColumns(grdItems, "CODE", "Šifra", 80, 0)
         GridSettingsColumns(grdItems, "NAZIV", "Naziv", 250, 1)
         GridSettingsColumns(grdItems, "JED_MJERE", "Jed.", 40, 2)

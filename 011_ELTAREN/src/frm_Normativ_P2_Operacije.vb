@@ -13,6 +13,7 @@ Public Class frm_Normativ_P2_Operacije
 
     Protected Overrides Sub grdItems_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs)
         GridSettingsColors(grdItems, True)
+        grdItems.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.EditAndSelectText
         GridSettingsColumns(grdItems, "TEH_NAZIV", "Tehnologija", 200, 0)
         GridSettingsColumns(grdItems, "NO_USERS_COUNT", "Broj radnika", 70, 1, Infragistics.Win.HAlign.Right, "#,##0.00")
         GridSettingsColumns(grdItems, "NO_HOURS_RADNIK", "Sati radnika", 70, 2, Infragistics.Win.HAlign.Right, "#,##0.00")

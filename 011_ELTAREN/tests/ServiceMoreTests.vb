@@ -371,7 +371,12 @@ Public Class ServiceMoreTests
             frm.Show()
             Dim lCols As List(Of UltraGridColumn) = CType(C(frm, "grdItems"), UltraGrid).DisplayLayout.Bands(0).Columns.Cast(Of UltraGridColumn).Where(Function(c) Not c.Hidden).OrderBy(Function(c) c.Header.VisiblePosition).ToList()
             Assert.Equal({"Šifra", "Naziv", "Jed.", "Kol."}, lCols.Select(Function(c) c.Header.Caption))
+            Dim g As DataGridView = C(frm, "grdItems").Controls.OfType(Of DataGridView)().First()
             Assert.Equal({"QUANTITY"}, lCols.Where(Function(c) c.CellActivation = Activation.AllowEdit).Select(Function(c) c.Key))
+            For Each sCol As String In {"NAZIV", "QUANTITY"}
+                EntryFormsTests.ClickCell(g, 0, sCol)
+                Assert.Equal(sCol = "QUANTITY", g.BeginEdit(True))
+            Next
         End Using
     End Sub
 
