@@ -1034,7 +1034,7 @@ Public Class SalesTests
                                                             End Sub, Sub() Press(l, "btnNew"))
                             Press(l, "btnChose")
                         End Sub, Sub() Press(frm, "btnListUpiti"))
-                    Assert.Equal(sSubject, C(frm, "lblUpit").Text)
+                    Assert.Matches("^\d+/\d{4} " & sSubject & "$", C(frm, "lblUpit").Text)
                 End Using
             End Sub)
         Dim gNote As Guid = CType(Scalar("SELECT NOT_ID FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'"), Guid)
