@@ -102,6 +102,37 @@ Public Class WorkOrderCardsTests
         Assert.Equal({"Stol " & s & "-" & iNorm, CStr(Scalar("SELECT SN_LABEL FROM SERVISNINALOZI WHERE SN_ID = " & oNalog.ID)) & "|Proizvodnja " & s}, lSeen)
     End Sub
 
+    ' Reopened cards show their stored links: an issue slip made from a bill for a production work order and a machine
+    ' shows the bill, the work order and the machine; an equipment work order shows its main equipment and the
+    ' equipment on its list.
+    <Fact>
+    Public Sub ReopenedIssueSlipAndEquipmentOrder_ShowTheirLinks()
+        Dim s As String = Tag(), gMain As String = Guid.NewGuid().ToString(), gPart As String = Guid.NewGuid().ToString(), gSN As String = Guid.NewGuid().ToString()
+        Dim iDoc As Integer = CInt(Scalar("INSERT INTO BILLS (BL_LABEL) VALUES ('R-" & s & "'); INSERT INTO WO_WORKORDERS (WO_LABEL) VALUES ('WO-" & s & "');" &
+            " INSERT INTO STROJEVIOPREMA (SO_NAZIV) VALUES ('Tokarilica " & s & "'); INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_DATE_DOCUMENT, SDZ_BILL_ID, SDZ_WO_ID, SDZ_STROJ_ID)" &
+            " VALUES (1, 2, NOW(), (SELECT MAX(BL_ID) FROM BILLS), (SELECT MAX(WO_ID) FROM WO_WORKORDERS), (SELECT MAX(SO_ID) FROM STROJEVIOPREMA)); SELECT LAST_INSERT_ID()"))
+        Dim iSN As Integer = CInt(Scalar("INSERT INTO EQUIPMENT_TEMPLATES (ET_ID, ET_NAME) VALUES ('" & gMain & "', 'Brod " & s & "'), ('" & gPart & "', 'Motor " & s & "');" &
+            " INSERT INTO EQUIPMENT (EQ_ID, EQ_ET_ID) VALUES ('" & gMain & "', '" & gMain & "'), ('" & gPart & "', '" & gPart & "');" &
+            " INSERT INTO SERVISNINALOZI (SN_TIP_ID, SN_ID_U, SN_EQ_MAIN_ID, SN_DATUM_PRIJEMA) VALUES (5, '" & gSN & "', '" & gMain & "', NOW());" &
+            " INSERT INTO SERVISNINALOZI_EQUIPMENT (SNE_SN_ID_U, SNE_EQ_ID) VALUES ('" & gSN & "', '" & gPart & "'); SELECT MAX(SN_ID) FROM SERVISNINALOZI"))
+        Dim lSeen As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_RM_IZDATNICA_ORIG)(
+                    Sub(f)
+                        lSeen.Add(C(f, "lblBill").Text & "|" & C(f, "lblWO").Text & "|" & C(f, "lblStroj").Text)
+                        f.Close()
+                    End Sub, Sub() Show_RM_DocumentDetail(iDoc)))
+                Assert.Equal(1, WhileOpen(Of frm_SER_EQ_WO)(
+                    Sub(f)
+                        lSeen.Add(C(f, "lblEquipment_Main").Text & "|" & String.Join(",", Ctl(Of UltraGrid)(f, "grdItems").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("EQUIPMENT_NAME").Value))))
+                        f.Close()
+                    End Sub, Sub() ShowServisniNalogDetail(iSN)))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown.Where(Function(x) x <> "Izlaz bez snimanja promjena?"))
+        Assert.Equal({"R-" & s & "|WO-" & s & "|Tokarilica " & s, "Brod " & s & "|Motor " & s}, lSeen)
+    End Sub
+
     ' A new issue slip (Izdatnica): its picker buttons for the warehouse, the order, the cost centre and the import show
     ' only an icon (a blank placeholder here) on a borderless button, and keep their outline, so a user can find them.
     <Fact>
