@@ -580,8 +580,8 @@ END
 GO
 
 -- Orders for the list: partner/contact, type, status, user, vehicle, machine, order kind (SN_TIP_ID), the search text
--- (label, partner, object, vehicle) and the period of the receive date (DATE_INDEX 1: of the finish date); INDEX 1 open
--- orders only (status not final), 2 finished only.
+-- (label, partner, object, vehicle) and the period of the receive date (DATE_INDEX 1: of the finish date); INDEX as the
+-- goods check's combo reads: 0 open orders only (status not final), 1 finished only, 2 all.
 CREATE OR REPLACE PROCEDURE SRV_SERVISNI_NALOZI_Get_By_Filter(IN p_CONTACT_ID CHAR(36), IN p_COMPANY_ID INT, IN p_DATE_START DATETIME(3), IN p_DATE_END DATETIME(3), IN p_YEAR INT, IN p_INDEX INT, IN p_STATUS_ID INT, IN p_VRSTA_ID INT, IN p_USR_ID INT, IN p_FIND_STRING VARCHAR(50), IN p_VOZILO_ID INT, IN p_TIP_ID INT, IN p_SN_STROJ_ID INT, IN p_ENL_ID INT, IN p_DATE_INDEX INT, IN p_OU_ID INT, IN p_SKIP_SN_with_SO BOOLEAN)
 BEGIN
     SELECT n.*, n.SN_OFF_ID AS OFF_ID, c.CompanyName, c.CompanyName AS PARTNER_NAME,
@@ -613,7 +613,7 @@ BEGIN
       AND (IFNULL(p_YEAR, 0) = 0 OR YEAR(IFNULL(n.SN_DATUM_PRIJEMA, n.SN_DATE_CREATED)) = p_YEAR)
       AND (p_DATE_START IS NULL OR IF(IFNULL(p_DATE_INDEX, 0) = 1, n.SN_DATUM_ZAVRSETKA, IFNULL(n.SN_DATUM_PRIJEMA, n.SN_DATE_CREATED)) >= p_DATE_START)
       AND (p_DATE_END IS NULL OR IF(IFNULL(p_DATE_INDEX, 0) = 1, n.SN_DATUM_ZAVRSETKA, IFNULL(n.SN_DATUM_PRIJEMA, n.SN_DATE_CREATED)) <= p_DATE_END)
-      AND (IFNULL(p_INDEX, 0) = 0 OR (p_INDEX = 1 AND IFNULL(s.SNS_IS_FINAL, 0) = 0) OR (p_INDEX = 2 AND IFNULL(s.SNS_IS_FINAL, 0) = 1) OR p_INDEX > 2)
+      AND ((IFNULL(p_INDEX, 0) = 0 AND IFNULL(s.SNS_IS_FINAL, 0) = 0) OR (p_INDEX = 1 AND IFNULL(s.SNS_IS_FINAL, 0) = 1) OR p_INDEX > 1)
       AND (IFNULL(p_FIND_STRING, '') = '' OR CONCAT_WS(' ', n.SN_LABEL, c.CompanyName, k.FIRST_NAME, k.LAST_NAME, n.SN_PROIZVOD_MODEL, n.SN_PROIZVOD_OPREMA,
            n.SN_PROIZVOD_SERIJSKI_BROJ, vz.VZ_REGISTRACIJA, vz.VZ_MARKA, vz.VZ_MODEL, n.SN_OPIS_KVARA) LIKE CONCAT('%', p_FIND_STRING, '%'))
     ORDER BY n.SN_ID DESC;

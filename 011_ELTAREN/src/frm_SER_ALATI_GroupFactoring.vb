@@ -37,6 +37,7 @@ Public Class frm_SER_ALATI_GroupFactoring
             End If
             Dim oFilter As New BASE_FILTER
             oFilter.CompanyID = m_COMPANY_ID
+            oFilter.INDEX = 2 ' all orders, open and closed
             oFilter.DateFrom = dtOd.Value.Date
             oFilter.DateTo = dtDo.Value.Date.AddDays(1).AddSeconds(-1)
             Dim oDB As New DAL_DB_SERVIS(G_ConString)

@@ -31,6 +31,7 @@ Public Class frm_SER_ServisniNalogList_Administration_AUTO
     Private Sub SetData()
         Try
             m_Filter.FindString = txtFind.Text.Trim
+            m_Filter.INDEX = 2 ' all orders, open and closed
             Dim oDAL As New DAL_DB_SERVIS(G_ConString)
             grdItems.DataSource = oDAL.SERVISNI_NALOZI_Get_By_Filter(m_Filter)
             If grdItems.Rows.Count > 0 Then grdItems.Rows(0).Activate()

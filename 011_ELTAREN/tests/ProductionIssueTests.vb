@@ -105,8 +105,8 @@ Public Class ProductionIssueTests
         G_RM_POSTAVKE = Nothing
         Dim dvResult As DataView = Nothing
         Try
-            ' The menu's filter: this month's open production orders.
-            Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = DateSerial(Now.Year, Now.Month, 1), .DateTo = Now.AddMinutes(1), .TIP_ID = 4, .INDEX = 1}, False)
+            ' This month's production orders, Svi (open and closed).
+            Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = DateSerial(Now.Year, Now.Month, 1), .DateTo = Now.AddMinutes(1), .TIP_ID = 4, .INDEX = 2}, False)
                 frm.Show()
                 Assert.Empty(MessagesOf(Sub() WhileOpen(Of frm_HELP_PROGRES)(
                     Sub(f)
@@ -129,6 +129,33 @@ Public Class ProductionIssueTests
         Assert.Equal({"OK", "0", "20", "20"}, {CStr(r1("STATUS")), CStr(r1("ODSTUPANJE_COUNT_PROL")), CStr(r1("NABAVA_IZDATNICA")), CStr(r1("NABAVA_PRIMKA"))})
         Assert.Equal({"", "Nije razdužena sva roba sa prolaznog skladišta proizvodnje!", "2", "6"},
                      {CStr(r2("STATUS")), CStr(r2("STATUS_DESC")), CStr(r2("ODSTUPANJE_COUNT_PROL")), CStr(r2("ODSTUPANJE_NAB_PRICE_PROL"))})
+    End Sub
+
+    ' The goods check's Zatvoreni lists the closed order of two (one open, one with the final status Završen) and
+    ' Svi both, as its combo reads (Otvoreni, Zatvoreni, Svi).
+    <Fact>
+    Public Sub GoodsCheckListsClosedOrAllOrdersAsItsComboReads()
+        Dim dDay As Date = DateSerial(2003, 5, 7)
+        Dim aNalog As New List(Of Integer)
+        For Each sStatus As String In {"Zaprimljen", "Završen"}
+            Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .COMPANY_ID = CInt(Scalar("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = dDay,
+                                             .STATUS_ID = CInt(Scalar("SELECT SNS_ID FROM SERVISNINALOZI_STATUS WHERE SNS_NAME = '" & sStatus & "'"))}
+            oNalog.Insert()
+            aNalog.Add(oNalog.ID)
+        Next
+        Dim lListed As New List(Of String)
+        Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = dDay, .DateTo = dDay, .TIP_ID = 4, .INDEX = 1}, False)
+            frm.Show()
+            Ctl(Of DateTimePicker)(frm, "dtStart").Value = dDay
+            Ctl(Of DateTimePicker)(frm, "dtEnd").Value = dDay
+            For Each iIndex As Integer In {1, 2}
+                Ctl(Of ComboBox)(frm, "cmbComplete").SelectedIndex = iIndex
+                WhileOpen(Of frm_HELP_PROGRES)(Sub(f) If f.Visible Then f.Close(), Sub() frm.btnFind_Click(Nothing, EventArgs.Empty))
+                Dim dv As DataView = CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView)
+                lListed.Add(String.Join(",", aNalog.Where(Function(id) dv.Table.Select("SN_ID = " & id).Length > 0).Select(Function(id) aNalog.IndexOf(id).ToString())))
+            Next
+        End Using
+        Assert.Equal({"1", "0,1"}, lListed)
     End Sub
 
 End Class
