@@ -623,6 +623,9 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
     End Sub
 
     Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+        ' Under Mono a worker's completion comes to the launcher's first window thread, with nothing to check before this
+        ' form's thread has made its progress window: it is handed on to this form's thread, which shows that window.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' The dialog is closed from here only if it has not been disposed. The item count
             ' below is refreshed in either case.

@@ -158,4 +158,26 @@ Public Class ProductionIssueTests
         Assert.Equal({"1", "0,1"}, lListed)
     End Sub
 
+    ' The goods check's search that finds no order, on a module's thread as the work-order module opens it, ends by
+    ' itself: its progress window closes with nothing to check.
+    <Fact>
+    Public Sub GoodsCheckWithNoOrderClosesItsProgressWindow()
+        Dim bStuck As Boolean, iRows As Integer = -1
+        StockServiceJobsTests.OnModuleThread(
+            Sub()
+                bStuck = StockServiceJobsTests.StuckProgress(
+                    Sub()
+                        Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = Now, .DateTo = Now, .TIP_ID = 4, .INDEX = 2}, False)
+                            frm.Show()
+                            Ctl(Of DateTimePicker)(frm, "dtStart").Value = DateSerial(2001, 1, 1)
+                            Ctl(Of DateTimePicker)(frm, "dtEnd").Value = DateSerial(2001, 1, 1)
+                            frm.btnFind_Click(Nothing, EventArgs.Empty)
+                            iRows = Ctl(Of UltraGrid)(frm, "grdItems").Rows.Count
+                        End Using
+                    End Sub)
+            End Sub)
+        Assert.Equal(0, iRows)
+        Assert.False(bStuck)
+    End Sub
+
 End Class
