@@ -343,7 +343,7 @@ Partial Public Class frm_FIN_Avans
                     Try
                         Dim FrPWD As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If FrPWD.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            Dim f As New frm_BASE_DB_Get
+                            Dim f As New DRATATO.frm_BASE_DB_Get
                             ' The password typed by the user is looked up here. The user it finds
                             ' becomes both the factured and the created user, replacing the
                             ' logged-in user set at the top of this function.

@@ -29,7 +29,7 @@ Partial Public Class frm_FIN_Bill_MP
                         Dim frm_HELP_EditTxt_ORIG As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If frm_HELP_EditTxt_ORIG.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                            Dim [Get] As New frm_BASE_DB_Get()
+                            Dim [Get] As New DRATATO.frm_BASE_DB_Get()
                             [Get].SetAction(123, frm_HELP_EditTxt_ORIG.CHOSED_VALUE.Trim())
                             [Get].ShowDialog()
 

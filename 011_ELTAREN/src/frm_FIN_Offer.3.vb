@@ -279,7 +279,7 @@ Partial Public Class frm_FIN_Offer
     Public Function SetData() As Boolean
         SetData = True
 
-        Dim bw As frm_BASE_DB_Get
+        Dim bw As DRATATO.frm_BASE_DB_Get
         Dim oUser As BASE_User
         Dim helpEditTxt As frm_HELP_EditTxt_ORIG
 
@@ -293,7 +293,7 @@ Partial Public Class frm_FIN_Offer
                     Try
                         helpEditTxt = New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If helpEditTxt.ShowDialog() = DialogResult.OK Then
-                            bw = New frm_BASE_DB_Get
+                            bw = New DRATATO.frm_BASE_DB_Get
                             bw.SetAction(123, helpEditTxt.CHOSED_VALUE.Trim)
                             bw.ShowDialog()
                             If bw.isOK = True Then

@@ -298,7 +298,7 @@ Partial Public Class frm_FRIZ_Nalog
                     Dim m_frm As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If m_frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                        Dim m_frm_BASE_DB_Get As New frm_BASE_DB_Get
+                        Dim m_frm_BASE_DB_Get As New DRATATO.frm_BASE_DB_Get
                         m_frm_BASE_DB_Get.SetAction(123, m_frm.CHOSED_VALUE.Trim)
                         m_frm_BASE_DB_Get.ShowDialog()
                         If m_frm_BASE_DB_Get.isOK Then

@@ -147,7 +147,7 @@ Partial Public Class frm_POS_TOUCH
                 Try
                     Dim frmH As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If frmH.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        Dim f As New frm_BASE_DB_Get
+                        Dim f As New DRATATO.frm_BASE_DB_Get
                         f.SetAction(123, frmH.CHOSED_VALUE.Trim)
                         f.ShowDialog()
                         If f.isOK Then

@@ -128,7 +128,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                     Dim frm As New frm_Insert_Touch_keyboard_number
                     frm.SetData(-1, "Unesite šifru korisnika", True, True)
                     If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        Dim users_select As New frm_BASE_DB_Get
+                        Dim users_select As New DRATATO.frm_BASE_DB_Get
                         users_select.SetAction(123, frm.keyboard_Value)
                         users_select.ShowDialog()
                         If users_select.isOK Then

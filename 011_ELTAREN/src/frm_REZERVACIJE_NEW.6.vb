@@ -374,7 +374,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                 Try
                     Dim frmx As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If frmx.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        Dim frm_DB As New frm_BASE_DB_Get
+                        Dim frm_DB As New DRATATO.frm_BASE_DB_Get
                         frm_DB.SetAction(123, frmx.CHOSED_VALUE.Trim)
                         frm_DB.ShowDialog()
 

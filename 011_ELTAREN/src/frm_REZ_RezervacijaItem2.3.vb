@@ -138,7 +138,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 Try
                     Dim temp_HELP_EditTxt As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If temp_HELP_EditTxt.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        Dim temp_frm_BASE_DB_Get As New frm_BASE_DB_Get
+                        Dim temp_frm_BASE_DB_Get As New DRATATO.frm_BASE_DB_Get
                         temp_frm_BASE_DB_Get.SetAction(123, temp_HELP_EditTxt.CHOSED_VALUE.Trim)
                         temp_frm_BASE_DB_Get.ShowDialog()
                         If temp_frm_BASE_DB_Get.isOK Then

@@ -146,7 +146,7 @@ Partial Public Class frm_Recept
                 Try
                     Dim [oF] As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If [oF].ShowDialog = DialogResult.OK Then
-                        Dim oFB As New frm_BASE_DB_Get
+                        Dim oFB As New DRATATO.frm_BASE_DB_Get
 
                         ' The code is trimmed before lookup, so surrounding spaces typed by the
                         ' user do not cause a failed match.

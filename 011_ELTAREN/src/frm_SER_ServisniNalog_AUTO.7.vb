@@ -398,7 +398,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                     Try
                         Dim fSifra As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If fSifra.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            Dim f2 As New frm_BASE_DB_Get
+                            Dim f2 As New DRATATO.frm_BASE_DB_Get
                             f2.SetAction(123, fSifra.CHOSED_VALUE.Trim)
                             f2.ShowDialog()
                             If f2.isOK Then

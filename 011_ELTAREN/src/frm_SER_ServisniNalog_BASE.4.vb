@@ -313,7 +313,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                         Dim FORM As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If FORM.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                            Dim FORM2 As New frm_BASE_DB_Get
+                            Dim FORM2 As New DRATATO.frm_BASE_DB_Get
 
                             FORM2.SetAction(123, FORM.CHOSED_VALUE.Trim)
                             FORM2.ShowDialog()

@@ -392,7 +392,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     Try
                         Dim frm As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            Dim f_DB_GET As New frm_BASE_DB_Get
+                            Dim f_DB_GET As New DRATATO.frm_BASE_DB_Get
                             f_DB_GET.SetAction(123, frm.CHOSED_VALUE.Trim)
                             f_DB_GET.ShowDialog()
                             If f_DB_GET.isOK Then

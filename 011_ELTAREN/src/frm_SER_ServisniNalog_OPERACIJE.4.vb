@@ -16,7 +16,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     Try
                         Dim fr_Usr As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If fr_Usr.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            Dim fr_Get As New frm_BASE_DB_Get
+                            Dim fr_Get As New DRATATO.frm_BASE_DB_Get
                             fr_Get.SetAction(ENUM_DB_ACTION.BASE_USR_GetByKEY, fr_Usr.CHOSED_VALUE.Trim)
                             fr_Get.ShowDialog()
                             ' If the lookup itself fails, the error is shown but SetData stays

@@ -283,7 +283,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     Try
                         Dim myForm As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If myForm.ShowDialog() = DialogResult.OK Then
-                            Dim myDB As New frm_BASE_DB_Get
+                            Dim myDB As New DRATATO.frm_BASE_DB_Get
                             ' The lookup runs in a separate dialog. isOK, ResObj and m_bw_ErrMess
                             ' are read only after it closes.
                             Call myDB.SetAction(DAL_DB_Main.m_Action.GET_USER_BY_CODE, myForm.CHOSED_VALUE.Trim)

@@ -240,6 +240,36 @@ Public Class SalesTests
         Assert.Equal(60.0, oBill.PRICE)
         Assert.Equal(15.0, oBill.PDV)
     End Sub
+
+    ' With "Prijava djelatnika pri zatvaranju računa" on, closing a retail bill asks for the user's code: a wrong code
+    ' is refused ("Neispravna šifra!"), the code of a second user closes the bill, which is stored with that user.
+    <Fact>
+    Public Sub RetailBillClosedWithTheUsersCodeIsStoredWithThatUser()
+        Dim iA As Integer = NewArticle("Žarulja", 10)
+        NewTransferPaymentType()
+        SetUpPremises()
+        varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE = True
+        Dim sCode As String = Tag()
+        Dim iUser As Integer = CInt(Scalar("INSERT INTO USERS (USER_NAME, USR_SIFRA, USR_OIB, USER_ACTIVE, USR_IS_ACTIVE, USR_CAN_ADMINISTRATE_BILLS) VALUES ('blag" & sCode & "', '" & sCode & "', '69435151530', 1, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim iBill As Integer = 0, iAsked As Integer = 0
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iA, 1)
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                    iAsked = WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned("x" & sCode), Sub() Press(frm, "btnSave"))
+                    iAsked += WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned(sCode), Sub() Press(frm, "btnSave"))
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Neispravna šifra!"}, lShown.ToArray())
+        Assert.Equal(2, iAsked)
+        Assert.True(iBill > 0)
+        Assert.Equal(iUser, New FIN_Bill(iBill).USR_ID_FACTURED)
+    End Sub
+
     ' With bills issued together with their delivery note (FIN_HAVE_RACUN_OTPREMNICA) the offer's bill button opens the
     ' bill-and-delivery-note card: saved with the warehouse of the wholesale settings, the bill carries the offer's two
     ' items and totals (net 60.00, tax 15.00).
