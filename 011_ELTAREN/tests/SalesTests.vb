@@ -1046,4 +1046,37 @@ Public Class SalesTests
         Assert.Equal("frm_CRM_Note_Upit", sCard)
     End Sub
 
+    ' An offer saved with an enquiry chosen in its Upit (Novi upit in the picker) shows the enquiry's number in Upit when
+    ' it is opened again (ShowOfferDetail).
+    <Fact>
+    Public Sub OfferMadeFromAnEnquiryShowsItsNumberWhenReopened()
+        Dim sSubject As String = "Upit " & Tag(), iA As Integer = NewArticle("Kabel", 10)
+        Dim iOffer As Integer = 0, sUpit As String = ""
+        MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = NewCompany(), .CompanyName = "Kupac"})
+                    WhileOpen(Of DRATATO.frm_CRM_List_Upiti)(
+                        Sub(l)
+                            WhileOpen(Of frm_CRM_Note_Upit)(Sub(f)
+                                                                C(f, "txtSubject").Text = sSubject
+                                                                Press(f, "btnSave")
+                                                            End Sub, Sub() Press(l, "btnNew"))
+                            Press(l, "btnChose")
+                        End Sub, Sub() Press(frm, "btnListUpiti"))
+                    frm.AddArticleToGrid(iA, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    iOffer = CInt(frm.Text.Substring(4))
+                End Using
+                WhileOpen(Of frm_FIN_Offer)(Sub(f)
+                                                sUpit = C(f, "lblUpit").Text
+                                                f.Close()
+                                            End Sub, Sub() ShowOfferDetail(iOffer))
+            End Sub)
+        Assert.Matches("^\d+/\d{4}$", sUpit)
+        Assert.Equal(CStr(Scalar("SELECT NOT_LABEL FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'")), sUpit)
+    End Sub
+
 End Class
