@@ -381,7 +381,7 @@ Partial Public Class frm_POS
 
             e.Handled = True
             grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.NextCellByTab)
-            grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
+            grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
 
             ' NextCellByTab returns False at the last cell, which ends the loop.
             Dim C As UltraGridCell = grdStavke.ActiveCell
@@ -389,8 +389,8 @@ Partial Public Class frm_POS
                 ''Force non-editable cells to be skipped until you find an editable cell.
                 If grdStavke.PerformAction(UltraGridAction.NextCellByTab) = False Then Exit Do
 
-                ''Make sure the newly activated cell is not in edit mode
-                grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+                ''Make sure the newly activated cell is in edit mode
+                grdStavke.PerformAction(UltraGridAction.EnterEditMode)
 
                 ''Get a reference to the newly activated cell
                 C = grdStavke.ActiveCell

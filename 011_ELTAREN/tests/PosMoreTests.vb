@@ -112,6 +112,71 @@ Public Class PosMoreTests
         Assert.Contains("10.89", sReceipt)
     End Sub
 
+    ''' <summary>A mouse click in the middle of a cell of the till's grid, as the DataGridView gets it from the screen.</summary>
+    Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal iRow As Integer, ByVal sKey As String)
+        Dim oCol As DataGridViewColumn = g.Columns.Cast(Of DataGridViewColumn)().First(Function(x) x.DataPropertyName = sKey OrElse x.Name = sKey)
+        Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(oCol.Index, iRow, False)
+        Dim a As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each sMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, New Object() {a})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A key pressed in the grid as the message loop hands it on: to the cell's editor while one is open, else to the grid.</summary>
+    Private Shared Sub Key(ByVal g As DataGridView, ByVal k As Keys, Optional ByVal sChar As String = Nothing)
+        Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each iMsg As Integer In If(sChar Is Nothing, {&H100}, {&H100, &H102})
+            Dim t As Control = If(g.EditingControl IsNot Nothing AndAlso g.EditingControl.Visible, g.EditingControl, g)
+            Dim m As Message = Message.Create(t.Handle, iMsg, New IntPtr(If(iMsg = &H100, CInt(k), AscW(sChar))), IntPtr.Zero)
+            If Not t.PreProcessMessage(m) Then WndProc.Invoke(t, New Object() {m})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ' A line's quantity on the keyboard till changed by clicking its Kol. cell, typing and Enter: to 2, then again to 3
+    ' (after each Enter the till puts the empty add row into edit mode); then from the Artikal cell Tab skips the
+    ' read-only Jed. to Kol., where 4 is typed. The article list never opens, the line keeps its code.
+    <Fact>
+    Public Sub TillLineQuantityIsChangedTwiceAndByTab()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 10)
+        ' as a till's settings have them: its key handler reads the scanner's, its grid layout the font size
+        varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 8
+        Dim lQuantities As New List(Of Double)
+        Dim sCode As String = ""
+        Dim iListed As Integer = -1
+        Dim lShown As List(Of String) = MessagesOf(Sub() iListed = WhileOpen(Of frm_FIN_ArticleList)(
+            Sub(f) f.Close(),
+            Sub()
+                Using frm As New frm_POS
+                    frm.Show()
+                    Application.DoEvents()
+                    Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    frm.AddArticle(iKava, 1.0)
+                    Application.DoEvents()
+                    For Each sQty As String In {"2", "3"}
+                        ClickCell(g, 0, "QUANTITY")
+                        Key(g, CType(AscW(sQty), Keys), sQty)
+                        Key(g, Keys.Enter)
+                        lQuantities.Add(CDbl(grd.Rows(0).Cells("QUANTITY").Value))
+                    Next
+                    ClickCell(g, 0, "NAZIV")
+                    Key(g, Keys.Tab)
+                    Key(g, Keys.D4, "4")
+                    Key(g, Keys.Enter)
+                    lQuantities.Add(CDbl(grd.Rows(0).Cells("QUANTITY").Value))
+                    sCode = CStr(grd.Rows(0).Cells("CODE").Value)
+                End Using
+            End Sub))
+        Assert.Empty(lShown)
+        Assert.Equal(0, iListed)
+        Assert.Equal({2.0, 3.0, 4.0}, lQuantities)
+        Assert.False(String.IsNullOrEmpty(sCode))
+    End Sub
+
     ''' <summary>Opens the cash desk's pay-in / pay-out card as the cash-desk module does, enters the amount and text, saves.</summary>
     Private Shared Function CashEntry(ByVal bUplata As Boolean, ByVal dIznos As Double, ByVal sOpis As String) As FIN_Transaction
         Using frm As New frm_BLG_Transaction_Gotovina

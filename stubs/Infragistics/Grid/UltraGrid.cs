@@ -28,7 +28,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
     }
 
-    /// <summary>The grid's DataGridView: Enter ends the edit and stays on the row (it does not move down), and reaches the grid's KeyDown also while editing.</summary>
+    /// <summary>The grid's DataGridView: Enter ends the edit and stays on the row (it does not move down), and reaches the grid's KeyDown also while editing, as Tab does.</summary>
     class GridView : DataGridView
     {
         internal UltraGrid Owner;
@@ -40,6 +40,12 @@ namespace Infragistics.Win.UltraWinGrid
                 Owner.RaiseKeyDown(e);
                 if (!e.Handled && IsCurrentCellInEditMode) EndEdit();
                 return true;
+            }
+            if ((keyData & Keys.KeyCode) == Keys.Tab && (keyData & (Keys.Control | Keys.Alt)) == 0 && Owner != null)
+            {
+                var e = new KeyEventArgs(keyData);
+                Owner.RaiseKeyDown(e);
+                if (e.Handled) return true;
             }
             return base.ProcessDialogKey(keyData);
         }
@@ -178,7 +184,7 @@ namespace Infragistics.Win.UltraWinGrid
             // the current cell in a row past the list (the add row Mono made a row of) is let go first: reset under it, Mono kept that row alone
             if (Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex >= ListCount) { Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null); }
             Try(() => cm.Refresh());
-            if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell?.Row != cell.Row) ActiveCell = cell;
+            if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell != cell) ActiveCell = cell;
         }
 
         public void BeginUpdate() { if (updateDepth++ == 0) Dgv.SuspendLayout(); }
