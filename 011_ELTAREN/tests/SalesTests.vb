@@ -1047,39 +1047,10 @@ Public Class SalesTests
     End Sub
 
     ' An enquiry made from the offer's enquiry picker (Novi upit) is stored as an enquiry: the picker lists it, it is
-    ' chosen for the offer, and it opens again on the enquiry card (ShowNoteDetail: enquiry kinds 2-4).
+    ' chosen for the offer, the offer saved with it shows the enquiry's number in Upit when it is opened again
+    ' (ShowOfferDetail), and the enquiry opens again on the enquiry card (ShowNoteDetail: enquiry kinds 2-4).
     <Fact>
     Public Sub EnquiryMadeFromTheOfferOpensOnTheEnquiryCard()
-        Dim sSubject As String = "Upit " & Tag()
-        MessagesOf(
-            Sub()
-                Using frm As New frm_FIN_Offer(0)
-                    frm.Show()
-                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = NewCompany(), .CompanyName = "Kupac"})
-                    WhileOpen(Of DRATATO.frm_CRM_List_Upiti)(
-                        Sub(l)
-                            WhileOpen(Of frm_CRM_Note_Upit)(Sub(f)
-                                                                C(f, "txtSubject").Text = sSubject
-                                                                Press(f, "btnSave")
-                                                            End Sub, Sub() Press(l, "btnNew"))
-                            Press(l, "btnChose")
-                        End Sub, Sub() Press(frm, "btnListUpiti"))
-                    Assert.Matches("^\d+/\d{4} " & sSubject & "$", C(frm, "lblUpit").Text)
-                End Using
-            End Sub)
-        Dim gNote As Guid = CType(Scalar("SELECT NOT_ID FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'"), Guid)
-        Dim sCard As String = ""
-        MessagesOf(Sub() WhileOpen(Of frm_CRM_Note)(Sub(f)
-                                                        sCard = f.GetType().Name
-                                                        f.Close()
-                                                    End Sub, Sub() ShowNoteDetail(gNote)))
-        Assert.Equal("frm_CRM_Note_Upit", sCard)
-    End Sub
-
-    ' An offer saved with an enquiry chosen in its Upit (Novi upit in the picker) shows the enquiry's number in Upit when
-    ' it is opened again (ShowOfferDetail).
-    <Fact>
-    Public Sub OfferMadeFromAnEnquiryShowsItsNumberWhenReopened()
         Dim sSubject As String = "Upit " & Tag(), iA As Integer = NewArticle("Kabel", 10)
         Dim iOffer As Integer = 0, sUpit As String = ""
         MessagesOf(
@@ -1095,6 +1066,7 @@ Public Class SalesTests
                                                             End Sub, Sub() Press(l, "btnNew"))
                             Press(l, "btnChose")
                         End Sub, Sub() Press(frm, "btnListUpiti"))
+                    Assert.Matches("^\d+/\d{4} " & sSubject & "$", C(frm, "lblUpit").Text)
                     frm.AddArticleToGrid(iA, 1)
                     frm.Recalculate()
                     Press(frm, "btnSave")
@@ -1107,6 +1079,13 @@ Public Class SalesTests
             End Sub)
         Assert.Matches("^\d+/\d{4}$", sUpit)
         Assert.Equal(CStr(Scalar("SELECT NOT_LABEL FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'")), sUpit)
+        Dim gNote As Guid = CType(Scalar("SELECT NOT_ID FROM NOTES WHERE NOT_SUBJECT = '" & sSubject & "'"), Guid)
+        Dim sCard As String = ""
+        MessagesOf(Sub() WhileOpen(Of frm_CRM_Note)(Sub(f)
+                                                        sCard = f.GetType().Name
+                                                        f.Close()
+                                                    End Sub, Sub() ShowNoteDetail(gNote)))
+        Assert.Equal("frm_CRM_Note_Upit", sCard)
     End Sub
 
 End Class
