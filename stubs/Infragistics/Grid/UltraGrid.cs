@@ -145,7 +145,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (value == null) { Try(() => Dgv.CurrentCell = null); return; }
                 var r = value.DgvRow;
                 if (r == null || !r.Visible) return;
-                var ci = Dgv.CurrentCell != null && Dgv.Columns[Dgv.CurrentCell.ColumnIndex].Visible ? Dgv.CurrentCell.ColumnIndex : FirstVisibleColumn();
+                var ci = HasColumn(Dgv.CurrentCell) && Dgv.Columns[Dgv.CurrentCell.ColumnIndex].Visible ? Dgv.CurrentCell.ColumnIndex : FirstVisibleColumn();
                 if (ci >= 0) Try(() => Dgv.CurrentCell = r.Cells[ci]);
             }
         }
@@ -154,7 +154,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             get
             {
-                var c = Dgv.CurrentCell; var row = ActiveRow; var col = c == null ? null : ColumnOf(Dgv.Columns[c.ColumnIndex]);
+                var c = Dgv.CurrentCell; var row = ActiveRow; var col = HasColumn(c) ? ColumnOf(Dgv.Columns[c.ColumnIndex]) : null;
                 return row == null || col == null ? null : row.Cells[col];
             }
             set
@@ -788,10 +788,12 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         IEnumerable<DataGridViewRow> VisibleRows() => Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible && !r.IsNewRow);
+        /// <summary>False for no cell and for a current cell Mono left behind in a row it dropped, which has no column of this grid.</summary>
+        bool HasColumn(DataGridViewCell c) => c != null && c.ColumnIndex >= 0 && c.ColumnIndex < Dgv.Columns.Count;
         bool GoRow(DataGridViewRow r, DataGridViewCell cur)
         {
             if (r == null) return false;
-            var ci = cur != null && Dgv.Columns[cur.ColumnIndex].Visible ? cur.ColumnIndex : FirstVisibleColumn();
+            var ci = HasColumn(cur) && Dgv.Columns[cur.ColumnIndex].Visible ? cur.ColumnIndex : FirstVisibleColumn();
             if (ci < 0) return false;
             return Try(() => Dgv.CurrentCell = r.Cells[ci]);
         }
