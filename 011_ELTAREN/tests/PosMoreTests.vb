@@ -112,17 +112,6 @@ Public Class PosMoreTests
         Assert.Contains("10.89", sReceipt)
     End Sub
 
-    ''' <summary>A mouse click in the middle of a cell of the till's grid, as the DataGridView gets it from the screen.</summary>
-    Private Shared Sub ClickCell(ByVal g As DataGridView, ByVal iRow As Integer, ByVal sKey As String)
-        Dim oCol As DataGridViewColumn = g.Columns.Cast(Of DataGridViewColumn)().First(Function(x) x.DataPropertyName = sKey OrElse x.Name = sKey)
-        Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(oCol.Index, iRow, False)
-        Dim a As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
-        For Each sMethod As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            GetType(DataGridView).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, New Object() {a})
-        Next
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>A key pressed in the grid as the message loop hands it on: to the cell's editor while one is open, else to the grid.</summary>
     Private Shared Sub Key(ByVal g As DataGridView, ByVal k As Keys, Optional ByVal sChar As String = Nothing)
         Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -158,12 +147,14 @@ Public Class PosMoreTests
                     frm.AddArticle(iKava, 1.0)
                     Application.DoEvents()
                     For Each sQty As String In {"2", "3"}
-                        ClickCell(g, 0, "QUANTITY")
+                        EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                        Application.DoEvents()
                         Key(g, CType(AscW(sQty), Keys), sQty)
                         Key(g, Keys.Enter)
                         lQuantities.Add(CDbl(grd.Rows(0).Cells("QUANTITY").Value))
                     Next
-                    ClickCell(g, 0, "NAZIV")
+                    EntryFormsTests.ClickCell(g, 0, "NAZIV")
+                    Application.DoEvents()
                     Key(g, Keys.Tab)
                     Key(g, Keys.D4, "4")
                     Key(g, Keys.Enter)
