@@ -168,6 +168,86 @@ Public Class PosMoreTests
         Assert.False(String.IsNullOrEmpty(sCode))
     End Sub
 
+    ' "abc" typed into a till line's Kol. (4 x 10.00) and Enter: the till's Error handler clears the cell, its
+    ' AfterCellUpdate makes the emptied quantity 0 and recalculates: the line's Iznos and the bill's total follow.
+    <Fact>
+    Public Sub TillRefusedQuantityRecalculatesTheLineAndTheBill()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 10)
+        varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 8
+        Dim oQty As Object = Nothing, dIznos As Double = -1, sTotal As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS
+                    frm.Show()
+                    Application.DoEvents()
+                    Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    frm.AddArticle(iKava, 4.0)
+                    Application.DoEvents()
+                    EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                    Application.DoEvents()
+                    For Each c As Char In "abc"
+                        Key(g, CType(AscW(Char.ToUpper(c)), Keys), c)
+                    Next
+                    Key(g, Keys.Enter)
+                    oQty = grd.Rows(0).Cells("QUANTITY").Value
+                    dIznos = CDbl(grd.Rows(0).Cells("TOTAL_MPC").Value)
+                    sTotal = frm.Controls.Find("lblTotal", True)(0).Text
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(0.0, dIznos)
+        Assert.Equal(DoubleToString(0), sTotal)
+        Assert.Equal(0.0, CDbl(oQty))
+    End Sub
+
+    ' A1's Kol. changed to 2 and Enter (the till puts the empty row's Artikal into edit mode), then a click on the empty
+    ' row's Šifra and A2 typed there: A2 is a new line, A1's line keeps its code.
+    <Fact>
+    Public Sub TillClickOnTheEmptyRowAfterAQuantityChangeStaysThere()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 10)
+        Dim sCode2 As String = "K2-" & m_sTag
+        Dim o2 As New FIN_Artical With {.NAZIV = "Sok " & m_sTag, .SIFRA = sCode2, .MJERA = "kom", .TAXES_ID = 1, .PRICE = 16, .MPC = 20, .IS_ROBA = True}
+        o2.Insert()
+        varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 8
+        G_Postavke_LOCAL.Show_SIFRA = True
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = 1
+        Dim lCodes As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS
+                    frm.Show()
+                    Application.DoEvents()
+                    Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    frm.AddArticle(iKava, 1.0)
+                    Application.DoEvents()
+                    EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                    Application.DoEvents()
+                    Key(g, Keys.D2, "2")
+                    Key(g, Keys.Enter)
+                    EntryFormsTests.ClickCell(g, 1, "CODE")
+                    Application.DoEvents()
+                    For Each c As Char In sCode2
+                        Key(g, CType(AscW(Char.ToUpper(c)), Keys), c)
+                    Next
+                    Key(g, Keys.Enter)
+                    For i As Integer = 0 To grd.Rows.Count - 1
+                        lCodes.Add(CStr(grd.Rows(i).Cells("CODE").Value))
+                    Next
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(2, lCodes.Count)
+        Assert.False(String.IsNullOrEmpty(lCodes(0)))
+        Assert.Equal(sCode2, lCodes(1))
+    End Sub
+
     ''' <summary>Opens the cash desk's pay-in / pay-out card as the cash-desk module does, enters the amount and text, saves.</summary>
     Private Shared Function CashEntry(ByVal bUplata As Boolean, ByVal dIznos As Double, ByVal sOpis As String) As FIN_Transaction
         Using frm As New frm_BLG_Transaction_Gotovina

@@ -75,7 +75,7 @@ namespace Infragistics.Win.UltraWinGrid
         readonly Dictionary<object, UltraGridRow> rows = new Dictionary<object, UltraGridRow>();
         readonly Dictionary<Tuple<Appearance, Font>, Font> fonts = new Dictionary<Tuple<Appearance, Font>, Font>();
         Dictionary<object, int> indexMap; IList list; IBindingList bindingList; CurrencyManager cm;
-        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate; int updateDepth;
+        object dataSource; string dataMember = ""; bool initializing, binding, inInitRow, inCellUpdate, pendingListPick, columnsDirty, filterRowOn, codeEdit, rebuilding, initTemplate, inDataError; int updateDepth;
         UltraGridRow template, lastActiveRow; UltraGridColumn templateCol; object templateValue;
 
         public UltraGrid()
@@ -180,11 +180,13 @@ namespace Infragistics.Win.UltraWinGrid
         void SyncRows()
         {
             if (cm == null || binding || Dgv.Rows.Count - (Dgv.AllowUserToAddRows ? 1 : 0) <= ListCount) return;
-            var cell = ActiveCell;
-            // the current cell in a row past the list (the add row Mono made a row of) is let go first: reset under it, Mono kept that row alone
-            if (Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex >= ListCount) { Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null); }
+            var cell = ActiveCell; UltraGridColumn addRowCol = null;
+            // the current cell in a row past the list (the add row Mono made a row of) is let go first: reset under it, Mono kept that row alone;
+            // a cell of that row (a click on the add row) goes back to the add row
+            if (Dgv.CurrentCell != null && Dgv.CurrentCell.RowIndex >= ListCount) { if (cell == null) addRowCol = ColumnOf(Dgv.CurrentCell.OwningColumn); Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null); }
             Try(() => cm.Refresh());
             if (cell != null && !cell.Row.IsTemplate && cell.Row.Index >= 0 && ActiveCell != cell) ActiveCell = cell;
+            else if (addRowCol != null) ActiveCell = TemplateRow.Cells[addRowCol];
         }
 
         public void BeginUpdate() { if (updateDepth++ == 0) Dgv.SuspendLayout(); }
@@ -432,6 +434,8 @@ namespace Infragistics.Win.UltraWinGrid
                     value = Convert.ChangeType(value, Nullable.GetUnderlyingType(col.DataType) ?? col.DataType);
                 col.Property.SetValue(row.Item, value);
             }
+            // a value the Error handler puts into the refused cell goes into its open editor at once: AfterCellUpdate reads the cell's text
+            if (inDataError && row.Cells[col].IsInEditMode) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
             if (raise) RaiseAfterCellUpdate(row.Cells[col]);
         }
 
@@ -733,7 +737,7 @@ namespace Infragistics.Win.UltraWinGrid
             var cde = new CellDataErrorEventArgs(false);
             CellDataError?.Invoke(this, cde);
             ErrorEventArgs ee = null;
-            if (cde.RaiseErrorEvent) { ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception)); Error?.Invoke(this, ee); }
+            if (cde.RaiseErrorEvent) { ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception)); inDataError = true; try { Error?.Invoke(this, ee); } finally { inDataError = false; } }
             // the cell's value goes back into the editor that stays open, so the ends of the edit Mono makes when the form is
             // activated again after the box (the leaves of the grid) take that value, where the refused text brought the box back each time
             if (cde.RestoreOriginalValue && cde.StayInEditMode && Dgv.EditingControl != null && row != null && col != null) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
