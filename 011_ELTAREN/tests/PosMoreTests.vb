@@ -204,12 +204,12 @@ Public Class PosMoreTests
     End Sub
 
     ' A1's Kol. changed to 2 and Enter (the till puts the empty row's Artikal into edit mode), then a click on the empty
-    ' row's Šifra and A2 typed there: A2 is a new line, A1's line keeps its code.
+    ' row's Šifra and A2's code typed there (looked up as typed): A2 is a new line, A1's line keeps its code.
     <Fact>
     Public Sub TillClickOnTheEmptyRowAfterAQuantityChangeStaysThere()
         SetUpTill()
         Dim iKava As Integer = NewArticle("Kava " & m_sTag, 10)
-        Dim sCode2 As String = "K2-" & m_sTag
+        Dim sCode2 As String = "K2" & m_sTag
         Dim o2 As New FIN_Artical With {.NAZIV = "Sok " & m_sTag, .SIFRA = sCode2, .MJERA = "kom", .TAXES_ID = 1, .PRICE = 16, .MPC = 20, .IS_ROBA = True}
         o2.Insert()
         varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
