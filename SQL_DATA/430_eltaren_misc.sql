@@ -24,6 +24,11 @@ CREATE TABLE IF NOT EXISTS BILL_TYPES (
     BT_NAME VARCHAR(70) NOT NULL
 )
 GO
+-- The document types the bill cards store in BL_BT_ID: frm_FIN_Bill_VP 1, frm_FIN_Avans 2, the retail card and tills 7
+-- (11 once it has a partner: wholesale, "-V-"), frm_FIN_Bill_VP_Otpremnica_BS 9.
+INSERT IGNORE INTO BILL_TYPES (BT_ID, BT_NAME) VALUES
+ (1, 'Račun VP'), (2, 'Račun za predujam'), (7, 'Račun MP'), (9, 'Račun-otpremnica'), (11, 'Račun VP iz MP')
+GO
 
 CREATE TABLE IF NOT EXISTS BILL_SPECIFICATIONS (
     BS_ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,

@@ -144,4 +144,30 @@ Public Class FinanceTests
         Assert.Equal("Platitelj " & sTag & ", Ilica 1, 10000 Zagreb", CStr(oSlip("PLATITELJ_LONG")))
         Assert.Equal("U-" & sTag, CStr(oSlip("PRIMATELJ_POZIV_NA_BROJ")))
     End Sub
+
+    ' The bill list's "Dokument" filter: its picker lists the document types; Račun MP picked, the day's retail
+    ' bill is listed and the wholesale bill beside it is not.
+    <Fact>
+    Public Sub BillListDocumentFilterListsTheTypesAndKeepsThePickedOne()
+        Dim sTag As String = Tag()
+        Scalar("INSERT INTO BILLS (BL_LABEL, BL_BT_ID, BL_DATE_DOCUMENT, BL_PRICE, BL_PDV) VALUES ('M-" & sTag & "', 7, '2034-04-04 10:00', 80, 20)," &
+               " ('V-" & sTag & "', 1, '2034-04-04 11:00', 100, 25)")
+        Dim lTypes As List(Of String) = Nothing, lListed As List(Of String) = Nothing
+        MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIN_BillList_Administration(New BASE_FILTER With {.DateFrom = New Date(2034, 4, 4), .DateTo = New Date(2034, 4, 5)}, False)
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(Sub(l)
+                                                                     Dim g = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
+                                                                     lTypes = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("BT_NAME").Value)).ToList()
+                                                                     g.ActiveRow = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BT_NAME").Value) = "Račun MP")
+                                                                     Press(l, "btnChose")
+                                                                 End Sub, Sub() Ctl(Of CheckBox)(frm, "cbDokument").Checked = True))
+                    frm.btnFind_Click(Nothing, Nothing)
+                    lListed = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems").DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CStr(r("BL_LABEL"))).ToList()
+                End Using
+            End Sub)
+        Assert.Equal({"Račun MP", "Račun VP", "Račun VP iz MP", "Račun za predujam", "Račun-otpremnica"}, lTypes)
+        Assert.Equal({"M-" & sTag}, lListed)
+    End Sub
 End Class
