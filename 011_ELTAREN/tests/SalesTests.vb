@@ -270,6 +270,53 @@ Public Class SalesTests
         Assert.Equal(iUser, New FIN_Bill(iBill).USR_ID_FACTURED)
     End Sub
 
+    ' A retail bill card from an offer of two lines (the offer's Račun), closed with the user's code: a wrong code stops
+    ' the first Spremi; the next, with the right code, stores the bill and the card shows it as stored (its number,
+    ' Za platiti the stored total, its two lines), with no message.
+    <Fact>
+    Public Sub RetailBillFromAnOfferSavedAfterAWrongUsersCodeShowsTheStoredBill()
+        Dim iA As Integer = NewArticle("Kava", 10), iB As Integer = NewArticle("Čaj", 16)
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_LicenceStruct.IS_Maloprodaja_Registered = True
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        Dim sCode As String = Tag()
+        Scalar("INSERT INTO USERS (USER_NAME, USR_SIFRA, USR_OIB, USER_ACTIVE, USR_IS_ACTIVE, USR_CAN_ADMINISTRATE_BILLS) VALUES ('blag" & sCode & "', '" & sCode & "', '69435151530', 1, 1, 1)")
+        Dim iBill As Integer = 0, sTitle As String = "", sTotal As String = "", lLines As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER)
+                    frm.AddArticleToGrid(iA, 1)
+                    frm.AddArticleToGrid(iB, 1)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE = True
+                    ' The card is driven as a user does, a moment after it opens and after the refused code's box: the
+                    ' card's own work in between (its add row put back into edit) runs first.
+                    WhileOpen(Of frm_FIN_Bill_MP)(Sub(f) Later(Sub()
+                                                                   WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(f, "btnListPaymentType"))
+                                                                   WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned("x" & sCode), Sub() Press(f, "btnSave"))
+                                                                   Later(Sub()
+                                                                             WhileOpen(Of DRATATO.frm_HELP_EditTxt_ORIG)(Scanned(sCode), Sub() Press(f, "btnSave"))
+                                                                             iBill = f.m_Bill.ID
+                                                                             sTitle = C(f, "lblTitle").Text
+                                                                             sTotal = C(f, "lblTotal").Text
+                                                                             lLines = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value) & " " & r.Cells("QUANTITY").Text).ToList()
+                                                                             f.Close()
+                                                                         End Sub)
+                                                               End Sub), Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Neispravna šifra!"}, lShown.ToArray())
+        Assert.True(iBill > 0)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal("Račun broj:" & oBill.BROJRACUNA, sTitle)
+        Assert.Equal(DoubleToString(oBill.PRICE + oBill.PDV), sTotal)
+        Assert.Equal(New List(Of String) From {"Kava 1.00", "Čaj 1.00"}, lLines)
+    End Sub
+
     ' With bills issued together with their delivery note (FIN_HAVE_RACUN_OTPREMNICA) the offer's bill button opens the
     ' bill-and-delivery-note card: saved with the warehouse of the wholesale settings, the bill carries the offer's two
     ' items and totals (net 60.00, tax 15.00).
@@ -453,6 +500,16 @@ Public Class SalesTests
         End Try
         Assert.Contains(sBroj, lCells)
         Assert.Contains(lCells, Function(c) c.StartsWith("Traži:") AndAlso c.Contains(sKupac))
+    End Sub
+
+    ''' <summary>Runs oStep half a second later, from the message loop, as a user's next click comes.</summary>
+    Private Shared Sub Later(ByVal oStep As Action)
+        Dim oTimer As New Timer With {.Interval = 500}
+        AddHandler oTimer.Tick, Sub()
+                                    oTimer.Dispose()
+                                    oStep()
+                                End Sub
+        oTimer.Start()
     End Sub
 
     ''' <summary>Answers the payment-type picker with the type named sName.</summary>

@@ -242,6 +242,8 @@ namespace Infragistics.Win.UltraWinGrid
                 if (src is DataViewManager dvm && member == "" && dvm.DataSet.Tables.Count > 0) member = dvm.DataSet.Tables[0].TableName;
                 if (src is DataSet ds && member == "" && ds.Tables.Count > 0) member = ds.Tables[0].TableName;
                 var band = DisplayLayout.Bands[0];
+                // a current cell Mono left behind in a row it dropped cannot be left (Mono's OnCellLeave looks it up by its column, -1, and throws): it is let go in Mono's own field first
+                if (Dgv.CurrentCell != null && !HasColumn(Dgv.CurrentCell)) typeof(DataGridView).GetField("currentCell", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)?.SetValue(Dgv, null);
                 Dgv.DataSource = null;
                 if (src == null) { RebuildColumns(); return; }
                 list = ListBindingHelper.GetList(src, member) as IList;
