@@ -105,6 +105,19 @@ SELECT s.ZipCode, s.CityTown, 'HR' FROM (
 WHERE NOT EXISTS (SELECT 1 FROM ZIPCODES z WHERE z.ZipCode = s.ZipCode AND z.CityTown = s.CityTown)
 GO
 
+-- Bill kinds (no screen adds one): the default sales kind, which DB_SETTINGS.FIN_BILL_TYPE_ID names (with its name and
+-- print title) and a bill to a partner abroad may not take, a sales kind for a buyer abroad, and the input invoices' kind.
+INSERT INTO BILL_SPECIFICATIONS (BS_NAZIV, BS_ISPIS, BS_IS_IRA, BS_IS_URA, BS_IS_DEFAULT)
+SELECT s.BS_NAZIV, s.BS_ISPIS, s.IRA, 1 - s.IRA, s.DEF FROM (
+    SELECT 'Tuzemni račun' AS BS_NAZIV, 'Račun' AS BS_ISPIS, 1 AS IRA, 1 AS DEF UNION ALL
+    SELECT 'Račun za inozemstvo', 'Račun', 1, 0 UNION ALL SELECT 'Ulazni račun', 'Ulazni račun', 0, 0) s
+WHERE NOT EXISTS (SELECT 1 FROM BILL_SPECIFICATIONS b WHERE b.BS_NAZIV = s.BS_NAZIV)
+GO
+
+UPDATE DB_SETTINGS s JOIN BILL_SPECIFICATIONS b ON b.BS_IS_DEFAULT = 1
+SET s.FIN_BILL_TYPE_ID = b.BS_ID, s.BS_NAZIV = b.BS_NAZIV, s.BS_ISPIS = b.BS_ISPIS WHERE IFNULL(s.FIN_BILL_TYPE_ID, 0) = 0
+GO
+
 -- The largest quantity a line of a bill or till takes (only the super-administrator's screen sets it): left empty, every
 -- quantity typed is refused "Nedozvoljena količina!" and set back to 1.
 UPDATE DB_SETTINGS SET FIN_MAX_COUNT = 1000 WHERE FIN_MAX_COUNT IS NULL

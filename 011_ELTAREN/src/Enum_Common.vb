@@ -92,9 +92,9 @@ Public Enum eFORMS
     FINANCE_PODJELA_FIRMI_KOMPENZACIJA = 70
 End Enum
 
-''' <summary>Articles (43).</summary>
+''' <summary>The input invoices' bill kinds: list 56 (bill specifications), opened with option 4.</summary>
 Public Enum CommonArticalGrp
-    FIN_Artikli = 43
+    FIN_Artikli = 56
 End Enum
 
 ''' <summary>Bill types (1) and main article groups (4).</summary>

@@ -295,4 +295,36 @@ Public Class BillsAdvancesProjectsTests
         End Using
     End Sub
 
+    ' A wholesale bill from the offer of a buyer in Slovenija (the own company's country Hrvatska): with the default kind
+    ' it is refused as not domestic; the kind for abroad picked through its "Vrsta računa" button, it is saved with it.
+    <Fact>
+    Public Sub BillToABuyerAbroadIsSavedWithTheKindForAbroad()
+        Dim iA As Integer = NewArticle("Kabel", 100, 1)
+        Dim iComp As Integer = SetUpSales()
+        Scalar("UPDATE COMPANY SET ADDRES_COUNTRY = 'Slovenija' WHERE COMPANY_ID = " & iComp)
+        G_Postavke_DB.COMPANY.ADDRES_COUNTRY = "Hrvatska"
+        Dim iBill As Integer = 0
+        Dim lShown As List(Of String) = Answered("",
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    SavedOffer(frm, iComp, iA, 1)
+                    WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                      PickTransfer(f)
+                                                      Press(f, "btnSave")
+                                                      WhileOpen(Of frm_ITEM_LIST)(Sub(l)
+                                                                                      Dim grd = Ctl(Of UltraGrid)(l, "grdItems")
+                                                                                      grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Račun za inozemstvo")
+                                                                                      Press(l, "btnChose")
+                                                                                  End Sub, Sub() Press(f, "btnBilSpec"))
+                                                      Press(f, "btnSave")
+                                                      If f.ISChanged Then iBill = f.m_Bill.ID
+                                                      Press(f, "btnClose")
+                                                  End Sub, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Firma nije tuzemna. Odaberite ispravnu vrstu računa!"}, lShown.ToArray())
+        Assert.True(iBill > 0)
+        Assert.Equal("Račun za inozemstvo", CStr(Scalar("SELECT bs.BS_NAZIV FROM BILLS b JOIN BILL_SPECIFICATIONS bs ON bs.BS_ID = b.BL_BS_ID WHERE b.BL_ID = " & iBill)))
+    End Sub
+
 End Class

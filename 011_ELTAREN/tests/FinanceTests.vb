@@ -144,4 +144,38 @@ Public Class FinanceTests
         Assert.Equal("Platitelj " & sTag & ", Ilica 1, 10000 Zagreb", CStr(oSlip("PLATITELJ_LONG")))
         Assert.Equal("U-" & sTag, CStr(oSlip("PRIMATELJ_POZIV_NA_BROJ")))
     End Sub
+
+    ' A new input invoice from a supplier, with its payment type, dates and the supplier's number: without a bill kind it
+    ' is refused; the input invoices' kind picked through its "Vrsta računa" button, it is saved with that kind.
+    <Fact>
+    Public Sub InputInvoiceIsRefusedWithoutAKindAndSavedWithThePickedOne()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iSaved As Integer = 0, sKind As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_UlazniRacun
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.m_Bill.COMPANY_ID = iComp
+                    frm.m_Bill.PAYMENT_TYPE_ID = 3
+                    For Each sDate As String In {"dtDateDocument", "dtDateValuta", "dtDateDelivered", "dtDateKnjizenja"}
+                        Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, sDate).Value = Today
+                    Next
+                    C(frm, "txtPartnerNumber").Text = "D-" & Tag()
+                    Press(frm, "btnSave")
+                    WhileOpen(Of frm_ITEM_LIST)(Sub(l)
+                                                    Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
+                                                    grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Ulazni račun")
+                                                    Press(l, "btnChose")
+                                                End Sub, Sub() Press(frm, "btnListBillType"))
+                    sKind = C(frm, "lblBillType").Text
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iSaved = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Equal(New String() {"Odaberite vrstu računa!"}, lShown.ToArray())
+        Assert.Equal("Ulazni račun", sKind)
+        Assert.True(iSaved > 0)
+        Assert.Equal("Ulazni račun", CStr(Scalar("SELECT bs.BS_NAZIV FROM ULAZNI_RACUNI r JOIN BILL_SPECIFICATIONS bs ON bs.BS_ID = r.UR_BS_ID WHERE r.UR_ID = " & iSaved)))
+    End Sub
 End Class
