@@ -523,7 +523,8 @@ BEGIN
 END
 GO
 
--- The incoming bills list: partner, year / period, user, payment type, text, total range (INDEX <> 0), PAY_INDEX 1 unpaid / 2 paid,
+-- The incoming bills list: partner, year / period, user, payment type, text, total range (INDEX <> 0), PAY_INDEX 1 unpaid (nothing paid
+-- yet, also a new bill without lines) / 2 paid,
 -- service order, profit centre.
 CREATE OR REPLACE PROCEDURE FIN_ULAZNIRACUN_Get_By_Filter(p_COMPANY_ID BIGINT, p_YEAR INT, p_DATE_START DATETIME(3), p_DATE_END DATETIME(3),
     p_USR_ID INT, p_UR_NP_ID INT, p_FIND_STRING VARCHAR(50), p_TOTAL_OD DECIMAL(18,2), p_TOTAL_DO DECIMAL(18,2), p_INDEX INT, p_PAY_INDEX INT,
@@ -552,7 +553,7 @@ BEGIN
                OR r.UR_DESCRIPTION LIKE CONCAT('%', p_FIND_STRING, '%') OR c.CompanyName LIKE CONCAT('%', p_FIND_STRING, '%'))
     ) x
     WHERE (COALESCE(p_INDEX, 0) = 0 OR ((p_TOTAL_OD IS NULL OR x.UR_TOTAL_MPC >= p_TOTAL_OD) AND (p_TOTAL_DO IS NULL OR x.UR_TOTAL_MPC <= p_TOTAL_DO)))
-      AND (COALESCE(p_PAY_INDEX, 0) = 0 OR (p_PAY_INDEX = 1 AND x.UR_PLACENO < x.UR_TOTAL_MPC) OR (p_PAY_INDEX = 2 AND x.UR_PLACENO >= x.UR_TOTAL_MPC))
+      AND (COALESCE(p_PAY_INDEX, 0) = 0 OR (p_PAY_INDEX = 1 AND (x.UR_PLACENO = 0 OR x.UR_PLACENO < x.UR_TOTAL_MPC)) OR (p_PAY_INDEX = 2 AND x.UR_PLACENO > 0 AND x.UR_PLACENO >= x.UR_TOTAL_MPC))
     ORDER BY x.UR_DATE_DOCUMENT DESC, x.UR_ID DESC;
 END
 GO

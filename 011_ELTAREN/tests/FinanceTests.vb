@@ -204,4 +204,46 @@ Public Class FinanceTests
         Assert.True(iSaved > 0)
         Assert.Equal("Ulazni račun", CStr(Scalar("SELECT bs.BS_NAZIV FROM ULAZNI_RACUNI r JOIN BILL_SPECIFICATIONS bs ON bs.BS_ID = r.UR_BS_ID WHERE r.UR_ID = " & iSaved)))
     End Sub
+
+    ' The control centre's "Lista ulaznih računa", its Novi: an input invoice of a supplier saved there today (no lines yet)
+    ' is listed by the list with its default filter.
+    <Fact>
+    Public Sub InputInvoiceSavedTodayIsListedByTheInputInvoiceList()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iSaved As Integer = 0, lListed As New List(Of Integer), sTotal As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using cc As New frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
+                    cc.Show()
+                    WhileOpen(Of frm_FIN_UlazniRacunAdministration)(
+                        Sub(l)
+                            WhileOpen(Of frm_FIN_UlazniRacun)(
+                                Sub(frm)
+                                    frm.m_Bill.COMPANY_ID = iComp
+                                    frm.m_Bill.PAYMENT_TYPE_ID = 3
+                                    For Each sDate As String In {"dtDateDocument", "dtDateValuta", "dtDateDelivered", "dtDateKnjizenja"}
+                                        Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, sDate).Value = Today
+                                    Next
+                                    C(frm, "txtPartnerNumber").Text = "D-" & Tag()
+                                    WhileOpen(Of frm_ITEM_LIST)(Sub(k)
+                                                                    Dim g = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(k, "grdItems")
+                                                                    g.ActiveRow = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Ulazni račun")
+                                                                    Press(k, "btnChose")
+                                                                End Sub, Sub() Press(frm, "btnListBillType"))
+                                    Press(frm, "btnSave")
+                                    iSaved = frm.m_Bill.ID
+                                    frm.Close()
+                                End Sub, Sub() Press(l, "btnNew"))
+                            Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
+                            lListed.AddRange(grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CInt(r.Cells("UR_ID").Value)))
+                            sTotal = C(l, "lblTotal").Text
+                            l.Close()
+                        End Sub, Sub() Press(cc, "btnListUlazRacuna"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.True(iSaved > 0)
+        Assert.Contains(iSaved, lListed)
+        Assert.StartsWith("Računa: " & lListed.Count, sTotal)
+    End Sub
 End Class
