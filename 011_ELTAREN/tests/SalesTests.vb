@@ -317,6 +317,39 @@ Public Class SalesTests
         Assert.Equal(New List(Of String) From {"Kava 1.00", "Čaj 1.00"}, lLines)
     End Sub
 
+    ' A retail bill card opened from an offer of two lines (the offer's Račun), without the articles' value list, puts
+    ' the cursor on its add row once: left idle for a second it changes none of its lines (no cell update comes).
+    <Fact>
+    Public Sub RetailBillFromAnOfferStaysStillWhenIdle()
+        Dim iA As Integer = NewArticle("Kava", 10), iB As Integer = NewArticle("Čaj", 16)
+        SetUpPremises()
+        G_LicenceStruct.IS_Maloprodaja_Registered = True
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        Dim iUpdates As Integer = 0, iLines As Integer = 0
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Offer(0)
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           frm.AddArticleToGrid(iA, 1)
+                           frm.AddArticleToGrid(iB, 1)
+                           frm.Recalculate()
+                           Press(frm, "btnSave")
+                           WhileOpen(Of frm_FIN_Bill_MP)(Sub(f)
+                                                             Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdStavke")
+                                                             Later(Sub()
+                                                                       AddHandler grd.AfterCellUpdate, Sub(s, e) iUpdates += 1
+                                                                       Later(Sub()
+                                                                                 iLines = grd.Rows.Count
+                                                                                 f.Close()
+                                                                             End Sub)
+                                                                   End Sub)
+                                                         End Sub, Sub() Press(frm, "btnBill"))
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal(0, iUpdates)
+        Assert.Equal(2, iLines)
+    End Sub
+
     ' With bills issued together with their delivery note (FIN_HAVE_RACUN_OTPREMNICA) the offer's bill button opens the
     ' bill-and-delivery-note card: saved with the warehouse of the wholesale settings, the bill carries the offer's two
     ' items and totals (net 60.00, tax 15.00).

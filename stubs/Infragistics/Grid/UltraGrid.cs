@@ -161,6 +161,9 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 if (value == null) { Try(() => Dgv.CurrentCell = null); return; }
                 var c = value.DgvCell;
+                // Mono moves the list's position to the add row's index, which the list takes as its last item, and the current cell
+                // follows it there: for a cell of the add row the position goes to the last item first, so it stays put
+                if (c != null && c.Visible && value.Row.IsTemplate && cm != null && ListCount > 0) Try(() => cm.Position = ListCount - 1);
                 if (c != null && c.Visible) Try(() => Dgv.CurrentCell = c);
             }
         }
