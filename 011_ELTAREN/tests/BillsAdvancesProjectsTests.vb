@@ -311,11 +311,7 @@ Public Class BillsAdvancesProjectsTests
                     WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
                                                       PickTransfer(f)
                                                       Press(f, "btnSave")
-                                                      WhileOpen(Of frm_ITEM_LIST)(Sub(l)
-                                                                                      Dim grd = Ctl(Of UltraGrid)(l, "grdItems")
-                                                                                      grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Račun za inozemstvo")
-                                                                                      Press(l, "btnChose")
-                                                                                  End Sub, Sub() Press(f, "btnBilSpec"))
+                                                      WhileOpen(Of frm_ITEM_LIST)(Sub(l) ProductionOperationsTests.PickRow(l, "BS_NAZIV", "Račun za inozemstvo", "btnChose"), Sub() Press(f, "btnBilSpec"))
                                                       Press(f, "btnSave")
                                                       If f.ISChanged Then iBill = f.m_Bill.ID
                                                       Press(f, "btnClose")

@@ -158,10 +158,8 @@ Public Class FinanceTests
                 Using frm As New frm_FIN_BillList_Administration(New BASE_FILTER With {.DateFrom = New Date(2034, 4, 4), .DateTo = New Date(2034, 4, 5)}, False)
                     frm.Show()
                     Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(Sub(l)
-                                                                     Dim g = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
-                                                                     lTypes = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("BT_NAME").Value)).ToList()
-                                                                     g.ActiveRow = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BT_NAME").Value) = "Račun MP")
-                                                                     Press(l, "btnChose")
+                                                                     lTypes = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("BT_NAME").Value)).ToList()
+                                                                     ProductionOperationsTests.PickRow(l, "BT_NAME", "Račun MP", "btnChose")
                                                                  End Sub, Sub() Ctl(Of CheckBox)(frm, "cbDokument").Checked = True))
                     frm.btnFind_Click(Nothing, Nothing)
                     lListed = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems").DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CStr(r("BL_LABEL"))).ToList()
@@ -182,18 +180,9 @@ Public Class FinanceTests
                 Using frm As New frm_FIN_UlazniRacun
                     frm.Show()
                     frm.SetMode(3)
-                    frm.m_Bill.COMPANY_ID = iComp
-                    frm.m_Bill.PAYMENT_TYPE_ID = 3
-                    For Each sDate As String In {"dtDateDocument", "dtDateValuta", "dtDateDelivered", "dtDateKnjizenja"}
-                        Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, sDate).Value = Today
-                    Next
-                    C(frm, "txtPartnerNumber").Text = "D-" & Tag()
+                    FillInputInvoice(frm, iComp)
                     Press(frm, "btnSave")
-                    WhileOpen(Of frm_ITEM_LIST)(Sub(l)
-                                                    Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
-                                                    grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Ulazni račun")
-                                                    Press(l, "btnChose")
-                                                End Sub, Sub() Press(frm, "btnListBillType"))
+                    WhileOpen(Of frm_ITEM_LIST)(Sub(l) ProductionOperationsTests.PickRow(l, "BS_NAZIV", "Ulazni račun", "btnChose"), Sub() Press(frm, "btnListBillType"))
                     sKind = C(frm, "lblBillType").Text
                     Press(frm, "btnSave")
                     If frm.ISChanged Then iSaved = frm.m_Bill.ID
@@ -219,17 +208,8 @@ Public Class FinanceTests
                         Sub(l)
                             WhileOpen(Of frm_FIN_UlazniRacun)(
                                 Sub(frm)
-                                    frm.m_Bill.COMPANY_ID = iComp
-                                    frm.m_Bill.PAYMENT_TYPE_ID = 3
-                                    For Each sDate As String In {"dtDateDocument", "dtDateValuta", "dtDateDelivered", "dtDateKnjizenja"}
-                                        Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, sDate).Value = Today
-                                    Next
-                                    C(frm, "txtPartnerNumber").Text = "D-" & Tag()
-                                    WhileOpen(Of frm_ITEM_LIST)(Sub(k)
-                                                                    Dim g = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(k, "grdItems")
-                                                                    g.ActiveRow = g.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(r) CStr(r.Cells("BS_NAZIV").Value) = "Ulazni račun")
-                                                                    Press(k, "btnChose")
-                                                                End Sub, Sub() Press(frm, "btnListBillType"))
+                                    FillInputInvoice(frm, iComp)
+                                    WhileOpen(Of frm_ITEM_LIST)(Sub(k) ProductionOperationsTests.PickRow(k, "BS_NAZIV", "Ulazni račun", "btnChose"), Sub() Press(frm, "btnListBillType"))
                                     Press(frm, "btnSave")
                                     iSaved = frm.m_Bill.ID
                                     frm.Close()
@@ -245,5 +225,15 @@ Public Class FinanceTests
         Assert.True(iSaved > 0)
         Assert.Contains(iSaved, lListed)
         Assert.StartsWith("Računa: " & lListed.Count, sTotal)
+    End Sub
+
+    ''' <summary>An input invoice card filled as a user fills it for a supplier: payment by transfer, today's dates, the supplier's number.</summary>
+    Private Shared Sub FillInputInvoice(ByVal frm As frm_FIN_UlazniRacun, ByVal iComp As Integer)
+        frm.m_Bill.COMPANY_ID = iComp
+        frm.m_Bill.PAYMENT_TYPE_ID = 3
+        For Each sDate As String In {"dtDateDocument", "dtDateValuta", "dtDateDelivered", "dtDateKnjizenja"}
+            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, sDate).Value = Today
+        Next
+        C(frm, "txtPartnerNumber").Text = "D-" & Tag()
     End Sub
 End Class

@@ -41,7 +41,7 @@ Public Class ProductionOperationsTests
         Return Ctl(Of UltraGrid)(f, "grdItems").Rows.Count > 0
     End Function
 
-    Private Shared Sub PickRow(ByVal f As Form, ByVal sColumn As String, ByVal oValue As Object, ByVal sButton As String)
+    Friend Shared Sub PickRow(ByVal f As Form, ByVal sColumn As String, ByVal oValue As Object, ByVal sButton As String)
         Dim grd As UltraGrid = Ctl(Of UltraGrid)(f, "grdItems")
         grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) Equals(CStr(r.Cells(sColumn).Value), CStr(oValue)))
         Press(f, sButton)

@@ -440,7 +440,7 @@ namespace Infragistics.Win.UltraWinGrid
                 col.Property.SetValue(row.Item, value);
             }
             // a value the Error handler puts into the refused cell goes into its open editor at once: AfterCellUpdate reads the cell's text
-            if (inDataError && row.Cells[col].IsInEditMode) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
+            if (inDataError && row.Cells[col].IsInEditMode) RefillEditor(row, col);
             if (raise) RaiseAfterCellUpdate(row.Cells[col]);
         }
 
@@ -745,7 +745,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (cde.RaiseErrorEvent) { ee = new ErrorEventArgs(new DataErrorInfo(row != null && col != null ? row.Cells[col] : null, row, e.Exception)); inDataError = true; try { Error?.Invoke(this, ee); } finally { inDataError = false; } }
             // the cell's value goes back into the editor that stays open, so the ends of the edit Mono makes when the form is
             // activated again after the box (the leaves of the grid) take that value, where the refused text brought the box back each time
-            if (cde.RestoreOriginalValue && cde.StayInEditMode && Dgv.EditingControl != null && row != null && col != null) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
+            if (cde.RestoreOriginalValue && cde.StayInEditMode && Dgv.EditingControl != null && row != null && col != null) RefillEditor(row, col);
             if (cde.RestoreOriginalValue && !cde.StayInEditMode) Dgv.CancelEdit();
             if (ee != null && !ee.Cancel && Error == null && CellDataError == null) MessageBox.Show(e.Exception?.Message ?? "Data error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error);
             e.Cancel = cde.StayInEditMode;
@@ -796,6 +796,8 @@ namespace Infragistics.Win.UltraWinGrid
             }
         }
 
+        /// <summary>The open editor shows the cell's value as stored, with no edit of its own raised.</summary>
+        void RefillEditor(UltraGridRow row, UltraGridColumn col) { codeEdit = true; try { Dgv.EditingControl.Text = FormatValue(col, GetCellValue(row, col)); } finally { codeEdit = false; } }
         IEnumerable<DataGridViewRow> VisibleRows() => Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible && !r.IsNewRow);
         /// <summary>False for no cell and for a current cell Mono left behind in a row it dropped, which has no column of this grid.</summary>
         bool HasColumn(DataGridViewCell c) => c != null && c.ColumnIndex >= 0 && c.ColumnIndex < Dgv.Columns.Count;
