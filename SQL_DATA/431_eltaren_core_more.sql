@@ -457,3 +457,18 @@ BEGIN
     SELECT id FROM SWING_WMS_STAVKE WHERE SDS_UUID = p_SDS_UUID;
 END
 GO
+-- Swing's invoices, as Swing keeps them: number, date, amount and the project they bill (our seller order's label, sent
+-- to it with the documents above); Swing's PRODUX_SWING__GetRacuni lists them for our import (ZADUZENJA_SWING_InsertUpdate).
+CREATE TABLE IF NOT EXISTS SWING_RACUNI (
+    id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    broj VARCHAR(50) NOT NULL,
+    datum DATETIME(3) NOT NULL,
+    iznos DECIMAL(18,2) NOT NULL DEFAULT 0,
+    oznaka_projekta VARCHAR(50) NULL
+)
+GO
+CREATE OR REPLACE PROCEDURE PRODUX_SWING__GetRacuni()
+BEGIN
+    SELECT id, broj, datum, iznos, oznaka_projekta FROM SWING_RACUNI ORDER BY datum, id;
+END
+GO

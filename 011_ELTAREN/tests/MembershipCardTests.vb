@@ -40,7 +40,7 @@ Public Class MembershipCardTests
     End Function
 
     ''' <summary>Picks option iOption of an open choice form.</summary>
-    Private Shared Sub Choose(ByVal frm As frm_BASE_ChoseFORM, ByVal iOption As Integer)
+    Friend Shared Sub Choose(ByVal frm As frm_BASE_ChoseFORM, ByVal iOption As Integer)
         Dim grd As UltraGrid = CType(frm.GetType().GetProperty("grdItems", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), UltraGrid)
         grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = iOption)
         frm.StartActiveRowOption()
