@@ -985,4 +985,26 @@ Public Class ReportMoreTests
             If frm IsNot Nothing Then frm.Dispose()
         End Try
     End Sub
+
+    ' The hairdresser recapitulation by employee (back office), by main article group: an employee's lines of two groups of one
+    ' main group in 2068, listed per group at first, come to one row of the main group.
+    <Fact>
+    Public Sub SalonRecapByEmployeePerMainGroup()
+        Dim s As String = Tag()
+        Dim iAGM As Integer = CInt(Exec("INSERT INTO ARTIKAL_GRUPE_MAIN (AGM_NAME) VALUES ('Njega " & s & "'); SELECT LAST_INSERT_ID()"))
+        Exec("INSERT INTO ARTIKAL_GRUPE (AG_NAME, AG_AGM_ID) VALUES ('Šišanje " & s & "', " & iAGM & "), ('Bojanje " & s & "', " & iAGM & ");" & vbCrLf &
+             "INSERT INTO ARTIKLI (ART_NAZIV, ART_GROUP_ID) SELECT AG_NAME, AG_ID FROM ARTIKAL_GRUPE WHERE AG_AGM_ID = " & iAGM)
+        Dim iSN As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI (SN_DATE_CREATED, SN_USER_ID_ODRADIO) VALUES ('2068-04-05 10:00', 1); SELECT LAST_INSERT_ID()"))
+        Exec("INSERT INTO SERVISNINALOZI_ARTIKLI (SNA_SN_ID, SNA_ART_ID, SNA_COUNT, SNA_MPC_WITH_DISCOUNT) SELECT " & iSN & ", a.ART_ID, 2, 15" &
+             " FROM ARTIKLI a JOIN ARTIKAL_GRUPE g ON g.AG_ID = a.ART_GROUP_ID WHERE g.AG_AGM_ID = " & iAGM)
+        Report(Function() New frm_IZV_FRIZ_GRUPE_PO_DJELATNICIMA(Year(2068), False),
+               Sub(frm)
+                   Assert.Equal(2, frm.ResultTable.Rows.Count)
+                   Ctl(Of CheckBox)(frm, "cbMainGroup").Checked = True
+                   Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
+                   Dim r As DataRow = frm.ResultTable.Rows.Cast(Of DataRow).Single()
+                   Assert.Equal("Njega " & s, CStr(r("AGM_NAME")))
+                   Assert.Equal("1|4|60", r("BROJ_NALOGA") & "|" & CDec(r("KOLICINA")).ToString("0") & "|" & CDec(r("IZNOS")).ToString("0"))
+               End Sub)
+    End Sub
 End Class
