@@ -175,6 +175,26 @@ Public Class MembershipListsTests
         End Using
     End Sub
 
+    ' The charges list's group mail ("Slanje zaduženja eMail-om") lists each charge's contact with its ID and e-mail.
+    <Fact>
+    Public Sub ChargesListsGroupMailGoesToEachChargedContactsAddress()
+        Dim oType As BASE_FILTER = ChargedType()
+        Scalar("UPDATE CONTACTS SET EMAIL = CONCAT(LOWER(FIRST_NAME), @p0, '@clan.hr') WHERE ID IN (SELECT ZAD_CONTACT_ID FROM MEM_ZADUZENJA WHERE ZAD_MEM_MTY_ID = @p0)", oType.CLANARINA_TIP_ID)
+        Dim aTo As String() = Nothing
+        Using frm As New frm_MEM_ZaduzenjaLista(New BASE_FILTER With {.CLANARINA_TIP_ID = oType.CLANARINA_TIP_ID, .CLANARINA_TIP = oType.CLANARINA_TIP}, False)
+            frm.Show()
+            Application.DoEvents()
+            Assert.Equal(1, WhileOpen(Of frm_ALATI_GM)(Sub(f)
+                                                          aTo = Ctl(Of UltraGrid)(f, "grdContacts").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("NAME").Value) & " " & CStr(r.Cells("EMAIL").Value) & " " &
+                                                              CStr(Scalar("SELECT EMAIL FROM CONTACTS WHERE ID = @p0", r.Cells("CONTACT_ID").Value))).ToArray()
+                                                          f.Close()
+                                                      End Sub, Sub() Press(frm, "btnSendMail")))
+        End Using
+        Dim sTip As String = oType.CLANARINA_TIP_ID.ToString()
+        Assert.Equal({"Ana Član ana" & sTip & "@clan.hr ana" & sTip & "@clan.hr", "Ana Član ana" & sTip & "@clan.hr ana" & sTip & "@clan.hr",
+                      "Marko Član marko" & sTip & "@clan.hr marko" & sTip & "@clan.hr"}, aTo)
+    End Sub
+
     <Fact>
     Public Sub CardsListAsksAUserWithoutTheRightForThreeLettersAndFiltersByStatus()
         Dim oType As BASE_FILTER = ChargedType()
