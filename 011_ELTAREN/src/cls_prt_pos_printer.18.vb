@@ -118,11 +118,11 @@ Partial Public Class cls_prt_pos_printer
                     ART_SIFRA = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "ART_SIFRA")
                     ART_OPIS = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "SOA_ART_OPIS")
                     ROW_COUNT = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "SOA_COUNT")
-                    PRICE = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "MPC")
+                    PRICE = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "SOA_MPC")
                     ' Row total at the discounted retail price, rounded to 2 decimals per row.
                     ' Example: 3 × 9.00 = 27.00.
-                    UKUPNO_BEZPOPUSTA = Math.Round(ROW_COUNT * mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "MPC_WITH_DISCOUNT"), 2)
-                    PRICE_WITH_DISCOUNT = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "MPC_WITH_DISCOUNT")
+                    UKUPNO_BEZPOPUSTA = Math.Round(ROW_COUNT * mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "SOA_MPC_RABAT"), 2)
+                    PRICE_WITH_DISCOUNT = mod_Global.GetStringValue(OBJ.dtArticals.Rows(ti), "SOA_MPC_RABAT")
                     ' Sign is flipped so a positive SOA_DISCOUNT prints with a minus. Example: 10
                     ' prints as "POPUST (-10%)" and 12.5 as "-12.5%", because "##0.##" drops
                     ' trailing zeros.

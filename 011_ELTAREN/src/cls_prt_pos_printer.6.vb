@@ -105,11 +105,11 @@ Partial Public Class cls_prt_pos_printer
                 ' Values are read as strings and converted with CType, which uses the current
                 ' culture. An empty or non-numeric cell throws, which ends the whole print in the
                 ' Catch below.
-                cijena = CType(mod_Global.GetStringValue(FP.dtArticals.Rows(jj), "MPC"), Double)
+                cijena = CType(mod_Global.GetStringValue(FP.dtArticals.Rows(jj), "SOA_MPC"), Double)
                 kolicina = CType(mod_Global.GetStringValue(FP.dtArticals.Rows(jj), "SOA_COUNT"), Double)
                 ' The discounted price is rounded to cents before it is multiplied. For example,
                 ' 8.004 becomes 8.00, and with a quantity of 3 the line adds 24.00 to the total.
-                cijena_2 = Math.Round(mod_Global.GetValue(FP.dtArticals.Rows(jj), "MPC_WITH_DISCOUNT"), 2)
+                cijena_2 = Math.Round(mod_Global.GetValue(FP.dtArticals.Rows(jj), "SOA_MPC_RABAT"), 2)
                 iznos_2 = kolicina * cijena_2
                 ' Popust is only tested against zero here, so its sign does not affect the sales
                 ' order output.

@@ -758,4 +758,29 @@ Public Class PosMoreTests
         Assert.Contains("9.90", sReceipt)
     End Sub
 
+    ' A retail seller order (no partner: the retail slip) printed with its card's "Ispis POS": the receipt printer's
+    ' file has each line at its retail price, quantity and amount, the discount of the discounted line, and the total.
+    <Fact>
+    Public Sub SellerOrderSlipPrintsItsLinesAtRetailPrices()
+        SetUpTill()
+        Dim iSO As Integer = CInt(Scalar("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, 'PN-" & m_sTag & "', 1, NOW(), NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_ART_OPIS, SOA_COUNT, SOA_PRICE, SOA_MPC, SOA_DISCOUNT, SOA_MPC_RABAT, SOA_MJERA, SOA_TAX_ID) VALUES (" &
+               iSO & ", " & NewArticle("Kruh " & m_sTag, 10) & ", 'Kruh " & m_sTag & "', 2, 8, 10, 10, 9, 'kom', 1), (" & iSO & ", " & NewArticle("Sir " & m_sTag, 7.5) & ", 'Sir " & m_sTag & "', 1, 6, 7.5, 0, 7.5, 'kom', 1)")
+        Dim bMP As Boolean = G_LicenceStruct.IS_Maloprodaja_Registered
+        G_LicenceStruct.IS_Maloprodaja_Registered = True
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 8 ' the card's grid font (0 is refused by GDI+)
+        Try
+            Assert.Equal(1, WhileOpen(Of frm_FIN_SellerOrder)(Sub(f)
+                                                                  Press(f, "btnPrint_POS")
+                                                                  f.Close()
+                                                              End Sub, Sub() ShowSellerOrderDetail(iSO)))
+        Finally
+            G_LicenceStruct.IS_Maloprodaja_Registered = bMP
+        End Try
+        Dim sSlip As String = File.ReadAllText(G_ApplicationPath & str_CONFIG_FILE_NAME_Print)
+        Assert.Contains("PN-" & m_sTag, sSlip)
+        Assert.Matches("Kruh " & m_sTag & " +10\.00 +2\.00 +20\.00\r?\nKruh " & m_sTag & " +POPUST +-2\.00\r?\nSir " & m_sTag & " +7\.50 +1\.00 +7\.50", sSlip)
+        Assert.Matches("Ukupno EUR: +25\.50", sSlip)
+    End Sub
+
 End Class
