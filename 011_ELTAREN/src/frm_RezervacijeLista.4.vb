@@ -69,7 +69,7 @@ Partial Public Class frm_RezervacijeLista
 	Private Sub grdItems_InitializeRow(ByVal sender As Object, e As InitializeRowEventArgs) Handles grdItems.InitializeRow
 		Try
 			' A value CInt cannot convert ends in the empty Catch, leaving that row untinted.
-			Dim boja As Integer = CInt(GetValue(e.Row, "SOS_CRRS_HEADER_COLOROLOR"))
+			Dim boja As Integer = CInt(GetValue(e.Row, "RRS_HEADER_COLOR"))
 			' Stored colours of 0 and -1 mean no colour, so such rows keep the grid's default
 			' background.
 			If boja <> -1 And boja <> 0 Then

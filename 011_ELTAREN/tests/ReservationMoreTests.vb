@@ -187,6 +187,21 @@ Public Class ReservationMoreTests
         End Try
     End Sub
 
+    ' The reservation list (frm_RezervacijeLista, as the hotel window opens it: this month up to today) tints a
+    ' reservation's row in its status's colour: today's, marked "Potvrđeno", in that seeded status's light green.
+    <Fact>
+    Public Sub ReservationList_TintsARowInItsStatusColour()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(0, Nothing)
+        oRez.STATUS_ID = CInt(Scalar("SELECT RRS_ID FROM RESOURCES_REZERVACIJE_STATUSI WHERE RRS_NAME = 'Potvrđeno'"))
+        oRez.Update()
+        Using frm As New frm_RezervacijeLista(New BASE_FILTER With {.DateFrom = Now.AddDays(-7), .DateTo = Now.AddMonths(3)}, False)
+            Assert.Empty(MessageBoxesOf(AddressOf frm.Show))
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+            DRATATO.mod_Functions.GridRowSelect(grd, oRez.ID, "RR_ID")
+            Assert.Equal(CInt(Scalar("SELECT RRS_HEADER_COLOR FROM RESOURCES_REZERVACIJE_STATUSI WHERE RRS_NAME = 'Potvrđeno'")), grd.ActiveRow.Appearance.BackColor.ToArgb())
+        End Using
+    End Sub
+
     ' "Akcije" > "Slanje potvrde rezervacije na SMS" on a reservation's card (frm_REZ_RezervacijaItem2, read
     ' mode): refused while SMS is not activated; activated, the reminder made from the SMS_REZERVACIJA
     ' template goes to the SMS service (the SOAP stand-in on 127.0.0.1), which journals it.
