@@ -101,6 +101,8 @@ Public Class CAMP_SendEmail
             cr = New System.Net.NetworkCredential(m_smtp_username, m_smtp_password)
             s.Credentials = cr
             s.Send(message)
+            ' Closes the attached files, which a caller may write again for its next mail.
+            message.Attachments.Dispose()
 
         Next to_email
 

@@ -175,24 +175,80 @@ Public Class MembershipListsTests
         End Using
     End Sub
 
-    ' The charges list's group mail ("Slanje zaduženja eMail-om") lists each charge's contact with its ID and e-mail.
+    ''' <summary>
+    ''' An SMTP server on 127.0.0.1 for iMails mails, set as the program's (G_Postavke_DB); gives the text of each mail received.
+    ''' </summary>
+    Private Shared Function SmtpSink(ByVal iMails As Integer) As Task(Of List(Of String))
+        Dim oListener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oListener.Start()
+        G_Postavke_DB.SMTP_SERVER = "127.0.0.1:" & CType(oListener.LocalEndpoint, Net.IPEndPoint).Port
+        G_Postavke_DB.SMTP_USERNAME = "klub@clan.hr"
+        G_Postavke_DB.SMTP_PASSWORD = "lozinka"
+        Return Task.Run(Function()
+                            Dim lMails As New List(Of String)
+                            For i As Integer = 1 To iMails
+                                Using oClient = oListener.AcceptTcpClient(), r As New IO.StreamReader(oClient.GetStream()), w As New IO.StreamWriter(oClient.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                    w.WriteLine("220 sink")
+                                    Dim sb As New Text.StringBuilder
+                                    Dim sLine As String = r.ReadLine()
+                                    While Not sLine.StartsWith("QUIT")
+                                        If sLine = "DATA" Then
+                                            w.WriteLine("354 go")
+                                            sLine = r.ReadLine()
+                                            While sLine <> "."
+                                                sb.Append(sLine & vbLf)
+                                                sLine = r.ReadLine()
+                                            End While
+                                        End If
+                                        w.WriteLine("250 ok")
+                                        sLine = r.ReadLine()
+                                    End While
+                                    w.WriteLine("221 bye")
+                                    lMails.Add(sb.ToString())
+                                End Using
+                            Next
+                            oListener.Stop()
+                            Return lMails
+                        End Function)
+    End Function
+
+    ' The charges list's group mail ("Slanje zaduženja eMail-om") goes to each charge's contact with its ID and e-mail,
+    ' each mail with the charge's payment slip as a PDF (named after the contact), without an error box.
     <Fact>
     Public Sub ChargesListsGroupMailGoesToEachChargedContactsAddress()
         Dim oType As BASE_FILTER = ChargedType()
         Scalar("UPDATE CONTACTS SET EMAIL = CONCAT(LOWER(FIRST_NAME), @p0, '@clan.hr') WHERE ID IN (SELECT ZAD_CONTACT_ID FROM MEM_ZADUZENJA WHERE ZAD_MEM_MTY_ID = @p0)", oType.CLANARINA_TIP_ID)
+        Scalar("UPDATE MEM_ZADUZENJA SET ZAD_POZIV_NA_BROJ = '1001-1-1226' WHERE ZAD_MEM_MTY_ID = @p0 AND ZAD_IZNOS = 25", oType.CLANARINA_TIP_ID)
+        Scalar("UPDATE COMPANY SET ACCOUNT_NUMBER = 'HR1210010051863000160' WHERE COMPANY_ID = (SELECT COMPANY_ID FROM DB_SETTINGS)")
+        Dim tMails As Task(Of List(Of String)) = SmtpSink(3)
         Dim aTo As String() = Nothing
+        Dim lShown As List(Of String) = Nothing
         Using frm As New frm_MEM_ZaduzenjaLista(New BASE_FILTER With {.CLANARINA_TIP_ID = oType.CLANARINA_TIP_ID, .CLANARINA_TIP = oType.CLANARINA_TIP}, False)
             frm.Show()
             Application.DoEvents()
             Assert.Equal(1, WhileOpen(Of frm_ALATI_GM)(Sub(f)
                                                           aTo = Ctl(Of UltraGrid)(f, "grdContacts").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("NAME").Value) & " " & CStr(r.Cells("EMAIL").Value) & " " &
                                                               CStr(Scalar("SELECT EMAIL FROM CONTACTS WHERE ID = @p0", r.Cells("CONTACT_ID").Value))).ToArray()
+                                                          C(f, "txtSubject").Text = "Članarina"
+                                                          lShown = MessagesOf(Sub() Press(f, "btnSend"))
                                                           f.Close()
                                                       End Sub, Sub() Press(frm, "btnSendMail")))
         End Using
         Dim sTip As String = oType.CLANARINA_TIP_ID.ToString()
         Assert.Equal({"Ana Član ana" & sTip & "@clan.hr ana" & sTip & "@clan.hr", "Ana Član ana" & sTip & "@clan.hr ana" & sTip & "@clan.hr",
                       "Marko Član marko" & sTip & "@clan.hr marko" & sTip & "@clan.hr"}, aTo)
+        Assert.Equal({"Poslano poruka: 3 od 3"}, lShown.Select(Function(m) m.Trim()).ToArray())
+        Assert.True(tMails.Wait(10000), "the SMTP server got fewer than 3 mails")
+        ' Each mail's slip pays the charge's open amount; Marko's pays the own company's account, model 00, his reference.
+        Dim aSlips As String() = tMails.Result.Select(Function(m) Text.Encoding.GetEncoding(28591).GetString(Convert.FromBase64String(
+                                     m.Split({"filename="}, StringSplitOptions.None)(1).Split({vbLf & vbLf}, StringSplitOptions.None)(1).Split("-"c)(0)))).ToArray()
+        Dim aPays As String() = {"000000000003000  Ana ", "000000000001500  Ana ", "000000000002500  Marko "}
+        For i As Integer = 0 To 2
+            Assert.Contains("(HRVHUB30  " & G_Postavke_DB.BASE_VALUTA_ISO & "  " & aPays(i), aSlips(i))
+        Next
+        For Each sPart In {"(" & G_Postavke_DB.COMPANY.CompanyName & ")", "(HR1210010051863000160)", "(00)", "(1001-1-1226)"}
+            Assert.Contains(sPart, aSlips(2))
+        Next
     End Sub
 
     <Fact>
