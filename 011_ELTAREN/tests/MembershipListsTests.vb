@@ -245,6 +245,8 @@ Public Class MembershipListsTests
         Dim aPays As String() = {"000000000003000  Ana ", "000000000001500  Ana ", "000000000002500  Marko "}
         For i As Integer = 0 To 2
             Assert.Contains("(HRVHUB30  " & G_Postavke_DB.BASE_VALUTA_ISO & "  " & aPays(i), aSlips(i))
+            ' The slip's 2D barcode (a JPEG), though the payer's name has a Č.
+            Assert.Contains("(/9j/", aSlips(i))
         Next
         For Each sPart In {"(" & G_Postavke_DB.COMPANY.CompanyName & ")", "(HR1210010051863000160)", "(00)", "(1001-1-1226)"}
             Assert.Contains(sPart, aSlips(2))

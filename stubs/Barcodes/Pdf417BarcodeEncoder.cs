@@ -22,7 +22,7 @@ namespace Pdf417EncoderLibrary
         public void CreateBarcodeMatrix()
         {
             if (text == null) throw new InvalidOperationException("Encode must be called first.");
-            var options = new PDF417EncodingOptions { ImageAspectRatio = ratio, Margin = 10 };
+            var options = new PDF417EncodingOptions { ImageAspectRatio = ratio, Margin = 10, CharacterSet = "ISO-8859-2" };
             matrix = new BarcodeWriter { Format = BarcodeFormat.PDF_417, Options = options }.Encode(text);
         }
 
