@@ -749,8 +749,8 @@ BEGIN
 END
 GO
 
--- Header (with its latest work order, its prescription (RECEPTI), currency and profit centre), lines, document counts (bills
--- made from the order), the service orders of its lines with their status.
+-- Header (with its latest work order, its prescription (RECEPTI), currency and profit centre), lines, document counts (as
+-- the order card's document buttons read them), the service orders of its lines with their status.
 CREATE OR REPLACE PROCEDURE FIN_SELLERORDER_GetByID(p_SO_ID INT)
 BEGIN
     SELECT so.*, c.CompanyName AS COMPANY_NAME, c.OIB AS COMPANY_OIB, CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME) AS CONTACT_NAME,
@@ -772,14 +772,14 @@ BEGIN
     LEFT JOIN MJESTA_TROSKA pc ON pc.MT_ID = so.SO_PROFITNI_CENTAR_ID
     LEFT JOIN VALUTE val ON val.VAL_ID = so.SO_VALUTA_ID
     WHERE so.SO_ID = p_SO_ID;
-    SELECT soa.*, a.ART_SIFRA, a.ART_NAZIV, a.ART_BAR_KOD, a.ART_PRICE_NABAVA, a.ART_POVRATNA_NAKNADA, t.TAX_VALUE, t.TAX_NAME, t.TAX_PNP_VALUE, t.TAX_IS_PP_MARZA,
+    SELECT soa.*, a.ART_SIFRA, a.ART_NAZIV, a.ART_BAR_KOD, a.ART_SIFRA_KPD, a.ART_PRICE_NABAVA, a.ART_POVRATNA_NAKNADA, t.TAX_VALUE, t.TAX_NAME, t.TAX_PNP_VALUE, t.TAX_IS_PP_MARZA,
         ROUND(soa.SOA_COUNT * soa.SOA_PRICE * (1 - soa.SOA_DISCOUNT / 100), 2) AS SOA_TOTAL,
         ROUND(soa.SOA_VPC_VALUTA * (1 - soa.SOA_DISCOUNT / 100) * soa.SOA_COUNT, 2) AS VPC_VALUTA_TOTAL_STAVKA
     FROM SELLERORDERS_ARTIKLI soa
     LEFT JOIN ARTIKLI a ON a.ART_ID = soa.SOA_ART_ID
     LEFT JOIN TAXES t ON t.TAX_ID = soa.SOA_TAX_ID
     WHERE soa.SOA_SO_ID = p_SO_ID ORDER BY soa.SOA_ORDER, soa.SOA_ID;
-    SELECT 'BILLS' AS DOC_TYPE, COUNT(*) AS DOC_COUNT FROM BILLS WHERE BL_SO_ID = p_SO_ID;
+    CALL FIN_SELLERORDER_GetDocumentCountsByNalogID(p_SO_ID);
     SELECT n.SN_SOA_ID, n.SN_ID, n.SN_LABEL, s.SNS_IS_FINAL FROM SERVISNINALOZI n
     JOIN SELLERORDERS_ARTIKLI soa ON soa.SOA_ID = n.SN_SOA_ID LEFT JOIN SERVISNINALOZI_STATUS s ON s.SNS_ID = n.SN_SNS_ID
     WHERE soa.SOA_SO_ID = p_SO_ID ORDER BY n.SN_ID;

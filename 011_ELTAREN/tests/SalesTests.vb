@@ -158,6 +158,55 @@ Public Class SalesTests
         Assert.Equal(14.0, oBill.PDV)
     End Sub
 
+    ' A seller order from an offer of an article with its KPD code, a service order made for the order: a receipt made
+    ' from the order (the purchase order card's Primka) shows the KPD; a bill made through the order card's Akcije
+    ' (Novi račun) leaves the card showing "Radni nalozi (1)" and "Računi vezani za nalog (1)", no warehouse documents.
+    <Fact>
+    Public Sub SellerOrderCardCountsItsServiceOrdersAndBills()
+        Dim iA As Integer = NewArticle("Kabel", 10)
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA_KPD = '27.32.13' WHERE ART_ID = " & iA)
+        G_Postavke_DB.FIN_HAVE_SELLER_ORDERS = True
+        G_Postavke_LOCAL.SO_STATUS_ID_POCETNI = CInt(Scalar("SELECT MIN(SOS_ID) FROM SELLERORDER_STATUSES"))
+        G_LicenceStruct.IS_Robno_Registered = True
+        G_RM_POSTAVKE = New RM_Postavke
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iSO As Integer = 0, sKPD As String = "", lButtons As List(Of String) = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = NewCompany(), .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    WhileOpen(Of frm_FIN_SellerOrder)(AddressOf SaveAndClose, Sub() Press(frm, "btnSellerOrder"))
+                    iSO = New FIN_Offer(CInt(frm.Text.Substring(4))).SO_ID
+                End Using
+                Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .SO_ID = iSO, .USR_ID_CREATED = 1, .DATE_PRIJEM = Now}
+                oNalog.Insert()
+                Using frm As New frm_RM_PurchaseOrder
+                    frm.Show()
+                    frm.LoadData(New FIN_SellerOrder(iSO))
+                    WhileOpen(Of frm_RM_PRIMKA_ORIG)(Sub(f)
+                                                         sKPD = CStr(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdStavke").Rows(0).Cells("KPD").Value)
+                                                         f.Close()
+                                                     End Sub, Sub() Press(frm, "btnPrimka"))
+                End Using
+                WhileOpen(Of frm_FIN_SellerOrder)(Sub(f)
+                                                      WhileOpen(Of frm_FIN_Bill_VP)(AddressOf SaveBill, Sub() WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                                                                                                                  c.SelectOption(1)
+                                                                                                                                                  c.StartActiveRowOption()
+                                                                                                                                              End Sub, Sub() Press(f, "btnAkcije")))
+                                                      lButtons = {"btnListRN", "btnSkladisniDokumenti", "btnRacuni"}.Select(Function(s) C(f, s).Text).ToList()
+                                                      f.Close()
+                                                  End Sub, Sub() ShowSellerOrderDetail(iSO))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal(New String() {"Izlaz bez snimanja promjena?"}, lShown.ToArray())
+        Assert.Equal("27.32.13", sKPD)
+        Assert.Equal(New List(Of String) From {"Radni nalozi (1)", "Skladišni dokumenti", "Računi vezani za nalog (1)"}, lButtons)
+    End Sub
+
     ''' <summary>Answers the advance card: the payment type is chosen; an advance of 0 is refused; 125.00 gross is entered
     ''' (net and tax worked out as on leaving the field) and saved.</summary>
     Private Shared Sub SaveAdvance(ByVal f As frm_FIN_Avans)
