@@ -437,7 +437,7 @@ Public Class SalesTests
 
     ' The saved offer is previewed through its own button (frm_Report, FIN_ISPIS_Ponuda) and then billed: the wholesale
     ' bill card, saved, is previewed through its button too (FIN_ISPIS_Racun, VP layout). Each PDF holds the document's
-    ' number, its two articles and the customer.
+    ' number, its two articles and the customer; the offer's total (OFF_TOTAL_MPC) is 60.00 net with its 15.00 VAT.
     <Fact>
     Public Sub OfferAndItsWholesaleBillArePrinted()
         Dim sA As String = "Kabel " & Tag(), sB As String = "Utikac " & Tag(), sKupac As String = "Kupac " & Tag()
@@ -480,6 +480,7 @@ Public Class SalesTests
         Assert.Contains(sA, sOfferPdf)
         Assert.Contains(sB, sOfferPdf)
         Assert.Contains(sKupac, sOfferPdf)
+        Assert.Matches("\(OFF_TOTAL_MPC\) Tj ET\s*BT [^(]*\(75\)", sOfferPdf)
         Assert.True(oOffer.BILL_ID > 0)
         Assert.StartsWith("%PDF", sBillPdf)
         Assert.Contains(New FIN_Bill(oOffer.BILL_ID).BROJRACUNA, sBillPdf)
