@@ -916,6 +916,52 @@ Public Class SalesTests
         Assert.Equal(New String() {"Želite li pokrenuti opciju slanja eRačuna?", "Nije postavljen IBAN firme!"}, lShown.ToArray())
     End Sub
 
+    ' A retail bill of 2 × 12.50 of an article exempt from VAT (its own tax PDV 0%, Oslobođeno) and 1 × 12.50 at 25 %,
+    ' saved with fiscalisation on: the request the tax authority's stand-in receives reports 25.00 as exempt
+    ' (IznosOslobPdv), nothing as not taxable (IznosNePodlOpor).
+    <Fact>
+    Public Sub RetailBillReportsItsExemptLineAsExempt()
+        Dim iA As Integer = NewArticle("Knjiga", 10), iB As Integer = NewArticle("Olovka", 10)
+        Scalar("UPDATE ARTIKLI SET ART_TAXES_ID = 4 WHERE ART_ID = " & iA)
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "sales_fis_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        PosTests.MakeTestCertificate()
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = True
+        Dim sJournal As String = G_ApplicationPath & "cis.log"
+        Dim iPort As Integer = PosTests.FreePort()
+        varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+        Dim lShown As List(Of String) = Nothing
+        Using pService As Process = PosTests.StartFiscalService(iPort, sJournal)
+            Try
+                lShown = MessagesOf(Sub() SavedRetailBill(iA, 2, iB, 1))
+            Finally
+                pService.Kill()
+                G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+            End Try
+        End Using
+        Assert.True(lShown.Count = 0, String.Join(" | ", lShown))
+        Dim sSent As String = File.ReadAllText(sJournal)
+        Assert.Contains("<tns:IznosOslobPdv>25.00</tns:IznosOslobPdv>", sSent)
+        Assert.DoesNotContain("IznosNePodlOpor", sSent)
+    End Sub
+
+    ''' <summary>A new retail bill card of the articles and counts given in pairs, the transfer payment type chosen from its
+    ''' list, saved; returns the bill's id (0: not saved).</summary>
+    Private Shared Function SavedRetailBill(ByVal ParamArray aArticleCount() As Integer) As Integer
+        Using frm As New frm_FIN_Bill_MP
+            frm.Show()
+            frm.SetMode(3)
+            For i As Integer = 0 To aArticleCount.Length - 1 Step 2
+                frm.AddArticle(aArticleCount(i), aArticleCount(i + 1))
+            Next
+            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+            Press(frm, "btnSave")
+            Return If(frm.ISChanged, frm.m_Bill.ID, 0)
+        End Using
+    End Function
+
     ''' <summary>Runs a step answering every message box it shows with OK (the bill card's "leave without saving?"
     ''' too); returns the boxes' texts other than that question.</summary>
     Private Shared Function AnsweredOk(ByVal oStep As Action) As List(Of String)
@@ -1062,15 +1108,7 @@ Public Class SalesTests
             Sub()
                 lShown = MessagesOf(
                     Sub()
-                        Using frm As New frm_FIN_Bill_MP
-                            frm.Show()
-                            frm.SetMode(3)
-                            frm.AddArticle(iA, 1)
-                            frm.AddArticle(iC, 1)
-                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
-                            Press(frm, "btnSave")
-                            bExpiredRefused = Not frm.ISChanged
-                        End Using
+                        bExpiredRefused = SavedRetailBill(iA, 1, iC, 1) = 0
                         Using frm As New frm_FIN_Bill_MP
                             frm.Show()
                             frm.SetMode(3)
