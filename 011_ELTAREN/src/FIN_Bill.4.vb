@@ -307,7 +307,7 @@ Partial Public Class FIN_Bill
 
             PDV_value = mod_Global.GetValue(inRow, "PDV")
             PNP_value = mod_Global.GetValue(inRow, "PNP")
-            Dim BA_PP_MARZA_NABAVNA_CIJENA As Double = mod_Global.GetValue(inRow, "BA_PP_MARZA_NABAVNA_CIJENA")
+            Dim BA_PP_MARZA_NABAVNA_CIJENA As Double = mod_Global.GetValue(inRow, "PP_MARZA_NABAVNA_CIJENA")
             Dim QUANTITY As Double = mod_Global.GetValue(inRow, "QUANTITY")
 
             Me.BL_PP_MARZA_TOTAL_NABAVA += (BA_PP_MARZA_NABAVNA_CIJENA * QUANTITY)

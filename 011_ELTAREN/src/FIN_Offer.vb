@@ -976,7 +976,7 @@ Public Class FIN_Offer
 
             ROW_PDV_POSTOTAK = GetValue(inRow, "PDV")
             ROW_PNP_POSTOTAK = GetValue(inRow, "PNP")
-            nabava_cijena = GetValue(inRow, "BA_PP_MARZA_NABAVNA_CIJENA")
+            nabava_cijena = GetValue(inRow, "PP_MARZA_NABAVNA_CIJENA")
             kolicina = GetValue(inRow, "QUANTITY")
             PP_MARZA_TOTAL_NABAVA += nabava_cijena * kolicina
             ' This method only ever sets IS_PP_MARZA to True: it turns on as soon as one item has

@@ -223,6 +223,34 @@ Public Class BillsAdvancesProjectsTests
         Assert.Equal(2, oStorno.dtArticals.Rows.Count)
     End Sub
 
+    ' An article under a margin-scheme tax (25 %), bought at 120.00 and sold at 200.00 net, on an offer to a company as
+    ' the offer's import puts it: the offer is stored with the VAT on the margin of 80.00, 20.00; the wholesale bill card
+    ' made from the offer shows the same VAT, then refuses to save the margin line (the sales module does not take it).
+    <Fact>
+    Public Sub MarginSchemeLineIsTaxedOnItsMargin()
+        Dim iTax As Integer = CInt(Scalar("INSERT INTO TAXES (TAX_NAME, TAX_VALUE, TAX_IS_PP_MARZA, TAX_IS_PDV_TARIFA) VALUES ('Marža " & Tag() & "', 25, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim iA As Integer = NewArticle("Rabljeni bicikl", 200, iTax)
+        Scalar("UPDATE ARTIKLI SET ART_PRICE_NABAVA = 120 WHERE ART_ID = " & iA)
+        Dim iComp As Integer = SetUpSales()
+        Dim iOffer As Integer = 0, sBillVat As String = ""
+        Dim lShown As List(Of String) = Answered("",
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    iOffer = SavedOffer(frm, iComp, iA, 1)
+                    WhileOpen(Of frm_FIN_Bill_VP)(Sub(f)
+                                                      PickTransfer(f)
+                                                      sBillVat = C(f, "lblPDV").Text
+                                                      Press(f, "btnSave")
+                                                      Press(f, "btnCancel")
+                                                  End Sub, Sub() Press(frm, "btnBill"))
+                End Using
+            End Sub)
+        Assert.Equal(20.0, New FIN_Offer(iOffer).PDV, 2)
+        Assert.Equal(DoubleToString(20), sBillVat)
+        Assert.Equal(New String() {"Postiji artikli s porezom na maržu za rabljena dobra. Posebni porez na maržu nije podržan u modulu 'Prodaja'!",
+                                   "Izlaz bez snimanja promjena?"}, lShown.ToArray())
+    End Sub
+
     ' An advance of 25.00 (25 %) for an offer of 40.00 at 25 % and 20.00 at 13 %, fiscalisation off: the offer's final
     ' bill takes the advance, shows 47.60 to pay (72.60 less the advance's 25.00) and is saved with net 40.00 and tax
     ' 7.60, the advance closed on it; the advance recapitulation lists the advance of 25.00 as used by that bill. The
