@@ -787,7 +787,7 @@ END
 GO
 
 -- The order list: partner, status, open / closed (INDEX 0 / 1: the status is not / is final; any other INDEX: all), year / period,
--- user, text, supplier orders (SO_IS_NARUDZBA_DOBAVLJACA), service order.
+-- user, text, supplier orders (SO_IS_NARUDZBA_DOBAVLJACA), service order; AKCIJA is the text of each row's action button.
 CREATE OR REPLACE PROCEDURE FIN_SELLERORDER_Get_By_Filter(p_COMPANY_ID BIGINT, p_CONTACT_ID CHAR(36), p_STATUS_ID INT, p_YEAR INT, p_DATE_START DATETIME(3),
     p_DATE_END DATETIME(3), p_USR_ID INT, p_INDEX INT, p_FIND_STRING VARCHAR(50), p_ORG_UNIT INT, p_SO_IS_NARUDZBA_DOBAVLJACA BOOLEAN, p_SN_ID INT)
 BEGIN
@@ -795,7 +795,7 @@ BEGIN
         so.SO_PRICE, so.SO_PDV, so.SO_PRICE + so.SO_PDV AS SO_TOTAL, so.SO_PARTNER_NARUDZBA_BR,
         COALESCE(c.CompanyName, CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME)) AS PARTNER, sos.SOS_NAZIV, sos.SOS_COLOR, sos.SOS_IS_FINAL,
         NULL AS RCPT_ID, NULL AS StatusIco, CONCAT_WS(' ', u.FIRST_NAME, u.LAST_NAME) AS USER_CREATED,
-        (SELECT COUNT(*) FROM BILLS b WHERE b.BL_SO_ID = so.SO_ID) AS BILL_COUNT
+        (SELECT COUNT(*) FROM BILLS b WHERE b.BL_SO_ID = so.SO_ID) AS BILL_COUNT, 'Akcije' AS AKCIJA
     FROM SELLERORDERS so
     LEFT JOIN COMPANY c ON c.COMPANY_ID = so.SO_COMPANY_ID
     LEFT JOIN CONTACTS ct ON ct.ID = so.SO_CONTACT_ID

@@ -160,7 +160,8 @@ Public Class SalesTests
 
     ' A seller order from an offer of an article with its KPD code, a service order made for the order: a receipt made
     ' from the order (the purchase order card's Primka) shows the KPD; a bill made through the order card's Akcije
-    ' (Novi račun) leaves the card showing "Radni nalozi (1)" and "Računi vezani za nalog (1)", no warehouse documents.
+    ' (Novi račun) leaves the card showing "Radni nalozi (1)" and "Računi vezani za nalog (1)", no warehouse documents;
+    ' the order list's Akcije button for that order then offers no "Kreiraj račun".
     <Fact>
     Public Sub SellerOrderCardCountsItsServiceOrdersAndBills()
         Dim iA As Integer = NewArticle("Kabel", 10)
@@ -171,12 +172,13 @@ Public Class SalesTests
         G_RM_POSTAVKE = New RM_Postavke
         NewTransferPaymentType()
         SetUpPremises()
-        Dim iSO As Integer = 0, sKPD As String = "", lButtons As List(Of String) = Nothing
+        Dim iSO As Integer = 0, sKPD As String = "", lButtons As List(Of String) = Nothing, lMenu As List(Of String) = Nothing
+        Dim iComp As Integer = NewCompany()
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_FIN_Offer(0)
                     frm.Show()
-                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = NewCompany(), .CompanyName = "Kupac"})
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
                     frm.AddArticleToGrid(iA, 2)
                     frm.Recalculate()
                     Press(frm, "btnSave")
@@ -201,10 +203,18 @@ Public Class SalesTests
                                                       lButtons = {"btnListRN", "btnSkladisniDokumenti", "btnRacuni"}.Select(Function(s) C(f, s).Text).ToList()
                                                       f.Close()
                                                   End Sub, Sub() ShowSellerOrderDetail(iSO))
+                Using frm As New frm_FIN_SellerOrderList_Administration(New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"}, False)
+                    frm.Show()
+                    WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                         lMenu = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(c, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value)).ToList()
+                                                         c.Close()
+                                                     End Sub, Sub() EntryFormsTests.ClickCell(C(frm, "grdItems").Controls.OfType(Of DataGridView)().First(), 0, "AKCIJA"))
+                End Using
             End Sub, "Izlaz bez snimanja promjena?")
         Assert.Equal(New String() {"Izlaz bez snimanja promjena?"}, lShown.ToArray())
         Assert.Equal("27.32.13", sKPD)
         Assert.Equal(New List(Of String) From {"Radni nalozi (1)", "Skladišni dokumenti", "Računi vezani za nalog (1)"}, lButtons)
+        Assert.Equal(New List(Of String) From {"Izmjeni status", "Odustani"}, lMenu)
     End Sub
 
     ''' <summary>Answers the advance card: the payment type is chosen; an advance of 0 is refused; 125.00 gross is entered
