@@ -158,6 +158,65 @@ Public Class SalesTests
         Assert.Equal(14.0, oBill.PDV)
     End Sub
 
+    ' A seller order from an offer of an article with its KPD code, a service order made for the order: a receipt made
+    ' from the order (the purchase order card's Primka) shows the KPD; a bill made through the order card's Akcije
+    ' (Novi račun) leaves the card showing "Radni nalozi (1)" and "Računi vezani za nalog (1)", no warehouse documents;
+    ' the order list's Akcije button for that order then offers no "Kreiraj račun".
+    <Fact>
+    Public Sub SellerOrderCardCountsItsServiceOrdersAndBills()
+        Dim iA As Integer = NewArticle("Kabel", 10)
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA_KPD = '27.32.13' WHERE ART_ID = " & iA)
+        G_Postavke_DB.FIN_HAVE_SELLER_ORDERS = True
+        G_Postavke_LOCAL.SO_STATUS_ID_POCETNI = CInt(Scalar("SELECT MIN(SOS_ID) FROM SELLERORDER_STATUSES"))
+        G_LicenceStruct.IS_Robno_Registered = True
+        G_RM_POSTAVKE = New RM_Postavke
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iSO As Integer = 0, sKPD As String = "", lButtons As List(Of String) = Nothing, lMenu As List(Of String) = Nothing
+        Dim iComp As Integer = NewCompany()
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"})
+                    frm.AddArticleToGrid(iA, 2)
+                    frm.Recalculate()
+                    Press(frm, "btnSave")
+                    WhileOpen(Of frm_FIN_SellerOrder)(AddressOf SaveAndClose, Sub() Press(frm, "btnSellerOrder"))
+                    iSO = New FIN_Offer(CInt(frm.Text.Substring(4))).SO_ID
+                End Using
+                Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .SO_ID = iSO, .USR_ID_CREATED = 1, .DATE_PRIJEM = Now}
+                oNalog.Insert()
+                Using frm As New frm_RM_PurchaseOrder
+                    frm.Show()
+                    frm.LoadData(New FIN_SellerOrder(iSO))
+                    WhileOpen(Of frm_RM_PRIMKA_ORIG)(Sub(f)
+                                                         sKPD = CStr(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdStavke").Rows(0).Cells("KPD").Value)
+                                                         f.Close()
+                                                     End Sub, Sub() Press(frm, "btnPrimka"))
+                End Using
+                WhileOpen(Of frm_FIN_SellerOrder)(Sub(f)
+                                                      WhileOpen(Of frm_FIN_Bill_VP)(AddressOf SaveBill, Sub() WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                                                                                                                  c.SelectOption(1)
+                                                                                                                                                  c.StartActiveRowOption()
+                                                                                                                                              End Sub, Sub() Press(f, "btnAkcije")))
+                                                      lButtons = {"btnListRN", "btnSkladisniDokumenti", "btnRacuni"}.Select(Function(s) C(f, s).Text).ToList()
+                                                      f.Close()
+                                                  End Sub, Sub() ShowSellerOrderDetail(iSO))
+                Using frm As New frm_FIN_SellerOrderList_Administration(New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac"}, False)
+                    frm.Show()
+                    WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                         lMenu = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(c, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value)).ToList()
+                                                         c.Close()
+                                                     End Sub, Sub() EntryFormsTests.ClickCell(C(frm, "grdItems").Controls.OfType(Of DataGridView)().First(), 0, "AKCIJA"))
+                End Using
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal(New String() {"Izlaz bez snimanja promjena?"}, lShown.ToArray())
+        Assert.Equal("27.32.13", sKPD)
+        Assert.Equal(New List(Of String) From {"Radni nalozi (1)", "Skladišni dokumenti", "Računi vezani za nalog (1)"}, lButtons)
+        Assert.Equal(New List(Of String) From {"Izmjeni status", "Odustani"}, lMenu)
+    End Sub
+
     ''' <summary>Answers the advance card: the payment type is chosen; an advance of 0 is refused; 125.00 gross is entered
     ''' (net and tax worked out as on leaving the field) and saved.</summary>
     Private Shared Sub SaveAdvance(ByVal f As frm_FIN_Avans)
@@ -388,7 +447,7 @@ Public Class SalesTests
 
     ' The saved offer is previewed through its own button (frm_Report, FIN_ISPIS_Ponuda) and then billed: the wholesale
     ' bill card, saved, is previewed through its button too (FIN_ISPIS_Racun, VP layout). Each PDF holds the document's
-    ' number, its two articles and the customer.
+    ' number, its two articles and the customer; the offer's total (OFF_TOTAL_MPC) is 60.00 net with its 15.00 VAT.
     <Fact>
     Public Sub OfferAndItsWholesaleBillArePrinted()
         Dim sA As String = "Kabel " & Tag(), sB As String = "Utikac " & Tag(), sKupac As String = "Kupac " & Tag()
@@ -431,6 +490,7 @@ Public Class SalesTests
         Assert.Contains(sA, sOfferPdf)
         Assert.Contains(sB, sOfferPdf)
         Assert.Contains(sKupac, sOfferPdf)
+        Assert.Matches("\(OFF_TOTAL_MPC\) Tj ET\s*BT [^(]*\(75\)", sOfferPdf)
         Assert.True(oOffer.BILL_ID > 0)
         Assert.StartsWith("%PDF", sBillPdf)
         Assert.Contains(New FIN_Bill(oOffer.BILL_ID).BROJRACUNA, sBillPdf)
@@ -866,6 +926,52 @@ Public Class SalesTests
         Assert.Equal(New String() {"Želite li pokrenuti opciju slanja eRačuna?", "Nije postavljen IBAN firme!"}, lShown.ToArray())
     End Sub
 
+    ' A retail bill of 2 × 12.50 of an article exempt from VAT (its own tax PDV 0%, Oslobođeno) and 1 × 12.50 at 25 %,
+    ' saved with fiscalisation on: the request the tax authority's stand-in receives reports 25.00 as exempt
+    ' (IznosOslobPdv), nothing as not taxable (IznosNePodlOpor).
+    <Fact>
+    Public Sub RetailBillReportsItsExemptLineAsExempt()
+        Dim iA As Integer = NewArticle("Knjiga", 10), iB As Integer = NewArticle("Olovka", 10)
+        Scalar("UPDATE ARTIKLI SET ART_TAXES_ID = 4 WHERE ART_ID = " & iA)
+        NewTransferPaymentType()
+        SetUpPremises()
+        G_ApplicationPath = Path.Combine(Path.GetTempPath(), "sales_fis_" & Tag()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(G_ApplicationPath)
+        PosTests.MakeTestCertificate()
+        G_Postavke_DB.FIN_FISKAL_ACTIVE = True
+        Dim sJournal As String = G_ApplicationPath & "cis.log"
+        Dim iPort As Integer = PosTests.FreePort()
+        varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & iPort & "/FiskalizacijaService"
+        Dim lShown As List(Of String) = Nothing
+        Using pService As Process = PosTests.StartFiscalService(iPort, sJournal)
+            Try
+                lShown = MessagesOf(Sub() SavedRetailBill(iA, 2, iB, 1))
+            Finally
+                pService.Kill()
+                G_Postavke_DB.FIN_FISKAL_ACTIVE = False
+            End Try
+        End Using
+        Assert.True(lShown.Count = 0, String.Join(" | ", lShown))
+        Dim sSent As String = File.ReadAllText(sJournal)
+        Assert.Contains("<tns:IznosOslobPdv>25.00</tns:IznosOslobPdv>", sSent)
+        Assert.DoesNotContain("IznosNePodlOpor", sSent)
+    End Sub
+
+    ''' <summary>A new retail bill card of the articles and counts given in pairs, the transfer payment type chosen from its
+    ''' list, saved; returns the bill's id (0: not saved).</summary>
+    Private Shared Function SavedRetailBill(ByVal ParamArray aArticleCount() As Integer) As Integer
+        Using frm As New frm_FIN_Bill_MP
+            frm.Show()
+            frm.SetMode(3)
+            For i As Integer = 0 To aArticleCount.Length - 1 Step 2
+                frm.AddArticle(aArticleCount(i), aArticleCount(i + 1))
+            Next
+            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+            Press(frm, "btnSave")
+            Return If(frm.ISChanged, frm.m_Bill.ID, 0)
+        End Using
+    End Function
+
     ''' <summary>Runs a step answering every message box it shows with OK (the bill card's "leave without saving?"
     ''' too); returns the boxes' texts other than that question.</summary>
     Private Shared Function AnsweredOk(ByVal oStep As Action) As List(Of String)
@@ -1012,15 +1118,7 @@ Public Class SalesTests
             Sub()
                 lShown = MessagesOf(
                     Sub()
-                        Using frm As New frm_FIN_Bill_MP
-                            frm.Show()
-                            frm.SetMode(3)
-                            frm.AddArticle(iA, 1)
-                            frm.AddArticle(iC, 1)
-                            WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
-                            Press(frm, "btnSave")
-                            bExpiredRefused = Not frm.ISChanged
-                        End Using
+                        bExpiredRefused = SavedRetailBill(iA, 1, iC, 1) = 0
                         Using frm As New frm_FIN_Bill_MP
                             frm.Show()
                             frm.SetMode(3)
