@@ -6,6 +6,7 @@ Public Class ArticleTests
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
     End Sub
 
     <Fact>
@@ -44,5 +45,20 @@ Public Class ArticleTests
         oDup.SIFRA = oNew.SIFRA
         Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Sub() oDup.Insert())
         Assert.Contains("UQ_artikal_sifra", ex.Message)
+    End Sub
+
+    ' An article stored with its account (1200 of the chart of accounts) shows it as Konto on its card opened again
+    ' (ShowArticalDetail).
+    <Fact>
+    Public Sub Article_CardOpenedAgainShowsItsAccount()
+        Dim iKonto As Integer = CInt(Scalar("INSERT INTO KONTNI_PLAN (KNT_BROJ, KNT_NAZIV) VALUES ('1200', 'Kupci'); SELECT LAST_INSERT_ID()"))
+        Dim oNew As New FIN_Artical With {.NAZIV = "Vijak M10", .SIFRA = "K-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .MPC = 1, .IS_ROBA = True, .KONTO_ID = iKonto}
+        oNew.Insert()
+        Dim sKonto As String = Nothing
+        Assert.Empty(MessagesOf(Sub() Assert.Equal(1, WhileOpen(Of frm_FIN_Article_NEW)(Sub(f)
+                                                                                           sKonto = C(f, "lblKonto").Text
+                                                                                           f.Close()
+                                                                                       End Sub, Sub() ELTAREN.mod_Functions.ShowArticalDetail(oNew.ArticleID)))))
+        Assert.Equal("1200", sKonto)
     End Sub
 End Class
