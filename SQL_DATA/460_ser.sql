@@ -535,8 +535,9 @@ BEGIN
 END
 GO
 
--- The order (header with partner, type, status, vehicle and users' names; its bill: the last one made from it that is
--- neither an advance nor storned), its items, its operations and their journal, its document counts, its closings and
+-- The order (header with partner and its e-mail (the company's, else the contact's), type, status, vehicle, users' names
+-- and the article its normative makes; its bill: the last one made from it that is neither an advance nor storned, and
+-- that bill's VAT), its items (with their barcodes), its operations and their journal, its document counts, its closings and
 -- its equipment (SER_Nalog.Refresh reads the seven in this order).
 CREATE OR REPLACE PROCEDURE SRV_SERVISNI_NALOZI_GetByID(IN p_SN_ID INT)
 BEGIN
@@ -549,7 +550,8 @@ BEGIN
         TRIM(CONCAT(IFNULL(uo.FIRST_NAME, ''), ' ', IFNULL(uo.LAST_NAME, ''))) AS USER_ODRADIO, uo.USER_NAME AS USER_ODRADIO_OZNAKA,
         (SELECT ROUND(SUM(a.SNA_COUNT * a.SNA_MPC_WITH_DISCOUNT), 2) FROM SERVISNINALOZI_ARTIKLI a WHERE a.SNA_SN_ID = n.SN_ID) AS TOTAL_MPC,
         nb.BL_ID, nb.BL_LABEL, iz.SDZ_ID AS IZDATNICA_ID, iz.SDZ_LABEL AS IZDATNICA_LABEL, ou.OU_NAME,
-        o.OFF_LABEL, n.SN_SO_ID AS SO_ID, sor.SO_LABEL, pn.SN_LABEL AS RN_PARENT_LABEL, eq.EQUIPMENT_NAME, em.EQUIPMENT_NAME AS EQUIPMENT_MAIN_NAME
+        o.OFF_LABEL, n.SN_SO_ID AS SO_ID, sor.SO_LABEL, pn.SN_LABEL AS RN_PARENT_LABEL, eq.EQUIPMENT_NAME, em.EQUIPMENT_NAME AS EQUIPMENT_MAIN_NAME,
+        nm.NORM_ARTIKAL_ID, COALESCE(NULLIF(c.EMAIL, ''), k.EMAIL) AS PARTNER_EMAIL, nb.BL_PDV
     FROM SERVISNINALOZI n
     LEFT JOIN ORGANISATION_UNITS ou ON ou.OU_ID = n.SN_OU_ID
     LEFT JOIN OFFERS o ON o.OFF_ID = n.SN_OFF_ID
@@ -571,7 +573,7 @@ BEGIN
     LEFT JOIN USERS uz ON uz.USR_ID = n.SN_USER_ID_ZAPRIMIO
     LEFT JOIN USERS uo ON uo.USR_ID = n.SN_USER_ID_ODRADIO
     WHERE n.SN_ID = p_SN_ID;
-    SELECT a.*, ar.ART_NAZIV, ar.ART_SIFRA, ar.ART_SIFRA_KPD, ar.ART_IS_USLUGA, t.TAX_VALUE, t.TAX_IS_PP_MARZA,
+    SELECT a.*, ar.ART_NAZIV, ar.ART_SIFRA, ar.ART_SIFRA_KPD, ar.ART_BAR_KOD, ar.ART_IS_USLUGA, t.TAX_VALUE, t.TAX_IS_PP_MARZA,
         TRIM(CONCAT(IFNULL(u.FIRST_NAME, ''), ' ', IFNULL(u.LAST_NAME, ''))) AS USER_WORKED, CAST(NULL AS CHAR(100)) AS OF_NAZIV, CAST(NULL AS CHAR(100)) AS CNT_NAME
     FROM SERVISNINALOZI_ARTIKLI a
     LEFT JOIN ARTIKLI ar ON ar.ART_ID = a.SNA_ART_ID
@@ -816,9 +818,13 @@ BEGIN
 END
 GO
 
+-- The technologies with their group, how many machines each has (STROJ_COUNT) and one of them (TS_STROJ_ID: the
+-- operation card takes it where it is the only one).
 CREATE OR REPLACE PROCEDURE TEHNOLOGIJE_GetAll()
 BEGIN
-    SELECT t.*, g.TG_NAZIV FROM TEHNOLOGIJE t LEFT JOIN TEHNOLOGIJA_GRUPE g ON g.TG_ID = t.TEH_TG_ID ORDER BY t.TEH_NAZIV;
+    SELECT t.*, g.TG_NAZIV, (SELECT COUNT(*) FROM TEHNOLOGIJE_STROJEVI ts WHERE ts.TS_TEH_ID = t.TEH_ID) AS STROJ_COUNT,
+        (SELECT MIN(ts.TS_STROJ_ID) FROM TEHNOLOGIJE_STROJEVI ts WHERE ts.TS_TEH_ID = t.TEH_ID) AS TS_STROJ_ID
+    FROM TEHNOLOGIJE t LEFT JOIN TEHNOLOGIJA_GRUPE g ON g.TG_ID = t.TEH_TG_ID ORDER BY t.TEH_NAZIV;
 END
 GO
 
@@ -964,13 +970,15 @@ BEGIN
 END
 GO
 
--- The operation (with its order, technology, status, machine, worker and the operation before it) and its materials.
+-- The operation (with its order and the article of the order's normative, technology, status, machine, worker and the
+-- operation before it) and its materials.
 CREATE OR REPLACE PROCEDURE SRV_SERVISNINALOZI_OPERACIJE_GetByID(IN p_SNO_ID INT)
 BEGIN
     SELECT o.*, n.SN_LABEL, t.TEH_NAZIV, s.SNS_NAME, so.SO_NAZIV, pt.TEH_NAZIV AS PARENT_OPERACIJA_TEH,
-        TRIM(CONCAT(IFNULL(u.FIRST_NAME, ''), ' ', IFNULL(u.LAST_NAME, ''))) AS USER_ASSIGNED
+        TRIM(CONCAT(IFNULL(u.FIRST_NAME, ''), ' ', IFNULL(u.LAST_NAME, ''))) AS USER_ASSIGNED, nm.NORM_ARTIKAL_ID AS SN_NORM_ARTIKAL_ID
     FROM SERVISNINALOZI_OPERACIJE o
     LEFT JOIN SERVISNINALOZI n ON n.SN_ID = o.SNO_SN_ID
+    LEFT JOIN NORMATIVS nm ON nm.NORM_ID = n.SN_ART_NORMATIV_ID
     LEFT JOIN TEHNOLOGIJE t ON t.TEH_ID = o.SNO_TEH_ID
     LEFT JOIN SERVISNINALOZI_STATUS s ON s.SNS_ID = o.SNO_SNS_ID
     LEFT JOIN STROJEVIOPREMA so ON so.SO_ID = o.SNO_STROJ_ID

@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, the base order's intake receipt printed; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
+''' optometry orders billed from their actions menus, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
 ''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
 ''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order; the car order's history. Pickers
 ''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
@@ -286,12 +286,15 @@ Public Class ServiceMoreTests
     End Sub
 
     ' A stored operations order with two items, opened as the program opens it (ShowServisniNalogDetail), billed from
-    ' its actions menu ("Novi račun"): the retail bill takes both items and is saved; the order shows the bill.
+    ' its actions menu ("Novi račun"): the retail bill takes both items, the goods with its barcode, and is saved with
+    ' the barcode check on; the order shows the bill.
     <Fact>
     Public Sub OperationsOrder_BilledFromItsActionsMenu()
         SetUpRetail()
         Dim iRad As Integer = NewArticle("Rad stolara " & m_sTag, 40, True)
         Dim iLak As Integer = NewArticle("Lak " & m_sTag, 9.6, False)
+        Exec("UPDATE ARTIKLI SET ART_BAR_KOD = @p0 WHERE ART_ID = @p1", "385" & m_sTag, iLak)
+        G_Postavke_DB.FIN_CHECK_BARCODE_ON_BILL_INSERT = True
         Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Gotov " & m_sTag))
         Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Vrata",
                                          .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
@@ -322,6 +325,7 @@ Public Class ServiceMoreTests
                         Press(frm, "btnClose")
                     End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
             End Sub, m_sAccept)
+        G_Postavke_DB.FIN_CHECK_BARCODE_ON_BILL_INSERT = False
         Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
         Assert.Equal(1, iBills)
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
@@ -688,6 +692,24 @@ Public Class ServiceMoreTests
         Assert.Equal(1, iReports)
         Assert.Contains("Perilica " & m_sTag, sPdf)
         Assert.Contains("Zaprimljen " & m_sTag, sPdf)
+    End Sub
+
+    ' A base order of a partner with an e-mail, billed with VAT, as its prints read it: the order print of a company
+    ' outside VAT still says VAT (IS_IN_PDV True: the bill has some); the intake print's QR link carries the mail.
+    <Fact>
+    Public Sub BaseOrder_PrintsCarryTheBillsVatAndThePartnersMail()
+        Dim iComp As Integer = CInt(Exec("INSERT INTO COMPANY (CompanyName, EMAIL) VALUES (@p0, 'kupac@primjer.hr'); SELECT LAST_INSERT_ID()", "Kupac " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Perilica " & m_sTag, .COMPANY_ID = iComp, .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Exec("INSERT INTO BILLS (BL_SN_ID, BL_COMPANY_ID, BL_PRICE, BL_PDV) VALUES (@p0, @p1, 100, 25)", oNalog.ID, iComp)
+        G_Postavke_DB.FIN_IS_IN_PDV = False
+        G_Postavke_DB.SER_STATUS_CHECK_URL = "https://status.primjer.hr/nalog"
+        Dim oRead As New SER_Nalog(oNalog.ID)
+        Using oRep As New frm_Report
+            Assert.True(oRep.SER_ISPIS_ServisniNalog(oRep.rptViewer.LocalReport, oRead))
+            Assert.Matches("\(IS_IN_PDV\) Tj ET\nBT [^(]*\(True\)", PdfText(oRep))
+        End Using
+        Assert.Equal("https://status.primjer.hr/nalog?mail=kupac@primjer.hr&bsn=" & oRead.BROJNALOGA, oRead.Get_QR_CODE_TXT())
     End Sub
 
     ' The machine editor (frm_SER_Stroj) as the machines list (frm_ITEM_LIST 16) opens it: Add, a name without a type
