@@ -227,6 +227,32 @@ Public Class FinanceTests
         Assert.StartsWith("Računa: " & lListed.Count, sTotal)
     End Sub
 
+    ' An input invoice of 118.75 (95.00 and 23.75 of VAT), opened as the input invoice list opens it: "Otvoreno" shows
+    ' 118.75, and 18.75 after a payment of 100 entered through its "Plaćanja"; its info shows who created it.
+    <Fact>
+    Public Sub InputInvoiceShowsWhatIsOpenBeforeAndAfterAPaymentAndWhoCreatedIt()
+        Dim iUR As Integer = CInt(Scalar("INSERT INTO ULAZNI_RACUNI (UR_LABEL, UR_USR_ID_CREATED, UR_DATE_DOCUMENT) VALUES ('UR-" & Tag() & "', 1, NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO ULAZNI_RACUNI_ARTIKLI (URA_UR_ID, URA_COUNT, URA_PRICE, URA_STAVKA_VPC, URA_STAVKA_TAX) VALUES (" & iUR & ", 1, 95, 95, 23.75)")
+        Dim lOpen As New List(Of String), sCreated As String = ""
+        MessagesOf(Sub() WhileOpen(Of frm_FIN_UlazniRacun)(
+                       Sub(f)
+                           lOpen.Add(C(f, "lblOtvoreno").Text)
+                           WhileOpen(Of frm_FIN_ZatvaranjaLista)(Sub(z)
+                                                                    C(z, "txtIznos").Text = "100"
+                                                                    Press(z, "btnAdd")
+                                                                    z.Close()
+                                                                End Sub, Sub() Press(f, "btnPlacanja"))
+                           lOpen.Add(C(f, "lblOtvoreno").Text)
+                           WhileOpen(Of frm_BASE_CreationInfo)(Sub(i)
+                                                                   sCreated = C(i, "lblUser").Text
+                                                                   i.Close()
+                                                               End Sub, Sub() Press(f, "btnInfo"))
+                           f.Close()
+                       End Sub, Sub() ELTAREN.mod_Functions.ShowUlazniRacunDetail(iUR)))
+        Assert.Equal({DoubleToString(118.75), DoubleToString(18.75)}, lOpen)
+        Assert.Equal("Kreirao: Administrator", sCreated)
+    End Sub
+
     ''' <summary>An input invoice card filled as a user fills it for a supplier: payment by transfer, today's dates, the supplier's number.</summary>
     Private Shared Sub FillInputInvoice(ByVal frm As frm_FIN_UlazniRacun, ByVal iComp As Integer)
         frm.m_Bill.COMPANY_ID = iComp
