@@ -19,7 +19,7 @@ Public Class BillsAdvancesProjectsTests
     End Sub
 
     ''' <summary>Runs a step answering the box asking sQuestion with Yes, any other box with OK; returns their texts.</summary>
-    Private Shared Function Answered(ByVal sQuestion As String, ByVal oStep As Action) As List(Of String)
+    Friend Shared Function Answered(ByVal sQuestion As String, ByVal oStep As Action) As List(Of String)
         Dim lShown As New List(Of String)
         Using oTimer As New Timer With {.Interval = 200}
             AddHandler oTimer.Tick, Sub()

@@ -98,6 +98,46 @@ Public Class WarehouseTests
         Assert.Equal(1, oRead.dtZavisniTroskovi.Rows.Count)
     End Sub
 
+    ' A saved receipt (goods worth 40 at 25 % VAT) reopened: its "Ulazni račun" makes the input invoice of the goods by tax
+    ' rate (50.00); the receipt then shows that invoice as its link, with the invoice's amount, and a second "Ulazni
+    ' račun" offers the invoice made and opens it, not a new card.
+    <Fact>
+    Public Sub GoodsReceiptShowsItsInputInvoiceAndOpensItAgain()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oDoc As RM_Document = Nothing
+        MessageBoxesOf(Sub() oDoc = Receipt(NewWarehouse(), iComp, NewArticle("Matice", 2, 5), NewArticle("Podloške", 4, 10), "R-" & Tag()))
+        Dim oLicence As LicenceInformation = G_LicenceStruct
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Prodaja_Registered = True}
+        Dim iMade As Integer = 0, iOpened As Integer = 0, sLink As String = "", sIznos As String = ""
+        Try
+            Using frm As New frm_RM_PRIMKA_ORIG
+                frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+                frm.Show()
+                BillsAdvancesProjectsTests.Answered("Želite li unjeti veleprodajni iznos skladišnog dokumenta grupiran po poreznim stopama artikala?",
+                    Sub() WhileOpen(Of frm_FIN_UlazniRacun)(Sub(u)
+                                                                u.m_Bill.PAYMENT_TYPE_ID = 3
+                                                                WhileOpen(Of frm_ITEM_LIST)(Sub(l) ProductionOperationsTests.PickRow(l, "BS_NAZIV", "Ulazni račun", "btnChose"), Sub() Press(u, "btnListBillType"))
+                                                                Press(u, "btnSave")
+                                                                iMade = u.m_Bill.ID
+                                                                u.Close()
+                                                            End Sub, Sub() Press(frm, "btnUlazniRačun")))
+                sLink = C(frm, "lblUL_RN_LABEL").Text
+                sIznos = C(frm, "lblUL_RN_IZNOS").Text
+                BillsAdvancesProjectsTests.Answered("Iz naloga je već kreiran ulazni račun " & sLink & "!" & vbNewLine & "Želite li ga otvoriti?",
+                    Sub() WhileOpen(Of frm_FIN_UlazniRacun)(Sub(u)
+                                                                iOpened = u.m_Bill.ID
+                                                                u.Close()
+                                                            End Sub, Sub() Press(frm, "btnUlazniRačun")))
+            End Using
+        Finally
+            G_LicenceStruct = oLicence
+        End Try
+        Assert.True(iMade > 0)
+        Assert.Equal(New FIN_UlazniRacun(iMade).BROJRACUNA, sLink)
+        Assert.Equal(DoubleToString(50), sIznos)
+        Assert.Equal(iMade, iOpened)
+    End Sub
+
     ''' <summary>An issue of 4 × iA and 2 × iB to a cost centre (0: none chosen).</summary>
     Private Shared Function Issue(ByVal iSkl As Integer, ByVal iMT As Integer, ByVal iA As Integer, ByVal iB As Integer) As RM_Document
         Using frm As New frm_RM_IZDATNICA_ORIG
