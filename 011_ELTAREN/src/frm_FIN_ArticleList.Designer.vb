@@ -196,7 +196,7 @@
         Me.KeyPreview = True
         Me.MinimizeBox = False
         Me.Name = "frm_FIN_ArticleList"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Artikli"
         CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
         Me.panFind.ResumeLayout(False)

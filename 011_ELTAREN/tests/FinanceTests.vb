@@ -253,6 +253,25 @@ Public Class FinanceTests
         Assert.Equal("Kreirao: Administrator", sCreated)
     End Sub
 
+    ' A new line of an input invoice: the article list opened by its "..." lies whole on the screen.
+    <Fact>
+    Public Sub InputInvoiceLinesArticleListOpensOnTheScreen()
+        Dim iUR As Integer = CInt(Scalar("INSERT INTO ULAZNI_RACUNI (UR_LABEL, UR_DATE_DOCUMENT) VALUES ('UR-" & Tag() & "', NOW()); SELECT LAST_INSERT_ID()"))
+        Dim oBounds As Drawing.Rectangle
+        MessagesOf(Sub() WhileOpen(Of frm_FIN_UlazniRacun)(
+                       Sub(f)
+                           WhileOpen(Of frm_FIN_UlazniRacinStavka_ITEM)(Sub(s)
+                                                                            WhileOpen(Of frm_FIN_ArticleList)(Sub(l)
+                                                                                                                  oBounds = l.Bounds
+                                                                                                                  l.Close()
+                                                                                                              End Sub, Sub() Press(s, "btnArtikal"))
+                                                                            s.Close()
+                                                                        End Sub, Sub() Press(f, "btnAdd"))
+                           f.Close()
+                       End Sub, Sub() ELTAREN.mod_Functions.ShowUlazniRacunDetail(iUR)))
+        Assert.True(Screen.PrimaryScreen.WorkingArea.Contains(oBounds), oBounds.ToString())
+    End Sub
+
     ''' <summary>An input invoice card filled as a user fills it for a supplier: payment by transfer, today's dates, the supplier's number.</summary>
     Private Shared Sub FillInputInvoice(ByVal frm As frm_FIN_UlazniRacun, ByVal iComp As Integer)
         frm.m_Bill.COMPANY_ID = iComp
