@@ -216,7 +216,7 @@ Partial Public Class frm_RM_INVENTURA
                         ' The name carries the trimmed document label and a timestamp down to the
                         ' second. Exports made in different seconds therefore get distinct file
                         ' names.
-                        Dim FILE_NAME As String = ACTION_DIR & "\IVENTURA_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".pxi"
+                        Dim FILE_NAME As String = ACTION_DIR & "\IVENTURA_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".pxi"
                         If ExportToProduxIventuraDocument(FILE_NAME, frm_Get.ResObj) = True Then
                             ' The cursor is reset on both outcomes, before any message is shown.
                             Cursor.Current = Cursors.Default

@@ -423,7 +423,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                 ' The timestamp uses underscores so the file name contains no characters that
                 ' Windows forbids. Its resolution is one second, so two exports of the same note
                 ' in the same second to the same folder get the same name.
-                sFILE_NAME = sPATH & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
+                sFILE_NAME = sPATH & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
                 Export_SkladDoc_ToTelravoDocument(sFILE_NAME, frmDBGet.ResObj)
                 Cursor.Current = Cursors.Default
 

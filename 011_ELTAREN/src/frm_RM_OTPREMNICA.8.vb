@@ -384,7 +384,7 @@ Partial Public Class frm_RM_OTPREMNICA
                 ' The name follows SD_<trimmed label>_Export_<dd_MM_yyyy_HH_mm_ss>.px. The stamp
                 ' has one-second resolution, so two exports of the same document within a second
                 ' get the same name.
-                NAZIV_FILE = ODABRANI_DIREKTORIJ & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
+                NAZIV_FILE = ODABRANI_DIREKTORIJ & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
                 Export_SkladDoc_ToTelravoDocument(NAZIV_FILE, frm.ResObj)
 
                 Cursor.Current = Cursors.Default

@@ -238,7 +238,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 ' SD_PR-12_Export_<timestamp>.px. The timestamp uses underscores because
                 ' colons and slashes are not allowed in file names, and it makes repeated
                 ' exports of the same document produce different files.
-                ImeDat = DodatakNaNaziDatoteke & "\" & "SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
+                ImeDat = DodatakNaNaziDatoteke & "\" & "SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
                 Export_SkladDoc_ToTelravoDocument(ImeDat, FG.ResObj)
                 Cursor.Current = Cursors.Default
                 MessageBox.Show("File uspješno kreiran! Ime file-a:" & vbCrLf & ImeDat, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)

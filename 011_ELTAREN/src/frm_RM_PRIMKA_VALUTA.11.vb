@@ -404,7 +404,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 Dim sPATH As String
                 ' Example: label "PR-12 " gives SD_PR-12_Export_<dd_MM_yyyy_HH_mm_ss>.px. The
                 ' label is trimmed, and underscores in the time stamp keep the file name valid.
-                sPATH = sFOLDER & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
+                sPATH = sFOLDER & "\SD_" & m_DODUMENT.DOC_ZAGLAVLJE_LABEL.Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
 
                 Export_SkladDoc_ToTelravoDocument(sPATH, bw.ResObj)
 

@@ -381,7 +381,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 ' The label is trimmed, and the time stamp has one-second resolution. Label " A1 "
                 ' gives SD_A1_Export_ followed by the time stamp and ".px". Two exports in the
                 ' same second to the same folder get the same name.
-                strFileName = strFilePath & "\" & "SD_" & (m_DODUMENT.DOC_ZAGLAVLJE_LABEL).Trim & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
+                strFileName = strFilePath & "\" & "SD_" & (m_DODUMENT.DOC_ZAGLAVLJE_LABEL).Trim.Replace("/", "_") & "_Export_" & Now.ToString("dd_MM_yyyy_HH_mm_ss") & ".px"
                 Export_SkladDoc_ToTelravoDocument(strFileName, _FRM.ResObj)
 
                 Cursor.Current = Cursors.Default

@@ -178,14 +178,21 @@ Public Class WarehouseMoreTests
         Assert.Contains(oB.NAZIV, sPdf)
     End Sub
 
-    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked).</summary>
+    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked), or the folder dialog (the folder chosen, OK clicked).</summary>
     Private Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
         Dim bPicked As Boolean = False
         WhileOpen(Of Form)(
             Sub(f)
-                If Not TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f) Is FileDialog Then Exit Sub
-                AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
-                AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                Dim oDialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                If TypeOf oDialog Is FolderBrowserDialog Then
+                    CType(oDialog, FolderBrowserDialog).SelectedPath = sPath
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                ElseIf TypeOf oDialog Is FileDialog Then
+                    AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                Else
+                    Exit Sub
+                End If
                 bPicked = True
             End Sub, oStep)
         Assert.True(bPicked, "no file dialog")
@@ -246,6 +253,43 @@ Public Class WarehouseMoreTests
         Assert.Equal(sNovi, New FIN_Artical(iNovi).NAZIV)
         Assert.Equal(8.0, New FIN_Artical(oA.ArticleID, iSkl).ART_COUNT_ON_SKLADISTE)
         Assert.Equal(6.0, New FIN_Artical(iNovi, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ''' <summary>The lines of the file a card's export (oStep) writes into the folder chosen, a new one; its messages go to lShown.</summary>
+    Private Shared Function ExportedFile(ByVal oStep As Action, ByVal lShown As List(Of String)) As String()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "izvoz_" & Tag())
+        Directory.CreateDirectory(sDir)
+        lShown.AddRange(MessagesOf(Sub() PickingFile(sDir, oStep)))
+        Dim aFiles As String() = Directory.GetFiles(sDir)
+        Dim aLines As String() = If(aFiles.Length = 1, File.ReadAllLines(aFiles(0), Text.Encoding.GetEncoding(1250)), New String() {})
+        Directory.Delete(sDir, True)
+        Return aLines
+    End Function
+
+    ' A receipt (label n/year) is exported from the receipt card's and the article exchange card's Izvoz: each writes one
+    ' file of the document's two lines (the articles' codes and counts), not an error box nor every document's lines.
+    <Fact>
+    Public Sub WarehouseDocumentIsExportedFromItsCards()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim oA As New FIN_Artical(NewArticle("Podloške " & Tag(), 1, 5)), oB As New FIN_Artical(NewArticle("Zatici " & Tag(), 2, 10))
+        Dim oDoc As RM_Document = WarehouseTests.Receipt(iSkl, iComp, oA.ArticleID, oB.ArticleID, "R-IZV-" & Tag())
+        Dim lShown As New List(Of String), lFiles As New List(Of String())
+        Using frm As New frm_RM_PRIMKA_ORIG
+            frm.Show()
+            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+            lFiles.Add(ExportedFile(Sub() Press(frm, "btnExport"), lShown))
+        End Using
+        Using frm As New frm_RM_ZAMJENA_ARTIKALA
+            frm.Show()
+            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+            lFiles.Add(ExportedFile(Sub() Press(frm, "btnExport"), lShown))
+        End Using
+        ' The exchange card loaded the article list it keeps for every card (G_Articles): let it go for the tests after.
+        G_Articles = Nothing
+        Assert.All(lShown, Sub(s) Assert.StartsWith("File uspješno kreiran!", s))
+        For Each aLines As String() In lFiles
+            Assert.Equal(New String() {oA.SIFRA & ";10", oB.SIFRA & ";5"}, aLines.Skip(1).Select(Function(l) l.Split(";"c)(9) & ";" & l.Split(";"c)(20)).ToArray())
+        Next
     End Sub
 
     ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button
