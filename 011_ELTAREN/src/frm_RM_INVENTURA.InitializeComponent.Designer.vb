@@ -71,7 +71,7 @@ Partial Class frm_RM_INVENTURA
         Me.Label3 = New System.Windows.Forms.Label() With {.Name = "Label3", .Text = "Djelomična inventura:", .Location = New System.Drawing.Point(422, 11), .Size = New System.Drawing.Size(150, 21), .TabIndex = 11}
         Me.lblParcial = New Infragistics.Win.Misc.UltraLabel() With {.Name = "lblParcial", .BorderStyleOuter = Infragistics.Win.UIElementBorderStyle.Solid, .Location = New System.Drawing.Point(576, 8), .Size = New System.Drawing.Size(50, 24), .TabIndex = 12}
         Me.cbParcial = New System.Windows.Forms.CheckBox() With {.Name = "cbParcial", .Text = "Da", .Location = New System.Drawing.Point(576, 8), .Size = New System.Drawing.Size(60, 24), .TabIndex = 13}
-        Me.ddIZVOZ = New Infragistics.Win.Misc.UltraDropDownButton() With {.Name = "ddIZVOZ"}
+        Me.ddIZVOZ = New Infragistics.Win.Misc.UltraDropDownButton() With {.Name = "ddIZVOZ", .Text = "Izvoz", .Location = New System.Drawing.Point(635, 6), .Size = New System.Drawing.Size(100, 30), .TabIndex = 5, .PopupItemKey = "IZVOZ", .PopupItemProvider = Me.UltraToolbarsManager1}
         Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Left"}
         Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Right"}
         Me._frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom = New Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea() With {.Name = "_frm_S_T_A_R_T__F_O_R_M_Toolbars_Dock_Area_Bottom"}
@@ -84,7 +84,14 @@ Partial Class frm_RM_INVENTURA
         Me.cmsCoppyCancel.Items.Add(Me.KopirajToolStripMenuItem2)
         Me.cmsCoppyCancel.Items.Add(Me.CancelToolStripMenuItem)
         Me.panButtonArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnEdit, Me.btnSave, Me.btnCancel, Me.btnClose})
-        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnPrintShort, Me.btnPrintDocument, Me.btnInventurniManjak, Me.btnInventurniVisak})
+        Me.pan4.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnPrint, Me.btnPrintShort, Me.btnPrintDocument, Me.btnInventurniManjak, Me.btnInventurniVisak, Me.ddIZVOZ})
+        ' The tools its ToolClick handles, in the drop-down of ddIZVOZ.
+        Dim oIzvoz As New Infragistics.Win.UltraWinToolbars.PopupMenuTool("IZVOZ")
+        oIzvoz.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {New Infragistics.Win.UltraWinToolbars.ButtonTool("POCETNO_STANJE"), New Infragistics.Win.UltraWinToolbars.ButtonTool("IVENTURA_UVOZ")})
+        Dim oPocetno As New Infragistics.Win.UltraWinToolbars.ButtonTool("POCETNO_STANJE"), oUvoz As New Infragistics.Win.UltraWinToolbars.ButtonTool("IVENTURA_UVOZ")
+        oPocetno.SharedPropsInternal.Caption = "Početno stanje"
+        oUvoz.SharedPropsInternal.Caption = "Izvoz inventure u produx datoteku"
+        Me.UltraToolbarsManager1.Tools.AddRange(New Infragistics.Win.UltraWinToolbars.ToolBase() {oIzvoz, oPocetno, oUvoz})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label6, Me.lblDocLabel, Me.Label18, Me.dtDateDocument, Me.statCompany, Me.lblSKLADISTE, Me.btnListaSkladista, Me.Label5})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.txtNaziv, Me.lblTitle2, Me.txtDescription, Me.Label3, Me.lblParcial, Me.cbParcial, Me.Label1, Me.lblInvManjak})
         Me.panMainArea.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.lblInvVisak, Me.statUserCreated, Me.lblUserCreated, Me.statDateCreated, Me.lblDateCreated})

@@ -54,8 +54,8 @@ Public Class ControlCentreEInvoiceTests
         Assert.Equal(1, iList)
     End Sub
 
-    ''' <summary>A click on the control centre's menu tool <paramref name="sKey"/>.</summary>
-    Private Sub ClickTool(ByVal frm As frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R, ByVal sKey As String)
+    ''' <summary>A click on the form's (the control centre's, the stock-take's) menu tool <paramref name="sKey"/>.</summary>
+    Friend Shared Sub ClickTool(ByVal frm As Form, ByVal sKey As String)
         Dim oBar As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager = CType(frm.GetType().GetProperty("UltraToolbarsManager1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), Infragistics.Win.UltraWinToolbars.UltraToolbarsManager)
         GetType(Infragistics.Win.UltraWinToolbars.UltraToolbarsManager).GetMethod("OnToolClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oBar, {New Infragistics.Win.UltraWinToolbars.ToolClickEventArgs(oBar.Tools(sKey))})
     End Sub

@@ -266,6 +266,11 @@ Public Class WarehouseMoreTests
         Return aLines
     End Function
 
+    ''' <summary>The grid's lines (those with a quantity) as "sName:quantity".</summary>
+    Private Shared Function GridLines(ByVal grd As UltraGrid, ByVal sName As String, ByVal sCount As String) As String()
+        Return grd.Rows.Cast(Of UltraGridRow).Where(Function(r) Not IsDBNull(r.Cells(sCount).Value)).Select(Function(r) CStr(r.Cells(sName).Value) & ":" & CDbl(r.Cells(sCount).Value)).ToArray()
+    End Function
+
     ' A receipt (label n/year) is exported from the receipt card's and the article exchange card's Izvoz: each writes one
     ' file of the document's two lines (the articles' codes and counts), not an error box nor every document's lines.
     <Fact>
@@ -290,6 +295,30 @@ Public Class WarehouseMoreTests
         For Each aLines As String() In lFiles
             Assert.Equal(New String() {oA.SIFRA & ";10", oB.SIFRA & ";5"}, aLines.Skip(1).Select(Function(l) l.Split(";"c)(9) & ";" & l.Split(";"c)(20)).ToArray())
         Next
+    End Sub
+
+    ' The stock-take card's Izvoz drop-down holds its two tools: Početno stanje lists the counted article with its count,
+    ' and the export writes the count to a .pxi file (number, label, year, article and counted quantity).
+    <Fact>
+    Public Sub StockTakeToolsListTheOpeningStockAndExportTheCount()
+        Dim oA As New FIN_Artical(NewArticle("Brtve " & Tag(), 1, 5))
+        Dim iSI As Integer = CInt(Scalar("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_DATE_DOCUMENT) VALUES (" & NewWarehouse() & ", '2026-03-02'); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO RM_IVENTURA_STAVKE (SIS_SI_ID, SIS_ART_ID, SIS_COUNT_KNJIGOVOTSTVO, SIS_COUNT_STVARNO, SIS_VPC, SIS_MPC, SIS_TAX_ID, SIS_PN) VALUES (" & iSI & ", " & oA.ArticleID & ", 5, 7, 4, 5, 1, 0)")
+        Dim lStanje As New List(Of String), lShown As New List(Of String), aLines As String() = Nothing
+        Using frm As New frm_RM_INVENTURA
+            frm.Show()
+            frm.LoadData(New RM_Inventura(iSI))
+            Assert.True(C(frm, "ddIZVOZ").Visible)
+            WhileOpen(Of frm_ITEM_GRID)(Sub(f)
+                                            lStanje.AddRange(GridLines(f.grdItems, "ART_NAZIV", "KOLICINA"))
+                                            f.Close()
+                                        End Sub, Sub() ControlCentreEInvoiceTests.ClickTool(frm, "POCETNO_STANJE"))
+            aLines = ExportedFile(Sub() ControlCentreEInvoiceTests.ClickTool(frm, "IVENTURA_UVOZ"), lShown)
+        End Using
+        Assert.Equal(New String() {oA.NAZIV & ":7"}, lStanje.ToArray())
+        Assert.Single(lShown)
+        Assert.Equal(New String() {"SI_BROJ;SI_LABEL;SI_GODINA;SI_DATE_DOCUMENT;SI_DESCRIPTION;SIS_ART_ID;SIS_COUNT_STVARNO;ART_SIFRA;ART_NAZIV",
+                                   iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
     End Sub
 
     ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button
