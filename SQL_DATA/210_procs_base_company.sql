@@ -86,7 +86,7 @@ BEGIN
 END
 GO
 
--- The id of the company with this OIB (or, without an OIB, this name); a new company when there is none.
+-- The id of the company with this OIB (or, without an OIB, this name); a new company when there is none (none, 0, for an empty name).
 CREATE OR REPLACE PROCEDURE BASE_COMPANY_GetOrInsert(IN p_NAME VARCHAR(70), IN p_OIB VARCHAR(20))
 BEGIN
     DECLARE v_ID BIGINT DEFAULT NULL;
@@ -96,11 +96,11 @@ BEGIN
     IF v_ID IS NULL THEN
         SELECT COMPANY_ID INTO v_ID FROM COMPANY WHERE CompanyName = p_NAME LIMIT 1;
     END IF;
-    IF v_ID IS NULL THEN
+    IF v_ID IS NULL AND IFNULL(p_NAME, '') <> '' THEN
         INSERT INTO COMPANY (CompanyName, OIB, CreatedOn, ModifiedOn) VALUES (p_NAME, NULLIF(p_OIB, ''), NOW(3), NOW(3));
         SET v_ID = LAST_INSERT_ID();
     END IF;
-    SELECT v_ID;
+    SELECT IFNULL(v_ID, 0);
 END
 GO
 

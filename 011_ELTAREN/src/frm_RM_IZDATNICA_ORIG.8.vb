@@ -296,8 +296,8 @@ Partial Class frm_RM_IZDATNICA_ORIG
                         bwWORK.WorkerSupportsCancellation = True
                         bwWORK.WorkerReportsProgress = True
                         bwWORK.RunWorkerAsync()
-                        ' The progress caption takes SDZ_LABEL from the first row only.
-                        _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Uvoz datoteke: " & GetStringValue(_dt.Rows(0), "SDZ_LABEL") & "!", 0, _dt.Rows.Count, True)
+                        ' The progress caption takes DOC_LABEL from the first row only.
+                        _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Uvoz datoteke: " & GetStringValue(_dt.Rows(0), "DOC_LABEL") & "!", 0, _dt.Rows.Count, True)
                         If _FRM_PROGRESS.ShowDialog() = DialogResult.Cancel Then
                             bwWORK.CancelAsync()
                         End If

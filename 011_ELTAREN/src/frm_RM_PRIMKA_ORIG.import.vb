@@ -16,9 +16,9 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         End Try
     End Sub
 
-    ''' <summary>Runs bwWORK on the rows of dtImput (by m_EXPORT_OPTION); an empty or missing table does nothing.</summary>
+    ''' <summary>Runs bwWORK on the rows of dtImput (by m_EXPORT_OPTION); an empty or missing table, or the one already imported, does nothing.</summary>
     Private Sub LoadToMatchTable(ByVal dtImput As DataTable)
-        If dtImput Is Nothing OrElse dtImput.Rows.Count = 0 OrElse bwWORK.IsBusy Then Exit Sub
+        If dtImput Is Nothing OrElse dtImput Is _dt OrElse dtImput.Rows.Count = 0 OrElse bwWORK.IsBusy Then Exit Sub
         _dt = dtImput
         ' The grid is unbound while the worker fills the items (RunWorkerCompleted binds it again).
         grdStavke.DataSource = Nothing

@@ -500,9 +500,9 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                         ' file.
                         bwWORK.RunWorkerAsync()
 
-                        ' The title reads SDZ_LABEL from the first row. The row count check above
+                        ' The title reads DOC_LABEL from the first row. The row count check above
                         ' guarantees that row exists.
-                        _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Uvoz datoteke: " & DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "SDZ_LABEL") & "!", 0, _dt.Rows.Count, True)
+                        _FRM_PROGRESS = New DRATATO.frm_HELP_PROGRES("", "Uvoz datoteke: " & DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "DOC_LABEL") & "!", 0, _dt.Rows.Count, True)
 
                         If _FRM_PROGRESS.ShowDialog() = DialogResult.Cancel Then
                             ' Cancel only requests a stop. The worker has to notice

@@ -382,7 +382,7 @@ Partial Public Module mod_Functions
         Dim oDB_BASE As New DAL_DB_BASE_MODUL(G_ConString)
         Try
             oArtikal.NAZIV = mod_Global.GetStringValue(oROW, "ART_NAZIV")
-            oArtikal.SIFRA_DOBAVLJACA = mod_Global.GetStringValue(oROW, "OZNAKA_DOBAVLJACA")
+            oArtikal.SIFRA_DOBAVLJACA = mod_Global.GetStringValue(oROW, "ART_SIFRA_DOBAVLJACA")
             oArtikal.MJERA = mod_Global.GetStringValue(oROW, "ART_MJERA")
             ' The default tax applies when the row has no rate or when FIN_IS_IN_PDV is off,
             ' whatever rate the row carries.
