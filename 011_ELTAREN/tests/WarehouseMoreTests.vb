@@ -178,14 +178,21 @@ Public Class WarehouseMoreTests
         Assert.Contains(oB.NAZIV, sPdf)
     End Sub
 
-    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked).</summary>
+    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked), or the folder dialog (the folder chosen, OK clicked).</summary>
     Private Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
         Dim bPicked As Boolean = False
         WhileOpen(Of Form)(
             Sub(f)
-                If Not TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f) Is FileDialog Then Exit Sub
-                AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
-                AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                Dim oDialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                If TypeOf oDialog Is FolderBrowserDialog Then
+                    CType(oDialog, FolderBrowserDialog).SelectedPath = sPath
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                ElseIf TypeOf oDialog Is FileDialog Then
+                    AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                Else
+                    Exit Sub
+                End If
                 bPicked = True
             End Sub, oStep)
         Assert.True(bPicked, "no file dialog")
@@ -246,6 +253,121 @@ Public Class WarehouseMoreTests
         Assert.Equal(sNovi, New FIN_Artical(iNovi).NAZIV)
         Assert.Equal(8.0, New FIN_Artical(oA.ArticleID, iSkl).ART_COUNT_ON_SKLADISTE)
         Assert.Equal(6.0, New FIN_Artical(iNovi, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ''' <summary>The lines of the file a card's export (oStep) writes into the folder chosen, a new one; its messages go to lShown.</summary>
+    Private Shared Function ExportedFile(ByVal oStep As Action, ByVal lShown As List(Of String)) As String()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "izvoz_" & Tag())
+        Directory.CreateDirectory(sDir)
+        lShown.AddRange(MessagesOf(Sub() PickingFile(sDir, oStep)))
+        Dim aFiles As String() = Directory.GetFiles(sDir)
+        Dim aLines As String() = If(aFiles.Length = 1, File.ReadAllLines(aFiles(0), Text.Encoding.GetEncoding(1250)), New String() {})
+        Directory.Delete(sDir, True)
+        Return aLines
+    End Function
+
+    ''' <summary>The grid's lines (those with a quantity) as "sName:quantity".</summary>
+    Private Shared Function GridLines(ByVal grd As UltraGrid, ByVal sName As String, ByVal sCount As String) As String()
+        Return grd.Rows.Cast(Of UltraGridRow).Where(Function(r) Not IsDBNull(r.Cells(sCount).Value)).Select(Function(r) CStr(r.Cells(sName).Value) & ":" & CDbl(r.Cells(sCount).Value)).ToArray()
+    End Function
+
+    ' A receipt (label n/year) is exported from the receipt card's and the article exchange card's Izvoz: each writes one
+    ' file of the document's two lines (the articles' codes and counts), not an error box nor every document's lines.
+    <Fact>
+    Public Sub WarehouseDocumentIsExportedFromItsCards()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim oA As New FIN_Artical(NewArticle("Podloške " & Tag(), 1, 5)), oB As New FIN_Artical(NewArticle("Zatici " & Tag(), 2, 10))
+        Dim oDoc As RM_Document = WarehouseTests.Receipt(iSkl, iComp, oA.ArticleID, oB.ArticleID, "R-IZV-" & Tag())
+        Dim lShown As New List(Of String), lFiles As New List(Of String())
+        Using frm As New frm_RM_PRIMKA_ORIG
+            frm.Show()
+            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+            lFiles.Add(ExportedFile(Sub() Press(frm, "btnExport"), lShown))
+        End Using
+        Using frm As New frm_RM_ZAMJENA_ARTIKALA
+            frm.Show()
+            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+            lFiles.Add(ExportedFile(Sub() Press(frm, "btnExport"), lShown))
+        End Using
+        ' The exchange card loaded the article list it keeps for every card (G_Articles): let it go for the tests after.
+        G_Articles = Nothing
+        Assert.All(lShown, Sub(s) Assert.StartsWith("File uspješno kreiran!", s))
+        For Each aLines As String() In lFiles
+            Assert.Equal(New String() {oA.SIFRA & ";10", oB.SIFRA & ";5"}, aLines.Skip(1).Select(Function(l) l.Split(";"c)(9) & ";" & l.Split(";"c)(20)).ToArray())
+        Next
+    End Sub
+
+    ' The stock-take card's Izvoz drop-down holds its two tools: Početno stanje lists the counted article with its count,
+    ' and the export writes the count to a .pxi file (number, label, year, article and counted quantity).
+    <Fact>
+    Public Sub StockTakeToolsListTheOpeningStockAndExportTheCount()
+        Dim oA As New FIN_Artical(NewArticle("Brtve " & Tag(), 1, 5))
+        Dim iSI As Integer = CInt(Scalar("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_DATE_DOCUMENT) VALUES (" & NewWarehouse() & ", '2026-03-02'); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO RM_IVENTURA_STAVKE (SIS_SI_ID, SIS_ART_ID, SIS_COUNT_KNJIGOVOTSTVO, SIS_COUNT_STVARNO, SIS_VPC, SIS_MPC, SIS_TAX_ID, SIS_PN) VALUES (" & iSI & ", " & oA.ArticleID & ", 5, 7, 4, 5, 1, 0)")
+        Dim lStanje As New List(Of String), lShown As New List(Of String), aLines As String() = Nothing
+        Using frm As New frm_RM_INVENTURA
+            frm.Show()
+            frm.LoadData(New RM_Inventura(iSI))
+            Assert.True(C(frm, "ddIZVOZ").Visible)
+            WhileOpen(Of frm_ITEM_GRID)(Sub(f)
+                                            lStanje.AddRange(GridLines(f.grdItems, "ART_NAZIV", "KOLICINA"))
+                                            f.Close()
+                                        End Sub, Sub() ControlCentreEInvoiceTests.ClickTool(frm, "POCETNO_STANJE"))
+            aLines = ExportedFile(Sub() ControlCentreEInvoiceTests.ClickTool(frm, "IVENTURA_UVOZ"), lShown)
+        End Using
+        Assert.Equal(New String() {oA.NAZIV & ":7"}, lStanje.ToArray())
+        Assert.Single(lShown)
+        Assert.Equal(New String() {"SI_BROJ;SI_LABEL;SI_GODINA;SI_DATE_DOCUMENT;SI_DESCRIPTION;SIS_ART_ID;SIS_COUNT_STVARNO;ART_SIFRA;ART_NAZIV",
+                                   iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
+    End Sub
+
+    ' The round trip of a receipt's file: exported from the receipt card it names the program's currency (the offer
+    ' import refuses a file of another); imported into a new receipt where the second article's code is unknown (changed
+    ' since), the known article is matched and the unknown one is created with the file's supplier code, though the file
+    ' names no supplier, producer or importer. The issue note made from the saved receipt (Kreiranje) takes its two lines once.
+    <Fact>
+    Public Sub ReceiptFileImportsIntoAnotherReceiptAndItsIssueNote()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim sOIB As String = (10000000000L + New Random().Next(1, 999999999)).ToString()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Dobavljač " & Tag() & "', '" & sOIB & "'); SELECT LAST_INSERT_ID()"))
+        Dim oA As New FIN_Artical(NewArticle("Kopče " & Tag(), 1, 5)), oB As New FIN_Artical(NewArticle("Opruge " & Tag(), 2, 10))
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA_DOBAVLJACA = 'D-" & oB.SIFRA & "' WHERE ART_ID = " & oB.ArticleID)
+        Dim oDoc As RM_Document = WarehouseTests.Receipt(iSkl, iComp, oA.ArticleID, oB.ArticleID, "R-RT-" & Tag())
+        Dim lShown As New List(Of String), aLines As String(), iNew As Integer, aIzdatnica As String() = Nothing
+        Using frm As New frm_RM_PRIMKA_ORIG
+            frm.Show()
+            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+            aLines = ExportedFile(Sub() Press(frm, "btnExport"), lShown)
+        End Using
+        Scalar("UPDATE ARTIKLI SET ART_SIFRA = CONCAT(ART_SIFRA, '-S') WHERE ART_ID = " & oB.ArticleID)
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "primka_" & Tag() & ".px")
+        File.WriteAllLines(sFile, aLines, Text.Encoding.GetEncoding(1250))
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True}
+        lShown.AddRange(MessagesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    NoOpenAddRow(frm, "grdStavke")
+                    PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))
+                    NoOpenAddRow(frm, "grdStavke")
+                    NoOpenAddRow(frm, "grdZavisni")
+                    Press(frm, "btnSave")
+                    iNew = frm.m_DODUMENT.DOC_ZAGLAVLJE_ID
+                    WhileOpen(Of frm_RM_IZDATNICA_ORIG)(
+                        Sub(f)
+                            aIzdatnica = GridLines(Ctl(Of UltraGrid)(f, "grdStavke"), "CODE", "QUANTITY")
+                            f.Close()
+                        End Sub, Sub() Press(frm, "btnIzdatnica"))
+                End Using
+            End Sub, "Izlaz bez snimanja promjena?"))
+        File.Delete(sFile)
+        Assert.Equal({"BASE_VALUTA_ISO", "EUR"}, {aLines(0).Split(";"c)(0), aLines(1).Split(";"c)(0)})
+        Dim aPrimka As String() = New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT"))).ToArray()
+        Assert.Equal({oA.SIFRA & ":10", oB.SIFRA & ":5"}, aPrimka)
+        Assert.Equal(aPrimka, aIzdatnica)
+        Assert.Equal("D-" & oB.SIFRA, CStr(Scalar("SELECT ART_SIFRA_DOBAVLJACA FROM ARTIKLI WHERE ART_SIFRA = '" & oB.SIFRA & "'")))
     End Sub
 
     ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button
