@@ -533,7 +533,7 @@ Partial Public Module mod_Functions
                 If convertToEUR Then
                     ' Non-euro amounts are divided by the fixed conversion rate and rounded to
                     ' cents. For example, 100 at a rate of 7,5 becomes 13,33. Only the return fee
-                    ' and the two prices are converted; percentages, counts and discounts pass
+                    ' and the three prices are converted; percentages, counts and discounts pass
                     ' through unchanged.
                     vrijednost = Math.Round(vrijednost / G_Postavke_DB.CONVERSION_FIX_VALUE, 2)
                 End If
@@ -547,11 +547,15 @@ Partial Public Module mod_Functions
                 data = GetStringValue(oDT.Rows(ii), "AG_NAME")
                 sLine = sLine & data.Replace(sDelimeter, ",") & sDelimeter
 
-                ' The count is written into two consecutive columns, STAVKA_COUNT and
-                ' PRICE_NABAVA.
                 vrijednost = GetStringValue(oDT.Rows(ii), "OA_COUNT")
                 data = vrijednost.ToString(nfi)
                 sLine = sLine & data & sDelimeter
+
+                vrijednost = GetStringValue(oDT.Rows(ii), "ART_PRICE_NABAVA")
+                If convertToEUR Then
+                    vrijednost = Math.Round(vrijednost / G_Postavke_DB.CONVERSION_FIX_VALUE, 2)
+                End If
+                data = vrijednost.ToString(nfi)
                 sLine = sLine & data & sDelimeter
 
                 vrijednost = GetStringValue(oDT.Rows(ii), "TAX_VALUE")
@@ -618,6 +622,9 @@ Partial Public Module mod_Functions
                 sLine = sLine & data & sDelimeter
 
                 data = GetStringValue(oDT.Rows(ii), "CONTACT_ADDRESS_COUNTRY").Replace(sDelimeter, ",")
+                sLine = sLine & data & sDelimeter
+
+                data = GetStringValue(oDT.Rows(ii), "CONTACT_OIB")
                 ' This is the last value written, so there is no trailing delimiter.
                 sLine = sLine & data
 

@@ -195,6 +195,11 @@ Partial Public Module mod_Functions
                 sWriteLine = sWriteLine & myValue & sz
 
                 '- PriceNABAVA
+                dTempValue = DRATATO.mod_Global.GetValue(oDT.Rows(ix), "ART_PRICE_NABAVA")
+                If bNo_Need_Convert = True Then
+                    dTempValue = Math.Round(dTempValue / DRATATO.mod_Global.G_Postavke_DB.CONVERSION_FIX_VALUE, 2)
+                End If
+                myValue = dTempValue.ToString(nfi)
                 sWriteLine = sWriteLine & myValue & sz
 
                 '- TAX_VALUE,
@@ -272,6 +277,9 @@ Partial Public Module mod_Functions
 
                 '- Država kupca
                 myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "CONTACT_ADDRESS_COUNTRY").Replace(sz, ",")
+                sWriteLine = sWriteLine & myValue & sz
+
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "CONTACT_OIB")
                 ' The last field has no trailing separator.
                 sWriteLine = sWriteLine & myValue
 
@@ -463,6 +471,11 @@ Partial Public Module mod_Functions
                 sWriteLine = sWriteLine & myValue & sz
 
                 '- PriceNABAVA
+                dTempValue = DRATATO.mod_Global.GetValue(oDT.Rows(ix), "ART_PRICE_NABAVA")
+                If bNo_Need_Convert = True Then
+                    dTempValue = Math.Round(dTempValue / DRATATO.mod_Global.G_Postavke_DB.CONVERSION_FIX_VALUE, 2)
+                End If
+                myValue = dTempValue.ToString(nfi)
                 sWriteLine = sWriteLine & myValue & sz
 
                 '- TAX_VALUE,
@@ -540,6 +553,9 @@ Partial Public Module mod_Functions
 
                 '- Država kupca
                 myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "CONTACT_ADDRESS_COUNTRY").Replace(sz, ",")
+                sWriteLine = sWriteLine & myValue & sz
+
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "CONTACT_OIB")
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_USER_ID_ZAPRIMIO

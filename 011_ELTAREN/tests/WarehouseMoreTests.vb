@@ -178,12 +178,21 @@ Public Class WarehouseMoreTests
         Assert.Contains(oB.NAZIV, sPdf)
     End Sub
 
-    ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked).</summary>
-    Private Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
+    ''' <summary>
+    ''' Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked), or the folder dialog
+    ''' with the folder sPath (set, OK clicked).
+    ''' </summary>
+    Friend Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
         Dim bPicked As Boolean = False
         WhileOpen(Of Form)(
             Sub(f)
-                If Not TypeOf f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f) Is FileDialog Then Exit Sub
+                Dim oDialog As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+                If TypeOf oDialog Is FolderBrowserDialog Then
+                    CType(oDialog, FolderBrowserDialog).SelectedPath = sPath
+                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                    bPicked = True
+                End If
+                If Not TypeOf oDialog Is FileDialog Then Exit Sub
                 AllControls(f).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = sPath
                 AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
                 bPicked = True

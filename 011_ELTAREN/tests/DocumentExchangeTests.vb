@@ -1,0 +1,108 @@
+Imports Infragistics.Win.UltraWinGrid
+
+''' <summary>
+''' Documents passed between cards and databases as .px files through ELTAREN's own forms against the SQL stand-in: an
+''' offer, a seller order and a service order exported from their actions menus into a chosen folder, the file read
+''' back, and imported into a new card of the same kind (Uvoz); an offer taken from another company's database (the
+''' offer import's option 23). Choice menus, folder and file dialogs and the import's match grid are answered through
+''' WhileOpen, message boxes through MessagesOf.
+''' </summary>
+Public Class DocumentExchangeTests
+    Implements IClassFixture(Of StartDatabase)
+
+    Private ReadOnly m_sTag As String = Tag()
+    ''' <summary>The OIBs of this test's customer and contact (the imports find both by OIB).</summary>
+    Private ReadOnly m_sOIB As String = (10000000000L + New Random().Next(1, 999999999)).ToString(), m_sContactOIB As String = (20000000000L + New Random().Next(1, 999999999)).ToString()
+
+    Public Sub New(ByVal oDB As StartDatabase)
+        G_ConString = oDB.ConnString
+        G_Korisnik_Logged = New BASE_User(1)
+        G_Postavke_DB = New BASE_Postavke_System
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_MAIN_PACKAGE_Registered = True, .IS_Prodaja_Registered = True}
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+    End Sub
+
+    ''' <summary>An article of purchase price dNabava and VP price dVPC, tax 1 (25 %).</summary>
+    Private Shared Function NewArticle(ByVal sSifra As String, ByVal sNaziv As String, ByVal dNabava As Double, ByVal dVPC As Double) As Integer
+        Dim o As New FIN_Artical With {.NAZIV = sNaziv, .SIFRA = sSifra, .MJERA = "kom", .TAXES_ID = 1, .PRICE_NABAVA = dNabava, .PRICE = dVPC,
+                                       .MPC = dVPC * 1.25, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        o.Insert()
+        Return o.ArticleID
+    End Function
+
+    ''' <summary>A customer with its OIB and address and a contact of it with hers; the contact's ID is in gContact.</summary>
+    Private Function NewCustomer(ByRef gContact As Guid) As Integer
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB, ADDRES_STREET, ADDRESS_CITY, ADDRES_POSTALCODE) VALUES ('Kupac " & m_sTag &
+                                           "', '" & m_sOIB & "', 'Ilica 5', 'Rijeka', '51000'); SELECT LAST_INSERT_ID()"))
+        gContact = Guid.NewGuid()
+        Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME, OIB, PRIMARY_ADDRESS_STREET, COMPANY_ID) VALUES ('" & gContact.ToString() &
+               "', 'Ana', 'Anić " & m_sTag & "', '" & m_sContactOIB & "', 'Korzo 2', " & iComp & ")")
+        Return iComp
+    End Function
+
+    ''' <summary>Runs oStep, answering the choice menu it opens with option iOption.</summary>
+    Private Shared Sub Choosing(ByVal iOption As Integer, ByVal oStep As Action)
+        Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                             c.SelectOption(iOption)
+                                                             c.StartActiveRowOption()
+                                                         End Sub, oStep))
+    End Sub
+
+    ''' <summary>Runs oStep (an export), answering its folder dialog with a new folder; returns the one file written there.</summary>
+    Private Shared Function Exported(ByVal oStep As Action) As String
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "px_" & Tag())
+        Directory.CreateDirectory(sDir)
+        WarehouseMoreTests.PickingFile(sDir, oStep)
+        Return Directory.GetFiles(sDir, "*.px").Single()
+    End Function
+
+    ''' <summary>The one box shown is the export's "File uspješno kreiran!" with the file's name.</summary>
+    Private Shared Sub AssertOnlyFileCreated(ByVal lShown As List(Of String))
+        Assert.True(lShown.Count = 1 AndAlso lShown(0).StartsWith("File uspješno kreiran!"), String.Join(" | ", lShown))
+    End Sub
+
+    ''' <summary>The columns sColumns of each row of the .px file sFile, joined by "|".</summary>
+    Private Shared Function Rows(ByVal sFile As String, ParamArray sColumns As String()) As String()
+        Return OpenDelimitedFile(sFile, True, ";", 1250).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", sColumns.Select(Function(c) GetStringValue(r, c)))).ToArray()
+    End Function
+
+    ''' <summary>An offer to customer iComp and contact gContact with note sNote and the lines (article, quantity), saved on its card.</summary>
+    Private Shared Function SaveOffer(ByVal iComp As Integer, ByVal gContact As Guid, ByVal sNote As String, ParamArray aLines As (Integer, Double)()) As Integer
+        Using frm As New frm_FIN_Offer(0)
+            frm.Show()
+            frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac", .ContactID = gContact, .ContactName = "Ana"})
+            For Each a In aLines
+                frm.AddArticleToGrid(a.Item1, a.Item2)
+            Next
+            Ctl(Of Control)(frm, "txtNapomena").Text = sNote
+            frm.Recalculate()
+            Press(frm, "btnSave")
+            Return CInt(frm.Text.Substring(4))
+        End Using
+    End Function
+
+    ' An offer of 3 × Kabel and 5 × Utičnica to a customer and its contact, exported from the offer's actions menu ("Izvezi
+    ' ponudu u telravo datoteku", action 512) into a chosen folder: the file holds one row per line, with the offer's number,
+    ' the customer's OIB, the contact and her OIB, the quantity and the article's purchase price as PRICE_NABAVA.
+    <Fact>
+    Public Sub OfferExportWritesOneRowPerLine()
+        Dim gContact As Guid, iComp As Integer = NewCustomer(gContact)
+        Dim iA As Integer = NewArticle("K-" & m_sTag, "Kabel", 2, 4), iB As Integer = NewArticle("U-" & m_sTag, "Utičnica", 7, 12)
+        Dim oOffer As New FIN_Offer(SaveOffer(iComp, gContact, "Isporuka u roku 8 dana", (iA, 3), (iB, 5)))
+        Dim sFile As String = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.LoadData(oOffer)
+                    sFile = Exported(Sub() Choosing(4, Sub() Press(frm, "btnAkcije")))
+                End Using
+            End Sub)
+        AssertOnlyFileCreated(lShown)
+        Assert.Equal({oOffer.OFFER_LABEL & "|" & m_sOIB & "|Ana|" & m_sContactOIB & "|K-" & m_sTag & "|3|2|Isporuka u roku 8 dana",
+                      oOffer.OFFER_LABEL & "|" & m_sOIB & "|Ana|" & m_sContactOIB & "|U-" & m_sTag & "|5|7|Isporuka u roku 8 dana"},
+                     Rows(sFile, "DOC_LABEL", "COMPANY_OIB", "CONTACT_FIRST_NAME", "CONTACT_OIB", "ART_SIFRA", "STAVKA_COUNT", "PRICE_NABAVA", "OFF_DESCRIPTION"))
+    End Sub
+
+End Class
