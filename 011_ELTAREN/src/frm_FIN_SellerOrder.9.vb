@@ -153,9 +153,9 @@ Partial Public Class frm_FIN_SellerOrder
                                                                          CONTACT_ADDRESS_STREET, CONTACT_ADDRESS_POSTALCODE,
                                                         CONTACT_ADDRESS_CITY, CONTACT_ADDRESS_COUNTRY, BAR_KOD)
                     If dtTemp.Rows.Count > 0 Then
-                        m_SellerOrder.CONTACT_NAME = mod_Global.GetValue(dtTemp.Rows(0), "ID")
+                        m_SellerOrder.CONTACT_ID = mod_Global.GetValue(dtTemp.Rows(0), "ID")
                         m_SellerOrder.CONTACT_NAME = mod_Global.GetValue(dtTemp.Rows(0), "CONTACT_NAME")
-                        lblCompany.Text = m_SellerOrder.COMPANY_NAME
+                        lblContact.Text = m_SellerOrder.CONTACT_NAME
 
                     End If
                 End If
@@ -163,7 +163,7 @@ Partial Public Class frm_FIN_SellerOrder
 
                 ' intIndex has not been assigned yet and is still 0, so the order description
                 ' comes from the first row, like the other header values.
-                STAVKA_OPIS = DRATATO.mod_Global.GetStringValue(_dt.Rows(intIndex), "SO_DESCRIPTION")
+                STAVKA_OPIS = DRATATO.mod_Global.GetStringValue(_dt.Rows(intIndex), "OFF_DESCRIPTION")
                 ' Multi-line text arrives with "*!*" as the line separator. It is turned back into
                 ' real line breaks.
                 STAVKA_OPIS = STAVKA_OPIS.Replace("*!*", ControlChars.NewLine)

@@ -57,6 +57,25 @@ Public Class DocumentExchangeTests
         Return Directory.GetFiles(sDir, "*.px").Single()
     End Function
 
+    ''' <summary>Runs oStep (an import), confirming the import's match grid; returns the grid's prices (PRICE).</summary>
+    Private Shared Function Matched(ByVal oStep As Action) As List(Of Double)
+        Dim lPrices As New List(Of Double)
+        WhileOpen(Of DRATATO.frm_ITEM_GRID)(Sub(f)
+                                                lPrices.AddRange(f.M_DT.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("PRICE"))))
+                                                Press(f, "btnChose")
+                                            End Sub, oStep)
+        Return lPrices
+    End Function
+
+    ''' <summary>
+    ''' Imports the .px file sFile into the new card frm through its import button sButton (option 2, the match grid confirmed);
+    ''' lPrices gets the match grid's prices. Returns the texts of the controls sControls and the number of the card's lines.
+    ''' </summary>
+    Private Shared Function ImportInto(ByVal frm As Form, ByVal sButton As String, ByVal sFile As String, ByRef lPrices As List(Of Double), ParamArray sControls As String()) As String()
+        lPrices = Matched(Sub() WarehouseMoreTests.PickingFile(sFile, Sub() Choosing(2, Sub() Press(frm, sButton))))
+        Return sControls.Select(Function(sName) C(frm, sName).Text).Concat({CStr(Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Count)}).ToArray()
+    End Function
+
     ''' <summary>The one box shown is the export's "File uspješno kreiran!" with the file's name.</summary>
     Private Shared Sub AssertOnlyFileCreated(ByVal lShown As List(Of String))
         Assert.True(lShown.Count = 1 AndAlso lShown(0).StartsWith("File uspješno kreiran!"), String.Join(" | ", lShown))
@@ -103,6 +122,40 @@ Public Class DocumentExchangeTests
         Assert.Equal({oOffer.OFFER_LABEL & "|" & m_sOIB & "|Ana|" & m_sContactOIB & "|K-" & m_sTag & "|3|2|Isporuka u roku 8 dana",
                       oOffer.OFFER_LABEL & "|" & m_sOIB & "|Ana|" & m_sContactOIB & "|U-" & m_sTag & "|5|7|Isporuka u roku 8 dana"},
                      Rows(sFile, "DOC_LABEL", "COMPANY_OIB", "CONTACT_FIRST_NAME", "CONTACT_OIB", "ART_SIFRA", "STAVKA_COUNT", "PRICE_NABAVA", "OFF_DESCRIPTION"))
+    End Sub
+
+    ' A seller order of 3 × Kabel to a customer and its contact, with a note, exported from its actions menu (option 7, action
+    ' 514): the file's row has the contact's OIB and the article's purchase price (PRICE_NABAVA, shown as the import's price);
+    ' imported into a new seller order (Uvoz, "Uvoz artikala iz telravo datoteke") it gives the order the customer, the
+    ' contact, the note and the line.
+    <Fact>
+    Public Sub SellerOrderExportedImportsIntoNewOrder()
+        Dim gContact As Guid, iComp As Integer = NewCustomer(gContact)
+        Dim iA As Integer = NewArticle("S-" & m_sTag, "Kabel " & m_sTag, 2, 4)
+        Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing
+        Dim sShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_SellerOrder
+                    frm.Show()
+                    frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac", .ContactID = gContact, .ContactName = "Ana"})
+                    frm.AddArticleToGrid(iA, 3)
+                    frm.m_SellerOrder.STATUS_ID = CInt(Scalar("SELECT MIN(SOS_ID) FROM SELLERORDER_STATUSES"))
+                    Ctl(Of Control)(frm, "txtDescription").Text = "Dostava petkom"
+                    Press(frm, "btnSave")
+                    Assert.True(frm.ISChanged, "not saved")
+                    sFile = Exported(Sub() Choosing(7, Sub() Press(frm, "btnAkcije")))
+                End Using
+                Using frm As New frm_FIN_SellerOrder
+                    frm.Show()
+                    frm.SetMode(3)
+                    sShown = ImportInto(frm, "btnAutoImport", sFile, lPrices, "lblCompany", "lblContact", "txtDescription")
+                End Using
+            End Sub)
+        AssertOnlyFileCreated(lShown)
+        Assert.Equal({m_sContactOIB & "|3|2"}, Rows(sFile, "CONTACT_OIB", "STAVKA_COUNT", "PRICE_NABAVA"))
+        Assert.Equal({"Kupac " & m_sTag, "Ana Anić " & m_sTag, "Dostava petkom", "1"}, sShown)
+        Assert.Equal({2.0}, lPrices.ToArray())
     End Sub
 
 End Class
