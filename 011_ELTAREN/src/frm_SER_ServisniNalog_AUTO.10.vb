@@ -118,9 +118,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                         If dtCONTACT.Rows.Count > 0 Then
 
-                            m_Nalog.CONTACT_NAME = DRATATO.mod_Global.GetValue(dtCONTACT.Rows(0), "ID")
+                            m_Nalog.CONTACT_ID = DRATATO.mod_Global.GetValue(dtCONTACT.Rows(0), "ID")
                             m_Nalog.CONTACT_NAME = DRATATO.mod_Global.GetValue(dtCONTACT.Rows(0), "CONTACT_NAME")
-                            lblCompany.Text = m_Nalog.COMPANY_NAME
+                            lblContact.Text = m_Nalog.CONTACT_NAME
                         End If
                     End If
 

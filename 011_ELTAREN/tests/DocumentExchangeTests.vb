@@ -158,4 +158,38 @@ Public Class DocumentExchangeTests
         Assert.Equal({2.0}, lPrices.ToArray())
     End Sub
 
+    ' A service order (subject Perilica, the customer's note and the internal one, 4 × Brtva, customer and contact) exported
+    ' from its actions menu ("Izvezi nalog u produx datoteku", action 515): the file's row has the contact's OIB, the own
+    ' company's OIB (MAIN_OIB), the article's purchase price and each field of the order in its own column; imported into a
+    ' new service order (Uvoz, "Uvoz artikala iz produx datoteke") it gives the subject, both notes, the contact and the line.
+    <Fact>
+    Public Sub ServiceOrderExportedImportsIntoNewOrder()
+        Dim gContact As Guid, iComp As Integer = NewCustomer(gContact)
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .COMPANY_ID = iComp, .CONTACT_ID = gContact, .USR_ID_CREATED = 1, .USR_ID_ODRADIO = 1, .DATE_PRIJEM = Now,
+                                         .PROIZVOD_OPREMA = "Perilica", .NAPOMENA = "Kupac čeka", .NAPOMENA_INTERNA = "Provjeriti pumpu"}
+        oNalog.Insert()
+        Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = NewArticle("B-" & m_sTag, "Brtva " & m_sTag, 2, 3), .COUNT = 4, .PRICE = 3,
+                                                    .MPC = 3.75, .MPC_WITH_DISCOUNT = 3.75, .TAXES_ID = 1, .USER_ID = 1}
+        oItem.Insert()
+        Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing, sShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_ServisniNalog_AUTO
+                    frm.Show()
+                    frm.LoadData(New SER_Nalog(oNalog.ID))
+                    sFile = Exported(Sub() Choosing(6, Sub() Press(frm, "btnAkcije")))
+                End Using
+                Using frm As New frm_SER_ServisniNalog_AUTO
+                    frm.Show()
+                    frm.SetMode(3)
+                    sShown = ImportInto(frm, "btnImport", sFile, lPrices, "txtPredmetServisa", "txtNapomena", "txtNapomena_INTERNA", "lblContact")
+                End Using
+            End Sub)
+        AssertOnlyFileCreated(lShown)
+        Assert.Equal({m_sContactOIB & "|12345678903|4|2|Perilica|Kupac čeka|Provjeriti pumpu"},
+                     Rows(sFile, "CONTACT_OIB", "MAIN_OIB", "STAVKA_COUNT", "PRICE_NABAVA", "SN_PROIZVOD_OPREMA", "SN_NAPOMENA", "SN_NAPOMENA_INTERNAL"))
+        Assert.Equal({2.0}, lPrices.ToArray())
+        Assert.Equal({"Perilica", "Kupac čeka", "Provjeriti pumpu", "Ana Anić " & m_sTag, "1"}, sShown)
+    End Sub
+
 End Class
