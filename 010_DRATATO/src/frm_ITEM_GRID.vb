@@ -35,6 +35,10 @@ Public Class frm_ITEM_GRID
     Private Sub frm_ITEM_GRID_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         pan1.BackColor = Var_Color_PanelBackground
         txtFind.Visible = False
+        ' The grid selects its first row as it opens; OK takes every row unless the user selects some.
+        For Each oRow As Infragistics.Win.UltraWinGrid.UltraGridRow In grdItems.Rows
+            oRow.Selected = False
+        Next
     End Sub
 
     Private Sub btnChose_Click(sender As Object, e As EventArgs) Handles btnChose.Click

@@ -197,7 +197,7 @@ Partial Public Class frm_FIN_Offer
             ' The database list is loaded on demand because option 23 depends on G_APP_BAZE.Rows.
             ' If loading fails, the import stops.
             If G_APP_BAZE Is Nothing Then
-                Dim fd As New frm_BASE_DB_Get : fd.SetAction(330, Nothing)
+                Dim fd As New DRATATO.frm_BASE_DB_Get : fd.SetAction(330, Nothing)
                 fd.ShowDialog()
 
                 If Not fd.isOK Then
@@ -308,7 +308,7 @@ Partial Public Class frm_FIN_Offer
                 ElseIf fChose.OptionChosed = 23 Then
                     m_EXPORT_OPTION = 23
 
-                    Dim f As New frm_ITEM_LIST(True, 13, False, 600, 0, 0, False)
+                    Dim f As New DRATATO.frm_ITEM_LIST(True, 13, False, 600, 0, 0, False)
 
                     If f.ShowDialog() = DialogResult.OK Then
                         Dim fOptId As String

@@ -192,4 +192,46 @@ Public Class DocumentExchangeTests
         Assert.Equal({"Perilica", "Kupac čeka", "Provjeriti pumpu", "Ana Anić " & m_sTag, "1"}, sShown)
     End Sub
 
+    ' An offer of another company's database (its customer, contact, note and 3 × Kabel, 5 × Utičnica; that database listed
+    ' among the program's databases) taken into a new offer here through the import's option 23 ("Uvoz eksterne ponude"):
+    ' the database picked from the list of databases, the offer found by its customer; the customer and the contact are
+    ' created here with their OIBs and the offer gets the note and both lines (articles known here by code and name).
+    <Fact>
+    Public Sub OfferOfAnotherDatabaseIsImported()
+        Dim sOther As String = StartDatabase.NewDatabase("offers_" & m_sTag)
+        Dim sMain As String = G_ConString, gContact As Guid
+        Dim aArticles As (String, String)() = {("K-" & m_sTag, "Kabel"), ("U-" & m_sTag, "Utičnica")}
+        Try
+            G_ConString = sOther
+            Dim iComp As Integer = NewCustomer(gContact)
+            Dim aIDs As Integer() = aArticles.Select(Function(a) NewArticle(a.Item1, a.Item2, 2, 4)).ToArray()
+            SaveOffer(iComp, gContact, "Isporuka u roku 8 dana", (aIDs(0), 3), (aIDs(1), 5))
+        Finally
+            G_ConString = sMain
+        End Try
+        For Each a In aArticles
+            NewArticle(a.Item1, a.Item2, 2, 4)
+        Next
+        Scalar("INSERT INTO APP_DATABASES (DB_NAZIV, DB_CONNECTION_STRING) VALUES ('Druga firma " & m_sTag & "', '" & sOther & "')")
+        G_APP_BAZE = Nothing
+        Dim sShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3)
+                    Matched(Sub() WhileOpen(Of DRATATO.frm_ITEM_LIST_FIND)(SalesTests.PickCase("Kupac " & m_sTag),
+                        Sub() WhileOpen(Of DRATATO.frm_ITEM_LIST)(Sub(f) ProductionOperationsTests.PickRow(f, "DB_NAZIV", "Druga firma " & m_sTag, "btnChose"),
+                            Sub() Choosing(23, Sub() Press(frm, "btnAutoImport")))))
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    sShown = {C(frm, "lblCompany").Text, C(frm, "lblContact").Text, C(frm, "txtNapomena").Text,
+                              String.Join(",", grd.Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("CODE").Text & "=" & CDbl(r.Cells("QUANTITY").Value)))}
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal({"Kupac " & m_sTag, "Ana Anić " & m_sTag, "Isporuka u roku 8 dana", "K-" & m_sTag & "=3,U-" & m_sTag & "=5"}, sShown)
+        Assert.Equal(m_sOIB, Scalar("SELECT OIB FROM COMPANY WHERE CompanyName = 'Kupac " & m_sTag & "'"))
+        Assert.Equal(m_sContactOIB, Scalar("SELECT OIB FROM CONTACTS WHERE LAST_NAME = 'Anić " & m_sTag & "'"))
+    End Sub
+
 End Class

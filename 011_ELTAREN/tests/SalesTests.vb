@@ -599,7 +599,7 @@ Public Class SalesTests
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
     End Sub
     ''' <summary>Answers the case list: finds sFind and takes the first case found.</summary>
-    Private Shared Function PickCase(ByVal sFind As String) As Action(Of DRATATO.frm_ITEM_LIST_FIND)
+    Friend Shared Function PickCase(ByVal sFind As String) As Action(Of DRATATO.frm_ITEM_LIST_FIND)
         Return Sub(f)
                    Ctl(Of TextBox)(f, "txtFind").Text = sFind
                    Press(f, "btnFind")
