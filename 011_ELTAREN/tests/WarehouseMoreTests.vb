@@ -179,7 +179,7 @@ Public Class WarehouseMoreTests
     End Sub
 
     ''' <summary>Runs oStep, answering the file dialog it opens with sPath (the file name typed in, Open clicked), or the folder dialog (the folder chosen, OK clicked).</summary>
-    Private Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
+    Friend Shared Sub PickingFile(ByVal sPath As String, ByVal oStep As Action)
         Dim bPicked As Boolean = False
         WhileOpen(Of Form)(
             Sub(f)
