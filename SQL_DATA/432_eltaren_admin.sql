@@ -117,3 +117,74 @@ BEGIN
     SELECT ROW_COUNT() AS ADDED;
 END
 GO
+
+-- Super-admin "Robno / proizvodnja" (DRATATO frm_FIX_BillList_ORIG): the bills whose header total differs from the total of
+-- their lines, as the bill cards work it out on closing. The retail card's bills (types 7, 8, 11) are compared in gross:
+-- BL_FIS_TOTAL less the special tax plus the advances it settles against the lines' ROUND(count x discounted retail price, 2);
+-- the others in net: BL_PRICE plus the advances' net against the lines' ROUND(count x price less discount, 2). Bills
+-- without lines (advances) are left out.
+CREATE OR REPLACE PROCEDURE XXX_Get_BILL_SPORNI()
+BEGIN
+    SELECT * FROM (
+        SELECT b.BL_ID, b.BL_LABEL, b.BL_DATE_DOCUMENT, bt.BT_NAME, b.BL_FIS_TOTAL,
+            ROUND(IF(b.BL_BT_ID IN (7, 8, 11), b.BL_FIS_TOTAL - b.BL_PP_IZNOS + IFNULL(av.A, 0), b.BL_PRICE + IFNULL(av.A - av.A_PDV, 0)), 2) AS IZNOS_RACUNA,
+            IF(b.BL_BT_ID IN (7, 8, 11), l.G, l.N) AS IZNOS_STAVKI
+        FROM BILLS b
+        JOIN (SELECT BA_BL_ID, SUM(ROUND(BA_COUNT * BA_MPC_WITH_DISCOUNT, 2)) AS G,
+                     SUM(ROUND(BA_COUNT * BA_PRICE * (1 - BA_DISCOUNT / 100), 2)) AS N
+              FROM BILLS_ARTIKLI GROUP BY BA_BL_ID) l ON l.BA_BL_ID = b.BL_ID
+        LEFT JOIN (SELECT BAV_BL_ID, SUM(BAV_PRICE) AS A, SUM(BAV_PDV) AS A_PDV FROM BILLS_AVANSI GROUP BY BAV_BL_ID) av ON av.BAV_BL_ID = b.BL_ID
+        LEFT JOIN BILL_TYPES bt ON bt.BT_ID = b.BL_BT_ID) x
+    WHERE x.IZNOS_RACUNA <> x.IZNOS_STAVKI
+    ORDER BY x.BL_DATE_DOCUMENT, x.BL_ID;
+END
+GO
+
+-- The list's "Popravi" (TIP 1): the bill's header totals worked out again from its lines as its card does on closing
+-- (retail: VAT and consumption tax taken out of each line's gross, margin-scheme lines taxed on the margin only;
+-- wholesale: VAT added to the net), less the advances it settles; a single payment part follows the new total.
+-- Returns the bill's number with its total before and after.
+CREATE OR REPLACE PROCEDURE XXX_FIX_RACUN(IN p_BL_ID INT, IN p_TIP INT)
+BEGIN
+    DECLARE v_OLD DECIMAL(18,4);
+    DECLARE v_G, v_N, v_PDV, v_PNP, v_PN, v_A, v_A_PDV DECIMAL(18,4) DEFAULT 0;
+    SELECT BL_FIS_TOTAL INTO v_OLD FROM BILLS WHERE BL_ID = p_BL_ID;
+    IF p_TIP = 1 THEN
+        SELECT IFNULL(SUM(BAV_PRICE), 0), IFNULL(SUM(BAV_PDV), 0) INTO v_A, v_A_PDV FROM BILLS_AVANSI WHERE BAV_BL_ID = p_BL_ID;
+        SELECT IFNULL(SUM(ROUND(a.BA_COUNT * a.BA_MPC_WITH_DISCOUNT, 2)), 0),
+               IFNULL(SUM(ROUND(a.BA_COUNT * a.BA_PRICE * (1 - a.BA_DISCOUNT / 100), 2)), 0),
+               IFNULL(SUM(IF(b.BL_BT_ID IN (7, 8, 11),
+                   IF(a.BA_PP_MARZA_NABAVNA_CIJENA = 0,
+                      ROUND(a.BA_COUNT * (a.BA_MPC_WITH_DISCOUNT - a.BA_PN) * t.TAX_VALUE / (t.TAX_VALUE + t.TAX_PNP_VALUE + 100), 2),
+                      IF(a.BA_MPC_WITH_DISCOUNT > a.BA_PP_MARZA_NABAVNA_CIJENA,
+                         ROUND(a.BA_COUNT * (a.BA_MPC_WITH_DISCOUNT - a.BA_PP_MARZA_NABAVNA_CIJENA - a.BA_PN) * t.TAX_VALUE / (t.TAX_VALUE + 100), 2), 0)),
+                   ROUND(a.BA_COUNT * a.BA_PRICE * (1 - a.BA_DISCOUNT / 100), 2) * t.TAX_VALUE / 100)), 0),
+               IFNULL(SUM(IF(b.BL_BT_ID IN (7, 8, 11) AND a.BA_PP_MARZA_NABAVNA_CIJENA = 0,
+                   ROUND(a.BA_COUNT * (a.BA_MPC_WITH_DISCOUNT - a.BA_PN) * t.TAX_PNP_VALUE / (t.TAX_VALUE + t.TAX_PNP_VALUE + 100), 2), 0)), 0),
+               IFNULL(SUM(a.BA_COUNT * a.BA_PN), 0)
+        INTO v_G, v_N, v_PDV, v_PNP, v_PN
+        FROM BILLS_ARTIKLI a JOIN BILLS b ON b.BL_ID = a.BA_BL_ID LEFT JOIN TAXES t ON t.TAX_ID = a.BA_TAX_ID
+        WHERE a.BA_BL_ID = p_BL_ID;
+        SET v_PDV = ROUND(v_PDV, 2), v_PNP = ROUND(v_PNP, 2);
+        UPDATE BILLS SET
+            BL_PRICE = IF(BL_BT_ID IN (7, 8, 11), v_G - v_PDV - v_PNP - v_PN, v_N) - (v_A - v_A_PDV),
+            BL_PDV = v_PDV - v_A_PDV,
+            BL_PNP = IF(BL_BT_ID IN (7, 8, 11), v_PNP, BL_PNP),
+            BL_PN_IZNOS = v_PN,
+            BL_FIS_TOTAL = ROUND(IF(BL_BT_ID IN (7, 8, 11), v_G + BL_PP_IZNOS, v_N + v_PDV + BL_PP_IZNOS + v_PN) - v_A, 2),
+            BL_TOTAL1 = IF(BL_TOTAL1 <> 0 AND BL_TOTAL2 = 0 AND BL_TOTAL3 = 0, ROUND(IF(BL_BT_ID IN (7, 8, 11), v_G + BL_PP_IZNOS, v_N + v_PDV + BL_PP_IZNOS + v_PN) - v_A, 2), BL_TOTAL1)
+        WHERE BL_ID = p_BL_ID;
+    END IF;
+    SELECT BL_LABEL, CAST(v_OLD AS DECIMAL(18,2)) AS IZNOS_PRIJE, CAST(BL_FIS_TOTAL AS DECIMAL(18,2)) AS IZNOS_POSLIJE FROM BILLS WHERE BL_ID = p_BL_ID;
+END
+GO
+
+-- Super-admin "Popravak šifri artikla" (DRATATO frm_FIX_ArtikliUvoz_FIX_SIFRA, one call per row of the sheet): the article
+-- named ART_NAZIV gets the code ART_SIFRA (a code another article holds is refused by UQ_artikal_sifra); returns the
+-- number of articles changed.
+CREATE OR REPLACE PROCEDURE FIX_UPDATE_ARTIKAL_SIFRA(IN p_ART_NAZIV VARCHAR(100), IN p_ART_SIFRA VARCHAR(50))
+BEGIN
+    UPDATE ARTIKLI SET ART_SIFRA = p_ART_SIFRA WHERE ART_NAZIV = p_ART_NAZIV;
+    SELECT ROW_COUNT() AS CHANGED;
+END
+GO

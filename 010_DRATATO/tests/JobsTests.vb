@@ -7,7 +7,8 @@ Imports System.Windows.Forms
 ''' Issue 10's jobs that other files don't test, each from its own form against a fresh database
 ''' (StartDatabase): the contact card with its photo and groups, the user card with rights, the
 ''' partner card's contacts and sites, the CRM calendar's new and moved appointments, the system
-''' settings, the backup, an SMS to a contact, the DBF viewer and the calculator. The dialogs a job
+''' settings, the backup, an SMS to a contact, the DBF viewer, the calculator and the super-admin's repairs of bill
+''' totals and article codes. The dialogs a job
 ''' opens are answered as a user would (Answering), message boxes note themselves and close
 ''' (MessageBoxesOf).
 ''' </summary>
@@ -266,13 +267,7 @@ Public Class JobsTests
     Public Sub DbfViewerShowsTheRowsOfAFile()
         Dim sFile As String = Path.Combine(Path.GetTempPath(), "partneri_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".dbf")
         WriteDbf(sFile, {"Kovač d.o.o.", "Split"}, {"Zagreb", "Osijek"})
-        Dim Open = Function(f As Form) As Boolean
-                       If f.GetType().Name <> "DialogForm" Then Return False
-                       Dim all = AllControls(f)
-                       all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
-                       all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                       Return True
-                   End Function
+        Dim Open As Func(Of Form, Boolean) = Opening(sFile)
         Try
             Using frm As New frm_DBF_VIEWER
                 frm.Show()
@@ -293,6 +288,17 @@ Public Class JobsTests
             File.Delete(sFile)
         End Try
     End Sub
+
+    ''' <summary>Answers the open dialog with sFile (typed in, Open clicked).</summary>
+    Private Shared Function Opening(ByVal sFile As String) As Func(Of Form, Boolean)
+        Return Function(f As Form) As Boolean
+                   If f.GetType().Name <> "DialogForm" Then Return False
+                   Dim all = AllControls(f)
+                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFile
+                   all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                   Return True
+               End Function
+    End Function
 
     ''' <summary>A dBase III file of two character fields, NAZIV and GRAD, code page 1250.</summary>
     Private Shared Sub WriteDbf(ByVal sFile As String, ByVal aRow1() As String, ByVal aRow2() As String)
@@ -321,6 +327,70 @@ Public Class JobsTests
         Next
         Return l
     End Function
+
+    ' The super-admin's bill repair (Robno / proizvodnja, "Dohvati račune kojima se totali ne slažu s totalima stavki"): of two
+    ' retail bills of 2 × 25.00, the one whose header says 100.00 is listed beside its lines' 50.00, the right one is not;
+    ' "Popravi" works that header out again from the lines (net 40.00, tax 10.00, total 50.00) and the bill leaves the list.
+    <Fact>
+    Public Sub BillRepairListsABillWhoseTotalDiffersFromItsLinesAndRecomputesIt()
+        Dim aBills(1) As Integer
+        For i As Integer = 0 To 1
+            Dim dTotal As Decimal = If(i = 0, 100D, 50D)
+            aBills(i) = CInt(Scalar("INSERT INTO BILLS (BL_LABEL, BL_BT_ID, BL_PRICE, BL_PDV, BL_FIS_TOTAL, BL_TOTAL1) VALUES (@p0, 7, @p1 * 0.8, @p1 * 0.2, @p1, @p1); SELECT LAST_INSERT_ID()",
+                                    "R-" & Guid.NewGuid().ToString("N").Substring(0, 6), dTotal))
+            Scalar("INSERT INTO BILLS_ARTIKLI (BA_BL_ID, BA_COUNT, BA_PRICE, BA_TAX_ID, BA_MPC, BA_MPC_WITH_DISCOUNT) VALUES (@p0, 2, 20, 1, 25, 25)", aBills(i))
+        Next
+        Dim lBefore As New Dictionary(Of Integer, Decimal), lAfter As New List(Of Integer)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIX_BillList_ORIG
+                    frm.Show()
+                    Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = C(frm, "grdItems")
+                    For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In grd.Rows
+                        lBefore(CInt(r.Cells("BL_ID").Value)) = CDec(r.Cells("IZNOS_STAVKI").Value)
+                    Next
+                    GridRowSelect(grd, aBills(0), "BL_ID")
+                    C(frm, "btnFix").PerformClick()
+                    lAfter.AddRange(grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CInt(r.Cells("BL_ID").Value)))
+                End Using
+            End Sub)
+        Assert.Equal({"Info"}, lShown.ToArray())
+        Assert.Equal(50D, lBefore(aBills(0)))
+        Assert.False(lBefore.ContainsKey(aBills(1)))
+        Assert.DoesNotContain(aBills(0), lAfter)
+        Assert.Equal("40.0000 10.0000 50.0000 50.0000", Scalar("SELECT CONCAT_WS(' ', BL_PRICE, BL_PDV, BL_FIS_TOTAL, BL_TOTAL1) FROM BILLS WHERE BL_ID = @p0", aBills(0)))
+    End Sub
+
+    ' The super-admin's article code repair ("Popravak šifri artikla (ww_)") from an Excel sheet of NAZIV and SIFRA: the
+    ' article named in the first row gets its new code; the second row's code is another article's, so it is refused
+    ' with the error box and its article keeps its code.
+    <Fact>
+    Public Sub ArticleCodeRepairSetsTheSheetsCodesAndRefusesATakenOne()
+        Dim sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        For Each sArt As String In {"A", "B", "C"}
+            Scalar("INSERT INTO ARTIKLI (ART_NAZIV, ART_SIFRA) VALUES (@p0, @p1)", "Artikal " & sArt & sTag, "ww_" & sArt & sTag)
+        Next
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "sifre_" & sTag & ".xlsx")
+        Using oBook As New ClosedXML.Excel.XLWorkbook
+            Dim ws = oBook.Worksheets.Add("Artikli")
+            ws.Cell(1, 1).Value = "NAZIV" : ws.Cell(1, 2).Value = "SIFRA"
+            ws.Cell(2, 1).Value = "Artikal A" & sTag : ws.Cell(2, 2).Value = "A-" & sTag
+            ws.Cell(3, 1).Value = "Artikal B" & sTag : ws.Cell(3, 2).Value = "ww_C" & sTag
+            oBook.SaveAs(sFile)
+        End Using
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_FIX_ArtikliUvoz_FIX_SIFRA
+                    frm.Show()
+                    Answering(Of Form)(Opening(sFile), Sub() C(frm, "btnOpen").PerformClick())
+                    C(frm, "btnFix").PerformClick()
+                End Using
+            End Sub)
+        File.Delete(sFile)
+        Assert.Equal({"Greška"}, lShown.ToArray())
+        Assert.Equal("A-" & sTag, Scalar("SELECT ART_SIFRA FROM ARTIKLI WHERE ART_NAZIV = @p0", "Artikal A" & sTag))
+        Assert.Equal("ww_B" & sTag, Scalar("SELECT ART_SIFRA FROM ARTIKLI WHERE ART_NAZIV = @p0", "Artikal B" & sTag))
+    End Sub
 
     ''' <summary>Answers a question box with its button of the given text (Yes / No).</summary>
     Private Shared Function Press(ByVal sButton As String) As Func(Of Form, Boolean)
