@@ -1633,3 +1633,37 @@ BEGIN
     END IF;
 END
 GO
+
+-- The snack-bar access system's side (EXTERNAL_SN_SNACK_DB_PATH points at a database holding these): the cards (media) sold to
+-- it with their validity and product, and its terminals' activity log, which the entries' synchronisation above takes over.
+CREATE TABLE IF NOT EXISTS SNACK_SALES (
+    SaleId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    MediumNumber VARCHAR(50) NOT NULL, Is_Active BOOLEAN NOT NULL DEFAULT 0, MediumValidTo DATETIME(3) NULL,
+    Product_id INT NULL, ProductName VARCHAR(50) NULL, SaleDate DATETIME(3) NOT NULL
+)
+GO
+CREATE TABLE IF NOT EXISTS SNACK_ACTIVITY_LOG (
+    ActivityLogId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    TerminalAddress VARCHAR(50) NULL, MediumNumber VARCHAR(50) NULL, ActivityDate DATETIME(3) NOT NULL, ActivityMessage VARCHAR(500) NULL
+)
+GO
+-- A card of ours (frm_MEM_ClanskaIskaznica "Osvježi", the cards list's "Sinkronizacija SNACK") recorded as a sale; returns the
+-- sale's id, 0 for a card without a number (nothing sold).
+CREATE OR REPLACE PROCEDURE TELRAVO_SINC_SALE(p_MediumNumber VARCHAR(50), p_Is_Active BOOLEAN, p_MediumValidTo DATETIME(3), p_Product_id INT, p_ProductName VARCHAR(50))
+BEGIN
+    IF IFNULL(p_MediumNumber, '') = '' THEN
+        SELECT 0 AS SaleId;
+    ELSE
+        INSERT INTO SNACK_SALES (MediumNumber, Is_Active, MediumValidTo, Product_id, ProductName, SaleDate)
+        VALUES (p_MediumNumber, IFNULL(p_Is_Active, 0), p_MediumValidTo, p_Product_id, p_ProductName, NOW(3));
+        SELECT LAST_INSERT_ID() AS SaleId;
+    END IF;
+END
+GO
+-- The terminals' activity from the day FromDate on (frm_UI_ULAZI_IZLAZI_Lista "Sinkronizacija SNACK").
+CREATE OR REPLACE PROCEDURE TELRAVO_SINC_GET_ACTIVITY_LOG(p_FromDate DATE)
+BEGIN
+    SELECT ActivityLogId, TerminalAddress, MediumNumber, ActivityDate, ActivityMessage
+    FROM SNACK_ACTIVITY_LOG WHERE ActivityDate >= p_FromDate ORDER BY ActivityDate, ActivityLogId;
+END
+GO

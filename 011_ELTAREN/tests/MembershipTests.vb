@@ -3,7 +3,8 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' Membership charges through ELTAREN's own code against the SQL stand-in: the automatic charges
 ''' (frm_MEM_ZaduzenjaAutomatic) charge every active card for the month with the
-''' card's or the type's amount; run again for the same month they charge nobody twice.
+''' card's or the type's amount; run again for the same month they charge nobody twice. The snack-bar access system's
+''' side (its database: EXTERNAL_SN_SNACK_DB_PATH): a card refreshed is recorded there, its terminals' activity becomes visits.
 ''' </summary>
 Public Class MembershipTests
     Implements IClassFixture(Of StartDatabase)
@@ -12,7 +13,7 @@ Public Class MembershipTests
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
-        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
     End Sub
 
     <Fact>
@@ -59,5 +60,67 @@ Public Class MembershipTests
         Assert.Equal(New Date(2026, 3, 1), CDate(oAna("ZAD_DATE_PERIOD_START")))
         Assert.Equal(New Date(2026, 3, 31), CDate(oAna("ZAD_DATE_PERIOD_STOP")))
         Assert.Equal(25D, CDec(dt.Select("ZAD_MEM_ID = " & lCards(1).ID)(0)("ZAD_IZNOS")))
+    End Sub
+
+    ''' <summary>A card of a new type for a new member, valid a year; EXTERNAL_SN_SNACK_DB_PATH points at this database, which holds the snack system's side too.</summary>
+    Private Shared Function SnackCard() As MEM_MembershipCard
+        Dim oTip As New MEM_ClanarinaTip With {.NAZIV = "Snack " & Tag(), .IZNOS = 30}
+        oTip.Insert()
+        Dim gContact As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES ('" & gContact.ToString() & "', 'Lana', 'Član')")
+        Dim oCard As New MEM_MembershipCard With {.CONTACT_ID = gContact, .TYPE_ID = oTip.ID, .IDENTIFICATION = "SN" & oTip.ID, .IS_ACTIVE = True,
+            .DATE_VALIDITY = Now.Date.AddYears(1), .DATE_STARTED = Now.Date}
+        oCard.Insert()
+        G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = G_ConString
+        Return New MEM_MembershipCard(oCard.ID)
+    End Function
+
+    ' The card's "Osvježi" with the snack-bar system's database set: the card is recorded there as a sale of its type,
+    ' valid to the card's date, and the card notes that date as synchronised.
+    <Fact>
+    Public Sub CardRefreshRecordsTheCardInTheSnackSystem()
+        Dim oCard As MEM_MembershipCard = SnackCard()
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_MEM_ClanskaIskaznica
+                    frm.LoadClanskaIskaznica(oCard)
+                    frm.Show()
+                    Press(frm, "btnSync")
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("1 " & oCard.TYPE_ID & " " & oCard.TYPE & " " & oCard.DATE_VALIDITY.ToString("yyyy-MM-dd"),
+                     Scalar("SELECT CONCAT_WS(' ', Is_Active, Product_id, ProductName, DATE(MediumValidTo)) FROM SNACK_SALES WHERE MediumNumber = '" & oCard.IDENTIFICATION & "'"))
+        Assert.Equal(oCard.DATE_VALIDITY, New MEM_MembershipCard(oCard.ID).DATE_VALIDITY_SINC)
+    End Sub
+
+    ' The visit list's "Sinkronizacija SNACK" from a day typed in its date box: the snack terminals' activity of the card
+    ' since that day becomes the card's visits, with the terminal's message; older activity is left out.
+    <Fact>
+    Public Sub VisitsSyncTakesTheSnackTerminalsActivity()
+        Dim oCard As MEM_MembershipCard = SnackCard()
+        For Each o In {New Object() {Now.Date.AddDays(-3), "Stara posjeta"}, New Object() {Now.Date.AddHours(9), "Ulaz bar"}}
+            Using oConn As New SqlConnection(G_ConString)
+                oConn.Open()
+                Using oCmd As New SqlCommand("INSERT INTO SNACK_ACTIVITY_LOG (TerminalAddress, MediumNumber, ActivityDate, ActivityMessage) VALUES ('10.0.0.7', @p0, @p1, @p2)", oConn)
+                    oCmd.Parameters.AddWithValue("@p0", oCard.IDENTIFICATION)
+                    oCmd.Parameters.AddWithValue("@p1", o(0))
+                    oCmd.Parameters.AddWithValue("@p2", o(1))
+                    oCmd.ExecuteNonQuery()
+                End Using
+            End Using
+        Next
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_UI_ULAZI_IZLAZI_Lista
+                    frm.Show()
+                    WhileOpen(Of DRATATO.frm_HELP_Date_ENTER)(Sub(d)
+                                                                  Ctl(Of DateTimePicker)(d, "dtDate").Value = Now.Date.AddDays(-1)
+                                                                  Press(d, "btnChose")
+                                                              End Sub, Sub() Press(frm, "btnAkcije"))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("Ulaz bar 10.0.0.7", Scalar("SELECT GROUP_CONCAT(UI_DESCRIPTION) FROM MEM_ULAZI_IZLAZI WHERE UI_MEM_ID = " & oCard.ID))
     End Sub
 End Class
