@@ -282,6 +282,40 @@ BEGIN
 END
 GO
 
+-- An offer of this database read by another PRODUX (EXTERN_PRODUX points here) into its retail bill (frm_FIN_Bill_MP "Uvoz",
+-- option 3): the offer's partner and contact with their addresses, the project made from the offer (PROJ_OFFER_ID) and this
+-- database's project settings; then its lines with the article's data, from which a missing article is made there.
+CREATE OR REPLACE PROCEDURE EXTERNAL_PRODUX_GET_OFFER(p_OFF_ID INT)
+BEGIN
+    SELECT o.OFF_ID, o.OFF_LABEL, o.OFF_COMPANY_ID, o.OFF_CONTACT_ID, s.PRO_TRANSFER_PROJECT_LABEL_TO_BILL_DESCRIPTION, s.PRO_DEFAULT_FACTURED_STATUS_ID,
+        p.PROJ_ID, p.PROJ_LABEL, c.CompanyName, c.ADDRES_STREET AS CompanyStreet, c.ADDRESS_CITY AS CompanyTown, c.ADDRES_POSTALCODE AS CompanyZIP,
+        c.ADDRES_COUNTRY AS CompanyCountry, c.OIB AS CompanyOIB, ct.FIRST_NAME AS ContactName, ct.LAST_NAME AS ContactSurname,
+        ct.PRIMARY_ADDRESS_STREET AS ContactStreet, ct.PRIMARY_ADDRESS_CITY AS ContactTown, ct.PRIMARY_ADDRESS_POSTALCODE AS ContactZIP,
+        ct.PRIMARY_ADDRESS_COUNTRY AS ContactCountry, ct.OIB AS ContactOIB
+    FROM OFFERS o
+    JOIN DB_SETTINGS s
+    LEFT JOIN COMPANY c ON c.COMPANY_ID = o.OFF_COMPANY_ID
+    LEFT JOIN CONTACTS ct ON ct.ID = o.OFF_CONTACT_ID
+    LEFT JOIN PROJECTS p ON p.PROJ_ID = (SELECT MAX(x.PROJ_ID) FROM PROJECTS x WHERE x.PROJ_OFFER_ID = o.OFF_ID)
+    WHERE o.OFF_ID = p_OFF_ID
+    LIMIT 1;
+    SELECT oa.OA_ID, oa.OA_COUNT, oa.OA_PRICE, oa.OA_DISCOUNT, oa.OA_ART_OPIS, oa.OA_PRICE_NABAVA AS PRICE_NABAVA, oa.OA_MPC AS STAVKA_PRODAJNI_MPC,
+        a.ART_SIFRA, a.ART_NAZIV, a.ART_BAR_KOD, a.ART_MJERA, a.ART_SIFRA_DOBAVLJACA AS OZNAKA_DOBAVLJACA, a.ART_SIFRA_DOBAVLJACA,
+        a.ART_POVRATNA_NAKNADA, a.ART_IS_USLUGA, a.ART_IS_ROBA, a.ART_IS_MATERIJAL, a.ART_JAMSTVO, a.ART_PP_PERCENTAGE,
+        a.ART_ZEMLJA_PORJEKLA AS ZEMLJA_PORJEKLA, a.ART_SASTAV AS SASTAV, a.ART_FIRST_MPC AS PRVA_MPC_CIJENA, g.AG_NAME AS ART_GROUP,
+        t.TAX_VALUE, t.TAX_PNP_VALUE, t.TAX_IS_PP_MARZA,
+        d.CompanyName AS DOBAVLJAC, pr.CompanyName AS PROIZVODJAC, u.CompanyName AS UVOZNIK
+    FROM OFFERS_ARTIKLI oa
+    JOIN ARTIKLI a ON a.ART_ID = oa.OA_ART_ID
+    LEFT JOIN ARTIKAL_GRUPE g ON g.AG_ID = a.ART_GROUP_ID
+    LEFT JOIN TAXES t ON t.TAX_ID = oa.OA_TAX_ID
+    LEFT JOIN COMPANY d ON d.COMPANY_ID = a.ART_DOBAVLJAC_ID
+    LEFT JOIN COMPANY pr ON pr.COMPANY_ID = a.ART_PROIZVODJAC_ID
+    LEFT JOIN COMPANY u ON u.COMPANY_ID = a.ART_UVOZNIK_ID
+    WHERE oa.OA_OFF_ID = p_OFF_ID ORDER BY oa.OA_ORDER, oa.OA_ID;
+END
+GO
+
 -- Bills (FIN_Bill: wholesale, retail, advance, delivery note ... by BL_BT_ID): header BILLS (BL_*), lines BILLS_ARTIKLI (BA_*).
 -- Columns are the callers' parameters (DAL_DB_FINANCE.BILL_Insert / BILL_Update / BILLARTICAL_*). BL_BROJ runs per year
 -- (BL_GODINA) from DB_SETTINGS.FIN_BILL_OFFSET; BL_LABEL = FIN_BILL_PREFIX + number + FIN_BILL_SUFIX.

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' A list filled on demand: the typed text is searched in the source of the list type, in the
 ''' database of sConnectionString (empty: this database; for 15 the collections database EXTERN_CASE_BLUE, where the
-''' bill's case import reads the case's lines). 15 cases (predmeti), 29 and 57 offers,
+''' bill's case import reads the case's lines; for 29 the other PRODUX's database EXTERN_PRODUX, where the bill's offer
+''' import reads the offer). 15 cases (predmeti), 29 and 57 offers,
 ''' 59 prescriptions. OK hands back the chosen row: CHOSED_ID its first column, CHOSED_NAME its second.
 ''' A search shorter than two characters is refused.
 ''' </summary>
@@ -17,7 +18,7 @@ Public Class frm_ITEM_LIST_FIND
                    ByVal iWidth As Integer, ByVal iListaOptions As Integer, ByVal sConnectionString As String)
         InitializeComponent()
         m_ListaTip = iListaTip
-        m_ConString = If(String.IsNullOrEmpty(sConnectionString), If(iListaTip = 15, G_Postavke_LOCAL.EXTERN_CASE_BLUE, G_ConString), sConnectionString)
+        m_ConString = If(String.IsNullOrEmpty(sConnectionString), If(iListaTip = 15, G_Postavke_LOCAL.EXTERN_CASE_BLUE, If(iListaTip = 29, G_Postavke_LOCAL.EXTERN_PRODUX, G_ConString)), sConnectionString)
         btnChose.Visible = IsChoseForm
         Me.Width = Math.Max(iWidth, 450)
     End Sub

@@ -736,6 +736,66 @@ Public Class SalesTests
         Assert.Empty(lOut)
     End Sub
 
+    ' The retail bill's import from another PRODUX (Uvoz, option 3; EXTERN_PRODUX and EXTERN_TELRAVO set to that program's
+    ' database): its offer is found in its own list by number; the offer's partner, its project's label and its line
+    ' come in (the article, unknown here, made from the offer's data: 2 × 50.00 at 25 %); the bill closed, that project
+    ' gets the bill's income (net 80.00, tax 20.00) and the status its database gives a billed project.
+    <Fact>
+    Public Sub RetailBillTakesAnotherProduxsOfferAndBillsItsProject()
+        Dim sTag As String = Tag()
+        Dim sOther As String = StartDatabase.NewDatabase("produx_" & sTag)
+        Dim Other = Function(sSql As String) As Object
+                        Using oConn As New SqlClient.SqlConnection(sOther)
+                            oConn.Open()
+                            Using oCmd As New SqlClient.SqlCommand(sSql, oConn)
+                                oCmd.Parameters.AddWithValue("@t", sTag)
+                                Return oCmd.ExecuteScalar()
+                            End Using
+                        End Using
+                    End Function
+        Other("INSERT INTO COMPANY (CompanyName, OIB, ADDRES_STREET, ADDRESS_CITY) VALUES (CONCAT('Naručitelj ', @t), '94577403194', 'Riva 2', 'Split');" &
+              "INSERT INTO ARTIKLI (ART_NAZIV, ART_SIFRA, ART_MJERA, ART_TAXES_ID, ART_PRICE, ART_MPC, ART_IS_ROBA, ART_DOBAVLJAC_ID, ART_PROIZVODJAC_ID, ART_UVOZNIK_ID)" &
+              " SELECT CONCAT('Klupa ', @t), CONCAT('K-', @t), 'kom', 1, 40, 50, 1, COMPANY_ID, COMPANY_ID, COMPANY_ID FROM COMPANY WHERE OIB = '94577403194';" &
+              "INSERT INTO OFFERS (OFF_LABEL, OFF_NAME, OFF_COMPANY_ID) SELECT CONCAT('P-', @t), 'Klupe', COMPANY_ID FROM COMPANY WHERE OIB = '94577403194';" &
+              "INSERT INTO OFFERS_ARTIKLI (OA_OFF_ID, OA_ART_ID, OA_ART_OPIS, OA_COUNT, OA_PRICE, OA_TAX_ID, OA_MPC, OA_MPC_WITH_DISCOUNT) SELECT OFF_ID, ART_ID, ART_NAZIV, 2, 40, 1, 50, 50 FROM OFFERS, ARTIKLI;" &
+              "INSERT INTO PROJECTS (PROJ_NAZIV, PROJ_LABEL, PROJ_OFFER_ID) SELECT 'Park', CONCAT('PR-', @t), OFF_ID FROM OFFERS;" &
+              "UPDATE DB_SETTINGS SET PRO_DEFAULT_FACTURED_STATUS_ID = 5, PRO_TRANSFER_PROJECT_LABEL_TO_BILL_DESCRIPTION = 1")
+        G_Postavke_LOCAL.EXTERN_PRODUX = sOther
+        G_Postavke_LOCAL.EXTERN_TELRAVO = sOther
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0, sLines As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c)
+                                                         c.SelectOption(3)
+                                                         c.StartActiveRowOption()
+                                                     End Sub,
+                                                     Sub() WhileOpen(Of DRATATO.frm_ITEM_LIST_FIND)(Sub(f)
+                                                                                                      Ctl(Of TextBox)(f, "txtFind").Text = "P-" & sTag
+                                                                                                      Press(f, "btnFind")
+                                                                                                      Assert.Equal(1, Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").Rows.Count)
+                                                                                                      Press(f, "btnChose")
+                                                                                                  End Sub, Sub() Press(frm, "btnAutoImport")))
+                    sLines = String.Join(",", Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) r.Cells("CODE").Text & " " & r.Cells("QUANTITY").Text & " " & r.Cells("MPC").Text))
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(AddressOf PickTransfer, Sub() Press(frm, "btnListPaymentType"))
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iBill = frm.m_Bill.ID
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("K-" & sTag & " 2.00 50.00", sLines)
+        Dim oBill As New FIN_Bill(iBill)
+        Assert.Equal("Naručitelj " & sTag, oBill.COMPANY_NAME)
+        Assert.Equal("Projekt: PR-" & sTag, oBill.DESCRIPTION)
+        Assert.Equal(80.0, oBill.PRICE)
+        Assert.Equal(20.0, oBill.PDV)
+        Assert.Equal("Račun: " & oBill.BROJRACUNA & " 80.0000 20.0000 5", Other("SELECT CONCAT_WS(' ', i.PTI_NAME, i.PTI_PRICE_NETTO, i.PTI_PRICE_TAX, p.PROJ_STATUS_ID) FROM PROJECTTASKINCOME i JOIN PROJECTS p ON p.PROJ_ID = i.PTI_PROJ_ID"))
+    End Sub
+
     ''' <summary>Builds stubs/sName and starts it on iPort of 127.0.0.1 with journal sJournal (its first line: on air).</summary>
     Private Shared Function StartStandIn(ByVal sName As String, ByVal iPort As Integer, ByVal sJournal As String) As Process
         Dim sOut As String = Path.Combine(Path.GetTempPath(), sName & "_" & Tag())
