@@ -970,6 +970,9 @@ Public Class frm_MEM_ClanskeIskazniceLista
     End Sub
 
     Private Sub bwSinc_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSinc.RunWorkerCompleted
+        ' Under Mono a worker's completion comes to the launcher's first window thread, with nothing to check before this
+        ' form's thread has made its progress window: it is handed on to this form's thread, which shows that window.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwSinc_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' Closing the dialog ends the ShowDialog call in btnAkcije_Click. The search is then
             ' run again so the grid shows the sync dates written by DoWork.

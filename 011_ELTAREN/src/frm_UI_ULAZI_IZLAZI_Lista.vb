@@ -760,6 +760,9 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
     End Sub
 
     Private Sub bwSinc_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwSinc.RunWorkerCompleted
+        ' Under Mono a worker's completion comes to the launcher's first window thread, with nothing to check before this
+        ' form's thread has made its progress window: it is handed on to this form's thread, which shows that window.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwSinc_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()

@@ -4,7 +4,8 @@ Imports System.Data.SqlClient
 ''' Membership charges through ELTAREN's own code against the SQL stand-in: the automatic charges
 ''' (frm_MEM_ZaduzenjaAutomatic) charge every active card for the month with the
 ''' card's or the type's amount; run again for the same month they charge nobody twice. The snack-bar access system's
-''' side (its database: EXTERNAL_SN_SNACK_DB_PATH): a card refreshed is recorded there, its terminals' activity becomes visits.
+''' side (its database: EXTERNAL_SN_SNACK_DB_PATH), on a module's thread as the launcher opens the module: the cards list's
+''' synchronisation records the cards there, the visit list's takes its terminals' activity as visits.
 ''' </summary>
 Public Class MembershipTests
     Implements IClassFixture(Of StartDatabase)
@@ -62,40 +63,54 @@ Public Class MembershipTests
         Assert.Equal(25D, CDec(dt.Select("ZAD_MEM_ID = " & lCards(1).ID)(0)("ZAD_IZNOS")))
     End Sub
 
-    ''' <summary>A card of a new type for a new member, valid a year; EXTERNAL_SN_SNACK_DB_PATH points at this database, which holds the snack system's side too.</summary>
+    ''' <summary>
+    ''' A card of a new type for a new member, valid a year, inactive (the automatic charges above charge every active card);
+    ''' EXTERNAL_SN_SNACK_DB_PATH points at this database, which holds the snack system's side too.
+    ''' </summary>
     Private Shared Function SnackCard() As MEM_MembershipCard
         Dim oTip As New MEM_ClanarinaTip With {.NAZIV = "Snack " & Tag(), .IZNOS = 30}
         oTip.Insert()
         Dim gContact As Guid = Guid.NewGuid()
         Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES ('" & gContact.ToString() & "', 'Lana', 'Član')")
-        Dim oCard As New MEM_MembershipCard With {.CONTACT_ID = gContact, .TYPE_ID = oTip.ID, .IDENTIFICATION = "SN" & oTip.ID, .IS_ACTIVE = True,
+        Dim oCard As New MEM_MembershipCard With {.CONTACT_ID = gContact, .TYPE_ID = oTip.ID, .IDENTIFICATION = "SN" & oTip.ID, .IS_ACTIVE = False,
             .DATE_VALIDITY = Now.Date.AddYears(1), .DATE_STARTED = Now.Date}
         oCard.Insert()
         G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = G_ConString
         Return New MEM_MembershipCard(oCard.ID)
     End Function
 
-    ' The card's "Osvježi" with the snack-bar system's database set: the card is recorded there as a sale of its type,
-    ' valid to the card's date, and the card notes that date as synchronised.
+    ''' <summary>Runs oStep on a module's thread, as the launcher opens the membership module; True when its progress window stayed open.</summary>
+    Private Shared Function StuckOnModuleThread(ByVal oStep As Action) As Boolean
+        Dim bStuck As Boolean
+        StockServiceJobsTests.OnModuleThread(Sub() bStuck = StockServiceJobsTests.StuckProgress(oStep))
+        Return bStuck
+    End Function
+
+    ' The cards list's "Sinkronizacija SNACK" with the snack-bar system's database set: the listed card is recorded there
+    ' as a sale of its type valid to the card's date, the card notes that date as synchronised, and the progress window
+    ' closes by itself.
     <Fact>
-    Public Sub CardRefreshRecordsTheCardInTheSnackSystem()
+    Public Sub CardsSyncRecordsTheCardInTheSnackSystem()
         Dim oCard As MEM_MembershipCard = SnackCard()
+        Dim bStuck As Boolean
         Dim lShown As List(Of String) = MessageBoxesOf(
-            Sub()
-                Using frm As New frm_MEM_ClanskaIskaznica
-                    frm.LoadClanskaIskaznica(oCard)
-                    frm.Show()
-                    Press(frm, "btnSync")
-                End Using
-            End Sub)
+            Sub() bStuck = StuckOnModuleThread(
+                Sub()
+                    Using frm As New frm_MEM_ClanskeIskazniceLista(New BASE_FILTER With {.CLANARINA_TIP_ID = oCard.TYPE_ID, .CLANARINA_TIP = oCard.TYPE})
+                        frm.Show()
+                        Press(frm, "btnAkcije")
+                    End Using
+                End Sub))
         Assert.Empty(lShown)
-        Assert.Equal("1 " & oCard.TYPE_ID & " " & oCard.TYPE & " " & oCard.DATE_VALIDITY.ToString("yyyy-MM-dd"),
+        Assert.False(bStuck)
+        Assert.Equal("0 " & oCard.TYPE_ID & " " & oCard.TYPE & " " & oCard.DATE_VALIDITY.ToString("yyyy-MM-dd"),
                      Scalar("SELECT CONCAT_WS(' ', Is_Active, Product_id, ProductName, DATE(MediumValidTo)) FROM SNACK_SALES WHERE MediumNumber = '" & oCard.IDENTIFICATION & "'"))
         Assert.Equal(oCard.DATE_VALIDITY, New MEM_MembershipCard(oCard.ID).DATE_VALIDITY_SINC)
     End Sub
 
     ' The visit list's "Sinkronizacija SNACK" from a day typed in its date box: the snack terminals' activity of the card
-    ' since that day becomes the card's visits, with the terminal's message; older activity is left out.
+    ' since that day becomes the card's visits, with the terminal's message; older activity is left out; the progress
+    ' window closes by itself.
     <Fact>
     Public Sub VisitsSyncTakesTheSnackTerminalsActivity()
         Dim oCard As MEM_MembershipCard = SnackCard()
@@ -110,17 +125,20 @@ Public Class MembershipTests
                 End Using
             End Using
         Next
+        Dim bStuck As Boolean
         Dim lShown As List(Of String) = MessageBoxesOf(
-            Sub()
-                Using frm As New frm_UI_ULAZI_IZLAZI_Lista
-                    frm.Show()
-                    WhileOpen(Of DRATATO.frm_HELP_Date_ENTER)(Sub(d)
-                                                                  Ctl(Of DateTimePicker)(d, "dtDate").Value = Now.Date.AddDays(-1)
-                                                                  Press(d, "btnChose")
-                                                              End Sub, Sub() Press(frm, "btnAkcije"))
-                End Using
-            End Sub)
+            Sub() bStuck = StuckOnModuleThread(
+                Sub()
+                    Using frm As New frm_UI_ULAZI_IZLAZI_Lista
+                        frm.Show()
+                        WhileOpen(Of DRATATO.frm_HELP_Date_ENTER)(Sub(d)
+                                                                      Ctl(Of DateTimePicker)(d, "dtDate").Value = Now.Date.AddDays(-1)
+                                                                      Press(d, "btnChose")
+                                                                  End Sub, Sub() Press(frm, "btnAkcije"))
+                    End Using
+                End Sub))
         Assert.Empty(lShown)
+        Assert.False(bStuck)
         Assert.Equal("Ulaz bar 10.0.0.7", Scalar("SELECT GROUP_CONCAT(UI_DESCRIPTION) FROM MEM_ULAZI_IZLAZI WHERE UI_MEM_ID = " & oCard.ID))
     End Sub
 End Class
