@@ -1132,6 +1132,26 @@ BEGIN
 END
 GO
 
+-- The income of a bill another PRODUX made from an offer of this database (EXTERN_TELRAVO points here; its retail bill
+-- closed after the offer's import): the project of the offer gets the income, and the status STATUS_ID that database
+-- gives a project once billed (its PRO_DEFAULT_FACTURED_STATUS_ID), as a project billed here does.
+CREATE OR REPLACE PROCEDURE PM_PROJECTTASKINCOME_Insert_EXTERNAL(p_PTI_COMPANY_ID BIGINT, p_PTI_DATE DATETIME(3), p_PTI_NAME VARCHAR(70),
+    p_PTI_DESCRIPTION VARCHAR(500), p_PTI_PRICE_NETTO DECIMAL(18,4), p_PTI_PRICE_TAX DECIMAL(18,4), p_PTI_CONTACT_ID CHAR(36),
+    p_PTI_DATE_INCOM DATETIME(3), p_PTI_PROJ_ID INT, p_STATUS_ID INT)
+BEGIN
+    DECLARE v_ID INT;
+    INSERT INTO PROJECTTASKINCOME (PTI_PROJ_ID, PTI_COMPANY_ID, PTI_CONTACT_ID, PTI_DATE, PTI_DATE_INCOM, PTI_STATUS_ID, PTI_PRICE_NETTO,
+        PTI_PRICE_TAX, PTI_NAME, PTI_DESCRIPTION, PTI_DATE_REQUEST)
+    VALUES (p_PTI_PROJ_ID, NULLIF(p_PTI_COMPANY_ID, 0), p_PTI_CONTACT_ID, p_PTI_DATE, p_PTI_DATE_INCOM, 0, p_PTI_PRICE_NETTO,
+        p_PTI_PRICE_TAX, p_PTI_NAME, p_PTI_DESCRIPTION, p_PTI_DATE);
+    SET v_ID = LAST_INSERT_ID();
+    IF p_STATUS_ID > 0 THEN
+        UPDATE PROJECTS SET PROJ_STATUS_ID = p_STATUS_ID WHERE PROJ_ID = p_PTI_PROJ_ID;
+    END IF;
+    SELECT v_ID AS PTI_ID;
+END
+GO
+
 CREATE OR REPLACE PROCEDURE PM_PROJECTTASKINCOME_Update(p_PTI_ID INT, p_PTI_PT_ID INT, p_PTI_COMPANY_ID BIGINT, p_PTI_DATE DATETIME(3),
     p_PTI_PAY_ID INT, p_PTI_STATUS_ID INT, p_PTI_PRICE_NETTO DECIMAL(18,4), p_PTI_PRICE_TAX DECIMAL(18,4), p_PTI_PRICE_PAYD DECIMAL(18,4),
     p_PTI_NAME VARCHAR(70), p_PTI_DESCRIPTION VARCHAR(500), p_PTI_USER_ID_REQUEST INT, p_PTI_USER_ID_APPROVED INT, p_PTI_DATE_REQUEST DATETIME(3),
@@ -1631,5 +1651,39 @@ BEGIN
         END IF;
         SELECT v_UI_ID AS UI_ID;
     END IF;
+END
+GO
+
+-- The snack-bar access system's side (EXTERNAL_SN_SNACK_DB_PATH points at a database holding these): the cards (media) sold to
+-- it with their validity and product, and its terminals' activity log, which the entries' synchronisation above takes over.
+CREATE TABLE IF NOT EXISTS SNACK_SALES (
+    SaleId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    MediumNumber VARCHAR(50) NOT NULL, Is_Active BOOLEAN NOT NULL DEFAULT 0, MediumValidTo DATETIME(3) NULL,
+    Product_id INT NULL, ProductName VARCHAR(50) NULL, SaleDate DATETIME(3) NOT NULL
+)
+GO
+CREATE TABLE IF NOT EXISTS SNACK_ACTIVITY_LOG (
+    ActivityLogId INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+    TerminalAddress VARCHAR(50) NULL, MediumNumber VARCHAR(50) NULL, ActivityDate DATETIME(3) NOT NULL, ActivityMessage VARCHAR(500) NULL
+)
+GO
+-- A card of ours (frm_MEM_ClanskaIskaznica "Osvježi", the cards list's "Sinkronizacija SNACK") recorded as a sale; returns the
+-- sale's id, 0 for a card without a number (nothing sold).
+CREATE OR REPLACE PROCEDURE TELRAVO_SINC_SALE(p_MediumNumber VARCHAR(50), p_Is_Active BOOLEAN, p_MediumValidTo DATETIME(3), p_Product_id INT, p_ProductName VARCHAR(50))
+BEGIN
+    IF IFNULL(p_MediumNumber, '') = '' THEN
+        SELECT 0 AS SaleId;
+    ELSE
+        INSERT INTO SNACK_SALES (MediumNumber, Is_Active, MediumValidTo, Product_id, ProductName, SaleDate)
+        VALUES (p_MediumNumber, IFNULL(p_Is_Active, 0), p_MediumValidTo, p_Product_id, p_ProductName, NOW(3));
+        SELECT LAST_INSERT_ID() AS SaleId;
+    END IF;
+END
+GO
+-- The terminals' activity from the day FromDate on (frm_UI_ULAZI_IZLAZI_Lista "Sinkronizacija SNACK").
+CREATE OR REPLACE PROCEDURE TELRAVO_SINC_GET_ACTIVITY_LOG(p_FromDate DATE)
+BEGIN
+    SELECT ActivityLogId, TerminalAddress, MediumNumber, ActivityDate, ActivityMessage
+    FROM SNACK_ACTIVITY_LOG WHERE ActivityDate >= p_FromDate ORDER BY ActivityDate, ActivityLogId;
 END
 GO
