@@ -8,6 +8,11 @@ INSERT IGNORE INTO TAXES (TAX_ID, TAX_NAME, TAX_VALUE, TAX_PNP_VALUE, TAX_IS_VAL
     (4, 'PDV 0%', 0, 0, 1, 1, 1, 'Oslobođeno PDV-a')
 GO
 
+-- The margin scheme's rate (articles sold on the margin get it through the articles' group actions; no screen makes taxes).
+INSERT IGNORE INTO TAXES (TAX_ID, TAX_NAME, TAX_VALUE, TAX_PNP_VALUE, TAX_IS_VALID, TAX_IS_PDV_TARIFA, TAX_IS_PP_MARZA, TAX_OPIS) VALUES
+    (5, 'PDV 25% marža', 25, 0, 1, 1, 1, 'Posebni postupak oporezivanja marže')
+GO
+
 INSERT IGNORE INTO VALUTE (VAL_ID, VAL_NAZIV, VAL_TECAJ) VALUES (1, 'EUR', 1)
 GO
 
