@@ -13,7 +13,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 #End Region
 
 #Region "Functions and SUBS"
-    Private Sub uctrlArticle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub uctrlArticle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         LoadStaticStrings()
 

@@ -79,7 +79,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
     ''' Mode 2 closes without asking; it is the mode in which F6 starts editing and F9 does nothing,
     ''' so the prompt only covers the other modes.
     ''' </summary>
-    Private Sub MyFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MyFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'prodaja
 
@@ -95,7 +95,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
     End Sub
 
-    Private Sub frm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
             Me.Close()
             Exit Sub

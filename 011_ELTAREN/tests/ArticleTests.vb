@@ -61,4 +61,23 @@ Public Class ArticleTests
                                                                                        End Sub, Sub() ELTAREN.mod_Functions.ShowArticalDetail(oNew.ArticleID)))))
         Assert.Equal("1200", sKonto)
     End Sub
+
+    ' An article with the margin-scheme tax (PDV 25% marža), bought at 80 and sold at 100 net, opens on the margin card
+    ' (ShowArticalDetail) with its values and the VAT on the margin (20 x 25%); a retail price changed through Izmjeni
+    ' and Spremi is stored.
+    <Fact>
+    Public Sub Article_MarginTaxCardShowsAndStoresItsValues()
+        Dim oNew As New FIN_Artical With {.NAZIV = "Rabljeni bicikl", .SIFRA = "M-" & Tag(), .MJERA = "kom", .TAXES_ID = 5, .PRICE_NABAVA = 80, .PRICE = 100, .MPC = 105, .IS_ROBA = True}
+        oNew.Insert()
+        Dim aShown As String() = Nothing
+        Assert.Empty(MessagesOf(Sub() Assert.Equal(1, WhileOpen(Of frm_FIN_Article_MARZA_PNP_PP)(Sub(f)
+                                                                                                    aShown = {"txtSifra", "txtName", "cmbTAX", "neDobavljacVPC", "nePriceVPC", "nePriceMPC", "lblPDV"}.Select(Function(s) C(f, s).Text).ToArray()
+                                                                                                    Press(f, "btnEdit")
+                                                                                                    C(f, "nePriceMPC").Text = "110"
+                                                                                                    Press(f, "btnSave")
+                                                                                                    f.Close()
+                                                                                                End Sub, Sub() ELTAREN.mod_Functions.ShowArticalDetail(oNew.ArticleID)))))
+        Assert.Equal({oNew.SIFRA, "Rabljeni bicikl", "PDV 25% marža", "80.00", "100.00", "105.00", "5.00"}, aShown)
+        Assert.Equal(110.0, New FIN_Artical(oNew.ArticleID).MPC)
+    End Sub
 End Class
