@@ -348,6 +348,11 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
         End If
     End Sub
 
+    ''' <summary>Close, offered in the read-only view (SetGUI_ReadOnlyMode), closes the card.</summary>
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
     Private Sub btnListGroups_Click(sender As Object, e As EventArgs) Handles btnListGroups.Click
         Try
             Dim frm As New frm_FIN_ArtikalGrupaLista(True)

@@ -64,7 +64,7 @@ Public Class ArticleTests
 
     ' An article with the margin-scheme tax (PDV 25% marža), bought at 80 and sold at 100 net, opens on the margin card
     ' (ShowArticalDetail) with its values and the VAT on the margin (20 x 25%); a retail price changed through Izmjeni
-    ' and Spremi is stored.
+    ' and Spremi is stored, and Zatvori closes the card.
     <Fact>
     Public Sub Article_MarginTaxCardShowsAndStoresItsValues()
         Dim oNew As New FIN_Artical With {.NAZIV = "Rabljeni bicikl", .SIFRA = "M-" & Tag(), .MJERA = "kom", .TAXES_ID = 5, .PRICE_NABAVA = 80, .PRICE = 100, .MPC = 105, .IS_ROBA = True}
@@ -75,7 +75,7 @@ Public Class ArticleTests
                                                                                                     Press(f, "btnEdit")
                                                                                                     C(f, "nePriceMPC").Text = "110"
                                                                                                     Press(f, "btnSave")
-                                                                                                    f.Close()
+                                                                                                    Press(f, "btnClose") : Assert.False(f.Visible)
                                                                                                 End Sub, Sub() ELTAREN.mod_Functions.ShowArticalDetail(oNew.ArticleID)))))
         Assert.Equal({oNew.SIFRA, "Rabljeni bicikl", "PDV 25% marža", "80.00", "100.00", "105.00", "5.00"}, aShown)
         Assert.Equal(110.0, New FIN_Artical(oNew.ArticleID).MPC)
