@@ -265,7 +265,7 @@ GO
 -- invoice's totals), items, dependent costs, the input invoices made from it, as RM_Document.Refresh reads them.
 CREATE OR REPLACE PROCEDURE RM_SKL_DOK_ZAGLAVLJE_GetByID(p_SDZ_ID INT)
 BEGIN
-    SELECT z.*, d.SD_NAZIV, c.CompanyName, TRIM(CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME)) AS Kontakt,
+    SELECT z.*, d.SD_NAZIV, c.CompanyName, c.COMP_ODGODA_PLACANJA, TRIM(CONCAT_WS(' ', ct.FIRST_NAME, ct.LAST_NAME)) AS Kontakt,
            CONCAT_WS(' ', u.FIRST_NAME, u.LAST_NAME) AS USER_CREATED, k.SKL_NAME, k2.SKL_NAME AS SKL_NAME_2,
            sb.SDZ_ID AS STORNED_BY_DOCUMNT_ID, sb.SDZ_LABEL AS STORNED_BY_DOCUMNT_LABEL, so.SDZ_LABEL AS STORNED_DOCUMNT_LABEL,
            NULL AS SDZ_DOCUMENT_NAME_EXTERNAL, bl.BL_LABEL, sor.SO_LABEL, sn.SN_LABEL, wo.WO_LABEL,

@@ -99,11 +99,12 @@ Public Class WarehouseTests
     End Sub
 
     ' A saved receipt (goods worth 40 at 25 % VAT) reopened: its "Ulazni račun" makes the input invoice of the goods by tax
-    ' rate (50.00); the receipt then shows that invoice as its link, with the invoice's amount, and a second "Ulazni
-    ' račun" offers the invoice made and opens it, not a new card.
+    ' rate (50.00), its value date the supplier's document date plus the supplier's payment delay (30 days); the receipt
+    ' then shows that invoice as its link, with the invoice's amount, and a second "Ulazni račun" offers the invoice made
+    ' and opens it, not a new card.
     <Fact>
     Public Sub GoodsReceiptShowsItsInputInvoiceAndOpensItAgain()
-        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, COMP_ODGODA_PLACANJA) VALUES ('Dobavljač " & Tag() & "', 30); SELECT LAST_INSERT_ID()"))
         Dim oDoc As RM_Document = Nothing
         MessageBoxesOf(Sub() oDoc = Receipt(NewWarehouse(), iComp, NewArticle("Matice", 2, 5), NewArticle("Podloške", 4, 10), "R-" & Tag()))
         Dim oLicence As LicenceInformation = G_LicenceStruct
@@ -133,6 +134,7 @@ Public Class WarehouseTests
             G_LicenceStruct = oLicence
         End Try
         Assert.True(iMade > 0)
+        Assert.Equal(Today.AddDays(30), New FIN_UlazniRacun(iMade).DATE_VALUTA.Date)
         Assert.Equal(New FIN_UlazniRacun(iMade).BROJRACUNA, sLink)
         Assert.Equal(DoubleToString(50), sIznos)
         Assert.Equal(iMade, iOpened)
