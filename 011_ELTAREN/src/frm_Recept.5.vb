@@ -41,7 +41,7 @@ Partial Public Class frm_Recept
 
     Private Sub btnAutoImport_Click(sender As Object, e As EventArgs) Handles btnAutoImport.Click
         Try
-            Dim frm As New frm_ITEM_LIST(True, 13, False, 600, 0, 0, False)
+            Dim frm As New DRATATO.frm_ITEM_LIST(True, 13, False, 600, 0, 0, False)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim m_Connection_String As String
                 ' The chosen entry's CHOSED_OPIS is used as the connection string of the other

@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept) and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
+''' optometry orders billed from their actions menus, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept), one taken from another branch's database, and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
 ''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
 ''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order; the car order's history. Pickers
 ''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
@@ -595,6 +595,46 @@ Public Class ServiceMoreTests
         Assert.Equal(15.0, CDbl(oRecept.IZNOS_OSIURANE_OSOBE), 2)
         Assert.Equal(60.0, CDbl(oRecept.IZNOS_OSNOVNO), 2)
         Assert.Equal({"12/345"}, lListed)
+    End Sub
+
+    ' A prescription of another branch's database (its patient, confirmation number, note and 3 × an aid; that database
+    ' listed among the program's databases) taken into a new prescription through "Uvoz iz druge poslovnice": the database
+    ' picked from the list of databases, the prescription found by its confirmation number; the new one gets its fields,
+    ' the patient (known here by the same ID) and the line of the aid known here by its code.
+    <Fact>
+    Public Sub Prescription_ImportedFromAnotherBranch()
+        Dim sOther As String = StartDatabase.NewDatabase("recepti_" & m_sTag), sMain As String = G_ConString
+        Dim sKontaktID As String = Guid.NewGuid().ToString(), sSifra As String = "P" & m_sTag
+        For Each sDB As String In {sOther, sMain}
+            G_ConString = sDB
+            Exec("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES (@p0, 'Iva', @p1)", sKontaktID, "Pacijent" & m_sTag)
+            Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES ('Pomagalo', @p0, 40, 1)", sSifra)
+        Next
+        G_ConString = sOther
+        Dim iRcpt As Object = Exec("INSERT INTO RECEPTI (RCPT_CONTACT_ID, RCPT_POTVRDA_BROJ, RCPT_NAPOMENA) VALUES (@p0, @p1, 'Druga poslovnica'); SELECT LAST_INSERT_ID()", sKontaktID, "77/" & m_sTag)
+        Exec("INSERT INTO RECEPTI_STAVKE (RS_RCPT_ID, RS_POMAGALO_ID, RS_TAX_ID, RS_KOLICINA) VALUES (@p0, (SELECT PMG_ID FROM RECEPTI_POMAGALA), 1, 3)", iRcpt)
+        G_ConString = sMain
+        Exec("INSERT INTO APP_DATABASES (DB_NAZIV, DB_CONNECTION_STRING) VALUES (@p0, @p1)", "Poslovnica " & m_sTag, sOther)
+        G_APP_BAZE = Nothing
+        Dim sShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frmR As New frm_Recept
+                    frmR.SetMode(3)
+                    Assert.Equal(1, WhileOpen(Of frm_Recept)(WhenLoaded(Of frm_Recept)(Function(f) True,
+                        Sub(frm)
+                            WhileOpen(Of DRATATO.frm_ITEM_LIST_FIND)(SalesTests.PickCase("77/" & m_sTag),
+                                Sub() WhileOpen(Of DRATATO.frm_ITEM_LIST)(Sub(f) ProductionOperationsTests.PickRow(f, "DB_NAZIV", "Poslovnica " & m_sTag, "btnChose"),
+                                    Sub() Press(frm, "btnAutoImport")))
+                            sShown = {C(frm, "txtPOTVRDA_BROJ").Text, C(frm, "txtNapomena").Text, C(frm, "lblContact").Text,
+                                      String.Join(",", Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("POMAGALO_SIFRA").Text & "=" & CDbl(r.Cells("KOLICINA").Value)))}
+                            frm.Close()
+                        End Sub), Sub() frmR.ShowDialog()))
+                End Using
+            End Sub, m_sAccept)
+        Assert.Empty(m_lErrors)
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal({"77/" & m_sTag, "Druga poslovnica", "Pacijent" & m_sTag & " Iva", sSifra & "=3"}, sShown)
     End Sub
 
     ' The aids list as the prescription opens it: the aid whose cell is clicked is the one Odaberi hands back (a click
