@@ -364,13 +364,11 @@ Public Class CampaignTests
                                          Find(Of Button)(f, "btnSave").PerformClick()
                                          f.Close()
                                      ElseIf TypeOf f Is SOLROMEX.frm_CAMP_CampaignsList Then
-                                         lDialogs.Add(f.GetType().Name)
+                                         ' Until its list has loaded the saved campaign, the next tick looks again (the 30 s check ends the wait).
                                          Dim grd As UltraGrid = Find(Of UltraGrid)(f, "grdStavke")
                                          Dim oRow As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).FirstOrDefault(Function(r) CStr(r.Cells("CMP_NAME").Value) = sName)
-                                         If oRow Is Nothing Then
-                                             lFaults.Add(sCurrent & ": the campaign saved is not in the picker")
-                                             f.Close()
-                                         Else
+                                         If oRow IsNot Nothing Then
+                                             lDialogs.Add(f.GetType().Name)
                                              grd.ActiveRow = oRow
                                              Find(Of Button)(f, "btnChose").PerformClick()
                                          End If
