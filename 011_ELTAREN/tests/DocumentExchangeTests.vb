@@ -3,9 +3,9 @@ Imports Infragistics.Win.UltraWinGrid
 ''' <summary>
 ''' Documents passed between cards and databases as .px files through ELTAREN's own forms against the SQL stand-in: an
 ''' offer, a seller order and a service order exported from their actions menus into a chosen folder, the file read
-''' back, and imported into a new card of the same kind (Uvoz); an offer taken from another company's database (the
-''' offer import's option 23). Choice menus, folder and file dialogs and the import's match grid are answered through
-''' WhileOpen, message boxes through MessagesOf.
+''' back, and imported into a new card of the same kind (Uvoz); a goods receipt's file imported into an offer; an offer
+''' taken from another company's database (the offer import's option 23). Choice menus, folder and file dialogs and the
+''' import's match grid are answered through WhileOpen, message boxes through MessagesOf.
 ''' </summary>
 Public Class DocumentExchangeTests
     Implements IClassFixture(Of StartDatabase)
@@ -190,6 +190,36 @@ Public Class DocumentExchangeTests
                      Rows(sFile, "CONTACT_OIB", "MAIN_OIB", "STAVKA_COUNT", "PRICE_NABAVA", "SN_PROIZVOD_OPREMA", "SN_NAPOMENA", "SN_NAPOMENA_INTERNAL"))
         Assert.Equal({2.0}, lPrices.ToArray())
         Assert.Equal({"Perilica", "Kupac čeka", "Provjeriti pumpu", "Ana Anić " & m_sTag, "1"}, sShown)
+    End Sub
+
+    ' A goods receipt of a supplier saved without an OIB (the partner card does not ask for one) of 10 × Kopče and 5 × Opruge,
+    ' exported from the receipt card into a chosen folder and imported into a new offer (Uvoz, "externa ponuda, primka ili
+    ' izdatnica"): the offer gets that supplier, found by its name, and both lines; the import stopped silently before,
+    ' adding a second company of that name, which the table refuses.
+    <Fact>
+    Public Sub ReceiptFileOfASupplierWithoutAnOIBImportsIntoAnOffer()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & m_sTag, .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & m_sTag & "'); SELECT LAST_INSERT_ID()"))
+        Dim oDoc As RM_Document = WarehouseTests.Receipt(oSkl.ID, iComp, NewArticle("PK-" & m_sTag, "Kopče", 2, 4), NewArticle("PO-" & m_sTag, "Opruge", 4, 6), "R-" & m_sTag)
+        Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing
+        Dim sShown As String() = {}
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_ORIG
+                    frm.Show()
+                    frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+                    sFile = Exported(Sub() Press(frm, "btnExport"))
+                End Using
+                Using frm As New frm_FIN_Offer(0)
+                    frm.Show()
+                    frm.SetMode(3)
+                    sShown = ImportInto(frm, "btnAutoImport", sFile, lPrices, "lblCompany")
+                End Using
+            End Sub)
+        AssertOnlyFileCreated(lShown)
+        Assert.Equal({"Dobavljač " & m_sTag, "2"}, sShown)
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM COMPANY WHERE CompanyName = 'Dobavljač " & m_sTag & "'")))
     End Sub
 
     ' An offer of another company's database (its customer, contact, note and 3 × Kabel, 5 × Utičnica; that database listed
