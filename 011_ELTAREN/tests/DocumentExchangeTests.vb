@@ -49,14 +49,6 @@ Public Class DocumentExchangeTests
                                                          End Sub, oStep))
     End Sub
 
-    ''' <summary>Runs oStep (an export), answering its folder dialog with a new folder; returns the one file written there.</summary>
-    Private Shared Function Exported(ByVal oStep As Action) As String
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "px_" & Tag())
-        Directory.CreateDirectory(sDir)
-        WarehouseMoreTests.PickingFile(sDir, oStep)
-        Return Directory.GetFiles(sDir, "*.px").Single()
-    End Function
-
     ''' <summary>Runs oStep (an import), confirming the import's match grid; returns the grid's prices (PRICE).</summary>
     Private Shared Function Matched(ByVal oStep As Action) As List(Of Double)
         Dim lPrices As New List(Of Double)
@@ -115,7 +107,7 @@ Public Class DocumentExchangeTests
                 Using frm As New frm_FIN_Offer(0)
                     frm.Show()
                     frm.LoadData(oOffer)
-                    sFile = Exported(Sub() Choosing(4, Sub() Press(frm, "btnAkcije")))
+                    sFile = WarehouseMoreTests.Exported(Sub() Choosing(4, Sub() Press(frm, "btnAkcije")))
                 End Using
             End Sub)
         AssertOnlyFileCreated(lShown)
@@ -144,7 +136,7 @@ Public Class DocumentExchangeTests
                     Ctl(Of Control)(frm, "txtDescription").Text = "Dostava petkom"
                     Press(frm, "btnSave")
                     Assert.True(frm.ISChanged, "not saved")
-                    sFile = Exported(Sub() Choosing(7, Sub() Press(frm, "btnAkcije")))
+                    sFile = WarehouseMoreTests.Exported(Sub() Choosing(7, Sub() Press(frm, "btnAkcije")))
                 End Using
                 Using frm As New frm_FIN_SellerOrder
                     frm.Show()
@@ -177,7 +169,7 @@ Public Class DocumentExchangeTests
                 Using frm As New frm_SER_ServisniNalog_AUTO
                     frm.Show()
                     frm.LoadData(New SER_Nalog(oNalog.ID))
-                    sFile = Exported(Sub() Choosing(6, Sub() Press(frm, "btnAkcije")))
+                    sFile = WarehouseMoreTests.Exported(Sub() Choosing(6, Sub() Press(frm, "btnAkcije")))
                 End Using
                 Using frm As New frm_SER_ServisniNalog_AUTO
                     frm.Show()
@@ -209,7 +201,7 @@ Public Class DocumentExchangeTests
                 Using frm As New frm_RM_PRIMKA_ORIG
                     frm.Show()
                     frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
-                    sFile = Exported(Sub() Press(frm, "btnExport"))
+                    sFile = WarehouseMoreTests.Exported(Sub() Press(frm, "btnExport"))
                 End Using
                 Using frm As New frm_FIN_Offer(0)
                     frm.Show()

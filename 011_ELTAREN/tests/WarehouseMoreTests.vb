@@ -255,14 +255,20 @@ Public Class WarehouseMoreTests
         Assert.Equal(6.0, New FIN_Artical(iNovi, iSkl).ART_COUNT_ON_SKLADISTE)
     End Sub
 
-    ''' <summary>The lines of the file a card's export (oStep) writes into the folder chosen, a new one; its messages go to lShown.</summary>
-    Private Shared Function ExportedFile(ByVal oStep As Action, ByVal lShown As List(Of String)) As String()
+    ''' <summary>Runs oStep (an export), answering its folder dialog with a new folder; returns the one file written there.</summary>
+    Friend Shared Function Exported(ByVal oStep As Action) As String
         Dim sDir As String = Path.Combine(Path.GetTempPath(), "izvoz_" & Tag())
         Directory.CreateDirectory(sDir)
-        lShown.AddRange(MessagesOf(Sub() PickingFile(sDir, oStep)))
-        Dim aFiles As String() = Directory.GetFiles(sDir)
-        Dim aLines As String() = If(aFiles.Length = 1, File.ReadAllLines(aFiles(0), Text.Encoding.GetEncoding(1250)), New String() {})
-        Directory.Delete(sDir, True)
+        PickingFile(sDir, oStep)
+        Return Directory.GetFiles(sDir).Single()
+    End Function
+
+    ''' <summary>The lines of the file a card's export (oStep) writes into a new folder (removed after); its messages go to lShown.</summary>
+    Private Shared Function ExportedFile(ByVal oStep As Action, ByVal lShown As List(Of String)) As String()
+        Dim sFile As String = Nothing
+        lShown.AddRange(MessagesOf(Sub() sFile = Exported(oStep)))
+        Dim aLines As String() = File.ReadAllLines(sFile, Text.Encoding.GetEncoding(1250))
+        Directory.Delete(Path.GetDirectoryName(sFile), True)
         Return aLines
     End Function
 
