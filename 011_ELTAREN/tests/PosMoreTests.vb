@@ -113,7 +113,7 @@ Public Class PosMoreTests
     End Sub
 
     ''' <summary>A key pressed in the grid as the message loop hands it on: to the cell's editor while one is open, else to the grid.</summary>
-    Private Shared Sub Key(ByVal g As DataGridView, ByVal k As Keys, Optional ByVal sChar As String = Nothing)
+    Friend Shared Sub Key(ByVal g As DataGridView, ByVal k As Keys, Optional ByVal sChar As String = Nothing)
         Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For Each iMsg As Integer In If(sChar Is Nothing, {&H100}, {&H100, &H102})
             Dim t As Control = If(g.EditingControl IsNot Nothing AndAlso g.EditingControl.Visible, g.EditingControl, g)

@@ -327,6 +327,37 @@ Public Class WarehouseMoreTests
                                    iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
     End Sub
 
+    ' A new opening stock (Početno stanje) as a user types it: the article's code and Enter in the add row bring the line in;
+    ' then a click on its Kol. cell, 5 and Enter, a click on its Jed. cijena cell, 2 and Enter: both are kept and saved.
+    <Fact>
+    Public Sub OpeningStockKeepsTheCountAndPriceTypedIntoItsLine()
+        Dim iSkl As Integer = NewWarehouse(), oA As New FIN_Artical(NewArticle("Tiple " & Tag(), 1, 5))
+        G_Articles = Nothing
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim iDoc As Integer
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_POCETNO_STANJE
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.Show()
+                    Dim g As DataGridView = Ctl(Of UltraGrid)(frm, "grdStavke").Controls.OfType(Of DataGridView).First()
+                    g.Focus()
+                    For Each a As String() In {New String() {"CODE", oA.SIFRA}, New String() {"QUANTITY", "5"}, New String() {"PRICE", "2"}}
+                        EntryFormsTests.ClickCell(g, If(a(0) = "CODE", g.NewRowIndex, 0), a(0))
+                        For Each ch As Char In a(1)
+                            PosMoreTests.Key(g, CType(AscW(Char.ToUpper(ch)), Keys), ch.ToString())
+                        Next
+                        PosMoreTests.Key(g, Keys.Enter)
+                    Next
+                    Press(frm, "btnSave")
+                    If frm.ISChanged Then iDoc = CInt(frm.Text.Substring(4))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal({oA.SIFRA & ":5:2"}, New RM_Document(iDoc).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT")) & ":" & CDbl(r("SDS_PRICE_JED"))).ToArray())
+    End Sub
+
     ' The round trip of a receipt's file: exported from the receipt card it names the program's currency (the offer
     ' import refuses a file of another); imported into a new receipt where the second article's code is unknown (changed
     ' since), the known article is matched and the unknown one is created with the file's supplier code, though the file

@@ -54,6 +54,16 @@ namespace Infragistics.Win.UltraWinGrid
             if (e.KeyCode == Keys.Enter && !e.Control && !e.Alt) { if (IsCurrentCellInEditMode) EndEdit(); return true; }
             return base.ProcessDataGridViewKey(e);
         }
+        /// <summary>
+        /// Mono takes the cell to move to before it ends the edit of the current one, and keeps it when the end of the edit rebuilt the rows (a value
+        /// typed into the add row starts a row, the grid's handlers commit it): the current cell was then one of a dropped row, which no click or key
+        /// could leave. The edit is ended first, so the cell is taken from the rows as they are after it.
+        /// </summary>
+        protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
+        {
+            if (IsCurrentCellInEditMode && (columnIndex != CurrentCellAddress.X || rowIndex != CurrentCellAddress.Y) && !EndEdit()) return false;
+            return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
+        }
         /// <summary>Mono adds a data row as soon as the current cell enters the new row; the template add row makes one only when a value is put into it.</summary>
         protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
     }
