@@ -260,6 +260,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                             row("RABAT") = 0
                             row("PN") = oArticle.POVRATNA_NAKNADA
                             row("JED_MJERE") = oSN.dtArticals.Rows(c)("SNA_MJERA")
+                            row("PRICE") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI_MPC") = oArticle.MPC
                             ' With RABAT 0, the discounted and total unit prices equal the article
@@ -344,6 +345,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                             row("RABAT") = 0
                             row("PN") = oArticle.POVRATNA_NAKNADA
                             row("JED_MJERE") = oArticle.MJERA
+                            row("PRICE") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI_MPC") = oArticle.MPC
                             row("PRICE_RABAT") = oArticle.PRICE
@@ -424,6 +426,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                             row("RABAT") = 0
                             row("PN") = oArticle.POVRATNA_NAKNADA
                             row("JED_MJERE") = oArticle.MJERA
+                            row("PRICE") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI") = oArticle.PRICE
                             row("PRICE_JED_PRODAJNI_MPC") = oArticle.MPC
                             row("PRICE_RABAT") = oArticle.PRICE

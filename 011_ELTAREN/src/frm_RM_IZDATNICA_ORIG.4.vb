@@ -60,6 +60,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                             oRowNew("PN") = oArt.POVRATNA_NAKNADA
                             oRowNew("JED_MJERE") = oArt.MJERA
 
+                            oRowNew("PRICE") = oArt.PRICE
                             oRowNew("PRICE_JED_PRODAJNI") = oArt.PRICE
                             oRowNew("PRICE_JED_PRODAJNI_MPC") = oArt.MPC
                             oRowNew("PRICE_RABAT") = oArt.PRICE

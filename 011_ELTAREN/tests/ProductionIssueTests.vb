@@ -26,8 +26,9 @@ Public Class ProductionIssueTests
     End Function
 
     ' A production order of 2 tables by a normative of 4 boards and 16 screws: the issue slip of the order takes 8 and
-    ' 32 and is stored for the order; imported again after that issue it takes nothing more. The order's card, its
-    ' warehouse documents list closed, counts that slip on the list's button.
+    ' 32 at their price (10, as a line typed on it gets) and is stored for the order; imported again after that issue
+    ' it takes nothing more. The order's card, its warehouse documents list closed, counts that slip on the list's
+    ' button.
     <Fact>
     Public Sub ProductionOrder_IssuesItsNormativesMaterials()
         Dim s As String = Tag()
@@ -76,7 +77,7 @@ Public Class ProductionIssueTests
             G_Postavke_DB = New BASE_Postavke_System
         End Try
         Assert.Equal({"Daska " & s & "=8,Vijak " & s & "=32", "", "Skladišni dokumenti (1)"}, lLines)
-        Assert.Equal("Daska " & s & "=8,Vijak " & s & "=32", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SKL_DOK_STAVKE s JOIN SKL_DOK_ZAGLAVLJE z ON z.SDZ_ID = s.SDS_SDZ_ID JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE z.SDZ_SN_ID = " & oNalog.ID)))
+        Assert.Equal("Daska " & s & "=8@10/10,Vijak " & s & "=32@10/10", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', ROUND(s.SDS_COUNT), '@', ROUND(s.SDS_PRICE_JED), '/', ROUND(s.SDS_PRICE_JED_TOTAL)) ORDER BY a.ART_NAZIV SEPARATOR ',') FROM SKL_DOK_STAVKE s JOIN SKL_DOK_ZAGLAVLJE z ON z.SDZ_ID = s.SDS_SDZ_ID JOIN ARTIKLI a ON a.ART_ID = s.SDS_ART_ID WHERE z.SDZ_SN_ID = " & oNalog.ID)))
     End Sub
 
     ' The goods check of production orders (Radni nalozi > "Provjera ulaza / izlaza robe"): an order whose material
