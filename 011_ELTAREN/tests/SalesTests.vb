@@ -217,6 +217,24 @@ Public Class SalesTests
         Assert.Equal(New List(Of String) From {"Izmjeni status", "Odustani"}, lMenu)
     End Sub
 
+    ' A seller order with a bill: the card's bills button (28 pixels high: one line) has room for "Računi vezani za nalog (1)"
+    ' on that line, beside whatever room its status light (a blank placeholder image here) takes.
+    <Fact>
+    Public Sub SellerOrderCardHasRoomForItsBillCount()
+        Dim iSO As Integer = CInt(Scalar("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, 'PN-" & Tag() & "', 1, NOW(), NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO BILLS (BL_LABEL, BL_DATE_DOCUMENT, BL_SO_ID) VALUES ('R-" & Tag() & "', NOW(), " & iSO & ")")
+        Dim sText As String = "", iRoom As Integer = 0, iWidth As Integer = 0
+        WhileOpen(Of frm_FIN_SellerOrder)(Sub(f)
+                                              Dim btn As Button = Ctl(Of Button)(f, "btnRacuni")
+                                              sText = btn.Text
+                                              iRoom = btn.ClientSize.Width - btn.Padding.Horizontal - If(btn.Image IsNot Nothing AndAlso btn.TextImageRelation <> TextImageRelation.Overlay, btn.Image.Width, 0)
+                                              iWidth = TextRenderer.MeasureText(sText, btn.Font).Width
+                                              f.Close()
+                                          End Sub, Sub() ShowSellerOrderDetail(iSO))
+        Assert.Equal("Računi vezani za nalog (1)", sText)
+        Assert.True(iWidth <= iRoom, iRoom & " px for " & iWidth)
+    End Sub
+
     ''' <summary>Answers the advance card: the payment type is chosen; an advance of 0 is refused; 125.00 gross is entered
     ''' (net and tax worked out as on leaving the field) and saved.</summary>
     Private Shared Sub SaveAdvance(ByVal f As frm_FIN_Avans)

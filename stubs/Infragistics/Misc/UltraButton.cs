@@ -55,6 +55,7 @@ namespace Infragistics.Win.Misc
                 appearance?.ApplyTo(this, imageSize);
                 var state = pressed ? pressedApp ?? hotApp : hot && UseHotTracking != DefaultableBoolean.False ? hotApp : null;
                 if (state != null) { Save(); state.ApplyTo(this, imageSize); }
+                if (Blank(Image)) TextImageRelation = TextImageRelation.Overlay;   // a blank image (a placeholder for a missing one) keeps no room beside the text
                 // a borderless button showing neither text nor a visible image (its icon a blank placeholder) keeps its outline, so it can be found
                 if (buttonStyle == UIElementButtonStyle.FlatBorderless || buttonStyle == UIElementButtonStyle.Borderless) FlatAppearance.BorderSize = Text.Length == 0 && Blank(Image) ? 1 : 0;
             }
