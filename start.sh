@@ -1,7 +1,7 @@
 #!/bin/bash
 # start.sh PROGRAM: starts MariaDB, the SQL Server stand-in and the licence stand-in when they are not
 # running, builds the program, creates the database once (003 UPDATEDATABASE applies SQL_DATA to it),
-# writes the local settings file beside the program when there is none, and runs it under Mono.
+# writes the local settings file beside the program when there is none, and runs it under Mono in hr-HR.
 # PROGRAM: TELRAVO | Prodaja | PutniNalozi | GALTAREN | SOLROMEX | UPDATEDATABASE | MERLIN
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -36,7 +36,7 @@ NEW=$(csharp -r:System.Data.dll -e "
 if [ "$NEW" = new ] && [ "$P" != UPDATEDATABASE ]; then
   echo "start.sh: database $DB created; 003 UPDATEDATABASE opens now to apply SQL_DATA to it" >&2
   # 003's own start form, given this database's connection and the SQL_DATA beside it (its MAIN passes the saved settings)
-  (cd .run/UPDATEDATABASE && MONO_PATH=$PWD csharp -r:System.Windows.Forms.dll -r:UPDATEDATABASE.exe -r:DRATATO.dll \
+  (cd .run/UPDATEDATABASE && MONO_PATH=$PWD LANG=hr_HR.UTF-8 LC_ALL=hr_HR.UTF-8 csharp -r:System.Windows.Forms.dll -r:UPDATEDATABASE.exe -r:DRATATO.dll \
     -e "new UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M(\"$CONN\", \"$PWD/SQL_DATA/\").ShowDialog();")
 fi
 
@@ -50,4 +50,5 @@ if [ ! -f "$OUT/dux_postavke.set" ] && [ -f "$OUT/DRATATO.dll" ]; then
 fi
 
 cd "$OUT"
-exec mono "$(basename "${PROJ[$P]}" .vbproj).exe"
+# in hr-HR, the culture its files and numbers are written for (decimal comma); the services keep the machine's
+exec env LANG=hr_HR.UTF-8 LC_ALL=hr_HR.UTF-8 mono "$(basename "${PROJ[$P]}" .vbproj).exe"

@@ -327,53 +327,64 @@ Public Class WarehouseMoreTests
                                    iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
     End Sub
 
-    ' The round trip of a receipt's file: exported from the receipt card it names the program's currency (the offer
-    ' import refuses a file of another); imported into a new receipt where the second article's code is unknown (changed
-    ' since), the known article is matched and the unknown one is created with the file's supplier code, though the file
-    ' names no supplier, producer or importer. The issue note made from the saved receipt (Kreiranje) takes its two lines once.
+    ' The round trip of a receipt's file, in hr-HR as the program is started: exported from the receipt card it names the
+    ' program's currency (the offer import refuses a file of another); imported into a new receipt where the second
+    ' article's code is unknown (changed since), the known article is matched and the unknown one is created with the file's
+    ' supplier code, though the file names no supplier, producer or importer; the non-whole prices (3,25 and 6,5 with the
+    ' transport cost) come back as they were (in the invariant culture 3,25 was read as 325). The issue note made from the
+    ' saved receipt (Kreiranje) takes its two lines once.
     <Fact>
     Public Sub ReceiptFileImportsIntoAnotherReceiptAndItsIssueNote()
-        Dim iSkl As Integer = NewWarehouse()
-        Dim sOIB As String = (10000000000L + New Random().Next(1, 999999999)).ToString()
-        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Dobavljač " & Tag() & "', '" & sOIB & "'); SELECT LAST_INSERT_ID()"))
-        Dim oA As New FIN_Artical(NewArticle("Kopče " & Tag(), 1, 5)), oB As New FIN_Artical(NewArticle("Opruge " & Tag(), 2, 10))
-        Scalar("UPDATE ARTIKLI SET ART_SIFRA_DOBAVLJACA = 'D-" & oB.SIFRA & "' WHERE ART_ID = " & oB.ArticleID)
-        Dim oDoc As RM_Document = WarehouseTests.Receipt(iSkl, iComp, oA.ArticleID, oB.ArticleID, "R-RT-" & Tag())
-        Dim lShown As New List(Of String), aLines As String(), iNew As Integer, aIzdatnica As String() = Nothing
-        Using frm As New frm_RM_PRIMKA_ORIG
-            frm.Show()
-            frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
-            aLines = ExportedFile(Sub() Press(frm, "btnExport"), lShown)
-        End Using
-        Scalar("UPDATE ARTIKLI SET ART_SIFRA = CONCAT(ART_SIFRA, '-S') WHERE ART_ID = " & oB.ArticleID)
-        Dim sFile As String = Path.Combine(Path.GetTempPath(), "primka_" & Tag() & ".px")
-        File.WriteAllLines(sFile, aLines, Text.Encoding.GetEncoding(1250))
-        G_LicenceStruct = New LicenceInformation With {.licence_valid = True}
-        lShown.AddRange(MessagesOf(
-            Sub()
-                Using frm As New frm_RM_PRIMKA_ORIG
-                    frm.Show()
-                    frm.SetMode(3)
-                    frm.SetSkladiste(iSkl)
-                    NoOpenAddRow(frm, "grdStavke")
-                    PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))
-                    NoOpenAddRow(frm, "grdStavke")
-                    NoOpenAddRow(frm, "grdZavisni")
-                    Press(frm, "btnSave")
-                    iNew = frm.m_DODUMENT.DOC_ZAGLAVLJE_ID
-                    WhileOpen(Of frm_RM_IZDATNICA_ORIG)(
-                        Sub(f)
-                            aIzdatnica = GridLines(Ctl(Of UltraGrid)(f, "grdStavke"), "CODE", "QUANTITY")
-                            f.Close()
-                        End Sub, Sub() Press(frm, "btnIzdatnica"))
-                End Using
-            End Sub, "Izlaz bez snimanja promjena?"))
-        File.Delete(sFile)
-        Assert.Equal({"BASE_VALUTA_ISO", "EUR"}, {aLines(0).Split(";"c)(0), aLines(1).Split(";"c)(0)})
-        Dim aPrimka As String() = New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT"))).ToArray()
-        Assert.Equal({oA.SIFRA & ":10", oB.SIFRA & ":5"}, aPrimka)
-        Assert.Equal(aPrimka, aIzdatnica)
-        Assert.Equal("D-" & oB.SIFRA, CStr(Scalar("SELECT ART_SIFRA_DOBAVLJACA FROM ARTIKLI WHERE ART_SIFRA = '" & oB.SIFRA & "'")))
+        Dim oThread As Threading.Thread = Threading.Thread.CurrentThread, oCulture As Globalization.CultureInfo = oThread.CurrentCulture, oUICulture As Globalization.CultureInfo = oThread.CurrentUICulture
+        oThread.CurrentCulture = New Globalization.CultureInfo("hr-HR")
+        oThread.CurrentUICulture = oThread.CurrentCulture
+        Try
+            Dim iSkl As Integer = NewWarehouse()
+            Dim sOIB As String = (10000000000L + New Random().Next(1, 999999999)).ToString()
+            Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('Dobavljač " & Tag() & "', '" & sOIB & "'); SELECT LAST_INSERT_ID()"))
+            Dim oA As New FIN_Artical(NewArticle("Kopče " & Tag(), 1, 5)), oB As New FIN_Artical(NewArticle("Opruge " & Tag(), 2, 10))
+            Scalar("UPDATE ARTIKLI SET ART_SIFRA_DOBAVLJACA = 'D-" & oB.SIFRA & "' WHERE ART_ID = " & oB.ArticleID)
+            Dim oDoc As RM_Document = WarehouseTests.Receipt(iSkl, iComp, oA.ArticleID, oB.ArticleID, "R-RT-" & Tag(), 25)
+            Dim lShown As New List(Of String), aLines As String(), iNew As Integer, aIzdatnica As String() = Nothing
+            Using frm As New frm_RM_PRIMKA_ORIG
+                frm.Show()
+                frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+                aLines = ExportedFile(Sub() Press(frm, "btnExport"), lShown)
+            End Using
+            Scalar("UPDATE ARTIKLI SET ART_SIFRA = CONCAT(ART_SIFRA, '-S') WHERE ART_ID = " & oB.ArticleID)
+            Dim sFile As String = Path.Combine(Path.GetTempPath(), "primka_" & Tag() & ".px")
+            File.WriteAllLines(sFile, aLines, Text.Encoding.GetEncoding(1250))
+            G_LicenceStruct = New LicenceInformation With {.licence_valid = True}
+            lShown.AddRange(MessagesOf(
+                Sub()
+                    Using frm As New frm_RM_PRIMKA_ORIG
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))
+                        NoOpenAddRow(frm, "grdStavke")
+                        NoOpenAddRow(frm, "grdZavisni")
+                        Press(frm, "btnSave")
+                        iNew = frm.m_DODUMENT.DOC_ZAGLAVLJE_ID
+                        WhileOpen(Of frm_RM_IZDATNICA_ORIG)(
+                            Sub(f)
+                                aIzdatnica = GridLines(Ctl(Of UltraGrid)(f, "grdStavke"), "CODE", "QUANTITY")
+                                f.Close()
+                            End Sub, Sub() Press(frm, "btnIzdatnica"))
+                    End Using
+                End Sub, "Izlaz bez snimanja promjena?"))
+            File.Delete(sFile)
+            Assert.Equal({"BASE_VALUTA_ISO", "EUR"}, {aLines(0).Split(";"c)(0), aLines(1).Split(";"c)(0)})
+            Dim aPrimka As String() = New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT"))).ToArray()
+            Assert.Equal({oA.SIFRA & ":10", oB.SIFRA & ":5"}, aPrimka)
+            Assert.Equal({3.25, 6.5}, New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("SDS_PRICE_JED"))))
+            Assert.Equal(aPrimka, aIzdatnica)
+            Assert.Equal("D-" & oB.SIFRA, CStr(Scalar("SELECT ART_SIFRA_DOBAVLJACA FROM ARTIKLI WHERE ART_SIFRA = '" & oB.SIFRA & "'")))
+        Finally
+            oThread.CurrentCulture = oCulture
+            oThread.CurrentUICulture = oUICulture
+        End Try
     End Sub
 
     ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button

@@ -45,8 +45,8 @@ Public Class WarehouseTests
         Next
     End Sub
 
-    ''' <summary>A receipt of 10 × iA at 2 and 5 × iB at 4 with 20 of transport costs spread over the items.</summary>
-    Friend Shared Function Receipt(ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer, ByVal sBroj As String) As RM_Document
+    ''' <summary>A receipt of 10 × iA at 2 and 5 × iB at 4 with dTrosak (20) of transport costs spread over the items.</summary>
+    Friend Shared Function Receipt(ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer, ByVal sBroj As String, Optional ByVal dTrosak As Double = 20) As RM_Document
         Using frm As New frm_RM_PRIMKA_ORIG
             frm.Show()
             frm.SetMode(3)
@@ -60,7 +60,7 @@ Public Class WarehouseTests
             Dim dtZ As DataTable = If(TypeOf oSrc Is DataView, CType(oSrc, DataView).Table, CType(oSrc, DataTable))
             Dim r As DataRow = dtZ.Rows.Add()
             r("OPIS") = "Prijevoz"
-            r("PRICE") = 20
+            r("PRICE") = dTrosak
             NoOpenAddRow(frm, "grdStavke", "grdZavisni")
             frm.RedistributeZvisniTrosak()
             Ctl(Of Button)(frm, "btnSave").PerformClick()
