@@ -407,9 +407,10 @@ Public Class WarehouseMoreTests
                 End Sub, "Izlaz bez snimanja promjena?"))
             File.Delete(sFile)
             Assert.Equal({"BASE_VALUTA_ISO", "EUR"}, {aLines(0).Split(";"c)(0), aLines(1).Split(";"c)(0)})
-            Dim aPrimka As String() = New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT"))).ToArray()
+            Dim lPrimka As List(Of DataRow) = New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).ToList()
+            Dim aPrimka As String() = lPrimka.Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT"))).ToArray()
             Assert.Equal({oA.SIFRA & ":10", oB.SIFRA & ":5"}, aPrimka)
-            Assert.Equal({3.25, 6.5}, New RM_Document(iNew).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("SDS_PRICE_JED"))))
+            Assert.Equal({3.25, 6.5}, lPrimka.Select(Function(r) CDbl(r("SDS_PRICE_JED"))))
             Assert.Equal(aPrimka, aIzdatnica)
             Assert.Equal("D-" & oB.SIFRA, CStr(Scalar("SELECT ART_SIFRA_DOBAVLJACA FROM ARTIKLI WHERE ART_SIFRA = '" & oB.SIFRA & "'")))
         Finally
