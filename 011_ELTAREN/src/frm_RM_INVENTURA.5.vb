@@ -65,8 +65,6 @@ Partial Public Class frm_RM_INVENTURA
             bwWORK.WorkerSupportsCancellation = True
             bwWORK.WorkerReportsProgress = True
             _FRM_PROGRESS = New frm_HELP_PROGRES("", "Uvoz liste artikala u iventurnu listu ", 0, dtImput.Rows.Count, True)
-            ' The grid is unbound while the worker fills the items (the completion binds it again).
-            grdItems.DataSource = Nothing
             AddHandler _FRM_PROGRESS.Shown, Sub() bwWORK.RunWorkerAsync()
             If _FRM_PROGRESS.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 bwWORK.CancelAsync()

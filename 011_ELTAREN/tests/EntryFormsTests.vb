@@ -2,7 +2,7 @@ Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
 ''' Entry screens as a user fills them, where the grid and editor controls carry the input: the goods receipt's
-''' dependent-cost grid, the offer's item grid, the retail fiscal settings' number fields.
+''' dependent-cost grid, the offer's and the issue note's item grids, the retail fiscal settings' number fields.
 ''' </summary>
 Public Class EntryFormsTests
     Implements IClassFixture(Of StartDatabase)
@@ -126,6 +126,42 @@ Public Class EntryFormsTests
         Assert.True(iOffer > 0)
         Dim aCounts As Double() = New FIN_Offer(iOffer).dtArticals.Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("OA_COUNT"))).OrderBy(Function(d) d).ToArray()
         Assert.Equal(New Double() {1, 5}, aCounts)
+    End Sub
+
+    ' An issue note of two lines (chosen in the article list): a count typed into the first line's Kol. and Tab. Tab
+    ' returns, the count is kept, the cells that take no typing are passed and the second line's code is opened: the
+    ' character typed next reaches it and opens the article list.
+    <Fact>
+    Public Sub IssueNoteTabKeepsTheCountAndOpensTheNextEditableCell()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim aArticles As Integer() = {NewArticle("Ljepilo " & Tag(), 1, 5), NewArticle("Trake " & Tag(), 2, 5)}
+        G_Articles = Nothing
+        Dim sCell As String = "", iListed As Integer = 0, lCounts As New List(Of Double)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_IZDATNICA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(oSkl.ID)
+                    For Each iArticle As Integer In aArticles
+                        frm.AddArticle(iArticle, 1)
+                    Next
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    g.Focus()
+                    ClickCell(g, 0, "QUANTITY")
+                    PosMoreTests.Key(g, Keys.D3, "3")
+                    PosMoreTests.Key(g, Keys.Tab)
+                    sCell = grd.ActiveRow.Index & ":" & grd.ActiveCell.Column.Key & ":" & grd.ActiveCell.IsInEditMode
+                    iListed = WhileOpen(Of frm_FIN_ArticleList)(Sub(f) f.Close(), Sub() PosMoreTests.Key(g, Keys.E, "E"))
+                    lCounts.AddRange(grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CDbl(r.Cells("QUANTITY").Value)))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("1:CODE:True", sCell)
+        Assert.Equal(1, iListed)
+        Assert.Equal({3.0, 1.0}, lCounts)
     End Sub
 
     ''' <summary>Types a number over the one a settings field shows, in one edit of its text (one key, or a paste).</summary>

@@ -328,13 +328,14 @@ Public Class WarehouseMoreTests
     End Sub
 
     ' A new opening stock (Početno stanje) as a user types it: the article's code and Enter in the add row bring the line in;
-    ' then a click on its Kol. cell, 5 and Enter, a click on its Jed. cijena cell, 2 and Enter: both are kept and saved.
+    ' then a click on its Kol. cell, 5 and Enter, a click on its Jed. cijena cell, 2 and Enter: both are kept and saved,
+    ' and the card shows the saved line after Spremi.
     <Fact>
     Public Sub OpeningStockKeepsTheCountAndPriceTypedIntoItsLine()
         Dim iSkl As Integer = NewWarehouse(), oA As New FIN_Artical(NewArticle("Tiple " & Tag(), 1, 5))
         G_Articles = Nothing
         G_RM_POSTAVKE = New RM_Postavke
-        Dim iDoc As Integer
+        Dim iDoc As Integer, lSaved As New List(Of String)
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_RM_POCETNO_STANJE
@@ -352,9 +353,11 @@ Public Class WarehouseMoreTests
                     Next
                     Press(frm, "btnSave")
                     If frm.ISChanged Then iDoc = CInt(frm.Text.Substring(4))
+                    lSaved.AddRange(Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("CODE").Value) & ":" & CDbl(r.Cells("QUANTITY").Value)))
                 End Using
             End Sub)
         Assert.Empty(lShown)
+        Assert.Equal({oA.SIFRA & ":5"}, lSaved)
         Assert.Equal({oA.SIFRA & ":5:2"}, New RM_Document(iDoc).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT")) & ":" & CDbl(r("SDS_PRICE_JED"))).ToArray())
     End Sub
 

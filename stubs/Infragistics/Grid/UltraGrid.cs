@@ -225,8 +225,6 @@ namespace Infragistics.Win.UltraWinGrid
                 case UltraGridAction.LastRowInBand: case UltraGridAction.LastRowInGrid: return GoRow(VisibleRows().LastOrDefault(), cur);
                 case UltraGridAction.NextCell: case UltraGridAction.NextCellByTab: return MoveCell(cur, +1);
                 case UltraGridAction.PrevCell: case UltraGridAction.PrevCellByTab: return MoveCell(cur, -1);
-                case UltraGridAction.FirstCellInRow: case UltraGridAction.FirstColInBand: case UltraGridAction.FirstColumn:
-                    { var ci = FirstVisibleColumn(); if (cur == null || ci < 0) return false; Dgv.CurrentCell = Dgv.Rows[cur.RowIndex].Cells[ci]; return true; }
                 case UltraGridAction.AddNew: case UltraGridAction.AddNewRow: case UltraGridAction.AppendRow: return AddNewRow() != null;
                 case UltraGridAction.DeleteRows: { var sel = Selected.Rows.Cast<UltraGridRow>().ToList(); if (sel.Count == 0 && ActiveRow != null) sel.Add(ActiveRow); foreach (var r in sel) DeleteRow(r); return sel.Count > 0; }
                 case UltraGridAction.SelectAll: Dgv.SelectAll(); return true;
@@ -234,6 +232,8 @@ namespace Infragistics.Win.UltraWinGrid
                 case UltraGridAction.ToggleCellSel: if (cur != null) cur.Selected = !cur.Selected; return true;
                 case UltraGridAction.DeactivateCell: return Dgv.EndEdit();
                 case UltraGridAction.ToggleEditMode: return Dgv.IsCurrentCellInEditMode ? Dgv.EndEdit() : cur != null && Dgv.BeginEdit(true);
+                // FirstCellInRow, FirstColInBand, FirstColumn: the cards call them after every move (Tab, arrows, Enter, a cell made active and put
+                // in edit): the active cell and its edit stay where the move put them
                 default: return true; // ActivateCell, CloseDropDownList, ActivateFixedAddRowCell, AppendCharacter: the state is already there
             }
         }
@@ -260,7 +260,8 @@ namespace Infragistics.Win.UltraWinGrid
                 // a current cell Mono left behind in a row it dropped cannot be left (Mono's OnCellLeave looks it up by its column, -1, and throws): it is let go in Mono's own field first
                 if (Dgv.CurrentCell != null && !HasColumn(Dgv.CurrentCell)) typeof(DataGridView).GetField("currentCell", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic)?.SetValue(Dgv, null);
                 Dgv.DataSource = null;
-                if (src == null) { RebuildColumns(); return; }
+                // without a data source the grid drops its layout: the bound columns go, the unbound stay
+                if (src == null) { band.Columns.Sync(new PropertyDescriptorCollection(null)); RebuildColumns(); return; }
                 list = ListBindingHelper.GetList(src, member) as IList;
                 bindingList = list as IBindingList;
                 band.Key = member != "" ? member.Split('.').Last() : (list is DataView dv ? dv.Table?.TableName : list is DataTable dt ? dt.TableName : "") ?? "";
@@ -826,16 +827,30 @@ namespace Infragistics.Win.UltraWinGrid
             int i = vis.FindIndex(r => r.Index == cur.RowIndex) + dir;
             return i >= 0 && i < vis.Count && GoRow(vis[i], cur);
         }
+        /// <summary>
+        /// The next (or previous) cell that can be activated: a Disabled cell is passed. A move from a cell in edit mode puts the
+        /// cell it lands on in edit mode where that allows editing (Activation checked by OnCellBeginEdit); at the last cell nothing moves.
+        /// </summary>
         bool MoveCell(DataGridViewCell cur, int dir)
         {
             if (cur == null) return GoRow(VisibleRows().FirstOrDefault(), null);
+            bool editing = Dgv.IsCurrentCellInEditMode;
             var cols = Dgv.Columns.Cast<DataGridViewColumn>().Where(c => c.Visible).OrderBy(c => c.DisplayIndex).ToList();
-            int i = cols.FindIndex(c => c.Index == cur.ColumnIndex) + dir;
-            if (i >= 0 && i < cols.Count) return Try(() => Dgv.CurrentCell = Dgv.Rows[cur.RowIndex].Cells[cols[i].Index]);
             var vis = Dgv.Rows.Cast<DataGridViewRow>().Where(r => r.Visible).ToList();
-            int ri = vis.FindIndex(r => r.Index == cur.RowIndex) + dir;
-            if (ri < 0 || ri >= vis.Count || cols.Count == 0) return false;
-            return Try(() => Dgv.CurrentCell = vis[ri].Cells[(dir > 0 ? cols.First() : cols.Last()).Index]);
+            int i = cols.FindIndex(c => c.Index == cur.ColumnIndex), ri = vis.FindIndex(r => r.Index == cur.RowIndex);
+            while (true)
+            {
+                i += dir;
+                if (i < 0 || i >= cols.Count) { ri += dir; i = dir > 0 ? 0 : cols.Count - 1; }
+                if (ri < 0 || ri >= vis.Count || cols.Count == 0) return false;
+                var row = RowFromDgvIndex(vis[ri].Index); var col = ColumnOf(cols[i]);
+                if (row != null && col != null && row.Cells[col].Activation == Activation.Disabled && !row.Cells[col].IgnoreRowColActivation) continue;
+                var target = vis[ri].Cells[cols[i].Index];
+                if (!Try(() => Dgv.CurrentCell = target)) return false;
+                // the edit that ended may have moved the current cell itself (a line started from the add row): it stays there
+                if (editing && Dgv.CurrentCell == target) Try(() => Dgv.BeginEdit(true));
+                return true;
+            }
         }
 
         static bool Try(Action a) { try { a(); return true; } catch (InvalidOperationException) { return false; } catch (ArgumentException) { return false; } catch (IndexOutOfRangeException) { return false; } }
