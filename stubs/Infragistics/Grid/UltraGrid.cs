@@ -844,7 +844,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (i < 0 || i >= cols.Count) { ri += dir; i = dir > 0 ? 0 : cols.Count - 1; }
                 if (ri < 0 || ri >= vis.Count || cols.Count == 0) return false;
                 var row = RowFromDgvIndex(vis[ri].Index); var col = ColumnOf(cols[i]);
-                if (row != null && col != null && row.Cells[col].Activation == Activation.Disabled && !row.Cells[col].IgnoreRowColActivation) continue;
+                if (row != null && col != null && row.Cells[col].Activation == Activation.Disabled) continue;
                 var target = vis[ri].Cells[cols[i].Index];
                 if (!Try(() => Dgv.CurrentCell = target)) return false;
                 // the edit that ended may have moved the current cell itself (a line started from the add row): it stays there
