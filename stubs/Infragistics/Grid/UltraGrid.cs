@@ -51,6 +51,8 @@ namespace Infragistics.Win.UltraWinGrid
         }
         protected override bool ProcessDataGridViewKey(KeyEventArgs e)
         {
+            // Mono's OnKeyDown comes here after the KeyDown event also when a handler took the key (the card's own move): it is not moved again
+            if (e.Handled) return true;
             if (e.KeyCode == Keys.Enter && !e.Control && !e.Alt) { if (IsCurrentCellInEditMode) EndEdit(); return true; }
             return base.ProcessDataGridViewKey(e);
         }
