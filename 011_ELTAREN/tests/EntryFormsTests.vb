@@ -128,16 +128,16 @@ Public Class EntryFormsTests
         Assert.Equal(New Double() {1, 5}, aCounts)
     End Sub
 
-    ' An issue note of two lines (chosen in the article list): a count typed into the first line's Kol. and Tab. Tab
-    ' returns, the count is kept, the cells that take no typing are passed and the second line's code is opened: the
-    ' character typed next reaches it and opens the article list.
+    ' An issue note of two lines (chosen in the article list): Right moves from a line's code one cell, to its name. A
+    ' count typed into the first line's Kol. and Tab: Tab returns, the count is kept, the cells that take no typing are
+    ' passed and the second line's code is opened: the character typed next reaches it and opens the article list.
     <Fact>
     Public Sub IssueNoteTabKeepsTheCountAndOpensTheNextEditableCell()
         Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
         oSkl.Insert()
         Dim aArticles As Integer() = {NewArticle("Ljepilo " & Tag(), 1, 5), NewArticle("Trake " & Tag(), 2, 5)}
         G_Articles = Nothing
-        Dim sCell As String = "", iListed As Integer = 0, lCounts As New List(Of Double)
+        Dim sRight As String = "", sCell As String = "", iListed As Integer = 0, lCounts As New List(Of Double)
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_RM_IZDATNICA_ORIG
@@ -150,6 +150,9 @@ Public Class EntryFormsTests
                     Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
                     Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
                     g.Focus()
+                    g.CurrentCell = g.Rows(0).Cells("CODE")
+                    PosMoreTests.Key(g, Keys.Right)
+                    sRight = grd.ActiveCell.Column.Key
                     ClickCell(g, 0, "QUANTITY")
                     PosMoreTests.Key(g, Keys.D3, "3")
                     PosMoreTests.Key(g, Keys.Tab)
@@ -159,6 +162,7 @@ Public Class EntryFormsTests
                 End Using
             End Sub)
         Assert.Empty(lShown)
+        Assert.Equal("NAZIV", sRight)
         Assert.Equal("1:CODE:True", sCell)
         Assert.Equal(1, iListed)
         Assert.Equal({3.0, 1.0}, lCounts)
