@@ -168,6 +168,40 @@ Public Class EntryFormsTests
         Assert.Equal({3.0, 1.0}, lCounts)
     End Sub
 
+    ' A purchase order's line (chosen in the article list; typed articles looked up by code): Tab from its name, left as
+    ' it was, goes on to its Kol. in edit (an edit that changes nothing is no update: the card's update of an unknown
+    ' typed name would send the cursor back to the add row).
+    <Fact>
+    Public Sub PurchaseOrderTabPassesAnUnchangedName()
+        Dim iArticle As Integer = NewArticle("Vijci " & Tag(), 1, 5)
+        G_Articles = Nothing
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        Dim sCell As String = ""
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Using frm As New frm_RM_PurchaseOrder
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.AddArticle(iArticle, 1)
+                        Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                        Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                        g.Focus()
+                        g.CurrentCell = g.Rows(0).Cells("NAZIV")
+                        g.BeginEdit(True)
+                        PosMoreTests.Key(g, Keys.Tab)
+                        Application.DoEvents()
+                        sCell = grd.ActiveRow.Index & ":" & grd.ActiveCell.Column.Key & ":" & grd.ActiveCell.IsInEditMode
+                    End Using
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = False
+        End Try
+        Assert.Empty(lShown)
+        Assert.Equal("0:QUANTITY:True", sCell)
+    End Sub
+
     ''' <summary>Types a number over the one a settings field shows, in one edit of its text (one key, or a paste).</summary>
     Private Shared Sub TypeNumber(ByVal frm As Form, ByVal sMember As String, ByVal iValue As Integer)
         Dim oBox As TextBox = C(frm, "fld" & sMember).Controls.OfType(Of TextBox).First()

@@ -24,6 +24,8 @@ namespace Infragistics.Win.UltraWinGrid
         {
             var grid = DataGridView?.Parent as UltraGrid;
             if (grid != null && rowIndex >= 0 && rowIndex == DataGridView.NewRowIndex && grid.IsBound) return grid.CommitTemplateValue(ColumnIndex, value);
+            // an edit that ends with the value it began with updates nothing (Mono would raise CellValueChanged, the grid's AfterCellUpdate)
+            if (grid != null && rowIndex >= 0 && !grid.ListPickPending && Equals(GetValue(rowIndex), value)) return true;
             return base.SetValue(rowIndex, value);
         }
     }
@@ -353,6 +355,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         internal UltraGridRow TemplateRow => template ?? (template = new UltraGridRow(this, null, true));
         internal bool IsBound => cm != null;
+        internal bool ListPickPending => pendingListPick;
 
         /// <summary>
         /// A value typed into the template add row waits for the end of the edit (the new row has no data item to hold it);
