@@ -415,7 +415,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
-    Private Sub btnDetail_Click(sender As Object, e As EventArgs) Handles btnDetail.Click
+    Protected Overridable Sub btnDetail_Click(sender As Object, e As EventArgs) Handles btnDetail.Click
         Try
             If grdItems.ActiveRow Is Nothing Then Exit Sub
 

@@ -8,7 +8,7 @@
 Public Class frm_RM_PurchaseOrder_Administration
     Inherits frm_FIN_SellerOrderList_Administration
 
-    ''' <summary>True once a purchase order was added from this list.</summary>
+    ''' <summary>True once a purchase order was added or changed from this list.</summary>
     Public ISChanged As Boolean = False
 
     Public Sub New(ByVal oFilter As BASE_FILTER, ByVal bSelectMode As Boolean)
@@ -33,6 +33,17 @@ Public Class frm_RM_PurchaseOrder_Administration
             e.Handled = True
         Else
             MyBase.OnKeyDown(e)
+        End If
+    End Sub
+
+    ''' <summary>Detalji, a double click or Enter: the order opens in its own card; a saved change refreshes the list.</summary>
+    Protected Overrides Sub btnDetail_Click(sender As Object, e As EventArgs)
+        If grdItems.ActiveRow Is Nothing Then Exit Sub
+        Dim iID As Integer = GetValue(grdItems.ActiveRow, "SO_ID")
+        If ShowSellerOrderDetail(iID) Then
+            ISChanged = True
+            btnFind_Click(Nothing, Nothing)
+            GridRowSelect(grdItems, iID, "SO_ID")
         End If
     End Sub
 

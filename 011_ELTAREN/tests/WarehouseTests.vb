@@ -392,14 +392,14 @@ Public Class WarehouseTests
 
     ' A purchase order of two articles to a supplier is saved from frm_RM_PurchaseOrder (an order without a status
     ' is refused) and turned into a receipt (frm_RM_PRIMKA_ORIG.LoadSO_Articles, as the order's Primka button does):
-    ' the receipt takes the order's items and supplier, and its saving raises the stock.
+    ' the receipt takes the order's items and supplier, and its saving raises the stock. The list of purchase orders opens it in its own card.
     <Fact>
     Public Sub PurchaseOrderIsSavedAndTurnedIntoAReceipt()
         Dim iSkl As Integer = NewWarehouse()
         Dim iA As Integer = NewArticle("Ploče", 3, 10), iB As Integer = NewArticle("Letve", 1, 4)
         Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
         Dim iStatus As Integer = CInt(Scalar("INSERT INTO SELLERORDER_STATUSES (SOS_NAZIV) VALUES ('Naručeno " & Tag() & "'); SELECT LAST_INSERT_ID()"))
-        Dim oBez As FIN_SellerOrder = Nothing, oSO As FIN_SellerOrder = Nothing, oPrimka As RM_Document = Nothing
+        Dim oBez As FIN_SellerOrder = Nothing, oSO As FIN_SellerOrder = Nothing, oPrimka As RM_Document = Nothing, iOpened As Integer = 0
         Dim lShown As List(Of String) = MessageBoxesOf(
             Sub()
                 For Each iSt As Integer In {0, iStatus}
@@ -424,6 +424,12 @@ Public Class WarehouseTests
                     End Using
                 Next
                 Assert.NotNull(oSO)
+                ' The list of purchase orders (Detalji) opens the order in its own card.
+                Using frm As New frm_RM_PurchaseOrder_Administration(New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Dobavljač"}, False)
+                    frm.Show()
+                    GridRowSelect(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems"), oSO.ID, "SO_ID")
+                    WhileOpen(Of frm_FIN_SellerOrder)(Sub(f) f.Close(), Sub() iOpened = WhileOpen(Of frm_RM_PurchaseOrder)(Sub(f) f.Close(), Sub() Press(frm, "btnDetail")))
+                End Using
                 Using frm As New frm_RM_PRIMKA_ORIG
                     frm.Show()
                     frm.LoadSO_Articles(New FIN_SellerOrder(oSO.ID))
@@ -436,6 +442,7 @@ Public Class WarehouseTests
             End Sub)
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
         Assert.Null(oBez)
+        Assert.Equal(1, iOpened)
         Dim oRead As New FIN_SellerOrder(oSO.ID)
         Assert.True(oRead.SO_IS_NARUDZBA_DOBAVLJACA)
         Assert.Equal(iComp, oRead.COMPANY_ID)
