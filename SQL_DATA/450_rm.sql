@@ -1,7 +1,9 @@
 -- ELTAREN warehouse (RM): document types, warehouse document headers and items, and the procedures the
 -- warehouse pickers, documents and stock lists call (DAL_DB_SKLADISTA, DAL_DB_SKL_DOC).
 -- Stock of an article in a warehouse = its items' SDS_COUNT on the documents of that warehouse, added for
--- types with SD_IS_ULAZ (entries), taken away for the others (counts are entered positive: SD_KOL_POZITIVE, IsStavkeOK); a transfer (type 7) also adds to SDZ_SKL_ID_2.
+-- types with SD_IS_ULAZ, taken away for the others; a transfer (type 7) also adds to SDZ_SKL_ID_2. The returns are stored with
+-- negative counts (their cards, SD_KOL_POZITIVE 0): a supplier return (5) and a commission return (10) as negative entries, a
+-- customer return (4) as a negative exit.
 
 -- Warehouse document types (SD_ID as the forms set DOCUMENT_ID and frm_Report prints them).
 CREATE TABLE IF NOT EXISTS SKLADISNI_DOKUMENTI (
@@ -11,15 +13,15 @@ CREATE TABLE IF NOT EXISTS SKLADISNI_DOKUMENTI (
 )
 GO
 INSERT IGNORE INTO SKLADISNI_DOKUMENTI (SD_ID, SD_NAZIV, SD_KOL_POZITIVE) VALUES
- (1, 'Primka', 1), (2, 'Izdatnica', 0), (3, 'Otpremnica', 0), (4, 'Povrat kupca', 1), (5, 'Povrat dobavljaču', 0),
- (6, 'Početno stanje', 1), (7, 'Međuskladišnica', 0), (8, 'Inventurni manjak', 0), (9, 'Inventurni višak', 1),
+ (1, 'Primka', 1), (2, 'Izdatnica', 1), (3, 'Otpremnica', 1), (4, 'Povrat kupca', 0), (5, 'Povrat dobavljaču', 0),
+ (6, 'Početno stanje', 1), (7, 'Međuskladišnica', 1), (8, 'Inventurni manjak', 1), (9, 'Inventurni višak', 1),
  (10, 'Odjava komisije', 0), (11, 'Zamjena artikala', 1)
 GO
--- SD_IS_ULAZ: the type brings goods in (dsDnevnikSkladista); SD_KOL_POZITIVE: its counts are entered positive (IsStavkeOK
--- refuses the other sign; a reversal carries the opposite one).
+-- SD_IS_ULAZ: a positive count of the type brings goods in (the stock sums, the ULAZ / IZLAZ columns); SD_KOL_POZITIVE: its
+-- counts are entered positive, else negative (IsStavkeOK refuses the other sign; a reversal carries the opposite one).
 ALTER TABLE SKLADISNI_DOKUMENTI ADD COLUMN IF NOT EXISTS SD_IS_ULAZ BOOLEAN NOT NULL DEFAULT 1
 GO
-UPDATE SKLADISNI_DOKUMENTI SET SD_IS_ULAZ = SD_ID IN (1, 4, 6, 9, 11), SD_KOL_POZITIVE = 1
+UPDATE SKLADISNI_DOKUMENTI SET SD_IS_ULAZ = SD_ID IN (1, 5, 6, 9, 10, 11), SD_KOL_POZITIVE = SD_ID NOT IN (4, 5, 10)
 GO
 CREATE TABLE IF NOT EXISTS SKL_DOK_ZAGLAVLJE (
     SDZ_ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,

@@ -650,4 +650,57 @@ Public Class WarehouseMoreTests
                                                             "FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID WHERE z.SDZ_SKL_ID = " & iSkl & " AND z.SDZ_INV_ID IS NOT NULL")))
     End Sub
 
+    ''' <summary>
+    ''' A return of document type iType as the program opens it (ROBNO > Novi dokument, TCard): the partner picked in its list,
+    ''' 2 × iA and 1 × iB added from the card's own article list (Kol., Dodaj), Spremi; then the card's Storno and Spremi.
+    ''' Returns the stock of iA and iB after the return and after its storno.
+    ''' </summary>
+    Private Shared Function ReturnAndItsStorno(Of TCard As Form)(ByVal iType As Integer, ByVal iSkl As Integer, ByVal iComp As Integer, ByVal iA As Integer, ByVal iB As Integer) As String()
+        Dim lStock As New List(Of String)
+        G_Articles = Nothing
+        Assert.Equal(1, WhileOpen(Of TCard)(
+            Sub(frm)
+                Assert.Equal(1, WhileOpen(Of DRATATO.frm_BASE_CompanyList)(Sub(f) ProductionOperationsTests.PickRow(f, "COMPANY_ID", iComp, "btnChose"), Sub() Press(frm, "btnListComp")))
+                Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(
+                    Sub(l)
+                        For Each a As Integer() In {New Integer() {iA, 2}, New Integer() {iB, 1}}
+                            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(l, "neCount").Value = a(1)
+                            ProductionOperationsTests.PickRow(l, "ART_ID", a(0), "btnChose")
+                        Next
+                        l.Close()
+                    End Sub, Sub() Press(frm, "btnArticleList")))
+                NoOpenAddRow(frm, "grdStavke")
+                Press(frm, "btnSave")
+                lStock.Add(New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE & "/" & New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+                Press(frm, "btnStorn")
+                NoOpenAddRow(frm, "grdStavke")
+                Press(frm, "btnSave")
+                lStock.Add(New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE & "/" & New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+                frm.Close()
+            End Sub, Sub() NewSkladisniDokument(iType, Nothing, Nothing, Nothing, iSkl)))
+        Return lStock.ToArray()
+    End Function
+
+    ' A supplier return (Povrat dobavljaču) of 2 × A and 1 × B picked in the card's own article list after a receipt of 10 × A
+    ' and 5 × B is saved as the card makes it (counts -2 and -1) and lowers the stock to 8 / 4; its storno puts it back to
+    ' 10 / 5. A customer return (Povrat kupca) made the same way raises the stock to 12 / 6 and its storno puts it back.
+    <Fact>
+    Public Sub ReturnsPickedInTheirCardsMoveTheStockAndTheirStornoPutsItBack()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Spojke " & Tag(), 2, 5), iB As Integer = NewArticle("Obujmice " & Tag(), 4, 10)
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim aDobavljac As String() = Nothing, aKupac As String() = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.NotNull(WarehouseTests.Receipt(iSkl, iComp, iA, iB, "R-PV-" & Tag()))
+                aDobavljac = ReturnAndItsStorno(Of frm_RM_POVRAT_DOBAVLJACU)(5, iSkl, iComp, iA, iB)
+                aKupac = ReturnAndItsStorno(Of frm_RM_POVRAT_KUPCA)(4, iSkl, iComp, iA, iB)
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown)
+        Assert.Equal({"8/4", "10/5"}, aDobavljac)
+        Assert.Equal({"12/6", "10/5"}, aKupac)
+        Assert.Equal("5:-2 5:-1 5:2 5:1 4:-2 4:-1", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(z.SDZ_DOCUMENT_ID, ':', ROUND(s.SDS_COUNT)) ORDER BY s.SDS_ID SEPARATOR ' ') " &
+                                                            "FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID WHERE z.SDZ_SKL_ID = " & iSkl & " AND z.SDZ_DOCUMENT_ID IN (4, 5)")))
+    End Sub
+
 End Class
