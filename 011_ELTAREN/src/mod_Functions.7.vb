@@ -555,16 +555,18 @@ ovdje:
             End If
             Dim i As Integer
             Dim pozitivno As Boolean
+            ' A storno document carries the opposite sign of the document it reverses, which may be of another type (a supplier
+            ' return made from a receipt, a customer return from a delivery note), so that document's type is looked up.
+            Dim iTip As Integer = If(oDocument.DOC_ZAGLAVLJE_STORNED_ID > 0, New RM_Document(oDocument.DOC_ZAGLAVLJE_STORNED_ID).DOCUMENT_ID, oDocument.DOCUMENT_ID)
             For i = 0 To G_SKLADISNI_DOKUMENTI.Rows.Count - 1
-                If GetValue(G_SKLADISNI_DOKUMENTI.Rows(i), "SD_ID") = oDocument.DOCUMENT_ID Then
+                If GetValue(G_SKLADISNI_DOKUMENTI.Rows(i), "SD_ID") = iTip Then
                     pozitivno = GetValue(G_SKLADISNI_DOKUMENTI.Rows(i), "SD_KOL_POZITIVE")
                     Exit For
                 End If
             Next
 
-            ' A storno document carries the opposite sign of its type, so the expected sign flips.
-            ' Example: for a type with SD_KOL_POZITIVE True, a storno line of -5 passes and 3
-            ' fails.
+            ' The expected sign flips for a storno. Example: for a reversed type with SD_KOL_POZITIVE True, a storno line
+            ' of -5 passes and 3 fails.
             If (oDocument.DOC_ZAGLAVLJE_STORNED_ID > 0) Then
                 pozitivno = Not pozitivno
             End If

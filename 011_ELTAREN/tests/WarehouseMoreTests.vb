@@ -703,4 +703,31 @@ Public Class WarehouseMoreTests
                                                             "FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID WHERE z.SDZ_SKL_ID = " & iSkl & " AND z.SDZ_DOCUMENT_ID IN (4, 5)")))
     End Sub
 
+    ' A supplier return made from a receipt (the card reverses the receipt into the return, linked to it, as its receipt
+    ' button does) carries the receipt's counts negated: the sign check takes the reversed receipt's type, so it is saved
+    ' and the stock falls to 0.
+    <Fact>
+    Public Sub SupplierReturnMadeFromAReceiptIsSaved()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Spojke " & Tag(), 2, 5), iB As Integer = NewArticle("Obujmice " & Tag(), 4, 10)
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim bSaved As Boolean = False
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Dim oPrimka As RM_Document = WarehouseTests.Receipt(iSkl, iComp, iA, iB, "R-PD-" & Tag())
+                Assert.Equal(1, WhileOpen(Of frm_RM_POVRAT_DOBAVLJACU)(
+                    Sub(frm)
+                        frm.StornDocument(New RM_Document(oPrimka.DOC_ZAGLAVLJE_ID))
+                        NoOpenAddRow(frm, "grdStavke")
+                        Press(frm, "btnSave")
+                        bSaved = frm.ISChanged
+                        frm.Close()
+                    End Sub, Sub() NewSkladisniDokument(5, Nothing, Nothing, Nothing, iSkl)))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown)
+        Assert.True(bSaved)
+        Assert.Equal(0.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
+        Assert.Equal(0.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
 End Class
