@@ -168,6 +168,55 @@ Public Class EntryFormsTests
         Assert.Equal({3.0, 1.0}, lCounts)
     End Sub
 
+    ' A goods receipt's line: 3 typed into its Cijena, Tab opens Kol. in edit (the cells that take no typing passed), 4 lands
+    ' there; Tab opens Rabat, 5 lands there, Tab opens Nabavna. A code typed into the add row's Šifra opens the article list;
+    ' after the pick the card puts the new line's Cijena in edit, and the 7 typed next lands there.
+    <Fact>
+    Public Sub ReceiptTabOpensTheNextEditableCellAndTakesTheTypedPrice()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim iA As Integer = NewArticle("Cijevi " & Tag(), 1, 5), iB As Integer = NewArticle("Ventili " & Tag(), 2, 5)
+        Dim sCodeB As String = New FIN_Artical(iB).SIFRA
+        G_Articles = Nothing
+        Dim lCells As New List(Of String), lLines As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(oSkl.ID)
+                    frm.AddArticleToGrid(iA, 1, 1)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    g.Focus()
+                    ClickCell(g, 0, "PRICE")
+                    For Each k As Keys In {Keys.D3, Keys.D4, Keys.D5}
+                        PosMoreTests.Key(g, k, ChrW(k))
+                        PosMoreTests.Key(g, Keys.Tab)
+                        lCells.Add(grd.ActiveCell.Column.Key & ":" & grd.ActiveCell.IsInEditMode)
+                    Next
+                    g.CurrentCell = g.Rows(g.NewRowIndex).Cells("CODE")
+                    WhileOpen(Of frm_FIN_ArticleList)(
+                        Sub(f)
+                            Dim grdL As UltraGrid = Ctl(Of UltraGrid)(f, "grdItems")
+                            grdL.ActiveRow = grdL.Rows.Cast(Of UltraGridRow).First(Function(r) CStr(r.Cells("ART_SIFRA").Value) = sCodeB)
+                            Press(f, "btnChose")
+                        End Sub, Sub() PosMoreTests.Key(g, Keys.E, "E"))
+                    ' the form activated again after the list, as a window manager does (Mono then selects the form's own active child)
+                    Dim WndProc As Reflection.MethodInfo = GetType(Form).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    WndProc.Invoke(frm, New Object() {Message.Create(frm.Handle, &H6, New IntPtr(1), IntPtr.Zero)})
+                    Application.DoEvents()
+                    lCells.Add(grd.ActiveRow.Index & ":" & grd.ActiveCell.Column.Key & ":" & grd.ActiveCell.IsInEditMode)
+                    PosMoreTests.Key(g, Keys.D7, "7")
+                    PosMoreTests.Key(g, Keys.Tab)
+                    lLines.AddRange(grd.Rows.Cast(Of UltraGridRow).Select(Function(r) String.Join("/", {"PRICE", "QUANTITY", "RABAT"}.Select(Function(c) CDbl(r.Cells(c).Value)))))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal({"QUANTITY:True", "RABAT:True", "TOTAL:True", "1:PRICE:True"}, lCells)
+        Assert.Equal({"3/4/5", "7/1/0"}, lLines)
+    End Sub
+
     ' A purchase order's line (chosen in the article list; typed articles looked up by code): Tab from its name, left as
     ' it was, goes on to its Kol. in edit (an edit that changes nothing is no update: the card's update of an unknown
     ' typed name would send the cursor back to the add row).

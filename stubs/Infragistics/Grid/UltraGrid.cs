@@ -70,6 +70,8 @@ namespace Infragistics.Win.UltraWinGrid
         }
         /// <summary>Mono adds a data row as soon as the current cell enters the new row; the template add row makes one only when a value is put into it.</summary>
         protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
+        /// <summary>Mono's OnLeave ends the edit: not where the view does not lose the focus (see UltraGrid.OnLeave).</summary>
+        protected override void OnLeave(EventArgs e) { if (Owner == null || !Owner.HoldsFocus(this)) base.OnLeave(e); }
     }
 
     /// <summary>The drop-down of a value-list cell: a click into it does not take the focus, so the cell's edit goes on until the pick ends it.</summary>
@@ -191,6 +193,17 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         /// <summary>
+        /// The row commit (CommitRow, Update): the active row's changes go to the data source. A cell in edit mode stays in it, its edit
+        /// not committed (that takes ExitEditMode), so a cell a move put in edit mode is still in it after the commit; a row started from
+        /// the add row is then left to the end of that edit (its commit would have Mono's DataGridView drop its rows and the open edit).
+        /// </summary>
+        void CommitRow()
+        {
+            if (!Dgv.IsCurrentCellInEditMode) { UpdateData(); return; }
+            if (!(Dgv.CurrentRow?.DataBoundItem is DataRowView v && v.IsNew)) Try(() => cm?.EndCurrentEdit());
+        }
+
+        /// <summary>
         /// Mono's DataGridView adds a row for each ItemAdded of the list, and a DataView raises one when a new row is added and
         /// again when it is committed: the surplus rows are dropped by a reset of the binding (the active cell is kept).
         /// </summary>
@@ -220,7 +233,7 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 case UltraGridAction.ExitEditMode: return !Dgv.IsCurrentCellInEditMode || Dgv.EndEdit();
                 case UltraGridAction.EnterEditMode: case UltraGridAction.EnterEditModeAndDropdown: return cur != null && Dgv.BeginEdit(true);
-                case UltraGridAction.CommitRow: case UltraGridAction.Update: case UltraGridAction.CommitRowIfCellChangesExist: UpdateData(); return true;
+                case UltraGridAction.CommitRow: case UltraGridAction.Update: case UltraGridAction.CommitRowIfCellChangesExist: CommitRow(); return true;
                 case UltraGridAction.UndoCell: Dgv.CancelEdit(); return true;
                 case UltraGridAction.CancelRowEdit: Dgv.CancelEdit(); Try(() => cm?.CancelCurrentEdit()); return true;
                 case UltraGridAction.NextRow: case UltraGridAction.BelowRow: case UltraGridAction.BelowCell: return MoveRow(cur, +1);
@@ -942,8 +955,37 @@ namespace Infragistics.Win.UltraWinGrid
         #endregion
 
         protected override void OnEnter(EventArgs e) { base.OnEnter(e); if (!Dgv.ContainsFocus) Dgv.Focus(); }
-        /// <summary>Leaving the grid commits the active row (a row started in the add row included), as the row change does.</summary>
-        protected override void OnLeave(EventArgs e) { UpdateData(); base.OnLeave(e); }
+        /// <summary>
+        /// Leaving the grid commits the active row (a row started in the add row included), as the row change does. Mono's form, activated again
+        /// (a dialog opened from the grid closed), selects its own active child, a container the grid is in, again: the controls inside it that
+        /// hold the focus leave, the cell in edit mode ends its edit and the focus stays on that container, where the keys typed next go nowhere.
+        /// In .NET selecting a container that holds the focus changes nothing: such a leave is passed over and the grid takes the focus back,
+        /// with the cell it was editing (one a handler put in edit mode after the dialog) still in edit mode.
+        /// </summary>
+        protected override void OnLeave(EventArgs e)
+        {
+            if (HoldsFocus(this)) { if (IsHandleCreated) BeginInvoke((Action)TakeFocusBack); return; }
+            UpdateData(); base.OnLeave(e);
+        }
+
+        /// <summary>True while the form's chain of active controls still ends in <paramref name="c"/>: no other control is taking the focus.</summary>
+        internal bool HoldsFocus(Control c)
+        {
+            Control a = FindForm();
+            while (a is ContainerControl cc && cc.ActiveControl != null) a = cc.ActiveControl;
+            return a != null && (a == c || c.Contains(a));
+        }
+
+        void TakeFocusBack()
+        {
+            var f = FindForm();
+            if (IsDisposed || f == null || !CanFocus || !f.ContainsFocus || ContainsFocus) return;
+            Control a = f;
+            while (a is ContainerControl cc && cc.ActiveControl != null) a = cc.ActiveControl;
+            if (a == f || !a.Contains(this)) return;
+            Dgv.Focus();
+            if (Dgv.IsCurrentCellInEditMode) Dgv.EditingControl?.Focus();
+        }
         protected override void OnFontChanged(EventArgs e) { fonts.Clear(); base.OnFontChanged(e); }
     }
 }
