@@ -89,6 +89,10 @@ Public Class PosMoreTests
                         Sub() grd.Controls.OfType(Of DataGridView).First().EditingControl.Text = "Mlijeko " & m_sTag)
                     grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
                     Application.DoEvents()
+                    ' 3 typed into the first line's count, the bill closed with that cell still in edit: the bill takes it
+                    grd.ActiveCell = grd.Rows(0).Cells("QUANTITY")
+                    grd.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
+                    grd.Controls.OfType(Of DataGridView).First().EditingControl.Text = "3"
                     Press(frm, "btn_Zakljucak")
                     iBill = G_LAST_BILL_ID
                     bChanged = frm.ISChanged
@@ -103,13 +107,13 @@ Public Class PosMoreTests
         Assert.Equal("Mlijeko " & m_sTag, sFilter)
         Dim oBill As New FIN_Bill(iBill)
         Assert.Equal(3, oBill.dtArticals.Rows.Count)
-        Assert.Equal(10.89, Math.Round(oBill.Fisk_total, 2))
+        Assert.Equal(12.09, Math.Round(oBill.Fisk_total, 2))
         Assert.Equal(0, iRowsAfter)
         Assert.True(File.Exists(sPrintFile), "no receipt in " & sPrintFile)
         Dim sReceipt As String = File.ReadAllText(sPrintFile)
         Assert.Contains("Mlijeko " & m_sTag, sReceipt)
         Assert.Contains("Sir " & m_sTag, sReceipt)
-        Assert.Contains("10.89", sReceipt)
+        Assert.Contains("12.09", sReceipt)
     End Sub
 
     ''' <summary>A key pressed in the grid as the message loop hands it on: to the cell's editor while one is open, else to the grid.</summary>

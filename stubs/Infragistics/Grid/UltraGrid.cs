@@ -193,13 +193,15 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         /// <summary>
-        /// The row commit (CommitRow, Update): the active row's changes go to the data source. A cell in edit mode stays in it, its edit
-        /// not committed (that takes ExitEditMode), so a cell a move put in edit mode is still in it after the commit; a row started from
-        /// the add row is then left to the end of that edit (its commit would have Mono's DataGridView drop its rows and the open edit).
+        /// The row commit (CommitRow, Update): the active row's changes go to the data source. A cell in edit mode stays in it (ending
+        /// the edit takes ExitEditMode), its typed value taken into the row (the tills close a bill with CommitRow and read the lines), so
+        /// a cell a move put in edit mode is still in it after the commit; a row started from the add row is then left to the end of that
+        /// edit (its commit would have Mono's DataGridView drop its rows and the open edit).
         /// </summary>
         void CommitRow()
         {
             if (!Dgv.IsCurrentCellInEditMode) { UpdateData(); return; }
+            Try(() => Dgv.CommitEdit(DataGridViewDataErrorContexts.Commit));
             if (!(Dgv.CurrentRow?.DataBoundItem is DataRowView v && v.IsNew)) Try(() => cm?.EndCurrentEdit());
         }
 
