@@ -556,7 +556,7 @@ ovdje:
             Dim i As Integer
             Dim pozitivno As Boolean
             ' A storno document carries the opposite sign of the document it reverses, which may be of another type (a supplier
-            ' return made from a receipt, a customer return from a delivery note), so that document's type is looked up.
+            ' return made from a receipt), so that document's type is looked up.
             Dim iTip As Integer = If(oDocument.DOC_ZAGLAVLJE_STORNED_ID > 0, New RM_Document(oDocument.DOC_ZAGLAVLJE_STORNED_ID).DOCUMENT_ID, oDocument.DOCUMENT_ID)
             For i = 0 To G_SKLADISNI_DOKUMENTI.Rows.Count - 1
                 If GetValue(G_SKLADISNI_DOKUMENTI.Rows(i), "SD_ID") = iTip Then
