@@ -970,11 +970,18 @@ namespace Infragistics.Win.UltraWinGrid
             UpdateData(); base.OnLeave(e);
         }
 
-        /// <summary>True while the form's chain of active controls still ends in <paramref name="c"/>: no other control is taking the focus.</summary>
-        internal bool HoldsFocus(Control c)
+        /// <summary>The end of the form's chain of active controls (the form itself where none is active).</summary>
+        Control ActiveLeaf()
         {
             Control a = FindForm();
             while (a is ContainerControl cc && cc.ActiveControl != null) a = cc.ActiveControl;
+            return a;
+        }
+
+        /// <summary>True while the form's chain of active controls still ends in <paramref name="c"/>: no other control is taking the focus.</summary>
+        internal bool HoldsFocus(Control c)
+        {
+            var a = ActiveLeaf();
             return a != null && (a == c || c.Contains(a));
         }
 
@@ -982,8 +989,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             var f = FindForm();
             if (IsDisposed || f == null || !CanFocus || !f.ContainsFocus || ContainsFocus) return;
-            Control a = f;
-            while (a is ContainerControl cc && cc.ActiveControl != null) a = cc.ActiveControl;
+            var a = ActiveLeaf();
             if (a == f || !a.Contains(this)) return;
             Dgv.Focus();
             if (Dgv.IsCurrentCellInEditMode) Dgv.EditingControl?.Focus();
