@@ -172,6 +172,53 @@ Public Class PosMoreTests
         Assert.False(String.IsNullOrEmpty(sCode))
     End Sub
 
+    ' Two bills on the keyboard till closed with a cell in edit: the first with its button after 3 typed into a line's Kol.
+    ' and Tab (the next line's code then in edit), the second, an article added to the same till, with F5 after 2 typed
+    ' into its Kol. Each bill is stored with its typed count, and after each the till is empty with no cell in edit.
+    <Fact>
+    Public Sub TillBillsAreClosedWithACellInEditAndTheTillGoesOn()
+        SetUpTill()
+        Dim iKava As Integer = NewArticle("Kava " & m_sTag, 10)
+        Dim iCaj As Integer = NewArticle("Caj " & m_sTag, 7.5)
+        varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
+        G_Postavke_LOCAL.GRID_FONT_SIZE = 8
+        Dim lBills As New List(Of Integer), lAfter As New List(Of String), sTabTo As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS
+                    frm.Show()
+                    Application.DoEvents()
+                    Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    frm.AddArticle(iKava, 1.0)
+                    frm.AddArticle(iCaj, 1.0)
+                    Application.DoEvents()
+                    EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                    Key(g, Keys.D3, "3")
+                    Key(g, Keys.Tab)
+                    sTabTo = grd.ActiveCell.Row.Index & " " & grd.ActiveCell.Column.Key & " " & g.IsCurrentCellInEditMode
+                    Press(frm, "btn_Zakljucak")
+                    lBills.Add(G_LAST_BILL_ID)
+                    lAfter.Add(grd.Rows.Count & " " & g.IsCurrentCellInEditMode)
+                    frm.AddArticle(iCaj, 1.0)
+                    Application.DoEvents()
+                    EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                    Key(g, Keys.D2, "2")
+                    Key(g, Keys.F5)
+                    lBills.Add(G_LAST_BILL_ID)
+                    lAfter.Add(grd.Rows.Count & " " & g.IsCurrentCellInEditMode)
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("1 CODE True", sTabTo)
+        Assert.Equal({"0 False", "0 False"}, lAfter)
+        Assert.True(lBills(0) > 0 AndAlso lBills(1) > lBills(0), String.Join(", ", lBills))
+        Assert.Equal(37.5, Math.Round(New FIN_Bill(lBills(0)).Fisk_total, 2))
+        Dim oSecond As New FIN_Bill(lBills(1))
+        Assert.Equal(1, oSecond.dtArticals.Rows.Count)
+        Assert.Equal(15.0, Math.Round(oSecond.Fisk_total, 2))
+    End Sub
+
     ' "abc" typed into a till line's Kol. (4 x 10.00) and Enter: the till's Error handler clears the cell, its
     ' AfterCellUpdate makes the emptied quantity 0 and recalculates: the line's Iznos and the bill's total follow.
     <Fact>

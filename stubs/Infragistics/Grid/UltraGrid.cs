@@ -70,6 +70,19 @@ namespace Infragistics.Win.UltraWinGrid
         }
         /// <summary>Mono adds a data row as soon as the current cell enters the new row; the template add row makes one only when a value is put into it.</summary>
         protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { if (DataSource == null) base.OnUserAddedRow(e); }
+        static readonly System.Reflection.MethodInfo keyPreview = typeof(Control).GetMethod("ProcessKeyPreview", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
+        /// <summary>
+        /// A key pressed in a cell's editor goes first, once, to the key preview of the controls around the grid (a form with KeyPreview: a till
+        /// closes its bill on F5), then to the editor unless the form handled it, as in .NET: Mono's DataGridView kept from them each key its editor takes.
+        /// </summary>
+        protected override bool ProcessKeyPreview(ref Message m)
+        {
+            if (m.Msg != 0x100 || Parent == null || !IsCurrentCellInEditMode || !(EditingControl is IDataGridViewEditingControl ec) || !ec.EditingControlWantsInputKey((Keys)m.WParam.ToInt32() | ModifierKeys, false)) return base.ProcessKeyPreview(ref m);
+            var args = new object[] { m };
+            var handled = (bool)keyPreview.Invoke(Parent, args);
+            m = (Message)args[0];
+            return handled;
+        }
         /// <summary>Mono's OnLeave ends the edit: not where the view does not lose the focus (see UltraGrid.OnLeave).</summary>
         protected override void OnLeave(EventArgs e) { if (Owner == null || !Owner.HoldsFocus(this)) base.OnLeave(e); }
     }
@@ -327,7 +340,19 @@ namespace Infragistics.Win.UltraWinGrid
             uiThreadManagers.Add(m, null);
             var h = (ListChangedEventHandler)Delegate.CreateDelegate(typeof(ListChangedEventHandler), m, mi);
             l.ListChanged -= h;
-            l.ListChanged += (s, e) => { if (IsHandleCreated && InvokeRequired) Invoke(h, s, e); else h(s, e); };
+            l.ListChanged += (s, e) => { Action take = () => { DropEditOfLeftRow(e); h(s, e); }; if (IsHandleCreated && InvokeRequired) Invoke(take); else take(); };
+        }
+
+        /// <summary>
+        /// An edit open on a row that left the list (a reset or delete of its rows) ends with the row, its typed value dropped, before the
+        /// DataGridView takes the change: Mono's, clearing its rows, ended that edit into the dropped row and, when that failed, kept its
+        /// editor and current cell on a row it no longer had.
+        /// </summary>
+        void DropEditOfLeftRow(ListChangedEventArgs e)
+        {
+            var r = Dgv.CurrentCellAddress.Y;
+            if ((e.ListChangedType != ListChangedType.Reset && e.ListChangedType != ListChangedType.ItemDeleted) || !Dgv.IsCurrentCellInEditMode || r < ListCount || Dgv.Rows[r].IsNewRow) return;
+            Try(() => Dgv.CancelEdit()); Try(() => Dgv.CurrentCell = null);
         }
 
         void OnListChanged(object sender, ListChangedEventArgs e)
