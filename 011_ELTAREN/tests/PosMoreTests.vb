@@ -175,6 +175,7 @@ Public Class PosMoreTests
     ' Two bills on the keyboard till closed with a cell in edit: the first with its button after 3 typed into a line's Kol.
     ' and Tab (the next line's code then in edit), the second, an article added to the same till, with F5 after 2 typed
     ' into its Kol. Each bill is stored with its typed count, and after each the till is empty with no cell in edit.
+    ' F3 pressed on the new till's grid, whose add row is in edit, opens the article list once.
     <Fact>
     Public Sub TillBillsAreClosedWithACellInEditAndTheTillGoesOn()
         SetUpTill()
@@ -182,7 +183,7 @@ Public Class PosMoreTests
         Dim iCaj As Integer = NewArticle("Caj " & m_sTag, 7.5)
         varConfig_BARCODE_SCANNER = New cls_settings_barcode_skener
         G_Postavke_LOCAL.GRID_FONT_SIZE = 8
-        Dim lBills As New List(Of Integer), lAfter As New List(Of String), sTabTo As String = ""
+        Dim lBills As New List(Of Integer), lAfter As New List(Of String), sTabTo As String = "", iListed As Integer = 0
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_POS
@@ -190,6 +191,18 @@ Public Class PosMoreTests
                     Application.DoEvents()
                     Dim grd = CType(frm.Controls.Find("grdStavke", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
                     Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    Dim m As Message = Message.Create(g.Handle, &H100, New IntPtr(CInt(Keys.F3)), IntPtr.Zero)
+                    ' each showing of the till's article list (one instance, shown again) is counted and closed
+                    Using oTimer As New Timer With {.Interval = 100}
+                        AddHandler oTimer.Tick, Sub()
+                                                    For Each f As frm_FIN_ArticleList In Application.OpenForms.OfType(Of frm_FIN_ArticleList)().Where(Function(x) x.Visible).ToList()
+                                                        iListed += 1
+                                                        f.Close()
+                                                    Next
+                                                End Sub
+                        oTimer.Start()
+                        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, New Object() {m})
+                    End Using
                     frm.AddArticle(iKava, 1.0)
                     frm.AddArticle(iCaj, 1.0)
                     Application.DoEvents()
@@ -210,6 +223,7 @@ Public Class PosMoreTests
                 End Using
             End Sub)
         Assert.Empty(lShown)
+        Assert.Equal(1, iListed)
         Assert.Equal("1 CODE True", sTabTo)
         Assert.Equal({"0 False", "0 False"}, lAfter)
         Assert.True(lBills(0) > 0 AndAlso lBills(1) > lBills(0), String.Join(", ", lBills))

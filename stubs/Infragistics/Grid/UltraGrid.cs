@@ -77,11 +77,18 @@ namespace Infragistics.Win.UltraWinGrid
         /// </summary>
         protected override bool ProcessKeyPreview(ref Message m)
         {
-            if (m.Msg != 0x100 || Parent == null || !IsCurrentCellInEditMode || !(EditingControl is IDataGridViewEditingControl ec) || !ec.EditingControlWantsInputKey((Keys)m.WParam.ToInt32() | ModifierKeys, false)) return base.ProcessKeyPreview(ref m);
+            if (m.Msg != 0x100 || keyPreviewed || Parent == null || !IsCurrentCellInEditMode || !(EditingControl is IDataGridViewEditingControl ec) || !ec.EditingControlWantsInputKey((Keys)m.WParam.ToInt32() | ModifierKeys, false)) return base.ProcessKeyPreview(ref m);
             var args = new object[] { m };
             var handled = (bool)keyPreview.Invoke(Parent, args);
             m = (Message)args[0];
             return handled;
+        }
+        bool keyPreviewed;
+        /// <summary>A key the view itself got, which the form's key preview has seen, Mono hands on to the cell's editor: it is not previewed again there.</summary>
+        protected override bool ProcessKeyEventArgs(ref Message m)
+        {
+            keyPreviewed = true;
+            try { return base.ProcessKeyEventArgs(ref m); } finally { keyPreviewed = false; }
         }
         /// <summary>Mono's OnLeave ends the edit: not where the view does not lose the focus (see UltraGrid.OnLeave).</summary>
         protected override void OnLeave(EventArgs e) { if (Owner == null || !Owner.HoldsFocus(this)) base.OnLeave(e); }
