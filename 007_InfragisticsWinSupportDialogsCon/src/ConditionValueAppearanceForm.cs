@@ -335,7 +335,7 @@ namespace Infragistics.Win.SupportDialogs.ConditionalFormatting
 		{
 			get
 			{
-				return this.conditionManager.ConditionValueAppearance;
+				return this.conditionValueAppearance;
 			}
 		}
 
