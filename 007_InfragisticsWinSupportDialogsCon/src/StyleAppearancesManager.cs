@@ -303,7 +303,7 @@ namespace Infragistics.Win.SupportDialogs.ConditionalFormatting
                 this.colorizedImageDictionary[colorizedImageType] = img;
             }
 
-            return img;
+            return null == img ? null : img.Clone() as System.Drawing.Image;
         }
 
         /// <summary>
@@ -338,7 +338,7 @@ namespace Infragistics.Win.SupportDialogs.ConditionalFormatting
         {
             try
             {
-                IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null);
+                using (IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null))
 
                 foreach (RecentStyle val in System.Enum.GetValues(typeof(RecentStyle)))
                 {
@@ -377,7 +377,7 @@ namespace Infragistics.Win.SupportDialogs.ConditionalFormatting
 
             try
             {
-                IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null);
+                using (IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null))
 
                 foreach (RecentStyle val in System.Enum.GetValues(typeof(RecentStyle)))
                 {
@@ -444,7 +444,7 @@ namespace Infragistics.Win.SupportDialogs.ConditionalFormatting
         {
             try
             {
-                IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null);
+                using (IsolatedStorageFile isoStore = IsolatedStorageFile.GetStore(this.scope, null, null))
 
                 foreach (RecentStyle val in System.Enum.GetValues(typeof(RecentStyle)))
                 {
