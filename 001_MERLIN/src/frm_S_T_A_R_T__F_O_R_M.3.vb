@@ -103,9 +103,8 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             End If
             SetConnectionString_HELP()
 
-            Dim connection As New SqlConnection(_CON_SOURCE)
+            Using connection As New SqlConnection(_CON_SOURCE), cmd As New SqlCommand("SELECT * FROM TAXES;", connection)
             connection.Open()
-            Dim cmd As New SqlCommand("SELECT * FROM TAXES;", connection)
             Dim reader As SqlDataReader = cmd.ExecuteReader()
             ' Copies TAXES only, using the same identity-keeping bulk copy as the table transfer.
             Using bulkCopy As New SqlBulkCopy(_CON_DESTINATION, SqlBulkCopyOptions.KeepIdentity)
@@ -119,6 +118,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                     reader.Close()
                 End Try
             End Using
+            End Using
             MessageBox.Show("GOTOVO!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
 
@@ -131,7 +131,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
     Private Sub bwDataCopy_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwDataCopy.DoWork
 
         Try
-            Dim connection As SqlConnection
+            Dim connection As SqlConnection = Nothing
             Dim cmd As SqlCommand
             Dim reader As SqlDataReader = Nothing
             Dim table_name As String
@@ -145,6 +145,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                 ' runs to its end.
                 If bwDataCopy.CancellationPending Then
                     'BOOM, we should cancel!!
+                    e.Cancel = True
                     Exit Sub
                 End If
                 ' Both counters are reset for each table. A table that fails before counting or
@@ -195,14 +196,19 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                     If Not reader Is Nothing Then
                         reader.Close()
                     End If
+                    If Not connection Is Nothing Then
+                        connection.Dispose()
+                    End If
                 End Try
 
-                Dim ROW As DataRow = M_DT_RESULT.Rows.Add()
-                ROW.Item("TABLICA") = table_name
-                ROW.Item("OPIS_GRESKE") = OPIS_GRESKE
-                ROW.Item("STATUS") = STATUS
-                ROW.Item("COPY_COUNT") = _ROW_COUNT_COPY
-                ROW.Item("COUNT") = _ROW_COUNT
+                Me.Invoke(New Action(Sub()
+                                         Dim ROW As DataRow = M_DT_RESULT.Rows.Add()
+                                         ROW.Item("TABLICA") = table_name
+                                         ROW.Item("OPIS_GRESKE") = OPIS_GRESKE
+                                         ROW.Item("STATUS") = STATUS
+                                         ROW.Item("COPY_COUNT") = _ROW_COUNT_COPY
+                                         ROW.Item("COUNT") = _ROW_COUNT
+                                     End Sub))
 
                 bwDataCopy.ReportProgress(0, I)  'Send the updates
             Next
@@ -221,7 +227,9 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                 ' source in HRK goes on to recalculation, and any other currency goes to the
                 ' document-currency transfer.
                 checkAreAllScriptPassed()
-                If m_ALL_SCRIPTS_PASS Then
+                If e.Cancelled Then
+                    ' A cancelled run stops here and starts no further step.
+                ElseIf m_ALL_SCRIPTS_PASS Then
                     btnTransferData.BackColor = Color.LightGreen
                     ' IS_SORCE_HRK_VALUTA returns True whenever it cannot read the setting, so a
                     ' failed lookup takes the recalculation path.
@@ -246,7 +254,9 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()
                 checkAreAllScriptPassed()
-                If m_ALL_SCRIPTS_PASS Then
+                If e.Cancelled Then
+                    ' A cancelled run stops here and starts no further step.
+                ElseIf m_ALL_SCRIPTS_PASS Then
                     btnDELETE_DESTINATION_DARA.BackColor = Color.LightGreen
 
                     ' The delete and the copy walk the same txtTABLICE list in the same order. The
@@ -351,7 +361,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
     Private Sub bwDelete_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwDelete.DoWork
 
         Try
-            Dim connection As SqlConnection
+            Dim connection As SqlConnection = Nothing
             Dim cmd As SqlCommand
             Dim reader As SqlDataReader = Nothing
             Dim table_name As String
@@ -365,6 +375,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                 OPIS_GRESKE = ""
                 If bwDelete.CancellationPending Then
                     'BOOM, we should cancel!!
+                    e.Cancel = True
                     Exit Sub
                 End If
                 _ROW_COUNT = 0
@@ -391,15 +402,20 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                     If Not reader Is Nothing Then
                         reader.Close()
                     End If
+                    If Not connection Is Nothing Then
+                        connection.Dispose()
+                    End If
                 End Try
 
 
-                Dim ROW As DataRow = M_DT_RESULT.Rows.Add()
-                ROW.Item("TABLICA") = table_name
-                ROW.Item("OPIS_GRESKE") = OPIS_GRESKE
-                ROW.Item("STATUS") = STATUS
-                ROW.Item("COPY_COUNT") = DBNull.Value
-                ROW.Item("COUNT") = _ROW_COUNT
+                Me.Invoke(New Action(Sub()
+                                         Dim ROW As DataRow = M_DT_RESULT.Rows.Add()
+                                         ROW.Item("TABLICA") = table_name
+                                         ROW.Item("OPIS_GRESKE") = OPIS_GRESKE
+                                         ROW.Item("STATUS") = STATUS
+                                         ROW.Item("COPY_COUNT") = DBNull.Value
+                                         ROW.Item("COUNT") = _ROW_COUNT
+                                     End Sub))
 
                 bwDelete.ReportProgress(0, I)  'Send the updates
             Next
@@ -434,7 +450,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             Dim frm As New frm_FIX_Lista(True, 2, _CON_SOURCE, True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If frm.CHOSED_ROWS.Count > 0 Then
-                    If MessageBox.Show("Želite li odabrane tablice unjeti u listu tablica? ", "Upit", MessageBoxButtons.OK, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.None Then
+                    If MessageBox.Show("Želite li odabrane tablice unjeti u listu tablica? ", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         ' Trimming before and after appending removes the leading line break when
                         ' the list was empty: "" plus CR LF plus "A" becomes "A".
                         txtTABLICE.Text = txtTABLICE.Text.Trim
@@ -459,7 +475,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             Dim frm As New frm_FIX_Lista(True, 2, _CON_DESTINATION, True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If frm.CHOSED_ROWS.Count > 0 Then
-                    If MessageBox.Show("Želite li odabrane tablice unjeti u listu tablica? ", "Upit", MessageBoxButtons.OK, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.None Then
+                    If MessageBox.Show("Želite li odabrane tablice unjeti u listu tablica? ", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         txtTABLICE.Text = txtTABLICE.Text.Trim
                         For I = 0 To frm.CHOSED_ROWS.Count - 1
                             txtTABLICE.Text = txtTABLICE.Text + vbNewLine + GetValue(frm.CHOSED_ROWS.Item(I), "TABLE_NAME")
