@@ -48,9 +48,12 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
                     Dim id As Integer = frm.CHOSED_ID
 
                     Dim frms As New frm_HELP_DateTime_ENTER("Datum iventure", dtin)
-                    frms.ShowDialog()
+                    If frms.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                        frm.Dispose()
+                        Exit Sub
+                    End If
                     Dim vDat As Date
-                    ' The value is taken without checking how the date dialog was closed.
+                    ' The value is taken only when the date dialog was closed with OK.
                     vDat = frms.CHOSED_VALUE
 
 
@@ -123,7 +126,7 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
     Private Sub btnSQL_DESTINATION_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSQL_DESTINATION.Click
         Try
 
-            If Not SetConnectionString_SOURCE(False) Then Exit Sub
+            If Not SetConnectionString_DESTINATION(False) Then Exit Sub
 
             Dim f As New frm_SQL(lbl_CON_STR_DESTINATION.Text)
             f.ShowDialog()
@@ -268,7 +271,8 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
             Dim sMsg As String = ""
             If dt.Rows.Count > 0 Then sMsg = GetValue(dt.Rows(0), "STATUS")
             MessageBox.Show(sMsg)
-            Dim CODE_ID As Integer = GetValue(dt.Rows(0), "CODE_ID")
+            Dim CODE_ID As Integer = 0
+            If dt.Rows.Count > 0 Then CODE_ID = GetValue(dt.Rows(0), "CODE_ID")
             ' CODE_ID 1 marks a successful recalculation, and only then does the button turn
             ' green.
             If CODE_ID = 1 Then
@@ -293,13 +297,14 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
         Try
 
             If Not SetConnectionString_SOURCE(True) Then Exit Sub
-            ' Execution goes on whatever the answer, and the copy target is the folder named after
-            ' txtDB_SOURCE as it stands after the prompt.
+            ' Execution goes on only when a name is set after the prompt, and the copy target is the
+            ' folder named after txtDB_SOURCE as it stands after the prompt.
             If txtDB_SOURCE.Text.Trim = "" Then
                 Dim yesno As DialogResult = MessageBox.Show("Nije postavljena izvorna baza!" & vbNewLine & "Želite li pokrenuti opciju '1. Kreiranje nove baze'?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If yesno = Windows.Forms.DialogResult.Yes Then
                     btnDB_CRETE_Click(Nothing, Nothing)
                 End If
+                If txtDB_SOURCE.Text.Trim = "" Then Exit Sub
             End If
 
             Me.Cursor = Cursors.WaitCursor
@@ -456,15 +461,17 @@ Partial Public Class frm_S_T_A_R_T__F_O_R_M
 
             If lbl_CON_STR_IZVOR.Text Is Nothing Then Exit Sub
 
-            Dim cnnIzvor As New SqlConnection(lbl_CON_STR_IZVOR.Text)
+            Using cnnIzvor As New SqlConnection(lbl_CON_STR_IZVOR.Text)
             ' No WHERE clause, so every row of DB_SETTINGS gets both flags set to 1: the year is
             ' closed and editing stays allowed.
             Dim sSQL1 As String = "UPDATE [DB_SETTINGS]  SET SYS_YEAR_CLOSED = 1, SYS_YEAR_CLOSED_ALLOW_EDIT=1"
-            Dim cmd1 As New SqlCommand(sSQL1, cnnIzvor)
+            Using cmd1 As New SqlCommand(sSQL1, cnnIzvor)
 
             cnnIzvor.Open()
             cmd1.ExecuteNonQuery()
             cnnIzvor.Close()
+            End Using
+            End Using
             MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             ' Raised only after the update succeeded, so listeners reload settings that already
