@@ -17,6 +17,7 @@ Module MOD_MAIN
             ' and the program ends, when this window closes.
             oSTART.ShowDialog()
         Catch ex As Exception
+            MsgBox(ex.ToString(), MsgBoxStyle.Critical)
 
         End Try
 
