@@ -269,7 +269,7 @@ Public Class S_T_A_R_T_U__F_O_R_M
     ' Returns True if file was created!
     Public Function SaveTextToFile(ByVal strData As String, _
                                    ByVal FullPath As String, _
-                                  Optional ByVal ErrInfo As String = "") As Boolean
+                                  Optional ByRef ErrInfo As String = "") As Boolean
         Dim bAns As Boolean = False
         Dim objReader As StreamWriter
         Try
@@ -467,7 +467,8 @@ Public Class S_T_A_R_T_U__F_O_R_M
                                     command.CommandText = valueSTR.ToString
                                     ' OpenConnection rethrows as a plain Exception. The catch
                                     ' below takes only SqlException, so a connection failure
-                                    ' escapes to the outer catch and silently ends the whole run.
+                                    ' escapes to the outer catch and ends the whole run, which is
+                                    ' reported on completion.
                                     Me.OpenConnection()
                                     command.Connection = Me.Connection
                                     'QUERY
@@ -486,6 +487,7 @@ Public Class S_T_A_R_T_U__F_O_R_M
                             valueSTR = Nothing
                         Loop Until (objReader.Peek() = -1)
                     End If
+                    objReader.Close()
                     If sRes.Trim = "" Then
                         sRes = "OK"
                     Else
@@ -494,7 +496,7 @@ Public Class S_T_A_R_T_U__F_O_R_M
                     Me._IS_FIRST = False
                     ' An empty sRes is stored as "OK". A row skipped because it already passed
                     ' therefore stays "OK".
-                    m_dtItems.Rows(i)("RESULT") = sRes
+                    Me.Invoke(New MethodInvoker(Sub() m_dtItems.Rows(i)("RESULT") = sRes))
                     ' UserState carries the row index, which the progress form receives as its
                     ' position.
                     bwPrint.ReportProgress(0, i)
@@ -504,6 +506,11 @@ Public Class S_T_A_R_T_U__F_O_R_M
                 Me.m_RUN_ALL = False
             Loop
         Catch ex As Exception
+            Throw
+        Finally
+            If Not Connection Is Nothing Then
+                Connection.Dispose()
+            End If
         End Try
     End Sub
     Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwPrint.ProgressChanged
@@ -526,6 +533,10 @@ Public Class S_T_A_R_T_U__F_O_R_M
                 _FRM_PROGRESS.Close()
             End If
             grdItems.ResumeLayout(True)
+            If Not e.Error Is Nothing Then
+                MessageBox.Show(e.Error.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
 
             checkAreAllScriptPassed()
             If Me.m_ALL_SCRIPTS_PASS Then
@@ -557,6 +568,8 @@ Public Class S_T_A_R_T_U__F_O_R_M
                     Else
                         Exit Sub
                     End If
+                Else
+                    Exit Sub
                 End If
             Else
                 Me.m_RUN_ALL = True
