@@ -33,6 +33,7 @@ Module MOD_MAIN
             End
 
         Catch ex As Exception
+            MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Finally
 
