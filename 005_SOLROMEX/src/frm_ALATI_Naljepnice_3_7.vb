@@ -20,6 +20,7 @@ Public Class frm_ALATI_Naljepnice_3_7
                             LoadItemsToAdd(ffCompanies.CHOSED_ROWS, 1)
                         End If
                     End If
+                    ffCompanies.Dispose()
 
                 ElseIf fobj.OptionChosed = 4 Then
 
@@ -32,6 +33,7 @@ Public Class frm_ALATI_Naljepnice_3_7
                             End If
                         End If
                     End If
+                    ffGrupa.Dispose()
 
                 ElseIf fobj.OptionChosed = 2 Then   'contacts
 
@@ -62,7 +64,6 @@ Public Class frm_ALATI_Naljepnice_3_7
                             ' CMP_ID is read here, before the campaign list is disposed below.
                             fff.SetAction(402, ffCampaigns.grdStavke.ActiveRow.Cells("CMP_ID").Value)
                             fff.ShowDialog()
-                            ffCampaigns.Dispose()
                             ' ResObj is used only when isOK is True; otherwise that form's error
                             ' text is shown.
                             If fff.isOK = True Then
@@ -74,6 +75,7 @@ Public Class frm_ALATI_Naljepnice_3_7
                                 If fcampContact.grdCampaignContacts.Selected.Rows.Count > 0 Then
                                     LoadItemsToAdd(fcampContact.grdCampaignContacts.Selected.Rows, 3)
                                 End If
+                                fcampContact.Dispose()
                             Else
                                 MessageBox.Show(fff.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -81,10 +83,12 @@ Public Class frm_ALATI_Naljepnice_3_7
                             fff.Dispose()
                         End If
                     End If
+                    ffCampaigns.Dispose()
                 End If
 
 
             End If
+            fobj.Dispose()
         Catch ex As Exception
             ' Only the message text is shown; the exception does not propagate.
             SHOW_EXCEPTION_MESSAGE(ex.Message)
