@@ -19,6 +19,7 @@ Public Class frm_ALATI_Omotnice
                             LoadItemsToAdd(ffCompanies.CHOSED_ROWS, 1)
                         End If
                     End If
+                    ffCompanies.Dispose()
 
                 ElseIf fobj.OptionChosed = 4 Then
 
@@ -31,6 +32,7 @@ Public Class frm_ALATI_Omotnice
                             End If
                         End If
                     End If
+                    ffGrupa.Dispose()
 
                 ElseIf fobj.OptionChosed = 2 Then   'contacts
 
@@ -61,7 +63,6 @@ Public Class frm_ALATI_Omotnice
                             ' CMP_ID must be read before the campaign list is disposed below.
                             fff.SetAction(402, ffCampaigns.grdStavke.ActiveRow.Cells("CMP_ID").Value)
                             fff.ShowDialog()
-                            ffCampaigns.Dispose()
                             ' ResObj is used only when isOK is True; otherwise that form's error
                             ' text is shown.
                             If fff.isOK = True Then
@@ -73,6 +74,7 @@ Public Class frm_ALATI_Omotnice
                                 If fcampContact.grdCampaignContacts.Selected.Rows.Count > 0 Then
                                     LoadItemsToAdd(fcampContact.grdCampaignContacts.Selected.Rows, 3)
                                 End If
+                                fcampContact.Dispose()
                             Else
                                 MessageBox.Show(fff.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -80,10 +82,12 @@ Public Class frm_ALATI_Omotnice
                             fff.Dispose()
                         End If
                     End If
+                    ffCampaigns.Dispose()
                 End If
 
 
             End If
+            fobj.Dispose()
         Catch ex As Exception
             ' Only the message text is shown; the exception does not propagate.
             SHOW_EXCEPTION_MESSAGE(ex.Message)
