@@ -24,6 +24,7 @@ Module MOD_MAIN
             frm_LICENCE.Dispose()
             End
         Catch ex As Exception
+            MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
