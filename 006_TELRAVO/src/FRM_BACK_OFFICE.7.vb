@@ -115,7 +115,7 @@ Partial Public Class frm_BACK_OFFICE
                     Dim bAdminID As Integer
                     ' A failed authentication leaves the whole administration menu, not just this
                     ' option, because Exit Sub also skips the reopening at the end of the method.
-                    If ADMINISTRATE_AUTENFIFICATION_CONTROL(bAdminID) = False Then Exit Sub
+                    If ADMINISTRATE_AUTENFIFICATION_CONTROL(bAdminID) = False Then oFrmBASE.Dispose() : Exit Sub
                     ' The dialog opens with the current lock date from
                     ' G_Postavke_DB.DATE_LOCKED_TO as its starting value.
                     Dim oFrm_HELP_CONNECTION_DB As New DRATATO.frm_HELP_Date_ENTER("Unesite datum do kojeg želite zaključati financijske i robne dokumente", G_Postavke_DB.DATE_LOCKED_TO)
@@ -141,14 +141,17 @@ Partial Public Class frm_BACK_OFFICE
                         End If
                         Call oFrm_BASE_DB_Get.Dispose()
                     End If
+                    Call oFrm_HELP_CONNECTION_DB.Dispose()
                 End If
             End If
+            Dim nOptionChosed As Integer = oFrmBASE.OptionChosed
+            Call oFrmBASE.Dispose()
             ' The menu reopens after every choice, with the last chosen ID preselected, until the
             ' user picks the IZLAZ entry (-1). Each reopening is a nested call, so the call stack
             ' deepens by one frame per visit and unwinds only when -1 is chosen or an exception
             ' reaches the Catch below.
-            If oFrmBASE.OptionChosed <> -1 Then
-                Call Show_Administration(oFrmBASE.OptionChosed)
+            If nOptionChosed <> -1 Then
+                Call Show_Administration(nOptionChosed)
             Else
                 Exit Sub
             End If
@@ -444,6 +447,7 @@ Partial Public Class frm_BACK_OFFICE
             oFilter.DateTo = Now
             Dim oFrm_FIN_BillList_Administration As New frm_FIN_BillList_Administration(oFilter, False, False)
             Call oFrm_FIN_BillList_Administration.ShowDialog()
+            Call oFrm_FIN_BillList_Administration.Dispose()
 
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
