@@ -27,6 +27,7 @@ Partial Public Class frm_BACK_OFFICE
                 PictureBoxMAIN.Visible = False
             Else
                 PictureBoxMAIN.Image = img
+                PictureBoxMAIN.Visible = True
             End If
 
             LoadSkladista()
@@ -107,6 +108,8 @@ Partial Public Class frm_BACK_OFFICE
                 FRM_IZ.Dispose()
                 FRM_IZ = Nothing
             End If
+            FRM.Dispose()
+            FRM = Nothing
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -182,6 +185,10 @@ Partial Public Class frm_BACK_OFFICE
                 Dim rowTotal As DataRow
 
                 For i As Integer = 0 To G_APP_BAZE.Rows.Count - 1
+                    If bwMulty.CancellationPending Then
+                        e.Cancel = True
+                        Exit For
+                    End If
                     Try
 
                         rowTotal = m_DT_TOTAL.Rows.Add()
@@ -254,6 +261,10 @@ Partial Public Class frm_BACK_OFFICE
                 Dim rowTotal As DataRow
 
                 For i As Integer = 0 To G_APP_BAZE.Rows.Count - 1
+                    If bwMulty.CancellationPending Then
+                        e.Cancel = True
+                        Exit For
+                    End If
                     Try
 
                         ' The first report row fills this row. Each further row adds a new one, so
@@ -326,6 +337,10 @@ Partial Public Class frm_BACK_OFFICE
 
 
                 For i As Integer = 0 To G_APP_BAZE.Rows.Count - 1
+                    If bwMulty.CancellationPending Then
+                        e.Cancel = True
+                        Exit For
+                    End If
                     Try
 
                         rowTotal = m_DT_TOTAL.Rows.Add()
@@ -402,6 +417,9 @@ Partial Public Class frm_BACK_OFFICE
             If _FRM_PROGRESS.IsDisposed = False Then
                 _FRM_PROGRESS.Close()
                 _FRM_PROGRESS.Dispose()
+            End If
+            If e.Cancelled Then
+                Exit Sub
             End If
 
             ' The same _OPTION_CHOSED that DoWork used picks the view, so the table columns always
@@ -499,6 +517,8 @@ Partial Public Class frm_BACK_OFFICE
                 FRM_SAVE.Dispose()
                 FRM_SAVE = Nothing
             End If
+            FRM.Dispose()
+            FRM = Nothing
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
