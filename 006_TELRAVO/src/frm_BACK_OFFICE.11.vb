@@ -77,6 +77,7 @@ Partial Public Class frm_BACK_OFFICE
 
             Dim frm As New ELTAREN.frm_BLG_BlagajnickiIzvjestaj(filter, False)
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
