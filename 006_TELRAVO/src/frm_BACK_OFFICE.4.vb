@@ -175,7 +175,7 @@ Partial Public Class frm_BACK_OFFICE
             Me.txtPassword.Text = oLoginInfo.Password
             Me.txtUserName.Text = oLoginInfo.user_name
 
-            If (Me.txtUserName.Text = "" And Me.txtUserName.Text = "") Then
+            If (Me.txtUserName.Text = "" And Me.txtPassword.Text = "") Then
                 Me.chk_savePassword.Checked = False
             Else
                 Me.chk_savePassword.Checked = True
@@ -325,6 +325,7 @@ Partial Public Class frm_BACK_OFFICE
             Console.WriteLine(Now.ToString("mm:ss.ffff") + " LOGIN FINISH")
             If oForm.isOK = True Then
 
+                oForm.Dispose()
                 oForm = New frm_BASE_DB_Get("Logiranje korisnika u sustav. Pričekajte trenutak...")
                 oForm.SetAction(-1, oKorisnik)
                 oForm.ShowDialog()
@@ -377,6 +378,7 @@ Partial Public Class frm_BACK_OFFICE
                 End If
                 oForm.Dispose()
             Else
+                oForm.Dispose()
                 MessageBox.Show("Nedostupna veza na bazu podataka! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
