@@ -366,10 +366,11 @@ Partial Class frm_BACK_OFFICE
                 m_Thread_PROJEKTI.SetApartmentState(ApartmentState.STA)
                 m_Thread_PROJEKTI.Start()
             Else
-                ' Here the decision to reuse the window depends on IsAlive alone. The next line
-                ' combines InvokeRequired and the Nothing test with a non-short-circuiting "And".
+                ' Here the decision to reuse the window depends on IsAlive alone. The next lines
+                ' test the window for Nothing before reading InvokeRequired.
                 If m_Thread_PROJEKTI.IsAlive Then
-                    If m_MainProjektModule.InvokeRequired And Not m_MainProjektModule Is Nothing Then
+                    If m_MainProjektModule Is Nothing Then
+                    ElseIf m_MainProjektModule.InvokeRequired Then
                         m_MainProjektModule.Invoke(New SetActivateForm(AddressOf m_MainProjektModule.ActivateAndMaximize))
                     Else
                         m_MainProjektModule.ActivateAndMaximize()
@@ -439,7 +440,8 @@ Partial Class frm_BACK_OFFICE
                 m_Thread_FRIZERI.Start()
             Else
                 If m_Thread_FRIZERI.IsAlive Then
-                    If m_MainFrizerieModule.InvokeRequired And Not m_MainFrizerieModule Is Nothing Then
+                    If m_MainFrizerieModule Is Nothing Then
+                    ElseIf m_MainFrizerieModule.InvokeRequired Then
                         m_MainFrizerieModule.Invoke(New SetActivateForm(AddressOf m_MainFrizerieModule.ActivateAndMaximize))
                     Else
                         m_MainFrizerieModule.ActivateAndMaximize()
@@ -469,7 +471,8 @@ Partial Class frm_BACK_OFFICE
                 m_Thread_SERVIS.Start()
             Else
                 If m_Thread_SERVIS.IsAlive Then
-                    If m_MainServiceModule.InvokeRequired And Not m_MainServiceModule Is Nothing Then
+                    If m_MainServiceModule Is Nothing Then
+                    ElseIf m_MainServiceModule.InvokeRequired Then
                         m_MainServiceModule.Invoke(New SetActivateForm(AddressOf m_MainServiceModule.ActivateAndMaximize))
                     Else
                         m_MainServiceModule.ActivateAndMaximize()
@@ -502,7 +505,8 @@ Partial Class frm_BACK_OFFICE
                 m_Thread_AUTO_SERVIS.Start()
             Else
                 If m_Thread_AUTO_SERVIS.IsAlive Then
-                    If m_MainService_AUTO_Module.InvokeRequired And Not m_MainService_AUTO_Module Is Nothing Then
+                    If m_MainService_AUTO_Module Is Nothing Then
+                    ElseIf m_MainService_AUTO_Module.InvokeRequired Then
                         m_MainService_AUTO_Module.Invoke(New SetActivateForm(AddressOf m_MainService_AUTO_Module.ActivateAndMaximize))
                     Else
                         m_MainService_AUTO_Module.ActivateAndMaximize()
@@ -668,7 +672,8 @@ Partial Class frm_BACK_OFFICE
                 m_Thread_POS.Start()
             Else
                 If m_Thread_POS.IsAlive Then
-                    If m_MainPOSModule.InvokeRequired And Not m_MainPOSModule Is Nothing Then
+                    If m_MainPOSModule Is Nothing Then
+                    ElseIf m_MainPOSModule.InvokeRequired Then
                         m_MainPOSModule.Invoke(New SetActivateForm(AddressOf m_MainPOSModule.ActivateAndMaximize))
                     Else
                         m_MainPOSModule.ActivateAndMaximize()

@@ -28,7 +28,8 @@ Partial Public Class frm_Main_NEW
                     ' The setting decides which of the two project forms is in use. Only the field
                     ' matching the current setting is touched here.
                     If G_Postavke_DB.PROJ_IS_MAINFORM_MODAL Then
-                        If m_MainProjektModule_MODAL.InvokeRequired And m_MainProjektModule_MODAL IsNot Nothing Then
+                        If m_MainProjektModule_MODAL Is Nothing Then
+                        ElseIf m_MainProjektModule_MODAL.InvokeRequired Then
                             ' The form belongs to the module thread. Invoke runs
                             ' ActivateAndMaximize on that thread, because controls may only be
                             ' used from the thread that created them.
@@ -37,7 +38,8 @@ Partial Public Class frm_Main_NEW
                             m_MainProjektModule_MODAL.ActivateAndMaximize()
                         End If
                     Else
-                        If m_MainProjektModule.InvokeRequired And m_MainProjektModule IsNot Nothing Then
+                        If m_MainProjektModule Is Nothing Then
+                        ElseIf m_MainProjektModule.InvokeRequired Then
                             m_MainProjektModule.Invoke(New SetActivateForm(AddressOf m_MainProjektModule.ActivateAndMaximize))
                         Else
                             m_MainProjektModule.ActivateAndMaximize()
@@ -93,7 +95,8 @@ Partial Public Class frm_Main_NEW
                 m_Thread_FRIZERI.Start()
             Else
                 If m_Thread_FRIZERI.IsAlive Then
-                    If m_MainFrizerieModule.InvokeRequired And m_MainFrizerieModule IsNot Nothing Then
+                    If m_MainFrizerieModule Is Nothing Then
+                    ElseIf m_MainFrizerieModule.InvokeRequired Then
                         m_MainFrizerieModule.Invoke(New SetActivateForm(AddressOf m_MainFrizerieModule.ActivateAndMaximize))
                     Else
                         m_MainFrizerieModule.ActivateAndMaximize()
@@ -118,7 +121,8 @@ Partial Public Class frm_Main_NEW
                 m_Thread_OPTOMETRIJA.Start()
             Else
                 If m_Thread_OPTOMETRIJA.IsAlive Then
-                    If m_MainOptometrijaModule.InvokeRequired And m_MainOptometrijaModule IsNot Nothing Then
+                    If m_MainOptometrijaModule Is Nothing Then
+                    ElseIf m_MainOptometrijaModule.InvokeRequired Then
                         m_MainOptometrijaModule.Invoke(New SetActivateForm(AddressOf m_MainOptometrijaModule.ActivateAndMaximize))
                     Else
                         m_MainOptometrijaModule.ActivateAndMaximize()
@@ -143,7 +147,8 @@ Partial Public Class frm_Main_NEW
                 m_Thread_SERVIS.Start()
             Else
                 If m_Thread_SERVIS.IsAlive Then
-                    If m_MainServiceModule.InvokeRequired And m_MainServiceModule IsNot Nothing Then
+                    If m_MainServiceModule Is Nothing Then
+                    ElseIf m_MainServiceModule.InvokeRequired Then
                         m_MainServiceModule.Invoke(New SetActivateForm(AddressOf m_MainServiceModule.ActivateAndMaximize))
                     Else
                         m_MainServiceModule.ActivateAndMaximize()
@@ -169,7 +174,8 @@ Partial Public Class frm_Main_NEW
                 m_Thread_AUTO_SERVIS.Start()
             Else
                 If m_Thread_AUTO_SERVIS.IsAlive Then
-                    If m_MainService_AUTO_Module.InvokeRequired And m_MainService_AUTO_Module IsNot Nothing Then
+                    If m_MainService_AUTO_Module Is Nothing Then
+                    ElseIf m_MainService_AUTO_Module.InvokeRequired Then
                         m_MainService_AUTO_Module.Invoke(New SetActivateForm(AddressOf m_MainService_AUTO_Module.ActivateAndMaximize))
                     Else
                         m_MainService_AUTO_Module.ActivateAndMaximize()
@@ -194,7 +200,8 @@ Partial Public Class frm_Main_NEW
                 m_Thread_RN_OPERACIJE.Start()
             Else
                 If m_Thread_RN_OPERACIJE.IsAlive Then
-                    If m_MainRadniNaloziOperacije_Module.InvokeRequired And m_MainRadniNaloziOperacije_Module IsNot Nothing Then
+                    If m_MainRadniNaloziOperacije_Module Is Nothing Then
+                    ElseIf m_MainRadniNaloziOperacije_Module.InvokeRequired Then
                         m_MainRadniNaloziOperacije_Module.Invoke(New SetActivateForm(AddressOf m_MainRadniNaloziOperacije_Module.ActivateAndMaximize))
                     Else
                         m_MainRadniNaloziOperacije_Module.ActivateAndMaximize()
