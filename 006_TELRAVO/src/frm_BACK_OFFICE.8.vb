@@ -68,7 +68,7 @@ Partial Public Class frm_BACK_OFFICE
 
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -154,6 +154,7 @@ Partial Public Class frm_BACK_OFFICE
                     G_Postavke_LOCAL.Save()
                 End If
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -217,6 +218,7 @@ Partial Public Class frm_BACK_OFFICE
                 G_Postavke_LOCAL.BO_SKL_ID = frm.CHOSED_ID
                 G_Postavke_LOCAL.Save()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -254,6 +256,11 @@ Partial Public Class frm_BACK_OFFICE
         Try
             If Not G_LicenceStruct.IS_Robno_Registered Then
                 MessageBox.Show("Nelicencirani robni modul!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            If (Not G_Korisnik_Logged.USR_CAN_VIEW_WAREHOUSE_MODUL) And Not G_Korisnik_Logged.IsAdmin Then
+                MessageBox.Show("Korisnik nema ovlasti za odabranu opciju!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -303,7 +310,7 @@ Partial Public Class frm_BACK_OFFICE
             OFRM.Dispose()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
