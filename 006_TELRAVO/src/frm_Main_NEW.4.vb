@@ -94,7 +94,7 @@ Partial Public Class frm_Main_NEW
             txtUserName.Text = LoginInfo.user_name
 
 
-            If txtUserName.Text = "" And txtUserName.Text = "" Then
+            If txtUserName.Text = "" And txtPassword.Text = "" Then
                 chk_savePassword.Checked = False
             Else
                 chk_savePassword.Checked = True
@@ -246,6 +246,7 @@ Partial Public Class frm_Main_NEW
             Console.WriteLine(Now.ToString("mm:ss.ffff") & " " & "LOGIN FINISH")
             If frmDB.isOK = True Then
 
+                frmDB.Dispose()
                 frmDB = New frm_BASE_DB_Get("Logiranje korisnika u sustav. Pričekajte trenutak...")
                 frmDB.SetAction(DBAction.LogInUser, LoginInfo)
                 frmDB.ShowDialog()
@@ -289,6 +290,7 @@ Partial Public Class frm_Main_NEW
 
             Else
                 MessageBox.Show("Nedostupna veza na bazu podataka! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                frmDB.Dispose()
             End If
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
