@@ -182,7 +182,7 @@ Partial Public Class frm_Main_NEW
                     ' A failed check leaves through Exit Sub, which also skips the reopen step at
                     ' the end, so the whole administration menu closes. _UserID has no other
                     ' assignment, so the lock is filed under whatever this check leaves in it.
-                    If Not ADMINISTRATE_AUTENFIFICATION_CONTROL(_UserID) Then Exit Sub
+                    If Not ADMINISTRATE_AUTENFIFICATION_CONTROL(_UserID) Then oForm.Dispose() : Exit Sub
 
                     ' The prompt is prefilled with the current DATE_LOCKED_TO, so confirming
                     ' without a change stores the same date again.
@@ -219,7 +219,9 @@ Partial Public Class frm_Main_NEW
             ' Only an OptionChosed of -1 (IZLAZ) ends this menu. Any other value reopens it with
             ' that option preselected, including after a dialog that did not return OK. Each round
             ' nests one more call, so the stack grows with every action taken before IZLAZ.
-            If Not oForm.OptionChosed = -1 Then Show_Administration(oForm.OptionChosed)
+            Dim nChosen As Integer = oForm.OptionChosed
+            oForm.Dispose()
+            If Not nChosen = -1 Then Show_Administration(nChosen)
 
 
         Catch ex As Exception
