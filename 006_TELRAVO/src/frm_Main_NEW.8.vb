@@ -45,10 +45,11 @@ Partial Public Class frm_Main_NEW
     End Sub
 
     Public Sub ShowRezervacijeZaSmjenu(iID As Integer) Handles G_BASE_EVENTS.ShowRezervacijeZaSmjenu
+        Dim myForm As frm_REZERVACIJE_NEW = Nothing
         Try
             Dim oFilter As New BASE_FILTER
             oFilter.REZERVATION_RESOURCE_USER_ID = iID
-            Dim myForm As New frm_REZERVACIJE_NEW(0, False, 0, True, oFilter, True, 1, True, "REZERVACIJE")
+            myForm = New frm_REZERVACIJE_NEW(0, False, 0, True, oFilter, True, 1, True, "REZERVACIJE")
             ' This is set before ShowDialog so the dialog opens at the full working-area height of
             ' the primary screen, which excludes the taskbar.
             myForm.Height = Screen.PrimaryScreen.WorkingArea.Height
@@ -56,6 +57,8 @@ Partial Public Class frm_Main_NEW
             ' A form shown with ShowDialog is not disposed when it closes, so it is released here.
             myForm.Dispose()
         Catch ex As Exception
+            If myForm IsNot Nothing Then myForm.Dispose()
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
@@ -132,6 +135,7 @@ Partial Public Class frm_Main_NEW
             End If
             myForm.Dispose()
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
