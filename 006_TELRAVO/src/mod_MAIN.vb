@@ -48,7 +48,7 @@ Module mod_MAIN_TELRAVO
 
             End
         Catch ex As Exception
-
+            MsgBox(ex.ToString(), MsgBoxStyle.Critical)
         End Try
     End Sub
 
