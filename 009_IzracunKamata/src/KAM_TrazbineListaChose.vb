@@ -36,7 +36,8 @@ Public Class KAM_TrazbineListaChose
             grdItems.DataSource = objDB.GetTrazbine(txtSearch.Text, cmbPretraga.SelectedIndex + 1)
 
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message)
         End Try
 
         ' Runs after success or a caught exception. The early exits above return before the wait
