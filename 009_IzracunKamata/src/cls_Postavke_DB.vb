@@ -323,6 +323,7 @@ Public Class cls_Postavke_DB
                 FIRMA_ZIRO2 = CStr(GetValue(m_dtPostavke.Rows(0), "POST_FIRMA_ZIRO2"))
 
                 POST_PROGRAM_VERZIJA = CStr(GetStringValue(m_dtPostavke.Rows(0), "POST_PROGRAM_VERZIJA"))
+                POST_STAZA_TEMPLATES = CStr(GetValue(m_dtPostavke.Rows(0), "POST_STAZA_TEMPLATES"))
 
                 STAZA_STRANKE = CStr(GetStringValue(m_dtPostavke.Rows(0), "POST_STAZA_STRANKE"))
 
