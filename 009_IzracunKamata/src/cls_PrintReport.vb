@@ -74,6 +74,7 @@ Public Class cls_PrintReport
         ' reaches the number of streams.
         Dim pageImage As New Metafile(m_streams(m_currentPageIndex))
         ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        pageImage.Dispose()
 
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
