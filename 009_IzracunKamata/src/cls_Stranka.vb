@@ -148,17 +148,15 @@ Public Class cls_Stranka
 
                 If mod_Global.DirectoryExists(sPath) = False Then
                     Dim oRes As mod_Global.ResultStruct = mod_Global.CreateDirectory(sPath)
-                    ' When creation reports iCodeID -1, the message text is returned in place of a
-                    ' path.
                     If oRes.iCodeID = -1 Then
-                        Return oRes.sMessage
+                        Return ""
                     End If
                 End If
 
                 If mod_Global.DirectoryExists(sPath) = False Then
                     Dim oRes As mod_Global.ResultStruct = mod_Global.CreateDirectory(sPath)
                     If oRes.iCodeID = -1 Then
-                        Return oRes.sMessage
+                        Return ""
                     End If
                 End If
 
@@ -167,8 +165,9 @@ Public Class cls_Stranka
 
         Catch ex As Exception
             ' Errors are shown to the user rather than rethrown, and the function then returns
-            ' whatever sPath held.
+            ' an empty path.
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            sPath = ""
         End Try
 
         Return sPath
