@@ -57,7 +57,7 @@ Public Class GOOGLE_API
             ' For Each reads oFeed.Entries once, so reassigning oFeed inside the loop does not
             ' change which contacts are walked. The refetched feed only supplies the batch URL
             ' for later batches.
-            For Each c As Contact In oFeed.Entries
+            For Each c As Contact In New List(Of Contact)(oFeed.Entries)
                 Dim sLocacija As String
                 If c.Location Is Nothing Then sLocacija = "" Else sLocacija = c.Location
                 ' Only contacts whose Location contains PRODUX are touched. The match is
@@ -642,7 +642,6 @@ Public Class BASE_TAX
         Try
             Dim odt_Taxes As DataTable
             odt_Taxes = x_DB.BASE_TAXES_GetByID(ID)
-            x_DB.Dispose()
             ' When no row matches ID, every field keeps its previous value.
             If odt_Taxes.Rows.Count > 0 Then
                 ' ID is overwritten from TAX_ID of the loaded row.
@@ -661,6 +660,8 @@ Public Class BASE_TAX
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Throw New Exception(ex.Message, ex.InnerException)
+        Finally
+            x_DB.Dispose()
         End Try
     End Sub
     Public Sub New(ByVal iID As Integer)
@@ -685,6 +686,8 @@ Public Class BASE_TAX
             ' Callers receive a new exception with the same message. Its InnerException is the
             ' caught exception's inner exception, not the caught exception itself.
             Throw New Exception(ex.Message, ex.InnerException)
+        Finally
+            x_DB.Dispose()
         End Try
     End Sub
     Public Sub Update()
@@ -693,6 +696,8 @@ Public Class BASE_TAX
             x_DB.BASE_TAXES_Update(Me)
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
+        Finally
+            x_DB.Dispose()
         End Try
     End Sub
     Public Sub Delete()
@@ -701,6 +706,8 @@ Public Class BASE_TAX
             x_DB.BASE_TAXES_Delete(Me.ID)
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
+        Finally
+            x_DB.Dispose()
         End Try
     End Sub
 
