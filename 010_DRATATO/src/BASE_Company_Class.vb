@@ -177,7 +177,7 @@ Public Class BASE_Company
         sPath += sFolder
         If DirectoryExists(sPath) = False Then
             Dim result As ResultStruct = CreateDirectory(sPath)
-            If result.iCodeID = -1 Then Return result.sMessage
+            If result.iCodeID = -1 Then Return ""
         End If
         Return sPath
     End Function

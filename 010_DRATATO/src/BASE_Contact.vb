@@ -530,8 +530,8 @@ Public Class BASE_Contact
     ''' values.
     ''' </summary>
     Public Sub New(ByVal Contact_ID As Guid)
-        ' Only this constructor sets m_objContact. On instances made any other way it is Nothing,
-        ' and DeleteContact depends on it.
+        ' Only this constructor sets m_objContact. On instances made any other way it is Nothing
+        ' until DeleteContact creates it.
         m_objContact = New DAL_DB_BASE_MODUL(G_ConString)
 
         Try
@@ -559,7 +559,8 @@ Public Class BASE_Contact
 
     Public Function DeleteContact() As Integer
         Try
-            ' Uses the DAL set only by the Guid constructor. Delete works without that.
+            ' Uses the DAL set by the Guid constructor, creating it when another constructor was used.
+            If m_objContact Is Nothing Then m_objContact = New DAL_DB_BASE_MODUL(G_ConString)
             Return m_objContact.BASE_DeleteContact(Me.Contact_ID)
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
@@ -603,9 +604,11 @@ Public Class BASE_Contact
 
             If DirectoryExists(sPath) = False Then
                 Dim result As ResultStruct = CreateDirectory(sPath)
-                ' On failure this returns the error message instead of a path. Callers cannot tell
-                ' the two apart by type.
-                If result.iCodeID = -1 Then Return result.sMessage
+                ' On failure the error message is shown and an empty path is returned.
+                If result.iCodeID = -1 Then
+                    MessageBox.Show(result.sMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Return ""
+                End If
             End If
 
             Return sPath
