@@ -444,10 +444,11 @@ Partial Public Class BASE_Postavke_System
             RM_MAP_ART_IZD_EXT = mod_Global.GetValue(roTeamRow, "RM_MAP_ART_IZD_EXT")
 
         Catch ex As Exception
-            ' The failure is only shown to the user and is not rethrown. The caller carries on
-            ' with the properties assigned before the failing line, and every later property keeps
-            ' the value it had before this call.
+            ' The failure is shown to the user and then rethrown, so the caller learns that the
+            ' load stopped. Properties assigned before the failing line keep their new values, and
+            ' every later property keeps the value it had before this call.
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
 
     End Sub
