@@ -830,7 +830,7 @@ Partial Public Class BASE_Postavke_System
                             ' Color.FromArgb reads the integer as packed ARGB, and ToHtml gives
                             ' "#RRGGBB" with the alpha byte dropped. For example, 255 (0x000000FF)
                             ' gives "#0000FF".
-                            ds.Tables(0).Rows(0)("HEADER_COLOR") = Drawing.ColorTranslator.ToHtml(Drawing.Color.FromArgb(G_Postavke_DB.BOJA_ZAGLAVLJA))
+                            ds.Tables(0).Rows(0)("HEADER_COLOR") = Drawing.ColorTranslator.ToHtml(Drawing.Color.FromArgb(Me.BOJA_ZAGLAVLJA))
 
                         End If
                     Catch ex As Exception
