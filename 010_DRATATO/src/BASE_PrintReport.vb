@@ -84,6 +84,7 @@ Public Class BASE_PrintReport
         Dim emf As New Metafile(m_streams(m_currentPageIndex))
         ' Draw the report page stream to the printer.
         ev.Graphics.DrawImage(emf, ev.PageBounds)
+        emf.Dispose()
         ' Add 1 to the current page index.
         m_currentPageIndex += 1
         ' If the page index is less than the number of pages in
