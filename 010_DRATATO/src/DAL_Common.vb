@@ -238,11 +238,11 @@ Public Class DAL_Common
     Public Function ExecuteReader() As SqlDataReader
         Try
             OpenConnection()
-            Return Command.ExecuteReader()
+            DataReader = Command.ExecuteReader(CommandBehavior.CloseConnection)
+            Return DataReader
         Catch myException As Exception
-            Throw New Exception(myException.Message, myException.InnerException)
-        Finally
             CloseConnection()
+            Throw New Exception(myException.Message, myException.InnerException)
         End Try
     End Function
 
