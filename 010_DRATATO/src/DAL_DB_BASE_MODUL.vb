@@ -2091,8 +2091,8 @@ Public Class DAL_DB_BASE_MODUL
 
             Me.AddParameter("@OPIS", SqlDbType.NVarChar, 50, CheckString(oCompany.DESCRIPTION))
             Me.AddParameter("@USR_ID_MODIFIED", SqlDbType.Int, 25, G_Korisnik_Logged.ID)
-            Me.AddParameter("@RABAT", SqlDbType.Int, 25, oCompany.COMP_RABAT)
-            Me.AddParameter("@ODGODA_PLACANJA", SqlDbType.Decimal, 25, oCompany.ODGODA_PLACANJA)
+            Me.AddParameter("@RABAT", SqlDbType.Decimal, 25, oCompany.COMP_RABAT)
+            Me.AddParameter("@ODGODA_PLACANJA", SqlDbType.Int, 25, oCompany.ODGODA_PLACANJA)
             Me.AddParameter("@COMP_SIFRA_IMPORT", SqlDbType.VarChar, 50, CheckString(oCompany.SIFRA_IMPORT))
 
             Return Me.ExecuteStoredProcedure()
