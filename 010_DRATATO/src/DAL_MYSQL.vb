@@ -129,11 +129,37 @@ Public Class DAL_MYSQL
 
     End Sub
 
+    Private Function ToMySqlDbType(sqlType As SqlDbType) As MySqlDbType
+
+        Select Case sqlType
+            Case SqlDbType.BigInt : Return MySqlDbType.Int64
+            Case SqlDbType.Int : Return MySqlDbType.Int32
+            Case SqlDbType.SmallInt : Return MySqlDbType.Int16
+            Case SqlDbType.TinyInt : Return MySqlDbType.UByte
+            Case SqlDbType.Bit : Return MySqlDbType.Bit
+            Case SqlDbType.Decimal, SqlDbType.Money, SqlDbType.SmallMoney : Return MySqlDbType.Decimal
+            Case SqlDbType.Float : Return MySqlDbType.Double
+            Case SqlDbType.Real : Return MySqlDbType.Float
+            Case SqlDbType.DateTime, SqlDbType.SmallDateTime, SqlDbType.DateTime2, SqlDbType.DateTimeOffset : Return MySqlDbType.DateTime
+            Case SqlDbType.Date : Return MySqlDbType.Date
+            Case SqlDbType.Time : Return MySqlDbType.Time
+            Case SqlDbType.Char, SqlDbType.NChar : Return MySqlDbType.String
+            Case SqlDbType.VarChar, SqlDbType.NVarChar : Return MySqlDbType.VarChar
+            Case SqlDbType.Text, SqlDbType.NText, SqlDbType.Xml : Return MySqlDbType.Text
+            Case SqlDbType.Binary, SqlDbType.Timestamp : Return MySqlDbType.Binary
+            Case SqlDbType.VarBinary : Return MySqlDbType.VarBinary
+            Case SqlDbType.Image : Return MySqlDbType.LongBlob
+            Case SqlDbType.UniqueIdentifier : Return MySqlDbType.Guid
+            Case Else : Return MySqlDbType.VarChar
+        End Select
+
+    End Function
+
     Public Sub AddParameter(Name As String, Type As SqlDbType, Size As Integer, Value As Object)
 
         Try
 
-            Command.Parameters.Add(Name, Type, Size).Value = Value
+            Command.Parameters.Add(Name, ToMySqlDbType(Type), Size).Value = Value
 
         Catch ex As Exception
 
@@ -162,7 +188,7 @@ Public Class DAL_MYSQL
 
         Try
 
-            Command.Parameters.Add(Name, Type, Size).Value = Value
+            Command.Parameters.Add(Name, ToMySqlDbType(Type), Size).Value = Value
             ' InputOutput keeps the value sent in and lets the server write back into it.
             Command.Parameters.Item(Name).Direction = ParameterDirection.InputOutput
 
