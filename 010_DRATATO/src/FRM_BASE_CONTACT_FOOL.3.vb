@@ -80,7 +80,7 @@ Partial Public Class frm_BASE_Contact_FOOL
             sPrint = (sPrint + vbNewLine + Me.m_Contact.FIRST_NAME + " " + Me.m_Contact.FamilyName).Trim
             If Me.m_Contact.CompanyName.Trim <> "" Then sPrint = (sPrint + vbNewLine + "Firma: " + Me.m_Contact.CompanyName).Trim
             If Me.m_Contact.PersonRole.Trim <> "" Then sPrint = (sPrint + vbNewLine + "Pozicija: " + Me.m_Contact.PersonRole).Trim
-            If Me.m_Contact.Town.Trim <> "" Or Me.m_Contact.ZIP.Trim <> "" Then sPrint = (sPrint + vbNewLine + Me.m_Contact.ZIP + " " + Me.m_Contact.Street).Trim
+            If Me.m_Contact.Town.Trim <> "" Or Me.m_Contact.ZIP.Trim <> "" Then sPrint = (sPrint + vbNewLine + Me.m_Contact.ZIP + " " + Me.m_Contact.Town).Trim
             If Me.m_Contact.OIB.Trim <> "" Then sPrint = (sPrint + vbNewLine + "OIB: " + Me.m_Contact.OIB).Trim
             If Me.m_Contact.PhoneMobile.Trim <> "" Then sPrint = (sPrint + vbNewLine + "Broj mobitela: " + Me.m_Contact.PhoneMobile).Trim
             If Me.m_Contact.PhoneWork.Trim <> "" Then sPrint = (sPrint + vbNewLine + "Telefon - posao: " + Me.m_Contact.PhoneWork).Trim
@@ -120,6 +120,7 @@ Partial Public Class frm_BASE_Contact_FOOL
                     Dim frmInst = New frm_Base_DocumentLista(sPath, True, True, False)
 
                     frmInst.ShowDialog()
+                    frmInst.Dispose()
                     CheckFiles()
                 Else
                     MessageBox.Show("Nije postavljena staza za spremanje dokumenata.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -137,6 +138,8 @@ Partial Public Class frm_BASE_Contact_FOOL
             ' A new worker is created on every call. RunWorkerAsync on a worker that is still busy
             ' would throw, so a fresh instance avoids that.
             bwFileCount = New System.ComponentModel.BackgroundWorker
+            AddHandler bwFileCount.DoWork, AddressOf bwFileCount_DoWork
+            AddHandler bwFileCount.RunWorkerCompleted, AddressOf bwFileCount_RunWorkerCompleted
             bwFileCount.RunWorkerAsync()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -185,7 +188,7 @@ Partial Public Class frm_BASE_Contact_FOOL
 
     Private Sub btnAkcije_Click(sender As Object, e As EventArgs) Handles btnAkcije.Click
         Try
-            Dim frmInst = New frm_BASE_ChoseFORM(True)
+            Using frmInst = New frm_BASE_ChoseFORM(True)
             frmInst.StartPosition = FormStartPosition.Manual
             ' Places the chooser so its right edge sits at the cursor.
             frmInst.Location = New System.Drawing.Point(Cursor.Position.X - frmInst.Width, Cursor.Position.Y)
@@ -225,6 +228,7 @@ Partial Public Class frm_BASE_Contact_FOOL
                                     ' preview.
                                     If IO.File.Exists(sDirPath + "\" + oReport.DisplayName + ".pdf") Then
                                         MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        frm.Dispose()
                                     Else
                                         Dim cPrint = New BASE_PrintReport
                                         cPrint.PrintReport(oReport, 0, sDirPath, "")
@@ -240,6 +244,8 @@ Partial Public Class frm_BASE_Contact_FOOL
                                     CheckFiles()
                                 End If
 
+                            Else
+                                frm.Dispose()
                             End If
                         Else
                             Try
@@ -313,6 +319,7 @@ Partial Public Class frm_BASE_Contact_FOOL
 
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
