@@ -59,12 +59,12 @@ Public Module Mod_SMS
             client.Headers.Add("Content-Type", "application/xml")
             client.Headers.Add("Host", "api.infobip.com")
 
-            ' The body is the prefix "XML=" followed by the serialized document. ASCII encoding
-            ' turns any non-ASCII character in the text, sender or credentials into '?'.
-            Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes("XML=" + doc.OuterXml)
+            ' The body is the prefix "XML=" followed by the serialized document. UTF-8 encoding
+            ' keeps non-ASCII characters in the text, sender or credentials intact.
+            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes("XML=" + doc.OuterXml)
             Dim response As Byte() = client.UploadData(myUrl, "POST", byteArray)
             ' The gateway's raw reply is shown to the user after every send, whatever its content.
-            MessageBox.Show(Encoding.UTF8.GetString(response), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(Encoding.UTF8.GetString(response), "SMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Dim myXMLDocumant As New XmlDocument
             Dim sResult As String = Encoding.UTF8.GetString(response)
             ' LoadXml throws on a reply that is not XML, and the (0) index throws when there is no
@@ -79,8 +79,8 @@ Public Module Mod_SMS
     End Sub
 
     Public Sub SEND_SMS(ByVal oSMS As BASE_SMS, ByVal dtImput As DataTable, sText As String)
-        ' The Try wraps the whole loop, so one failing row (network error, unparsable reply,
-        ' missing status) stops every row after it.
+        ' Each row has its own Try, so one failing row (network error, unparsable reply,
+        ' missing status) is reported and the rows after it are still sent.
         Try
 
             Dim sStatus As String = -777
@@ -89,6 +89,7 @@ Public Module Mod_SMS
             ' Sends one request per row. Each request lists that row's non-empty MOBILE, MOBILE2
             ' and MOBILE3 values as separate gsm recipients.
             For i = 0 To dtImput.Rows.Count - 1
+                Try
                 ' XmlDocument allows only one root element, so the previous row's tree must be
                 ' cleared before SMS is appended again; without this the second row would throw.
                 doc.RemoveAll()
@@ -141,19 +142,23 @@ Public Module Mod_SMS
                 End If
                 Dim myUrl As String = "https://api.infobip.com/api/v3/sendsms/xml"
 
-                Dim client As WebClient = New WebClient()
+                Using client As WebClient = New WebClient()
                 client.Headers.Add("Content-Type", "application/xml")
                 client.Headers.Add("Host", "api.infobip.com")
 
-                Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes("XML=" + doc.OuterXml)
+                Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes("XML=" + doc.OuterXml)
                 Dim response As Byte() = client.UploadData(myUrl, "POST", byteArray)
-                MessageBox.Show(Encoding.UTF8.GetString(response), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Dim myXMLDocumant As New XmlDocument
                 Dim sResult As String = Encoding.UTF8.GetString(response)
                 myXMLDocumant.LoadXml(sResult)
                 sStatus = myXMLDocumant.GetElementsByTagName("status")(0).InnerText
+                End Using
+                Catch ex As Exception
+                    SHOW_EXCEPTION_MESSAGE(ex.Message)
+                End Try
 
             Next
+            MessageBox.Show(sStatus, "SMS", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -233,7 +238,7 @@ Public Module Mod_SMS
             client.Headers.Add("Content-Type", "application/xml")
             client.Headers.Add("Host", "api.infobip.com")
 
-            Dim byteArray As Byte() = System.Text.Encoding.ASCII.GetBytes("XML=" + doc.OuterXml)
+            Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes("XML=" + doc.OuterXml)
             Dim response As Byte() = client.UploadData(myUrl, "POST", byteArray)
     
             Dim myXMLDocumant As New XmlDocument
@@ -283,7 +288,7 @@ Public Module Mod_SMS
                     If sMobile.StartsWith("91") Or sMobile.StartsWith("95") Or sMobile.StartsWith("97") Or sMobile.StartsWith("98") Or sMobile.StartsWith("99") Then
                         If sMobile.Length = 8 Or sMobile.Length = 9 Then
                             If bWithCountryPrefix Then sMobile = "385" & sMobile Else sMobile = "0" & sMobile
-                            htMobiles.Add(sMobile, sMobile)
+                            htMobiles(sMobile) = sMobile
                         End If
                     End If
                 Else
@@ -293,9 +298,9 @@ Public Module Mod_SMS
                     ' or 385 exactly as in the Croatian branch.
                     If sMobile.Length = 8 Or sMobile.Length = 9 Then
                         If bWithCountryPrefix Then sMobile = "385" & sMobile Else sMobile = "0" & sMobile
-                        ' Hashtable.Add throws on a repeated number. The empty Catch then ends the
-                        ' scan, so only the numbers gathered before the repeat are returned.
-                        htMobiles.Add(sMobile, sMobile)
+                        ' A repeated number overwrites its own entry, so it is kept once and the
+                        ' scan goes on.
+                        htMobiles(sMobile) = sMobile
                     End If
                 End If
             Next
