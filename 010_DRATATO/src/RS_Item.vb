@@ -70,7 +70,7 @@ Public Class RS_Item
 
                 DATE_START = GetValue(dt.Rows(0), "RS_DATE_START")
                 DATE_STOP = GetValue(dt.Rows(0), "RS_DATE_STOP")
-                DATE_CREATED = GetValue(dt.Rows(0), "RS_DATE_STOP")
+                DATE_CREATED = GetValue(dt.Rows(0), "RS_DATE_CREATED")
                 DESCRIPTION = GetValue(dt.Rows(0), "RS_DESCRIPTION")
                 HOURS = GetValue(dt.Rows(0), "RS_HOURS")
                 USER_NAZIV_CREATED = GetValue(dt.Rows(0), "USER_NAZIV_CREATED")
