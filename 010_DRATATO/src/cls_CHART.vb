@@ -230,9 +230,9 @@ Public Class cls_CHART
         MyUltraChart.PieChart.OthersCategoryPercent = 0
 
         MyUltraChart.Data.UseRowLabelsColumn = True
-        ' Slice labels come from a column named obj_name, not from NameColumn, so the table must
-        ' contain it; otherwise IndexOf gives -1.
-        MyUltraChart.Data.RowLabelsColumn = inDTable.Columns.IndexOf("obj_name")
+        ' Slice labels come from NameColumn, so the table must contain it; otherwise IndexOf
+        ' gives -1.
+        MyUltraChart.Data.RowLabelsColumn = inDTable.Columns.IndexOf(NameColumn)
 
         MyUltraChart.PieChart.Labels.Format = Infragistics.UltraChart.Shared.Styles.PieLabelFormat.Custom
         ' Each label is the name, a line break, then the amount in brackets with the currency
