@@ -62,7 +62,7 @@ Public Class cls_DBF_Parser
             Dim tabela As String = dbfFile.Substring(dbfFile.LastIndexOf("\") + 1)
             tabela = tabela.Substring(0, tabela.LastIndexOf("."))
 
-            Dim conn As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dir & ";Extended Properties=dBASE IV;User ID=Admin;Password=;")
+            Using conn As New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dir & ";Extended Properties=dBASE IV;User ID=Admin;Password=;")
             conn.Open()
             ' Removing "]" keeps the name from closing the bracketed identifier.
             Dim SQL As String = "select * from [" & tabela.Replace("]", "") & "] ;"
@@ -70,6 +70,7 @@ Public Class cls_DBF_Parser
             Dim da As New System.Data.OleDb.OleDbDataAdapter()
             da.SelectCommand = New System.Data.OleDb.OleDbCommand(SQL, conn)
             da.Fill(rez)
+            End Using
 
         Catch ex As Exception
 
@@ -147,8 +148,8 @@ Public Class cls_DBF_Parser
             For Each fd In fldDescArray
                 ' Advances through the first record. The column type depends only on fieldType.
                 x = System.Text.Encoding.ASCII.GetString(recordReader.ReadBytes(fd.fieldLen))
-                ' Only N, C, T, D, L and F are handled. For any other type col is not set for this
-                ' field, and the Add below fails.
+                ' Only N, C, T, D, L and F are decoded. Any other type gets a String column that
+                ' stays empty.
                 Select Case fd.fieldType
                     Case "N"c
                         ' numeric
@@ -175,6 +176,8 @@ Public Class cls_DBF_Parser
                     Case "F"c
                         ' float
                         col = New DataColumn(fd.fieldName, GetType(Double))
+                    Case Else
+                        col = New DataColumn(fd.fieldName, GetType(String))
                 End Select
 
                 table.Columns.Add(col)
@@ -217,9 +220,8 @@ Public Class cls_DBF_Parser
                                     End If
                                     row(colnum) = Decimal.Parse(x.Trim, nf)
                                 Else
-                                    ' More digits than fit in Int32 make Integer.Parse throw, and
-                                    ' the whole read fails.
-                                    row(colnum) = Integer.Parse(x)
+                                    ' Parsed as Decimal, matching the column type.
+                                    row(colnum) = Decimal.Parse(x, nf)
                                 End If
 
                             Else
@@ -262,14 +264,17 @@ Public Class cls_DBF_Parser
                             ' Little-endian Julian day number, then milliseconds since midnight.
                             ' Milliseconds × 10000 give ticks, so 1500 ms is 15,000,000 ticks.
                             nms = recordReader.ReadInt32 * 10000L
-                            ' A zero day number gives year -4713, and DateTime throws. The rethrow
-                            ' below then fails the whole read.
-                            row(colnum) = JulianToDateTime(nhn).AddTicks(nms)
+                            ' A zero day number marks an empty value and stays DBNull.
+                            If nhn = 0 Then
+                                row(colnum) = DBNull.Value
+                            Else
+                                row(colnum) = JulianToDateTime(nhn).AddTicks(nms)
+                            End If
 
                         Case "L"c
                             ' boolean
-                            If recordReader.ReadByte.Equals(CByte(89)) Then
-                                ' Only the byte 89 ("Y") counts as True. Every other value is
+                            If "YyTt".IndexOf(Chr(recordReader.ReadByte())) > -1 Then
+                                ' "Y", "y", "T" and "t" count as True. Every other value is
                                 ' False.
                                 row(colnum) = True
                             Else
@@ -283,6 +288,9 @@ Public Class cls_DBF_Parser
                             Else
                                 row(colnum) = 0.0F
                             End If
+                        Case Else
+                            recordReader.ReadBytes(fd.fieldLen)
+                            row(colnum) = DBNull.Value
                     End Select
 
                     colnum = colnum + 1
