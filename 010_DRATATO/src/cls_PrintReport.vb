@@ -65,9 +65,10 @@ Public Class cls_PrintReport : Implements IDisposable
     ''' pages, HasMorePages turns false after index 2 is drawn.
     ''' </summary>
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-        Dim pageImage As New Metafile(m_streams(m_currentPageIndex))
+        Using pageImage As New Metafile(m_streams(m_currentPageIndex))
 
-        ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+            ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        End Using
 
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
