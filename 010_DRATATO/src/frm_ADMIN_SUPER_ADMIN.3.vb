@@ -138,6 +138,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 ' they match the label.
                 LoadConnString_To_Controls(myto.txtIMPUT.Text.Trim)
             End If
+            myto.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -264,8 +265,8 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         Try
             If m_FORM_LOADED = False Then Exit Sub
             ' The flag is flipped on G_Postavke_DB before the dialog runs, because SetAction
-            ' receives the whole object. On failure, the dialog's error text is shown and the
-            ' screen is not reloaded.
+            ' receives the whole object. On failure, the flag is flipped back, the dialog's error
+            ' text is shown and the screen is not reloaded.
             G_Postavke_DB.FIN_FISKAL_ACTIVE = Not G_Postavke_DB.FIN_FISKAL_ACTIVE
             Dim myFrmPDV As frm_BASE_DB_Get = New frm_BASE_DB_Get
             myFrmPDV.SetAction(12, G_Postavke_DB)
@@ -273,8 +274,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             If myFrmPDV.isOK Then
                 LoadDBSettings()
             Else
+                G_Postavke_DB.FIN_FISKAL_ACTIVE = Not G_Postavke_DB.FIN_FISKAL_ACTIVE
                 MessageBox.Show(myFrmPDV.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            myFrmPDV.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -519,6 +522,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             Else
                 MessageBox.Show(myFrmPDV.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            myFrmPDV.Dispose()
 
 
         Catch ex As Exception
@@ -542,6 +546,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             Else
                 MessageBox.Show(myFrmPDV.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            myFrmPDV.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
