@@ -35,6 +35,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             Dim fbr = New FolderBrowserDialog
             If fbr.ShowDialog <> DialogResult.OK Then Exit Sub
 
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             ' The setting is assigned before the label, so if the assignment throws, the label
             ' keeps showing the previous path.
             G_Postavke_LOCAL.AUTO_BACKUP_PATH = fbr.SelectedPath
@@ -59,6 +64,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             ' stored folder and the label stay unchanged.
             If fbr.SelectedPath.Length > 100 Then
                 MessageBox.Show("Maksimalna duljina staze je 100 znakova!", "Greška", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
 
@@ -160,9 +170,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             If OpenFileDialog_Image.ShowDialog = DialogResult.OK Then
                 Dim sFilePath = OpenFileDialog_Image.FileName
                 ' Image.FromFile keeps the file locked for as long as the Image object lives, so
-                ' the chosen file stays in use while it is shown.
-                Dim NewImg As Image = Image.FromFile(sFilePath)
-                PictureBoxMAIN.Image = NewImg
+                ' a copy is shown and the loaded image is released at once.
+                Using LoadedImg As Image = Image.FromFile(sFilePath)
+                    Dim NewImg As Image = New Bitmap(LoadedImg)
+                    PictureBoxMAIN.Image = NewImg
+                End Using
                 ' The stored bytes are read from the file itself rather than from the displayed
                 ' Image.
                 G_Postavke_DB.SER_PREDMET_IMAGE_BYTE_ARR = ConvertImageFiletoBytes(sFilePath)
@@ -338,6 +350,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
             ' The position of the selected item is stored, not its text, so reordering the combo
             ' items changes the meaning of stored values. With nothing selected, SelectedIndex is
             ' -1.
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = cmb_SER_NALOG_TYPE.SelectedIndex
             is_PostavkeChanged = True
         Catch ex As Exception
@@ -431,6 +448,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
         Try
             ' This also stores the item position, so the order of the colour items must stay
             ' fixed.
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             G_Postavke_LOCAL.BASE_GUI_COLOR = cmbGUI_COLOR.SelectedIndex
             is_PostavkeChanged = True
         Catch ex As Exception
