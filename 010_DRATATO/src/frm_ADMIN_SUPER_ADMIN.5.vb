@@ -35,7 +35,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
     ''' <summary>
     ''' Tests the string stored in G_Postavke_LOCAL.EXTERN_DELTA_OMEGA, not the label, so a value
     ''' edited while not logged in is never tested. If G_Postavke_LOCAL is Nothing, the outer Catch
-    ''' swallows the error and no message appears.
+    ''' shows the error message.
     ''' </summary>
     Private Sub btnTestExternDB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestExternDB.Click
         Dim l_ret As Boolean = DBase_TestConnection()
@@ -49,6 +49,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 MessageBox.Show("Povezivanje na bazu podataka nije uspješno!" & vbCrLf & ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -68,7 +69,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
                 ' Unlike the other shared-database options, this flag is written with a direct
                 ' UPDATE on G_ConString instead of going through frm_BASE_DB_Get.
-                Dim l_conn As New SqlConnection(G_ConString)
+                Using l_conn As New SqlConnection(G_ConString)
                 ' There is no WHERE clause, so every row of DB_SETTINGS gets the new value. l_int
                 ' can only be 0 or 1, so the concatenated SQL only ever carries one of those two
                 ' digits.
@@ -77,6 +78,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 l_conn.Open()
                 l_cmd.ExecuteNonQuery()
                 l_conn.Close()
+                End Using
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Reloads the database settings after the write, so the form shows what was
                 ' actually stored.
@@ -90,9 +92,13 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
     Private Sub cmb_MEMBERSHIP_CARD_TYPE_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_MEMBERSHIP_CARD_TYPE.ValueChanged
         Try
 
-            ' There is no Nothing check here: without a logged-in user the exception is caught and
-            ' its message is shown. SelectedIndex is stored as is, including -1 when nothing is
-            ' selected.
+            ' Without a logged-in user the login notice is shown. SelectedIndex is stored as is,
+            ' including -1 when nothing is selected.
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             G_Postavke_LOCAL.MEM_CARD_TYPE = Me.cmb_MEMBERSHIP_CARD_TYPE.SelectedIndex
             is_PostavkeChanged = True
         Catch ex As Exception
@@ -102,8 +108,13 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
     Private Sub cmbARTICAL_SIFRA_SEARCH_OPTION_INDEX_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbARTICAL_SIFRA_SEARCH_INDEX.ValueChanged
         Try
-            ' There is no Nothing check here: without a logged-in user the exception message is
-            ' shown. An index of -1 is stored unchanged.
+            ' Without a logged-in user the login notice is shown. An index of -1 is stored
+            ' unchanged.
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = Me.cmbARTICAL_SIFRA_SEARCH_INDEX.SelectedIndex
             is_PostavkeChanged = True
         Catch ex As Exception
@@ -113,8 +124,13 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
     Private Sub cb_WO_AllowMultipleIzdatnice_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_WO_AllowMultipleIzdatnice.CheckedChanged
         Try
-            ' There is no Nothing check, and no m_FORM_LOADED check. Any change of Checked,
-            ' including one made by code, writes the setting and marks it changed.
+            ' There is no m_FORM_LOADED check. Any change of Checked, including one made by code,
+            ' writes the setting and marks it changed.
+            If G_Postavke_LOCAL Is Nothing Then
+                MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+
             G_Postavke_LOCAL.WO_ALLOW_cb_WO_AllowMultipleIzdatnice = Me.cb_WO_AllowMultipleIzdatnice.Checked
             is_PostavkeChanged = True
         Catch ex As Exception
@@ -218,6 +234,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 Else
                     MessageBox.Show(sdf.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                sdf.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -300,7 +317,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
     End Sub
     ''' <summary>
     ''' Same test as btnTestExternDB_Click, but for EXTERN_CASE_BLUE. With no logged-in user, the
-    ''' outer Catch ends the click with no message.
+    ''' outer Catch shows the error message.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim l_ret As Boolean = DBase_TestConnection()
@@ -314,6 +331,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 MessageBox.Show("Povezivanje na bazu podataka nije uspješno!" & vbCrLf & ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
