@@ -44,9 +44,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Both reloads run only after ExecuteNonQuery returns; if it throws, the catch
@@ -75,9 +76,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -109,9 +111,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     ' Passed as a parameter, so quotes or other SQL characters in the path are
                     ' stored as they are.
                     sqlcmd.Parameters.AddWithValue("@SER_NALAZ_PATH", G_Postavke_DB.SER_NALAZ_PATH)
-                    conn.Open()
-                    sqlcmd.ExecuteNonQuery()
-                    conn.Close()
+                    Using conn
+                        conn.Open()
+                        sqlcmd.ExecuteNonQuery()
+                    End Using
                     MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     LoadPostavkeDB()
                     LoadDBSettings()
@@ -135,9 +138,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 ' The column is set to NULL rather than an empty string, while the in-memory value
                 ' becomes an empty string.
                 Dim sqlcmd As New SqlCommand("UPDATE [DB_SETTINGS]  SET  SER_NALAZ_PATH = NULL", conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
                 LoadDBSettings()
@@ -163,9 +167,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -192,9 +197,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -220,6 +226,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 ' lookup.
                 If (fr.CHOSED_VALUE.Length <> 11) Then
                     MessageBox.Show("Neispravan format OIB-a!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    fr.Dispose()
                     Exit Sub
                 End If
                 Dim api_SR As New cls_SudskiRegistarAPI
@@ -243,6 +250,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 ' returned.
                 If (ime = "") Then
                     MessageBox.Show("Nema podataka!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    fr.Dispose()
                     Exit Sub
                 End If
 
@@ -253,6 +261,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 ' next dialog.
                 txt = firma.sud_nadlezan.naziv & ", MBS: " & firma.mbs.ToString & ", Temeljni kapital: " & DoubleToString(firma.temeljni_kapitali(0).iznos) & " " & firma.temeljni_kapitali(0).valuta.naziv & " uplaćen u cijelosti. Uprava društva: XXXXX"
 
+                fr.Dispose()
                 fr = New frm_HELP_EditTxt_ORIG(txt,
                                             True,
                                             "Postavke",
@@ -284,9 +293,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -313,9 +323,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -342,9 +353,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -371,9 +383,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -430,9 +443,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -459,9 +473,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
@@ -502,9 +517,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                         ' Passed as a parameter, so semicolons and quotes inside the connection
                         ' string are stored literally.
                         sqlcmd.Parameters.AddWithValue("@FIN_LAST_YEAR_CON_STR", fr.txtIMPUT.Text.Trim)
-                        conn.Open()
-                        sqlcmd.ExecuteNonQuery()
-                        conn.Close()
+                        Using conn
+                            conn.Open()
+                            sqlcmd.ExecuteNonQuery()
+                        End Using
 
                         MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         LoadPostavkeDB()
@@ -539,9 +555,10 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 End If
 
                 sqlcmd = New SqlCommand(t, conn)
-                conn.Open()
-                sqlcmd.ExecuteNonQuery()
-                conn.Close()
+                Using conn
+                    conn.Open()
+                    sqlcmd.ExecuteNonQuery()
+                End Using
 
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 LoadPostavkeDB()
