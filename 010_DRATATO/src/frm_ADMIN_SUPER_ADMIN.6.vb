@@ -418,7 +418,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 Else
                     ' Only the per-user settings object changes here; is_PostavkeChanged records
                     ' the change and DB_SETTINGS is not touched.
-                    G_Postavke_LOCAL.EXTERNAL_CARD_APP_RENVORIA = fr.txtIMPUT.Text
+                    G_Postavke_LOCAL.EXTERNAL_CARD_APP_RENVORIA = fr.txtIMPUT.Text.Trim
                     is_PostavkeChanged = True
                 End If
             End If
@@ -589,7 +589,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 Else
                     ' Stored only in G_Postavke_LOCAL; the flag set next is the only record here
                     ' that it changed.
-                    G_Postavke_LOCAL.WOOCOMERCE_URL = fr.txtIMPUT.Text
+                    G_Postavke_LOCAL.WOOCOMERCE_URL = fr.txtIMPUT.Text.Trim
                     is_PostavkeChanged = True
                 End If
             End If

@@ -21,7 +21,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 Else
-                    G_Postavke_LOCAL.WOOCOMERCE_KEY = Fbr.txtIMPUT.Text
+                    G_Postavke_LOCAL.WOOCOMERCE_KEY = Fbr.txtIMPUT.Text.Trim
                     ' This marks the local settings as changed.
                     is_PostavkeChanged = True
                 End If
@@ -45,7 +45,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                     MessageBox.Show("Za postavljanje ove opcije korisnik mora biti logiran u sustav", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 Else
-                    G_Postavke_LOCAL.WOOCOMERCE_SECRET = Fbr.txtIMPUT.Text
+                    G_Postavke_LOCAL.WOOCOMERCE_SECRET = Fbr.txtIMPUT.Text.Trim
                     ' This marks the local settings as changed.
                     is_PostavkeChanged = True
                 End If
@@ -76,8 +76,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
                 Dim LocSqlCom As New SqlCommand(LocQuerry, LocSqlCon)
                 LocSqlCon.Open()
-                LocSqlCom.ExecuteNonQuery()
-                LocSqlCon.Close()
+                Try
+                    LocSqlCom.ExecuteNonQuery()
+                Finally
+                    LocSqlCon.Close()
+                End Try
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 ' These reloads run only after a successful write, because an exception jumps
@@ -105,8 +108,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
                 Dim LocSqlCom As New SqlCommand(LocQuerry, LocSqlCon)
                 LocSqlCon.Open()
-                LocSqlCom.ExecuteNonQuery()
-                LocSqlCon.Close()
+                Try
+                    LocSqlCom.ExecuteNonQuery()
+                Finally
+                    LocSqlCon.Close()
+                End Try
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 LoadPostavkeDB()
@@ -130,8 +136,11 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
 
                 Dim LocSqlCom As New SqlCommand(LocQuerry, LocSqlCon)
                 LocSqlCon.Open()
-                LocSqlCom.ExecuteNonQuery()
-                LocSqlCon.Close()
+                Try
+                    LocSqlCom.ExecuteNonQuery()
+                Finally
+                    LocSqlCon.Close()
+                End Try
                 MessageBox.Show("Postavljeno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 LoadPostavkeDB()
