@@ -143,6 +143,7 @@ Public Class frm_BASE_BillTypeLista
             Me.grdItems.DataSource = m_dvImput
             Me.UseWaitCursor = False
         Catch ex As Exception
+            Me.UseWaitCursor = False
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
