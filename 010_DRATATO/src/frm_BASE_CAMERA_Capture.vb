@@ -115,7 +115,17 @@ Public Class frm_BASE_CAMERA_Capture
         ' The copy is needed because the frame belongs to the video source and is only valid while
         ' this event runs.
         Dim bitmap As Bitmap = DirectCast(eventArgs.Frame.Clone(), Bitmap)
+        Me.BeginInvoke(New Action(Sub() ShowFrame(sender, bitmap)))
+    End Sub
+
+    Private Sub ShowFrame(source As Object, bitmap As Bitmap)
+        If source IsNot videoSource Then
+            bitmap.Dispose()
+            Return
+        End If
+        Dim previous As Image = picCapture.Image
         picCapture.Image = bitmap
+        If previous IsNot Nothing AndAlso previous IsNot m_iMAGE Then previous.Dispose()
     End Sub
 
     Private Sub btnStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
