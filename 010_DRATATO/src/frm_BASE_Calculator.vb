@@ -4,8 +4,10 @@ Public Class frm_BASE_Calculator
         ' Cancelling the close keeps this instance alive, so the next Show brings back the same
         ' display and memory.
         If Me.Modal Then Exit Sub ' shown as a dialog (each caller disposes it after): Mono leaves the owner disabled after a hidden dialog
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub frm_BASE_Calculator_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
@@ -18,7 +20,7 @@ Public Class frm_BASE_Calculator
                 ' become commas, so 12.5 is copied as 12,5.
                 Clipboard.SetText(Me.UltraCalculator1.MemoryValue.Replace(".", ","))
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
