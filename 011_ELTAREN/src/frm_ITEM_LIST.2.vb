@@ -52,14 +52,14 @@ Partial Public Class frm_ITEM_LIST
                     grdItems.PerformAction(UltraGridAction.AboveCell)
                 End If
             Else
-                ' Key codes above 47 start at the digit 0, so typing anywhere else jumps into the
-                ' search box. For the A key, code 65, ChrW gives "A".
-                If e.KeyCode > 47 Then
+                ' A letter, a digit without Shift or a number-pad digit typed anywhere else jumps
+                ' into the search box. For the A key, code 65, ChrW gives "A"; NumPad5 gives "5".
+                If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
                     If Not txtFind.Focused Then
                         txtFind.Focus()
                         ' This replaces the search text rather than appending to it, so a new
                         ' search starts with the key just pressed.
-                        txtFind.Text = ChrW(e.KeyCode)
+                        txtFind.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
                         ' Putting the caret after the inserted character lets the following
                         ' keystrokes be added to it.
                         txtFind.Select(txtFind.Text.Length, 0)

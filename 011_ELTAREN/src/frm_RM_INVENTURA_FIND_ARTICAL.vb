@@ -62,11 +62,11 @@ Public Class frm_RM_INVENTURA_FIND_ARTICAL
                 Call ShowPrecaci(e)
             Else
                 If ControlAceptText(ActiveControl) Then Exit Sub
-                ' With KeyPreview on, a key with code above 47 typed outside a text control
-                ' replaces txtFIND's text with that character. The caret is then moved to the end.
-                If e.KeyCode > 47 Then
+                ' With KeyPreview on, a letter, a digit without Shift or a number-pad digit typed
+                ' outside a text control replaces txtFIND's text with that character. The caret is then moved to the end.
+                If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
                     If txtFIND.Focused = False Then
-                        txtFIND.Text = ChrW(e.KeyCode)
+                        txtFIND.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
                         txtFIND.Select(txtFIND.Text.Length, txtFIND.Text.Length)
                         txtFIND.Focus()
                     End If
