@@ -353,7 +353,7 @@ Partial Public Class frm_BASE_Contact_FOOL
                 bRes = False
 
 
-            ElseIf Me.txtOIB.Text <> "" Then
+            ElseIf Me.txtOIB.Text <> "" AndAlso G_Postavke_LOCAL.CHECK_CONTACT_OIB_VALIDITY = True AndAlso CheckOIB(Me.txtOIB.Text.Trim) = False Then
                 'ako postoji OIB - provjeri validnost format
 
                 If G_Postavke_LOCAL.CHECK_CONTACT_OIB_VALIDITY = True Then
