@@ -91,6 +91,7 @@ Partial Public Class frm_BASE_Contact_FOOL_CK
                     m_Contact.USER_ASSIGNED_ID = CInt(GetValue(frms.grdItems.ActiveRow, "USR_ID"))
                 End If
             End If
+            frms.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -188,7 +189,7 @@ Partial Public Class frm_BASE_Contact_FOOL_CK
             sClipText = (sClipText & vbCrLf & m_Contact.FIRST_NAME & " " & m_Contact.FamilyName).Trim
             If m_Contact.CompanyName.Trim <> "" Then sClipText = (sClipText & vbCrLf & "Firma: " & m_Contact.CompanyName).Trim
             If m_Contact.PersonRole.Trim <> "" Then sClipText = (sClipText & vbCrLf & "Pozicija: " & m_Contact.PersonRole).Trim
-            If m_Contact.Town.Trim <> "" Or m_Contact.ZIP.Trim <> "" Then sClipText = (sClipText & vbCrLf & m_Contact.ZIP & " " & m_Contact.Street).Trim
+            If m_Contact.Town.Trim <> "" Or m_Contact.ZIP.Trim <> "" Then sClipText = (sClipText & vbCrLf & m_Contact.ZIP & " " & m_Contact.Town).Trim
             If m_Contact.OIB.Trim <> "" Then sClipText = (sClipText & vbCrLf & "OIB: " & m_Contact.OIB).Trim
             If m_Contact.PhoneMobile.Trim <> "" Then sClipText = (sClipText & vbCrLf & "Broj mobitela: " & m_Contact.PhoneMobile).Trim
             If m_Contact.PhoneWork.Trim <> "" Then sClipText = (sClipText & vbCrLf & "Telefon - posao: " & m_Contact.PhoneWork).Trim
