@@ -202,7 +202,7 @@ Partial Public Class frm_BASE_User
         End Try
     End Sub
 
-    Private Sub lblMail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblMail.Click
+    Private Sub lblMail_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMail.Click
         Try
             ' The emptiness check trims the text, but the mailto link uses the label text as it
             ' stands.
@@ -217,7 +217,7 @@ Partial Public Class frm_BASE_User
         End Try
 
     End Sub
-    Private Sub lblMail2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblMail2.Click
+    Private Sub lblMail2_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMail2.Click
         Try
             If lblMail2.Text.Trim.Length > 0 Then
                 Dim sBuilder As New System.Text.StringBuilder

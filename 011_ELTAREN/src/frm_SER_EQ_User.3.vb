@@ -85,7 +85,7 @@ Partial Public Class frm_SER_EQ_User
         End Try
     End Sub
 
-    Private Sub lblMail_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblMail.Click
+    Private Sub lblMail_LinkClicked(sender As Object, e As EventArgs) Handles lblMail.Click
         Try
 
             ' A blank address does nothing. Otherwise the address is opened as a mailto: link.
@@ -100,7 +100,7 @@ Partial Public Class frm_SER_EQ_User
         End Try
     End Sub
 
-    Private Sub lblMail2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblMail2.Click
+    Private Sub lblMail2_LinkClicked(sender As Object, e As EventArgs) Handles lblMail2.Click
         Try
 
             If lblMail2.Text.Trim.Length > 0 Then
