@@ -51,6 +51,7 @@ Partial Public Class frm_CRM_Kalendar
 
             
         End If
+        o.Dispose()
     End Sub
     Private Sub EditAppointment()
         With Me.UltraCalendarInfo1
@@ -526,6 +527,8 @@ Partial Public Class frm_CRM_Kalendar
                     Dim onewKA As New frm_CRM_KalendarEvent(oKA, CRM_KalendarEvent.ACTION.EDIT)
                     If onewKA.ShowDialog = DialogResult.OK Then
 
+                        myAppointment.StartDateTime = onewKA.m_Appointment.DATUM_START
+                        myAppointment.EndDateTime = onewKA.m_Appointment.DATUM_STOP
                         myAppointment.Subject = onewKA.m_Appointment.NASLOV
                         myAppointment.Location = onewKA.m_Appointment.LOKACIJA
                         myAppointment.Description = onewKA.m_Appointment.OPIS
@@ -536,6 +539,7 @@ Partial Public Class frm_CRM_Kalendar
 
                         myAppointment.Locked = True
                     End If
+                    onewKA.Dispose()
                     ' Return leaves the method once the event branch is handled.
                     Return
                 Case TIP_KALENDAR.REMINDER
@@ -548,6 +552,7 @@ Partial Public Class frm_CRM_Kalendar
                             Me.UltraCalendarInfo1.Appointments.Remove(myAppointment)
                         End If
                     End If
+                    onewKA.Dispose()
                 ' Contacts and notes are opened by ID_GUID, while tasks and calendar events are
                 ' opened by ID_INT.
                 Case TIP_KALENDAR_CONTACT.TABLE_ID
@@ -608,6 +613,7 @@ Partial Public Class frm_CRM_Kalendar
 
                 app.Selected = True
             End If
+            o.Dispose()
 
 
         Catch ex As Exception
