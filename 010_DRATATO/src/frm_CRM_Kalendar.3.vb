@@ -236,7 +236,7 @@ Partial Public Class frm_CRM_Kalendar
             Dim oForm As New frm_BASE_Report()
             ' With preview on, the report goes into the viewer's own LocalReport. Otherwise it is
             ' built in a separate LocalReport and printed without showing the form. Errors on
-            ' either path are dropped.
+            ' either path are shown to the user.
             If My.Settings.ShowReportPreview Then
                 oForm.Isp_KalendarList(oForm.rptViewer.LocalReport, m_dtKalendar, m_FilterIspis, eGroup = DialogResult.Yes)
                 oForm.ShowDialog()
@@ -247,7 +247,7 @@ Partial Public Class frm_CRM_Kalendar
                 oPrint.PrintReport(lr, 1, "", "")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -278,7 +278,9 @@ Partial Public Class frm_CRM_Kalendar
         ' Only the right button is handled here.
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' if a right-click occurred on a day, select it
-            Dim day As Infragistics.Win.UltraWinSchedule.Day = UltraDayView1.GetVisibleDayFromPoint(e.X, e.Y).Day
+            Dim visibleDay As Infragistics.Win.UltraWinSchedule.VisibleDay = UltraDayView1.GetVisibleDayFromPoint(e.X, e.Y)
+            Dim day As Infragistics.Win.UltraWinSchedule.Day = Nothing
+            If visibleDay IsNot Nothing Then day = visibleDay.Day
 
             If day IsNot Nothing Then
                 ' set it as the active day
