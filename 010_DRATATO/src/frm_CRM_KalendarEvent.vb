@@ -270,8 +270,8 @@ Public Class frm_CRM_KalendarEvent
 
     Private Sub dtStartDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtStartDate.ValueChanged
         Try
-            If dtEndDate.Value < dtStartTime.Value Then
-                dtStartTime.Value = dtEndDate.Value
+            If dtEndDate.Value.Date < dtStartDate.Value.Date Then
+                dtEndDate.Value = dtStartDate.Value
             End If
         Catch ex As Exception
 
@@ -499,7 +499,7 @@ Public Class frm_CRM_KalendarEvent
 
     ''' <summary>
     ''' Switches to mode 3 first, so the save goes out as action 553. Of the changed fields, only
-    ''' the note label is refreshed on screen.
+    ''' the note label and the subject are refreshed on screen.
     ''' </summary>
     Public Sub SetNote(oNote As CRM_Note)
         Try
@@ -515,6 +515,7 @@ Public Class frm_CRM_KalendarEvent
 
 
             lblNote.Text = oNote.NoteTitle
+            txtSubject.Text = oNote.NoteTitle
 
         Catch ex As Exception
 
@@ -610,6 +611,7 @@ Public Class frm_CRM_KalendarEvent
                     m_Appointment.COMPANY_ID = GetValue(frm.grdItems.ActiveRow, "COMPANY_ID")
                 End If
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
