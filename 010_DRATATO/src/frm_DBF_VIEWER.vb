@@ -44,9 +44,9 @@ Public Class frm_DBF_VIEWER
             sImput = sImput.Replace("[", "Š")
             sImput = sImput.Replace("]", "Ć")
             sImput = sImput.Replace("@", "Ž")
-            sImput = sImput.Replace("~", "ć")
-            sImput = sImput.Replace("{", "ć")
-            sImput = sImput.Replace("}", "š")
+            sImput = sImput.Replace("~", "č")
+            sImput = sImput.Replace("{", "š")
+            sImput = sImput.Replace("}", "ć")
             sImput = sImput.Replace("\", "Đ")
 
             Return sImput
@@ -179,7 +179,7 @@ Public Class frm_DBF_VIEWER
         End Try
     End Sub
     Public Sub OpenExcellFile()
-
+        Dim dbCon As OleDbConnection = Nothing
         Try
 
             Dim strPath As String = lbl_dbf_path.Text
@@ -203,7 +203,6 @@ Public Class frm_DBF_VIEWER
             Dim dt As New DataTable
             Dim dtTable As New DataTable
 
-            Dim dbCon As OleDbConnection
             ' .xls
             If strFileName.EndsWith("xls") Then
                 ' HDR=YES takes the first sheet row as column names, and IMEX=1 reads mixed-type
@@ -247,6 +246,8 @@ Public Class frm_DBF_VIEWER
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If dbCon IsNot Nothing Then dbCon.Dispose()
         End Try
 
     End Sub
@@ -255,7 +256,7 @@ Public Class frm_DBF_VIEWER
     ''' Same steps as OpenExcellFile; only the dialog filter differs.
     ''' </summary>
     Public Sub Open_excel_File()
-
+        Dim dbCon As OleDbConnection = Nothing
         Try
 
             Dim strPath As String = lbl_dbf_path.Text
@@ -280,7 +281,6 @@ Public Class frm_DBF_VIEWER
             Dim dt As New DataTable
             Dim dtTable As New DataTable
 
-            Dim dbCon As OleDbConnection
             ' .xls
             If strFileName.EndsWith("xls") Then
                 dbCon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strFileName & ";Extended Properties=""Excel 8.0;HDR=YES;IMEX=1"";")
@@ -319,6 +319,8 @@ Public Class frm_DBF_VIEWER
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If dbCon IsNot Nothing Then dbCon.Dispose()
         End Try
 
     End Sub
