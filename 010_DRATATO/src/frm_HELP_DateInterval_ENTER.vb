@@ -35,10 +35,9 @@ Public Class frm_HELP_DateInterval_ENTER
         InitializeComponent()
         Try
             Me.Text = sTitle
-            ' A date outside the picker's MinDate or MaxDate throws here, and the picker then
-            ' keeps its designer date.
-            dtFrom.Value = datStart
-            dtTo.Value = datEND
+            ' A date outside the picker's MinDate or MaxDate is brought to the nearest allowed date.
+            dtFrom.Value = ClampToPicker(dtFrom, datStart)
+            dtTo.Value = ClampToPicker(dtTo, datEND)
         Catch ex As Exception
 
         End Try
@@ -47,6 +46,12 @@ Public Class frm_HELP_DateInterval_ENTER
     Public Sub ClearAllTextBoxes()
         dtFrom.Value = Now
     End Sub
+
+    Private Shared Function ClampToPicker(ByVal picker As DateTimePicker, ByVal d As DateTime) As DateTime
+        If d < picker.MinDate Then Return picker.MinDate
+        If d > picker.MaxDate Then Return picker.MaxDate
+        Return d
+    End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
