@@ -207,6 +207,7 @@ Public Class frm_RS_MAIN_FORM_1_RADNI_SATI_ACTIVITY_CHOSE
 
                                 ' Leaving on the first match keeps the NEPRIJAVLJEN text below
                                 ' from overwriting the status.
+                                frm.Dispose()
                                 Exit Sub
                             End If
                         Next
