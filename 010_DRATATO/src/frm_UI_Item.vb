@@ -37,7 +37,7 @@ Public Class frm_UI_Item
     End Sub
 
     Public Sub LoadData(ByVal oAppointment As CRM_KalendarEvent)
-        ' Any exception here is swallowed, and the fields after the failing one keep their
+        ' Any exception here is reported, and the fields after the failing one keep their
         ' previous contents. A DateTimePicker rejects values outside its MinDate and MaxDate
         ' range, so a DateTime.MinValue start or stop stops the load at that line.
         Try
@@ -63,7 +63,8 @@ Public Class frm_UI_Item
             Me.lblUserCreated.Text = m_Appointment.KORISNIK_KREIRAO
             Me.lblDateCreated.Text = DateToString(m_Appointment.DATUM_KREIRAN, False)
         Catch ex As Exception
-
+            ErrorFileWrite(ex.ToString)
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -220,8 +221,8 @@ Public Class frm_UI_Item
 
     Private Sub dtStartDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtStartDate.ValueChanged
         Try
-            If dtEndDate.Value < dtStartTime.Value Then
-                dtStartTime.Value = dtEndDate.Value
+            If dtEndDate.Value < dtStartDate.Value Then
+                dtEndDate.Value = dtStartDate.Value
             End If
         Catch ex As Exception
 
@@ -492,6 +493,7 @@ Public Class frm_UI_Item
                     m_Appointment.COMPANY_ID = GetValue(frm_CompList.grdItems.ActiveRow, "COMPANY_ID")
                 End If
             End If
+            frm_CompList.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -513,6 +515,7 @@ Public Class frm_UI_Item
                     m_Appointment.COMPANY_ID = GetValue(frm_ContactList.grdItems.ActiveRow, "COMPANY_ID")
                 End If
             End If
+            frm_ContactList.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -528,6 +531,7 @@ Public Class frm_UI_Item
                     m_Appointment.KOR_ID_DODJELJEN = GetValue(myfrm_BASE_UserList.grdItems.ActiveRow, "USR_ID")
                 End If
             End If
+            myfrm_BASE_UserList.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -589,6 +593,7 @@ Public Class frm_UI_Item
                 m_Appointment.DATUM_PODSJETNIK = dDatePod
                 SetReminderLabel(dDatePod)
             End If
+            myForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -602,6 +607,7 @@ Public Class frm_UI_Item
                 Me.lblKalendarTip.Text = myfrm_CalendarList.CHOSED_NAME
                 m_Appointment.KALENDAR_TIP_ID = myfrm_CalendarList.CHOSED_ID
             End If
+            myfrm_CalendarList.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
