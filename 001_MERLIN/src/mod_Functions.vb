@@ -175,10 +175,9 @@ Public Module mod_Functions
             sImput = sImput.Replace("[", "Š")
             sImput = sImput.Replace("]", "Ć")
             sImput = sImput.Replace("@", "Ž")
-            sImput = sImput.Replace("~", "ć")
-            ' Both ~ and { map to the same letter.
-            sImput = sImput.Replace("{", "ć")
-            sImput = sImput.Replace("}", "š")
+            sImput = sImput.Replace("~", "č")
+            sImput = sImput.Replace("{", "š")
+            sImput = sImput.Replace("}", "ć")
             sImput = sImput.Replace("\", "Đ")
             Return sImput
         Catch ex As Exception
@@ -200,6 +199,7 @@ Public Module mod_Functions
             End If
             ' Integer parts above Integer.MaxValue make this conversion throw. The error is shown
             ' and "" is returned.
+            vAmount = Math.Round(vAmount, 2)
             Dim intPart As Integer = CType(Math.Truncate(vAmount), Integer)
             Dim decPart As Double = Math.Round(vAmount - Math.Floor(vAmount), 2)
             ' Worked examples: 1234.5 gives 0.5, then "50", then "1234.50". -2.25 gives "25" and

@@ -374,7 +374,7 @@ Public Module mod_Functions
             Dim iCount As Integer = _DV.Count
             If iCount < 7 Then Exit Sub
             For I As Integer = 0 To iCount - 7
-                If I < iCount - 7 Then
+                If I <= iCount - 7 Then
                     Dim sFileFullPath As String = _DV(I).Item("FileNameFull")
                     File.Delete(sFileFullPath)
                 End If
@@ -391,14 +391,15 @@ Public Module mod_Functions
     Public Sub Set_SYS_DATE_BACKUP_LOCAL()
         Try
             Dim SqlConnectionString As String = G_ConString
-            Dim _sqlConnection As New SqlClient.SqlConnection(SqlConnectionString)
-            Dim _SQL As String = "UPDATE [DB_SETTINGS]  SET SYS_DATE_BACKUP_LOCAL = getdate()"
-            Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(_SQL, _sqlConnection)
-            _sqlConnection.Open()
-            command.ExecuteNonQuery()
-            _sqlConnection.Close()
+            Using _sqlConnection As New SqlClient.SqlConnection(SqlConnectionString)
+                Dim _SQL As String = "UPDATE [DB_SETTINGS]  SET SYS_DATE_BACKUP_LOCAL = getdate()"
+                Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(_SQL, _sqlConnection)
+                _sqlConnection.Open()
+                command.ExecuteNonQuery()
+                _sqlConnection.Close()
+            End Using
         Catch ex As Exception
-
+            ErrorFileWrite("Set_SYS_DATE_BACKUP_LOCAL" & vbNewLine & ex.ToString)
         End Try
 
     End Sub
@@ -406,14 +407,15 @@ Public Module mod_Functions
         Try
             Dim SqlConnectionString As String = G_ConString
 
-            Dim _sqlConnection As New SqlClient.SqlConnection(SqlConnectionString)
-            Dim _SQL As String = "UPDATE [DB_SETTINGS]  SET SYS_DATE_BACKUP_NETWORK = getdate()"
-            Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(_SQL, _sqlConnection)
-            _sqlConnection.Open()
-            command.ExecuteNonQuery()
-            _sqlConnection.Close()
+            Using _sqlConnection As New SqlClient.SqlConnection(SqlConnectionString)
+                Dim _SQL As String = "UPDATE [DB_SETTINGS]  SET SYS_DATE_BACKUP_NETWORK = getdate()"
+                Dim command As SqlClient.SqlCommand = New SqlClient.SqlCommand(_SQL, _sqlConnection)
+                _sqlConnection.Open()
+                command.ExecuteNonQuery()
+                _sqlConnection.Close()
+            End Using
         Catch ex As Exception
-
+            ErrorFileWrite("SET_SYS_DATE_BACKUP_NETWORK" & vbNewLine & ex.ToString)
         End Try
 
     End Sub
@@ -515,8 +517,8 @@ Public Module mod_Functions
     Public Function CreateZipFile(sSourceFile As String) As String
         Dim sFileZipped As String = ""
         Try
-            If sSourceFile.IndexOf(".") > 0 Then
-                sFileZipped = sSourceFile.Substring(0, sSourceFile.IndexOf(".")) & ".zip"
+            If Path.GetExtension(sSourceFile) <> "" Then
+                sFileZipped = Path.ChangeExtension(sSourceFile, ".zip")
             Else
                 sFileZipped = sSourceFile & ".zip"
             End If
@@ -732,9 +734,9 @@ Public Module mod_Functions
             sImput = sImput.Replace("[", "Š")
             sImput = sImput.Replace("]", "Ć")
             sImput = sImput.Replace("@", "Ž")
-            sImput = sImput.Replace("~", "ć")
-            sImput = sImput.Replace("{", "ć")
-            sImput = sImput.Replace("}", "š")
+            sImput = sImput.Replace("~", "č")
+            sImput = sImput.Replace("{", "š")
+            sImput = sImput.Replace("}", "ć")
             sImput = sImput.Replace("\", "Đ")
 
             sImput = sImput.Replace("Ĺ", "Č")
@@ -759,6 +761,7 @@ Public Module mod_Functions
             Else
                 dAnal = inVal
             End If
+            dAnal = Math.Round(dAnal, 2)
             Dim iCjeli As Integer = Math.Truncate(dAnal)
             Dim dDecimali As Double = Math.Round(dAnal - Math.Floor(dAnal), 2)
             Dim sDecimali As String = (dDecimali * 100).ToString
@@ -1234,6 +1237,7 @@ Public Module mod_Functions
             Return False
         ElseIf Regex.IsMatch(bankAccount, "^[A-Z0-9]") Then
             bankAccount = bankAccount.Replace(" ", String.Empty)
+            If bankAccount.Length < 4 Then Return False
             Dim sBank As String = bankAccount.Substring(4, bankAccount.Length - 4) & bankAccount.Substring(0, 4)
             Dim iAsciiShift As Integer = 55
             Dim _SB As New System.Text.StringBuilder()
@@ -1345,7 +1349,7 @@ Public Module mod_Functions
             _Barcode.BarcodeData = sCodeText
             _Barcode.DisplayCheckBar = BarcodeControl.BarcodeDisplayCheckBar.No
             If bDisplayBarcodeTXT Then
-                _Barcode.DisplayText = BarcodeControl.BarcodeDisplayText.No
+                _Barcode.DisplayText = BarcodeControl.BarcodeDisplayText.Yes
             Else
                 _Barcode.DisplayText = BarcodeControl.BarcodeDisplayText.No
             End If
@@ -1930,6 +1934,7 @@ Public Module mod_Functions
             Else
 
             End If
+            _FRM.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, _
                         SetControlStatic("Greška", "BASE_ERROR", False), _
@@ -2180,8 +2185,8 @@ Public Module mod_Functions
                     Else
                         MessageBox.Show(_FRM.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                    _FRM.Dispose()
                 End If
+                _FRM.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, _
