@@ -4,6 +4,7 @@ Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.Misc
 Imports Infragistics.Win.UltraWinToolbars
 Imports Infragistics.Win.UltraWinSchedule
+Imports System.Linq
 
 ''' <summary>
 ''' Most setters use the family of Var_Font_Mode_ReadOnly at G_Postavke_LOCAL.GRID_FONT_SIZE.
@@ -43,11 +44,13 @@ Public Module mod_GUI
                         ExperimentalFont = New Font(.Font.FontFamily, ExperimentalFontSize, FontStyle.Bold)
                         ExperimentalSize = formGraphics.MeasureString(.Text, ExperimentalFont)
                         CharSize = formGraphics.MeasureString("X", ExperimentalFont)
+                        ExperimentalFont.Dispose()
                         If ExperimentalSize.Height < DispRect_Height And ExperimentalSize.Width < DispRect_Width - CharSize.Width Then
                             OptimumFontSize = ExperimentalFontSize
                             Exit For
                         End If
                     Next
+                    formGraphics.Dispose()
                     ' The result is always bold, whatever style the label had.
                     .Font = New Font(.Font.FontFamily, OptimumFontSize, FontStyle.Bold)
                 End If
@@ -59,8 +62,8 @@ Public Module mod_GUI
     End Sub
 
     ''' <summary>
-    ''' Buttons and the handler are added without removing those from an earlier call, so each
-    ''' enabled call in touch mode or with bShowcANCEL adds another button and another handler.
+    ''' A button is added only when none with its key exists, and the handler is detached before
+    ''' it is attached, so repeated enabled calls leave one of each.
     ''' </summary>
     Public Sub SET_GUI_TEXTBOX(ByRef inObj As UltraTextEditor, ByVal bEnabled As Boolean, Optional bShowcANCEL As Boolean = False, Optional bIsBold As Boolean = False)
         ' Any exception ends the styling at that step without notice; settings applied before it
@@ -107,7 +110,7 @@ Public Module mod_GUI
                     ' tests; a button with any other key does nothing there.
                     Dugi_Gumb.Key = "KEYBORD"
                     'dodaj mu dugme
-                    inObj.ButtonsRight.Add(Dugi_Gumb)
+                    If Not inObj.ButtonsRight.Exists("KEYBORD") Then inObj.ButtonsRight.Add(Dugi_Gumb)
                 End If
             End If
             'ovo je za stalni dolazak do cANCEL polja
@@ -119,7 +122,7 @@ Public Module mod_GUI
                     Dugi_Gumb.Width = 20
                     Dugi_Gumb.Key = "CANCEL"
                     'dodaj mu dugme
-                    inObj.ButtonsRight.Add(Dugi_Gumb)
+                    If Not inObj.ButtonsRight.Exists("CANCEL") Then inObj.ButtonsRight.Add(Dugi_Gumb)
                 End If
             End If
 
@@ -129,6 +132,7 @@ Public Module mod_GUI
             ' nothing.
             If G_Postavke_LOCAL.T_O_U_C_H__M_O_D_E Or bShowcANCEL Then
                 If bEnabled Then
+                    RemoveHandler inObj.EditorButtonClick, AddressOf EDITOR_BUTTON_TEXTBOX
                     AddHandler inObj.EditorButtonClick, AddressOf EDITOR_BUTTON_TEXTBOX
                 Else
                     If inObj.IsHandleCreated Then
@@ -180,7 +184,8 @@ Public Module mod_GUI
             If TypeOf inObj Is UltraCalendarCombo Then
                 CType(inObj, UltraCalendarCombo).DroppedDown = True
             ElseIf TypeOf inObj Is DateTimePicker Then
-                CType(inObj, DateTimePicker).Show()
+                CType(inObj, DateTimePicker).Focus()
+                SendKeys.Send("{F4}")
             End If
         Catch ex As Exception
         End Try
@@ -304,15 +309,11 @@ Public Module mod_GUI
         inObj.MaskDisplayMode = UltraWinMaskedEdit.MaskMode.IncludeBoth
         If G_Postavke_LOCAL.T_O_U_C_H__M_O_D_E Then
             If bEnabled Then
-                ' Once the handle exists, the old button and handler are removed before new ones
-                ' are added, so repeated calls leave one keyboard button and one handler. Before
-                ' the handle exists nothing is removed, so each call adds another. RemoveHandler
-                ' for a handler that is not attached does nothing.
-                If inObj.IsHandleCreated Then
-                    RemoveHandler inObj.EditorButtonClick, AddressOf SHOW_KEYBORD_NUMERIC
-                    inObj.ButtonsRight.Clear()
-
-                End If
+                ' The old button and handler are removed before new ones are added, so repeated
+                ' calls leave one keyboard button and one handler. RemoveHandler for a handler
+                ' that is not attached does nothing.
+                RemoveHandler inObj.EditorButtonClick, AddressOf SHOW_KEYBORD_NUMERIC
+                inObj.ButtonsRight.Clear()
                 ' The button gets no Key and SHOW_KEYBORD_NUMERIC checks none, so any right-side
                 ' button click on this editor opens the numeric keyboard.
                 Dim Dugi_Gumb As New EditorButton
@@ -370,7 +371,8 @@ Public Module mod_GUI
                 Dugi_Gumb.Width = 20
                 Dugi_Gumb.Key = "KEYBORD"
                 'dodaj mu dugme
-                inObj.ButtonsRight.Add(Dugi_Gumb)
+                If Not inObj.ButtonsRight.Exists("KEYBORD") Then inObj.ButtonsRight.Add(Dugi_Gumb)
+                RemoveHandler inObj.EditorButtonClick, AddressOf EDITOR_BUTTON_TEXTBOX
                 AddHandler inObj.EditorButtonClick, AddressOf EDITOR_BUTTON_TEXTBOX
             Else
                 ' This branch also runs for an enabled list-only combo and then clears all
@@ -404,7 +406,7 @@ Public Module mod_GUI
         Dim tRemoveThisMapping As Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping
         ' Every mapping bound to opening or closing the drop-down is dropped, so those keys stop
         ' working; Enter, added below, toggles it instead.
-        For Each tRemoveThisMapping In inObj.KeyActionMappings
+        For Each tRemoveThisMapping In inObj.KeyActionMappings.Cast(Of Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping)().ToList()
             If tRemoveThisMapping.ActionCode = Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboAction.CloseDropDown Or tRemoveThisMapping.ActionCode = Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboAction.OpenDropDown Then
                 inObj.KeyActionMappings.Remove(tRemoveThisMapping)
             End If
@@ -511,13 +513,13 @@ Public Module mod_GUI
             If bSumColumn Then
                 ' The summary key is the column name, so repeated calls add at most one sum per
                 ' column.
-                If Not oGrid.DisplayLayout.Bands(iBand).Summaries.Exists(ColumnName) And oGrid.DisplayLayout.Bands(0).Columns.Exists(ColumnName) Then
+                If Not oGrid.DisplayLayout.Bands(iBand).Summaries.Exists(ColumnName) And oGrid.DisplayLayout.Bands(iBand).Columns.Exists(ColumnName) Then
 
                     oGrid.DisplayLayout.Override.SummaryFooterCaptionVisible = DefaultableBoolean.False
                     ' These footer settings go on the layout-wide Override, so they apply to every
                     ' band, not only iBand.
                     oGrid.DisplayLayout.Override.SummaryDisplayArea = SummaryDisplayAreas.BottomFixed
-                    oGrid.DisplayLayout.Bands(iBand).Summaries.Add(ColumnName, Infragistics.Win.UltraWinGrid.SummaryType.Sum, oGrid.DisplayLayout.Bands(0).Columns(ColumnName), SummaryPosition.UseSummaryPositionColumn)
+                    oGrid.DisplayLayout.Bands(iBand).Summaries.Add(ColumnName, Infragistics.Win.UltraWinGrid.SummaryType.Sum, oGrid.DisplayLayout.Bands(iBand).Columns(ColumnName), SummaryPosition.UseSummaryPositionColumn)
                     ' Sums show with group separators and two decimals in the current culture:
                     ' 1234.5 shows as 1,234.50 under en-US.
                     oGrid.DisplayLayout.Bands(iBand).Summaries(ColumnName).DisplayFormat = "{0:#,##0.00}"

@@ -35,6 +35,7 @@ namespace Infragistics.Win.UltraWinEditors
         internal EditorButtonsCollection(TextEditorControlBase owner) { this.owner = owner; }
         public int Add(EditorButtonBase button) { list.Add(button); owner.LayoutButtons(); return list.Count - 1; }
         public void Clear() { list.Clear(); owner.LayoutButtons(); }
+        public bool Exists(string key) => list.Exists(b => b.Key == key);
         public IEnumerator<EditorButtonBase> GetEnumerator() => list.GetEnumerator();
         System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() => list.GetEnumerator();
     }
