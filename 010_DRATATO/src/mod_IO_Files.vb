@@ -6,8 +6,9 @@ Public Module mod_IO_Files
 
     Public Function Download_HTTP_file(sLink As String, sPath As String) As Boolean
         Try
-            Dim oDownloader = New WebClient()
-            oDownloader.DownloadFile(sLink, sPath)
+            Using oDownloader As New WebClient()
+                oDownloader.DownloadFile(sLink, sPath)
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -25,19 +26,21 @@ Public Module mod_IO_Files
                 ReadOutputFileResponse.Close()
                 ReadOutputFileResponse.Dispose()
 
-                ' The whole path is upper-cased before the extension is swapped, so
-                ' "c:\data\scan.txt" becomes "C:\DATA\SCAN.pdf". Windows paths ignore case, so the
-                ' PDF lands beside the source file.
-                Dim sFILE_PDF As String = sFile.ToUpper().Replace(".TXT", ".pdf")
+                ' Only the extension is swapped, so "c:\data\scan.txt" becomes "c:\data\scan.pdf"
+                ' and the PDF lands beside the source file. A source that already ends in .pdf
+                ' returns False.
+                Dim sFILE_PDF As String = System.IO.Path.ChangeExtension(sFile, ".pdf")
+                If String.Equals(sFILE_PDF, sFile, StringComparison.OrdinalIgnoreCase) Then Return False
 
                 ' The text is decoded before the PDF is opened, so invalid Base64 returns False
                 ' without creating or truncating an output file. Line breaks in the text are
                 ' accepted because whitespace is ignored during decoding.
                 Dim binPDF As Byte() = System.Convert.FromBase64String(sBase64EncodedISO)
 
-                Dim WrtieToPDF As New System.IO.BinaryWriter(System.IO.File.Open(sFILE_PDF, FileMode.Create))
-                WrtieToPDF.Write(binPDF)
-                WrtieToPDF.Close()
+                Using WrtieToPDF As New System.IO.BinaryWriter(System.IO.File.Open(sFILE_PDF, FileMode.Create))
+                    WrtieToPDF.Write(binPDF)
+                    WrtieToPDF.Close()
+                End Using
                 Return True
             Catch ex As Exception
                 Return False
