@@ -236,17 +236,17 @@ Public Class cls_MONRI_Transaction
                 TM_M_COUNTRY = ar(50)
                 TM_M_PHONE = ar(51)
                 TM_CARD_ISSUER_MERCHAT_ID = ar(52)
-                TM_PRINT_AUTH_RESULT = ar(53)
-                TM_PRINT_AUTH_RESULT_CODE = ar(54)
-                TM_PRINT_AUTH_RESULT_STRING = ar(55)
-                TM_NUMBER_OF_INSTALMENTS = ar(56)
-                TM_IS_DCC = ar(57)
-                TM_DCC_AMOUNT = ar(58)
-                TM_DCC_CURRENCY_CODE = ar(59)
-                TM_DCC_CURRENCY_LABEL = ar(60)
-                TM_DCC_EXCHANGE_RATE = ar(61)
-                TM_DCC_EXCHANGE_MARGIN = ar(62)
-                TM_DCC_TRANSACTION_REFERENCE_NUMBER = ar(63)
+                TM_PRINT_AUTH_RESULT = FieldAt(ar, 53)
+                TM_PRINT_AUTH_RESULT_CODE = FieldAt(ar, 54)
+                TM_PRINT_AUTH_RESULT_STRING = FieldAt(ar, 55)
+                TM_NUMBER_OF_INSTALMENTS = FieldAt(ar, 56)
+                TM_IS_DCC = FieldAt(ar, 57)
+                TM_DCC_AMOUNT = FieldAt(ar, 58)
+                TM_DCC_CURRENCY_CODE = FieldAt(ar, 59)
+                TM_DCC_CURRENCY_LABEL = FieldAt(ar, 60)
+                TM_DCC_EXCHANGE_RATE = FieldAt(ar, 61)
+                TM_DCC_EXCHANGE_MARGIN = FieldAt(ar, 62)
+                TM_DCC_TRANSACTION_REFERENCE_NUMBER = FieldAt(ar, 63)
 
                 ' These values are not in the reply: the record starts unapproved, with user 0,
                 ' the local clock time and the bill key passed in.
@@ -259,6 +259,11 @@ Public Class cls_MONRI_Transaction
 
         End Try
     End Sub
+
+    Private Shared Function FieldAt(ByVal ar As String(), ByVal i As Integer) As String
+        If i < ar.Length Then Return ar(i)
+        Return Nothing
+    End Function
 
     ''' <summary>
     ''' Writes the record and replaces TM_ID with the value the DAL returns.
@@ -308,6 +313,7 @@ Public Class cls_MONRI_Transaction
                 Dim frm As New frm_PUBLIC_print_POS(sPrintHeadrer, -1)
                 frm.SetPrintOptions(15, Me)
                 frm.ShowDialog()
+                frm.Dispose()
             Next
 
         Catch ex As Exception
