@@ -76,9 +76,9 @@ Public Class FIN_CjenikItem
             End If
 
         Catch ex As Exception
-            ' Rethrows as a plain Exception carrying the original message and the original's inner
-            ' exception. Callers cannot catch a specific exception type from these classes.
-            Throw New Exception(ex.Message, ex.InnerException)
+            ' Rethrows as a plain Exception carrying the original message, with the original
+            ' exception as its inner exception. Callers cannot catch a specific exception type from these classes.
+            Throw New Exception(ex.Message, ex)
         End Try
     End Sub
     Public Sub Insert()
@@ -89,7 +89,7 @@ Public Class FIN_CjenikItem
             ID = oDB.CJENICI_Insert(Me)
 
         Catch ex As Exception
-            Throw New Exception(ex.Message, ex.InnerException)
+            Throw New Exception(ex.Message, ex)
         End Try
     End Sub
     Public Sub Update()
@@ -98,7 +98,7 @@ Public Class FIN_CjenikItem
 
             oDB.CJENICI_Update(Me)
         Catch ex As Exception
-            Throw New Exception(ex.Message, ex.InnerException)
+            Throw New Exception(ex.Message, ex)
         End Try
     End Sub
     Public Sub Delete()
@@ -107,7 +107,7 @@ Public Class FIN_CjenikItem
 
             oDB.CJENICI_Delete(ID)
         Catch ex As Exception
-            Throw New Exception(ex.Message, ex.InnerException)
+            Throw New Exception(ex.Message, ex)
         End Try
     End Sub
 
