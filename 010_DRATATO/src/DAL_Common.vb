@@ -99,11 +99,11 @@ Public Class DAL_Common
                 ' Debug.WriteLine is compiled only into DEBUG builds.
                 Debug.WriteLine(SQL)
                 Command = New SqlCommand(SQL, Connection)
-                ' SQL starting with "SELECT ", "INSERT ", "UPDATE " or "DELETE " in any case runs
-                ' as text. Anything else is treated as a stored procedure name. For example,
-                ' "select * from T" runs as text, while "EXEC p" or "SELECT" followed by a line
-                ' break becomes a stored procedure call.
-                If Not SQL.ToUpper.StartsWith("SELECT ") And Not SQL.ToUpper.StartsWith("INSERT ") And Not SQL.ToUpper.StartsWith("UPDATE ") And Not SQL.ToUpper.StartsWith("DELETE ") Then
+                ' SQL whose first word, after leading whitespace, is SELECT, INSERT, UPDATE, DELETE
+                ' or WITH in any case runs as text. Anything else is treated as a stored procedure
+                ' name: "select * from T" runs as text, while "EXEC p" becomes a procedure call.
+                Dim firstWord As String = SQL.TrimStart().TrimStart(";"c).TrimStart().Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, 2)(0).ToUpperInvariant()
+                If Array.IndexOf(New String() {"SELECT", "INSERT", "UPDATE", "DELETE", "WITH"}, firstWord) < 0 Then
                     Command.CommandType = CommandType.StoredProcedure
                 End If
             Catch myException As SqlException

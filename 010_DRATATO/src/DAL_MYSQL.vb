@@ -106,13 +106,10 @@ Public Class DAL_MYSQL
 
                 Command = New MySqlCommand(SQL, Connection)
 
-                ' Anything not starting with one of these four words and a space, in any case,
-                ' runs as a stored procedure name. This includes leading whitespace or other
-                ' statements.
-                If Not SQL.ToUpper().StartsWith("SELECT ") And
-                   Not SQL.ToUpper().StartsWith("INSERT ") And
-                   Not SQL.ToUpper().StartsWith("UPDATE ") And
-                   Not SQL.ToUpper().StartsWith("DELETE ") Then
+                ' Any text whose first word, after leading whitespace, is not one of these
+                ' keywords, in any case, runs as a stored procedure name.
+                Dim firstWord As String = SQL.TrimStart().TrimStart(";"c).TrimStart().Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, 2)(0).ToUpperInvariant()
+                If Array.IndexOf(New String() {"SELECT", "INSERT", "UPDATE", "DELETE", "WITH"}, firstWord) < 0 Then
 
                     Command.CommandType = CommandType.StoredProcedure
                 End If

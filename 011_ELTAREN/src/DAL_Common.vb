@@ -77,10 +77,10 @@ Public Class DAL_Common
             Try
                 Diagnostics.Debug.WriteLine(SQL)
                 Command = New SqlCommand(SQL, Connection)
-                ' Any text not starting with one of these four uppercase keywords plus a space
-                ' runs as a stored procedure name. Examples are text starting with WITH, a line
-                ' break after SELECT, or leading spaces.
-                If (Not SQL.ToUpper.StartsWith("SELECT ")) And (Not SQL.ToUpper.StartsWith("INSERT ")) And (Not SQL.ToUpper.StartsWith("UPDATE ")) And (Not SQL.ToUpper.StartsWith("DELETE ")) Then
+                ' Any text whose first word, after leading whitespace, is not one of these
+                ' keywords runs as a stored procedure name.
+                Dim firstWord As String = SQL.TrimStart().TrimStart(";"c).TrimStart().Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, 2)(0).ToUpperInvariant()
+                If Array.IndexOf(New String() {"SELECT", "INSERT", "UPDATE", "DELETE", "WITH"}, firstWord) < 0 Then
                     Command.CommandType = CommandType.StoredProcedure
                 End If
             Catch ex As SqlException
