@@ -342,6 +342,7 @@ Partial Public Class DAL_DB_FINANCE
             AddParameter("@CJ_DATE_CREATED", SqlDbType.DateTime, 50, CheckDate(oImput.DATE_CREATED))
             AddParameter("@CJ_USER_ID_CREATED", SqlDbType.Int, 50, CheckInteger(oImput.USER_ID_CREATED))
             ExecuteStoredProcedure()
+            G_ARTICAL_STANJE_CHANHED = True
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
