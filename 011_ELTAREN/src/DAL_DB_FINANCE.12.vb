@@ -103,9 +103,9 @@ Partial Public Class DAL_DB_FINANCE
             SQL = "IZV_UTRSCI_TOTAL_PERIOD"
             Command = Nothing
             InitializeCommand()
-            ' This report also gets only 10 seconds, even though the period between the two dates
-            ' can span many days.
-            Command.CommandTimeout = 10
+            ' The period between the two dates can span many days, so this report gets the same
+            ' 600 seconds as the other long period reports.
+            Command.CommandTimeout = 600
 
             AddParameter("@DATE_START", SqlDbType.DateTime, 25, DRATATO.mod_Global.CheckDate(datDAY_START))
             AddParameter("@DATE_END", SqlDbType.DateTime, 25, DRATATO.mod_Global.CheckDate(datDAY_STOP))
