@@ -162,7 +162,7 @@ Partial Public Class DAL_DB_FINANCE
             ExecuteScalar()
             Return 1
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
 
     End Function
@@ -184,7 +184,7 @@ Partial Public Class DAL_DB_FINANCE
 
             Return ExecuteScalar()
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Function
 #End Region
