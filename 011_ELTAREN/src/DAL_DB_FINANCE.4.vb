@@ -200,9 +200,8 @@ Partial Public Class DAL_DB_FINANCE
 
 
             If oImput.dtImput IsNot Nothing Then
-                ' A single Try wraps the whole item loop. The first failing item shows a message
-                ' and the items after it are skipped, yet the method still goes on to the advances
-                ' and returns the new ID.
+                ' A single Try wraps the whole item loop. The first failing item shows a message,
+                ' the items after it are skipped and the error is passed on to the caller.
                 Try
 
 
@@ -226,11 +225,12 @@ Partial Public Class DAL_DB_FINANCE
                     Next
                 Catch ex As Exception
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
 
             End If
 
-            ' Each advance row has its own Try, so one failing row does not stop the rest. Rows
+            ' Each advance row has its own Try; a failing row shows a message and is passed on. Rows
             ' with an AVANS of exactly zero are not inserted; negative amounts are.
             If oImput.dtAVANSI IsNot Nothing Then
                 For intOrder As Integer = 0 To oImput.dtAVANSI.Rows.Count - 1
@@ -243,6 +243,7 @@ Partial Public Class DAL_DB_FINANCE
                         End If
                     Catch ex As Exception
                         Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                        Throw
                     End Try
                 Next
             End If
