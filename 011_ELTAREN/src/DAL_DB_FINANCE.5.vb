@@ -538,7 +538,7 @@ Partial Public Class DAL_DB_FINANCE
             AddParameter("@BA_MPC", SqlDbType.Decimal, 50, oImput.MPC)
             AddParameter("@BA_MPC_WITH_DISCOUNT", SqlDbType.Decimal, 50, oImput.MPC_WITH_DISCOUNT)
             AddParameter("@BA_PN", SqlDbType.Decimal, 50, oImput.POVRATNA_NAKNADA_JED)
-            AddParameter("@BA_PP_MARZA_NABAVNA_CIJENA ", SqlDbType.Decimal, 50, oImput.BA_PP_MARZA_NABAVNA_CIJENA)
+            AddParameter("@BA_PP_MARZA_NABAVNA_CIJENA", SqlDbType.Decimal, 50, oImput.BA_PP_MARZA_NABAVNA_CIJENA)
 
             iRET = ExecuteScalar()
 
