@@ -161,7 +161,7 @@ BEGIN
 END
 GO
 
--- The caller sends BILL_2_ID as @ZAT_IZLAZNI_RN here; the incoming bill's label (kept from the insert) stays.
+-- ZAT_IZLAZNI_RN, the incoming bill's label, is kept from the insert.
 CREATE OR REPLACE PROCEDURE FIN_ZATVARANJA_Update(p_ZAT_ID INT, p_ZAT_DATUM DATETIME(3), p_ZAT_IZNOS DECIMAL(18,2), p_ZAT_BL_ID INT, p_ZAT_TR_ID INT,
     p_ZAT_USER_ID INT, p_ZAT_IZLAZNI_RN VARCHAR(50), p_ZAT_ZT_ID INT, p_ZAT_BL_ID_2 INT, p_ZAT_UR_ID INT, p_ZAT_UR_ID_2 INT,
     p_ZAT_OPIS VARCHAR(200), p_ZAT_ZAD_ID INT, p_ZAT_TR_ID_2 INT, p_ZAT_SN_ID INT)

@@ -168,8 +168,7 @@ Partial Public Class DAL_DB_FINANCE
             AddParameter("@ZAT_TR_ID", SqlDbType.Int, 18, CheckInteger(oImput.TRANSACTION_ID))
             AddParameter("@ZAT_USER_ID", SqlDbType.Int, 18, CheckInteger(oImput.USER_ID))
             ' Insert fills @ZAT_IZLAZNI_RN from the string BILL_ULAZNI. ZATVARANJA_Update fills
-            ' the same parameter from BILL_2_ID, so the stored value depends on which method last
-            ' wrote the row.
+            ' the same parameter from BILL_ULAZNI as well.
             AddParameter("@ZAT_IZLAZNI_RN", SqlDbType.NVarChar, 50, CheckString(oImput.BILL_ULAZNI))
             AddParameter("@ZAT_ZT_ID", SqlDbType.Int, 18, CheckInteger(oImput.ZATVARANJE_ID))
             AddParameter("@ZAT_BL_ID_2", SqlDbType.Int, 18, CheckInteger(oImput.BILL_2_ID))
@@ -197,7 +196,7 @@ Partial Public Class DAL_DB_FINANCE
             AddParameter("@ZAT_BL_ID", SqlDbType.Int, 18, CheckInteger(oImput.BILL_ID))
             AddParameter("@ZAT_TR_ID", SqlDbType.Int, 18, CheckInteger(oImput.TRANSACTION_ID))
             AddParameter("@ZAT_USER_ID", SqlDbType.Int, 18, CheckInteger(oImput.USER_ID))
-            AddParameter("@ZAT_IZLAZNI_RN", SqlDbType.NVarChar, 50, CheckInteger(oImput.BILL_2_ID))
+            AddParameter("@ZAT_IZLAZNI_RN", SqlDbType.NVarChar, 50, CheckString(oImput.BILL_ULAZNI))
             AddParameter("@ZAT_ZT_ID", SqlDbType.Int, 18, CheckInteger(oImput.ZATVARANJE_ID))
             AddParameter("@ZAT_BL_ID_2", SqlDbType.Int, 18, CheckInteger(oImput.BILL_2_ID))
             AddParameter("@ZAT_UR_ID", SqlDbType.Int, 18, CheckInteger(oImput.BILL_ULAZNI_ID))
