@@ -41,9 +41,9 @@ Public Class DAL_DB_RESOURCE
         Catch ex As Exception
 
             ' The rethrow wraps the failure in a plain Exception that keeps the message and the
-            ' original inner exception. Callers therefore cannot catch a provider-specific
-            ' exception type from this class.
-            Throw New Exception(ex.Message, ex.InnerException)
+            ' original exception as its inner exception. Callers therefore cannot catch a
+            ' provider-specific exception type from this class.
+            Throw New Exception(ex.Message, ex)
         End Try
 
         ' The table is declared outside the Try, but a failure rethrows, so the caller never
@@ -111,7 +111,7 @@ Public Class DAL_DB_RESOURCE
             SQL = "RES_RESOURCETYPES_Delete"
             InitializeCommand()
             Call Me.AddParameter("@ID", SqlDbType.Int, 15, iID)
-            RES_RESOURCETYPES_Delete = Me.ExecuteScalar
+            Return Me.ExecuteScalar
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
@@ -414,7 +414,7 @@ Public Class DAL_DB_RESOURCE
             SQL = "RES_ResourceS_Delete"
             InitializeCommand()
             Call Me.AddParameter("@RES_ID", SqlDbType.Int, 15, iID)
-            RES_Resource_Delete = Me.ExecuteScalar
+            Return Me.ExecuteScalar
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
@@ -431,7 +431,7 @@ Public Class DAL_DB_RESOURCE
             ' No parameter is added, so iID does not reach the procedure.
             SQL = "RES_RESOURCES_DeleteAllLocationData"
             InitializeCommand()
-            RES_ResourceS_DeleteAllLocationData = Me.ExecuteScalar
+            Return Me.ExecuteScalar
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
