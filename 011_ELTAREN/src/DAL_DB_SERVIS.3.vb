@@ -76,6 +76,7 @@ Partial Public Class DAL_DB_SERVIS : Inherits DAL_Common
                     Next
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
             End If
 
@@ -148,6 +149,7 @@ Partial Public Class DAL_DB_SERVIS : Inherits DAL_Common
                     Next
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
             End If
             Return iSNO_ID
