@@ -55,12 +55,17 @@ Partial Public Class DAL_DB_SERVIS
             AddParameter("@SN_OPIS_TH", SqlDbType.NVarChar, 1000, CheckString(oSN.SN_OPIS_TH))
             AddParameter("@SN_OPIS_KON", SqlDbType.NVarChar, 1000, CheckString(oSN.SN_OPIS_KON))
 
+            ' ID must be set before the article loop, since every article item is built with
+            ' oSN.ID as its parent.
+            Dim intID As Integer = ExecuteScalar()
+            oSN.ID = intID
+
             ' Offline mode needs both the database setting and the local flag. The replay script
-            ' is queued before the order is saved here, so a failed insert below still leaves a
+            ' is queued only after the order is saved here, so a failed insert above leaves no
             ' queued entry.
             If (G_Postavke_DB.SER_EQUIPMENT_MODE And G_Postavke_LOCAL.SER_EQUIPMENT_MODE_IS_OFFLINE) Then
                 Try
-                    Dim cn_sync As New System.Data.SqlClient.SqlConnection(G_ConString)
+                    Using cn_sync As New System.Data.SqlClient.SqlConnection(G_ConString)
 
                     ' Only the receive date, note, receiving user, type, main equipment and ID_U
                     ' are replayed, and the type is fixed at 5. Quotes in NAPOMENA are doubled
@@ -71,7 +76,7 @@ Partial Public Class DAL_DB_SERVIS
                     Dim sql_comand_sync = "exec SYNC_Insert @SYINC_USER_ID=@SYINC_USER_ID,@SYNC_TITLE=@SYNC_TITLE ,@SYNC_SQL=@SYNC_SQL, @SYNC_OBJECT_TYPE=6, @SYNC_OBJECT_ID_U=@SYNC_OBJECT_ID_U"
 
                     ' The sync entry is written on its own connection, not through Command, so it
-                    ' is committed regardless of what happens to the order save.
+                    ' is committed regardless of what happens to the article rows below.
                     Dim sql_com As New System.Data.SqlClient.SqlCommand(sql_comand_sync, cn_sync)
                     sql_com.Parameters.AddWithValue("@SYINC_USER_ID", oSN.USR_ID_CREATED)
                     sql_com.Parameters.AddWithValue("@SYNC_TITLE", "SRV_SERVISNI_NALOZI_Insert")
@@ -80,15 +85,11 @@ Partial Public Class DAL_DB_SERVIS
                     cn_sync.Open()
                     sql_com.ExecuteNonQuery()
                     cn_sync.Close()
+                    End Using
                 Catch ex As Exception
-
+                    SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             End If
-
-            ' ID must be set before the article loop, since every article item is built with
-            ' oSN.ID as its parent.
-            Dim intID As Integer = ExecuteScalar()
-            oSN.ID = intID
 
 
             ' Rows with ID > 0 already exist and are deleted or updated. New rows are inserted
@@ -239,16 +240,16 @@ Partial Public Class DAL_DB_SERVIS
             AddParameter("@SN_OPIS_DG", SqlDbType.NVarChar, 2000, CheckString(oSN.SN_OPIS_DG))
             AddParameter("@SN_OPIS_TH", SqlDbType.NVarChar, 1000, CheckString(oSN.SN_OPIS_TH))
             AddParameter("@SN_OPIS_KON", SqlDbType.NVarChar, 1000, CheckString(oSN.SN_OPIS_KON))
-            ' Unlike insert, the order is saved before the sync entry is queued. A failed update
+            ' As in insert, the order is saved before the sync entry is queued. A failed update
             ' throws here and queues nothing.
             Dim intID As Integer = ExecuteScalar()
 
 
             ' The sync entry uses the same two-flag condition as insert. Errors in queuing are
-            ' swallowed and do not undo the update.
+            ' shown and do not undo the update.
             If (G_Postavke_DB.SER_EQUIPMENT_MODE And G_Postavke_LOCAL.SER_EQUIPMENT_MODE_IS_OFFLINE) Then
                 Try
-                    Dim cn_sync As New System.Data.SqlClient.SqlConnection(G_ConString)
+                    Using cn_sync As New System.Data.SqlClient.SqlConnection(G_ConString)
 
                     ' The replayed update matches the row by SN_ID_U rather than SN_ID. It sets
                     ' only the receive date, note, type and main equipment, so other edited fields
@@ -266,8 +267,9 @@ Partial Public Class DAL_DB_SERVIS
                     cn_sync.Open()
                     sql_com.ExecuteNonQuery()
                     cn_sync.Close()
+                    End Using
                 Catch ex As Exception
-
+                    SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             End If
 
