@@ -420,12 +420,12 @@ Partial Public Class DAL_DB_SERVIS
             'sync call runs only if the server is offline
             If G_Postavke_DB.SER_EQUIPMENT_MODE And G_Postavke_LOCAL.SER_EQUIPMENT_MODE_IS_OFFLINE Then
 
-                ' Any failure while queueing is caught here, so the local delete's result is still
-                ' returned and the caller is not told that queueing failed.
+                ' Any failure while queueing is passed on to the caller, even though the local
+                ' delete has already run.
                 Try
                     ' The queue insert opens its own connection from G_ConString, separate from
                     ' the base-class command that ran the delete.
-                    Dim cn As New SqlConnection(G_ConString)
+                    Using cn As New SqlConnection(G_ConString)
 
                     ' The queued statement embeds the order's unique id as literal text because it
                     ' is stored and replayed later without parameters. Its procedure name and id
@@ -444,9 +444,10 @@ Partial Public Class DAL_DB_SERVIS
                     cn.Open()
                     cmd.ExecuteNonQuery()
                     cn.Close()
+                    End Using
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
             End If 'If G_Postavke_DB.SER_EQUIPMENT_MODE And G_Postavke_LOCAL.SER_EQUIPMENT_MODE_IS_OFFLINE Then
             '---------------------------------------------------
