@@ -166,7 +166,7 @@ Public Class PROJ_Project
                     If DirectoryExists(GetDocumentPath) = False Then
                         Dim rez As ResultStruct
                         rez = CreateDirectory(GetDocumentPath)
-                        If rez.iCodeID = -1 Then Return rez.sMessage
+                        If rez.iCodeID = -1 Then Return ""
                     End If
                     Return GetDocumentPath
                 End If

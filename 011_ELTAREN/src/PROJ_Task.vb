@@ -427,7 +427,7 @@ Public Class PROJ_Task
                        If Not DirectoryExists(ret) Then
                            Dim result As ResultStruct = mod_IO_Files.CreateDirectory(ret)
                            If result.iCodeID = -1 Then
-                               Return result.sMessage
+                               Return ""
                            End If
                        End If
 

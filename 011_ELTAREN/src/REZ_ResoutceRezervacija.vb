@@ -199,10 +199,8 @@ Public Class REZ_ResoutceRezervacija
                     'ako nema foldera, treba ga kreirati
                     If Not DirectoryExists(sDocPath) Then
                         Dim struct = CreateDirectory(sDocPath)
-                        ' If the folder cannot be created, the error message is returned in place
-                        ' of a path, so a non-empty result is not proof that a folder exists.
                         If struct.iCodeID = -1 Then
-                            Return struct.sMessage
+                            Return ""
                         End If
                     End If
 

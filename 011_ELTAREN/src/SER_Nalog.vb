@@ -681,7 +681,7 @@ Public Class SER_Nalog
                     If Not DirectoryExists(strPath) Then
                         res = CreateDirectory(strPath)
                         If res.iCodeID = -1 Then
-                            Return res.sMessage
+                            Return ""
                         End If
                     End If
                     Return strPath

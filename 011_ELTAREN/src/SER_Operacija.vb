@@ -197,8 +197,7 @@ Public Class SER_Operacija
                 If DirectoryExists(sPath) = False Then
                     Dim oRes = CreateDirectory(sPath)
 
-                    ' On a failed create the error message is returned in place of a path.
-                    If oRes.iCodeID = -1 Then Return oRes.sMessage
+                    If oRes.iCodeID = -1 Then Return ""
                 End If
 
                 Return sPath

@@ -159,7 +159,7 @@ Public Class SER_RADNJA
                 If Not DirectoryExists(Path) Then
                     Dim oResult As ResultStruct = CreateDirectory(Path)
                     If oResult.iCodeID = -1 Then
-                        Return oResult.sMessage
+                        Return ""
                     End If
                 End If
                 Return Path

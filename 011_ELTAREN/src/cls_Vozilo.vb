@@ -57,9 +57,7 @@ Public Class cls_Vozilo
                 If Not DirectoryExists(sDocPath) Then
                     Dim oRes As ResultStruct = mod_IO_Files.CreateDirectory(sDocPath)
                     If oRes.iCodeID = -1 Then
-                        ' On a failed create, the message text is returned in place of a path, so
-                        ' callers get a non-empty string either way.
-                        Return oRes.sMessage
+                        Return ""
                     End If
                 End If
                 Return sDocPath

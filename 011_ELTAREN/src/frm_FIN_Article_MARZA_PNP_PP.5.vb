@@ -347,7 +347,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                 If mod_IO_Files.DirectoryExists(FOLDER) = False Then
                     r = mod_IO_Files.CreateDirectory(FOLDER)
                     If r.iCodeID = -1 Then
-                        Return r.sMessage
+                        Return ""
                     End If
                 End If
                 Return FOLDER

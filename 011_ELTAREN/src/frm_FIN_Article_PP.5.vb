@@ -137,7 +137,7 @@ Partial Public Class frm_FIN_Article_PP
                 If Not DirectoryExists(sPath) Then
                     Dim result = CreateDirectory(sPath)
                     If result.iCodeID = -1 Then
-                        Return result.sMessage
+                        Return ""
                     End If
                 End If
 

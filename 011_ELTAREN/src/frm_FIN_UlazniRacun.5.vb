@@ -251,7 +251,7 @@ Partial Public Class frm_FIN_UlazniRacun
                 If DirectoryExists(sPath) = False Then
                     Dim oResult As ResultStruct = CreateDirectory(sPath)
                     If oResult.iCodeID = -1 Then
-                        Return oResult.sMessage
+                        Return ""
                     End If
                 End If
                 Return sPath

@@ -336,7 +336,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 If DirectoryExists(s_PATH_Ishodiste) = False Then
                     Dim oResult As ResultStruct = CreateDirectory(s_PATH_Ishodiste)
                     If oResult.iCodeID = -1 Then
-                        Return oResult.sMessage
+                        Return ""
                     End If
                 End If
 

@@ -937,9 +937,7 @@ Public Class frm_SER_EQ_WO
             If Not Mod_IO_Files.DirectoryExists(GetDocumentPath_Telravo) Then
                 Dim mResCreate As Mod_IO_Files.ResultStruct = Mod_IO_Files.CreateDirectory(GetDocumentPath_Telravo)
                 If mResCreate.iCodeID = -1 Then
-                    ' If the folder cannot be created, the error message text is returned in place
-                    ' of a path.
-                    GetDocumentPath_Telravo = mResCreate.sMessage
+                    GetDocumentPath_Telravo = ""
                     Exit Function
                 End If
             End If
