@@ -202,7 +202,7 @@ Public Class FIN_SellerOrderArticalItem
             End If
 
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
 
     End Sub
