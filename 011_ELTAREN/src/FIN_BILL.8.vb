@@ -80,7 +80,7 @@ Partial Public Class FIN_Bill
             ' then 000000000001250. The padding expects ToString to give digits only, as it does
             ' for a whole-number product.
             total = Math.Round(Fisk_total, 2)
-            total = total * 100
+            total = Math.Round(total * 100)
             Dim iznosStr As String = total.ToString
 
             retval += iznosStr.PadLeft(15, "0") & vbCrLf ''IZNOS

@@ -317,7 +317,7 @@ Partial Public Class frm_Report
                     ' For example, 123.456 becomes 123.46, then 12346, and is padded to
                     ' "000000000012346" (15 digits).
                     dIznos = Math.Round(dIznos, 2)
-                    dIznos *= 100
+                    dIznos = Math.Round(dIznos * 100)
 
                     Dim sIznos As String = dIznos.ToString.PadLeft(15, "0"c)
                     sTXT &= sIznos & vbCrLf
