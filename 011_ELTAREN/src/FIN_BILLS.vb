@@ -47,7 +47,7 @@ Partial Public Class FIN_Bill
 
     ''' <summary>
     ''' Writes the internal note back to the database with the " -ERN-" tag appended. If
-    ''' BL_DESC_NO_PRINT is Nothing, IndexOf throws, the Catch swallows it and no update is written.
+    ''' BL_DESC_NO_PRINT is Nothing, the tag alone is written. A database error is passed on to the caller.
     ''' </summary>
     Public Sub UpdateBiljeskaWith_DESC_NO_PRINT()
         Try
@@ -55,7 +55,7 @@ Partial Public Class FIN_Bill
             ' The tag is appended only when it is missing, so repeated sends do not stack it:
             ' "Paid cash" becomes "Paid cash -ERN-", and that stays as it is on a second call.
             ' Only the local copy NewBiljeska changes; the field keeps its old text until Refresh.
-            If Not Me.BL_DESC_NO_PRINT.IndexOf("-ERN-") > -1 Then
+            If Me.BL_DESC_NO_PRINT Is Nothing OrElse Not Me.BL_DESC_NO_PRINT.IndexOf("-ERN-") > -1 Then
                 NewBiljeska += " -ERN-"
             End If
 
@@ -63,7 +63,7 @@ Partial Public Class FIN_Bill
             DAL.FIN_BILLS_UpdateBiljeska(Me.ID, NewBiljeska)
             Me.Refresh()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -110,6 +110,8 @@ Partial Public Class FIN_Bill
 
 
             Dim responseString = moj_eracun_response.Content.ReadAsStringAsync().Result
+            moj_eracun_response.Dispose()
+            client.Dispose()
 
             If responseString.Contains("ElectronicId") Then
                 Return True
@@ -117,11 +119,11 @@ Partial Public Class FIN_Bill
 
                 ' The message starts 12 characters after the start of "Messages". If "Messages"
                 ' starts at index 40, the text shown starts at index 52. If the word is absent,
-                ' IndexOf gives -1 and the text from index 11 onward is shown.
+                ' IndexOf gives -1 and the text from index 11 onward is shown, or the whole body if it is shorter.
                 Dim pos1 = responseString.IndexOf("Messages")
-                Dim pos2 = responseString.IndexOf("""", pos1 + 14)
+                Dim pos2 = If(pos1 + 14 <= responseString.Length, responseString.IndexOf("""", pos1 + 14), -1)
 
-                Dim message = responseString.Substring(pos1 + 12)
+                Dim message = If(pos1 + 12 <= responseString.Length, responseString.Substring(pos1 + 12), responseString)
                 Throw New Exception("e-Račun se ne može poslati:" & Chr(10) & message)
 
             End If
@@ -169,15 +171,17 @@ Partial Public Class FIN_Bill
 
 
             Dim responseString = pondi_eracun_response.Content.ReadAsStringAsync().Result
+            pondi_eracun_response.Dispose()
+            client.Dispose()
 
             If responseString.Contains("ElectronicId") Then
                 Return True
             Else
 
                 Dim pos1 = responseString.IndexOf("Messages")
-                Dim pos2 = responseString.IndexOf("""", pos1 + 14)
+                Dim pos2 = If(pos1 + 14 <= responseString.Length, responseString.IndexOf("""", pos1 + 14), -1)
 
-                Dim message = responseString.Substring(pos1 + 12)
+                Dim message = If(pos1 + 12 <= responseString.Length, responseString.Substring(pos1 + 12), responseString)
                 Throw New Exception("e-Račun se ne može poslati:" & Chr(10) & message)
 
             End If
@@ -223,6 +227,7 @@ Partial Public Class FIN_Bill
             myHttpWebRequest.ContentLength = byteArray.Length
             Dim datastream As Stream = myHttpWebRequest.GetRequestStream()
             datastream.Write(byteArray, 0, byteArray.Length)
+            datastream.Close()
 
             ' HttpWebRequest.GetResponse throws a WebException for 4xx and 5xx codes. Those
             ' replies go to the WebException handler, not to the status check below.
@@ -231,6 +236,7 @@ Partial Public Class FIN_Bill
             Dim istream_out As Stream = _RESPONSE.GetResponseStream()
             Dim responseReaderPondi As New StreamReader(istream_out)
             Dim responsePondi As String = responseReaderPondi.ReadToEnd()
+            responseReaderPondi.Close()
 
             ' Only success codes other than 200, such as 201 or 204, reach this branch.
             If _RESPONSE.StatusCode <> HttpStatusCode.OK Then
@@ -310,12 +316,14 @@ Partial Public Class FIN_Bill
             myHttpWebRequest.ContentLength = byteArray.Length
             Dim datastream As Stream = myHttpWebRequest.GetRequestStream()
             datastream.Write(byteArray, 0, byteArray.Length)
+            datastream.Close()
 
             _RESPONSE = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
 
             Dim istream_out As Stream = _RESPONSE.GetResponseStream()
             Dim responseReaderPondi As New StreamReader(istream_out)
             Dim responsePondi As String = responseReaderPondi.ReadToEnd()
+            responseReaderPondi.Close()
 
             If _RESPONSE.StatusCode <> HttpStatusCode.OK Then
                 Throw New Exception("e-Račun se ne može poslati:" & vbLf & responsePondi)
@@ -382,12 +390,14 @@ Partial Public Class FIN_Bill
             myHttpWebRequest.ContentLength = byteArray.Length
             Dim datastream As Stream = myHttpWebRequest.GetRequestStream()
             datastream.Write(byteArray, 0, byteArray.Length)
+            datastream.Close()
 
             _RESPONSE = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
 
             Dim istream_out As Stream = _RESPONSE.GetResponseStream()
             Dim responseReaderPondi As New StreamReader(istream_out)
             Dim responsePondi As String = responseReaderPondi.ReadToEnd()
+            responseReaderPondi.Close()
 
             If _RESPONSE.StatusCode <> HttpStatusCode.OK Then
                 Throw New Exception("e-Račun se ne može poslati:" & vbLf & responsePondi)
@@ -448,6 +458,7 @@ Partial Public Class FIN_Bill
 
             Dim client As New HttpClient()
             Dim content = New StringContent(infoJson, Encoding.UTF8, "application/json")
+            client.Dispose()
 
             Dim moj_eracun_end_point
 
@@ -467,12 +478,14 @@ Partial Public Class FIN_Bill
             myHttpWebRequest.ContentLength = byteArray.Length
             Dim datastream As Stream = myHttpWebRequest.GetRequestStream()
             datastream.Write(byteArray, 0, byteArray.Length)
+            datastream.Close()
 
             _RESPONSE = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
 
             Dim istream_out As Stream = _RESPONSE.GetResponseStream()
             Dim responseReader As New StreamReader(istream_out)
             Dim response As String = responseReader.ReadToEnd()
+            responseReader.Close()
 
             If _RESPONSE.StatusCode <> HttpStatusCode.OK Then
                 Throw New Exception("e-Račun se ne može poslati:" & vbLf & response)
@@ -549,12 +562,14 @@ Partial Public Class FIN_Bill
             myHttpWebRequest.ContentLength = byteArray.Length
             Dim datastream As Stream = myHttpWebRequest.GetRequestStream()
             datastream.Write(byteArray, 0, byteArray.Length)
+            datastream.Close()
 
             _RESPONSE = DirectCast(myHttpWebRequest.GetResponse(), HttpWebResponse)
 
             Dim istream_out As Stream = _RESPONSE.GetResponseStream()
             Dim responseReaderPondi As New StreamReader(istream_out)
             Dim responsePondi As String = responseReaderPondi.ReadToEnd()
+            responseReaderPondi.Close()
 
             If _RESPONSE.StatusCode <> HttpStatusCode.OK Then
                 Throw New Exception("e-Račun se ne može poslati:" & vbLf & responsePondi)
