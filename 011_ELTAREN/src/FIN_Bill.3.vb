@@ -147,6 +147,9 @@ Partial Public Class FIN_Bill
                     var_SMS_TEMPLATE = var_SMS_TEMPLATE.Replace(find_STR, repl_STR)
                 End If
 
+            Else
+                MessageBox.Show("Nije postavljen predložak SMS-a", "INFO", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
             End If
 
             t = New TelravoLic()
@@ -269,6 +272,8 @@ Partial Public Class FIN_Bill
             l = m_dtArticals.Rows.Count
 
             PN_IZNOS = 0
+            BL_PP_MARZA_TOTAL_IZNOS = 0
+            BL_PP_MARZA_TOTAL_NABAVA = 0
 
             For i = 0 To l - 1
                 ' PN_IZNOS is the sum of BA_PN × BA_COUNT. Example: 2.50 × 4 = 10.
@@ -352,7 +357,7 @@ Partial Public Class FIN_Bill
             End While
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -380,6 +385,9 @@ Partial Public Class FIN_Bill
 
             PN_IZNOS = 0
             POPUST = 0
+            BL_IS_PP_MARZA = False
+            BL_PP_MARZA_TOTAL_IZNOS = 0
+            BL_PP_MARZA_TOTAL_NABAVA = 0
 
             For i = 0 To l - 1
                 If Not GetValue(dtImput.Rows(i), "DELETED") Then
@@ -396,8 +404,8 @@ Partial Public Class FIN_Bill
                     End If
 
                     If CBool(GetValue(dtImput.Rows(i), "HAVE_PP_MARZA")) Then
-                        ' This flag is only ever set here, never cleared, so it stays True from an
-                        ' earlier call.
+                        ' This flag is cleared before the loop and set here for any remaining
+                        ' margin item.
                         BL_IS_PP_MARZA = True
                     End If
 
@@ -436,8 +444,9 @@ Partial Public Class FIN_Bill
                 If bl_tax_value = 0 Then
                     Dim t As BASE_TAX
                     t = GetTaxByID(TAX_ID_AVANS)
-                    ' OSLOBODJENJA_DTable is not rebuilt in this method, so this row is added to
-                    ' whatever table the last full recalculation left.
+                    ' OSLOBODJENJA_DTable is emptied here, keeping its columns, so this row is the
+                    ' only exemption row.
+                    OSLOBODJENJA_DTable = OSLOBODJENJA_DTable.Clone()
                     dr = OSLOBODJENJA_DTable.Rows.Add()
                     dr("OSL_desc") = t.TAX_OPIS
                     dr("OSL_osnovica") = bl_iznos
