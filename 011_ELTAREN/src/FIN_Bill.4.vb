@@ -8,9 +8,8 @@ Partial Public Class FIN_Bill
     ''' </summary>
     Private Sub PDV_PNP_DT_AddOrUpdate_Item(inRow As DataRow, Optional IS_AVANS_ITEM As Boolean = False)
         Dim isAdded As Boolean = False
-        ' Reset on every call, so after a series of rows this holds only the last row's
-        ' margin-scheme total, while BL_PP_MARZA_TOTAL_NABAVA keeps adding across calls.
-        Me.BL_PP_MARZA_TOTAL_IZNOS = 0
+        ' Like BL_PP_MARZA_TOTAL_NABAVA, the margin-scheme total adds up over the rows; the
+        ' recapitulation resets both before its first row.
 
         Dim i As Integer
         Dim PDV_value, PDV_Iznos, PDV_osnovica As Double
@@ -178,8 +177,6 @@ Partial Public Class FIN_Bill
 
             Dim OSL_Osnovica As String = ""
 
-            Me.BL_PP_MARZA_TOTAL_IZNOS = 0
-
             If IS_AVANS_ITEM = True Then
 
                 PDV_value = mod_Global.GetValue(inRow, "TAX_VALUE")
@@ -193,7 +190,6 @@ Partial Public Class FIN_Bill
 
                 Dim BA_PP_MARZA_NABAVNA_CIJENA As Double = mod_Global.GetValue(inRow, "BA_PP_MARZA_NABAVNA_CIJENA")
                 Dim BA_COUNT As Double = mod_Global.GetValue(inRow, "BA_COUNT")
-                Me.BL_PP_MARZA_TOTAL_NABAVA += (BA_PP_MARZA_NABAVNA_CIJENA * BA_COUNT)
 
 
                 Dim BA_PN As Double = mod_Global.GetValue(inRow, "BA_PN")
@@ -220,8 +216,6 @@ Partial Public Class FIN_Bill
                             PDV_Iznos = 0
                             PDV_osnovica = 0
                         Else
-                            Me.BL_PP_MARZA_TOTAL_IZNOS += (BA_MPC_WITH_DISCOUNT * BA_COUNT)
-
                             PDV_Iznos = RoundDecimal((RoundDecimal(BA_COUNT * (BA_MPC_WITH_DISCOUNT - BA_PP_MARZA_NABAVNA_CIJENA - BA_PN), 2) * PDV_value) / (PDV_value + 100), 2)
 
 
@@ -244,8 +238,6 @@ Partial Public Class FIN_Bill
                             PDV_Iznos = 0
                             PDV_osnovica = 0
                         Else
-                            Me.BL_PP_MARZA_TOTAL_IZNOS += ((BA_PRICE_WITH_DISCOUNT + ((BA_PRICE_WITH_DISCOUNT * mod_Global.GetValue(inRow, "TAX_VALUE")) / 100) + BA_PN) * BA_COUNT)
-
                             PDV_osnovica = (BA_PRICE_WITH_DISCOUNT - BA_PP_MARZA_NABAVNA_CIJENA) * BA_COUNT
                             PDV_Iznos = ((mod_Global.GetValue(inRow, "TAX_VALUE") * PDV_osnovica) / 100)
                         End If
@@ -293,7 +285,6 @@ Partial Public Class FIN_Bill
     ''' </summary>
     Private Sub PDV_PNP_DT_AddOrUpdate_Item_EDIT_MODE(inRow As DataRow, Optional IS_AVANS_ITEM As Boolean = False)
         Dim isAdded As Boolean = False
-        Me.BL_PP_MARZA_TOTAL_IZNOS = 0
         Dim i As Integer
         'pdv value i vrijednost osnovice
         Dim PDV_value, PDV_Iznos, PDV_osnovica As Double
@@ -311,8 +302,8 @@ Partial Public Class FIN_Bill
             Dim QUANTITY As Double = mod_Global.GetValue(inRow, "QUANTITY")
 
             Me.BL_PP_MARZA_TOTAL_NABAVA += (BA_PP_MARZA_NABAVNA_CIJENA * QUANTITY)
-            ' This is only ever set to True here; a bill with no margin rows keeps its previous
-            ' value.
+            ' This is only ever set to True here; RekapitulacijaPoreza_EDIT_MODE clears it before
+            ' the rows, so a bill with no margin rows ends with False.
             If BA_PP_MARZA_NABAVNA_CIJENA <> 0 Then Me.BL_IS_PP_MARZA = True
 
             Dim pn As Double = mod_Global.GetValue(inRow, "ART_PN")
@@ -351,8 +342,8 @@ Partial Public Class FIN_Bill
                     PNP_Iznos = (PNP_value * PNP_osnovica) / 100
                 Else
                     Dim BA_PRICE_WITH_DISCOUNT As Double = BA_PRICE * (1 - (BA_DISCOUNT) / 100)
-                    PDV_osnovica = PDV_value
-                    PNP_osnovica = PNP_value
+                    PDV_osnovica = mod_Global.GetValue(inRow, "TOTAL")
+                    PNP_osnovica = mod_Global.GetValue(inRow, "TOTAL")
 
                     If BA_PRICE_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA Then
 
@@ -439,10 +430,11 @@ Partial Public Class FIN_Bill
     End Sub
     Public Sub AutoTransferProlazno()
         Try
-            ' Insert returns without waiting for this. A thread created this way is a foreground
+            ' Insert waits for this to finish before it goes on. A thread created this way is a foreground
             ' thread, so the process stays alive until the transfer ends.
             Dim myThread As System.Threading.Thread = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf AutoTransfer))
             myThread.Start()
+            myThread.Join()
         Catch ex As Exception
 
         End Try

@@ -231,15 +231,14 @@ Public Class RM_Document
     End Sub
 
     ''' <summary>
-    ''' Starts AutoTransfer on a new thread and returns at once, so Insert, Update and Delete never
-    ''' wait for the transfer. The thread is not a background thread, so the process does not end
-    ''' until it finishes.
+    ''' Runs AutoTransfer on a new thread and waits for it, so Insert, Update and Delete go on only
+    ''' after the transfer.
     ''' </summary>
     Public Sub AutoTransferProlazno()
         Try
             Dim myThread As New System.Threading.Thread(AddressOf AutoTransfer)
             myThread.Start()
-
+            myThread.Join()
         Catch ex As Exception
 
         End Try
@@ -247,9 +246,8 @@ Public Class RM_Document
 
     ''' <summary>
     ''' Moves all stock from SKLADISTE_ID to the default goods warehouse, then reloads this header.
-    ''' It runs on its own thread, so the Refresh at the end rewrites this object's fields while the
-    ''' caller may be using it. An exception here ends the transfer without a message; the caller
-    ''' has already returned.
+    ''' It runs on its own thread, which the caller waits for. An exception here ends the transfer
+    ''' without a message.
     ''' </summary>
     Public Sub AutoTransfer()
         Dim oDB As DAL_DB_SKLADISTA = New DAL_DB_SKLADISTA(G_ConString)
