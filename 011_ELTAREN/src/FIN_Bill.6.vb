@@ -89,12 +89,11 @@ Partial Public Class FIN_Bill
             End If
 
 
-            ' When both a company and a contact are set, the contact's email and name replace the
-            ' company's. An empty contact email then makes the email check below throw, even if
-            ' the company has an email.
+            ' When both a company and a contact are set, the contact's name replaces the
+            ' company's, and so does the contact's email when it is not empty.
             If COMPANY_ID > 0 And CONTACT_ID <> Nothing Then
                 Dim contact2 As New BASE_Contact(CONTACT_ID)
-                CompanyEMail = contact2.Email
+                If contact2.Email <> "" Then CompanyEMail = contact2.Email
                 CompanyContactName = (contact2.FIRST_NAME + " " + contact2.FamilyName).Trim
             End If
 
@@ -110,6 +109,7 @@ Partial Public Class FIN_Bill
 
             CompanyName = RemoveIllegalXMLCharacters(CompanyName)
             CompanyAdressStret = RemoveIllegalXMLCharacters(CompanyAdressStret)
+            CompanyAddressCity = System.Security.SecurityElement.Escape(CompanyAddressCity)
 
             Dim ublInvoice As New XmlDocument
             ' The whole invoice is assembled as text and parsed once by LoadXml at the end. Any
@@ -151,11 +151,11 @@ Partial Public Class FIN_Bill
             ' is written.
             If BL_PARTNER_NARUDZBA_BR <> "" Then
                 str.Append("<cac:OrderReference>")
-                str.Append("   <cbc:ID>" + BL_PARTNER_NARUDZBA_BR + "</cbc:ID>")
+                str.Append("   <cbc:ID>" + System.Security.SecurityElement.Escape(BL_PARTNER_NARUDZBA_BR) + "</cbc:ID>")
                 str.Append("</cac:OrderReference>  ")
             ElseIf SO_PARTNER_NARUDZBA_BR <> "" Then
                 str.Append("<cac:OrderReference>")
-                str.Append("   <cbc:ID>" + SO_PARTNER_NARUDZBA_BR + "</cbc:ID>")
+                str.Append("   <cbc:ID>" + System.Security.SecurityElement.Escape(SO_PARTNER_NARUDZBA_BR) + "</cbc:ID>")
                 str.Append("</cac:OrderReference>  ")
             End If
 
@@ -522,7 +522,7 @@ Partial Public Class FIN_Bill
                         str.Append(" <cac:TaxCategory> ")
                         str.Append(" <cbc:ID>E</cbc:ID> ") 'Klasificirajte kategorije PDV-a sa globalnim identifikatorom - oslobođeno -izvoz
                         str.Append(" <cbc:Percent>0</cbc:Percent> ")
-                        str.Append(" <cbc:TaxExemptionReason>" + DESCRIPTION + "</cbc:TaxExemptionReason> ")
+                        str.Append(" <cbc:TaxExemptionReason>" + System.Security.SecurityElement.Escape(DESCRIPTION) + "</cbc:TaxExemptionReason> ")
                         str.Append(" <cac:TaxScheme> ")
                         str.Append(" <cbc:ID>VAT</cbc:ID> ")
                         str.Append(" </cac:TaxScheme>")
@@ -707,7 +707,7 @@ Partial Public Class FIN_Bill
                     ART_SIFRA = ""
                     ART_SIFRA_DOBAVLJACA = ""
 
-                    ART_OPIS = DESCRIPTION
+                    ART_OPIS = System.Security.SecurityElement.Escape(DESCRIPTION)
 
                     If TAX_IS_PP_MARZA > 0 Then
                         BA_PDV_POPUST = 0
@@ -777,13 +777,13 @@ Partial Public Class FIN_Bill
 
                 ' The discount percent becomes a fraction and the base is price × count. Example:
                 ' 10% on 3 pieces at 20 writes 0.1 as the multiplier and 60 as the base, with
-                ' BA_TOTAL as the amount.
+                ' the base less BA_TOTAL as the amount.
                 If BA_DISCOUNT <> 0 Then
                     str.Append("<cac:AllowanceCharge>")
                     str.Append("<cbc:ChargeIndicator>false</cbc:ChargeIndicator>")
                     str.Append(" <cbc:AllowanceChargeReason>POPUST</cbc:AllowanceChargeReason> ")
                     str.Append("<cbc:MultiplierFactorNumeric>" + Get_String_Double_WebService(BA_DISCOUNT / 100) + "</cbc:MultiplierFactorNumeric>")
-                    str.Append(" <cbc:Amount currencyID =""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" + Get_String_Double_WebService(BA_TOTAL) + "</cbc:Amount>")
+                    str.Append(" <cbc:Amount currencyID =""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" + Get_String_Double_WebService(RoundDecimal(BA_PRICE * BA_COUNT - BA_TOTAL, 2)) + "</cbc:Amount>")
                     str.Append("<cbc:BaseAmount currencyID=""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" + Get_String_Double_WebService(BA_PRICE * BA_COUNT) + "</cbc:BaseAmount>")
                     str.Append("</cac:AllowanceCharge>")
                 End If
@@ -853,7 +853,7 @@ Partial Public Class FIN_Bill
                                 str.Append("<cac:ClassifiedTaxCategory>")
                                 str.Append(" <cbc:ID>E</cbc:ID> ") 'Klasificirajte kategorije PDV-a sa globalnim identifikatorom - oslobođeno
                                 str.Append(" <cbc:Percent>0</cbc:Percent> ")
-                                str.Append(" <cbc:TaxExemptionReason>" + DESCRIPTION + "</cbc:TaxExemptionReason> ")
+                                str.Append(" <cbc:TaxExemptionReason>" + System.Security.SecurityElement.Escape(DESCRIPTION) + "</cbc:TaxExemptionReason> ")
                                 str.Append(" <cac:TaxScheme> ")
                                 str.Append(" <cbc:ID>VAT</cbc:ID> ")
                                 str.Append("</cac:TaxScheme>")
@@ -897,6 +897,7 @@ Partial Public Class FIN_Bill
         Catch ex As Exception
             ' The new exception keeps only the message, so the original stack trace is lost to
             ' callers.
+            Greska = ex.ToString()
             WriteTxt_eRN(Greska)
             Throw New Exception("Greška GetXML!  Greška: " + ex.Message)
         End Try
