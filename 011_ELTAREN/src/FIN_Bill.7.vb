@@ -133,10 +133,11 @@ Partial Public Class FIN_Bill
 
 
 
-            ' Only the name and street go through RemoveIllegalXMLCharacters; town, ZIP and email
-            ' are written as they are.
+            ' Only the name and street go through RemoveIllegalXMLCharacters, and the town is
+            ' escaped; ZIP and email are written as they are.
             sNAME = RemoveIllegalXMLCharacters(sNAME)
             sSTREET = RemoveIllegalXMLCharacters(sSTREET)
+            sTOWN = System.Security.SecurityElement.Escape(sTOWN)
 
             ' Filled only inside the HRFISK20 block, in the pass-through branch of the exemption
             ' loop. When that block or branch is not written it stays 0, so LineExtensionAmount,
@@ -671,10 +672,9 @@ Partial Public Class FIN_Bill
                 End If
             End If
 
-            ' DESCRIPTION is written unescaped and is also the line name of an advance bill, so it
-            ' must be free of XML markup characters.
+            ' DESCRIPTION is escaped when written, here and as the line name of an advance bill.
             If DESCRIPTION <> "" Then
-                sXML.Append("<cbc:Note>" & DESCRIPTION & "</cbc:Note>")
+                sXML.Append("<cbc:Note>" & System.Security.SecurityElement.Escape(DESCRIPTION) & "</cbc:Note>")
             End If
             sXML.Append("<cbc:DocumentCurrencyCode>" & G_Postavke_DB.BASE_VALUTA_ISO & "</cbc:DocumentCurrencyCode>")
 
@@ -682,11 +682,11 @@ Partial Public Class FIN_Bill
             ' SO_PARTNER_NARUDZBA_BR.
             If Me.BL_PARTNER_NARUDZBA_BR() <> "" Then
                 sXML.Append("<cac:OrderReference>")
-                sXML.Append("   <cbc:ID>" & Me.BL_PARTNER_NARUDZBA_BR() & "</cbc:ID>")
+                sXML.Append("   <cbc:ID>" & System.Security.SecurityElement.Escape(Me.BL_PARTNER_NARUDZBA_BR()) & "</cbc:ID>")
                 sXML.Append("</cac:OrderReference>  ")
             ElseIf Me.SO_PARTNER_NARUDZBA_BR() <> "" Then
                 sXML.Append("<cac:OrderReference>")
-                sXML.Append("   <cbc:ID>" & Me.SO_PARTNER_NARUDZBA_BR() & "</cbc:ID>")
+                sXML.Append("   <cbc:ID>" & System.Security.SecurityElement.Escape(Me.SO_PARTNER_NARUDZBA_BR()) & "</cbc:ID>")
                 sXML.Append("</cac:OrderReference>  ")
             End If
 
@@ -1366,8 +1366,11 @@ Partial Public Class FIN_Bill
 
                         ' Outside VAT this subtotal is always written, even with a base of 0. The
                         ' HRFISK20 counterpart takes its reason from FIN_NOT_IN_PDV_TEXT instead.
+                        Dim NETO_NP As Double = sum_osnovica_osl
+                        If NETO_NP = 0 Then NETO_NP = MODIFIKATOR
+                        If BS_ID() = 19 Then NETO_NP = -NETO_NP
                         sXML.Append(" <cac:TaxSubtotal>")
-                        sXML.Append(" <cbc:TaxableAmount currencyID = """ & G_Postavke_DB.BASE_VALUTA_ISO & """ >" & Get_String_Double_WebService(sum_osnovica_osl) & "</cbc:TaxableAmount> ")
+                        sXML.Append(" <cbc:TaxableAmount currencyID = """ & G_Postavke_DB.BASE_VALUTA_ISO & """ >" & Get_String_Double_WebService(NETO_NP) & "</cbc:TaxableAmount> ")
                         sXML.Append(" <cbc:TaxAmount currencyID = """ & G_Postavke_DB.BASE_VALUTA_ISO & """ >0</cbc:TaxAmount> ")
                         sXML.Append(" <cac:TaxCategory> ")
                         sXML.Append(" <cbc:ID>E</cbc:ID> ")
@@ -1553,7 +1556,7 @@ Partial Public Class FIN_Bill
                     TAX_ID_ORIG = G_Postavke_DB.DEFAULT_TAX_ID
 
                     ART_BAR_KOD = ""
-                    ART_NAME = DESCRIPTION
+                    ART_NAME = System.Security.SecurityElement.Escape(DESCRIPTION)
                     ART_SIFRA = ""
                     ART_SIFRA_DOBAVLJACA = ""
                     ART_SIFRA_KPD = ""
@@ -1674,13 +1677,13 @@ Partial Public Class FIN_Bill
 
 
                     ' The discount is a percent, so 10 gives factor 0.1. BaseAmount is unit price
-                    ' times count, e.g. 50 × 2 = 100, and Amount is LINE_AMOUNT.
+                    ' times count, e.g. 50 × 2 = 100, and Amount is base times factor, e.g. 10.
                     If discount <> 0 Then
                         sXML.Append("<cac:AllowanceCharge>")
                         sXML.Append("<cbc:ChargeIndicator>false</cbc:ChargeIndicator>")
                         sXML.Append(" <cbc:AllowanceChargeReason>POPUST</cbc:AllowanceChargeReason> ")
                         sXML.Append("<cbc:MultiplierFactorNumeric>" & Get_String_Double_WebService(discount / 100) & "</cbc:MultiplierFactorNumeric>")
-                        sXML.Append(" <cbc:Amount currencyID =""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" & Get_String_Double_WebService(LINE_AMOUNT) & "</cbc:Amount>")
+                        sXML.Append(" <cbc:Amount currencyID =""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" & Get_String_Double_WebService(mod_Functions.RoundDecimal(net_ART_PRICE * COUNT * discount / 100, 2)) & "</cbc:Amount>")
                         sXML.Append("<cbc:BaseAmount currencyID=""" & G_Postavke_DB.BASE_VALUTA_ISO & """>" & Get_String_Double_WebService(net_ART_PRICE * COUNT) & "</cbc:BaseAmount>")
                         sXML.Append("</cac:AllowanceCharge>")
 
@@ -1858,7 +1861,7 @@ Partial Public Class FIN_Bill
             err = sXML.ToString
             ' LoadXml rejects malformed XML. A raw & or < in any field written unescaped ends here
             ' with an XmlException, which the Catch logs together with the text. Such fields
-            ' include the description, town, order number, attachment name and exemption reason.
+            ' include the attachment name and exemption reason.
             XMLDOC.LoadXml(err)
             Return XMLDOC
 
