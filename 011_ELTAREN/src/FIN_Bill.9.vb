@@ -195,11 +195,13 @@ Partial Public Class FIN_Bill
     Public Sub FillResultData()
         Try
             ' The fields are filled in this order: time, error, then JIR. If one step throws, the
-            ' later fields keep their previous values and only the log entry records it.
+            ' JIR is cleared and the error field holds the exception message.
             Fisk_fis_vrijeme_obrade = XML_DohvatiVrijemeObrade()
             Fisk_greska = XML_DohvatiGresku()
             Fisk_fis_jir = XML_DohvatiJIR()
         Catch ex As Exception
+            Fisk_fis_jir = Nothing
+            Fisk_greska = ex.Message
             ErrorFileWrite("77090432" & vbNewLine &
                            ex.ToString)
         End Try
@@ -470,9 +472,8 @@ Partial Public Class FIN_Bill
             ' returned for this one.
             Me.m_SEND_OK = False
 
-            ' If BL_DESC_NO_PRINT is Nothing, IndexOf throws and the outer Catch returns False
-            ' without sending.
-            If Me.BL_DESC_NO_PRINT.IndexOf("-ERN-") > -1 Or Me.BL_FISK2_ID <> "" Then
+            ' A BL_DESC_NO_PRINT of Nothing counts as a note without the tag.
+            If (Me.BL_DESC_NO_PRINT IsNot Nothing AndAlso Me.BL_DESC_NO_PRINT.IndexOf("-ERN-") > -1) Or Me.BL_FISK2_ID <> "" Then
                 If MessageBox.Show("Već je kreiran e-Račun. Želite li ponovo pokrenuti slanje?", "Upit",
                                            MessageBoxButtons.YesNo,
                                            MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
@@ -490,8 +491,8 @@ Partial Public Class FIN_Bill
                 If MessageBox.Show("Želite li dodati pdf prilog računu?", "Upit",
                                                MessageBoxButtons.YesNo,
                                                MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    ' Any failure while picking or reading attachments is swallowed here. The send
-                    ' continues with whatever rows were collected before the failure.
+                    ' Any failure while picking or reading attachments is shown to the user and
+                    ' the send is not started.
                     Try
                         Control.CheckForIllegalCrossThreadCalls = False
 
@@ -526,7 +527,10 @@ Partial Public Class FIN_Bill
                             oROW("DATE") = File.GetCreationTime(sFILE_NAME_AND_PATH)
                         Next
                     Catch ex As Exception
-
+                        MessageBox.Show("Greška pri dodavanju priloga: " & ex.Message, "Info",
+                                               MessageBoxButtons.OK,
+                                               MessageBoxIcon.Information)
+                        Exit Function
                     End Try
                 End If
 
@@ -554,6 +558,10 @@ Partial Public Class FIN_Bill
             Send_E_RACUN = Me.m_SEND_OK
 
         Catch ex As Exception
+            Me.m_SEND_MESSAGE = ex.Message
+            MessageBox.Show(ex.Message, "Info",
+                                       MessageBoxButtons.OK,
+                                       MessageBoxIcon.Information)
             Send_E_RACUN = False
         End Try
     End Function
