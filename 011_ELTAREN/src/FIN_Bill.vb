@@ -527,6 +527,7 @@ Partial Public Class FIN_Bill
     Sub CheckIsBillOK_MP()
         Try
             Me.BILL_TYPE_ID = 7
+            Dim IS_PP_MARZA As Boolean = Me.BL_IS_PP_MARZA
             Me.BL_IS_PP_MARZA = False
             Dim BL_VRIJEDNOST_DOKUMENTA As Double = 0
             Dim BL_PP_MARZA_IZNOS_DOKUMENTA As Double = 0
@@ -542,7 +543,7 @@ Partial Public Class FIN_Bill
                 ' Each row is rounded to 2 decimals before it is added, so the document value is a
                 ' sum of rounded rows. Example: 3 x 2.499 = 7.497 adds 7.50.
                 BL_VRIJEDNOST_DOKUMENTA += mod_Functions.RoundDecimal((mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") * mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_COUNT")), 2)
-                If BL_IS_PP_MARZA = True Then
+                If IS_PP_MARZA = True Then
                     If mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") > mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_PP_MARZA_NABAVNA_CIJENA") Then
                         BL_PP_MARZA_IZNOS_DOKUMENTA += mod_Functions.RoundDecimal((mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_COUNT") * (mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") - mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_PP_MARZA_NABAVNA_CIJENA") - BA_PN_) * mod_Global.GetValue(Me.dtArticals.Rows(i), "TAX_VALUE")) / (mod_Global.GetValue(Me.dtArticals.Rows(i), "TAX_VALUE") + 100), 2)
                     End If
@@ -571,6 +572,10 @@ Partial Public Class FIN_Bill
             ' not toward the tax or PNP amounts.
             BL_VRIJEDNOST_DOKUMENTA += mod_Functions.RoundDecimal(Me.PP_IZNOS, 2)
             BL_VRIJEDNOST_DOKUMENTA_BEZ_MARZA = mod_Functions.RoundDecimal(BL_VRIJEDNOST_DOKUMENTA_BEZ_MARZA, 2)
+            Me.PDV = BL_PP_MARZA_IZNOS_DOKUMENTA
+            Me.PNP = BL_NAKNADA_MARZA_IZNOS_DOKUMENTA
+            Me.PRICE_TOTAL = BL_VRIJEDNOST_DOKUMENTA
+            Me.PRICE = mod_Functions.RoundDecimal(BL_VRIJEDNOST_DOKUMENTA - mod_Functions.RoundDecimal(Me.PP_IZNOS, 2) - BL_PP_MARZA_IZNOS_DOKUMENTA - BL_NAKNADA_MARZA_IZNOS_DOKUMENTA - BL_EKO_NAKNADA, 2)
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -617,6 +622,10 @@ Partial Public Class FIN_Bill
             ' 0 = 31.88. The eco fee is added without its own rounding.
             BL_VRIJEDNOST_DOKUMENTA = BL_VRIJEDNOST_DOKUMENTA + BL_PP_MARZA_IZNOS_DOKUMENTA + BL_NAKNADA_MARZA_IZNOS_DOKUMENTA + BL_EKO_NAKNADA + mod_Functions.RoundDecimal(Me.PP_IZNOS, 2)
             BL_VRIJEDNOST_DOKUMENTA_BEZ_MARZA = mod_Functions.RoundDecimal(BL_VRIJEDNOST_DOKUMENTA_BEZ_MARZA, 2)
+            Me.PDV = BL_PP_MARZA_IZNOS_DOKUMENTA
+            Me.PNP = BL_NAKNADA_MARZA_IZNOS_DOKUMENTA
+            Me.PRICE_TOTAL = BL_VRIJEDNOST_DOKUMENTA
+            Me.PRICE = mod_Functions.RoundDecimal(BL_VRIJEDNOST_DOKUMENTA - mod_Functions.RoundDecimal(Me.PP_IZNOS, 2) - BL_PP_MARZA_IZNOS_DOKUMENTA - BL_NAKNADA_MARZA_IZNOS_DOKUMENTA - BL_EKO_NAKNADA, 2)
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
