@@ -589,7 +589,7 @@ Public Class FIN_Offer
             ukupanizosNumber = Math.Round(ukupanizosNumber, 2)
             ' The amount is written in cents and padded to 15 digits: 123.456 rounds to 123.46,
             ' which becomes 12346 and then "000000000012346".
-            ukupanizosNumber = ukupanizosNumber * 100
+            ukupanizosNumber = Math.Round(ukupanizosNumber * 100)
             Dim ukupanIznos As String = ukupanizosNumber.ToString.PadLeft(15, "0"c)
             BARCODE_TXT = BARCODE_TXT & ukupanIznos & vbCrLf
             BARCODE_TXT = BARCODE_TXT & PLATITELJ_LONG & vbCrLf
@@ -686,6 +686,8 @@ Public Class FIN_Offer
             n = m_dtArticals.Rows.Count
             Dim blnContinu As Boolean
             PN_IZNOS = 0
+            PP_MARZA_TOTAL_IZNOS = 0
+            PP_MARZA_TOTAL_NABAVA = 0
             For i = 0 To n - 1
                 ' PN_IZNOS is the per-unit PN times the quantity, summed over the articles: PN
                 ' 0.50 with qty 4 adds 2.00.
@@ -744,6 +746,8 @@ Public Class FIN_Offer
             Dim blnContinu As Boolean
             PN_IZNOS = 0
             POPUST = 0
+            PP_MARZA_TOTAL_IZNOS = 0
+            PP_MARZA_TOTAL_NABAVA = 0
             For i = 0 To n - 1
                 If Not GetValue(dtImput.Rows(i), "DELETED") Then
                     PN_IZNOS += GetValue(dtImput.Rows(i), "ART_PN") * GetValue(dtImput.Rows(i), "QUANTITY")
@@ -823,7 +827,6 @@ Public Class FIN_Offer
     ''' </summary>
     Private Sub PDV_PNP_DT_AddOrUpdate_Item(ByVal inRow As DataRow, Optional ByVal IS_AVANS_ITEM As Boolean = False)
         Dim RowIsExists As Boolean = False
-        PP_MARZA_TOTAL_IZNOS = 0
         Dim ROW_PDV_ITEM_INDEX As Integer
         Dim ROW_PDV_OSNOVICA, ROW_PDV_IZNOS As Double
         Dim ROW_PNP_ITEM_INDEX As Integer
@@ -954,7 +957,6 @@ Public Class FIN_Offer
     ''' </summary>
     Private Sub PDV_PNP_DT_AddOrUpdate_Item_EDIT_MODE(ByVal inRow As DataRow, Optional ByVal IS_AVANS_ITEM As Boolean = False)
         Dim RowIsExists As Boolean = False
-        PP_MARZA_TOTAL_IZNOS = 0
         Dim ROW_PDV_ITEM_INDEX As Integer
         Dim ROW_PDV_OSNOVICA, ROW_PDV_IZNOS As Double
         Dim ROW_PNP_ITEM_INDEX As Integer
@@ -1016,8 +1018,8 @@ Public Class FIN_Offer
                 Else
                     Dim MPC_popust As Double
                     MPC_popust = MPC * (1 - RABAT / 100)
-                    ROW_PDV_OSNOVICA = ROW_PDV_POSTOTAK
-                    ROW_PNP_OSNOVICA = ROW_PNP_POSTOTAK
+                    ROW_PDV_OSNOVICA = GetValue(inRow, "TOTAL")
+                    ROW_PNP_OSNOVICA = GetValue(inRow, "TOTAL")
                     If MPC_popust < nabava_cijena Then
                         ROW_PDV_IZNOS = 0
                         ROW_PDV_OSNOVICA = 0
