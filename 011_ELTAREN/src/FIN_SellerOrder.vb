@@ -436,9 +436,9 @@ Public Class FIN_SellerOrder
 
                If DirectoryExists(sRet) = False Then
                   Ret_val = CreateDirectory(sRet)
-                  ' Here the returned string is the error message, not a path.
+                  ' Here an empty string is returned, as when the root folder cannot be created.
                   If Ret_val.iCodeID = -1 Then
-                     Return Ret_val.sMessage
+                     Return ""
                   End If
                End If
 
