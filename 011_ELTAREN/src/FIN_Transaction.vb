@@ -62,7 +62,7 @@ Public Class FIN_Transaction
                 Me.ID = GetValue(ds.Tables(0).Rows(0), "TR_ID")
                 Me.IZVOD_RACUN = GetValue(ds.Tables(0).Rows(0), "TR_IZVOD_RACUN")
                 Me.TIP_ID = GetValue(ds.Tables(0).Rows(0), "TR_TIP_ID")
-                Me.IZVOD_RACUN = GetValue(ds.Tables(0).Rows(0), "TR_NAZIV")
+                Me.IZVOD_VLASNIK = GetValue(ds.Tables(0).Rows(0), "TR_NAZIV")
                 Me.IZVOD_DATUM = GetValue(ds.Tables(0).Rows(0), "TR_DATUM")
                 Me.IZVOD_BROJ = GetValue(ds.Tables(0).Rows(0), "TR_BROJ")
                 Me.IS_UPLATA = GetValue(ds.Tables(0).Rows(0), "TR_IS_UPLATA")
