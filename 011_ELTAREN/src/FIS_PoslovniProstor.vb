@@ -108,31 +108,31 @@ Public Class FIS_PoslovniProstor
                 ' Each address element is written only when its value is non-empty. An empty or
                 ' Nothing value leaves the element out instead of writing an empty tag.
                 If Me.v_adresa_ulica <> "" Then
-                    sXML = sXML & "<tns:Ulica>" & Me.v_adresa_ulica & "</tns:Ulica>"
+                    sXML = sXML & "<tns:Ulica>" & System.Security.SecurityElement.Escape(Me.v_adresa_ulica) & "</tns:Ulica>"
                 End If
                 If Me.v_adresa_broj <> "" Then
-                    sXML = sXML & "<tns:KucniBroj>" & Me.v_adresa_broj & "</tns:KucniBroj>"
+                    sXML = sXML & "<tns:KucniBroj>" & System.Security.SecurityElement.Escape(Me.v_adresa_broj) & "</tns:KucniBroj>"
                 End If
                 If Me.v_adresa_dodatak_broju <> "" Then
-                    sXML = sXML & "<tns:KucniBrojDodatak>" & Me.v_adresa_dodatak_broju & "</tns:KucniBrojDodatak> "
+                    sXML = sXML & "<tns:KucniBrojDodatak>" & System.Security.SecurityElement.Escape(Me.v_adresa_dodatak_broju) & "</tns:KucniBrojDodatak> "
                 End If
                 If Me.v_adresa_broj_poste <> "" Then
-                    sXML = sXML & "<tns:BrojPoste>" & Me.v_adresa_broj_poste & "</tns:BrojPoste>"
+                    sXML = sXML & "<tns:BrojPoste>" & System.Security.SecurityElement.Escape(Me.v_adresa_broj_poste) & "</tns:BrojPoste>"
                 End If
                 If Me.v_adresa_naselje <> "" Then
-                    sXML = sXML & "<tns:Naselje>" & Me.v_adresa_naselje & "</tns:Naselje>"
+                    sXML = sXML & "<tns:Naselje>" & System.Security.SecurityElement.Escape(Me.v_adresa_naselje) & "</tns:Naselje>"
                 End If
                 If Me.v_adresa_opcina <> "" Then
-                    sXML = sXML & "<tns:Opcina>" & Me.v_adresa_opcina & "</tns:Opcina>"
+                    sXML = sXML & "<tns:Opcina>" & System.Security.SecurityElement.Escape(Me.v_adresa_opcina) & "</tns:Opcina>"
                 End If
                 sXML = sXML & "</tns:Adresa>"
             Else
-                sXML = sXML & "<tns:OstaliTipoviPP>" & v_adresa_OSTALI_TIPOVI & "</tns:OstaliTipoviPP>"
+                sXML = sXML & "<tns:OstaliTipoviPP>" & System.Security.SecurityElement.Escape(v_adresa_OSTALI_TIPOVI) & "</tns:OstaliTipoviPP>"
             End If
             sXML = sXML & "</tns:AdresniPodatak>"
             '####### / adr pp ()
 
-            sXML = sXML & "<tns:RadnoVrijeme>" & Me.v_radno_vrijeme & "</tns:RadnoVrijeme>"
+            sXML = sXML & "<tns:RadnoVrijeme>" & System.Security.SecurityElement.Escape(Me.v_radno_vrijeme) & "</tns:RadnoVrijeme>"
 
             sXML = sXML & "<tns:DatumPocetkaPrimjene>" & Me.v_datum_pocetka_primjene_string & "</tns:DatumPocetkaPrimjene>"
             ' Refresh can leave this Nothing, and ToUpper on Nothing would throw. Only "z" or "Z"
@@ -150,9 +150,9 @@ Public Class FIS_PoslovniProstor
 
             sXML = sXML & "</tns:PoslovniProstorZahtjev>"
 
-            ' Field values are concatenated without escaping, so a value holding "&" or "<" makes
-            ' LoadXml throw. The error is rethrown below as "Greška GetXML!" with the original
-            ' message.
+            ' Address and working-hours values are escaped; other field values are concatenated
+            ' without escaping, so such a value holding "&" or "<" makes LoadXml throw. The error
+            ' is rethrown below as "Greška GetXML!" with the original message.
             Xdoc.LoadXml(sXML)
 
             '#################################### log fajl
@@ -260,29 +260,29 @@ Public Class FIS_PoslovniProstor
 
                 If GetValue(inDTable.Rows(row_counter), "pp_active") Then
                     obj = New FIS_PoslovniProstor
-                    Me.ID = GetValue(inDTable.Rows(row_counter), "pp_id")
+                    obj.ID = GetValue(inDTable.Rows(row_counter), "pp_id")
                     '## zaglavlje
-                    Me.v_identifikator_poruke = GetValue(inDTable.Rows(row_counter), "pp_uuid")
-                    Me.v_datum_slanja_date = GetValue(inDTable.Rows(row_counter), "pp_vrijeme_slanja")
+                    obj.v_identifikator_poruke = GetValue(inDTable.Rows(row_counter), "pp_uuid")
+                    obj.v_datum_slanja_date = GetValue(inDTable.Rows(row_counter), "pp_vrijeme_slanja")
 
                     '## pp
-                    Me.v_oib_obveznika = GetValue(inDTable.Rows(row_counter), "pp_oib")
-                    Me.v_oznaka_poslovnog_prostora = GetValue(inDTable.Rows(row_counter), "pp_oznaka")
+                    obj.v_oib_obveznika = GetValue(inDTable.Rows(row_counter), "pp_oib")
+                    obj.v_oznaka_poslovnog_prostora = GetValue(inDTable.Rows(row_counter), "pp_oznaka")
 
                     '## adr pp
-                    Me.v_adresa_ulica = GetValue(inDTable.Rows(row_counter), "pp_adr_ulica")
-                    Me.v_adresa_broj = GetValue(inDTable.Rows(row_counter), "pp_adr_kucni_broj")
-                    Me.v_adresa_dodatak_broju = GetValue(inDTable.Rows(row_counter), "pp_adr_dodatak_broju")
-                    Me.v_adresa_broj_poste = GetValue(inDTable.Rows(row_counter), "pp_adr_broj_poste")
-                    Me.v_adresa_naselje = GetValue(inDTable.Rows(row_counter), "pp_adr_naselje")
-                    Me.v_adresa_opcina = GetValue(inDTable.Rows(row_counter), "pp_adr_opcina")
+                    obj.v_adresa_ulica = GetValue(inDTable.Rows(row_counter), "pp_adr_ulica")
+                    obj.v_adresa_broj = GetValue(inDTable.Rows(row_counter), "pp_adr_kucni_broj")
+                    obj.v_adresa_dodatak_broju = GetValue(inDTable.Rows(row_counter), "pp_adr_dodatak_broju")
+                    obj.v_adresa_broj_poste = GetValue(inDTable.Rows(row_counter), "pp_adr_broj_poste")
+                    obj.v_adresa_naselje = GetValue(inDTable.Rows(row_counter), "pp_adr_naselje")
+                    obj.v_adresa_opcina = GetValue(inDTable.Rows(row_counter), "pp_adr_opcina")
 
                     '## /pp
-                    Me.v_radno_vrijeme = GetValue(inDTable.Rows(row_counter), "pp_radno_vrijeme")
-                    Me.v_datum_pocetka_primjene_date = GetValue(inDTable.Rows(row_counter), "pp_datum_pocetka")
+                    obj.v_radno_vrijeme = GetValue(inDTable.Rows(row_counter), "pp_radno_vrijeme")
+                    obj.v_datum_pocetka_primjene_date = GetValue(inDTable.Rows(row_counter), "pp_datum_pocetka")
                     '###
-                    Me.v_zatvaranje_prostora = GetStringValue(inDTable.Rows(row_counter), "pp_oznaka_zatvaranja")
-                    Me.v_specificna_namjena = GetValue(inDTable.Rows(row_counter), "pp_spec_namjena")
+                    obj.v_zatvaranje_prostora = GetStringValue(inDTable.Rows(row_counter), "pp_oznaka_zatvaranja")
+                    obj.v_specificna_namjena = GetValue(inDTable.Rows(row_counter), "pp_spec_namjena")
                     '########################################################
 
                 End If
