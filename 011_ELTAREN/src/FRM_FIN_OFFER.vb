@@ -63,6 +63,7 @@ Partial Public Class frm_FIN_Offer
                                Optional sOpis As String = "",
                                Optional dVPC As Double = 0,
                                Optional dDISCOUNT As Double = 0)
+        Dim row As System.Data.DataRow = Nothing
         Try
             Dim oArticle As New FIN_Artical(iID)
 
@@ -74,7 +75,7 @@ Partial Public Class frm_FIN_Offer
                 oArticle.MPC = CDbl(mod_Functions.RoundDecimal(dVPC * (1.0 + (oArticle.TAX_value / 100) + (oArticle.TAX_PNP_VALUE / 100)) + oArticle.POVRATNA_NAKNADA, 2))
             End If
 
-            Dim row = m_dtDataSource.Rows.Add()
+            row = m_dtDataSource.Rows.Add()
             row("ID") = 0
             row("NAZIV") = oArticle.NAZIV
             ' An empty description falls back to the article's OPIS, and to NAZIV when OPIS is
@@ -130,7 +131,8 @@ Partial Public Class frm_FIN_Offer
 
 
         Catch ex As Exception
-
+            If row IsNot Nothing Then m_dtDataSource.Rows.Remove(row)
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -138,13 +140,14 @@ Partial Public Class frm_FIN_Offer
     ''' Runs when an article is chosen in the article list form.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
+        Dim row As UltraGridRow = Nothing
         Try
 
 
             grdStavke.PerformAction(CType(20, UltraGridAction))
 
             Dim oArticle As New FIN_Artical(iID)
-            Dim row = grdStavke.DisplayLayout.Bands(0).AddNew()
+            row = grdStavke.DisplayLayout.Bands(0).AddNew()
 
             SetRow(row, oArticle, Nothing, dCount, False, False, False)
 
@@ -161,7 +164,8 @@ Partial Public Class frm_FIN_Offer
             ' Commits the pending grid edits to the bound data source.
             grdStavke.UpdateData()
         Catch ex As Exception
-
+            If row IsNot Nothing Then row.Delete(False)
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
