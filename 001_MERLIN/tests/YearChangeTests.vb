@@ -202,6 +202,39 @@ Public Class YearChangeTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Step 3 cancelled in its progress window (the worker run as its button runs it, the cancel made as the window's
+    ''' Cancel makes it): the run stops, and step 4 is not started after it (its question is not asked).
+    ''' </summary>
+    <Fact>
+    Public Sub ACancelledDeleteStartsNoCopy()
+        Dim oDest As New SourceDatabase("merlin_dst_" & Guid.NewGuid().ToString("N").Substring(0, 8), False)
+        Dim frm As frm_S_T_A_R_T__F_O_R_M = OpenMerlin(oDest.Name)
+        Try
+            Dim t As Type = frm.GetType()
+            t.GetField("M_DT_RESULT", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, CreateResult_DataSource())
+            t.GetField("_TABLE_LIST", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, New String() {"COMPANY", "ARTIKLI", "DB_SETTINGS"})
+            t.GetField("_FRM_PROGRESS", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(frm, New frm_HELP_PROGRES("", "", 0, 3, True))
+            Dim bw As ComponentModel.BackgroundWorker = CType(Member(frm, "bwDelete"), ComponentModel.BackgroundWorker)
+            bw.WorkerSupportsCancellation = True
+            bw.WorkerReportsProgress = True
+            Dim lShown As List(Of String) = MessageBoxesOf(Sub()
+                                                               bw.RunWorkerAsync()
+                                                               bw.CancelAsync()
+                                                               While bw.IsBusy
+                                                                   Application.DoEvents()
+                                                                   Threading.Thread.Sleep(10)
+                                                               End While
+                                                               Application.DoEvents()
+                                                           End Sub)
+            Assert.Empty(lShown)
+            Assert.True(CType(Member(frm, "M_DT_RESULT"), DataTable).Rows.Count < 3)
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
     ' The source's table list: a click on a table's name picks its row, and Odaberi puts that table into the list of tables.
     <Fact>
     Public Sub ATableClickedInTheSourcesListGoesIntoTheListOfTables()

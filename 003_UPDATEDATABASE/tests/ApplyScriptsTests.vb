@@ -62,6 +62,45 @@ Public Class ApplyScriptsTests
         Assert.Equal({"Info"}, lShown)
     End Sub
 
+    ' After a run the next click asks which scripts to run; that question closed without a choice runs none of them.
+    <Fact>
+    Public Sub ClosingTheQuestionAfterARunRunsNoScript()
+        Dim sConn As String = StartDatabase.Services("upd_tests_" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim sFolder As String = Path.Combine(Path.GetTempPath(), "sql_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sFolder)
+        File.WriteAllText(Path.Combine(sFolder, "001_half.sql"), "INSERT INTO RUNS VALUES (1)" & vbCrLf & "GO" & vbCrLf & "SELECT * FROM NO_SUCH_TABLE" & vbCrLf)
+        Dim RunCount As Func(Of Integer) = Function()
+                                               Using oConn As New SqlConnection(sConn), oCmd As New SqlCommand("SELECT COUNT(*) FROM RUNS", oConn)
+                                                   oConn.Open()
+                                                   Return CInt(oCmd.ExecuteScalar())
+                                               End Using
+                                           End Function
+        Using oConn As New SqlConnection(sConn), oCmd As New SqlCommand("CREATE TABLE RUNS (ID INT)", oConn)
+            oConn.Open()
+            oCmd.ExecuteNonQuery()
+        End Using
+        Using oClose As New Timer With {.Interval = 200}
+            AddHandler oClose.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                            If f.GetType().Name = "frm_BASE_ChoseFORM" AndAlso f.Visible Then f.Close()
+                                        Next
+                                    End Sub
+            Using frm As New UPDATE_DATABASE.S_T_A_R_T_U__F_O_R_M(sConn, sFolder)
+                frm.Show()
+                Dim btnLoad As Object = frm.Controls.Find("btnLoad", True)(0)
+                btnLoad.PerformClick()
+                Dim btnRun As Object = frm.Controls.Find("Button3", True)(0)
+                Assert.Equal({"Info"}, MessageBoxesOf(Sub() btnRun.PerformClick()))
+                Dim iRuns As Integer = RunCount()
+                Assert.True(iRuns > 0)
+                oClose.Start()
+                Assert.Empty(MessageBoxesOf(Sub() btnRun.PerformClick()))
+                Assert.Equal(iRuns, RunCount())
+            End Using
+        End Using
+        Directory.Delete(sFolder, True)
+    End Sub
+
     ' The connection string is edited in frm_Edit and kept; an empty edit changes nothing.
     <Fact>
     Public Sub EditedConnectionStringIsKeptAndAnEmptyOneIgnored()

@@ -167,4 +167,84 @@ Public Class FormSizesTests
         Assert.Equal(70.0, CDbl(oRow("RCPT_IZNOS_OSNOVNO")))
     End Sub
 
+    ''' <summary>
+    ''' The back office's stock with purchase prices (btnStanjeSkladista) asks for the warehouse right as its other
+    ''' warehouse reports do: a user without it, not an administrator, gets the box and no report.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBackOfficeStockReportAsksForTheWarehouseRight()
+        Dim bOpened As Boolean
+        Dim lShown As List(Of String)
+        Using frm As New TELRAVO.frm_BACK_OFFICE, oTimer As New Timer With {.Interval = 100}
+            frm.Show()
+            Find(Of Control)(frm, "txtUserName").Text = "admin"
+            Find(Of Control)(frm, "txtPassword").Text = "admin"
+            MessageBoxesOf(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
+            G_Korisnik_Logged.IsAdmin = False
+            G_Korisnik_Logged.USR_CAN_VIEW_WAREHOUSE_MODUL = False
+            AddHandler oTimer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.OfType(Of ELTAREN.frm_RM_IZV_SkladisteZaDan_orig).Where(Function(x) x.Visible).ToList()
+                                            bOpened = True
+                                            f.Close()
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            ' The mouse's click (OnClick), as a button of a page not in front takes no PerformClick.
+            lShown = MessageBoxesOf(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(frm, "btnStanjeSkladista"), {EventArgs.Empty}))
+            frm.var_IsFormCLOSE_OK = True
+            frm.Close()
+        End Using
+        Assert.False(bOpened, "the stock report opened")
+        Assert.Equal({"Info"}, lShown.ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' The back office's daily cash report over the registered databases (btnDnevniBlagajnickiIzvjestaj_DB_REGISTERED),
+    ''' cancelled on its progress dialog: the databases left are not asked and no report opens.
+    ''' </summary>
+    <Fact>
+    Public Sub TheBackOfficeRecapOfTheDatabasesStopsWhenCancelled()
+        Dim oBaze As New DataTable
+        oBaze.Columns.Add("DB_NAZIV", GetType(String))
+        oBaze.Columns.Add("DB_CONNECTION_STRING", GetType(String))
+        For i As Integer = 1 To 2000
+            oBaze.Rows.Add("BAZA " & i, G_ConString)
+        Next
+        Dim oSaved As DataTable = G_APP_BAZE
+        G_APP_BAZE = oBaze
+        Dim bCancelled, bReport As Boolean
+        Try
+            Using frm As New TELRAVO.frm_BACK_OFFICE, oTimer As New Timer With {.Interval = 100}
+                frm.Show()
+                Find(Of Control)(frm, "txtUserName").Text = "admin"
+                Find(Of Control)(frm, "txtPassword").Text = "admin"
+                MessageBoxesOf(Sub() Find(Of Button)(frm, "btnOK").PerformClick())
+                AddHandler oTimer.Tick, Sub()
+                                            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).ToList()
+                                                If TypeOf f Is frm_HELP_Date_ENTER Then
+                                                    Find(Of Button)(f, "btnChose").PerformClick()
+                                                ElseIf TypeOf f Is frm_HELP_PROGRES AndAlso Not bCancelled Then
+                                                    bCancelled = True
+                                                    Find(Of Button)(f, "btnCancel").PerformClick()
+                                                ElseIf TypeOf f Is ELTAREN.frm_Report Then
+                                                    bReport = True
+                                                    f.Close()
+                                                End If
+                                            Next
+                                        End Sub
+                oTimer.Start()
+                MessageBoxesOf(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Of Control)(frm, "btnDnevniBlagajnickiIzvjestaj_DB_REGISTERED"), {EventArgs.Empty}))
+                Dim oWorker As ComponentModel.BackgroundWorker = CType(frm.GetType().GetProperty("bwMulty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), ComponentModel.BackgroundWorker)
+                Assert.True(LauncherTests.WaitFor(Function() Not oWorker.IsBusy, 120), "the recap did not end")
+                LauncherTests.WaitFor(Function() bReport, 1)
+                frm.var_IsFormCLOSE_OK = True
+                frm.Close()
+            End Using
+        Finally
+            G_APP_BAZE = oSaved
+        End Try
+        Assert.True(bCancelled, "no progress dialog")
+        Assert.False(bReport, "the report opened after the cancel")
+    End Sub
+
 End Class

@@ -158,6 +158,17 @@ Public Class CardsTests
         Assert.Equal(0, New DAL_DB_BASE_MODUL(G_ConString).RADNI_SATI_GetOpened(New BASE_FILTER With {.KorisnikID = 1, .TYPE_ID = 1}).Rows.Count)
     End Sub
 
+    ' A work-hour entry loads its creation date from the creation column, not the stop date.
+    <Fact>
+    Public Sub WorkHoursEntryLoadsItsCreationDate()
+        Dim iID As Integer = CInt(Exec("INSERT INTO RADNI_SATI (RS_DATE_START, RS_DATE_STOP, RS_DATE_CREATED, RS_HOURS, RS_USER_ID, RS_USER_ID_CREATED, RS_TYPE_ID) " &
+                                       "VALUES ('2026-03-02 08:00', '2026-03-02 16:00', '2026-03-01 09:30', 8, 1, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim oItem As RS_Item = Nothing
+        Assert.Empty(MessageBoxesOf(Sub() oItem = New RS_Item(iID)))
+        Assert.Equal(New Date(2026, 3, 1, 9, 30, 0), oItem.DATE_CREATED)
+        Assert.Equal(New Date(2026, 3, 2, 16, 0, 0), oItem.DATE_STOP)
+    End Sub
+
     ' The super-admin screen shows what DB_SETTINGS holds.
     <Fact>
     Public Sub SuperAdminShowsTheDatabaseSettings()

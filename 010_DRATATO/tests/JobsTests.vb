@@ -289,6 +289,53 @@ Public Class JobsTests
         End Try
     End Sub
 
+    ' In a 7-bit Croatian text (ISO 646-YU) ~, { and } stand for č, š and ć.
+    <Fact>
+    Public Sub DbfViewerReadsThe7BitCroatianLetters()
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "partneri_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".dbf")
+        WriteDbf(sFile, {"Ko~i} i {ari}", "{ibenik"}, {"Ma~ak", "Split"})
+        Try
+            Using frm As New frm_DBF_VIEWER
+                frm.Show()
+                C(frm, "cmbFilePath").SelectedIndex = 0
+                C(frm, "txtCodePage").Text = "1250"
+                Assert.Empty(MessageBoxesOf(Sub() Answering(Of Form)(Opening(sFile), Sub() C(frm, "btnOpen").PerformClick())))
+                Dim dt As DataTable = CType(C(frm, "grdData"), Infragistics.Win.UltraWinGrid.UltraGrid).DataSource
+                Assert.Equal("Kočić i šarić", CStr(dt.Rows(0)("NAZIV")).Trim)
+                Assert.Equal("šibenik", CStr(dt.Rows(0)("GRAD")).Trim)
+                Assert.Equal("Mačak", CStr(dt.Rows(1)("NAZIV")).Trim)
+            End Using
+        Finally
+            File.Delete(sFile)
+        End Try
+    End Sub
+
+    ' A dBase file with a memo field is read whole, and a logical field stored as "T" is True.
+    <Fact>
+    Public Sub DbfParserReadsMemoAndLogicalFields()
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "memo_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".dbf")
+        Using fs As FileStream = File.Create(sFile), bw As New BinaryWriter(fs)
+            bw.Write(CByte(&H83)) : bw.Write(New Byte() {126, 12, 14})
+            bw.Write(1) : bw.Write(CShort(32 + 3 * 32 + 1)) : bw.Write(CShort(1 + 10 + 10 + 1)) : bw.Write(New Byte(19) {})
+            For Each f In {Tuple.Create("NAZIV", "C"c, 10), Tuple.Create("NAPOMENA", "M"c, 10), Tuple.Create("AKTIVAN", "L"c, 1)}
+                Dim aName(10) As Byte
+                Text.Encoding.ASCII.GetBytes(f.Item1).CopyTo(aName, 0)
+                bw.Write(aName) : bw.Write(CByte(AscW(f.Item2))) : bw.Write(New Byte(3) {}) : bw.Write(CByte(f.Item3)) : bw.Write(New Byte(14) {})
+            Next
+            bw.Write(CByte(13))
+            bw.Write(Text.Encoding.ASCII.GetBytes(" Ana                1T"))
+            bw.Write(CByte(26))
+        End Using
+        Try
+            Dim dt As DataTable = cls_DBF_Parser.ReadDBF_Parser(sFile, 1250)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("Ana", CStr(dt.Rows(0)("NAZIV")).Trim)
+            Assert.True(CBool(dt.Rows(0)("AKTIVAN")))
+        Finally
+            File.Delete(sFile)
+        End Try
+    End Sub
+
     ''' <summary>Answers the open dialog with sFile (typed in, Open clicked).</summary>
     Private Shared Function Opening(ByVal sFile As String) As Func(Of Form, Boolean)
         Return Function(f As Form) As Boolean
@@ -487,6 +534,9 @@ Public Class JobsTests
             Assert.Equal(dStart.AddDays(2), oStored.DATUM_START)
             Assert.Equal(dStart.AddDays(2).AddHours(1), oStored.DATUM_STOP)
             Assert.Equal(sTitle, oStored.NASLOV)
+            ' The calendar shows the moved times at once, without a reload.
+            Assert.Equal(dStart.AddDays(2), oApp.StartDateTime)
+            Assert.Equal(dStart.AddDays(2).AddHours(1), oApp.EndDateTime)
         End Using
     End Sub
 
@@ -628,6 +678,26 @@ Public Class JobsTests
         Dim o As New BASE_Contact(gID)
         Assert.Equal(iID, o.CompanyID)
         Assert.False(o.IS_PRIVATE)
+    End Sub
+
+    ' A contact's card with an OIB still checks its e-mail: a malformed address is refused and not
+    ' stored, a right one is stored with the OIB.
+    <Fact>
+    Public Sub ContactCardWithAnOibStillChecksTheEmail()
+        Dim gID As Guid = NewContact("")
+        Using frm As New frm_BASE_Contact_FOOL(False)
+            frm.Show()
+            frm.LoadData(New BASE_Contact(gID), G_enumFormMode.EDIT_DATA)
+            C(frm, "txtOIB").Text = "12345678903"
+            C(frm, "txtMail").Text = "nije-adresa"
+            Assert.Equal({"Info"}, MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()).ToArray())
+            Assert.Equal("", New BASE_Contact(gID).Email.Trim)
+            C(frm, "txtMail").Text = "ana@firma.example"
+            Assert.Empty(MessageBoxesOf(Sub() C(frm, "btnSave").PerformClick()))
+        End Using
+        Dim o As New BASE_Contact(gID)
+        Assert.Equal("12345678903", o.OIB)
+        Assert.Equal("ana@firma.example", o.Email)
     End Sub
 
     ' A town and a birth place picked from the same list of towns on a contact's card keep their own

@@ -294,6 +294,14 @@ Public Class ListFormsTests
         End Using
     End Sub
 
+    ' A number given twice is kept once, and the numbers after it are still taken.
+    <Fact>
+    Public Sub ValidMobilesKeepTheNumbersAfterARepeatedOne()
+        Dim ht As Hashtable = GetValidMobiles("091 123 4567; 0911234567, 098 765 4321")
+        Assert.Equal(2, ht.Count)
+        Assert.True(ht.ContainsKey("0987654321"))
+    End Sub
+
     ' The super-admin's MERLIN window needs MERLIN.exe beside the program; without it nothing opens.
     <Fact>
     Public Sub MerlinHandleNeedsTheProgram()

@@ -272,6 +272,18 @@ Public Class FinanceTests
         Assert.True(Screen.PrimaryScreen.WorkingArea.Contains(oBounds), oBounds.ToString())
     End Sub
 
+    ' A bank statement line stored with its account and its owner: read back, the transaction has the owner's name as
+    ' the owner and the account as the account.
+    <Fact>
+    Public Sub StatementLineKeepsItsOwnerAndAccount()
+        Dim oTr As New FIN_Transaction With {.TIP_ID = 1, .IZVOD_BROJ = "9", .IZVOD_DATUM = New Date(2031, 3, 4), .DATE_VALUTA = New Date(2031, 3, 4),
+                                             .IS_UPLATA = True, .IZNOS = 50, .IZVOD_RACUN = "HR1210010051863000160", .IZVOD_VLASNIK = "Vlasnik " & Tag()}
+        oTr.Insert()
+        Dim oRead As New FIN_Transaction(oTr.ID)
+        Assert.Equal(oTr.IZVOD_VLASNIK, oRead.IZVOD_VLASNIK)
+        Assert.Equal("HR1210010051863000160", oRead.IZVOD_RACUN)
+    End Sub
+
     ''' <summary>An input invoice card filled as a user fills it for a supplier: payment by transfer, today's dates, the supplier's number.</summary>
     Private Shared Sub FillInputInvoice(ByVal frm As frm_FIN_UlazniRacun, ByVal iComp As Integer)
         frm.m_Bill.COMPANY_ID = iComp

@@ -95,4 +95,40 @@ Public Class RetailTests
         End Using
     End Sub
 
+    ' A terminal reply of 60 fields (no DCC fields at the end) still gives the transaction its bill key, creation date
+    ' and merchant fields, as a full reply of 64 does.
+    <Fact>
+    Public Sub ShortTerminalReplyKeepsItsBill()
+        Dim f(59) As String
+        For i As Integer = 0 To f.Length - 1
+            f(i) = ""
+        Next
+        f(0) = "010" : f(1) = "T1" : f(7) = "000009" : f(12) = "1" : f(52) = "ISS-1" : f(55) = "AUTH OK"
+        Dim gBill As Guid = Guid.NewGuid()
+        Dim oTM As New cls_MONRI_Transaction(String.Join("|", f), gBill)
+        Assert.Equal(gBill, oTM.TM_BILL_UUID)
+        Assert.Equal("ISS-1", oTM.TM_CARD_ISSUER_MERCHAT_ID)
+        Assert.Equal("AUTH OK", oTM.TM_PRINT_AUTH_RESULT_STRING)
+        Assert.True(oTM.TM_DATE_CREATED > Date.MinValue)
+    End Sub
+
+    ' A retail bill with two used goods under the margin scheme, one sold at 150.00 (bought at 100.00), two at 80.00
+    ' (bought at 50.00): the tax recapitulation totals the margin sales at 310.00 and their purchase at 200.00 (the
+    ' margin of 110.00 the fiscal request reports), the same when it runs again.
+    <Fact>
+    Public Sub MarginSchemeTotalsCoverEveryLine()
+        Dim dt As New DataTable
+        For Each sCol As String In {"TAX_VALUE", "BA_PP_MARZA_NABAVNA_CIJENA", "BA_COUNT", "BA_MPC_WITH_DISCOUNT"}
+            dt.Columns.Add(sCol, GetType(Double))
+        Next
+        dt.Rows.Add(25, 100, 1, 150)
+        dt.Rows.Add(25, 50, 2, 80)
+        Dim oBill As New FIN_Bill With {.BILL_TYPE_ID = 7, .dtArticals = dt}
+        For i As Integer = 1 To 2
+            oBill.RekapitulacijaPoreza_RecalculateAll(False)
+            Assert.Equal(310.0, oBill.BL_PP_MARZA_TOTAL_IZNOS, 2)
+            Assert.Equal(200.0, oBill.BL_PP_MARZA_TOTAL_NABAVA, 2)
+        Next
+    End Sub
+
 End Class
