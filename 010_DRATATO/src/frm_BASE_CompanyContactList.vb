@@ -59,14 +59,10 @@ Public Class frm_BASE_CompanyContactList
                         grdContacts.Focus()
                         grdContacts.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.PrevRow)
                     End If
-                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                ElseIf SearchKeyText(e) <> "" Then
                     If Not txtFind.Focused Then
                         txtFind.Focus()
-                        If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then
-                            txtFind.Text = ChrW(e.KeyCode - Keys.NumPad0 + Keys.D0)
-                        Else
-                            txtFind.Text = ChrW(e.KeyCode)
-                        End If
+                        txtFind.Text = SearchKeyText(e)
                         txtFind.Select(txtFind.Text.Length, 0)
                     End If
                 End If

@@ -719,6 +719,17 @@ Public Module mod_Functions
         Return bReturn
     End Function
 
+    ''' <summary>
+    ''' The text a key pressed in a list puts into its search box: a letter, a digit typed without
+    ''' Shift or a number-pad digit (NumPad5 gives "5"); any other key gives "".
+    ''' </summary>
+    Public Function SearchKeyText(ByVal e As KeyEventArgs) As String
+        If e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z Then Return ChrW(e.KeyCode)
+        If Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 Then Return ChrW(e.KeyCode)
+        If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then Return ChrW(e.KeyCode - Keys.NumPad0 + Keys.D0)
+        Return ""
+    End Function
+
 #Region "Web Service"
     Public Function CheckCroatian(sImput As String) As String
         Try

@@ -4,7 +4,6 @@ Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.Misc
 Imports Infragistics.Win.UltraWinToolbars
 Imports Infragistics.Win.UltraWinSchedule
-Imports System.Linq
 
 ''' <summary>
 ''' Most setters use the family of Var_Font_Mode_ReadOnly at G_Postavke_LOCAL.GRID_FONT_SIZE.

@@ -140,12 +140,12 @@ Partial Public Class frm_FIN_BillList_Administration
                             grdItems.Focus()
                             grdItems.PerformAction(UltraGridAction.PrevRow)
                         End If
-                    ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                    ElseIf SearchKeyText(e) <> "" Then
                         If txtFind.Focused = False Then
                             txtFind.Focus()
                             ' The pressed key replaces the whole search text, and the caret goes
                             ' to the end so further typing appends.
-                            txtFind.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                            txtFind.Text = SearchKeyText(e)
                             txtFind.Select(txtFind.Text.Length, 0)
                         End If
                     End If

@@ -53,13 +53,13 @@ Partial Public Class frm_ITEM_LIST
                 End If
             Else
                 ' A letter, a digit without Shift or a number-pad digit typed anywhere else jumps
-                ' into the search box. For the A key, code 65, ChrW gives "A"; NumPad5 gives "5".
-                If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                ' into the search box: the A key gives "A", NumPad5 gives "5".
+                If SearchKeyText(e) <> "" Then
                     If Not txtFind.Focused Then
                         txtFind.Focus()
                         ' This replaces the search text rather than appending to it, so a new
                         ' search starts with the key just pressed.
-                        txtFind.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                        txtFind.Text = SearchKeyText(e)
                         ' Putting the caret after the inserted character lets the following
                         ' keystrokes be added to it.
                         txtFind.Select(txtFind.Text.Length, 0)

@@ -107,14 +107,14 @@ Public Class frm_MEM_ClanskeIskazniceLista
                         grdItems.Focus()
                         grdItems.PerformAction(UltraGridAction.PrevRow)
                     End If
-                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                ElseIf SearchKeyText(e) <> "" Then
                     If Not txtPartner.Focused Then
                         txtPartner.Focus()
                         ' Key codes for digits and letters equal their uppercase character codes,
                         ' so pressing "a" puts "A" into the search box; a number-pad digit is mapped
                         ' to its digit. The typed key replaces any
                         ' existing text, and the caret moves to the end.
-                        txtPartner.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                        txtPartner.Text = SearchKeyText(e)
                         txtPartner.Select(txtPartner.Text.Length, 0)
                     End If
                 End If

@@ -101,13 +101,13 @@ Public Class frm_MEM_ClanskeIskazniceLista_TELRETRA
                         grdImputs.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.AboveCell)
                     End If
                 Else
-                    ' A letter, a digit without Shift or a number-pad digit is turned into text with
-                    ' ChrW, for example Keys.A (65) gives "A" and NumPad5 gives "5". It replaces the
+                    ' A letter, a digit without Shift or a number-pad digit is turned into text, for
+                    ' example Keys.A gives "A" and NumPad5 gives "5". It replaces the
                     ' search text instead of appending to it.
-                    If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                    If SearchKeyText(e) <> "" Then
                         If txtPartner.Focused = False Then
                             txtPartner.Focus()
-                            txtPartner.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                            txtPartner.Text = SearchKeyText(e)
                             ' The caret goes to the end so that further typing continues after the
                             ' first character.
                             txtPartner.Select(txtPartner.Text.Length, 0)

@@ -157,10 +157,10 @@ Public Class frm_MEM_MjerenjaLista
                 Exit Sub
             End If
             'NUMERIČKI PRITISAK
-            If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+            If SearchKeyText(e) <> "" Then
                 If Not txtSearch.Focused Then
                     txtSearch.Focus()
-                    txtSearch.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                    txtSearch.Text = SearchKeyText(e)
                     txtSearch.Select(txtSearch.Text.Length, 0)
                     Exit Sub
                 End If

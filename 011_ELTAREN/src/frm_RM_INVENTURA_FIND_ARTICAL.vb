@@ -64,9 +64,9 @@ Public Class frm_RM_INVENTURA_FIND_ARTICAL
                 If ControlAceptText(ActiveControl) Then Exit Sub
                 ' With KeyPreview on, a letter, a digit without Shift or a number-pad digit typed
                 ' outside a text control replaces txtFIND's text with that character. The caret is then moved to the end.
-                If (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                If SearchKeyText(e) <> "" Then
                     If txtFIND.Focused = False Then
-                        txtFIND.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                        txtFIND.Text = SearchKeyText(e)
                         txtFIND.Select(txtFIND.Text.Length, txtFIND.Text.Length)
                         txtFIND.Focus()
                     End If

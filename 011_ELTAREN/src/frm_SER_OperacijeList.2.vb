@@ -85,10 +85,10 @@ Partial Public Class frm_SER_OperacijeList
                     grdItems.Focus()
                     grdItems.PerformAction(UltraGridAction.FirstRowInGrid)
                 End If
-            ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then    ' SLOVA  A-Z /0-9
+            ElseIf SearchKeyText(e) <> "" Then    ' SLOVA  A-Z /0-9
                 If Not txtPartner.Focused Then
                     txtPartner.Focus()
-                    txtPartner.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                    txtPartner.Text = SearchKeyText(e)
                     txtPartner.Select(txtPartner.Text.Length, 0)
                 End If
             End If

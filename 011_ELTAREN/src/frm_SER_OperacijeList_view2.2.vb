@@ -98,13 +98,13 @@ Partial Public Class frm_SER_OperacijeList_view2
                         grdItems.Focus()
                         grdItems.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.PrevRow)
                     End If
-                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                ElseIf SearchKeyText(e) <> "" Then
                     ' Only letters, digits without Shift and number-pad digits start a new search:
-                    ' ChrW of the key code replaces any text, so the A key (65) gives "A" and
+                    ' the key's text replaces any text, so the A key gives "A" and
                     ' NumPad5 gives "5".
                     If txtPartner.Focused = False Then
                         txtPartner.Focus()
-                        txtPartner.Text = VB.ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                        txtPartner.Text = SearchKeyText(e)
                         ' The caret goes after the character so further typing appends.
                         txtPartner.Select(txtPartner.Text.Length, 0)
                     End If

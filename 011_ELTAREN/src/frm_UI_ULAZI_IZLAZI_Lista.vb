@@ -79,10 +79,10 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                         Me.grdImputs.Focus()
                         Me.grdImputs.PerformAction(UltraGridAction.PrevRow)
                     End If
-                ElseIf (e.KeyCode >= Keys.A AndAlso e.KeyCode <= Keys.Z) OrElse (Not e.Shift AndAlso e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9) Then
+                ElseIf SearchKeyText(e) <> "" Then
                     If Not Me.txtPartner.Focused Then
                         Me.txtPartner.Focus()
-                        Me.txtPartner.Text = ChrW(If(e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9, e.KeyCode - Keys.NumPad0 + Keys.D0, e.KeyCode))
+                        Me.txtPartner.Text = SearchKeyText(e)
                     End If
                 ElseIf e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Then
                     If Not Me.txtPartner.Focused Then
