@@ -13,7 +13,7 @@ Partial Class frm_POS
     ''' <summary>
     ''' Applies one discount to every item row, in the mode set by FIN_MP_POPUST_INDEX: 0 takes a
     ''' percentage, 1 takes a discount amount, and 2 takes the wanted bill total. Any other value
-    ''' does nothing, and exceptions are silently ignored.
+    ''' does nothing, and exceptions are shown to the user.
     ''' </summary>
     Private Sub UltraButton1_Click_1(sender As Object, e As EventArgs) Handles btnDiscount.Click
         Try
@@ -26,8 +26,8 @@ Partial Class frm_POS
                             grdStavke.Rows(j).Cells("RABAT").Value = frm.CHOSED_VALUE
                         End If
                     Next
-                    frm.Dispose()
                 End If
+                frm.Dispose()
 
             ElseIf G_Postavke_DB.FIN_MP_POPUST_INDEX = 1 Then
                 Dim frm As New frm_HELP_NUMERIC_orig("Unesite iznos željenog popusta ( " & G_Postavke_DB.BASE_VALUTA_ISO & " )!", dPopust, True, 2, False)
@@ -60,8 +60,8 @@ Partial Class frm_POS
                         Next
                     End If
 
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             ElseIf G_Postavke_DB.FIN_MP_POPUST_INDEX = 2 Then
                 Dim frm As New frm_HELP_NUMERIC_orig("Unesite željeni iznos računa ( " & G_Postavke_DB.BASE_VALUTA_ISO & " )!", dTotal, True, 2, False)
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -105,14 +105,14 @@ Partial Class frm_POS
                             End If
                         Next
                     End If
-                    frm.Dispose()
 
                 End If
+                frm.Dispose()
             End If
 
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ Partial Class frm_POS
                 ' Trim removes the leading newline when the description was empty before.
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 lbl_napomena.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 lbl_napomena.Text = m_Bill.DESCRIPTION
@@ -193,6 +193,7 @@ Partial Class frm_POS
 
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
         Try
+            Me.Invoke(New MethodInvoker(Sub()
             Dim frm As New frm_HELP_Date_ENTER("Unesite datum za koji želite kreirati dnevni blagajnički izvještaj", Now)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim m_FILTER As New BASE_FILTER
@@ -206,6 +207,7 @@ Partial Class frm_POS
                 m_FIN_MP_DNEVNI_BLAG_IZVJESTAJ.ShowDialog()
                 m_FIN_MP_DNEVNI_BLAG_IZVJESTAJ.Dispose()
             End If
+                                        End Sub))
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
