@@ -115,8 +115,12 @@ Partial Public Class DAL_DB_FINANCE
             InitializeCommand()
 
             ' Only the ID is sent, but the bill is still adjusted in place by FixBillToFiskal
-            ' before the call, and the caller sees those changes.
-            oImput.FixBillToFiskal()
+            ' before the call, and the caller sees those changes. This call does not fiscalize, so
+            ' a failed protective-code generation does not stop the reference update.
+            Try
+                oImput.FixBillToFiskal()
+            Catch
+            End Try
 
             AddParameter("@BL_ID", SqlDbType.Int, 150, oImput.ID)
 

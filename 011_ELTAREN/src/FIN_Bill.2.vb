@@ -183,10 +183,15 @@ Partial Public Class FIN_Bill
 
 
                 ' The security code is completed only for a bill that already has a JIR but has no
-                ' stored code. FixBillToFiskal runs first, and UpdateZastitnikod runs after it.
+                ' stored code. FixBillToFiskal runs first, and UpdateZastitnikod runs after it. A
+                ' failed code generation must not stop the bill from loading; the code then stays
+                ' empty.
                 If Fisk_zastitni_kod = "" And Fisk_fis_jir <> "" Then
                     'OSVJEZI STATUS
-                    FixBillToFiskal()
+                    Try
+                        FixBillToFiskal()
+                    Catch
+                    End Try
                     UpdateZastitnikod()
                 End If
 

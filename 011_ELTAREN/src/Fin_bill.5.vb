@@ -194,7 +194,7 @@ Partial Public Class FIN_Bill
                 Me.Fisk_zastitni_kod = G_CERTIFIKAT.Dohvati_ZASTITNI_KOD(G_Postavke_DB.COMPANY.OIB, Me.DATE_DOCUMENT, CStr(BROJ), Me.Fisk_ozn_pos_pros, Me.Fisk_ozn_nap_uredaja, Me.Fisk_total)
             End If
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
 
     End Sub
