@@ -103,6 +103,8 @@ Module ISAPI_EVENT_LISTENER
             If poz <> -1 Then
 
                 Dim poz2 = simput.IndexOf(",", poz)
+                If poz2 = -1 Then poz2 = simput.IndexOf("}", poz)
+                If poz2 = -1 Then poz2 = simput.Length
                 'roni prvi dio
                 returnVal = simput.Substring(poz, poz2 - poz)
                 ' nadji vrijednost iza :
@@ -181,7 +183,7 @@ Module ISAPI_EVENT_LISTENER
                         sErrMessage += "NEAKTIVNA KARTICA"
                         Audio_PLAY(G_Postavke_LOCAL.MEM_AUDIO_INVALID)
 
-                    ElseIf oMemberCard.DATE_VALIDITY < Now Then
+                    ElseIf oMemberCard.DATE_VALIDITY.Date < Now.Date AndAlso G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then
                         If G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then
                             sErrMessage += " --> NEVALJALA KARTICA"
                             Audio_PLAY(G_Postavke_LOCAL.MEM_AUDIO_INVALID)
@@ -209,7 +211,7 @@ Module ISAPI_EVENT_LISTENER
                             Dim oDB As DAL_DB_ULAZI_IZLAZI = New DAL_DB_ULAZI_IZLAZI(G_ConString)
                             Dim oULAZNC = oDB.ULAZI_IZLAZI_GetFILTER(oFilter)
 
-                            If oULAZNC IsNot Nothing AndAlso oULAZNC.Rows.Count > oClandarinTip.BROJ_DOLAZAKA Then
+                            If oULAZNC IsNot Nothing AndAlso oULAZNC.Rows.Count >= oClandarinTip.BROJ_DOLAZAKA Then
                                 sErrMessage = sErrMessage & " --> PREKORAČEN BROJ DOLAZAKA! Dozvoljeno: " & oClandarinTip.BROJ_DOLAZAKA.ToString() & "  Ostvareno: " & oULAZNC.Rows.Count.ToString
                             End If
 
@@ -227,7 +229,7 @@ Module ISAPI_EVENT_LISTENER
                             Dim sPassword As String = oTerminal.MT_PASSWORD
 
                             Dim FF As cls_ISAPI_FARE_FINGERPRINT = New cls_ISAPI_FARE_FINGERPRINT(ipAddress, sUserName, sPassword)
-                            Await FF.OpenDoor()
+                            FF.OpenDoor().GetAwaiter().GetResult()
                         Else
                             MessageBox.Show("Član: " & oMemberCard.ContactName + vbCrLf + sErrMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -236,7 +238,7 @@ Module ISAPI_EVENT_LISTENER
 
 
                 Catch ex As Exception
-
+                    Log_ISAPI_MASSAGE("[ERROR] " & ex.ToString())
                 End Try
 
 
@@ -247,7 +249,13 @@ Module ISAPI_EVENT_LISTENER
 
 
         Catch ex As Exception
-
+            Console.WriteLine("[ERROR] " & ex.ToString())
+            Try
+                res.StatusCode = 500
+                WriteResponse(res, "Internal Server Error")
+            Catch ex2 As Exception
+                Console.WriteLine("[WARN] Failed to send error: " & ex2.Message)
+            End Try
         End Try
 
 
