@@ -66,7 +66,7 @@ Public Class MEM_ClanarinaTip    'tble: MEM_Membership TYpe
 
 
         Catch ex As Exception
-            'ignore!
+            Throw New System.Exception(ex.Message, ex.InnerException)
         End Try
 
     End Sub
