@@ -73,9 +73,9 @@ Public Class MEM_Postavke_System
             Me.HAVE_PREFIX = GetValue(roTeamRow, "MP_HAVE_PREFIX")
             Me.ZATVARANJA_PERIOD_START_NOW = GetValue(roTeamRow, "MP_ZATVARANJA_PERIOD_START_NOW")
         Catch ex As Exception
-            ' Shown, not thrown: fields after a failing column keep defaults and construction
-            ' still succeeds.
+            ' Shown, then rethrown so a partly filled settings object fails construction.
             Show_Exception_Message(ex.Message)
+            Throw
         End Try
     End Sub
 
