@@ -23,7 +23,7 @@ Module MOD_MAIN
             End
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Module
