@@ -49,6 +49,7 @@ Public Module MOD_PROJECT_GLOBAL
                         iID = frm.m_Task.ID
                         bRes = True
                     End If
+                    frm.Dispose()
 
 
                 ElseIf mProjTask.PROJ_TYPE_ID = 2 Then
@@ -62,6 +63,7 @@ Public Module MOD_PROJECT_GLOBAL
                         iID = frm.m_Task.ID
                         bRes = True
                     End If
+                    frm.Dispose()
 
                 End If
 
@@ -88,10 +90,9 @@ Public Module MOD_PROJECT_GLOBAL
             If frm.ISChanged Then
                 ' True only when the dialog reports a change and iID is nonzero; a change made
                 ' with iID 0 still returns False.
-                Return iID <> 0
-            Else
-                frm.Dispose()
+                bres = iID <> 0
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -114,10 +115,9 @@ Public Module MOD_PROJECT_GLOBAL
             If frm.ISChanged Then
                 ' True only when the dialog reports a change and iID is nonzero; with iID 0 this
                 ' returns False.
-                Return iID <> 0
-            Else
-                frm.Dispose()
+                bres = iID <> 0
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -151,10 +151,9 @@ Public Module MOD_PROJECT_GLOBAL
                         frm.LoadData(mProject)
                         frm.ShowDialog()
                         If frm.ISChanged Then
-                            Return iID <> Nothing
-                        Else
-                            frm.Dispose()
+                            bres = iID <> Nothing
                         End If
+                        frm.Dispose()
                     Else
                         MessageBox.Show("Logirani korisnik nema prava pregleda!" & vbNewLine & "Javite se odgovornom korisniku kampanje za dodjeljivanje istih.", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
