@@ -174,7 +174,7 @@ Public Class PROJ_JournalItem
     End Sub
     Public Sub New(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow)
         Try
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
             Else
                 Throw New Exception("Ne postoji!", New Exception)
             End If
