@@ -248,7 +248,6 @@ Public Class PROJ_Task
 				Me.RedniBr = GetValue(dt_data.Rows(0), "PT_ORDER")
 				Me.PLANED_BUDGET = GetValue(dt_data.Rows(0), "PT_PLANED_BUDGET")
 				Me.PLANED_INCOME = GetValue(dt_data.Rows(0), "PT_PLANED_INCOME")
-				Me.PLANED_HOURS = GetValue(dt_data.Rows(0), "USER_PLANED_HOURS")
 				Me.OPIS_ZAHTJEVA = GetValue(dt_data.Rows(0), "PT_DESCRIPTION")
 
 
@@ -543,12 +542,6 @@ Public Class PROJ_Task
                    s = "Opis zadatka:"
                    SetControlStaticText(s, "PRO_", True)
                    ret = ret & vbCrLf & s & " " & Me.OPIS_ZAHTJEVA
-               End If
-
-               If Me.PLANED_INCOME <> Nothing Then
-                   s = "Planirani prihodi:"
-                   SetControlStaticText(s, "PRO_", True)
-                   ret = ret & vbCrLf & s & " " & Me.PLANED_INCOME.ToString
                End If
 
                If Me.PLANED_INCOME <> Nothing Then
