@@ -181,7 +181,7 @@ Public Class PROJ_TaskUser
 
     Public Sub New(oRow As UltraGridRow)
         Try
-            If (oRow Is Nothing) Then
+            If (oRow IsNot Nothing) Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)
