@@ -130,7 +130,7 @@ Public Class PROJ_UserRight
 
     Public Sub New(oRow As UltraGridRow)
         Try
-            If (oRow Is Nothing) Then
+            If (oRow IsNot Nothing) Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)
