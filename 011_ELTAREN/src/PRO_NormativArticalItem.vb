@@ -37,7 +37,7 @@ Public Class PRO_NormativArticalItem
             NC = mod_Global.GetValue(oRow, "NC")
             VPC = mod_Global.GetValue(oRow, "VPC")
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Sub
 
