@@ -100,7 +100,6 @@ Public Class PRO_NormativOperacijaArticleItem
             ' With no matching row, all fields keep their previous values. NC, SIFRA, TAX_ID and
             ' DELETED are never reloaded here.
             If m_dtArtical.Rows.Count > 0 Then
-                ID = GetValue(m_dtArtical.Rows(0), "SNOA_SNO_ID")
                 ArticleID = GetValue(m_dtArtical.Rows(0), "SNOA_ART_ID")
                 ARTIKAL = GetValue(m_dtArtical.Rows(0), "ART_NAZIV")
                 ARTIKAL_OPIS = GetValue(m_dtArtical.Rows(0), "SNOA_ART_OPIS")
