@@ -280,7 +280,7 @@ Public Class REZ_ArticleItem
             USER = mod_Global.GetValue(oRow, "USER_ASIGNED")
             USER_ID = mod_Global.GetValue(oRow, "USER_ASIGNED_ID")
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Sub
 
