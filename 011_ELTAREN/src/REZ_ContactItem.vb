@@ -87,6 +87,7 @@ Public Class REZ_ContactItem
             USER_CREATED = GetValue(oRow, "RC_USER_CREATED")
             DESCRIPTION = GetValue(oRow, "RC_DESCRIPTION")
         Catch ex As Exception
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
 
     End Sub
