@@ -113,7 +113,7 @@ Public Class REZ_ResoutceRezervacija
             DATUM_START = mod_Global.GetValue(oRow, "RR_DATUM_START")
             DATUM_STOP = mod_Global.GetValue(oRow, "RR_DATUM_STOP")
             IS_ALL_DAY_EVENT = mod_Global.GetValue(oRow, "RR_IS_ALL_DAY_EVENT")
-            IS_REMINDER = mod_Global.GetValue(oRow, "RR_IS_ALL_DAY_EVENT")
+            IS_REMINDER = mod_Global.GetValue(oRow, "RR_IS_REMINDER")
             DATUM_PODSJETNIK = mod_Global.GetValue(oRow, "RR_DATUM_PODSJETNIK")
             DATUM_IZMJENJEN = mod_Global.GetValue(oRow, "RR_DATUM_IZMJENJEN")
             DATUM_KREIRAN = mod_Global.GetValue(oRow, "RR_DATUM_KREIRAN")
