@@ -64,7 +64,7 @@ Public Class SER_JournalItem
                 DATE_START = GetValue(dtT.Rows(0), "SNOJ_DATE_START")
                 DATE_STOP = GetValue(dtT.Rows(0), "SNOJ_DATE_STOP")
 
-                DATE_CREATED = GetValue(dtT.Rows(0), "SNOJ_DATE_STOP")
+                DATE_CREATED = GetValue(dtT.Rows(0), "SNOJ_DATE_CREATED")
 
                 DESCRIPTION = GetValue(dtT.Rows(0), "SNOJ_DESCRIPTION")
                 HOURS = GetValue(dtT.Rows(0), "SNOJ_HOURS")
