@@ -202,8 +202,8 @@ Public Class SER_NalogArticleItem
     End Sub
     ''' <summary>
     ''' Grid columns use display names such as NAZIV, CODE and QUANTITY, not the SNA_ table columns.
-    ''' Any failed conversion is swallowed. Members assigned before the failing column keep their
-    ''' values, and the rest stay at defaults. FAZA, ORDER, NALOG_ID, REDNI_BROJ and DELETED are
+    ''' Any failed conversion is rethrown as a plain Exception, so no partly filled item is
+    ''' returned. FAZA, ORDER, NALOG_ID, REDNI_BROJ and DELETED are
     ''' never set here.
     ''' </summary>
     Public Sub New(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow)
@@ -229,7 +229,7 @@ Public Class SER_NalogArticleItem
             NC = CDbl(GetValue(oRow, "NC"))
             IS_DODATNO = CBool(GetValue(oRow, "SNA_IS_DODATNO"))
         Catch ex As Exception
-
+            Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Sub
     ''' <summary>
