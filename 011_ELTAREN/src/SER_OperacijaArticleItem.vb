@@ -103,7 +103,6 @@ Public Class SER_OperacijaArticleItem
             m_dtArtical = oDB.SERVISNINALOZI_OPERACIJE_ARTIKLI_GetByID(ID)
             If m_dtArtical.Rows.Count > 0 Then
 
-                ID = GetValue(m_dtArtical.Rows(0), "SNOA_SNO_ID")
                 ArticleID = GetValue(m_dtArtical.Rows(0), "SNOA_ART_ID")
                 ARTIKAL = GetValue(m_dtArtical.Rows(0), "ART_NAZIV")
                 ARTIKAL_OPIS = GetValue(m_dtArtical.Rows(0), "SNOA_ART_OPIS")
