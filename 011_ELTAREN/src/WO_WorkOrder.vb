@@ -535,18 +535,19 @@ Public Class WO_WorkOrder
     ''' </summary>
     Public Function GET_MATERIJAL_BY_NORMATIV() As DataTable
         Try
-            Dim myFRM As New frm_BASE_DB_Get
-            Dim FLT As New BASE_FILTER
-            FLT.WO_ID = ID
-            myFRM.SetAction(688, FLT)
-            myFRM.ShowDialog()
-            If myFRM.isOK Then
-                Dim table As DataTable = myFRM.ResObj
-                Return table
-            Else
-                MessageBox.Show(myFRM.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Hand)
-                myFRM.Dispose()
-            End If
+            Using myFRM As New frm_BASE_DB_Get
+                Dim FLT As New BASE_FILTER
+                FLT.WO_ID = ID
+                myFRM.SetAction(688, FLT)
+                myFRM.ShowDialog()
+                If myFRM.isOK Then
+                    Dim table As DataTable = myFRM.ResObj
+                    Return table
+                Else
+                    MessageBox.Show(myFRM.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                    myFRM.Dispose()
+                End If
+            End Using
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
