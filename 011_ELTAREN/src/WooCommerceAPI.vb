@@ -65,7 +65,7 @@ Public Class WooCommerceAPI
 
             ' -------- FAZA 2: BATCH PROVJERA --------
 
-            Dim skus As String = String.Join(",", currentBatch.Select(Function(x) x.SKU))
+            Dim skus As String = String.Join(",", currentBatch.Select(Function(x) Uri.EscapeDataString(x.SKU)))
 
             Dim existingProducts As List(Of JObject) = New List(Of JObject)
             Try
