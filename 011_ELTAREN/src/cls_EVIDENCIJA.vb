@@ -167,7 +167,7 @@ Public Class cls_EVIDENCIJA
 						GetDocumentPath &= "\"
 					End If
 					' For example, setting "D:\Docs" and ID 42 give "D:\Docs\42".
-					Dim dirPath As String = G_Postavke_DB.CRM_NOTE_PATH & "\" & ID.ToString
+					Dim dirPath As String = GetDocumentPath & ID.ToString
 					' CreateDirectory does nothing when the folder already exists, so calling
 					' again keeps existing files.
 					System.IO.Directory.CreateDirectory(dirPath)
