@@ -43,7 +43,7 @@ Public Class cls_EVIDENCIJA_VRSTA
 	Sub Delete()
 		Dim oDB As New DAL_DB_SERVIS(G_ConString)
 		Try
-			Call oDB.SERVISNINALOZI_VRSTA_Delete(Me.ID)
+			Call oDB.EVIDENCIJE_VRSTE_Delete(Me.ID)
 		Catch ex As Exception
 			Throw New Exception(ex.Message, ex.InnerException)
 		End Try
