@@ -39,8 +39,10 @@ Public Class cls_EvidType_UrerRight
 	Sub New(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow)
 		Try
 			If oRow Is Nothing Then
-			Else
 				Throw New Exception("Ne postoji!", New Exception)
+			Else
+				Me.ID = oRow.Cells("ETU_ID").Value
+				Call Me.Refresh()
 			End If
 		Catch ex As Exception
 			MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
