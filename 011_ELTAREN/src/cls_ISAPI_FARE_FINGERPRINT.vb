@@ -91,6 +91,10 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
                 End Using
             End Using
         Catch ex As WebException
+            If ex.Response Is Nothing Then
+                MessageBox.Show("Greška: " & ex.Message)
+                Return
+            End If
             Using reader As New StreamReader(ex.Response.GetResponseStream())
                 Dim errorText As String = reader.ReadToEnd()
                 MessageBox.Show("Greška: " & errorText)
@@ -126,7 +130,7 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
     End Sub
     Private Function EscapeJson(s As String) As String
         ' minimalna zaštita (dovoljno za ime; po potrebi proširi)
-        Return s.Replace("\""", "\""").Replace(vbCr, "\r").Replace(vbLf, "\n")
+        Return s.Replace("\", "\\").Replace("""", "\""").Replace(vbCr, "\r").Replace(vbLf, "\n")
     End Function
 
     Private Async Function CheckAuthenticationAsync() As Task(Of Boolean)
@@ -257,7 +261,9 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
                     imageResponse.EnsureSuccessStatusCode()
                     Dim imageStream = Await imageResponse.Content.ReadAsByteArrayAsync()
                     Using ms As New MemoryStream(imageStream)
-                        Return Image.FromStream(ms)
+                        Using img As Image = Image.FromStream(ms)
+                            Return New Bitmap(img)
+                        End Using
                     End Using
                 End Using
             Else
@@ -294,7 +300,9 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
 
             'UPLOADUJ SLIKU
             If oImage IsNot Nothing Then
-                Await UploadFaceAsync(sEMPLOYEE_NO, oImage)
+                Using oImage
+                    Await UploadFaceAsync(sEMPLOYEE_NO, oImage)
+                End Using
             End If
             ' An empty string means success. Any error returns the device address followed by the
             ' message.
@@ -318,6 +326,14 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
                 Dim response As HttpResponseMessage = Await client.SendAsync(request)
 
                 Using response
+                    Dim respContent As String = Await response.Content.ReadAsStringAsync()
+                    If Not response.IsSuccessStatusCode Then
+                        If respContent.Contains("notSupport") OrElse respContent.Contains("methodNotAllowed") Then
+                            Console.WriteLine("❌ Remote face enrolment NIJE podržan na ovom uređaju.")
+                        Else
+                            Console.WriteLine("⚠️ Nešto je pošlo po zlu: " & CInt(response.StatusCode) & " " & respContent)
+                        End If
+                    End If
                 End Using
             Catch ex As Net.Http.HttpRequestException
                 If TypeOf ex.InnerException Is WebException Then
@@ -439,7 +455,7 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
         End If
 
         ' Fallback: Ako ne možeš da detektuješ ništa (npr. greška), regresuj na staro ponašanje:
-        Return result.Contains("""CardInfo""")
+        Return result.Contains("""UserInfo""")
     End Function
     ''' <summary>
     ''' Probes the numbers seed, seed+1, seed+2 and so on, one request each, until the device
@@ -496,11 +512,14 @@ Public Class cls_ISAPI_FARE_FINGERPRINT
     'checkUser:	true
     '}}
     Private Async Function CreateUserAsync(employeeNo As String, name As String, datValid As DateTime) As Task
-        ' Validity starts at the current local time to the second. It ends at 23:59:59 on the same
-        ' calendar day nine years later. With timeType local, the device reads both times by its
-        ' own clock. name and employeeNo go into the JSON text as they are, so they must not
-        ' contain a double quote or a backslash.
-        Dim json As String = "{""UserInfo"" : {""employeeNo"": """ & employeeNo.ToString & """,""name"": """ & name & """,""userType"": ""normal"", ""Valid"" : {""enable"": true,""beginTime"": """ & Now.ToString("yyyy-MM-ddTHH:mm:ss") & """,""endTime"": """ & Now.AddYears(9).ToString("yyyy-MM-ddT23:59:59") & """, ""timeType"": ""local""},""doorRight"": ""1"",""RightPlan"": [{""doorNo"": 1,""planTemplateNo"": ""1""}],""onlyVerify"":true}}"
+        ' Validity starts at the current local time to the second. It ends at 23:59:59 on the
+        ' calendar day of datValid when the validity date is mandatory, otherwise on the same
+        ' calendar day nine years later (an expired card is then still admitted, and the date
+        ' may be empty). With timeType local, the device reads both times by its own clock. name
+        ' is escaped; employeeNo goes into the JSON text as it is, so it must not contain a
+        ' double quote or a backslash.
+        If Not G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then datValid = Now.AddYears(9)
+        Dim json As String = "{""UserInfo"" : {""employeeNo"": """ & employeeNo.ToString & """,""name"": """ & EscapeJson(name) & """,""userType"": ""normal"", ""Valid"" : {""enable"": true,""beginTime"": """ & Now.ToString("yyyy-MM-ddTHH:mm:ss") & """,""endTime"": """ & datValid.ToString("yyyy-MM-ddT23:59:59") & """, ""timeType"": ""local""},""doorRight"": ""1"",""RightPlan"": [{""doorNo"": 1,""planTemplateNo"": ""1""}],""onlyVerify"":true}}"
         Dim result As String = Await SendJsonAsync(HttpMethod.Post, "/ISAPI/AccessControl/UserInfo/Record?format=json", json)
     End Function
 
