@@ -31,7 +31,7 @@ Public Class cls_MONRI_Client
         Try
             ' Only one connection is kept: any earlier one is closed before each request.
             If (Not IsNothing(M_CLIENT)) Then
-                If M_CLIENT.Connected = True Then M_CLIENT.Close()
+                M_CLIENT.Close()
             End If
             M_CLIENT = New TcpClient(_IP, _PORT)
             Dim bBuffer As Byte() = WrapMessage(sMessage)
@@ -45,14 +45,21 @@ Public Class cls_MONRI_Client
             stream.Write(bBuffer, 0, bBuffer.Length)
             Dim bTransactionFlag As Boolean = False
             ReDim bBuffer(30000)
+            Dim sPending As String = ""
             Do While Not bTransactionFlag
 
                 Dim Length As Int32 = stream.Read(bBuffer, 0, bBuffer.Length)
                 ' Zero bytes means the terminal closed the connection, which also ends the loop.
                 If Length = 0 Then Exit Do
-                ' Each Read is split on LF on its own, so one Read can yield several messages.
-                Dim lMessagesList() As String = GetResponseMessages(bBuffer, Length)
+                ' Text is kept until a LF arrives, so a reply split over Reads is parsed whole
+                ' and one Read can yield several messages.
+                sPending &= Encoding.ASCII.GetString(bBuffer, 0, Length)
+                Dim iEnd As Integer = sPending.LastIndexOf(vbLf)
+                If iEnd < 0 Then Continue Do
+                Dim lMessagesList() As String = sPending.Substring(0, iEnd).Split(Convert.ToChar(vbLf))
+                sPending = sPending.Substring(iEnd + 1)
                 For i As Integer = 0 To lMessagesList.Count - 1
+                    lMessagesList(i) = UnWrapMessage(lMessagesList(i) & vbLf).TrimEnd(Convert.ToChar(vbLf))
                     m_RES_MSG_FILDS = GetMessage_FILDS(lMessagesList(i))
 
                     ' Field 0 of a reply is its message type code.
@@ -100,9 +107,9 @@ Public Class cls_MONRI_Client
 
                             'PROČITAT KOJA JE PREVIOUS TRANSAKCIJE I POTVRDIT DA JE PRIHVAĆENO U TELRAVO
                             Dim sMSG As String = GetTransactionConfirmedReqoest(m_RES_MSG_FILDS, bIsConfirmed)
-                            bBuffer = WrapMessage(sMSG)
+                            Dim bConfirm As Byte() = WrapMessage(sMSG)
                             stream = M_CLIENT.GetStream()
-                            stream.Write(bBuffer, 0, bBuffer.Length)
+                            stream.Write(bConfirm, 0, bConfirm.Length)
                             ' Keeps reading; the terminal's 030 reply ends the loop.
                             bTransactionFlag = False
                         Else
@@ -136,9 +143,9 @@ Public Class cls_MONRI_Client
                         ' A 010 reply is always answered with "1", whether the status was
                         ' approved, declined or anything else.
                         Dim sMSG As String = GetTransactionConfirmedReqoest(m_RES_MSG_FILDS, True)
-                        bBuffer = WrapMessage(sMSG)
+                        Dim bConfirm As Byte() = WrapMessage(sMSG)
                         stream = M_CLIENT.GetStream()
-                        stream.Write(bBuffer, 0, bBuffer.Length)
+                        stream.Write(bConfirm, 0, bConfirm.Length)
                         bTransactionFlag = False
 
                     ElseIf m_RES_MSG_FILDS(0) = "030" Then 'Uspješno primljen potvrda transkacije
