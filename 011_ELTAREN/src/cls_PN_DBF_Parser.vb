@@ -90,7 +90,7 @@ Public Class cls_PN_DBF_Parser
             dbfTable = dbfTable.Substring(0, dbfTable.LastIndexOf("."))
             Dim cs As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbfDir & ";Extended Properties=dBASE IV;" & _
                                 "User ID=Admin;Password=;"
-            Dim ocConnection As OleDbConnection = New OleDbConnection(cs)
+            Using ocConnection As OleDbConnection = New OleDbConnection(cs)
             ocConnection.Open()
             ' Closing brackets in the table name are doubled so the name cannot end the
             ' bracketed identifier early.
@@ -100,6 +100,7 @@ Public Class cls_PN_DBF_Parser
             ' Any failure while opening or filling is swallowed and yields an empty table with
             ' no columns.
             cmd.Fill(dataTab)
+            End Using
         Catch ex As Exception
         End Try
 
@@ -190,7 +191,8 @@ Public Class cls_PN_DBF_Parser
             '  Create the DataTable
             Dim dc As DataColumn = Nothing
             Dim s As String
-            ' Only N, C, T, D, L and F are mapped, and the row loop handles the same set.
+            ' N, C, T, D, L and F are mapped, any other type is kept as text, and the row loop
+            ' handles the same set.
             ' Columns are added in descriptor order, which fieldIndex relies on.
             For Each field In fieldDescriptors
 
@@ -219,6 +221,9 @@ Public Class cls_PN_DBF_Parser
 
                     Case "F"
                         dc = New DataColumn(field.fieldName, GetType(Double))
+
+                    Case Else
+                        dc = New DataColumn(field.fieldName, GetType(String))
 
                 End Select
 
@@ -273,10 +278,10 @@ Public Class cls_PN_DBF_Parser
 
                                     dr(fieldIndex) = Decimal.Parse(sField.Trim(), providerUS)
                                 Else
-                                    ' Values without a dot go through Integer.Parse. More than
-                                    ' ten digits, such as 3000000000, overflow, and the
-                                    ' exception propagates out of ReadDBF_Parser.
-                                    dr(fieldIndex) = Integer.Parse(sField)
+                                    ' Values without a dot go through Decimal.Parse, so more
+                                    ' than ten digits, such as 3000000000, still fit the
+                                    ' Decimal column.
+                                    dr(fieldIndex) = Decimal.Parse(sField, providerUS)
                                 End If
                             Else
                                 dr(fieldIndex) = 0
@@ -321,15 +326,21 @@ Public Class cls_PN_DBF_Parser
                             'constant 10 000 represent number of ticks in one ms
                             lMsecsSinceMidnight = binaryReader2.ReadInt32() * 10000L
                             'date calculation, with ticks
+                            ' An empty or out-of-range day number leaves the field DBNull.
+                            dr(fieldIndex) = DBNull.Value
+                            Try
                             DateValue = JulianToDateTime(lJulianDate).AddTicks(lMsecsSinceMidnight)
                             'returns date 
                             dr(fieldIndex) = DateValue
+                            Catch
+                            End Try
 
                         Case "L"
 
-                            ' Only an uppercase Y byte gives True; any other byte, blank
+                            ' A Y, y, T or t byte gives True; any other byte, blank
                             ' included, gives False.
-                            If binaryReader2.ReadByte() = AscW("Y"c) Then
+                            Dim bLogical As Byte = binaryReader2.ReadByte()
+                            If bLogical = AscW("Y"c) OrElse bLogical = AscW("y"c) OrElse bLogical = AscW("T"c) OrElse bLogical = AscW("t"c) Then
                                 dr(fieldIndex) = True
                             Else
                                 dr(fieldIndex) = False
@@ -349,6 +360,9 @@ Public Class cls_PN_DBF_Parser
                             Else
                                 dr(fieldIndex) = 0.0F
                             End If
+
+                        Case Else
+                            dr(fieldIndex) = System.Text.Encoding.ASCII.GetString(binaryReader2.ReadBytes(field.fieldLen))
 
                     End Select
 
@@ -424,7 +438,7 @@ Public Class cls_PN_DBF_Parser
         dblJ = dblM + 2 - 12 * dblTemp
         dblK = 100 * (p - 49) + dblY + dblTemp
         ' Day number 0, as in an empty T field, gives year -4713, which the Date constructor
-        ' rejects, so the whole read throws.
+        ' rejects, so this function throws and the caller leaves the field DBNull.
         Return New Date(Convert.ToInt32(dblK), Convert.ToInt32(dblJ), Convert.ToInt32(dblD))
 
     End Function
