@@ -70,12 +70,13 @@ Public Class cls_PN_PrintReport
         ' PrintReport ensures.
         Dim pageImage As New Metafile(m_streams(m_currentPageIndex)) 'Metafile - Defines a graphic metafile. A metafile contains records that describe a sequence of graphics operations that can be recorded (constructed) and played back (displayed).
         ev.Graphics.DrawImage(pageImage, ev.PageBounds) ' PrintPageEventArgs.Graphics - Gets the Graphics used to paint the page.
+        pageImage.Dispose()
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
     End Sub
 
     Private Sub Print(iNumOfCoppy As Integer)
-        Dim printerName As String = ""
+        Dim printerName As String = DefaultPrinterName()
 
         If (m_streams Is Nothing) Or (m_streams.Count = 0) Then
             Return
@@ -85,11 +86,11 @@ Public Class cls_PN_PrintReport
         printDoc.PrinterSettings.PrinterName = printerName ' PrintDocument.PrinterSettings: Gets or sets the printer that prints the document.
         printDoc.PrinterSettings.Copies = CShort(iNumOfCoppy)
 
-        ' If the settings are not valid, nothing is printed and the only trace is a console
+        ' If the settings are not valid, nothing is printed and the user is shown a
         ' message.
         If Not printDoc.PrinterSettings.IsValid Then
             Dim msg As String = String.Format("Can't find printer ""{0}"".", printerName)
-            Console.WriteLine(msg)
+            MessageBox.Show(msg, "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Return
         End If
