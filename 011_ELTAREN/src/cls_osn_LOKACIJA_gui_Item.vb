@@ -163,7 +163,7 @@ Public Class cls_osn_LOKACIJA_gui_Item
     Private Sub EventHandler_MouseMove_HANDLE_EVENT(ByRef Current_Panel As Panel, ByRef Current_Button As UltraButton)
         Try
             mouseScreenPT = System.Windows.Forms.Cursor.Position
-            panel_point_start = v_Panel_STOLOVI.PointToScreen(v_Panel_STOLOVI.Location)
+            panel_point_start = v_Panel_STOLOVI.PointToScreen(New System.Drawing.Point(0, 0))
             cursor_panel_pos_x = mouseScreenPT.X - panel_point_start.X
             cursor_panel_pos_y = mouseScreenPT.Y - panel_point_start.Y
 
@@ -183,8 +183,8 @@ Public Class cls_osn_LOKACIJA_gui_Item
 
             If Button_New_pos_y < 0 Then
                 Button_New_pos_y = 0
-            ElseIf Button_New_pos_y > (Current_Panel.Height - MoveShapeDimension) Then
-                ' The check uses the full dimension, but the clamp uses half of it because the
+            ElseIf Button_New_pos_y > CInt(Current_Panel.Height - (MoveShapeDimension / 2)) Then
+                ' The check and the clamp both use half the dimension because the
                 ' button is only half the dimension tall. So y never ends beyond Height minus
                 ' dimension/2, which keeps the bottom edge inside the panel.
                 Button_New_pos_y = CInt(Current_Panel.Height - (MoveShapeDimension / 2))
@@ -357,7 +357,7 @@ Public Class cls_osn_LOKACIJA_gui_Item
                 BUT_tag = BUT.Tag
                 newRow = returnTable.NewRow
                 newRow.Item("RES_ID") = mod_convert_data_DB_To_APP_Get_INTEGER(BUT_tag.v_StolID)
-                newRow.Item("RES_NAZIV") = mod_convert_data_DB_To_APP_Get_INTEGER(BUT_tag.v_StolName)
+                newRow.Item("RES_NAZIV") = mod_convert_data_DB_To_APP_Get_TEXT(BUT_tag.v_StolName)
                 newRow.Item("RES_OPIS") = mod_convert_data_DB_To_APP_Get_TEXT(BUT_tag.v_StolDescription)
                 newRow.Item("RES_POS_X") = BUT.Location.X
                 newRow.Item("RES_POS_Y") = BUT.Location.Y
