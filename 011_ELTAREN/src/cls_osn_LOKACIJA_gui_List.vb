@@ -298,7 +298,7 @@ Public Class cls_osn_LOKACIJA_gui_List
                     ' AccessibleName must hold the shape index as digits. The implicit conversion
                     ' throws otherwise and ends the whole pass in the Catch.
                     v_STOL_ShapeIndex = StolButton.AccessibleName
-                    v_STOL_FontSize = varConfig_TABLES_Library.GetFontSize_ByStolIndex(StolButton.Text.Length, v_STOL_ShapeIndex)
+                    v_STOL_FontSize = varConfig_TABLES_Library.GetFontSize_ByStolIndex(StolButton.AccessibleDescription.Length, v_STOL_ShapeIndex)
 
                     StolButton.Enabled = True
                     ' AccessibleDescription holds the table's plain label.
@@ -598,7 +598,7 @@ Public Class cls_osn_LOKACIJA_gui_List
                         tmpRow = tmpTable.NewRow
 
                         tmpRow("RES_ID") = mod_convert_data.mod_convert_data_DB_To_APP_Get_INTEGER(tmpPropStolButton.v_StolID)
-                        tmpRow("RES_NAZIV") = mod_convert_data.mod_convert_data_DB_To_APP_Get_INTEGER(tmpPropStolButton.v_StolName)
+                        tmpRow("RES_NAZIV") = mod_convert_data.mod_convert_data_DB_To_APP_Get_TEXT(tmpPropStolButton.v_StolName)
                         tmpRow("RES_OPIS") = mod_convert_data.mod_convert_data_DB_To_APP_Get_TEXT(tmpPropStolButton.v_StolDescription)
                         ' Location is relative to the button's parent control. These coordinates
                         ' are what gets saved.
