@@ -8,8 +8,7 @@ Public Class cls_osn_LokacijeResursi
     Public TeraseStolovi_Dset As DataSet = New DataSet
 
     Public Sub New(ByVal inTerase_DTable As DataTable, ByVal inStolovi_DTable As DataTable)
-        ' Any exception is swallowed silently, so a failure leaves the dataset holding only
-        ' the areas and tables added before it.
+        ' Any exception is shown, and the dataset keeps the areas and tables added before it.
         Try
             'insert local datatable
             Terase_Dtable = inTerase_DTable
@@ -41,7 +40,7 @@ Public Class cls_osn_LokacijeResursi
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -82,7 +81,7 @@ Public Class cls_osn_LokacijeResursi
                                                 StolRow("RES_TIP_ID"),
                                                 StolRow("RES_RL_ID")})
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
