@@ -38,7 +38,7 @@ Public Class cls_prt_PrintReport
 
             End If
 
-            Dim printDoc As New PrintDocument()
+            Using printDoc As New PrintDocument()
             printDoc.PrinterSettings.PrinterName = m_PrinterName
             printDoc.PrinterSettings.Copies = m_NumOfCoppy
 
@@ -50,6 +50,7 @@ Public Class cls_prt_PrintReport
             AddHandler printDoc.PrintPage, New PrintPageEventHandler(AddressOf Me.PrintPage)
             ' Print returns only after all pages are drawn, so the streams can be closed below.
             printDoc.Print()
+            End Using
 
 
             Dim stream As Stream
@@ -63,6 +64,8 @@ Public Class cls_prt_PrintReport
 
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+        Finally
+            Dispose()
         End Try
     End Sub
 
@@ -105,10 +108,11 @@ Public Class cls_prt_PrintReport
     End Sub
 
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-        Dim pageImage As New Imaging.Metafile(Me.m_streams(Me.m_currentPageIndex))
+        Using pageImage As New Imaging.Metafile(Me.m_streams(Me.m_currentPageIndex))
         ' Each page is stretched over the full ev.PageBounds; the 0.5 cm and 1 cm margins are
         ' already part of the EMF.
         ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        End Using
         Me.m_currentPageIndex += 1
         ' Printing stops after the last rendered page.
         ev.HasMorePages = (Me.m_currentPageIndex < Me.m_streams.Count)
