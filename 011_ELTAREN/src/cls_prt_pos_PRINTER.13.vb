@@ -175,7 +175,7 @@ Partial Public Class cls_prt_pos_printer
         Next
 
         WIN_DRIVER_PRINT_NORMAL_FULLLINE(e)
-        If InObj.dtAVANSI.Rows.Count > 0 Then
+        If InObj.dtAVANSI IsNot Nothing AndAlso InObj.dtAVANSI.Rows.Count > 0 Then
             ' When advances exist, this first figure is the total before deduction. The payable
             ' total is printed after the advance lines.
             WIN_DRIVER_PRINT_BOLD_2_LeftAndRight(e, SetControlStatic("Stavke + PDV:", "POS_PRINT_STAVKE_I_PDV", False), (dblTotalForPay + InObj.PP_IZNOS).ToString("#,##0.00"))
