@@ -38,7 +38,7 @@ Partial Public Class cls_prt_pos_printer
                         pozicija = varConfig_FISKALIZACIJA.MP_POS_HEADER.IndexOf(vbCrLf)
                         If pozicija > 0 Then
                             NlineFirst = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(0, pozicija)
-                            NlineNext = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(pozicija + 1)
+                            NlineNext = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(pozicija + vbCrLf.Length)
                         Else
                             NlineFirst = varConfig_FISKALIZACIJA.MP_POS_HEADER
                             NlineNext = ""
@@ -69,7 +69,7 @@ Partial Public Class cls_prt_pos_printer
                         pozicija = varConfig_FISKALIZACIJA.MP_POS_HEADER.IndexOf(vbCrLf)
                         If pozicija > 0 Then
                             NlineFirst = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(0, pozicija)
-                            NlineNext = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(pozicija + 1)
+                            NlineNext = varConfig_FISKALIZACIJA.MP_POS_HEADER.Substring(pozicija + vbCrLf.Length)
                         Else
                             NlineFirst = varConfig_FISKALIZACIJA.MP_POS_HEADER
                             NlineNext = ""
