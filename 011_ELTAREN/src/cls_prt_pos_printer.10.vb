@@ -93,15 +93,17 @@ Partial Public Class cls_prt_pos_printer
 #End Region
 
     ''' <summary>
-    ''' Sends the normal-text control code to a serial or parallel printer. Interfaces 30 and 40 get
-    ''' nothing. v_FONT_INDEX is left as it was, and any exception is ignored.
+    ''' Sends the normal-text control code to a serial or parallel printer and records normal mode
+    ''' in v_FONT_INDEX. Interfaces 30 and 40 get nothing, and any exception is ignored.
     ''' </summary>
     Public Sub PRINT_RESET()
         Try
             Select Case p_print_info.CurrentPRINTER_INTERFACE
                 Case 10
+                    v_FONT_INDEX = 1
                     p_serial.Write(p_print_info.PrintSettingsObj.CONTROL_TextNormal)
                 Case 20
+                    v_FONT_INDEX = 1
                     p_paralel.Write(p_print_info.PrintSettingsObj.CONTROL_TextNormal)
                 Case 30
                 Case 40

@@ -80,16 +80,18 @@ Partial Public Class cls_prt_pos_printer
 
 
     ''' <summary>
-    ''' Sends the normal font command without setting v_FONT_INDEX. The cache keeps the mode
-    ''' recorded last, so the next call may skip or resend its own font command based on that value.
+    ''' Sends the normal font command and records normal mode in v_FONT_INDEX, so the next call
+    ''' sends its own font command whenever it needs a different mode.
     ''' </summary>
     Public Sub PRINT_NO_DELAY_RESET()
 
         Select Case p_print_info.CurrentPRINTER_INTERFACE
 
             Case enum_prt_INTERFACE.PRT_INTERFACE_SERIAL
+                v_FONT_INDEX = 1
                 p_serial.Write(p_print_info.PrintSettingsObj.CONTROL_TextNormal)
             Case enum_prt_INTERFACE.PRT_INTERFACE_PARALELNI
+                v_FONT_INDEX = 1
                 p_paralel.Write(p_print_info.PrintSettingsObj.CONTROL_TextNormal)
             Case enum_prt_INTERFACE.PRT_INTERFACE_MREZNI
 
