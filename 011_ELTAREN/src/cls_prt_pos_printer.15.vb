@@ -205,9 +205,9 @@ Partial Public Class cls_prt_pos_printer
                 WIN_DRIVER_PRINT_NORMAL_LeftAndRight(e, "Nač. plaćanja", SetControlStatic("IZNOS", "POS_PRINT_IZNOS"))
 
                 ' Rows must arrive sorted by PTF_NAME so each group is contiguous. A group's
-                ' running sum is written only when a different name follows and only if the group
-                ' had more than one row, so the subtotal appears just before the next group's
-                ' first row.
+                ' running sum is written when a different name follows or the rows end, and only
+                ' if the group had more than one row, so the subtotal appears right after the
+                ' group's last row.
                 For r As Integer = 0 To dr_number - 1
                     row_TOTAL_PDV = GetValue(in_OBJ.DS_IMPUT.Tables(0).Rows(r), "TOTAL_PDV")
                     row_TOTAL_PRICE = GetValue(in_OBJ.DS_IMPUT.Tables(0).Rows(r), "TOTAL_PRICE")
@@ -242,11 +242,15 @@ Partial Public Class cls_prt_pos_printer
 
                 Next
 
+                If dr_BR_RACUNA > 1 Then
+                    WIN_DRIVER_PRINT_NORMAL(e, dr_NAZIV_BLAGAJNE & ": " & dr_COLLECT_PRICE.ToString("####,##0.00"))
+                End If
+
                 WIN_DRIVER_PRINT_NORMAL_FULLLINE(e)
                 WIN_DRIVER_PRINT_BOLD_1_LeftAndRight(e, SetControlStatic("Ukupno", "POS_PRINT_UKUPNO") & ":", dr_TOTAL_BILL_ALL_PRICE.ToString("####,##0.00"))
             End If
 
-            If in_OBJ.DS_IMPUT.Tables(2).Rows.Count <> 0 And G_Postavke_DB.FIN_PRINT_PROMET_BLAGAJNICI = True Then
+            If in_OBJ.DS_IMPUT.Tables(1).Rows.Count <> 0 And G_Postavke_DB.FIN_PRINT_PROMET_BLAGAJNICI = True Then
 
 
                 WIN_DRIVER_PRINT_NORMAL_FULLLINE(e)
