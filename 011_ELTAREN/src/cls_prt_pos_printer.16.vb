@@ -108,7 +108,7 @@ Partial Public Class cls_prt_pos_printer
         ' With advances this line is only a subtotal, and the amount due follows after the
         ' deduction. Without advances it is the final total, so the converted total is printed
         ' here instead.
-        If InObj.dtAVANSI.Rows.Count > 0 Then
+        If Not (InObj.dtAVANSI Is Nothing) AndAlso InObj.dtAVANSI.Rows.Count > 0 Then
             ' PP_IZNOS is added on top of the item lines in every total on this coupon.
             WIN_DRIVER_PRINT_BOLD_2_LeftAndRight(e, DRATATO.mod_Language.SetControlStatic("Stavke + PDV:", "POS_PRINT_STAVKE_I_PDV", False), (total + InObj.PP_IZNOS).ToString("#,##0.00"))
         Else
@@ -187,8 +187,7 @@ Partial Public Class cls_prt_pos_printer
 #Region "ISPISI"
 
     Public Sub WIN_PRINT__ISPIS_OTKUPNI_BLOK(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal in_OBJ As FIN_REPORT)
-        ' Any exception closes the print interface and is swallowed. The caller sees a normal
-        ' return with whatever was already drawn on the page.
+        ' Any exception closes the print interface and is then passed on to the caller.
         Try
 
             Dim InObj As RM_Document = in_OBJ.RM_DOKUMENT
@@ -302,14 +301,14 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            Throw
         End Try
 
     End Sub
 
     Public Sub WIN_PRINT__ISPIS_PONUDA_VP(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal in_OBJ As FIN_REPORT)
 
-        ' Any exception closes the print interface and is swallowed, so a partly drawn page is
-        ' returned without an error.
+        ' Any exception closes the print interface and is then passed on to the caller.
         Try
             Dim InObj As FIN_Offer = in_OBJ.OFFER
             If InObj Is Nothing Then
@@ -493,6 +492,7 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            Throw
         End Try
 
 
