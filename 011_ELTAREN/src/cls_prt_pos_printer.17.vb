@@ -54,9 +54,10 @@ Partial Public Class cls_prt_pos_printer
 
             If myObj.TM_IS_CONTACTLES = "1" Then
                 WIN_DRIVER_PRINT_BOLD_1(e, imeStavke & " BESKONTAKTNO")
-                Dim IMA_DR As Image = My.Resources.CONTACTLESS
+                Using IMA_DR As Image = My.Resources.CONTACTLESS
 
-                Call WIN_DRIVER_PRINT_IMAGE(e, IMA_DR, 40, 100, 35)
+                    Call WIN_DRIVER_PRINT_IMAGE(e, IMA_DR, 40, 100, 35)
+                End Using
 
             Else
                 WIN_DRIVER_PRINT_BOLD_1(e, imeStavke)
