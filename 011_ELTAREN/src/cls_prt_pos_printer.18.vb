@@ -221,9 +221,10 @@ Partial Public Class cls_prt_pos_printer
             End If
 
         Catch ex As Exception
-            ' Any exception while drawing closes the print interface and is not rethrown, so the
-            ' caller sees no error.
+            ' Any exception while drawing closes the print interface and is rethrown, so the
+            ' caller sees the error.
             PRINT_INTERFACE_CLOSE()
+            Throw
         End Try
 
     End Sub
@@ -442,9 +443,10 @@ Partial Public Class cls_prt_pos_printer
             End If
 
         Catch ex As Exception
-            ' Any exception while drawing closes the print interface and is not rethrown, so the
-            ' caller sees no error.
+            ' Any exception while drawing closes the print interface and is rethrown, so the
+            ' caller sees the error.
             PRINT_INTERFACE_CLOSE()
+            Throw
         End Try
 
     End Sub
