@@ -327,6 +327,8 @@ Partial Public Class cls_prt_pos_printer
 
                 Call WIN_DRIVER_PRINT_NORMAL_FULLLINE(e)
 
+                If varConfig_FISKALIZACIJA Is Nothing Then Call Init_Config_Fiskalizacija()
+
                 ' The same flag chooses the header, row and total layout. All three must follow it
                 ' together, or the columns no longer match.
                 If varConfig_FISKALIZACIJA.MP_POS_PRINT_TWO_LINES_IZVJESTAJ = False Then
