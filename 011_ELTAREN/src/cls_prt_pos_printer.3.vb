@@ -26,7 +26,10 @@ Partial Public Class cls_prt_pos_printer
             PRINT_NO_DELAY_RESET()
 
             ' A header failure returns before anything of the bill body is printed.
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then
+                PRINT_INTERFACE_CLOSE()
+                Exit Sub
+            End If
 
 
             ' The IBAN line is printed only for payment sign "T" and a non-empty account number.
