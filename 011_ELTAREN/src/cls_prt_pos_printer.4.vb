@@ -19,7 +19,10 @@ Partial Public Class cls_prt_pos_printer
             ' The printer is reset before anything is printed so earlier formatting does not carry
             ' over.
             PRINT_NO_DELAY_RESET()
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then
+                PRINT_INTERFACE_CLOSE()
+                Exit Sub
+            End If
 
             '---IBAN---
             If InObj.PAYMENT_TYPE_FISKAL_SIGN = "T" And G_Postavke_DB.COMPANY.ACCOUNT_NUMBER <> "" Then
