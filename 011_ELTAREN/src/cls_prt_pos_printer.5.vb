@@ -20,6 +20,7 @@ Partial Public Class cls_prt_pos_printer
 
 
             If Not OLD_Print_HEADER() Then
+                PRINT_INTERFACE_CLOSE()
                 Exit Sub
             End If
 
@@ -249,6 +250,7 @@ Partial Public Class cls_prt_pos_printer
 
                 'Header
                 If Not OLD_Print_HEADER() Then
+                    PRINT_INTERFACE_CLOSE()
                     Exit Sub
                 End If
 
@@ -350,6 +352,7 @@ Partial Public Class cls_prt_pos_printer
 
                 ' Print Header
                 If Not OLD_Print_HEADER() Then
+                    PRINT_INTERFACE_CLOSE()
                     Exit Sub
                 End If
 
