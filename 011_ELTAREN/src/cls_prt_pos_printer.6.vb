@@ -11,7 +11,10 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_OPEN()
             PRINT_NO_DELAY_RESET()
             'PRINTAJ HEADER
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then
+                PRINT_INTERFACE_CLOSE()
+                Exit Sub
+            End If
             PRINT_NO_DELAY_NORMAL_ENTER()
             'IME KUPCA
             If FP.COMPANY_ID > 0 Then
@@ -204,8 +207,9 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             ' Any exception ends printing without cutting the paper. The interface is still
-            ' closed, and the caller is not told that printing failed.
+            ' closed, and the error is logged.
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_SO_MP" & vbNewLine & ex.ToString())
         End Try
     End Sub
     Public Sub ISPIS_PONUDA_VP(ByVal InObj As FIN_REPORT)
@@ -218,7 +222,10 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_OPEN()
             PRINT_NO_DELAY_RESET()
             'PRINTAJ HEADER
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then
+                PRINT_INTERFACE_CLOSE()
+                Exit Sub
+            End If
             PRINT_NO_DELAY_NORMAL_ENTER()
             'IME KUPCA
             If FP.COMPANY_ID > 0 Then
@@ -416,8 +423,9 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_CLOSE()
         Catch ex As Exception
             ' As with sales orders, a failure leaves the paper uncut but still closes the
-            ' interface.
+            ' interface, and the error is logged.
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_PONUDA_VP" & vbNewLine & ex.ToString())
         End Try
     End Sub
 End Class
