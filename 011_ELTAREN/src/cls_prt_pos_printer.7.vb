@@ -21,7 +21,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_OPEN()
             PRINT_NO_DELAY_RESET()
 
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then PRINT_INTERFACE_CLOSE() : Exit Sub
 
             PRINT_NO_DELAY_NORMAL_ENTER()
 
@@ -236,6 +236,7 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_PONUDA_MP" & vbNewLine & ex.ToString())
         End Try
 
     End Sub
@@ -250,7 +251,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_OPEN()
             PRINT_RESET()
 
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then PRINT_INTERFACE_CLOSE() : Exit Sub
 
             PRINT_NORMAL_ENTER()
             PRINT_BOLD_2_Centered("LISTA POPUSTA")
@@ -309,6 +310,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_CLOSE()
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_RACUNI_POPUSTI" & vbNewLine & ex.ToString())
         End Try
 
     End Sub
@@ -329,7 +331,7 @@ Partial Public Class cls_prt_pos_printer
 
             PRINT_RESET()
 
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then PRINT_INTERFACE_CLOSE() : Exit Sub
 
             PRINT_NORMAL_ENTER()
             PRINT_BOLD_2_Centered("OTPREMNICA " & RMD.DOC_ZAGLAVLJE_LABEL)
@@ -427,6 +429,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_INTERFACE_CLOSE()
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_OTPREMNICA" & vbNewLine & ex.ToString())
         End Try
 
     End Sub
@@ -446,7 +449,7 @@ Partial Public Class cls_prt_pos_printer
 
             PRINT_RESET()
 
-            If OLD_Print_HEADER() = False Then Exit Sub
+            If OLD_Print_HEADER() = False Then PRINT_INTERFACE_CLOSE() : Exit Sub
 
             PRINT_NORMAL_ENTER()
             PRINT_BOLD_2_Centered("OTKUPNI BLOK")
@@ -556,6 +559,7 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_OTKUPNI_BLOK" & vbNewLine & ex.ToString())
         End Try
 
     End Sub
