@@ -10,7 +10,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_RESET()
 
             'GLAVA
-            If Not OLD_Print_HEADER() Then Exit Sub
+            If Not OLD_Print_HEADER() Then PRINT_INTERFACE_CLOSE() : Exit Sub
             'NASLOV
             Dim BL_PLZ_IZNOS_U As Double
             Dim BL_PLZ_IZNOS_I As Double
@@ -245,7 +245,7 @@ Partial Public Class cls_prt_pos_printer
             PRINT_RESET()
 
             'GLAVA
-            If Not OLD_Print_HEADER() Then Exit Sub
+            If Not OLD_Print_HEADER() Then PRINT_INTERFACE_CLOSE() : Exit Sub
             'NASLOV
             PRINT_NORMAL_ENTER()
             PRINT_BOLD_2_Centered("LISTA RAČUNA")
