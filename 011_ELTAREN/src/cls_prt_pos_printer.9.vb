@@ -20,6 +20,7 @@ Partial Public Class cls_prt_pos_printer
             Call PRINT_RESET()
 
             If Not OLD_Print_HEADER() Then
+                Call PRINT_INTERFACE_CLOSE()
                 Exit Sub
             End If
 
@@ -376,6 +377,7 @@ Partial Public Class cls_prt_pos_printer
             Call PRINT_RESET()
 
             If Not OLD_Print_HEADER() Then
+                Call PRINT_INTERFACE_CLOSE()
                 Exit Sub
             End If
 
@@ -507,6 +509,7 @@ Partial Public Class cls_prt_pos_printer
             Call PRINT_RESET()
 
             If Not OLD_Print_HEADER() Then
+                Call PRINT_INTERFACE_CLOSE()
                 Exit Sub
             End If
 
