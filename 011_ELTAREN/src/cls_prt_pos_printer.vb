@@ -55,10 +55,11 @@ Partial Public Class cls_prt_pos_printer
         Try
             'mod port u InUse (ovo radim iz razloga kod replika i glavne aplikacije)
             Do
-                ' The check and the later set are two separate locks, so this only waits until no
-                ' job on this watcher is marked as printing, polling every 100 ms with no timeout.
+                ' The check and the set share one lock, so this waits until no job on this watcher
+                ' is marked as printing and then marks it, polling every 100 ms with no timeout.
                 SyncLock Obj_POS_watcher
                     If Obj_POS_watcher.POSPrintInAction = False Then
+                        Obj_POS_watcher.POSPrintInAction = True
                         Exit Do
                     End If
                 End SyncLock
@@ -177,7 +178,7 @@ Partial Public Class cls_prt_pos_printer
                 OLD_PRINT_KONOBAR_TISAK_RACUNA_NO_DELAY(InObj)
             End If
         Catch ex As Exception
-
+            ErrorFileWrite("PRINT_KONOBAR_TISAK_RACUNA_NO_DELAY" & vbNewLine & ex.ToString)
         End Try
 
     End Sub
@@ -191,7 +192,7 @@ Partial Public Class cls_prt_pos_printer
                 ISPIS_IZVJ_FINANCIJSKO_OSNOVNO(InObj)
             End If
         Catch ex As Exception
-
+            ErrorFileWrite("PRINT_DNEVNI_BLAGAJ_IZVJESTAJ_NO_DELAY" & vbNewLine & ex.ToString)
         End Try
 
     End Sub
