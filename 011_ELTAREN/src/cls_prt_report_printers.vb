@@ -31,6 +31,7 @@ Public Class cls_prt_report_printers
                                    "  <MarginBottom>0.0in</MarginBottom>" &
                                    "</DeviceInfo>"
         Dim warnings As Warning() = Nothing
+        Me.Dispose()
         Me.m_streams = New List(Of Stream)
         report.Render("Image", deviceInfo, AddressOf Me.CreateStream, warnings)
         Dim stream As Stream
@@ -41,25 +42,26 @@ Public Class cls_prt_report_printers
     End Sub
 
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-        Dim pageImage As New Imaging.Metafile(Me.m_streams(Me.m_currentPageIndex))
-        ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        Using pageImage As New Imaging.Metafile(Me.m_streams(Me.m_currentPageIndex))
+            ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        End Using
         Me.m_currentPageIndex += 1
         ev.HasMorePages = (Me.m_currentPageIndex < Me.m_streams.Count)
     End Sub
 
     Private Sub Print(ByVal iNumOfCoppy As Integer)
-        Dim printerName As String = ""
+        Dim printerName As String = New PrinterSettings().PrinterName
         If Me.m_streams Is Nothing Or Me.m_streams.Count = 0 Then Return
 
         Dim printDoc As New PrintDocument()
         printDoc.PrinterSettings.PrinterName = printerName
         printDoc.PrinterSettings.Copies = iNumOfCoppy
 
-        ' If the settings are not valid, only a console message is written: nothing prints and no
+        ' If the settings are not valid, the user is shown a message: nothing prints and no
         ' exception is raised.
         If Not printDoc.PrinterSettings.IsValid Then
             Dim msg As String = String.Format("Can't find printer ""{0}"".", printerName)
-            Console.WriteLine(msg)
+            MessageBox.Show(msg, "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             AddHandler printDoc.PrintPage, New PrintPageEventHandler(AddressOf Me.PrintPage)
             printDoc.Print()
