@@ -141,7 +141,7 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
 
    Private Sub btnListBlagajne_Click(sender As Object, e As EventArgs) Handles btnListBlagajne.Click
       Try
-         Dim myForm As New frm_BLG_BlagajnaLista(True)
+         Using myForm As New frm_BLG_BlagajnaLista(True)
          If myForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Only a positive ID is accepted. Otherwise the previous selection stays, which keeps
             ' 0 reserved for a cleared value.
@@ -151,6 +151,7 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
                lblBlagajna.Text = myForm.CHOSED_NAME
             End If
          End If
+         End Using
       Catch ex As Exception
          DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
       End Try
@@ -158,7 +159,7 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
 
    Private Sub btnListCompany_Click(sender As Object, e As EventArgs) Handles btnListCompany.Click
       Try
-         Dim myForm As New DRATATO.frm_BASE_CompanyList(1, True, False)
+         Using myForm As New DRATATO.frm_BASE_CompanyList(1, True, False)
          If myForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Same rule as the cash register: only a positive ID replaces the current company.
             If myForm.CHOSED_COMPANY_ID > 0 Then
@@ -167,6 +168,7 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
                m_PostavkeLocal.BLAGAJNA_DEFAULT_COMPANY_ID = myForm.CHOSED_COMPANY_ID
             End If
          End If
+         End Using
       Catch ex As Exception
          DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
       End Try
