@@ -304,7 +304,7 @@ Public Class frm_ADMIN_LOCAL_CLANARINE
 
     Private Sub btnListClanarinaTip_Click(sender As System.Object, e As System.EventArgs) Handles btnListClanarinaTip.Click
         Try
-            Dim frm As New frm_MEM_ClanarinaTipLista(True)
+            Using frm As New frm_MEM_ClanarinaTipLista(True)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The selection is taken only when the list dialog returns OK and its grid has an
                 ' active row. Otherwise the current membership type is kept.
@@ -314,6 +314,7 @@ Public Class frm_ADMIN_LOCAL_CLANARINE
                     lblClanarinaTip.Text = frm.CHOSED_NAME
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -347,7 +348,7 @@ Public Class frm_ADMIN_LOCAL_CLANARINE
             ' The measurement type list is opened in selection mode. Only its chosen ID is stored
             ' in the settings; the name is shown in the label, and LoadData looks it up again from
             ' the ID.
-            Dim frm As New frm_ITEM_LIST(True, 63, False, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
+            Using frm As New frm_ITEM_LIST(True, 63, False, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' As with the membership type, a result with no active row leaves the current
                 ' measurement type unchanged.
@@ -356,6 +357,7 @@ Public Class frm_ADMIN_LOCAL_CLANARINE
                     lblMEM_DEFAULT_MEASUREMENT_TYPE.Text = frm.CHOSED_NAME
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
