@@ -242,6 +242,7 @@ Partial Class frm_ADMIN_LOCAL_FINANCE
                     varConfig_FISKALIZACIJA.MP_NACIN_PLACANJA_ID = ObjForm.CHOSED_PT_ID
                 End If
             End If
+            ObjForm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -281,6 +282,7 @@ Partial Class frm_ADMIN_LOCAL_FINANCE
                 End If
 
             End If
+            ObjForm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -297,6 +299,7 @@ Partial Class frm_ADMIN_LOCAL_FINANCE
                     _SO_STATUS_ID_POCETNI = GetValue(ObjForm.grdItems.ActiveRow, "SOS_ID")
                 End If
             End If
+            ObjForm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -314,6 +317,7 @@ Partial Class frm_ADMIN_LOCAL_FINANCE
                     _SO_STATUS_ID_AFTER_BILL = GetValue(ObjForm.grdItems.ActiveRow, "SOS_ID")
                 End If
             End If
+            ObjForm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -340,6 +344,7 @@ Partial Class frm_ADMIN_LOCAL_FINANCE
                     lbl_FIN_MT_DEFAULT.Text = ObjForm.CHOSED_NAME
                 End If
             End If
+            ObjForm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
