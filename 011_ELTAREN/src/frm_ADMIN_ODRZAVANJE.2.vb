@@ -169,14 +169,16 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 
             If e.Tool.Key = "ASK_QUANTITY_OFF" Then
                 Try
-                    Dim goConnectionX As New SqlClient.SqlConnection(DRATATO.mod_Global.G_ConString)
+                    Using goConnectionX As New SqlClient.SqlConnection(DRATATO.mod_Global.G_ConString)
                     ' No WHERE clause: every row in ARTIKLI gets ART_ASK_QUANTITY = 0 in one
                     ' statement, and nothing on this screen reverses it except the matching "on"
                     ' tool.
-                    Dim oComX As New SqlClient.SqlCommand(" update ARTIKLI  set ART_ASK_QUANTITY=0", goConnectionX)
+                    Using oComX As New SqlClient.SqlCommand(" update ARTIKLI  set ART_ASK_QUANTITY=0", goConnectionX)
                     goConnectionX.Open()
                     oComX.ExecuteNonQuery()
                     goConnectionX.Close()
+                    End Using
+                    End Using
                     MessageBox.Show("Uspjesno izvrseno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Catch ex As Exception
@@ -185,13 +187,15 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 
             ElseIf e.Tool.Key = "ASK_QUANTITY_ON" Then
                 Try
-                    Dim goConnectionX As New SqlClient.SqlConnection(DRATATO.mod_Global.G_ConString)
+                    Using goConnectionX As New SqlClient.SqlConnection(DRATATO.mod_Global.G_ConString)
                     ' Same as the "off" tool but sets 1 on every article row. The two branches
                     ' must stay in step if the column or table changes.
-                    Dim oComX As New SqlClient.SqlCommand(" update ARTIKLI  set ART_ASK_QUANTITY=1", goConnectionX)
+                    Using oComX As New SqlClient.SqlCommand(" update ARTIKLI  set ART_ASK_QUANTITY=1", goConnectionX)
                     goConnectionX.Open()
                     oComX.ExecuteNonQuery()
                     goConnectionX.Close()
+                    End Using
+                    End Using
                     MessageBox.Show("Uspjesno izvrseno!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 Catch ex As Exception
