@@ -148,7 +148,7 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 
 	Private Sub AUTO_BACKUP_PATH_Click(sender As Object, e As EventArgs) Handles btnAUTO_BACKUP_PATH.Click
 		Try
-			Dim fbd As New FolderBrowserDialog
+			Using fbd As New FolderBrowserDialog
 			If fbd.ShowDialog() = DialogResult.OK Then
 				' Paths longer than 100 characters are rejected and the stored path stays
 				' unchanged. For example, a 101-character path is refused.
@@ -164,7 +164,9 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 				' Cancelling the dialog leaves the setting and the change flag as they were.
 				Exit Sub
 			End If
+			End Using
 		Catch ex As Exception
+			MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 
 	End Sub
@@ -186,7 +188,7 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 
 	Private Sub btnDROPBOX_FOLDER_Click(sender As Object, e As EventArgs) Handles btnDROPBOX_FOLDER.Click
 		Try
-			Dim fbd As New FolderBrowserDialog
+			Using fbd As New FolderBrowserDialog
 			If fbd.ShowDialog() = DialogResult.OK Then
 				' The same 100-character limit applies as for the backup path.
 				If fbd.SelectedPath.Length > 100 Then
@@ -200,7 +202,9 @@ Partial Public Class frm_ADMIN_ODRZAVANJE
 			Else
 				Exit Sub
 			End If
+			End Using
 		Catch ex As Exception
+			MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 	End Sub
 
