@@ -19,10 +19,10 @@ Partial Public Class frm_ADMIN_POS_PRINTER
         Try
             ' Every load starts in read-only mode, so a reload after a save also leaves edit mode.
             SetMode(2) 'read only
-            CurPrintInfoObject = varConfig_InfoObjPrintMain
             If varConfig_InfoObjPrintMain Is Nothing Then
                 Init_Config_POS_printer_MAIN()
             End If
+            CurPrintInfoObject = varConfig_InfoObjPrintMain
             ' With no settings object, the controls keep whatever they showed before.
             If CurPrintInfoObject Is Nothing Then Exit Sub
 
@@ -326,7 +326,12 @@ Partial Public Class frm_ADMIN_POS_PRINTER
                             Or txt_font_bold_2.Text.Trim = "" _
                             Or txt_size_font_bold_2.Text.Trim = "" Then
                         str1 = str_Podes_Tiskaci_Msgbox_ERROR_DRIVER
-                        txt_port_nr.Focus()
+                        For Each ctl As Control In New Control() {cmbNnazivPrinteraDriver, txt_font_normal, txt_size_font_normal, txt_font_bold_1, txt_size_font_bold_1, txt_font_bold_2, txt_size_font_bold_2}
+                            If ctl.Text.Trim = "" Then
+                                ctl.Focus()
+                                Exit For
+                            End If
+                        Next
                         ValidateFields = False
                     End If
 
@@ -399,7 +404,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             Me.cmbSucelje.DataSource = PrinterTarget_DTable
 
             Me.cmbSucelje.ValueMember = "Interface_Const"
-            Me.cmbSucelje.ValueMember = "Interface_name"
+            Me.cmbSucelje.DisplayMember = "Interface_name"
 
             Me.cmbNnazivPrinteraDriver.DataSource = Printers_Windows_DTable
 
