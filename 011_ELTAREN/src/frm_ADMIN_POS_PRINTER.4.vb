@@ -40,12 +40,13 @@ Partial Public Class frm_ADMIN_POS_PRINTER
                     CurPrintInfoObject = GetNewInsertedConfig_DRIVER()
             End Select
 
-            ' The global is updated before the file write. If saving throws, the running settings
-            ' already hold the new object while the file keeps the old one.
-            varConfig_InfoObjPrintMain = CurPrintInfoObject
+            ' The file is written before the global is updated. If saving throws, the running
+            ' settings keep the old object, the same one the file holds.
             modFile_SaveObject_Serialized(CurPrintInfoObject, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_PrintInfo)
+            varConfig_InfoObjPrintMain = CurPrintInfoObject
         Catch ex As Exception
             mod_Log.ErrorFileWrite("1200309" & vbCrLf & ex.ToString)
+            Throw
         End Try
     End Sub
 
@@ -142,7 +143,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             configObj.CurrentPRINTER_INTERFACE = 10
 
             ' With no row selected, CurPrintInfoObject must not be Nothing. Otherwise the outer
-            ' Catch returns an object holding only the fields set up to the failure.
+            ' Catch logs the error and rethrows it, and no object is returned.
             If SelectedPrinterRow Is Nothing Then
                 configObj.CurrentPRINTER_ID = CurPrintInfoObject.CurrentPRINTER_ID
                 configObj.CurrentPRINTER_NAME = CurPrintInfoObject.CurrentPRINTER_NAME
@@ -154,7 +155,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             End If
 
             ' Port and speed have no inner Try. Text that does not convert ends the build in the
-            ' outer Catch, and the partly filled object is returned and saved.
+            ' outer Catch, which logs the error and rethrows it.
             configObj.CurrentPRINTER_PORT = txt_port_nr.Text
             configObj.CurrentPRINTER_PORT_SPEED = cmbPortSpeed.Text
 
@@ -274,7 +275,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
 
         Catch ex As Exception
             mod_Log.ErrorFileWrite("1200311" & vbCrLf & ex.ToString)
-            Return configObj
+            Throw
         End Try
 
     End Function
