@@ -18,9 +18,8 @@ Partial Public Class frm_ADMIN_POS_PRINTER
 
     ' --------------- PART functions ----------------
     Public Function GetNewInsertedConfig_LPT() As cls_settings_printer_info
-        ' Created before the Try so the catch can still return it. On an exception the caller gets
-        ' an object with only the fields set before the failing line, and all later fields at
-        ' their defaults.
+        ' On an exception the error is logged and passed on to the caller, so a partly filled
+        ' object is never returned.
         Dim RetPrinterInfo As New cls_settings_printer_info()
         Try
 
@@ -166,13 +165,13 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             Return RetPrinterInfo
         Catch ex As Exception
             ErrorFileWrite("1200312" + vbNewLine + ex.ToString)
-            Return RetPrinterInfo
+            Throw
         End Try
     End Function
     ''' <summary>
     ''' Builds the config for an installed Windows printer from the form fields. Same early return
-    ''' rule as the port builder: a blank or non-numeric font size throws, and width and left margin
-    ''' are then never set.
+    ''' rule as the port builder: a blank or non-numeric font size, width or left margin throws, and
+    ''' the error is passed on to the caller.
     ''' </summary>
     Public Function GetNewInsertedConfig_DRIVER() As cls_settings_printer_info
         Dim RetPrinterInfo As New cls_settings_printer_info()
@@ -248,7 +247,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             Return RetPrinterInfo
         Catch ex As Exception
             ErrorFileWrite("1200312" + vbNewLine + ex.ToString)
-            Return RetPrinterInfo
+            Throw
         End Try
     End Function
 
