@@ -42,6 +42,7 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             myProcess.Start()
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -52,6 +53,8 @@ Partial Public Class frm_ADMIN_POS_PRINTER
                 Exit Sub
             End If
 
+            If _PD IsNot Nothing Then _PD.Dispose()
+            If PageSetupDialog1 IsNot Nothing Then PageSetupDialog1.Dispose()
             _PD = New PrintDocument 'Namespace decleared for C#/VB should be "System.Drawing.Printing"
             AddHandler Me._PD.PrintPage, AddressOf PrintDocument1_PrintPage
             PageSetupDialog1 = New PageSetupDialog
@@ -75,6 +78,11 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             _PD.Print()
 
         Catch ex As Exception
+            ' The printer could not be measured, so 0 lets the driver's own width and left margin
+            ' be used when printing instead of the previous printer's values.
+            txtWidth.Text = "0"
+            txtLeftMargin.Text = "0"
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
