@@ -153,14 +153,15 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
 
     Private Sub btnListSkladistePrimke_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListSkladistePrimke.Click
         Try
-            Dim list As frm_RM_SkladisteLista = New frm_RM_SkladisteLista(True, 3)
-            If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Cancelling the list or choosing no row leaves the current warehouse unchanged.
-                If list.CHOSED_ID > 0 Then
-                    lblSkladistePrimke.Text = list.CHOSED_NAME
-                    m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_PRIMKE = list.CHOSED_ID
+            Using list As frm_RM_SkladisteLista = New frm_RM_SkladisteLista(True, 3)
+                If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ' Cancelling the list or choosing no row leaves the current warehouse unchanged.
+                    If list.CHOSED_ID > 0 Then
+                        lblSkladistePrimke.Text = list.CHOSED_NAME
+                        m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_PRIMKE = list.CHOSED_ID
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
             Exit Sub
@@ -168,13 +169,14 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
     End Sub
     Private Sub btnListSkladisteIzdatnice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListSkladisteIzdatnice.Click
         Try
-            Dim list As frm_RM_SkladisteLista = New frm_RM_SkladisteLista(True, 3)
-            If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If list.CHOSED_ID > 0 Then
-                    lblSkladisteIzdatnice.Text = list.CHOSED_NAME
-                    m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_IZDATNICE = list.CHOSED_ID
+            Using list As frm_RM_SkladisteLista = New frm_RM_SkladisteLista(True, 3)
+                If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    If list.CHOSED_ID > 0 Then
+                        lblSkladisteIzdatnice.Text = list.CHOSED_NAME
+                        m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_IZDATNICE = list.CHOSED_ID
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
             Exit Sub
@@ -182,16 +184,17 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
     End Sub
     Private Sub btnStatus_Click(sender As System.Object, e As System.EventArgs) Handles btnStatus.Click
         Try
-            Dim list As frm_WO_WorkOrderStatusLista = New frm_WO_WorkOrderStatusLista(True)
-            If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Unlike the warehouse pickers, a choice here counts when the grid has an active
-                ' row, and CHOSED_ID is not checked. Both the ID and the name are stored.
-                If list.grdItems.ActiveRow IsNot Nothing Then
-                    lblStatus.Text = list.CHOSED_NAME
-                    m_PostavkeLocal.PROIZVODNJA_STATUS_ID_DEFAULT = list.CHOSED_ID
-                    m_PostavkeLocal.PROIZVODNJA_STATUS_DEFAULT = list.CHOSED_NAME
+            Using list As frm_WO_WorkOrderStatusLista = New frm_WO_WorkOrderStatusLista(True)
+                If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ' Unlike the warehouse pickers, a choice here counts when the grid has an active
+                    ' row, and CHOSED_ID is not checked. Both the ID and the name are stored.
+                    If list.grdItems.ActiveRow IsNot Nothing Then
+                        lblStatus.Text = list.CHOSED_NAME
+                        m_PostavkeLocal.PROIZVODNJA_STATUS_ID_DEFAULT = list.CHOSED_ID
+                        m_PostavkeLocal.PROIZVODNJA_STATUS_DEFAULT = list.CHOSED_NAME
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
             Exit Sub
@@ -199,16 +202,17 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
     End Sub
     Private Sub btnListMT_Click(sender As System.Object, e As System.EventArgs) Handles btnListMT.Click
         Try
-            Dim list As New frm_ITEM_LIST(True, CATALOG_ITEM_TYPES.MATERIAL, True, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
-            If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The same rule as the status picker applies: an active row is required, and both
-                ' ID and name are kept.
-                If list.grdItems.ActiveRow IsNot Nothing Then
-                    lblMT_IZDATNICA.Text = list.CHOSED_NAME
-                    m_PostavkeLocal.PROIZVODNJA_MT_ID_DEFAULT = list.CHOSED_ID
-                    m_PostavkeLocal.PROIZVODNJA_MT_DEFAULT = list.CHOSED_NAME
+            Using list As New frm_ITEM_LIST(True, CATALOG_ITEM_TYPES.MATERIAL, True, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
+                If list.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ' The same rule as the status picker applies: an active row is required, and both
+                    ' ID and name are kept.
+                    If list.grdItems.ActiveRow IsNot Nothing Then
+                        lblMT_IZDATNICA.Text = list.CHOSED_NAME
+                        m_PostavkeLocal.PROIZVODNJA_MT_ID_DEFAULT = list.CHOSED_ID
+                        m_PostavkeLocal.PROIZVODNJA_MT_DEFAULT = list.CHOSED_NAME
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
             Exit Sub
