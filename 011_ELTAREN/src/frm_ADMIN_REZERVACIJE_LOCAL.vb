@@ -315,6 +315,7 @@ Public Class frm_ADMIN_REZERVACIJE_LOCAL
              Dim isChanged As Boolean = False
 
           End If
+          winLista.Dispose()
        Catch ex As Exception
           MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
        End Try
@@ -332,6 +333,7 @@ Public Class frm_ADMIN_REZERVACIJE_LOCAL
              Dim isChanged As Boolean = False
 
           End If
+          winLista.Dispose()
        Catch ex As Exception
           MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
        End Try
@@ -363,6 +365,7 @@ Public Class frm_ADMIN_REZERVACIJE_LOCAL
 
              Dim isChanged As Boolean = False
           End If
+          winLista.Dispose()
        Catch ex As Exception
           MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
        End Try
