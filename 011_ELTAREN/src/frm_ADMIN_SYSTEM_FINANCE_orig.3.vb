@@ -233,7 +233,11 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
             ' The stored value is a list position, not a key, so the price level items must keep
             ' their order. For example, a saved 2 selects the third item.
             cmbNivoCijena.SelectedIndex = G_Postavke_DB.FIN_CIJENE_NIVO_INDEX
-            cmbTAX.SelectedItem.DataValue = G_Postavke_DB.DEFAULT_TAX_ID
+            For i As Integer = 0 To cmbTAX.Items.Count - 1
+                If cmbTAX.Items.Item(i).DataValue = G_Postavke_DB.DEFAULT_TAX_ID Then
+                    cmbTAX.SelectedIndex = i
+                End If
+            Next
 
             cbFIN_CHECK_STANJE_VP.Checked = G_Postavke_DB.FIN_CHECK_STANJE_VP
             If G_Postavke_DB.FIN_CHECK_STANJE_VP = True Then
@@ -263,6 +267,7 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
                 lblFIN_HAVE_CJENICI.Text = "NE"
             End If
 
+            cbFIN_AUTO_DEBT_ON_BILL.Checked = G_Postavke_DB.FIN_AUTO_DEBT_ON_BILL
             If G_Postavke_DB.FIN_AUTO_DEBT_ON_BILL = True Then
                 lblFIN_AUTO_DEBT_ON_BILL.Text = "DA"
             Else
