@@ -491,6 +491,8 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
 
             End If
 
+            DLG_LIST.Dispose()
+
         Catch ex As Exception
 
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -597,6 +599,8 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
                 m_Postavke.FIN_BILL_PATH = DLG_HELP.CHOSED_VALUE
                 lbl_FIN_BillPath.Text = DLG_HELP.CHOSED_VALUE
             End If
+
+            DLG_HELP.Dispose()
 
         Catch ex As Exception
 
