@@ -17,7 +17,7 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
             If m_mode = 2 Then Exit Sub
             ' The label's current text seeds the dialog, so the label must show the stored path
             ' for edits to start from it.
-            Dim frm As New frm_HELP_EditTxt_ORIG(lbl_FIN_OfferPath.Text, True, "", 500, False, True, False)
+            Using frm As New frm_HELP_EditTxt_ORIG(lbl_FIN_OfferPath.Text, True, "", 500, False, True, False)
             ' Any result other than OK leaves the setting and the label unchanged.
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The setting is written first, so if this throws, the label keeps its old text
@@ -25,6 +25,7 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
                 m_Postavke.FIN_OFFER_PATH = frm.CHOSED_VALUE
                 lbl_FIN_OfferPath.Text = frm.CHOSED_VALUE
             End If
+            End Using
 
         Catch ex As Exception
 
@@ -35,11 +36,12 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
         Try
 
             If m_mode = 2 Then Exit Sub
-            Dim frm As New frm_HELP_EditTxt_ORIG(lblFIN_SO_DOC_PATH.Text, True, "", 500, False, True, False)
+            Using frm As New frm_HELP_EditTxt_ORIG(lblFIN_SO_DOC_PATH.Text, True, "", 500, False, True, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Postavke.FIN_SO_DOC_PATH = frm.CHOSED_VALUE
                 lblFIN_SO_DOC_PATH.Text = frm.CHOSED_VALUE
             End If
+            End Using
 
         Catch ex As Exception
 
@@ -50,11 +52,12 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
         Try
 
             If m_mode = 2 Then Exit Sub
-            Dim frm As New frm_HELP_EditTxt_ORIG(lblFIN_ARTICALS_PATH.Text, True, "", 500, False, True, False)
+            Using frm As New frm_HELP_EditTxt_ORIG(lblFIN_ARTICALS_PATH.Text, True, "", 500, False, True, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Postavke.FIN_ARTICALS_PATH = frm.CHOSED_VALUE
                 lblFIN_ARTICALS_PATH.Text = frm.CHOSED_VALUE
             End If
+            End Using
 
         Catch ex As Exception
 
@@ -65,11 +68,12 @@ Partial Public Class frm_ADMIN_SYSTEM_FINANCE_orig
         Try
 
             If m_mode = 2 Then Exit Sub
-            Dim frm As New frm_HELP_EditTxt_ORIG(lblFIN_URA_PATH.Text, True, "", 500, False, True, False)
+            Using frm As New frm_HELP_EditTxt_ORIG(lblFIN_URA_PATH.Text, True, "", 500, False, True, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Postavke.FIN_URA_PATH = frm.CHOSED_VALUE
                 lblFIN_URA_PATH.Text = frm.CHOSED_VALUE
             End If
+            End Using
 
         Catch ex As Exception
 
