@@ -68,7 +68,7 @@ Public Class frm_ALATI_GM
             End If
         End If
 
-        Dim arr(iTotalAttachments) As String
+        Dim arr(iTotalAttachments - 1) As String
 
         Try
             For iINDEX = 0 To lstAttachment.Items.Count - 1
@@ -76,7 +76,7 @@ Public Class frm_ALATI_GM
             Next
             If sPath_Otvorena <> "" Then
 
-                arr(iINDEX + 1) = sPath_Otvorena
+                arr(iINDEX) = sPath_Otvorena
             End If
 
         Catch ex As Exception
