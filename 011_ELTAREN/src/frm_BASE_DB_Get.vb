@@ -241,13 +241,13 @@ Public Class frm_BASE_DB_Get
                     Dim DLFin As New DAL_DB_WORK_ORDER(G_ConString)
                     Dim argument As WO_WorkOrder = ArgumentObj
                     argument.ID = DLFin.WORKORDER_Insert(argument)
-                    Me.ResObj = New MAT_Nornativ(argument.ID)
+                    Me.ResObj = New WO_WorkOrder(argument.ID)
 
                 Case 683 ''WORKORDER_Update
                     Dim DLFin As New DAL_DB_WORK_ORDER(G_ConString)
                     Dim argument As WO_WorkOrder = ArgumentObj
                     DLFin.WORKORDER_Update(argument)
-                    Me.ResObj = New MAT_Nornativ(argument.ID)
+                    Me.ResObj = New WO_WorkOrder(argument.ID)
 
                 Case 684 ''WORKORDER_Delete
                     Dim DLFin As New DAL_DB_WORK_ORDER(G_ConString)
