@@ -24,7 +24,7 @@ Public Class frm_Djelatnik_Vaga
 
     'Sleep timeouts..
     Public Sleep_Read_COM_Milisec As Integer = 1000
-    Public Sleep_Show_Kolicina_Milisec As Integer = 500
+    Public Sleep_Show_Kolicina_Milisec As Integer = 1000
 
 
     Sub New(Article_Name As String)
@@ -142,7 +142,7 @@ Public Class frm_Djelatnik_Vaga
 
             ' The read loop below ends as soon as no bytes are waiting, so the reply must have
             ' fully arrived during this pause; any later bytes are not read.
-            Threading.Thread.Sleep(1000)
+            Threading.Thread.Sleep(Sleep_Read_COM_Milisec)
 
             'Reading data from COM port.. 
             read_Data_Raw = ""
@@ -153,7 +153,7 @@ Public Class frm_Djelatnik_Vaga
                 If BytesToRead = 0 Then
                     Exit Do
                 End If
-                Dim b(BytesToRead) As Byte
+                Dim b(BytesToRead - 1) As Byte
                 MySerialPort.Read(b, 0, BytesToRead)
                 read_Data_Raw = read_Data_Raw & System.Text.Encoding.ASCII.GetString(b, 0, b.Length)
             Loop
@@ -192,7 +192,7 @@ Public Class frm_Djelatnik_Vaga
             ' before the dialog closes.
             Application.DoEvents()
 
-            Threading.Thread.Sleep(1000)
+            Threading.Thread.Sleep(Sleep_Show_Kolicina_Milisec)
             ' Must be set before DialogResult, because setting DialogResult closes the dialog and
             ' FormClosing cancels every close while this flag is False.
             FormCloseOK = True
@@ -226,6 +226,9 @@ Public Class frm_Djelatnik_Vaga
 
         Dim broj_prije_zareza As Double = podatak(0)
         Dim broj_dec_iznosnula As Double = podatak(1)
+        If podatak(0).Trim().StartsWith("-") Then
+            Return Math.Round(broj_prije_zareza - broj_dec_iznosnula / 1000, 3)
+        End If
         Return Math.Round(broj_prije_zareza + broj_dec_iznosnula / 1000, 3)
     End Function
 
@@ -263,8 +266,8 @@ Public Class frm_Djelatnik_Vaga
         ' the worker reports the error.
         strKolicina = strCijene.Substring(0, pozicija_rasmaka)
 
-        ' Parses with the current culture's decimal separator.
-        IznosKolicine = Double.Parse(strKolicina)
+        ' Parses with '.' as the decimal separator, whatever the current culture.
+        IznosKolicine = Double.Parse(strKolicina, System.Globalization.CultureInfo.InvariantCulture)
         Return (IznosKolicine)
 
     End Function
