@@ -161,7 +161,7 @@ Public Class frm_EVIDENCIJE_Lista_KuDo
             CurrentPosition = grdItems.PointToClient(CurrentPosition)
             Dim oUIElement As UIElement = grdItems.DisplayLayout.UIElement.ElementFromPoint(CurrentPosition)
             If Not (oUIElement Is Nothing) Then
-                If oUIElement.GetType() Is GetType(UltraWinGrid.CellUIElement) Then
+                If oUIElement.GetType() Is GetType(UltraWinGrid.CellUIElement) OrElse oUIElement.GetAncestor(GetType(UltraWinGrid.CellUIElement)) IsNot Nothing Then
                 ElseIf oUIElement.GetType() Is GetType(UltraWinGrid.HeaderUIElement) Then
                 ElseIf oUIElement.Control.GetType() Is GetType(UltraWinGrid.UltraGrid) Then
                     btnNoteDetail_Click(Nothing, Nothing)
@@ -429,6 +429,7 @@ Public Class frm_EVIDENCIJE_Lista_KuDo
                     m_Filter.CompanyID = CType(GetValue(frmLCompanies.grdItems.ActiveRow, "COMPANY_ID"), Integer)
                 End If
             End If
+            frmLCompanies.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -468,6 +469,7 @@ Public Class frm_EVIDENCIJE_Lista_KuDo
                     m_Filter.KorisnikID = CType(GetValue(frmLUsers.grdItems.ActiveRow, "USR_ID"), Integer)
                 End If
             End If
+            frmLUsers.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -663,6 +665,7 @@ Public Class frm_EVIDENCIJE_Lista_KuDo
                     lblStatus.Text = m_Filter.STATUS
                 End If
             End If
+            frmLStatus.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -740,6 +743,7 @@ Public Class frm_EVIDENCIJE_Lista_KuDo
                 Call btnRefreshData_Click(Nothing, Nothing)
                 Call GridRowSelect(grdItems, frmDetail.m_Note.NoteID, "NOT_ID")
             End If
+            frmDetail.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try

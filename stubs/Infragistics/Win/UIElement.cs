@@ -15,5 +15,11 @@ namespace Infragistics.Win
         public virtual Control Control => control ?? Parent?.Control;
         /// <summary>The innermost element at <paramref name="point"/> (client coordinates); controls override this.</summary>
         public virtual UIElement ElementFromPoint(Point point) => Rect.IsEmpty || Rect.Contains(point) ? this : null;
+        /// <summary>The nearest parent of the given element type, or null.</summary>
+        public UIElement GetAncestor(System.Type type)
+        {
+            for (var e = Parent; e != null; e = e.Parent) if (type.IsInstanceOfType(e)) return e;
+            return null;
+        }
     }
 }
