@@ -455,8 +455,9 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
       MessageBox.Show("Excell file uspješno kreiran! Ime file-a:" & vbNewLine & sPath, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     Catch ex As Exception
-      ' Errors are only written to the error file; the user sees no message.
+      ' Errors are written to the error file and shown to the user.
       ErrorFileWrite("Export_to_excell_Click: " & ex.ToString)
+      MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
   End Sub
 
@@ -809,7 +810,7 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
   ''' <summary>
   ''' The first invoice seeds the result tables and the header text. Every further invoice is
   ''' fetched and merged into those same tables. With an empty list, Rows(0) raises and the outer
-  ''' Catch swallows it, so the report fields keep whatever an earlier run left in them.
+  ''' Catch passes the error on to the completed handler, which reports it and builds no report.
   ''' </summary>
   Private Sub bwMulty_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwMulty.DoWork
     Dim i As Integer
@@ -858,8 +859,8 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
           End If
 
           ' The count goes through UserState, not percentProgress, and bwMulty_ProgressChanged
-          ' passes it to SetProgres. Example: i = 1 reports 3.
-          bwMulty.ReportProgress(0, i + 2)
+          ' passes it to SetProgres. Example: i = 1 reports 2.
+          bwMulty.ReportProgress(0, i + 1)
 
         Catch ex As Exception
           DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -868,6 +869,7 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
 
 
     Catch ex As Exception
+      Throw
     End Try
 
 
@@ -920,6 +922,10 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
 
       End If
 
+      If e.Error IsNot Nothing Then
+        DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(e.Error.Message)
+        Exit Sub
+      End If
 
       ' Preview renders into the viewer that frm_Report owns and shows it modally.
       If m_CHOSED_OPTION = 1 Then
@@ -952,10 +958,13 @@ Public Class frm_FIN_AMBALAZA_MULTY_BILLS
 
         End If
 
+        myViewer.Dispose()
+        myFrm.Dispose()
+
       End If
 
     Catch ex As Exception
-
+      DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
     End Try
   End Sub
 

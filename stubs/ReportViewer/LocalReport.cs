@@ -49,12 +49,14 @@ namespace Microsoft.Reporting.WinForms
         public abstract string DisplayName { get; set; }
     }
 
-    public sealed class LocalReport : Report
+    public sealed class LocalReport : Report, IDisposable
     {
         private readonly List<ReportParameter> parameters = new List<ReportParameter>();
         private string displayName;
 
         public ReportDataSourceCollection DataSources { get; } = new ReportDataSourceCollection();
+        /// <summary>This stand-in renders on demand and holds nothing to release.</summary>
+        public void Dispose() { }
         public string ReportEmbeddedResource { get; set; }
         public string ReportPath { get; set; }
         public bool EnableExternalImages { get; set; }
