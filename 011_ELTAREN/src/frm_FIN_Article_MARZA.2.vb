@@ -64,7 +64,7 @@ Partial Public Class frm_FIN_Article_MARZA
 
             ' Service takes precedence over the other flags. Goods together with material must be
             ' checked before either flag alone, or it would map to index 1. With no flag set, the
-            ' type combo keeps its previous selection.
+            ' type combo is cleared.
             If m_Artical.IS_USLUGA Then
                 cmbArticleType.SelectedIndex = 0
             ElseIf m_Artical.IS_ROBA And m_Artical.IS_MATERIJAL Then
@@ -73,6 +73,8 @@ Partial Public Class frm_FIN_Article_MARZA
                 cmbArticleType.SelectedIndex = 1
             ElseIf m_Artical.IS_MATERIJAL Then
                 cmbArticleType.SelectedIndex = 2
+            Else
+                cmbArticleType.SelectedIndex = -1
             End If
 
 
@@ -396,7 +398,7 @@ Partial Public Class frm_FIN_Article_MARZA
                 bValidity = False
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
                 sInfo = "Cijena artikla mora biti numerička!"
-                nePriceVPC.Focus()
+                nePriceMPC.Focus()
                 bValidity = False
 
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
