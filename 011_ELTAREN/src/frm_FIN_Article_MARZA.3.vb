@@ -156,6 +156,14 @@ Partial Public Class frm_FIN_Article_MARZA
                     Return
 
                 Else
+                    If neDobavljacVPC.Value = 0 Then
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value)
+                        neMarza.Value = 0
+                    Else
+                        neMarza.Value = (nePriceVPC.Value / neDobavljacVPC.Value - 1) * 100
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
+                    End If
+
                     If IS_PP_MARZA Then
                         If nePriceVPC.Value < neDobavljacVPC.Value Then
 
@@ -294,6 +302,8 @@ Partial Public Class frm_FIN_Article_MARZA
 
                                 lblPDV.Text = DoubleToString((nePriceMPC.Value - neDobavljacVPC.Value - nePovratnaNaknada.Value) * d_pdv /
                                     (d_pdv + 100))
+                                neMarza.Value = (nePriceVPC.Value / neDobavljacVPC.Value - 1) * 100
+                                lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
                             End If
                         End If
 
