@@ -13,8 +13,8 @@ Partial Public Class frm_FIN_Article_MARZA
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Written by the background worker and read in RunWorkerCompleted. It only changes when the
-    ''' article folder exists, so otherwise the previous count stays.
+    ''' Written by the background worker and read in RunWorkerCompleted. It is reset to zero on
+    ''' each run and set to the file count only when the article folder exists.
     ''' </summary>
     Private m_FileCount As Integer
 
@@ -78,6 +78,7 @@ Partial Public Class frm_FIN_Article_MARZA
                     m_Artical.DOBAVLJAC_ID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -264,6 +265,7 @@ Partial Public Class frm_FIN_Article_MARZA
                     m_Artical.UVOZNIK_ID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -282,6 +284,7 @@ Partial Public Class frm_FIN_Article_MARZA
                     m_Artical.PROIZVODJAC_ID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -439,7 +442,8 @@ Partial Public Class frm_FIN_Article_MARZA
     ''' <summary>
     ''' Builds base path + "\" + ArticleID, e.g. "D:\Docs" and ID 42 give "D:\Docs\42". The trailing
     ''' backslash is added only when missing. Returns "" when no base path is set or the base folder
-    ''' does not exist. The article folder is created on first use.
+    ''' does not exist. The article folder is created on first use; if that fails, the error is shown
+    ''' and "" is returned.
     ''' </summary>
     Public Function GetDocumentPath() As String
         GetDocumentPath = ""
@@ -458,7 +462,8 @@ Partial Public Class frm_FIN_Article_MARZA
                 If Not DirectoryExists(GetDocumentPath) Then
                     Dim oRS2 As ResultStruct = CreateDirectory(GetDocumentPath)
                     If oRS2.iCodeID = -1 Then
-                        Return oRS2.sMessage
+                        MessageBox.Show(oRS2.sMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Return ""
                     End If
                 End If
                 Return GetDocumentPath
@@ -487,7 +492,8 @@ Partial Public Class frm_FIN_Article_MARZA
     Private Sub btnDokumenti_Click(sender As Object, e As EventArgs) Handles btnDokumenti.Click
         Try
             ' An empty base path is reported to the user. An empty result from GetDocumentPath,
-            ' meaning the base folder is missing, returns silently.
+            ' meaning the base folder is missing or the article folder could not be created,
+            ' returns here.
             If G_Postavke_DB.FIN_ARTICALS_PATH.Trim() <> "" Then
                 Dim sFolder As String = GetDocumentPath()
                 If sFolder = "" Then
@@ -495,6 +501,7 @@ Partial Public Class frm_FIN_Article_MARZA
                 End If
                 Dim TP As New frm_Base_DocumentLista(sFolder, True, True, False)
                 TP.ShowDialog()
+                TP.Dispose()
                 ' The document dialog can add or remove files, so the count on the button is
                 ' refreshed after it closes.
                 CheckFiles()
@@ -509,12 +516,13 @@ Partial Public Class frm_FIN_Article_MARZA
 
     Private Sub bwFileCount_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileCount.DoWork
         Try
+            m_FileCount = 0
 
             If G_Postavke_DB.FIN_ARTICALS_PATH.Trim() <> "" Then
                 Dim sFolder As String = G_Postavke_DB.FIN_ARTICALS_PATH & "/" & m_Artical.ArticleID.ToString
                 If System.IO.Directory.Exists(sFolder) Then
                     ' Counts files in all subfolders, not just the top level; any IO error leaves
-                    ' the count unchanged.
+                    ' the count at zero.
                     m_FileCount = System.IO.Directory.GetFiles(sFolder, "*", System.IO.SearchOption.AllDirectories).Count()
                 End If
             End If
