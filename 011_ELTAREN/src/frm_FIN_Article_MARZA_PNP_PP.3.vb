@@ -41,7 +41,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                 bIsOK = False
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
                 sMsg = "Cijena artikla mora biti numerička!"
-                nePriceVPC.Focus()
+                nePriceMPC.Focus()
                 bIsOK = False
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
                 sMsg = "Cijena artikla mora biti numerička!"
