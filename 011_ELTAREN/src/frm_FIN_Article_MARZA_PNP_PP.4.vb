@@ -84,7 +84,13 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
                     End If
 
-
+                    If neDobavljacVPC.Value = 0 Then
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value)
+                        neMarza.Value = 0
+                    Else
+                        neMarza.Value = ((nePriceVPC.Value / neDobavljacVPC.Value) - 1) * 100
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
+                    End If
 
                 End If
 
@@ -174,7 +180,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                             Else
 
                                 nePriceMPC.Value = ((nePriceVPC.Value - neDobavljacVPC.Value) * m_dPDV) / 100 + nePriceVPC.Value + nePovratnaNaknada.Value
-                                lblPDV.Text = DoubleToString(((nePriceMPC.Value - nePovratnaNaknada.Value) * m_dPDV) / (m_dPDV + 100))
+                                lblPDV.Text = DoubleToString(((nePriceVPC.Value - neDobavljacVPC.Value) * m_dPDV) / 100)
                             End If
 
 
@@ -213,7 +219,8 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
 
                             End If
-
+                            neMarza.Value = ((nePriceVPC.Value / neDobavljacVPC.Value) - 1) * 100
+                            lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
 
                         End If
                     End If
