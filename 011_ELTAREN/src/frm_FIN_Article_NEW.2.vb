@@ -195,7 +195,7 @@ Partial Public Class frm_FIN_Article_NEW
                 bRet = False
             ElseIf Not IsNumeric(Me.nePriceMPC.Value) Then
                 sMessage = "Cijena artikla mora biti numerička!"
-                Me.nePriceVPC.Focus()
+                Me.nePriceMPC.Focus()
                 bRet = False
             ElseIf Not IsNumeric(Me.nePriceMPC.Value) Then
                 sMessage = "Cijena artikla mora biti numerička!"
@@ -378,7 +378,7 @@ Partial Public Class frm_FIN_Article_NEW
                 Me.lblGrupa.Text = m_Grupa.NAZIV
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
