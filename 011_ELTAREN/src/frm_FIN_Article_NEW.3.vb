@@ -52,6 +52,14 @@ Partial Public Class frm_FIN_Article_NEW
                         nePriceMPC.Value = (nePriceVPC.Value * (1 + (d_pdv / 100))) + nePovratnaNaknada.Value
                     End If
 
+                    If neDobavljacVPC.Value = 0 Or nePriceVPC.Value = 0 Then
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value)
+                        neMarza.Value = 0
+                    Else
+                        neMarza.Value = ((nePriceVPC.Value / neDobavljacVPC.Value) - 1) * 100
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
+                    End If
+
 
                 ElseIf sender.Equals(nePriceMPC) Then
 
