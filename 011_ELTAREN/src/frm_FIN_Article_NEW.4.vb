@@ -165,6 +165,7 @@ Partial Public Class frm_FIN_Article_NEW
                 If strPath <> "" Then
                     Dim oForm As New frm_Base_DocumentLista(strPath, True, True, False)
                     oForm.ShowDialog()
+                    oForm.Dispose()
                     ' The files are recounted after the document list closes, since files may have
                     ' been added or removed there.
                     Call CheckFiles()
@@ -187,10 +188,11 @@ Partial Public Class frm_FIN_Article_NEW
 
     ''' <summary>
     ''' This runs on a background thread, so it only sets m_FileCount and must not touch controls.
-    ''' Errors are swallowed here, and the button then shows whatever m_FileCount already holds.
+    ''' It starts from zero, so a missing folder or a swallowed error shows no documents.
     ''' </summary>
     Private Sub bwFileCount_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwFileCount.DoWork
         Try
+            m_FileCount = 0
 
             If G_Postavke_DB.FIN_ARTICALS_PATH.Trim <> "" Then
                 Dim strRootDirectoryPath As String
@@ -199,8 +201,7 @@ Partial Public Class frm_FIN_Article_NEW
                 strRootDirectoryPath = G_Postavke_DB.FIN_ARTICALS_PATH & "/" & Me.m_Artical.ArticleID.ToString
 
                 If IO.Directory.Exists(strRootDirectoryPath) Then
-                    ' The count includes files in all subfolders. If the folder does not exist,
-                    ' m_FileCount keeps its previous value.
+                    ' The count includes files in all subfolders.
                     m_FileCount = IO.Directory.GetFiles(strRootDirectoryPath, "*", IO.SearchOption.AllDirectories).Count
                 End If
             End If
@@ -323,8 +324,11 @@ Partial Public Class frm_FIN_Article_NEW
                     Exit Sub
                 End If
 
-                Dim imgItem As Image = Image.FromFile(strFileName)
-                picART_IMAGE.Image = imgItem
+                Dim imgOld As Image = picART_IMAGE.Image
+                Using imgItem As Image = Image.FromFile(strFileName)
+                    picART_IMAGE.Image = New Bitmap(imgItem)
+                End Using
+                If imgOld IsNot Nothing Then imgOld.Dispose()
 
                 ' The bytes are stored separately from the displayed Image, so clearing or
                 ' replacing the picture does not change what is saved unless ART_IMAGE is set too.
@@ -413,6 +417,7 @@ Partial Public Class frm_FIN_Article_NEW
                                         ' A result code of 1 is treated as success; any other code
                                         ' shows its message.
                                         If oRes.iCodeID <> 1 Then MessageBox.Show(oRes.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        oLista.Dispose()
                                     End If
 
                                     ' Whatever file sits at this path is opened with its default
@@ -424,6 +429,7 @@ Partial Public Class frm_FIN_Article_NEW
                                         psi.WindowStyle = ProcessWindowStyle.Normal
                                         p.StartInfo = psi
                                         p.Start()
+                                        p.Dispose()
                                     End If
 
                                 Else
