@@ -341,7 +341,7 @@ Partial Public Class frm_FIN_Article_PP
 
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
                 message = "Cijena artikla mora biti numerička!"
-                nePriceVPC.Focus()
+                nePriceMPC.Focus()
                 valid = False
 
             ElseIf Not IsNumeric(nePriceMPC.Value) Then
