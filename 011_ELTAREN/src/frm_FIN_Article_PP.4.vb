@@ -99,6 +99,14 @@ Partial Public Class frm_FIN_Article_PP
                     ' The gross price adds VAT to the net price. For example, 100 at 25% gives
                     ' 125.
                     nePriceMPC.Value = nePriceVPC.Value * (1 + (m_dPDV / 100))
+
+                    If neDobavljacVPC.Value = 0 Then
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value)
+                        neMarza.Value = 0
+                    Else
+                        neMarza.Value = ((nePriceVPC.Value / neDobavljacVPC.Value) - 1) * 100
+                        lblMarzaIznos.Text = DoubleToString(nePriceVPC.Value - neDobavljacVPC.Value)
+                    End If
                 End If
 
             ElseIf sender.Equals(nePriceMPC) Then
@@ -285,6 +293,7 @@ Partial Public Class frm_FIN_Article_PP
                     m_Artical.DOBAVLJAC_ID = CompanyList.CHOSED_COMPANY_ID
                 End If
             End If
+            CompanyList.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -429,7 +438,11 @@ Partial Public Class frm_FIN_Article_PP
                     nePP_TOTAL.Value = nePP_IZNOS.Value + nePriceMPC.Value
                 ElseIf sender.Equals(nePP_IZNOS) Then
                     ' This is the inverse of the percentage branch: 12.5 on 125 gives 10%.
-                    nePP_PERCENTAGE.Value = (nePP_IZNOS.Value / nePriceMPC.Value) * 100
+                    If nePriceMPC.Value = 0 Then
+                        nePP_PERCENTAGE.Value = 0
+                    Else
+                        nePP_PERCENTAGE.Value = (nePP_IZNOS.Value / nePriceMPC.Value) * 100
+                    End If
                     nePP_TOTAL.Value = nePP_IZNOS.Value + nePriceMPC.Value
                 End If
 
