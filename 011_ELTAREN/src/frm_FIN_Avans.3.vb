@@ -310,12 +310,13 @@ Partial Public Class frm_FIN_Avans
             ' set.
             If GetPayment_OpenMultiPaymentOption_ByID(m_Bill.PAYMENT_TYPE_ID) Or m_Bill.PAYMENT_TYPE_FISKAL_SIGN = "O" Then
                 If Math.Round(m_Bill.BL_TOTAL1 + m_Bill.BL_TOTAL2 + m_Bill.BL_TOTAL3, 2) <> m_Bill.Fisk_total Then
-                    Dim fMP As New frm_FIN_PaymentTypeMulty(m_Bill)
+                    Using fMP As New frm_FIN_PaymentTypeMulty(m_Bill)
                     fMP.SetMode(1)
                     If fMP.ShowDialog() <> Windows.Forms.DialogResult.OK Then
                         SetData = False
                         Exit Function
                     End If
+                    End Using
                 End If
             Else
                 ' A single payment type takes the whole rounded total in the first slot and clears
@@ -341,7 +342,7 @@ Partial Public Class frm_FIN_Avans
             If m_mode = 3 Then 'PROVJERA AKO JE KOD NOVOG RAČUNA
                 If varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE Then
                     Try
-                        Dim FrPWD As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
+                        Using FrPWD As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                         If FrPWD.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Dim f As New DRATATO.frm_BASE_DB_Get
                             ' The password typed by the user is looked up here. The user it finds
@@ -376,6 +377,7 @@ Partial Public Class frm_FIN_Avans
                         Else
                             SetData = False
                         End If
+                        End Using
 
                     Catch ex As Exception
                         ' Any error during the password check fails the save without showing a
