@@ -380,7 +380,7 @@ Partial Public Class frm_FIN_Avans
                 ShowCompanyDetail(m_Bill.COMPANY_ID)
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -390,7 +390,7 @@ Partial Public Class frm_FIN_Avans
                 ShowContactDetail(m_Bill.CONTACT_ID, 2, False)
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -417,6 +417,7 @@ Partial Public Class frm_FIN_Avans
                     m_Bill.COMPANY_ID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
