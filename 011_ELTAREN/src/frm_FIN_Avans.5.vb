@@ -520,6 +520,7 @@ Partial Public Class frm_FIN_Avans
             Dim FRMposPrint As New frm_PUBLIC_print_POS("ISPIS RAČUNA", m_Bill.Fisk_total)
             FRMposPrint.StartPrint_KONOBAR_TISAK_RACUNA(m_Bill)
             FRMposPrint.ShowDialog()
+            FRMposPrint.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -556,8 +557,8 @@ Partial Public Class frm_FIN_Avans
                         txtDescription.Text = txtDescription.Text & vbNewLine & fDESC.CHOSED_OPIS
                         txtDescription.Text = txtDescription.Text.Trim
                     End If
-                    fDESC.Dispose()
                 End If
+                fDESC.Dispose()
             Else
                 Dim fDESC As New frm_ITEM_LIST(False, 6, True, 850, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
                 fDESC.ShowDialog()
