@@ -202,14 +202,16 @@ Partial Public Class frm_FIN_Avans
 
                                 Dim bp As New BASE_PrintReport
                                 Me.m_frmRep = New frm_Report
-
+                                Try
                                 If Me.m_frmRep.FIN_ISPIS_Racun(Me.m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) Then
 
 
                                     bp.Save(Me.m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                                End If
+                                Finally
                                     bp.Dispose()
                                     Me.m_frmRep.Dispose()
-                                End If
+                                End Try
 
                             End If
 
@@ -278,7 +280,7 @@ Partial Public Class frm_FIN_Avans
                             If P.IS_RDLC Then
 
                                 Me.m_frmRep = New frm_Report
-
+                                Try
                                 If Me.m_frmRep.FIN_ISPIS_Predlozak_BILL(Me.m_frmRep.rptViewer.LocalReport, m_Bill, P.PATH) Then
 
                                     Me.m_frmRep.ShowDialog()
@@ -294,10 +296,17 @@ Partial Public Class frm_FIN_Avans
                                         Dim mPrint As New BASE_PrintReport
 
 
-                                        mPrint.PrintReport(Me.m_frmRep.rptViewer.LocalReport, 0, G_Postavke_DB.FIN_OFFER_PATH, "")
+                                        Try
+                                            mPrint.PrintReport(Me.m_frmRep.rptViewer.LocalReport, 0, G_Postavke_DB.FIN_OFFER_PATH, "")
+                                        Finally
+                                            mPrint.Dispose()
+                                        End Try
                                     End If
 
                                 End If
+                                Finally
+                                    Me.m_frmRep.Dispose()
+                                End Try
 
 
                             Else
