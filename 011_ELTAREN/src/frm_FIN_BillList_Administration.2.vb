@@ -71,10 +71,12 @@ Partial Public Class frm_FIN_BillList_Administration
                 Dim oForm As New frm_PUBLIC_fiskalizacija_please_wait(varConfig_FISKALIZACIJA.v_HostName, G_CERTIFIKAT, WebService_Info.RACUN_PROVJERA, obj)
                 oForm.ShowDialog()
                 obj = oForm.var_ResultObject
+                Dim sErr_ As String = oForm.Var_ErrorDescription
+                oForm.Dispose()
                 ' A non-empty error description means the request itself failed. Only otherwise is
                 ' the service's answer in Fisk_greska examined.
-                If oForm.Var_ErrorDescription <> "" Then
-                    MessageBox.Show(frm_PoslProsItem_MsgBox_SYS_ERROR & " - " & oForm.Var_ErrorDescription, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                If sErr_ <> "" Then
+                    MessageBox.Show(frm_PoslProsItem_MsgBox_SYS_ERROR & " - " & sErr_, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 Else
                     ' Only the presence of "v100" anywhere in Fisk_greska counts as a passed
@@ -364,10 +366,12 @@ Partial Public Class frm_FIN_BillList_Administration
             'MAKE FILTERS FOR THIS COMPUTER
             If m_Filter.POSLOVNI_PROSTOR_ID = 0 Then
                 m_Filter.POSLOVNI_PROSTOR_ID = G_POSLOVNI_PROSTOR_VP.ID
+                m_Filter.POSLOVNI_PROSTOR = G_POSLOVNI_PROSTOR_VP.v_oznaka_poslovnog_prostora
                 lblPoslovniProstor.Text = G_POSLOVNI_PROSTOR_VP.v_oznaka_poslovnog_prostora
             End If
             If m_Filter.NAPLATNI_UREDJAJ_ID = 0 Then
                 m_Filter.NAPLATNI_UREDJAJ_ID = G_NAPLATNI_UREDJAJ_VP.ID
+                m_Filter.NAPLATNI_UREDJAJ = G_NAPLATNI_UREDJAJ_VP.OZNAKA
                 LBLNU.Text = G_NAPLATNI_UREDJAJ_VP.OZNAKA
             End If
 
