@@ -213,6 +213,8 @@ Partial Public Class frm_FIN_BillList_Administration
                     ' With zero copies and no save path there is nothing to print or save, so the
                     ' worker is not started.
                     If m_broj_ispisa = 0 And m_path_save = "" Then
+                        frm_p.Dispose()
+                        FRM_OPT.Dispose()
                         Exit Sub
                     End If
 
