@@ -31,6 +31,7 @@ Partial Public Class frm_FIN_BillList_Administration
                     lblNacinPlacanja.Text = m_Filter.PAYMENT_TYPE
                 End If
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -149,6 +150,7 @@ Partial Public Class frm_FIN_BillList_Administration
                     lblPoslovniProstor.Text = frm.CHOSED_NAME
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -213,9 +215,12 @@ Partial Public Class frm_FIN_BillList_Administration
                         Dim prnt As New DRATATO.BASE_PrintReport
                         prnt.PrintReport(rpt, m_broj_ispisa, m_path_save, "")
                     End If
+                    frm.Dispose()
+                    rpt.Dispose()
                 End If
             Catch ex As Exception
-
+                Dim sMsg As String = "BL_ID " & ID & ": " & ex.Message
+                Me.Invoke(New MethodInvoker(Sub() SHOW_EXCEPTION_MESSAGE(sMsg)))
             End Try
             ' The percentage is always 0. The zero-based row index travels in UserState, and the
             ' progress handler casts it back to Integer. This call runs even when the bill failed,
@@ -353,6 +358,7 @@ Partial Public Class frm_FIN_BillList_Administration
             frm.ShowDialog()
             frm.Dispose()
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -447,6 +453,7 @@ Partial Public Class frm_FIN_BillList_Administration
                     m_Filter.MJESTO_TROSKA = frm.CHOSED_NAME
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -536,6 +543,7 @@ Partial Public Class frm_FIN_BillList_Administration
                     End If
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
