@@ -37,12 +37,16 @@ Partial Public Class frm_FIN_BillList_Administration
 
             ' Only filtered-in, non-group-by rows are used, so slips match what the grid shows.
             ' With zero rows the loop does not run and the empty-list message appears.
-            For i = 0 To CInt(grdItems.Rows.GetFilteredInNonGroupByRows.Length.ToString) - 1
+            For i = 0 To ReadOnUi(Function() grdItems.Rows.GetFilteredInNonGroupByRows.Length) - 1
+                If bwMulty.CancellationPending Then
+                    e.Cancel = True
+                    Exit For
+                End If
                 ' A failure on one bill is reported and skipped, and progress still advances.
                 Try
 
                     Dim FILTER As New BASE_FILTER
-                    FILTER.BILL_ID = mod_Global.GetValue(grdItems.Rows.GetFilteredInNonGroupByRows(i), "BL_ID")
+                    FILTER.BILL_ID = ReadOnUi(Function() mod_Global.GetValue(grdItems.Rows.GetFilteredInNonGroupByRows(i), "BL_ID"))
                     m_DataToReport = m_Billing.FIN_BILLS_GetUplatnicaData(FILTER)
                     If m_DataToReport IsNot Nothing Then
                         ' The first returned table becomes the accumulator and later ones merge
@@ -62,9 +66,14 @@ Partial Public Class frm_FIN_BillList_Administration
             Next
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
+
+    Private Function ReadOnUi(Of T)(f As Func(Of T)) As T
+        Return DirectCast(grdItems.Invoke(f), T)
+    End Function
 
     Private Sub bwMulty_ProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles bwMulty.ProgressChanged
         Try
@@ -89,18 +98,28 @@ Partial Public Class frm_FIN_BillList_Administration
 
             End If
 
+            If e.Error IsNot Nothing Then
+                Mod_Main.SHOW_EXCEPTION_MESSAGE(e.Error.Message)
+                Exit Sub
+            End If
+            If e.Cancelled Then
+                Exit Sub
+            End If
+
 
             If m_DT_Uplatnice IsNot Nothing Then
-                Dim frmReport As New frm_Report
-                If frmReport.FIN_ISPIS_Uplatnice(frmReport.rptViewer.LocalReport, m_DT_Uplatnice, False) Then
-                    frmReport.ShowDialog()
-                End If
+                Using frmReport As New frm_Report
+                    If frmReport.FIN_ISPIS_Uplatnice(frmReport.rptViewer.LocalReport, m_DT_Uplatnice, False) Then
+                        frmReport.ShowDialog()
+                    End If
+                End Using
             Else
                 MessageBox.Show("Prazna lista!", "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
 
