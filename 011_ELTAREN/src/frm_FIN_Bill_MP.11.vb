@@ -184,7 +184,7 @@ Partial Public Class frm_FIN_Bill_MP
 
     Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
         Try
-            Dim frm As New frm_BASE_CompanyList(1, True)
+            Using frm As New frm_BASE_CompanyList(1, True)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If frm.CHOSED_COMPANY_ID > 0 Then
                     m_Bill.COMPANY_NAME = frm.CHOSED_COMPANY_NAME
@@ -228,6 +228,7 @@ Partial Public Class frm_FIN_Bill_MP
                     End If
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
