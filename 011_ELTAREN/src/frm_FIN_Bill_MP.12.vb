@@ -223,9 +223,10 @@ Partial Public Class frm_FIN_Bill_MP
         ' The split totals are rounded to 2 decimals before comparing, e.g. 40 + 60 + 0 against a
         ' Fisk_total of 100 skips the dialog. Cancelling the dialog aborts the closing.
         If Not Math.Round(m_Bill.BL_TOTAL1 + m_Bill.BL_TOTAL2 + m_Bill.BL_TOTAL3, 2) = m_Bill.Fisk_total Then
-          Dim MP As New frm_FIN_PaymentTypeMulty(m_Bill)
-          MP.LoadData(m_Bill, 1)
-          If MP.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+          Using MP As New frm_FIN_PaymentTypeMulty(m_Bill)
+            MP.LoadData(m_Bill, 1)
+            If MP.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+          End Using
         End If
 
         ' When only one of the three split totals is non-zero, the bill's payment type becomes
