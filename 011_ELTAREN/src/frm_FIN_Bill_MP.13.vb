@@ -255,6 +255,7 @@ Partial Public Class frm_FIN_Bill_MP
                         End If
                     End If
                 End If
+                frm_ITEM_LIST.Dispose()
 
 
             Catch ex As Exception
@@ -395,8 +396,8 @@ Partial Public Class frm_FIN_Bill_MP
                         End If
 
                     Next
-                    frm_HELP_NUMERIC_orig.Dispose()
                 End If
+                frm_HELP_NUMERIC_orig.Dispose()
             ElseIf G_Postavke_DB.FIN_MP_POPUST_INDEX = 1 Then
                 Dim frm_HELP_NUMERIC_orig As New frm_HELP_NUMERIC_orig("Unesite iznos željenog popusta ( " & G_Postavke_DB.BASE_VALUTA_ISO & " )!", dPopust, True, 2, False)
 
@@ -433,8 +434,8 @@ Partial Public Class frm_FIN_Bill_MP
                             End If
                         Next
                     End If
-                    frm_HELP_NUMERIC_orig.Dispose()
                 End If
+                frm_HELP_NUMERIC_orig.Dispose()
             ElseIf G_Postavke_DB.FIN_MP_POPUST_INDEX = 2 Then
                 Dim frm_HELP_NUMERIC_orig As New frm_HELP_NUMERIC_orig("Unesite željeni iznos računa ( " & G_Postavke_DB.BASE_VALUTA_ISO & " )!", dTotal, True, 2, False)
 
@@ -489,14 +490,15 @@ Partial Public Class frm_FIN_Bill_MP
                             End If
                         Next
                     End If
-                    frm_HELP_NUMERIC_orig.Dispose()
                 End If
+                frm_HELP_NUMERIC_orig.Dispose()
 
 
             End If
 
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
@@ -523,6 +525,7 @@ Partial Public Class frm_FIN_Bill_MP
                     End If
                 End If
             End If
+            frm_RM_SkladisteLista.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
 
