@@ -148,11 +148,11 @@ Partial Public Class frm_FIN_Bill_MP
                      ' table 1.
                      For i = 0 To dt_ARTICL_LIST.Rows.Count - 1
 
-                        ' A failure on one line is swallowed and the loop goes on with the next
-                        ' line, without a message. The row was already added on the line below, so
-                        ' it keeps whatever fields were set before the failure.
+                        ' A failure on one line is reported and the loop goes on with the next
+                        ' line. The row added on the line below is removed again, so no partly
+                        ' filled row stays in the bill.
+                        Dim newRow_VP As DataRow = Nothing
                         Try
-                           Dim newRow_VP As DataRow
                            newRow_VP = m_dtDataSource.Rows.Add()
 
                            Dim ArticlID As Integer = 0
@@ -265,7 +265,8 @@ Partial Public Class frm_FIN_Bill_MP
                            newRow_VP("DELETE") = "BRIŠI"
 
                         Catch ex As Exception
-
+                           If newRow_VP IsNot Nothing Then m_dtDataSource.Rows.Remove(newRow_VP)
+                           MessageBox.Show(mod_Log.ExceptionMessage(ex), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                      Next
                      ' Bill totals are recalculated once, after all offer lines are added.
@@ -319,6 +320,7 @@ Partial Public Class frm_FIN_Bill_MP
                         ' description change above is kept.
                         If ErrMess <> "" Then
                            MessageBox.Show(ErrMess, "Info", MessageBoxButtons.OK)
+                           mFrmDBGet.Dispose()
                            Return
                         End If
 
@@ -499,10 +501,11 @@ Partial Public Class frm_FIN_Bill_MP
 
                         End If
 
-                        ' A failure while fetching or creating the customer is swallowed. The bill
+                        ' A failure while fetching or creating the customer is reported. The bill
                         ' lines stay, and the bill keeps its previous customer.
                         Try
                            Dim StrankaId As Integer = GetValue(dtBill.Rows(0), "STR_ID")
+                           mFrmDBGet.Dispose()
                            mFrmDBGet = New DRATATO.frm_BASE_DB_Get()
                            ' The party id comes from the first case row.
                            mFrmDBGet.SetAction(9993, StrankaId)
@@ -530,13 +533,17 @@ Partial Public Class frm_FIN_Bill_MP
                                  m_Bill.CONTACT_ID = GetValue(dt.Rows(0), "ID")
                                  lblContact.Text = GetStringValue(dt.Rows(0), "CONTACT_NAME")
                               End If
+                           Else
+                              MessageBox.Show(mFrmDBGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                            End If
                         Catch ex As Exception
+                           MessageBox.Show(mod_Log.ExceptionMessage(ex), "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                         End Try
 
 
                      End If
+                     mFrmDBGet.Dispose()
                      ' Recalculate_Bill runs even when the case fetch failed, so the grid and
                      ' totals are refreshed in either case.
                      Recalculate_Bill()
