@@ -23,6 +23,7 @@ Partial Public Class frm_FIN_Bill_MP
                     lblSellerOrder.Text = frmSoList.CHOSED_NAME
                 End If
             End If
+            frmSoList.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -51,6 +52,7 @@ Partial Public Class frm_FIN_Bill_MP
                         lblServisniNalog.Text = frmListSN.CHOSED_NAME
                     End If
                 End If
+                frmListSN.Dispose()
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 0 Then
                 Dim frmListSN As New frm_SER_ServisniNalogList_Administration_BASE(FILTER, True, False)
 
@@ -60,6 +62,7 @@ Partial Public Class frm_FIN_Bill_MP
                         lblServisniNalog.Text = frmListSN.CHOSED_NAME
                     End If
                 End If
+                frmListSN.Dispose()
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 2 Then
 
             End If
@@ -87,6 +90,7 @@ Partial Public Class frm_FIN_Bill_MP
                     m_Bill.PROFITNI_CENTAR = FRM.CHOSED_NAME
                 End If
             End If
+            FRM.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -130,9 +134,10 @@ Partial Public Class frm_FIN_Bill_MP
                 Dim dr As DataRow
                 Dim A As FIN_Artical
                 For i = 0 To _dt.Rows.Count - 1
+                    dr = Nothing
                     Try
                         ' The row is added before it is filled. An exception later in this
-                        ' iteration is swallowed, the row stays with only the columns set so far,
+                        ' iteration removes the row again, the error is shown,
                         ' and the loop moves on.
                         dr = m_dtDataSource.Rows.Add()
                         iIDArtikla = 0
@@ -244,7 +249,8 @@ Partial Public Class frm_FIN_Bill_MP
                         dr("DELETE") = "BRIŠI"
 
                     Catch ex As Exception
-
+                        If dr IsNot Nothing Then m_dtDataSource.Rows.Remove(dr)
+                        MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     ' The percentage is always 0; the row index travels as UserState and is what
                     ' the progress form shows.
@@ -253,7 +259,7 @@ Partial Public Class frm_FIN_Bill_MP
 
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -280,6 +286,9 @@ Partial Public Class frm_FIN_Bill_MP
                 _FRM_PROGRESS.Close()
                 _FRM_PROGRESS.Dispose()
                 Me.ActiveControl = grdStavke
+            End If
+            If e.Error IsNot Nothing Then
+                Mod_Main.SHOW_EXCEPTION_MESSAGE(e.Error.Message)
             End If
             ' Binding happens here, after the worker has finished adding rows. The totals are then
             ' recalculated from the full list.
