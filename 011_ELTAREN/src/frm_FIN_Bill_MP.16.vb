@@ -140,12 +140,15 @@ Partial Public Class frm_FIN_Bill_MP
                         If G_Postavke_DB.FIN_BILL_PATH.Trim <> "" Then
                             Dim l_prnRp As New BASE_PrintReport
                             m_frmRep = New frm_Report
-                            If m_frmRep.FIN_ISPIS_Racun(m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) = True Then
-                                l_prnRp.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                            Try
+                                If m_frmRep.FIN_ISPIS_Racun(m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) = True Then
+                                    l_prnRp.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                                End If
+                            Finally
                                 l_prnRp.Dispose()
 
                                 m_frmRep.Dispose()
-                            End If
+                            End Try
 
                         End If
                     Catch ex As Exception
@@ -348,10 +351,8 @@ Partial Public Class frm_FIN_Bill_MP
                         Me.txtDescription.Text = Me.txtDescription.Text.Trim
                     End If
 
-
-                    l_frmItem_List.Dispose()
-
                 End If
+                l_frmItem_List.Dispose()
             Else
                 Dim l_frmItem_List As New frm_ITEM_LIST(False, 6, True, 850, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
                 l_frmItem_List.ShowDialog()
@@ -422,13 +423,22 @@ Partial Public Class frm_FIN_Bill_MP
                     ' A standalone LocalReport is filled here because no viewer is shown.
                     Dim Prep As New Microsoft.Reporting.WinForms.LocalReport
                     Dim Prnt As New frm_Report
-                    If Prnt.FIN_ISPIS_R_Otpremnica(Prep, m_Bill) = True Then
+                    Try
+                        If Prnt.FIN_ISPIS_R_Otpremnica(Prep, m_Bill) = True Then
 
-                        Dim lPrnReport As New BASE_PrintReport
-                        lPrnReport.PrintReport(Prep, 1, "", "")
-                        bwFileSave = New BackgroundWorker
-                        bwFileSave.RunWorkerAsync()
-                    End If
+                            Dim lPrnReport As New BASE_PrintReport
+                            Try
+                                lPrnReport.PrintReport(Prep, 1, "", "")
+                            Finally
+                                lPrnReport.Dispose()
+                            End Try
+                            bwFileSave = New BackgroundWorker
+                            bwFileSave.RunWorkerAsync()
+                        End If
+                    Finally
+                        Prep.Dispose()
+                        Prnt.Dispose()
+                    End Try
 
                 End If
 
