@@ -36,6 +36,7 @@ Partial Class frm_FIN_Bill_MP
             Me.grdStavke.Focus()
 
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -134,6 +135,7 @@ Partial Class frm_FIN_Bill_MP
             Me.btnAutoImport.Visible = True
 
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -186,7 +188,7 @@ Partial Class frm_FIN_Bill_MP
 
 
         Catch ex As Exception
-            ' Unlike the other handlers on this form, a failure here is shown to the user.
+            ' A failure here is shown to the user.
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
