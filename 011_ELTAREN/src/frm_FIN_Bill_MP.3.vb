@@ -280,7 +280,7 @@ Partial Public Class frm_FIN_Bill_MP
             Dim iCount As Integer
             For iCount = 0 To oBill.dtArticals.Rows.Count - 1
                 Try
-                    Dim newRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim newRow As DataRow = m_dtDataSource.NewRow()
                     ' ID 0 marks these as new lines rather than edits of the original's lines.
                     newRow("ID") = 0
                     newRow("NAZIV") = oBill.dtArticals.Rows(iCount)("ART_NAZIV")
@@ -341,6 +341,7 @@ Partial Public Class frm_FIN_Bill_MP
                     Else
                         newRow("IS_USLUGA") = False
                     End If
+                    m_dtDataSource.Rows.Add(newRow)
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)

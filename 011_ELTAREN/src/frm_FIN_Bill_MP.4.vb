@@ -54,9 +54,8 @@ Partial Public Class frm_FIN_Bill_MP
             lblTotal.Text = 0
 
             For i = 0 To oBill.dtArticals.Rows.Count - 1
-                ' A failing row only shows a message and the loop goes on. Rows.Add comes before
-                ' the columns are filled, so a row that fails midway stays in the table with the
-                ' values set so far.
+                ' A failing row only shows a message and the loop goes on. Rows.Add comes after
+                ' the columns are filled, so a row that fails midway is not added.
                 Try
                     Dim ART_ID As Integer = oBill.dtArticals.Rows(i).Item("BA_ART_ID")
                     Dim oArt As FIN_Artical
@@ -68,7 +67,7 @@ Partial Public Class frm_FIN_Bill_MP
                         oArt = New FIN_Artical(ART_ID)
                     End If
 
-                    Dim dtRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim dtRow As DataRow = m_dtDataSource.NewRow()
                     If oArt.IS_USLUGA Then
                         dtRow("IS_USLUGA") = True
                     Else
@@ -145,12 +144,13 @@ Partial Public Class frm_FIN_Bill_MP
 
                     dtRow("DELETED") = False
                     dtRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(dtRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
-            ' Totals are recomputed once after all rows are added, including the rows kept after a
-            ' per-row failure. UpdateData then commits pending grid edits.
+            ' Totals are recomputed once after all rows are added. UpdateData then commits
+            ' pending grid edits.
             Recalculate_Bill()
             grdStavke.UpdateData()
         Catch ex As Exception
@@ -257,10 +257,10 @@ Partial Public Class frm_FIN_Bill_MP
                     Dim ART_ID As Integer = oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_ID")
                     Dim oArt As FIN_Artical = New FIN_Artical(ART_ID)
 
-                    Dim dtRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim dtRow As DataRow = m_dtDataSource.NewRow()
                     dtRow("ID") = 0
                     dtRow("NAZIV") = oSellerOrder.dtArticals.Rows(i).Item("ART_NAZIV")
-                    dtRow("OPIS") = SetDateFormatIfExists(oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_OPIS"), Now)
+                    dtRow("OPIS") = SetDateFormatIfExists(Convert.ToString(oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_OPIS")), Now)
                     dtRow("ARTIKAL_ID") = oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_ID")
                     dtRow("CODE") = oSellerOrder.dtArticals.Rows(i).Item("ART_SIFRA")
                     dtRow("ART_BAR_KOD") = oSellerOrder.dtArticals.Rows(i).Item("ART_BAR_KOD")
@@ -312,6 +312,7 @@ Partial Public Class frm_FIN_Bill_MP
                     dtRow("PDV_ID") = oArt.TAXES_ID
                     dtRow("DESCRIPTION_ADDITIONAL") = GetValue(oSellerOrder.dtArticals.Rows(i), "SOA_ART_OPIS2")
                     dtRow("TOTAL_MPC") = RoundDecimal(dtRow("MPC_RABAT") * dtRow("QUANTITY"), 2)
+                    m_dtDataSource.Rows.Add(dtRow)
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)

@@ -82,10 +82,10 @@ Partial Public Class frm_FIN_Bill_MP
                         oArtical = New FIN_Artical(iId)
                     End If
 
-                    ' The row joins the table before its fields are set. An exception later in
-                    ' this iteration leaves a partly filled row, and the catch below only shows
-                    ' the message and goes on to the next article.
-                    nRow = m_dtDataSource.Rows.Add()
+                    ' The row joins the table only after all its fields are set. An exception in
+                    ' this iteration leaves no row, and the catch below shows the message and
+                    ' goes on to the next article.
+                    nRow = m_dtDataSource.NewRow()
 
                     With oOffer.dtArticals
 
@@ -172,6 +172,7 @@ Partial Public Class frm_FIN_Bill_MP
                         nRow("DELETED") = False
                         nRow("DELETE") = "BRIŠI"
                     End With
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -242,7 +243,7 @@ Partial Public Class frm_FIN_Bill_MP
                         oArtical = New FIN_Artical(iId)
                     End If
 
-                    nRow = m_dtDataSource.Rows.Add()
+                    nRow = m_dtDataSource.NewRow()
 
                     nRow("ID") = 0
                     nRow("NAZIV") = oRezervacija.DT_ARTIKLI.Rows(iRow)("ART_NAZIV")
@@ -316,6 +317,7 @@ Partial Public Class frm_FIN_Bill_MP
                     nRow("IS_USLUGA") = GetValue(oRezervacija.DT_ARTIKLI.Rows(iRow), "ART_IS_USLUGA")
                     nRow("DELETED") = False
                     nRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try

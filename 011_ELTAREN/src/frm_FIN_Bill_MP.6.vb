@@ -109,10 +109,9 @@ Partial Public Class frm_FIN_Bill_MP
                     Else
                         oArticle = New FIN_Artical(ArticleID)
                     End If
-                    ' The row is added before its fields are filled. A failure later in this
-                    ' iteration leaves a partly filled line, and the loop moves on to the next
-                    ' article.
-                    oRow = m_dtDataSource.Rows.Add
+                    ' The row is added only after its fields are filled. A failure in this
+                    ' iteration adds no line, and the loop moves on to the next article.
+                    oRow = m_dtDataSource.NewRow
                     oRow("ID") = 0
                     oRow("NAZIV") = oNalog.dtArticals.Rows(c)("ART_NAZIV")
                     oRow("OPIS") = oNalog.dtArticals.Rows(c)("SNA_ART_OPIS")
@@ -188,6 +187,7 @@ Partial Public Class frm_FIN_Bill_MP
                     ' them.
                     oRow("DELETED") = False
                     oRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(oRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
