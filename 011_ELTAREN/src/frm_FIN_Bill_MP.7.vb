@@ -62,12 +62,14 @@ Partial Public Class frm_FIN_Bill_MP
                                 End If
                             Else
                                 MessageBox.Show([Get].m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                SetData = False
                             End If
                             [Get].Dispose()
 
                         Else
                             SetData = False
                         End If
+                        frm_HELP_EditTxt_ORIG.Dispose()
 
                     Catch ex As Exception
                         SetData = False
@@ -113,7 +115,7 @@ Partial Public Class frm_FIN_Bill_MP
                             ' Answering Yes aborts the close and opens the special-tax entry, and
                             ' only the first such row triggers it.
                             btnPP_Click(Nothing, Nothing)
-                            Exit For
+                            Return False
                         End If
                     End If
 
@@ -149,14 +151,15 @@ Partial Public Class frm_FIN_Bill_MP
                 ' without asking.
                 If Math.Round(m_Bill.BL_TOTAL1 + m_Bill.BL_TOTAL2 + m_Bill.BL_TOTAL3, 2) <> m_Bill.Fisk_total Then
 
-                    Dim FDOC As New frm_FIN_PaymentTypeMulty(m_Bill)
+                    Using FDOC As New frm_FIN_PaymentTypeMulty(m_Bill)
 
-                    FDOC.LoadData(m_Bill, 1)
+                        FDOC.LoadData(m_Bill, 1)
 
-                    ' Cancelling the split-payment dialog stops the save and returns False.
-                    If FDOC.ShowDialog() <> Windows.Forms.DialogResult.OK Then
-                        Return False
-                    End If
+                        ' Cancelling the split-payment dialog stops the save and returns False.
+                        If FDOC.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                            Return False
+                        End If
+                    End Using
 
                 End If
 
@@ -208,6 +211,7 @@ Partial Public Class frm_FIN_Bill_MP
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
 
     End Function
