@@ -164,10 +164,11 @@ Partial Public Class frm_FIN_Bill_MP
                 If oArticle.ART_ASK_ADDITIONAL_DATA = True Then
                     ' Modal prompt while the row is filled. If it is not confirmed with OK, the
                     ' existing description stays.
-                    Dim frm As New frm_HELP_EditTxt_ORIG(CStr(oRow.Cells("OPIS").Value), True, "Unesite dodatni opis za artikal!", 500, False, True, True)
-                    If frm.ShowDialog = DialogResult.OK Then
-                        oRow.Cells("OPIS").Value = frm.CHOSED_VALUE.Trim
-                    End If
+                    Using frm As New frm_HELP_EditTxt_ORIG(CStr(oRow.Cells("OPIS").Value), True, "Unesite dodatni opis za artikal!", 500, False, True, True)
+                        If frm.ShowDialog = DialogResult.OK Then
+                            oRow.Cells("OPIS").Value = frm.CHOSED_VALUE.Trim
+                        End If
+                    End Using
                 End If
 
                 oRow.Cells("IS_USLUGA").Value = oArticle.IS_USLUGA
