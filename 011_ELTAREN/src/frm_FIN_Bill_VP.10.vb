@@ -116,7 +116,7 @@ Partial Public Class frm_FIN_Bill_VP
                     Else
                         NUM_COPY = CInt(G_Postavke_LOCAL.FIN_NUMBER_COPY)
                     End If
-                    prn.PrintReport(rep, 1, G_Postavke_DB.FIN_BILL_PATH, "")
+                    prn.PrintReport(rep, NUM_COPY, G_Postavke_DB.FIN_BILL_PATH, "")
                 End If
                 Exit Sub
             End If
@@ -153,8 +153,8 @@ Partial Public Class frm_FIN_Bill_VP
                         ' empty before the append.
                         txtDescription.Text = txtDescription.Text.Trim
                     End If
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             Else
                 Dim frm As New frm_ITEM_LIST(False, 6, True, 850, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
                 frm.ShowDialog()
@@ -226,6 +226,7 @@ Partial Public Class frm_FIN_Bill_VP
             Dim frmP As New frm_PUBLIC_print_POS("ISPIS RAČUNA", m_Bill.Fisk_total)
             frmP.StartPrint_KONOBAR_TISAK_RACUNA(m_Bill)
             frmP.ShowDialog()
+            frmP.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -250,6 +251,7 @@ Partial Public Class frm_FIN_Bill_VP
                 If rpt.FIN_ISPIS_Uplatnice(rpt.rptViewer.LocalReport, dtZUIzn, False) Then
                     rpt.ShowDialog()
                 End If
+                rpt.Dispose()
             Else
                 MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -315,6 +317,7 @@ Partial Public Class frm_FIN_Bill_VP
                     lblSellerOrder.Text = frm.CHOSED_NAME
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
