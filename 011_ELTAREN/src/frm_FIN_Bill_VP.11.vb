@@ -171,16 +171,18 @@ Partial Public Class frm_FIN_Bill_VP
                             Dim ofrmPrint As New BASE_PrintReport
 
                             Me.m_frmRep = New frm_Report
-                            With Me.m_frmRep
-                                If .FIN_ISPIS_Racun(Me.m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) = True Then
-                                    ofrmPrint.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
-
-                                    ' Both objects are disposed only when the bill report was
-                                    ' built. On failure they are left to the garbage collector.
-                                    ofrmPrint.Dispose()
-                                    m_frmRep.Dispose()
-                                End If
-                            End With
+                            Try
+                                With Me.m_frmRep
+                                    If .FIN_ISPIS_Racun(Me.m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) = True Then
+                                        ofrmPrint.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                                    End If
+                                End With
+                            Finally
+                                ' Both objects are disposed whether or not the bill report was
+                                ' built or saved.
+                                ofrmPrint.Dispose()
+                                m_frmRep.Dispose()
+                            End Try
 
                         End If
                     Catch ex As Exception
