@@ -348,9 +348,9 @@ Partial Public Class frm_FIN_Bill_MP
                 End Try
             Next
 
-            ' This assigns the same DataTable, not a copy, so negating the advance rows below also
-            ' changes them as seen through oBill.dtAVANSI.
-            m_Bill.dtAVANSI = oBill.dtAVANSI
+            ' This assigns a copy of the DataTable, so negating the advance rows below leaves
+            ' oBill.dtAVANSI as it was.
+            m_Bill.dtAVANSI = oBill.dtAVANSI.Copy()
 
             For iCount = 0 To m_Bill.dtAVANSI.Rows.Count - 1
                 m_Bill.dtAVANSI.Rows(iCount)("BAV_PDV") = -m_Bill.dtAVANSI.Rows(iCount)("BAV_PDV")

@@ -211,7 +211,7 @@ Partial Public Class frm_FIN_Bill_VP
             Next
 
             'UPiši avanse
-            m_Bill.dtAVANSI = oBill.dtAVANSI
+            m_Bill.dtAVANSI = oBill.dtAVANSI.Copy()
             'Mjenjaj predznak za avanse
             For i = 0 To m_Bill.dtAVANSI.Rows.Count - 1
                 ' Advances are negated in both VAT and price, matching the negated header totals.
