@@ -72,16 +72,16 @@ Partial Public Class frm_FIN_Bill_VP
             ' An empty item table adds no rows, but advances and totals are still worked out.
             For i As Int32 = 0 To oSellerOrder.dtArticals.Rows.Count - 1
                 Try
-                    ' Rows.Add() puts the row in the table before any column is filled. If a later
-                    ' line throws, the partly filled row stays in the grid, the message is shown,
+                    ' NewRow() builds the row outside the table, and it is added only after every
+                    ' column is filled. If a line throws, the row is not added, the message is shown,
                     ' and the loop goes on with the next item.
-                    Dim nRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim nRow As DataRow = m_dtDataSource.NewRow()
                     ' Each copied row gets ID 0 rather than the source row's id.
                     nRow("ID") = 0
                     nRow("NAZIV") = oSellerOrder.dtArticals.Rows(i)("ART_NAZIV")
                     ' Only seller order items pass OPIS through SetDateFormatIfExists with Now.
                     ' Offer and service order items copy OPIS as it is.
-                    nRow("OPIS") = SetDateFormatIfExists(CStr(oSellerOrder.dtArticals.Rows(i)("SOA_ART_OPIS")), Now)
+                    nRow("OPIS") = SetDateFormatIfExists(Convert.ToString(oSellerOrder.dtArticals.Rows(i)("SOA_ART_OPIS")), Now)
                     nRow("ARTIKAL_ID") = oSellerOrder.dtArticals.Rows(i)("SOA_ART_ID")
                     nRow("CODE") = oSellerOrder.dtArticals.Rows(i)("ART_SIFRA")
                     nRow("QUANTITY") = oSellerOrder.dtArticals.Rows(i)("SOA_COUNT")
@@ -118,6 +118,7 @@ Partial Public Class frm_FIN_Bill_VP
                     ' shown in that column.
                     nRow("DELETED") = False
                     nRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
