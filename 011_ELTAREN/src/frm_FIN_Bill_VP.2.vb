@@ -181,7 +181,7 @@ Partial Public Class frm_FIN_Bill_VP
             Dim i As Integer
             For i = 0 To oBill.dtArticals.Rows.Count - 1
                 Try
-                    Dim row As DataRow = m_dtDataSource.Rows.Add()
+                    Dim row As DataRow = m_dtDataSource.NewRow()
                     ' ID 0 instead of the original BA_ID, so these rows are not tied to the
                     ' original invoice's line records.
                     row("ID") = 0
@@ -205,6 +205,7 @@ Partial Public Class frm_FIN_Bill_VP
                     row("IS_USLUGA") = GetValue(oBill.dtArticals.Rows(i), "ART_IS_USLUGA")
                     row("DELETED") = False
                     row("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(row)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -288,7 +289,7 @@ Partial Public Class frm_FIN_Bill_VP
                     End If
 
 
-                    Dim row As DataRow = m_dtDataSource.Rows.Add()
+                    Dim row As DataRow = m_dtDataSource.NewRow()
                     If oArtical.IS_USLUGA = True Then
                         row("IS_USLUGA") = True
                     Else
@@ -321,6 +322,7 @@ Partial Public Class frm_FIN_Bill_VP
                     row("DESCRIPTION_ADDITIONAL") = GetValue(oBill.dtArticals.Rows(i), "BA_ART_OPIS2")
                     row("DELETED") = False
                     row("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(row)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try

@@ -187,7 +187,7 @@ Partial Public Class frm_FIN_Bill_VP
 
             For i As Int32 = 0 To oOffer.dtArticals.Rows.Count - 1
                 Try
-                    Dim nRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim nRow As DataRow = m_dtDataSource.NewRow()
                     nRow("ID") = 0
                     nRow("NAZIV") = oOffer.dtArticals.Rows(i)("ART_NAZIV")
                     nRow("OPIS") = oOffer.dtArticals.Rows(i)("OA_ART_OPIS")
@@ -223,6 +223,7 @@ Partial Public Class frm_FIN_Bill_VP
                     nRow("DESCRIPTION_ADDITIONAL") = GetValue(oOffer.dtArticals.Rows(i), "OA_ART_OPIS2")
                     nRow("DELETED") = False
                     nRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -320,7 +321,7 @@ Partial Public Class frm_FIN_Bill_VP
 
             For i As Int32 = 0 To oNalog.dtArticals.Rows.Count - 1
                 Try
-                    Dim nRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim nRow As DataRow = m_dtDataSource.NewRow()
                     nRow("ID") = 0
                     nRow("NAZIV") = oNalog.dtArticals.Rows(i)("ART_NAZIV")
                     nRow("OPIS") = oNalog.dtArticals.Rows(i)("SNA_ART_OPIS")
@@ -352,6 +353,7 @@ Partial Public Class frm_FIN_Bill_VP
                     nRow("DESCRIPTION_ADDITIONAL") = GetValue(oNalog.dtArticals.Rows(i), "SNA_ART_OPIS2")
                     nRow("DELETED") = False
                     nRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try

@@ -47,10 +47,9 @@ Partial Public Class frm_FIN_Bill_VP
             lblTotal.Text = 0
             For ii As Integer = 0 To oRezervacija.DT_ARTIKLI.Rows.Count - 1
                 Try
-                    ' The row is added before its columns are filled. A failure in this row leaves
-                    ' it in the grid with only the columns set so far, shows the message and goes
-                    ' on with the next row.
-                    Dim oRow = m_dtDataSource.Rows.Add
+                    ' The row is added only after its columns are filled. A failure in this row adds
+                    ' nothing to the grid, shows the message and goes on with the next row.
+                    Dim oRow = m_dtDataSource.NewRow
 
                     oRow("ID") = 0
                     oRow("NAZIV") = oRezervacija.DT_ARTIKLI.Rows(ii)("ART_NAZIV")
@@ -93,6 +92,7 @@ Partial Public Class frm_FIN_Bill_VP
                     oRow("DESCRIPTION_ADDITIONAL") = GetValue(oRezervacija.DT_ARTIKLI.Rows(ii), "RA_ART_OPIS2")
                     oRow("DELETED") = False
                     oRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(oRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -159,7 +159,7 @@ Partial Public Class frm_FIN_Bill_VP
             ' because the delay counts from it.
             mod_Functions.SetCompany_AutoRabat_PosebniCjenik(m_dt_CompanyCjenik, m_COMPANY_RABAT, m_Bill.COMPANY_ID, m_COMPANY_ODGODA)
 
-            ' The Else branch replaces the delivery-note date set just above with today's date.
+            ' The Else branch resets the document and value dates from today and keeps the delivery-note date set just above.
             If m_Bill.COMPANY_ID > 0 And m_COMPANY_ODGODA > 0 Then
                 Dim dtDateValutaLocal As Date = dtDateDelivered.Value
                 dtDateValutaLocal = dtDateValutaLocal.AddDays(m_COMPANY_ODGODA)
@@ -167,7 +167,7 @@ Partial Public Class frm_FIN_Bill_VP
             Else
                 dtDateDocument.Value = Now
                 dtDateValuta.Value = Now.AddDays(G_Postavke_DB.FIN_BILL_VALUTA)
-                dtDateDelivered.Value = Now
+                dtDateDelivered.Value = oOTP.DATE_DOCUMENT
             End If
 
             For ii As Integer = 0 To oOTP.dtStavke.Rows.Count - 1
@@ -209,7 +209,7 @@ Partial Public Class frm_FIN_Bill_VP
                     End If
 
 
-                    Dim oRow = m_dtDataSource.Rows.Add
+                    Dim oRow = m_dtDataSource.NewRow
                     If (oAtikal.PP_IZNOS > 0) Then
                         oRow("HAVE_PP") = True
                     End If
@@ -243,6 +243,7 @@ Partial Public Class frm_FIN_Bill_VP
 
                     oRow("DELETED") = False
                     oRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(oRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -321,10 +322,10 @@ Partial Public Class frm_FIN_Bill_VP
 
 
                     If ODSTUPANJE = 0 Then Continue For
-                    ' The row is added before the article is loaded, so a failing article lookup
-                    ' leaves an empty row in the grid.
-                    Dim oRow = m_dtDataSource.Rows.Add
+                    ' The article is loaded before the row is added, so a failing article lookup
+                    ' adds no row to the grid.
                     Dim oAtikal As New FIN_Artical(ART_ID)
+                    Dim oRow = m_dtDataSource.NewRow()
                     If (oAtikal.PP_IZNOS > 0) Then
                         oRow("HAVE_PP") = True
                     End If
@@ -389,6 +390,7 @@ Partial Public Class frm_FIN_Bill_VP
 
                     oRow("DELETED") = False
                     oRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(oRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
