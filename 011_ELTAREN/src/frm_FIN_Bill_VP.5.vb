@@ -212,13 +212,12 @@ Partial Public Class frm_FIN_Bill_VP
 
                         If DRATATO.mod_Global.GetValue(m_dtDataSource.Rows(J), "HAVE_PP") And m_Bill.PP_IZNOS = 0 Then
                             ' Choosing Yes opens the special-tax entry and marks the result
-                            ' False. The code below still runs, and the method still returns
-                            ' False.
+                            ' False, and the method returns False without running the code
+                            ' below.
                             If MessageBox.Show("Postiji artikli na koje bi trebalo obračunati posebni porez." + vbCrLf + "Želite li prekinuti opciju zaključivanja računa i unjeti posebni porez na motorna vozila?", "Uplit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                                 SetData = False
                                 btnPP_Click(Nothing, Nothing)
-
-                                Exit For
+                                Return False
                             End If
 
                         End If
@@ -232,11 +231,12 @@ Partial Public Class frm_FIN_Bill_VP
                 ' cents, do not already add up to Fisk_total; closing it without OK stops the
                 ' save.
                 If Math.Round(m_Bill.BL_TOTAL1 + m_Bill.BL_TOTAL2 + m_Bill.BL_TOTAL3, 2) <> m_Bill.Fisk_total Then
-                    Dim frm_FIN_PaymentTypeMulty As New frm_FIN_PaymentTypeMulty(m_Bill)
+                    Using frm_FIN_PaymentTypeMulty As New frm_FIN_PaymentTypeMulty(m_Bill)
                     frm_FIN_PaymentTypeMulty.LoadData(m_Bill, 1)
                     If frm_FIN_PaymentTypeMulty.ShowDialog <> Windows.Forms.DialogResult.OK Then
                         Return False
                     End If
+                    End Using
                 End If
             Else
                 ' With a single payment type, the whole fiscal total goes to the first slot
@@ -254,8 +254,8 @@ Partial Public Class frm_FIN_Bill_VP
                 txtDescription.Text = m_Bill.DESCRIPTION
             End If
         Catch ex As Exception
-            ' An exception is shown and swallowed; the function then returns the current
-            ' SetData value, which is True unless a check above already set it to False.
+            ' An exception is shown and the function returns False, so the bill is not saved.
+            SetData = False
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
