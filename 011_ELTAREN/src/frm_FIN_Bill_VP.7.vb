@@ -73,6 +73,7 @@ Partial Public Class frm_FIN_Bill_VP
                     If FDopis.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = FDopis.CHOSED_VALUE.Trim()
                     End If
+                    FDopis.Dispose()
                 End If
 
                 ' The warranty text is appended after the additional-description dialog, so the
@@ -260,7 +261,7 @@ Partial Public Class frm_FIN_Bill_VP
         Dim oItem As BASE_IMPUT
         Dim Index As Integer
 
-        ' With no list item selected, the typed text is kept as the description and the row is not
+        ' With no list item selected, the description cell keeps its own text and the row is not
         ' recalculated.
         If e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
             Dim arr As Infragistics.Win.IValueList = e.Cell.Column.ValueList
