@@ -68,6 +68,7 @@ Partial Public Class frm_FIN_Bill_VP
                 grdStavke.DisplayLayout.Bands(0).Columns("CODE").CellActivation = Activation.Disabled
                 grdStavke.DisplayLayout.Bands(0).Columns("ART_BAR_KOD").CellActivation = Activation.Disabled
                 grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").CellActivation = Activation.Disabled
+                grdStavke.DisplayLayout.Bands(0).Columns("PDV").CellActivation = Activation.Disabled
 
                 grdStavke.DisplayLayout.Bands(0).Columns("RED").CellActivation = Activation.Disabled
                 grdStavke.DisplayLayout.Bands(0).Columns("ORDER").CellActivation = Activation.Disabled
@@ -215,7 +216,7 @@ Partial Public Class frm_FIN_Bill_VP
 
     Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
         Try
-            Dim FRM As New frm_BASE_CompanyList(1, True, False)
+            Using FRM As New frm_BASE_CompanyList(1, True, False)
             If FRM.ShowDialog() = DialogResult.OK Then
                 ' Cancel or a non-positive id leaves the bill unchanged.
                 If FRM.CHOSED_COMPANY_ID > 0 Then
@@ -257,6 +258,7 @@ Partial Public Class frm_FIN_Bill_VP
                     End If
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
             Exit Sub
