@@ -165,7 +165,9 @@ Partial Public Class frm_FIN_Bill_VP
                 If GetPayment_OpenMultiPaymentOption_ByID(m_Bill.PAYMENT_TYPE_ID) Then
                     Dim frm = New frm_FIN_PaymentTypeMulty(m_Bill)
                     frm.LoadData(m_Bill, 1)
-                    If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                    Dim dlgResult = frm.ShowDialog()
+                    frm.Dispose()
+                    If dlgResult <> Windows.Forms.DialogResult.OK Then Exit Sub
 
                     ' If only one of the three split amounts is non-zero, the bill takes that
                     ' payment type instead of the multi-payment one. Example: totals 0, 150, 0

@@ -192,7 +192,9 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                     Dim frm As New frm_FIN_PaymentTypeMulty(m_Bill)
                     frm.LoadData(m_Bill, 1)
 
-                    If frm.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                    Dim dlgResult = frm.ShowDialog()
+                    frm.Dispose()
+                    If dlgResult <> Windows.Forms.DialogResult.OK Then Exit Sub
 
                     ' Picks a single payment method only when exactly one of the three split
                     ' totals is non-zero, e.g. TOTAL1 = 100, TOTAL2 = 0, TOTAL3 = 0 gives
