@@ -59,6 +59,7 @@ Partial Public Class frm_FIN_Bill_VP
             grdStavke.Focus()
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
