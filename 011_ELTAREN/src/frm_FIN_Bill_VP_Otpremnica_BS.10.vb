@@ -219,8 +219,8 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                         txtDescription.Text = txtDescription.Text & vbNewLine & ListDesc.CHOSED_OPIS
                         txtDescription.Text = txtDescription.Text.Trim
                     End If
-                    ListDesc.Dispose()
                 End If
+                ListDesc.Dispose()
             Else
                 ' In show mode the list opens for viewing only and nothing is copied back.
                 Dim ListDesc As New frm_ITEM_LIST(False, LIST_TYPE.DESCRIPTION_LIST, True, 850, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
