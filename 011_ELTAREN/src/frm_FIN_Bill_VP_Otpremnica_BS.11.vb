@@ -195,16 +195,19 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 ElseIf af.OptionChosed = 5 Then 'Spremenje dokumenta u predefiniranu mapu te otvaranje istog
                     Try
                         ' Does nothing when FIN_BILL_PATH is blank. The report is saved without
-                        ' showing a preview. The report objects are disposed only when building
-                        ' the report succeeds.
+                        ' showing a preview. The report objects are disposed once saving ends,
+                        ' whether or not building the report succeeds.
                         If G_Postavke_DB.FIN_BILL_PATH.Trim <> "" Then
                             Dim printRep As New BASE_PrintReport
                             m_frmRep = New frm_Report
-                            If m_frmRep.FIN_ISPIS_Racun(m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) Then
-                                printRep.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                            Try
+                                If m_frmRep.FIN_ISPIS_Racun(m_frmRep.rptViewer.LocalReport, m_Bill, False, False, False) Then
+                                    printRep.Save(m_frmRep.rptViewer.LocalReport, 1, G_Postavke_DB.FIN_BILL_PATH, True)
+                                End If
+                            Finally
                                 Call printRep.Dispose()
                                 Call m_frmRep.Dispose()
-                            End If
+                            End Try
                         End If
                     Catch ex As Exception
                         Call SHOW_EXCEPTION_MESSAGE(ex.Message)
