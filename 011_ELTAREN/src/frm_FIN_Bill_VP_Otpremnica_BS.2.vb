@@ -272,7 +272,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
             ' OSTALO JE SEVE UPISANO
             'STORNO AVANSA NA BILU
-            m_Bill.dtAVANSI = oBill.dtAVANSI
+            m_Bill.dtAVANSI = If(oBill.dtAVANSI Is Nothing, Nothing, oBill.dtAVANSI.Copy())
 
             ' If oBill has no advances table, this throws into the outer handler after the lines
             ' are filled. The process code and the recalculation below are then skipped.
