@@ -238,7 +238,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
             For i = 0 To oBill.dtArticals.Rows.Count - 1
                 Try
-                    myRow = m_dtDataSource.Rows.Add
+                    myRow = m_dtDataSource.NewRow()
                     ' ID 0 keeps the new lines from carrying the original lines' BA_ID.
                     myRow("ID") = 0
                     myRow("NAZIV") = oBill.dtArticals.Rows(i)("ART_NAZIV")
@@ -264,6 +264,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
                     myRow("DELETED") = False
                     myRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(myRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -355,7 +356,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                         myArtical = New FIN_Artical(ID)
                     End If
                     Dim myRow As DataRow
-                    myRow = m_dtDataSource.Rows.Add
+                    myRow = m_dtDataSource.NewRow()
                     ' This value is overwritten further down by the original line's ART_IS_USLUGA,
                     ' so the original line's flag is the one that stays.
                     If myArtical.IS_USLUGA = True Then
@@ -391,6 +392,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                     myRow("IS_USLUGA") = GetValue(oBill.dtArticals.Rows(i), "ART_IS_USLUGA")
 
                     myRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(myRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try

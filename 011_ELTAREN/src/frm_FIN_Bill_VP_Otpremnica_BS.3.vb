@@ -75,15 +75,15 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             For i = 0 To oSellerOrder.dtArticals.Rows.Count - 1
                 Try
                     Dim row As DataRow
-                    ' The row is added before its fields are filled, so a failure later in this
-                    ' block leaves a partly filled row in the grid. The message is shown and the
-                    ' loop moves on to the next line.
-                    row = m_dtDataSource.Rows.Add()
+                    ' The row is added only after its fields are filled, so a failure in this
+                    ' block adds no row to the grid. The message is shown and the loop moves on
+                    ' to the next line.
+                    row = m_dtDataSource.NewRow()
                     row.Item("ID") = 0
                     row.Item("NAZIV") = oSellerOrder.dtArticals.Rows(i).Item("ART_NAZIV")
                     ' Only the seller-order path passes the line description through
                     ' SetDateFormatIfExists. Offer and reservation lines copy it unchanged.
-                    row.Item("OPIS") = SetDateFormatIfExists(CStr(oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_OPIS")), Now)
+                    row.Item("OPIS") = SetDateFormatIfExists(Convert.ToString(oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_OPIS")), Now)
                     row.Item("ARTIKAL_ID") = oSellerOrder.dtArticals.Rows(i).Item("SOA_ART_ID")
                     row.Item("CODE") = oSellerOrder.dtArticals.Rows(i).Item("ART_SIFRA")
                     row.Item("QUANTITY") = oSellerOrder.dtArticals.Rows(i).Item("SOA_COUNT")
@@ -126,6 +126,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
                     row.Item("DELETED") = False
                     row.Item("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(row)
                 Catch ex As Exception
                     ' A failing line does not stop the others. A failure outside the loop lands in
                     ' the outer handler instead and skips the advance payments and the
@@ -197,7 +198,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             For i = 0 To oOffer.dtArticals.Rows.Count - 1
                 Try
                     Dim row As DataRow
-                    row = m_dtDataSource.Rows.Add()
+                    row = m_dtDataSource.NewRow()
                     row.Item("ID") = 0
                     row.Item("NAZIV") = oOffer.dtArticals.Rows(i).Item("ART_NAZIV")
                     row.Item("OPIS") = oOffer.dtArticals.Rows(i).Item("OA_ART_OPIS")
@@ -237,6 +238,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
                     row.Item("DELETED") = False
                     row.Item("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(row)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -302,7 +304,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             For i = 0 To oRezervacija.DT_ARTIKLI.Rows.Count - 1
                 Try
                     Dim row As DataRow
-                    row = m_dtDataSource.Rows.Add()
+                    row = m_dtDataSource.NewRow()
                     row.Item("ID") = 0
                     row.Item("NAZIV") = oRezervacija.DT_ARTIKLI.Rows(i).Item("ART_NAZIV")
                     row.Item("OPIS") = oRezervacija.DT_ARTIKLI.Rows(i).Item("RA_ART_OPIS")
@@ -342,6 +344,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
                     row.Item("DELETED") = False
                     row.Item("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(row)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
