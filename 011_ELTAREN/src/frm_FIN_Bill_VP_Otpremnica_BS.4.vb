@@ -60,7 +60,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             lblTotal.Text = "0"
             If G_Postavke_LOCAL.SER_TRANSFER_NALOG_NUM_AND_ORDER_NUM_TO_DESC = True Then
                 If oNalog.SN_PARTNER_NARUDZBA_BR <> "" Then
-                    txtDescription.Text = txtDescription.Text + vbNewLine + "Broj narudžbe: " + oNalog.SN_PARTNER_NARUDZBA_BR + vbNewLine + txtDescription.Text
+                    txtDescription.Text = vbNewLine + "Broj narudžbe: " + oNalog.SN_PARTNER_NARUDZBA_BR + vbNewLine + txtDescription.Text
                     txtDescription.Text = txtDescription.Text.Trim
                 End If
                 ' Without an order number, the order note is appended instead.
@@ -68,7 +68,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                     txtDescription.Text = txtDescription.Text + vbNewLine + oNalog.NAPOMENA
                     txtDescription.Text = txtDescription.Text.Trim
                 Else
-                    txtDescription.Text = txtDescription.Text + vbNewLine + "Nalog: " + oNalog.BROJNALOGA + vbNewLine + vbNewLine + txtDescription.Text
+                    txtDescription.Text = vbNewLine + "Nalog: " + oNalog.BROJNALOGA + vbNewLine + vbNewLine + txtDescription.Text
                     txtDescription.Text = txtDescription.Text.Trim
                 End If
             End If
@@ -81,9 +81,10 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 Me.lblProfitniCentar.Text = GetMjestaTroska_By_ID(G_Postavke_DB.SER_MT_ID_SN)
             End If
             For i = 0 To oNalog.dtArticals.Rows.Count - 1
+                drNew = Nothing
                 Try
                     ' The row is added before its fields are set, so if a later assignment throws,
-                    ' the partly filled row stays in m_dtDataSource. The per-row handler then lets
+                    ' the partly filled row is removed from m_dtDataSource. The per-row handler then lets
                     ' the remaining items load.
                     drNew = m_dtDataSource.Rows.Add
                     drNew.Item("ID") = 0
@@ -118,6 +119,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                     drNew.Item("DELETED") = False
                     drNew.Item("DELETE") = "BRIŠI"
                 Catch ex As Exception
+                    If drNew IsNot Nothing Then m_dtDataSource.Rows.Remove(drNew)
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
@@ -218,8 +220,8 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
         End Try
     End Sub
     Public Function SetData() As Boolean
-        ' Starts as True, and only the explicit checks below return False, so an exception caught
-        ' at the end still leaves the result True.
+        ' Starts as True. The explicit checks below return False, and an exception caught
+        ' at the end also sets the result to False.
         SetData = True
         Try
             m_Bill.USR_ID_CREATED = G_Korisnik_Logged.ID
@@ -271,18 +273,20 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             If m_mode = 3 Then
                 Dim i As Integer
                 For i = 0 To m_dtDataSource.Rows.Count - 1
+                    If GetValue(m_dtDataSource.Rows(i), "DELETED") = True Then Continue For
                     If GetValue(m_dtDataSource.Rows(i), "HAVE_PP_MARZA") Then
                         MessageBox.Show("Postiji artikli s porezom na maržu za rabljena dobra. Posebni porez na maržu nije podržan u modulu 'Prodaja'!", "Info")
                         grdStavke.Focus()
                         Return False
                     End If
                     If GetValue(m_dtDataSource.Rows(i), "HAVE_PP") And m_Bill.PP_IZNOS = 0 Then
-                        ' Answering Yes returns False and opens the special tax entry. Answering
-                        ' No moves on, and the question comes up again for each later such row.
+                        ' Answering Yes opens the special tax entry and returns False without running
+                        ' the code below. Answering No moves on, and the question comes up again for
+                        ' each later such row.
                         If MessageBox.Show("Postiji artikli na koje bi trebalo obračunati posebni porez." + vbNewLine + "Želite li prekinuti opciju zaključivanja računa i unjeti posebni porez na motorna vozila?", "Uplit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             SetData = False
                             Call btnPP_Click(Nothing, Nothing)
-                            Exit For
+                            Return False
                         End If
                     End If
                 Next
@@ -293,7 +297,9 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 If Math.Round(m_Bill.BL_TOTAL1 + m_Bill.BL_TOTAL2 + m_Bill.BL_TOTAL3, 2) <> m_Bill.Fisk_total Then
                     Dim frm_PayMulty As New frm_FIN_PaymentTypeMulty(m_Bill)
                     frm_PayMulty.LoadData(m_Bill, 1)
-                    If frm_PayMulty.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return False
+                    Dim PayMultyRes As DialogResult = frm_PayMulty.ShowDialog()
+                    frm_PayMulty.Dispose()
+                    If PayMultyRes <> System.Windows.Forms.DialogResult.OK Then Return False
                 End If
             Else
                 ' A single payment type carries the whole fiscal total, and the second and third
@@ -308,6 +314,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
             'replace variables
             If m_Bill.SetExeptionsDescriptions() = True Then txtDescription.Text = m_Bill.DESCRIPTION
         Catch ex As Exception
+            SetData = False
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Function
