@@ -4,8 +4,8 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
 
     ''' <summary>
-    ''' Written by the file-count worker. It is not reset when the article folder is missing, so the
-    ''' last count stays.
+    ''' Written by the file-count worker. It is reset to 0 before each count, so a missing article
+    ''' folder gives 0.
     ''' </summary>
     Private m_FileCount As Integer
 
@@ -23,6 +23,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                     m_Artical.DOBAVLJAC_ID = oFrm.CHOSED_COMPANY_ID
                 End If
             End If
+            oFrm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -182,6 +183,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                     m_Artical.UVOZNIK_ID = oFrm.CHOSED_COMPANY_ID
                 End If
             End If
+            oFrm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -198,6 +200,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                     m_Artical.PROIZVODJAC_ID = oFrm.CHOSED_COMPANY_ID
                 End If
             End If
+            oFrm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -326,7 +329,8 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
     ''' <summary>
     ''' Returns the article's document folder, creating it when missing. Example: base path
-    ''' "D:\Docs" and ArticleID 42 give "D:\Docs\42". An empty or nonexistent base path gives "".
+    ''' "D:\Docs" and ArticleID 42 give "D:\Docs\42". An empty or nonexistent base path gives "". If
+    ''' the article folder cannot be created, the error is shown and "" is returned.
     ''' </summary>
     Public Function GetDocumentPath() As String
         Dim FOLDER As String = ""
@@ -347,6 +351,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
                 If mod_IO_Files.DirectoryExists(FOLDER) = False Then
                     r = mod_IO_Files.CreateDirectory(FOLDER)
                     If r.iCodeID = -1 Then
+                        MessageBox.Show(r.sMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Return ""
                     End If
                 End If
@@ -374,10 +379,11 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
 
             If G_Postavke_DB.FIN_ARTICALS_PATH.Trim() <> "" Then
                 Dim QUERY As String = GetDocumentPath()
-                ' An empty result means the base folder does not exist, and nothing is opened.
+                ' An empty result means the folder is not available, and nothing is opened.
                 If QUERY <> "" Then
                     Dim oFrm As New frm_Base_DocumentLista(QUERY, True, True, False)
                     oFrm.ShowDialog()
+                    oFrm.Dispose()
                     ' Recounts after the dialog closes, since files may have been added or removed
                     ' there.
                     CheckFiles()
@@ -396,6 +402,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
     ''' RunWorkerCompleted.
     ''' </summary>
     Private Sub bwFileCount_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileCount.DoWork
+        m_FileCount = 0
         Try
             If G_Postavke_DB.FIN_ARTICALS_PATH.Trim <> "" Then
                 Dim sFolder As String
@@ -445,6 +452,7 @@ Partial Public Class frm_FIN_Article_MARZA_PNP_PP
             If oFrm.ISChanged Then
                 GetDocumentsCounts()
             End If
+            oFrm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
