@@ -44,6 +44,7 @@ Partial Public Class frm_FIN_Article_PP
                     m_Artical.PROIZVODJAC_ID = frmX.CHOSED_COMPANY_ID
                 End If
             End If
+            frmX.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -59,6 +60,7 @@ Partial Public Class frm_FIN_Article_PP
                     m_Artical.UVOZNIK_ID = frmX.CHOSED_COMPANY_ID
                 End If
             End If
+            frmX.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -116,7 +118,7 @@ Partial Public Class frm_FIN_Article_PP
 
     ''' <summary>
     ''' Returns "" when no base path is set or the base folder is missing. If creating the article
-    ''' folder fails, it returns the failure message instead of a path. Example: base "D:\Docs" or
+    ''' folder fails, it shows the failure message and returns "". Example: base "D:\Docs" or
     ''' "D:\Docs\" with ArticleID 42 gives "D:\Docs\42".
     ''' </summary>
     Public Function GetDocumentPath() As String
@@ -137,6 +139,7 @@ Partial Public Class frm_FIN_Article_PP
                 If Not DirectoryExists(sPath) Then
                     Dim result = CreateDirectory(sPath)
                     If result.iCodeID = -1 Then
+                        MessageBox.Show(result.sMessage, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Return ""
                     End If
                 End If
@@ -173,6 +176,7 @@ Partial Public Class frm_FIN_Article_PP
                 If Not sPath = "" Then
                     Dim frmX As New frm_Base_DocumentLista(sPath, True, True, False)
                     frmX.ShowDialog()
+                    frmX.Dispose()
 
                     ' The count is refreshed after the dialog closes, since files may have been
                     ' added or removed there.
@@ -190,6 +194,7 @@ Partial Public Class frm_FIN_Article_PP
 
 
     Private Sub bwFileCount_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileCount.DoWork
+        m_FileCount = 0
         Try
             If Not G_Postavke_DB.FIN_ARTICALS_PATH.Trim = "" Then
                 ' This path is only read and never created, so counting files creates no folder.
@@ -198,8 +203,7 @@ Partial Public Class frm_FIN_Article_PP
                 If System.IO.Directory.Exists(sPath) Then
                     ' Files in subfolders are counted too.
                     Dim iCount As Integer = System.IO.Directory.GetFiles(sPath, "*", IO.SearchOption.AllDirectories).Count
-                    ' If the folder is missing or reading fails, m_FileCount keeps its previous
-                    ' value.
+                    ' If the folder is missing or reading fails, m_FileCount stays 0.
                     m_FileCount = iCount
                 End If
             End If
