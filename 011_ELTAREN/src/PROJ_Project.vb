@@ -137,9 +137,8 @@ Public Class PROJ_Project
     End Property
 
     ''' <summary>
-    ''' Returns "" when no base folder is configured or the base folder does not exist. If the
-    ''' project folder cannot be created, the error message is returned in place of a path, so a
-    ''' caller cannot tell the two apart by type.
+    ''' Returns "" when no base folder is configured, the base folder does not exist, the project
+    ''' folder cannot be created or building the path fails.
     ''' </summary>
     Public Function GetDocumentPath() As String
         GetDocumentPath = ""
@@ -173,9 +172,9 @@ Public Class PROJ_Project
 
             End If
         Catch ex As Exception
-            ' If this runs after the base path was assigned, the function returns the partial path
-            ' built so far.
+            ' A partial path is not returned, so no document lands in the shared base folder.
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            GetDocumentPath = ""
         End Try
     End Function
 
