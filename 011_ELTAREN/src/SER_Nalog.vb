@@ -903,6 +903,8 @@ Public Class SER_Nalog
                 If ofd.ShowDialog() = DialogResult.OK Then
                     strPath = ofd.SelectedPath
                 Else
+                    ofd.Dispose()
+                    frmDb.Dispose()
                     Exit Sub
                 End If
 
