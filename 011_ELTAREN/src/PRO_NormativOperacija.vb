@@ -109,15 +109,14 @@ Public Class PRO_NormativOperacija
     End Sub
     ''' <summary>
     ''' Returns the operation's folder under the documents root and creates it if needed. Returns an
-    ''' empty string when no root is configured or the root does not exist. If creation fails, the
-    ''' error message is returned in place of the path.
+    ''' empty string when no root is configured, the root does not exist or creation fails.
     ''' </summary>
     Public Function GetDocumentPath() As String
         Dim sPath As String = ""
         Try
-            ' The local root setting takes precedence over the database one. It is checked before
-            ' trimming, so a local value of only spaces is still used and gives an empty result.
-            If String.IsNullOrEmpty(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) = True Then
+            ' The local root setting takes precedence over the database one. A local value of only
+            ' spaces counts as empty, so the database path is used.
+            If String.IsNullOrWhiteSpace(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) = True Then
                 sPath = G_Postavke_DB.SER_NALOZI_PATH.Trim
             Else
                 sPath = G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI.Trim
@@ -133,7 +132,7 @@ Public Class PRO_NormativOperacija
                 If Not DirectoryExists(sPath) Then
                     Dim oRes As ResultStruct = CreateDirectory(sPath)
                     If oRes.iCodeID = -1 Then
-                        Return oRes.sMessage ' Error messsage
+                        Return ""
                     End If
                 End If
 

@@ -659,7 +659,7 @@ Public Class SER_Nalog
         Try
             ' A local path setting takes precedence over the database setting. Both are trimmed
             ' before use.
-            If String.IsNullOrEmpty(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) Then
+            If String.IsNullOrWhiteSpace(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) Then
                 strPath = G_Postavke_DB.SER_NALOZI_PATH.Trim
             Else
                 strPath = G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI.Trim

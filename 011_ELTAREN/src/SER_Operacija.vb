@@ -174,9 +174,9 @@ Public Class SER_Operacija
     Public Function GetDocumentPath() As String
         Dim sPath As String = ""
         Try
-            ' The local setting wins over the database setting. A local value of only spaces is
-            ' not empty, so it trims to "" and the database path is never used.
-            If String.IsNullOrEmpty(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) Then
+            ' The local setting wins over the database setting. A local value of only spaces
+            ' counts as empty, so the database path is used.
+            If String.IsNullOrWhiteSpace(G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI) Then
                 sPath = G_Postavke_DB.SER_NALOZI_PATH.Trim
             Else
                 sPath = G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI.Trim
