@@ -428,13 +428,17 @@ Partial Public Class FIN_Bill
             Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Sub
+    Private m_AutoTransferError As String = ""
     Public Sub AutoTransferProlazno()
         Try
             ' Insert waits for this to finish before it goes on. A thread created this way is a foreground
-            ' thread, so the process stays alive until the transfer ends.
+            ' thread, so the process stays alive until the transfer ends. A failed transfer's message is
+            ' shown here, on the caller's thread.
+            m_AutoTransferError = ""
             Dim myThread As System.Threading.Thread = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf AutoTransfer))
             myThread.Start()
             myThread.Join()
+            If m_AutoTransferError <> "" Then MessageBox.Show(m_AutoTransferError, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
 
         End Try
@@ -459,7 +463,7 @@ Partial Public Class FIN_Bill
             Refresh()
 
         Catch ex As Exception
-
+            m_AutoTransferError = ex.Message
         End Try
     End Sub
     Public Sub Loyaltytransfer()

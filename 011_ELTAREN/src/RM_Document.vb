@@ -230,15 +230,19 @@ Public Class RM_Document
 
     End Sub
 
+    Private m_AutoTransferError As String = ""
+
     ''' <summary>
     ''' Runs AutoTransfer on a new thread and waits for it, so Insert, Update and Delete go on only
-    ''' after the transfer.
+    ''' after the transfer. A failed transfer's message is shown here, on the caller's thread.
     ''' </summary>
     Public Sub AutoTransferProlazno()
         Try
+            m_AutoTransferError = ""
             Dim myThread As New System.Threading.Thread(AddressOf AutoTransfer)
             myThread.Start()
             myThread.Join()
+            If m_AutoTransferError <> "" Then MessageBox.Show(m_AutoTransferError, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
 
         End Try
@@ -246,8 +250,8 @@ Public Class RM_Document
 
     ''' <summary>
     ''' Moves all stock from SKLADISTE_ID to the default goods warehouse, then reloads this header.
-    ''' It runs on its own thread, which the caller waits for. An exception here ends the transfer
-    ''' without a message.
+    ''' It runs on its own thread, which the caller waits for. An exception here ends the transfer;
+    ''' its message is kept for AutoTransferProlazno to show, as no form may open on this thread.
     ''' </summary>
     Public Sub AutoTransfer()
         Dim oDB As DAL_DB_SKLADISTA = New DAL_DB_SKLADISTA(G_ConString)
@@ -275,7 +279,7 @@ Public Class RM_Document
             Me.Refresh()
 
         Catch ex As Exception
-
+            m_AutoTransferError = ex.Message
         End Try
     End Sub
 
