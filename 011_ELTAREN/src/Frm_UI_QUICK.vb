@@ -80,6 +80,7 @@ Public Class frm_UI_QUICK
                         If Not Me.txtPartner.Focused Then
                             Me.txtPartner.Focus()
                             Me.txtPartner.Text = SearchKeyText(e)
+                            Me.txtPartner.Select(Me.txtPartner.Text.Length, 0)
                         End If
                     ElseIf e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Then
                         If Not Me.txtPartner.Focused Then
@@ -446,6 +447,7 @@ Public Class frm_UI_QUICK
 
     Sub CardDetected(Optional ByVal sData As String = "")
 
+        Dim dbObj As frm_BASE_DB_Get = Nothing
         Try
 
 
@@ -457,7 +459,7 @@ Public Class frm_UI_QUICK
             If (ValidateData()) Then
                 SetFilter()
 
-                Dim dbObj As New frm_BASE_DB_Get
+                dbObj = New frm_BASE_DB_Get
                 dbObj.SetAction(enumGetAction.eFindCardForImportUI, m_Filter)
 
                 dbObj.ShowDialog()
@@ -521,11 +523,10 @@ Public Class frm_UI_QUICK
 
                         Else
 
-                            ' The comparison includes the time of day, so a validity stored at
-                            ' midnight counts as expired for the whole of that day. If the date is
-                            ' not mandatory, an expired card gets no icon and skips the hour and
-                            ' visit checks.
-                            If res.MEM_DATE_VALIDITY < Now Then
+                            ' Only the dates are compared, so a card stays valid for the whole of
+                            ' its last day. If the date is not mandatory, an expired card gets no
+                            ' icon and skips the hour and visit checks.
+                            If res.MEM_DATE_VALIDITY.Date < Now.Date Then
                                 'Članarina je istekla
 
                                 If G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then
@@ -643,15 +644,13 @@ Public Class frm_UI_QUICK
 
                 End If
 
-                ' Dispose is skipped when an exception is thrown above, because control jumps to
-                ' the Catch.
-                dbObj.Dispose()
-
             End If
 
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+        Finally
+            If dbObj IsNot Nothing Then dbObj.Dispose()
         End Try
 
     End Sub
@@ -678,6 +677,7 @@ Public Class frm_UI_QUICK
                             Me.CardDetected()
                             DRATATO.mod_Functions.GridRowSelect(grdImputs, f.m_UI_Item.ID, "UI_ID")
                         End If
+                        f.Dispose()
 
                     Else
                         Dim oUI As New UI_Item(UI_ID)
@@ -688,6 +688,7 @@ Public Class frm_UI_QUICK
                             Me.CardDetected()
                             DRATATO.mod_Functions.GridRowSelect(grdImputs, f.m_UI_Item.ID, "UI_ID")
                         End If
+                        f.Dispose()
                     End If
 
                 End If
@@ -717,8 +718,10 @@ Public Class frm_UI_QUICK
             If dlg.ShowDialog() = DialogResult.OK Then
 
                 strFile = dlg.FileName
+                dlg.Dispose()
 
             Else
+                dlg.Dispose()
                 Exit Sub
             End If
 
@@ -782,6 +785,7 @@ Public Class frm_UI_QUICK
                 Me.m_Filter.CLANSKA_ISKAZNICA_ID = 0
                 Me.m_Filter.CLANSKA_ISKAZNICA_IDENTIFICATION = ""
             End If
+            frm.Dispose()
 
             Me.txtPartner.Focus()
 

@@ -83,6 +83,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                     If Not Me.txtPartner.Focused Then
                         Me.txtPartner.Focus()
                         Me.txtPartner.Text = SearchKeyText(e)
+                        Me.txtPartner.Select(Me.txtPartner.Text.Length, 0)
                     End If
                 ElseIf e.KeyCode = Keys.Delete Or e.KeyCode = Keys.Back Then
                     If Not Me.txtPartner.Focused Then
