@@ -80,4 +80,26 @@ Public Class ArticleTests
         Assert.Equal({oNew.SIFRA, "Rabljeni bicikl", "PDV 25% marža", "80.00", "100.00", "105.00", "5.00"}, aShown)
         Assert.Equal(110.0, New FIN_Artical(oNew.ArticleID).MPC)
     End Sub
+
+    ' On an article's card (frm_FIN_Article_NEW), bought at 80 and sold at 100 net, a net price changed to 120 moves the
+    ' margin to 50%; a supplier discount of 10% entered then re-prices the article from that margin: 72 x 1.5 = 108.
+    <Fact>
+    Public Sub Article_NetPriceChangedThenDiscountKeepsTheNewMargin()
+        Dim oNew As New FIN_Artical With {.NAZIV = "Ključ 13", .SIFRA = "N-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE_NABAVA = 80, .PRICE = 100, .MPC = 125, .IS_ROBA = True}
+        oNew.Insert()
+        Dim dMarza As Double = -1
+        Assert.Empty(MessagesOf(Sub() Assert.Equal(1, WhileOpen(Of frm_FIN_Article_NEW)(Sub(f)
+                                                                                           Press(f, "btnEdit")
+                                                                                           f.ActiveControl = C(f, "nePriceVPC")
+                                                                                           C(f, "nePriceVPC").Text = "120"
+                                                                                           f.ActiveControl = C(f, "neDobavljacRabat")
+                                                                                           dMarza = CDbl(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(f, "neMarza").Value)
+                                                                                           C(f, "neDobavljacRabat").Text = "10"
+                                                                                           f.ActiveControl = C(f, "nePriceMPC")
+                                                                                           Press(f, "btnSave")
+                                                                                           Press(f, "btnClose")
+                                                                                       End Sub, Sub() ELTAREN.mod_Functions.ShowArticalDetail(oNew.ArticleID)))))
+        Assert.Equal(50.0, dMarza)
+        Assert.Equal(108.0, New FIN_Artical(oNew.ArticleID).PRICE)
+    End Sub
 End Class

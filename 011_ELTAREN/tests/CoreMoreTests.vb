@@ -995,6 +995,35 @@ Public Class CoreMoreTests
         End Try
     End Sub
 
+    ' The system finance screen shows the stored "debt on bill" setting (FIN_AUTO_DEBT_ON_BILL) in its check box, which
+    ' its save writes back. (No tax groups: the stand-in's bound combo items cannot be compared with the default tax.)
+    <Fact>
+    Public Sub SystemFinanceScreenShowsTheStoredDebtOnBillSetting()
+        Dim oTaxes As DataTable = G_TaxGroups
+        Dim bDebt As Boolean = CBool(Scalar("SELECT IFNULL(FIN_AUTO_DEBT_ON_BILL, 0) FROM DB_SETTINGS"))
+        Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = 1")
+        Dim bShown As Boolean = False
+        Try
+            G_TaxGroups = New DataTable
+            G_TaxGroups.Columns.Add("TAX_ID", GetType(Integer))
+            G_TaxGroups.Columns.Add("TAX_NAME", GetType(String))
+            Dim lShown As List(Of String) = BoxesConfirmed(
+                Sub()
+                    Using frm As New frm_ADMIN_SYSTEM_FINANCE_orig
+                        frm.RefreshData()
+                        frm.Show()
+                        bShown = Chk(frm, "cbFIN_AUTO_DEBT_ON_BILL").Checked
+                    End Using
+                End Sub, True)
+            Assert.Empty(lShown)
+            Assert.True(bShown)
+        Finally
+            Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = @p0", bDebt)
+            G_TaxGroups = oTaxes
+            G_Postavke_DB = New BASE_Postavke_System
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The interface combo of the POS printer screen is bound with ValueMember set twice and no DisplayMember; the real
     ''' combo then shows the ValueMember (the interface names the screen compares its Text with). The stand-in hands the
@@ -1071,6 +1100,50 @@ Public Class CoreMoreTests
                     End Using
                 End Sub)
             Assert.Empty(lShown)
+        Finally
+            varConfig_InfoObjPrintMain = Nothing
+        End Try
+    End Sub
+
+    ' The POS printer screen: the file interface is saved; then the Windows-driver interface with a width that is no
+    ' number is refused with the error (no "saved" message) and the printer settings file keeps the file interface.
+    <Fact>
+    Public Sub PosPrinterDriverSettingsWithAWidthThatIsNoNumberAreNotSaved()
+        Dim sPrinterFile As String = G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_PrintInfo
+        varConfig_InfoObjPrintMain = Nothing
+        Try
+            Dim lShown As List(Of String) = BoxesConfirmed(
+                Sub()
+                    Using frm As New frm_ADMIN_POS_PRINTER
+                        ShowInterfaceNames(frm)
+                        frm.LoadData()
+                        frm.Show()
+                        Press(frm, "btnEdit")
+                        C(frm, "cmbSucelje").Text = "DATOTEKA"
+                        C(frm, "txt_BrojPraznihLinija").Text = "4"
+                        Press(frm, "btnSave")
+                        Press(frm, "btnEdit")
+                        C(frm, "cmbSucelje").Text = "DRIVER"
+                        ' An installed printer to pick (there is none here); it cannot print, so the screen says so.
+                        frm.Printers_Windows_DTable.Rows.Add("Pisac")
+                        CType(C(frm, "cmbNnazivPrinteraDriver").Controls(0), ComboBox).DisplayMember = "Printer_name"
+                        C(frm, "cmbNnazivPrinteraDriver").Text = "Pisac"
+                        For Each sName As String In {"txt_font_normal", "txt_font_bold_1", "txt_font_bold_2"}
+                            C(frm, sName).Text = "Arial"
+                        Next
+                        For Each sName As String In {"txt_size_font_normal", "txt_size_font_bold_1", "txt_size_font_bold_2"}
+                            C(frm, sName).Text = "10"
+                        Next
+                        C(frm, "txtWidth").Text = "široko"
+                        C(frm, "txtLeftMargin").Text = "0"
+                        Press(frm, "btnSave")
+                    End Using
+                End Sub, True)
+            Assert.Equal(1, lShown.Where(Function(s) s = "Promjene uspješno pohranjene.").Count())
+            Assert.Contains("široko", lShown.Last())
+            varConfig_InfoObjPrintMain = CType(modFile_GetObject_Deserialized(sPrinterFile), cls_settings_printer_info)
+            Assert.Equal(30, varConfig_InfoObjPrintMain.CurrentPRINTER_INTERFACE)
+            Assert.Equal(4, varConfig_InfoObjPrintMain.CurrentPRINTER_BR_PRAZNIH_LINIJA)
         Finally
             varConfig_InfoObjPrintMain = Nothing
         End Try

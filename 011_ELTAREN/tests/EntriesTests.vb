@@ -141,6 +141,76 @@ Public Class EntriesTests
         Assert.Equal(New String() {"PUT /ISAPI/AccessControl/RemoteControl/door/1"}, lDoor.ToArray())
     End Sub
 
+    ' With the validity date not mandatory, the door terminal still lets in a card whose validity ended yesterday; with
+    ' it mandatory, a card valid until today (its date stored at midnight) is let in on that day.
+    <Fact>
+    Public Sub DoorTerminalLetsInAnExpiredCardWhenTheDateIsNotMandatoryAndACardOnItsLastDay()
+        Dim oTip As MEM_ClanarinaTip = NewDayType()
+        Dim oExpired As MEM_MembershipCard = NewCard("Marko", oTip.ID, True)
+        oExpired.DATE_VALIDITY = Now.Date.AddDays(-1)
+        oExpired.Update()
+        Dim oLastDay As MEM_MembershipCard = NewCard("Ena", oTip.ID, True)
+        oLastDay.DATE_VALIDITY = Now.Date
+        oLastDay.Update()
+        Exec("DELETE FROM MEM_TERMINALS WHERE MT_IP = '127.0.0.1'")
+        Exec("INSERT INTO MEM_TERMINALS (MT_NAZIV, MT_IP, MT_USERNAME, MT_PASSWORD, MT_IS_ULAZ, MT_IS_IZLAZ) VALUES ('Ulaz', '127.0.0.1', 'admin', 'x', 1, 0)")
+        G_POSTAVKE_MEMBERSHIP = New MEM_Postavke_System
+
+        ' The door terminal's remote door control answers OK.
+        Dim oDoor As New HttpListener
+        oDoor.Prefixes.Add("http://127.0.0.1:80/ISAPI/")
+        oDoor.Start()
+        Dim oDoorThread As New Threading.Thread(
+            Sub()
+                Try
+                    While oDoor.IsListening
+                        Dim ctx As HttpListenerContext = oDoor.GetContext()
+                        Dim aOut As Byte() = Text.Encoding.UTF8.GetBytes("<ResponseStatus><statusCode>1</statusCode><statusString>OK</statusString></ResponseStatus>")
+                        ctx.Response.ContentType = "application/xml"
+                        ctx.Response.OutputStream.Write(aOut, 0, aOut.Length)
+                        ctx.Response.Close()
+                    End While
+                Catch
+                End Try
+            End Sub) With {.IsBackground = True}
+        oDoorThread.Start()
+
+        Dim oListener As Type = GetType(MEM_MembershipCard).Assembly.GetType("ELTAREN.ISAPI_EVENT_LISTENER")
+        oListener.GetMethod("SetLogPath", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {Path.Combine(Path.GetTempPath(), "emem2-isapi", "ISAPI_LISTENER_LOG.txt")})
+        oListener.GetMethod("Start_EVENT_LISTENER", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+
+        ' Sends the card's access event (75) and waits up to 15 s for its visit.
+        Dim Enter = Function(iMemID As Integer) As Integer
+                        Dim sBody As String = "{""ipAddress"": ""127.0.0.1"", ""dateTime"": """ & Now.ToString("yyyy-MM-ddTHH:mm:ss") & """, ""AccessControllerEvent"": {""majorEventType"": 5, ""subEventType"": 75" &
+                            ", ""employeeNoString"": """ & iMemID & """, ""name"": ""x""}}"
+                        Threading.Tasks.Task.Run(Sub()
+                                                     For iTry As Integer = 1 To 20
+                                                         Try
+                                                             Using oClient As New WebClient
+                                                                 oClient.UploadString("http://127.0.0.1:5000/acs_events", sBody)
+                                                             End Using
+                                                             Exit Sub
+                                                         Catch ex As WebException When iTry < 20
+                                                             Threading.Thread.Sleep(500)
+                                                         End Try
+                                                     Next
+                                                 End Sub)
+                        For i As Integer = 1 To 30
+                            If Visits(iMemID).Rows.Count > 0 Then Exit For
+                            Threading.Thread.Sleep(500)
+                        Next
+                        Return Visits(iMemID).Rows.Count
+                    End Function
+        Try
+            G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY = False
+            Assert.Equal(1, Enter(oExpired.ID))
+            G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY = True
+            Assert.Equal(1, Enter(oLastDay.ID))
+        Finally
+            oDoor.Stop()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub QuickEntryRecordsEntryAndExitAndMarksAnInactiveCard()
         ' Cards of the membership type a new database brings (its allowed hours the whole day).

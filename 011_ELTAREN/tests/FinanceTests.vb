@@ -120,6 +120,33 @@ Public Class FinanceTests
         Assert.Equal(50D, dOpen)
     End Sub
 
+    ' A user who may see only his own premises and payment device opens the bill list with none in the filter: the list
+    ' takes this computer's premises "PP9" and device "7", and the filter text shown over the list names them.
+    <Fact>
+    Public Sub BillListOfALimitedUserNamesThisComputersPremisesAndDevice()
+        Dim oUser As BASE_User = G_Korisnik_Logged, oPP As FIS_PoslovniProstor = G_POSLOVNI_PROSTOR_VP, oNU As FIS_NaplatniUredjaj = G_NAPLATNI_UREDJAJ_VP
+        Dim sShown As String = ""
+        Try
+            G_Korisnik_Logged = New BASE_User(1) With {.IsAdmin = False, .USR_CAN_VIEW_ALL_BILLS = True, .USR_CAN_VIEW_ALL_NP_PP_BILLS = False}
+            G_POSLOVNI_PROSTOR_VP = New FIS_PoslovniProstor With {.ID = "987654", .v_oznaka_poslovnog_prostora = "PP9"}
+            G_NAPLATNI_UREDJAJ_VP = New FIS_NaplatniUredjaj With {.ID = 987654, .OZNAKA = "7"}
+            MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_FIN_BillList_Administration(New BASE_FILTER With {.DateFrom = New Date(2035, 5, 5), .DateTo = New Date(2035, 5, 6)}, False)
+                        frm.Show()
+                        frm.btnFind_Click(Nothing, Nothing)
+                        sShown = C(frm, "lblResult").Text
+                    End Using
+                End Sub)
+        Finally
+            G_Korisnik_Logged = oUser
+            G_POSLOVNI_PROSTOR_VP = oPP
+            G_NAPLATNI_UREDJAJ_VP = oNU
+        End Try
+        Assert.Contains("Poslovni prostor: PP9", sShown)
+        Assert.Contains("Naplatni uređaj: 7", sShown)
+    End Sub
+
     ' A wholesale bill of 125.00 to a partner, opened as the bill list opens it: its "Ispis HUB-3A" prints the payment
     ' slip with the partner as payer, the own company and its account as payee, the bill's label as reference.
     <Fact>

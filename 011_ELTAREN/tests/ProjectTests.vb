@@ -50,4 +50,34 @@ Public Class ProjectTests
         Assert.Equal(6, CInt(dtTasks.Rows(0)("PT_TASK_PLANED_HOURS")))
         Assert.Equal(1, CInt(dtTasks.Rows(0)("PT_USER_ID_ODGOVORAN")))
     End Sub
+
+    ' A task of 6 planned hours with a user planned for 2 of them, opened from its detail (ShowProjectTaskDetail) and
+    ' saved with a changed request: the card shows the task's own 6 hours and the task keeps them.
+    <Fact>
+    Public Sub TaskSavedFromItsDetailKeepsItsOwnPlannedHours()
+        Dim oProject As New PROJ_Project With {.Title = "Lektura " & Tag(), .Date_Start = Now.Date, .Date_End = Now.Date.AddDays(10), .UserAssignedID = 1, .IsActive = True, .TYPE_ID = 1}
+        oProject.Insert()
+        Dim oTask As New PROJ_Task With {.PROJ_ID = oProject.ID, .NASLOV = "Lektura 1. dijela", .KOR_DOD_ID = 1, .PLANED_HOURS = 6, .DATE_PLANED_START = Now.Date, .DATE_PLANED_END = Now.Date.AddDays(5)}
+        oTask.Insert()
+        Dim oUser As New PROJ_TaskUser With {.TASK_ID = oTask.ID, .USER_ID = 1, .DATE_START = Now.Date, .DATE_STOP = Now.Date.AddDays(5), .PLANED_HOURS = 2}
+        oUser.Insert()
+        Dim iID As Integer = oTask.ID
+        Dim dShown As Decimal = -1
+        Dim bChanged As Boolean = False
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_PROJ_Task1)(Sub(t)
+                                                                 dShown = CType(C(t, "neHours"), NumericUpDown).Value
+                                                                 Press(t, "btnEdit")
+                                                                 C(t, "txtDescription").Text = "Pravopis i stil"
+                                                                 Press(t, "btnSave")
+                                                                 t.Close()
+                                                             End Sub, Sub() bChanged = ShowProjectTaskDetail(iID)))
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.True(bChanged)
+        Assert.Equal(6D, dShown)
+        Assert.Equal("Pravopis i stil", CStr(Scalar("SELECT PT_DESCRIPTION FROM PROJECTTASKS WHERE PT_ID = " & iID)))
+        Assert.Equal(6, CInt(Scalar("SELECT PT_TASK_PLANED_HOURS FROM PROJECTTASKS WHERE PT_ID = " & iID)))
+    End Sub
 End Class

@@ -187,6 +187,23 @@ Public Class ReservationMoreTests
         End Try
     End Sub
 
+    ' A whole-day reservation without a reminder, read again and stored as the screens do when they change it
+    ' (frm_REZERVACIJE's edit), keeps no reminder.
+    <Fact>
+    Public Sub WholeDayReservationWithoutReminderKeepsItWhenStoredAgain()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(80, Nothing)
+        oRez.IS_ALL_DAY_EVENT = True
+        oRez.IS_REMINDER = False
+        oRez.Update()
+        Dim oRead As New REZ_ResoutceRezervacija(oRez.ID)
+        Assert.True(oRead.IS_ALL_DAY_EVENT)
+        Assert.False(oRead.IS_REMINDER)
+        oRead.DATUM_IZMJENJEN = Now
+        oRead.Update()
+        Assert.True(CBool(Scalar("SELECT RR_IS_ALL_DAY_EVENT FROM RESOURCES_REZERVACIJE WHERE RR_ID = " & oRez.ID)))
+        Assert.False(CBool(Scalar("SELECT RR_IS_REMINDER FROM RESOURCES_REZERVACIJE WHERE RR_ID = " & oRez.ID)))
+    End Sub
+
     ' The reservation list (frm_RezervacijeLista, as the hotel window opens it: this month up to today) tints a
     ' reservation's row in its status's colour: today's, marked "Potvrđeno", in that seeded status's light green.
     <Fact>

@@ -95,6 +95,52 @@ Public Class RetailTests
         End Using
     End Sub
 
+    ' A terminal's sale reply that arrives over two reads is read as one reply: the approved transaction keeps its status
+    ' and amount.
+    <Fact>
+    Public Sub SaleReplySplitOverTwoReadsIsReadWhole()
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim iPort As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        Dim f(63) As String
+        For i As Integer = 0 To f.Length - 1
+            f(i) = ""
+        Next
+        f(0) = "010" : f(1) = "T1" : f(2) = "1250" : f(7) = "000077" : f(10) = "00" : f(11) = "ODOBRENO" : f(12) = "1" : f(13) = "SALE"
+        Dim sReply As String = ChrW(2) & String.Join("|", f) & ChrW(3) & vbLf
+        Dim ReadFrame = Sub(s As Net.Sockets.NetworkStream)
+                            Dim b As Integer
+                            Do
+                                b = s.ReadByte()
+                            Loop Until b = 10 OrElse b = -1
+                        End Sub
+        Dim oTerminal As Threading.Tasks.Task = Threading.Tasks.Task.Run(
+            Sub()
+                Using c As Net.Sockets.TcpClient = l.AcceptTcpClient(), s As Net.Sockets.NetworkStream = c.GetStream()
+                    ReadFrame(s)
+                    Dim aFirst As Byte() = Text.Encoding.ASCII.GetBytes(ChrW(2) & "001|T1" & ChrW(3) & vbLf & sReply.Substring(0, 20))
+                    s.Write(aFirst, 0, aFirst.Length)
+                    s.Flush()
+                    Threading.Thread.Sleep(300)
+                    Dim aRest As Byte() = Text.Encoding.ASCII.GetBytes(sReply.Substring(20))
+                    s.Write(aRest, 0, aRest.Length)
+                    ReadFrame(s)
+                    Dim aEnd As Byte() = Text.Encoding.ASCII.GetBytes(ChrW(2) & "030|T1" & ChrW(3) & vbLf)
+                    s.Write(aEnd, 0, aEnd.Length)
+                    Threading.Thread.Sleep(300)
+                End Using
+            End Sub)
+        Dim lSlips As New List(Of cls_MONRI_Transaction)
+        Dim oClient As New cls_MONRI_Client("127.0.0.1", iPort, "T1")
+        AddHandler oClient.PrintTransactionSlip, Sub(oTM As cls_MONRI_Transaction) lSlips.Add(oTM)
+        oClient.SendMonryRequest_message(oClient.CreateMessage_SALE(12.5), Guid.NewGuid())
+        oTerminal.Wait(10000)
+        l.Stop()
+        Assert.Equal(1, lSlips.Count)
+        Assert.Equal("1", lSlips(0).TM_TRANSACTION_STATUS)
+        Assert.Equal("1250", lSlips(0).TM_AMOUNT)
+    End Sub
+
     ' A terminal reply of 60 fields (no DCC fields at the end) still gives the transaction its bill key, creation date
     ' and merchant fields, as a full reply of 64 does.
     <Fact>

@@ -676,6 +676,36 @@ Public Class SalesTests
         ' The one box: the refusal of the unallotted 25.00.
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
     End Sub
+
+    ' A retail bill of an article carrying the special tax on motor vehicles, paid by a split payment type: Spremi asks
+    ' whether to stop closing and enter the special tax; answered Yes, the special-tax card opens and the closing stops
+    ' there: the split card does not open and the bill is not saved.
+    <Fact>
+    Public Sub RetailBillClosingStoppedForTheSpecialTaxGoesNoFurther()
+        Dim iA As Integer = NewArticle("Motocikl", 1000)
+        Scalar("UPDATE ARTIKLI SET ART_PP_IZNOS = 100 WHERE ART_ID = " & iA)
+        Dim sSplit As String = "Kombinirano " & Tag()
+        Scalar("INSERT INTO PAYMENT_TYPES (PAY_NAME, PAY_IS_FISKAL, PAY_PTF_ID, PAY_IS_ACTIVE, PAY_OPEN_MULTYPAY_FORM) VALUES ('" & sSplit & "', 0, 3, 1, 1)")
+        G_PAYMENT_TYPES = Nothing
+        SetUpPremises()
+        Dim iSpecialTax As Integer = 0, iSplits As Integer = 0, bSaved As Boolean = True
+        Dim lShown As List(Of String) = BillsAdvancesProjectsTests.Answered(
+            "Postiji artikli na koje bi trebalo obračunati posebni porez." & vbCrLf & "Želite li prekinuti opciju zaključivanja računa i unjeti posebni porez na motorna vozila?",
+            Sub()
+                Using frm As New frm_FIN_Bill_MP
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iA, 1)
+                    WhileOpen(Of DRATATO.frm_BASE_PaymentTypeista)(PickPayment(sSplit), Sub() Press(frm, "btnListPaymentType"))
+                    iSplits = WhileOpen(Of frm_FIN_PaymentTypeMulty)(Sub(f) f.Close(),
+                                                                     Sub() iSpecialTax = WhileOpen(Of frm_FIN_PP_BILL)(Sub(f) f.Close(), Sub() Press(frm, "btnSave")))
+                    bSaved = frm.ISChanged
+                End Using
+            End Sub)
+        Assert.Equal(1, iSpecialTax)
+        Assert.Equal(0, iSplits)
+        Assert.False(bSaved)
+    End Sub
     ''' <summary>Answers the case list: finds sFind and takes the first case found.</summary>
     Friend Shared Function PickCase(ByVal sFind As String) As Action(Of DRATATO.frm_ITEM_LIST_FIND)
         Return Sub(f)
@@ -1352,6 +1382,82 @@ Public Class SalesTests
                                                         f.Close()
                                                     End Sub, Sub() ShowNoteDetail(gNote)))
         Assert.Equal("frm_CRM_Note_Upit", sCard)
+    End Sub
+
+    ' A seller order line stored without a description (SOA_ART_OPIS empty), 3 × 6.00 at 10 % off, loaded into a
+    ' wholesale bill and into a delivery-note bill: each shows the line with its discounted price and total (16.20).
+    <Fact>
+    Public Sub SellerOrderLineWithoutDescriptionIsBilledWithItsTotal()
+        Dim iA As Integer = NewArticle("Kutije", 6)
+        Dim iComp As Integer = NewCompany()
+        Dim iSO As Integer = CInt(Scalar("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_COMPANY_ID, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, 'PN-" & Tag() & "', " & iComp & ", 1, NOW(), NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT, SOA_TAX_ID) VALUES (" & iSO & ", " & iA & ", 3, 6, 10, 1)")
+        Dim lLines As New List(Of String)
+        Dim fNum = Function(o As Object) If(o Is Nothing OrElse IsDBNull(o), "-", CDbl(o).ToString())
+        Dim fLines = Sub(f As Form) lLines.AddRange(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(
+                         Function(r) fNum(r.Cells("ARTIKAL_ID").Value) & ":" & fNum(r.Cells("PRICE_RABAT").Value) & ":" & fNum(r.Cells("TOTAL").Value)))
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_VP
+                           frm.Show()
+                           frm.LoadSellerOrderArticles(New FIN_SellerOrder(iSO))
+                           fLines(frm)
+                       End Using
+                       Using frm As New frm_FIN_Bill_VP_Otpremnica_BS
+                           frm.Show()
+                           frm.LoadSellerOrderArticles(New FIN_SellerOrder(iSO))
+                           fLines(frm)
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Dim sLine As String = iA & ":" & 5.4.ToString() & ":" & 16.2.ToString()
+        Assert.Equal(New String() {sLine, sLine}, lLines.ToArray())
+    End Sub
+
+    ' The same seller order line without a description, 3 × 6.00 (retail 7.50) at 10 % off, loaded into a retail bill:
+    ' the bill shows the line with its discounted price and totals (net 16.20, retail 20.25).
+    <Fact>
+    Public Sub SellerOrderLineWithoutDescriptionIsBilledWithItsTotalInARetailBill()
+        Dim iA As Integer = NewArticle("Kutije", 6)
+        Dim iComp As Integer = NewCompany()
+        SetUpPremises()
+        Dim iSO As Integer = CInt(Scalar("INSERT INTO SELLERORDERS (SO_BROJ, SO_LABEL, SO_COMPANY_ID, SO_USR_ID_CREATED, SO_DATE_DOCUMENT, SO_DATE_CREATED) VALUES (1, 'PN-" & Tag() & "', " & iComp & ", 1, NOW(), NOW()); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO SELLERORDERS_ARTIKLI (SOA_SO_ID, SOA_ART_ID, SOA_COUNT, SOA_PRICE, SOA_DISCOUNT, SOA_TAX_ID) VALUES (" & iSO & ", " & iA & ", 3, 6, 10, 1)")
+        Dim lLines As New List(Of String)
+        Dim fNum = Function(o As Object) If(o Is Nothing OrElse IsDBNull(o), "-", CDbl(o).ToString())
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_MP
+                           frm.Show()
+                           frm.LoadSellerOrderArticles(New FIN_SellerOrder(iSO))
+                           lLines.AddRange(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(
+                                           Function(r) fNum(r.Cells("ARTIKAL_ID").Value) & ":" & fNum(r.Cells("PRICE_RABAT").Value) & ":" & fNum(r.Cells("TOTAL").Value) & ":" & fNum(r.Cells("TOTAL_MPC").Value)))
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal(New String() {iA & ":" & 5.4.ToString() & ":" & 16.2.ToString() & ":" & 20.25.ToString()}, lLines.ToArray())
+    End Sub
+
+    ' A delivery note of five days ago (2 × an article at 8.00), for a customer with no payment delay, loaded into a
+    ' wholesale bill: the bill's delivery date is the note's date, its document date today.
+    <Fact>
+    Public Sub BillOfADeliveryNoteKeepsTheNotesDeliveryDate()
+        Dim iA As Integer = NewArticle("Trake", 8)
+        Dim iComp As Integer = NewCompany()
+        Dim oSkl As New RM_Skladiste With {.NAZIV = "Skladište " & Tag(), .IS_ROBNO = True}
+        oSkl.Insert()
+        Dim iDoc As Integer = CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_LABEL, SDZ_COMPANY_ID, SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_DATE_DOCUMENT) VALUES ('OTP-" & Tag() & "', " & iComp & ", " & oSkl.ID & ", 3, DATE_ADD(CURDATE(), INTERVAL -5 DAY)); SELECT LAST_INSERT_ID()"))
+        Scalar("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT, SDS_PRICE_JED_PRODAJNI) VALUES (" & iDoc & ", " & iA & ", 2, 8)")
+        Dim dDelivered As Date, dDocument As Date, iLines As Integer
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_VP
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           frm.LoadOtpremnicaArticles(New RM_Document(iDoc))
+                           dDelivered = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDelivered").Value)
+                           dDocument = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDocument").Value)
+                           iLines = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Count
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal(1, iLines)
+        Assert.Equal(Today.AddDays(-5), dDelivered.Date)
+        Assert.Equal(Today, dDocument.Date)
     End Sub
 
 End Class
