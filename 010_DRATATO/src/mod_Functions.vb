@@ -374,10 +374,8 @@ Public Module mod_Functions
             Dim iCount As Integer = _DV.Count
             If iCount < 7 Then Exit Sub
             For I As Integer = 0 To iCount - 7
-                If I <= iCount - 7 Then
-                    Dim sFileFullPath As String = _DV(I).Item("FileNameFull")
-                    File.Delete(sFileFullPath)
-                End If
+                Dim sFileFullPath As String = _DV(I).Item("FileNameFull")
+                File.Delete(sFileFullPath)
             Next
         Catch ex As Exception
 

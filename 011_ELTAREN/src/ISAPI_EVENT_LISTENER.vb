@@ -184,10 +184,8 @@ Module ISAPI_EVENT_LISTENER
                         Audio_PLAY(G_Postavke_LOCAL.MEM_AUDIO_INVALID)
 
                     ElseIf oMemberCard.DATE_VALIDITY.Date < Now.Date AndAlso G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then
-                        If G_POSTAVKE_MEMBERSHIP.IS_VALIDATION_DATE_MANDATORY Then
-                            sErrMessage += " --> NEVALJALA KARTICA"
-                            Audio_PLAY(G_Postavke_LOCAL.MEM_AUDIO_INVALID)
-                        End If
+                        sErrMessage += " --> NEVALJALA KARTICA"
+                        Audio_PLAY(G_Postavke_LOCAL.MEM_AUDIO_INVALID)
                     Else
 
 

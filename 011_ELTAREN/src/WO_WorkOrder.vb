@@ -545,7 +545,6 @@ Public Class WO_WorkOrder
                     Return table
                 Else
                     MessageBox.Show(myFRM.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Hand)
-                    myFRM.Dispose()
                 End If
             End Using
         Catch ex As Exception
