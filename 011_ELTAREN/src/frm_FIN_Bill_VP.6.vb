@@ -307,11 +307,11 @@ Partial Public Class frm_FIN_Bill_VP
             SET_GUI_TEXTBOX(txtParagon, True, False, False)
         End If
 
-        ' This runs after the mode-specific date setting above and overrides it, so the document
-        ' date ends up locked only for FISKAL1 bills, whatever the mode or the fiscal settings.
+        ' This runs after the mode-specific date setting above; for FISKAL1 bills it locks the
+        ' document date whatever the mode, and on a new bill the setting above stays.
         If m_Bill.IS_FISKAL1() Then
             SET_GUI_FORM_CALENDAR_COMBO(dtDateDocument, False)
-        Else
+        ElseIf m_mode <> 3 Then
             SET_GUI_FORM_CALENDAR_COMBO(dtDateDocument, True)
         End If
 

@@ -80,10 +80,10 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
         'ukoliko se radi o fiskalizaciji prva opcija onda datum dokumenta ne smije bil promjenljiv
         If m_Bill.IS_FISKAL1() Then
-            ' This is the last setting of dtDateDocument in the method, so it decides the final
-            ' state over the mode branch above.
+            ' This is the last setting of dtDateDocument in the method; for fiscal1 bills it
+            ' decides the final state over the mode branch above.
             mod_GUI.SET_GUI_FORM_CALENDAR_COMBO(dtDateDocument, False)
-        Else
+        ElseIf m_mode <> 3 Then
             mod_GUI.SET_GUI_FORM_CALENDAR_COMBO(dtDateDocument, True)
         End If
         mod_GUI.SET_GUI_COMBO(cmbPoslProc, True, False)
@@ -230,10 +230,11 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 If oArticle.OPIS.Trim = "" Then oRow.Cells("OPIS").Value = oArticle.NAZIV Else oRow.Cells("OPIS").Value = oArticle.OPIS
 
                 If oArticle.ART_ASK_ADDITIONAL_DATA Then
-                    Dim help As New frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
-                    If help.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        oRow.Cells("OPIS").Value = help.CHOSED_VALUE.Trim
-                    End If
+                    Using help As New frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
+                        If help.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                            oRow.Cells("OPIS").Value = help.CHOSED_VALUE.Trim
+                        End If
+                    End Using
                 End If
 
                 If oArticle.JAMSTVO > 0 Then oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Value + "  (jamstvo " + DoubleToString(oArticle.JAMSTVO) + " mj.)"
@@ -423,7 +424,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 ' With nothing picked from the list, the typed text is written back as OPIS and no
                 ' recalculation runs.
                 ElseIf .SelectedItemIndex = -1 Then
-                    oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+                    oRow.Cells("OPIS").Value = e.Cell.Text
                     Exit Sub
                 End If
             End With
