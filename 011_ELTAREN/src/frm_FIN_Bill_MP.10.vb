@@ -268,6 +268,7 @@ Partial Public Class frm_FIN_Bill_MP
                 End If
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 

@@ -476,7 +476,7 @@ Partial Public Class frm_FIN_Bill_VP
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 

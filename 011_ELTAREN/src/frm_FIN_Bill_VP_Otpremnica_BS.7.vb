@@ -244,8 +244,8 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
             End If
 
-        Catch
-
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub grdStavke_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdStavke.InitializeLayout
