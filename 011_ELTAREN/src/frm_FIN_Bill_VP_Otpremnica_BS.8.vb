@@ -79,6 +79,8 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 grdStavke.DisplayLayout.Bands(0).Columns("RED").CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
                 grdStavke.DisplayLayout.Bands(0).Columns("ORDER").CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
                 grdStavke.DisplayLayout.Bands(0).Columns("PRICE").CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+                grdStavke.DisplayLayout.Bands(0).Columns("PDV").CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
+                grdStavke.DisplayLayout.Bands(0).Columns("PAK_NUM").CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
 
                 grdStavke.DisplayLayout.Bands(0).Columns("DELETE").Hidden = True
             ElseIf m_mode = 3 Then
@@ -274,6 +276,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 End If
 
             End If
+            LISTA_COMPANY.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
