@@ -194,7 +194,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
     ''' <summary>
     ''' Runs when the article list raises ArticleChosed. dCount is the line quantity. Errors are
-    ''' swallowed without a message.
+    ''' shown in a message.
     ''' </summary>
     Public Sub AddArticle(iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -233,6 +233,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
 
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
