@@ -159,7 +159,7 @@ Partial Public Class frm_FIN_Offer
                 Next
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -191,6 +191,7 @@ Partial Public Class frm_FIN_Offer
                 lblCompany.Text = m_Offer.COMPANY_NAME
                 Me.ActiveControl = grdStavke
             End If
+            If e.Error IsNot Nothing Then Mod_Main.SHOW_EXCEPTION_MESSAGE(e.Error.Message)
             ' The grid is rebound after the import, and the count shows only rows that pass the
             ' filter and are not group-by rows.
             grdStavke.DataSource = oDV
@@ -338,6 +339,8 @@ Partial Public Class frm_FIN_Offer
                 If FBD.ShowDialog = DialogResult.OK Then
                     fldPath = FBD.SelectedPath
                 Else
+                    FBD.Dispose()
+                    frmGet.Dispose()
                     Return
                 End If
                 ' Illegal characters are removed from the label, and the timestamp uses
