@@ -122,8 +122,8 @@ Partial Public Class frm_FIN_Offer
                         txtNapomena.Text = txtNapomena.Text.Trim
 
                     End If
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             Else
                 Dim frm As New frm_ITEM_LIST(False, 15, True, 850, 0, 0, False, False, Nothing, Guid.Empty, "", False, "", False, False)
 
@@ -144,6 +144,7 @@ Partial Public Class frm_FIN_Offer
 
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 End Class
