@@ -395,7 +395,7 @@ Partial Public Class frm_FIN_Offer
                     myRow.Item("MPC_RABAT") = RoundDecimal(myRow.Item("PRICE") * (1 + (myRow.Item("PDV") / 100)) * (1 - (myRow.Item("RABAT") / 100)), 2)
 
                     myRow.Item("PRICE_NABAVA") = 0
-                    myRow.Item("RUC_TOTAL") = myRow.Item("PRICE_RABAT") * myRow.Item("QUANTITY") - myRow.Item("PRICE_RABAT") * myRow.Item("QUANTITY")
+                    myRow.Item("RUC_TOTAL") = myRow.Item("PRICE_RABAT") * myRow.Item("QUANTITY") - myRow.Item("PRICE_NABAVA") * myRow.Item("QUANTITY")
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
