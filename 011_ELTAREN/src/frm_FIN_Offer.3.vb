@@ -90,11 +90,10 @@ Partial Public Class frm_FIN_Offer
 
             For i As Integer = 0 To m_Offer.dtArticals.Rows.Count - 1
 
-                Dim oRow As DataRow
+                Dim oRow As DataRow = Nothing
 
                 ' Each source line has its own Try. A failing line shows a message and the loop
-                ' moves on, but the row already added by Rows.Add stays in the table with only the
-                ' fields set before the failure.
+                ' moves on, and the row already added by Rows.Add is removed from the table.
                 Try
 
                     oRow = m_dtDataSource.Rows.Add
@@ -149,6 +148,7 @@ Partial Public Class frm_FIN_Offer
                     oRow.Item("RUC_TOTAL") = (oRow.Item("PRICE_RABAT") * oRow.Item("QUANTITY")) - (oRow.Item("PRICE_NABAVA") * oRow.Item("QUANTITY"))
 
                 Catch ex As Exception
+                    If oRow IsNot Nothing Then m_dtDataSource.Rows.Remove(oRow)
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
@@ -324,6 +324,8 @@ Partial Public Class frm_FIN_Offer
                         End If
                     Catch ex As Exception
                         SetData = False
+                    Finally
+                        If helpEditTxt IsNot Nothing Then helpEditTxt.Dispose()
                     End Try
                 Else
                     m_Offer.USR_ID_CREATED = G_Korisnik_Logged.ID
@@ -347,10 +349,10 @@ Partial Public Class frm_FIN_Offer
             m_Offer.dtImput = m_dtDataSource
 
             For i As Integer = 0 To m_dtDataSource.Rows.Count - 1
-                ' The question is asked for each line with HAVE_PP while PP_IZNOS is 0. Yes stops
+                ' The question is asked for each line not marked deleted with HAVE_PP while PP_IZNOS is 0. Yes stops
                 ' the save and opens the special tax entry. No goes on to the next line and may
                 ' ask again.
-                If GetValue(m_dtDataSource.Rows(i), "HAVE_PP") And m_Offer.PP_IZNOS = 0 Then
+                If GetValue(m_dtDataSource.Rows(i), "HAVE_PP") And Not GetValue(m_dtDataSource.Rows(i), "DELETED") And m_Offer.PP_IZNOS = 0 Then
                     If MessageBox.Show("Postiji artikli na koje bi trebalo obračunati posebni porez." & vbNewLine & "Želite li prekinuti opciju zaključivanja računa i unjeti posebni porez na motorna vozila?", "Uplit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         SetData = False
                         btnPP_Click(Nothing, Nothing)
