@@ -18,7 +18,7 @@ Partial Public Class frm_FIN_Bill_MP
       ' MPC is editable only on service rows, when the setting allows it, outside mode 2, and only
       ' until the bill is fiscalized. IgnoreRowColActivation makes this cell setting win over row
       ' and column activation.
-      If e.Row.Cells("IS_USLUGA").Value And G_Postavke_LOCAL.MP_MPC_CHANGE_FOR_USLUGA And (m_mode <> 2 And Not (m_Bill.IS_FISKAL1 Or m_Bill.IS_FISKAL2_ERN)) Then
+      If e.Row.Cells("IS_USLUGA").Value IsNot Nothing AndAlso e.Row.Cells("IS_USLUGA").Value IsNot DBNull.Value AndAlso (e.Row.Cells("IS_USLUGA").Value And G_Postavke_LOCAL.MP_MPC_CHANGE_FOR_USLUGA And (m_mode <> 2 And Not (m_Bill.IS_FISKAL1 Or m_Bill.IS_FISKAL2_ERN))) Then
         e.Row.Cells("MPC").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit
         e.Row.Cells("MPC").IgnoreRowColActivation = True
       Else

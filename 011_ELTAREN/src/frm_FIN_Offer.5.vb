@@ -284,7 +284,7 @@ Partial Public Class frm_FIN_Offer
             ' The retail price is editable only on service lines and only when the setting allows
             ' it. IgnoreRowColActivation makes this per-cell activation apply regardless of the
             ' row and column settings.
-            If e.Row.Cells("IS_USLUGA").Value And G_Postavke_LOCAL.MP_MPC_CHANGE_FOR_USLUGA Then
+            If e.Row.Cells("IS_USLUGA").Value IsNot Nothing AndAlso e.Row.Cells("IS_USLUGA").Value IsNot DBNull.Value AndAlso (e.Row.Cells("IS_USLUGA").Value And G_Postavke_LOCAL.MP_MPC_CHANGE_FOR_USLUGA) Then
                 e.Row.Cells("MPC").Activation = Activation.AllowEdit
                 e.Row.Cells("MPC").IgnoreRowColActivation = True
             Else
