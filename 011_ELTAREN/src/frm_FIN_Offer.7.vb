@@ -53,6 +53,7 @@ Partial Public Class frm_FIN_Offer
                     Check_DOC_MV_Type()
                 End If
             End If
+            frmList.Dispose()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -62,7 +63,7 @@ Partial Public Class frm_FIN_Offer
             Dim frmList As New DRATATO.frm_BASE_ContactList(m_Offer.COMPANY_ID, m_Offer.COMPANY_NAME, True)
             If frmList.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Picking a contact also replaces the company with the contact's company. The
-                ' company discount and price list are not reloaded on this path.
+                ' company discount, price list and document type are reloaded for that company.
                 If frmList.CHOSED_CONTACT_ID.Equals(Nothing) = False Then
                     m_Offer.CONTACT_NAME = frmList.CHOSED_CONTACT_NAME
                     lblContact.Text = frmList.CHOSED_CONTACT_NAME
@@ -70,6 +71,8 @@ Partial Public Class frm_FIN_Offer
                     m_Offer.COMPANY_NAME = frmList.CHOSED_COMPANY_NAME
                     lblCompany.Text = frmList.CHOSED_COMPANY_NAME
                     m_Offer.COMPANY_ID = frmList.CHOSED_COMPANY_ID
+                    SetCompany_AutoRabat_PosebniCjenik(m_dt_CompanyCjenik, m_COMPANY_RABAT, m_Offer.COMPANY_ID, 0)
+                    Check_DOC_MV_Type()
                 End If
             End If
             frmList.Dispose()
@@ -391,6 +394,7 @@ Partial Public Class frm_FIN_Offer
     Private Sub btnPrintPreview_Click(sender As Object, e As EventArgs) Handles btnPrintPreview.Click
         Try
             If m_mode = 2 Then
+                If m_frmRep IsNot Nothing AndAlso (bwFileSave Is Nothing OrElse Not bwFileSave.IsBusy) Then m_frmRep.Dispose()
                 m_frmRep = New frm_Report
                 If m_frmRep.FIN_ISPIS_Ponuda(m_frmRep.rptViewer.LocalReport, m_Offer, False, False) Then
                     m_frmRep.ShowDialog()
@@ -520,6 +524,7 @@ Partial Public Class frm_FIN_Offer
             m_FRM_LIST_ARTICALS = New frm_FIN_ArticleList(2, False, (grdStavke.DisplayLayout.Override.AllowAddNew <> Infragistics.Win.UltraWinGrid.AllowAddNew.No), -1, False, False, False, 3, False, "", True, "", False, 2, False)
             m_FRM_LIST_ARTICALS.ShowDialog()
             m_FRM_LIST_ARTICALS.Dispose()
+            m_FRM_LIST_ARTICALS = Nothing
             LoadProductsValueList()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
