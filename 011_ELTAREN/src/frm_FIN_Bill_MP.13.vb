@@ -340,12 +340,12 @@ Partial Public Class frm_FIN_Bill_MP
             End If
 
             ' The reference text is appended only when the text box lacks it and PP_IZNOS is
-            ' positive. In every other case it is stripped from DESCRIPTION.
+            ' positive. It is stripped from DESCRIPTION when PP_IZNOS is not positive.
             If txtDescription.Text.IndexOf(G_PP_Description) = -1 And m_Bill.PP_IZNOS > 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION & vbCrLf & G_PP_Description
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 txtDescription.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 'SKIDAM IZ OPISA POZIV NA BROJ
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim

@@ -177,14 +177,14 @@ Partial Public Class frm_FIN_Bill_VP
                 Recalculate_Bill()
             End If
             ' The prepayment text is appended only when the text box does not already contain it
-            ' and the prepayment amount is positive. In every other case, Replace removes every
-            ' occurrence from DESCRIPTION. The text box is then reloaded from DESCRIPTION so the
+            ' and the prepayment amount is positive. When the amount is not positive, Replace removes
+            ' every occurrence from DESCRIPTION. The text box is then reloaded from DESCRIPTION so the
             ' two match.
             If txtDescription.Text.IndexOf(G_PP_Description) = -1 And m_Bill.PP_IZNOS > 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION & vbNewLine & G_PP_Description
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 txtDescription.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 txtDescription.Text = m_Bill.DESCRIPTION

@@ -246,7 +246,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION & vbNewLine & G_PP_Description
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 Me.txtDescription.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 Me.txtDescription.Text = m_Bill.DESCRIPTION

@@ -60,12 +60,13 @@ Partial Public Class frm_FIN_Offer
                 Dim i As Integer
 
                 ' Every row gets the same entered value. Any exception in this handler is
-                ' swallowed without a message.
+                ' shown as a message.
                 For i = 0 To Me.grdStavke.Rows.Count - 1
                     Me.grdStavke.Rows(i).Cells("RABAT").Value = dlg.CHOSED_VALUE
                 Next
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub btnPrint_POS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrint_POS.Click
@@ -133,7 +134,7 @@ Partial Public Class frm_FIN_Offer
                 ' + text becomes just the text.
                 m_Offer.DESCRIPTION = m_Offer.DESCRIPTION.Trim
                 Me.txtNapomena.Text = m_Offer.DESCRIPTION
-            Else
+            ElseIf m_Offer.PP_IZNOS <= 0.0 Then
                 m_Offer.DESCRIPTION = m_Offer.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Offer.DESCRIPTION = m_Offer.DESCRIPTION.Trim
                 Me.txtNapomena.Text = m_Offer.DESCRIPTION
@@ -210,7 +211,7 @@ Partial Public Class frm_FIN_Offer
             End If
 
 
-            Dim fChose As New frm_BASE_ChoseFORM(True)
+            Using fChose As New frm_BASE_ChoseFORM(True)
             fChose.ADD_OPTION(2, "Uvoz artikala iz produx datoteke (externa ponuda, primka ili izdatnica)", 0)
             fChose.ADD_OPTION(21, "Uvoz artikala iz liste za uvoz artikala csv file ( ; delimiter)", 0)
 
@@ -354,6 +355,7 @@ Partial Public Class frm_FIN_Offer
                     Exit Sub
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
