@@ -27,7 +27,7 @@ Partial Public Class frm_FIN_Offer
     ''' <summary>
     ''' Builds a match table from the rows in _dt and resolves the offer's customer and contact. It
     ''' then lets the user pick which matched items go into the offer. Any exception outside the
-    ''' per-row block ends the import without a message.
+    ''' per-row block ends the import and shows its message.
     ''' </summary>
     Public Sub LoadToMatchTable(ByVal dtImput As DataTable, Optional ByVal bIS_TELRAVO_DATOTEKA As Boolean = True)
         Try
@@ -374,6 +374,7 @@ Partial Public Class frm_FIN_Offer
                 grdStavke.UpdateData()
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
