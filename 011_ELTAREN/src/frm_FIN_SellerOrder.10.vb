@@ -102,6 +102,7 @@ Partial Public Class frm_FIN_SellerOrder
                     End If
 
 
+                    Try
                     conn.Open()
 
                     ' In the schema rows, column 2 is the table name and column 3 is the type.
@@ -133,6 +134,9 @@ Partial Public Class frm_FIN_SellerOrder
                         da.SelectCommand = New System.Data.OleDb.OleDbCommand(sql, conn)
                         da.Fill(dtExcel)
                     End If
+                    Finally
+                        conn.Dispose()
+                    End Try
 
 
                     '-------------IZRADA MATCH DATA TABLE KOJA CE SE PODIGLI U LISTU ARTIKALA NA EKRANU------------------'
@@ -345,7 +349,7 @@ Partial Public Class frm_FIN_SellerOrder
 
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -378,6 +382,7 @@ Partial Public Class frm_FIN_SellerOrder
                 Me.ActiveControl = grdStavke
 
             End If
+            If e.Error IsNot Nothing Then SHOW_EXCEPTION_MESSAGE(e.Error.Message)
             grdStavke.DataSource = m_dtDataSource
             ' The count covers only rows that pass the current filter and are not group-by rows.
             grdStavke.Text = "Broj stavki u listi: " & grdStavke.Rows.GetFilteredInNonGroupByRows.Length.ToString
