@@ -84,19 +84,22 @@ Partial Public Class frm_FIN_SellerOrder
             Dim _DalFinance As New DAL_DB_FINANCE(G_ConString)
             Dim _SER_ORDER_ARTICAL_DETAIL = _DalFinance.SELLERORDERARTICAL_GetByID_SN(iSN_SOA_ID)
             Dim _frm_FIN_SellerOrder_StavkaNalogDetail As New frm_FIN_SellerOrder_StavkaNalogDetail
-            _frm_FIN_SellerOrder_StavkaNalogDetail.LoadData(_SER_ORDER_ARTICAL_DETAIL)
+            Try
+                _frm_FIN_SellerOrder_StavkaNalogDetail.LoadData(_SER_ORDER_ARTICAL_DETAIL)
 
-            _frm_FIN_SellerOrder_StavkaNalogDetail.ShowDialog()
-            ' Refresh reloads the order before LoadData, so the grid shows the changes made in the
-            ' detail form.
-            If _frm_FIN_SellerOrder_StavkaNalogDetail.ISChanged = True Then
-                m_SellerOrder.Refresh()
-                Me.LoadData(m_SellerOrder)
-            End If
-            ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
-            _frm_FIN_SellerOrder_StavkaNalogDetail.Dispose()
+                _frm_FIN_SellerOrder_StavkaNalogDetail.ShowDialog()
+                ' Refresh reloads the order before LoadData, so the grid shows the changes made in the
+                ' detail form.
+                If _frm_FIN_SellerOrder_StavkaNalogDetail.ISChanged = True Then
+                    m_SellerOrder.Refresh()
+                    Me.LoadData(m_SellerOrder)
+                End If
+            Finally
+                ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
+                _frm_FIN_SellerOrder_StavkaNalogDetail.Dispose()
+            End Try
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
