@@ -144,7 +144,6 @@ Partial Public Class frm_FIN_SellerOrder
             End If
 
             grdStavke.PerformAction(UltraGridAction.EnterEditMode, False, False)
-            grdStavke.PerformAction(UltraGridAction.PrevCell, False, False)
         Catch ex As Exception
 
         End Try
