@@ -53,10 +53,10 @@ Partial Public Class frm_FIN_SellerOrder
 
             For i = 0 To m_SellerOrder.dtArticals.Rows.Count - 1
                 ' Each line has its own Try, so one bad line shows a message and the rest still
-                ' load. The row is added before its columns are filled, so a line that fails
-                ' midway stays in the table partly filled.
+                ' load. The row is added only after its columns are filled, so a line that fails
+                ' midway is not kept in the table.
                 Try
-                    Dim oNewRow As DataRow = m_dtDataSource.Rows.Add()
+                    Dim oNewRow As DataRow = m_dtDataSource.NewRow()
                     ' ID 0 marks every copied line as a new line.
                     oNewRow("ID") = 0
                     oNewRow("NAZIV") = m_SellerOrder.dtArticals.Rows(i)("ART_NAZIV")
@@ -107,6 +107,7 @@ Partial Public Class frm_FIN_SellerOrder
                     oNewRow("DESCRIPTION_ADDITIONAL") = GetValue(m_SellerOrder.dtArticals.Rows(i), "SOA_ART_OPIS2")
                     oNewRow("DELETED") = False
                     oNewRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(oNewRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
