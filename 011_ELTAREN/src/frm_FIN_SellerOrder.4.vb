@@ -299,11 +299,11 @@ Partial Public Class frm_FIN_SellerOrder
                         ' The flag is set here and never cleared in this method. Later Recalculate
                         ' calls stay in margin mode.
                         m_IS_PP_MARZA = True
-                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + nArtPn Then
                             ' Under the margin scheme VAT applies only to the margin, with no
                             ' consumption tax. Example: qty 1, price 200, purchase 100, deposit 0,
-                            ' VAT 25 gives 100 * 25 / 125 = 20. A sale at or below purchase price
-                            ' adds no VAT.
+                            ' VAT 25 gives 100 * 25 / 125 = 20. A sale at or below purchase price plus the
+                            ' deposit adds no VAT.
                             dPDV += RoundDecimal((RoundDecimal(GetValue(grdStavke.Rows(i), "QUANTITY") * (GetValue(grdStavke.Rows(i), "MPC_RABAT") - GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") - nArtPn), 2) * GetValue(grdStavke.Rows(i), "PDV")) / (GetValue(grdStavke.Rows(i), "PDV") + 100), 2)
                         End If
                     Else
@@ -368,7 +368,7 @@ Partial Public Class frm_FIN_SellerOrder
                         ' A margin line found here makes the closing Check_DOC_MV_Type switch the
                         ' document to type 3. The totals are then recomputed under retail rules.
                         m_IS_PP_MARZA = True
-                        If GetValue(m_dtDataSource.Rows(i), "MPC_RABAT") > GetValue(m_dtDataSource.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        If GetValue(m_dtDataSource.Rows(i), "MPC_RABAT") > GetValue(m_dtDataSource.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + GetValue(m_dtDataSource.Rows(i), "ART_PN") Then
                             dPDV += RoundDecimal((RoundDecimal(GetValue(m_dtDataSource.Rows(i), "QUANTITY") * (GetValue(m_dtDataSource.Rows(i), "MPC_RABAT") - GetValue(m_dtDataSource.Rows(i), "PP_MARZA_NABAVNA_CIJENA") - GetValue(m_dtDataSource.Rows(i), "ART_PN")), 2) * GetValue(m_dtDataSource.Rows(i), "PDV")) / (GetValue(m_dtDataSource.Rows(i), "PDV") + 100), 2)
                         End If
                     Else
@@ -385,6 +385,7 @@ Partial Public Class frm_FIN_SellerOrder
 
             dTotal = RoundDecimal(dTotal, 2)
             dPDV = RoundDecimal(dPDV, 2)
+            dPNP = RoundDecimal(dPNP, 2)
             ' The gross total is rebuilt from net plus VAT, consumption tax and deposits.
             dTotal_MPC = dTotal + dPDV + dPNP + dPN
 
