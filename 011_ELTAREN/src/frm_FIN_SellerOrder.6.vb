@@ -287,6 +287,7 @@ Partial Public Class frm_FIN_SellerOrder
                     Check_DOC_MV_Type()
                 End If
             End If
+            frmx.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -303,12 +304,13 @@ Partial Public Class frm_FIN_SellerOrder
                     m_SellerOrder.CONTACT_NAME = frmx.CHOSED_CONTACT_NAME
                     lblContact.Text = frmx.CHOSED_CONTACT_NAME
                     m_SellerOrder.CONTACT_ID = frmx.CHOSED_CONTACT_ID
-                    ' The picked contact also sets the company, so the two stay paired. Unlike the
-                    ' company picker, this path does not reload the company discount or call
-                    ' Check_DOC_MV_Type.
+                    ' The picked contact also sets the company, so the two stay paired. As in the
+                    ' company picker, the company discount is reloaded and Check_DOC_MV_Type runs.
                     m_SellerOrder.COMPANY_NAME = frmx.CHOSED_COMPANY_NAME
                     lblCompany.Text = frmx.CHOSED_COMPANY_NAME
                     m_SellerOrder.COMPANY_ID = frmx.CHOSED_COMPANY_ID
+                    mod_Functions.SetCompany_AutoRabat_PosebniCjenik(m_dt_CompanyCjenik, m_COMPANY_RABAT, m_SellerOrder.COMPANY_ID, 0)
+                    Check_DOC_MV_Type()
                 End If
             End If
             frmx.Dispose()
