@@ -285,6 +285,7 @@ Partial Public Class frm_FIN_SellerOrder
                 End If
 
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -361,6 +362,7 @@ Partial Public Class frm_FIN_SellerOrder
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -492,7 +494,7 @@ Partial Public Class frm_FIN_SellerOrder
                         For i = 0 To dt_SO_ID.Rows.Count - 1
                             If GetValue(dt_SO_ID.Rows(i), "ODSTUPANJE") > 0 Then
                                 CAN_CLOSE_SO = False
-                                Exit Function
+                                Exit For
                             End If
                         Next
                     Else
