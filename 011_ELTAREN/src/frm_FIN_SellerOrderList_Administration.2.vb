@@ -147,7 +147,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
             ElseIf e.Cell.Column.Key = "AKCIJA" Then
                 Dim iSO_ID As Integer = GetValue(grdItems.ActiveRow, "SO_ID")
                 Dim oSO As New FIN_SellerOrder(iSO_ID)
-                Dim frm As New frm_BASE_ChoseFORM(True)
+                Using frm As New frm_BASE_ChoseFORM(True)
                 Dim sMain As String = GetValueString(e.Cell.Row, "")
 
                 frm.StartPosition = FormStartPosition.Manual
@@ -396,7 +396,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                                 ' Both prescription prints require a retail bill on the
                                 ' prescription.
                                 If oRCPT.BILL_ID <= 0 Then
-                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     Exit Sub
                                 End If
 
@@ -423,7 +423,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                                 Dim oRCPT As New FIN_Recept(iRecept_ID)
 
                                 If oRCPT.BILL_ID <= 0 Then
-                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     Exit Sub
                                 End If
 
@@ -465,6 +465,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
 
                     End If
                 End If
+                End Using
 
             End If
         Catch ex As Exception

@@ -384,7 +384,7 @@ Partial Public Class frm_Recept
         Try
             ' Insurer invoices need an existing retail bill.
             If m_Recept.BILL_ID <= 0 Then
-                MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
                 ' The seller order is loaded once and reused for its document path.
@@ -430,7 +430,7 @@ Partial Public Class frm_Recept
     Private Sub btnRN_HZZO_POTVRDA_Click(sender As Object, e As EventArgs) Handles btnRN_HZZO_POTVRDA.Click
         Try
             If m_Recept.BILL_ID <= 0 Then
-                MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             Else
 

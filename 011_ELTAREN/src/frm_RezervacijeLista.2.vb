@@ -465,7 +465,7 @@ Partial Public Class frm_RezervacijeLista
 
                                 ' Printing needs the retail bill created from the prescription.
                                 If ORCPT.BILL_ID <= 0 Then
-                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     Exit Sub
                                 End If
 
@@ -506,7 +506,7 @@ Partial Public Class frm_RezervacijeLista
                                 Dim ORCPT As New FIN_Recept(iRCPT_ID_Racun)
 
                                 If ORCPT.BILL_ID <= 0 Then
-                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+                                    MessageBox.Show("Nije kreiran račun maloprodajni račun! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     Exit Sub
                                 End If
 
