@@ -20,7 +20,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
             m_Filter.INDEX = cmbComplete.SelectedIndex
             SetIspisFilter("Aktivnost: " & cmbComplete.Text)
 
-            ' Company, contact, user and organisational unit stay in the filter only when the box
+            ' Company, contact, status, user and organisational unit stay in the filter only when the box
             ' is checked and something was actually picked. Otherwise the ID is reset to 0 or
             ' Guid.Empty, so an unchecked box cannot leave a stale value behind.
             If cbCompany.Checked And m_Filter.CompanyID > 0 Then
@@ -36,17 +36,18 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                 m_Filter.ContactID = Guid.Empty
                 lblContact.Text = ""
             End If
-            If cbStatus.Checked Then
+            If cbStatus.Checked And m_Filter.STATUS_ID > 0 Then
                 SetIspisFilter("Status naloga: " & m_Filter.STATUS)
             Else
                 m_Filter.STATUS_ID = 0
                 lblStatus.Text = ""
             End If
 
-            If cbGodina.Checked Then
-                ' CInt throws on empty or non-numeric text. The Catch then ends SetFilter here,
-                ' and the date, user and unit settings below are not updated.
-                m_Filter.YEAR = CInt(cmbYear.Text)
+            Dim nYear As Integer
+            If cbGodina.Checked AndAlso Integer.TryParse(cmbYear.Text.Trim, nYear) Then
+                ' Empty or non-numeric text leaves the year out of the filter, and the date,
+                ' user and unit settings below are still updated.
+                m_Filter.YEAR = nYear
                 SetIspisFilter("Poslovna godina: " & m_Filter.YEAR.ToString)
             Else
                 m_Filter.YEAR = 0
@@ -372,12 +373,12 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                 Exit Sub
             End If
 
-            Dim frm_1 As New frm_Report
-
             ' The ShowReportPreview setting chooses between the preview dialog and printing
             ' directly.
             If My.Settings.ShowReportPreview = True Then
+                Dim frm_1 As New frm_Report
                 frm_1.ShowDialog()
+                frm_1.Dispose()
             Else
                 Dim myReport As New Microsoft.Reporting.WinForms.LocalReport
                 Dim modPrintReports As New BASE_PrintReport
