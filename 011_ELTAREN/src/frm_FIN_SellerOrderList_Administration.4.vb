@@ -238,6 +238,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                         Next
                     Catch ex As Exception
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
+                        Return
                     End Try
 
                     Dim Path As String = System.IO.Path.GetTempPath
@@ -320,6 +321,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                 Dim SO As FIN_SellerOrder
                 Dim SO_ID As Integer
                 For i As Integer = 0 To m_dtResult.Rows.Count - 1
+                    If bwWork.CancellationPending Then Exit Sub
                     SO_ID = GetValue(m_dtResult.Rows(i), "SO_ID")
                     SO = New FIN_SellerOrder(SO_ID)
                     SO.STATUS_ID = G_Postavke_LOCAL.SO_STATUS_ID_GLS_AFTER_NALJEPNICE
@@ -341,6 +343,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                     sw = New System.IO.StreamWriter(m_Path, False, System.Text.Encoding.GetEncoding(1250))
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    e.Cancel = True
                     Exit Sub
                 End Try
                 Dim s As String
@@ -436,6 +439,8 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
 
                     ' Checked after each written row, so cancelling stops before the next order.
                     If bwWork.CancellationPending Then
+                        sw.Close()
+                        e.Cancel = True
                         Exit Sub
                     End If
                 Next
@@ -443,7 +448,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                 sw.Close()
             End If
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
 
     End Sub
@@ -468,6 +473,7 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                 _FRM_PROGRESS.Dispose()
 
                 If m_OPTION_CHOSED = 3 Then
+                    If e.Cancelled Then Exit Sub
                     ' Explorer is opened only for the default Documents folder. A configured
                     ' folder is shown only in the message.
                     If G_Postavke_LOCAL.SO_GLS_PATH = "" Then
