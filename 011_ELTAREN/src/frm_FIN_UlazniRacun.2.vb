@@ -336,6 +336,10 @@ Partial Public Class frm_FIN_UlazniRacun
                 ' method come from the local settings.
                 m_Bill = New FIN_UlazniRacun()
                 m_Bill.USR_ID_FACTURED = G_Korisnik_Logged.ID
+                txtPartnerNumber.Text = ""
+                txtPOZIV_NA_BROJ.Text = ""
+                nePriceEUR.Value = m_Bill.TOTAL_MPC_EUR
+                grdStavke.DataSource = m_Bill.dtArticals
 
                 'defaultne vrijednosti
                 m_Bill.BILL_VRSTA_ID = G_Postavke_LOCAL.POC_FIN_UL_VRSTA_RN_ID
