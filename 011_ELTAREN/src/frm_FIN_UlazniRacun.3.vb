@@ -298,6 +298,7 @@ Partial Public Class frm_FIN_UlazniRacun
                     m_Bill.CONTACT_ID = New Guid
                 End If
             End If
+            frmList.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -376,7 +377,7 @@ Partial Public Class frm_FIN_UlazniRacun
 
         ' In the OPIS column every key except Tab keeps the grid's default handling, so arrows and
         ' Enter do not leave the cell.
-        If grdStavke.ActiveCell.Column.Key = "OPIS" Then
+        If grdStavke.ActiveCell.Column.Key = "URA_STAVKA_OPIS" Then
             If e.KeyCode <> Keys.Tab Then
                 e.Handled = False
                 Return
