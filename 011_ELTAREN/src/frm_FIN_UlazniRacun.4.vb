@@ -58,13 +58,14 @@ Partial Public Class frm_FIN_UlazniRacun
                         If m_SkladDoc.IS_OTKUPNI_BLOK Then
                             If MessageBox.Show("Želite li unjeti veleprodajni iznos skladišnog dokumenta kao iznos ulaznog računa?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                                 Try
-                                    ' Failures while building the lines are dropped here, so
+                                    ' Failures while building the lines are reported here, and
                                     ' whatever got inserted is still reloaded below.
                                     Try
                                         Dim stavke_total_sum As Double
                                         For i = 0 To m_SkladDoc.dtStavke.Rows.Count - 1
                                             stavke_total_sum += GetValue(m_SkladDoc.dtStavke.Rows(i), "SDS_PRICE_STAVKA_TOTAL")
                                         Next
+                                        stavke_total_sum -= CalculateZavisniTrosak_PRIMKA()
 
                                         Dim stavkaUra As FIN_UlazniRacunArticalItem = New FIN_UlazniRacunArticalItem
                                         ' The rate is 0, so STAVKA_TAX on this line and on the
@@ -110,7 +111,7 @@ Partial Public Class frm_FIN_UlazniRacun
                                         stavkaUra.TAX_USKLADJENJE = 0
                                         If stavkaUra.PRICE Then stavkaUra.Insert()
                                     Catch ex As Exception
-
+                                        SHOW_EXCEPTION_MESSAGE(ex.Message)
                                     End Try
                                     RefreshData()
                                     ISChanged = True
@@ -185,10 +186,9 @@ Partial Public Class frm_FIN_UlazniRacun
                         RefreshData()
                         LoadData(m_Bill)
 
-                    Else
-                        ISChanged = True
-                        LoadData(m_Bill)
                     End If
+                    ISChanged = True
+                    LoadData(m_Bill)
                 Else
                     ' In edit mode only the header is saved, and the lines are not regenerated.
                     m_Bill.Update()
@@ -295,7 +295,7 @@ Partial Public Class frm_FIN_UlazniRacun
                     If stavkaUra.PRICE Then stavkaUra.Insert()
                 End If
             Catch ex As Exception
-
+                SHOW_EXCEPTION_MESSAGE(ex.Message)
             End Try
 
             RefreshData()
