@@ -117,7 +117,8 @@ Partial Public Class frm_FIN_UlazniRacun
                                     ' The supplier's ID and name are taken from the row this call
                                     ' returns.
                                     m_Bill.COMPANY_ID = CInt(mod_Global.GetValue(dtCompany.Rows(0), "COMPANY_ID"))
-                                    lblCompany.Text = mod_Global.GetStringValue(dtCompany.Rows(0), "CompanyName")
+                                    m_Bill.COMPANY_NAME = mod_Global.GetStringValue(dtCompany.Rows(0), "CompanyName")
+                                    lblCompany.Text = m_Bill.COMPANY_NAME
                                 End If
                             End If
                         Next
