@@ -372,7 +372,9 @@ Public Class frm_FIN_Zaduzenje
                         Dim bPrint As New BASE_PrintReport
                         bPrint.PrintReport(lLocalReport, 1, "", "")
                     End If
+                    lLocalReport.Dispose()
                 End If
+                frmRep.Dispose()
             Else
                 MessageBox.Show(frmDB.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -481,7 +483,7 @@ Public Class frm_FIN_Zaduzenje
     Public Sub LoadClanskaIskaznica(ByVal iID As Integer)
         Try
             ' An ID of 0 means no card, and the call is ignored. m_Zaduzenje must already exist,
-            ' and any failure here is swallowed without a message.
+            ' and any failure here is reported in a message.
             If iID = 0 Then Exit Sub
             Dim oCard As New MEM_MembershipCard(iID)
 
@@ -508,7 +510,7 @@ Public Class frm_FIN_Zaduzenje
 
             Me.ActiveControl = datDatumZaduzenja
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub lblCLANSKA_ISKAZNICA_Click(sender As Object, e As EventArgs) Handles lblFIRMA.Click
@@ -535,12 +537,16 @@ Public Class frm_FIN_Zaduzenje
     End Sub
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
         Try
-            ' Cancel applies only in edit or insert mode and returns to read-only after
-            ' confirmation.
+            ' Cancel applies only in edit or insert mode. After confirmation an edit is reloaded
+            ' read-only from the stored charge, and a new charge closes the form.
             If m_mode = 1 Or m_mode = 3 Then
                 If MessageBox.Show("Izlaz iz izmjene radnje bez snimanja promjena?", "Info", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
-                    m_mode = 2
-                    Me.SetMode(m_mode)
+                    If m_mode = 1 Then
+                        Me.RefreshData()
+                    Else
+                        m_mode = 2
+                        Me.Close()
+                    End If
                 End If
             End If
         Catch ex As Exception
