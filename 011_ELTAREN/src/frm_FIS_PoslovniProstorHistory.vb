@@ -194,7 +194,9 @@ Public Class frm_FIS_PoslovniProstorHistory
             ' Cancelling the save dialog ends the export before any workbook is built.
             If (saveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 fileName = saveFileDialog.FileName
+                saveFileDialog.Dispose()
             Else
+                saveFileDialog.Dispose()
                 Exit Sub
             End If
 
@@ -221,6 +223,7 @@ Public Class frm_FIS_PoslovniProstorHistory
                 myProcess.StartInfo.Arguments = myStr
                 myProcess.StartInfo.FileName = fileFolder
                 myProcess.Start()
+                myProcess.Dispose()
             End If
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Cursors.Default
