@@ -40,6 +40,7 @@ Partial Public Class frm_FRIZ_Nalog
             GridRowSelect(grdStavke, oItem.ID, "SNA_ID")
             Me.ActiveControl = grdStavke
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -355,7 +356,7 @@ Partial Public Class frm_FRIZ_Nalog
 
             If oSNStstus.IS_FINAL Then
 
-                Dim frmGet As New frm_BASE_DB_Get
+                Using frmGet As New frm_BASE_DB_Get
                 Dim [oF] As New BASE_FILTER
                 [oF].SERVISNI_NALOG_ID = m_Nalog.ID
                 frmGet.SetAction(609, [oF])
@@ -373,7 +374,7 @@ Partial Public Class frm_FRIZ_Nalog
                     MessageBox.Show(frmGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
 
-                frmGet.Dispose()
+                End Using
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
