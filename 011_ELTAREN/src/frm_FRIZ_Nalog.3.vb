@@ -258,7 +258,7 @@ Partial Public Class frm_FRIZ_Nalog
                     oArticle = New FIN_Artical(nArticalID)
                 End If
             ElseIf (.SelectedItemIndex = -1) Then
-                dr.Cells("OPIS").Value = dr.Cells("OPIS").Text
+                dr.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With
@@ -346,8 +346,8 @@ Partial Public Class frm_FRIZ_Nalog
                     ShowArticalDetail(n, 0)
                 End If
             End If
-        Catch
-
+        Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -414,6 +414,7 @@ Partial Public Class frm_FRIZ_Nalog
                     m_Nalog.CONTACT_ID = Nothing
                 End If
             End If
+            frm_CL.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
