@@ -205,8 +205,9 @@ Partial Public Class frm_FRIZ_Nalog
                     End If
                 Else
 
-                    Dim rptLocalReport As New Microsoft.Reporting.WinForms.LocalReport
-                    Dim m_frmRep As New frm_Report
+                    Dim rptLocalReport As Microsoft.Reporting.WinForms.LocalReport
+                    m_frmRep = New frm_Report
+                    rptLocalReport = m_frmRep.rptViewer.LocalReport
                     If m_frmRep.FIN_ISPIS_ServisnaPrimka(rptLocalReport, m_Nalog) Then
                         Dim m_BASE_PrintReport As New DRATATO.BASE_PrintReport
                         m_BASE_PrintReport.PrintReport(rptLocalReport, 1, "", "")
@@ -330,7 +331,8 @@ Partial Public Class frm_FRIZ_Nalog
 
 
                     Else
-
+                        Me.Close()
+                        Me.Dispose()
                     End If
 
                 Catch ex As Exception
@@ -394,8 +396,9 @@ Partial Public Class frm_FRIZ_Nalog
                     End If
                 Else
 
-                    Dim rptLocalReport As New Microsoft.Reporting.WinForms.LocalReport
-                    Dim m_frmRep As New frm_Report
+                    Dim rptLocalReport As Microsoft.Reporting.WinForms.LocalReport
+                    m_frmRep = New frm_Report
+                    rptLocalReport = m_frmRep.rptViewer.LocalReport
                     If m_frmRep.SER_ISPIS_ServisniNalog(rptLocalReport, m_Nalog) Then
                         Dim m_BASE_PrintReport As New DRATATO.BASE_PrintReport
                         m_BASE_PrintReport.PrintReport(rptLocalReport, 1, "", "")
