@@ -45,6 +45,11 @@ Partial Public Class frm_ITEM_LIST
                 End If
             ElseIf m_ListaTip = 61 Then
                 m_dvIMPUTS = New DataView(G_RESOURCE_LOCATIONS)
+                If m_IsChoseForm Then
+                    m_dvIMPUTS.RowFilter = "RL_IS_ACTIVE=1"
+                Else
+                    m_dvIMPUTS.RowFilter = ""
+                End If
             ElseIf m_ListaTip = 40 Then
                 m_dvIMPUTS = New DataView(G_POMAGALA)
             ElseIf m_ListaTip = 1 Then
