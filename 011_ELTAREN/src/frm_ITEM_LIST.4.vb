@@ -202,7 +202,7 @@ Partial Public Class frm_ITEM_LIST
                 DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
