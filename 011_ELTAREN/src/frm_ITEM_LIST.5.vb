@@ -23,6 +23,7 @@ Partial Public Class frm_ITEM_LIST
                 F.ShowDialog()
 
                 If F.ISChanged Then
+                    ISChanged = True
                     ' The grid is reloaded before GridRowSelect because the new row has to be in
                     ' the grid to be selected.
                     btnRefresh_Click(Nothing, Nothing)

@@ -41,6 +41,7 @@ Partial Public Class frm_ITEM_LIST
                         Dim _ID As Integer = GetValue(grdItems.ActiveRow, "RT_ID")
                         Dim rt As New RES_Rerource_Type(_ID)
                         rt.Delete()
+                        ISChanged = True
                         ' Each delete reloads through btnRefresh_Click, which opens the loading
                         ' dialog again.
                         Call btnRefresh_Click(Nothing, Nothing)
