@@ -34,6 +34,7 @@ Partial Public Class frm_ITEM_LIST
 
                 oFrm.ShowDialog()
                 If oFrm.ISChanged Then
+                    ISChanged = True
                     ' The refresh handler is called directly with no sender and no event args, so
                     ' it must not depend on either of them.
                     btnRefresh_Click(Nothing, Nothing)
