@@ -196,8 +196,8 @@ Partial Public Class frm_ITEM_LIST
                         ' negative value ends the click silently, even though the user has already
                         ' confirmed.
                         If AGTA_ARTIKAL_ID > 0 Then
-                            ' This inner Try swallows any failure from the delete. No message
-                            ' appears, ISChanged keeps its value and the grid is not reloaded.
+                            ' This inner Try reports any failure from the delete. ISChanged
+                            ' keeps its value and the grid is not reloaded.
                             Try
                                 Dim ta As New FIN_ArticalGrupaTOUCH_ARTICAL_ITEM
                                 ta.ARTIKAL_ID = AGTA_ARTIKAL_ID
@@ -209,7 +209,7 @@ Partial Public Class frm_ITEM_LIST
                                 ISChanged = True
                                 Call btnRefresh_Click(Nothing, Nothing)
                             Catch ex As Exception
-
+                                SHOW_EXCEPTION_MESSAGE(ex.Message)
                             End Try
                         End If
 
