@@ -10,7 +10,7 @@ Partial Public Class frm_ITEM_LIST
 
     ''' <summary>
     ''' Async Sub, so every branch runs on the UI thread. An exception that a branch does not catch
-    ''' ends in the outer Catch and shows no message.
+    ''' ends in the outer Catch, which shows its message.
     ''' </summary>
     Private Async Sub grdItems_ClickCellButton(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles grdItems.ClickCellButton
 
@@ -123,6 +123,7 @@ Partial Public Class frm_ITEM_LIST
                 End If
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
