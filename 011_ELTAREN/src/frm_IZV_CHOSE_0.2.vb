@@ -145,6 +145,7 @@ Partial Public Class frm_IZV_CHOSE_0
             frm.Dispose()
             frm = Nothing
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
