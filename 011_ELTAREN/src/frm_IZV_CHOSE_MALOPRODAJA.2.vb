@@ -194,7 +194,7 @@ Partial Public Class frm_IZV_CHOSE_MALOPRODAJA
             frm.ShowDialog()
             frm.Dispose()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
