@@ -366,7 +366,7 @@ Partial Public Class frm_IZV_FIN_BILL_ARTIKLI_POJEDINACNI
             Dim bDodan As Boolean = False
 
             For i = 0 To m_dtRadniSati.Rows.Count - 1
-                iZAPOSLENIK_ID = GetValue(grdItems.Rows(i), "ZAPOSLENIK_ID")
+                iZAPOSLENIK_ID = GetValue(m_dtRadniSati.Rows(i), "ZAPOSLENIK_ID")
                 ' An existing user ID ends the method without adding a row.
                 If iZAPOSLENIK_ID = iUSER_ID Then
                     Exit Sub
