@@ -248,7 +248,7 @@ Partial Public Class frm_IZV_FIN_BILL_ARTIKLI_POJEDINACNI
             GridSettingsColumns(Me.grdItems, "BA_DISCOUNT", "Rabat ", 50, 19, Infragistics.Win.HAlign.Right, "#,##0.00")
             GridSettingsColumns(Me.grdItems, "TOTAL", "VP iznos" & vbNewLine & "stavke", 70, 20, Infragistics.Win.HAlign.Right, "#,##0.00")
 
-            GridSettingsColumns(Me.grdItems, "TOTAL_BRUTO", "MP iznos" & vbNewLine & "stavke", 71, 20, Infragistics.Win.HAlign.Right, "#,##0.00")
+            GridSettingsColumns(Me.grdItems, "TOTAL_BRUTO", "MP iznos" & vbNewLine & "stavke", 71, 21, Infragistics.Win.HAlign.Right, "#,##0.00")
             GridSettingsColumns(Me.grdItems, "PRICE_WITH_AVANS", "MPI stavke" & vbNewLine & "- AVANS", 70, 22, Infragistics.Win.HAlign.Right, "#,##0.00")
 
             If G_Postavke_DB.COMPANY.OIB = "12345678903" Then
