@@ -216,7 +216,7 @@ Public Class frm_IZV_FIN_IZVODI
             Dim iCJ_USER_ID As Integer
             Dim bExist As Boolean = False
             For i As Integer = 0 To m_dtRadniSati.Rows.Count - 1
-                iCJ_USER_ID = GetValue(grdItems.Rows(i), "ZAPOSLENIK_ID")
+                iCJ_USER_ID = GetValue(m_dtRadniSati.Rows(i), "ZAPOSLENIK_ID")
                 If iCJ_USER_ID = iUSER_ID Then
                     Exit Sub
                 End If
@@ -545,19 +545,20 @@ Public Class frm_IZV_FIN_IZVODI
             ' Users without export permission leave here without any message.
             If G_Korisnik_Logged.CanExportToExcell = False Then Exit Sub
 
-            Dim twc As SaveFileDialog = New SaveFileDialog()
+            Dim sFileName As String
+            Using twc As SaveFileDialog = New SaveFileDialog()
 
             With twc
                 .DefaultExt = ".xls"
                 .Filter = "xls Files|*.xls"
             End With
 
-            Dim sFileName As String
             If twc.ShowDialog = Windows.Forms.DialogResult.OK Then
                 sFileName = twc.FileName
             Else
                 Exit Sub
             End If
+            End Using
 
             Dim workbook As Workbook = New Workbook
 
