@@ -257,8 +257,7 @@ Public Class frm_IZV_FIN_PONUDE_ARTIKLI_POJED
     End Function
     ''' <summary>
     ''' Adds a row for the user only when no row with that ZAPOSLENIK_ID is found, returning at the
-    ''' first match. The search reads the grid rows at the table's indexes, so the grid has to show
-    ''' m_dtRadniSati in table order.
+    ''' first match.
     ''' </summary>
     Public Sub InsertUserROW_IfNotExists(ByVal iUSER_ID As Integer, ByVal sUSER As String)
         Try
@@ -267,7 +266,7 @@ Public Class frm_IZV_FIN_PONUDE_ARTIKLI_POJED
 
             For i As Integer = 0 To m_dtRadniSati.Rows.Count - 1
 
-                iTemp_USER_ID = GetValue(Me.grdItems.Rows(i), "ZAPOSLENIK_ID")
+                iTemp_USER_ID = GetValue(m_dtRadniSati.Rows(i), "ZAPOSLENIK_ID")
 
                 If iTemp_USER_ID = iUSER_ID Then
                     Exit Sub
@@ -656,7 +655,7 @@ NextParent:
 
             ' With a group or article filter active, every row belongs to the same group, so the
             ' group column is hidden.
-            Me.grdItems.DisplayLayout.Bands(0).Columns("AG_NAME").Hidden = cbGrupaArtikala.Checked Or cbArtikal.Checked
+            Me.grdItems.DisplayLayout.Bands(0).Columns("AG_NAME").Hidden = m_Filter.GROUP_ID > 0 Or m_Filter.ARTIKL_ID > 0
             Me.grdItems.DisplayLayout.Bands(0).Columns("TAX_VALUE").Hidden = Not G_Postavke_LOCAL.Show_PDV
             Me.grdItems.DisplayLayout.Bands(0).Columns("ART_SIFRA").Hidden = Not (G_Postavke_LOCAL.Show_SIFRA)
             Me.grdItems.DisplayLayout.Bands(0).Columns("OA_ART_OPIS").Hidden = Not (G_Postavke_LOCAL.Show_OPIS)
@@ -783,6 +782,7 @@ NextParent:
 
                 End If
             End If
+            frmTemp.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -806,6 +806,7 @@ NextParent:
 
                 End If
             End If
+            frmTemp.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
