@@ -304,7 +304,7 @@ Public Class frm_IZV_FIN_PRODAJA_UVOZNIK
             Dim bExists As Boolean = False
 
             For i As Integer = 0 To m_dtRadniSati.Rows.Count - 1
-                iID = GetValue(grdItems.Rows(i), "ZAPOSLENIK_ID")
+                iID = GetValue(m_dtRadniSati.Rows(i), "ZAPOSLENIK_ID")
 
                 If iID = iUSER_ID Then
                     Exit Sub
@@ -624,6 +624,7 @@ Public Class frm_IZV_FIN_PRODAJA_UVOZNIK
                 End If
 
             End If
+            oFrm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -643,6 +644,7 @@ Public Class frm_IZV_FIN_PRODAJA_UVOZNIK
 
 
             End If
+            oFrm.Dispose()
 
 
         Catch ex As Exception
@@ -757,6 +759,7 @@ Public Class frm_IZV_FIN_PRODAJA_UVOZNIK
                     lblPoslovniProstor.Text = oFrm.CHOSED_NAME
                 End If
             End If
+            oFrm.Dispose()
 
 
         Catch ex As Exception
@@ -813,6 +816,7 @@ Public Class frm_IZV_FIN_PRODAJA_UVOZNIK
 
 
             End If
+            oFrm.Dispose()
 
 
         Catch ex As Exception
