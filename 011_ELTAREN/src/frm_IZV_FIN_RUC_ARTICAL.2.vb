@@ -189,9 +189,6 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
             End If
 
 
-            ' The customer filter, and the supplier filter below, both read and clear
-            ' m_Filter.CompanyID and CompanyName. The supplier block runs second, so an unchecked
-            ' supplier box also resets these fields after the customer block.
             If cbCompany.Checked = True And m_Filter.CompanyID > 0 Then
                 SetIspisFilter("Kupac: " & m_Filter.CompanyName)
             Else
@@ -200,11 +197,11 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
                 lblCompany.Text = ""
             End If
 
-            If cbCompanyDobavljac.Checked = True And m_Filter.CompanyID > 0 Then
-                SetIspisFilter(cbCompanyDobavljac.Text & ": " & m_Filter.CompanyName)
+            If cbCompanyDobavljac.Checked = True And m_Filter.CompanyID_DOBAVLJAC > 0 Then
+                SetIspisFilter(cbCompanyDobavljac.Text & ": " & m_Filter.CompanyName_DOBAVLJAC)
             Else
-                m_Filter.CompanyID = 0
-                m_Filter.CompanyName = ""
+                m_Filter.CompanyID_DOBAVLJAC = 0
+                m_Filter.CompanyName_DOBAVLJAC = ""
                 lblCompanyDobavljac.Text = ""
             End If
 
