@@ -240,6 +240,8 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
                         "Greška",
                         MessageBoxButtons.OK,
                         MessageBoxIcon.Error)
+                rka.Dispose()
+                Exit Sub
             End If
             ' ShowDialog does not dispose the form on close, so it is disposed here after ResObj
             ' has been read.
