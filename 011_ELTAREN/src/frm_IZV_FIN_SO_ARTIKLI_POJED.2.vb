@@ -173,6 +173,7 @@ Partial Public Class frm_IZV_FIN_SO_ARTIKLI_POJED
                 btnFind_Click(Nothing, Nothing)
                 DRATATO.mod_Functions.GridRowSelect(grdItems, frmSO.m_SellerOrder.ID, "SO_ID")
             End If
+            frmSO.Dispose()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
