@@ -48,10 +48,12 @@ Partial Public Class frm_IZV_FIN_SO_ARTIKLI_POJED
     Public Sub SetControls()
         Try
 
-            dtEnd.Value = Now
-            ' The default range runs from the first of the current month to now. For example, on
-            ' 15 March it covers 1 March to 15 March.
-            dtStart.Value = New Date(Now.Year, Now.Month, 1)
+            If m_Filter.DateFrom.Equals(Nothing) Then
+                dtEnd.Value = Now
+                ' The default range runs from the first of the current month to now. For example, on
+                ' 15 March it covers 1 March to 15 March.
+                dtStart.Value = New Date(Now.Year, Now.Month, 1)
+            End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -155,8 +157,8 @@ Partial Public Class frm_IZV_FIN_SO_ARTIKLI_POJED
                 lblCompanyDobavljac.Text = ""
             End If
 
-            ' Status is reported whenever its box is checked, with no check on STATUS_ID.
-            If cbStatus.Checked Then
+            ' Status is reported only when its box is checked and a status is chosen.
+            If cbStatus.Checked And m_Filter.STATUS_ID > 0 Then
                 SetIspisFilter("Status naloga: " & m_Filter.STATUS)
             Else
                 m_Filter.STATUS_ID = 0
