@@ -258,7 +258,7 @@ Public Class frm_IZV_FIN_ULAZNI_RACUNI_ARTIKLI_POJED
 
 
             For i = 0 To m_dtRadniSati.Rows.Count - 1
-                iID = CInt(GetValue(Me.grdItems.Rows(i), "ZAPOSLENIK_ID"))
+                iID = CInt(GetValue(m_dtRadniSati.Rows(i), "ZAPOSLENIK_ID"))
                 If iID = iUSER_ID Then
                     Exit Sub
                 End If
