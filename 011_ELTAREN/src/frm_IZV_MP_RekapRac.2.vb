@@ -57,9 +57,13 @@ Partial Public Class frm_IZV_MP_RekapRac
     End Sub
     Sub SetControls()
         Try
-            ' Always resets the bill type to the first entry ("all bills"), whatever INDEX the
-            ' passed filter had.
-            cmbTip.SelectedIndex = 0
+            ' Shows the bill type from the passed filter's INDEX, or the first entry ("all bills")
+            ' when that INDEX is not in the list.
+            If m_Filter.INDEX >= 0 And m_Filter.INDEX < cmbTip.Items.Count Then
+                cmbTip.SelectedIndex = m_Filter.INDEX
+            Else
+                cmbTip.SelectedIndex = 0
+            End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
