@@ -160,12 +160,15 @@ Partial Public Class frm_IZV_MP_RekapRac
             If Not grdItems.ActiveRow Is Nothing Then
                 ' The bill ID and label come from the active row. CHOSED_ROWS is the grid's
                 ' selection, which can differ from the active row.
-                CHOSED_BILL_ID = CInt(mod_Global.GetValue(grdItems.ActiveRow, "BL_ID"))
-                CHOSED_BILL_NAME = CStr(mod_Global.GetValue(grdItems.ActiveRow, "BL_LABEL"))
+                Dim billID As Int32 = CInt(mod_Global.GetValue(grdItems.ActiveRow, "BL_ID"))
+                Dim billName As String = CStr(mod_Global.GetValue(grdItems.ActiveRow, "BL_LABEL"))
+                CHOSED_BILL_ID = billID
+                CHOSED_BILL_NAME = billName
                 CHOSED_ROWS = grdItems.Selected.Rows
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
