@@ -432,13 +432,13 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                 cbGrupaArtikala.Checked = False
             End If
 
-            If m_Filter.ARTIKL_IS_KOMISIJA <> 0 Then
+            If m_Filter.ARTIKL_IS_KOMISIJA > 0 Then
                 cbKomisioniArtikli.Checked = True
             Else
                 cbKomisioniArtikli.Checked = False
             End If
 
-            If m_Filter.ARTIKL_WITH_NORMATIV <> 0 Then
+            If m_Filter.ARTIKL_WITH_NORMATIV > 0 Then
                 cbArtikalProizvodnja.Checked = True
             Else
                 cbArtikalProizvodnja.Checked = False
