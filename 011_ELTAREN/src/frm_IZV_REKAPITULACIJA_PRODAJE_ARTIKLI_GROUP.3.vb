@@ -170,6 +170,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
             End If
 
             Dim frm As New frm_Report
+            Try
             ' The report must match the grid mode: the flat report for option 1, the month-grouped
             ' report otherwise. lblResult.Text carries the filter description into the report
             ' heading.
@@ -184,6 +185,9 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                     frm.Dispose()
                 End If
             End If
+            Finally
+                frm.Dispose()
+            End Try
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -246,11 +250,11 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                 CHOSED_ROWS = grdItems.Selected.Rows
                 ' Setting DialogResult closes the form when it is shown modally. The caller then
                 ' reads CHOSED_BILL_ID, CHOSED_BILL_NAME and CHOSED_ROWS. Any exception here is
-                ' swallowed and the form stays open without a message.
+                ' shown and the form stays open.
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
