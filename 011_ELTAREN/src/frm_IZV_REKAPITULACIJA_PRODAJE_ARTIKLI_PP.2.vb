@@ -395,13 +395,13 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                 Me.cbGrupaArtikala.Checked = False
             End If
 
-            If m_Filter.ARTIKL_IS_KOMISIJA <> 0 Then
+            If m_Filter.ARTIKL_IS_KOMISIJA > 0 Then
                 Me.cbKomisioniArtikli.Checked = True
             Else
                 Me.cbKomisioniArtikli.Checked = False
             End If
 
-            If m_Filter.ARTIKL_WITH_NORMATIV <> 0 Then
+            If m_Filter.ARTIKL_WITH_NORMATIV > 0 Then
                 Me.cbArtikalProizvodnja.Checked = True
             Else
                 Me.cbArtikalProizvodnja.Checked = False
