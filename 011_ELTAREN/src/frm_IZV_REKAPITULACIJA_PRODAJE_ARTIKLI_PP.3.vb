@@ -212,6 +212,8 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                 End If
             End If
 
+            this_report.Dispose()
+
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -360,8 +362,8 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
 #End Region
     Private Sub btnPrint_POS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint_POS.Click
         Try
-            ' Before any search m_dvResult is Nothing. The resulting exception is caught by the
-            ' empty Catch, so nothing is printed and no message appears.
+            ' Before any search m_dvResult is Nothing. The resulting exception is caught and
+            ' shown as a message, so nothing is printed.
             Dim _frm As New frm_PUBLIC_print_POS("ISPIS ARTIKLI", -1)
             Dim this_report As New FIN_REPORT
 
@@ -390,9 +392,10 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
             _frm.SetPrintOptions(5, this_report)
 
             _frm.ShowDialog()
+            _frm.Dispose()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
