@@ -68,6 +68,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
                 l_frm.ShowDialog()
                 l_frm.Dispose()
             End If
+            lFrm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -137,6 +138,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
             l_frm.ShowDialog()
             l_frm.Dispose()
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
@@ -153,7 +155,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
             l_frm.ShowDialog()
             l_frm.Dispose()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -324,6 +326,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
                     If lfrmRep.ISPIS_Financijska_Rekapitulacija_Pprodaje(lfrmRep.rptViewer.LocalReport, lDs, lHeader) = True Then
                         lfrmRep.ShowDialog()
                     End If
+                    lfrmRep.Dispose()
                 Else
                     MessageBox.Show(lfrm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
