@@ -331,7 +331,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
             p_frm_RM_DnevnikSkladista_o.Dispose()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -361,7 +361,7 @@ Partial Public Class frm_K_O_N_T_R_O_L_N_I__C_E_N_T_A_R
             p_frm_RM_DnevnikSkladista_o.Dispose()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
