@@ -129,7 +129,7 @@ Public Class frm_MEM_ClanskaIskaznica
             ' A combo left empty is read as the default Date before conversion.
             m_ClanskaIskaznica.DATE_VALIDITY = CType(Check_DBNULL(DateToMaxHour(CType(Me.datDatumValjanosti.Value, Date))), Date)
         Catch ex As Exception
-            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
     Public Sub ClearAllTextBoxes()
@@ -363,6 +363,7 @@ Public Class frm_MEM_ClanskaIskaznica
                 Me.lblCompany.Text = myCompanyList.CHOSED_COMPANY_NAME
                 m_ClanskaIskaznica.COMPANY_ID = myCompanyList.CHOSED_COMPANY_ID
             End If
+            myCompanyList.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -471,7 +472,7 @@ Public Class frm_MEM_ClanskaIskaznica
     End Sub
     Private Sub btnListClanarinaTip_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnListClanarinaTip.Click
         Try
-            Dim myclanarinatipList As New frm_MEM_ClanarinaTipLista(True)
+            Using myclanarinatipList As New frm_MEM_ClanarinaTipLista(True)
 
             If myclanarinatipList.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 If Not myclanarinatipList.grdImputs.ActiveRow Is Nothing Then
@@ -482,6 +483,7 @@ Public Class frm_MEM_ClanskaIskaznica
                     m_ClanskaIskaznica.TYPE_ID = CType(GetValue(myclanarinatipList.grdImputs.ActiveRow, "MTY_ID"), Integer)
                 End If
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -490,10 +492,11 @@ Public Class frm_MEM_ClanskaIskaznica
         Try
             If m_mode = 1 Then
                 If MessageBox.Show("Izlaz iz izmjene radnje bez snimanja promjena?", "Info", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
-                    ' Leaving edit mode only redraws the form in read-only mode and does not
-                    ' reload the card.
+                    ' Leaving edit mode redraws the form in read-only mode and reloads the
+                    ' card.
                     m_mode = 2
                     SetMode(m_mode)
+                    RefreshData()
                 End If
             End If
             If m_mode = 3 Then
@@ -527,6 +530,7 @@ Public Class frm_MEM_ClanskaIskaznica
             If myReportViewer.IspisIskaznice(myReportViewer.rptViewer.LocalReport, m_ClanskaIskaznica) Then
                 myReportViewer.ShowDialog()
             End If
+            myReportViewer.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -676,6 +680,8 @@ Public Class frm_MEM_ClanskaIskaznica
                         Else
                             ' Any choice other than the two dates, including Odustani, leaves the
                             ' validity unchanged.
+                            myfrm_BASE_ChoseFORM.Dispose()
+                            myCards.Dispose()
                             Exit Sub
                         End If
                         ' TU JE SIGURNO DA ZAMJENJUJEMO DATUM VALJANOSTI
@@ -695,6 +701,7 @@ Public Class frm_MEM_ClanskaIskaznica
                         End If
                         myDBSet.Dispose()
                     End If
+                    myfrm_BASE_ChoseFORM.Dispose()
                 End If
             End If
             myCards.Dispose()
