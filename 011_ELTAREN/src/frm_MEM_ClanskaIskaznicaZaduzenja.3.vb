@@ -307,7 +307,7 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
             Dim vMSG As String = ""
 
             ' Only the first failing rule in this ElseIf chain is reported and focused. The order
-            ' is organisation, member, membership type, then one of the two date rules.
+            ' is organisation, member, membership type, then the validity and sign-out date rules.
             If m_ClanskaIskaznica.COMPANY_ID = 0 Then
                 vMSG = "Odaberite organizaciju!"
                 btnListComp.Focus()
@@ -330,6 +330,10 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                 If datDatumValjanosti.Value Is Nothing OrElse datDatumValjanosti.Value.Equals(DBNull.Value) Then
                     vMSG = "Unesite datum valjanosti iskaznice!"
                     datDatumValjanosti.Focus()
+                    ValidateFields = False
+                ElseIf (datPrestankaClanstva.Value Is Nothing OrElse datPrestankaClanstva.Value.Equals(DBNull.Value)) And cbActive.Checked = False Then
+                    vMSG = "Unesite datum prestanka članstva!"
+                    datPrestankaClanstva.Focus()
                     ValidateFields = False
                 End If
             Else
@@ -465,6 +469,7 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                 lblCompany.Text = myCompanyList.CHOSED_COMPANY_NAME
                 m_ClanskaIskaznica.COMPANY_ID = myCompanyList.CHOSED_COMPANY_ID
             End If
+            myCompanyList.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
