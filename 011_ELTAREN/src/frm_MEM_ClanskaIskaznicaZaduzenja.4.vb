@@ -332,6 +332,7 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                             If (frm.IspisIskaznice(frm.rptViewer.LocalReport, m_ClanskaIskaznica) = True) Then
                                 frm.ShowDialog()
                             End If
+                            frm.Dispose()
                         End If
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -354,6 +355,7 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                         ' An empty result shows a message and exits without building a report.
                         If dt.Rows.Count = 0 Then
                             MessageBox.Show("Nema otvorenih zaduženja!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            DBG.Dispose()
                             Exit Sub
                         End If
 
@@ -417,6 +419,8 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
 
                                 Else
                                     MessageBox.Show(DB_Get.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                    DB_Get.Dispose()
+                                    Exit Sub
                                 End If
                                 DB_Get.Dispose()
                             End If
@@ -511,10 +515,13 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                             ' No open charges means no cash form is shown and nothing is closed.
                             If dt.Rows.Count = 0 Then
                                 MessageBox.Show("Nema otvorenih zaduženja!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                DBG.Dispose()
                                 Exit Sub
                             End If
                         Else
                             MessageBox.Show(DBG.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            DBG.Dispose()
+                            Exit Sub
                         End If
                         DBG.Dispose()
 
