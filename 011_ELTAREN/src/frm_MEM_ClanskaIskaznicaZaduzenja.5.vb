@@ -27,13 +27,14 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                 Dim iT As Integer
 
                 If G_MEMBERSHIP_TERMINALS.Rows.Count > 0 Then
-                    ' The credentials are read once, from the first terminal row (iT is still 0
-                    ' here), and are used for every terminal in the loop.
+                    ' The credentials are read for each terminal row inside the loop.
                     Dim sUSERNAME_ As String = GetValue(G_MEMBERSHIP_TERMINALS.Rows(iT), "MT_USERNAME")
                     Dim sPASSWORD_ As String = GetValue(G_MEMBERSHIP_TERMINALS.Rows(iT), "MT_PASSWORD")
 
                     For iT = 0 To G_MEMBERSHIP_TERMINALS.Rows.Count - 1
                         Dim sIPaddress As String = GetValue(G_MEMBERSHIP_TERMINALS.Rows(iT), "MT_IP")
+                        sUSERNAME_ = GetValue(G_MEMBERSHIP_TERMINALS.Rows(iT), "MT_USERNAME")
+                        sPASSWORD_ = GetValue(G_MEMBERSHIP_TERMINALS.Rows(iT), "MT_PASSWORD")
 
                         ' Addresses of six characters or fewer are skipped without any entry in
                         ' the summary.
@@ -143,14 +144,14 @@ Partial Public Class frm_MEM_ClanskaIskaznicaZaduzenja
                         Dim img As Image = Await oISAPI.GetPictureFromTerminal()
 
                         If img Is Nothing = False Then
-                            Dim bmp As New Bitmap(img)
-                            Dim setbmp As New MemoryStream()
+                            Using bmp As New Bitmap(img), setbmp As New MemoryStream()
                             ' Going through a new Bitmap stores JPEG bytes whatever format the
                             ' terminal returned.
                             bmp.Save(setbmp, System.Drawing.Imaging.ImageFormat.Jpeg)
 
                             Dim oBase = New DAL_DB_BASE_MODUL(G_ConString)
                             oBase.BASE_UpdateContactImage(m_ClanskaIskaznica.CONTACT_ID, setbmp.ToArray)
+                            End Using
                             PictureBoxMAIN.Image = img
 
                         End If
