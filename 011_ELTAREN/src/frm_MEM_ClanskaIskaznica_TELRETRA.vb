@@ -345,6 +345,8 @@ Public Class frm_MEM_ClanskaIskaznica_TELRETRA
                 m_ClanskaIskaznica.COMPANY_ID = myFRM.CHOSED_COMPANY_ID
 
             End If
+
+            myFRM.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -511,6 +513,7 @@ Public Class frm_MEM_ClanskaIskaznica_TELRETRA
 
                 Dim myFRM As New frm_Report
                 If myFRM.IspisIskaznice(myFRM.rptViewer.LocalReport, m_ClanskaIskaznica) Then myFRM.ShowDialog()
+                myFRM.Dispose()
             End If
 
         Catch ex As Exception
