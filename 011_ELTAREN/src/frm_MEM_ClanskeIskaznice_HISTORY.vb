@@ -54,10 +54,12 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
     Sub SetControls()
         Try
             cbDate_CheckedChanged(Nothing, Nothing)
-            ' This runs on Load, after the constructor's LoadFilter, so the pickers end up at
-            ' today and three months ahead whatever dates LoadFilter copied from the filter.
-            dtEnd.Value = Now.AddMonths(3)
-            dtStart.Value = Now
+            ' This runs on Load, after the constructor's LoadFilter, so the pickers are set to
+            ' today and three months ahead only when LoadFilter copied no dates from the filter.
+            If cbDate.Checked = False Then
+                dtEnd.Value = Now.AddMonths(3)
+                dtStart.Value = Now
+            End If
             ' Membership types and titles are loaded once into globals when either is missing. A
             ' load failure is reported, but the form still opens.
             If G_MEMBERSHIPS_TITLES Is Nothing Or G_MEMBERSHIPS_TYPES Is Nothing Then
@@ -450,6 +452,7 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
     ''' </summary>
     Private Sub btnFind_Click(sender As Object, e As EventArgs) Handles btnFind.Click
         Try
+            Dim sPrevIspis As String = m_FilterIspis
             SetFilter()
 
             Dim oBase As New frm_BASE_DB_Get
@@ -465,6 +468,7 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
                 grdItems.Text = "Broj stavki u listi: " + grdItems.Rows.Count.ToString
                 Me.ActiveControl = grdItems
             Else
+                m_FilterIspis = sPrevIspis
                 MessageBox.Show(oBase.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             oBase.Dispose()
@@ -621,6 +625,7 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
                     m_Filter.CLANARINA_TIP_ID = sForm.CHOSED_ID
                 End If
             End If
+            sForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -644,6 +649,7 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
                     m_Filter.CompanyID = oForm.CHOSED_COMPANY_ID
                 End If
             End If
+            oForm.Dispose()
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -738,7 +744,7 @@ Public Class frm_MEM_ClanskeIskaznice_HISTORY
         Try
             ' m_dtResult holds the rows of the last successful search, and an empty result is
             ' refused before any report is built.
-            If m_dtResult.Rows.Count = 0 Then
+            If m_dtResult Is Nothing OrElse m_dtResult.Rows.Count = 0 Then
                 MessageBox.Show("Prazna tabela!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
