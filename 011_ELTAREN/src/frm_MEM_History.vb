@@ -37,10 +37,9 @@ Public Class frm_MEM_History
             mod_GUI.GridSettingsColumns(Me.grdImputs, "CompanyName", mod_Language.var_MEM_UmbrellaOrganisation, 150, 3, Infragistics.Win.HAlign.Left, Nothing)
             mod_GUI.GridSettingsColumns(Me.grdImputs, "ContactName", mod_Language.var_MEM_Member, 150, 4, Infragistics.Win.HAlign.Left, Nothing)
             mod_GUI.GridSettingsColumns(Me.grdImputs, "MTY_NAZIV", mod_Language.var_MEM_MembershipType, 150, 5, Infragistics.Win.HAlign.Left, Nothing)
-            mod_GUI.GridSettingsColumns(Me.grdImputs, "MEM_DATE_VALIDITY_LJECNICKI", mod_Language.var_MEM_DateValidityMedical, 90, 5, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
+            mod_GUI.GridSettingsColumns(Me.grdImputs, "MEM_DATE_VALIDITY_LJECNICKI", mod_Language.var_MEM_DateValidityMedical, 90, 6, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
             mod_GUI.GridSettingsColumns(Me.grdImputs, "MEM_DATE_VALIDITY", mod_Language.var_MEM_DateValidity, 90, 7, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
             mod_GUI.GridSettingsColumns(Me.grdImputs, "MEM_DATE_SIGNEOUT", mod_Language.var_MEM_DateSignedOut, 90, 8, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
-            mod_GUI.GridSettingsColumns(Me.grdImputs, "Aktivnost", mod_Language.var_MEM_Activity, 90, 9, Infragistics.Win.HAlign.Left, Nothing)
             ' Aktivnost is not a data column, so it is added here. InitializeRow writes the status
             ' text into it, so it must exist before rows are initialised.
             If Not grdImputs.DisplayLayout.Bands(0).Columns.Exists("Aktivnost") Then
@@ -48,6 +47,7 @@ Public Class frm_MEM_History
             Else
                 grdImputs.DisplayLayout.Bands(0).Columns("Aktivnost").Hidden = False
             End If
+            mod_GUI.GridSettingsColumns(Me.grdImputs, "Aktivnost", mod_Language.var_MEM_Activity, 90, 9, Infragistics.Win.HAlign.Left, Nothing)
 
             '-----edit----------
             Me.grdImputs.DisplayLayout.Override.CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
@@ -66,13 +66,17 @@ Public Class frm_MEM_History
             If e.Row.Cells("MEM_DELETED").Value Then
                 e.Row.Appearance.BackColor = Color.Red
             End If
-            ' The text colour follows activity independently of the red background, so a deleted
-            ' active entry shows green text on red.
+            ' The text colour follows activity, so a deleted active entry shows green text on red;
+            ' a deleted inactive entry uses white text so it stays readable on red.
             If e.Row.Cells("MEM_IS_ACTIVE").Value Then
                 e.Row.Cells("Aktivnost").Value = "AKTIVNA"
                 e.Row.Appearance.ForeColor = Color.Green
             Else
-                e.Row.Appearance.ForeColor = Color.Red
+                If e.Row.Cells("MEM_DELETED").Value Then
+                    e.Row.Appearance.ForeColor = Color.White
+                Else
+                    e.Row.Appearance.ForeColor = Color.Red
+                End If
                 e.Row.Cells("Aktivnost").Value = "NEAKTIVNA"
             End If
 
