@@ -501,9 +501,9 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_DETAIL
                 grdItems.DataSource = m_dtResult
 
                 lblResult.Text = m_FilterIspis
-                ' Rows is the top-level collection. While grouped by ContactName, it holds one
-                ' group row per contact rather than one row per charge.
-                grdItems.Text = "Broj stavki u listi: " & grdItems.Rows.Count.ToString
+                ' Counts the charge rows that pass the row filter. The group rows per contact are
+                ' not included.
+                grdItems.Text = "Broj stavki u listi: " & grdItems.Rows.GetFilteredInNonGroupByRows.Length.ToString
             Else
                 Call MessageBox.Show(oFrmDataGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -590,7 +590,7 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_DETAIL
         Try
 
             ' An empty result stops here with a message, and no report is built.
-            If m_dtResult.Rows.Count = 0 Then
+            If m_dtResult Is Nothing OrElse m_dtResult.Rows.Count = 0 Then
                 MessageBox.Show("Prazna tabela!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
@@ -612,6 +612,7 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_DETAIL
                 Dim ofrm As New BASE_PrintReport
                 Call ofrm.PrintReport(LocalReport, 1, "", "")
             End If
+            ofrmRepor.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -715,6 +716,7 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_DETAIL
                     m_Filter.CLANARINA_TIP_ID = ofrm.CHOSED_ID
                 End If
             End If
+            ofrm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -738,6 +740,7 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_DETAIL
                     m_Filter.CompanyID = ofrm.CHOSED_COMPANY_ID
                 End If
             End If
+            ofrm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
