@@ -209,7 +209,7 @@ Public Class frm_MEM_IZV_CLANOVI_ZADUZENJA_GROUP
             lblTitle2.Text = mod_Language.var_TIT_PostavkePretrage
 
             btnClose.Text = mod_Language.var_BASE_BTN_CLOSE
-            btnIspis.Text = mod_Language.var_BASE_BTN_CLOSE
+            btnIspis.Text = mod_Language.var_BASE_BTN_PRINT
             Me.btnExcel.Text = mod_Language.var_button_EXCEL
 
             btnFind.Text = mod_Language.var_BASE_BTN_FIND
