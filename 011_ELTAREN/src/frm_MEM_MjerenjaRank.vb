@@ -476,6 +476,7 @@ Public Class frm_MEM_MjerenjaRank
     Private Sub btnADD_Click(sender As Object, e As EventArgs)
         Try
             Dim frmD As New frm_MEM_Mjerenje
+            frmD.SetMode(ACTION_MODE.AddWithCopy)
 
             If Not (m_Filter.CLANSKA_ISKAZNICA_ID <= 0) Then
                 Dim oClanskaISkaznica As New MEM_MembershipCard(m_Filter.CLANSKA_ISKAZNICA_ID)
@@ -486,12 +487,17 @@ Public Class frm_MEM_MjerenjaRank
                 frmD.m_Mjerenje.MMT_ID = m_Filter.VRSTA_ID
                 frmD.lblVrstaMjerenja.Text = m_Filter.VRSTA
                 frmD.m_Mjerenje.MEASUERMENT_TYPE = m_Filter.VRSTA
+                frmD.ShowDialog()
+                If frmD.IsChanged = True Then
+                    btnFind_Click(Nothing, Nothing)
+                    GridRowSelect(grdItems, frmD.m_Mjerenje.ID, "MM_ID")
+                End If
+                frmD.Dispose()
             Else
                 Dim frm11 As New frm_ITEM_LIST(True, ItemKind.Measurement_Type)
                 If frm11.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     If Not frm11.grdItems.ActiveRow Is Nothing Then
-                        frmD.SetMode(ACTION_MODE.AddWithCopy)
                         frmD.m_Mjerenje.MMT_ID = frm11.CHOSED_ID
                         frmD.lblVrstaMjerenja.Text = frm11.CHOSED_NAME
                         frmD.m_Mjerenje.MEASUERMENT_TYPE = frm11.CHOSED_NAME
@@ -505,9 +511,11 @@ Public Class frm_MEM_MjerenjaRank
                     End If
                 Else
                     frm11.Dispose()
+                    frmD.Dispose()
                     Exit Sub
                 End If
                 frm11.Dispose()
+                frmD.Dispose()
             End If
 
         Catch ex As Exception
@@ -626,6 +634,7 @@ Public Class frm_MEM_MjerenjaRank
                     m_Filter.CLANARINA_TIP_ID = frm.CHOSED_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -651,6 +660,7 @@ Public Class frm_MEM_MjerenjaRank
                 m_Filter.VRSTA_ID = frm.CHOSED_ID
             End If
         End If
+        frm.Dispose()
     End Sub
     ''' <summary>
     ''' Prints the last loaded result with the filter text from the last search. An empty or never
