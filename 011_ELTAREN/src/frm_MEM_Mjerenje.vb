@@ -488,8 +488,8 @@ Public Class frm_MEM_Mjerenje
                     LoadClanskaIskaznica(oMemCard)
                 End If
 
-                oList.Dispose()
             End If
+            oList.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -538,6 +538,7 @@ Public Class frm_MEM_Mjerenje
 
                 End If
             End If
+            oList.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -553,6 +554,7 @@ Public Class frm_MEM_Mjerenje
                     If m_mode = 1 Then
                         m_mode = 2
                         SetMode(m_mode)
+                        RefreshData()
                     Else
                         ' The mode is set to 2 before closing so that MyFormClosing does not ask
                         ' the same question a second time.
