@@ -423,6 +423,7 @@ Public Class frm_MEM_Zaduzenje
                         _printReport.PrintReport(_localReport, 1, "", "")
                     End If
                 End If
+                _report.Dispose()
 
             Else
                 MessageBox.Show(_DB_Get.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -525,22 +526,22 @@ Public Class frm_MEM_Zaduzenje
             m_Zaduzenje.TIP_ID = _ID
             m_Zaduzenje.TIP_NAZIV = _NAZIV
             lblType.Text = m_Zaduzenje.TIP_NAZIV
-            neIznos.Value = m_Zaduzenje.IZNOS
-            ' The editor shows IZNOS as it stood before this call. For types other than 1, the
-            ' stored amount is then replaced with _IZNOS.
+            ' For types other than 1, the stored amount is replaced with _IZNOS before the editor
+            ' shows IZNOS.
             If m_Zaduzenje.TIP_ID <> 1 Then
 
                 m_Zaduzenje.IZNOS = _IZNOS
 
             End If
+            neIznos.Value = m_Zaduzenje.IZNOS
         Catch ex As Exception
 
         End Try
     End Sub
     Public Sub LoadClanskaIskaznica(ByVal iID As Integer)
 
-        ' Any exception ends the method silently. Fields and labels already assigned keep their
-        ' new values.
+        ' Any exception ends the method with an error message. Fields and labels already assigned
+        ' keep their new values.
         Try
             If iID = 0 Then Exit Sub
 
@@ -632,7 +633,7 @@ Public Class frm_MEM_Zaduzenje
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -686,6 +687,7 @@ Public Class frm_MEM_Zaduzenje
                 End If
 
             End If
+            _frm.Dispose()
            
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -701,8 +703,8 @@ Public Class frm_MEM_Zaduzenje
             If MessageBox.Show("Izlaz iz izmjene radnje bez snimanja promjena?", "Info", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
 
                 If m_mode = 1 Then
-                    m_mode = 2
-                    Call SetMode(m_mode)
+                    ' The edit is reverted by reloading the stored charge read-only.
+                    Call RefreshData()
                 Else
                     ' The mode is set to 2 before Close so FormClosing does not ask a second time.
                     m_mode = 2
