@@ -49,6 +49,7 @@ Partial Public Class frm_MP_BillList
                 Me.WindowState = FormWindowState.Maximized
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
         ' Set even when Load failed, so the company checkbox reacts to the user from here on.
         m_FORM_LOADED = True
