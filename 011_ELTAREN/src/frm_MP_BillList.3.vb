@@ -192,6 +192,8 @@ Partial Public Class frm_MP_BillList
                     ' Zero copies and an empty path together leave nothing to print or save, so
                     ' the worker is never started.
                     If m_broj_ispisa = 0 And m_path_save = "" Then
+                        _frm_HELP_Print_SavePath.Dispose()
+                        frm_FIN_PrintOption.Dispose()
                         Exit Sub
                     End If
 
@@ -288,6 +290,7 @@ Partial Public Class frm_MP_BillList
                     m_Filter.CompanyID = frm_BASE_CompanyList.CHOSED_COMPANY_ID
                 End If
             End If
+            frm_BASE_CompanyList.Dispose()
 
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -306,6 +309,7 @@ Partial Public Class frm_MP_BillList
                 End If
 
             End If
+            _frm.Dispose()
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
