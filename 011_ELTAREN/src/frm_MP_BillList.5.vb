@@ -47,12 +47,13 @@ Partial Public Class frm_MP_BillList
 
 
                 For index1 = 0 To Racun_Original.dtArticals.Rows.Count - 1
+                    Dim Row1 As DataRow = Nothing
                     Try
 
                         Dim IDartikla As Integer = Racun_Original.dtArticals.Rows(index1).Item("BA_ART_ID")
                         Dim ArtiklNOvi As New FIN_Artical(IDartikla)
 
-                        Dim Row1 As DataRow = dtImput.Rows.Add
+                        Row1 = dtImput.Rows.Add
                         If ArtiklNOvi.IS_USLUGA = True Then
                             Row1.Item("IS_USLUGA") = True
                         Else
@@ -156,6 +157,7 @@ Partial Public Class frm_MP_BillList
                     Catch ex As Exception
                         ' A failing item shows its message and is left out of the totals. The copy
                         ' is still saved without that item.
+                        If Row1 IsNot Nothing Then dtImput.Rows.Remove(Row1)
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
 
@@ -182,7 +184,7 @@ Partial Public Class frm_MP_BillList
 
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
