@@ -299,6 +299,8 @@ Public Class frm_Main_RadniNaloziOperacije
                     End If
                 Catch ex As Exception
                     DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                Finally
+                    If frm_ChoseF IsNot Nothing Then frm_ChoseF.Dispose()
                 End Try
             End If
             If PageName = "UPITI" Then
@@ -457,6 +459,7 @@ Public Class frm_Main_RadniNaloziOperacije
                             frmx.btnFind_Click(Nothing, Nothing)
                         End If
                     End If
+                    frm.Dispose()
                 Catch ex As Exception
                     DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
