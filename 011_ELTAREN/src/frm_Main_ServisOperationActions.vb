@@ -405,6 +405,7 @@ Public Class frm_Main_ServisOperationActions
                             m_frm_FIN_BillList_Administration.btnFind_Click(Nothing, Nothing)
                         End If
                     End If
+                    m_frm_POS.Dispose()
                     Exit Sub
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
