@@ -152,7 +152,7 @@ Partial Class frm_PN_ADMIN_SuperForm
         Me.btnAppDir.Cursor = System.Windows.Forms.Cursors.Hand
         Appearance2.BackColor = System.Drawing.Color.FromArgb(CType(CType(102, Byte), Integer), CType(CType(156, Byte), Integer), CType(CType(206, Byte), Integer))
         Me.btnAppDir.HotTrackAppearance = Appearance2
-        Me.btnAppDir.Location = New System.Drawing.Point(490, 166)
+        Me.btnAppDir.Location = New System.Drawing.Point(370, 166)
         Me.btnAppDir.Margin = New System.Windows.Forms.Padding(0)
         Me.btnAppDir.Name = "btnAppDir"
         Me.btnAppDir.Size = New System.Drawing.Size(30, 23)
