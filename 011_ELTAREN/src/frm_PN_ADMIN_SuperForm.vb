@@ -189,7 +189,7 @@ Public Class frm_PN_ADMIN_SuperForm
     Private Sub btnEditConnectionString_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditConnectionString.Click
         Try
 
-            Dim FormToShow As New frm_PN_EditTxt(Me.lblConnectionString.Text)
+            Using FormToShow As New frm_PN_EditTxt(Me.lblConnectionString.Text)
             FormToShow.Location = MousePosition
 
             If FormToShow.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -199,6 +199,7 @@ Public Class frm_PN_ADMIN_SuperForm
                 is_PostavkeChanged = True
                 G_ConString = FormToShow.txtIMPUT.Text
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
