@@ -413,6 +413,7 @@ Public Class frm_PN_LocoVoznja
                 m_PutniNalog.CONTACT_NAME = ""
                 Me.lblContact.Text = ""
             End If
+            oList.Dispose()
 
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -525,6 +526,7 @@ Public Class frm_PN_LocoVoznja
                 Me.lblVozilo.Text = oList.CHOSED_NAME
                 m_PutniNalog.VOZILO_ID = oList.CHOSED_ID
             End If
+            oList.Dispose()
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -660,6 +662,7 @@ Public Class frm_PN_LocoVoznja
             oTrosk.ShowDialog()
             ' The grids are reloaded only when the dialog reports a change.
             If oTrosk.ISChanged Then Reloadtroskovi()
+            oTrosk.Dispose()
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -797,6 +800,7 @@ Public Class frm_PN_LocoVoznja
             If oFrm.PN_ISPIS_PutniNalog(oFrm.rptViewer.LocalReport, m_PutniNalog) Then
                 oFrm.ShowDialog()
             End If
+            oFrm.Dispose()
 
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
