@@ -46,6 +46,7 @@ Public Class frm_PN_Login
             If forma.isOK Then
 
                 ''provjera lozinke
+                forma.Dispose()
                 forma = New DRATATO.frm_BASE_DB_Get("Prijava korisnika u sustav." + vbNewLine + " Pričekajte trenutak...")
                 forma.SetAction(-1, P_Login)
                 forma.ShowDialog()
@@ -92,6 +93,7 @@ Public Class frm_PN_Login
                 forma.Dispose()
 
             Else
+                forma.Dispose()
                 MessageBox.Show("Nedostupna veza na bazu podataka! ", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
