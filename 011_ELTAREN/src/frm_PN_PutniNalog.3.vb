@@ -314,6 +314,7 @@ Partial Public Class frm_PN_PutniNalog
             m_PutniNalog.PN_DESCRIPTION = txtDescription.Text
             m_PutniNalog.ODREDISTE = txtOdrediste.Text
             m_PutniNalog.ZADATAK = txtZadatak.Text
+            m_PutniNalog.IZVJESTAJ = txtIzvjestaj.Text
             m_PutniNalog.TROSAK_TERETI = txtTroskoviTerete.Text
             m_PutniNalog.DNEVNICA = GetDouble(numDNEVNICA.Value)
             m_PutniNalog.DURATION = GetDouble(numTrajanje.Value)
@@ -343,8 +344,11 @@ Partial Public Class frm_PN_PutniNalog
 
 
                             Dim DB_PN As New DAL_DB_PUTNI_NALOZI(G_ConString)
-                            DB_PN.PN_PUTNINALOGTROSKOVI_DUPLICATE(m_PutniNalog.ID, m_duplicate_nalog_ID, 1)
-                            DB_PN.Dispose()
+                            Try
+                                DB_PN.PN_PUTNINALOGTROSKOVI_DUPLICATE(m_PutniNalog.ID, m_duplicate_nalog_ID, 1)
+                            Finally
+                                DB_PN.Dispose()
+                            End Try
                             Reloadtroskovi()
 
                         End If
@@ -387,6 +391,7 @@ Partial Public Class frm_PN_PutniNalog
                 m_PutniNalog.CONTACT_NAME = ""
                 lblContact.Text = ""
             End If
+            frm.Dispose()
 
 
         Catch ex As Exception
@@ -522,6 +527,7 @@ Partial Public Class frm_PN_PutniNalog
                     m_PutniNalog.VOZILO_ID = frm.CHOSED_ID
 
                 End If
+                frm.Dispose()
 
 
             End If
@@ -557,6 +563,7 @@ Partial Public Class frm_PN_PutniNalog
             If frm.ISChanged Then
                 ReloadAkontacije()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
