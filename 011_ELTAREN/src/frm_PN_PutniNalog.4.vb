@@ -222,6 +222,7 @@ Partial Public Class frm_PN_PutniNalog
             frm.SetPN(m_PutniNalog)
             frm.ShowDialog()
             If frm.ISChanged Then Reloadtroskovi()
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -240,6 +241,7 @@ Partial Public Class frm_PN_PutniNalog
             frm.SetPN(m_PutniNalog)
             frm.ShowDialog()
             If frm.ISChanged Then Reloadtroskovi()
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -251,6 +253,7 @@ Partial Public Class frm_PN_PutniNalog
             frm.SetPN(m_PutniNalog)
             frm.ShowDialog()
             If frm.ISChanged Then Reloadtroskovi()
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
