@@ -85,6 +85,7 @@ Partial Public Class frm_PN_PutniNalog
                 If rpt_frm.PN_ISPIS_PutniNalog(rpt_frm.rptViewer.LocalReport, m_PutniNalog) Then
                     rpt_frm.ShowDialog()
                 End If
+                rpt_frm.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -97,6 +98,7 @@ Partial Public Class frm_PN_PutniNalog
                 If rpt_frm.PN_ISPIS_PutniRacun(rpt_frm.rptViewer.LocalReport, m_PutniNalog) Then
                     rpt_frm.ShowDialog()
                 End If
+                rpt_frm.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
