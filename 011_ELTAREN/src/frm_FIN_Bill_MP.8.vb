@@ -268,10 +268,9 @@ Partial Public Class frm_FIN_Bill_MP
         Try
 
 
-            ' Type and margin flag are reset here and the margin flag is re-derived from the rows,
-            ' so a type 8 bill leaves this method as type 7 and CheckBillType may then move it to
-            ' 11.
-            m_Bill.BILL_TYPE_ID = 7
+            ' Type and margin flag are reset here and the margin flag is re-derived from the rows;
+            ' a type 8 bill keeps its type.
+            If m_Bill.BILL_TYPE_ID <> 8 Then m_Bill.BILL_TYPE_ID = 7
             m_Bill.BL_IS_PP_MARZA = False
 
             ' Moving focus off the grid commits the cell being edited before rows are read.

@@ -14,10 +14,10 @@ Partial Public Class frm_POS
             If varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE = True Then
 
                 Try
-                    Dim frmHelp As DRATATO.frm_HELP_EditTxt_ORIG = New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
+                    Using frmHelp As DRATATO.frm_HELP_EditTxt_ORIG = New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If frmHelp.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         Dim sKorisnik As String = frmHelp.CHOSED_VALUE.Trim
-                        Dim frmDBNew As DRATATO.frm_BASE_DB_Get = New DRATATO.frm_BASE_DB_Get()
+                        Using frmDBNew As DRATATO.frm_BASE_DB_Get = New DRATATO.frm_BASE_DB_Get()
                         frmDBNew.SetAction(123, sKorisnik)
                         frmDBNew.ShowDialog()
                         If frmDBNew.isOK Then
@@ -45,10 +45,11 @@ Partial Public Class frm_POS
                             MessageBox.Show(frmDBNew.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             bRet = False
                         End If
-                        frmDBNew.Dispose()
+                        End Using
                     Else
                         bRet = False
                     End If
+                    End Using
                 Catch ex As Exception
                     bRet = False
                 End Try
@@ -179,6 +180,7 @@ Partial Public Class frm_POS
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            bRet = False
         End Try
         Return bRet
 
@@ -309,7 +311,7 @@ Partial Public Class frm_POS
     Public Sub Recalculate_Bill_MP()
 
         Try
-            m_Bill.BILL_TYPE_ID = 7
+            If m_Bill.BILL_TYPE_ID <> 8 Then m_Bill.BILL_TYPE_ID = 7
             ' The margin-scheme flag is reset and set again only if some live row has
             ' HAVE_PP_MARZA.
             m_Bill.BL_IS_PP_MARZA = False

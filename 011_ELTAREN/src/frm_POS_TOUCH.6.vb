@@ -6,7 +6,7 @@ Partial Public Class frm_POS_TOUCH
 
     Sub Recalculate_Bill_MP()
         Try
-            m_Bill.BILL_TYPE_ID = 7
+            If m_Bill.BILL_TYPE_ID <> 8 Then m_Bill.BILL_TYPE_ID = 7
             ' Cleared first, then set back to True if any row uses the margin scheme.
             m_Bill.BL_IS_PP_MARZA = False
             txtSearch.Focus()

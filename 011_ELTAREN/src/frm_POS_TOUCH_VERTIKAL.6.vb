@@ -7,7 +7,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
 #Region "RECALCULATE BILL"
     Sub Recalculate_Bill_MP()
         Try
-            m_Bill.BILL_TYPE_ID = 7
+            If m_Bill.BILL_TYPE_ID <> 8 Then m_Bill.BILL_TYPE_ID = 7
             ' Cleared first so the flag is set only when a current line uses the margin scheme.
             m_Bill.BL_IS_PP_MARZA = False
 
