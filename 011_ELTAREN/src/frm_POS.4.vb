@@ -149,7 +149,7 @@ Partial Public Class frm_POS
             grdStavke.Focus()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -175,6 +175,7 @@ Partial Public Class frm_POS
                         If m_Bill.BL_FIS_CUST_USAGETYPECODE < oArticle.FISK_PACKAGING_USAGETYPECODE Then
                             MessageBox.Show("Kupac nema zahtjevana prava za kupnju SZB-a!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             ' Returns with the article cells unfilled.
+                            IsBussy = False
                             Return
 
 
@@ -227,6 +228,7 @@ Partial Public Class frm_POS
                     If frmHelp.ShowDialog = DialogResult.OK Then
                         oRow.Cells("OPIS").Value = frmHelp.CHOSED_VALUE.Trim
                     End If
+                    frmHelp.Dispose()
                 End If
 
                 If oArticle.PP_IZNOS > 0 Then
