@@ -431,6 +431,7 @@ Partial Public Class frm_POS
             If FGS.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence()
             End If
+            FGS.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -448,12 +449,13 @@ Partial Public Class frm_POS
 
     ''' <summary>
     ''' The decoded label is typed into the focused control with a trailing new line, so a scan acts
-    ''' like keyboard input followed by Enter. SendKeys reads + ^ % ~ braces and parentheses as key
-    ''' commands, not as literal text.
+    ''' like keyboard input followed by Enter. The characters SendKeys reads as key commands (+ ^ % ~
+    ''' braces and parentheses) are enclosed in braces so they are typed as literal text.
     ''' </summary>
     Private Sub OnBarcodeEvent(ByVal eventType As Int16, ByRef pscanData As String)
         Try
             Dim T As String = GetAsciFromHexSting(GetBetween(pscanData, "<datalabel>", "</datalabel>"))
+            T = System.Text.RegularExpressions.Regex.Replace(T, "[+^%~{}()]", "{$0}")
             T &= vbNewLine
             SendKeys.SendWait(T)
         Catch ex As Exception
@@ -596,6 +598,7 @@ Partial Public Class frm_POS
                         bwFileSave = New System.ComponentModel.BackgroundWorker
                         bwFileSave.RunWorkerAsync()
                     End If
+                    ifisk.Dispose()
                 End If
 
             End If
