@@ -174,6 +174,7 @@ Partial Public Class frm_POS
                             Else
                                 ' Cancelling the quantity dialog leaves the row unset and skips
                                 ' the recalculation and refocus below.
+                                helper.Dispose()
                                 Exit Sub
                             End If
                             helper.Dispose()
