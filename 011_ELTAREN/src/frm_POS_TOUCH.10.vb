@@ -23,7 +23,7 @@ Partial Public Class frm_POS_TOUCH
             grdStavke.PerformAction(UltraGridAction.CommitRow)
             If SetData() = False Then Exit Sub
             If G_Postavke_LOCAL.ALERT_MIN_KOLICINA = True Or G_Postavke_LOCAL.ALERT_NEGATIVNA_MARZA = True Or G_Postavke_LOCAL.MP_STOP_MIN_KOLICINA = True Then
-                Dim frm As New frm_FIN_RUC(m_Bill, True, False, True)
+                Using frm As New frm_FIN_RUC(m_Bill, True, False, True)
                 If frm.m_IS_COUNT_OK = False Or frm.m_IS_MARZA_OK = False Then
                     ' The stop setting is tested first, so a stock shortage cannot be overridden
                     ' by a Yes on one of the alert questions below.
@@ -38,6 +38,7 @@ Partial Public Class frm_POS_TOUCH
                         If MessageBox.Show("Postoje artikli s negativnom zaračunatom maržom na skladištu!" & Chr(13) & Chr(10) & " Želite li nastaviti s zaključivanjem računa?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
                     End If
                 End If
+                End Using
             End If
 
             ' Checked before InsertAndFiskalBill so an inconsistent bill is neither stored nor
@@ -148,8 +149,9 @@ Partial Public Class frm_POS_TOUCH
                 m_Bill.DESCRIPTION = frm.CHOSED_VALUE
                 Me.lbl_napomena.Text = m_Bill.DESCRIPTION
             End If
+            frm.Dispose()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -219,6 +221,7 @@ Partial Public Class frm_POS_TOUCH
                 m_Bill.MEM_ID = 0
                 m_Bill.MEM_IDENTIFICATION = ""
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -304,7 +307,7 @@ Partial Public Class frm_POS_TOUCH
             ShowBillDetail(G_LAST_BILL_ID)
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -321,8 +324,8 @@ Partial Public Class frm_POS_TOUCH
                             grdStavke.Rows(i).Cells("RABAT").Value = frm.CHOSED_VALUE
                         End If
                     Next
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             ElseIf G_Postavke_DB.FIN_MP_POPUST_INDEX = 1 Then
                 Dim frm As New DRATATO.frm_HELP_NUMERIC_orig("Unesite iznos željenog popusta ( " & G_Postavke_DB.BASE_VALUTA_ISO & " )!", dPopust, True, 2, False)
                 If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -398,7 +401,7 @@ Partial Public Class frm_POS_TOUCH
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -425,7 +428,7 @@ Partial Public Class frm_POS_TOUCH
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION & Chr(13) & Chr(10) & G_PP_Description
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 lbl_napomena.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 lbl_napomena.Text = m_Bill.DESCRIPTION
