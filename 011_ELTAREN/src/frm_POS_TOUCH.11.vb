@@ -21,6 +21,7 @@ Partial Public Class frm_POS_TOUCH
             Dim date_form As New frm_HELP_Date_ENTER("Unesite datum za koji želite kreirati dnevni blagajnički izvještaj", Now)
             ' Anything other than OK, including closing the dialog, skips the report.
             If date_form.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                date_form.Dispose()
                 Exit Sub
             Else
             End If
@@ -33,6 +34,7 @@ Partial Public Class frm_POS_TOUCH
             ' The report covers the single chosen day for this premises and payment device.
             bf.DateFrom = DateToMinHour(date_form.CHOSED_VALUE)
             bf.DateTo = DateToMaxHour(date_form.CHOSED_VALUE)
+            date_form.Dispose()
 
             Dim frm As New frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG(bf, False)
             frm.ShowDialog()
@@ -211,6 +213,7 @@ Partial Public Class frm_POS_TOUCH
                         ' Cancelling leaves the search text in place, because clearing happens
                         ' only at the end of a handled entry.
                         If dialog.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                            dialog.Dispose()
                             Exit Sub
                         End If
                         tempQUANTITY = dialog.CHOSED_VALUE
@@ -244,6 +247,7 @@ Partial Public Class frm_POS_TOUCH
             If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence()
             End If
+            dialog.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -307,6 +311,7 @@ Partial Public Class frm_POS_TOUCH
             Else
                 MessageBox.Show(frm.m_bw_ErrMess, MSG_CAP_ERROR, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
