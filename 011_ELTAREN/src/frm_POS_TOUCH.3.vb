@@ -24,7 +24,7 @@ Partial Public Class frm_POS_TOUCH
             ' Action 719 must return two tables. The first holds the groups with AGT_NAME, AGT_ID
             ' and PP_OZNAKA, and the second holds the articles keyed by AGT_ID. ShowDialog blocks
             ' until the fetch form closes.
-            Dim frm As New frm_BASE_DB_Get
+            Using frm As New frm_BASE_DB_Get
             frm.SetAction(719, Nothing)
             frm.ShowDialog()
             ' On failure the tabs were already cleared above, so every tab stays hidden and empty
@@ -235,9 +235,9 @@ Partial Public Class frm_POS_TOUCH
                 ' The error text comes from the fetch form itself.
                 MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here
-            ' after both the success and error branches.
-            frm.Dispose()
+            ' A form shown with ShowDialog is not disposed when it closes, so the Using block
+            ' disposes it after both branches, and also when an exception leaves the block.
+            End Using
 
         Catch ex As Exception
             ' Only the exception message is shown. The tabs may be left partly filled if the
@@ -303,10 +303,10 @@ Partial Public Class frm_POS_TOUCH
     End Sub
 
     ''' <summary>
-    ''' Only panels 0 to 19 are wired to this handler. Panels 20 to 34 are laid out only by the
-    ''' explicit calls at the end of SetArticleListIntoTabs.
+    ''' All panels 0 to 34 are wired to this handler. They are also laid out by the explicit
+    ''' calls at the end of SetArticleListIntoTabs.
     ''' </summary>
-    Private Sub Panel_Artikli_Resize(sender As Object, e As EventArgs) Handles Panel_UTC_0.Resize, Panel_UTC_1.Resize, Panel_UTC_2.Resize, Panel_UTC_3.Resize, Panel_UTC_4.Resize, Panel_UTC_5.Resize, Panel_UTC_6.Resize, Panel_UTC_7.Resize, Panel_UTC_8.Resize, Panel_UTC_9.Resize, Panel_UTC_10.Resize, Panel_UTC_11.Resize, Panel_UTC_12.Resize, Panel_UTC_13.Resize, Panel_UTC_14.Resize, Panel_UTC_15.Resize, Panel_UTC_16.Resize, Panel_UTC_17.Resize, Panel_UTC_18.Resize, Panel_UTC_19.Resize
+    Private Sub Panel_Artikli_Resize(sender As Object, e As EventArgs) Handles Panel_UTC_0.Resize, Panel_UTC_1.Resize, Panel_UTC_2.Resize, Panel_UTC_3.Resize, Panel_UTC_4.Resize, Panel_UTC_5.Resize, Panel_UTC_6.Resize, Panel_UTC_7.Resize, Panel_UTC_8.Resize, Panel_UTC_9.Resize, Panel_UTC_10.Resize, Panel_UTC_11.Resize, Panel_UTC_12.Resize, Panel_UTC_13.Resize, Panel_UTC_14.Resize, Panel_UTC_15.Resize, Panel_UTC_16.Resize, Panel_UTC_17.Resize, Panel_UTC_18.Resize, Panel_UTC_19.Resize, Panel_UTC_20.Resize, Panel_UTC_21.Resize, Panel_UTC_22.Resize, Panel_UTC_23.Resize, Panel_UTC_24.Resize, Panel_UTC_25.Resize, Panel_UTC_26.Resize, Panel_UTC_27.Resize, Panel_UTC_28.Resize, Panel_UTC_29.Resize, Panel_UTC_30.Resize, Panel_UTC_31.Resize, Panel_UTC_32.Resize, Panel_UTC_33.Resize, Panel_UTC_34.Resize
         Try
             ' The sender is taken as a Panel without a check. This handler is meant only for the
             ' panel Resize events listed above.
@@ -354,6 +354,36 @@ Partial Public Class frm_POS_TOUCH
                     ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_18, Panel)
                 Case "Panel_UTC_19"
                     ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_19, Panel)
+                Case "Panel_UTC_20"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_20, Panel)
+                Case "Panel_UTC_21"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_21, Panel)
+                Case "Panel_UTC_22"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_22, Panel)
+                Case "Panel_UTC_23"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_23, Panel)
+                Case "Panel_UTC_24"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_24, Panel)
+                Case "Panel_UTC_25"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_25, Panel)
+                Case "Panel_UTC_26"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_26, Panel)
+                Case "Panel_UTC_27"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_27, Panel)
+                Case "Panel_UTC_28"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_28, Panel)
+                Case "Panel_UTC_29"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_29, Panel)
+                Case "Panel_UTC_30"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_30, Panel)
+                Case "Panel_UTC_31"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_31, Panel)
+                Case "Panel_UTC_32"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_32, Panel)
+                Case "Panel_UTC_33"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_33, Panel)
+                Case "Panel_UTC_34"
+                    ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_34, Panel)
             End Select
         Catch ex As Exception
             ' Layout errors are reported but do not stop later resize events.
