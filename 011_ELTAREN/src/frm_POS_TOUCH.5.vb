@@ -177,6 +177,7 @@ Partial Public Class frm_POS_TOUCH
                     Else
                         SetData = False
                     End If
+                    frmH.Dispose()
                 Catch ex As Exception
                     SetData = False
                 End Try
@@ -292,6 +293,7 @@ Partial Public Class frm_POS_TOUCH
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
     End Function
 

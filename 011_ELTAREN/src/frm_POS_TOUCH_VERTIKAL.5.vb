@@ -158,6 +158,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                         ' Cancelling the keypad stops the close.
                         SetData = False
                     End If
+                    frm.Dispose()
                 Catch ex As Exception
                     SetData = False
                 End Try
@@ -261,6 +262,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
 
 
