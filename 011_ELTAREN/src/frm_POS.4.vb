@@ -41,12 +41,13 @@ Partial Public Class frm_POS
             ' Version 0 sums the grid rows directly; other versions take totals from the bill's
             ' tax recapitulation. ClearData sets version 1.
             If m_Bill.BL_VERSION = 0 Then
+                m_Bill.BL_IS_PP_MARZA = False
                 For x = 0 To grdStavke.Rows.Count - 1
                     If Not GetValue(grdStavke.Rows(x), "DELETED") Then
                         dTotal = dTotal + GetValue(grdStavke.Rows(x), "TOTAL")
 
                         ' Margin-taxed rows add to the total but carry no PDV or PNP here; the
-                        ' bill flag is only ever set to True in this loop.
+                        ' bill flag is cleared before this loop and set again here.
                         If GetValue(grdStavke.Rows(x), "HAVE_PP_MARZA") Then
                             m_Bill.BL_IS_PP_MARZA = True
                         Else

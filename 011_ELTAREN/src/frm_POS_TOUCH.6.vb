@@ -96,6 +96,7 @@ Partial Public Class frm_POS_TOUCH
             '''''''' UKUPAN PDV IZ STAVKI 
 
             If m_Bill.BL_VERSION = 0 Then
+                m_Bill.BL_IS_PP_MARZA = False
                 For i = 0 To grdStavke.Rows.Count - 1
                     If Not mod_Global.GetValue(grdStavke.Rows(i), "DELETED") Then
 
@@ -195,6 +196,7 @@ Partial Public Class frm_POS_TOUCH
                             dKolicina = .CHOSED_VALUE
                         Else
                             ' Cancelling the prompt leaves the bill unchanged.
+                            .Dispose()
                             Exit Sub
                         End If
                         .Dispose()
@@ -224,6 +226,7 @@ Partial Public Class frm_POS_TOUCH
             txtSearch.Focus()
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
