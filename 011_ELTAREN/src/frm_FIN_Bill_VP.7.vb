@@ -261,7 +261,7 @@ Partial Public Class frm_FIN_Bill_VP
         Dim oItem As BASE_IMPUT
         Dim Index As Integer
 
-        ' With no list item selected, the description cell keeps its own text and the row is not
+        ' With no list item selected, the typed text is kept as the description and the row is not
         ' recalculated.
         If e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
             Dim arr As Infragistics.Win.IValueList = e.Cell.Column.ValueList
@@ -275,7 +275,7 @@ Partial Public Class frm_FIN_Bill_VP
                     oArtical = New FIN_Artical(ID)
                 End If
             ElseIf arr.SelectedItemIndex = -1 Then
-                Row.Cells("OPIS").Value = Row.Cells("OPIS").Text
+                Row.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
             arr = Nothing

@@ -76,10 +76,10 @@ Partial Public Class frm_POS
                     End If
 
                 End If
-            ' The typed text matched no list entry, so the OPIS text is committed as its value and
-            ' no article is set.
+            ' The typed text matched no list entry, so it is kept as the OPIS value and no article
+            ' is set.
             ElseIf .SelectedItemIndex = -1 Then
-                row.Cells("OPIS").Value = row.Cells("OPIS").Text
+                row.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With

@@ -387,7 +387,7 @@ Partial Public Class frm_POS_TOUCH
             ' Text typed with no list match is kept as the description, and the bill is not
             ' recalculated.
             ElseIf .SelectedItemIndex = -1 Then
-                Row.Cells("OPIS").Value = Row.Cells("OPIS").Text
+                Row.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With

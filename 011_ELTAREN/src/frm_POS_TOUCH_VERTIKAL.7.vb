@@ -358,7 +358,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             End If
 
         ElseIf vList.SelectedItemIndex = -1 Then 'usluge
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
 

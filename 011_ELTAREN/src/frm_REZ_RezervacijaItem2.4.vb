@@ -591,7 +591,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
             End If
 
         ElseIf ivl.SelectedItemIndex = -1 Then
-            r.Cells("OPIS").Value = r.Cells("OPIS").Text
+            r.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
         ivl = Nothing

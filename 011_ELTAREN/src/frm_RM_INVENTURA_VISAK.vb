@@ -827,7 +827,7 @@ Public Class frm_RM_INVENTURA_VISAK
 
                 End If
             ElseIf .SelectedItemIndex = -1 Then
-                myRow.Cells("OPIS").Value = myRow.Cells("OPIS").Text
+                myRow.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
 

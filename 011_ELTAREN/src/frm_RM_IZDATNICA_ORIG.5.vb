@@ -218,7 +218,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                 End If
 
             ElseIf .SelectedItemIndex = -1 Then  'its custom user value (opis)
-                oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+                oRow.Cells("OPIS").Value = e.Cell.Text
                 Return
             End If
         End With

@@ -400,7 +400,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
             If idValue <> 0 Then oArticle = New FIN_Artical(idValue, m_DODUMENT.SKLADISTE_ID)
         ElseIf List.SelectedItemIndex = -1 Then
             ' Text typed without picking a list item is kept and the row is not recalculated.
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Return
         End If
         List = Nothing

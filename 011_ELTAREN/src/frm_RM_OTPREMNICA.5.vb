@@ -164,7 +164,7 @@ Partial Public Class frm_RM_OTPREMNICA
             End If
 
         ElseIf oList.SelectedItemIndex = -1 Then
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Return
         End If
         oList = Nothing

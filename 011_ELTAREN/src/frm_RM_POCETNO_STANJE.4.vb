@@ -129,7 +129,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
 
             ' Closing the list without choosing an item keeps the typed text as the description.
             ElseIf .SelectedItemIndex = -1 Then
-                oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+                oRow.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
 

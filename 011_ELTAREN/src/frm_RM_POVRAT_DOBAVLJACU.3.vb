@@ -454,7 +454,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                 If article_id <> 0 Then artical = New FIN_Artical(article_id, m_DODUMENT.SKLADISTE_ID)
             ElseIf vlItem.SelectedItemIndex = -1 Then
                 ' Text that is not in the list is committed to OPIS, and the row is left unpriced.
-                oGridRow.Cells("OPIS").Value = oGridRow.Cells("OPIS").Text
+                oGridRow.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
 

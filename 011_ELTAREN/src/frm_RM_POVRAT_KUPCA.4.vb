@@ -390,7 +390,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             If intART_ID <> 0 Then oARTICAL = New FIN_Artical(intART_ID)
 
         ElseIf vl.SelectedItemIndex = -1 Then
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
         vl = Nothing

@@ -207,7 +207,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             ' ID 0 leaves oArticle Nothing, so SetRow only recalculates the row.
             If _ID <> 0 Then oArticle = New FIN_Artical(_ID)
         ElseIf oValueList.SelectedItemIndex = -1 Then
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
         oValueList = Nothing

@@ -374,7 +374,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 oArtical = New FIN_Artical(iArticalID, m_DODUMENT.SKLADISTE_ID)
             End If
         ElseIf add.SelectedItemIndex = -1 Then
-            oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+            oRow.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
 

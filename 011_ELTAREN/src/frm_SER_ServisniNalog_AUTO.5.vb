@@ -442,7 +442,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             ' recalculation happens.
             ElseIf .SelectedItemIndex = -1 Then
                 'IS NEW
-                rRet.Cells("OPIS").Value = rRet.Cells("OPIS").Text
+                rRet.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With

@@ -255,7 +255,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
             ' Free text not in the list is kept as the description, and no article is set.
             ElseIf .SelectedItemIndex = -1 Then 'Ako je nova
-                oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+                oRow.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With

@@ -408,7 +408,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     oArticle = New FIN_Artical(itemID)
                 End If
             ElseIf .SelectedItemIndex = -1 Then
-                oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Text
+                oRow.Cells("OPIS").Value = e.Cell.Text
                 Exit Sub
             End If
         End With

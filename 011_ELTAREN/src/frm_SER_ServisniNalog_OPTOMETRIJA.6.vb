@@ -77,7 +77,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
         Dim idx As Integer
 
         Dim vl As IValueList = e.Cell.Column.ValueList
-        ' Index -1 means the typed text matched no list item. Only OPIS then gets its displayed
+        ' Index -1 means the typed text matched no list item. Only OPIS then gets the typed
         ' text committed as its value, and the row is not refilled.
         If vl.SelectedItemIndex > -1 Then
             imp = vl.GetValue(e.Cell.Text, idx)
@@ -87,7 +87,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             If artID Then art = New FIN_Artical(artID)
         ElseIf vl.SelectedItemIndex = -1 Then
 
-            r.Cells("OPIS").Value = r.Cells("OPIS").Text
+            r.Cells("OPIS").Value = e.Cell.Text
             Exit Sub
         End If
         vl = Nothing
