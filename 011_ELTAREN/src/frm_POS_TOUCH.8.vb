@@ -217,7 +217,7 @@ Partial Public Class frm_POS_TOUCH
     End Sub
 
     ''' <summary>
-    ''' Exceptions from deleting a row are swallowed without a message.
+    ''' Exceptions from deleting a row are shown to the user in a message.
     ''' </summary>
     Private Sub grdStavke_ClickCellButton(sender As Object, e As CellEventArgs) Handles grdStavke.ClickCellButton
         Try
@@ -225,6 +225,7 @@ Partial Public Class frm_POS_TOUCH
                 Call Option_ActiveStavkaDelete()
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
