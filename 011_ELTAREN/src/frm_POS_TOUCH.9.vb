@@ -277,7 +277,7 @@ Partial Public Class frm_POS_TOUCH
         Try
             InitializeComponent()
             ' The mode is set before the info labels and article tabs are filled. Any exception
-            ' here is swallowed, leaving the form as far as it got.
+            ' here is shown, leaving the form as far as it got.
             SetMode(3)
             Me.DisplayFiskalizacijaInfo()
             Me.SetNacinPlacanjaInfo()
@@ -286,6 +286,7 @@ Partial Public Class frm_POS_TOUCH
             Me.SetSkeners()
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -318,7 +319,7 @@ Partial Public Class frm_POS_TOUCH
     End Sub
 
     ''' <summary>
-    ''' Any exception is swallowed, so a failing step skips every step after it without a message.
+    ''' Any exception is shown, and a failing step skips every step after it.
     ''' </summary>
     Public Sub ReloadALLSettings()
 
@@ -335,6 +336,7 @@ Partial Public Class frm_POS_TOUCH
             Init_Config_Maloprodaja()
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -369,7 +371,7 @@ Partial Public Class frm_POS_TOUCH
     Private Sub OnBarcodeEvent(ByVal eventType As Short, ByRef pscanData As String)
         Try
             Dim sBarCode As String = GetBetween(pscanData, "<datalabel>", "</datalabel>")
-            sBarCode = GetAsciFromHexSting(sBarCode) & vbCrLf   'nakon stavljamo enter odnosno prelazimo u novi red
+            sBarCode = EscapeSendKeys(GetAsciFromHexSting(sBarCode)) & vbCrLf   'nakon stavljamo enter odnosno prelazimo u novi red
 
             ' SendWait returns only after the keys have been processed, so the code and its Enter
             ' land before anything else runs.
@@ -388,7 +390,7 @@ Partial Public Class frm_POS_TOUCH
     Public Shared Function GetBetween(ByVal [this] As String, ByVal before As String, ByVal after As String) As String
         Dim start As Integer = [this].IndexOf(before)
         Dim finish As Integer = start + before.Length
-        Dim [end] As Integer = [this].IndexOf(after, finish)
+        Dim [end] As Integer = If(start = -1, -1, [this].IndexOf(after, finish))
 
         If start = -1 OrElse [end] = -1 Then
             Return ""
@@ -417,6 +419,18 @@ Partial Public Class frm_POS_TOUCH
         Catch ex As Exception
         End Try
         Return sOutput
+    End Function
+
+    Private Shared Function EscapeSendKeys(ByVal sText As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In sText
+            If "+^%~(){}[]".IndexOf(c) >= 0 Then
+                sb.Append("{"c).Append(c).Append("}"c)
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
     End Function
 
     Private Sub btnR1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_H3_R1.Click

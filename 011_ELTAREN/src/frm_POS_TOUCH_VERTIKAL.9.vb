@@ -429,7 +429,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
     Public Shared Function GetBetween(ByVal [this] As String, ByVal before As String, ByVal after As String) As String
         Dim startIndex As Integer = [this].IndexOf(before)
         Dim endIndex As Integer = startIndex + before.Length
-        Dim nextIndex As Integer = [this].IndexOf(after, endIndex)
+        Dim nextIndex As Integer = If(startIndex = -1, -1, [this].IndexOf(after, endIndex))
         If startIndex = -1 OrElse nextIndex = -1 Then
             Return ""
         End If
