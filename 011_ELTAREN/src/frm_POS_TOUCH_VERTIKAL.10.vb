@@ -112,6 +112,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 frm.StartPrint_KONOBAR_TISAK_RACUNA(m_Bill)
 
                 frm.ShowDialog()
+                frm.Dispose()
 
                 If varConfig_FISKALIZACIJA.AUTO_LADICA_OPEN Then
                     btnLadica_Click(Nothing, Nothing)
@@ -506,7 +507,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION & vbNewLine & G_PP_Description
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 Me.lbl_napomena.Text = m_Bill.DESCRIPTION
-            Else
+            ElseIf m_Bill.PP_IZNOS <= 0 Then
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Replace(G_PP_Description, "")
                 m_Bill.DESCRIPTION = m_Bill.DESCRIPTION.Trim
                 Me.lbl_napomena.Text = m_Bill.DESCRIPTION
