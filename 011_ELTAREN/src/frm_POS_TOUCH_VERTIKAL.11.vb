@@ -39,6 +39,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 frm_FORM.Dispose()
 
             End If
+            frm_HELP.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -257,6 +258,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                             AddArticle(tryART.ArticleID, Quantity, False, -1)
                         Else
                             ' On cancel, nothing is added and the search text is kept.
+                            FormNumeric.Dispose()
                             Exit Sub
                         End If
                         FormNumeric.Dispose()
@@ -372,6 +374,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             Else
                 MessageBox.Show(frmBaseGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            frmBaseGet.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
