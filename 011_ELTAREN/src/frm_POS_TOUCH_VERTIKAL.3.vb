@@ -39,7 +39,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             Dim v_agt_name As String
             Dim v_agt_id As Integer
 
-            Dim n_frm As New frm_BASE_DB_Get
+            Using n_frm As New frm_BASE_DB_Get
 
             n_frm.SetAction(719, Nothing)
             n_frm.ShowDialog()
@@ -132,9 +132,8 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 UltraTabControl_Artikli_Resize(Nothing, Nothing)
 
                 ' All 35 panels are laid out explicitly here, including ones no group filled.
-                ' Filling a panel does not by itself raise Resize. Also, only panels 0 to 19 are
-                ' wired to Panel_Artikli_Resize, so this is the only layout pass that panels 20 to
-                ' 34 get.
+                ' Filling a panel does not by itself raise Resize, so this pass lays them out
+                ' after every load.
                 ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_0, Panel_UTC_0)
                 ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_1, Panel_UTC_1)
                 ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_2, Panel_UTC_2)
@@ -177,7 +176,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 MessageBox.Show(n_frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
-            n_frm.Dispose()
+            End Using
 
         Catch ex As Exception
             ' The exception is shown and not rethrown, so the caller carries on with whatever tabs
@@ -240,10 +239,9 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
         End Try
     End Sub
     ''' <summary>
-    ''' Lays out the buttons again when one of panels 0 to 19 changes size. Panels 20 to 34 are not
-    ''' in the Handles list and get laid out only from SetArticleListIntoTabs.
+    ''' Lays out the buttons again when one of panels 0 to 34 changes size.
     ''' </summary>
-    Private Sub Panel_Artikli_Resize(sender As Object, e As EventArgs) Handles Panel_UTC_0.Resize, Panel_UTC_1.Resize, Panel_UTC_2.Resize, Panel_UTC_3.Resize, Panel_UTC_4.Resize, Panel_UTC_5.Resize, Panel_UTC_6.Resize, Panel_UTC_7.Resize, Panel_UTC_8.Resize, Panel_UTC_9.Resize, Panel_UTC_10.Resize, Panel_UTC_11.Resize, Panel_UTC_12.Resize, Panel_UTC_13.Resize, Panel_UTC_14.Resize, Panel_UTC_15.Resize, Panel_UTC_16.Resize, Panel_UTC_17.Resize, Panel_UTC_18.Resize, Panel_UTC_19.Resize
+    Private Sub Panel_Artikli_Resize(sender As Object, e As EventArgs) Handles Panel_UTC_0.Resize, Panel_UTC_1.Resize, Panel_UTC_2.Resize, Panel_UTC_3.Resize, Panel_UTC_4.Resize, Panel_UTC_5.Resize, Panel_UTC_6.Resize, Panel_UTC_7.Resize, Panel_UTC_8.Resize, Panel_UTC_9.Resize, Panel_UTC_10.Resize, Panel_UTC_11.Resize, Panel_UTC_12.Resize, Panel_UTC_13.Resize, Panel_UTC_14.Resize, Panel_UTC_15.Resize, Panel_UTC_16.Resize, Panel_UTC_17.Resize, Panel_UTC_18.Resize, Panel_UTC_19.Resize, Panel_UTC_20.Resize, Panel_UTC_21.Resize, Panel_UTC_22.Resize, Panel_UTC_23.Resize, Panel_UTC_24.Resize, Panel_UTC_25.Resize, Panel_UTC_26.Resize, Panel_UTC_27.Resize, Panel_UTC_28.Resize, Panel_UTC_29.Resize, Panel_UTC_30.Resize, Panel_UTC_31.Resize, Panel_UTC_32.Resize, Panel_UTC_33.Resize, Panel_UTC_34.Resize
 
         Try
             ' The panel is matched by its Name string, so renaming a panel in the designer
@@ -271,6 +269,21 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 Case "Panel_UTC_17" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_17, pnl)
                 Case "Panel_UTC_18" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_18, pnl)
                 Case "Panel_UTC_19" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_19, pnl)
+                Case "Panel_UTC_20" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_20, pnl)
+                Case "Panel_UTC_21" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_21, pnl)
+                Case "Panel_UTC_22" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_22, pnl)
+                Case "Panel_UTC_23" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_23, pnl)
+                Case "Panel_UTC_24" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_24, pnl)
+                Case "Panel_UTC_25" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_25, pnl)
+                Case "Panel_UTC_26" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_26, pnl)
+                Case "Panel_UTC_27" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_27, pnl)
+                Case "Panel_UTC_28" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_28, pnl)
+                Case "Panel_UTC_29" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_29, pnl)
+                Case "Panel_UTC_30" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_30, pnl)
+                Case "Panel_UTC_31" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_31, pnl)
+                Case "Panel_UTC_32" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_32, pnl)
+                Case "Panel_UTC_33" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_33, pnl)
+                Case "Panel_UTC_34" : ArtTab_API_RedisplayButtonsBasedOnResize(btnArticleArray_TAB_34, pnl)
             End Select
 
         Catch ex As Exception
