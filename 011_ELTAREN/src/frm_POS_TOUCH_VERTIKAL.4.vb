@@ -110,7 +110,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                 Dim NEWTouchButtonInfo As cls_TouchButtonInfo = GetArticleButtonDisplayInfo((sumButtonPanel2), AddedBoolean, AccessibleDesc)
                 arr_btn.Appearance.FontData.SizeInPoints = NEWTouchButtonInfo.FontSize
                 If NEWTouchButtonInfo.FontBoolean Then
-                    arr_btn.Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.False
+                    arr_btn.Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
                 Else
                     arr_btn.Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.False
                 End If
