@@ -63,8 +63,8 @@ Partial Public Class FIN_Bill
                     PNP_osnovica = PDV_osnovica
                 Else
 
-                    ' A sale below purchase price has no margin, so it adds no VAT and no base.
-                    If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA Then
+                    ' A sale below purchase price plus PN has no margin, so it adds no VAT and no base.
+                    If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA + pn Then
 
                         PDV_Iznos = 0
                         PDV_osnovica = 0
@@ -211,7 +211,7 @@ Partial Public Class FIN_Bill
                         PNP_osnovica = PDV_osnovica
                     Else
 
-                        If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA Then
+                        If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA + BA_PN Then
 
                             PDV_Iznos = 0
                             PDV_osnovica = 0
@@ -322,7 +322,7 @@ Partial Public Class FIN_Bill
                     PNP_osnovica = PDV_osnovica
                 Else
 
-                    If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA Then
+                    If BA_MPC_WITH_DISCOUNT < BA_PP_MARZA_NABAVNA_CIJENA + pn Then
 
                         PDV_Iznos = 0
                         PDV_osnovica = 0

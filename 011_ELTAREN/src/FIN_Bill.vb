@@ -544,7 +544,7 @@ Partial Public Class FIN_Bill
                 ' sum of rounded rows. Example: 3 x 2.499 = 7.497 adds 7.50.
                 BL_VRIJEDNOST_DOKUMENTA += mod_Functions.RoundDecimal((mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") * mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_COUNT")), 2)
                 If IS_PP_MARZA = True Then
-                    If mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") > mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_PP_MARZA_NABAVNA_CIJENA") Then
+                    If mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") > mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_PP_MARZA_NABAVNA_CIJENA") + BA_PN_ Then
                         BL_PP_MARZA_IZNOS_DOKUMENTA += mod_Functions.RoundDecimal((mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_COUNT") * (mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT") - mod_Global.GetValue(Me.dtArticals.Rows(i), "BA_PP_MARZA_NABAVNA_CIJENA") - BA_PN_) * mod_Global.GetValue(Me.dtArticals.Rows(i), "TAX_VALUE")) / (mod_Global.GetValue(Me.dtArticals.Rows(i), "TAX_VALUE") + 100), 2)
                     End If
                 Else

@@ -292,10 +292,10 @@ Partial Public Class frm_FIN_Bill_MP
                     dTotal = dTotal + RoundDecimal(GetValue(grdStavke.Rows(IntCnt), "TOTAL_MPC"), 2)
                     If GetValue(grdStavke.Rows(IntCnt), "HAVE_PP_MARZA") Then 'if True 
                         m_Bill.BL_IS_PP_MARZA = True
-                        If GetValue(grdStavke.Rows(IntCnt), "MPC_RABAT") > GetValue(grdStavke.Rows(IntCnt), "PP_MARZA_NABAVNA_CIJENA") Then
+                        If GetValue(grdStavke.Rows(IntCnt), "MPC_RABAT") > GetValue(grdStavke.Rows(IntCnt), "PP_MARZA_NABAVNA_CIJENA") + GetValue(grdStavke.Rows(IntCnt), "ART_PN") Then
                             ' Margin-scheme VAT is charged only on the margin above purchase price
                             ' and deposit, and only when the discounted price exceeds the purchase
-                            ' price. Example: qty 2, MPC_RABAT 150, purchase 100, ART_PN 0, PDV 25
+                            ' price plus the deposit. Example: qty 2, MPC_RABAT 150, purchase 100, ART_PN 0, PDV 25
                             ' gives 2*50*25/125 = 20.00.
                             dPDV = dPDV + RoundDecimal((((GetValue(grdStavke.Rows(IntCnt), "QUANTITY") * (GetValue(grdStavke.Rows(IntCnt), "MPC_RABAT") - GetValue(grdStavke.Rows(IntCnt), "PP_MARZA_NABAVNA_CIJENA") - GetValue(grdStavke.Rows(IntCnt), "ART_PN"))) * GetValue(grdStavke.Rows(IntCnt), "PDV")) / (GetValue(grdStavke.Rows(IntCnt), "PDV") + 100)), 2)
                         End If

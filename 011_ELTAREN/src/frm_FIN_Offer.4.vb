@@ -290,9 +290,9 @@ Partial Public Class frm_FIN_Offer
 
                     If GetValue(grdStavke.Rows(i), "HAVE_PP_MARZA") Then
                         m_IS_PP_MARZA = True
-                        ' VAT applies only to a positive margin over the purchase price. Selling
-                        ' at or below it adds no VAT.
-                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        ' VAT applies only to a positive margin over the purchase price and
+                        ' ART_PN. Selling at or below it adds no VAT.
+                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + NAB_CJENA Then
                             ' VAT is taken out of the gross margin, e.g. qty 1, price 125,
                             ' purchase 100, PDV 25: 25 × 25 / 125 = 5.00.
                             dPDV = dPDV + RoundDecimal((RoundDecimal(GetValue(grdStavke.Rows(i), "QUANTITY") * ((GetValue(grdStavke.Rows(i), "MPC_RABAT") - GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA")) - NAB_CJENA), 2) * GetValue(grdStavke.Rows(i), "PDV")) / (GetValue(grdStavke.Rows(i), "PDV") + 100), 2)

@@ -337,10 +337,10 @@ Partial Public Class frm_POS
 
                     If GetValue(grdStavke.Rows(i), "HAVE_PP_MARZA") Then
                         m_Bill.BL_IS_PP_MARZA = True
-                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + dArtPN Then
                             ' For margin-scheme items, VAT is taken only from the margin above the
                             ' purchase price, net of the deposit. When the price does not exceed
-                            ' the purchase price, no VAT is added.
+                            ' the purchase price plus the deposit, no VAT is added.
                             dPDV += RoundDecimal(GetValue(grdStavke.Rows(i), "QUANTITY") * (GetValue(grdStavke.Rows(i), "MPC_RABAT") - GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") - dArtPN) * GetValue(grdStavke.Rows(i), "PDV") / (GetValue(grdStavke.Rows(i), "PDV") + 100), 2)
                         End If
 

@@ -33,9 +33,9 @@ Partial Public Class frm_POS_TOUCH
                     If mod_Global.GetValue(grdStavke.Rows(i), "HAVE_PP_MARZA") Then
                         m_Bill.BL_IS_PP_MARZA = True
 
-                        ' When the discounted price does not exceed the purchase price, the row
-                        ' adds no tax.
-                        If mod_Global.GetValue(grdStavke.Rows(i), "MPC_RABAT") > mod_Global.GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        ' When the discounted price does not exceed the purchase price plus
+                        ' ART_PN, the row adds no tax.
+                        If mod_Global.GetValue(grdStavke.Rows(i), "MPC_RABAT") > mod_Global.GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + mod_Global.GetValue(grdStavke.Rows(i), "ART_PN") Then
                             ' Margin-scheme tax is taken only from the margin above the purchase
                             ' price, less ART_PN. It is extracted from a gross amount, so the rate
                             ' is divided by rate+100. Example: quantity 1, MPC_RABAT 125, purchase

@@ -33,12 +33,12 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                     If CBool(GetValue(grdStavke.Rows(i), "HAVE_PP_MARZA")) Then
                         m_Bill.BL_IS_PP_MARZA = True
                         'ako je popust veci od MARZE PDV se obracunava ras nije nego se prenosi na kupca
-                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") Then
+                        If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + dNabavna Then
                             ' Margin-scheme line: VAT is taken out of the gross amount only for
                             ' the part of the discounted price above PP_MARZA_NABAVNA_CIJENA and
                             ' ART_PN. E.g. qty 1, MPC_RABAT 150, margin cost 100, ART_PN 0, PDV 25
-                            ' gives 50*25/125 = 10. If the price does not exceed the margin cost,
-                            ' the line adds no VAT.
+                            ' gives 50*25/125 = 10. If the price does not exceed the margin cost
+                            ' plus ART_PN, the line adds no VAT.
                             dPDV += RoundDecimal((GetValue(grdStavke.Rows(i), "QUANTITY") * (GetValue(grdStavke.Rows(i), "MPC_RABAT") - GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") - dNabavna) * GetValue(grdStavke.Rows(i), "PDV")) / (GetValue(grdStavke.Rows(i), "PDV") + 100), 2)
                         End If
                     Else
@@ -89,6 +89,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             ' Only version 0 bills are summed from the grid rows. Other versions take taxes, base,
             ' discount and ART_PN from the bill's tax recap of the data source.
             If m_Bill.BL_VERSION = 0 Then
+                m_Bill.BL_IS_PP_MARZA = False
 
 
                 For i = 0 To CInt(grdStavke.Rows.Count - 1)
@@ -169,6 +170,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                         dCount2 = frm_Help.CHOSED_VALUE
                     Else
                         ' Cancelling the quantity dialog leaves the bill unchanged.
+                        frm_Help.Dispose()
                         Exit Sub
                     End If
                     frm_Help.Dispose()
@@ -188,7 +190,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             Recalculate_Bill()
             txtSearch.Focus()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 #End Region
