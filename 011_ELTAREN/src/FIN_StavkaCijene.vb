@@ -77,7 +77,7 @@ Friend Module FIN_StavkaCijene
         Dim dQty As Double = oRow.Cells("QUANTITY").Value
         If CBool(GetValue(oRow, "HAVE_PP_MARZA")) AndAlso CDbl(oRow.Cells("MPC_RABAT").Value) > CDbl(oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value) Then
             ' margin scheme: tax only on the margin over the purchase price
-            oRow.Cells("PRICE_RABAT").Value = (CDbl(oRow.Cells("MPC_RABAT").Value) - CDbl(oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value) - dPN) * CDbl(oRow.Cells("PDV").Value) / (CDbl(oRow.Cells("PDV").Value) + 100)
+            oRow.Cells("PRICE_RABAT").Value = CDbl(oRow.Cells("MPC_RABAT").Value) - (CDbl(oRow.Cells("MPC_RABAT").Value) - CDbl(oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value) - dPN) * CDbl(oRow.Cells("PDV").Value) / (CDbl(oRow.Cells("PDV").Value) + 100)
         Else
             oRow.Cells("PRICE_RABAT").Value = CDbl(oRow.Cells("PRICE").Value) * (1 - (CDbl(oRow.Cells("RABAT").Value) / 100))
         End If

@@ -314,12 +314,12 @@ Partial Public Class frm_FIN_Bill_MP
                 oRow.Cells("RED").Value = grdStavke.Rows.Count
             End If
 
-            ' Margin-taxed row: PRICE_RABAT is (MPC_RABAT - purchase price - ART_PN) * PDV / (100
-            ' + PDV), e.g. 150, 100, 0 and 25 give 50 * 25 / 125 = 10.00. If the sale price does
-            ' not exceed the purchase price, the whole MPC_RABAT is used instead.
+            ' Margin-taxed row: PRICE_RABAT is MPC_RABAT less (MPC_RABAT - purchase price - ART_PN) *
+            ' PDV / (100 + PDV), e.g. 150, 100, 0 and 25 give 150 - 10.00 = 140.00. If the sale price does
+            ' not exceed the purchase price plus ART_PN, the whole MPC_RABAT is used instead.
             If CBool(oRow.Cells("HAVE_PP_MARZA").Value) Then
-                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value Then
-                    oRow.Cells("PRICE_RABAT").Value = (oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value / (oRow.Cells("PDV").Value + 100)
+                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value + GetValue(oRow, "ART_PN") Then
+                    oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value - (oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value / (oRow.Cells("PDV").Value + 100)
                 Else
                     oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value
                 End If

@@ -407,15 +407,15 @@ Partial Public Class frm_POS
 
             If oRow.Cells("HAVE_PP_MARZA").Value Then
 
-                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value Then
+                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value + GetValue(oRow, "ART_PN") Then
 
-                    ' Margin-taxed line: the net price is the VAT contained in the margin over
-                    ' purchase cost, less deposit. Example: MPC_RABAT 150, cost 100, ART_PN 0, PDV
-                    ' 25 gives 50 × 25 / 125 = 10.
-                    oRow.Cells("PRICE_RABAT").Value = ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
+                    ' Margin-taxed line: the net price is the price less the VAT contained in the
+                    ' margin over purchase cost, less deposit. Example: MPC_RABAT 150, cost 100,
+                    ' ART_PN 0, PDV 25 gives a VAT of 50 × 25 / 125 = 10 and a net price of 140.
+                    oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value - ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
                 Else
-                    ' When the selling price does not exceed cost, there is no margin, so the
-                    ' discounted price is used as it stands.
+                    ' When the selling price does not exceed cost plus deposit, there is no margin,
+                    ' so the discounted price is used as it stands.
                     oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value
                 End If
 

@@ -237,11 +237,11 @@ Partial Public Class frm_POS_TOUCH
             End If
 
             If CBool(oRow.Cells("HAVE_PP_MARZA").Value) Then
-                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value Then
-                    ' Under the margin scheme the result depends only on the amount above the
+                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value + GetValue(oRow, "ART_PN") Then
+                    ' Under the margin scheme the VAT depends only on the amount above the
                     ' purchase price. Example: MPC_RABAT 125, purchase 25, ART_PN 0, PDV 25 gives
-                    ' 100 * 25 / 125 = 20.00.
-                    oRow.Cells("PRICE_RABAT").Value = ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
+                    ' a VAT of 100 * 25 / 125 = 20.00 and a net price of 105.00.
+                    oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value - ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
                 Else
                     oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value
                 End If

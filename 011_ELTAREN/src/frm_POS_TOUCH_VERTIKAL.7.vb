@@ -53,6 +53,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                     If oForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = oForm.CHOSED_VALUE.Trim
                     End If
+                    oForm.Dispose()
                 End If
 
                 If oArticle.PP_IZNOS > 0 Then
@@ -219,14 +220,14 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             End If
 
             If oRow.Cells("HAVE_PP_MARZA").Value Then
-                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value Then
+                If oRow.Cells("MPC_RABAT").Value > oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value + GetValue(oRow, "ART_PN") Then
                     ' Under the margin scheme, only the amount above the purchase price and
                     ' deposit is taxed. For example, MPC_RABAT 150, purchase price 100, deposit 0
-                    ' and PDV 25 give 50 * 25 / 125 = 10.
-                    oRow.Cells("PRICE_RABAT").Value = ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
+                    ' and PDV 25 give a tax of 50 * 25 / 125 = 10 and a net price of 140.
+                    oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value - ((oRow.Cells("MPC_RABAT").Value - oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value - GetValue(oRow, "ART_PN")) * oRow.Cells("PDV").Value) / (oRow.Cells("PDV").Value + 100)
                 Else
-                    ' When there is no margin above the purchase price, the discounted retail
-                    ' price is used as it is.
+                    ' When there is no margin above the purchase price and deposit, the discounted
+                    ' retail price is used as it is.
                     oRow.Cells("PRICE_RABAT").Value = oRow.Cells("MPC_RABAT").Value
                 End If
             Else
