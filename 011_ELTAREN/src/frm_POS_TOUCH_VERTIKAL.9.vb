@@ -257,6 +257,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                     bwFileSave = New System.ComponentModel.BackgroundWorker()
                     bwFileSave.RunWorkerAsync()
                 End If
+                frm.Dispose()
 
             End If
 
@@ -314,7 +315,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
     Sub ReloadALLSettings()
         Try
 
-            ' Any exception is swallowed, so a failing step skips every step after it.
+            ' Any exception is shown, and a failing step skips every step after it.
             LoadPostavkeLocal()
             Call Load_Postavke_RM()
             Call Init_Config_CERTIFIKAT()
@@ -326,7 +327,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             Call Init_Config_POS_printer_MAIN()
             Call Init_Config_Maloprodaja()
         Catch ex As Exception
-
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -412,6 +413,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
             Dim sData As String = GetBetween(pscanData, "<datalabel>", "</datalabel>")
 
             sData = GetAsciFromHexSting(sData)
+            sData = System.Text.RegularExpressions.Regex.Replace(sData, "[+^%~(){}\[\]]", "{$0}")
             sData += vbCrLf
 
             System.Windows.Forms.SendKeys.SendWait(sData)
@@ -484,6 +486,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                     IsChenged = True
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
