@@ -276,19 +276,21 @@ Partial Public Class frm_PROJ_Project
                     Dim sFileSource As String
                     Dim sFileDest As String
 
-                    ' Any exception ends the loop silently. Files copied before the error stay in
-                    ' place.
+                    ' A file that fails to copy is reported and the loop goes on with the next one.
+                    ' Any other exception ends the loop and is shown to the user.
                     For Each sFileSource In Directory.GetFiles(sNotePath, "*", SearchOption.AllDirectories)
                         ' Swapping the inquiry root for the project path keeps the subfolder
                         ' layout. For example, sNotePath\sub\a.pdf becomes <project
                         ' path>\sub\a.pdf.
                         sFileDest = sFileSource.Replace(sNotePath, sProjDocumentPath)
-                        Call CopyFile(sFileSource, sFileDest)
+                        Dim tCopy As ResultStruct = CopyFile(sFileSource, sFileDest)
+                        If tCopy.iCodeID <> 1 Then SHOW_EXCEPTION_MESSAGE(tCopy.sMessage)
                     Next
                 End If
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -314,6 +316,7 @@ Partial Public Class frm_PROJ_Project
                     Me.m_Project.UserAssignedID = frm.CHOSED_USER_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
