@@ -24,6 +24,7 @@ Partial Public Class frm_PROJ_Project
                 m_Project.GetProjectUsers()
                 Me.grdUsers.DataSource = m_Project.dtUsers
             End If
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -376,6 +377,7 @@ Partial Public Class frm_PROJ_Project
                     m_Project.COMPANY_ID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
