@@ -289,6 +289,8 @@ Partial Public Class frm_PROJ_Project
                                 mIncom.PAYMENT_TYPE_ID = AvansBill.PAYMENT_TYPE_ID
                                 mIncom.PRICE_NETTO = AvansBill.PRICE
                                 mIncom.PRICE_TAX = AvansBill.PDV
+                                mIncom.PROJ_ID = m_Project.ID
+                                mIncom.BILL_ID = AvansBill.ID
                                 mIncom.Insert()
 
                                 RefreshData()
