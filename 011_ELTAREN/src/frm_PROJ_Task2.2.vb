@@ -91,7 +91,7 @@ Partial Public Class frm_PROJ_Task2
             m_Task.PT_IS_CONFIRMED = cbPT_IS_CONFIRMED.Checked
 
         Catch ex As Exception
-            SHOW_EXCEPTION_MESSAGE(ex.Message)
+            Throw
         End Try
     End Sub
 
