@@ -233,6 +233,7 @@ Partial Public Class frm_PROJ_Task2
                 If oPath <> "" Then
                     Dim ofrm As New Global.DRATATO.frm_Base_DocumentLista(oPath)
                     ofrm.ShowDialog()
+                    ofrm.Dispose()
                     ' The document list can add or remove files, so the count is refreshed once it
                     ' closes.
                     Call CheckFiles()
