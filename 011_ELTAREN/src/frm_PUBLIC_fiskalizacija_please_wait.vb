@@ -298,7 +298,9 @@ Public Class frm_PUBLIC_fiskalizacija_please_wait
             If ProcessCanceled Then Return
 
 
-            MessageBox.Show(mod_Language.str_FiskPleaseWait_MsgBox_Ask_STOP, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If MessageBox.Show(mod_Language.str_FiskPleaseWait_MsgBox_Ask_STOP, "Info", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+                ProcessCanceled = True
+            End If
 
 
         Catch ex As Exception
@@ -392,8 +394,8 @@ Public Class frm_PUBLIC_fiskalizacija_please_wait
 
             End If
 
-            lbl_br_potp_racuna.Text = count_TOTAL
-            lbl_br_obradenih_racuna.Text = count_OK
+            lbl_br_potp_racuna.Text = count_OK
+            lbl_br_obradenih_racuna.Text = count_TOTAL
             lbl_br_error_racuna.Text = count_ERRORS
 
             lbl_progress_current_item.Refresh()
@@ -643,24 +645,27 @@ Public Class frm_PUBLIC_fiskalizacija_please_wait
                 ' count of the UTF-8 body.
                 webReq.ProtocolVersion = System.Net.HttpVersion.Version10
                 webReq.ContentLength = bPost.Length
-                Dim rs As System.IO.Stream = webReq.GetRequestStream()
-                rs.Write(bPost, 0, bPost.Length)
+                Using rs As System.IO.Stream = webReq.GetRequestStream()
+                    rs.Write(bPost, 0, bPost.Length)
+                End Using
 
 
                 '------------------------------
-                Dim webResp As System.Net.WebResponse = webReq.GetResponse()
+                Using webResp As System.Net.WebResponse = webReq.GetResponse()
                 If webResp IsNot Nothing Then
                     Dim dataRes As System.IO.Stream = webResp.GetResponseStream()
                     Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
-                    Dim sr As System.IO.StreamReader = New System.IO.StreamReader(dataRes, encoding)
+                    Using sr As System.IO.StreamReader = New System.IO.StreamReader(dataRes, encoding)
 
                     Dim get_back As String = sr.ReadToEnd()
 
                     result = New System.Xml.XmlDocument()
                     result.LoadXml(get_back)
+                    End Using
                 Else
                     Throw New Exception("Greška kod primanja odgovora od strane servera.")
                 End If
+                End Using
             End If
         Catch ex As System.Net.WebException
             ' An HTTP error that carries a body, such as a SOAP Fault with status 500, is returned
