@@ -29,7 +29,7 @@ Public Class frm_PUBLIC_print_POS
 
     Public Sub New(ByVal in_message As String, Optional ByVal Price As Double = -1)
 
-        ' Any error here is swallowed, and the form is still created.
+        ' Any error here is logged, and the form is still created.
         Try
 
             InitializeComponent()
@@ -51,6 +51,8 @@ Public Class frm_PUBLIC_print_POS
             End If
 
         Catch ex As Exception
+
+            ErrorFileWrite(ex.ToString)
 
         End Try
 
