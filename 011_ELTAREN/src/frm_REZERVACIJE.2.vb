@@ -114,7 +114,7 @@ Partial Public Class frm_REZERVACIJE
                     StartAutoRefreshTimer()
                 Catch ex As Exception
                     ' Search errors are shown to the user here. In the branch below, they reach
-                    ' the outer Catch, which shows nothing.
+                    ' the outer Catch, which also shows them.
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
@@ -124,7 +124,7 @@ Partial Public Class frm_REZERVACIJE
 
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
         ' Runs after the outer Try/Catch, so the loading flag is cleared whether or not any step
