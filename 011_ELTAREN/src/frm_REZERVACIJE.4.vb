@@ -136,6 +136,7 @@ Partial Public Class frm_REZERVACIJE
                 lblCompany.Text = frm.CHOSED_COMPANY_NAME
                 m_Filter.CompanyID = frm.CHOSED_COMPANY_ID
             End If
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -173,6 +174,7 @@ Partial Public Class frm_REZERVACIJE
                 lblKorisnik.Text = frm.CHOSED_USER
                 m_Filter.KorisnikID = frm.CHOSED_USER_ID
             End If
+            frm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -443,12 +445,14 @@ Partial Public Class frm_REZERVACIJE
                 If frm2.ISChanged Then
                     Call btnFind_Click(Nothing, Nothing)
                 End If
+                frm2.Dispose()
             Else
                 Dim frm As New frm_REZ_RezervacijaItem(oRez, 3)
                 frm.ShowDialog()
                 If frm.ISChanged Then
                     Call btnFind_Click(Nothing, Nothing)
                 End If
+                frm.Dispose()
             End If
 
         Catch ex As Exception
