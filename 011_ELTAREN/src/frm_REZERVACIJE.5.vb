@@ -56,7 +56,7 @@ Partial Public Class frm_REZERVACIJE
                     Me.btnDetail.Enabled = True
                     Me.EditAppointmentMenu.Enabled = True
                     Me.btnDelete.Enabled = True
-                    Me.DeleteAppointmentMenu.Enabled = False
+                    Me.DeleteAppointmentMenu.Enabled = True
                 End If
             Else
                 With Me.UltraCalendarInfo1
@@ -516,11 +516,13 @@ Partial Public Class frm_REZERVACIJE
                 ' The calendar is refreshed after OK, or when the form reports ISChanged even if
                 ' the dialog was closed another way.
                 If result = System.Windows.Forms.DialogResult.OK Or frm.ISChanged Then btnFind_Click(Nothing, Nothing)
+                frm.Dispose()
             Else
                 Dim frm As New frm_REZ_RezervacijaItem(mREZ, 2)
                 result = frm.ShowDialog()
                 ' This form refreshes the calendar only after OK.
                 If result = System.Windows.Forms.DialogResult.OK Then btnFind_Click(Nothing, Nothing)
+                frm.Dispose()
 
             End If
 

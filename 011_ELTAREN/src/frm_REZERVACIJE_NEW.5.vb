@@ -262,7 +262,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                     btnDetail.Enabled = True
                     EditAppointmentMenu.Enabled = True
                     btnDelete.Enabled = True
-                    DeleteAppointmentMenu.Enabled = False
+                    DeleteAppointmentMenu.Enabled = True
                 End If
             Else
                 With UltraCalendarInfo1
