@@ -590,7 +590,9 @@ Partial Public Class frm_REZERVACIJE
             ' constructor throws and the catch shows the message.
             While curDWN >= DayWidth
 
+                Dim PrevFont As Font = ThisFontUsed
                 ThisFontUsed = New Font(ThisFontUsed.Name, ThisFontUsed.Size - 1, FontStyle.Regular)
+                If PrevFont IsNot v_Font_Normal Then PrevFont.Dispose()
 
                 curDWN = e.Graphics.MeasureString("00", ThisFontUsed).Width
                 curDHN = e.Graphics.MeasureString("00", ThisFontUsed).Height
@@ -629,6 +631,7 @@ Partial Public Class frm_REZERVACIJE
 
                 e.Graphics.DrawRectangle(Color_Header_Pen, DrawRec.DrawRec)
                 e.Graphics.FillRectangle(MyPath, DrawRec.DrawRec)
+                MyPath.Dispose()
 
                 e.Graphics.DrawString(CurDayNameShort, ThisFontUsed, Color_Header_brush, DrawRec.DrawRec, strFormat_CENTERED)
 
