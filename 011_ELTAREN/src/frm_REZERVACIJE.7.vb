@@ -88,6 +88,8 @@ Partial Public Class frm_REZERVACIJE
                 ' the same formula.
                 DayRect.X += v_DayWidth
             Next
+            Color_Day_BACK_Brush.Dispose()
+            Color_Day_NonWork_BACK_Brush.Dispose()
 
 
             Dim Start_Date As Date
@@ -136,10 +138,9 @@ Partial Public Class frm_REZERVACIJE
                 v_appoint_spanStart = Start_Date.Subtract(v_DateStart)
                 v_appoint_spanEnd = v_End_Date.Subtract(v_DateStart)
 
-                ' TimeSpan.Days truncates toward zero. A start 16 hours before v_DateStart gives
-                ' 0, not -1, so it is placed like a booking starting on the first day and is not
+                ' The start day is floored. A start 16 hours before v_DateStart gives -1, so it is
                 ' flagged as starting earlier.
-                v_appoint_daystart = v_appoint_spanStart.Days
+                v_appoint_daystart = CInt(Math.Floor(v_appoint_spanStart.TotalDays))
                 v_appoint_daystop = v_appoint_spanEnd.Days
 
 
@@ -189,6 +190,7 @@ Partial Public Class frm_REZERVACIJE
                     e.Graphics.DrawRectangle(Color_Appointment_Pen, v_Rect.DrawRec)
                     e.Graphics.FillRectangle(v_Group_GradientBrush, v_Rect.DrawRec)
                     e.Graphics.DrawString(v_ShowText, Cur_Font_ForDayItem, Color_Appointment_Brush, v_Rect.DrawRec, strFormat_CENTERED)
+                    v_Group_GradientBrush.Dispose()
 
                 End If
 
@@ -369,9 +371,9 @@ Partial Public Class frm_REZERVACIJE
 
         Try
             Dim strFormat As New StringFormat
-            ' The layout area is the full margin height less one line, whatever the current
-            ' Cur_Position_Y.
-            Dim layoutArea As New SizeF(e.MarginBounds.Width, e.MarginBounds.Height - v_Font_Normal.GetHeight(e.Graphics))
+            ' The layout area runs from the current Cur_Position_Y to the bottom margin, less one
+            ' line.
+            Dim layoutArea As New SizeF(e.MarginBounds.Width, e.MarginBounds.Bottom - Cur_Position_Y - v_Font_Normal.GetHeight(e.Graphics))
 
             Dim NumChars, NumLines As Integer
 
@@ -446,7 +448,7 @@ Partial Public Class frm_REZERVACIJE
 
             Dim v_Rect2 As New cls_my_rectangle(v_Rect_Right)
 
-            Cur_Position_Y += v_Rect_FullLine.Height
+            Cur_Position_Y += Math.Max(v_Rect_Left.Height, v_Rect_Right.Height)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error 19", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -501,7 +503,7 @@ Partial Public Class frm_REZERVACIJE
 
             Dim v_Rect2 As New cls_my_rectangle(v_Rect_Right)
 
-            Cur_Position_Y += v_Rect_FullLine.Height
+            Cur_Position_Y += Math.Max(v_Rect_Left.Height, v_Rect_Right.Height)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error 22", MessageBoxButtons.OK, MessageBoxIcon.Error)

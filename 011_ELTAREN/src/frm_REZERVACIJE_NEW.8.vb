@@ -478,6 +478,8 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                 iRectangle.X = iRectangle.X + ColumnCellWidth
             Next
+            iBrush_Empty.Dispose()
+            iBrush_Closed.Dispose()
 
             Dim RowsCount As Integer
 

@@ -43,13 +43,14 @@ Partial Public Class frm_REZERVACIJE_NEW
     End Sub
 
     ''' <summary>
-    ''' Prints only as much of inText as fits the margin width and the margin height less one
-    ''' normal-font line; the rest of the text is dropped.
+    ''' Prints only as much of inText as fits the margin width and the height left from
+    ''' Cur_Position_Y to the bottom margin less one normal-font line; the rest of the text is
+    ''' dropped.
     ''' </summary>
     Public Sub Print_Normal_StringInMultiLine(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal inText As String)
         Try
             Dim strFormat As New System.Drawing.StringFormat
-            Dim myClip As New System.Drawing.SizeF(e.MarginBounds.Width, e.MarginBounds.Height - v_Font_Normal.GetHeight(e.Graphics))
+            Dim myClip As New System.Drawing.SizeF(e.MarginBounds.Width, e.MarginBounds.Bottom - Cur_Position_Y - v_Font_Normal.GetHeight(e.Graphics))
             Dim chars As Integer
             Dim line As Integer
 
@@ -102,8 +103,7 @@ Partial Public Class frm_REZERVACIJE_NEW
     End Sub
 
     ''' <summary>
-    ''' Left and right texts share one Y. The advance below uses v_Rect_FullLine.Height, which this
-    ''' method never sets, so the step equals the height of the last full-line print.
+    ''' Left and right texts share one Y. The advance below is the taller of the two texts.
     ''' </summary>
     Public Sub Print_Bold_1_LeftAndRight(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal LeftText As String, ByVal RightText As String)
         Try
@@ -119,7 +119,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 
             Dim tmp_Rec_2 As New cls_my_rectangle(v_Rect_Right)
 
-            Cur_Position_Y += v_Rect_FullLine.Height
+            Cur_Position_Y += Math.Max(v_Rect_Left.Height, v_Rect_Right.Height)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error 19", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -154,8 +154,7 @@ Partial Public Class frm_REZERVACIJE_NEW
     End Sub
 
     ''' <summary>
-    ''' Same layout as Print_Bold_1_LeftAndRight in the second bold font. The advance again reuses
-    ''' the last full-line height.
+    ''' Same layout as Print_Bold_1_LeftAndRight in the second bold font.
     ''' </summary>
     Public Sub Print_Bold_2_LeftAndRight(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal LeftText As String, ByVal RightText As String)
         Try
@@ -171,7 +170,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 
             Dim tmp_Rec_2 As New cls_my_rectangle(v_Rect_Right)
 
-            Cur_Position_Y += v_Rect_FullLine.Height
+            Cur_Position_Y += Math.Max(v_Rect_Left.Height, v_Rect_Right.Height)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error 22", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
