@@ -27,7 +27,7 @@ Partial Public Class frm_REZERVACIJE
     ''' </summary>
     Private Sub btnPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPreview.Click
         Try
-            Dim ofrmCP = New frm_BASE_ChoseFORM(True)
+            Using ofrmCP = New frm_BASE_ChoseFORM(True)
             ofrmCP.ADD_OPTION(1, "Ispis svih rezervacija po uključenom filteru", 0)
             ofrmCP.ADD_OPTION(2, "Ispis rezervacija za dan za sve djelatnike", 0)
             ofrmCP.ADD_OPTION(3, "Ispis rezervacija za dan za djelatnika", 0)
@@ -38,7 +38,7 @@ Partial Public Class frm_REZERVACIJE
                 ' Option 4 cancels. Closing the chooser without OK also prints nothing.
                 If ofrmCP.OptionChosed = 4 Then Exit Sub
                 If ofrmCP.OptionChosed = 1 Then
-                    Dim ofrm_get_PO_KUP As New frm_BASE_DB_Get
+                    Using ofrm_get_PO_KUP As New frm_BASE_DB_Get
                     ' All three options run the same action 302. Only the filter passed in
                     ' differs.
                     ofrm_get_PO_KUP.SetAction(302, m_Filter)
@@ -47,18 +47,19 @@ Partial Public Class frm_REZERVACIJE
                         Dim dsResult As DataSet = ofrm_get_PO_KUP.ResObj
                         Dim ofrmReport As New frm_Report
                         With ofrmReport
-                            ' The report form is shown and disposed only when the report setup
+                            ' The report form is shown only when the report setup
                             ' returns True.
                             If .REZ_ISPIS_PO_KORISNIKU(.rptViewer.LocalReport,
                                                        dsResult.Tables(0), m_FilterIspis) Then
                                 .ShowDialog()
-                                .Dispose()
                             End If
+                            .Dispose()
 
                         End With
                     End If
+                    End Using
                 ElseIf ofrmCP.OptionChosed = 2 Then
-                    Dim ofrmDATE As New frm_HELP_Date_ENTER("Odaberite datum za koji želite izlistati listu rezervacija", Now)
+                    Using ofrmDATE As New frm_HELP_Date_ENTER("Odaberite datum za koji želite izlistati listu rezervacija", Now)
 
                     Dim r As DialogResult = ofrmDATE.ShowDialog
                     If r = Windows.Forms.DialogResult.OK Then
@@ -68,7 +69,7 @@ Partial Public Class frm_REZERVACIJE
                         nFilter.DateFrom = DateToMinHour(ofrmDATE.CHOSED_VALUE)
                         nFilter.DateTo = DateToMaxHour(ofrmDATE.CHOSED_VALUE)
                         Dim m_Filtericpis As String = "Rezervacije za: " & DateToString(ofrmDATE.CHOSED_VALUE, False)
-                        Dim ofrm_get_PO_KUP As New frm_BASE_DB_Get
+                        Using ofrm_get_PO_KUP As New frm_BASE_DB_Get
                         ofrm_get_PO_KUP.SetAction(302, nFilter)
                         ofrm_get_PO_KUP.ShowDialog()
                         If ofrm_get_PO_KUP.isOK Then
@@ -78,14 +79,16 @@ Partial Public Class frm_REZERVACIJE
                                 If .REZ_ISPIS_PO_KORISNIKU(.rptViewer.LocalReport,
                                                            dsResult.Tables(0), m_Filtericpis) Then
                                     .ShowDialog()
-                                    .Dispose()
                                 End If
+                                .Dispose()
 
                             End With
                         End If
+                        End Using
                     End If
+                    End Using
                 ElseIf ofrmCP.OptionChosed = 3 Then
-                    Dim ofrmDATE As New frm_HELP_Date_ENTER("Odaberite datum za koji želite izlistati listu rezervacija", Now)
+                    Using ofrmDATE As New frm_HELP_Date_ENTER("Odaberite datum za koji želite izlistati listu rezervacija", Now)
                     Dim r As DialogResult = ofrmDATE.ShowDialog
                     If r = Windows.Forms.DialogResult.OK Then
                         Dim nFilter As New BASE_FILTER
@@ -100,7 +103,7 @@ Partial Public Class frm_REZERVACIJE
                             nFilter.KorisnikID = ufrm.CHOSED_USER_ID
                             m_Filtericpis &= vbNewLine & "Djelatnik: " & ufrm.CHOSED_USER
 
-                            Dim ofrm_get_PO_KUP As New frm_BASE_DB_Get
+                            Using ofrm_get_PO_KUP As New frm_BASE_DB_Get
                             ofrm_get_PO_KUP.SetAction(302, nFilter)
                             ofrm_get_PO_KUP.ShowDialog()
                             If ofrm_get_PO_KUP.isOK Then
@@ -110,19 +113,22 @@ Partial Public Class frm_REZERVACIJE
                                     If .REZ_ISPIS_PO_KORISNIKU(.rptViewer.LocalReport,
                                                                dsResult.Tables(0), m_Filtericpis) Then
                                         .ShowDialog()
-                                        .Dispose()
                                     End If
+                                    .Dispose()
 
                                 End With
                             End If
+                            End Using
 
                         End If
 
                     End If
+                    End Using
                 End If
 
 
             End If
+            End Using
 
 
         Catch ex As Exception
@@ -265,8 +271,11 @@ Partial Public Class frm_REZERVACIJE
         Try
 
             Dim odal As New DAL_DB_REZERVACIJA(G_ConString)
-            odal.REZ_RESOURCES_UpdateUser(_id, iKOR_ID_DODJELJEN, dateStart, dateStop)
-            odal.Dispose()
+            Try
+                odal.REZ_RESOURCES_UpdateUser(_id, iKOR_ID_DODJELJEN, dateStart, dateStop)
+            Finally
+                odal.Dispose()
+            End Try
             bOK = True
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -282,8 +291,11 @@ Partial Public Class frm_REZERVACIJE
         Try
 
             Dim odal As New DAL_DB_REZERVACIJA(G_ConString)
-            odal.REZ_RESOURCES_UpdateResource(_id, iRR_RES_ID, dateStart, dateStop)
-            odal.Dispose()
+            Try
+                odal.REZ_RESOURCES_UpdateResource(_id, iRR_RES_ID, dateStart, dateStop)
+            Finally
+                odal.Dispose()
+            End Try
             bOK = True
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)

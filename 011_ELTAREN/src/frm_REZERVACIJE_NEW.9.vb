@@ -477,8 +477,11 @@ Partial Public Class frm_REZERVACIJE_NEW
         Dim tmpRet As Boolean = False
         Try
             Dim dtb As New DAL_DB_REZERVACIJA(G_ConString)
-            dtb.REZ_RESOURCES_UpdateUser(_id, iKOR_ID_DODJELJEN, dateStart, dateStop)
-            dtb.Dispose()
+            Try
+                dtb.REZ_RESOURCES_UpdateUser(_id, iKOR_ID_DODJELJEN, dateStart, dateStop)
+            Finally
+                dtb.Dispose()
+            End Try
             tmpRet = True
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -490,8 +493,11 @@ Partial Public Class frm_REZERVACIJE_NEW
         Dim tmpRet As Boolean = False
         Try
             Dim dtb As New DAL_DB_REZERVACIJA(G_ConString)
-            dtb.REZ_RESOURCES_UpdateResource(_id, iRR_RES_ID, dateStart, dateStop)
-            dtb.Dispose()
+            Try
+                dtb.REZ_RESOURCES_UpdateResource(_id, iRR_RES_ID, dateStart, dateStop)
+            Finally
+                dtb.Dispose()
+            End Try
             tmpRet = True
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
