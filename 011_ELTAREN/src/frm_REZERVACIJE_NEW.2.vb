@@ -119,11 +119,12 @@ Partial Public Class frm_REZERVACIJE_NEW
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Else
-                ' An error from this search goes to the outer handler, which shows no message.
+                ' An error from this search goes to the outer handler, which shows the message.
                 btnFind_Click(Nothing, Nothing)
             End If
 
         Catch ex As System.Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
         ' This sits after the outer Try block, so the flag is cleared even when a load step
         ' failed.
