@@ -14,8 +14,8 @@ Partial Public Class frm_REZERVACIJE
 
 #Region "Subs"
     ''' <summary>
-    ''' Applies the local settings to all views. The empty Catch means a failure silently stops the
-    ''' remaining steps, and the settings after that point keep their previous values.
+    ''' Applies the local settings to all views. A failure stops the remaining steps and is shown in
+    ''' a message box, and the settings after that point keep their previous values.
     ''' </summary>
     Sub LoadLocalSettings()
 
@@ -152,7 +152,7 @@ Partial Public Class frm_REZERVACIJE
             UltraCalendarInfo1.DaysOfWeek(DayOfWeek.Sunday).IsWorkDay = True
             UltraCalendarInfo1.DaysOfWeek(DayOfWeek.Saturday).IsWorkDay = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 

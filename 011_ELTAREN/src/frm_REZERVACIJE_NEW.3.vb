@@ -8,7 +8,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 #Region " FUNCTIONS "
 
     Sub LoadLocalSettings()
-        ' Any exception ends the rest of this setup silently. A failure early on, for example in
+        ' Any exception ends the rest of this setup and is shown in a message box. A failure early on, for example in
         ' SetBindingsOwner, leaves the slot interval, working hours and date range at their
         ' previous values.
         Try
@@ -140,6 +140,7 @@ Partial Public Class frm_REZERVACIJE_NEW
             Me.UltraCalendarInfo1.DaysOfWeek(DayOfWeek.Saturday).IsWorkDay = False
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
