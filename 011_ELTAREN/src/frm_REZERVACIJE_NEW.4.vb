@@ -178,13 +178,14 @@ Partial Public Class frm_REZERVACIJE_NEW
 
     Private Sub btnListUsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListUsers.Click
         Try
-            Dim frmOznake As New DRATATO.frm_BASE_UserList_1(True, True, False)
+            Using frmOznake As New DRATATO.frm_BASE_UserList_1(True, True, False)
             ' The filter changes only on OK. Cancel keeps the previous user.
             If frmOznake.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 m_Filter.Korisnik = frmOznake.CHOSED_USER
                 lblKorisnik.Text = frmOznake.CHOSED_USER
                 m_Filter.KorisnikID = frmOznake.CHOSED_USER_ID
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
