@@ -340,6 +340,7 @@ Partial Public Class frm_REZERVACIJE
 
             If UltraCalendarInfo1.SelectedAppointments.Count > 0 Then
                 MessageBox.Show("Postoji rezervacija za odabrani preiod!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             ' The logged user is both creator and default assignee. Only a user owner in the

@@ -25,6 +25,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                 If UltraCalendarInfo1.SelectedAppointments.Count > 0 Then
                     MessageBox.Show("Postoji rezervacija za odabrani preiod!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                    Exit Sub
                 End If
 
                 ' The creator stays the logged user. The assigned user starts as the logged user
