@@ -297,14 +297,14 @@ Partial Public Class frm_REZERVACIJE
                     oAP = New Infragistics.Win.UltraWinSchedule.Appointment(CDate(GetValue(Me.m_Reservations.Rows(iRow), "RR_DATUM_START")), CDate(GetValue(Me.m_Reservations.Rows(iRow), "RR_DATUM_STOP")))
 
                     If G_Postavke_LOCAL.REZ_INDEX_GROUP = 1 Then
-                        oAP.Subject = GetValue(Me.m_Reservations.Rows(iRow), "PARTNER_NAME") + " -" + GetValue(Me.m_Reservations.Rows(iRow), "RRS_NAME") + " - "
+                        oAP.Subject = GetValue(Me.m_Reservations.Rows(iRow), "PARTNER_NAME") + " -" + GetValue(Me.m_Reservations.Rows(iRow), "RRS_NAME")
                     Else
-                        oAP.Subject = GetValue(Me.m_Reservations.Rows(iRow), "PARTNER_NAME") + " - " + GetValue(Me.m_Reservations.Rows(iRow), "KORISNIK_DODJELJEN") + " - "
+                        oAP.Subject = GetValue(Me.m_Reservations.Rows(iRow), "PARTNER_NAME") + " - " + GetValue(Me.m_Reservations.Rows(iRow), "KORISNIK_DODJELJEN")
                     End If
 
 
                     ' With PARTNER_NAME "P", KORISNIK_DODJELJEN "U" and RR_OPIS "D" the subject
-                    ' becomes "P - U -  - D"; with an empty RR_OPIS it stays "P - U - ".
+                    ' becomes "P - U - D"; with an empty RR_OPIS it stays "P - U".
                     If Not GetStringValue(Me.m_Reservations.Rows(iRow), "RR_OPIS") = "" Then
                         oAP.Subject = oAP.Subject + " - " + GetValue(Me.m_Reservations.Rows(iRow), "RR_OPIS")
                     End If

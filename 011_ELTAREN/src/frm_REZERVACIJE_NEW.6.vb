@@ -28,9 +28,9 @@ Partial Public Class frm_REZERVACIJE_NEW
                         ' The middle part of the subject matches the grouping setting: status name
                         ' when REZ_INDEX_GROUP is 1, assigned user otherwise.
                         If G_Postavke_LOCAL.REZ_INDEX_GROUP = 1 Then
-                            oAp.Subject = GetValue(m_Reservations.Rows(iReservationCnt), "PARTNER_NAME") + " -" + GetValue(m_Reservations.Rows(iReservationCnt), "RRS_NAME") + " - "
+                            oAp.Subject = GetValue(m_Reservations.Rows(iReservationCnt), "PARTNER_NAME") + " -" + GetValue(m_Reservations.Rows(iReservationCnt), "RRS_NAME")
                         Else
-                            oAp.Subject = GetValue(m_Reservations.Rows(iReservationCnt), "PARTNER_NAME") + " - " + GetValue(m_Reservations.Rows(iReservationCnt), "KORISNIK_DODJELJEN") + " - "
+                            oAp.Subject = GetValue(m_Reservations.Rows(iReservationCnt), "PARTNER_NAME") + " - " + GetValue(m_Reservations.Rows(iReservationCnt), "KORISNIK_DODJELJEN")
                         End If
 
                         ' The description is appended only when it is non-empty, so the subject
@@ -336,6 +336,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                     If frmx.ShowDialog() = Windows.Forms.DialogResult.OK Or frmx.ISChanged = True Then
                         Call btnFind_Click(Nothing, Nothing)
                     End If
+                    frmx.Dispose()
 
                 Else
                     Dim frmx As New frm_REZ_RezervacijaItem(rigo, 2)
@@ -343,6 +344,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                         Call btnFind_Click(Nothing, Nothing)
                     End If
+                    frmx.Dispose()
                 End If
 
             ElseIf m_RER_OBJECT_TYPE = 1 Then
@@ -372,7 +374,7 @@ Partial Public Class frm_REZERVACIJE_NEW
             ' to a BASE_User. Otherwise the logged-in user is used.
             If varConfig_FISKALIZACIJA.AUTENTICATE_ON_BILL_CLOSE = True Then
                 Try
-                    Dim frmx As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
+                    Using frmx As New frm_HELP_EditTxt_ORIG("", False, "Unesite šifru korisnika", 50, True, True, False)
                     If frmx.ShowDialog = Windows.Forms.DialogResult.OK Then
                         Dim frm_DB As New DRATATO.frm_BASE_DB_Get
                         frm_DB.SetAction(123, frmx.CHOSED_VALUE.Trim)
@@ -389,8 +391,10 @@ Partial Public Class frm_REZERVACIJE_NEW
                     Else
                         Exit Sub
                     End If
+                    End Using
                 Catch ex As Exception
                     Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Exit Sub
                 End Try
             Else
                 CURR_USER = G_Korisnik_Logged
@@ -419,7 +423,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                         Dim iCurrentId As Integer
                         If Me.m_RER_OBJECT_TYPE = 0 Then
 
-                            iCurrentId = CInt(UltraCalendarInfo1.SelectedAppointments(0).DataKey)
+                            iCurrentId = CInt(GetValue(grdItems.ActiveRow, "RR_ID"))
 
                             Dim frm_DB As New frm_BASE_DB_Get
                             frm_DB.SetAction(306, iCurrentId)
