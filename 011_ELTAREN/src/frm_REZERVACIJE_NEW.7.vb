@@ -50,6 +50,7 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                     'ULOAD REZERVACIJE U KALENDAR
                     Me.LoadAppointments()
+                    m_DatumPodataka = Now
 
                 Else
                     MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -70,10 +71,12 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                     'ULOAD REZERVACIJE U KALENDAR
                     Me.LoadAppointments()
+                    m_DatumPodataka = Now
 
                 Else
                     MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                frm.Dispose()
             End If
 
 
@@ -92,10 +95,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                 Me.UltraCalendarInfo1.MaxDate = Now.AddYears(60)
             End If
 
-            ' This is stamped whenever no exception occurred, including when the fetch form
-            ' reported an error or no branch matched, so the label can show a fresh time over old
-            ' data.
-            m_DatumPodataka = Now
+            ' The data time is stamped above only after a successful fetch.
 
             'POPUNI LABELE NA FORMI
             SetLabels()
@@ -137,7 +137,7 @@ Partial Public Class frm_REZERVACIJE_NEW
     Private Sub UltraToolbarsManager1_ToolClick(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles UltraToolbarsManager1.ToolClick
         Try
             ' Keys are compared case sensitively with the toolbar tool keys. Errors in any branch
-            ' other than SETTINGS are swallowed silently.
+            ' other than SETTINGS are reported by the outer handler.
             Select Case e.Tool.Key
                 Case "GUI"
                     Dim frmr As New frm_LocationsResources_GRAFICS(False)
@@ -157,12 +157,14 @@ Partial Public Class frm_REZERVACIJE_NEW
                             ' The search is rerun only when the item form reports a change, so
                             ' closing it unchanged keeps the current list.
                             If frm2.ISChanged Then btnFind_Click(Nothing, Nothing)
+                            frm2.Dispose()
                         Else
 
 
                             Dim frm2 As New frm_REZ_RezervacijaItem(frm.M_REZERVACIJA, 3)
                             frm2.ShowDialog()
                             If frm2.ISChanged Then btnFind_Click(Nothing, Nothing)
+                            frm2.Dispose()
                         End If
                     End If
                     ' Local settings are reloaded even when the free resource dialog was
@@ -208,7 +210,7 @@ Partial Public Class frm_REZERVACIJE_NEW
             End Select
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -317,7 +319,11 @@ Partial Public Class frm_REZERVACIJE_NEW
                         If frm2.REZ_ISPIS_PO_KORISNIKU(frm2.rptViewer.LocalReport, DS.Tables(0), m_FilterIspis) Then
                             frm2.ShowDialog()
                         End If
+                        frm2.Dispose()
+                        frm3.Dispose()
+                        RPT1.Dispose()
                     End If
+                    frm.Dispose()
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -344,7 +350,7 @@ Partial Public Class frm_REZERVACIJE_NEW
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -356,8 +362,7 @@ Partial Public Class frm_REZERVACIJE_NEW
             Dim appPoint As Infragistics.Win.UltraWinSchedule.Appointment
 
             Try
-                ' The timeline view is wired to this handler but matches no branch, so appPoint
-                ' stays Nothing and its double clicks always count as clicks on empty space.
+                ' Each view wired to this handler runs its own hit test.
                 If (sender.Equals(UltraDayView1)) Then
                     appPoint = UltraDayView1.GetAppointmentFromPoint(p)
 
@@ -366,6 +371,9 @@ Partial Public Class frm_REZERVACIJE_NEW
 
                 ElseIf (sender.Equals(UltraMonthViewSingle1)) Then
                     appPoint = UltraMonthViewSingle1.GetAppointmentFromPoint(p)
+
+                ElseIf (sender.Equals(ultraTimelineView1)) Then
+                    appPoint = ultraTimelineView1.AppointmentFromPoint(p)
 
                 End If
 
