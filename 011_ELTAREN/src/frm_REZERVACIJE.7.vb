@@ -222,7 +222,7 @@ Partial Public Class frm_REZERVACIJE
                 If G_Postavke_LOCAL.REZ_INDEX_GROUP = 0 Then
                     TT_STRING = OwnerDTable.Rows.Item(i).Item("RES_NAZIV")
                 ElseIf G_Postavke_LOCAL.REZ_INDEX_GROUP = 1 Then
-                    TT_STRING = OwnerDTable.Rows.Item(i).Item("Kontakt")
+                    TT_STRING = OwnerDTable.Rows.Item(i).Item("Korisnik")
                 End If
 
                 txtWid = e.Graphics.MeasureString(TT_STRING, v_Font_Normal).Width

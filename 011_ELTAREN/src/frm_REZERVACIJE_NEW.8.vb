@@ -270,7 +270,9 @@ Partial Public Class frm_REZERVACIJE_NEW
             ' Same shrink rule as the day-number row, so both rows get the same font and height.
             ' The short day names are sized by "00", not by their own text.
             While Not MaxWidthFont < ColumnCellWidth
+                Dim OldFont As Font = NewFont
                 NewFont = New Font(NewFont.Name, NewFont.Size - 1, FontStyle.Regular)
+                If OldFont IsNot v_Font_Normal Then OldFont.Dispose()
                 MaxWidthFont = e.Graphics.MeasureString("00", NewFont).Width
                 MaxHeightFont = e.Graphics.MeasureString("00", NewFont).Height
             End While
@@ -311,10 +313,12 @@ Partial Public Class frm_REZERVACIJE_NEW
                 e.Graphics.DrawRectangle(Color_Header_Pen, CellBorderRec.DrawRec)
                 e.Graphics.FillRectangle(LinearBrush, CellBorderRec.DrawRec)
                 e.Graphics.DrawString(FullDayName, NewFont, Color_Header_brush, CellBorderRec.DrawRec, strFormat_CENTERED)
+                LinearBrush.Dispose()
 
                 iRectangle.X = iRectangle.X + ColumnCellWidth
 
             Next
+            If NewFont IsNot v_Font_Normal Then NewFont.Dispose()
 
 
         Catch ex As Exception
@@ -516,7 +520,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                 Dim TimeSpan_START = iStartDate.Subtract(cur_DateStart)
                 Dim TimeSpan_END = Posljednji_Dan_u_Mjesecu.Subtract(cur_DateStart)
 
-                Dim StartDiff As Integer = TimeSpan_START.Days
+                Dim StartDiff As Integer = CInt(Math.Floor(TimeSpan_START.TotalDays))
                 Dim StopDiff As Integer = TimeSpan_END.Days
 
                 Dim StartIsLastMonth As Boolean
@@ -568,6 +572,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                     'print to screen
                     e.Graphics.DrawRectangle(Color_Appointment_Pen, CellBorderRec.DrawRec)
                     e.Graphics.FillRectangle(LinearBrush_Appt, CellBorderRec.DrawRec)
+                    LinearBrush_Appt.Dispose()
                     e.Graphics.DrawString(fullAppointmentCaption, Cur_Font_ForDayItem, Color_Appointment_Brush, CellBorderRec.DrawRec, strFormat_CENTERED)
 
                 End If
@@ -600,7 +605,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                 If m_GroupIndex = 0 Then
                     RoomName = OwnerDTable.Rows(RowsCount)("RES_NAZIV")
                 ElseIf m_GroupIndex = 1 Then
-                    RoomName = OwnerDTable.Rows(RowsCount)("Kontakt")
+                    RoomName = OwnerDTable.Rows(RowsCount)("Korisnik")
                 End If
 
                 RoomStringWidth = e.Graphics.MeasureString(RoomName, v_Font_Normal).Width
