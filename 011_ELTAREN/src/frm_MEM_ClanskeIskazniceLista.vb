@@ -403,7 +403,7 @@ Public Class frm_MEM_ClanskeIskazniceLista
 
             If Not e.Row.Cells("MEM_DATE_VALIDITY").Value.Equals(DBNull.Value) Then
                 ' Valjanost is only filled for active cards; inactive rows leave it empty.
-                If e.Row.Cells("MEM_IS_ACTIVE").Value Then
+                If Not e.Row.Cells("MEM_IS_ACTIVE").Value.Equals(DBNull.Value) AndAlso CBool(e.Row.Cells("MEM_IS_ACTIVE").Value) Then
                     ' Validity is compared against today's midnight, so a card whose validity date
                     ' is today still shows "DA".
                     If e.Row.Cells("MEM_DATE_VALIDITY").Value >= New Date(Now.Year, Now.Month, Now.Day) Then
@@ -842,6 +842,7 @@ Public Class frm_MEM_ClanskeIskazniceLista
         ' Assigning a new worker to a WithEvents field moves the Handles wiring to the new
         ' instance. Each run therefore gets a fresh worker with DoWork, ProgressChanged and
         ' RunWorkerCompleted still attached, and the old worker raises nothing more here.
+        If m_dtResult Is Nothing Then Exit Sub
         bwSinc = New System.ComponentModel.BackgroundWorker
 
         bwSinc.WorkerSupportsCancellation = True
@@ -877,6 +878,11 @@ Public Class frm_MEM_ClanskeIskazniceLista
             ' The loop walks the full table from the last search, not the rows left visible by the
             ' grid's row filter.
             For i = 0 To m_dtResult.Rows.Count - 1
+                If bwSinc.CancellationPending Then
+                    e.Cancel = True
+                    Exit For
+                End If
+                bSincON = False
                 Try
                     Dim MEM_ID As Integer = mod_Global.GetValue(m_dtResult.Rows(i), "MEM_ID")
                     SN_MemIdentifikation = mod_Global.GetValue(m_dtResult.Rows(i), "MEM_IDENTIFICATION")
