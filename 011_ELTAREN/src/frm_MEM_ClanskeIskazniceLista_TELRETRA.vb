@@ -587,9 +587,13 @@ Public Class frm_MEM_ClanskeIskazniceLista_TELRETRA
                         Call oPrint.PrintReport(oReport, 1, "", "")
                     End If
                 Else
+                    fch.Dispose()
+                    fDlg.Dispose()
                     Exit Sub
                 End If
             End If
+            fch.Dispose()
+            fDlg.Dispose()
 
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
