@@ -587,9 +587,11 @@ Public Class frm_MEM_MjerenjaLista
                     End If
                 Else
                     frm.Dispose()
+                    oDlg.Dispose()
                     Exit Sub
                 End If
                 frm.Dispose()
+                oDlg.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -723,6 +725,7 @@ Public Class frm_MEM_MjerenjaLista
                 m_Filter.CLANSKA_ISKAZNICA_ID = 0
                 m_Filter.CLANSKA_ISKAZNICA_IDENTIFICATION = ""
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -752,14 +755,14 @@ Public Class frm_MEM_MjerenjaLista
         ' AZURIRANJE VARIJABLE CHOSED_ID = ID ODABRANE STAVKE
         Try
             If Not grdItems.ActiveRow Is Nothing Then
-                CHOSED_ID = CInt(GetValue(grdItems.ActiveRow, "ZAD_ID"))
+                CHOSED_ID = CInt(GetValue(grdItems.ActiveRow, "MM_ID"))
                 ' CHOSED_ROWS is the grid's Selected.Rows collection, for callers that accept
                 ' several rows.
                 CHOSED_ROWS = grdItems.Selected.Rows
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -792,6 +795,7 @@ Public Class frm_MEM_MjerenjaLista
                     m_Filter.CLANARINA_TIP_ID = icmTip.CHOSED_ID
                 End If
             End If
+            icmTip.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -816,6 +820,7 @@ Public Class frm_MEM_MjerenjaLista
                 m_Filter.VRSTA_ID = frm.CHOSED_ID
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub cbVrstaMjerenja_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbVrstaMjerenja.CheckedChanged
@@ -884,6 +889,8 @@ Public Class frm_MEM_MjerenjaLista
                     oBasePrint.PrintReport(oReport, 1, "", "")
                 End If
             End If
+            ofrm.Dispose()
+            _UltraChart.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
