@@ -212,6 +212,14 @@ Public Class frm_MEM_ZaduzenjaLista
                 cbDateZaduzenja.Checked = False
                 panDate.Visible = False
             End If
+            If m_Filter.CompanyID > 0 Then
+                cbCompany.Checked = True
+                panCompany.Visible = True
+                lblCompany.Text = m_Filter.CompanyName
+            Else
+                cbCompany.Checked = False
+                panCompany.Visible = False
+            End If
             txtSearch.Text = m_Filter.FindString.Trim
 
         Catch ex As Exception
@@ -523,6 +531,8 @@ Public Class frm_MEM_ZaduzenjaLista
                     m_DataGet.ShowDialog()
                     If m_DataGet.isOK = False Then
                         MessageBox.Show(m_DataGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        m_DataGet.Dispose()
+                        Exit Sub
                     End If
                     m_DataGet.Dispose()
                 End If
@@ -645,6 +655,7 @@ Public Class frm_MEM_ZaduzenjaLista
                         m_PrintReport.PrintReport(oRePor, 1, "", "")
                     End If
                 End If
+                m_Report.Dispose()
 
             Else
                 MessageBox.Show(m_DataGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -724,6 +735,7 @@ Public Class frm_MEM_ZaduzenjaLista
                 m_Filter.CLANSKA_ISKAZNICA_ID = 0
                 m_Filter.CLANSKA_ISKAZNICA_IDENTIFICATION = ""
             End If
+            my_List.Dispose()
 
 
         Catch ex As Exception
@@ -782,6 +794,7 @@ Public Class frm_MEM_ZaduzenjaLista
 
                 End If
             End If
+            m_IZBOR.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
