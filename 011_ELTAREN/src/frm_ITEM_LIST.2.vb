@@ -406,7 +406,7 @@ Partial Public Class frm_ITEM_LIST
                 btnRefresh_Click(Nothing, Nothing)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
