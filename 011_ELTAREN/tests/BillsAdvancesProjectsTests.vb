@@ -323,6 +323,40 @@ Public Class BillsAdvancesProjectsTests
         End Using
     End Sub
 
+    ' An advance made from the actions of a project card tied to an offer is recorded as that project's income,
+    ' linked to the advance bill.
+    <Fact>
+    Public Sub AdvanceFromTheProjectCardIsTheProjectsIncome()
+        Dim iA As Integer = NewArticle("Kabel", 40, 1)
+        Dim iComp As Integer = SetUpSales()
+        G_Postavke_DB.DEFAULT_TAX_ID = 1
+        G_Postavke_DB.DEFAULT_TAX = 25
+        Dim oProject As New PROJ_Project With {.Title = "Montaza " & Tag(), .Date_Start = Now.Date, .Date_End = Now.Date.AddDays(10), .UserAssignedID = 1, .IsActive = True, .TYPE_ID = 1}
+        Dim iAvans As Integer = 0
+        Dim lShown As List(Of String) = Answered("",
+            Sub()
+                Using frmOffer As New frm_FIN_Offer(0)
+                    oProject.OFFER_ID = SavedOffer(frmOffer, iComp, iA, 1)
+                End Using
+                oProject.Insert()
+                Using frm As New frm_PROJ_Project
+                    frm.Show()
+                    frm.LoadData(New PROJ_Project(oProject.ID))
+                    WhileOpen(Of frm_FIN_Avans)(Sub(f)
+                                                    PickTransfer(f)
+                                                    Ctl(Of Control)(f, "txtTOTAL").Text = "25"
+                                                    f.CalculateAvans(False)
+                                                    Press(f, "btnSave")
+                                                    iAvans = f.m_Bill.ID
+                                                    Press(f, "btnClose")
+                                                End Sub, Sub() WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c) MembershipCardTests.Choose(c, 2), Sub() Press(frm, "btnAkcije")))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.True(iAvans > 0)
+        Assert.Equal(iAvans, CInt(Scalar("SELECT PTI_BILL_ID FROM PROJECTTASKINCOME WHERE PTI_PROJ_ID = " & oProject.ID)))
+    End Sub
+
     ' A wholesale bill from the offer of a buyer in Slovenija (the own company's country Hrvatska): with the default kind
     ' it is refused as not domestic; the kind for abroad picked through its "Vrsta računa" button, it is saved with it.
     <Fact>

@@ -467,6 +467,24 @@ Public Class CoreMoreTests
         Assert.Equal({True, False, False, True}, lHidden.ToArray())
     End Sub
 
+    ' The search of an item list (43, articles with a normative) takes a name with an apostrophe as plain text: the
+    ' article is found and no error is shown.
+    <Fact>
+    Public Sub ItemListSearchFindsANameWithAnApostrophe()
+        Dim sTag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim iArt As Integer = CInt(Scalar("INSERT INTO ARTIKLI (ART_SIFRA, ART_NAZIV) VALUES (@p0, @p1); SELECT LAST_INSERT_ID()", "A" & sTag, "O'Neil " & sTag))
+        Scalar("INSERT INTO NORMATIVS (NORM_NAME, NORM_ARTIKAL_ID) VALUES (@p0, @p1)", "Normativ", iArt)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_ITEM_LIST(True, 43, False)
+                    frm.Show()
+                    C(frm, "txtFind").Text = "O'Neil " & sTag
+                    Assert.Equal({iArt}, Grid(frm).Rows.Cast(Of UltraGridRow).Select(Function(r) CInt(r.Cells("ART_ID").Value)).ToArray())
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+    End Sub
+
     ' frm_ITEM_LIST's lists 13, 16, 14, 31, 37, 43, 54 and 65, each opened as the program opens it, on rows the test inserts.
     ' The service area's lists of machines: a technology's machines (frm_ITEM_LIST 13, TEHNOLOGIJE_STROJEVI_GetByTehID)
     ' opened as the operation screen opens it (frm_SER_OPERACIJA: chooser for the operation's technology) show only that

@@ -280,6 +280,26 @@ Public Class FinanceTests
         Assert.Equal("Kreirao: Administrator", sCreated)
     End Sub
 
+    ' An input invoice with the supplier's payment reference, copied through its "Kopiraj" and the copy saved: the copy
+    ' is stored without the original's reference.
+    <Fact>
+    Public Sub InputInvoiceCopyIsSavedWithoutTheOriginalsPaymentReference()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iUR As Integer = CInt(Scalar("INSERT INTO ULAZNI_RACUNI (UR_LABEL, UR_USR_ID_CREATED, UR_DATE_DOCUMENT, UR_DATE_VALUTA, UR_DATE_DELIVERED, UR_COMPANY_ID, UR_NP_ID, UR_PARTNER_BROJ, UR_POZIV_NA_BROJ, UR_BS_ID) " &
+                                         "SELECT 'UR-" & Tag() & "', 1, CURDATE(), CURDATE(), CURDATE(), " & iComp & ", 3, 'D-1', 'HR00 77-" & Tag() & "', MIN(BS_ID) FROM BILL_SPECIFICATIONS WHERE BS_NAZIV = 'Ulazni račun'; SELECT LAST_INSERT_ID()"))
+        Dim iCopy As Integer = 0
+        MessagesOf(Sub() WhileOpen(Of frm_FIN_UlazniRacun)(
+                       Sub(f)
+                           Press(f, "btnCoppy")
+                           Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(f, "dtDateKnjizenja").Value = Today
+                           Press(f, "btnSave")
+                           iCopy = f.m_Bill.ID
+                           f.Close()
+                       End Sub, Sub() ELTAREN.mod_Functions.ShowUlazniRacunDetail(iUR)))
+        Assert.True(iCopy > 0 AndAlso iCopy <> iUR)
+        Assert.Equal("", CStr(Scalar("SELECT COALESCE(UR_POZIV_NA_BROJ, '') FROM ULAZNI_RACUNI WHERE UR_ID = " & iCopy)))
+    End Sub
+
     ' A new line of an input invoice: the article list opened by its "..." lies whole on the screen.
     <Fact>
     Public Sub InputInvoiceLinesArticleListOpensOnTheScreen()
@@ -309,6 +329,31 @@ Public Class FinanceTests
         Dim oRead As New FIN_Transaction(oTr.ID)
         Assert.Equal(oTr.IZVOD_VLASNIK, oRead.IZVOD_VLASNIK)
         Assert.Equal("HR1210010051863000160", oRead.IZVOD_RACUN)
+    End Sub
+
+    ' A saved charge (frm_FIN_Zaduzenje) opened for editing: the amount and description are changed, then Cancel is
+    ' confirmed; the card shows the stored amount and description again.
+    <Fact>
+    Public Sub ChargeCancelledEditShowsTheStoredValuesAgain()
+        Dim sTag As String = Tag()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dužnik " & sTag & "'); SELECT LAST_INSERT_ID()"))
+        Const sQuestion As String = "Izlaz iz izmjene radnje bez snimanja promjena?"
+        Using frm As New frm_FIN_Zaduzenje
+            frm.SetMode(3)
+            frm.m_Zaduzenje.COMPANY_ID = iComp
+            frm.Show()
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value = 40
+            C(frm, "txtDescription").Text = "Članarina " & sTag
+            Assert.Empty(MessagesOf(Sub() Press(frm, "btnSave")))
+            Assert.True(frm.m_Zaduzenje.ID > 0)
+            Press(frm, "btnEdit")
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value = 55
+            C(frm, "txtDescription").Text = "Izmijenjeno " & sTag
+            Assert.Equal({sQuestion}, MessagesOf(Sub() Press(frm, "btnCancel"), sQuestion).ToArray())
+            Assert.Equal(40D, CDec(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value))
+            Assert.Equal("Članarina " & sTag, C(frm, "txtDescription").Text)
+            frm.Close()
+        End Using
     End Sub
 
     ''' <summary>An input invoice card filled as a user fills it for a supplier: payment by transfer, today's dates, the supplier's number.</summary>

@@ -136,6 +136,33 @@ Public Class MembershipCardTests
         Assert.Equal(20D, CDec(dtOpen.Rows(0)("OTVORENO")))
         Assert.Equal(60D, CDec(Scalar("SELECT SUM(TR_IZNOS) FROM TRANSACTIONS WHERE TR_CONTACT_ID = @p0", gContact.ToString())))
     End Sub
+
+    ' A member's charge edited and then cancelled (confirmed): the card shows the stored amount and description again.
+    <Fact>
+    Public Sub ChargeCancelledEditShowsTheStoredValuesAgain()
+        Dim sTag As String = Tag()
+        Dim gContact As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES (@p0, 'Ivo', @p1)", gContact, sTag)
+        Const sQuestion As String = "Izlaz iz izmjene radnje bez snimanja promjena?"
+        Using frm As New frm_MEM_Zaduzenje
+            frm.Show()
+            frm.SetMode(3)
+            frm.m_Zaduzenje.CONTACT_ID = gContact
+            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "datDatumStart").Value = Today
+            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "datDatumStop").Value = Today.AddDays(30)
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value = 40
+            C(frm, "txtDescription").Text = "Članarina " & sTag
+            Assert.Empty(MessagesOf(Sub() Press(frm, "btnSave")))
+            Assert.True(frm.m_Zaduzenje.ID > 0)
+            Press(frm, "btnEdit")
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value = 55
+            C(frm, "txtDescription").Text = "Izmijenjeno " & sTag
+            Assert.Equal({sQuestion}, MessagesOf(Sub() Press(frm, "btnCancel"), sQuestion).ToArray())
+            Assert.Equal(40D, CDec(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neIznos").Value))
+            Assert.Equal("Članarina " & sTag, C(frm, "txtDescription").Text)
+            frm.Close()
+        End Using
+    End Sub
     ''' <summary>
     ''' Loyalty points: the bills of a card earn points (amount x earned ratio) and spend them (the loyalty article, its
     ''' negative value / spent ratio) when saved, once however often a bill is saved; a bill without a card earns nothing;

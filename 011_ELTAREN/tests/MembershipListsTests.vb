@@ -253,6 +253,22 @@ Public Class MembershipListsTests
         Next
     End Sub
 
+    ' A user without the right to see all members presses the cards list's "Sinkronizacija SNACK" before any search:
+    ' there is nothing to synchronise, and no error.
+    <Fact>
+    Public Sub CardsListSyncBeforeAnySearchDoesNothing()
+        G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = G_ConString
+        G_Korisnik_Logged.USR_CLAN_VIEW_ALL_MEMBERS = False
+        Using frm As New frm_MEM_ClanskeIskazniceLista(New BASE_FILTER)
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm.Show()
+                                            Application.DoEvents()
+                                            Press(frm, "btnAkcije")
+                                        End Sub))
+            Assert.Null(CType(Field(frm, "grdItems"), UltraGrid).DataSource)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub CardsListAsksAUserWithoutTheRightForThreeLettersAndFiltersByStatus()
         Dim oType As BASE_FILTER = ChargedType()
@@ -316,6 +332,35 @@ Public Class MembershipListsTests
                              CDec(r("MM_IZNOS_MIN")).ToString("0.00") & ">" & CDec(r("MM_IZNOS_MAX")).ToString("0.00") & " " &
                              CDec(r("RAZLIKA_MJERENJA")).ToString("0.00") & " " & CDec(r("RAZLIKA_MJERENJA_PERCENTAGE")).ToString("0.00")).ToArray())
         End Using
+    End Sub
+
+    ' F5 on the ranking with a measurement type and a card in its filter opens a new measurement of that type and card;
+    ' saved, it is stored with both.
+    <Fact>
+    Public Sub MeasurementRankingsF5AddsAMeasurementOfTheFiltersTypeAndCard()
+        Dim oType As BASE_FILTER = ChargedType()
+        Dim sMmt As String = Nothing
+        Dim iMmt As Integer = Measured(oType, sMmt)
+        Dim iMem As Integer = CInt(Scalar("SELECT MEM_ID FROM MEM_MEMBERSHIP WHERE MEM_IDENTIFICATION = @p0", "ANA" & oType.CLANARINA_TIP_ID))
+        Dim oFilter As New BASE_FILTER With {.CLANARINA_TIP_ID = oType.CLANARINA_TIP_ID, .CLANARINA_TIP = oType.CLANARINA_TIP, .VRSTA_ID = iMmt, .VRSTA = sMmt,
+            .CLANSKA_ISKAZNICA_ID = iMem, .CLANSKA_ISKAZNICA_IDENTIFICATION = "ANA" & oType.CLANARINA_TIP_ID}
+        Using frm As New frm_MEM_MjerenjaRank(oFilter, False)
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm.Show()
+                                            Application.DoEvents()
+                                        End Sub))
+            Dim iOpened As Integer = 0
+            Assert.Empty(MessagesOf(Sub() iOpened = WhileOpen(Of frm_MEM_Mjerenje)(
+                Sub(f)
+                    Assert.Equal(sMmt, C(f, "lblVrstaMjerenja").Text)
+                    CType(C(f, "neIznos"), Infragistics.Win.UltraWinEditors.UltraNumericEditor).Value = 70
+                    Press(f, "btnSave")
+                    f.Close()
+                End Sub,
+                Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.F5)}))))
+            Assert.Equal(1, iOpened)
+        End Using
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM MEM_MEMBERSHIP_MEASUREMENTS WHERE MM_MEM_ID = @p0 AND MM_MMT_ID = @p1 AND MM_IZNOS = 70", iMem, iMmt)))
     End Sub
 
     <Fact>

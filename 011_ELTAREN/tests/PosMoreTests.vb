@@ -12,7 +12,7 @@ Public Class PosMoreTests
         G_ConString = oDB.ConnString
         G_Korisnik_Logged = New BASE_User(1)
         G_Postavke_DB = New BASE_Postavke_System
-        G_Postavke_LOCAL = New BASE_Postavke_Local
+        G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
         G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_posmore_" & m_sTag) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(G_ApplicationPath)
         G_PAYMENT_TYPES = Nothing
@@ -821,6 +821,53 @@ Public Class PosMoreTests
         Assert.Contains("Kruh " & m_sTag, sReceipt)
         Assert.Contains("Sir " & m_sTag, sReceipt)
         Assert.Contains("9.90", sReceipt)
+    End Sub
+
+    ' A used article under the margin scheme (25 %), bought at 100.00 and sold at 150.00 on the vertical touch till:
+    ' its line shows the net amount, 150.00 less the VAT of 10.00 on the margin of 50.00, that is 140.00.
+    <Fact>
+    Public Sub VerticalTillMarginLineShowsItsNetAmount()
+        SetUpTill()
+        Dim iTax As Integer = CInt(Scalar("INSERT INTO TAXES (TAX_NAME, TAX_VALUE, TAX_IS_PP_MARZA, TAX_IS_PDV_TARIFA) VALUES ('Marža " & m_sTag & "', 25, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim o As New FIN_Artical With {.NAZIV = "Bicikl " & m_sTag, .SIFRA = "K-" & m_sTag, .MJERA = "kom", .TAXES_ID = iTax,
+                                       .PRICE = 120, .MPC = 150, .IS_ROBA = True}
+        o.Insert()
+        Scalar("UPDATE ARTIKLI SET ART_PRICE_NABAVA = 100 WHERE ART_ID = " & o.ArticleID)
+        Dim dTotal As Double = -1
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS_TOUCH_VERTIKAL
+                    frm.Show()
+                    Application.DoEvents()
+                    frm.AddArticle(o.ArticleID, 1.0)
+                    dTotal = CDbl(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows(0).Cells("TOTAL").Value)
+                End Using
+            End Sub)
+        Assert.True(dTotal >= 0, String.Join(" | ", lShown))
+        Assert.Equal(140.0, dTotal, 2)
+    End Sub
+
+    ' The same margin scheme on an article with a deposit of 0.50, bought at 100.00 and sold at 100.20: the margin
+    ' less the deposit is not positive, so the vertical touch till's bill shows no VAT (not a negative one).
+    <Fact>
+    Public Sub VerticalTillMarginLineWithDepositAboveItsPriceAddsNoVat()
+        SetUpTill()
+        Dim iTax As Integer = CInt(Scalar("INSERT INTO TAXES (TAX_NAME, TAX_VALUE, TAX_IS_PP_MARZA, TAX_IS_PDV_TARIFA) VALUES ('Marža " & m_sTag & "', 25, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim o As New FIN_Artical With {.NAZIV = "Boca " & m_sTag, .SIFRA = "K-" & m_sTag, .MJERA = "kom", .TAXES_ID = iTax,
+                                       .PRICE = 80, .MPC = 100.2, .IS_ROBA = True}
+        o.Insert()
+        Scalar("UPDATE ARTIKLI SET ART_PRICE_NABAVA = 100, ART_POVRATNA_NAKNADA = 0.5 WHERE ART_ID = " & o.ArticleID)
+        Dim sPdv As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_POS_TOUCH_VERTIKAL
+                    frm.Show()
+                    Application.DoEvents()
+                    frm.AddArticle(o.ArticleID, 1.0)
+                    sPdv = frm.Controls.Find("lblPDV", True)(0).Text
+                End Using
+            End Sub)
+        Assert.Equal(DoubleToString(0), sPdv)
     End Sub
 
     ' A retail seller order (no partner: the retail slip) printed with its card's "Ispis POS": the receipt printer's

@@ -673,6 +673,57 @@ Public Class ReportMoreTests
         Assert.Equal(0, RunAction(1207, oR1).Rows.Count)
     End Sub
 
+    ' Margin by article line for one customer: frm_IZV_FIN_RUC_ARTICAL opened with the customer of the first bill of 2072 in
+    ' its filter (the supplier box unchecked) lists only that bill's two lines.
+    <Fact>
+    Public Sub MarginByArticleLine_OneCustomer()
+        InsertLines(2072)
+        Exec("INSERT INTO COMPANY (CompanyName, OIB) VALUES ('RUC Kupac 72 d.o.o.', '72000000001');" & vbCrLf &
+             "UPDATE BILLS SET BL_COMPANY_ID = (SELECT COMPANY_ID FROM COMPANY WHERE OIB = '72000000001') WHERE BL_LABEL = '1-L-72'")
+        Dim oFilter As BASE_FILTER = Year(2072)
+        oFilter.CompanyID = CInt(Exec("SELECT COMPANY_ID FROM COMPANY WHERE OIB = '72000000001'"))
+        oFilter.CompanyName = "RUC Kupac 72 d.o.o."
+        Dim frm As frm_IZV_FIN_RUC_ARTICAL = Nothing
+        Try
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm = New frm_IZV_FIN_RUC_ARTICAL(oFilter, False)
+                                            frm.Show()
+                                        End Sub))
+            Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = CType(frm.Controls.Find("grdItems", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+            Dim dt As DataTable = CType(grd.DataSource, DataView).Table
+            Assert.Equal(2, dt.Rows.Count)
+            Assert.Equal(118.0, Total(dt, "PRODAJNI_VPC"), 2)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+    End Sub
+
+    ' Summary by article opened with a filter as its own search leaves it with the commission and production boxes
+    ' unchecked (both -1): the boxes stay unchecked and all three articles of 2073 are listed.
+    <Fact>
+    Public Sub SummaryByArticle_FilterOfUncheckedBoxes()
+        InsertLines(2073)
+        Dim oFilter As BASE_FILTER = Year(2073)
+        oFilter.ARTIKL_IS_KOMISIJA = -1
+        oFilter.ARTIKL_WITH_NORMATIV = -1
+        Dim frm As frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP = Nothing
+        Try
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm = New frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP(oFilter, False)
+                                            frm.Show()
+                                        End Sub))
+            CType(frm.Controls.Find("rbNaruciteljProjekta", True)(0), RadioButton).Checked = True
+            Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = CType(frm.Controls.Find("grdItems", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+            Dim dt As DataTable = CType(grd.DataSource, DataView).Table
+            Assert.Equal(3, dt.Rows.Count)
+            Assert.Equal(182.84, Total(dt, "PRODAJNI_IZNOS"), 2)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+    End Sub
+
     ' Summary by article (frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP, action 7693): opened on 2055, per article (the
     ' first option) or per month and article; the search text keeps the articles whose code or name holds it.
     <Fact>

@@ -187,6 +187,49 @@ Public Class ReservationMoreTests
         End Try
     End Sub
 
+    ' The second screen's list view ("Lista" tool): "Yes" to the deletion removes the reservation of the grid's
+    ' active row, not the one still marked in the calendar.
+    <Fact>
+    Public Sub NewScreen_ListDeletesTheActiveRowsReservation()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(65, Nothing)
+        Dim oOther As REZ_ResoutceRezervacija = NewReservation(66, Nothing)
+        Dim oFilter As New BASE_FILTER With {.DateFrom = oRez.DATUM_START.Date.AddDays(-5), .DateTo = oRez.DATUM_START.Date.AddDays(10)}
+        Dim frm As frm_REZERVACIJE_NEW = Nothing
+        Dim oFis As cls_settings_fiskalizacija = varConfig_FISKALIZACIJA
+        varConfig_FISKALIZACIJA = Init_Config_Default_FISKALIZACIJA()
+        Try
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm = New frm_REZERVACIJE_NEW(0, False, 0, True, oFilter, True, 0)
+                                            frm.Show()
+                                        End Sub))
+            AllItems(frm).First(Function(t) TypeOf t.Tag Is Infragistics.Win.UltraWinToolbars.ToolBase AndAlso CType(t.Tag, Infragistics.Win.UltraWinToolbars.ToolBase).Key = "Lista").PerformClick()
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+            Assert.True(grd.Visible)
+            DRATATO.mod_Functions.GridRowSelect(grd, oOther.ID, "RR_ID")
+            AppointmentOf(frm, oRez.ID).Selected = True
+            Assert.Single(Answered("Yes", Sub() Press(frm, "btnDelete")))
+            Assert.False(Exists(oOther.ID))
+            Assert.True(Exists(oRez.ID))
+        Finally
+            varConfig_FISKALIZACIJA = oFis
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+    End Sub
+
+    ' The calendar shows a reservation with a description as "partner - assigned user - description", with no
+    ' doubled separator.
+    <Fact>
+    Public Sub NewScreen_TitlesAReservationWithItsDescription()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(85, Nothing)
+        oRez.OPIS = "Kasni dolazak"
+        oRez.Update()
+        Dim oFilter As New BASE_FILTER With {.DateFrom = oRez.DATUM_START.Date.AddDays(-5), .DateTo = oRez.DATUM_START.Date.AddDays(10)}
+        Using frm As New frm_REZERVACIJE_NEW(0, False, 0, True, oFilter, True, 0)
+            Assert.Empty(MessageBoxesOf(AddressOf frm.Show))
+            Assert.EndsWith(" - " & New REZ_ResoutceRezervacija(oRez.ID).KORISNIK_DODJELJEN & " - Kasni dolazak", AppointmentOf(frm, oRez.ID).Subject)
+        End Using
+    End Sub
+
     ' A whole-day reservation without a reminder, read again and stored as the screens do when they change it
     ' (frm_REZERVACIJE's edit), keeps no reminder.
     <Fact>

@@ -1460,4 +1460,47 @@ Public Class SalesTests
         Assert.Equal(Today, dDocument.Date)
     End Sub
 
+    ' A service order line of 4 × 3.00 (the order holds no purchase price) loaded into a new offer: the line's margin is
+    ' its whole amount, 12.00.
+    <Fact>
+    Public Sub ServiceOrderLineLoadedIntoAnOfferHasItsMargin()
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .COMPANY_ID = NewCompany(), .USR_ID_CREATED = 1, .USR_ID_ODRADIO = 1, .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = NewArticle("Brtva", 3), .COUNT = 4, .PRICE = 3,
+                                                    .MPC = 3.75, .MPC_WITH_DISCOUNT = 3.75, .TAXES_ID = 1, .USER_ID = 1}
+        oItem.Insert()
+        Dim lMargins As New List(Of Double)
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Offer(0)
+                           frm.Show()
+                           frm.LoadServisniNalogArticles(New SER_Nalog(oNalog.ID))
+                           lMargins.AddRange(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(
+                                             Function(r) CDbl(r.Cells("RUC_TOTAL").Value)))
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal({12.0}, lMargins.ToArray())
+    End Sub
+
+    ' A new wholesale bill and a new delivery-note bill, with fiscalisation off and date edits not allowed in the local
+    ' settings: on both the document date is read-only.
+    <Fact>
+    Public Sub NewBillsDateIsReadOnlyWhenDateEditsAreNotAllowed()
+        SetUpPremises()
+        G_Postavke_LOCAL.FIN_ALLOW_DATE_DOCUMENT_EDIT = False
+        Dim lReadOnly As New List(Of Boolean)
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_VP
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           lReadOnly.Add(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDocument").ReadOnly)
+                       End Using
+                       Using frm As New frm_FIN_Bill_VP_Otpremnica_BS
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           lReadOnly.Add(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDocument").ReadOnly)
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal({True, True}, lReadOnly.ToArray())
+    End Sub
+
 End Class

@@ -216,6 +216,29 @@ Public Class TravelOrderTests
         End Using
     End Sub
 
+    ' The report typed on a new travel order is stored with it and shown again on the saved card.
+    <Fact>
+    Public Sub SavedTravelOrderKeepsItsTypedReport()
+        Using oMain As frm_Main_PutniNalozi = LoggedModule()
+            Using frm As New frm_PN_PutniNalog
+                frm.SetMode(3)
+                frm.Show()
+                C(frm, "txtOdrediste").Text = "Rijeka"
+                C(frm, "txtIzvjestaj").Text = "Oprema isporucena"
+                CType(C(frm, "numTrajanje"), UltraNumericEditor).Value = 1
+                CType(C(frm, "numDNEVNICA"), UltraNumericEditor).Value = 30
+                Assert.Empty(MessageBoxesOf(Sub()
+                                                PickContact(frm)
+                                                Press(frm, "btnSave")
+                                            End Sub))
+                Assert.Equal("Oprema isporucena", C(frm, "txtIzvjestaj").Text)
+                Assert.Equal("Oprema isporucena", CStr(Exec("SELECT PN_IZVJESTAJ FROM PN_PUTNINALOG WHERE PN_LABEL = @p0 AND PN_TIP_ID = 1", C(frm, "lblBrojPN").Text)))
+                frm.FormClose_OK = True
+            End Using
+            oMain.var_IsFormCLOSE_OK = True
+        End Using
+    End Sub
+
     ' A local drive without a car is refused; with one it is stored as a local drive and its kilometres (from
     ' where the car last stopped) are listed by the car; its statement prints the drives and their total.
     <Fact>

@@ -140,6 +140,33 @@ Public Class WarehouseTests
         Assert.Equal(iMade, iOpened)
     End Sub
 
+    ' A receipt's input invoice saved without taking the receipt's lines (the question answered No): the card then shows
+    ' the saved invoice, so saving again, where the card still offers it, makes no second invoice of the receipt.
+    <Fact>
+    Public Sub GoodsReceiptInputInvoiceSavedWithoutLinesIsNotMadeTwice()
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oDoc As RM_Document = Nothing
+        MessageBoxesOf(Sub() oDoc = Receipt(NewWarehouse(), iComp, NewArticle("Zakovice", 2, 5), NewArticle("Spojnice", 4, 10), "R-" & Tag()))
+        Dim oLicence As LicenceInformation = G_LicenceStruct
+        G_LicenceStruct = New LicenceInformation With {.licence_valid = True, .IS_Prodaja_Registered = True}
+        Try
+            Using frm As New frm_RM_PRIMKA_ORIG
+                frm.LoadData(New RM_Document(oDoc.DOC_ZAGLAVLJE_ID))
+                frm.Show()
+                MessagesOf(Sub() WhileOpen(Of frm_FIN_UlazniRacun)(Sub(u)
+                                                                       u.m_Bill.PAYMENT_TYPE_ID = 3
+                                                                       WhileOpen(Of frm_ITEM_LIST)(Sub(l) ProductionOperationsTests.PickRow(l, "BS_NAZIV", "Ulazni račun", "btnChose"), Sub() Press(u, "btnListBillType"))
+                                                                       Press(u, "btnSave")
+                                                                       If C(u, "btnSave").Visible Then Press(u, "btnSave")
+                                                                       u.Close()
+                                                                   End Sub, Sub() Press(frm, "btnUlazniRačun")), "Izlaz bez snimanja promjena?")
+            End Using
+        Finally
+            G_LicenceStruct = oLicence
+        End Try
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM ULAZNI_RACUNI WHERE UR_SDZ_ID = " & oDoc.DOC_ZAGLAVLJE_ID)))
+    End Sub
+
     ''' <summary>An issue of 4 × iA and 2 × iB to a cost centre (0: none chosen).</summary>
     Private Shared Function Issue(ByVal iSkl As Integer, ByVal iMT As Integer, ByVal iA As Integer, ByVal iB As Integer) As RM_Document
         Using frm As New frm_RM_IZDATNICA_ORIG
