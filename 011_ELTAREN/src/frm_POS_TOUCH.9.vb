@@ -371,7 +371,7 @@ Partial Public Class frm_POS_TOUCH
     Private Sub OnBarcodeEvent(ByVal eventType As Short, ByRef pscanData As String)
         Try
             Dim sBarCode As String = GetBetween(pscanData, "<datalabel>", "</datalabel>")
-            sBarCode = EscapeSendKeys(GetAsciFromHexSting(sBarCode)) & vbCrLf   'nakon stavljamo enter odnosno prelazimo u novi red
+            sBarCode = System.Text.RegularExpressions.Regex.Replace(GetAsciFromHexSting(sBarCode), "[+^%~(){}\[\]]", "{$0}") & vbCrLf   'nakon stavljamo enter odnosno prelazimo u novi red
 
             ' SendWait returns only after the keys have been processed, so the code and its Enter
             ' land before anything else runs.
@@ -419,18 +419,6 @@ Partial Public Class frm_POS_TOUCH
         Catch ex As Exception
         End Try
         Return sOutput
-    End Function
-
-    Private Shared Function EscapeSendKeys(ByVal sText As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In sText
-            If "+^%~(){}[]".IndexOf(c) >= 0 Then
-                sb.Append("{"c).Append(c).Append("}"c)
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
     End Function
 
     Private Sub btnR1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_H3_R1.Click
