@@ -331,7 +331,8 @@ GO
 -- Ranking of members by the change of one kind of measurement in the period: first and last value, the difference and its percentage.
 CREATE OR REPLACE PROCEDURE MEM_MEASUREMENT_RANKING(p_DATE_START DATETIME(3), p_DATE_END DATETIME(3), p_MEM_MTY_ID INT, p_MMT_ID INT)
 BEGIN
-    SELECT y.*, y.MM_IZNOS_MAX - y.MM_IZNOS_MIN AS RAZLIKA_MJERENJA,
+    -- Without derived_merge off, MariaDB refuses the second call in a session (Unknown column 'x.MEM_ID').
+    SET STATEMENT optimizer_switch='derived_merge=off' FOR SELECT y.*, y.MM_IZNOS_MAX - y.MM_IZNOS_MIN AS RAZLIKA_MJERENJA,
         CASE WHEN y.MM_IZNOS_MIN = 0 THEN NULL ELSE ROUND((y.MM_IZNOS_MAX - y.MM_IZNOS_MIN) * 100 / y.MM_IZNOS_MIN, 2) END AS RAZLIKA_MJERENJA_PERCENTAGE
     FROM (
         SELECT x.MEM_ID, m.MEM_IDENTIFICATION, CONCAT_WS(' ', c.FIRST_NAME, c.LAST_NAME) AS ContactName, x.MM_DATE_MIN, x.MM_DATE_MAX,
