@@ -86,6 +86,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 grdGosti.DataSource = m_Reservation.DT_GUESTS
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Sub DeleteTask(ByVal iReminderType As Integer)
@@ -165,6 +166,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                         ' Closing the user code prompt without OK counts as a failed save.
                         SetData = False
                     End If
+                    temp_HELP_EditTxt.Dispose()
                 Catch ex As Exception
                     SetData = False
                 End Try
