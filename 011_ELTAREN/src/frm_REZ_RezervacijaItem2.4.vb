@@ -310,7 +310,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
     Private Sub btnListComp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListComp.Click
         Try
-            Dim frm As New frm_BASE_CompanyList(1, True, False)
+            Using frm As New frm_BASE_CompanyList(1, True, False)
 
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Reservation.COMPANY = frm.CHOSED_COMPANY_NAME
@@ -322,6 +322,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 m_Reservation.MEM_ID = 0
                 lblMembershipCard.Text = ""
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -330,7 +331,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
     Private Sub btnListContacts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListContacts.Click
         Try
-            Dim frm As New frm_BASE_ContactList(0, "", True)
+            Using frm As New frm_BASE_ContactList(0, "", True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 m_Reservation.CONTACT = frm.CHOSED_CONTACT_NAME
@@ -374,6 +375,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
                 End If
             End If
+            End Using
 
 
         Catch ex As Exception
@@ -386,12 +388,13 @@ Partial Public Class frm_REZ_RezervacijaItem2
     Private Sub btnListKorisnik_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListKorisnik.Click
         Try
 
-            Dim frm As New frm_BASE_UserList_1(True, True, False)
+            Using frm As New frm_BASE_UserList_1(True, True, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Reservation.KORISNIK_DODJELJEN = frm.CHOSED_USER
                 lbl_KorDodjeljen.Text = frm.CHOSED_USER
                 m_Reservation.KOR_ID_DODJELJEN = frm.CHOSED_USER_ID
             End If
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -434,12 +437,13 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
     Private Sub btnListKalendarTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListStatus.Click
         Try
-            Dim frm As New frm_RezervacijaItemStatusLista(True)
+            Using frm As New frm_RezervacijaItemStatusLista(True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Reservation.STATUS_NAZIV = frm.CHOSED_NAME
                 lblStatus.Text = frm.CHOSED_NAME
                 m_Reservation.STATUS_ID = frm.CHOSED_ID
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -458,12 +462,13 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
     Private Sub btnListaResursa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListResursa.Click
         Try
-            Dim frm As New frm_ResourceLista(True, 0, 0, "")
+            Using frm As New frm_ResourceLista(True, 0, 0, "")
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 m_Reservation.RESOURCE_NAZIV = frm.CHOSED_NAME
                 lblResurs.Text = frm.CHOSED_NAME
                 m_Reservation.RESOURCE_ID = frm.CHOSED_ID
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -486,7 +491,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
     Private Sub btnListPaymentType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListPaymentType.Click
         Try
 
-            Dim frm As New frm_BASE_PaymentTypeista(True, False, False, False, False)
+            Using frm As New frm_BASE_PaymentTypeista(True, False, False, False, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 ' A selection with ID 0 or less is ignored, and the previous payment type stays.
@@ -499,6 +504,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 End If
 
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
