@@ -81,7 +81,7 @@ Partial Public Class frm_FIN_Bill_VP
                 ' the row.
                 If oArticle.JAMSTVO > 0 Then oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Value + "  (jamstvo " + DoubleToString(oArticle.JAMSTVO) + " mj.)"
 
-                If oArticle.PP_IZNOS > 0 Then oRow.Cells("HAVE_PP").Value = True
+                oRow.Cells("HAVE_PP").Value = (oArticle.PP_IZNOS > 0)
                 If oArticle.TAX_IS_PP_MARZA Then
                     'ako ima posebni porez na maržu 
                     oRow.Cells("PP_MARZA_NABAVNA_CIJENA").Value = oArticle.PRICE_NABAVA

@@ -238,7 +238,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 End If
 
                 If oArticle.JAMSTVO > 0 Then oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Value + "  (jamstvo " + DoubleToString(oArticle.JAMSTVO) + " mj.)"
-                If oArticle.PP_IZNOS > 0 Then oRow.Cells("HAVE_PP").Value = True
+                oRow.Cells("HAVE_PP").Value = (oArticle.PP_IZNOS > 0)
 
                 oRow.Cells("DELETED").Value = False
                 oRow.Cells("DELETE").Value = "BRIŠI"

@@ -133,7 +133,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     oRow.Cells("MPC").Activation = Activation.NoEdit
                     oRow.Cells("MPC").IgnoreRowColActivation = True
                 End If
-                If oArticle.PP_IZNOS > 0 Then oRow.Cells("HAVE_PP").Value = True
+                oRow.Cells("HAVE_PP").Value = (oArticle.PP_IZNOS > 0)
                 If oArticle.JAMSTVO > 0 Then
                     oRow.Cells("OPIS").Value = oRow.Cells("OPIS").Value + "  (jamstvo " + DoubleToString(oArticle.JAMSTVO) + " mj.)"
                 End If
@@ -191,9 +191,9 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     oRow.Cells("RABAT").Value = Math.Round(100 * (1 - (oRow.Cells("MPC_RABAT").Value / oRow.Cells("MPC").Value)), 2)
                 End If
             ElseIf IS_MPC Then
-                If oRow.Cells("MPC_RABAT").Value = 0 Then
+                If oRow.Cells("MPC").Value = 0 Then
                     oRow.Cells("RABAT").Value = 0
-                    oRow.Cells("MPC").Value = 0
+                    oRow.Cells("MPC_RABAT").Value = 0
                     oRow.Cells("PRICE").Value = 0
                 Else
                     ' The discounted price keeps the existing RABAT, and PRICE is MPC without tax.
