@@ -171,6 +171,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 GridRowSelect(grdStavke, FRM_ADD_ART.m_Imput_REZ.ID, "RA_ID")
                 Me.ActiveControl = grdStavke
             End If
+            FRM_ADD_ART.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -195,6 +196,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     EditCol.Cells("NAZIV").Value = FRM_ADD_ART.m_Imput_REZ.ARTIKAL
                     EditCol.Cells("OPIS").Value = FRM_ADD_ART.m_Imput_REZ.ARTIKAL_OPIS
                     EditCol.Cells("ARTIKAL_ID").Value = FRM_ADD_ART.m_Imput_REZ.ArticleID
+                    EditCol.Cells("PDV_ID").Value = FRM_ADD_ART.m_Imput_REZ.TAXES_ID
                     EditCol.Cells("CODE").Value = FRM_ADD_ART.m_Imput_REZ.SIFRA
                     EditCol.Cells("QUANTITY").Value = FRM_ADD_ART.m_Imput_REZ.COUNT
                     EditCol.Cells("RABAT").Value = FRM_ADD_ART.m_Imput_REZ.DISCOUNT
@@ -216,6 +218,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     GridRowSelect(grdStavke, FRM_ADD_ART.m_Imput_REZ.ID, "RA_ID")
                     Me.ActiveControl = grdStavke
                 End If
+                FRM_ADD_ART.Dispose()
 
             End If
         Catch ex As Exception
