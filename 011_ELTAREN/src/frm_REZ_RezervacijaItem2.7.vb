@@ -127,6 +127,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Me.SetDataGridAppearence()
             End If
+            frm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -199,6 +200,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     dtEndDate.Value = CDate(dtEndDate.Value).AddDays(vDanUVrijeme)
                     dtStartDate.Value = CDate(dtStartDate.Value).AddDays(vDanUVrijeme)
                 End If
+                frmX.Dispose()
             Else
             End If
 
@@ -297,6 +299,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 RefreshContacts()
                 DRATATO.mod_Functions.GridRowSelect(grdGosti, vFrm.m_ContRez.ID, "RC_ID")
             End If
+            vFrm.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -317,7 +320,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
             mod_GUI.GridSettingsColumns(grdGosti, "RC_DATE_START", "Dolazak", 70, 7, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
             mod_GUI.GridSettingsColumns(grdGosti, "RC_DATE_STOP", "Odlazak", 70, 8, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
 
-            grdStavke.UseOsThemes = Infragistics.Win.DefaultableBoolean.False
+            grdGosti.UseOsThemes = Infragistics.Win.DefaultableBoolean.False
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -350,6 +353,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
                     End If
                 End If
+                frmX.Dispose()
             Catch ex As Exception
                 Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
             End Try
@@ -444,6 +448,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 End If
 
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
