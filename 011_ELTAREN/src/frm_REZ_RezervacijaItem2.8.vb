@@ -63,10 +63,10 @@ Partial Public Class frm_REZ_RezervacijaItem2
                                     ' button.
                                     m_BasePrint.PrintReport(m_Report, 0, m_MainDirectory)
                                     m_ReportKorisnici.ShowDialog()
-                                    m_ReportKorisnici.Dispose()
                                     CheckFiles()
                                 End If
                             End If
+                            m_ReportKorisnici.Dispose()
                         Else
                             Try
                                 If m_MainDirectory <> "" Then
@@ -82,12 +82,14 @@ Partial Public Class frm_REZ_RezervacijaItem2
                                         m_DestDirectory = m_MainDirectory & "\" & iFullName
                                         If System.IO.File.Exists(m_DestDirectory) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            Exit Sub
                                         End If
                                         Dim res As ResultStruct
 
                                         res = CopyFile(r_Predlozak.PATH, m_DestDirectory)
                                         If Not res.iCodeID = 1 Then
                                             MessageBox.Show(res.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            Exit Sub
                                         End If
                                     End If
                                     ' An evidence record is created only when the template has a
@@ -255,7 +257,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                                 ' Without a mobile number no WhatsApp link opens and the user gets
                                 ' no message.
                                 If sTel <> "" Then
-                                    Dim strValue As String = "https://wa.me/" & sTel & "?text=" & Uri.EscapeUriString(strTextSMS)
+                                    Dim strValue As String = "https://wa.me/" & sTel & "?text=" & Uri.EscapeDataString(strTextSMS)
                                     StartProces(strValue)
                                 End If
                             End If
@@ -277,6 +279,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
             If m_MainDirectory <> "" Then
                 Dim m_BaseDoc As New frm_Base_DocumentLista(m_MainDirectory, True, True)
                 m_BaseDoc.ShowDialog()
+                m_BaseDoc.Dispose()
                 CheckFiles()
             Else
                 MessageBox.Show(SetControlStatic("Nije postavljena staza za spremanje dokumenata", "INFO_PATH_NO_SET"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Question)
@@ -408,6 +411,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                     RefreshContacts()
                     GridRowSelect(grdGosti, selREZDogadjaj.m_ContRez.ID, "RC_ID")
                 End If
+                selREZDogadjaj.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -445,7 +449,7 @@ Partial Public Class frm_REZ_RezervacijaItem2
                 mHist.Dispose()
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 End Class
