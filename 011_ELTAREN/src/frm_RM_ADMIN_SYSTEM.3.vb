@@ -84,6 +84,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 lblDefaultVELEPRODAJA.Text = frm.CHOSED_NAME
 
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -171,6 +172,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 Me.lblStatus_ND.Text = m_Postavke.STATUS_ND
 
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -218,6 +220,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 m_Postavke.SER_SKLAD_ID_GOTOVI_PROIZVODI = frm.CHOSED_ID
                 lblSER_SKLAD_ID_GOTOVI_PROIZVODI.Text = frm.CHOSED_NAME
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -231,6 +234,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 m_Postavke.SER_SKLAD_ID_REPRO_MATERIAL = frm.CHOSED_ID
                 lblSER_SKLAD_ID_REPRO_MATERIAL.Text = frm.CHOSED_NAME
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -243,6 +247,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 m_Postavke.SER_SKLAD_ID_TRANZIT_PROIZVODNJA = frm.CHOSED_ID
                 lblSER_SKLAD_ID_TRANZIT_PROIZVODNJA.Text = frm.CHOSED_NAME
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -256,6 +261,7 @@ Partial Public Class frm_RM_ADMIN_SYSTEM
                 m_Postavke.SER_SKLAD_ID_KOMISIJA = frm.CHOSED_ID
                 lblSER_SKLAD_ID_KOMISIJA.Text = frm.CHOSED_NAME
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
