@@ -333,8 +333,8 @@ Partial Public Class frm_RM_INVENTURA
                 ' Marking DELETED rather than removing the row keeps it in the table. UpdateData
                 ' then commits it, so the DELETED=FALSE filter hides it.
                 e.Cell.Row.Cells("DELETED").Value = True
-                Recalculate_Document_Data()
                 grdItems.UpdateData()
+                Recalculate_Document_Data()
             ElseIf e.Cell.Column.Key = "NAZIV" Then
                 If grdItems.ActiveRow IsNot Nothing Then
                     Dim ART_ID As Integer = GetValue(grdItems.ActiveRow, "ARTIKAL_ID")
@@ -346,7 +346,6 @@ Partial Public Class frm_RM_INVENTURA
     End Sub
     Sub AddArticle(iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
-            grdItems.PerformAction(UltraWinGrid.UltraGridAction.AddNew)
             ' The check ignores deleted rows, so an article that was removed can be added again.
             If IsArticleInList(iID) Then
                 MessageBox.Show("Odabrani artikal je već u inventurnoj listi!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -363,7 +362,7 @@ Partial Public Class frm_RM_INVENTURA
             grdItems.Focus()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Function IsArticleInList(iID As Integer) As Boolean
