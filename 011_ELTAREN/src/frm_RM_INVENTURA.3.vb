@@ -242,7 +242,7 @@ Partial Public Class frm_RM_INVENTURA
             If m_mode = enumMODE.PREGLED Then Exit Sub
             e.Handled = True
             Me.grdItems.PerformAction(UltraGridAction.NextCellByTab)
-            Me.grdItems.PerformAction(UltraGridAction.ExitEditMode)
+            Me.grdItems.PerformAction(UltraGridAction.EnterEditMode)
 
             Dim CellA As UltraGridCell
             CellA = Me.grdItems.ActiveCell
@@ -252,7 +252,7 @@ Partial Public Class frm_RM_INVENTURA
             Do While Not CellA Is Nothing
                 If CellA.IsInEditMode Then Exit Sub
                 If Not Me.grdItems.PerformAction(UltraGridAction.NextCellByTab) Then Exit Sub
-                Me.grdItems.PerformAction(UltraGridAction.ExitEditMode)
+                Me.grdItems.PerformAction(UltraGridAction.EnterEditMode)
                 CellA = Me.grdItems.ActiveCell
             Loop
         End If
