@@ -193,6 +193,7 @@ Partial Public Class frm_RM_INVENTURA
 
                 End If
             End If
+            f.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -533,8 +534,8 @@ Partial Public Class frm_RM_INVENTURA
             ' Clears existing sorts first so the two sort modes never pile up.
             Me.grdItems.DisplayLayout.Bands(0).SortedColumns.Clear()
             If rbBerGrupiranja.Checked = True Then
-                ' Sorts ascending by ART_SIFRA without grouping.
-                Me.grdItems.DisplayLayout.Bands(0).SortedColumns.Add("ART_SIFRA", True, False)
+                ' Sorts ascending by the article code (CODE) without grouping.
+                Me.grdItems.DisplayLayout.Bands(0).SortedColumns.Add("CODE", False, False)
             ElseIf rbGrupa.Checked = True Then
                 Me.grdItems.DisplayLayout.Bands(0).Columns("AG_NAME").HiddenWhenGroupBy = Infragistics.Win.DefaultableBoolean.True
                 Me.grdItems.DisplayLayout.ViewStyleBand = Infragistics.Win.UltraWinGrid.ViewStyleBand.OutlookGroupBy
