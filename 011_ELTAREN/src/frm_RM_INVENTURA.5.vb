@@ -232,6 +232,7 @@ Partial Public Class frm_RM_INVENTURA
                 ' Option numbers differ from display order; 4 is cancel.
                 _m_FRM_CHOSED_OPTION = frm.OptionChosed
                 If frm.OptionChosed = 1 Or frm.OptionChosed = 2 Or frm.OptionChosed = 6 Then
+                    _RAZLIKA = False
                     If frm.OptionChosed = 1 Then
                         _ADD_STANJE = True
                     ElseIf frm.OptionChosed = 2 Then
@@ -293,6 +294,7 @@ Partial Public Class frm_RM_INVENTURA
 
                     ' Archived values replace the counted quantity rather than add to it.
                     _ADD_STANJE = False
+                    _RAZLIKA = False
                     Dim opnfd As OpenFileDialog = New OpenFileDialog
 
                     opnfd.Filter = "pxi File(*.pxi)|*.pxi|All files (*.*)|*.*"
@@ -358,37 +360,41 @@ Partial Public Class frm_RM_INVENTURA
                     End If
 
                     cnEXCEL.Open()
-                    ' Only TABLE entries are returned. Worksheet names end in "$", which keeps
-                    ' named ranges out.
-                    DtSheets = cnEXCEL.GetOleDbSchemaTable(Data.OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
+                    Try
+                        ' Only TABLE entries are returned. Worksheet names end in "$", which keeps
+                        ' named ranges out.
+                        DtSheets = cnEXCEL.GetOleDbSchemaTable(Data.OleDb.OleDbSchemaGuid.Tables, New Object() {Nothing, Nothing, Nothing, "TABLE"})
 
-                    For Each row In DtSheets.Rows
-                        If row.Item(3) = "TABLE" Then
+                        For Each row In DtSheets.Rows
+                            If row.Item(3) = "TABLE" Then
 
-                            If InStr(row.Item(2), "$") > 0 Then
-                                ' The first sheet whose name contains "UVOZ" in any letter case is
-                                ' used.
-                                If row.Item(2).ToString.ToUpper.IndexOf("UVOZ") > -1 Then
-                                    SHEET_NAME = row.Item(2)
-                                    Exit For
+                                If InStr(row.Item(2), "$") > 0 Then
+                                    ' The first sheet whose name contains "UVOZ" in any letter case is
+                                    ' used.
+                                    If row.Item(2).ToString.ToUpper.IndexOf("UVOZ") > -1 Then
+                                        SHEET_NAME = row.Item(2)
+                                        Exit For
+                                    End If
                                 End If
+
                             End If
+                        Next
 
+                        If SHEET_NAME.Trim = "" Then
+                            MessageBox.Show("Nepostojeći list 'UVOZ'!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit Sub
                         End If
-                    Next
+                        ' Each row gets a constant column export = 1 in front of the sheet's own
+                        ' columns.
+                        Dim Query As String = "select 1 as export, *  from [" & SHEET_NAME & "]"
+                        m_DT = New DataTable
+                        Dim cmd As New System.Data.OleDb.OleDbDataAdapter
+                        cmd.SelectCommand = New System.Data.OleDb.OleDbCommand(Query, cnEXCEL)
 
-                    If SHEET_NAME.Trim = "" Then
-                        MessageBox.Show("Nepostojeći list 'UVOZ'!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Exit Sub
-                    End If
-                    ' Each row gets a constant column export = 1 in front of the sheet's own
-                    ' columns.
-                    Dim Query As String = "select 1 as export, *  from [" & SHEET_NAME & "]"
-                    m_DT = New DataTable
-                    Dim cmd As New System.Data.OleDb.OleDbDataAdapter
-                    cmd.SelectCommand = New System.Data.OleDb.OleDbCommand(Query, cnEXCEL)
-
-                    cmd.Fill(m_DT)
+                        cmd.Fill(m_DT)
+                    Finally
+                        cnEXCEL.Dispose()
+                    End Try
                     If m_DT.Rows.Count > 0 Then
                         ' An Excel import always adds to the counted quantity.
                         _RAZLIKA = False
