@@ -208,8 +208,11 @@ Partial Public Class frm_RM_INVENTURA
                         Dim ACTION_DIR As String = ""
                         If IZB.ShowDialog = Windows.Forms.DialogResult.OK Then
                             ACTION_DIR = IZB.SelectedPath
+                            IZB.Dispose()
                         Else
                             ' Cancelling the folder choice ends the export without writing a file.
+                            IZB.Dispose()
+                            frm_Get.Dispose()
                             Exit Sub
                         End If
 
