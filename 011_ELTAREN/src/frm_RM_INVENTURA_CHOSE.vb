@@ -92,7 +92,7 @@ Public Class frm_RM_INVENTURA_CHOSE
                 Me.lblNadGrupa.Text = ""
             End If
             If Me.cbArticalActivity.Checked Then
-                Call SetIspisFilter("Aktivnost artikla: " & Me.cbArticalActivity.Text)
+                Call SetIspisFilter("Aktivnost artikla: " & Me.cmbActivity.Text)
                 ' An unchecked activity box stores 0, the same value as the first item ("Svi").
                 m_Filter.ACTIVITY = Me.cmbActivity.SelectedIndex
             Else
@@ -163,6 +163,7 @@ Public Class frm_RM_INVENTURA_CHOSE
                     m_Filter.SKLADISTE = Me.lblSkladiste.Text
                 End If
             End If
+            oFrmList.Dispose()
             '
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -186,6 +187,7 @@ Public Class frm_RM_INVENTURA_CHOSE
                     m_Filter.GROUP = oFrmList.CHOSED_NAME
                 End If
             End If
+            oFrmList.Dispose()
             '
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -203,6 +205,7 @@ Public Class frm_RM_INVENTURA_CHOSE
                     m_Filter.GROUP_MAIN_ID = oFrmList.CHOSED_ID
                 End If
             End If
+            oFrmList.Dispose()
             '
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
