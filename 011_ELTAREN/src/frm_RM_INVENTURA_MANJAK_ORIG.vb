@@ -404,6 +404,14 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
             Dim sumZavisni As Double = 0
             Dim Zavisni As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not mod_Global.GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        zavisniTrosak = zavisniTrosak + mod_Global.GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             ' The weights are discounted selling value × quantity, summed over rows that are not
             ' deleted.
             For i = 0 To grdStavke.Rows.Count - 1
@@ -639,7 +647,9 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
 
                     Me.m_ds_Stavke = CreateStavke_DataSource()
 
-                    Me.grdStavke.DataSource = Me.m_ds_Stavke
+                    Dim myView As New DataView(Me.m_ds_Stavke)
+                    myView.RowFilter = "DELETED=FALSE"
+                    Me.grdStavke.DataSource = myView
                 End If
 
                 SetGUI_ReadOnlyMode()
@@ -1511,7 +1521,7 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
                     myRow("RABAT") = oDocument.dtStavke.Rows(i).Item("SDS_DISCOUNT")
                     myRow("JED_MJERE") = oDocument.dtStavke.Rows(i).Item("SDS_MJERA")
                     myRow("PRICE") = mod_Global.GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED")
-                    myRow("PRICE_RABAT") = myRow("PRICE_JED_PRODAJNI") - ((myRow("PRICE_JED_PRODAJNI") * myRow("RABAT")) / 100)
+                    myRow("PRICE_RABAT") = oArtikal.PRICE - ((oArtikal.PRICE * myRow("RABAT")) / 100)
                     myRow("PRICE_ZAV") = mod_Global.GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED_ZAVISNI")
                     myRow("PRICE_TOT") = mod_Global.GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED_TOTAL")
                     myRow("TOTAL") = -myRow("PRICE_TOT") * mod_Global.GetValue(oDocument.dtStavke.Rows(i), "SDS_COUNT")

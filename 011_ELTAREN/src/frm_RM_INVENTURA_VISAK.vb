@@ -382,6 +382,14 @@ Public Class frm_RM_INVENTURA_VISAK
             Dim dZavTrosak_Total As Double = 0
             Dim dZavTrosak_rowtotal As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        TotalZavTrosak += GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             ' Base for the shares: the discounted wholesale value of every live row,
             ' PRICE_JED_PRODAJNI * (1 - RABAT/100) * QUANTITY.
             For i = 0 To grdStavke.Rows.Count - 1
@@ -600,7 +608,9 @@ Public Class frm_RM_INVENTURA_VISAK
 
                 If grdStavke.DisplayLayout.Bands(0).Columns.Count = 0 Then
                     m_ds_Stavke = CreateStavke_DataSource()
-                    grdStavke.DataSource = m_ds_Stavke
+                    Dim dv As New DataView(m_ds_Stavke)
+                    dv.RowFilter = "DELETED=FALSE"
+                    grdStavke.DataSource = dv
                 End If
 
                 SetGUI_ReadOnlyMode()
@@ -1286,6 +1296,7 @@ Public Class frm_RM_INVENTURA_VISAK
                 End If
 
             End If
+            myFrm.Dispose()
 
         Catch ex As Exception
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -1343,6 +1354,7 @@ Public Class frm_RM_INVENTURA_VISAK
                     Me.bwFileSave = New ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                myFRM.Dispose()
 
             End If
         Catch ex As Exception
@@ -1433,7 +1445,7 @@ Public Class frm_RM_INVENTURA_VISAK
 
                     row("PRICE") = GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED")
 
-                    row("PRICE_RABAT") = row("PRICE_JED_PRODAJNI") - ((row("PRICE_JED_PRODAJNI") * row("RABAT")) / 100)
+                    row("PRICE_RABAT") = oAtrikal.PRICE - ((oAtrikal.PRICE * row("RABAT")) / 100)
 
                     row("PRICE_ZAV") = GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED_ZAVISNI")
                     row("PRICE_TOT") = GetValue(oDocument.dtStavke.Rows(i), "SDS_PRICE_JED_TOTAL")
