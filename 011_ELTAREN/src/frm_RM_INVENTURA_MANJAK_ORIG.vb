@@ -510,14 +510,14 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
             ' Example: 4.50 × 2 + 1.25 × 4 = 14.00.
             For i = 0 To Me.grdStavke.Rows.Count - 1
                 If Not mod_Global.GetValue(Me.grdStavke.Rows(i), "DELETED") Then
-                    SumTotal = SumTotal + (Me.grdStavke.Rows(i).Cells("PRICE_TOT").Value * Me.grdStavke.Rows(i).Cells("QUANTITY").Value)
+                    SumTotal = SumTotal + (mod_Global.GetValue(Me.grdStavke.Rows(i), "PRICE_TOT") * mod_Global.GetValue(Me.grdStavke.Rows(i), "QUANTITY"))
                 End If
             Next
 
             m_DODUMENT.PRICE = SumTotal
 
         Catch ex As Exception
-
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub

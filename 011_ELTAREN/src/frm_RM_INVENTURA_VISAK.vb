@@ -491,12 +491,13 @@ Public Class frm_RM_INVENTURA_VISAK
                 If Not GetValue(grdStavke.Rows(k), "DELETED") Then
                     ' E.g. PRICE_TOT 12.50 and QUANTITY 4 adds 50.00. Only rows shown in the grid
                     ' are summed.
-                    TotalPrice += grdStavke.Rows(k).Cells("PRICE_TOT").Value * grdStavke.Rows(k).Cells("QUANTITY").Value
+                    TotalPrice += GetValue(grdStavke.Rows(k), "PRICE_TOT") * GetValue(grdStavke.Rows(k), "QUANTITY")
                 End If
             Next
             m_DODUMENT.PRICE = TotalPrice
 
-        Catch
+        Catch ex As Exception
+            Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Function ValidateFields() As Boolean

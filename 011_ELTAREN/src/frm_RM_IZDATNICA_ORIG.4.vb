@@ -229,7 +229,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             Next
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -328,10 +328,11 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
 
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
-                    ' For example, lines of 2.50 × 4 and 1.00 × 3 give a PRICE of 13.00.
+                    ' For example, lines of 2.50 × 4 and 1.00 × 3 give a PRICE of 13.00. A blank
+                    ' price or quantity counts as 0.
                     dTotal = dTotal +
-                    grdStavke.Rows(i).Cells("PRICE_TOT").Value *
-                    grdStavke.Rows(i).Cells("QUANTITY").Value
+                    GetValue(grdStavke.Rows(i), "PRICE_TOT") *
+                    GetValue(grdStavke.Rows(i), "QUANTITY")
                 End If
             Next
 
@@ -339,7 +340,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             m_DODUMENT.PRICE = dTotal
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 

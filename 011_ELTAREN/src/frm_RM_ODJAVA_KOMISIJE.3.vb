@@ -74,7 +74,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
                     ' Uses PRICE_TOT times QUANTITY from the grid rows, which the filtered view
                     ' already limits to rows not marked deleted.
-                    dTotal += grdStavke.Rows(i).Cells("PRICE_TOT").Value * grdStavke.Rows(i).Cells("QUANTITY").Value
+                    dTotal += GetValue(grdStavke.Rows(i), "PRICE_TOT") * GetValue(grdStavke.Rows(i), "QUANTITY")
                 End If
             Next
             m_DODUMENT.PRICE = dTotal

@@ -101,9 +101,9 @@ Partial Public Class frm_RM_OTPREMNICA
             Dim total As Double = 0
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
-                    ' Deleted rows are skipped. If an error occurs, PRICE keeps its previous
-                    ' value.
-                    total = total + (grdStavke.Rows(i).Cells("PRICE_TOT").Value * grdStavke.Rows(i).Cells("QUANTITY").Value)
+                    ' Deleted rows are skipped. A blank price or quantity counts as 0. If an
+                    ' error occurs, PRICE keeps its previous value.
+                    total = total + (GetValue(grdStavke.Rows(i), "PRICE_TOT") * GetValue(grdStavke.Rows(i), "QUANTITY"))
                 End If
             Next
             m_DODUMENT.PRICE = total

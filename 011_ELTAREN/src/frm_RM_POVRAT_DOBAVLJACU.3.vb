@@ -94,10 +94,11 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
             For i = 0 To grdStavke.Rows.Count - 1
                 ' The document PRICE is the unrounded sum of PRICE_TOT times QUANTITY, so it is
                 ' negative for returns. The grid already hides rows marked DELETED.
-                If Not DRATATO.mod_Global.GetValue(grdStavke.Rows(i), "DELETED") Then TempPrice = TempPrice + (grdStavke.Rows(i).Cells("PRICE_TOT").Value * grdStavke.Rows(i).Cells("QUANTITY").Value)
+                If Not DRATATO.mod_Global.GetValue(grdStavke.Rows(i), "DELETED") Then TempPrice = TempPrice + (GetValue(grdStavke.Rows(i), "PRICE_TOT") * GetValue(grdStavke.Rows(i), "QUANTITY"))
             Next
             m_DODUMENT.PRICE = TempPrice
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
