@@ -129,6 +129,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     If fHelp.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = fHelp.CHOSED_VALUE.Trim
                     End If
+                    fHelp.Dispose()
                 End If
 
 
@@ -269,7 +270,6 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                 End If
 
 
-            ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Then
             ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
 
                 Dim oRow As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row
@@ -290,6 +290,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
 
                     If oNewArticle IsNot Nothing Then
                         SetRow(oRow, oNewArticle, False, False, nDefaultQuantity)
+                        Recalculate_Document_Data()
                     Else
                         ' When nothing is found, edit mode is left, and for a barcode the article
                         ' list opens with the entered value.
@@ -430,6 +431,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
