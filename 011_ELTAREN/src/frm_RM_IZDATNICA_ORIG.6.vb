@@ -258,7 +258,9 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     ' The availability form is only constructed, not shown, and its m_IS_COUNT_OK
                     ' is read right away. Any item short on stock blocks the save.
                     Dim frm As New frm_WO_Raspolozivost(False, Nothing, Nothing, m_DODUMENT, Nothing, Nothing)
-                    If frm.m_IS_COUNT_OK = False Then
+                    Dim isCountOk As Boolean = frm.m_IS_COUNT_OK
+                    frm.Dispose()
+                    If isCountOk = False Then
                         MessageBox.Show("Postoje artikli s nedovoljnim stanjem na skladištu!" & vbNewLine & "Prilagodite količine na dokumentu onima na skladistu!", "Info", MessageBoxButtons.OK)
                         Exit Sub
                     End If
@@ -332,11 +334,12 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
         If m_mode = 2 Then Exit Sub
         Dim itm As ToolStripMenuItem = sender
         Dim cms As ContextMenuStrip = itm.Owner
-        ' Clearing the warehouse does not rebuild the grid layout, so the price columns keep the
-        ' old warehouse's setting.
+        ' Clearing the warehouse rebuilds the grid layout, so the price columns follow the
+        ' cleared warehouse.
         If cms.SourceControl.Equals(lblSKLADISTA) Then
             m_DODUMENT.SKLADISTE_ID = 0
             lblSKLADISTA.Text = ""
+            SetDataGridAppearence_STAVKE()
         ElseIf cms.SourceControl.Equals(lblSN) Then
             m_DODUMENT.SERVISNI_NALOG_ID = 0
             lblSN.Text = ""
