@@ -24,6 +24,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     bwFileSave.RunWorkerAsync()
 
                 End If
+                oFrmReport.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -141,8 +142,8 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
-            ' Recalculate_Document_Data runs only when the source note has a dependent-cost table.
-            ' Without one, the items are loaded but not recalculated here.
+            ' Dependent costs are copied only when the source note has a dependent-cost table.
+            ' The document is recalculated in either case.
             If Not oDocument.dtZavisniTroskovi Is Nothing Then
 
                 For I As Integer = 0 To oDocument.dtZavisniTroskovi.Rows.Count - 1
@@ -158,9 +159,9 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                Recalculate_Document_Data()
                 grdStavke.UpdateData()
             End If
+            Recalculate_Document_Data()
             grdStavke.UpdateData()
 
         Catch ex As Exception
@@ -222,7 +223,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                         m_DODUMENT.SERVISNI_NALOG_ID = frmList.CHOSED_ID
                         lblSN.Text = frmList.CHOSED_NAME
                         Dim oRes As DialogResult = MessageBox.Show("Želite li učitati stavke odabranog dokumenta?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                        If Not oRes = Windows.Forms.DialogResult.Yes Then Exit Sub
+                        If Not oRes = Windows.Forms.DialogResult.Yes Then frmList.Dispose() : Exit Sub
 
                         Dim oFIN_SN As New SER_Nalog(m_DODUMENT.SERVISNI_NALOG_ID)
                         LoadSN_Articles(oFIN_SN)
@@ -239,14 +240,14 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                         m_DODUMENT.SERVISNI_NALOG_ID = frmList.CHOSED_ID
                         lblSN.Text = frmList.CHOSED_NAME
                         Dim oRes As DialogResult = MessageBox.Show("Želite li učitati stavke odabranog dokumenta?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                        If Not oRes = Windows.Forms.DialogResult.Yes Then Exit Sub
+                        If Not oRes = Windows.Forms.DialogResult.Yes Then frmList.Dispose() : Exit Sub
 
                         Dim oFIN_SN As New SER_Nalog(m_DODUMENT.SERVISNI_NALOG_ID)
                         LoadSN_Articles(oFIN_SN)
 
                     End If
-                    frmList.Dispose()
                 End If
+                frmList.Dispose()
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 2 Then
 
 
@@ -274,12 +275,13 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     m_DODUMENT.BILL_ID = nCOMP_ID
                     lblBill.Text = GetValue(frmList.grdItems.ActiveRow, "BL_LABEL")
                     Dim oRes As DialogResult = MessageBox.Show("Želite li učitati stavke odabranog dokumenta?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                    If Not oRes = Windows.Forms.DialogResult.Yes Then Exit Sub
+                    If Not oRes = Windows.Forms.DialogResult.Yes Then frmList.Dispose() : Exit Sub
 
                     Dim oFIN_Bill As New FIN_Bill(m_DODUMENT.BILL_ID)
                     Load_Bill_Articles(oFIN_Bill)
                 End If
             End If
+            frmList.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -388,6 +390,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     bwFileSave.RunWorkerAsync()
 
                 End If
+                oFrmReport.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -418,8 +421,11 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                 If oFolderSelect.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     sPATH = oFolderSelect.SelectedPath
                 Else
+                    oFolderSelect.Dispose()
+                    frmDBGet.Dispose()
                     Exit Sub
                 End If
+                oFolderSelect.Dispose()
                 ' The timestamp uses underscores so the file name contains no characters that
                 ' Windows forbids. Its resolution is one second, so two exports of the same note
                 ' in the same second to the same folder get the same name.
