@@ -52,8 +52,8 @@ Partial Class frm_RM_IZDATNICA_ORIG
                             End If
 
                         End If
-                        xxx.Dispose()
                     End If
+                    xxx.Dispose()
 
                 ElseIf x1.OptionChosed = 4 Then
                     If G_Korisnik_Logged.USR_CAN_ADMINISTRATE_WAREHOUSE = False Then
@@ -334,6 +334,8 @@ Partial Class frm_RM_IZDATNICA_ORIG
                 For i = 0 To _dt.Rows.Count - 1
                     Try
 
+                        If bwWORK.CancellationPending = True Then Exit For
+
                         Dim ART_ID As Integer = 0
                         Dim ART_SIFRA As String = GetValue(_dt.Rows(i), "ART_SIFRA")
                         Dim ART_NAZIV_OLD As String = GetValue(_dt.Rows(i), "ART_NAZIV")
@@ -360,9 +362,10 @@ Partial Class frm_RM_IZDATNICA_ORIG
                             ART_ID = mod_Functions.CreateNewArticleTelravoDoc(_dt.Rows(i))
                         End If
 
-                        AddArticleToGrid(ART_ID, Math.Abs(ART_COUNT), ART_PRICE)
+                        AddArticleToGrid(ART_ID, Math.Abs(ART_COUNT))
 
                     Catch ex As Exception
+                        Me.Invoke(New MethodInvoker(Sub() MessageBox.Show("Stavka " & (i + 1).ToString & " nije uvezena: " & ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)))
                     End Try
                     ' The percentage argument is unused. The row index travels in UserState and is
                     ' shown on the progress form, whose range runs from 0 to the row count.
@@ -406,12 +409,13 @@ Partial Class frm_RM_IZDATNICA_ORIG
     End Sub
 
     Sub AddArticleToGrid(ByVal iID As Integer, ByVal dCount As Double, Optional ByVal iNORM_ID As Integer = 0)
+        Dim r As DataRow = Nothing
         Try
             ' The article is loaded for the document's warehouse, so QUANTITY_SKL is the stock on
             ' that warehouse.
             Dim art As New FIN_Artical(iID, m_DODUMENT.SKLADISTE_ID)
 
-            Dim r As DataRow = m_ds_Stavke.Rows.Add
+            r = m_ds_Stavke.Rows.Add
 
             r("NAZIV") = art.NAZIV
             r("OPIS") = art.NAZIV
@@ -435,7 +439,8 @@ Partial Class frm_RM_IZDATNICA_ORIG
             r("TOTAL") = r("PRICE_TOT") * r("QUANTITY")
             r("TOTAL_MPC") = r("PRICE_JED_PRODAJNI_MPC") * r("QUANTITY")
             r("TOTAL_ZAV") = r("PRICE_ZAV") * r("QUANTITY")
-            ' Rows are removed logically through this flag and are never taken out of the table.
+            ' Rows are removed logically through this flag; only a row that failed to load is taken
+            ' out of the table.
             r("DELETED") = False
             r("DELETE") = "BRIŠI"
             r("NORM_ID") = iNORM_ID
@@ -446,7 +451,8 @@ Partial Class frm_RM_IZDATNICA_ORIG
             r("KPD") = art.ART_SIFRA_KPD
 
         Catch ex As Exception
-
+            If r IsNot Nothing Then m_ds_Stavke.Rows.Remove(r)
+            Me.Invoke(New MethodInvoker(Sub() MessageBox.Show("Artikal nije dodan u izdatnicu: " & ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Warning)))
         End Try
     End Sub
 
@@ -519,6 +525,7 @@ Partial Class frm_RM_IZDATNICA_ORIG
                     bwFileSave = New System.ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                x.Dispose()
             End If
 
         Catch ex As Exception
