@@ -182,6 +182,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                         IZNOS_STAVKA = CIJENA * KOLICINA
                     End If
 
+                    Me.Invoke(New MethodInvoker(Sub()
                     If Not CURR_ARTICAL Is Nothing Then
                         ' The row joins the item table first and is filled afterwards.
                         Dim NEW_ROW As DataRow = m_ds_Stavke.Rows.Add
@@ -243,8 +244,9 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                     Else
                         MessageBox.Show("Artikal sa šifrom: '" & ARTICAL_CODE & "' nije pronađen u sustavu!'?", "INFO", MessageBoxButtons.OK)
                     End If
+                    End Sub))
                 Catch ex As Exception
-                    Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Me.Invoke(New MethodInvoker(Sub() Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)))
                 End Try
 
                 ' The row index travels in UserState with a percent of 0, and it is sent for
@@ -276,7 +278,7 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             ' Only filtered-in rows that are not group-by rows are counted.
             Me.grdStavke.Text = "Broj stavki u listi: " & Me.grdStavke.Rows.GetFilteredInNonGroupByRows.Length.ToString
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
