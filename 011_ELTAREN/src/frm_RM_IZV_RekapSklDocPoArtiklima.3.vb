@@ -46,13 +46,13 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
             GridSettingsColumns(grdItems, "SKL_NAME", "Skladište", 90, 0, Infragistics.Win.HAlign.Left, Nothing, False, (Me.m_Filter.SKLADISTE_ID <= 0), 0, False, False, False, False)
             GridSettingsColumns(grdItems, "TIP", "Tip dokumenta", 70, 1, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "DOC_LABEL", "Dokument", 70, 2, Infragistics.Win.HAlign.Left, Nothing, True, True, 0, False, False, False, False)
-            GridSettingsColumns(grdItems, "DATE_DOCUMENT", "Datum dokumenta", 70, 3, Infragistics.Win.HAlign.Left, Nothing)
+            GridSettingsColumns(grdItems, "DATE_DOCUMENT", "Datum dokumenta", 70, 3, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
             GridSettingsColumns(grdItems, "MT_NAZIV", "Mjesto troška", 70, 4, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "CompanyName", "Partner", 100, 5, Infragistics.Win.HAlign.Left, Nothing, False, True, 0, False, False, False, False)
             GridSettingsColumns(grdItems, "AG_NAME", "Grupa artikala", 90, 6, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "ART_NAZIV", "Artikal", 90, 7, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "STAVKA_OPIS", "Opis", 90, 8, Infragistics.Win.HAlign.Left, Nothing)
-            GridSettingsColumns(grdItems, "ART_SIFRA", "Šifra", 80, 9, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
+            GridSettingsColumns(grdItems, "ART_SIFRA", "Šifra", 80, 9, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "ART_MJERA", "Mjera", 60, 10, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "TAX_NAME", "Porezna tarifa", 70, 11, Infragistics.Win.HAlign.Left, Nothing)
             GridSettingsColumns(grdItems, "ART_IS_KOMISIJA", "Komisija", 60, 20, Infragistics.Win.HAlign.Center, Nothing)
@@ -206,6 +206,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
 
                 End If
             End If
+            listForm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -319,6 +320,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -338,6 +340,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
                     m_Filter.NO_COMPANY_ID = listForm.CHOSED_COMPANY_ID
                 End If
             End If
+            listForm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -412,6 +415,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
                     End If
                 End If
             End If
+            listForm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -429,6 +433,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
                     m_Filter.ARTIKL_ID = GetValue(listForm.grdItems.ActiveRow, "ART_ID")
                 End If
             End If
+            listForm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
