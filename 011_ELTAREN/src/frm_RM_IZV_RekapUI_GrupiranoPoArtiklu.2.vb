@@ -100,6 +100,8 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 ID = DRATATO.mod_Global.GetValue(Me.grdItems.ActiveRow, "ART_ID")
                 ' Rows without a positive article id open nothing.
                 If ID > 0 Then
+                    Dim iOldArtiklID As Integer = Me.m_Filter.ARTIKL_ID
+                    Dim sOldArtikl As String = Me.m_Filter.ARTIKL
                     Me.m_Filter.ARTIKL_ID = ID
                     Me.m_Filter.ARTIKL = DRATATO.mod_Global.GetValue(Me.grdItems.ActiveRow, "ART_NAZIV")
                     ' The row's partner is copied into the filter only when the report is grouped
@@ -115,10 +117,11 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     Dim s As New frm_RM_IZV_RekapSklDocPoArtiklima(Me.m_Filter, False, CInt(DOC_TYPE_ENUM.DOC_TYPE_RAČUNNARUČITELJA), True)
                     s.ShowDialog()
                     s.Dispose()
-                    ' Only ARTIKL_ID is cleared after the dialog closes, so the next refresh is
-                    ' not limited to the article just drilled into; the partner values copied
-                    ' above stay in m_Filter.
-                    Me.m_Filter.ARTIKL_ID = 0
+                    ' The article filter in effect before the drill-down is restored after the
+                    ' dialog closes, so the next refresh is not limited to the article just drilled
+                    ' into; the partner values copied above stay in m_Filter.
+                    Me.m_Filter.ARTIKL_ID = iOldArtiklID
+                    Me.m_Filter.ARTIKL = sOldArtikl
                 End If
 
             End If
@@ -469,7 +472,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "PARTNER_NAME", "Partner", 90, 0, Infragistics.Win.HAlign.Left, Nothing, False, m_Filter.IS_GROUP_BY, 0, False, False, False, False)
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "ART_NAZIV", "Artikal", 90, 1, Infragistics.Win.HAlign.Left, Nothing, True, True, 0, False, False, False, False)
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "AG_NAME", "Grupa artikala", 90, 2, Infragistics.Win.HAlign.Left, Nothing)
-            DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "ART_SIFRA", "Šifra", 80, 3, Infragistics.Win.HAlign.Left, "dd.MM.yyyy")
+            DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "ART_SIFRA", "Šifra", 80, 3, Infragistics.Win.HAlign.Left, Nothing)
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "ART_MJERA", "Mjera", 60, 4, Infragistics.Win.HAlign.Left, Nothing)
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "ART_PRICE", "VPC", 60, 5, Infragistics.Win.HAlign.Right, "#,##0.00##", False, True, 0, False, False, False, False)
             DRATATO.mod_GUI.GridSettingsColumns(Me.grdItems, "TAX_NAME", "Porezna tarifa", 70, 6, Infragistics.Win.HAlign.Left, Nothing)
