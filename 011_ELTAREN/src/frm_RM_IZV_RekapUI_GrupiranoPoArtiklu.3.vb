@@ -107,6 +107,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
     Private Sub btnDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetail.Click
 
         Dim PREV_ART_ID As Integer
+        Dim PREV_ART As String
 
         Try ' DETALJ ARTIKL REKAPITULACIJE SKLADIŠNIH DOKUMENATA
 
@@ -117,6 +118,8 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 ' Rows without a positive ART_ID open no detail form.
                 If ART_ID > 0 Then
                     ' The detail form receives m_Filter itself, narrowed to the clicked article.
+                    PREV_ART_ID = m_Filter.ARTIKL_ID
+                    PREV_ART = m_Filter.ARTIKL
                     m_Filter.ARTIKL_ID = ART_ID
                     m_Filter.ARTIKL = CStr(mod_Global.GetValue(grdItems.ActiveRow, "ART_NAZIV"))
                     ' Prikaz detalja rekapitulacije skladišnih dokumata po artiklima
@@ -124,6 +127,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     FORM.ShowDialog()
                     FORM.Dispose()
                     m_Filter.ARTIKL_ID = PREV_ART_ID
+                    m_Filter.ARTIKL = PREV_ART
                 End If
 
             End If
@@ -182,6 +186,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     m_Filter.CompanyID = DIALOG.CHOSED_COMPANY_ID
                 End If
             End If
+            DIALOG.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -317,7 +322,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -338,6 +343,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     m_Filter.NO_COMPANY_ID = DIALOG.CHOSED_COMPANY_ID
                 End If
             End If
+            DIALOG.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -413,6 +419,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     End If
                 End If
             End If
+            DIALOG.Dispose()
 
 
         Catch ex As Exception
@@ -434,6 +441,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
 
                 End If
             End If
+            DIALOG.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -484,6 +492,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     lblGrupa.Text = m_Filter.GROUP
                 End If
             End If
+            DIALOG.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -535,6 +544,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                     lblNadGrupa.Text = DIALOG.CHOSED_NAME
                 End If
             End If
+            DIALOG.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -563,7 +573,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 IS_PRODAJA = False
             End If
 
-            Dim PRINT_CLASS As New frm_Report
+            Dim PRINT_CLASS As frm_Report
 
             ' The user setting decides between a preview window and sending the report straight to
             ' the printer.
@@ -581,10 +591,12 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 Dim LOCAL_REPORT As New Microsoft.Reporting.WinForms.LocalReport
                 ' In direct mode the report is filled into a standalone LocalReport rather than a
                 ' viewer's report, and then handed to BASE_PrintReport.
+                PRINT_CLASS = New frm_Report
                 PRINT_CLASS.Print_IZVJESTAJ_REKAPITULACIJA_ULAZA_IZLAZA_GROUP_ARTIKAL_PARTNER(LOCAL_REPORT, M_DT_RES, m_FilterIspis)
 
                 Dim PrintClass As New DRATATO.BASE_PrintReport
                 PrintClass.PrintReport(LOCAL_REPORT, 1, "", "")
+                PRINT_CLASS.Dispose()
 
             End If
 
