@@ -275,6 +275,7 @@ Partial Class frm_RM_IZV_SkladisteZaDan_orig
                 Dim rptPrint As New DRATATO.BASE_PrintReport
                 rptPrint.PrintReport(params, 1, "", "")
             End If
+            rpt.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
