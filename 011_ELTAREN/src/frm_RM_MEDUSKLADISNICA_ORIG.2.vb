@@ -15,9 +15,10 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
     'RESULT lista
 
     ''' <summary>
-    ''' Handles a choice made in the article list. Any failure here is ignored without a message.
+    ''' Handles a choice made in the article list. Any failure here is shown as a message.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
+        Dim bAddRowSwitchedOn As Boolean = False
         Try
 
 
@@ -32,6 +33,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             ' setting was before.
             If grdStavke.DisplayLayout.Override.AllowAddNew <> Infragistics.Win.UltraWinGrid.AllowAddNew.FixedAddRowOnTop Then
                 grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.FixedAddRowOnTop
+                bAddRowSwitchedOn = True
                 SetRow(grdStavke.DisplayLayout.Bands(0).AddNew, myArticle, False, False, dCount)
                 grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
             Else
@@ -47,7 +49,10 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
 
             grdStavke.Focus()
         Catch ex As Exception
-
+            If bAddRowSwitchedOn Then
+                grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
+            End If
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -193,8 +198,10 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         myRowStavke.Item("PRICE_JED_PRODAJNI_MPC") = GetValue(m_DODUMENT.dtStavke.Rows(i), "SDS_PRICE_JED_PRODAJNI_MPC")
                         ' Margin in percent of the selling price over the total unit cost. For
                         ' example, 125 over 100 gives 125 - 100 = 25. A zero or empty PRICE_TOT
-                        ' makes this line fail or give a non-finite value.
-                        myRowStavke.Item("MARZA") = (((myRowStavke.Item("PRICE_JED_PRODAJNI") / myRowStavke.Item("PRICE_TOT")) * 100) - 100)
+                        ' leaves MARZA empty.
+                        If Not IsDBNull(myRowStavke.Item("PRICE_TOT")) AndAlso myRowStavke.Item("PRICE_TOT") IsNot Nothing AndAlso CDbl(myRowStavke.Item("PRICE_TOT")) <> 0 Then
+                            myRowStavke.Item("MARZA") = (((myRowStavke.Item("PRICE_JED_PRODAJNI") / myRowStavke.Item("PRICE_TOT")) * 100) - 100)
+                        End If
 
                         myRowStavke.Item("TOTAL") = GetValue(m_DODUMENT.dtStavke.Rows(i), "SDS_PRICE_STAVKA_TOTAL")
                         ' Total extra cost of the line is the unit extra cost times the quantity.
