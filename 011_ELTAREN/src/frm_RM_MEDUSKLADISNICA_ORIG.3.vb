@@ -98,6 +98,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             Next
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Function IS_ZvisniTrosak_Redistributed() As Boolean
@@ -160,13 +161,14 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             Dim TOTAL As Double = 0
             For I = 0 To grdStavke.Rows.Count - 1
                 If Not CType(GetValue(grdStavke.Rows(I), "DELETED"), Boolean) Then
-                    TOTAL += grdStavke.Rows(I).Cells("PRICE_TOT").Value * grdStavke.Rows(I).Cells("QUANTITY").Value
+                    ' A blank price or quantity counts as 0.
+                    TOTAL += GetValue(grdStavke.Rows(I), "PRICE_TOT") * GetValue(grdStavke.Rows(I), "QUANTITY")
                 End If
             Next
             ' If an error occurs, PRICE keeps its previous value.
             m_DODUMENT.PRICE = TOTAL
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Function ValidateFields() As Boolean
@@ -232,6 +234,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
         lblDocLabel.Text = ""
         lblUserCreated.Text = ""
         lblSKLADISTE_IZLAZ.Text = ""
+        lblSKLADISTE_ULAZ.Text = ""
         lblDateCreated.Text = ""
         dtDateDocument.Value = Now
     End Sub
