@@ -45,10 +45,11 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                 If oArticle.ART_ASK_ADDITIONAL_DATA Then
                     ' For articles that ask for extra data, the user edits the description. On
                     ' cancel, the name or description set above is kept.
-                    Dim frm As New DRATATO.frm_HELP_EditTxt_ORIG(CStr(oRow.Cells("OPIS").Value), True, "Unesite dodatni opis za artikal!", 500, False, True, True)
-                    If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        oRow.Cells("OPIS").Value = frm.CHOSED_VALUE.Trim
-                    End If
+                    Using frm As New DRATATO.frm_HELP_EditTxt_ORIG(CStr(oRow.Cells("OPIS").Value), True, "Unesite dodatni opis za artikal!", 500, False, True, True)
+                        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                            oRow.Cells("OPIS").Value = frm.CHOSED_VALUE.Trim
+                        End If
+                    End Using
                 End If
 
 
@@ -181,6 +182,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                     End If
                     If oArtical Is Nothing = False Then
                         SetRow(oRow, oArtical, False, False, dCount)
+                        Recalculate_Document_Data()
                     Else
                         ' Nothing was found: edit mode is left so the row keeps no half-typed
                         ' value. An unknown barcode opens the article list filtered by that text.
@@ -273,7 +275,8 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                 End If
             End If
 
-        Catch
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
