@@ -257,11 +257,12 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                     ' The availability result is read straight after construction, without showing
                     ' the form. Saving stops whenever any item has too little stock in the source
                     ' warehouse.
-                    Dim fRaspolozivostCheck As New frm_WO_Raspolozivost(False, Nothing, Nothing, m_DODUMENT, Nothing, Nothing)
+                    Using fRaspolozivostCheck As New frm_WO_Raspolozivost(False, Nothing, Nothing, m_DODUMENT, Nothing, Nothing)
                     If fRaspolozivostCheck.m_IS_COUNT_OK = False Then
                         MessageBox.Show("Postoje artikli s nedovoljnim stanjem na skladištu!" & vbNewLine & "Prilagodite količine na dokumentu onima na skladistu!", "Info", MessageBoxButtons.OK)
                         Exit Sub
                     End If
+                    End Using
                 End If
 
 
@@ -352,7 +353,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
     Private Sub btnListaSkladista_Click(sender As Object, e As EventArgs) Handles btnListaSkladista_IZLAZ.Click
         Try
 
-            Dim fLista As New frm_RM_SkladisteLista(True, 3)
+            Using fLista As New frm_RM_SkladisteLista(True, 3)
 
             If fLista.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' The choice is applied only when the dialog returns OK and a row is active.
@@ -363,6 +364,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                     lblSKLADISTE_IZLAZ.Text = m_DODUMENT.SKLADISTE_NAME
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
