@@ -163,6 +163,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                     bwFileSave = New System.ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                rep.Dispose()
             End If
 
 
@@ -289,6 +290,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                 grdStavke.UpdateData()
             End If
 
+            Recalculate_Document_Data()
             grdStavke.UpdateData()
 
         Catch ex As Exception
@@ -362,6 +364,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                     End If
                 End If
             End If
+            frm_R_SKL.Dispose()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -466,10 +469,10 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         iART_ID = DRATATO.GetValue(frm_R_N.CHOSED_ROWS.Item(i), "ART_ID")
                         dSTANJE = DRATATO.GetValue(frm_R_N.CHOSED_ROWS.Item(i), "STANJE")
                         ' A negative stock is added as a positive quantity, e.g. a balance of -3
-                        ' adds 3 units. A row that fails is skipped without a message.
+                        ' adds 3 units. A row that fails is reported and the loop goes on with the next.
                         AddArticle(iART_ID, Math.Abs(dSTANJE))
-                    Catch
-
+                    Catch ex As Exception
+                        DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
 
