@@ -90,7 +90,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             ' before the index 2 branch.
             If G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 0 Then
 
-                Dim frm_SN As New frm_SER_ServisniNalogList_Administration_BASE(locFilter, True, False)
+                Using frm_SN As New frm_SER_ServisniNalogList_Administration_BASE(locFilter, True, False)
 
                 If frm_SN.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' Even after OK, no active row leaves the existing service order link
@@ -102,10 +102,11 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         Me.lblSN.Text = frm_SN.CHOSED_NAME
                     End If
                 End If
+                End Using
 
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 1 Or G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 3 Or _
                     G_Postavke_DB.SER_HAVE_OPERACIJE = True Then
-                Dim frm_SN As New frm_SER_ServisniNalogList_Administration_AUTO(locFilter, True, 0, False)
+                Using frm_SN As New frm_SER_ServisniNalogList_Administration_AUTO(locFilter, True, 0, False)
                 If frm_SN.ShowDialog = Windows.Forms.DialogResult.OK Then
                     If frm_SN.grdItems.ActiveRow Is Nothing Then
                         Exit Sub
@@ -114,6 +115,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         Me.lblSN.Text = frm_SN.CHOSED_NAME
                     End If
                 End If
+                End Using
 
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 2 Then
                 ' DO NOTHING
@@ -134,7 +136,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             ' The report is printed only in mode 2. Other modes do nothing.
             If m_mode = 2 Then
 
-                Dim VIEWER As frm_Report = New frm_Report
+                Using VIEWER As frm_Report = New frm_Report
 
                 If VIEWER.RM_ISPIS_DOCUMENT(VIEWER.rptViewer.LocalReport, m_DODUMENT, True, True) Then
                     VIEWER.ShowDialog()
@@ -144,6 +146,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
 
                     bwFileSave.RunWorkerAsync()
                 End If
+                End Using
 
             End If
 
