@@ -184,7 +184,11 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
 
 
                         'IZRACUN MARZE
-                        newRow("MARZA") = ((newRow("PRICE_JED_PRODAJNI") / newRow("PRICE_TOT")) * 100) - 100
+                        If newRow("PRICE_TOT") <> 0 Then
+                            newRow("MARZA") = ((newRow("PRICE_JED_PRODAJNI") / newRow("PRICE_TOT")) * 100) - 100
+                        Else
+                            newRow("MARZA") = 0
+                        End If
 
 
                         ' Here TOTAL is PRICE_TOT times the count. LoadBillArticles instead uses

@@ -358,7 +358,11 @@ Partial Public Class frm_RM_OTPREMNICA
                     myRow("PRICE_TOT") = myRow("PRICE_RABAT") + myRow("PRICE_ZAV")
                     myRow("TOTAL") = myRow("PRICE_TOT") * myRow("QUANTITY")
                     myRow("TOTAL_ZAV") = myRow("PRICE_ZAV") * myRow("QUANTITY")
-                    myRow("MARZA") = ((myRow("PRICE_JED_PRODAJNI") / myRow("PRICE_TOT")) * 100 - 100)
+                    If myRow("PRICE_TOT") <> 0 Then
+                        myRow("MARZA") = ((myRow("PRICE_JED_PRODAJNI") / myRow("PRICE_TOT")) * 100 - 100)
+                    Else
+                        myRow("MARZA") = 0
+                    End If
                     myRow("DELETED") = False
                     myRow("DELETE") = "BRIŠI"
                 Catch ex As Exception
