@@ -51,10 +51,11 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
 #Region "Set Data/Get Data"
     Public Sub SetData()
         Try
-            m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
-            ' Creator and creation time are overwritten on every call, including when an existing
-            ' document is saved again.
-            m_DODUMENT.DATE_CREATED = Now()
+            ' A new document (mode 3) is stamped with the current user and time as the creator.
+            If m_mode = EDIT_MODE.NEW Then
+                m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
+                m_DODUMENT.DATE_CREATED = Now()
+            End If
             m_DODUMENT.DATE_DOCUMENT = dtDateDocument.Value
             m_DODUMENT.DATE_PARTNER_DOCUMENT = Check_DBNULL(dtDateDobavljac.Value)
             m_DODUMENT.PARTNER_DOCUMENT_NAZIV = txtDobavljacLabel.Text
@@ -79,6 +80,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
             Next
             m_DODUMENT.PRICE = dTotal
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Function ValidateFields() As Boolean
