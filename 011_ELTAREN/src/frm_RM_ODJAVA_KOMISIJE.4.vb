@@ -202,7 +202,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
