@@ -174,17 +174,18 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
 
     Private Sub btnListaSkladista_Click(sender As Object, e As EventArgs) Handles btnListaSkladista.Click
         Try
-            Dim oFRM As New frm_RM_SkladisteLista(True, 3)
-            If oFRM.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If Not oFRM.grdItems.ActiveRow Is Nothing Then
-                    ' The fields are only rewritten when a different warehouse is picked.
-                    If Not m_DODUMENT.SKLADISTE_ID = GetValue(oFRM.grdItems.ActiveRow, "SKL_ID") Then
-                        m_DODUMENT.SKLADISTE_NAME = GetValue(oFRM.grdItems.ActiveRow, "SKL_NAME")
-                        m_DODUMENT.SKLADISTE_ID = GetValue(oFRM.grdItems.ActiveRow, "SKL_ID")
-                        lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
+            Using oFRM As New frm_RM_SkladisteLista(True, 3)
+                If oFRM.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If Not oFRM.grdItems.ActiveRow Is Nothing Then
+                        ' The fields are only rewritten when a different warehouse is picked.
+                        If Not m_DODUMENT.SKLADISTE_ID = GetValue(oFRM.grdItems.ActiveRow, "SKL_ID") Then
+                            m_DODUMENT.SKLADISTE_NAME = GetValue(oFRM.grdItems.ActiveRow, "SKL_NAME")
+                            m_DODUMENT.SKLADISTE_ID = GetValue(oFRM.grdItems.ActiveRow, "SKL_ID")
+                            lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
+                        End If
                     End If
                 End If
-            End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -205,18 +206,19 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
     Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
         Try
 
-            Dim frm As New frm_BASE_CompanyList(1, True, False)
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' A new company clears the contact, because the contact list is opened filtered by
-                ' COMPANY_ID and the old contact may belong to another company.
-                If frm.CHOSED_COMPANY_ID > 0 Then
-                    m_DODUMENT.COMPANY_NAME = frm.CHOSED_COMPANY_NAME
-                    lblCompany.Text = frm.CHOSED_COMPANY_NAME
-                    m_DODUMENT.COMPANY_ID = frm.CHOSED_COMPANY_ID
-                    lblContact.Text = ""
-                    m_DODUMENT.CONTACT_ID = Nothing
+            Using frm As New frm_BASE_CompanyList(1, True, False)
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    ' A new company clears the contact, because the contact list is opened filtered by
+                    ' COMPANY_ID and the old contact may belong to another company.
+                    If frm.CHOSED_COMPANY_ID > 0 Then
+                        m_DODUMENT.COMPANY_NAME = frm.CHOSED_COMPANY_NAME
+                        lblCompany.Text = frm.CHOSED_COMPANY_NAME
+                        m_DODUMENT.COMPANY_ID = frm.CHOSED_COMPANY_ID
+                        lblContact.Text = ""
+                        m_DODUMENT.CONTACT_ID = Nothing
+                    End If
                 End If
-            End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -278,21 +280,22 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
             If m_mode = EDIT_MODE.READ Then
 
                 If m_mode = EDIT_MODE.READ Then
-                    Dim frm As New frm_Report
                     If G_RM_POSTAVKE.ODJAVA_WITH_DISCOUNT Then
-                        Dim frm1 As New frm_Report
-                        If frm1.RM_ISPIS_ODJAVA_KOMISIJE(frm1.rptViewer.LocalReport, m_DODUMENT) Then
-                            Dim oPrint As New BASE_PrintReport
-                            oPrint.PrintReport(frm1.rptViewer.LocalReport, 1, "", "")
-                        End If
+                        Using frm1 As New frm_Report
+                            If frm1.RM_ISPIS_ODJAVA_KOMISIJE(frm1.rptViewer.LocalReport, m_DODUMENT) Then
+                                Dim oPrint As New BASE_PrintReport
+                                oPrint.PrintReport(frm1.rptViewer.LocalReport, 1, "", "")
+                            End If
+                        End Using
 
                     Else
-                        Dim frm2 As New frm_Report
-                        If frm2.RM_ISPIS_DOCUMENT(frm2.rptViewer.LocalReport, m_DODUMENT, False, False) Then
-                            Dim oPrint As New BASE_PrintReport
-                            oPrint.PrintReport(frm2.rptViewer.LocalReport, 1, "", "")
+                        Using frm2 As New frm_Report
+                            If frm2.RM_ISPIS_DOCUMENT(frm2.rptViewer.LocalReport, m_DODUMENT, False, False) Then
+                                Dim oPrint As New BASE_PrintReport
+                                oPrint.PrintReport(frm2.rptViewer.LocalReport, 1, "", "")
 
-                        End If
+                            End If
+                        End Using
                     End If
                 End If
 
@@ -420,6 +423,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
                 End Try
             Next
 
+            Recalculate_Document_Data()
             ' Commits the pending grid edits to the bound data.
             grdStavke.UpdateData()
 
@@ -478,40 +482,42 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
             oFilter.SKLADISTE = GetSkladisteName_BySklad_ID(m_DODUMENT.SKLADISTE_ID)
 
             ' The journal opens filtered to the current warehouse and document type 1.
-            Dim oFRM As New frm_RM_DnevnikSkladista_o(oFilter, True, GetSkladisteTypes)
+            Using oFRM As New frm_RM_DnevnikSkladista_o(oFilter, True, GetSkladisteTypes)
 
-            If oFRM.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If Not oFRM.grdItems.ActiveRow Is Nothing Then
-                    Dim oDocument As New RM_Document(oFRM.CHOSED_ID)
+                If oFRM.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If Not oFRM.grdItems.ActiveRow Is Nothing Then
+                        Dim oDocument As New RM_Document(oFRM.CHOSED_ID)
 
-                    ' The chosen document's type is checked again after loading, and it is
-                    ' rejected if it is not type 1.
-                    If Not oDocument.DOCUMENT_ID = 1 Then
-                        MessageBox.Show(GetErrorMessage("Dokument nije '" & GetDocumentNameByID(1) & "'!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Exit Sub
+                        ' The chosen document's type is checked again after loading, and it is
+                        ' rejected if it is not type 1.
+                        If Not oDocument.DOCUMENT_ID = 1 Then
+                            MessageBox.Show(GetErrorMessage("Dokument nije '" & GetDocumentNameByID(1) & "'!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
+                        End If
+
+                        ' A document that is already reversed, or that is itself a reversal, cannot be
+                        ' reversed again.
+                        If oDocument.DOC_ZAGLAVLJE_STORNED_BY_ID > 0 Then
+                            MessageBox.Show(GetErrorMessage("Odabrani dokument je storniran!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
+                        End If
+
+                        If oDocument.DOC_ZAGLAVLJE_STORNED_ID > 0 Then
+                            MessageBox.Show(GetErrorMessage("Odabrani dokument je storno dokumenta " & oDocument.DOC_ZAGLAVLJE_STORNED_LABEL & "!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Exit Sub
+                        End If
+
+                        lblPrimka.Text = oFRM.CHOSED_NAME
+                        m_DODUMENT.DOC_ZAGLAVLJE_STORNED_ID = oFRM.CHOSED_ID
+
+                        StornDocument(oDocument)
+
                     End If
-
-                    ' A document that is already reversed, or that is itself a reversal, cannot be
-                    ' reversed again.
-                    If oDocument.DOC_ZAGLAVLJE_STORNED_BY_ID > 0 Then
-                        MessageBox.Show(GetErrorMessage("Odabrani dokument je storniran!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Exit Sub
-                    End If
-
-                    If oDocument.DOC_ZAGLAVLJE_STORNED_ID > 0 Then
-                        MessageBox.Show(GetErrorMessage("Odabrani dokument je storno dokumenta " & oDocument.DOC_ZAGLAVLJE_STORNED_LABEL & "!"), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Exit Sub
-                    End If
-
-                    lblPrimka.Text = oFRM.CHOSED_NAME
-                    m_DODUMENT.DOC_ZAGLAVLJE_STORNED_ID = oFRM.CHOSED_ID
-
-                    StornDocument(oDocument)
-
                 End If
-            End If
+            End Using
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 

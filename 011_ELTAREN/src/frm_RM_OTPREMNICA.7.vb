@@ -161,6 +161,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
                 End If
             End If
+            SKL_KNSTANT.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -209,6 +210,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     m_DODUMENT.CONTACT_ID = Nothing
                 End If
             End If
+            fkupci.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
