@@ -289,7 +289,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
 
             _DT_KOM = New DataTable
             _DT_KOM.Columns.Add("ART_ID")
-            _DT_KOM.Columns.Add("ART_ID")
+            _DT_KOM.Columns.Add("KOLICINA")
 
 
         Catch ex As Exception
@@ -415,6 +415,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
                     bwFileSave = New BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                Call FRM.Dispose()
             End If
 
         Catch ex As Exception
@@ -440,6 +441,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
                     bwFileSave = New BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                Call FRM.Dispose()
             End If
 
         Catch ex As Exception
