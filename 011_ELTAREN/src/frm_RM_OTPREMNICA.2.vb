@@ -100,7 +100,6 @@ Partial Public Class frm_RM_OTPREMNICA
             End If
 
             grdStavke.PerformAction(UltraGridAction.EnterEditMode, False, False)
-            grdStavke.PerformAction(UltraGridAction.ExitEditMode, False, False)
 
         Catch ex As Exception
 
@@ -208,7 +207,11 @@ Partial Public Class frm_RM_OTPREMNICA
 
                         ' Margin is the selling price over the unit total, in percent above 100.
                         ' Example: 100 / 95 * 100 - 100 ≈ 5.26.
-                        myRowSTAVKA.Item("MARZA") = ((myRowSTAVKA.Item("PRICE_JED_PRODAJNI") / myRowSTAVKA.Item("PRICE_TOT")) * 100) - 100
+                        If myRowSTAVKA.Item("PRICE_TOT") <> 0 Then
+                            myRowSTAVKA.Item("MARZA") = ((myRowSTAVKA.Item("PRICE_JED_PRODAJNI") / myRowSTAVKA.Item("PRICE_TOT")) * 100) - 100
+                        Else
+                            myRowSTAVKA.Item("MARZA") = 0
+                        End If
                         ' Example: a unit total of 95 with SDS_COUNT 3 gives 285.
                         myRowSTAVKA.Item("TOTAL") = myRowSTAVKA.Item("PRICE_TOT") * mod_Global.GetValue(m_DODUMENT.dtStavke.Rows(i), "SDS_COUNT")
 
@@ -241,6 +244,7 @@ Partial Public Class frm_RM_OTPREMNICA
 
             If Not m_DODUMENT.dtZavisniTroskovi Is Nothing Then
 
+                If m_ds_ZavisniTroskovi IsNot Nothing Then m_ds_ZavisniTroskovi.Rows.Clear()
                 For i As Int32 = 0 To m_DODUMENT.dtZavisniTroskovi.Rows.Count - 1
 
                     Try

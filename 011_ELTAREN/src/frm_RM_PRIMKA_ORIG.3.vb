@@ -225,10 +225,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 grdStavke.ActiveCell = grdStavke.Rows.TemplateAddRow.Cells("NAZIV")
             End If
 
-            ' Entering and then leaving edit mode activates the chosen add-row cell without
-            ' leaving an editor open.
+            ' The chosen add-row cell is put into edit mode, so typing goes straight into it.
             grdStavke.PerformAction(UltraGridAction.EnterEditMode, False, False)
-            grdStavke.PerformAction(UltraGridAction.ExitEditMode, False, False)
 
         Catch ex As Exception
 

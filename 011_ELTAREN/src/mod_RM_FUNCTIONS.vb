@@ -99,8 +99,12 @@ Public Module mod_RM_FUNCTIONS
                     dRow("PRICE_JED_PRODAJNI") = dt_DB_DATA.Rows(i)("SDS_PRICE_JED_PRODAJNI")
                     dRow("PRICE_JED_PRODAJNI_MPC") = dt_DB_DATA.Rows(i)("SDS_PRICE_JED_PRODAJNI_MPC")
                     ' Margin in percent over PRICE_TOT, for example selling 120 over 100 gives 20.
-                    ' A PRICE_TOT of zero gives infinity or NaN, not an error.
-                    dRow("MARZA") = ((dRow("PRICE_JED_PRODAJNI") / dRow("PRICE_TOT")) * 100) - 100
+                    ' A PRICE_TOT of zero gives a margin of 0.
+                    If dRow("PRICE_TOT") <> 0 Then
+                        dRow("MARZA") = ((dRow("PRICE_JED_PRODAJNI") / dRow("PRICE_TOT")) * 100) - 100
+                    Else
+                        dRow("MARZA") = 0
+                    End If
 
                     dRow("PAKIRANJE") = GetValue(dt_DB_DATA.Rows(i), "ART_PAKIRANJE")
                     ' A stored pack price of zero means none was saved, so it is derived, for
