@@ -49,6 +49,7 @@ Partial Public Class frm_RM_OTPREMNICA
                 End If
             Next
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -79,9 +80,11 @@ Partial Public Class frm_RM_OTPREMNICA
 
     Public Sub SetData()
         Try
-            ' The creating user and creation time are overwritten every time this runs.
-            m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
-            m_DODUMENT.DATE_CREATED = Now
+            ' A new document (mode 3) is stamped with the current user and time as the creator.
+            If m_mode = Mode.DODAVANJE Then
+                m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
+                m_DODUMENT.DATE_CREATED = Now
+            End If
             m_DODUMENT.DATE_DOCUMENT = dtDateDocument.Value
             m_DODUMENT.DESCRIPTION = txtDescription.Text
             m_DODUMENT.dtImputStavke = m_ds_Stavke
@@ -108,7 +111,7 @@ Partial Public Class frm_RM_OTPREMNICA
             Next
             m_DODUMENT.PRICE = total
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
