@@ -218,7 +218,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     Recalculate_Document_Data()
                 End If
 
-            ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Then
+            ElseIf G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST And (e.Cell.Column.Key = "NAZIV" Or (e.Cell.Column.Key = "CODE" And G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = 0)) Then
 
             ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
 
@@ -351,6 +351,7 @@ Partial Public Class frm_RM_OTPREMNICA
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
