@@ -162,8 +162,8 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
     End Sub
     ''' <summary>
     ''' Handles the article chosen in the article list. It appends a row filled from the article
-    ''' with quantity dCount, commits it, then recalculates the document. Any error here is ignored
-    ''' without a message.
+    ''' with quantity dCount, commits it, then recalculates the document. An error is shown to the
+    ''' user.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -188,7 +188,7 @@ Partial Public Class frm_RM_ODJAVA_KOMISIJE
             Recalculate_Document_Data()
             grdStavke.Focus()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub lblUserCreated_Click(sender As Object, e As EventArgs)

@@ -213,6 +213,7 @@ Partial Public Class frm_RM_OTPREMNICA
             grdStavke.Focus()
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
