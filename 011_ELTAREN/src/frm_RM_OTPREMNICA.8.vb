@@ -97,7 +97,7 @@ Partial Public Class frm_RM_OTPREMNICA
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub btnGridSettings_Click(sender As Object, e As System.EventArgs) Handles btnGridSettings.Click
@@ -135,6 +135,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     bwFileSave = New System.ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                frm.Dispose()
             End If
 
         Catch ex As Exception
@@ -159,6 +160,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     _PrintReport.PrintReport(frm.rptViewer.LocalReport, 1)
 
                 End If
+                frm.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -274,6 +276,7 @@ Partial Public Class frm_RM_OTPREMNICA
                     bwFileSave = New System.ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                frm.Dispose()
             End If
 
         Catch ex As Exception
@@ -378,7 +381,10 @@ Partial Public Class frm_RM_OTPREMNICA
                 Dim dialog As FolderBrowserDialog = New FolderBrowserDialog()
                 If dialog.ShowDialog() = DialogResult.OK Then
                     ODABRANI_DIREKTORIJ = dialog.SelectedPath
+                    dialog.Dispose()
                 Else
+                    dialog.Dispose()
+                    frm.Dispose()
                     Exit Sub
                 End If
                 ' The name follows SD_<trimmed label>_Export_<dd_MM_yyyy_HH_mm_ss>.px. The stamp
