@@ -33,6 +33,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
             Recalculate_Document_Data()
             grdStavke.Focus()
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
@@ -232,11 +233,11 @@ Partial Public Class frm_RM_POCETNO_STANJE
     End Sub
 
     Public Sub SetValueListsToColumns()
+        ' Value lists are used only when USE_VALUE_LISTS is on or a new document is being
+        ' entered (mode 3). The check sits before Try, so Finally resumes synchronization
+        ' and ends the update only after they were begun.
+        If G_Postavke_LOCAL.USE_VALUE_LISTS = False And m_mode <> 3 Then Exit Sub
         Try
-            ' Value lists are used only when USE_VALUE_LISTS is on or a new document is being
-            ' entered (mode 3). The check sits inside Try, so Finally always resumes
-            ' synchronization and ends the update.
-            If G_Postavke_LOCAL.USE_VALUE_LISTS = False And m_mode <> 3 Then Exit Sub
             grdStavke.BeginUpdate()
             grdStavke.SuspendRowSynchronization()
 
@@ -260,9 +261,11 @@ Partial Public Class frm_RM_POCETNO_STANJE
 
     Public Sub SetData()
         Try
-            ' Every call stamps the current user and time as the creator.
-            m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
-            m_DODUMENT.DATE_CREATED = Now
+            ' A new document (mode 3) is stamped with the current user and time as the creator.
+            If m_mode = 3 Then
+                m_DODUMENT.USR_ID_CREATED = G_Korisnik_Logged.ID
+                m_DODUMENT.DATE_CREATED = Now
+            End If
             m_DODUMENT.DATE_DOCUMENT = CDate(dtDateDocument.Value)
 
 
@@ -342,10 +345,11 @@ Partial Public Class frm_RM_POCETNO_STANJE
 
     Public Sub SetSkladiste(ByVal iID As Integer)
         Try
-            m_DODUMENT.SKLADISTE_ID = iID
             m_DODUMENT.SKLADISTE_NAME = GetSkladisteName_BySklad_ID(iID)
+            m_DODUMENT.SKLADISTE_ID = iID
             lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
