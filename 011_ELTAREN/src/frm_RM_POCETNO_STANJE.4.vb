@@ -51,7 +51,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
             If oRow.Cells("PRICE").Text = "" Then oRow.Cells("PRICE").Value = 0
             If oRow.Cells("PRICE_ZAV").Text = "" Then oRow.Cells("PRICE_ZAV").Value = 0
 
-            If bTotalNabava Then
+            If bTotalNabava AndAlso oRow.Cells("QUANTITY").Value <> 0 Then
                 ' Works backwards from an entered total. TOTAL 120 and QUANTITY 10 give PRICE_TOT
                 ' 12; with PRICE_ZAV 2 that gives PRICE_RABAT 10, and RABAT 20 gives PRICE 10 /
                 ' 0.8 = 12.5.
@@ -252,7 +252,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
