@@ -122,13 +122,13 @@ Partial Public Class frm_FIN_Bill_MP
         e.Handled = True
 
         grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.NextCellByTab)  ' 'iskorak na sljedecu celiju
-        grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
+        grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
         Dim lActCell As Infragistics.Win.UltraWinGrid.UltraGridCell = grdStavke.ActiveCell
         ' The loop ends when no cell is active, the active cell is in edit mode, or NextCellByTab
-        ' reports it could not move, so it stops at the last cell of the grid.
+        ' reports it could not move at the last cell of the grid.
         While Not lActCell Is Nothing AndAlso Not lActCell.IsInEditMode
           If Not grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.NextCellByTab) Then Exit While
-          grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode)
+          grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.EnterEditMode)
           lActCell = grdStavke.ActiveCell
         End While
       End If

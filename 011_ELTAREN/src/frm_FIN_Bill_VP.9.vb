@@ -98,12 +98,13 @@ Partial Public Class frm_FIN_Bill_VP
             If m_mode = 2 Then Exit Sub
             e.Handled = True
             grdStavke.PerformAction(UltraGridAction.NextCellByTab)
-            grdStavke.PerformAction(UltraGridAction.ExitEditMode)
-            ' Keeps tabbing past cells that do not stay in edit mode, such as read-only cells. It
-            ' stops when no cell is active or NextCellByTab returns False at the end of the grid.
+            grdStavke.PerformAction(UltraGridAction.EnterEditMode)
+            ' Keeps tabbing past cells that do not enter edit mode, such as read-only cells. It
+            ' stops at the first cell in edit mode, when no cell is active or NextCellByTab returns
+            ' False at the end of the grid.
             Do While Not grdStavke.ActiveCell Is Nothing AndAlso grdStavke.ActiveCell.IsInEditMode = False
                 If Not grdStavke.PerformAction(UltraGridAction.NextCellByTab) Then Exit Do
-                grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+                grdStavke.PerformAction(UltraGridAction.EnterEditMode)
             Loop
         End If
     End Sub

@@ -98,7 +98,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                 If m_mode = 2 Then Exit Sub
                 e.Handled = True
                 grdStavke.PerformAction(UltraGridAction.NextCellByTab)
-                grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+                grdStavke.PerformAction(UltraGridAction.EnterEditMode)
                 Dim CELL As UltraGridCell = grdStavke.ActiveCell
                 ' Keeps tabbing past cells that did not enter edit mode. It stops at the first
                 ' editable cell, when NextCellByTab reports no further cell, or when no cell is
@@ -108,7 +108,7 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                         If Not grdStavke.PerformAction(UltraGridAction.NextCellByTab) Then
                             Exit Do
                         End If
-                        grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+                        grdStavke.PerformAction(UltraGridAction.EnterEditMode)
                         CELL = grdStavke.ActiveCell
                     Else
                         Exit Do

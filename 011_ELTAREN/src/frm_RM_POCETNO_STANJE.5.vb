@@ -236,9 +236,9 @@ Partial Public Class frm_RM_POCETNO_STANJE
             If m_mode = 2 Then Exit Sub
             e.Handled = True
             grdStavke.PerformAction(UltraGridAction.NextCell)
-            grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+            grdStavke.PerformAction(UltraGridAction.EnterEditMode)
 
-            ' After NextCell the new cell may not be in edit mode, for example a disabled column.
+            ' After NextCell the new cell may not be editable, for example a disabled column.
             ' The loop keeps moving until a cell enters edit mode or NextCell reports there is no
             ' further cell.
             Dim oActiveCell As UltraGridCell = grdStavke.ActiveCell
@@ -248,8 +248,8 @@ Partial Public Class frm_RM_POCETNO_STANJE
                 If Not grdStavke.PerformAction(UltraGridAction.NextCell) Then
                     Exit While
                 End If
-                ' EXIT EDDIT MODE
-                grdStavke.PerformAction(UltraGridAction.ExitEditMode)
+                ' ENTER EDIT MODE, A CELL THAT CANNOT BE EDITED STAYS OUT OF IT
+                grdStavke.PerformAction(UltraGridAction.EnterEditMode)
 
                 'SET ACTIVE CELL TO NEXT CELL
                 oActiveCell = grdStavke.ActiveCell
@@ -364,6 +364,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
 
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -397,12 +398,13 @@ Partial Public Class frm_RM_POCETNO_STANJE
             ' Printing is available only in the read-only view; in other modes the click does
             ' nothing.
             If m_mode = frm_MODE.PREGLED_BEZ_EDIT Then
-                Dim frm As New frm_Report
-                If frm.RM_ISPIS_POCETNO_STANJE(frm.rptViewer.LocalReport, m_DODUMENT) Then
-                    frm.ShowDialog()
-                    bwFileSave = New BackgroundWorker
-                    bwFileSave.RunWorkerAsync()
-                End If
+                Using frm As New frm_Report
+                    If frm.RM_ISPIS_POCETNO_STANJE(frm.rptViewer.LocalReport, m_DODUMENT) Then
+                        frm.ShowDialog()
+                        bwFileSave = New BackgroundWorker
+                        bwFileSave.RunWorkerAsync()
+                    End If
+                End Using
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
