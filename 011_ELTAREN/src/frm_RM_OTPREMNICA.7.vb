@@ -385,12 +385,10 @@ Partial Public Class frm_RM_OTPREMNICA
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                ' Totals are recalculated only when the original has a dependent-cost table.
-                ' Otherwise the grid keeps the per-line values computed above.
-                Recalculate_Document_Data()
                 grdStavke.UpdateData()
             End If
 
+            Recalculate_Document_Data()
             grdStavke.UpdateData()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)

@@ -93,9 +93,9 @@ Partial Public Class frm_RM_POCETNO_STANJE
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                Recalculate_Document_Data()
                 grdStavke.UpdateData()
             End If
+            Recalculate_Document_Data()
             grdStavke.UpdateData()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -325,7 +325,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -362,7 +362,7 @@ Partial Public Class frm_RM_POCETNO_STANJE
                         PRICE_JED_TMP = PRICE_JED_NABAVNA * TOTAL
                     End If
                     If oArtikal IsNot Nothing Then
-                        newRow = m_ds_Stavke.Rows.Add()
+                        newRow = m_ds_Stavke.NewRow()
                         newRow.Item("ID") = 0
                         newRow.Item("NAZIV") = oArtikal.NAZIV
                         newRow.Item("OPIS") = oArtikal.NAZIV
@@ -378,9 +378,6 @@ Partial Public Class frm_RM_POCETNO_STANJE
                         newRow.Item("PRICE_TOT") = PRICE_JED_NABAVNA
                         newRow.Item("PRICE_JED_PRODAJNI") = oArtikal.PRICE
                         newRow.Item("PRICE_JED_PRODAJNI_MPC") = oArtikal.MPC
-                        ' Margin is a percentage over cost. A selling price of 15 against a cost
-                        ' of 12.5 gives 20.
-                        newRow.Item("MARZA") = ((newRow.Item("PRICE_JED_PRODAJNI") / newRow.Item("PRICE_TOT") * 100) - 100)
                         newRow.Item("PAKIRANJE") = oArtikal.ART_PAKIRANJE
 
 
@@ -400,6 +397,9 @@ Partial Public Class frm_RM_POCETNO_STANJE
                             newRow.Item("PRICE_JED_PRODAJNI") = oArtikal.PRICE
                             newRow.Item("PRICE_JED_PRODAJNI_MPC") = oArtikal.MPC
                         End If
+                        ' Margin is a percentage over cost, from the final selling price. A selling
+                        ' price of 15 against a cost of 12.5 gives 20.
+                        newRow.Item("MARZA") = ((newRow.Item("PRICE_JED_PRODAJNI") / newRow.Item("PRICE_TOT") * 100) - 100)
                         ' Number of packages, for example quantity 24 with packaging 6 gives 4.
                         newRow.Item("PAK_NUM") = newRow.Item("QUANTITY") / newRow.Item("PAKIRANJE")
                         Dim PDV As Double = oArtikal.TAX_value
@@ -427,14 +427,15 @@ Partial Public Class frm_RM_POCETNO_STANJE
                         newRow.Item("DELETED") = False
                         newRow.Item("DELETE") = "BRIŠI"
                         newRow.Item("ART_IS_KOMISIJA") = oArtikal.IS_KOMISIJA
+                        Me.Invoke(Sub() m_ds_Stavke.Rows.Add(newRow))
 
                     Else
                         ' An unknown code is reported once per row, and that row is left out of
                         ' the grid.
-                        MessageBox.Show("Artikal sa šifrom: '" + SIFRA_ROBE + "' nije pronađen u sustavu!'?", "INFO", MessageBoxButtons.OK)
+                        Me.Invoke(Sub() MessageBox.Show("Artikal sa šifrom: '" + SIFRA_ROBE + "' nije pronađen u sustavu!'?", "INFO", MessageBoxButtons.OK))
                     End If
                 Catch ex As Exception
-                    SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Me.Invoke(Sub() SHOW_EXCEPTION_MESSAGE(ex.Message))
                 End Try
                 ' The percent argument is always 0. The row index travels in UserState, and the
                 ' progress handler reads it from there.
