@@ -93,11 +93,12 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
         Try
             ' The document id, document name and label are set together so the shown store always
             ' matches the saved one.
+            Dim myName = GetSkladisteName_BySklad_ID(iID)
             m_DODUMENT.SKLADISTE_ID = iID
-            m_DODUMENT.SKLADISTE_NAME = GetSkladisteName_BySklad_ID(iID)
+            m_DODUMENT.SKLADISTE_NAME = myName
             lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -169,9 +170,8 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     Dim newRow As DataRow
                     Try
                         ' Each line has its own Try. A bad line shows a message and the loop moves
-                        ' on, but that row stays in the table with the fields set before the
-                        ' failure.
-                        newRow = m_ds_Stavke.Rows.Add()
+                        ' on; the row goes into the table only once all its fields are set.
+                        newRow = m_ds_Stavke.NewRow()
                         newRow("ID") = m_DODUMENT.dtStavke.Rows(iRow).Item("SDS_ID")
                         newRow("NAZIV") = m_DODUMENT.dtStavke.Rows(iRow).Item("ART_NAZIV")
                         newRow("OPIS") = m_DODUMENT.dtStavke.Rows(iRow).Item("SDS_STAVKA_OPIS")
@@ -208,6 +208,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
 
                         newRow("DELETED") = False
                         newRow("DELETE") = "BRIŠI"
+                        m_ds_Stavke.Rows.Add(newRow)
                         ' Rows from a saved document are marked Unchanged, so they do not count as
                         ' pending additions.
                         newRow.AcceptChanges() '- da se vidi stavka u gridu
