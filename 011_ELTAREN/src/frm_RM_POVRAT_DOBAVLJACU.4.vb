@@ -71,6 +71,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
 
 
                         Me.SetRow(C_TO_UPDATE, AR, False, False, pop1)
+                        Me.Recalculate_Document_Data()
 
                     Else
                         ' No article matched, so the row is committed as typed. Only an unknown
@@ -190,7 +191,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub grdStavke_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles grdStavke.InitializeLayout
@@ -371,7 +372,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
             Me.Recalculate_Document_Data()
             Me.grdStavke.Focus()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
