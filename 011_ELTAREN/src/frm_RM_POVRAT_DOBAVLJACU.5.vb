@@ -239,6 +239,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     End If
                 End If
             End If
+            frmListaSkladista.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -273,6 +274,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     m_DODUMENT.CONTACT_ID = Nothing
                 End If
             End If
+            frmListaFirmi.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -330,6 +332,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     bwFileSave = New System.ComponentModel.BackgroundWorker()
                     bwFileSave.RunWorkerAsync()
                 End If
+                frmPreview.Dispose()
 
             End If
 
@@ -527,7 +530,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 #End Region
