@@ -119,7 +119,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                         AddArticle(iART_ID, Math.Abs(dSTANJE))
 
                     Catch ex As Exception
-
+                        SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
 
@@ -190,6 +190,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
             If FRM.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence_STAVKE()
             End If
+            FRM.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -289,6 +290,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     bwFileSave = New System.ComponentModel.BackgroundWorker
                     bwFileSave.RunWorkerAsync()
                 End If
+                FRM.Dispose()
             End If
 
         Catch ex As Exception
