@@ -165,7 +165,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     ' Each line has its own Try, so one bad row shows a message and the rest still
                     ' load.
                     Try
-                        Dim myStRow As DataRow = m_ds_Stavke.Rows.Add()
+                        Dim myStRow As DataRow = m_ds_Stavke.NewRow()
                         myStRow.Item("ID") = m_DODUMENT.dtStavke.Rows(i).Item("SDS_ID")
                         myStRow.Item("NAZIV") = m_DODUMENT.dtStavke.Rows(i).Item("ART_NAZIV")
                         myStRow.Item("OPIS") = m_DODUMENT.dtStavke.Rows(i).Item("SDS_STAVKA_OPIS")
@@ -203,6 +203,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                         myStRow.Item("PDV_ID") = PDV_ID
                         myStRow.Item("DELETED") = False
                         myStRow.Item("DELETE") = "BRIŠI"
+                        m_ds_Stavke.Rows.Add(myStRow)
                         ' Marks the row Unchanged, so rows loaded from the document do not count
                         ' as new or edited lines.
                         myStRow.AcceptChanges()
@@ -227,6 +228,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                         myStRow.Item("PRICE") = GetValue(m_DODUMENT.dtZavisniTroskovi.Rows(i), "SDZ_PRICE")
                         myStRow.Item("DELETED") = False
                         myStRow.Item("DELETE") = "BRIŠI"
+                        myStRow.AcceptChanges()
 
 
                     Catch ex As Exception
