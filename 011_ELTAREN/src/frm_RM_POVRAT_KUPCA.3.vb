@@ -222,7 +222,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             Me.grdStavke.Focus()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             Next
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -314,6 +314,13 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             Dim iZzavisniTrosak As Double = 0
             Dim iZavTrosak_Total As Double = 0
             Dim iVPC_TOTAL As Double = 0
+            If m_ds_ZavisniTroskovi IsNot Nothing Then
+                For intCount = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(intCount), "DELETED") Then
+                        iZzavisniTrosak += GetValue(m_ds_ZavisniTroskovi.Rows(intCount), "PRICE")
+                    End If
+                Next
+            End If
 
             For intCount = 0 To Me.grdStavke.Rows.Count - 1
                 If Not GetValue(Me.grdStavke.Rows(intCount), "DELETED") Then
@@ -363,14 +370,14 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                 If Not GetValue(Me.grdStavke.Rows(intCount), "DELETED") Then
                     ' The document price is the sum of PRICE_TOT * QUANTITY over lines not flagged
                     ' DELETED.
-                    dPrice += Me.grdStavke.Rows(intCount).Cells("PRICE_TOT").Value * Me.grdStavke.Rows(intCount).Cells("QUANTITY").Value
+                    dPrice += GetValue(Me.grdStavke.Rows(intCount), "PRICE_TOT") * GetValue(Me.grdStavke.Rows(intCount), "QUANTITY")
                 End If
             Next
 
             m_DODUMENT.PRICE = dPrice
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 #End Region
