@@ -358,6 +358,7 @@ Partial Public Class frm_RM_POVRAT_DOBAVLJACU
                     If (edittxt.ShowDialog = Windows.Forms.DialogResult.OK) Then
                         oRow.Cells("OPIS").Value = edittxt.CHOSED_VALUE.Trim
                     End If
+                    edittxt.Dispose()
                 End If
 
                 oRow.Cells("DELETED").Value = False

@@ -193,7 +193,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             lblContact.Width = lblDocLabel.Width - btnListaSkladista.Width - 5
             lblOtpremnica.Width = lblDocLabel.Width - btnListaSkladista.Width - 5
             lblSO.Width = lblDocLabel.Width - btnListaSkladista.Width - 5
-            lblSN.Width = lblDateCreated.Width - btnListaSkladista.Width - 5
+            lblSN.Width = lblDocLabel.Width - btnListaSkladista.Width - 5
         Else
             btnListComp.Visible = False
             btnListContacts.Visible = False
@@ -289,6 +289,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     If oFORM.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = oFORM.CHOSED_VALUE.Trim
                     End If
+                    oFORM.Dispose()
                 End If
 
 
@@ -444,8 +445,6 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     Call Recalculate_Document_Data()
                 End If
 
-            ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Then
-
             ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
                 Dim oROW As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row
 
@@ -471,6 +470,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                         If e.Cell.Column.Key = "ART_BAR_KOD" Then OpenArticalList(True, 3, sSearch, 5)
                     Else
                         SetRow(oROW, oARTICAL, False, False, dQnt)
+                        Call Recalculate_Document_Data()
                     End If
                     e.Cell.Row.PerformAutoSize()
                 Else
