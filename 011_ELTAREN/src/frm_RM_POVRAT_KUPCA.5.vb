@@ -31,7 +31,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                 End If
             End If
         Catch ex As Exception
-
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -355,6 +355,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -387,6 +388,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     m_DODUMENT.CONTACT_ID = System.Guid.Empty
                 End If
             End If
+            FRM.Dispose()
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
