@@ -65,6 +65,9 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             ' The new document takes type 3, the same type the delivery-note picker filters on and
             ' checks.
             m_DODUMENT.DOCUMENT_ID = 3
+            ' SetMode(3) made a new document, so the link to the reversed one is set here.
+            m_DODUMENT.DOC_ZAGLAVLJE_STORNED_ID = oDocument.DOC_ZAGLAVLJE_ID
+            lblOtpremnica.Text = oDocument.DOC_ZAGLAVLJE_LABEL
 
             lblTitle.Text = "Unos OTPREMNICE"
             dtDateDocument.Value = Now
@@ -242,6 +245,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private WithEvents m_FRM_LIST_ARTICALS As frm_FIN_ArticleList
@@ -298,6 +302,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                 bwFileSave = New System.ComponentModel.BackgroundWorker
                 bwFileSave.RunWorkerAsync()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -420,6 +425,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             If frm.RM_ISPIS_POVRAT_KUPCA(frm.rptViewer.LocalReport, m_DODUMENT, True) Then
                 frm.ShowDialog()
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
