@@ -41,7 +41,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 .DisplayLayout.Override.ActiveRowAppearance.BackColor = DRATATO.mod_Global.Var_Color_PanelBackground
                 .DisplayLayout.Override.ActiveRowAppearance.BackColor2 = Color.NavajoWhite
 
-                .DisplayLayout.Override.HeaderAppearance.FontData.Bold = CInt(Var_Font_Mode_Edit.Bold)
+                .DisplayLayout.Override.HeaderAppearance.FontData.Bold = If(Var_Font_Mode_Edit.Bold, DefaultableBoolean.True, DefaultableBoolean.False)
                 .DisplayLayout.Override.HeaderAppearance.FontData.Name = Var_Font_Mode_Edit.Name
                 .DisplayLayout.Override.HeaderAppearance.FontData.SizeInPoints = Var_Font_Mode_Edit.SizeInPoints
 
@@ -398,7 +398,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
     Private Sub btnListaSkladista_Click(sender As Object, e As EventArgs) Handles btnListaSkladista.Click
 
         Try
-            Dim FORMA As New frm_RM_SkladisteLista(True, 3)
+            Using FORMA As New frm_RM_SkladisteLista(True, 3)
             If FORMA.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' OK alone is not enough; the list must also have an active row.
                 If Not FORMA.grdItems.ActiveRow Is Nothing Then
@@ -409,6 +409,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     SetDataGridAppearence_STAVKE()
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -429,7 +430,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
     Private Sub btnListComp_Click(sender As Object, e As EventArgs) Handles btnListComp.Click
         Try
-            Dim FORMA As New frm_BASE_CompanyList(1, True, False)
+            Using FORMA As New frm_BASE_CompanyList(1, True, False)
 
             If FORMA.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' A choice counts only when the form returns OK with a positive company id.
@@ -444,6 +445,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     m_DODUMENT.CONTACT_ID = Guid.Empty
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
