@@ -145,11 +145,12 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             Dim row_ID As Integer
             Dim iARTICAL_ID As Integer
             For row_ID = 0 To oDocument.dtStavke.Rows.Count - 1
+                Dim iRowCount As Integer = m_ds_Stavke.Rows.Count
                 Try
                     iARTICAL_ID = oDocument.dtStavke.Rows(row_ID)("SDS_ART_ID")
                     Dim oArtical As New FIN_Artical(iARTICAL_ID)
                     ' The row is added to the table before its fields are filled. If a field
-                    ' throws, the per-row Catch shows the message and the partly filled row stays.
+                    ' throws, the per-row Catch removes the partly filled row and shows the message.
                     Dim oRowNEW = m_ds_Stavke.Rows.Add()
                     oRowNEW("NAZIV") = oDocument.dtStavke.Rows(row_ID)("ART_NAZIV")
                     oRowNEW("OPIS") = oDocument.dtStavke.Rows(row_ID)("SDS_STAVKA_OPIS")
@@ -196,12 +197,14 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     oRowNEW("DELETED") = False
                     oRowNEW("DELETE") = "BRIŠI"
                 Catch ex As Exception
+                    If m_ds_Stavke.Rows.Count > iRowCount Then m_ds_Stavke.Rows.RemoveAt(iRowCount)
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
 
 
             If oDocument.dtZavisniTroskovi Is Nothing Then
+                Recalculate_Document_Data()
             Else
                 'dodaj zavisne troskove
                 For row_ID = 0 To oDocument.dtZavisniTroskovi.Rows.Count - 1
@@ -220,8 +223,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     End Try
                 Next
 
-                ' Recalculation runs after both tables are filled, and only in this branch, where
-                ' the source has a dependent-cost table.
+                ' Recalculation runs after both tables are filled. Without a dependent-cost table
+                ' it runs in the branch above.
                 Recalculate_Document_Data()
                 grdStavke.UpdateData()
             End If
@@ -431,7 +434,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 #End Region
@@ -467,6 +470,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
     End Sub
 
     Private Sub btnUlazniRačun_Click(sender As Object, e As EventArgs) Handles btnUlazniRačun.Click
+        Dim ofrm As frm_FIN_UlazniRacun = Nothing
         Try
             ' Either sales licence is enough. The check is repeated on the label click below.
             If Not G_LicenceStruct.IS_Prodaja_Registered And Not G_LicenceStruct.IS_Maloprodaja_Registered Then
@@ -486,7 +490,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         mod_Functions.ShowUlazniRacunDetail(m_DODUMENT.ULAZNI_RACUN_ID)
                     End If
                 Else
-                    Dim ofrm As New frm_FIN_UlazniRacun
+                    ofrm = New frm_FIN_UlazniRacun
                     ofrm.LoadPrimka(m_DODUMENT)
                     ofrm.ShowDialog()
                     ' ISChanged tells the caller that this receipt was changed by creating the
@@ -499,7 +503,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 End If
             End If
         Catch ex As Exception
-
+            If ofrm IsNot Nothing Then ofrm.Dispose()
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
