@@ -12,12 +12,12 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         Try
 
             nArticle.NAZIV = GetValue(oROW, "ARTICAL")
-            If GetValue(oROW, "SIZE") = "" Then
+            If GetStringValue(oROW, "SIZE").Trim() = "" Then
                 nArticle.SIFRA = GetValue(oROW, "CODE")
             Else
-                ' The size becomes part of the stock code, e.g. CODE "A1" with SIZE "XL" gives
-                ' "A1-XL".
-                nArticle.SIFRA = GetValue(oROW, "CODE") + "-" + GetValue(oROW, "SIZE")
+                ' The trimmed size becomes part of the stock code, e.g. CODE "A1" with SIZE "XL"
+                ' gives "A1-XL", the code the import looks the article up by.
+                nArticle.SIFRA = GetValue(oROW, "CODE") + "-" + GetStringValue(oROW, "SIZE").Trim()
             End If
             ' The supplier code keeps the bare CODE, without the size.
             nArticle.SIFRA_DOBAVLJACA = GetValue(oROW, "CODE")
@@ -43,9 +43,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
             Return nArticle.ArticleID
         Catch ex As Exception
-            ' Any failure, including a parse error, is swallowed here and the current ArticleID is
-            ' returned.
-            Return nArticle.ArticleID
+            ' Any failure, including a parse error, is passed on to the caller.
+            Throw
         End Try
     End Function
 
