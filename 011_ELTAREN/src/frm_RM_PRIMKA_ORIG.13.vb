@@ -7,8 +7,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
     'prva linija iz tabele mora imati sve podatke
     Private Sub bwPrint_DoWork(sender As Object, e As DoWorkEventArgs) Handles bwWORK.DoWork
         ' Every branch below catches errors per row, so a bad row is skipped and the rest still
-        ' import. This outer catch only ends the whole run, for example when option 62 meets an
-        ' empty table.
+        ' import. This outer catch ends the whole run and passes the error on, for example when
+        ' option 62 meets an empty table.
         Try
             If m_EXPORT_OPTION = 1 Then
                 Dim dbFin As New DAL_DB_FINANCE(mod_Global.G_ConString)
@@ -22,9 +22,9 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         Dim kolicina As Double = CDbl(mod_Global.GetValue(_dt.Rows(i), "StavkaKolicina"))
                         Dim nabCijena As Double = CDbl(mod_Global.GetValue(_dt.Rows(i), "Stavka_NC"))
                         ' Stavka_NC is the line total, so it is divided by the quantity to get a
-                        ' unit price, e.g. 30.00 / 3 = 10.00. A zero quantity gives Infinity or
-                        ' NaN here, not an exception.
-                        nabCijena /= kolicina
+                        ' unit price, e.g. 30.00 / 3 = 10.00. A zero quantity leaves the value
+                        ' undivided.
+                        If kolicina <> 0 Then nabCijena /= kolicina
                         Dim dtArtikl As DataTable = dbFin.FIN_ARTIKLI_GetBySifra(sifra)
                         If dtArtikl.Rows.Count > 0 Then
                             Dim nazivBaza As String = CStr(mod_Global.GetValue(dtArtikl.Rows(0), "ART_NAZIV"))
@@ -72,7 +72,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     Try
                         Dim datumDok As DateTime = Nothing
                         m_DODUMENT.PARTNER_DOCUMENT_NAZIV = mod_Global.GetStringValue(_dt.Rows(0), "DOC_LABEL")
-                        txtDobavljacLabel.Text = mod_Global.GetStringValue(_dt.Rows(0), "DOC_LABEL")
+                        Me.Invoke(New MethodInvoker(Sub() txtDobavljacLabel.Text = mod_Global.GetStringValue(_dt.Rows(0), "DOC_LABEL")))
                         vrijednost = mod_Global.GetStringValue(_dt.Rows(0), "DOC_DATE")
                         ' DOC_DATE is yyyyMMdd. With any other length datumDok stays Nothing,
                         ' which is DateTime.MinValue, and that value is stored.
@@ -124,7 +124,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     End If
                     Try
                         Dim datumDok As DateTime = Nothing
-                        txtDobavljacLabel.Text = mod_Global.GetStringValue(_dt.Rows(0), "SDZ_LABEL")
+                        Me.Invoke(New MethodInvoker(Sub() txtDobavljacLabel.Text = mod_Global.GetStringValue(_dt.Rows(0), "SDZ_LABEL")))
                         vrijednost = mod_Global.GetStringValue(_dt.Rows(0), "SDZ_DATE_DOCUMENT")
                         If vrijednost.Length = 8 Then datumDok = New DateTime(CInt(vrijednost.Substring(0, 4)), CInt(vrijednost.Substring(4, 2)), CInt(vrijednost.Substring(6, 2)))
                         m_DODUMENT.DATE_PARTNER_DOCUMENT = datumDok
@@ -141,7 +141,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         Dim kolicina As Double = CDbl(mod_Global.GetValue(_dt.Rows(i), "KOLICINA"))
                         Dim dtArtikl As DataTable = dbFin.FIN_ARTIKLI_GetBySifra(sifra)
                         If dtArtikl.Rows.Count > 0 Then
-                            Dim nazivBaza As String = CStr(mod_Global.GetValue(dtArtikl.Rows(0), "NAZIV"))
+                            Dim nazivBaza As String = CStr(mod_Global.GetValue(dtArtikl.Rows(0), "ART_NAZIV"))
                             If nazivBaza.ToUpper().Equals(naziv.ToUpper()) Then
                                 artId = CInt(mod_Global.GetValue(dtArtikl.Rows(0), "ART_ID"))
                             ElseIf MessageBox.Show("Artikal ima istu šifru: '" & sifra & "' ali različit naziv. " & vbCrLf & "Da li je artikal '" & naziv & "' istovjetan artiklu iz liste artikala pod nazivom '" & nazivBaza & "'?", "UPIT", MessageBoxButtons.YesNo) = DialogResult.Yes Then
@@ -168,7 +168,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 If _dt.Rows.Count > 0 Then
                     Try
                         Dim datumDok As DateTime = Nothing
-                        txtDobavljacLabel.Text = CStr(_dt.Rows(0)(0))
+                        Me.Invoke(New MethodInvoker(Sub() txtDobavljacLabel.Text = CStr(_dt.Rows(0)(0))))
                         Dim datumText As String = CStr(_dt.Rows(0)(1))
                         ' The second column is dd.MM.yyyy: day at 0–1, month at 3–4, year at 6–9.
                         If datumText.Length = 10 Then datumDok = New DateTime(CInt(datumText.Substring(6, 4)), CInt(datumText.Substring(3, 2)), CInt(datumText.Substring(0, 2)))
@@ -199,7 +199,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         ' Otherwise column 28 is used as a unit price.
                         If mod_Global.G_Postavke_DB.FIN_IS_IN_PDV Then
                             nabCijena = Convert.ToDouble(Decimal.Parse(CStr(_dt.Rows(i)(25).Trim()), nfi))
-                            nabCijena /= kolicina
+                            If kolicina <> 0 Then nabCijena /= kolicina
                         Else
                             nabCijena = Convert.ToDouble(Decimal.Parse(CStr(_dt.Rows(i)(28).Trim()), nfi))
                         End If
@@ -217,7 +217,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 Dim dbFin As New DAL_DB_FINANCE(mod_Global.G_ConString)
                 If _dt.Rows.Count > 0 Then
                     Try
-                        txtDobavljacLabel.Text = CStr(mod_Global.GetValue(_dt.Rows(0), "Documentno"))
+                        Me.Invoke(New MethodInvoker(Sub() txtDobavljacLabel.Text = CStr(mod_Global.GetValue(_dt.Rows(0), "Documentno"))))
                         m_DODUMENT.DATE_PARTNER_DOCUMENT = CDate(mod_Global.GetValue(_dt.Rows(0), "datum"))
                     Catch ex As Exception
                     End Try
@@ -231,9 +231,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             sifra = mod_Global.GetStringValue(_dt.Rows(i), "CODE")
                         Else
                             ' Size is appended to the code, e.g. CODE "1234" and SIZE "42" give
-                            ' "1234-42". The emptiness test uses the trimmed size, but the
-                            ' untrimmed value is appended.
-                            sifra = mod_Global.GetStringValue(_dt.Rows(i), "CODE") & "-" & mod_Global.GetStringValue(_dt.Rows(i), "SIZE")
+                            ' "1234-42". The trimmed size is both tested and appended.
+                            sifra = mod_Global.GetStringValue(_dt.Rows(i), "CODE") & "-" & velicina
                         End If
                         Dim naziv As String = mod_Global.GetStringValue(_dt.Rows(i), "ARTICAL")
                         Dim kolicina As Double = Convert.ToDouble(Decimal.Parse(CStr(mod_Global.GetValue(_dt.Rows(i), "QUANTITY")), nfi))
@@ -410,10 +409,9 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                                 vrijednost = linija.Substring(138, 9)
                                 broj = CInt(vrijednost)
                                 Dim nabCijena As Double = CDbl(vrijednost) / 100
-                                ' The amount field holds 12 digits. Values above 2147483647 make
-                                ' CInt overflow, so that line is skipped.
+                                ' The amount field holds 12 digits, so it is checked as a Long.
                                 vrijednost = linija.Substring(231, 12)
-                                broj = CInt(vrijednost)
+                                Dim brojIznos As Long = CLng(vrijednost)
                                 Dim iznos As Double = CDbl(vrijednost) / 100
                                 Dim dtArtikl As DataTable = dbFin.FIN_ARTIKLI_GetBySifra(sifra)
                                 If dtArtikl.Rows.Count > 0 Then
@@ -432,6 +430,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 Next
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
