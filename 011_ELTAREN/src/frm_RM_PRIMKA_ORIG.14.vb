@@ -52,6 +52,13 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 Next
             End If
 
+            ' A run that ended on an error (bwPrint_DoWork passes it on) is reported, and its
+            ' import is not marked as consumed.
+            If e.Error IsNot Nothing Then
+                SHOW_EXCEPTION_MESSAGE(e.Error.Message)
+                Exit Sub
+            End If
+
             ' Export option 1 marks the external import as consumed, but only when an import
             ' ID was set. Both conditions are always evaluated because VB's And does not
             ' short-circuit.
@@ -61,7 +68,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -70,7 +77,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
             ' Printing is available only in mode 2; in any other mode the button does nothing.
             If m_mode = 2 Then
-                Dim frmRept As New frm_Report
+                Using frmRept As New frm_Report
                 With frmRept
                     If .RM_ISPIS_PRIMKA(frmRept.rptViewer.LocalReport, m_DODUMENT) Then
                         .ShowDialog()
@@ -81,6 +88,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         bwFileSave.RunWorkerAsync()
                     End If
                 End With
+                End Using
             End If
 
         Catch ex As Exception
@@ -92,7 +100,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         Try
             If m_mode = 2 Then
                 Dim rep As New Microsoft.Reporting.WinForms.LocalReport
-                Dim frmRept As New frm_Report
+                Using frmRept As New frm_Report
                 With frmRept
                     If .RM_ISPIS_PRIMKA(frmRept.rptViewer.LocalReport, m_DODUMENT) Then
                         Dim bc As New DRATATO.BASE_PrintReport
@@ -100,6 +108,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     End If
 
                 End With
+                End Using
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -110,7 +119,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         Try
 
             If m_mode = 2 Then
-                Dim frmRept As New frm_Report
+                Using frmRept As New frm_Report
                 With frmRept
                     If .RM_ISPIS_PRIMKA_SAMO_KOLICINE(frmRept.rptViewer.LocalReport, m_DODUMENT) Then
                         .ShowDialog()
@@ -118,6 +127,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         bwFileSave.RunWorkerAsync()
                     End If
                 End With
+                End Using
             End If
 
         Catch ex As Exception
@@ -129,7 +139,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         Try
 
             If m_mode = 2 Then
-                Dim frmRept As New frm_Report
+                Using frmRept As New frm_Report
                 With frmRept
                     If .RM_ISPIS_OTKUPNI_BLOK(frmRept.rptViewer.LocalReport, m_DODUMENT) Then
                         .ShowDialog()
@@ -137,6 +147,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         bwFileSave.RunWorkerAsync()
                     End If
                 End With
+                End Using
             End If
 
         Catch ex As Exception
@@ -220,7 +231,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         Try
             Dim BF As New BASE_FILTER
             BF.ID = m_DODUMENT.DOC_ZAGLAVLJE_ID
-            Dim FG As New frm_BASE_DB_Get
+            Using FG As New frm_BASE_DB_Get
             FG.SetAction(510, BF)
             FG.ShowDialog()
             If FG.isOK Then
@@ -247,7 +258,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 ' text.
                 MessageBox.Show(FG.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            FG.Dispose()
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
