@@ -9,7 +9,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
 #Region " ... BRIGE SA MODULOM PRODAJA ... "
     ''' <summary>
-    ''' Runs when an article is picked from the list. Any exception is swallowed, so a failed add
+    ''' Runs when an article is picked from the list. Any exception is reported, and a failed add
     ''' leaves the grid as it was at the point of failure.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
@@ -35,16 +35,16 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             Recalculate_Document_Data()
             grdStavke.Focus()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
     Public Sub AddArticleToGrid(ByVal iID As Integer, ByVal dCount As Double, ByVal dART_PRICE As Double, Optional ByVal dMPC As Double = 0.0, Optional ByVal dART_PRICE_TOTAL As Double = 0.0, Optional ByVal is_eRN_Import As Boolean = False)
         Try
             Dim newArt As New FIN_Artical(iID)
-            ' The row joins the table before its fields are set. If a later step throws, the
-            ' exception is swallowed and a partly filled row stays in the table.
-            Dim row As DataRow = m_ds_Stavke.Rows.Add
+            ' The row joins the table only after its fields are set. If a step throws, the
+            ' exception is reported and no partly filled row stays in the table.
+            Dim row As DataRow = m_ds_Stavke.NewRow
 
             row("NAZIV") = newArt.NAZIV
             row("OPIS") = newArt.NAZIV
@@ -135,9 +135,10 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             row("DELETE") = "BRIŠI"
             row("ART_BAR_KOD") = newArt.BAR_KOD
             row("KPD") = newArt.ART_SIFRA_KPD
+            m_ds_Stavke.Rows.Add(row)
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
