@@ -61,9 +61,9 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     iART_ID = oDoc.dtStavke.Rows(i)("SDS_ART_ID")
                     oArticalObj = New FIN_Artical(iART_ID)
 
-                    ' The row is added before its fields are set. If a later step throws, the
-                    ' partly filled row stays in the table and the loop goes on to the next item.
-                    Dim Row As DataRow = m_ds_Stavke.Rows.Add
+                    ' The row is added only after its fields are set. If a step throws, the
+                    ' row is not added and the loop goes on to the next item.
+                    Dim Row As DataRow = m_ds_Stavke.NewRow
                     Row("NAZIV") = oDoc.dtStavke.Rows(i)("ART_NAZIV")
                     Row("OPIS") = oDoc.dtStavke.Rows(i)("SDS_STAVKA_OPIS")
                     Row("ARTIKAL_ID") = oDoc.dtStavke.Rows(i)("SDS_ART_ID")
@@ -116,6 +116,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
                     Row("DELETED") = False
                     Row("DELETE") = "BRIŠI"
+                    m_ds_Stavke.Rows.Add(Row)
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -199,7 +200,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
                         ' Services get no receipt row.
                         If Not oArticalObj.IS_USLUGA Then
-                            Dim Row As DataRow = m_ds_Stavke.Rows.Add
+                            Dim Row As DataRow = m_ds_Stavke.NewRow
 
                             Row("ID") = 0
                             Row("NAZIV") = oArticalObj.NAZIV
@@ -218,8 +219,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             If bIs_Normativ_Type Then
                                 dtNormativ = oDB.NORMATIVS_ART_NORM_PRICE(iNormID, oNormativDoc.SKLADISTE_ID, oNormativDoc.DATE_DOCUMENT)
                                 ' Only the first row of the result is used. If the result is
-                                ' empty, the per-row catch shows the message and the partly filled
-                                ' row remains.
+                                ' empty, the per-row catch shows the message and the row is not
+                                ' added.
                                 dNab_Price = GetValue(dtNormativ.Rows.Item(0), "NAB_PRICE")
                                 Row("PRICE") = dNab_Price
                             ElseIf bIs_Izdatnice_Type Then
@@ -301,6 +302,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             Row("TOTAL_ZAV") = Row("PRICE_ZAV") * Row("QUANTITY")
                             Row("TOTAL_MPC") = Row("PRICE_JED_PRODAJNI_MPC") * Row("QUANTITY")
                             Row("MARZA_IZNOS") = (Row("PRICE_JED_PRODAJNI") - Row("PRICE_TOT")) * Row("QUANTITY")
+                            m_ds_Stavke.Rows.Add(Row)
                         End If
                     Catch ex As Exception
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
