@@ -334,15 +334,16 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
 
                         tmp_value = Math.Round((tmp_value / stavke_total_wrabat) * zavisni_ukupno, 5)
-                        grdStavke.Rows(j).Cells("TOTAL_ZAV").Value = tmp_value
                         stavke_total_res = stavke_total_res + tmp_value
 
-                        tmp_value = Math.Round(tmp_value / grdStavke.Rows(j).Cells("QUANTITY").Value, 5)
-                        grdStavke.Rows(j).Cells("PRICE_ZAV").Value = tmp_value
+                        ' Writing PRICE_ZAV recalculates the line, TOTAL_ZAV too from the rounded
+                        ' unit share, so the exact share goes into TOTAL_ZAV after it.
+                        grdStavke.Rows(j).Cells("PRICE_ZAV").Value = Math.Round(tmp_value / grdStavke.Rows(j).Cells("QUANTITY").Value, 5)
+                        grdStavke.Rows(j).Cells("TOTAL_ZAV").Value = tmp_value
 
                     Else
-                        grdStavke.Rows(j).Cells("TOTAL_ZAV").Value = zavisni_ukupno - stavke_total_res
                         grdStavke.Rows(j).Cells("PRICE_ZAV").Value = Math.Round((zavisni_ukupno - stavke_total_res) / grdStavke.Rows(j).Cells("QUANTITY").Value, 5)
+                        grdStavke.Rows(j).Cells("TOTAL_ZAV").Value = zavisni_ukupno - stavke_total_res
 
                     End If
                 End If
@@ -350,6 +351,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             Next
 
         Catch ex As Exception
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
@@ -367,7 +369,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             For j = 0 To grdStavke.Rows.Count - 1
 
                 If Not GetValue(grdStavke.Rows(j), "DELETED") Then
-                    stavke_total_res = stavke_total_res + (GetValue(grdStavke.Rows(j), "PRICE_ZAV") * GetValue(grdStavke.Rows(j), "QUANTITY"))
+                    stavke_total_res = stavke_total_res + GetValue(grdStavke.Rows(j), "TOTAL_ZAV")
                     col_total = col_total + (grdStavke.Rows(j).Cells("PRICE_TOT").Value * grdStavke.Rows(j).Cells("QUANTITY").Value)
                 End If
             Next
