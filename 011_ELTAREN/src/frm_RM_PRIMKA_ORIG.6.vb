@@ -147,7 +147,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         Exit For
                     End If
 
-                    If GetValueString(grdStavke.Rows(II), "ART_ASK_ADDITIONAL_DATA_NUM") = "" And G_Postavke_DB.RM_OBLIGATORY_FILD_INSERT Then
+                    If G_Postavke_DB.RM_OBLIGATORY_FILD_INSERT AndAlso GetValueString(grdStavke.Rows(II), "ART_ASK_ADDITIONAL_DATA_NUM") <> "" AndAlso GetValue(grdStavke.Rows(II), "ART_ASK_ADDITIONAL_DATA_NUM") Then
                         Dim data As Double
                         data = GetValue(grdStavke.Rows(II), "SDS_ADDITIONA_DATA")
 
