@@ -66,6 +66,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     If oFrm.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = oFrm.CHOSED_VALUE.Trim
                     End If
+                    oFrm.Dispose()
                 End If
 
                 oRow.Cells("DELETED").Value = False
@@ -169,14 +170,22 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 oRow.Cells("QUANTITY").Value = oRow.Cells("PAK_NUM").Value * oRow.Cells("PAKIRANJE").Value
             Else
                 If _IS_MALOPRODAJA = True Then
-                    oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
+                    If oRow.Cells("PRICE_TOT").Value = 0 Then
+                        oRow.Cells("MARZA").Value = 0
+                    Else
+                        oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
+                    End If
                 Else
                     ' Cells disabled for TAX_IS_PP_MARZA articles keep their retail price
                     ' unchanged.
                     If oRow.Cells("PRICE_JED_PRODAJNI_MPC").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit Then
                         oRow.Cells("PRICE_JED_PRODAJNI_MPC").Value = Math.Round(oRow.Cells("PRICE_JED_PRODAJNI").Value * (1 + (oRow.Cells("PDV").Value / 100) + (oRow.Cells("PNP").Value / 100)) + oRow.Cells("PN").Value, 2)
                     End If
-                    oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
+                    If oRow.Cells("PRICE_TOT").Value = 0 Then
+                        oRow.Cells("MARZA").Value = 0
+                    Else
+                        oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
+                    End If
                 End If
 
             End If
