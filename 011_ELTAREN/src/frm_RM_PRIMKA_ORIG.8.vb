@@ -120,6 +120,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
                     If MyArtical IsNot Nothing Then
                         Call SetRow(ROW, MyArtical, , , , , , , MyQuantity)
+                        Call Recalculate_Document_Data()
                     Else
                         Call Me.grdStavke.PerformAction(CType(21, Infragistics.Win.UltraWinGrid.UltraGridAction), False, False)
 
@@ -248,7 +249,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             End If
 
         Catch ex As Exception
-
+            Call SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
