@@ -90,12 +90,13 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             grdStavke_InitializeLayout(Nothing, Nothing)
 
             For rowIDX = 0 To oDocument.dtStavke.Rows.Count - 1
+                Dim iRowCount As Integer = m_ds_Stavke.Rows.Count
                 Try
                     Dim iArtId As Integer = oDocument.dtStavke.Rows(rowIDX)("SDS_ART_ID")
                     Dim oArtical As New FIN_Artical(iArtId)
                     ' Rows.Add puts the row in the table before any field is set. If a later line
-                    ' in this Try fails, the message is shown and the loop moves on, leaving this
-                    ' row with only the fields filled so far.
+                    ' in this Try fails, the partly filled row is removed, the message is shown
+                    ' and the loop moves on.
                     Dim row As System.Data.DataRow = m_ds_Stavke.Rows.Add()
                     row("NAZIV") = oDocument.dtStavke.Rows(rowIDX)("ART_NAZIV")
                     row("OPIS") = oDocument.dtStavke.Rows(rowIDX)("SDS_STAVKA_OPIS")
@@ -138,12 +139,13 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     row("DELETE") = "BRIŠI"
 
                 Catch ex As Exception
+                    If m_ds_Stavke.Rows.Count > iRowCount Then m_ds_Stavke.Rows.RemoveAt(iRowCount)
                     DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
 
-            ' The document totals are recalculated only when the source has a dependent cost
-            ' table.
+            ' Dependent costs are copied only when the source has a dependent cost table. The
+            ' document totals are recalculated in either case.
             If oDocument.dtZavisniTroskovi IsNot Nothing Then
                 For rowIDX = 0 To oDocument.dtZavisniTroskovi.Rows.Count - 1
                     Try
@@ -158,10 +160,10 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     End Try
                 Next
 
-                Recalculate_Document_Data()
                 grdStavke.UpdateData()
             End If
 
+            Recalculate_Document_Data()
             grdStavke.UpdateData()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -342,7 +344,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 Next
             End If
         Catch ex As Exception
-
+            DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -401,7 +403,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 frm_FIN_UlazniRacun.Dispose()
             End If
         Catch ex As Exception
-
+            DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
