@@ -35,6 +35,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             ' With no tax value in the row, the default tax from the settings is used.
             If GetValue(oROW, "TAX_VALUE") Is Nothing Then
                 oItem.TAXES_ID = G_Postavke_DB.DEFAULT_TAX_ID
+                oItem.TAX_value = GetTaxValueByID(G_Postavke_DB.DEFAULT_TAX_ID)
             Else
                 oItem.TAXES_ID = DAL_BASE.BASE_TAXES_GetByValue(GetValue(oROW, "TAX_VALUE"), GetValue(oROW, "TAX_PNP_VALUE"), False)
             End If
@@ -63,7 +64,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             oItem.MPC = GetValue(oROW, "SDS_PRICE_JED_PRODAJNI_MPC")
             ' Example: MPC 12.50, return fee 0.50 and TAX_VALUE 25 give PRICE (12.50 - 0.50) /
             ' 1.25 = 9.60. The return fee is taken out before the tax is removed.
-            oItem.PRICE = ((oItem.MPC - oItem.POVRATNA_NAKNADA) / (1 + (GetValue(oROW, "TAX_VALUE") / 100)))
+            oItem.PRICE = ((oItem.MPC - oItem.POVRATNA_NAKNADA) / (1 + (If(GetValue(oROW, "TAX_VALUE") Is Nothing, oItem.TAX_value, GetValue(oROW, "TAX_VALUE")) / 100)))
             oItem.ISACTIVE = True
 
             oItem.JAMSTVO = GetValue(oROW, "ART_JAMSTVO")
@@ -102,7 +103,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     End If
                 End If
                 Try
-                    txtDobavljacLabel.Text = GetStringValue(_dt.Rows(0), "DOC_LABEL")
+                    Me.Invoke(New MethodInvoker(Sub() txtDobavljacLabel.Text = GetStringValue(_dt.Rows(0), "DOC_LABEL")))
                     Dim ss As String = GetStringValue(_dt.Rows(0), "DOC_DATE")
                     Dim DatePartner As Date
                     ' DOC_DATE is read only as an 8-character yyyyMMdd string. Any other length
@@ -164,7 +165,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
 
                 Catch ex As Exception
-
+                    MessageBox.Show("Stavka " & (I + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
                 ' The percentage is always 0. The row index travels in UserState, which is what
@@ -174,7 +175,8 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             Next
 
         Catch ex As Exception
-
+            ' Passed on to bwPrint_RunWorkerCompleted as e.Error.
+            Throw
         End Try
 
     End Sub
@@ -211,9 +213,11 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             dtDateDobavljac.Value = m_DODUMENT.DATE_PARTNER_DOCUMENT
             ' Only rows passing the current filter are counted, and group-by rows are left out.
             grdStavke.Text = "Broj stavki u listi: " & grdStavke.Rows.GetFilteredInNonGroupByRows.Length.ToString
+            ' A run that ended on an error is reported.
+            If e.Error IsNot Nothing Then SHOW_EXCEPTION_MESSAGE(e.Error.Message)
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -257,6 +261,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 Dim oPrint As New BASE_PrintReport
                 oPrint.PrintReport(f.rptViewer.LocalReport, 1, "", "")
             End If
+            f.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -274,6 +279,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 bwFileSave.RunWorkerAsync()
 
             End If
+            f.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -295,6 +301,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 bwFileSave.RunWorkerAsync()
 
             End If
+            f.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -380,11 +387,10 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+        Dim bw As frm_BASE_DB_Get = Nothing
         Try
             Dim f As BASE_FILTER = New BASE_FILTER
             f.ID = m_DODUMENT.DOC_ZAGLAVLJE_ID
-
-            Dim bw As frm_BASE_DB_Get
 
             bw = New frm_BASE_DB_Get
             bw.SetAction(510, f)
@@ -397,7 +403,9 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 Dim f1 As FolderBrowserDialog = New FolderBrowserDialog
                 If f1.ShowDialog = Windows.Forms.DialogResult.OK Then
                     sFOLDER = f1.SelectedPath
+                    f1.Dispose()
                 Else
+                    f1.Dispose()
                     Exit Sub
                 End If
 
@@ -417,6 +425,8 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             bw.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+        Finally
+            If bw IsNot Nothing Then bw.Dispose()
         End Try
     End Sub
 End Class
