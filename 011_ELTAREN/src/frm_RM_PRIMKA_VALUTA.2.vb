@@ -51,7 +51,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
 
