@@ -89,7 +89,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
                     row("ART_IS_KOMISIJA") = (oArtical.IS_KOMISIJA)
                     row("TOTAL_MPC") = (oArtical.MPC) * row("QUANTITY")
-                    row("RABAT") = (oArtical.PRICE_NABAVA_DISCOUNT)
+                    row("RABAT") = GetValue(oSO.dtArticals.Rows(i), "SOA_DISCOUNT")
                     row("PDV") = (oArtical.TAX_value)
                     row("PNP") = (oArtical.TAX_PNP_VALUE)
                     row("PDV_ID") = (oArtical.TAXES_ID)
@@ -285,17 +285,18 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
                         tempMoneyPrice = Math.Round(tempMoneyPrice / totalDOC * totalZT, 5)
 
-                        grdStavke.Rows(i).Cells("TOTAL_ZAV").Value = tempMoneyPrice
                         totalMoneyPrice = totalMoneyPrice + tempMoneyPrice
                         ' PRICE_ZAV is the per-unit share, rounded to 5 decimals, so PRICE_ZAV ×
-                        ' QUANTITY can differ slightly from TOTAL_ZAV.
-                        tempMoneyPrice = Math.Round(tempMoneyPrice / grdStavke.Rows(i).Cells("QUANTITY").Value, 5)
-                        grdStavke.Rows(i).Cells("PRICE_ZAV").Value = tempMoneyPrice
+                        ' QUANTITY can differ slightly from TOTAL_ZAV. Writing PRICE_ZAV
+                        ' recalculates the line, TOTAL_ZAV too, so the exact share goes into
+                        ' TOTAL_ZAV after it.
+                        grdStavke.Rows(i).Cells("PRICE_ZAV").Value = Math.Round(tempMoneyPrice / grdStavke.Rows(i).Cells("QUANTITY").Value, 5)
+                        grdStavke.Rows(i).Cells("TOTAL_ZAV").Value = tempMoneyPrice
 
                     Else
                         'po jed kol..A ovo je za komi cijenu po stavci ..mogla bi bit razlika zbog zaokruzivanje
-                        grdStavke.Rows(i).Cells("TOTAL_ZAV").Value = totalZT - totalMoneyPrice
                         grdStavke.Rows(i).Cells("PRICE_ZAV").Value = Math.Round(((totalZT - totalMoneyPrice) / grdStavke.Rows(i).Cells("QUANTITY").Value), 5)
+                        grdStavke.Rows(i).Cells("TOTAL_ZAV").Value = totalZT - totalMoneyPrice
 
                     End If
                 End If
@@ -316,7 +317,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
 
-                    totalDOC = totalDOC + (GetValue(grdStavke.Rows(i), "PRICE_ZAV") * GetValue(grdStavke.Rows(i), "QUANTITY"))
+                    totalDOC = totalDOC + GetValue(grdStavke.Rows(i), "TOTAL_ZAV")
                     TOTAL_ALL_ITEMS = TOTAL_ALL_ITEMS + (grdStavke.Rows(i).Cells("PRICE_TOT").Value * grdStavke.Rows(i).Cells("QUANTITY").Value)
 
                 End If
@@ -332,7 +333,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
             Next
 
-            ' Comparing at 2 decimals absorbs the 5-decimal rounding of PRICE_ZAV. Any exception
+            ' Comparing at 2 decimals absorbs the 5-decimal rounding of TOTAL_ZAV. Any exception
             ' makes the check report False.
             If Math.Round(totalDOC, 2) = Math.Round(ZT, 2) Then
                 Return True
