@@ -58,6 +58,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     If oFRM.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = oFRM.CHOSED_VALUE.Trim
                     End If
+                    oFRM.Dispose()
                 End If
 
                 oRow.Cells("DELETED").Value = False
@@ -135,11 +136,12 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                 Else
                     ' In retail mode the retail price is kept and only the margin follows.
                     ' Otherwise the retail price is rebuilt from the selling price.
+                    ' A zero purchase price gives zero margin instead of dividing by zero.
                     If _IS_MALOPRODAJA Then
-                        oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
+                        If oRow.Cells("PRICE_TOT").Value = 0 Then oRow.Cells("MARZA").Value = 0 Else oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
                     Else
                         oRow.Cells("PRICE_JED_PRODAJNI_MPC").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * (1 + (oRow.Cells("PDV").Value / 100) + (oRow.Cells("PNP").Value / 100)))) + oRow.Cells("PN").Value)), 2)
-                        oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
+                        If oRow.Cells("PRICE_TOT").Value = 0 Then oRow.Cells("MARZA").Value = 0 Else oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
                     End If
                 End If
             End If
@@ -158,7 +160,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             ' 950, and at rate 7.5 that is 126.66667.
             If bTotalValutaStavka = False Then
                 oRow.Cells("TOTAL").Value = oRow.Cells("PRICE_TOT").Value * oRow.Cells("QUANTITY").Value
-                oRow.Cells("PRICE_JED_VALUTA_TOTAL").Value = Math.Round(oRow.Cells("TOTAL").Value / neTecaj.Value, 5)
+                oRow.Cells("PRICE_JED_VALUTA_TOTAL").Value = Math.Round(oRow.Cells("TOTAL").Value / If(neTecaj.Value > 0, neTecaj.Value, 1), 5)
             End If
 
             oRow.Cells("TOTAL_ZAV").Value = oRow.Cells("PRICE_ZAV").Value * oRow.Cells("QUANTITY").Value
