@@ -149,6 +149,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
 					If Not eItemArtical Is Nothing Then
 						SetRow(eRow, eItemArtical, False, False, False, False, False, False, lTOTAL_KOL, False, False)
+						Recalculate_Document_Data()
 					Else
 						' If nothing is found, the cell leaves edit mode. Only a barcode reopens
 						' the article list, seeded with the typed text.
@@ -258,7 +259,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             End If
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 #End Region
