@@ -225,21 +225,21 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             ' long OPIS text, and rows may end up with different heights.
             grdStavke.DisplayLayout.Bands(0).Columns("OPIS").Layout.Override.RowSizing = RowSizing.AutoFree
             grdStavke.DisplayLayout.Bands(0).Columns("OPIS").AutoSizeEdit = DefaultableBoolean.True
-            grdStavke.DisplayLayout.Bands(0).Columns("OPIS").Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
+            grdStavke.DisplayLayout.Bands(0).Columns("OPIS").Layout.AutoFitStyle = If(cbColumnFitWindow.Checked, AutoFitStyle.ResizeAllColumns, AutoFitStyle.None)
             grdStavke.DisplayLayout.Bands(0).Columns("OPIS").CellMultiLine = DefaultableBoolean.True
 
 
             grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").AutoSizeEdit = DefaultableBoolean.True
             grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").Layout.Override.RowSizing = RowSizing.AutoFree
-            grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
+            grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").Layout.AutoFitStyle = If(cbColumnFitWindow.Checked, AutoFitStyle.ResizeAllColumns, AutoFitStyle.None)
             grdStavke.DisplayLayout.Bands(0).Columns("DESCRIPTION_ADDITIONAL").CellMultiLine = DefaultableBoolean.True
 
             grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").Layout.Override.RowSizing = RowSizing.AutoFree
-            grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
+            grdStavke.DisplayLayout.Bands(0).Columns("NAZIV").Layout.AutoFitStyle = If(cbColumnFitWindow.Checked, AutoFitStyle.ResizeAllColumns, AutoFitStyle.None)
             grdStavke.DisplayLayout.Bands(0).Columns("CODE").Layout.Override.RowSizing = RowSizing.AutoFree
-            grdStavke.DisplayLayout.Bands(0).Columns("CODE").Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
+            grdStavke.DisplayLayout.Bands(0).Columns("CODE").Layout.AutoFitStyle = If(cbColumnFitWindow.Checked, AutoFitStyle.ResizeAllColumns, AutoFitStyle.None)
             grdStavke.DisplayLayout.Bands(0).Columns("ART_BAR_KOD").Layout.Override.RowSizing = RowSizing.AutoFree
-            grdStavke.DisplayLayout.Bands(0).Columns("ART_BAR_KOD").Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
+            grdStavke.DisplayLayout.Bands(0).Columns("ART_BAR_KOD").Layout.AutoFitStyle = If(cbColumnFitWindow.Checked, AutoFitStyle.ResizeAllColumns, AutoFitStyle.None)
 
             ' Append completes the typed text in place. Contains matches the typed text
             ' anywhere in the value, not only at its start.
