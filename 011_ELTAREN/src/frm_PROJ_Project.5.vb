@@ -282,7 +282,7 @@ Partial Public Class frm_PROJ_Project
             grdUsers.DisplayLayout.Override.ActiveRowAppearance.BackColor2 = System.Drawing.Color.NavajoWhite
 
 
-            grdUsers.DisplayLayout.Override.HeaderAppearance.FontData.Bold = Var_Font_Mode_Edit.Bold
+            grdUsers.DisplayLayout.Override.HeaderAppearance.FontData.Bold = If(Var_Font_Mode_Edit.Bold, DefaultableBoolean.True, DefaultableBoolean.False)
             grdUsers.DisplayLayout.Override.HeaderAppearance.FontData.Name = Var_Font_Mode_Edit.Name
             grdUsers.DisplayLayout.Override.HeaderAppearance.FontData.SizeInPoints = Var_Font_Mode_Edit.SizeInPoints
 

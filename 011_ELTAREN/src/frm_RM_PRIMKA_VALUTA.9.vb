@@ -40,7 +40,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             grdZavisni.DisplayLayout.Override.ActiveRowAppearance.BackColor = mod_Global.Var_Color_PanelBackground
             grdZavisni.DisplayLayout.Override.ActiveRowAppearance.BackColor2 = Color.NavajoWhite
 
-            grdZavisni.DisplayLayout.Override.HeaderAppearance.FontData.Bold = mod_Global.Var_Font_Mode_Edit.Bold
+            grdZavisni.DisplayLayout.Override.HeaderAppearance.FontData.Bold = If(mod_Global.Var_Font_Mode_Edit.Bold, DefaultableBoolean.True, DefaultableBoolean.False)
             grdZavisni.DisplayLayout.Override.HeaderAppearance.FontData.Name = mod_Global.Var_Font_Mode_Edit.Name
             grdZavisni.DisplayLayout.Override.HeaderAppearance.FontData.SizeInPoints = mod_Global.Var_Font_Mode_Edit.SizeInPoints
             grdZavisni.DisplayLayout.Override.RowAppearance.ForeColor = Color.Black
@@ -332,6 +332,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     SetDataGridAppearence_STAVKE()
                 End If
             End If
+            list.Dispose()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -364,6 +365,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     m_DODUMENT.CONTACT_ID = Nothing
                 End If
             End If
+            listFrm.Dispose()
         Catch ex As Exception
             DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try

@@ -39,7 +39,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             grdStavke.DisplayLayout.Override.ActiveRowAppearance.BackColor = Var_Color_PanelBackground
             grdStavke.DisplayLayout.Override.ActiveRowAppearance.BackColor2 = Color.NavajoWhite
 
-            grdStavke.DisplayLayout.Override.HeaderAppearance.FontData.Bold = Var_Font_Mode_Edit.Bold
+            grdStavke.DisplayLayout.Override.HeaderAppearance.FontData.Bold = If(Var_Font_Mode_Edit.Bold, DefaultableBoolean.True, DefaultableBoolean.False)
             grdStavke.DisplayLayout.Override.HeaderAppearance.FontData.Name = Var_Font_Mode_Edit.Name
             grdStavke.DisplayLayout.Override.HeaderAppearance.FontData.SizeInPoints = Var_Font_Mode_Edit.SizeInPoints
             grdStavke.DisplayLayout.Override.RowAppearance.ForeColor = Color.Black
