@@ -17,7 +17,6 @@ Partial Public Class frm_RM_POCETNO_STANJE
         Try
             '110716	
             Dim myArtical As New FIN_Artical(iID)
-            grdStavke.PerformAction(UltraGridAction.AddNew)
             ' If the add row is not already RepeatFixedLastRow, it is switched to that mode for
             ' the duration of SetRow. Afterwards it is set to FixedAddRowOnTop, not to whatever
             ' value it had before.

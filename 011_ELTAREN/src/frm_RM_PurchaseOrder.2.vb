@@ -16,19 +16,18 @@ Partial Public Class frm_RM_PurchaseOrder
     Public Sub AddArticle(iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
 
-            grdStavke.PerformAction(UltraWinGrid.UltraGridAction.AddNewRow)
             Dim artical As FIN_Artical = New FIN_Artical(iID)
             SetRow(grdStavke.DisplayLayout.Bands(0).AddNew, artical, dCount, False, False, False)
             ' The row is flagged as changed by the user before totals are recalculated.
             grdStavke.Rows.AddRowModifiedByUser = True
             Recalculate()
             grdStavke.Focus()
-            ' Pushes the grid edits to the bound data. Any exception in this method is swallowed,
-            ' so no message is shown.
+            ' Pushes the grid edits to the bound data. Any exception in this method is shown to
+            ' the user.
             grdStavke.UpdateData()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -87,7 +86,7 @@ Partial Public Class frm_RM_PurchaseOrder
             ' False.
             m_FORM_LOADED = True
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub

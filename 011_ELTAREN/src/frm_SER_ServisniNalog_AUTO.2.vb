@@ -32,8 +32,6 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
             Dim article As New FIN_Artical(iID)
 
-            Me.grdStavke.PerformAction(UltraGridAction.AddNewRow)
-
             Call SetRow(grdStavke.DisplayLayout.Bands(0).AddNew(), article, dCount, sOpis, dVPC, dDISCOUNT)
 
 
