@@ -300,79 +300,83 @@ Partial Public Class frm_RM_PurchaseOrder
             Dim myFilter As New BASE_FILTER
             myFilter.SERVISNI_NALOG_ID = iSN_ID
 
-            Dim frmDB As New frm_BASE_DB_Get
-            frmDB.SetAction(1005, myFilter)
-            frmDB.ShowDialog()
+            Using frmDB As New frm_BASE_DB_Get
+                frmDB.SetAction(1005, myFilter)
+                frmDB.ShowDialog()
 
-            If frmDB.isOK = True Then
-                Dim dt As DataTable = frmDB.ResObj
+                If frmDB.isOK = True Then
+                    Dim dt As DataTable = frmDB.ResObj
 
-                Dim myRow As DataRow
-                Dim iQuantityPlan As Double
+                    Dim myRow As DataRow
+                    Dim iQuantityPlan As Double
 
-                For i As Int32 = 0 To dt.Rows.Count - 1
-                    Try
-                        iQuantityPlan = dt.Rows(i).Item("ODSTUPANJE_PLAN")
+                    For i As Int32 = 0 To dt.Rows.Count - 1
+                        Try
+                            iQuantityPlan = dt.Rows(i).Item("ODSTUPANJE_PLAN")
 
-                        ' Only a positive planned deviation adds a line, and zero or negative
-                        ' values are skipped. New lines are appended to the rows already in the
-                        ' grid, which are not cleared.
-                        If iQuantityPlan > 0 Then
-                            'ubacit stavku
+                            ' Only a positive planned deviation adds a line, and zero or negative
+                            ' values are skipped. New lines are appended to the rows already in the
+                            ' grid, which are not cleared.
+                            If iQuantityPlan > 0 Then
+                                'ubacit stavku
 
-                            myRow = m_dtDataSource.Rows.Add()
+                                myRow = m_dtDataSource.Rows.Add()
 
-                            Dim ART_ID As Int32 = dt.Rows(i).Item("ART_ID")
-                            Dim FIN_ART As New FIN_Artical(ART_ID)
+                                Dim ART_ID As Int32 = dt.Rows(i).Item("ART_ID")
+                                Dim FIN_ART As New FIN_Artical(ART_ID)
 
-                            myRow.Item("ID") = 0
-                            myRow.Item("NAZIV") = FIN_ART.NAZIV
-                            myRow.Item("OPIS") = FIN_ART.NAZIV
-                            myRow.Item("ARTIKAL_ID") = FIN_ART.ArticleID
-                            myRow.Item("CODE") = FIN_ART.SIFRA
-                            myRow.Item("QUANTITY") = iQuantityPlan
-                            myRow.Item("RABAT") = FIN_ART.PRICE_NABAVA_DISCOUNT
-                            myRow.Item("JED_MJERE") = FIN_ART.MJERA
-                            myRow.Item("PRICE") = FIN_ART.PRICE_NABAVA
-                            myRow.Item("MPC") = FIN_ART.MPC
-                            ' Here MPC_RABAT is the plain MPC with no discount applied.
-                            ' PRICE_RABAT below does apply the purchase discount.
-                            myRow.Item("MPC_RABAT") = FIN_ART.MPC
-                            myRow.Item("ART_PN") = FIN_ART.POVRATNA_NAKNADA
+                                myRow.Item("ID") = 0
+                                myRow.Item("NAZIV") = FIN_ART.NAZIV
+                                myRow.Item("OPIS") = FIN_ART.NAZIV
+                                myRow.Item("ARTIKAL_ID") = FIN_ART.ArticleID
+                                myRow.Item("CODE") = FIN_ART.SIFRA
+                                myRow.Item("QUANTITY") = iQuantityPlan
+                                myRow.Item("RABAT") = FIN_ART.PRICE_NABAVA_DISCOUNT
+                                myRow.Item("JED_MJERE") = FIN_ART.MJERA
+                                myRow.Item("PRICE") = FIN_ART.PRICE_NABAVA
+                                myRow.Item("MPC") = FIN_ART.MPC
+                                ' Here MPC_RABAT is the plain MPC with no discount applied.
+                                ' PRICE_RABAT below does apply the purchase discount.
+                                myRow.Item("MPC_RABAT") = FIN_ART.MPC
+                                myRow.Item("ART_PN") = FIN_ART.POVRATNA_NAKNADA
 
-                            If FIN_ART.TAX_IS_PP_MARZA = True Then
-                                myRow.Item("HAVE_PP_MARZA") = True
-                                m_IS_PP_MARZA = True
-                                myRow.Item("PP_MARZA_NABAVNA_CIJENA") = FIN_ART.PRICE_NABAVA
-                            Else
-                                myRow.Item("HAVE_PP_MARZA") = False
-                                myRow.Item("PP_MARZA_NABAVNA_CIJENA") = 0
+                                If FIN_ART.TAX_IS_PP_MARZA = True Then
+                                    myRow.Item("HAVE_PP_MARZA") = True
+                                    m_IS_PP_MARZA = True
+                                    myRow.Item("PP_MARZA_NABAVNA_CIJENA") = FIN_ART.PRICE_NABAVA
+                                Else
+                                    myRow.Item("HAVE_PP_MARZA") = False
+                                    myRow.Item("PP_MARZA_NABAVNA_CIJENA") = 0
+                                End If
+
+                                ' For example, PRICE_NABAVA 50 with PRICE_NABAVA_DISCOUNT 20 gives 40,
+                                ' and a planned quantity of 2.5 then gives a TOTAL of 100.
+                                myRow.Item("PRICE_RABAT") = FIN_ART.PRICE_NABAVA * (1 - FIN_ART.PRICE_NABAVA_DISCOUNT / 100)
+                                myRow.Item("TOTAL") = myRow.Item("PRICE_RABAT") * myRow.Item("QUANTITY")
+                                myRow.Item("PDV") = FIN_ART.TAX_value
+                                myRow.Item("PNP") = FIN_ART.TAX_PNP_VALUE
+                                myRow.Item("PDV_ID") = FIN_ART.TAXES_ID
+                                myRow.Item("DESCRIPTION_ADDITIONAL") = FIN_ART.SIFRA_DOBAVLJACA
+
+                                myRow.Item("DELETED") = False
+                                myRow.Item("DELETE") = "BRIŠI"
+
                             End If
+                        Catch ex As Exception
+                            SHOW_EXCEPTION_MESSAGE(ex.Message)
+                        End Try
+                    Next
 
-                            ' For example, PRICE_NABAVA 50 with PRICE_NABAVA_DISCOUNT 20 gives 40,
-                            ' and a planned quantity of 2.5 then gives a TOTAL of 100.
-                            myRow.Item("PRICE_RABAT") = FIN_ART.PRICE_NABAVA * (1 - FIN_ART.PRICE_NABAVA_DISCOUNT / 100)
-                            myRow.Item("TOTAL") = myRow.Item("PRICE_RABAT") * myRow.Item("QUANTITY")
-                            myRow.Item("PDV") = FIN_ART.TAX_value
-                            myRow.Item("PNP") = FIN_ART.TAX_PNP_VALUE
-                            myRow.Item("PDV_ID") = FIN_ART.TAXES_ID
-                            myRow.Item("DESCRIPTION_ADDITIONAL") = FIN_ART.SIFRA_DOBAVLJACA
+                    Recalculate()
 
-                            myRow.Item("DELETED") = False
-                            myRow.Item("DELETE") = "BRIŠI"
-
-                        End If
-                    Catch ex As Exception
-                        SHOW_EXCEPTION_MESSAGE(ex.Message)
-                    End Try
-                Next
-            Else
-                ' When the dialog is not OK, its own error text is shown and no lines are added.
-                MessageBox.Show(frmDB.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End If
-            frmDB.Dispose()
-        Catch
-
+                    Me.grdStavke.UpdateData()
+                Else
+                    ' When the dialog is not OK, its own error text is shown and no lines are added.
+                    MessageBox.Show(frmDB.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
+            End Using
+        Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
