@@ -231,8 +231,8 @@ Partial Public Class frm_FIN_Offer
     Sub Recalculate()
 
         Try
-            ' Once any row has set this flag, the margin calculation is forced and the type
-            ' becomes 3. Nothing in this method clears it.
+            ' While any row sets this flag, the margin calculation is forced and the type
+            ' becomes 3. Recalculate_MP clears it and sets it again per margin row.
             If m_IS_PP_MARZA = True Then
 
                 m_Offer.MV_TYPE_ID = 3
@@ -270,6 +270,7 @@ Partial Public Class frm_FIN_Offer
             dPDV = 0
             dPNP = 0
             dPN = 0
+            m_IS_PP_MARZA = False
             Dim NAB_CJENA As Double
             Dim dTotal_MARZA As Double = 0
 

@@ -280,6 +280,7 @@ Partial Public Class frm_FIN_SellerOrder
             dPDV = 0
             dPNP = 0
             dPN = 0
+            m_IS_PP_MARZA = False
 
             Dim i As Integer
 
@@ -296,8 +297,7 @@ Partial Public Class frm_FIN_SellerOrder
 
                     'PP marža
                     If GetValue(grdStavke.Rows(i), "HAVE_PP_MARZA") Then
-                        ' The flag is set here and never cleared in this method. Later Recalculate
-                        ' calls stay in margin mode.
+                        ' The flag is cleared above and set again while a margin line remains.
                         m_IS_PP_MARZA = True
                         If GetValue(grdStavke.Rows(i), "MPC_RABAT") > GetValue(grdStavke.Rows(i), "PP_MARZA_NABAVNA_CIJENA") + nArtPn Then
                             ' Under the margin scheme VAT applies only to the margin, with no

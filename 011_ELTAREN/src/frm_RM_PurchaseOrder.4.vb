@@ -338,6 +338,7 @@ Partial Public Class frm_RM_PurchaseOrder
             dPDV = 0
             dPNP = 0
             dPN = 0
+            m_IS_PP_MARZA = False
             Dim i As Integer
             Dim dPJDIfferenceNoPDV As Double = 0
             Dim dNabavnaCijena As Double
