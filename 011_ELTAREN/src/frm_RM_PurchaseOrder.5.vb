@@ -21,7 +21,7 @@ Partial Public Class frm_RM_PurchaseOrder
                     If mod_Functions.ShowArticalDetail(id_artikla, 0) And m_mode = -3 Then
                         ' Only an empty description is filled, so text already entered is never
                         ' overwritten.
-                        If e.Cell.Row.Cells("DESCRIPTION_ADDITIONAL").Value = "" Then
+                        If Convert.ToString(e.Cell.Row.Cells("DESCRIPTION_ADDITIONAL").Value) = "" Then
                             Dim artikal As New FIN_Artical(id_artikla)
                             e.Cell.Row.Cells("DESCRIPTION_ADDITIONAL").Value = artikal.SIFRA_DOBAVLJACA
                         End If
@@ -53,6 +53,7 @@ Partial Public Class frm_RM_PurchaseOrder
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
