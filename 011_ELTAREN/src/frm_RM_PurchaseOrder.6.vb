@@ -249,7 +249,7 @@ Partial Public Class frm_RM_PurchaseOrder
             Me.grdStavke.UseOsThemes = Infragistics.Win.DefaultableBoolean.False
             ' This is the last call on NAZIV, so anything it sets on that column takes precedence
             ' over the caption and width set above. The flag is True only in mode 2.
-            Call mod_GUI.GridSettingsColumns(Me.grdStavke, "NAZIV", "Artikal", 200, 3, 1, Nothing, (m_mode = 2), True, 0, False, False, False, False)
+            Call mod_GUI.GridSettingsColumns(Me.grdStavke, "NAZIV", "Artikal", IIf(G_Postavke_LOCAL.Show_OPIS, 100, 200), 3, 1, Nothing, (m_mode = 2), True, 0, False, False, False, False)
 
         Catch ex As Exception
             ' The error is only shown, not rethrown. The grid stays as far as the setup got, so
