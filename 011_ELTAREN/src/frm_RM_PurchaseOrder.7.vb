@@ -191,24 +191,31 @@ Partial Public Class frm_RM_PurchaseOrder
     End Sub
 
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
+        ' The print previews pass their report form and order ID. The mail buttons pass nothing
+        ' and save m_frmRep, as before.
+        Dim oArgs As Object() = If(TryCast(e.Argument, Object()), New Object() {m_frmRep, m_SellerOrder.ID.ToString})
+        Dim oRep As frm_Report = CType(oArgs(0), frm_Report)
         Try
-            ' Runs on a worker thread and reads m_frmRep, which the print preview fills before it
-            ' starts the worker.
+            ' Runs on a worker thread and uses the report form and order ID it was given.
             If IO.Directory.Exists(G_Postavke_DB.FIN_SO_DOC_PATH) Then
                 Dim sPath As String
                 ' The order ID becomes a subfolder, for example D:\SO & "/" & 125 gives D:\SO/125.
                 ' Nothing is saved when the base folder is missing. CreateDirectory does nothing
                 ' if the subfolder already exists.
-                sPath = G_Postavke_DB.FIN_SO_DOC_PATH & "/" & m_SellerOrder.ID.ToString
+                sPath = G_Postavke_DB.FIN_SO_DOC_PATH & "/" & CStr(oArgs(1))
                 IO.Directory.CreateDirectory(sPath)
                 If True Then
                     Dim basePrints As New BASE_PrintReport()
-                    basePrints.Save(m_frmRep.rptViewer.LocalReport, 1, sPath, False)
+                    basePrints.Save(oRep.rptViewer.LocalReport, 1, sPath, False)
                 End If
 
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+        Finally
+            ' A preview's own form goes back to the UI thread, which releases it when the worker
+            ' completes.
+            If e.Argument IsNot Nothing Then e.Result = oRep
         End Try
     End Sub
 
@@ -310,7 +317,10 @@ Partial Public Class frm_RM_PurchaseOrder
 
         If P_ContStrip.SourceControl.Equals(lblCompany) Then
             m_SellerOrder.COMPANY_ID = Nothing
+            m_SellerOrder.COMPANY_NAME = ""
             lblCompany.Text = ""
+            m_SellerOrder.CONTACT_ID = Nothing
+            lblContact.Text = ""
         ElseIf P_ContStrip.SourceControl.Equals(lblContact) Then
             m_SellerOrder.CONTACT_ID = Nothing
             lblContact.Text = ""
@@ -420,6 +430,9 @@ Partial Public Class frm_RM_PurchaseOrder
     Private Sub btnPrintPreview_Click(sender As System.Object, e As System.EventArgs) Handles btnPrintPreviewOrder.Click
         Try
             If m_mode = 2 Then
+                ' The previous preview's form is released here unless its save still runs; then
+                ' the save's completion releases it.
+                If m_frmRep IsNot Nothing AndAlso Not bwFileSave.IsBusy Then m_frmRep.Dispose()
                 m_frmRep = New frm_Report
                 If m_frmRep.FIN_ISPIS_ProdajniNalog(m_frmRep.rptViewer.LocalReport, m_SellerOrder, False) Then
                     m_frmRep.ShowDialog()
@@ -427,7 +440,9 @@ Partial Public Class frm_RM_PurchaseOrder
                     ' onto it, so bwFileSave_DoWork still runs. The report is saved only after the
                     ' preview closes, and only when the report was filled.
                     bwFileSave = New System.ComponentModel.BackgroundWorker()
-                    bwFileSave.RunWorkerAsync()
+                    bwFileSave.RunWorkerAsync(New Object() {m_frmRep, m_SellerOrder.ID.ToString})
+                Else
+                    m_frmRep.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -474,23 +489,26 @@ Partial Public Class frm_RM_PurchaseOrder
                 Dim STATUS As New FIN_SO_Status(m_SellerOrder.STATUS_ID)
                 If STATUS.IS_FINAL = True Then
                     Dim ofrmGet As New frm_BASE_DB_Get
-                    Dim oFilter As New BASE_FILTER
-                    oFilter.SO_ID = m_SellerOrder.ID
-                    ofrmGet.SetAction(DB_ActionEnum.FIN_GET_KUPAC_SALDO_By_SO, oFilter)
-                    ofrmGet.ShowDialog()
-                    If ofrmGet.isOK Then
-                        Dim oObj As DataTable = ofrmGet.ResObj
-                        Dim i As Integer
-                        For i = 0 To oObj.Rows.Count - 1
-                            If GetValue(oObj.Rows(i), "ODSTUPANJE") > 0 Then
-                                CAN_CLOSE_SO = False
-                                Exit Function
-                            End If
-                        Next
-                    Else
-                        MessageBox.Show(ofrmGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    End If
-                    ofrmGet.Dispose()
+                    Try
+                        Dim oFilter As New BASE_FILTER
+                        oFilter.SO_ID = m_SellerOrder.ID
+                        ofrmGet.SetAction(DB_ActionEnum.FIN_GET_KUPAC_SALDO_By_SO, oFilter)
+                        ofrmGet.ShowDialog()
+                        If ofrmGet.isOK Then
+                            Dim oObj As DataTable = ofrmGet.ResObj
+                            Dim i As Integer
+                            For i = 0 To oObj.Rows.Count - 1
+                                If GetValue(oObj.Rows(i), "ODSTUPANJE") > 0 Then
+                                    CAN_CLOSE_SO = False
+                                    Exit Function
+                                End If
+                            Next
+                        Else
+                            MessageBox.Show(ofrmGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        End If
+                    Finally
+                        ofrmGet.Dispose()
+                    End Try
                 End If
             End If
         Catch ex As Exception

@@ -294,6 +294,9 @@ Partial Public Class frm_RM_PurchaseOrder
     Private Sub btnPrintPreviewQuery_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrintPreviewQuery.Click
         Try
             If m_mode = 2 Then
+                ' The previous preview's form is released here unless its save still runs; then
+                ' the save's completion releases it.
+                If m_frmRep IsNot Nothing AndAlso Not bwFileSave.IsBusy Then m_frmRep.Dispose()
                 m_frmRep = New frm_Report
                 If m_frmRep.FIN_ISPIS_ProdajniNalog(m_frmRep.rptViewer.LocalReport, m_SellerOrder, True) Then
                     m_frmRep.ShowDialog()
@@ -380,6 +383,9 @@ Partial Public Class frm_RM_PurchaseOrder
     End Sub
 
     Private Sub bwFileSave_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwFileSave.RunWorkerCompleted
+        ' A print preview's form is released once its save is over, if a newer preview has
+        ' replaced it; the latest stays for the mail buttons, which save m_frmRep.
+        If TypeOf e.Result Is frm_Report AndAlso e.Result IsNot m_frmRep Then CType(e.Result, frm_Report).Dispose()
         CheckFiles()
     End Sub
 
