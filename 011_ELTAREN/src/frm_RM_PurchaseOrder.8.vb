@@ -145,6 +145,7 @@ Partial Public Class frm_RM_PurchaseOrder
                 If FCHOSER.OptionChosed = 1 Then
                     If Not G_Korisnik_Logged.USR_CAN_ADMINISTRATE_WAREHOUSE() Then
                         MessageBox.Show("Korisnik nema prava za odabranu opciju." & vbNewLine & "Obratite se administratoru!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        FCHOSER.Dispose()
                         Exit Sub
                     End If
                     Dim F = New BASE_FILTER()
@@ -206,6 +207,7 @@ Partial Public Class frm_RM_PurchaseOrder
                 ElseIf FCHOSER.OptionChosed = 3 Then
                     If Not G_Korisnik_Logged.USR_CAN_VIEW_REKAP_REPORTS() Then
                         MessageBox.Show("Korisnik nema prava za odabranu opciju." & vbNewLine & "Obratite se administratoru!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        FCHOSER.Dispose()
                         Exit Sub
                     End If
                     Dim F = New BASE_FILTER()
@@ -236,6 +238,7 @@ Partial Public Class frm_RM_PurchaseOrder
 
                 End If
             End If
+            FCHOSER.Dispose()
         Catch ex As Exception
             DRATATO.SHOW_EXCEPTION_MESSAGE(ex.Message())
         End Try
@@ -264,6 +267,7 @@ Partial Public Class frm_RM_PurchaseOrder
                     System.IO.Directory.CreateDirectory(DOC_PATH)
                     Dim FACF As New DRATATO.frm_Base_DocumentLista(DOC_PATH, True, True)
                     FACF.ShowDialog()
+                    FACF.Dispose()
                     ' Runs after the document list closes, so the button count reflects files
                     ' added or removed there.
                     CheckFiles()
@@ -303,7 +307,9 @@ Partial Public Class frm_RM_PurchaseOrder
                     ' Starting this worker after the preview closes ends in CheckFiles, which
                     ' refreshes the document count.
                     bwFileSave = New System.ComponentModel.BackgroundWorker
-                    bwFileSave.RunWorkerAsync()
+                    bwFileSave.RunWorkerAsync(New Object() {m_frmRep, m_SellerOrder.ID.ToString})
+                Else
+                    m_frmRep.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -338,6 +344,7 @@ Partial Public Class frm_RM_PurchaseOrder
                         lblSN.Text = SNFORM.CHOSED_NAME
                     End If
                 End If
+                SNFORM.Dispose()
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 1 Or G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 3 Or G_Postavke_DB.SER_HAVE_OPERACIJE Then
                 Dim SNFORM As New frm_SER_ServisniNalogList_Administration_AUTO(F, True, 0, False)
                 If SNFORM.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -346,6 +353,7 @@ Partial Public Class frm_RM_PurchaseOrder
                         lblSN.Text = SNFORM.CHOSED_NAME
                     End If
                 End If
+                SNFORM.Dispose()
             ElseIf G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 2 Then
 
             End If
