@@ -16,8 +16,8 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     Private WithEvents m_FRM_LIST_ARTICALS As frm_FIN_ArticleList
 
     ''' <summary>
-    ''' Raised by the article list form. Any exception is swallowed without a message, so a failed
-    ''' add can pass unnoticed.
+    ''' Raised by the article list form. Any exception is shown to the user in a message, and the
+    ''' article is not added.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -46,7 +46,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             grdStavke.Focus()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -210,10 +210,10 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
 
             If (m_DODUMENT.dtStavke Is Nothing = False) Then
                 For i = 0 To m_DODUMENT.dtStavke.Rows.Count - 1
-                    ' A failing row shows a message and the loop goes on. The row already added by
-                    ' Rows.Add stays in the table, only partly filled.
+                    ' A failing row shows a message and the loop goes on. The row goes into the
+                    ' table only once all its fields are set.
                     Try
-                        row = m_ds_Stavke.Rows.Add()
+                        row = m_ds_Stavke.NewRow()
                         row("ID") = m_DODUMENT.dtStavke.Rows(i)("SDS_ID")
                         row("NAZIV") = m_DODUMENT.dtStavke.Rows(i)("ART_NAZIV")
                         row("OPIS") = m_DODUMENT.dtStavke.Rows(i)("SDS_STAVKA_OPIS")
@@ -254,6 +254,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
 
                         row("DELETED") = False
                         row("DELETE") = "BRIŠI"
+                        m_ds_Stavke.Rows.Add(row)
                         ' Marks the loaded row Unchanged, so only later edits show up as changes
                         ' in the row state.
                         row.AcceptChanges()
