@@ -401,7 +401,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     ''' Spreads a dependent cost over the visible lines in proportion to each line's discounted
     ''' value. All rows except the last get a rounded share, and the last grid row gets the
     ''' remainder, so the shares add up exactly to the cost. For example, a cost of 10.00 over lines
-    ''' worth 100 and 200 gives 3.33, then 10.00 - 3.33 = 6.67. Any exception is swallowed without a
+    ''' worth 100 and 200 gives 3.33, then 10.00 - 3.33 = 6.67. Any exception is shown as a
     ''' message.
     ''' </summary>
     Public Sub RedistributeZvisniTrosak()
@@ -446,7 +446,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 End If
             Next
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
