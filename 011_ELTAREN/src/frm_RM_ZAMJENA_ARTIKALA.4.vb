@@ -10,7 +10,14 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     Function IS_ZvisniTrosak_Redistributed() As Boolean
         Try
             Dim i As Integer
-            Dim dSUM_ZvisniTrosak As Double
+            Dim dSUM_ZvisniTrosak As Double = 0
+            If m_ds_ZavisniTroskovi IsNot Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        dSUM_ZvisniTrosak += GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
             Dim dSUM_ZvisniTrosak_CALC As Double = 0
             Dim dDocumentTotal As Double = 0
             For i = 0 To grdStavke.Rows.Count - 1
@@ -52,8 +59,8 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
         End Try
     End Sub
     ''' <summary>
-    ''' Document price is PRICE_TOT times QUANTITY over live rows, unrounded; on an exception the
-    ''' previous PRICE stays and no message is shown.
+    ''' Document price is PRICE_TOT times QUANTITY over live rows, unrounded; a blank price or
+    ''' quantity counts as 0.
     ''' </summary>
     Public Sub SetDocumentTotalPrice()
         Try
@@ -61,12 +68,12 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             Dim dDocumentTotal As Double = 0
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not mod_Global.GetValue(grdStavke.Rows(i), "DELETED") Then
-                    dDocumentTotal += (Me.grdStavke.Rows(i).Cells("PRICE_TOT").Value * Me.grdStavke.Rows(i).Cells("QUANTITY").Value)
+                    dDocumentTotal += (GetValue(Me.grdStavke.Rows(i), "PRICE_TOT") * GetValue(Me.grdStavke.Rows(i), "QUANTITY"))
                 End If
             Next
             m_DODUMENT.PRICE = dDocumentTotal
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Public Function ValidateFields() As Boolean
@@ -420,8 +427,6 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                     Recalculate_Document_Data()
                 End If
 
-            ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Then
-
             ElseIf e.Cell.Column.Key = "NAZIV" Or e.Cell.Column.Key = "CODE" Or e.Cell.Column.Key = "ART_BAR_KOD" Then
                 Dim oRow As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row()
                 Dim iArticalID As Integer
@@ -440,6 +445,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
 
                     If (oArtical IsNot Nothing) Then
                         SetRow(oRow, oArtical, False, False, dCount)
+                        Recalculate_Document_Data()
                     Else
                         grdStavke.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ExitEditMode, False, False)
                         If e.Cell.Column.Key = "ART_BAR_KOD" Then
