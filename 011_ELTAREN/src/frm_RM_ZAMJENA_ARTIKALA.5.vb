@@ -28,6 +28,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 End If
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -348,7 +349,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     Private Sub btnListaSkladista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListaSkladista.Click
         Try
 
-            Dim LISTA As New frm_RM_SkladisteLista(True, 3)
+            Using LISTA As New frm_RM_SkladisteLista(True, 3)
             If LISTA.ShowDialog = DialogResult.OK Then
                 ' Even after OK, nothing changes unless a row was active in the list.
                 If LISTA.grdItems.ActiveRow Is Nothing Then Return
@@ -356,6 +357,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 m_DODUMENT.SKLADISTE_ID = LISTA.CHOSED_ID
                 lblSKLADISTA.Text = m_DODUMENT.SKLADISTE_NAME
             End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
