@@ -376,6 +376,8 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                 If dlgBrowse_Path.ShowDialog = Windows.Forms.DialogResult.OK Then
                     strFilePath = dlgBrowse_Path.SelectedPath
                 Else
+                    dlgBrowse_Path.Dispose()
+                    _FRM.Dispose()
                     Exit Sub
                 End If
                 ' The label is trimmed, and the time stamp has one-second resolution. Label " A1 "
@@ -503,7 +505,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
                     art_count = -GetValue(_DT_KOM.Rows(i), "KOLICINA")
                     AddArticleToGrid(art_id, Math.Abs(art_count))
                 Catch ex As Exception
-
+                    Me.Invoke(New MethodInvoker(Sub() SHOW_EXCEPTION_MESSAGE(ex.Message)))
                 End Try
                 ' The percentage is always 0 and the row index is sent as the user state. For 50
                 ' chosen rows the states are 0 to 49. Progress is also reported for rows whose add
