@@ -20,13 +20,13 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     ' DATA VIEW
 
     Public Sub AddArticleToGrid(ByVal iID As Integer, ByVal dCount As Double)
+        Dim oROW As DataRow = Nothing
         Try
             ' The article is built with the document's SKLADISTE_ID, and QUANTITY_SKL is taken
             ' from it.
             Dim oArtical As New FIN_Artical(iID, m_DODUMENT.SKLADISTE_ID)
-            Dim oROW As DataRow
             ' Rows.Add() puts the row in the table at once. The columns are filled afterwards, so
-            ' an exception partway leaves a partly filled row in the table.
+            ' an exception partway removes the partly filled row from the table again.
             oROW = m_ds_Stavke.Rows.Add()
 
             oROW("NAZIV") = oArtical.NAZIV
@@ -61,7 +61,10 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             oROW("DELETE") = "BRIŠI"
 
         Catch ex As Exception
-
+            If oROW IsNot Nothing Then
+                m_ds_Stavke.Rows.Remove(oROW)
+            End If
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -82,12 +85,13 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
         Try
             Select Case Me.m_mode
                 Case 2
-                    Dim oREport As New frm_Report()
+                    Using oREport As New frm_Report()
                     If oREport.RM_ISPIS_IZDATNICA_SHORT(oREport.rptViewer.LocalReport, m_DODUMENT, True) Then
                         oREport.ShowDialog()
                         bwFileSave = New System.ComponentModel.BackgroundWorker
                         bwFileSave.RunWorkerAsync()
                     End If
+                    End Using
 
             End Select
 
@@ -145,6 +149,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             If oFrm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence_STAVKE()
             End If
+            oFrm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -238,12 +243,13 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             ' Only mode 2 shows the preview.
             Select Case Me.m_mode
                 Case 2
-                    Dim oREport As New frm_Report()
+                    Using oREport As New frm_Report()
                     If oREport.RM_ISPIS_ZAMJENA_ARTIKALA(oREport.rptViewer.LocalReport, m_DODUMENT) Then
                         oREport.ShowDialog()
                         bwFileSave = New System.ComponentModel.BackgroundWorker
                         bwFileSave.RunWorkerAsync()
                     End If
+                    End Using
 
             End Select
 
