@@ -45,7 +45,7 @@ Partial Public Class frm_Recept
                         Else
                             If neIZNOS_DOPUNSKO.Value = 0 And Not txtBROJ_DOPUNSKOG_OSIGURANJA.Text.Trim = "" Then
                                 Message = "Unesite iznos dopunskog osiguranja!"
-                                txtBROJ_DOPUNSKOG_OSIGURANJA.Focus()
+                                neIZNOS_DOPUNSKO.Focus()
                                 ret = False
                             Else
                                 ' Fails only when the insured person's number, the EU card and at
