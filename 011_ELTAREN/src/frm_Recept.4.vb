@@ -102,8 +102,8 @@ Partial Public Class frm_Recept
 
                     End Try
                 End If
-                FRM_CLIST.Dispose()
             End If
+            FRM_CLIST.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -325,10 +325,13 @@ Partial Public Class frm_Recept
             If FRM_List.ShowDialog() = DialogResult.OK Then
                 If Not FRM_List.grdItems.ActiveRow Is Nothing Then
                     Dim FRM_KOLICINA As New frm_HELP_NUMERIC_orig("Unesite željenu količinu!", 1, True, 2, False)
-                    ' If this dialog is cancelled, dKolicina keeps its default 0 and the row is
-                    ' still added with a zero amount.
+                    ' If this dialog is cancelled, no row is added.
                     If FRM_KOLICINA.ShowDialog() = DialogResult.OK Then
                         dKolicina = FRM_KOLICINA.CHOSED_VALUE
+                    Else
+                        FRM_KOLICINA.Dispose()
+                        FRM_List.Dispose()
+                        Exit Sub
                     End If
                     FRM_KOLICINA.Dispose()
 
