@@ -348,6 +348,7 @@ Partial Public Class frm_Report
 
                 Catch ex As Exception
                     sTXT = ""
+                    Throw
                 End Try
 
             Next
