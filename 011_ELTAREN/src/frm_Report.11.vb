@@ -181,9 +181,9 @@ Partial Public Class frm_Report
             End If
 
 
-            ' The euro description is used only for euro prints when it is not empty; otherwise
-            ' the general description applies.
-            If (bIsEuro Or bIsEuro) And G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR <> "" Then
+            ' The euro description is used for euro and English prints when it is not empty;
+            ' otherwise the general description applies.
+            If (bIsEuro Or bEnglish) And G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR <> "" Then
                 oRepParms.Add(New ReportParameter("BILL_FIX_DESC", G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR, True))
             Else
                 oRepParms.Add(New ReportParameter("BILL_FIX_DESC", G_Postavke_DB.BILL_DESCRIPTION, True))
@@ -211,23 +211,24 @@ Partial Public Class frm_Report
                 If IsDodumentLocked(oBill, False) Or bSkipTecajAskIfExists And oBill.BL_EUR_TECAJ > 0 Then
                     oRepParms.Add(New ReportParameter("EUR_TECAJ", oBill.BL_EUR_TECAJ, True))
                 Else
-                    Dim oFrm As New DRATATO.frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
-                    If oFrm.ShowDialog = DialogResult.OK Then
-                        oRepParms.Add(New ReportParameter("EUR_TECAJ", oFrm.CHOSED_VALUE, True))
-                        If oBill.BL_EUR_TECAJ <> oFrm.CHOSED_VALUE Then
-                            Try
-                                ' A failed save of the new rate is swallowed, so the document
-                                ' still prints with the chosen rate even when it was not stored.
-                                oBill.BL_EUR_TECAJ = oFrm.CHOSED_VALUE
-                                oBill.UpdateTecaj()
-                            Catch ex As Exception
-                            End Try
+                    Using oFrm As New DRATATO.frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
+                        If oFrm.ShowDialog = DialogResult.OK Then
+                            oRepParms.Add(New ReportParameter("EUR_TECAJ", oFrm.CHOSED_VALUE, True))
+                            If oBill.BL_EUR_TECAJ <> oFrm.CHOSED_VALUE Then
+                                Try
+                                    ' A failed save of the new rate aborts the print and is shown.
+                                    oBill.BL_EUR_TECAJ = oFrm.CHOSED_VALUE
+                                    oBill.UpdateTecaj()
+                                Catch ex As Exception
+                                    Throw
+                                End Try
+                            End If
+                        Else
+                            ' Cancelling the rate dialog aborts the whole print before any parameters
+                            ' reach the report.
+                            Return False
                         End If
-                    Else
-                        ' Cancelling the rate dialog aborts the whole print before any parameters
-                        ' reach the report.
-                        Return False
-                    End If
+                    End Using
                 End If
             End If
 

@@ -58,8 +58,8 @@ Partial Public Class frm_Report
                     Else
                         sTEMPLATE_BILL = "ELTAREN.BILL_VP.rdlc"
                     End If
+                    myReport.ReportEmbeddedResource = sTEMPLATE_BILL
                 End If
-                myReport.ReportEmbeddedResource = sTEMPLATE_BILL
             End If
             If sTEMPLATE_BILL = "" Then
                 MessageBox.Show("Nije definiran predložak za ispis!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -218,7 +218,7 @@ Partial Public Class frm_Report
             img_QR_CODE = DRATATO.mod_Functions.Get_QR_CodeImageString(oBill.Get_QR_CODE_TXT)
             parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("IMG_QR_CODE", img_QR_CODE, True))
             Dim isShowPayType As Boolean = True
-            If (bIsEuro Or bIsEuro) And G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR <> "" Then
+            If (bIsEuro Or bEnglish) And G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR <> "" Then
                 parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("BILL_FIX_DESC", G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR, True))
             Else
                 parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("BILL_FIX_DESC", G_Postavke_DB.BILL_DESCRIPTION, True))
@@ -293,24 +293,25 @@ Partial Public Class frm_Report
                 If mod_Functions.IsDodumentLocked(oBill, False) Or bSkipTecajAskIfExists And oBill.BL_EUR_TECAJ > 0 Then
                     parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("EUR_TECAJ", oBill.BL_EUR_TECAJ, True))
                 Else
-                    Dim frmVal As New frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
-                    If frmVal.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        ' Choosing a different rate saves it to the bill. If saving throws, the
-                        ' error is swallowed and the chosen rate is still printed.
-                        parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("EUR_TECAJ", frmVal.CHOSED_VALUE, True))
-                        If oBill.BL_EUR_TECAJ <> frmVal.CHOSED_VALUE Then
-                            Try
-                                oBill.BL_EUR_TECAJ = frmVal.CHOSED_VALUE
-                                oBill.UpdateTecaj()
-                            Catch ex As Exception
-
-                            End Try
+                    Using frmVal As New frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
+                        If frmVal.ShowDialog = Windows.Forms.DialogResult.OK Then
+                            ' Choosing a different rate saves it to the bill. If saving throws, the
+                            ' print is aborted and the error is shown.
+                            parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("EUR_TECAJ", frmVal.CHOSED_VALUE, True))
+                            If oBill.BL_EUR_TECAJ <> frmVal.CHOSED_VALUE Then
+                                Try
+                                    oBill.BL_EUR_TECAJ = frmVal.CHOSED_VALUE
+                                    oBill.UpdateTecaj()
+                                Catch ex As Exception
+                                    Throw
+                                End Try
+                            End If
+                        Else
+                            ' Cancelling the rate dialog aborts the print. The template and data
+                            ' sources set above stay on myReport, but no parameters are applied.
+                            Return False
                         End If
-                    Else
-                        ' Cancelling the rate dialog aborts the print. The template and data
-                        ' sources set above stay on myReport, but no parameters are applied.
-                        Return False
-                    End If
+                    End Using
 
                 End If
             End If
