@@ -39,7 +39,7 @@ Partial Public Class frm_Report
 
             rptDataSource = New ReportDataSource
             rptDataSource.Name = "dtPostavkeRacun"
-            rptDataSource.Value = G_Postavke_DB
+            rptDataSource.Value = G_Postavke_DB.DT_DATA
             myReport.DataSources.Add(rptDataSource)
 
 
@@ -281,7 +281,7 @@ Partial Public Class frm_Report
                     myReport.ReportEmbeddedResource = ""
                     rptViewer.LocalReport.EnableExternalImages = True
 
-                    myReport.ReportEmbeddedResource = ReportName
+                    myReport.ReportPath = ReportName
 
                 End If
 
