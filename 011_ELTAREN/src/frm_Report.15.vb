@@ -74,7 +74,6 @@ Partial Public Class frm_Report
                 myReport.ReportPath = sReportName
                 myReport.ReportEmbeddedResource = ""
                 rptViewer.LocalReport.EnableExternalImages = True
-                myReport.ReportEmbeddedResource = sReportName
 
             Else
                 sReportName = "ELTAREN." & sRepFileName
@@ -94,6 +93,7 @@ Partial Public Class frm_Report
             reportDataSource.Name = "dtRecepti"
             reportDataSource.Value = dtRecepti
 
+            myReport.DataSources.Clear()
             myReport.DataSources.Add(reportDataSource)
 
             reportDataSource = New ReportDataSource
@@ -132,7 +132,6 @@ Partial Public Class frm_Report
                 myReport.ReportPath = sReportName
                 myReport.ReportEmbeddedResource = ""
                 rptViewer.LocalReport.EnableExternalImages = True
-                myReport.ReportEmbeddedResource = sReportName
 
             Else
                 sReportName = "ELTAREN." & sRepFileName
@@ -391,7 +390,6 @@ Partial Public Class frm_Report
             parameters.Add(New ReportParameter("COMPANY_DATA_B2", sCmpB2, True))
 
 
-            parameters.Add(New ReportParameter("OFFER_DESCRIPTION", oPonuda.DESCRIPTION, True))
             ' Euro and English offers use the separate static text only when it is not empty.
             ' Otherwise they fall back to the common one.
             If (bIsEuro Or bEnglish) And G_Postavke_DB.FIN_OFFER_DESCRIPTION_EUR <> "" Then
@@ -490,22 +488,23 @@ Partial Public Class frm_Report
             ' The dialog starts from the document date and the stored rate. Cancelling aborts the
             ' print. The data sources are already set at that point, but no parameters are.
             If bIsEuro Then
-                Dim frmV As New frm_BASE_ValutaDate(oPonuda.DATE_DOCUMENT, oPonuda.OFF_EUR_TECAJ)
-                If frmV.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    parameters.Add(New ReportParameter("EUR_TECAJ", frmV.CHOSED_VALUE, True))
-                    ' A changed rate is written back to the offer. Save errors are swallowed so
-                    ' the print still goes ahead with the chosen rate.
-                    If oPonuda.OFF_EUR_TECAJ <> frmV.CHOSED_VALUE Then
-                        Try
-                            oPonuda.OFF_EUR_TECAJ = frmV.CHOSED_VALUE
-                            oPonuda.UpdateTecaj()
-                        Catch ex As Exception
-
-                        End Try
+                Using frmV As New frm_BASE_ValutaDate(oPonuda.DATE_DOCUMENT, oPonuda.OFF_EUR_TECAJ)
+                    If frmV.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        parameters.Add(New ReportParameter("EUR_TECAJ", frmV.CHOSED_VALUE, True))
+                        ' A changed rate is written back to the offer. A save error aborts the
+                        ' print and is shown.
+                        If oPonuda.OFF_EUR_TECAJ <> frmV.CHOSED_VALUE Then
+                            Try
+                                oPonuda.OFF_EUR_TECAJ = frmV.CHOSED_VALUE
+                                oPonuda.UpdateTecaj()
+                            Catch ex As Exception
+                                Throw
+                            End Try
+                        End If
+                    Else
+                        Return False
                     End If
-                Else
-                    Return False
-                End If
+                End Using
 
             End If
 
