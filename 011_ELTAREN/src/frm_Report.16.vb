@@ -127,8 +127,6 @@ Partial Public Class frm_Report
             param.Add(New ReportParameter("COMPANY_DATA_B1", strPARTNER_ADR, True))
             param.Add(New ReportParameter("COMPANY_DATA_B2", strPARTNER_NBR, True))
 
-            param.Add(New ReportParameter("OFFER_DESCRIPTION", oPonuda.DESCRIPTION, True))
-
             ' Euro offers get the euro text only when it is configured. Otherwise they fall back
             ' to the default offer description.
             If bIsEuro = True And G_Postavke_DB.FIN_OFFER_DESCRIPTION_EUR <> "" Then
@@ -229,25 +227,26 @@ Partial Public Class frm_Report
             'ako je eur onda ispitati tecaj i kada je unesen...
             If bIsEuro = True Then
                 'Unjeti tecaj
-                Dim oTecaj As New frm_BASE_ValutaDate(oPonuda.DATE_DOCUMENT, oPonuda.OFF_EUR_TECAJ)
-                ' Cancelling the rate dialog aborts the print and returns False before
-                ' SetParameters, so the report gets none of the parameters built above. Nothing
-                ' has been written back to the offer at that point.
-                If oTecaj.ShowDialog = DialogResult.OK Then
-                    param.Add(New ReportParameter("EUR_TECAJ", oTecaj.CHOSED_VALUE, True))
-                    ' The rate is saved back only when it differs from the stored one. A failed
-                    ' save is ignored, so the print still uses the rate chosen in the dialog.
-                    If oPonuda.OFF_EUR_TECAJ <> oTecaj.CHOSED_VALUE Then
-                        Try
-                            oPonuda.OFF_EUR_TECAJ = oTecaj.CHOSED_VALUE
-                            oPonuda.UpdateTecaj()
-                        Catch ex As Exception
-
-                        End Try
+                Using oTecaj As New frm_BASE_ValutaDate(oPonuda.DATE_DOCUMENT, oPonuda.OFF_EUR_TECAJ)
+                    ' Cancelling the rate dialog aborts the print and returns False before
+                    ' SetParameters, so the report gets none of the parameters built above. Nothing
+                    ' has been written back to the offer at that point.
+                    If oTecaj.ShowDialog = DialogResult.OK Then
+                        param.Add(New ReportParameter("EUR_TECAJ", oTecaj.CHOSED_VALUE, True))
+                        ' The rate is saved back only when it differs from the stored one. A failed
+                        ' save aborts the print and its error is shown.
+                        If oPonuda.OFF_EUR_TECAJ <> oTecaj.CHOSED_VALUE Then
+                            Try
+                                oPonuda.OFF_EUR_TECAJ = oTecaj.CHOSED_VALUE
+                                oPonuda.UpdateTecaj()
+                            Catch ex As Exception
+                                Throw
+                            End Try
+                        End If
+                    Else
+                        Return False
                     End If
-                Else
-                    Return False
-                End If
+                End Using
 
             End If
 
