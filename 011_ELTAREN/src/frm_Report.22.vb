@@ -301,9 +301,11 @@ Partial Public Class frm_Report
                         dv7.Sort = "SIS_ID"
                     End If
                 End If
+                FormSort.Dispose()
                 myReportDataSource.Value = dv7
                 myReport.DataSources.Add(myReportDataSource)
             Else
+                FormSort.Dispose()
                 Return False
             End If
 
