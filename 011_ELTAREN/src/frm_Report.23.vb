@@ -248,12 +248,14 @@ Partial Public Class frm_Report
 
                 End If
 
+                F_Sort.Dispose()
                 myData1.Value = DTV_SortData
                 myReport.DataSources.Add(myData1)
 
             Else
                 ' On cancel the report already has its template and two data sources but no item
                 ' source and no parameters, so it must not be rendered.
+                F_Sort.Dispose()
                 Return False
             End If
 
