@@ -45,8 +45,6 @@ Partial Public Class frm_Report
                 rptViewer.LocalReport.EnableExternalImages = True
             End If
 
-            myReport.ReportEmbeddedResource = sReportName
-
 
             If sReportName = "" Then
                 MessageBox.Show("Nije definiran predložak za ispis!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
