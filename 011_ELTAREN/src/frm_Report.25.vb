@@ -104,6 +104,12 @@ Partial Public Class frm_Report
 
                 End If
 
+                If G_Postavke_DB.BOJA_ZAGLAVLJA = Nothing Then
+                    G_Postavke_DB.DT_DATA.Rows(0).Item("HEADER_COLOR") = ""
+                Else
+                    G_Postavke_DB.DT_DATA.Rows(0).Item("HEADER_COLOR") = ColorTranslator.ToHtml(Color.FromArgb(G_Postavke_DB.BOJA_ZAGLAVLJA))
+                End If
+
             End If
 
             reportDatasource.Name = "dtArtikli"
