@@ -41,8 +41,8 @@ Partial Public Class frm_Report
                 rptViewer.ProcessingMode = ProcessingMode.Local
                 ' An external file is used instead. ReportEmbeddedResource is cleared so the file
                 ' path is the one the report loads.
-                myReport.ReportPath = ReportName
                 myReport.ReportEmbeddedResource = ""
+                myReport.ReportPath = ReportName
                 rptViewer.LocalReport.EnableExternalImages = True
             End If
 
@@ -323,7 +323,7 @@ Partial Public Class frm_Report
                     txValue = tx
                     SetControlStaticText(txValue, "SER_PREDMET_BR_SASIJE", True)
                     tx = CStr(txValue)
-                    RVAL = RVAL & ", " & tx & " " & ovoz.SASIJA
+                    RVAL = If(RVAL = "", "", RVAL & ", ") & tx & " " & ovoz.SASIJA
                 End If
                 ' Marka and Model share one line. Model starts its own line only when there is no
                 ' Marka. Motor/ccm/kW and Gume/Boja follow the same rule: the first non-empty
