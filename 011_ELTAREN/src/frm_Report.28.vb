@@ -178,13 +178,12 @@ Partial Public Class frm_Report
                 myReport.ReportEmbeddedResource = ReportPath
             Else
                 rptViewer.ProcessingMode = ProcessingMode.Local
-                rptViewer.LocalReport.ReportPath = ReportPath
                 myReport.ReportEmbeddedResource = ""
+                rptViewer.LocalReport.ReportPath = ReportPath
+                myReport.ReportPath = ReportPath
                 ' This lets the file-based label template reference images by path.
                 rptViewer.LocalReport.EnableExternalImages = True
             End If
-
-            myReport.ReportEmbeddedResource = ReportPath
 
             Dim datasourceUI As New ReportDataSource
             ' Any custom label template has to declare its dataset as dtETIKETE.
