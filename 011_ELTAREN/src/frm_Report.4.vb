@@ -518,9 +518,7 @@ Partial Public Class frm_Report
             ' blocks external images by default.
             rptViewer.LocalReport.EnableExternalImages = True
 
-            myReport.ReportEmbeddedResource = rptEmbeddedPath
             myReport.DisplayName = "ETIKETE"
-            myReport.ReportEmbeddedResource = rptEmbeddedPath
 
             ' A user template must declare its datasets as "dtETIKETE" and "dtPostavke" to receive
             ' data.
@@ -565,9 +563,7 @@ Partial Public Class frm_Report
 
             rptViewer.LocalReport.EnableExternalImages = True
 
-            myReport.ReportEmbeddedResource = rptEmbeddedPath
             myReport.DisplayName = "DEKLARACIJE"
-            myReport.ReportEmbeddedResource = rptEmbeddedPath
 
             Dim rptDataSource1 As New ReportDataSource()
             rptDataSource1.Name = "dtETIKETE"
