@@ -325,27 +325,28 @@ Partial Public Class frm_Report
 
                 Else
 
-                    Dim myDialog As New frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
+                    Using myDialog As New frm_BASE_ValutaDate(oBill.DATE_DOCUMENT, oBill.BL_EUR_TECAJ)
 
-                    If myDialog.ShowDialog = DialogResult.OK Then
+                        If myDialog.ShowDialog = DialogResult.OK Then
 
-                        myParameters.Add(New ReportParameter("EUR_TECAJ", myDialog.CHOSED_VALUE, True))
-                        ' Only a changed rate is written back. A failure while storing it does not
-                        ' stop the print, which still uses the chosen value.
-                        If oBill.BL_EUR_TECAJ <> myDialog.CHOSED_VALUE Then
-                            Try
-                                oBill.BL_EUR_TECAJ = myDialog.CHOSED_VALUE
-                                oBill.UpdateTecaj()
+                            myParameters.Add(New ReportParameter("EUR_TECAJ", myDialog.CHOSED_VALUE, True))
+                            ' Only a changed rate is written back. A failure while storing it stops
+                            ' the print, and its error is shown.
+                            If oBill.BL_EUR_TECAJ <> myDialog.CHOSED_VALUE Then
+                                Try
+                                    oBill.BL_EUR_TECAJ = myDialog.CHOSED_VALUE
+                                    oBill.UpdateTecaj()
 
-                            Catch ex As Exception
+                                Catch ex As Exception
+                                    Throw
+                                End Try
 
-                            End Try
-
+                            End If
+                        Else
+                            ' Cancelling the rate dialog stops the print before SetParameters runs.
+                            Return False
                         End If
-                    Else
-                        ' Cancelling the rate dialog stops the print before SetParameters runs.
-                        Return False
-                    End If
+                    End Using
 
                 End If
 
