@@ -431,9 +431,9 @@ Partial Public Class frm_Report
 
             DsArtikli = New ReportDataSource
             DsArtikli.Name = "dtArtikli"
-            ' This binds the whole underlying table, not the view. Any RowFilter or Sort set on
-            ' dvArtikli does not reach the report, and every row of the table is printed.
-            DsArtikli.Value = dvArtikli.Table
+            ' The caller's DataView is bound as it is, so its RowFilter and Sort decide which rows
+            ' print and in what order.
+            DsArtikli.Value = dvArtikli
             myReport.DataSources.Add(DsArtikli)
 
             DsArtikli = New ReportDataSource
