@@ -372,7 +372,6 @@ Partial Public Class frm_Report
             arg.Add(New ReportParameter("COMPANY_DATA_B1", sCompanyData1, True))
             arg.Add(New ReportParameter("COMPANY_DATA_B2", sCompanyData2, True))
             arg.Add(New ReportParameter("FILTER", sFilter, True))
-            arg.Add(New ReportParameter("BUYER", sBuyerDetail, True))
             arg.Add(New ReportParameter("TITLE", sTitle, True))
             If G_Postavke_DB.BOJA_ZAGLAVLJA = 0 Then
                 arg.Add(New ReportParameter("HEADER_COLOR", System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.Gainsboro), True))
