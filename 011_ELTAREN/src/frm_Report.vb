@@ -290,8 +290,10 @@ Partial Public Class frm_Report
             End If
 
             myReport.DisplayName = "ISKAZNICA"
-            myReport.ReportEmbeddedResource = sRepPath
-            myReport.ReportEmbeddedResource = sRepPath
+            If G_POSTAVKE_MEMBERSHIP.CARD_TEMPLATE_PATH = "" Then
+                myReport.ReportEmbeddedResource = sRepPath
+                myReport.ReportEmbeddedResource = sRepPath
+            End If
 
             Dim repDS As New ReportDataSource
             repDS.Name = "dtIskaznice" ' Name of Dataset 
