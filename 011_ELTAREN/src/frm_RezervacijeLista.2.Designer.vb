@@ -322,6 +322,10 @@ Partial Public Class frm_RezervacijeLista
 
     Public Sub btnFind_Click(sender As Object, e As EventArgs) Handles btnFind.Click
         Try
+            If cbGodina.Checked AndAlso Not IsNumeric(cmbYear.Text) Then
+                MessageBox.Show("Poslovna godina nije ispravna!", "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
             SetFilter()
 
             Dim frm As frm_BASE_DB_Get = New frm_BASE_DB_Get()
@@ -439,6 +443,7 @@ Partial Public Class frm_RezervacijeLista
 
         Catch ex As Exception
             ErrorFileWrite(ex.ToString)
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
