@@ -386,6 +386,13 @@ Partial Public Class frm_RezervacijeLista
                         Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
 
+                    bwWork.ReportProgress(0, i + 1)
+
+                    If bwWork.CancellationPending Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
+
                 Next
 
 
@@ -401,6 +408,7 @@ Partial Public Class frm_RezervacijeLista
                     writer = New System.IO.StreamWriter(m_Path, False, System.Text.Encoding.GetEncoding(1250))
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    e.Cancel = True
                     Exit Sub
                 End Try
 
@@ -529,6 +537,9 @@ Partial Public Class frm_RezervacijeLista
                     ' Cancellation is checked once per order, after that order's line has been
                     ' written.
                     If bwWork.CancellationPending Then
+                        writer.Flush()
+                        writer.Close()
+                        e.Cancel = True
                         Exit Sub
                     End If
 
@@ -573,7 +584,7 @@ Partial Public Class frm_RezervacijeLista
                 ' The two runs are chained. Option 3 writes the CSV and then offers the status
                 ' change, which sets option 31 and starts the worker again. When option 31
                 ' completes, the list is reloaded.
-                If m_OPTION_CHOSED = 3 Then
+                If m_OPTION_CHOSED = 3 And Not e.Cancelled Then
                     If G_Postavke_LOCAL.SO_GLS_PATH = "" Then
                         StartProces(My.Computer.FileSystem.SpecialDirectories.MyDocuments)
                     End If
