@@ -114,6 +114,9 @@ Partial Class frm_SER_EQ_User
             If myUser.IsAdmin Then lblAdmin.Text = SetControlStatic("DA", "BASE_YES", False) Else lblAdmin.Text = SetControlStatic("NE", "BASE_NO", False)
             cbAdmin.Checked = myUser.IsAdmin
 
+            If myUser.USR_IS_EMPLOYEE Then lblUSR_IS_EMPLOYEE.Text = SetControlStatic("DA", "BASE_YES", False) Else lblUSR_IS_EMPLOYEE.Text = SetControlStatic("NE", "BASE_NO", False)
+            cbUSR_IS_EMPLOYEE.Checked = myUser.USR_IS_EMPLOYEE
+
             CheckFiles()
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -135,6 +138,7 @@ Partial Class frm_SER_EQ_User
     End Sub
 
     Private Sub cmbZIP_Leave(sender As Object, e As EventArgs) Handles cmbZIP.Leave
+        If G_ZIP_view Is Nothing Then Exit Sub
         G_ZIP_view.RowFilter = "ZipCode='" + Replace(CStr(cmbZIP.Value), "'", "''") + "'"
         ' This mirrors the town handler: town and country are filled only for a single matching
         ' postal code and only while the town is empty.
@@ -228,7 +232,7 @@ Partial Class frm_SER_EQ_User
         ' In edit mode the list buttons are shown next to the labels, so the labels are shortened
         ' by the button width plus a 5 pixel gap; read-only mode gives them the full width again.
         lblOcupation.Width = txtSurname.Width - btnListOcupation.Width - 5
-        lblOrganizationUnit.Width = txtSurname.Width - btnListOcupation.Width - 5
+        lblOrganizationUnit.Width = txtSurname.Width - btnListOrganizationUnits.Width - 5
 
         SET_GUI_TEXTBOX(txtOIB, True, False, False)
         SET_GUI_TEXTBOX(txtSifra, True, False, False)
@@ -276,6 +280,14 @@ Partial Class frm_SER_EQ_User
                 m_User = New DRATATO.BASE_User
                 cbSelectAll.Visible = True
                 ClearAllTextBoxes()
+                txtOIB.Text = ""
+                txtSifra.Text = ""
+                cmbTown.Value = ""
+                cmbZIP.Value = ""
+                cmbState.Value = ""
+                cbActivity.Checked = m_User.USR_IS_ACTIVE
+                cbAdmin.Checked = m_User.IsAdmin
+                cbUSR_IS_EMPLOYEE.Checked = m_User.USR_IS_EMPLOYEE
                 SetGUI_EditMode()
                 LoadControls()
             ElseIf mode = 2 Then
