@@ -660,6 +660,7 @@ Public Class frm_SER_JOURNAL_Lista
 
                 GridRowSelect(grdItems, frmAdd.m_JOURNAL.ID, "SNOJ_ID")
             End If
+            frmAdd.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -688,6 +689,7 @@ Public Class frm_SER_JOURNAL_Lista
 
                     GridRowSelect(grdItems, frmEdit.m_JOURNAL.ID, "SNOJ_ID")
                 End If
+                frmEdit.Dispose()
 
             End If
         Catch ex As Exception
