@@ -297,7 +297,7 @@ Partial Public Class frm_SER_OPERACIJA
 
                 ' The technology and its worker rates are preselected only when exactly one
                 ' exists; otherwise the user picks one.
-                If (G_TEHNOLOGIJE.Rows.Count = 1) Then
+                If (G_TEHNOLOGIJE IsNot Nothing AndAlso G_TEHNOLOGIJE.Rows.Count = 1) Then
 
                     lblTehnology.Text = GetValue(G_TEHNOLOGIJE.Rows(0), "TEH_NAZIV")
                     m_OPERACIJA.TEH_ID = GetValue(G_TEHNOLOGIJE.Rows(0), "TEH_ID")
@@ -488,6 +488,7 @@ Partial Public Class frm_SER_OPERACIJA
 
 
             End If
+            oItemList.Dispose()
 
         Catch ex As Exception
 
@@ -545,6 +546,7 @@ Partial Public Class frm_SER_OPERACIJA
 
                 End If
             End If
+            oItemList.Dispose()
 
         Catch ex As Exception
 
