@@ -9,40 +9,41 @@ Partial Public Class frm_SER_OPERACIJA
 
         Try
             Dim iType As Integer = 10
-            Dim frm As New frm_ITEM_LIST(True, iType, False, 550)
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If frm.CHOSED_ID > 0 Then
-                    lblTehnology.Text = frm.CHOSED_NAME
-                    m_OPERACIJA.TEH_ID = frm.CHOSED_ID
+            Using frm As New frm_ITEM_LIST(True, iType, False, 550)
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    If frm.CHOSED_ID > 0 Then
+                        lblTehnology.Text = frm.CHOSED_NAME
+                        m_OPERACIJA.TEH_ID = frm.CHOSED_ID
 
-                    ' Choosing a technology overwrites both worker hourly rates, including any
-                    ' value typed in by hand.
-                    neSatVPC_Radnik.Value = frm.CHOSED_IZNOS
-                    neSAT_NC_RADNIK.Value = frm.CHOSED_IZNOS_2
+                        ' Choosing a technology overwrites both worker hourly rates, including any
+                        ' value typed in by hand.
+                        neSatVPC_Radnik.Value = frm.CHOSED_IZNOS
+                        neSAT_NC_RADNIK.Value = frm.CHOSED_IZNOS_2
 
-                    ' STROJ_COUNT and TS_STROJ_ID are read from the row active in the list dialog,
-                    ' so they belong to the technology the user picked.
-                    Dim iCount As Integer = GetValue(frm.grdItems.ActiveRow, "STROJ_COUNT")
-                    If iCount > 0 Then
-                        M_HAVE_STROJ = True
-                        ' The machine and its hourly rates are filled in only when exactly one
-                        ' machine is linked. With more than one, M_HAVE_STROJ is True but STROJ_ID
-                        ' and the machine label keep their earlier values.
-                        If iCount = 1 Then
-                            Dim iStrojID As Integer = GetValue(frm.grdItems.ActiveRow, "TS_STROJ_ID")
-                            Dim oStroj As New SER_STROJEVIOPREMA(iStrojID)
-                            lblPlanedStroj.Text = oStroj.SO_NAZIV
-                            neSatNABAVA_Stroj.Value = oStroj.SO_PRICE_SAT_NABAVA
-                            neSatVPC_Stroj.Value = oStroj.SO_PRICE_SAT_VPC
-                            m_OPERACIJA.STROJ_ID = oStroj.SO_ID
+                        ' STROJ_COUNT and TS_STROJ_ID are read from the row active in the list dialog,
+                        ' so they belong to the technology the user picked.
+                        Dim iCount As Integer = GetValue(frm.grdItems.ActiveRow, "STROJ_COUNT")
+                        If iCount > 0 Then
+                            M_HAVE_STROJ = True
+                            ' The machine and its hourly rates are filled in only when exactly one
+                            ' machine is linked. With more than one, M_HAVE_STROJ is True but STROJ_ID
+                            ' and the machine label keep their earlier values.
+                            If iCount = 1 Then
+                                Dim iStrojID As Integer = GetValue(frm.grdItems.ActiveRow, "TS_STROJ_ID")
+                                Dim oStroj As New SER_STROJEVIOPREMA(iStrojID)
+                                lblPlanedStroj.Text = oStroj.SO_NAZIV
+                                neSatNABAVA_Stroj.Value = oStroj.SO_PRICE_SAT_NABAVA
+                                neSatVPC_Stroj.Value = oStroj.SO_PRICE_SAT_VPC
+                                m_OPERACIJA.STROJ_ID = oStroj.SO_ID
+                            End If
+                        Else
+                            ' With no linked machine, a machine chosen earlier stays in STROJ_ID, its
+                            ' label and its rate fields. Only the flag changes.
+                            M_HAVE_STROJ = False
                         End If
-                    Else
-                        ' With no linked machine, a machine chosen earlier stays in STROJ_ID, its
-                        ' label and its rate fields. Only the flag changes.
-                        M_HAVE_STROJ = False
                     End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -56,9 +57,9 @@ Partial Public Class frm_SER_OPERACIJA
 
         Try
             Dim oArt As New FIN_Artical(iID)
-            ' Rows.Add appends the row to the table at once, so the assignments below fill a row
-            ' that is already in the grid.
-            Dim Row As DataRow = m_dtDataSource.Rows.Add
+            ' NewRow creates a detached row; it is appended to the table only after all the
+            ' assignments below have filled it.
+            Dim Row As DataRow = m_dtDataSource.NewRow
 
             ' ID is 0 for every row added from this form, both here and in btnAddMaterijal_Click.
             Row("ID") = 0
@@ -84,58 +85,59 @@ Partial Public Class frm_SER_OPERACIJA
             Row("PDV") = oArt.TAX_value
             Row("PDV_ID") = oArt.TAXES_ID
 
+            m_dtDataSource.Rows.Add(Row)
+
             ActiveControl = btnAddMaterijal
             grdStavke.Rows.ExpandAll(True)
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
 
     Private Sub btnAddMaterijal_Click(sender As System.Object, e As System.EventArgs) Handles btnAddMaterijal.Click
         Try
-            Dim C As New frm_SER_NALOG_ITEM_VPC(m_OPERACIJA)
+            Using C As New frm_SER_NALOG_ITEM_VPC(m_OPERACIJA)
 
-            C.SetMode(3)
-            C.ShowDialog()
+                C.SetMode(3)
+                C.ShowDialog()
 
-            If C.ISChanged Then
-                ISChanged = True
+                If C.ISChanged Then
+                    ISChanged = True
 
-                ' The row is added only when the item dialog reports a change, and only then is
-                ' the form marked as changed.
-                Dim Row As DataRow = m_dtDataSource.Rows.Add
+                    ' The row is added only when the item dialog reports a change, and only then is
+                    ' the form marked as changed.
+                    Dim Row As DataRow = m_dtDataSource.Rows.Add
 
-                Row("ID") = 0
-                Row("IS_USLUGA") = C.m_Imput_Operacija_AI.ARTICAL_IS_USLUGA
-                Row("NAZIV") = C.m_Imput_Operacija_AI.ARTIKAL
-                Row("OPIS") = C.m_Imput_Operacija_AI.ARTIKAL_OPIS
-                Row("ARTIKAL_ID") = C.m_Imput_Operacija_AI.ArticleID
-                Row("PDV_ID") = C.m_Imput_Operacija_AI.TAX_ID
-                Row("CODE") = C.m_Imput_Operacija_AI.SIFRA
-                Row("QUANTITY") = C.m_Imput_Operacija_AI.COUNT
-                Row("RABAT") = 0
-                Row("JED_MJERE") = C.m_Imput_Operacija_AI.ARTIKAL_MJERA
-                Row("DESCRIPTION_ADDITIONAL") = ""
-                Row("DELETED") = False
-                Row("DELETE") = "BRIŠI"
+                    Row("ID") = 0
+                    Row("IS_USLUGA") = C.m_Imput_Operacija_AI.ARTICAL_IS_USLUGA
+                    Row("NAZIV") = C.m_Imput_Operacija_AI.ARTIKAL
+                    Row("OPIS") = C.m_Imput_Operacija_AI.ARTIKAL_OPIS
+                    Row("ARTIKAL_ID") = C.m_Imput_Operacija_AI.ArticleID
+                    Row("PDV_ID") = C.m_Imput_Operacija_AI.TAX_ID
+                    Row("CODE") = C.m_Imput_Operacija_AI.SIFRA
+                    Row("QUANTITY") = C.m_Imput_Operacija_AI.COUNT
+                    Row("RABAT") = 0
+                    Row("JED_MJERE") = C.m_Imput_Operacija_AI.ARTIKAL_MJERA
+                    Row("DESCRIPTION_ADDITIONAL") = ""
+                    Row("DELETED") = False
+                    Row("DELETE") = "BRIŠI"
 
-                Row("NC") = C.m_Imput_Operacija_AI.NC
-                Row("PRICE") = C.m_Imput_Operacija_AI.PRICE
-                Row("PRICE_RABAT") = C.m_Imput_Operacija_AI.PRICE
-                Row("TOTAL_VPC") = RoundDecimal(C.m_Imput_Operacija_AI.COUNT * Row("PRICE_RABAT"), 2)
+                    Row("NC") = C.m_Imput_Operacija_AI.NC
+                    Row("PRICE") = C.m_Imput_Operacija_AI.PRICE
+                    Row("PRICE_RABAT") = C.m_Imput_Operacija_AI.PRICE
+                    Row("TOTAL_VPC") = RoundDecimal(C.m_Imput_Operacija_AI.COUNT * Row("PRICE_RABAT"), 2)
 
-                Row("PDV") = C.m_Imput_Operacija_AI.TAX_VALUE
-                Row("PDV_ID") = C.m_Imput_Operacija_AI.TAX_ID
+                    Row("PDV") = C.m_Imput_Operacija_AI.TAX_VALUE
+                    Row("PDV_ID") = C.m_Imput_Operacija_AI.TAX_ID
 
-                Row("ART_MANUFACTURER_CODE") = C.m_Imput_Operacija_AI.ART_MANUFACTURER_CODE
-                Row("ART_SIFRA_DOBAVLJACA") = C.m_Imput_Operacija_AI.ART_SIFRA_DOBAVLJACA
+                    Row("ART_MANUFACTURER_CODE") = C.m_Imput_Operacija_AI.ART_MANUFACTURER_CODE
+                    Row("ART_SIFRA_DOBAVLJACA") = C.m_Imput_Operacija_AI.ART_SIFRA_DOBAVLJACA
 
-                ActiveControl = btnAddMaterijal
-
-                C.Dispose()
-            End If
+                    ActiveControl = btnAddMaterijal
+                End If
+            End Using
             ' The grid is grouped by IS_USLUGA, so this expands the group rows and keeps the new
             ' or changed item visible.
             grdStavke.Rows.ExpandAll(True)
@@ -163,49 +165,50 @@ Partial Public Class frm_SER_OPERACIJA
                 If iID = 0 Then Exit Sub
                 Dim oIzlazArtikal As New SER_OperacijaArticleItem(grdStavke.ActiveRow)
 
-                Dim frm As New frm_SER_NALOG_ITEM_VPC(m_OPERACIJA)
-                frm.LoadData(oIzlazArtikal)
-                frm.ShowDialog()
+                Using frm As New frm_SER_NALOG_ITEM_VPC(m_OPERACIJA)
+                    frm.LoadData(oIzlazArtikal)
+                    frm.ShowDialog()
 
-                If frm.ISChanged Then
-                    ISChanged = True
-                    ISChanged = True
-                    ' The edit writes to the grid cells, not to the DataRow directly. IS_USLUGA is
-                    ' not rewritten, so the row stays in its group.
-                    With grdStavke.ActiveRow
+                    If frm.ISChanged Then
+                        ISChanged = True
+                        ISChanged = True
+                        ' The edit writes to the grid cells, not to the DataRow directly. IS_USLUGA is
+                        ' rewritten, so the row moves to the group of the chosen article.
+                        With grdStavke.ActiveRow
 
-                        .Cells("NAZIV").Value = frm.m_Imput_Operacija_AI.ARTIKAL
-                        .Cells("OPIS").Value = frm.m_Imput_Operacija_AI.ARTIKAL_OPIS
-                        .Cells("ARTIKAL_ID").Value = frm.m_Imput_Operacija_AI.ArticleID
-                        .Cells("PDV_ID").Value = frm.m_Imput_Operacija_AI.TAX_ID
-                        .Cells("CODE").Value = frm.m_Imput_Operacija_AI.SIFRA
-                        .Cells("QUANTITY").Value = frm.m_Imput_Operacija_AI.COUNT
-                        ' Any earlier discount is dropped: RABAT goes back to 0 and PRICE_RABAT is
-                        ' set to PRICE again.
-                        .Cells("RABAT").Value = 0
-                        .Cells("JED_MJERE").Value = frm.m_Imput_Operacija_AI.ARTIKAL_MJERA
-                        ' On edit the additional description takes the article description, while
-                        ' a newly added row starts with an empty one.
-                        .Cells("DESCRIPTION_ADDITIONAL").Value = frm.m_Imput_Operacija_AI.ARTIKAL_OPIS
-                        .Cells("DELETED").Value = False
-                        .Cells("DELETE").Value = "BRIŠI"
+                            .Cells("IS_USLUGA").Value = frm.m_Imput_Operacija_AI.ARTICAL_IS_USLUGA
+                            .Cells("NAZIV").Value = frm.m_Imput_Operacija_AI.ARTIKAL
+                            .Cells("OPIS").Value = frm.m_Imput_Operacija_AI.ARTIKAL_OPIS
+                            .Cells("ARTIKAL_ID").Value = frm.m_Imput_Operacija_AI.ArticleID
+                            .Cells("PDV_ID").Value = frm.m_Imput_Operacija_AI.TAX_ID
+                            .Cells("CODE").Value = frm.m_Imput_Operacija_AI.SIFRA
+                            .Cells("QUANTITY").Value = frm.m_Imput_Operacija_AI.COUNT
+                            ' Any earlier discount is dropped: RABAT goes back to 0 and PRICE_RABAT is
+                            ' set to PRICE again.
+                            .Cells("RABAT").Value = 0
+                            .Cells("JED_MJERE").Value = frm.m_Imput_Operacija_AI.ARTIKAL_MJERA
+                            ' On edit the additional description takes the article description, while
+                            ' a newly added row starts with an empty one.
+                            .Cells("DESCRIPTION_ADDITIONAL").Value = frm.m_Imput_Operacija_AI.ARTIKAL_OPIS
+                            .Cells("DELETED").Value = False
+                            .Cells("DELETE").Value = "BRIŠI"
 
-                        .Cells("NC").Value = frm.m_Imput_Operacija_AI.NC
-                        .Cells("PRICE").Value = frm.m_Imput_Operacija_AI.PRICE
+                            .Cells("NC").Value = frm.m_Imput_Operacija_AI.NC
+                            .Cells("PRICE").Value = frm.m_Imput_Operacija_AI.PRICE
 
 
-                        .Cells("PRICE_RABAT").Value = frm.m_Imput_Operacija_AI.PRICE
-                        .Cells("TOTAL_VPC").Value = RoundDecimal(frm.m_Imput_Operacija_AI.COUNT * .Cells("PRICE_RABAT").Value, 2)
+                            .Cells("PRICE_RABAT").Value = frm.m_Imput_Operacija_AI.PRICE
+                            .Cells("TOTAL_VPC").Value = RoundDecimal(frm.m_Imput_Operacija_AI.COUNT * .Cells("PRICE_RABAT").Value, 2)
 
-                        .Cells("PDV").Value = frm.m_Imput_Operacija_AI.TAX_VALUE
-                        .Cells("PDV_ID").Value = frm.m_Imput_Operacija_AI.TAX_ID
-                    End With
+                            .Cells("PDV").Value = frm.m_Imput_Operacija_AI.TAX_VALUE
+                            .Cells("PDV_ID").Value = frm.m_Imput_Operacija_AI.TAX_ID
+                        End With
 
-                    ActiveControl = grdStavke
+                        ActiveControl = grdStavke
 
-                    grdStavke.Rows.ExpandAll(True)
-                    frm.Dispose()
-                End If
+                        grdStavke.Rows.ExpandAll(True)
+                    End If
+                End Using
             End If
 
         Catch ex As Exception
@@ -496,12 +499,13 @@ Partial Public Class frm_SER_OPERACIJA
 
     Private Sub btnGridSettings_Click(sender As System.Object, e As System.EventArgs) Handles btnGridSettings.Click
         Try
-            Dim frm As New frm_GRID_SETTINGS
-            ' Column visibility and layout are applied again only when the settings dialog returns
-            ' OK.
-            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                SetDataGridAppearence()
-            End If
+            Using frm As New frm_GRID_SETTINGS
+                ' Column visibility and layout are applied again only when the settings dialog returns
+                ' OK.
+                If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    SetDataGridAppearence()
+                End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
