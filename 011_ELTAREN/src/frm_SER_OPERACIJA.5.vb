@@ -40,9 +40,9 @@ Partial Class frm_SER_OPERACIJA
 
     Private Sub lblParentOperacija_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblParentOperacija.Click
         Try
-            ' Opens the preceding operation, but only when this operation has a positive ID.
+            ' Opens the preceding operation, but only when it has a positive ID.
             ' Errors are ignored here.
-            If m_OPERACIJA.ID > 0 Then
+            If m_OPERACIJA.ACTIV_AFTER_SNO_ID > 0 Then
                 ShowOperacijaDetail(m_OPERACIJA.ACTIV_AFTER_SNO_ID)
             End If
         Catch ex As Exception
@@ -192,8 +192,8 @@ Partial Class frm_SER_OPERACIJA
                         txtOpis.Text = txtOpis.Text & vbCrLf & frm.CHOSED_OPIS
                         txtOpis.Text = txtOpis.Text.Trim
                     End If
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             Else
                 ' In mode 2 the list opens for browsing only and nothing is taken from it.
                 Dim frm As New frm_ITEM_LIST(False, 15, True, 850, 0, 0)
@@ -208,8 +208,9 @@ Partial Class frm_SER_OPERACIJA
     End Sub
 
     Private Sub btnAutoImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAutoImport.Click
+        Dim Frm As frm_ITEM_GRID_UVOZ = Nothing
         Try
-            Dim Frm As New frm_ITEM_GRID_UVOZ(55, True, False, False, False)
+            Frm = New frm_ITEM_GRID_UVOZ(55, True, False, False, False)
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim kol As Double
                 Dim art As Integer
@@ -222,9 +223,11 @@ Partial Class frm_SER_OPERACIJA
                         AddArticleToGrid(art, Math.Abs(kol))
                     End If
                 Next
-                Frm.Dispose()
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
+        Finally
+            If Frm IsNot Nothing Then Frm.Dispose()
         End Try
     End Sub
 
