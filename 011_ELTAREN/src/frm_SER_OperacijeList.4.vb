@@ -51,20 +51,27 @@ Partial Public Class frm_SER_OperacijeList
                 ' Cancellation is checked only between reports, so a report already sent to the
                 ' printer still completes.
                 If bwPrint.CancellationPending Then Exit For
-                SN = New SER_Nalog(GetValue(m_dtResult.Rows(r), "SN_ID"))
-                rLocal = New Microsoft.Reporting.WinForms.LocalReport()
-                Dim rpt = New frm_Report()
-                ' A report that fails to build is skipped, but progress is still reported for its
-                ' row.
-                If rpt.SER_ISPIS_ServisniNalog(rLocal, SN) Then
-                    Dim brpt As New BASE_PrintReport
-                    brpt.PrintReport(rLocal, 1, "", "")
-                End If
+                Try
+                    SN = New SER_Nalog(GetValue(m_dtResult.Rows(r), "SN_ID"))
+                    rLocal = New Microsoft.Reporting.WinForms.LocalReport()
+                    Dim rpt = New frm_Report()
+                    ' A report that fails to build is skipped, but progress is still reported for its
+                    ' row.
+                    If rpt.SER_ISPIS_ServisniNalog(rLocal, SN) Then
+                        Dim brpt As New BASE_PrintReport
+                        brpt.PrintReport(rLocal, 1, "", "")
+                    End If
+                    rpt.Dispose()
+                    rLocal.Dispose()
+                Catch ex As Exception
+                    e.Result = ex.Message
+                End Try
                 ' The zero-based row index travels in UserState, and the percentage argument is
                 ' always 0.
                 bwPrint.ReportProgress(0, r)
             Next
         Catch ex As Exception
+            e.Result = ex.Message
         End Try
     End Sub
 
@@ -82,11 +89,14 @@ Partial Public Class frm_SER_OperacijeList
 
     Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bwPrint.RunWorkerCompleted
         Try
-            ' Runs once the loop ends, whether it finished, was cancelled or stopped on a
-            ' swallowed exception.
+            ' Runs once the loop ends, whether it finished or was cancelled; a failed order is
+            ' reported here.
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()
                 _FRM_PROGRESS.Dispose()
+            End If
+            If e.Error Is Nothing AndAlso e.Result IsNot Nothing Then
+                Mod_Main.SHOW_EXCEPTION_MESSAGE(e.Result.ToString())
             End If
         Catch ex As Exception
         End Try
