@@ -52,8 +52,11 @@ Partial Public Class frm_SER_OperacijeList
 
     Public Sub SetControls()
         Try
-            dtEnd.Value = Now
-            dtStart.Value = New DateTime(Now.Year, Now.Month, 1)
+            ' The current month is only the default; a date range passed in the filter is kept.
+            If m_Filter.DateFrom.Equals(Nothing) Then
+                dtEnd.Value = Now
+                dtStart.Value = New DateTime(Now.Year, Now.Month, 1)
+            End If
         Catch ex As Exception
 
             SHOW_EXCEPTION_MESSAGE(ex.Message)

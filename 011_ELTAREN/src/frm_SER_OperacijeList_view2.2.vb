@@ -62,10 +62,12 @@ Partial Public Class frm_SER_OperacijeList_view2
     End Sub
     Sub SetControls()
         Try
-            dtEnd.Value = Now
-            ' The range is the first day of the current month at 00:00 through now. On 17 March,
-            ' for example, it spans 1 to 17 March.
-            dtStart.Value = New Date(Now.Year, Now.Month, 1)
+            If m_Filter.DateFrom.Equals(Nothing) Then
+                dtEnd.Value = Now
+                ' The range is the first day of the current month at 00:00 through now. On 17 March,
+                ' for example, it spans 1 to 17 March.
+                dtStart.Value = New Date(Now.Year, Now.Month, 1)
+            End If
 
 
         Catch ex As Exception
@@ -562,11 +564,11 @@ Partial Public Class frm_SER_OperacijeList_view2
                 End If
 
                 ' Sorting by SN_LABEL is replaced by a two-key sort on SN_GODINA, then SN_BROJ.
-                ' Both keys are always added with True, whatever direction indicator was clicked.
+                ' Both keys follow the direction indicator that was clicked.
                 If oColumn.Key = "SN_LABEL" Then
                     grdItems.DisplayLayout.Bands(0).SortedColumns.Clear()
-                    grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_GODINA", True)
-                    grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_BROJ", True)
+                    grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_GODINA", sKey = " DESC")
+                    grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_BROJ", sKey = " DESC")
                 ElseIf oColumn.Key = "BL_BROJ" Then
                 ElseIf oColumn.Key = "BL_GODINA" Then
                 End If
