@@ -144,19 +144,20 @@ Partial Public Class frm_REZERVACIJE
 
     Private Sub btnListPoslJed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListPoslJed.Click
         Try
-            Dim ofrm As New frm_BASE_CompanyList(COMPANY_TYPE.OSTALI_PARTNERI, True, False)
+            Using ofrm As New frm_BASE_CompanyList(COMPANY_TYPE.OSTALI_PARTNERI, True, False)
 
 
-            If ofrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' An ID of 0 or less, or a cancelled dialog, leaves the partner filter as it was.
-                If ofrm.CHOSED_COMPANY_ID > 0 Then
-                    m_Filter.CompanyName_Proizvodjac = ofrm.CHOSED_COMPANY_NAME
-                    lblPoslJed.Text = ofrm.CHOSED_COMPANY_NAME
-                    m_Filter.CompanyID_Proizvodjac = ofrm.CHOSED_COMPANY_ID
+                If ofrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ' An ID of 0 or less, or a cancelled dialog, leaves the partner filter as it was.
+                    If ofrm.CHOSED_COMPANY_ID > 0 Then
+                        m_Filter.CompanyName_Proizvodjac = ofrm.CHOSED_COMPANY_NAME
+                        lblPoslJed.Text = ofrm.CHOSED_COMPANY_NAME
+                        m_Filter.CompanyID_Proizvodjac = ofrm.CHOSED_COMPANY_ID
 
-                    m_ReloadOwners = True
+                        m_ReloadOwners = True
+                    End If
                 End If
-            End If
+            End Using
 
 
         Catch ex As Exception

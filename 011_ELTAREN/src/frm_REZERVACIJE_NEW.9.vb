@@ -358,6 +358,7 @@ Partial Public Class frm_REZERVACIJE_NEW
                     m_ReloadOwners = True
                 End If
             End If
+            tmp.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
