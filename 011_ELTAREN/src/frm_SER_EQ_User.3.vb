@@ -151,6 +151,7 @@ Partial Public Class frm_SER_EQ_User
                 Me.lblOcupation.Text = objFrm.CHOSED_NAME
                 m_User.OCUPATION_ID = objFrm.CHOSED_ID
             End If
+            objFrm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -169,6 +170,7 @@ Partial Public Class frm_SER_EQ_User
                     m_User.OrganisationUnitID = objFrm.CHOSED_ID
                 End If
             End If
+            objFrm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -188,6 +190,7 @@ Partial Public Class frm_SER_EQ_User
                 Dim objFrm As New frm_BASE_UserPay
                 objFrm.LoadData(m_User)
                 objFrm.ShowDialog()
+                objFrm.Dispose()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
@@ -213,6 +216,7 @@ Partial Public Class frm_SER_EQ_User
                 If DocPath <> "" Then
                     Dim _FORM As New frm_Base_DocumentLista(DocPath, True, True, False)
                     _FORM.ShowDialog()
+                    _FORM.Dispose()
 
                     ' The count is refreshed after the document list closes, since files may have
                     ' been added or removed there.
