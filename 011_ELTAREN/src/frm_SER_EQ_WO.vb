@@ -154,6 +154,7 @@ Public Class frm_SER_EQ_WO
                                 End If
                             Else
                                 MessageBox.Show(FM.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                SetData = False
                             End If
                             FM.Dispose()
                         Else
@@ -241,7 +242,7 @@ Public Class frm_SER_EQ_WO
                         For iRow = 0 To mDTr.Rows.Count - 1
                             If Not (GetValue(mDTr.Rows(iRow), "ODSTUPANJE") = 0) Then
                                 CAN_CLOSE_NALOG = False
-                                Exit Function
+                                Exit For
                             End If
                         Next
                     Else
@@ -264,7 +265,7 @@ Public Class frm_SER_EQ_WO
                         For iRow = 0 To mDTr.Rows.Count - 1
                             If GetValue(mDTr.Rows(iRow), "ODSTUPANJE") > 0 Then
                                 CAN_CLOSE_NALOG = False
-                                Exit Function
+                                Exit For
                             End If
                         Next
                     Else
@@ -584,9 +585,10 @@ Public Class frm_SER_EQ_WO
         If m_mode = 2 Then Exit Sub
         Dim tsmi As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         Dim cms As ContextMenuStrip = CType(tsmi.Owner, ContextMenuStrip)
-        ' Only lblEquipment_Main has this menu. Clearing resets the vehicle and sub-item fields
-        ' and the label; EQUIPMENT_MAIN_ID is not touched here.
+        ' Only lblEquipment_Main has this menu. Clearing resets the vehicle, main item and
+        ' sub-item fields and the label.
         If cms.SourceControl.Equals(lblEquipment_Main) Then
+            m_Nalog.EQUIPMENT_MAIN_ID = Nothing
             m_Nalog.VOZILO_ID = 0
             m_Nalog.VOZILO_MOTOR_KODNA_OZNAKA = ""
             lblEquipment_Main.Text = ""
@@ -686,6 +688,8 @@ Public Class frm_SER_EQ_WO
                                 End If
                             Else
                                 MessageBox.Show(FM.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                FM.Dispose()
+                                Exit Sub
                             End If
                             FM.Dispose()
                         Else

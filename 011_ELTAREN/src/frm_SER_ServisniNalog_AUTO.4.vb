@@ -51,6 +51,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                             Else
                                 MessageBox.Show(get_obj.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                bSucces = False
                             End If
                             get_obj.Dispose()
                         Else

@@ -416,6 +416,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                                 End If
                             Else
                                 MessageBox.Show(f2.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                f2.Dispose()
+                                Exit Sub
                             End If
                             f2.Dispose()
                         Else

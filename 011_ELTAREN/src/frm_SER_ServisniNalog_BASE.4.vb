@@ -297,8 +297,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
     End Sub
 
     ''' <summary>
-    ''' Copies the form into m_Nalog. Returns False only when the code prompt is cancelled, the user
-    ''' is inactive, the code is wrong, or an exception occurs during the check.
+    ''' Copies the form into m_Nalog. Returns False only when the code prompt is cancelled, the code
+    ''' lookup fails, the user is inactive, the code is wrong, or an exception occurs during the check.
     ''' </summary>
     Public Function SetData() As Boolean
         SetData = True
@@ -317,8 +317,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
                             FORM2.SetAction(123, FORM.CHOSED_VALUE.Trim)
                             FORM2.ShowDialog()
-                            ' If the lookup itself fails, its error is shown but SetData stays
-                            ' True and USR_ID_CREATED is not set here.
+                            ' If the lookup itself fails, its error is shown and SetData is False.
                             If FORM2.isOK Then
                                 Dim user As BASE_User = FORM2.ResObj
                                 If user.CanUserLogin Then
@@ -335,7 +334,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                 End If
                             Else
                                 MessageBox.Show(FORM2.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-
+                                SetData = False
                             End If
                             FORM2.Dispose()
                         Else

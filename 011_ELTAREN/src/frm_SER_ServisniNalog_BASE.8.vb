@@ -410,6 +410,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                 End If
                             Else
                                 MessageBox.Show(f_DB_GET.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                f_DB_GET.Dispose()
+                                Exit Sub
                             End If
                             f_DB_GET.Dispose()
                         Else
