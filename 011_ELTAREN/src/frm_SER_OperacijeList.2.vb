@@ -448,7 +448,7 @@ Partial Public Class frm_SER_OperacijeList
                     _BUSSY = False
                     Exit Sub
                 End If
-                ' Only the first sort column is examined. The sort direction computed below is not
+                ' Only the first sort column is examined. The sort direction computed below is
                 ' passed to the replacement columns.
                 Dim sortedCol As Infragistics.Win.UltraWinGrid.UltraGridColumn = e.Band.SortedColumns(0)
 
@@ -462,10 +462,10 @@ Partial Public Class frm_SER_OperacijeList
                 Select Case sortedCol.Key
                     Case Is = "SN_LABEL"
                         ' SN_LABEL is swapped for a two-key sort on SN_GODINA, then SN_BROJ. The
-                        ' True argument is the descending flag of SortedColumns.Add.
+                        ' second argument is the descending flag of SortedColumns.Add.
                         grdItems.DisplayLayout.Bands(0).SortedColumns.Clear()
-                        grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_GODINA", True)
-                        grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_BROJ", True)
+                        grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_GODINA", sDirection = " DESC")
+                        grdItems.DisplayLayout.Bands(0).SortedColumns.Add("SN_BROJ", sDirection = " DESC")
                     Case Is = "SN_GODINA"
 
                     Case Is = "SN_BROJ"
