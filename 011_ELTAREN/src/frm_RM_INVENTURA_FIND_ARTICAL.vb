@@ -362,6 +362,7 @@ Public Class frm_RM_INVENTURA_FIND_ARTICAL
                 ' This runs the same search as pressing Enter in txtFIND.
                 txtFind_KeyDown(Nothing, New KeyEventArgs(Keys.Enter))
             Else
+                frmAA.Dispose()
                 m_ARTIKAL_ID_FROM_ARTIKLI_LIST = 0
                 m_ARTIKAL_ID = 0
             End If
