@@ -73,8 +73,8 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     oNewRow.Item("PAK_PRICE") = oNewRow.Item("PRICE") * oArt.ART_PAKIRANJE
 
                     ' Markup in percent of sale price over purchase price, e.g. sale 150 over cost
-                    ' 100 gives 50.
-                    oNewRow.Item("MARZA") = oNewRow.Item("PRICE_JED_PRODAJNI") / oNewRow.Item("PRICE_TOT") * 100 - 100
+                    ' 100 gives 50. A zero purchase price gives zero markup.
+                    If oNewRow.Item("PRICE_TOT") <> 0 Then oNewRow.Item("MARZA") = oNewRow.Item("PRICE_JED_PRODAJNI") / oNewRow.Item("PRICE_TOT") * 100 - 100 Else oNewRow.Item("MARZA") = 0
 
 
                     oNewRow.Item("DESCRIPTION_ADDITIONAL") = ""
@@ -147,7 +147,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                                 ' per unit over the order's total goods count.
                                 If SER_ROBA_VV_Rashodi = 0 Then
                                     oNewRow.Item("PRICE") = (iznos_nabava) / roba_Count
-                                    oNewRow.Item("TOTAL") = oNewRow.Item("PRICE_TOT") * GetValue(oSN.dtArticals.Rows(i), "SNA_COUNT")
+                                    oNewRow.Item("TOTAL") = oNewRow.Item("PRICE") * GetValue(oSN.dtArticals.Rows(i), "SNA_COUNT")
                                 Else
                                     ' Otherwise each line takes a share of the purchase amount in
                                     ' proportion to its value. For example, amount 1000 with line
@@ -170,7 +170,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
                             oNewRow.Item("PAK_PRICE") = oNewRow.Item("PRICE") * oArt.ART_PAKIRANJE
 
-                            oNewRow.Item("MARZA") = oNewRow.Item("PRICE_JED_PRODAJNI") / oNewRow.Item("PRICE_TOT") * 100 - 100
+                            If oNewRow.Item("PRICE_TOT") <> 0 Then oNewRow.Item("MARZA") = oNewRow.Item("PRICE_JED_PRODAJNI") / oNewRow.Item("PRICE_TOT") * 100 - 100 Else oNewRow.Item("MARZA") = 0
 
                             oNewRow.Item("DESCRIPTION_ADDITIONAL") = GetValue(oSN.dtArticals.Rows(i), "SNA_ART_OPIS2")
 
@@ -301,6 +301,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 If sPath <> "" Then
                     Dim frm_DOC As New frm_Base_DocumentLista(sPath, True)
                     frm_DOC.ShowDialog()
+                    frm_DOC.Dispose()
                     ' The file count is refreshed after the dialog closes, because files may have
                     ' been added or removed.
                     CheckFiles()
@@ -427,7 +428,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             frm.ShowDialog()
             frm.Dispose()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
