@@ -393,7 +393,7 @@ Partial Class frm_SER_EQ_User
     End Sub
     Sub RefreshData()
         Try
-            Dim _Frm As New frm_BASE_DB_Get
+            Dim _Frm As New DRATATO.frm_BASE_DB_Get
 
             ' The record is fetched again by its ID through a modal loading form; on success
             ' LoadData puts the window back into read-only mode.

@@ -35,7 +35,7 @@ Partial Public Class frm_SER_EQ_User
                 ' m_User must hold the edited field values before it is handed to the save dialog.
                 SetUser()
 
-                Dim objFrm As New frm_BASE_DB_Get
+                Dim objFrm As New DRATATO.frm_BASE_DB_Get
                 objFrm.SetAction(122, m_User)
                 objFrm.ShowDialog()
 
