@@ -251,6 +251,29 @@ Public Class EntryFormsTests
         Assert.Equal("0:QUANTITY:True", sCell)
     End Sub
 
+    ' An article chosen in a new purchase order's article list becomes one line of its grid, with its quantity; no
+    ' blank line is added beside it.
+    <Fact>
+    Public Sub PurchaseOrderArticleFromTheListAddsOneLine()
+        Dim iArticle As Integer = NewArticle("Matice " & Tag(), 1, 5)
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_PurchaseOrder
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iArticle, 2)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim dt As DataTable = If(TypeOf grd.DataSource Is DataView, CType(grd.DataSource, DataView).Table, CType(grd.DataSource, DataTable))
+                    For Each r As DataRow In dt.Rows
+                        lLines.Add(r("ARTIKAL_ID").ToString() & "/" & r("QUANTITY").ToString())
+                    Next
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal({iArticle & "/2"}, lLines)
+    End Sub
+
     ''' <summary>Types a number over the one a settings field shows, in one edit of its text (one key, or a paste).</summary>
     Private Shared Sub TypeNumber(ByVal frm As Form, ByVal sMember As String, ByVal iValue As Integer)
         Dim oBox As TextBox = C(frm, "fld" & sMember).Controls.OfType(Of TextBox).First()

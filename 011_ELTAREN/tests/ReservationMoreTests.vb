@@ -320,4 +320,83 @@ Public Class ReservationMoreTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>Runs oAnswer for a form once bReady holds for it (checked every 100 ms, at most ~20 s), from a timer of its own.</summary>
+    Private Shared Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
+        Return Sub(f As T)
+                   Dim iTicks As Integer = 0
+                   Dim oWait As New Timer With {.Interval = 100}
+                   AddHandler oWait.Tick, Sub()
+                                              iTicks += 1
+                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
+                                              oWait.Dispose()
+                                              oAnswer(f)
+                                          End Sub
+                   oWait.Start()
+               End Sub
+    End Function
+
+    ''' <summary>Picks the first article the article list finds for sFind.</summary>
+    Private Shared Sub PickArticle(ByVal f As Form, ByVal sFind As String)
+        C(f, "txtFind").Text = sFind
+        Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+        grd.ActiveRow = grd.Rows(0)
+        Press(f, "btnChose")
+    End Sub
+
+    ' An item of a reservation's card (edit) changed through "Detalji" to an article of another VAT rate is stored with
+    ' that article's rate (it kept the first article's).
+    <Fact>
+    Public Sub ReservationCard_ItemChangedToAnotherArticleIsStoredWithItsTax()
+        Dim oContact As New BASE_Contact With {.FIRST_NAME = "Ana", .FamilyName = "Gost " & Tag()}
+        oContact.Insert()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(40, Nothing)
+        oRez.CONTACT_ID = oContact.Contact_ID
+        oRez.STATUS_ID = CInt(Scalar("SELECT RRS_ID FROM RESOURCES_REZERVACIJE_STATUSI WHERE RRS_NAME = 'Potvrđeno'"))
+        oRez.Update()
+        Dim sRoom As String = "Noćenje " & Tag(), sMeal As String = "Polupansion " & Tag()
+        Call New FIN_Artical With {.NAZIV = sRoom, .SIFRA = "R-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 80, .MPC = 100, .IS_USLUGA = True}.Insert()
+        Call New FIN_Artical With {.NAZIV = sMeal, .SIFRA = "P-" & Tag(), .MJERA = "kom", .TAXES_ID = 2, .PRICE = 100, .MPC = 113, .IS_USLUGA = True}.Insert()
+        G_Articles = Nothing
+        MessagesOf(Sub()
+                       Using frm As New frm_REZ_RezervacijaItem2(New REZ_ResoutceRezervacija(oRez.ID), 2)
+                           frm.Show()
+                           Press(frm, "btnEdit")
+                           Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Sub(f) PickArticle(f, sRoom),
+                               Sub() Assert.Equal(1, WhileOpen(Of frm_SER_NALOG_ITEM_MPC)(WhenReady(Of frm_SER_NALOG_ITEM_MPC)(Function(f) C(f, "txtArtikal").Text <> "",
+                                   Sub(f) Press(f, "btnOK")), Sub() Press(frm, "btnAdd")))))
+                           Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                           grd.ActiveRow = grd.Rows(0)
+                           Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Sub(f) PickArticle(f, sMeal),
+                               Sub() Assert.Equal(1, WhileOpen(Of frm_SER_NALOG_ITEM_MPC)(WhenReady(Of frm_SER_NALOG_ITEM_MPC)(Function(f) True,
+                                   Sub(f)
+                                       Press(f, "btnArtikal")
+                                       Press(f, "btnOK")
+                                   End Sub), Sub() Press(frm, "btnDetail")))))
+                           Press(frm, "btnSave")
+                       End Using
+                   End Sub)
+        Assert.Equal(sMeal & "=2", CStr(Scalar("SELECT GROUP_CONCAT(CONCAT(a.ART_NAZIV, '=', x.RA_TAX_ID)) FROM REZERVACIJE_ARTICALS x JOIN ARTIKLI a ON a.ART_ID = x.RA_ART_ID WHERE x.RA_RR_ID = " & oRez.ID)))
+    End Sub
+
+    ' A stored reservation with an item opens in its card with that item (its items came back under the grid's names,
+    ' so each item failed with "Column 'RA_ID' does not belong to table REZ1" and the card showed an empty line).
+    <Fact>
+    Public Sub ReservationCard_ShowsTheStoredItems()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(45, Nothing)
+        Dim oArt As New FIN_Artical With {.NAZIV = "Noćenje " & Tag(), .SIFRA = "R-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 80, .MPC = 100, .IS_USLUGA = True}
+        oArt.Insert()
+        Call New REZ_ArticleItem With {.REZERVACIJA_ID = oRez.ID, .ArticleID = oArt.ArticleID, .ARTIKAL_OPIS = oArt.NAZIV, .COUNT = 2, .PRICE = 80,
+            .TAXES_ID = 1, .MPC = 100, .MPC_WITH_DISCOUNT = 100, .ARTIKAL_MJERA = "kom"}.Insert()
+        Dim lShown As List(Of String) = MessagesOf(Sub()
+                       Using frm As New frm_REZ_RezervacijaItem2(New REZ_ResoutceRezervacija(oRez.ID), 2)
+                           frm.Show()
+                           Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                           Assert.Equal(1, grd.Rows.Count)
+                           Assert.Equal(oArt.NAZIV, grd.Rows(0).Cells("NAZIV").Value.ToString())
+                           Assert.Equal(2.0, CDbl(grd.Rows(0).Cells("QUANTITY").Value))
+                       End Using
+                   End Sub)
+        Assert.Empty(lShown)
+    End Sub
 End Class

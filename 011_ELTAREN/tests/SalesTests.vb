@@ -517,6 +517,44 @@ Public Class SalesTests
         Assert.Contains(sKupac, sBillPdf)
     End Sub
 
+    ' A saved retail bill of a customer printed as its transfer to wholesale (FIN_ISPIS_PRIJNOS_VELEPRODAJA, as the
+    ' retail bill card prints it): the report's settings source (dtPostavkeRacun) holds the settings row.
+    <Fact>
+    Public Sub WholesaleTransferPrintHoldsTheSettings()
+        Dim iA As Integer = NewArticle("Kabel " & Tag(), 10)
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0
+        Assert.Empty(MessagesOf(Sub() iBill = SavedRetailBill(iA, 1)))
+        Scalar("UPDATE BILLS SET BL_COMPANY_ID = " & NewCompany() & " WHERE BL_ID = " & iBill)
+        Using oRep As New frm_Report
+            Dim bOK As Boolean = False
+            Assert.Empty(MessagesOf(Sub() bOK = oRep.FIN_ISPIS_PRIJNOS_VELEPRODAJA(oRep.rptViewer.LocalReport, New FIN_Bill(iBill))))
+            Assert.True(bOK)
+            Assert.Contains("(dtPostavkeRacun \(1\))", PdfText(oRep))
+        End Using
+    End Sub
+
+    ' A saved bill printed in English (FIN_ISPIS_Racun_VP, English flag) carries the foreign-language fixed description
+    ' of the settings (BILL_FIX_DESC), not the domestic one.
+    <Fact>
+    Public Sub EnglishBillCarriesTheForeignDescription()
+        Dim sTag As String = Tag()
+        Dim iA As Integer = NewArticle("Kabel " & sTag, 10)
+        NewTransferPaymentType()
+        SetUpPremises()
+        Dim iBill As Integer = 0
+        Assert.Empty(MessagesOf(Sub() iBill = SavedRetailBill(iA, 1)))
+        G_Postavke_DB.BILL_DESCRIPTION = "Domaci opis " & sTag
+        G_Postavke_DB.FIN_BILL_DESCRIPTION_EUR = "Foreign text " & sTag
+        Using oRep As New frm_Report
+            Dim bOK As Boolean = False
+            Assert.Empty(MessagesOf(Sub() bOK = oRep.FIN_ISPIS_Racun_VP(oRep.rptViewer.LocalReport, New FIN_Bill(iBill), False, False, True)))
+            Assert.True(bOK)
+            Assert.Matches("\(BILL_FIX_DESC\) Tj ET\s*BT [^(]*\(Foreign text " & sTag & "\)", PdfText(oRep))
+        End Using
+    End Sub
+
     ''' <summary>Runs oStep, answering the save dialog it opens with sPath (the file name typed in, Save clicked).</summary>
     Private Shared Sub SavingFile(ByVal sPath As String, ByVal oStep As Action)
         Dim bPicked As Boolean = False
@@ -1479,6 +1517,30 @@ Public Class SalesTests
                        End Using
                    End Sub, "Izlaz bez snimanja promjena?")
         Assert.Equal({12.0}, lMargins.ToArray())
+    End Sub
+
+    ' Tab from the Kol. cell of a new wholesale bill's line goes on to the next cell that takes input, Rabat, and edits it
+    ' (each step used to leave edit mode, so Tab ran on to the last cell of the grid).
+    <Fact>
+    Public Sub WholesaleBillTabFromTheCountGoesToTheDiscount()
+        SetUpPremises()
+        Dim iA As Integer = NewArticle("Kutije", 6), iB As Integer = NewArticle("Trake", 8)
+        Dim sCell As String = ""
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_VP
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           frm.AddArticle(iA, 1)
+                           frm.AddArticle(iB, 1)
+                           Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                           Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                           g.Focus()
+                           EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                           PosMoreTests.Key(g, Keys.Tab)
+                           sCell = grd.ActiveRow.Index & ":" & grd.ActiveCell.Column.Key & ":" & grd.ActiveCell.IsInEditMode
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal("0:RABAT:True", sCell)
     End Sub
 
     ' A new wholesale bill and a new delivery-note bill, with fiscalisation off and date edits not allowed in the local

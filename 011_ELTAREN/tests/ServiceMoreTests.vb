@@ -597,6 +597,38 @@ Public Class ServiceMoreTests
         Assert.Equal({"12/345"}, lListed)
     End Sub
 
+    ' An aid picked for a prescription whose quantity prompt is then cancelled adds no line (it was added with 0 pieces).
+    <Fact>
+    Public Sub Prescription_AidNotAddedWhenItsQuantityIsCancelled()
+        Dim sAid As String = "Uložak " & m_sTag
+        Exec("INSERT INTO RECEPTI_POMAGALA (PMG_NAZIV, PMG_SIFRA, PMG_CIJENA_VPC, PMG_TAX_ID) VALUES (@p0, @p1, 40, 1)", sAid, "U" & m_sTag)
+        G_POMAGALA = Nothing
+        Dim iLines As Integer = -1
+        MessagesOf(
+            Sub()
+                G_APP_BAZE = Nothing
+                Using frmR As New frm_Recept
+                    frmR.SetMode(3)
+                    Assert.Equal(1, WhileOpen(Of frm_Recept)(WhenLoaded(Of frm_Recept)(Function(f) True,
+                        Sub(frm)
+                            Assert.Equal(1, WhileOpen(Of frm_HELP_NUMERIC_orig)(Safe(Of frm_HELP_NUMERIC_orig)(Sub(f) Press(f, "btnCancel")),
+                                Sub() Assert.Equal(1, WhileOpen(Of frm_ITEM_LIST)(WhenLoaded(Of frm_ITEM_LIST)(Function(f) CType(C(f, "grdItems"), UltraGrid).Rows.Count > 0,
+                                    Sub(f)
+                                        Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
+                                        Dim r As UltraGridRow = grd.Rows.Cast(Of UltraGridRow).First(Function(x) CStr(x.Cells("PMG_NAZIV").Value) = sAid)
+                                        grd.ActiveRow = r
+                                        r.Selected = True
+                                        Press(f, "btnChose")
+                                    End Sub), Sub() Press(frm, "btnAdd")))))
+                            iLines = Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Count
+                            frm.Close()
+                        End Sub), Sub() frmR.ShowDialog()))
+                End Using
+            End Sub, m_sAccept)
+        Assert.Empty(m_lErrors)
+        Assert.Equal(0, iLines)
+    End Sub
+
     ' A prescription of another branch's database (its patient, confirmation number, note and 3 × an aid; that database
     ' listed among the program's databases) taken into a new prescription through "Uvoz iz druge poslovnice": the database
     ' picked from the list of databases, the prescription found by its confirmation number; the new one gets its fields,
@@ -1261,5 +1293,28 @@ Public Class ServiceMoreTests
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
         Dim sLabel As String = New SER_Nalog(aNalozi(0).ID).BROJNALOGA
         Assert.Equal({sLabel & "|Ulje=4", sLabel & "|Filtar=1"}, lRows)
+    End Sub
+
+    ' An article chosen for a new car service order becomes one line of its grid, with its quantity; no blank line is
+    ' added beside it.
+    <Fact>
+    Public Sub CarOrderArticleAddsOneLine()
+        Dim iArt As Integer = NewArticle("Filtar " & m_sTag, 10, False)
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_ServisniNalog_AUTO
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.AddArticle(iArt, 2)
+                    Dim o As Object = CType(C(frm, "grdStavke"), UltraGrid).DataSource
+                    Dim dt As DataTable = If(TypeOf o Is DataView, CType(o, DataView).Table, CType(o, DataTable))
+                    For Each r As DataRow In dt.Rows
+                        lLines.Add(r("ARTIKAL_ID").ToString() & "/" & r("QUANTITY").ToString())
+                    Next
+                End Using
+            End Sub, m_sAccept)
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal({iArt & "/2"}, lLines)
     End Sub
 End Class

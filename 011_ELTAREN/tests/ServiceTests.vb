@@ -105,4 +105,57 @@ Public Class ServiceTests
         Assert.True(iID > 0)
         Assert.Equal(iComp, New SER_Nalog(iID).COMPANY_ID)
     End Sub
+
+    ' A user who is an employee, opened on the service module's user card, shows as one: the box that the card's edit
+    ' saves is ticked.
+    <Fact>
+    Public Sub UserCard_ShowsAnEmployeeAsOne()
+        Dim iUser As Integer = CInt(Exec("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, IS_ADMIN, USER_ACTIVE, USR_IS_ACTIVE, USR_IS_EMPLOYEE) VALUES ('zap" & Tag() & "', 'x', 'Ana', 'Anić', 0, 1, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim bTicked As Boolean
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_SER_EQ_User
+            frm.Show()
+            frm.LoadData(New BASE_User(iUser))
+            bTicked = CType(C(frm, "cbUSR_IS_EMPLOYEE"), CheckBox).Checked
+        End Using
+                                    End Sub))
+        Assert.True(bTicked)
+    End Sub
+
+    ' A user's card on the service module, edited and saved, stores what was typed: the work phone is in the database
+    ' and the card shows no message.
+    <Fact>
+    Public Sub UserCard_SavesAnEdit()
+        Dim iOcp As Integer = CInt(Exec("INSERT INTO OCUPATIONS (OCP_NAME) VALUES ('Serviser'); SELECT LAST_INSERT_ID()"))
+        Dim iOU As Integer = CInt(Exec("INSERT INTO ORGANISATION_UNITS (OU_NAME) VALUES ('Radiona'); SELECT LAST_INSERT_ID()"))
+        Dim iUser As Integer = CInt(Exec("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, IS_ADMIN, USER_ACTIVE, USR_IS_ACTIVE, USR_OCP_ID, USR_OU_ID) VALUES ('ser" & Tag() & "', 'x', 'Ivo', 'Ivić', 0, 1, 1, " & iOcp & ", " & iOU & "); SELECT LAST_INSERT_ID()"))
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_SER_EQ_User
+            frm.Show()
+            frm.LoadData(New BASE_User(iUser))
+            frm.SetMode(1)
+            C(frm, "txtTelBuss").Text = "01 2345 678"
+            C(frm, "btnSave").PerformClick()
+        End Using
+                                    End Sub))
+        Assert.Equal("01 2345 678", CStr(Exec("SELECT PHONE_WORK FROM USERS WHERE USR_ID = " & iUser)))
+    End Sub
+
+    ' Cancel on a user's card in edit reloads the stored user: the typed work phone is gone and no message shows.
+    <Fact>
+    Public Sub UserCard_CancelOfAnEditReloadsTheUser()
+        Dim iUser As Integer = CInt(Exec("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, IS_ADMIN, USER_ACTIVE, USR_IS_ACTIVE, PHONE_WORK) VALUES ('odu" & Tag() & "', 'x', 'Eva', 'Ević', 0, 1, 1, '01 111 222'); SELECT LAST_INSERT_ID()"))
+        Dim sPhone As String = Nothing
+        Assert.Empty(MessageBoxesOf(Sub()
+        Using frm As New frm_SER_EQ_User
+            frm.Show()
+            frm.LoadData(New BASE_User(iUser))
+            frm.SetMode(1)
+            C(frm, "txtTelBuss").Text = "01 999 999"
+            C(frm, "btnCancel").PerformClick()
+            sPhone = C(frm, "txtTelBuss").Text
+        End Using
+                                    End Sub))
+        Assert.Equal("01 111 222", sPhone)
+    End Sub
 End Class

@@ -102,6 +102,69 @@ Public Class WarehouseMoreTests
         Assert.Equal(5.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
     End Sub
 
+    ' A purchase order line at 20 less its own 10 % discount (the article's purchase discount is 0) put into a foreign
+    ' currency receipt (LoadSO_Articles, as the order's Primka button does) keeps the order's discount beside the
+    ' discounted price 18.
+    <Fact>
+    Public Sub ForeignCurrencyReceiptKeepsThePurchaseOrdersDiscount()
+        Dim oA As New FIN_Artical(NewArticle("Zupčanici " & Tag(), 20, 50))
+        Dim dt As New DataTable
+        dt.Columns.Add("SOA_ART_ID", GetType(Integer))
+        For Each sCol As String In {"ART_NAZIV", "SOA_ART_OPIS", "ART_SIFRA", "SOA_MJERA", "SOA_ART_OPIS2"}
+            dt.Columns.Add(sCol, GetType(String))
+        Next
+        For Each sCol As String In {"SOA_PRICE", "SOA_DISCOUNT", "SOA_COUNT"}
+            dt.Columns.Add(sCol, GetType(Double))
+        Next
+        Dim r As DataRow = dt.Rows.Add()
+        r("SOA_ART_ID") = oA.ArticleID : r("ART_NAZIV") = oA.NAZIV : r("SOA_ART_OPIS") = oA.NAZIV : r("ART_SIFRA") = oA.SIFRA
+        r("SOA_MJERA") = "kom" : r("SOA_ART_OPIS2") = "" : r("SOA_PRICE") = 20 : r("SOA_DISCOUNT") = 10 : r("SOA_COUNT") = 3
+        Dim oSO As New FIN_SellerOrder With {.COMPANY_ID = NewCompany(), .dtArticals = dt}
+        Dim aLine As Double() = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_VALUTA
+                    frm.Show()
+                    frm.LoadSO_Articles(oSO)
+                    Dim oRow As UltraGridRow = Ctl(Of UltraGrid)(frm, "grdStavke").Rows(0)
+                    aLine = {CDbl(oRow.Cells("RABAT").Value), CDbl(oRow.Cells("PRICE_RABAT").Value)}
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(New Double() {10, 18}, aLine)
+    End Sub
+
+    ' Dependent costs of 100 spread (RedistributeZvisniTrosak, as Raspodjeli po stavkama does) over a foreign currency
+    ' receipt of 9999 and 7 pieces at 1: the unit shares are rounded to 5 decimals, yet the check before saving finds
+    ' the costs spread.
+    <Fact>
+    Public Sub ForeignCurrencyReceiptsSpreadCostsOfLargeCountsPassTheCheck()
+        Dim iA As Integer = NewArticle("Vijci " & Tag(), 1, 5), iB As Integer = NewArticle("Matice " & Tag(), 1, 5)
+        Dim bSpread As Boolean = False
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_RM_PRIMKA_VALUTA
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(NewWarehouse())
+                    frm.AddArticleToGrid(iA, 9999, 1)
+                    frm.AddArticleToGrid(iB, 7, 1)
+                    NoOpenAddRow(frm, "grdZavisni")
+                    Dim oSrc As Object = Ctl(Of UltraGrid)(frm, "grdZavisni").DataSource
+                    Dim dtZ As DataTable = If(TypeOf oSrc Is DataView, CType(oSrc, DataView).Table, CType(oSrc, DataTable))
+                    Dim r As DataRow = dtZ.Rows.Add()
+                    r("OPIS") = "Prijevoz"
+                    r("PRICE") = 100
+                    r("DELETED") = False
+                    NoOpenAddRow(frm, "grdStavke")
+                    frm.RedistributeZvisniTrosak()
+                    bSpread = frm.IS_ZvisniTrosak_Redistributed()
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.True(bSpread)
+    End Sub
+
     ' A purchase order's items are typed into its grid (the cell events joined for issue 22): without the articles'
     ' value list, an article's code typed into a line fills the line from the article, and a quantity typed in
     ' recomputes the line's total and the order's. A delivery date before the order date is refused; the order saved,
@@ -327,6 +390,45 @@ Public Class WarehouseMoreTests
                                    iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
     End Sub
 
+    ' A new stock-take of a warehouse (book 10 of A) takes its counts from earlier stock-takes (Uvoz): first keeping
+    ' their difference (8 counted of a book 10 gives 8), then setting their count as its own (7 counted of a book 12
+    ' gives 7): the second import does what its option says, not what the first one's did.
+    <Fact>
+    Public Sub StockTakeImportDoesWhatItsOptionSays()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Vijci " & Tag(), 1, 5), iB As Integer = NewArticle("Podloške " & Tag(), 2, 10)
+        Dim oFilter As New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Now.AddMinutes(1)}
+        Dim aEarlier As New List(Of Integer)
+        For Each a As Integer() In {New Integer() {10, 8}, New Integer() {12, 7}}
+            aEarlier.Add(CInt(Scalar("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_DATE_DOCUMENT) VALUES (" & iSkl & ", '" & Today.ToString("yyyy-MM-dd") & "'); SELECT LAST_INSERT_ID()")))
+            Scalar("INSERT INTO RM_IVENTURA_STAVKE (SIS_SI_ID, SIS_ART_ID, SIS_COUNT_KNJIGOVOTSTVO, SIS_COUNT_STVARNO, SIS_VPC, SIS_MPC, SIS_TAX_ID, SIS_PN) VALUES (" & aEarlier.Last() & ", " & iA & ", " & a(0) & ", " & a(1) & ", 4, 5, 1, 0)")
+        Next
+        ' The import's list of stock-takes opens on the default warehouse.
+        G_Postavke_LOCAL.RM_DEFAULT_SKLADISTE_ID = iSkl
+        Dim lCounts As New List(Of Double)
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(WarehouseTests.Receipt(iSkl, iComp, iA, iB, "R-INV-" & Tag()))
+                Using frm As New frm_RM_INVENTURA
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.LoadasakladisteData(WarehouseTests.RunAction(625, oFilter), oFilter, False)
+                    For Each a As Integer() In {New Integer() {6, aEarlier(0)}, New Integer() {2, aEarlier(1)}}
+                        Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(
+                            Sub(c) MembershipCardTests.Choose(c, a(0)),
+                            Sub() Assert.Equal(1, WhileOpen(Of frm_RM_INVENTURA_Administration)(
+                                Sub(l)
+                                    Press(l, "btnFind")
+                                    ProductionOperationsTests.PickRow(l, "SI_ID", a(1), "btnOK")
+                                End Sub, Sub() Press(frm, "btnImport")))))
+                        lCounts.Add(CDbl(CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView).Table.Select("ARTIKAL_ID = " & iA)(0)("QUANTITY_STVARNO")))
+                    Next
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(New Double() {8, 7}, lCounts.ToArray())
+    End Sub
+
     ' A new opening stock (Početno stanje) as a user types it: the article's code and Enter in the add row bring the line in;
     ' then a click on its Kol. cell, 5 and Enter, a click on its Jed. cijena cell, 2 and Enter: both are kept and saved,
     ' and the card shows the saved line after Spremi.
@@ -359,6 +461,34 @@ Public Class WarehouseMoreTests
         Assert.Empty(lShown)
         Assert.Equal({oA.SIFRA & ":5"}, lSaved)
         Assert.Equal({oA.SIFRA & ":5:2"}, New RM_Document(iDoc).dtStavke.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ART_SIFRA")) & ":" & CDbl(r("SDS_COUNT")) & ":" & CDbl(r("SDS_PRICE_JED"))).ToArray())
+    End Sub
+
+    ' Tab from the Kol. cell of a new opening stock's line goes on to the next cell that takes input, Jed. cijena
+    ' nabavna, and edits it (each step used to leave edit mode, so Tab ran on to the last cell of the grid).
+    <Fact>
+    Public Sub OpeningStockTabFromTheCountGoesToThePrice()
+        Dim iSkl As Integer = NewWarehouse(), iA As Integer = NewArticle("Vijci " & Tag(), 1, 5)
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim sColumn As String = "", bEditing As Boolean
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_POCETNO_STANJE
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.Show()
+                    frm.AddArticle(iA, 1)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    g.Focus()
+                    EntryFormsTests.ClickCell(g, 0, "QUANTITY")
+                    PosMoreTests.Key(g, Keys.Tab)
+                    sColumn = grd.ActiveCell.Column.Key
+                    bEditing = grd.ActiveCell.IsInEditMode
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("PRICE", sColumn)
+        Assert.True(bEditing)
     End Sub
 
     ' The round trip of a receipt's file, in hr-HR as the program is started: exported from the receipt card it names the
@@ -420,6 +550,38 @@ Public Class WarehouseMoreTests
             oThread.CurrentCulture = oCulture
             oThread.CurrentUICulture = oUICulture
         End Try
+    End Sub
+
+    ' A margin article put into a new purchase order to a supplier and struck off again leaves the order priced as a
+    ' wholesale one, as the other article's line alone makes it: its VAT (10 at 25 %) is added on top, 12.50 in all.
+    <Fact>
+    Public Sub PurchaseOrderStruckOffMarginLineLeavesWholesalePricing()
+        Dim iPlain As Integer = NewArticle("Ljepilo " & Tag(), 10, 15)
+        Dim oMarza As New FIN_Artical With {.NAZIV = "Rabljeni alat " & Tag(), .SIFRA = "WM-" & Tag(), .MJERA = "kom", .TAXES_ID = 5, .PRICE_NABAVA = 40,
+                                            .MPC = 60, .PRICE = 48, .IS_ROBA = True, .ISACTIVE = True, .ART_PAKIRANJE = 1}
+        oMarza.Insert()
+        Dim iComp As Integer = NewCompany()
+        Dim sType As String = "", sPDV As String = "", sTotal As String = ""
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_PurchaseOrder
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.m_SellerOrder.COMPANY_ID = iComp
+                    frm.AddArticle(oMarza.ArticleID, 1)
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                    EntryFormsTests.ClickCell(g, grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ARTIKAL_ID").Value) = oMarza.ArticleID).Index, "DELETE")
+                    frm.AddArticle(iPlain, 1)
+                    sType = Ctl(Of Control)(frm, "lbl_DOC_MV_Type").Text
+                    sPDV = Ctl(Of Control)(frm, "lblPDV").Text
+                    sTotal = Ctl(Of Control)(frm, "lblTotal").Text
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("-V-", sType)
+        Assert.Equal(2.5, CDbl(sPDV))
+        Assert.Equal(12.5, CDbl(sTotal))
     End Sub
 
     ' A purchase order of two articles is saved, opened again and turned into a receipt through its own Primka button
@@ -650,6 +812,44 @@ Public Class WarehouseMoreTests
                                                             "FROM SKL_DOK_ZAGLAVLJE z JOIN SKL_DOK_STAVKE s ON s.SDS_SDZ_ID = z.SDZ_ID WHERE z.SDZ_SKL_ID = " & iSkl & " AND z.SDZ_INV_ID IS NOT NULL")))
     End Sub
 
+    ' A stock-take shortage document of two lines saved and opened again, then edited (Uredi): the line deleted there
+    ' (its Briši button) leaves the grid, the other stays.
+    <Fact>
+    Public Sub StockTakeShortageLineDeletedInAnEditLeavesTheGrid()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Sijalice " & Tag(), 3, 5), iB As Integer = NewArticle("Utičnice " & Tag(), 2, 10)
+        Dim oInv As New RM_Inventura With {.SKLADISTE_ID = iSkl, .SKLADISTE_NAME = "Skladište", .dtStavke = New DataTable}
+        For Each sCol As String In {"SIS_ART_ID", "ART_NAZIV", "ART_SIFRA", "SIS_COUNT_KNJIGOVOTSTVO", "SIS_COUNT_STVARNO", "SIS_PRICE_NABAVA"}
+            oInv.dtStavke.Columns.Add(sCol)
+        Next
+        oInv.dtStavke.Rows.Add(iA, "Sijalice", "S-1", 10, 9, 3)
+        oInv.dtStavke.Rows.Add(iB, "Utičnice", "U-1", 5, 3, 2)
+        Dim aLines As String() = Nothing
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_INVENTURA_MANJAK_ORIG
+                    frm.Show()
+                    frm.LoadInventura_Articles(oInv)
+                    NoOpenAddRow(frm, "grdStavke")
+                    Press(frm, "btnSave")
+                    Assert.True(frm.ISChanged)
+                End Using
+                Dim iDoc As Integer = CInt(Scalar("SELECT SDZ_ID FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_DOCUMENT_ID = 8 AND SDZ_SKL_ID = " & iSkl))
+                Using frm As New frm_RM_INVENTURA_MANJAK_ORIG
+                    frm.Show()
+                    frm.LoadData(New RM_Document(iDoc))
+                    Press(frm, "btnEdit")
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    Dim iRow As Integer = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ARTIKAL_ID").Value) = iA).Index
+                    EntryFormsTests.ClickCell(grd.Controls.OfType(Of DataGridView).First(), iRow, "DELETE")
+                    NoOpenAddRow(frm, "grdStavke")
+                    aLines = grd.Rows.Cast(Of UltraGridRow).Where(Function(r) Not r.IsAddRow).Select(Function(r) CInt(r.Cells("ARTIKAL_ID").Value) & "/" & CDbl(r.Cells("QUANTITY").Value)).ToArray()
+                End Using
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown)
+        Assert.Equal({iB & "/2"}, aLines)
+    End Sub
+
     ''' <summary>
     ''' A return of document type iType as the program opens it (ROBNO > Novi dokument, TCard): the partner picked in its list,
     ''' 2 × iA and 1 × iB added from the card's own article list (Kol., Dodaj), Spremi; then the card's Storno and Spremi.
@@ -728,6 +928,45 @@ Public Class WarehouseMoreTests
         Assert.True(bSaved)
         Assert.Equal(0.0, New FIN_Artical(iA, iSkl).ART_COUNT_ON_SKLADISTE)
         Assert.Equal(0.0, New FIN_Artical(iB, iSkl).ART_COUNT_ON_SKLADISTE)
+    End Sub
+
+    ' A customer return's storno made with its card's Storno is saved linked to the return, so the return counts as
+    ' storned and cannot be storned a second time.
+    <Fact>
+    Public Sub CustomerReturnsStornoIsLinkedToTheReturn()
+        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
+        Dim iA As Integer = NewArticle("Spojke " & Tag(), 2, 5), iB As Integer = NewArticle("Obujmice " & Tag(), 4, 10)
+        G_RM_POSTAVKE = New RM_Postavke
+        Dim lShown As List(Of String) = MessagesOf(Sub() ReturnAndItsStorno(Of frm_RM_POVRAT_KUPCA)(4, iSkl, iComp, iA, iB), "Izlaz bez snimanja promjena?")
+        Assert.Empty(lShown)
+        Dim iReturn As Integer = CInt(Scalar("SELECT SDZ_ID FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_SKL_ID = " & iSkl & " AND SDZ_DOCUMENT_ID = 4"))
+        Assert.Equal(iReturn, CInt(Scalar("SELECT IFNULL(SDZ_STORN_DOCUMENT_ID, 0) FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_SKL_ID = " & iSkl & " AND SDZ_DOCUMENT_ID = 3")))
+        Assert.True(New RM_Document(iReturn).DOC_ZAGLAVLJE_STORNED_BY_ID > 0)
+    End Sub
+
+    ' Without the article value list and with the code searched as typed (not in the article list), an article's code put
+    ' into the article swap's add row (as the grid does when its cell is left) brings the article's line in.
+    <Fact>
+    Public Sub ArticleSwapTakesTheArticleOfTheCodePutIntoItsAddRow()
+        Dim iSkl As Integer = NewWarehouse(), oA As New FIN_Artical(NewArticle("Tiple " & Tag(), 1, 5))
+        G_Articles = Nothing
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = 1
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_RM_ZAMJENA_ARTIKALA
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    frm.Show()
+                    Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdStavke")
+                    grd.Rows.TemplateAddRow.Cells("CODE").Value = oA.SIFRA
+                    lLines.AddRange(grd.Rows.Cast(Of UltraGridRow).Where(Function(r) Not IsDBNull(r.Cells("ARTIKAL_ID").Value)).Select(Function(r) CInt(r.Cells("ARTIKAL_ID").Value) & ":" & CStr(r.Cells("NAZIV").Value)))
+                End Using
+            End Sub)
+        G_Articles = Nothing
+        Assert.Empty(lShown)
+        Assert.Equal({oA.ArticleID & ":" & oA.NAZIV}, lLines)
     End Sub
 
 End Class

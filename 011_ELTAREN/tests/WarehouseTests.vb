@@ -98,6 +98,43 @@ Public Class WarehouseTests
         Assert.Equal(1, oRead.dtZavisniTroskovi.Rows.Count)
     End Sub
 
+    ' With the obligatory extra field on (RM_OBLIGATORY_FILD_INSERT), a receipt of an article that asks for it
+    ' (ART_ASK_ADDITIONAL_DATA_NUM) is refused while the field is empty and saved once it is filled in.
+    <Fact>
+    Public Sub ReceiptOfAnArticleAskingForTheObligatoryFieldNeedsIt()
+        Dim iSkl As Integer = NewWarehouse(), iA As Integer = NewArticle("Gume", 2, 5)
+        Scalar("UPDATE ARTIKLI SET ART_ASK_ADDITIONAL_DATA_NUM = 1 WHERE ART_ID = " & iA)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim lSaved As New List(Of Boolean), lShown As List(Of String) = Nothing
+        G_Postavke_DB.RM_OBLIGATORY_FILD_INSERT = True
+        G_Postavke_DB.RM_OBLIGATORY_FILD_NAME = "DOT"
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    For Each dPodatak As Double In {0, 2024}
+                        Using frm As New frm_RM_PRIMKA_ORIG
+                            frm.Show()
+                            frm.SetMode(3)
+                            frm.SetSkladiste(iSkl)
+                            frm.m_DODUMENT.COMPANY_ID = iComp
+                            frm.AddArticleToGrid(iA, 4, 2)
+                            Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDateDobavljac").Value = Today
+                            Ctl(Of Control)(frm, "txtDobavljacLabel").Text = "R-" & Tag()
+                            NoOpenAddRow(frm, "grdStavke", "grdZavisni")
+                            If dPodatak > 0 Then Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows(0).Cells("SDS_ADDITIONA_DATA").Value = dPodatak
+                            Ctl(Of Button)(frm, "btnSave").PerformClick()
+                            lSaved.Add(frm.ISChanged)
+                        End Using
+                    Next
+                End Sub)
+        Finally
+            G_Postavke_DB.RM_OBLIGATORY_FILD_INSERT = False
+            G_Postavke_DB.RM_OBLIGATORY_FILD_NAME = ""
+        End Try
+        Assert.Equal(New String() {"Nisu uneseni podaci za polje 'DOT '!"}, lShown.ToArray())
+        Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
+    End Sub
+
     ' A saved receipt (goods worth 40 at 25 % VAT) reopened: its "Ulazni račun" makes the input invoice of the goods by tax
     ' rate (50.00), its value date the supplier's document date plus the supplier's payment delay (30 days); the receipt
     ' then shows that invoice as its link, with the invoice's amount, and a second "Ulazni račun" offers the invoice made
@@ -269,6 +306,38 @@ Public Class WarehouseTests
         Assert.Equal(New String() {"Međuskladišnica:6:0", "Primka:15:0 Međuskladišnica:0:6"}, lRekap.ToArray())
     End Sub
 
+    ' The recapitulation of ins and outs per article (frm_RM_IZV_RekapUI_GrupiranoPoArtiklu) of a warehouse that received
+    ' A and B, narrowed to A (Artikal ticked, A picked in the article list): after a look at A's documents (Detalji,
+    ' closed) Find still lists A alone.
+    <Fact>
+    Public Sub RecapPerArticleKeepsItsArticleFilterAfterTheDetail()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Zakovice", 1, 5), iB As Integer = NewArticle("Spone", 2, 10)
+        ' The article list shows the articles the program keeps (G_Articles), read before A was made (or from another
+        ' class's database) when a test before loaded them.
+        G_Articles = Nothing
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim lFound As New List(Of String)
+        Dim iDetails As Integer
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-RK"))
+                Using frm As New frm_RM_IZV_RekapUI_GrupiranoPoArtiklu(New BASE_FILTER With {.SKLADISTE_ID = iSkl, .SKLADISTE = "Skladište", .DateFrom = Today, .DateTo = Now.AddMinutes(1)}, False, 3)
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_FIN_ArticleList)(Sub(l) ProductionOperationsTests.PickRow(l, "ART_ID", iA, "btnChose"),
+                                                                      Sub() Ctl(Of CheckBox)(frm, "cbArtikal").Checked = True))
+                    Press(frm, "btnFind")
+                    lFound.Add(String.Join(" ", Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("ART_ID").Value))))
+                    iDetails = WhileOpen(Of frm_RM_IZV_RekapSklDocPoArtiklima)(Sub(d) d.Close(), Sub() Press(frm, "btnDetail"))
+                    Press(frm, "btnFind")
+                    lFound.Add(String.Join(" ", Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CStr(r.Cells("ART_ID").Value))))
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal(1, iDetails)
+        Assert.Equal(New String() {CStr(iA), CStr(iA)}, lFound.ToArray())
+    End Sub
+
     ' A transfer's last line given a quantity and Enter pressed (the form moves on to the add row and edits it), then
     ' saved: the saved transfer shows its two lines, where the grid kept only the add row, painted a red cross on the
     ' save and the error boxes came back until the program was killed.
@@ -329,6 +398,46 @@ Public Class WarehouseTests
         Assert.Equal(3.0, CDbl(oQty))
     End Sub
 
+    ' Without the articles' value list and with the code searched as typed (not in the article list), an article's code
+    ' typed into a new delivery note's add row and Enter fill the line from the article (the line stayed empty).
+    <Fact>
+    Public Sub DeliveryNoteLineIsFilledFromATypedCode()
+        Dim iSkl As Integer = NewWarehouse(), oA As New FIN_Artical(NewArticle("Ventili", 1, 5))
+        ' The typed code is looked up in the articles the program keeps (G_Articles), read before this article was
+        ' made (or from another class's database) when a test before loaded them.
+        G_Articles = Nothing
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = 1
+        G_Postavke_LOCAL.Show_SIFRA = True
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
+        Dim lLines As New List(Of String)
+        Try
+            MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_OTPREMNICA
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                        Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                        g.Focus()
+                        EntryFormsTests.ClickCell(g, g.NewRowIndex, "CODE")
+                        For Each ch As Char In oA.SIFRA
+                            PosMoreTests.Key(g, CType(AscW(Char.ToUpper(ch)), Keys), ch.ToString())
+                        Next
+                        PosMoreTests.Key(g, Keys.Enter)
+                        For Each r As Infragistics.Win.UltraWinGrid.UltraGridRow In grd.Rows
+                            lLines.Add(r.Cells("CODE").Text & ":" & r.Cells("NAZIV").Text)
+                        Next
+                    End Using
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = False
+            G_Postavke_LOCAL.ARTICAL_SIFRA_SEARCH_INDEX = 0
+        End Try
+        Assert.Equal({oA.SIFRA & ":" & oA.NAZIV}, lLines)
+    End Sub
+
     ''' <summary>Runs one action of frm_BASE_DB_Get (the reports' data loader) and returns its table.</summary>
     Friend Shared Function RunAction(ByVal iAction As Integer, ByVal oFilter As BASE_FILTER) As DataTable
         Using frm As New frm_BASE_DB_Get
@@ -338,6 +447,117 @@ Public Class WarehouseTests
             Return CType(frm.ResObj, DataTable)
         End Using
     End Function
+
+    ' Without the articles' value list, an article's code typed into an issue note's line fills the line from that
+    ' article.
+    <Fact>
+    Public Sub IssueLineTakesTheArticleOfItsTypedCode()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim oA As New FIN_Artical(NewArticle("Brtve", 1, 5))
+        G_Articles = Nothing
+        G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = True
+        Dim oArt As Object = Nothing
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_IZDATNICA_ORIG
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke")
+                        Dim dt As DataTable = CType(grd.DataSource, DataView).Table
+                        Dim r As DataRow = dt.NewRow()
+                        r("DELETED") = False
+                        dt.Rows.Add(r)
+                        grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(x) CType(x.ListObject, DataRowView).Row Is r).Cells("CODE").Value = oA.SIFRA
+                        oArt = r("ARTIKAL_ID")
+                    End Using
+                End Sub)
+        Finally
+            G_Postavke_LOCAL.FIN_NOT_USE_ARTICALS_VALUE_LIST = False
+        End Try
+        Assert.Empty(lShown)
+        Assert.Equal(oA.ArticleID, CInt(If(IsDBNull(oArt), 0, oArt)))
+    End Sub
+
+    ' An issue note's items imported from another program's document (btnAutoImport, "Uvoz artikala iz produx datoteke",
+    ' a .px file): the known article's line takes its count and is tied to no normative, whatever the file's price.
+    <Fact>
+    Public Sub IssueItemsImportedFromADocumentFileHaveNoNormative()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim oA As New FIN_Artical(NewArticle("Spojnice " & Tag(), 2, 10))
+        G_Korisnik_Logged.USR_CAN_ADMINISTRATE_WAREHOUSE = True
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "izdatnica_" & Tag() & ".px")
+        File.WriteAllLines(sFile, {"COMPANY_OIB;DOC_LABEL;DOC_DATE;ART_SIFRA;ART_NAZIV;ART_MJERA;PRICE_NABAVA;STAVKA_COUNT;STAVKA_PRODAJNI_MPC;ART_GROUP;DOBAVLJAC;PROIZVODJAC;UVOZNIK",
+                                   "1;I-7/2026;20261201;" & oA.SIFRA & ";" & oA.NAZIV & ";kom;7;3;10;Opće;Dobavljač;Tvornica;Uvoznik"}, Text.Encoding.GetEncoding(1250))
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessageBoxesOf(
+                Sub()
+                    Using frm As New frm_RM_IZDATNICA_ORIG
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(
+                            Sub(f)
+                                Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems")
+                                grd.ActiveRow = grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).First(Function(x) CInt(x.Cells("ID").Value) = 2)
+                                f.StartActiveRowOption()
+                            End Sub, Sub() WarehouseMoreTests.PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))))
+                        Dim dt As DataTable = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").DataSource, DataView).Table
+                        lLines.AddRange(dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ARTIKAL_ID")) & ":" & CDbl(r("QUANTITY")) & ":" & CInt(r("NORM_ID"))))
+                    End Using
+                End Sub)
+        Finally
+            File.Delete(sFile)
+        End Try
+        Assert.Empty(lShown)
+        Assert.Equal({oA.ArticleID & ":3:0"}, lLines)
+    End Sub
+
+    ' An issue note of a line at 2 × 4 and a line whose price is blank is stored with the total of its priced line (8).
+    <Fact>
+    Public Sub IssueWithALineWithoutPriceIsStoredWithThePricedLinesTotal()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim iA As Integer = NewArticle("Brtve", 1, 5), iB As Integer = NewArticle("Matice", 2, 10)
+        Dim iComp As Integer = CInt(Scalar("INSERT INTO COMPANY (CompanyName) VALUES ('Dobavljač " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim iMT As Integer = CInt(Scalar("INSERT INTO MJESTA_TROSKA (MT_NAZIV) VALUES ('Radionica " & Tag() & "'); SELECT LAST_INSERT_ID()"))
+        Dim oIzd As RM_Document = Nothing
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub()
+                Assert.NotNull(Receipt(iSkl, iComp, iA, iB, "R-P"))
+                Using frm As New frm_RM_IZDATNICA_ORIG
+                    frm.Show()
+                    frm.SetMode(3)
+                    frm.SetSkladiste(iSkl)
+                    NoOpenAddRow(frm, "grdStavke")
+                    Dim dt As DataTable = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").DataSource, DataView).Table
+                    For Each a As Object() In {New Object() {iA, 4.0, 2.0}, New Object() {iB, 2.0, DBNull.Value}}
+                        Dim oArt As New FIN_Artical(CInt(a(0)), iSkl)
+                        Dim r As DataRow = dt.NewRow()
+                        r("ARTIKAL_ID") = oArt.ArticleID
+                        r("NAZIV") = oArt.NAZIV
+                        r("OPIS") = oArt.NAZIV
+                        r("JED_MJERE") = oArt.MJERA
+                        r("QUANTITY") = a(1)
+                        r("PRICE_TOT") = a(2)
+                        r("PDV_ID") = oArt.TAXES_ID
+                        r("DELETED") = False
+                        dt.Rows.Add(r)
+                    Next
+                    frm.m_DODUMENT.MJESTO_TROSKA_ID = iMT
+                    Ctl(Of Button)(frm, "btnSave").PerformClick()
+                    If frm.ISChanged Then oIzd = frm.m_DODUMENT
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.NotNull(oIzd)
+        Assert.Equal(8D, CDec(Scalar("SELECT SDZ_PRICE FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_ID = " & oIzd.DOC_ZAGLAVLJE_ID)))
+    End Sub
 
     ' The back office's recap of issue notes by cost centre (frm_RM_IZV_RekapIzdatnica) with a cost centre's name typed:
     ' the goods issued to it summed per article, the issue to another cost centre left out.
