@@ -232,13 +232,11 @@ Partial Public Class frm_RM_INVENTURA
                 ' Option numbers differ from display order; 4 is cancel.
                 _m_FRM_CHOSED_OPTION = frm.OptionChosed
                 If frm.OptionChosed = 1 Or frm.OptionChosed = 2 Or frm.OptionChosed = 6 Then
-                    _RAZLIKA = False
+                    _RAZLIKA = (frm.OptionChosed = 6)
                     If frm.OptionChosed = 1 Then
                         _ADD_STANJE = True
                     ElseIf frm.OptionChosed = 2 Then
                         _ADD_STANJE = False
-                    ElseIf frm.OptionChosed = 6 Then
-                        _RAZLIKA = True
                     End If
 
 

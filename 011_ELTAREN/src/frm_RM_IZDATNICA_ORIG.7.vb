@@ -159,7 +159,6 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                grdStavke.UpdateData()
             End If
             Recalculate_Document_Data()
             grdStavke.UpdateData()

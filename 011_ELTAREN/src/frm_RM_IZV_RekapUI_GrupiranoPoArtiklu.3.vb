@@ -573,8 +573,6 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 IS_PRODAJA = False
             End If
 
-            Dim PRINT_CLASS As frm_Report
-
             ' The user setting decides between a preview window and sending the report straight to
             ' the printer.
             If My.Settings.ShowReportPreview Then
@@ -591,7 +589,7 @@ Partial Public Class frm_RM_IZV_RekapUI_GrupiranoPoArtiklu
                 Dim LOCAL_REPORT As New Microsoft.Reporting.WinForms.LocalReport
                 ' In direct mode the report is filled into a standalone LocalReport rather than a
                 ' viewer's report, and then handed to BASE_PrintReport.
-                PRINT_CLASS = New frm_Report
+                Dim PRINT_CLASS As New frm_Report
                 PRINT_CLASS.Print_IZVJESTAJ_REKAPITULACIJA_ULAZA_IZLAZA_GROUP_ARTIKAL_PARTNER(LOCAL_REPORT, M_DT_RES, m_FilterIspis)
 
                 Dim PrintClass As New DRATATO.BASE_PrintReport

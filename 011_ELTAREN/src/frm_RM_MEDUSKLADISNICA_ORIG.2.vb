@@ -18,7 +18,6 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
     ''' Handles a choice made in the article list. Any failure here is shown as a message.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
-        Dim bAddRowSwitchedOn As Boolean = False
         Try
 
 
@@ -33,9 +32,11 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             ' setting was before.
             If grdStavke.DisplayLayout.Override.AllowAddNew <> Infragistics.Win.UltraWinGrid.AllowAddNew.FixedAddRowOnTop Then
                 grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.FixedAddRowOnTop
-                bAddRowSwitchedOn = True
-                SetRow(grdStavke.DisplayLayout.Bands(0).AddNew, myArticle, False, False, dCount)
-                grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
+                Try
+                    SetRow(grdStavke.DisplayLayout.Bands(0).AddNew, myArticle, False, False, dCount)
+                Finally
+                    grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
+                End Try
             Else
                 SetRow(grdStavke.DisplayLayout.Bands(0).AddNew, myArticle, False, False, dCount)
             End If
@@ -49,9 +50,6 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
 
             grdStavke.Focus()
         Catch ex As Exception
-            If bAddRowSwitchedOn Then
-                grdStavke.DisplayLayout.Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.No
-            End If
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
@@ -199,7 +197,7 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         ' Margin in percent of the selling price over the total unit cost. For
                         ' example, 125 over 100 gives 125 - 100 = 25. A zero or empty PRICE_TOT
                         ' leaves MARZA empty.
-                        If Not IsDBNull(myRowStavke.Item("PRICE_TOT")) AndAlso myRowStavke.Item("PRICE_TOT") IsNot Nothing AndAlso CDbl(myRowStavke.Item("PRICE_TOT")) <> 0 Then
+                        If GetValue(myRowStavke, "PRICE_TOT") <> 0 Then
                             myRowStavke.Item("MARZA") = (((myRowStavke.Item("PRICE_JED_PRODAJNI") / myRowStavke.Item("PRICE_TOT")) * 100) - 100)
                         End If
 

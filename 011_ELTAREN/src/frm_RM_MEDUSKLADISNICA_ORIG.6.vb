@@ -286,8 +286,6 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
                         DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                Recalculate_Document_Data()
-                grdStavke.UpdateData()
             End If
 
             Recalculate_Document_Data()

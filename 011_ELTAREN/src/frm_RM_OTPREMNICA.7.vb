@@ -385,7 +385,6 @@ Partial Public Class frm_RM_OTPREMNICA
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                grdStavke.UpdateData()
             End If
 
             Recalculate_Document_Data()

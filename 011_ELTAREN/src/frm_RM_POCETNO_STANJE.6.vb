@@ -93,7 +93,6 @@ Partial Public Class frm_RM_POCETNO_STANJE
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-                grdStavke.UpdateData()
             End If
             Recalculate_Document_Data()
             grdStavke.UpdateData()

@@ -236,11 +236,6 @@ Partial Public Class frm_RM_POVRAT_KUPCA
                     Exit Sub
                 End If
 
-                lblOtpremnica.Text = frm.CHOSED_NAME
-                ' The link to the source note is set before the copy. The lblOtpremnica click
-                ' handler opens the document through this id.
-                m_DODUMENT.DOC_ZAGLAVLJE_STORNED_ID = frm.CHOSED_ID
-
                 StornDocument(TMP_document)
             End If
 

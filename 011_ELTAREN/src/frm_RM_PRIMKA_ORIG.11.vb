@@ -145,13 +145,12 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             Dim row_ID As Integer
             Dim iARTICAL_ID As Integer
             For row_ID = 0 To oDocument.dtStavke.Rows.Count - 1
-                Dim iRowCount As Integer = m_ds_Stavke.Rows.Count
                 Try
                     iARTICAL_ID = oDocument.dtStavke.Rows(row_ID)("SDS_ART_ID")
                     Dim oArtical As New FIN_Artical(iARTICAL_ID)
-                    ' The row is added to the table before its fields are filled. If a field
-                    ' throws, the per-row Catch removes the partly filled row and shows the message.
-                    Dim oRowNEW = m_ds_Stavke.Rows.Add()
+                    ' The row is added to the table only after its fields are filled. If a field
+                    ' throws, the per-row Catch shows the message and the row is left out.
+                    Dim oRowNEW = m_ds_Stavke.NewRow()
                     oRowNEW("NAZIV") = oDocument.dtStavke.Rows(row_ID)("ART_NAZIV")
                     oRowNEW("OPIS") = oDocument.dtStavke.Rows(row_ID)("SDS_STAVKA_OPIS")
                     oRowNEW("ARTIKAL_ID") = oDocument.dtStavke.Rows(row_ID)("SDS_ART_ID")
@@ -196,16 +195,14 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                     oRowNEW("TOTAL_MPC") = oRowNEW("PRICE_JED_PRODAJNI_MPC") * oRowNEW("QUANTITY")
                     oRowNEW("DELETED") = False
                     oRowNEW("DELETE") = "BRIŠI"
+                    m_ds_Stavke.Rows.Add(oRowNEW)
                 Catch ex As Exception
-                    If m_ds_Stavke.Rows.Count > iRowCount Then m_ds_Stavke.Rows.RemoveAt(iRowCount)
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
 
 
-            If oDocument.dtZavisniTroskovi Is Nothing Then
-                Recalculate_Document_Data()
-            Else
+            If Not oDocument.dtZavisniTroskovi Is Nothing Then
                 'dodaj zavisne troskove
                 For row_ID = 0 To oDocument.dtZavisniTroskovi.Rows.Count - 1
                     Try
@@ -222,13 +219,11 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-
-                ' Recalculation runs after both tables are filled. Without a dependent-cost table
-                ' it runs in the branch above.
-                Recalculate_Document_Data()
-                grdStavke.UpdateData()
             End If
 
+            ' Recalculation runs after both tables are filled, with or without a dependent-cost
+            ' table.
+            Recalculate_Document_Data()
             'grid stavke
             grdStavke.UpdateData()
         Catch ex As Exception

@@ -169,23 +169,15 @@ Partial Public Class frm_RM_PRIMKA_ORIG
             ElseIf bPakiranje = True Then
                 oRow.Cells("QUANTITY").Value = oRow.Cells("PAK_NUM").Value * oRow.Cells("PAKIRANJE").Value
             Else
-                If _IS_MALOPRODAJA = True Then
-                    If oRow.Cells("PRICE_TOT").Value = 0 Then
-                        oRow.Cells("MARZA").Value = 0
-                    Else
-                        oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
-                    End If
+                ' Cells disabled for TAX_IS_PP_MARZA articles keep their retail price
+                ' unchanged.
+                If _IS_MALOPRODAJA = False AndAlso oRow.Cells("PRICE_JED_PRODAJNI_MPC").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit Then
+                    oRow.Cells("PRICE_JED_PRODAJNI_MPC").Value = Math.Round(oRow.Cells("PRICE_JED_PRODAJNI").Value * (1 + (oRow.Cells("PDV").Value / 100) + (oRow.Cells("PNP").Value / 100)) + oRow.Cells("PN").Value, 2)
+                End If
+                If oRow.Cells("PRICE_TOT").Value = 0 Then
+                    oRow.Cells("MARZA").Value = 0
                 Else
-                    ' Cells disabled for TAX_IS_PP_MARZA articles keep their retail price
-                    ' unchanged.
-                    If oRow.Cells("PRICE_JED_PRODAJNI_MPC").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit Then
-                        oRow.Cells("PRICE_JED_PRODAJNI_MPC").Value = Math.Round(oRow.Cells("PRICE_JED_PRODAJNI").Value * (1 + (oRow.Cells("PDV").Value / 100) + (oRow.Cells("PNP").Value / 100)) + oRow.Cells("PN").Value, 2)
-                    End If
-                    If oRow.Cells("PRICE_TOT").Value = 0 Then
-                        oRow.Cells("MARZA").Value = 0
-                    Else
-                        oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
-                    End If
+                    oRow.Cells("MARZA").Value = Math.Round(((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100, 2)
                 End If
 
             End If

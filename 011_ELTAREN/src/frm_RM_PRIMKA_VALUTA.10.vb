@@ -90,14 +90,13 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             grdStavke_InitializeLayout(Nothing, Nothing)
 
             For rowIDX = 0 To oDocument.dtStavke.Rows.Count - 1
-                Dim iRowCount As Integer = m_ds_Stavke.Rows.Count
                 Try
                     Dim iArtId As Integer = oDocument.dtStavke.Rows(rowIDX)("SDS_ART_ID")
                     Dim oArtical As New FIN_Artical(iArtId)
-                    ' Rows.Add puts the row in the table before any field is set. If a later line
-                    ' in this Try fails, the partly filled row is removed, the message is shown
-                    ' and the loop moves on.
-                    Dim row As System.Data.DataRow = m_ds_Stavke.Rows.Add()
+                    ' The row goes into the table only after its last field is set. If a line in
+                    ' this Try fails, the row is left out, the message is shown and the loop
+                    ' moves on.
+                    Dim row As System.Data.DataRow = m_ds_Stavke.NewRow()
                     row("NAZIV") = oDocument.dtStavke.Rows(rowIDX)("ART_NAZIV")
                     row("OPIS") = oDocument.dtStavke.Rows(rowIDX)("SDS_STAVKA_OPIS")
                     row("ARTIKAL_ID") = oDocument.dtStavke.Rows(rowIDX)("SDS_ART_ID")
@@ -137,9 +136,9 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     row("TOTAL_MPC") = row("PRICE_JED_PRODAJNI_MPC") * row("QUANTITY")
                     row("DELETED") = False
                     row("DELETE") = "BRIŠI"
+                    m_ds_Stavke.Rows.Add(row)
 
                 Catch ex As Exception
-                    If m_ds_Stavke.Rows.Count > iRowCount Then m_ds_Stavke.Rows.RemoveAt(iRowCount)
                     DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
             Next
@@ -159,8 +158,6 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                         DRATATO.Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try
                 Next
-
-                grdStavke.UpdateData()
             End If
 
             Recalculate_Document_Data()

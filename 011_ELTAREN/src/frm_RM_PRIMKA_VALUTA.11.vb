@@ -422,7 +422,6 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             Else
                 MessageBox.Show(bw.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            bw.Dispose()
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         Finally

@@ -14,14 +14,13 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
     ''' cannot be passed in.
     ''' </summary>
     Public Sub AddArticleToGrid(iID As Integer, dCount As Double, dART_PRICE As Double, Optional dMPC As Double = 0)
-        Dim oDataRow As DataRow = Nothing
         Try
 
             Dim oArtikal As New FIN_Artical(iID)
 
-            ' The row joins the table before its fields are filled. A failure part-way is
-            ' reported below and the partly filled row is removed from the grid.
-            oDataRow = m_ds_Stavke.Rows.Add
+            ' The row joins the table only after its fields are filled. A failure part-way is
+            ' reported below and the row is left out of the grid.
+            Dim oDataRow As DataRow = m_ds_Stavke.NewRow()
 
             oDataRow("NAZIV") = oArtikal.NAZIV
             oDataRow("OPIS") = oArtikal.NAZIV
@@ -89,9 +88,9 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             oDataRow("TOTAL") = oDataRow("PRICE_TOT") * oDataRow("QUANTITY")
             oDataRow("DELETED") = False
             oDataRow("DELETE") = "BRIŠI"
+            m_ds_Stavke.Rows.Add(oDataRow)
 
         Catch ex As Exception
-            If oDataRow IsNot Nothing AndAlso oDataRow.RowState <> DataRowState.Detached Then m_ds_Stavke.Rows.Remove(oDataRow)
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 

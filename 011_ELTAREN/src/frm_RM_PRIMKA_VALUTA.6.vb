@@ -137,12 +137,10 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
                     ' In retail mode the retail price is kept and only the margin follows.
                     ' Otherwise the retail price is rebuilt from the selling price.
                     ' A zero purchase price gives zero margin instead of dividing by zero.
-                    If _IS_MALOPRODAJA Then
-                        If oRow.Cells("PRICE_TOT").Value = 0 Then oRow.Cells("MARZA").Value = 0 Else oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
-                    Else
+                    If Not _IS_MALOPRODAJA Then
                         oRow.Cells("PRICE_JED_PRODAJNI_MPC").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * (1 + (oRow.Cells("PDV").Value / 100) + (oRow.Cells("PNP").Value / 100)))) + oRow.Cells("PN").Value)), 2)
-                        If oRow.Cells("PRICE_TOT").Value = 0 Then oRow.Cells("MARZA").Value = 0 Else oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
                     End If
+                    If oRow.Cells("PRICE_TOT").Value = 0 Then oRow.Cells("MARZA").Value = 0 Else oRow.Cells("MARZA").Value = Math.Round(((((oRow.Cells("PRICE_JED_PRODAJNI").Value * 100) / oRow.Cells("PRICE_TOT").Value) - 100)), 2)
                 End If
             End If
 

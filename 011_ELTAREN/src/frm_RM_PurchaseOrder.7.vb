@@ -191,18 +191,17 @@ Partial Public Class frm_RM_PurchaseOrder
     End Sub
 
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
-        ' The print previews pass their report form and order ID. The mail buttons pass nothing
-        ' and save m_frmRep, as before.
-        Dim oArgs As Object() = If(TryCast(e.Argument, Object()), New Object() {m_frmRep, m_SellerOrder.ID.ToString})
-        Dim oRep As frm_Report = CType(oArgs(0), frm_Report)
+        ' The print previews pass their report form. The mail buttons pass nothing and save
+        ' m_frmRep, as before.
+        Dim oRep As frm_Report = If(TryCast(e.Argument, frm_Report), m_frmRep)
         Try
-            ' Runs on a worker thread and uses the report form and order ID it was given.
+            ' Runs on a worker thread and uses the report form it was given.
             If IO.Directory.Exists(G_Postavke_DB.FIN_SO_DOC_PATH) Then
                 Dim sPath As String
                 ' The order ID becomes a subfolder, for example D:\SO & "/" & 125 gives D:\SO/125.
                 ' Nothing is saved when the base folder is missing. CreateDirectory does nothing
                 ' if the subfolder already exists.
-                sPath = G_Postavke_DB.FIN_SO_DOC_PATH & "/" & CStr(oArgs(1))
+                sPath = G_Postavke_DB.FIN_SO_DOC_PATH & "/" & m_SellerOrder.ID.ToString
                 IO.Directory.CreateDirectory(sPath)
                 If True Then
                     Dim basePrints As New BASE_PrintReport()
@@ -215,7 +214,7 @@ Partial Public Class frm_RM_PurchaseOrder
         Finally
             ' A preview's own form goes back to the UI thread, which releases it when the worker
             ' completes.
-            If e.Argument IsNot Nothing Then e.Result = oRep
+            e.Result = e.Argument
         End Try
     End Sub
 
@@ -440,7 +439,7 @@ Partial Public Class frm_RM_PurchaseOrder
                     ' onto it, so bwFileSave_DoWork still runs. The report is saved only after the
                     ' preview closes, and only when the report was filled.
                     bwFileSave = New System.ComponentModel.BackgroundWorker()
-                    bwFileSave.RunWorkerAsync(New Object() {m_frmRep, m_SellerOrder.ID.ToString})
+                    bwFileSave.RunWorkerAsync(m_frmRep)
                 Else
                     m_frmRep.Dispose()
                 End If
@@ -488,8 +487,7 @@ Partial Public Class frm_RM_PurchaseOrder
             If G_LicenceStruct.IS_Robno_Registered Then
                 Dim STATUS As New FIN_SO_Status(m_SellerOrder.STATUS_ID)
                 If STATUS.IS_FINAL = True Then
-                    Dim ofrmGet As New frm_BASE_DB_Get
-                    Try
+                    Using ofrmGet As New frm_BASE_DB_Get
                         Dim oFilter As New BASE_FILTER
                         oFilter.SO_ID = m_SellerOrder.ID
                         ofrmGet.SetAction(DB_ActionEnum.FIN_GET_KUPAC_SALDO_By_SO, oFilter)
@@ -506,9 +504,7 @@ Partial Public Class frm_RM_PurchaseOrder
                         Else
                             MessageBox.Show(ofrmGet.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
-                    Finally
-                        ofrmGet.Dispose()
-                    End Try
+                    End Using
                 End If
             End If
         Catch ex As Exception

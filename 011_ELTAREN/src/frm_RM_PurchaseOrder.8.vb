@@ -307,7 +307,7 @@ Partial Public Class frm_RM_PurchaseOrder
                     ' Starting this worker after the preview closes ends in CheckFiles, which
                     ' refreshes the document count.
                     bwFileSave = New System.ComponentModel.BackgroundWorker
-                    bwFileSave.RunWorkerAsync(New Object() {m_frmRep, m_SellerOrder.ID.ToString})
+                    bwFileSave.RunWorkerAsync(m_frmRep)
                 Else
                     m_frmRep.Dispose()
                 End If

@@ -20,14 +20,14 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     ' DATA VIEW
 
     Public Sub AddArticleToGrid(ByVal iID As Integer, ByVal dCount As Double)
-        Dim oROW As DataRow = Nothing
         Try
             ' The article is built with the document's SKLADISTE_ID, and QUANTITY_SKL is taken
             ' from it.
             Dim oArtical As New FIN_Artical(iID, m_DODUMENT.SKLADISTE_ID)
-            ' Rows.Add() puts the row in the table at once. The columns are filled afterwards, so
-            ' an exception partway removes the partly filled row from the table again.
-            oROW = m_ds_Stavke.Rows.Add()
+            Dim oROW As DataRow
+            ' The row is added to the table only after its columns are filled, so an exception
+            ' partway leaves no partly filled row in the table.
+            oROW = m_ds_Stavke.NewRow()
 
             oROW("NAZIV") = oArtical.NAZIV
             oROW("OPIS") = oArtical.NAZIV
@@ -59,11 +59,9 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
 
             oROW("DELETED") = False
             oROW("DELETE") = "BRIŠI"
+            m_ds_Stavke.Rows.Add(oROW)
 
         Catch ex As Exception
-            If oROW IsNot Nothing Then
-                m_ds_Stavke.Rows.Remove(oROW)
-            End If
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub

@@ -215,13 +215,9 @@ Partial Public Class frm_Report
                         If oFrm.ShowDialog = DialogResult.OK Then
                             oRepParms.Add(New ReportParameter("EUR_TECAJ", oFrm.CHOSED_VALUE, True))
                             If oBill.BL_EUR_TECAJ <> oFrm.CHOSED_VALUE Then
-                                Try
-                                    ' A failed save of the new rate aborts the print and is shown.
-                                    oBill.BL_EUR_TECAJ = oFrm.CHOSED_VALUE
-                                    oBill.UpdateTecaj()
-                                Catch ex As Exception
-                                    Throw
-                                End Try
+                                ' A failed save of the new rate aborts the print and is shown.
+                                oBill.BL_EUR_TECAJ = oFrm.CHOSED_VALUE
+                                oBill.UpdateTecaj()
                             End If
                         Else
                             ' Cancelling the rate dialog aborts the whole print before any parameters

@@ -299,12 +299,8 @@ Partial Public Class frm_Report
                             ' print is aborted and the error is shown.
                             parameters.Add(New Microsoft.Reporting.WinForms.ReportParameter("EUR_TECAJ", frmVal.CHOSED_VALUE, True))
                             If oBill.BL_EUR_TECAJ <> frmVal.CHOSED_VALUE Then
-                                Try
-                                    oBill.BL_EUR_TECAJ = frmVal.CHOSED_VALUE
-                                    oBill.UpdateTecaj()
-                                Catch ex As Exception
-                                    Throw
-                                End Try
+                                oBill.BL_EUR_TECAJ = frmVal.CHOSED_VALUE
+                                oBill.UpdateTecaj()
                             End If
                         Else
                             ' Cancelling the rate dialog aborts the print. The template and data

@@ -494,12 +494,8 @@ Partial Public Class frm_Report
                         ' A changed rate is written back to the offer. A save error aborts the
                         ' print and is shown.
                         If oPonuda.OFF_EUR_TECAJ <> frmV.CHOSED_VALUE Then
-                            Try
-                                oPonuda.OFF_EUR_TECAJ = frmV.CHOSED_VALUE
-                                oPonuda.UpdateTecaj()
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            oPonuda.OFF_EUR_TECAJ = frmV.CHOSED_VALUE
+                            oPonuda.UpdateTecaj()
                         End If
                     Else
                         Return False

@@ -236,12 +236,8 @@ Partial Public Class frm_Report
                         ' The rate is saved back only when it differs from the stored one. A failed
                         ' save aborts the print and its error is shown.
                         If oPonuda.OFF_EUR_TECAJ <> oTecaj.CHOSED_VALUE Then
-                            Try
-                                oPonuda.OFF_EUR_TECAJ = oTecaj.CHOSED_VALUE
-                                oPonuda.UpdateTecaj()
-                            Catch ex As Exception
-                                Throw
-                            End Try
+                            oPonuda.OFF_EUR_TECAJ = oTecaj.CHOSED_VALUE
+                            oPonuda.UpdateTecaj()
                         End If
                     Else
                         Return False

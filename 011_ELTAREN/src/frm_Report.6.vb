@@ -333,13 +333,8 @@ Partial Public Class frm_Report
                             ' Only a changed rate is written back. A failure while storing it stops
                             ' the print, and its error is shown.
                             If oBill.BL_EUR_TECAJ <> myDialog.CHOSED_VALUE Then
-                                Try
-                                    oBill.BL_EUR_TECAJ = myDialog.CHOSED_VALUE
-                                    oBill.UpdateTecaj()
-
-                                Catch ex As Exception
-                                    Throw
-                                End Try
+                                oBill.BL_EUR_TECAJ = myDialog.CHOSED_VALUE
+                                oBill.UpdateTecaj()
 
                             End If
                         Else

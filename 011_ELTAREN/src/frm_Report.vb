@@ -290,10 +290,6 @@ Partial Public Class frm_Report
             End If
 
             myReport.DisplayName = "ISKAZNICA"
-            If G_POSTAVKE_MEMBERSHIP.CARD_TEMPLATE_PATH = "" Then
-                myReport.ReportEmbeddedResource = sRepPath
-                myReport.ReportEmbeddedResource = sRepPath
-            End If
 
             Dim repDS As New ReportDataSource
             repDS.Name = "dtIskaznice" ' Name of Dataset 

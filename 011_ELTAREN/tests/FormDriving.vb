@@ -65,6 +65,28 @@ Public Module FormDriving
         Return lDone.Count
     End Function
 
+    ''' <summary>
+    ''' For a form that loads as it opens (WhileOpen sees it at once): the answer runs once bReady says so (checked
+    ''' every 100 ms, at most ~20 s later), from a timer of its own. An answer that fails closes its form.
+    ''' </summary>
+    Public Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
+        Return Sub(f As T)
+                   Dim iTicks As Integer = 0
+                   Dim oWait As New Timer With {.Interval = 100}
+                   AddHandler oWait.Tick, Sub()
+                                              iTicks += 1
+                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
+                                              oWait.Dispose()
+                                              Try
+                                                  oAnswer(f)
+                                              Catch ex As Exception
+                                                  f.Close()
+                                              End Try
+                                          End Sub
+                   oWait.Start()
+               End Sub
+    End Function
+
     ''' <summary>While a failed answer's form closes, MessagesOf answers every box OK.</summary>
     Private m_bAcceptAll As Boolean
 

@@ -19,25 +19,6 @@ Public Class ProductionOperationsTests
         varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
     End Sub
 
-    ''' <summary>For a form that loads as it opens: the answer runs once bReady says so (at most ~20 s later).</summary>
-    Private Shared Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
-        Return Sub(f As T)
-                   Dim iTicks As Integer = 0
-                   Dim oWait As New Timer With {.Interval = 100}
-                   AddHandler oWait.Tick, Sub()
-                                              iTicks += 1
-                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
-                                              oWait.Dispose()
-                                              Try
-                                                  oAnswer(f)
-                                              Catch ex As Exception
-                                                  f.Close()
-                                              End Try
-                                          End Sub
-                   oWait.Start()
-               End Sub
-    End Function
-
     Private Shared Function Listed(ByVal f As Form) As Boolean
         Return Ctl(Of UltraGrid)(f, "grdItems").Rows.Count > 0
     End Function

@@ -321,21 +321,6 @@ Public Class ReservationMoreTests
         End Using
     End Sub
 
-    ''' <summary>Runs oAnswer for a form once bReady holds for it (checked every 100 ms, at most ~20 s), from a timer of its own.</summary>
-    Private Shared Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
-        Return Sub(f As T)
-                   Dim iTicks As Integer = 0
-                   Dim oWait As New Timer With {.Interval = 100}
-                   AddHandler oWait.Tick, Sub()
-                                              iTicks += 1
-                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
-                                              oWait.Dispose()
-                                              oAnswer(f)
-                                          End Sub
-                   oWait.Start()
-               End Sub
-    End Function
-
     ''' <summary>Picks the first article the article list finds for sFind.</summary>
     Private Shared Sub PickArticle(ByVal f As Form, ByVal sFind As String)
         C(f, "txtFind").Text = sFind

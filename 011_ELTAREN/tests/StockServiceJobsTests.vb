@@ -189,28 +189,6 @@ Public Class StockServiceJobsTests
     End Sub
 
     ''' <summary>
-    ''' For a form that loads as it opens (WhileOpen sees it at once): the answer runs once bReady says so, from a
-    ''' timer of its own (at most ~20 s later).
-    ''' </summary>
-    Private Shared Function WhenReady(Of T As Form)(ByVal bReady As Func(Of T, Boolean), ByVal oAnswer As Action(Of T)) As Action(Of T)
-        Return Sub(f As T)
-                   Dim iTicks As Integer = 0
-                   Dim oWait As New Timer With {.Interval = 100}
-                   AddHandler oWait.Tick, Sub()
-                                              iTicks += 1
-                                              If Not bReady(f) AndAlso iTicks < 200 Then Exit Sub
-                                              oWait.Dispose()
-                                              Try
-                                                  oAnswer(f)
-                                              Catch ex As Exception
-                                                  f.Close()
-                                              End Try
-                                          End Sub
-                   oWait.Start()
-               End Sub
-    End Function
-
-    ''' <summary>
     ''' A new service order from a service module's main window as the launcher opens it (its New page, the module's
     ''' own settings not loaded before: varConfig_FISKALIZACIJA Nothing): partner, type, status, worker and unit as the
     ''' pickers set them, oType typing the card's own fields; Add puts in two lines (2 and 1 of two articles of the
