@@ -93,7 +93,7 @@ Partial Class frm_SER_OperacijeList_view2
                 End If
             End If
             Call SetFilter()
-            Dim frm As New frm_BASE_DB_Get
+            Using frm As New frm_BASE_DB_Get
             frm.SetAction(GET_DATA_ACTION.GetSER_SERVICES_FOR_OPERATION_FAKE, m_Filter)
             frm.ShowDialog()
             ' On failure, the previous result stays in the grid and only the error text is shown.
@@ -124,7 +124,7 @@ Partial Class frm_SER_OperacijeList_view2
             Else
                 MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
-            frm.Dispose()
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -171,7 +171,7 @@ Partial Class frm_SER_OperacijeList_view2
 
     Private Sub btnListComp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListComp.Click
         Try
-            Dim frm As New frm_BASE_CompanyList(1, True, False)
+            Using frm As New frm_BASE_CompanyList(1, True, False)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' A cancelled picker or an ID of 0 keeps the previous customer filter.
                 If frm.CHOSED_COMPANY_ID > 0 Then
@@ -180,6 +180,7 @@ Partial Class frm_SER_OperacijeList_view2
                     m_Filter.CompanyID = frm.CHOSED_COMPANY_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -187,7 +188,7 @@ Partial Class frm_SER_OperacijeList_view2
 
     Private Sub btnListUsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListUsers.Click
         Try
-            Dim frm As New frm_BASE_UserList_1(True, True, False)
+            Using frm As New frm_BASE_UserList_1(True, True, False)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Only a positive user ID replaces the assigned-user filter.
                 If frm.CHOSED_USER_ID > 0 Then
@@ -196,6 +197,7 @@ Partial Class frm_SER_OperacijeList_view2
                     lblUserAssign.Text = m_Filter.Korisnik
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -241,7 +243,7 @@ Partial Class frm_SER_OperacijeList_view2
 
     Private Sub btnListStatusi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListStatusi.Click
         Try
-            Dim frm As New frm_SER_StatusLista(True, True, False)
+            Using frm As New frm_SER_StatusLista(True, True, False)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Only a positive status ID replaces the status filter.
                 If frm.CHOSED_ID > 0 Then
@@ -250,6 +252,7 @@ Partial Class frm_SER_OperacijeList_view2
                     m_Filter.STATUS_ID = frm.CHOSED_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -364,7 +367,7 @@ Partial Class frm_SER_OperacijeList_view2
 
     Private Sub btnListVrste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListVrste.Click
         Try
-            Dim frm As New frm_SER_VrstaLista_ORG(True, True)
+            Using frm As New frm_SER_VrstaLista_ORG(True, True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Only a positive type ID replaces the type filter.
                 If frm.CHOSED_ID > 0 Then
@@ -373,6 +376,7 @@ Partial Class frm_SER_OperacijeList_view2
                     m_Filter.VRSTA_ID = frm.CHOSED_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -395,7 +399,7 @@ Partial Class frm_SER_OperacijeList_view2
                 Dim d As Date = GetValue(e.Row, "SNO_DATE_PLAN_FINISHED")
                 Dim bHitno As Boolean = GetValue(e.Row, "SNO_HITNO")
                 If Not d.Equals(Date.MinValue) Then
-                    If d < Now And Not GetValue(e.Row, "SNS_IS_FINAL") Then
+                    If d < Now And Not GetValue(e.Row, "SNS_IS_FINAL") And e.Row.Band.Columns.Exists("StatusIco") Then
                         e.Row.Cells("StatusIco").Value = My.Resources.LGH_RED
                     End If
                 End If
@@ -421,7 +425,7 @@ Partial Class frm_SER_OperacijeList_view2
         Try
             ' A fresh filter is passed, so the vehicle picker does not receive this screen's
             ' filter.
-            Dim frm As New frm_SER_VozilaLista(New BASE_FILTER, True)
+            Using frm As New frm_SER_VozilaLista(New BASE_FILTER, True)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If frm.CHOSED_ID > 0 Then
                     Dim v As New cls_Vozilo(frm.CHOSED_ID)
@@ -436,6 +440,7 @@ Partial Class frm_SER_OperacijeList_view2
                     m_Filter.VoziloID = frm.CHOSED_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
