@@ -20,8 +20,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                 Exit Sub
             End If
 
-            Dim frm As frm_BASE_ChoseFORM
-            frm = New frm_BASE_ChoseFORM(True)
+            Using frm As New frm_BASE_ChoseFORM(True)
             frm.ADD_OPTION(2, "Uvoz artikala iz produx datoteke", 0)
             frm.ADD_OPTION(100, "Odustani", 0)
 
@@ -67,10 +66,10 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         For i As Integer = 0 To dokument.dtStavke.Rows.Count - 1
                             ' Each item has its own Try, so a failing item shows its message and
                             ' the loop goes on to the next one. The row is added before its fields
-                            ' are filled, so it stays in the table with whatever was set before
-                            ' the error.
+                            ' are filled, so the Catch removes it again when an error comes
+                            ' partway.
+                            Dim RowNew As DataRow = Nothing
                             Try
-                                Dim RowNew As DataRow
 
                                 RowNew = m_dtDataSource.Rows.Add
                                 RowNew("ID") = 0
@@ -128,6 +127,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                                 End If
 
                             Catch ex As Exception
+                                If RowNew IsNot Nothing Then m_dtDataSource.Rows.Remove(RowNew)
                                 SHOW_EXCEPTION_MESSAGE(ex.Message)
                             End Try
                         Next i
@@ -141,6 +141,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                     frmItemGRID.Dispose()
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
