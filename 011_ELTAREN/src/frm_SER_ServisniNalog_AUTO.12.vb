@@ -93,18 +93,19 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                                         Dim Extenzija As String = FIle.Extension
                                         Dim Ime As String = Naziv.Substring(0, Naziv.Length - Extenzija.Length)
                                         s_LOCAL_FILE_PATH = s_PATH & "\" & Naziv
-                                        ' This message only informs the user. The copy on the next
-                                        ' line still runs against the same path.
+                                        ' An existing file is kept: nothing is copied over it and no
+                                        ' second record is written.
                                         If IO.File.Exists(s_LOCAL_FILE_PATH) = True Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            Exit Sub
                                         End If
 
                                         Dim Copied = CopyFile(lPredlozak.PATH, s_LOCAL_FILE_PATH)
                                         ' Code 1 is the only success result. On failure the
-                                        ' message is shown, but the evidence record below is still
-                                        ' inserted with the target path.
+                                        ' message is shown and no evidence record is inserted.
                                         If Copied.iCodeID <> 1 Then
                                             MessageBox.Show(Copied.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            Exit Sub
                                         End If
                                     End If
                                     ' A record is written when either the type or the kind is set,
