@@ -25,7 +25,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
     ''' <summary>
     ''' Runs when the article list raises ArticleChosed and can also be called directly.
     ''' Description, price and discount are optional and passed to SetRow as given. Errors are
-    ''' swallowed without a message.
+    ''' shown in a message.
     ''' </summary>
     Public Sub AddArticle(iID As Integer, dCount As Double, Optional sOpis As String = "", Optional dVPC As Double = 0, Optional dDISCOUNT As Double = 0) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -43,6 +43,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             grdStavke.Focus()
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
