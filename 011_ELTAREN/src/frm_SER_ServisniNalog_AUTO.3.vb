@@ -34,9 +34,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             Dim i As Integer
             For i = 0 To oNalog.dtArticals.Rows.Count - 1
                 ' Each row has its own Try, so one failing row shows a message and the loop goes
-                ' on. The row added before the failure stays in the table with only some columns
-                ' filled.
+                ' on. The row added before the failure is taken out of the table again.
                 Try
+                    drNew = Nothing
                     drNew = m_dtDataSource.Rows.Add()
 
                     ' ID 0 marks the row as new, so it is not tied to the source order's line.
@@ -64,6 +64,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                     drNew("DELETE") = "BRIŠI"
 
                 Catch ex As Exception
+                    If drNew IsNot Nothing Then
+                        m_dtDataSource.Rows.Remove(drNew)
+                    End If
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
@@ -106,6 +109,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             Dim i As Integer
             For i = 0 To oSO.dtArticals.Rows.Count - 1
                 Try
+                    drNew = Nothing
                     drNew = m_dtDataSource.Rows.Add()
 
                     drNew("ID") = 0
@@ -162,6 +166,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
 
                 Catch ex As Exception
+                    If drNew IsNot Nothing Then
+                        m_dtDataSource.Rows.Remove(drNew)
+                    End If
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
@@ -202,6 +209,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             Dim i As Integer
             For i = 0 To oOffer.dtArticals.Rows.Count - 1
                 Try
+                    drNew = Nothing
                     drNew = m_dtDataSource.Rows.Add()
 
                     drNew("ID") = 0
@@ -251,6 +259,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                     End If
                 Catch ex As Exception
+                    If drNew IsNot Nothing Then
+                        m_dtDataSource.Rows.Remove(drNew)
+                    End If
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
