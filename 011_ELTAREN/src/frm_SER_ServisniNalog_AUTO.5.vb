@@ -137,10 +137,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                 End If
 
                 If oArticle.ART_ASK_ADDITIONAL_DATA Then
-                    Dim dr As New frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
+                    Using dr As New frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
                     If dr.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = dr.CHOSED_VALUE.Trim
                     End If
+                    End Using
                 End If
 
                 oRow.Cells("DELETED").Value = False
