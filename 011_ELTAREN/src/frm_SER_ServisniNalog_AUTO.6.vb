@@ -103,6 +103,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                 End If
             End If
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
