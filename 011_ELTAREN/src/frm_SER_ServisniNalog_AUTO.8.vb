@@ -90,10 +90,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
         Try
             If G_Postavke_DB.SER_VOZILA_PATH.Trim <> "" Then
                 Dim sFile As String = G_Postavke_DB.SER_VOZILA_PATH + "/" + m_Nalog.VOZILO_ID.ToString + "/SN_" + m_Nalog.DATE_PRIJEM.ToString("_yyyy_MM_dd") + ".pdf"
-                If System.IO.File.Exists(sFile) Then
-                    btnSaveSN.Appearance.Image = My.Resources.LGH_GREEN
+                Dim imgSaved As System.Drawing.Image = If(System.IO.File.Exists(sFile), My.Resources.LGH_GREEN, My.Resources.LGH_RED)
+                If btnSaveSN.InvokeRequired Then
+                    btnSaveSN.Invoke(New Windows.Forms.MethodInvoker(Sub() btnSaveSN.Appearance.Image = imgSaved))
                 Else
-                    btnSaveSN.Appearance.Image = My.Resources.LGH_RED
+                    btnSaveSN.Appearance.Image = imgSaved
                 End If
             End If
         Catch ex As Exception
@@ -103,7 +104,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
     End Sub
     ''' <summary>
     ''' Writes the order PDF into a subfolder named after VOZILO_ID. Nothing happens without a
-    ''' linked vehicle or a configured path, and every error is swallowed.
+    ''' linked vehicle or a configured path. An error is passed on to RunWorkerCompleted, which
+    ''' shows it.
     ''' </summary>
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
         Try
@@ -131,11 +133,13 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             Dim m_PrintReport_ As New BASE_PrintReport
                             m_PrintReport.Save(LRS, 1, DIR, False)
                         End If
+                        FRM_Report.Dispose()
+                        LRS.Dispose()
                     End If
                 End If
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     ''' <summary>
@@ -154,8 +158,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             txtOpisKvara.Text = txtOpisKvara.Text & vbNewLine & FRM_LIST_RADNJE.CHOSED_OPIS
                             txtOpisKvara.Text = txtOpisKvara.Text.Trim
                         End If
-                        FRM_LIST_RADNJE.Dispose()
                     End If
+                    FRM_LIST_RADNJE.Dispose()
                 Else
                     ' Mode 2: the list opens in non-choosing mode and its result is ignored.
                     Dim FRM_LIST_RADNJE As New frm_ITEM_LIST(False, 51, True, 850, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
@@ -175,6 +179,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         txtOpisKvara.Text = txtOpisKvara.Text & vbNewLine & m_FRM_LIST_RADNJE.CHOSED_NAME
                     End If
                 End If
+                m_FRM_LIST_RADNJE.Dispose()
             Catch ex As Exception
                 SHOW_EXCEPTION_MESSAGE(ex.Message)
             End Try
@@ -189,10 +194,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
     End Sub
     ''' <summary>
     ''' Assigning a new worker to the WithEvents field moves the Handles bindings onto it, so DoWork
-    ''' and RunWorkerCompleted still fire.
+    ''' and RunWorkerCompleted still fire. A click during a running save is ignored.
     ''' </summary>
     Private Sub btnSaveSN_Click(sender As Object, e As EventArgs) Handles btnSaveSN.Click
         Try
+            If bwFileSave IsNot Nothing AndAlso bwFileSave.IsBusy Then Exit Sub
             bwFileSave = New System.ComponentModel.BackgroundWorker()
             bwFileSave.RunWorkerAsync()
 
@@ -204,6 +210,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
     ''' Refreshes the saved marker after each save attempt, whether or not a file was written.
     ''' </summary>
     Private Sub bwFileSave_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwFileSave.RunWorkerCompleted
+        If e.Error IsNot Nothing Then SHOW_EXCEPTION_MESSAGE(e.Error.Message)
         SetIfSN_SavedThread()
     End Sub
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
@@ -231,6 +238,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                     ' without adding a row.
                     If ArticalAlreadyExists(FRM.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = DialogResult.No Then
+                            FRM.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -284,8 +292,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
 
                     Me.ActiveControl = grdStavke
-                    FRM.Dispose()
                 End If
+                FRM.Dispose()
             ElseIf m_SKLADISTE_TIP = 1 Then
                 Dim FRM As New frm_SER_NALOG_ITEM_VPC(m_Nalog, sSEARCH_MODEL_CODE)
                 FRM.SetMode(3)
@@ -294,6 +302,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                     If ArticalAlreadyExists(FRM.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = DialogResult.No Then
+                            FRM.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -336,8 +345,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                     ROW.Item("SNA_IS_DODATNO") = FRM.m_Imput_SN.IS_DODATNO
 
                     Me.ActiveControl = grdStavke
-                    FRM.Dispose()
                 End If
+                FRM.Dispose()
             ElseIf m_SKLADISTE_TIP = 0 Then
                 ' With no warehouse type, nothing is added. If the settings are changed, the type
                 ' is read again, and the user must press Add once more.
@@ -401,7 +410,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                             ROW.Cells("MPC").Value = FRM.m_Imput_SN.MPC
                             ROW.Cells("MPC_RABAT").Value = FRM.m_Imput_SN.MPC_WITH_DISCOUNT
-                            ROW.Cells("TOTAL_MPC").Value = FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT
+                            ROW.Cells("TOTAL_MPC").Value = RoundDecimal(FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT, 2)
 
                             ROW.Cells("PRICE").Value = FRM.m_Imput_SN.PRICE
                             ROW.Cells("PRICE_RABAT").Value = FRM.m_Imput_SN.PRICE * (1 - FRM.m_Imput_SN.DISCOUNT / 100)
@@ -414,10 +423,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             ROW.Cells("USER_ASIGNED_ID").Value = FRM.m_Imput_SN.USER_ID
                             ROW.Cells("USER_ASIGNED").Value = FRM.m_Imput_SN.USER
                             ROW.Cells("SNA_IS_DODATNO").Value = FRM.m_Imput_SN.IS_DODATNO
+                            ROW.Cells("IS_USLUGA").Value = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
 
                             Me.ActiveControl = grdStavke
-                            FRM.Dispose()
                         End If
+                        FRM.Dispose()
                     ElseIf m_SKLADISTE_TIP = 1 Then
                         Dim FRM As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
                         FRM.LoadData(NalogItem)
@@ -444,7 +454,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                             ROW.Cells("MPC").Value = FRM.m_Imput_SN.MPC
                             ROW.Cells("MPC_RABAT").Value = FRM.m_Imput_SN.MPC_WITH_DISCOUNT
-                            ROW.Cells("TOTAL_MPC").Value = FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT
+                            ROW.Cells("TOTAL_MPC").Value = RoundDecimal(FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT, 2)
 
                             ROW.Cells("PRICE").Value = FRM.m_Imput_SN.PRICE
                             ROW.Cells("PRICE_RABAT").Value = FRM.m_Imput_SN.PRICE * (1 - FRM.m_Imput_SN.DISCOUNT / 100)
@@ -455,10 +465,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             ROW.Cells("USER_ASIGNED_ID").Value = FRM.m_Imput_SN.USER_ID
                             ROW.Cells("USER_ASIGNED").Value = FRM.m_Imput_SN.USER
                             ROW.Cells("SNA_IS_DODATNO").Value = FRM.m_Imput_SN.IS_DODATNO
+                            ROW.Cells("IS_USLUGA").Value = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
                             Me.ActiveControl = grdStavke
-                            FRM.Dispose()
 
                         End If
+                        FRM.Dispose()
                     End If
                 End If
             End If
@@ -482,8 +493,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             m_dlgCHOSE_DELETE_OPTION.ADD_OPTION(2, "Brisanje svih stavki", 0)
             m_dlgCHOSE_DELETE_OPTION.ADD_OPTION(3, "Odustani", 0)
             If m_dlgCHOSE_DELETE_OPTION.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If m_dlgCHOSE_DELETE_OPTION.OptionChosed = 3 Then Exit Sub
-                If m_mode = 2 Then Exit Sub
+                If m_dlgCHOSE_DELETE_OPTION.OptionChosed = 3 Then m_dlgCHOSE_DELETE_OPTION.Dispose() : Exit Sub
+                If m_mode = 2 Then m_dlgCHOSE_DELETE_OPTION.Dispose() : Exit Sub
 
                 If m_dlgCHOSE_DELETE_OPTION.OptionChosed = 1 Then
                     If grdStavke.ActiveRow IsNot Nothing Then
@@ -510,6 +521,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                 End If
             End If
+            m_dlgCHOSE_DELETE_OPTION.Dispose()
 
 
         Catch ex As Exception
