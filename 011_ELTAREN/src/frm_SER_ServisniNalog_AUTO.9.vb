@@ -151,6 +151,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                 If sPath <> "" Then
                     Dim frmD As New frm_Base_DocumentLista(sPath, True, True)
                     frmD.ShowDialog()
+                    frmD.Dispose()
                     ' After the document list closes, files are recounted in the background
                     ' because the user may have added or removed some.
                     CheckFiles()
