@@ -68,12 +68,13 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                         .Cells("USER_ASIGNED_ID").Value = frm.m_Imput_SN.USER_ID
                         .Cells("USER_ASIGNED").Value = frm.m_Imput_SN.USER
                         .Cells("SNA_IS_DODATNO").Value = frm.m_Imput_SN.IS_DODATNO
+                        .Cells("IS_USLUGA").Value = frm.m_Imput_SN.ARTICAL_IS_USLUGA
                     End With
                     ' Focus is returned to the grid so the user can keep working in the edited
                     ' row.
                     Me.ActiveControl = grdStavke
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             ElseIf m_SKLADISTE_TIP = ENUM_RM_MAGACIN_TIP.VPC Then
                 Dim frm As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
                 frm.LoadData(artItem)
@@ -106,10 +107,11 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                         .Cells("USER_ASIGNED_ID").Value = frm.m_Imput_SN.USER_ID
                         .Cells("USER_ASIGNED").Value = frm.m_Imput_SN.USER
                         .Cells("SNA_IS_DODATNO").Value = frm.m_Imput_SN.IS_DODATNO
+                        .Cells("IS_USLUGA").Value = frm.m_Imput_SN.ARTICAL_IS_USLUGA
                     End With
                     Me.ActiveControl = grdStavke
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
