@@ -54,6 +54,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                 ' already exists, nothing is printed or shown.
                                 If IO.File.Exists(path & "\" & FRMreport.rptViewer.LocalReport.DisplayName & ".pdf") Then
                                     MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    FRMreport.Dispose()
                                     Exit Sub
                                 End If
                                 cpr.PrintReport(FRMreport.rptViewer.LocalReport, 0, path, "")
@@ -78,12 +79,14 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                         file_ID = path & "\" & fileName
                                         If IO.File.Exists(file_ID) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            Exit Sub
                                         End If
                                         ' iCodeID 1 means the copy succeeded. Any other code shows
                                         ' sMessage.
                                         Dim Res As ResultStruct = CopyFile(Predlozak.PATH, file_ID)
                                         If Res.iCodeID <> 1 Then
                                             MessageBox.Show(Res.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            Exit Sub
                                         End If
                                     End If
 
@@ -110,6 +113,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                         psi.WindowStyle = ProcessWindowStyle.Normal
                                         p.StartInfo = psi
                                         p.Start()
+                                        p.Dispose()
                                     End If
                                 Else
                                     ' An empty document path blocks template copies and offers the
