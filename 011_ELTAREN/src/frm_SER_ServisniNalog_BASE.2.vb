@@ -7,7 +7,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
     ''' <summary>
     ''' Runs when the article list raises ArticleChosed. Each choice adds exactly one new item row
-    ''' carrying the chosen count. Any exception stops the remaining steps without a message.
+    ''' carrying the chosen count. Any exception stops the remaining steps and is shown in a message.
     ''' </summary>
     Public Sub AddArticle(iID As Integer, dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -31,7 +31,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             grdStavke.Focus()
 
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -189,7 +189,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
         Try
 
-            DRATATO.mod_Language.SetControlStaticText(statFIN_PONUDA, " FIN_PONUDA", True)
+            DRATATO.mod_Language.SetControlStaticText(statFIN_PONUDA, "FIN_PONUDA", True)
             DRATATO.mod_Language.SetControlStaticText(statFIN_RACUN, "FIN_RACUN", True)
             DRATATO.mod_Language.SetControlStaticText(statSER_DATE_BUY, "SER_DATE_BUY", True)
             DRATATO.mod_Language.SetControlStaticText(statSER_DATE_PRIJEM, "SER_DATE_PRIJEM", True)
