@@ -162,13 +162,14 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                             ' Any non-zero ODSTUPANJE fails here, negative values included.
                             If Not GetValue(dt.Rows(x), "ODSTUPANJE") = 0 Then
                                 bReturn = False
-                                Exit Try
+                                Exit For
                             End If
                         Next
                     Else
-                        ' A failed lookup shows its error but leaves bReturn True, so the status
-                        ' change is not blocked.
+                        ' A failed lookup shows its error and sets bReturn False, so the status
+                        ' change is blocked.
                         MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        bReturn = False
                     End If
 
                     frm.Dispose()
@@ -187,20 +188,21 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                             ' Unlike the released check, only a positive ODSTUPANJE fails here.
                             If GetValue(dt.Rows(x), "ODSTUPANJE") > 0 Then
                                 bReturn = False
-                                Exit Try
+                                Exit For
                             End If
                         Next
                     Else
                         MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        bReturn = False
                     End If
 
                     frm.Dispose()
                 End If
             End If
         Catch ex As Exception
-            ' After an exception the result stays whatever bReturn held, True unless a row had
-            ' already failed.
+            ' An exception counts as a failed check, so the order is not closed.
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            bReturn = False
         End Try
         Return bReturn
     End Function
@@ -215,6 +217,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
         lblNalogType.Text = ""
         lblNalogStatus.Text = ""
         lblNalogType.Text = ""
+        lblUserAssigned.Text = ""
 
     End Sub
 
