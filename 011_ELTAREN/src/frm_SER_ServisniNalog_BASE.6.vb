@@ -64,10 +64,11 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                 If oArticle.ART_ASK_ADDITIONAL_DATA Then
 
 
-                    Dim oFrm As New DRATATO.frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
+                    Using oFrm As New DRATATO.frm_HELP_EditTxt_ORIG(oRow.Cells("OPIS").Value, True, "Unesite dodatni opis za artikal!", 500, False, True, True)
                     If oFrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = oFrm.CHOSED_VALUE.Trim
                     End If
+                    End Using
                 End If
 
                 oRow.Cells("DELETED").Value = False
@@ -422,6 +423,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
