@@ -122,7 +122,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
             GridSettingsColumns(grdStavke, "TOTAL_MPC", "Iznos+PDV", 100, 10, Infragistics.Win.HAlign.Right, "#,##0.00")
             grdStavke.DisplayLayout.Override.SummaryFooterCaptionVisible = DefaultableBoolean.False
-            grdStavke.DisplayLayout.Override.SummaryDisplayArea = SummaryDisplayAreas.InGroupByRows
+            grdStavke.DisplayLayout.Override.SummaryDisplayArea = SummaryDisplayAreas.Bottom
 
             ' The Exists check keeps a repeated call from adding a second summary under the same
             ' key. On later calls the existing summaries are left as they are.
