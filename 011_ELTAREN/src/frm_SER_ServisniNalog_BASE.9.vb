@@ -93,8 +93,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                             Me.txtOpisKvara.Text = Me.txtOpisKvara.Text & Chr(13) & Chr(10) & frm.CHOSED_OPIS
                             Me.txtOpisKvara.Text = Me.txtOpisKvara.Text.Trim
                         End If
-                        frm.Dispose()
                     End If
+                    frm.Dispose()
                 Else
                     Dim frm As New frm_ITEM_LIST(False, 51, True, 850, enSourceListOption.NALOZI, 0, False, False, Nothing, Nothing, "", False, "", False, False)
                     frm.ShowDialog()
@@ -231,6 +231,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                 If m_Path <> "" Then
                     Dim m_trf As New frm_Base_DocumentLista(m_Path, True, True, False)
                     m_trf.ShowDialog()
+                    m_trf.Dispose()
                     Me.CheckFiles()
                 End If
             Else
@@ -322,6 +323,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     ' added several times without asking.
                     If ArticalAlreadyExists(frmLogin.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                            frmLogin.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -374,8 +376,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     Me.grdStavke.Rows(Me.grdStavke.Rows.Count - 1).Activate()
                     Me.grdStavke.ActiveRowScrollRegion.FirstRow = Me.grdStavke.ActiveRow
                     Me.ActiveControl = Me.grdStavke
-                    frmLogin.Dispose()
                 End If
+                frmLogin.Dispose()
 
             ElseIf Me.m_SKLADISTE_TIP = 1 Then
                 Dim frmLogin As New frm_SER_NALOG_ITEM_VPC(Me.m_Nalog, "")
@@ -385,6 +387,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                 If frmLogin.ISChanged Then
                     If ArticalAlreadyExists(frmLogin.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                            frmLogin.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -420,8 +423,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     ROW.Item("SNA_IS_DODATNO") = frmLogin.m_Imput_SN.IS_DODATNO
 
                     Me.ActiveControl = Me.grdStavke
-                    frmLogin.Dispose()
                 End If
+                frmLogin.Dispose()
 
             ElseIf Me.m_SKLADISTE_TIP = 0 Then
                 If MessageBox.Show("Nije postavljeno skladište za servis. Želite li postaviti potrebnu opciju?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
