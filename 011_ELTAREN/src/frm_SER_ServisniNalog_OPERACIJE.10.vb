@@ -245,10 +245,11 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
               .Cells("USER_ASIGNED_ID").Value = dialog.m_Imput_SN.USER_ID
               .Cells("USER_ASIGNED").Value = dialog.m_Imput_SN.USER
               .Cells("SNA_IS_DODATNO").Value = dialog.m_Imput_SN.IS_DODATNO
+              .Cells("IS_USLUGA").Value = dialog.m_Imput_SN.ARTICAL_IS_USLUGA
               Me.ActiveControl = grdStavke
             End With
-            dialog.Dispose()
           End If
+          dialog.Dispose()
         ElseIf m_SKLADISTE_TIP = 1 Then
           Dim dialog As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
           dialog.LoadData(i_SN)
@@ -270,7 +271,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
               .Cells("DELETE").Value = "BRIŠI"
               .Cells("MPC").Value = dialog.m_Imput_SN.MPC
               .Cells("MPC_RABAT").Value = dialog.m_Imput_SN.MPC_WITH_DISCOUNT
-                            .Cells("TOTAL_MPC").Value = dialog.m_Imput_SN.MPC_WITH_DISCOUNT * dialog.m_Imput_SN.COUNT
+                            .Cells("TOTAL_MPC").Value = mod_Functions.RoundDecimal(dialog.m_Imput_SN.MPC_WITH_DISCOUNT * dialog.m_Imput_SN.COUNT, 2)
 
               .Cells("PRICE").Value = dialog.m_Imput_SN.PRICE
                             .Cells("PRICE_RABAT").Value = dialog.m_Imput_SN.PRICE * (1 - dialog.m_Imput_SN.DISCOUNT / 100)
@@ -280,10 +281,11 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
               .Cells("USER_ASIGNED_ID").Value = dialog.m_Imput_SN.USER_ID
               .Cells("USER_ASIGNED").Value = dialog.m_Imput_SN.USER
               .Cells("SNA_IS_DODATNO").Value = dialog.m_Imput_SN.IS_DODATNO
+              .Cells("IS_USLUGA").Value = dialog.m_Imput_SN.ARTICAL_IS_USLUGA
               Me.ActiveControl = grdStavke
             End With
-            dialog.Dispose()
           End If
+          dialog.Dispose()
         End If
 
       End If
