@@ -15,7 +15,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
     Private Sub btnAkcije_Click(sender As System.Object, e As System.EventArgs) Handles btnAkcije.Click
         Try
 
-            Dim options As New frm_BASE_ChoseFORM(True)
+            Using options As New frm_BASE_ChoseFORM(True)
             options.StartPosition = FormStartPosition.Manual
             ' Puts the menu's right edge at the cursor, so it opens to the left of the button.
             options.Location = New Point(Cursor.Position.X - options.Width, Cursor.Position.Y)
@@ -71,7 +71,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                                 Dim mod_Print As New BASE_PrintReport()
                                 ' An existing file named like the report's DisplayName stops
                                 ' printing.
-                                If (System.IO.File.Exists(report.DisplayName)) Then
+                                If (System.IO.File.Exists(dir_Path & "\" & report.DisplayName & ".PDF")) Then
                                     MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Else
                                     mod_Print.PrintReport(report, mod_Print.bw_ADDITIONAL_PRINT, dir_Path, "")
@@ -94,16 +94,17 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                                         ' folder. For example, template C:\T\Ugovor.docx with
                                         ' folder D:\Nalozi\15 gives D:\Nalozi\15\Ugovor.docx.
                                         new_file = dir_Path & "\" & full_name
-                                        ' This warning does not stop the flow. The copy below
-                                        ' still runs, and its result code decides whether an error
-                                        ' is shown.
+                                        ' This warning stops the flow. A failed copy below shows
+                                        ' its error and stops the flow as well.
                                         If (File.Exists(new_file) = True) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            Exit Sub
                                         End If
 
                                         Dim copy_res As ResultStruct = mod_IO_Files.CopyFile(pred.PATH, new_file)
                                         If (copy_res.iCodeID <> 1) Then
                                             MessageBox.Show(copy_res.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            Exit Sub
                                         End If
 
                                     End If
@@ -308,6 +309,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                 End If
 
             End If
+            End Using
 
         Catch ex As Exception
             Call SHOW_EXCEPTION_MESSAGE(ex.Message)
