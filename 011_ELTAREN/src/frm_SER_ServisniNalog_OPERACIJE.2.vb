@@ -24,7 +24,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
     ''' <summary>
     ''' Runs when an article is picked in the article list. The article is added as a new grid row
-    ''' with the chosen count. Any error is swallowed, and no row is added past the failing step.
+    ''' with the chosen count. Any error is shown to the user, and no row is added past the failing step.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -40,6 +40,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             grdStavke.UpdateData()
             grdStavke.Focus()
         Catch ex As Exception
+            mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
 
         End Try
     End Sub
