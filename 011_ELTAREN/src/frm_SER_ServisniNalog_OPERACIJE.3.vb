@@ -31,10 +31,10 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             'PRODUCTS GRID
             For i As Integer = 0 To oNalog.dtArticals.Rows.Count - 1
                 Try
-                    ' Each row is added to the table before its columns are set, so a failing
-                    ' column leaves the row in the grid with only the columns set so far; the
-                    ' error is shown and the loop goes on with the next source row.
-                    Dim nRow As DataRow = m_dtDataSource.Rows.Add()
+                    ' Each row is filled before it is added to the table, so a failing column
+                    ' leaves no row in the grid; the error is shown and the loop goes on with
+                    ' the next source row.
+                    Dim nRow As DataRow = m_dtDataSource.NewRow()
                     ' ID 0 keeps the copied rows from carrying the source rows' IDs.
                     nRow("ID") = 0
                     nRow("NAZIV") = oNalog.dtArticals.Rows(i)("ART_NAZIV")
@@ -60,6 +60,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     nRow("DESCRIPTION_ADDITIONAL") = GetValue(oNalog.dtArticals.Rows(i), "SNA_ART_OPIS2")
                     nRow("DELETED") = False
                     nRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -140,7 +141,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             Dim nRow As DataRow
             For i As Integer = 0 To oSO.dtArticals.Rows.Count - 1
                 Try
-                    nRow = m_dtDataSource.Rows.Add()
+                    nRow = m_dtDataSource.NewRow()
                     nRow("ID") = 0
                     nRow("NAZIV") = oSO.dtArticals.Rows(i)("ART_NAZIV")
                     nRow("OPIS") = oSO.dtArticals.Rows(i)("SOA_ART_OPIS")
@@ -201,6 +202,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         nRow("TOTAL_MPC") = RoundDecimal(nRow("TOTAL_VPC") * (1 + (nRow("PDV") / 100)), 2)
 
                     End If
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -271,7 +273,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             Dim nRow As DataRow
             For i As Integer = 0 To oOffer.dtArticals.Rows.Count - 1
                 Try
-                    nRow = m_dtDataSource.Rows.Add()
+                    nRow = m_dtDataSource.NewRow()
                     nRow("ID") = 0
                     nRow("NAZIV") = oOffer.dtArticals.Rows(i)("ART_NAZIV")
                     nRow("OPIS") = oOffer.dtArticals.Rows(i)("OA_ART_OPIS")
@@ -331,6 +333,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         'TOTAL_MPC
                         nRow("TOTAL_MPC") = RoundDecimal(nRow("TOTAL_VPC") * (1 + (nRow("PDV") / 100)), 2)
                     End If
+                    m_dtDataSource.Rows.Add(nRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
