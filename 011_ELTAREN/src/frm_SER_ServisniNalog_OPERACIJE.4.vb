@@ -19,8 +19,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             Dim fr_Get As New DRATATO.frm_BASE_DB_Get
                             fr_Get.SetAction(ENUM_DB_ACTION.BASE_USR_GetByKEY, fr_Usr.CHOSED_VALUE.Trim)
                             fr_Get.ShowDialog()
-                            ' If the lookup itself fails, the error is shown but SetData stays
-                            ' True. The creator then stays as SetMode set it.
+                            ' If the lookup itself fails, the error is shown and SetData is
+                            ' False.
                             If fr_Get.isOK Then
                                 Dim Korisnik As BASE_User = fr_Get.ResObj
                                 ' The order of these checks decides the message. A bad code
@@ -38,6 +38,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                                 End If
                             Else
                                 MessageBox.Show(fr_Get.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                SetData = False
                             End If
                             fr_Get.Dispose()
                         Else
@@ -46,6 +47,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             ' before saving.
                             SetData = False
                         End If
+                        fr_Usr.Dispose()
                     Catch ex As Exception
                         SetData = False
                     End Try
@@ -77,6 +79,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
 
     End Function
@@ -185,7 +188,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
     ''' checked.
     ''' </summary>
     Private Function CAN_CLOSE_NALOG(bCheckRobaFactured As Boolean, bCheckRobaRelised As Boolean, bCHECK_ROBA_ON_PROLAZNO_SKLADISTE_FINAL_STATUS As Boolean) As Boolean
-        ' The result starts True. An exception or a failed lookup leaves it True, so neither of
+        ' The result starts True. An exception or a failed lookup sets it False, so either of
         ' them blocks closing.
         CAN_CLOSE_NALOG = True
 
@@ -203,12 +206,14 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         For i As Integer = 0 To dt.Rows.Count - 1
                             ' Any non-zero difference fails, whether it is above or below zero.
                             If Not GetValue(dt.Rows(i), "ODSTUPANJE") = 0 Then
+                                fr_Get.Dispose()
                                 Return False
                             End If
                         Next
 
                     Else
                         MessageBox.Show(fr_Get.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        CAN_CLOSE_NALOG = False
                     End If
                     fr_Get.Dispose()
                 ElseIf bCheckRobaFactured Then
@@ -222,12 +227,14 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         For i As Integer = 0 To dt.Rows.Count - 1
                             ' Unlike the released check, only a positive difference fails here.
                             If GetValue(dt.Rows(i), "ODSTUPANJE") > 0 Then
+                                fr_Get.Dispose()
                                 Return False
                             End If
                         Next
 
                     Else
                         MessageBox.Show(fr_Get.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        CAN_CLOSE_NALOG = False
                     End If
                     fr_Get.Dispose()
                 ElseIf bCHECK_ROBA_ON_PROLAZNO_SKLADISTE_FINAL_STATUS Then
@@ -253,6 +260,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            CAN_CLOSE_NALOG = False
         End Try
     End Function
 
@@ -264,6 +272,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
         lblNalogType.Text = ""
         lblNalogStatus.Text = ""
         lblNalogType.Text = ""
+        lblUserAssigned.Text = ""
     End Sub
 
     Public Sub SetPredefiniranePostavke()
