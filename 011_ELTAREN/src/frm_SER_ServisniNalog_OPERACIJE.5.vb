@@ -132,6 +132,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     If frmTXT.ShowDialog = Windows.Forms.DialogResult.OK Then
                         oRow.Cells("OPIS").Value = frmTXT.CHOSED_VALUE.Trim
                     End If
+                    frmTXT.Dispose()
                 End If
 
                 oRow.Cells("DELETED").Value = False
@@ -269,7 +270,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             ' The gross unit price is the booking price plus VAT. For example, 100
                             ' with a VAT of 25 gives 125.
                             row("MPC") = mod_Global.GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_PRICE") * (1 + (row("PDV") / 100))
-                            row("MPC_RABAT") = RoundDecimal(row("TOTAL_VPC") * (1 + (row("PDV") / 100)) * (1 - (row("RABAT") / 100)), 2)
+                            row("MPC_RABAT") = RoundDecimal(row("MPC") * (1 - (row("RABAT") / 100)), 2)
                             row("TOTAL_MPC") = RoundDecimal(row("QUANTITY") * row("MPC_RABAT"), 2)
                         Else
                             row("PRICE") = oart.PRICE
