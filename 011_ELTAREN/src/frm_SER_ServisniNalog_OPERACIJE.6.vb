@@ -113,7 +113,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -289,6 +289,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     m_Nalog.CONTACT_ID = Nothing
                 End If
             End If
+            FRM.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
