@@ -123,8 +123,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
         End Try
     End Sub
     ''' <summary>
-    ''' This runs on a worker thread. Every exception is swallowed here, so the worker always
-    ''' completes without an error and RunWorkerCompleted still calls CheckFiles.
+    ''' This runs on a worker thread. Exceptions are passed on to RunWorkerCompleted, which
+    ''' reports them and still calls CheckFiles.
     ''' </summary>
     Private Sub bwFileSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
         Try
@@ -146,10 +146,13 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             Dim clsPrint2 As New BASE_PrintReport
                             clsPrint.Save(Report, 1, sDIR, False)
                         End If
+                        frm.Dispose()
+                        Report.Dispose()
                     End If
                 End If
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     Private Sub btnListRadnje_Click(sender As Object, e As EventArgs)
@@ -173,8 +176,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
         Try
             ' Each click creates a new worker. Assigning it to the WithEvents field moves the
             ' handlers to the new worker and detaches them from the old one. A click during a
-            ' running save starts a second save, and the first one's completion no longer reaches
-            ' CheckFiles.
+            ' running save is ignored.
+            If bwFileSave IsNot Nothing AndAlso bwFileSave.IsBusy Then Exit Sub
             bwFileSave = New System.ComponentModel.BackgroundWorker
             bwFileSave.RunWorkerAsync()
         Catch ex As Exception
@@ -185,6 +188,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
     ''' The worker is created on the UI thread, so this handler runs there and can touch controls.
     ''' </summary>
     Private Sub bwFileSave_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwFileSave.RunWorkerCompleted
+        If e.Error IsNot Nothing Then SHOW_EXCEPTION_MESSAGE(e.Error.Message)
         CheckFiles()
     End Sub
     Private Sub btnAdd_Click(sender As Object, e As EventArgs)
@@ -209,7 +213,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         ' entered repeatedly without a prompt. Rows flagged DELETED still count as
                         ' existing.
                         If ArticalAlreadyExists(FRM.m_Imput_SN.ArticleID) Then
-                            If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+                            If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then FRM.Dispose() : Exit Sub
                         End If
 
                         ISChanged = True
@@ -248,8 +252,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         drNew("IS_USLUGA") = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
 
                         ActiveControl = grdStavke
-                        FRM.Dispose()
                     End If
+                    FRM.Dispose()
                 Case 1
                     Dim FRM As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
                     FRM.SetMode(3)
@@ -257,7 +261,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
                     If FRM.ISChanged = True Then
                         If ArticalAlreadyExists(FRM.m_Imput_SN.ArticleID) Then
-                            If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+                            If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then FRM.Dispose() : Exit Sub
                         End If
 
                         ISChanged = True
@@ -288,8 +292,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         drNew("IS_USLUGA") = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
 
                         ActiveControl = grdStavke
-                        FRM.Dispose()
                     End If
+                    FRM.Dispose()
                 Case 0
                     If MessageBox.Show("Nije postavljeno skladište za servis. Želite li postaviti potrebnu opciju?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Dim FrmS As New frm_Admin_SYSTEM_SERVIS
@@ -350,7 +354,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             .Cells("DELETE").Value = "BRIŠI"
                             .Cells("MPC").Value = FRM.m_Imput_SN.MPC
                             .Cells("MPC_RABAT").Value = FRM.m_Imput_SN.MPC_WITH_DISCOUNT
-                            .Cells("TOTAL_MPC").Value = (FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT)
+                            .Cells("TOTAL_MPC").Value = RoundDecimal((FRM.m_Imput_SN.MPC_WITH_DISCOUNT * FRM.m_Imput_SN.COUNT), 2)
                             .Cells("PRICE").Value = FRM.m_Imput_SN.PRICE
                             .Cells("PRICE_RABAT").Value = (FRM.m_Imput_SN.PRICE * (1 - (FRM.m_Imput_SN.DISCOUNT / 100)))
                             .Cells("TOTAL_VPC").Value = RoundDecimal(FRM.m_Imput_SN.COUNT * .Cells("PRICE_RABAT").Value, 2)
@@ -358,11 +362,12 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             .Cells("PDV_ID").Value = FRM.m_Imput_SN.TAXES_ID
                             .Cells("USER_ASIGNED_ID").Value = FRM.m_Imput_SN.USER_ID
                             .Cells("USER_ASIGNED").Value = FRM.m_Imput_SN.USER
+                            .Cells("IS_USLUGA").Value = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
                         End With
 
                         ActiveControl = grdStavke
-                        FRM.Dispose()
                     End If
+                    FRM.Dispose()
                 Case 1
                     Dim FRM As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
                     FRM.LoadData(SNart)
@@ -393,11 +398,12 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                             .Cells("PDV_ID").Value = FRM.m_Imput_SN.TAXES_ID
                             .Cells("USER_ASIGNED_ID").Value = FRM.m_Imput_SN.USER_ID
                             .Cells("USER_ASIGNED").Value = FRM.m_Imput_SN.USER
+                            .Cells("IS_USLUGA").Value = FRM.m_Imput_SN.ARTICAL_IS_USLUGA
                         End With
 
                         ActiveControl = grdStavke
-                        FRM.Dispose()
                     End If
+                    FRM.Dispose()
             End Select
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
