@@ -18,6 +18,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
             m_frm.ShowDialog()
 
             m_retValue = m_frm.OptionChosed
+            m_frm.Dispose()
 
             If m_retValue = 1 Then
                 Dim mlist As New frm_ITEM_LIST(True, 16, False)
@@ -46,6 +47,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
                         m_Nalog.STROJ_ID = mlist.CHOSED_ID
                         m_Nalog.COMPANY_ID = DRATATO.G_Postavke_DB.COMPANY.Company_ID
+                        m_Nalog.COMPANY_NAME = DRATATO.G_Postavke_DB.COMPANY.CompanyName
                         m_Nalog.CONTACT_ID = Nothing
                         SetPredmetServisaEditGUI()
                     End If
@@ -79,6 +81,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                         mFrm.Dispose()
                     End If
                 End If
+                mlist.Dispose()
 
             End If
         Catch ex As Exception
@@ -102,6 +105,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
 
                 End If
             End If
+            frm.Dispose()
         Catch ex As Exception
             DRATATO.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
