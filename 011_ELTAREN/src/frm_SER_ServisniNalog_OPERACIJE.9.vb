@@ -13,6 +13,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                 If strDocPath <> "" Then
                     Dim frm As frm_Base_DocumentLista = New frm_Base_DocumentLista(strDocPath, True, True, False)
                     frm.ShowDialog()
+                    frm.Dispose()
 
                     ' Files may have been added or removed in the list form, so the count is taken
                     ' again.
@@ -232,6 +233,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     ' nothing and leaves ISChanged untouched.
                     If ArticalAlreadyExists(frm.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                            frm.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -276,9 +278,9 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     noviRed("SNA_IS_DODATNO") = frm.m_Imput_SN.IS_DODATNO
 
                     Me.ActiveControl = Me.grdStavke
-
-                    frm.Dispose()
                 End If
+
+                frm.Dispose()
             ElseIf m_SKLADISTE_TIP = 1 Then
                 ' Fills the same columns the same way as the retail branch above. Change both
                 ' blocks together.
@@ -289,6 +291,7 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                 If frm.ISChanged = True Then
                     If ArticalAlreadyExists(frm.m_Imput_SN.ArticleID) = True Then
                         If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                            frm.Dispose()
                             Exit Sub
                         End If
                     End If
@@ -326,9 +329,9 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     noviRed("SNA_IS_DODATNO") = frm.m_Imput_SN.IS_DODATNO
 
                     Me.ActiveControl = Me.grdStavke
-
-                    frm.Dispose()
                 End If
+
+                frm.Dispose()
             ElseIf m_SKLADISTE_TIP = 0 Then
                 If MessageBox.Show("Nije postavljeno skladište za servis. Želite li postaviti potrebnu opciju?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Dim frmAdmin As frm_Admin_SYSTEM_SERVIS = New frm_Admin_SYSTEM_SERVIS()
@@ -386,6 +389,8 @@ Partial Public Class frm_SER_ServisniNalog_OPERACIJE
                     m_Nalog.Refresh()
                     GridRowSelect(grdJournals, frm.m_JOURNAL.ID, "SNOJ_ID")
                 End If
+
+                frm.Dispose()
             ElseIf e.Cell.Column.Key = "OPER_TEH" Then
                 Dim idOperacije As Integer = GetValue(e.Cell.Row, "SNOJ_SNO_ID")
                 ShowOperacijaDetail(idOperacije)
