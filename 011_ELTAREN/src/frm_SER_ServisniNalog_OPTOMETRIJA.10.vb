@@ -24,7 +24,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             ' Type 2 opens the retail (MPC) item dialog, type 1 opens the wholesale (VPC) dialog,
             ' and type 0 means no service warehouse is set.
             If m_SKLADISTE_TIP = 2 Then
-                Dim MPC_ADD As New frm_SER_NALOG_ITEM_MPC(m_Nalog, G_Postavke_LOCAL.Show_OPIS, 1D, "")
+                Using MPC_ADD As New frm_SER_NALOG_ITEM_MPC(m_Nalog, G_Postavke_LOCAL.Show_OPIS, 1D, "")
                 MPC_ADD.SetMode(3)
                 MPC_ADD.ShowDialog()
                 If MPC_ADD.ISChanged Then
@@ -79,8 +79,9 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     MPC_ADD.Dispose()
 
                 End If
+                End Using
             ElseIf m_SKLADISTE_TIP = 1 Then
-                Dim VPC_ADD As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
+                Using VPC_ADD As New frm_SER_NALOG_ITEM_VPC(m_Nalog, "")
                 VPC_ADD.SetMode(3)
                 VPC_ADD.ShowDialog()
                 If VPC_ADD.ISChanged Then
@@ -125,6 +126,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     VPC_ADD.Dispose()
 
                 End If
+                End Using
             ElseIf m_SKLADISTE_TIP = 0 Then
                 If MessageBox.Show("Nije postavljeno skladište za servis. Želite li postaviti potrebnu opciju?",
                                    "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
@@ -149,6 +151,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             If frmGridSettigns.ShowDialog = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence()
             End If
+            frmGridSettigns.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -172,7 +175,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                 Exit Sub
             End If
 
-            Dim frm As New frm_BASE_ChoseFORM(True)
+            Using frm As New frm_BASE_ChoseFORM(True)
             frm.ADD_OPTION(1, "Brisanje odabrane stavke", 0)
             frm.ADD_OPTION(2, "Brisanje svih stavki", 0)
             frm.ADD_OPTION(3, "Odustani", 0)
@@ -205,6 +208,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     grdStavke.UpdateData()
                 End If
             End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(Mod_Main.GetErrorMessage(ex.Message), "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -256,6 +260,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             Else
                 MessageBox.Show(frm.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -273,7 +278,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
             ShowRezervationeDetail(m_Nalog.REZERVACIJA_ID)
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 End Class
