@@ -87,10 +87,12 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                                         DocPath = FolderPath & "\" & filename
                                         If System.IO.File.Exists(DocPath) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                            Exit Sub
                                         End If
                                         Dim res = CopyFile(objB.PATH, DocPath)
                                         If res.iCodeID <> 1 Then
                                             MessageBox.Show(res.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                            Exit Sub
                                         End If
 
 
@@ -422,7 +424,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
 
     End Sub
