@@ -32,8 +32,8 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
     ''' <summary>
     ''' Runs when the article list form raises ArticleChosed, with the article id and the chosen
-    ''' quantity. If loading the article or adding the row throws, the error is dropped and the user
-    ''' sees nothing.
+    ''' quantity. If loading the article or adding the row throws, the error message is shown to the
+    ''' user.
     ''' </summary>
     Public Sub AddArticle(ByVal iID As Integer, ByVal dCount As Double) Handles m_FRM_LIST_ARTICALS.ArticleChosed
         Try
@@ -53,7 +53,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             grdStavke.UpdateData()
             grdStavke.Focus()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Info", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Public Sub ClearData()
