@@ -97,10 +97,9 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                 For i = 0 To oSO.dtArticals.Rows.Count - 1
                     Try
                         Dim row As DataRow
-                        ' The row joins the table before its fields are set. If a later step
-                        ' throws, the row stays with only the fields filled so far, and the loop
-                        ' goes on with the next line.
-                        row = m_dtDataSource.Rows.Add()
+                        ' The row joins the table only after all its fields are set. If a step
+                        ' throws, the row is not added, and the loop goes on with the next line.
+                        row = m_dtDataSource.NewRow()
                         row("ID") = 0
                         row("NAZIV") = oSO.dtArticals.Rows(i)("ART_NAZIV")
                         row("OPIS") = oSO.dtArticals.Rows(i)("SOA_ART_OPIS")
@@ -153,6 +152,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                             ' 270. With PDV 25, TOTAL_MPC is 337.5.
                             row("TOTAL_MPC") = RoundDecimal(row("TOTAL_VPC") * (1 + (row("PDV") / 100)), 2)
                         End If
+                        m_dtDataSource.Rows.Add(row)
 
 
                     Catch ex As Exception
@@ -206,7 +206,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             For i = 0 To m_Rezervacija.DT_ARTIKLI.Rows.Count - 1
                 Try
                     Dim row As DataRow
-                    row = m_dtDataSource.Rows.Add()
+                    row = m_dtDataSource.NewRow()
                     row("ID") = 0
                     row("NAZIV") = m_Rezervacija.DT_ARTIKLI.Rows(i)("ART_NAZIV")
                     row("OPIS") = m_Rezervacija.DT_ARTIKLI.Rows(i)("RA_ART_OPIS")
@@ -258,6 +258,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         ' TOTAL_VPC is 26.97, and 26.97 * 1.25 would give 33.71.
                         row("TOTAL_MPC") = RoundDecimal(row("MPC_RABAT") * GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_COUNT"), 2)
                     End If
+                    m_dtDataSource.Rows.Add(row)
 
 
                 Catch ex As Exception
