@@ -93,7 +93,8 @@ Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
     End Function
 
     ''' <summary>
-    ''' Returns True unless the order's status is final and a stock row shows a deviation. When
+    ''' Returns True unless the order's status is final and a stock row shows a deviation, or the
+    ''' check fails. When
     ''' bCheckRobaRelised is True, the invoiced-only check is not run, because the two checks are
     ''' exclusive branches.
     ''' </summary>
@@ -117,11 +118,12 @@ Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
                             ' whether it is positive or negative.
                             If Not (GetValue(dt.Rows(i), "ODSTUPANJE") = 0) Then
                                 CAN_CLOSE_NALOG = False
-                                GoTo endj
+                                Exit For
                             End If
                         Next
                     Else
                         MessageBox.Show(BASE.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        CAN_CLOSE_NALOG = False
                     End If
                     BASE.Dispose()
                 ElseIf bCheckRobaFactured Then
@@ -137,11 +139,12 @@ Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
                             ' closing. Negative values are allowed.
                             If GetValue(dt.Rows(i), "ODSTUPANJE") > 0 Then
                                 CAN_CLOSE_NALOG = False
-                                GoTo endj
+                                Exit For
                             End If
                         Next
                     Else
                         MessageBox.Show(BASE.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        CAN_CLOSE_NALOG = False
                     End If
                     BASE.Dispose()
                 End If
@@ -149,6 +152,7 @@ Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            CAN_CLOSE_NALOG = False
         End Try
 
 endj:
