@@ -458,17 +458,25 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                                     Else
                                         'not active user 
                                         MessageBox.Show("Neaktivan korisnik!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        _frmGET.Dispose()
+                                        _frm_frmHELP.Dispose()
                                         Exit Sub
                                     End If
                                 Else
                                     MessageBox.Show("Neispravna šifra!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    _frmGET.Dispose()
+                                    _frm_frmHELP.Dispose()
                                     Exit Sub
                                 End If
                             Else
                                 'err in login'
                                 MessageBox.Show(_frmGET.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                _frmGET.Dispose()
+                                _frm_frmHELP.Dispose()
+                                Exit Sub
                             End If
                             _frmGET.Dispose()
+                            _frm_frmHELP.Dispose()
                         Else
                             ' Cancelling the code prompt, or any error during the lookup, ends the
                             ' print silently.
