@@ -109,6 +109,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                 If sPath <> "" Then
                     Dim oFrm As New frm_Base_DocumentLista(sPath, True, True, False)
                     oFrm.ShowDialog()
+                    oFrm.Dispose()
                     ' Recount after the folder dialog closes, since files may have been added or
                     ' removed there.
                     CheckFiles()
@@ -204,7 +205,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                 If frm.ISChanged = True Then
                     If ArticalAlreadyExists(frm.m_Imput_SN.ArticleID) = True Then
                         ' Answering No stops before any row is added or ISChanged is set.
-                        If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+                        If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then frm.Dispose() : Exit Sub
                     End If
 
                     Me.ISChanged = True
@@ -264,15 +265,15 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     Me.ActiveControl = Me.grdStavke
 
 
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             ElseIf Me.m_SKLADISTE_TIP = 1 Then
                 Dim frm As New frm_SER_NALOG_ITEM_VPC(Me.m_Nalog, "")
                 frm.SetMode(3)
                 frm.ShowDialog()
                 If frm.ISChanged = True Then
                     If ArticalAlreadyExists(frm.m_Imput_SN.ArticleID) = True Then
-                        If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Exit Sub
+                        If MessageBox.Show("Artikal je već unesen u nalog! Želite li nastaviti s unosom?", "Upit", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then frm.Dispose() : Exit Sub
                     End If
 
                     Me.ISChanged = True
@@ -304,8 +305,8 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     dr.Item("SNA_IS_DODATNO") = frm.m_Imput_SN.IS_DODATNO
                     Me.ActiveControl = Me.grdStavke
 
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             ElseIf Me.m_SKLADISTE_TIP = 0 Then
                 If System.Windows.Forms.MessageBox.Show("Nije postavljeno skladište za servis. Želite li postaviti potrebnu opciju?", "Upit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Dim oFrm As New frm_Admin_SYSTEM_SERVIS
@@ -350,8 +351,8 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
                         Me.ISChanged = True
 
-                        ' Edits write straight into the active row's cells. IS_USLUGA keeps the
-                        ' value it had when the row was added.
+                        ' Edits write straight into the active row's cells. IS_USLUGA follows the
+                        ' chosen article.
                         Dim oRow As Infragistics.Win.UltraWinGrid.UltraGridRow = Me.grdStavke.ActiveRow
                         oRow.Cells("NAZIV").Value = frm.m_Imput_SN.ARTIKAL
                         oRow.Cells("OPIS").Value = frm.m_Imput_SN.ARTIKAL_OPIS
@@ -366,7 +367,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         oRow.Cells("DELETE").Value = "BRIŠI"
                         oRow.Cells("MPC").Value = frm.m_Imput_SN.MPC
                         oRow.Cells("MPC_RABAT").Value = frm.m_Imput_SN.MPC_WITH_DISCOUNT
-                        oRow.Cells("TOTAL_MPC").Value = frm.m_Imput_SN.MPC_WITH_DISCOUNT * frm.m_Imput_SN.COUNT
+                        oRow.Cells("TOTAL_MPC").Value = RoundDecimal(frm.m_Imput_SN.MPC_WITH_DISCOUNT * frm.m_Imput_SN.COUNT, 2)
                         oRow.Cells("PRICE").Value = frm.m_Imput_SN.PRICE
                         oRow.Cells("PRICE_RABAT").Value = frm.m_Imput_SN.PRICE * (1 - frm.m_Imput_SN.DISCOUNT / 100)
                         oRow.Cells("TOTAL_VPC").Value = RoundDecimal(CDbl(frm.m_Imput_SN.COUNT * oRow.Cells("PRICE_RABAT").Value), 2)
@@ -375,11 +376,12 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         oRow.Cells("USER_ASIGNED_ID").Value = frm.m_Imput_SN.USER_ID
                         oRow.Cells("USER_ASIGNED").Value = frm.m_Imput_SN.USER
                         oRow.Cells("SNA_IS_DODATNO").Value = frm.m_Imput_SN.IS_DODATNO
+                        oRow.Cells("IS_USLUGA").Value = frm.m_Imput_SN.ARTICAL_IS_USLUGA
 
 
                         Me.ActiveControl = Me.grdStavke
-                        frm.Dispose()
                     End If
+                    frm.Dispose()
                 ElseIf Me.m_SKLADISTE_TIP = 1 Then
                     Dim frm As New frm_SER_NALOG_ITEM_VPC(Me.m_Nalog, "")
                     frm.LoadData(oSNA)
@@ -405,7 +407,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         oRow.Cells("DELETE").Value = "BRIŠI"
                         oRow.Cells("MPC").Value = frm.m_Imput_SN.MPC
                         oRow.Cells("MPC_RABAT").Value = frm.m_Imput_SN.MPC_WITH_DISCOUNT
-                        oRow.Cells("TOTAL_MPC").Value = frm.m_Imput_SN.MPC_WITH_DISCOUNT * frm.m_Imput_SN.COUNT
+                        oRow.Cells("TOTAL_MPC").Value = RoundDecimal(frm.m_Imput_SN.MPC_WITH_DISCOUNT * frm.m_Imput_SN.COUNT, 2)
                         oRow.Cells("PRICE").Value = frm.m_Imput_SN.PRICE
                         oRow.Cells("PRICE_RABAT").Value = frm.m_Imput_SN.PRICE * (1 - frm.m_Imput_SN.DISCOUNT / 100)
                         oRow.Cells("TOTAL_VPC").Value = RoundDecimal(CDbl(frm.m_Imput_SN.COUNT * oRow.Cells("PRICE_RABAT").Value), 2)
@@ -414,11 +416,12 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         oRow.Cells("USER_ASIGNED_ID").Value = frm.m_Imput_SN.USER_ID
                         oRow.Cells("USER_ASIGNED").Value = frm.m_Imput_SN.USER
                         oRow.Cells("SNA_IS_DODATNO").Value = frm.m_Imput_SN.IS_DODATNO
+                        oRow.Cells("IS_USLUGA").Value = frm.m_Imput_SN.ARTICAL_IS_USLUGA
 
 
                         Me.ActiveControl = Me.grdStavke
-                        frm.Dispose()
                     End If
+                    frm.Dispose()
                 End If
 
             End If
