@@ -143,8 +143,8 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         txtOpis.Text += vbCrLf + frm.CHOSED_OPIS
                         txtOpis.Text = txtOpis.Text.Trim
                     End If
-                    frm.Dispose()
                 End If
+                frm.Dispose()
             End If
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -175,7 +175,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             frm.ShowDialog()
             frm.Dispose()
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -186,7 +186,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
     ''' </summary>
     Private Sub bwFileSave_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
         Try
-            If txtOpis.Text.Trim <> "" Then
+            If CStr(Me.Invoke(New Func(Of String)(Function() txtOpis.Text))).Trim <> "" Then
                 If G_Postavke_DB.SER_NALOZI_PATH.Trim <> "" Then
                     Dim m_print As New BASE_PrintReport
 
@@ -214,11 +214,13 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                             Dim m_print_2 As New BASE_PrintReport
                             m_print.Save(lreport, PRINT_TYPE.Ispis_direktni, m_FolderName, False)
                         End If
+                        m_report.Dispose()
+                        lreport.Dispose()
                     End If
                 End If
             End If
         Catch ex As Exception
-
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
     Private Sub btnListOrganizationUnits_Click(sender As System.Object, e As System.EventArgs) Handles btnListOrganizationUnits.Click
@@ -282,8 +284,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     grdStavke.ActiveRow.Cells("DELETE").Value = "BRIŠI"
                     grdStavke.ActiveRow.Cells("MPC").Value = frm.m_Imput_SN.MPC
                     grdStavke.ActiveRow.Cells("MPC_RABAT").Value = frm.m_Imput_SN.MPC_WITH_DISCOUNT
-                    ' TOTAL_MPC is rounded to 2 decimals here. The VPC branch below stores the
-                    ' product unrounded.
+                    ' TOTAL_MPC is rounded to 2 decimals here, as in the VPC branch below.
                     grdStavke.ActiveRow.Cells("TOTAL_MPC").Value = RoundDecimal(frm.m_Imput_SN.MPC_WITH_DISCOUNT * frm.m_Imput_SN.COUNT, 2)
 
                     grdStavke.ActiveRow.Cells("PRICE").Value = frm.m_Imput_SN.PRICE
@@ -297,9 +298,10 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     grdStavke.ActiveRow.Cells("USER_ASIGNED_ID").Value = frm.m_Imput_SN.USER_ID
                     grdStavke.ActiveRow.Cells("USER_ASIGNED").Value = frm.m_Imput_SN.USER
                     grdStavke.ActiveRow.Cells("SNA_IS_DODATNO").Value = frm.m_Imput_SN.IS_DODATNO
+                    grdStavke.ActiveRow.Cells("IS_USLUGA").Value = frm.m_Imput_SN.ARTICAL_IS_USLUGA
                     Me.ActiveControl = grdStavke
-                    frm.Dispose()
                 End If
+                frm.Dispose()
 
             ElseIf m_SKLADISTE_TIP = 1 Then
                 Dim frm_vpc As frm_SER_NALOG_ITEM_VPC
@@ -323,7 +325,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     grdStavke.ActiveRow.Cells("DELETE").Value = "BRIŠI"
                     grdStavke.ActiveRow.Cells("MPC").Value = frm_vpc.m_Imput_SN.MPC
                     grdStavke.ActiveRow.Cells("MPC_RABAT").Value = frm_vpc.m_Imput_SN.MPC_WITH_DISCOUNT
-                    grdStavke.ActiveRow.Cells("TOTAL_MPC").Value = frm_vpc.m_Imput_SN.MPC_WITH_DISCOUNT * frm_vpc.m_Imput_SN.COUNT
+                    grdStavke.ActiveRow.Cells("TOTAL_MPC").Value = RoundDecimal(frm_vpc.m_Imput_SN.MPC_WITH_DISCOUNT * frm_vpc.m_Imput_SN.COUNT, 2)
                     grdStavke.ActiveRow.Cells("PRICE").Value = frm_vpc.m_Imput_SN.PRICE
                     grdStavke.ActiveRow.Cells("PRICE_RABAT").Value = frm_vpc.m_Imput_SN.PRICE * (1 - (frm_vpc.m_Imput_SN.DISCOUNT / 100))
                     grdStavke.ActiveRow.Cells("TOTAL_VPC").Value = RoundDecimal(frm_vpc.m_Imput_SN.COUNT * grdStavke.ActiveRow.Cells("PRICE_RABAT").Value, 2)
@@ -332,9 +334,10 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     grdStavke.ActiveRow.Cells("USER_ASIGNED_ID").Value = frm_vpc.m_Imput_SN.USER_ID
                     grdStavke.ActiveRow.Cells("USER_ASIGNED").Value = frm_vpc.m_Imput_SN.USER
                     grdStavke.ActiveRow.Cells("SNA_IS_DODATNO").Value = frm_vpc.m_Imput_SN.IS_DODATNO
+                    grdStavke.ActiveRow.Cells("IS_USLUGA").Value = frm_vpc.m_Imput_SN.ARTICAL_IS_USLUGA
                     Me.ActiveControl = grdStavke
-                    frm_vpc.Dispose()
                 End If
+                frm_vpc.Dispose()
             End If
 
 
