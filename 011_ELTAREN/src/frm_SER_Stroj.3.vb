@@ -218,6 +218,8 @@ Partial Public Class frm_SER_Stroj
                 End If
             End If
 
+            oListCompany.Dispose()
+
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -239,6 +241,8 @@ Partial Public Class frm_SER_Stroj
 
                 End If
             End If
+
+            oListUser.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -433,6 +437,8 @@ Partial Public Class frm_SER_Stroj
                 End If
             End If
 
+            oList.Dispose()
+
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -454,6 +460,8 @@ Partial Public Class frm_SER_Stroj
                     labLokacija.Text = M_Stroj.SOL_NAZIV
                 End If
             End If
+
+            oList.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
