@@ -24,7 +24,7 @@ Partial Module mod_Functions
                 Return
             End Try
 
-            ' This format gives a decimal comma and no grouping, so 1234.5 is written as "1234,5".
+            ' This format gives a decimal comma and no grouping, so 1234.5 is written as "1234,500".
             Dim oNFormat As Globalization.NumberFormatInfo = New Globalization.CultureInfo("hr-HR", False).NumberFormat
             oNFormat.NumberDecimalSeparator = ","
             oNFormat.NumberGroupSeparator = ""
@@ -37,6 +37,7 @@ Partial Module mod_Functions
             'write data to stream
 
 
+            Try
             For nI As Integer = 0 To oDT.Rows.Count - 1
 
                 sLine = ""
@@ -113,59 +114,61 @@ Partial Module mod_Functions
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_COUNT")
                 ' PadRight never shortens text. The field stays 11 wide only while the number fits
                 ' in 11 characters.
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(203, sDOC_NO)
 
 
                 'NABAVNA JEDINA *)
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_PRICE_JED")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(216, sDOC_NO)
 
                 'RABAT
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_DISCOUNT")
                 ' The discount field is 8 wide, not 11, so the next start is 229 + 8 + 2 = 239.
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(8, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(8, Convert.ToChar(" "))
                 sLine = sLine.Insert(229, sDOC_NO)
 
                 'NABAVNA JEDINACNA RABAT*)
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_PRICE_JED_ZAVISNI")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(239, sDOC_NO)
 
                 'NABAVNA VRIJEDNOST
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_PRICE_STAVKA_TOTAL")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(252, sDOC_NO)
 
                 'PDV IZNOS
                 nValue = GetStringValue(oDT.Rows(nI), "TAX_VALUE")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(8, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(8, Convert.ToChar(" "))
                 sLine = sLine.Insert(265, sDOC_NO)
 
                 'MPC JEDINICA
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_PRICE_JED_PRODAJNI")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(275, sDOC_NO)
 
                 'MPC VRIJEDNOST 
                 nValue = GetStringValue(oDT.Rows(nI), "SDS_PRICE_JED_PRODAJNI_MPC")
-                sDOC_NO = nValue.ToString(oNFormat).PadRight(11, Convert.ToChar(" "))
+                sDOC_NO = nValue.ToString("F", oNFormat).PadRight(11, Convert.ToChar(" "))
                 ' The last field ends at column 298 when it fits, which is inside the original
                 ' 300-character padding.
                 sLine = sLine.Insert(288, sDOC_NO)
                 'kraj
 
                 'space na kraju labele
-                sLine.Trim()
+                sLine = sLine.TrimEnd()
 
                 oStrWritter.WriteLine(sLine)
             Next
 
 
-            ' The writer is closed only on this path.
+            ' The writer is flushed on this path and closed on every path.
             oStrWritter.Flush()
-            oStrWritter.Close()
+            Finally
+                oStrWritter.Close()
+            End Try
 
         Catch ex As Exception
             ' Restores the default cursor before showing the error.
