@@ -68,6 +68,7 @@ Partial Public Module mod_Functions
                     ' The trimmed code entered by the user is passed to the lookup form, which
                     ' resolves it to a BASE_User in ResObj.
                     myFormGet.SetAction(123, myForm.CHOSED_VALUE.Trim)
+                    myForm.Dispose()
                     myFormGet.ShowDialog()
 
                     If myFormGet.IsOK Then
@@ -93,6 +94,7 @@ Partial Public Module mod_Functions
                     End If
                 Else
                     ' A cancelled code prompt refuses access without showing a message.
+                    myForm.Dispose()
                     Return False
                 End If
             Else
@@ -485,13 +487,12 @@ Partial Public Module mod_Functions
     Public Sub Save_varConfig_FISKALIZACIJA_Params()
         Try
 
-            ' Errors while saving the fiscal config are swallowed, unlike Save_LOCAL_Params, which
-            ' reports them.
+            ' Errors while saving the fiscal config are reported, as in Save_LOCAL_Params.
             DRATATO.modFile_SaveObject_Serialized(varConfig_FISKALIZACIJA, G_ApplicationPath & "\" & str_CONFIG_FILE_NAME_Fiskalizacija)
 
             Exit Sub
         Catch ex As Exception
-
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
