@@ -170,7 +170,9 @@ Public Module mod_Functions
             frmGD.SetAction(710, FILTER_OBJ)
             frmGD.ShowDialog()
             If frmGD.isOK Then
-                Return frmGD.ResObj
+                Dim dtRes As DataTable = frmGD.ResObj
+                frmGD.Dispose()
+                Return dtRes
             Else
                 MessageBox.Show(frmGD.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
