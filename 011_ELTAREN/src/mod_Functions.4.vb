@@ -104,7 +104,7 @@ Partial Public Module mod_Functions
                     Dim bl_verify As Boolean = False
                     ' The user must appear in the logged-in list. That list is loaded once and
                     ' kept for later bills.
-                    For add As Integer = 0 To G_RS_LOGIRANI_KORISNICI.Rows.Count - 1
+                    For add As Integer = 0 To If(G_RS_LOGIRANI_KORISNICI Is Nothing, -1, G_RS_LOGIRANI_KORISNICI.Rows.Count - 1)
                         If m_Bill.USR_ID_FACTURED = GetValue(G_RS_LOGIRANI_KORISNICI.Rows(add), "RS_USER_ID") Then
                             bl_verify = True
                             If G_Postavke_DB.RS_BILL_BLOCK_IF_EXPECTED_DATE_REACHED Then
@@ -150,7 +150,7 @@ Partial Public Module mod_Functions
                     End If
 
                     Dim bl_verify As Boolean = False
-                    For add As Integer = 0 To G_RS_SMJENE_DT.Rows.Count - 1
+                    For add As Integer = 0 To If(G_RS_SMJENE_DT Is Nothing, -1, G_RS_SMJENE_DT.Rows.Count - 1)
                         If m_Bill.USR_ID_FACTURED = GetValue(G_RS_SMJENE_DT.Rows(add), "RS_USER_ID") Then
                             Dim DateExpectedStart As Date = GetValue(G_RS_SMJENE_DT.Rows(add), "RS_DATE_START")
                             Dim DateExpectedEND As Date = GetValue(G_RS_SMJENE_DT.Rows(add), "RS_DATE_STOP")
@@ -405,6 +405,7 @@ Partial Public Module mod_Functions
                 ElseIf Not m_Bill.Fisk_greska = "" Then
                     MessageBox.Show(str_UC_Touch_Kon_FiskError_SERVER_ERROR & " : " & str_UC_Touch_Kon_FiskError_VijemeObrade & " " & m_Bill.Fisk_fis_vrijeme_obrade.ToString("dd.MM.yyyy. HH:mm:ss") & " - " & m_Bill.Fisk_greska, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
+                fis.Dispose()
                 ' Runs whether or not the send succeeded, so the outcome is stored on the saved
                 ' bill.
                 m_Bill.UpdateFiskal()
@@ -421,6 +422,7 @@ Partial Public Module mod_Functions
                         Dim arts As New List(Of FIS_BILL_ITEM_SEND)
                         Dim LocalPrice As Double
                         Dim LocalCount As Double
+                        deleted = False
                         For i As Integer = 0 To m_Bill.dtArticals.Rows.Count - 1
                             LocalPrice = GetValue(m_Bill.dtArticals.Rows(i), "BA_MPC_WITH_DISCOUNT")
                             LocalCount = GetValue(m_Bill.dtArticals.Rows(i), "BA_COUNT")
@@ -507,6 +509,7 @@ Partial Public Module mod_Functions
                 If ifis.Var_ErrorDescription = "" Then
                     G_ECHO_PASS = True
                 End If
+                ifis.Dispose()
             End If
         Catch ex As Exception
 
