@@ -572,9 +572,11 @@ back:
 
 
         Catch ex As Exception
+            mod_Log.ErrorFileWrite(ex.ToString)
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
-        ' Any exception above is swallowed, so the result reflects only a form that already
-        ' reported a saved bill.
+        ' Any exception above is logged and shown, and the result reflects only a form that
+        ' already reported a saved bill.
         Return bCREATED
     End Function
 
