@@ -209,7 +209,7 @@ Partial Public Module mod_Functions
             If G_SER_STATUSES Is Nothing Then
                 Dim dal As New DAL_DB_SERVIS(G_ConString)
 
-                dal.SERVISNINALOZI_STATUS_GetAll()
+                G_SER_STATUSES = dal.SERVISNINALOZI_STATUS_GetAll()
             End If
 
             For vI = 0 To G_SER_STATUSES.Rows.Count - 1
@@ -352,8 +352,10 @@ Partial Public Module mod_Functions
                 ' against an unloaded table.
                 If Not frm.isOK Then
                     SHOW_EXCEPTION_MESSAGE(frm.m_bw_ErrMess)
+                    frm.Dispose()
                     Return sAns
                 End If
+                frm.Dispose()
             End If
 
             Dim vI As Integer
@@ -455,8 +457,10 @@ Partial Public Module mod_Functions
 
                 If Not frm.isOK Then
                     SHOW_EXCEPTION_MESSAGE(frm.m_bw_ErrMess)
+                    frm.Dispose()
                     Exit Function
                 End If
+                frm.Dispose()
             End If
 
             Dim vI As Integer
@@ -487,8 +491,10 @@ Partial Public Module mod_Functions
 
                 If Not frm.isOK Then
                     SHOW_EXCEPTION_MESSAGE(frm.m_bw_ErrMess)
+                    frm.Dispose()
                     Exit Function
                 End If
+                frm.Dispose()
             End If
 
             Dim vI As Integer
@@ -519,8 +525,10 @@ Partial Public Module mod_Functions
 
                 If Not frm.isOK Then
                     SHOW_EXCEPTION_MESSAGE(frm.m_bw_ErrMess)
+                    frm.Dispose()
                     Exit Function
                 End If
+                frm.Dispose()
             End If
 
             Dim vI As Integer
@@ -551,8 +559,10 @@ Partial Public Module mod_Functions
 
                 If Not frm.isOK Then
                     SHOW_EXCEPTION_MESSAGE(frm.m_bw_ErrMess)
+                    frm.Dispose()
                     Exit Function
                 End If
+                frm.Dispose()
             End If
 
             Dim vI As Integer
