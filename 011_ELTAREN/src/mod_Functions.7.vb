@@ -27,8 +27,10 @@ Partial Module mod_Functions
                 frm_get.ShowDialog()
                 If frm_get.isOK = False Then
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(frm_get.m_bw_ErrMess)
+                    frm_get.Dispose()
                     Exit Function
                 End If
+                frm_get.Dispose()
             End If
 
             Dim i As Integer
@@ -55,8 +57,10 @@ Partial Module mod_Functions
                 frm_get.ShowDialog()
                 If frm_get.isOK = False Then
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(frm_get.m_bw_ErrMess)
+                    frm_get.Dispose()
                     Exit Function
                 End If
+                frm_get.Dispose()
             End If
 
             Dim i As Integer
@@ -174,6 +178,7 @@ ovdje:
             End If
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Function
 
@@ -244,7 +249,7 @@ ovdje:
                                 If oSn IsNot Nothing Then
                                     If (G_Postavke_DB.SER_HAVE_OPERACIJE) Then
                                         frm.LoadSN_Articles(oSn, False)
-                                        frm.SetSkladiste(oSn.SNV_SKLAD_ID_GOTOVI_PROIZVODI)
+                                        If oSn.SNV_SKLAD_ID_GOTOVI_PROIZVODI > 0 Then frm.SetSkladiste(oSn.SNV_SKLAD_ID_GOTOVI_PROIZVODI)
                                     Else
                                         frm.LoadSN_Articles(oSn, False)
                                     End If
@@ -413,6 +418,7 @@ ovdje:
             End Select
 
         Catch ex As Exception
+            SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Function
     ''' <summary>
@@ -433,6 +439,7 @@ ovdje:
                 frm.LoadData(oObj)
                 frm.ShowDialog()
                 If (frm.ISChanged) Then ShowPoslovniProstor = True
+                frm.Dispose()
             Else
                 MessageBox.Show(frm_get.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -452,6 +459,7 @@ ovdje:
                 frm.LoadData(oObj)
                 frm.ShowDialog()
                 If frm.ISChanged Then ShowNaplatniUredjaj = True
+                frm.Dispose()
             End If
         Catch ex As Exception
         End Try
