@@ -129,7 +129,7 @@ Partial Public Module mod_Functions
                         G_Korisnik_Logged.IsAdmin Or
                         m_Ego.USR_ID_FACTURED = G_Korisnik_Logged.ID) Then
                     MessageBox.Show("Korisnik nema prava za odabranu opciju." & vbCrLf & "Obratite se administratoru!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Return iID <> 0
+                    Return False
                 End If
 
                 ' Bill types are paired onto four forms: 2/5, 1/4, 9/10 and 7/8/11. Any other
@@ -276,6 +276,7 @@ Partial Public Module mod_Functions
                 FORM.ShowDialog()
                 ' This form reports changes through bIsChanged rather than ISChanged.
                 ShowRezervacijacontactDetail = FORM.bIsChanged
+                FORM.Dispose()
 
             Catch ex As Exception
                 Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -594,32 +595,38 @@ Partial Public Module mod_Functions
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             ElseIf m_Ego.ZATVARANJE_ID = 2 Then
                 Dim FORM As New frm_FIN_ZatvaranjeKompenzacija
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             ElseIf m_Ego.ZATVARANJE_ID = 3 Then
                 Dim FORM As New frm_FIN_ZatvaranjeStorno
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             ElseIf m_Ego.ZATVARANJE_ID = 4 Then
                 'RN -QUICK 
                 Dim FORM As New frm_FIN_Zatvaranje_QUICK
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             ElseIf m_Ego.ZATVARANJE_ID = 5 Then
                 Dim FORM As New frm_FIN_Zatvaranje_ZADUZENJE
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             ElseIf m_Ego.ZATVARANJE_ID = 6 Then
                 Dim FORM As New frm_FIN_Zatvaranje_Transakcija
                 FORM.LoadData(m_Ego)
                 FORM.ShowDialog()
                 If FORM.ISChanged Then ShowZatvaranjeDetail = True
+                FORM.Dispose()
             End If
         Catch ex As Exception
             ' This routine shows its errors in a plain information box instead of
