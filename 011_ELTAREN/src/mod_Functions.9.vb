@@ -19,10 +19,13 @@ Partial Public Module mod_Functions
             End If
             If oEVIDENCIJA.CLASS_ID = 2 Then
                 Dim form As New frm_EVIDENCIJA_CL2_OBJEKT
-                form.LoadData(oEVIDENCIJA, bCAN_ADMINISTRATE)
-                form.ShowDialog()
-                If form.ISChanged Then ShowEvidencijaDetail = True
-                form.Dispose()
+                Try
+                    form.LoadData(oEVIDENCIJA, bCAN_ADMINISTRATE)
+                    form.ShowDialog()
+                    If form.ISChanged Then ShowEvidencijaDetail = True
+                Finally
+                    form.Dispose()
+                End Try
                 form = Nothing
 
             ElseIf oEVIDENCIJA.CLASS_ID = 1 Then
@@ -235,8 +238,8 @@ Partial Public Module mod_Functions
 
 
     Public Sub ExportBill_MICRONIC(ByVal sPath As String, ByVal oDT As DataTable)
+        Dim sw As System.IO.StreamWriter = Nothing
         Try
-            Dim sw As System.IO.StreamWriter
             Try
                 ' The file is overwritten, not appended to, and written in code page 1250. If it
                 ' cannot be opened, the error is shown and no lines are written.
@@ -247,9 +250,8 @@ Partial Public Module mod_Functions
             End Try
 
             ' False disables user overrides, so Windows regional settings cannot change the
-            ' output. Only the separators matter here: ToString(nfi) uses the general format,
-            ' which ignores NumberDecimalDigits, so 12.5 is written as "12,5" and 1234.5 as
-            ' "1234,5".
+            ' output. The "F" format uses the separators and NumberDecimalDigits, so 12.5 is
+            ' written as "12,500" and 1234.5 as "1234,500".
             Dim ci As System.Globalization.CultureInfo = New System.Globalization.CultureInfo("hr-HR", False)
             Dim nfi As System.Globalization.NumberFormatInfo = ci.NumberFormat
             nfi.NumberDecimalSeparator = ","
@@ -316,27 +318,27 @@ Partial Public Module mod_Functions
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "BA_COUNT")
                 ' The number is padded but never cut. A value longer than 11 characters would
                 ' shift every later column.
-                sValue = dValue.ToString(nfi).PadRight(11, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(192, sValue)
 
                 'POREZNA STOPA
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "TAX_VALUE")
-                sValue = dValue.ToString(nfi).PadRight(7, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(7, Convert.ToChar(" "))
                 sLine = sLine.Insert(205, sValue)
 
                 'CIJENA NAKNADNA
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "BA_PRICE")
-                sValue = dValue.ToString(nfi).PadRight(11, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(214, sValue)
 
                 'CIJENA NAKNADNA
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "BA_MPC")
-                sValue = dValue.ToString(nfi).PadRight(11, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(11, Convert.ToChar(" "))
                 sLine = sLine.Insert(227, sValue)
 
                 'POPUST
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "BA_DISCOUNT")
-                sValue = dValue.ToString(nfi).PadRight(7, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(7, Convert.ToChar(" "))
                 sLine = sLine.Insert(240, sValue)
 
                 'pantografska oznaka
@@ -351,13 +353,13 @@ Partial Public Module mod_Functions
 
                 'ukupna vrijednost
                 dValue = mod_Global.GetStringValue(oDT.Rows(i), "BL_FIS_TOTAL")
-                sValue = dValue.ToString(nfi).PadRight(11, Convert.ToChar(" "))
+                sValue = dValue.ToString("F", nfi).PadRight(11, Convert.ToChar(" "))
                 ' This offset and the ones before it lie past 200. They stay in range because the
                 ' three dates add 24 characters and the padded numbers add at least 47, so the
                 ' line is at least 271 long by now.
                 sLine = sLine.Insert(257, sValue)
 
-                sLine.Trim()
+                sLine = sLine.TrimEnd()
                 sw.WriteLine(sLine)
             Next
 
@@ -365,6 +367,7 @@ Partial Public Module mod_Functions
             sw.Close()
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             ' The cursor is reset before the message so it does not stay busy while the box is
             ' open.
             System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -441,8 +444,9 @@ Partial Public Module mod_Functions
 
 
         Catch ex As Exception
-            ' Any failure returns the ArticleID the object holds at that point, with no message
-            ' shown.
+            ' Any failure shows the error and returns the ArticleID the object holds at that
+            ' point.
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
             CreateNewArticleTelravoDoc = oArtikal.ArticleID
         End Try
     End Function
@@ -465,7 +469,7 @@ Partial Public Module mod_Functions
             ' A zero VAT rate is accepted only when PN plus VPC equals MPC exactly. For example,
             ' VPC 10 with PN 0.5 passes at MPC 10.5, but MPC 12.5 is rejected with -1 and nothing
             ' is inserted.
-            If dPDV = 0 And Not (oArtikal.POVRATNA_NAKNADA + mod_Global.GetValue(oROW, "Artiklal_VPC")) = oArtikal.MPC Then
+            If dPDV = 0 And Not (CDec(oArtikal.POVRATNA_NAKNADA) + CDec(mod_Global.GetValue(oROW, "Artiklal_VPC"))) = CDec(oArtikal.MPC) Then
                 System.Windows.Forms.MessageBox.Show("Nije upisana PDV stopa!")
                 ' -1 marks this validation failure. The exception path instead returns the
                 ' article's current ArticleID.
@@ -507,6 +511,7 @@ Partial Public Module mod_Functions
 
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
             CreateNewArticleTelravoExchange = oArtikal.ArticleID
         End Try
     End Function
