@@ -131,6 +131,7 @@ Partial Public Module mod_Functions
                 Dim s_Skladiste As String = DRATATO.mod_Global.GetStringValue(dt.Rows(0), "SKL_SIFRA")
                 If s_Skladiste = "" Then
                     res = "Nije postavljena šifra skladišta!"
+                    FRM.Dispose()
                     Return res
                 End If
                 Dim wms_hraed As New cls_SWING_WMS_ZAGLAVLJE
@@ -146,6 +147,7 @@ Partial Public Module mod_Functions
                     Dim s_MT_sifra As String = DRATATO.mod_Global.GetStringValue(dt.Rows(0), "MT_SIFRA_VANJSKA")
                     If s_MT_sifra = "" Then
                         res = "Nije postavljena šifra mjesta troška!"
+                        FRM.Dispose()
                         Return res
                     End If
                     wms_hraed.VrstaDokumenta = s_MT_sifra
@@ -154,6 +156,7 @@ Partial Public Module mod_Functions
                     Dim s_PC_sifra As String = DRATATO.mod_Global.GetStringValue(dt.Rows(0), "PC_SIFRA_VANJSKA")
                     If s_PC_sifra = "" Then
                         res = "Nije postavljena šifra profitnog centra!"
+                        FRM.Dispose()
                         Return res
                     End If
                     wms_hraed.VrstaDokumenta = s_PC_sifra
@@ -161,6 +164,7 @@ Partial Public Module mod_Functions
                     wms_hraed.VrstaDokumenta = "U91"
                 Else
                     res = "Nije podržan dokument za prijenos!"
+                    FRM.Dispose()
                     Return res
                 End If
                 If doc_type = 1 Then
@@ -296,6 +300,8 @@ Partial Public Module mod_Functions
                         wms_item.ART_NAZIV = DRATATO.mod_Global.GetStringValue(dt.Rows(I), "ART_NAZIV")
                         wms_item.ART_MJERA = DRATATO.mod_Global.GetStringValue(dt.Rows(I), "ART_MJERA")
                         wms_item.COUNT = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_COUNT")
+                        wms_item.NC_NO_ZT = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_PRICE_JED")
+                        wms_item.NC_NO_ZT_IZNOS = wms_item.NC_NO_ZT * wms_item.COUNT
                         wms_item.NC = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_PRICE_JED_TOTAL")
                         wms_item.NC_IZNOS = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_PRICE_STAVKA_TOTAL")
                         wms_item.VPC = DRATATO.mod_Global.GetValue(dt.Rows(I), "SDS_PRICE_JED_PRODAJNI")
@@ -410,7 +416,9 @@ Partial Public Module mod_Functions
                 FRM.SetAction(DATA_ACTION.ACTION_FIN_CJENIK_COMPANY_GET, filter)
                 FRM.ShowDialog()
                 If FRM.isOK Then
-                    Return FRM.ResObj
+                    Dim dtRes As DataTable = FRM.ResObj
+                    FRM.Dispose()
+                    Return dtRes
                 Else
                     MessageBox.Show(FRM.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
