@@ -102,7 +102,7 @@ Module mod_Language
     Public str_Podes_Certifikat_Message_INSERT_PASSWORD As String = "Unesite šifru certifikata."
 
     'frmFisk_PoslProstor
-    Public str_Fisk_PoslProstor_Caption As String = "Detalji certifikata"
+    Public str_Fisk_PoslProstor_Caption As String = "Prijava poslovnog prostora"
     ''' <summary>
     ''' These texts belong to the premises registration form, which shows current settings and the
     ''' history of earlier settings.
