@@ -35,8 +35,8 @@ Public Class cls_API_MEMPERSKIP_RENVORIA
             req.ContentLength = reqBytes.Length
             Dim oStream = req.GetRequestStream()
             oStream.Write(reqBytes, 0, reqBytes.Length)
+            oStream.Close()
 
-            If SHOW_RESPONSE_IF_FAIL = True Then Clipboard.SetText(JSON_STRING)
             oWebResponse = req.GetResponse
 
             Dim rstream = oWebResponse.GetResponseStream()
@@ -44,6 +44,7 @@ Public Class cls_API_MEMPERSKIP_RENVORIA
 
             'READ RESPONSE FROM SERVER
             Dim RESPONSE_DATA As String = sr.ReadToEnd()
+            sr.Close()
 
 
             If oWebResponse.StatusCode = HttpStatusCode.OK Then
@@ -59,7 +60,10 @@ Public Class cls_API_MEMPERSKIP_RENVORIA
 
         Catch ex As Exception
 
-            MessageBox.Show(ex.Message + vbCrLf + JSON_STRING, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If SHOW_RESPONSE_IF_FAIL = True Then
+                Clipboard.SetText(JSON_STRING)
+                MessageBox.Show(ex.Message + vbCrLf + JSON_STRING, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
 
         End Try
         Return False
