@@ -77,9 +77,9 @@ Public Module mod_RM_FUNCTIONS
             For i = 0 To dt_DB_DATA.Rows.Count - 1
 
                 Try
-                    ' The row is added before it is filled. If a later step fails, it stays in
-                    ' inDT with only the columns set so far and is not accepted.
-                    Dim dRow As DataRow = inDT.Rows.Add
+                    ' The row is filled before it is added. If a step fails, it is not added
+                    ' to inDT.
+                    Dim dRow As DataRow = inDT.NewRow()
 
                     dRow("ID") = dt_DB_DATA.Rows(i)("SDS_ID")
                     dRow("NAZIV") = dt_DB_DATA.Rows(i)("ART_NAZIV")
@@ -169,6 +169,7 @@ Public Module mod_RM_FUNCTIONS
                     dRow("ART_ASK_ADDITIONAL_DATA") = GetValue(dt_DB_DATA.Rows(i), "ART_ASK_ADDITIONAL_DATA")
                     dRow("ART_ASK_ADDITIONAL_DATA_NUM") = GetValue(dt_DB_DATA.Rows(i), "ART_ASK_ADDITIONAL_DATA_NUM")
 
+                    inDT.Rows.Add(dRow)
                     ' Marks the loaded row as Unchanged, so later change tracking only sees edits
                     ' made after loading.
                     dRow.AcceptChanges()
