@@ -22,9 +22,9 @@ Module mod_convert_data
 
     Public Function mod_convert_data_DOUBLE_To_STRING(ByVal iImput As Double) As String
         Try
-            ' The format keeps at least two integer digits. Example: 1234.5 gives "1,234.50" and
-            ' ends as "1.234,50"; 5 ends as "05,00".
-            Dim sRET As String = iImput.ToString("0,0.00", CultureInfo.InvariantCulture)
+            ' The format keeps at least one integer digit. Example: 1234.5 gives "1,234.50" and
+            ' ends as "1.234,50"; 5 ends as "5,00".
+            Dim sRET As String = iImput.ToString("#,0.00", CultureInfo.InvariantCulture)
             ' "#" is a temporary marker. Swapping "," and "." directly would turn both into the
             ' same character.
             sRET = sRET.Replace(",", "#")
@@ -58,9 +58,12 @@ Module mod_convert_data
             If iImput Is "" Then
                 dRET = 0
             Else
-                ' CDbl parses with the current culture. Any failure returns 0, the same as empty
-                ' input.
-                dRET = CDbl(iImput)
+                ' Parses the app's own format ("." thousands, "," decimals) whatever the current
+                ' culture. Any failure returns 0, the same as empty input.
+                Dim nfi As NumberFormatInfo = CType(CultureInfo.InvariantCulture.NumberFormat.Clone(), NumberFormatInfo)
+                nfi.NumberDecimalSeparator = ","
+                nfi.NumberGroupSeparator = "."
+                dRET = Double.Parse(iImput, NumberStyles.Number, nfi)
             End If
             Return dRET
         Catch ex As Exception
