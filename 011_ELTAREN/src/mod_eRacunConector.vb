@@ -80,16 +80,20 @@ Public Module mod_eRacunConector
 
             Dim dataStream As Stream = oRequest.GetRequestStream()
             dataStream.Write(byteArray, 0, byteArray.Length)
+            dataStream.Close()
             response = CType(oRequest.GetResponse(), HttpWebResponse)
 
             Dim stream As Stream = response.GetResponseStream()
             Dim sr = New StreamReader(stream)
             Dim readToEnd = sr.ReadToEnd()
+            Dim oStatusCode As HttpStatusCode = response.StatusCode
+            sr.Close()
+            response.Close()
 
             ' GetResponse throws a WebException for 4xx and 5xx answers, so this Else only sees
             ' other success codes such as 201. Error bodies are read in the WebException handler
             ' below.
-            If response.StatusCode = HttpStatusCode.OK Then
+            If oStatusCode = HttpStatusCode.OK Then
                 Dim okZahtjev As DocumentSendResponse = JsonConvert.DeserializeObject(Of DocumentSendResponse)(readToEnd)
 
                 Dim oDB As DAL_DB_FINANCE = New DAL_DB_FINANCE(G_ConString)
@@ -164,9 +168,12 @@ Public Module mod_eRacunConector
             Dim stream As Stream = response.GetResponseStream()
             Dim sr = New StreamReader(stream)
             Dim readToEnd = sr.ReadToEnd()
+            Dim oStatusCode As HttpStatusCode = response.StatusCode
+            sr.Close()
+            response.Close()
 
 
-            If response.StatusCode = HttpStatusCode.OK Then
+            If oStatusCode = HttpStatusCode.OK Then
 
                 Dim Objects As List(Of PONDI_OUT_RN_OBJ) = JsonConvert.DeserializeObject(Of List(Of PONDI_OUT_RN_OBJ))(readToEnd)
 
@@ -234,9 +241,12 @@ Public Module mod_eRacunConector
             Dim stream As Stream = response.GetResponseStream()
             Dim sr = New StreamReader(stream)
             Dim readToEnd = sr.ReadToEnd()
+            Dim oStatusCode As HttpStatusCode = response.StatusCode
+            sr.Close()
+            response.Close()
 
 
-            If response.StatusCode = HttpStatusCode.OK Then
+            If oStatusCode = HttpStatusCode.OK Then
 
                 Dim Objects As List(Of ZLATNI_OUT_RN_OBJ) = JsonConvert.DeserializeObject(Of List(Of ZLATNI_OUT_RN_OBJ))(readToEnd)
 
@@ -312,14 +322,18 @@ Public Module mod_eRacunConector
 
             Dim dataStream As Stream = oRequest.GetRequestStream()
             dataStream.Write(byteArray, 0, byteArray.Length)
+            dataStream.Close()
             response = CType(oRequest.GetResponse(), HttpWebResponse)
 
             Dim stream As Stream = response.GetResponseStream()
             Dim sr = New StreamReader(stream)
             Dim readToEnd = sr.ReadToEnd()
+            Dim oStatusCode As HttpStatusCode = response.StatusCode
+            sr.Close()
+            response.Close()
 
 
-            If response.StatusCode = HttpStatusCode.OK Then
+            If oStatusCode = HttpStatusCode.OK Then
 
                 ' The response is read as a bare JSON array and passed to the same save method,
                 ' this time with the MER type.
