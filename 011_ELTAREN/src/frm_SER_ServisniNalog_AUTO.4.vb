@@ -57,6 +57,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         Else
                             bSucces = False
                         End If
+                        frm.Dispose()
                     Catch ex As Exception
                         bSucces = False
                     End Try
@@ -89,10 +90,11 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            bSucces = False
         End Try
 
-        ' An exception while copying fields is only shown. The result then reflects the
-        ' authentication step alone.
+        ' An exception while copying fields is shown and the result is False, so the
+        ' half-copied order is not saved.
         Return bSucces
     End Function
 
@@ -211,7 +213,8 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
         End Try
     End Function
     ''' <summary>
-    ''' Returns True unless the status is final and a returned row has a deviation. For released
+    ''' Returns True unless the status is final and a returned row has a deviation or the check
+    ''' fails. For released
     ''' material any non-zero ODSTUPANJE blocks; for invoiced material only a positive one.
     ''' bCheckRobaRelised takes precedence when both flags are True.
     ''' </summary>
@@ -234,13 +237,15 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         For n = 0 To dt.Rows.Count - 1
                             If GetValue(dt.Rows(n), "ODSTUPANJE") <> 0 Then
                                 bCanClose = False
+                                get_obj.Dispose()
                                 Return bCanClose
                             End If
                         Next
                     Else
-                        ' A failed lookup shows the error and leaves bCanClose True, so the order
-                        ' is not blocked.
+                        ' A failed lookup shows the error and returns False, so the order does
+                        ' not close unchecked.
                         MessageBox.Show(get_obj.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        bCanClose = False
 
                     End If
                     get_obj.Dispose()
@@ -256,19 +261,22 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         For n = 0 To dt.Rows.Count - 1
                             If GetValue(dt.Rows(n), "ODSTUPANJE") > 0 Then
                                 bCanClose = False
+                                get_obj.Dispose()
                                 Return bCanClose
                             End If
                         Next
                     Else
                         MessageBox.Show(get_obj.m_bw_ErrMess, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        bCanClose = False
 
                     End If
                     get_obj.Dispose()
                 End If
             End If
         Catch ex As Exception
-            ' An exception is shown and True is returned.
+            ' An exception is shown and False is returned.
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            bCanClose = False
         End Try
 
         Return bCanClose
@@ -283,6 +291,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
         lblNalogType.Text = ""
         lblNalogStatus.Text = ""
         lblNalogType.Text = ""
+        lblUserAssigned.Text = ""
 
     End Sub
     ''' <summary>
