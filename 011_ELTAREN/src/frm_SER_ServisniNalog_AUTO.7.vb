@@ -276,6 +276,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
             If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 SetDataGridAppearence()
             End If
+            f.Dispose()
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -350,7 +351,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                 If f.ShowDialog = DialogResult.OK Then
                     iChosedOption = f.OptionChosed
+                    f.Dispose()
                 Else
+                    f.Dispose()
                     Exit Sub
                 End If
             Else
@@ -400,6 +403,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         If fSifra.ShowDialog = Windows.Forms.DialogResult.OK Then
                             Dim f2 As New DRATATO.frm_BASE_DB_Get
                             f2.SetAction(123, fSifra.CHOSED_VALUE.Trim)
+                            fSifra.Dispose()
                             f2.ShowDialog()
                             If f2.isOK Then
                                 Dim user As BASE_User = CType(f2.ResObj, BASE_User)
@@ -408,10 +412,12 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                                         sJmbg = user.NAZIV
                                     Else
                                         MessageBox.Show("Neaktivan korisnik!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        f2.Dispose()
                                         Exit Sub
                                     End If
                                 Else
                                     MessageBox.Show("Neispravna šifra!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    f2.Dispose()
                                     Exit Sub
                                 End If
                             Else
@@ -421,6 +427,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                             End If
                             f2.Dispose()
                         Else
+                            fSifra.Dispose()
                             Exit Sub
                         End If
                     Catch ex As Exception
@@ -569,6 +576,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
                 frmFin.ShowDialog()
                 If frmFin.ISChanged Then RefreshData()
+                frmFin.Dispose()
             End If
 
         Catch ex As Exception
