@@ -609,6 +609,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                 m_Filter.CLANSKA_ISKAZNICA_ID = 0
                 m_Filter.CLANSKA_ISKAZNICA_IDENTIFICATION = ""
             End If
+            FORM.Dispose()
 
         Catch ex As Exception
             Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -670,6 +671,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                     m_Filter.CLANARINA_TIP_ID = oFRM.CHOSED_ID
                 End If
             End If
+            oFRM.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, mod_Language.SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -681,6 +683,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
     End Sub
 
     Private Sub btnAkcije_Click(sender As Object, e As EventArgs) Handles btnAkcije.Click
+        Try
 
         Dim db_clan As New DAL_DB_CLANARINE(G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH)
 
@@ -688,6 +691,7 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             m_DT_RESULT = db_clan.FENSAVO_TELRAVO_SINC_GET_ACTIVITY_LOG(frm.CHOSED_VALUE)
         Else
+            frm.Dispose()
             Exit Sub
         End If
 
@@ -705,10 +709,14 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
             Me.bwSinc.CancelAsync()
         End If
 
+        Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
+        End Try
     End Sub
 
     Private Sub bwSinc_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwSinc.DoWork
         Dim i As Integer
+        Dim bGreska As Boolean = False
         Try
             m_SINC_OK = False
 
@@ -721,6 +729,10 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
 
 
             For i = 0 To m_DT_RESULT.Rows.Count - 1
+                If Me.bwSinc.CancellationPending Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 Try
                     LogId = GetValue(m_DT_RESULT.Rows(i), "ActivityLogId")
                     TerminalAddress = GetValue(m_DT_RESULT.Rows(i), "TerminalAddress")
@@ -740,12 +752,14 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                     Dim sMessage As String
                     sMessage = "Log_id: " & LogId.ToString & vbNewLine
                     Mod_Main.SHOW_EXCEPTION_MESSAGE(sMessage & ex.Message)
+                    bGreska = True
 
                 End Try
             Next
-            m_SINC_OK = True
+            m_SINC_OK = Not bGreska
 
         Catch ex As Exception
+            Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
 
@@ -770,7 +784,9 @@ Public Class frm_UI_ULAZI_IZLAZI_Lista
                 _FRM_PROGRESS.Dispose()
             End If
 
-            G_Postavke_LOCAL.MEM_SNAC_LAST_UI_SINC = DateToMinHour(Now)
+            If m_SINC_OK And Not e.Cancelled Then
+                G_Postavke_LOCAL.MEM_SNAC_LAST_UI_SINC = DateToMinHour(Now)
+            End If
 
             btnFind_Click(Nothing, Nothing)
 
