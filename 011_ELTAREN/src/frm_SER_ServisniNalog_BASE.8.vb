@@ -249,8 +249,8 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     m_Nalog.OrganisationUnit = frm.CHOSED_OU
                     lblOrganizationUnit.Text = m_Nalog.OrganisationUnit
                 End If
-                frm.Dispose()
             End If
+            frm.Dispose()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -402,10 +402,12 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                                         s_Service_Name = o_User.NAZIV
                                     Else
                                         MessageBox.Show("Neaktivan korisnik!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                        f_DB_GET.Dispose()
                                         Exit Sub
                                     End If
                                 Else
                                     MessageBox.Show("Neispravna šifra!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                    f_DB_GET.Dispose()
                                     Exit Sub
                                 End If
                             Else
