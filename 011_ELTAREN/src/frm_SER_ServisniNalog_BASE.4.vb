@@ -49,11 +49,11 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
             For i = 0 To oSO.dtArticals.Rows.Count - 1
                 ' Each item has its own Try, so one bad line shows a message and the loop goes on.
-                ' Rows.Add has already put the row in the table, so a line that fails midway stays
-                ' as a partly filled row.
+                ' A line that fails midway has its partly filled row taken out of the table again.
+                Dim row As DataRow = Nothing
                 Try
 
-                    Dim row As DataRow = m_dtDataSource.Rows.Add()
+                    row = m_dtDataSource.Rows.Add()
                     row("ID") = 0
                     row("NAZIV") = oSO.dtArticals.Rows(i)("ART_NAZIV")
                     row("OPIS") = oSO.dtArticals.Rows(i)("SOA_ART_OPIS")
@@ -108,6 +108,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     End If
 
                 Catch ex As Exception
+                    If row IsNot Nothing Then m_dtDataSource.Rows.Remove(row)
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
@@ -150,8 +151,9 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
 
             For i = 0 To oOffer.dtArticals.Rows.Count - 1
+                Dim row As DataRow = Nothing
                 Try
-                    Dim row As DataRow = m_dtDataSource.Rows.Add()
+                    row = m_dtDataSource.Rows.Add()
 
                     row("ID") = 0
                     row("NAZIV") = oOffer.dtArticals.Rows(i)("ART_NAZIV")
@@ -210,6 +212,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     row("DELETED") = False
                     row("DELETE") = "BRIŠI"
                 Catch ex As Exception
+                    If row IsNot Nothing Then m_dtDataSource.Rows.Remove(row)
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
 
@@ -298,7 +301,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
     ''' <summary>
     ''' Copies the form into m_Nalog. Returns False only when the code prompt is cancelled, the code
-    ''' lookup fails, the user is inactive, the code is wrong, or an exception occurs during the check.
+    ''' lookup fails, the user is inactive, the code is wrong, or an exception occurs.
     ''' </summary>
     Public Function SetData() As Boolean
         SetData = True
@@ -340,6 +343,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                         Else
                             SetData = False
                         End If
+                        FORM.Dispose()
                     Catch ex As Exception
                         SetData = False
                     End Try
@@ -376,10 +380,11 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             m_Nalog.PRIJAMNI_BROJ = txtPrijemniBroj.Text
 
             ' Runs last, after the items and fields are copied. An exception anywhere above shows
-            ' a message but still returns True.
+            ' a message and returns False.
             Recalculate_DOC()
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
     End Function
 
