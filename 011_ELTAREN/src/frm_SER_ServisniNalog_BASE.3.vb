@@ -173,7 +173,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
             ' missing table throws into the outer handler before any row is added.
             For ii As Integer = 0 To oNalog.dtArticals.Rows.Count - 1
                 Try
-                    R = m_dtDataSource.Rows.Add()
+                    R = m_dtDataSource.NewRow()
                     ' ID 0 on every row marks it as a new line item rather than a reference to the
                     ' source order's rows.
                     R("ID") = 0
@@ -203,6 +203,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     R("DESCRIPTION_ADDITIONAL") = DRATATO.mod_Global.GetValue(oNalog.dtArticals.Rows(ii), "SNA_ART_OPIS2")
                     R("DELETED") = False
                     R("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(R)
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
@@ -254,7 +255,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
 
             For ii As Integer = 0 To m_Rezervacija.DT_ARTIKLI.Rows.Count - 1
                 Try
-                    R = m_dtDataSource.Rows.Add()
+                    R = m_dtDataSource.NewRow()
                     R("ID") = 0
                     R("NAZIV") = m_Rezervacija.DT_ARTIKLI.Rows(ii).Item("ART_NAZIV")
                     R("OPIS") = m_Rezervacija.DT_ARTIKLI.Rows(ii).Item("RA_ART_OPIS")
@@ -267,9 +268,9 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                     R("DELETED") = False
                     R("DELETE") = "BRIŠI"
 
-                    ' The row is already in the table here. If RA_ART_ID is DBNull, CInt throws
-                    ' and the per-row handler leaves the row with its names and quantities but no
-                    ' tax or prices.
+                    ' The row is not in the table yet here. If RA_ART_ID is DBNull, CInt throws
+                    ' and the per-row handler shows the error; the row is not added, so no line
+                    ' without tax or prices stays.
                     idx = CInt(m_Rezervacija.DT_ARTIKLI.Rows(ii).Item("RA_ART_ID"))
                     Dim oArtikal As New FIN_Artical(idx)
 
@@ -301,6 +302,7 @@ Partial Public Class frm_SER_ServisniNalog_BASE
                         R("PRICE") = DRATATO.mod_Global.GetValue(m_Rezervacija.DT_ARTIKLI.Rows(ii), "RA_PRICE")
                         R("TOTAL_MPC") = mod_Functions.RoundDecimal(R("TOTAL_VPC") * (1 + (R("PDV") / 100)), 2)
                     End If
+                    m_dtDataSource.Rows.Add(R)
 
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
