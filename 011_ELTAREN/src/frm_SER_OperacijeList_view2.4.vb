@@ -78,7 +78,7 @@ Partial Public Class frm_SER_OperacijeList_view2
 
     Private Sub btnListTehnologija_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListTehnologija.Click
         Try
-            Dim frmItemList As New frm_ITEM_LIST(True, 10, False, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
+            Using frmItemList As New frm_ITEM_LIST(True, 10, False, 550, 0, 0, False, False, Nothing, Nothing, "", False, "", False, False)
 
             If frmItemList.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' The filter and label change only on OK with a positive ID. Cancelling keeps the
@@ -88,6 +88,7 @@ Partial Public Class frm_SER_OperacijeList_view2
                     m_Filter.TEHNOLOGIJA_ID = frmItemList.CHOSED_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
@@ -97,13 +98,14 @@ Partial Public Class frm_SER_OperacijeList_view2
         Try
             ' A fresh BASE_FILTER means the lookup opens unfiltered and does not share this form's
             ' filter.
-            Dim frmPredmetiList As New frm_SER_ServisniNalogList_Administration_AUTO(New BASE_FILTER, True, 4, False)
+            Using frmPredmetiList As New frm_SER_ServisniNalogList_Administration_AUTO(New BASE_FILTER, True, 4, False)
             If frmPredmetiList.ShowDialog = Windows.Forms.DialogResult.OK Then
                 If frmPredmetiList.CHOSED_ID > 0 Then
                     lblNalog.Text = frmPredmetiList.CHOSED_NAME
                     m_Filter.SERVISNI_NALOG_ID = frmPredmetiList.CHOSED_ID
                 End If
             End If
+            End Using
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
