@@ -220,6 +220,7 @@ Partial Public Module mod_Functions
                 Exit Sub
             End Try
 
+            Try
             ' A fixed culture without user overrides, a comma decimal and no grouping mean that
             ' 1234.5 is written as 1234,5 whatever the machine's regional settings, and a number
             ' never contains a semicolon.
@@ -400,7 +401,9 @@ Partial Public Module mod_Functions
             Next
 
             objWriter.Flush()
+            Finally
             objWriter.Close()
+            End Try
 
 
         Catch ex As Exception
@@ -434,6 +437,7 @@ Partial Public Module mod_Functions
                 Exit Sub
             End Try
 
+            Try
             Dim myCultureInfo As New System.Globalization.CultureInfo("hr-HR", False)
             Dim nfi As System.Globalization.NumberFormatInfo = myCultureInfo.NumberFormat
             nfi.NumberDecimalSeparator = ","
@@ -635,7 +639,9 @@ Partial Public Module mod_Functions
             Next
 
             objWriter.Flush()
+            Finally
             objWriter.Close()
+            End Try
 
 
         Catch ex As Exception
