@@ -41,6 +41,7 @@ Partial Public Module mod_Functions
                 Return
             End Try
 
+            Try
             ' With False, the user's regional overrides are ignored, so the number format is the
             ' same on every machine. ToString(nfi) without a format string uses the general
             ' format, so NumberDecimalDigits does not round or pad: 12.5 writes "12,5" and 3
@@ -289,7 +290,9 @@ Partial Public Module mod_Functions
 
             ' The stream is flushed and closed here, after all rows are written.
             srw.Flush()
+            Finally
             srw.Close()
+            End Try
 
         Catch ex As Exception
             ' Errors are shown as an information message. As a Sub, this gives the caller no
@@ -329,6 +332,7 @@ Partial Public Module mod_Functions
                 Return
             End Try
 
+            Try
             ' Machine-independent number format with a decimal comma, as in the order export.
             Dim nfi As System.Globalization.NumberFormatInfo = New System.Globalization.CultureInfo("hr-HR", False).NumberFormat
             nfi.NumberDecimalSeparator = ","
@@ -675,7 +679,9 @@ Partial Public Module mod_Functions
 
             ' The stream is flushed and closed after all rows are written.
             srw.Flush()
+            Finally
             srw.Close()
+            End Try
 
         Catch ex As Exception
             ' Errors are shown as an information message; the caller gets no result.
@@ -729,6 +735,7 @@ Partial Public Module mod_Functions
                 Return bRez
             End Try
 
+            Try
             ' Same machine-independent number format with a decimal comma as the other exports.
             Dim nfi As System.Globalization.NumberFormatInfo = New System.Globalization.CultureInfo("hr-HR", False).NumberFormat
             nfi.NumberDecimalSeparator = ","
@@ -801,7 +808,9 @@ Partial Public Module mod_Functions
             Next
 
             srw.Flush()
+            Finally
             srw.Close()
+            End Try
 
             ' Reached only after every row is written and the stream is closed.
             bRez = True
