@@ -408,15 +408,16 @@ Partial Public Class frm_FIN_Article_NEW
 
                                         strFullPathToSave = strPathFolder & "\" & strFileNameExt
 
-                                        ' This notice does not stop the copy below.
+                                        ' An existing file is kept: the notice skips the copy below.
                                         If IO.File.Exists(strFullPathToSave) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        End If
+                                        Else
 
                                         Dim oRes As mod_IO_Files.ResultStruct = mod_IO_Files.CopyFile(ocls.PATH, strFullPathToSave)
                                         ' A result code of 1 is treated as success; any other code
                                         ' shows its message.
                                         If oRes.iCodeID <> 1 Then MessageBox.Show(oRes.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        End If
                                         oLista.Dispose()
                                     End If
 
