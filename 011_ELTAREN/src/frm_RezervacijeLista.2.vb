@@ -268,16 +268,17 @@ Partial Public Class frm_RezervacijeLista
                                         Dim sMainFileName As String = sFileName.Substring(0, sFileName.Length - sExtension.Length)
 
                                         sPrToPath = sFromPath & "\" & sFileName
-                                        ' The message only informs the user. The copy below is
-                                        ' still attempted onto the same target path.
+                                        ' An existing file is kept: the message informs the user
+                                        ' and the copy below is skipped.
                                         If File.Exists(sPrToPath) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        End If
+                                        Else
 
                                         Dim oRESCOPY As ResultStruct = mod_IO_Files.CopyFile(oPRDLZK.PATH, sPrToPath)
                                         ' A result code of 1 means the copy succeeded.
                                         If oRESCOPY.iCodeID <> 1 Then
                                             MessageBox.Show(oRESCOPY.sMessage, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        End If
                                         End If
                                     End If
 
