@@ -236,13 +236,14 @@ Partial Public Class frm_FIN_SellerOrderList_Administration
                                         If IO.File.Exists(sNewFilePath) Then
                                             MessageBox.Show("Datoteka već postoji u sistemu!", "Info", _
                                             MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                        End If
+                                        Else
 
                                         'copy File
                                         Dim resCopy = DRATATO.mod_IO_Files.CopyFile(oPred.PATH, sNewFilePath)
                                         If resCopy.iCodeID <> 1 Then
                                             MessageBox.Show(resCopy.sMessage, "Greška", _
                                               MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        End If
                                         End If
 
                                     End If
