@@ -150,7 +150,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
             ' been filled.
             For i = 0 To oNalog.dtArticals.Rows.Count - 1
                 Try
-                    newRow = m_dtDataSource.Rows.Add()
+                    newRow = m_dtDataSource.NewRow()
 
                     ' Copied rows get ID 0 instead of the source SNA_ID, so they carry no link to
                     ' the source order's items.
@@ -175,6 +175,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                     newRow("DESCRIPTION_ADDITIONAL") = GetValue(oNalog.dtArticals.Rows(i), "SNA_ART_OPIS2") 'Object
                     newRow("DELETED") = False 'Object
                     newRow("DELETE") = "BRIŠI"
+                    m_dtDataSource.Rows.Add(newRow)
                 Catch ex As Exception
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
                 End Try
@@ -271,7 +272,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
     ''' <summary>
     ''' Copies the entered values into m_Nalog. Returns False when the user code check is cancelled,
-    ''' rejected or throws.
+    ''' rejected, fails or throws, or when copying the values throws.
     ''' </summary>
     Public Function SetData() As Boolean
         SetData = True
@@ -305,11 +306,13 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                                 End If
                             Else
                                 MessageBox.Show(myDB.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                SetData = False
                             End If
                             myDB.Dispose()
                         Else
                             SetData = False
                         End If
+                        myForm.Dispose()
                     Catch ex As Exception
                         ' Any exception during the check returns False without a message.
                         SetData = False
@@ -334,6 +337,7 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
+            SetData = False
         End Try
     End Function
 End Class
