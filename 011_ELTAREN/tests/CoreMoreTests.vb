@@ -211,6 +211,27 @@ Public Class CoreMoreTests
         Assert.Equal(iBills, CInt(Scalar("SELECT COUNT(*) FROM BILLS")))
     End Sub
 
+    ' The same check when the list of clocked-in users cannot be loaded (action 211 fails, its database is not there): the
+    ' load error and "not clocked in" are shown and the bill is refused.
+    <Fact>
+    Public Sub BillIsRefusedWhenTheClockedInUsersCannotBeLoaded()
+        G_Postavke_DB.RS_MODULE_ACTIVE = True
+        G_Postavke_DB.RS_BILL_BLOCK_IF_NOT_LOGGRD = True
+        G_RS_LOGIRANI_KORISNICI = Nothing
+        Dim sMain As String = G_ConString, bRes As Boolean = True
+        Dim oBill As New FIN_Bill With {.USR_ID_FACTURED = 1, .DATE_DOCUMENT = Now}
+        Dim lShown As List(Of String)
+        Try
+            G_ConString = New SqlConnectionStringBuilder(sMain) With {.InitialCatalog = "nema_" & Guid.NewGuid().ToString("N").Substring(0, 6)}.ConnectionString
+            lShown = BoxesConfirmed(Sub() bRes = InsertAndFiskalBill(oBill), True)
+        Finally
+            G_ConString = sMain
+        End Try
+        Assert.False(bRes)
+        Assert.Equal(2, lShown.Count)
+        Assert.Equal("Korisnik nije prijavljen u modulu 'RADNI SATI'!", lShown(1))
+    End Sub
+
     ' The article-swap document's grid settings: code hidden and description shown go to the grid at once and to
     ' the local settings file; the screen opens again with them; a settings folder that is gone is reported,
     ' and Cancel then leaves the grid as it was.

@@ -141,4 +141,23 @@ Public Class MembershipTests
         Assert.False(bStuck)
         Assert.Equal("Ulaz bar 10.0.0.7", Scalar("SELECT GROUP_CONCAT(UI_DESCRIPTION) FROM MEM_ULAZI_IZLAZI WHERE UI_MEM_ID = " & oCard.ID))
     End Sub
+
+    ' The visit list's "Sinkronizacija SNACK" while the snack-bar system's database cannot be reached: the error is shown
+    ' in a box and the list goes on.
+    <Fact>
+    Public Sub VisitsSyncWithTheSnackDatabaseDownShowsTheError()
+        G_Postavke_LOCAL.EXTERNAL_SN_SNACK_DB_PATH = "Server=127.0.0.1,1;Database=SNACK;User Id=sa;Password=x;Connect Timeout=3"
+        Dim bOpen As Boolean
+        Dim lShown As List(Of String) = MessageBoxesOf(
+            Sub() StuckOnModuleThread(
+                Sub()
+                    Using frm As New frm_UI_ULAZI_IZLAZI_Lista
+                        frm.Show()
+                        WhileOpen(Of DRATATO.frm_HELP_Date_ENTER)(Sub(d) Press(d, "btnChose"), Sub() Press(frm, "btnAkcije"))
+                        bOpen = Not frm.IsDisposed
+                    End Using
+                End Sub))
+        Assert.True(bOpen)
+        Assert.Equal({"Greška"}, lShown)
+    End Sub
 End Class

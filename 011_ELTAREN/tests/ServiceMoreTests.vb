@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept), one taken from another branch's database, and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
+''' optometry orders billed from their actions menus, a template without its file picked from the optometry order's actions menu, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept), one taken from another branch's database, and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
 ''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
 ''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order; the car order's history. Pickers
 ''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
@@ -335,6 +335,44 @@ Public Class ServiceMoreTests
         Assert.Equal(3 * 40 + 2 * 9.6, oBill.Fisk_total, 2)
     End Sub
 
+    ' A stored operations order with a worker and two items, duplicated from its actions menu ("Dupliciraj nalog"):
+    ' the new order takes both items and, with no default worker set, shows no worker rather than the copied one's.
+    <Fact>
+    Public Sub OperationsOrder_DuplicatedFromItsActionsMenu()
+        Dim sRad As String = "Brušenje " & m_sTag, sVosak As String = "Vosak " & m_sTag
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Zaprimljen " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 4, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Stol",
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        For Each a In {(NewArticle(sRad, 30, True), 2.0, 30.0), (NewArticle(sVosak, 6, False), 1.0, 6.0)}
+            Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = a.Item1, .ARTIKAL_OPIS = New FIN_Artical(a.Item1).NAZIV, .COUNT = a.Item2, .PRICE = a.Item3 / 1.25,
+                                                        .MPC = a.Item3, .MPC_WITH_DISCOUNT = a.Item3, .TAXES_ID = 1, .USER_ID = 1}
+            oItem.Insert()
+        Next
+        Dim sViewed As String = Nothing, sCopied As String = Nothing, lItems As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Safe(Of frm_SER_ServisniNalog_OPERACIJE)(
+                    Sub(frm)
+                        sViewed = C(frm, "lblUserAssigned").Text
+                        WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                            Sub(f)
+                                Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 4)
+                                f.StartActiveRowOption()
+                            End Sub), Sub() Press(frm, "btnAkcije"))
+                        sCopied = C(frm, "lblUserAssigned").Text
+                        lItems = Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value) & "=" & CDbl(r.Cells("QUANTITY").Value)).ToList()
+                        frm.Close()
+                    End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+            End Sub, m_sAccept)
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.NotEqual("", sViewed)
+        Assert.Equal("", sCopied)
+        Assert.Equal({sRad & "=2", sVosak & "=1"}, lItems.OrderBy(Function(x) x).ToArray())
+    End Sub
+
     ' The service journal list finds the work entries of an order's operation (two entries of one worker).
     <Fact>
     Public Sub ServiceJournal_ListsTheOperationsEntries()
@@ -514,6 +552,54 @@ Public Class ServiceMoreTests
         BillFromActionsMenu(Of frm_SER_ServisniNalog_BASE)(1)
     End Sub
 
+    ' A base order's actions menu, a (non-report) document template chosen whose file the order's folder already holds:
+    ' the document there is kept as it is and no second record is written; a template whose file is missing writes no
+    ' record either.
+    <Fact>
+    Public Sub BaseOrder_TemplateKeepsTheOrdersDocument()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "nalozi_" & m_sTag)
+        Directory.CreateDirectory(sDir)
+        Dim sTpl As String = Path.Combine(sDir, "Zapisnik_" & m_sTag & ".txt")
+        File.WriteAllText(sTpl, "predložak")
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO EVIDENCIJE_VRSTE (EV_NAZIV) VALUES (@p0); SELECT LAST_INSERT_ID()", "Zapisnik " & m_sTag))
+        Dim iTpl As Integer = CInt(Exec("INSERT INTO PREDLOSCI (PRE_NAZIV, PRE_PATH, PRE_TYPE, PRE_EVID_VRSTA_ID) VALUES (@p0, @p1, 7, @p2); SELECT LAST_INSERT_ID()", "Zapisnik " & m_sTag, sTpl, iVrsta))
+        Dim iGone As Integer = CInt(Exec("INSERT INTO PREDLOSCI (PRE_NAZIV, PRE_PATH, PRE_TYPE, PRE_EVID_VRSTA_ID) VALUES (@p0, @p1, 7, @p2); SELECT LAST_INSERT_ID()", "Nema " & m_sTag, Path.Combine(sDir, "nema.txt"), iVrsta))
+        G_PREDLOSCI = Nothing
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Uređaj " & m_sTag, .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim sDoc As String = Path.Combine(sDir, oNalog.ID.ToString(), Path.GetFileName(sTpl))
+        Directory.CreateDirectory(Path.GetDirectoryName(sDoc))
+        File.WriteAllText(sDoc, "uređeno")
+        Dim sPath As String = G_Postavke_DB.SER_NALOZI_PATH, oAuth As BASE_User = G_Korisnik_Autentificated
+        G_Postavke_DB.SER_NALOZI_PATH = sDir
+        G_Korisnik_Autentificated = New BASE_User(1)
+        Dim lShown As New List(Of String)
+        Try
+            For Each iChosen As Integer In {iTpl, iGone}
+                lShown.AddRange(MessagesOf(
+                    Sub()
+                        Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_BASE)(Safe(Of frm_SER_ServisniNalog_BASE)(
+                            Sub(frm)
+                                WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                                    Sub(f)
+                                        Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
+                                        grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iChosen)
+                                        f.StartActiveRowOption()
+                                    End Sub), Sub() Press(frm, "btnAkcije"))
+                                Press(frm, "btnClose")
+                            End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                    End Sub, m_sAccept))
+            Next
+        Finally
+            G_Postavke_DB.SER_NALOZI_PATH = sPath
+            G_Korisnik_Autentificated = oAuth
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Equal("Datoteka već postoji u sistemu!", lShown.First())
+        Assert.Equal("uređeno", File.ReadAllText(sDoc))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM EVIDENCIJE WHERE EVID_SN_ID = @p0", oNalog.ID)))
+    End Sub
+
     ' The car service order (type 2, no vehicle) billed the same way.
     <Fact>
     Public Sub AutoOrder_BilledFromItsActionsMenu()
@@ -524,6 +610,43 @@ Public Class ServiceMoreTests
     <Fact>
     Public Sub OptometryOrder_BilledFromItsActionsMenu()
         BillFromActionsMenu(Of frm_SER_ServisniNalog_OPTOMETRIJA)(6)
+    End Sub
+
+    ' A document template (a record kind, not RDLC) picked from a stored optometry order's actions menu while its
+    ' file is gone: the copy's error is shown and no record is written for the order.
+    <Fact>
+    Public Sub OptometryOrder_TemplateWithoutItsFileWritesNoRecord()
+        Dim iVrsta As Integer = CInt(Exec("INSERT INTO EVIDENCIJE_VRSTE (EV_NAZIV) VALUES (@p0); SELECT LAST_INSERT_ID()", "Nalaz " & m_sTag))
+        Dim iPredlozak As Integer = CInt(Exec("INSERT INTO PREDLOSCI (PRE_NAZIV, PRE_PATH, PRE_TYPE, PRE_EVID_VRSTA_ID) VALUES (@p0, @p1, 7, @p2); SELECT LAST_INSERT_ID()",
+                                              "Obrazac " & m_sTag, Path.Combine(G_ApplicationPath, "obrazac.docx"), iVrsta))
+        G_PREDLOSCI = Nothing
+        G_Postavke_LOCAL.SER_PATH_LOCAL_NALOZI = G_ApplicationPath
+        Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Pregled " & m_sTag))
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 6, .STATUS_ID = iStatus, .USR_ID_ODRADIO = 1, .USR_ID_CREATED = 1, .PROIZVOD_OPREMA = "Naočale " & m_sTag,
+                                         .COMPANY_ID = CInt(Exec("SELECT COMPANY_ID FROM DB_SETTINGS")), .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Dim lShown As List(Of String)
+        G_Korisnik_Autentificated = G_Korisnik_Logged
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_OPTOMETRIJA)(Safe(Of frm_SER_ServisniNalog_OPTOMETRIJA)(
+                        Sub(frm)
+                            Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                                Sub(f)
+                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iPredlozak)
+                                    f.StartActiveRowOption()
+                                End Sub), Sub() Press(frm, "btnAkcije")))
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub, m_sAccept)
+        Finally
+            G_Korisnik_Autentificated = Nothing
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Single(lShown.Where(Function(s) s <> m_sAccept))
+        Assert.Equal(0L, CLng(Exec("SELECT COUNT(*) FROM EVIDENCIJE WHERE EVID_SN_ID = @p0", oNalog.ID)))
     End Sub
 
     ' A prescription (recept) for two aids: the patient is picked from the contact list, the aids from the aids list
@@ -1316,5 +1439,69 @@ Public Class ServiceMoreTests
             End Sub, m_sAccept)
         Assert.Empty(lShown.Where(Function(s) s <> m_sAccept))
         Assert.Equal({iArt & "/2"}, lLines)
+    End Sub
+
+    ' A car order duplicated (Dupliciraj nalog) from an order one of whose lines fails to copy (it has no tax): the
+    ' new order's grid holds no partly filled line (no tax, no delete flag, saved as it is); the other line is copied
+    ' whole.
+    <Fact>
+    Public Sub CarOrderDuplicateLeavesNoHalfFilledLine()
+        Dim iArt As Integer = NewArticle("Filtar " & m_sTag, 10, False)
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .USR_ID_CREATED = 1, .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        Exec("INSERT INTO SERVISNINALOZI_ARTIKLI (SNA_SN_ID, SNA_ART_ID, SNA_ART_OPIS, SNA_COUNT, SNA_PRICE, SNA_TAX_ID, SNA_MPC, SNA_MPC_WITH_DISCOUNT) VALUES (@p0, @p1, 'Ulje', 2, 8, 1, 10, 10), (@p0, @p1, 'Filtar', 1, 8, NULL, 10, 10)",
+             oNalog.ID, iArt)
+        Dim lLines As New List(Of String)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using frm As New frm_SER_ServisniNalog_AUTO
+                    frm.Show()
+                    frm.DuplicateNalog(New SER_Nalog(oNalog.ID))
+                    Dim o As Object = CType(C(frm, "grdStavke"), UltraGrid).DataSource
+                    Dim dt As DataTable = If(TypeOf o Is DataView, CType(o, DataView).Table, CType(o, DataTable))
+                    For Each r As DataRow In dt.Rows
+                        lLines.Add(r("OPIS").ToString() & "/" & r("QUANTITY").ToString() & "/" & r("DELETED").ToString())
+                    Next
+                End Using
+            End Sub, m_sAccept)
+        Assert.Contains("Ulje/2/False", lLines)
+        Assert.All(lLines, Sub(s) Assert.EndsWith("/False", s))
+    End Sub
+
+    ' A car order's template (Akcije, a template of type 7 with a record kind) whose file is gone: the copy fails with a
+    ' message and no record pointing at the missing file is linked to the order.
+    <Fact>
+    Public Sub CarOrderTemplateNotCopiedAddsNoRecord()
+        Dim oKind As New cls_EVIDENCIJA_VRSTA With {.NAZIV = "Zapisnik " & m_sTag, .TIP_ID = 2}
+        oKind.Insert()
+        Dim iPre As Integer = CInt(Exec("INSERT INTO PREDLOSCI (PRE_NAZIV, PRE_PATH, PRE_TYPE, PRE_EVID_VRSTA_ID) VALUES (@p0, @p1, 7, @p2); SELECT LAST_INSERT_ID()",
+                                        "Zapisnik " & m_sTag, Path.Combine(G_ApplicationPath, "nema_" & m_sTag & ".docx"), oKind.ID))
+        G_PREDLOSCI = Nothing
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .USR_ID_CREATED = 1, .DATE_PRIJEM = Now}
+        oNalog.Insert()
+        G_Postavke_DB.SER_NALOZI_PATH = G_ApplicationPath
+        ' The record's author is the user signed in at start (frm_BASE_User sets it).
+        G_Korisnik_Autentificated = G_Korisnik_Logged
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_ServisniNalog_AUTO)(Safe(Of frm_SER_ServisniNalog_AUTO)(
+                        Sub(frm)
+                            WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
+                                Sub(f)
+                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
+                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iPre)
+                                    f.StartActiveRowOption()
+                                End Sub), Sub() Press(frm, "btnAkcije"))
+                            Press(frm, "btnClose")
+                        End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
+                End Sub, m_sAccept)
+        Finally
+            G_Korisnik_Autentificated = Nothing
+        End Try
+        Assert.True(m_lErrors.Count = 0, String.Join(" | ", m_lErrors.Concat(lShown)))
+        Assert.Contains(lShown, Function(s) s.Contains("nema_" & m_sTag))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM EVIDENCIJE WHERE EVID_SN_ID = @p0", oNalog.ID)))
     End Sub
 End Class

@@ -83,6 +83,9 @@ Public Class ServiceTests
         Dim iStatus As Integer = CInt(Exec("INSERT INTO SERVISNINALOZI_STATUS (SNS_NAME) VALUES ('Otvoren'); SELECT LAST_INSERT_ID()"))
         Dim bOK As Boolean
         Assert.Empty(MessageBoxesOf(Sub() bOK = LoadPostavkeDB()))
+        ' The fiscal settings that the program loads at start (Load_Postavke_FINANCE); SetData reads them.
+        Dim oFiskal As cls_settings_fiskalizacija = varConfig_FISKALIZACIJA
+        varConfig_FISKALIZACIJA = New cls_settings_fiskalizacija
         Dim iID As Integer
         Dim lShown As List(Of String) = MessageBoxesOf(Sub()
         Dim frm As New frm_SER_ServisniNalog_OPERACIJE
@@ -101,6 +104,7 @@ Public Class ServiceTests
         C(frm, "btnClose").PerformClick()
         Assert.True(frm.IsDisposed OrElse Not frm.Visible)
                                                        End Sub)
+        varConfig_FISKALIZACIJA = oFiskal
         Assert.Equal({"Info"}, lShown)
         Assert.True(iID > 0)
         Assert.Equal(iComp, New SER_Nalog(iID).COMPANY_ID)

@@ -969,4 +969,26 @@ Public Class WarehouseMoreTests
         Assert.Equal({oA.ArticleID & ":" & oA.NAZIV}, lLines)
     End Sub
 
+    ' A receipt made from a service order (NewSkladisniDokument 1, operations on) with currency receipts on and "Primka -
+    ' kalkulacija" chosen: the order has no finished-goods warehouse, so the receipt keeps the warehouse it was opened for.
+    <Fact>
+    Public Sub ReceiptOfAServiceOrderWithoutAFinishedGoodsWarehouseKeepsItsWarehouse()
+        Dim iSkl As Integer = NewWarehouse()
+        G_RM_POSTAVKE = New RM_Postavke
+        G_Postavke_LOCAL.RM_PRIMKA_VALUTNA = True
+        G_Postavke_DB.SER_HAVE_OPERACIJE = True
+        Dim iShown As Integer = -1
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Assert.Equal(1, WhileOpen(Of frm_RM_PRIMKA_ORIG)(
+                    Sub(frm)
+                        iShown = frm.m_DODUMENT.SKLADISTE_ID
+                        frm.Close()
+                    End Sub, Sub() WhileOpen(Of frm_BASE_ChoseFORM)(Sub(c) MembershipCardTests.Choose(c, 1),
+                                                                    Sub() NewSkladisniDokument(1, Nothing, Nothing, New SER_Nalog, iSkl))))
+            End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal({"Izlaz bez snimanja promjena?"}, lShown.ToArray())
+        Assert.Equal(iSkl, iShown)
+    End Sub
+
 End Class
