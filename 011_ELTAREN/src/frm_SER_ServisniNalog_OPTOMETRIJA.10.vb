@@ -76,8 +76,6 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         Me.ActiveControl = grdStavke
                     End With
 
-                    MPC_ADD.Dispose()
-
                 End If
                 End Using
             ElseIf m_SKLADISTE_TIP = 1 Then
@@ -122,8 +120,6 @@ Partial Public Class frm_SER_ServisniNalog_OPTOMETRIJA
                         row("SNA_IS_DODATNO") = .IS_DODATNO
                         Me.ActiveControl = grdStavke
                     End With
-
-                    VPC_ADD.Dispose()
 
                 End If
                 End Using

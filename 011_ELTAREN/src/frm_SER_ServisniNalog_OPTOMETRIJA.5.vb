@@ -155,8 +155,6 @@ Partial Class frm_SER_ServisniNalog_OPTOMETRIJA
             CAN_CLOSE_NALOG = False
         End Try
 
-endj:
-
     End Function
     Public Sub ClearControls()
 
