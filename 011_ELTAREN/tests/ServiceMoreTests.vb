@@ -357,9 +357,7 @@ Public Class ServiceMoreTests
                         sViewed = C(frm, "lblUserAssigned").Text
                         WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
                             Sub(f)
-                                Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
-                                grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 4)
-                                f.StartActiveRowOption()
+                                MembershipCardTests.Choose(f, 4)
                             End Sub), Sub() Press(frm, "btnAkcije"))
                         sCopied = C(frm, "lblUserAssigned").Text
                         lItems = Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("NAZIV").Value) & "=" & CDbl(r.Cells("QUANTITY").Value)).ToList()
@@ -582,9 +580,7 @@ Public Class ServiceMoreTests
                             Sub(frm)
                                 WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
                                     Sub(f)
-                                        Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
-                                        grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iChosen)
-                                        f.StartActiveRowOption()
+                                        MembershipCardTests.Choose(f, 1000 + iChosen)
                                     End Sub), Sub() Press(frm, "btnAkcije"))
                                 Press(frm, "btnClose")
                             End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
@@ -634,9 +630,7 @@ Public Class ServiceMoreTests
                         Sub(frm)
                             Assert.Equal(1, WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
                                 Sub(f)
-                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
-                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iPredlozak)
-                                    f.StartActiveRowOption()
+                                    MembershipCardTests.Choose(f, 1000 + iPredlozak)
                                 End Sub), Sub() Press(frm, "btnAkcije")))
                             Press(frm, "btnClose")
                         End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
@@ -1490,9 +1484,7 @@ Public Class ServiceMoreTests
                         Sub(frm)
                             WhileOpen(Of frm_BASE_ChoseFORM)(Safe(Of frm_BASE_ChoseFORM)(
                                 Sub(f)
-                                    Dim grd As UltraGrid = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), UltraGrid)
-                                    grd.ActiveRow = grd.Rows.Cast(Of UltraGridRow).First(Function(r) CInt(r.Cells("ID").Value) = 1000 + iPre)
-                                    f.StartActiveRowOption()
+                                    MembershipCardTests.Choose(f, 1000 + iPre)
                                 End Sub), Sub() Press(frm, "btnAkcije"))
                             Press(frm, "btnClose")
                         End Sub), Sub() ShowServisniNalogDetail(oNalog.ID)))
