@@ -1307,7 +1307,7 @@ BEGIN
 END
 GO
 
--- ---------------------------------------------------------------- order cards' reports and links (issue 36)
+-- ---------------------------------------------------------------- order cards' reports and links
 
 -- The history of an order's subject (the order cards' Povijest, frm_BASE_DB_Get 1010): the items of the other orders of
 -- the same vehicle, or without a vehicle of the same partner, or else of the same contact; newest order first.

@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Every form of the parts opens at its designed size with its buttons on it. Behind the licence check (what the
 ''' splash sets up, every module licensed, the administrator logged) each form type of the parts that has a
-''' parameterless constructor is created, shown, checked and closed, and so is the MONRI card dialog (issue 31:
-''' created with the arguments of a status check); every box and dialog a form raises is closed. Not shown: the
+''' parameterless constructor is created, shown, checked and closed, and so is the MONRI card dialog
+''' (created with the arguments of a status check); every box and dialog a form raises is closed. Not shown: the
 ''' splash (frm_PUBLIC_Splashscreen), which is the licence check itself: its stand-in refuses and the splash then
 ''' clears the licence that the other forms need.
 ''' </summary>

@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Infragistics.Win.UltraWinEditors
 
 ''' <summary>
-''' A first use on a database made from SQL_DATA (issue 29): the start loads the seeded own company, and the partner
+''' A first use on a database made from SQL_DATA: the start loads the seeded own company, and the partner
 ''' card fills a typed town's post code and country from the seeded towns, as the user card does.
 ''' </summary>
 Public Class FirstUseTests

@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Issue 10's jobs that other files don't test, each from its own form against a fresh database
+''' Jobs that other files don't test, each from its own form against a fresh database
 ''' (StartDatabase): the contact card with its photo and groups, the user card with rights, the
 ''' partner card's contacts and sites, the CRM calendar's new and moved appointments, the system
 ''' settings, the backup, an SMS to a contact, the DBF viewer, the calculator and the super-admin's repairs of bill

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The Save paths of the partner, site and contact cards (issues 10 and 22) as the program opens
+''' The Save paths of the partner, site and contact cards as the program opens
 ''' them: a new partner from the partner list's "add", a new site from the partner card, a new
 ''' contact from the contact list (card type 1: frm_BASE_Contact_FOOL_CK). Each refuses the mistake
 ''' its code checks, stores what is typed, and is read back from the database.

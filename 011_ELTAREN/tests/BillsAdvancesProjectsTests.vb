@@ -1,7 +1,7 @@
 Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
-''' Jobs that stopped short (issue 31): an article card saved with its VAT rate, a project getting its tasks, a
+''' Jobs that stopped short: an article card saved with its VAT rate, a project getting its tasks, a
 ''' wholesale bill printed with its VAT breakdown, reopened and storned, an advance closed on its final bill and
 ''' listed by the advance recapitulation; through ELTAREN's own forms against the SQL stand-in.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports Infragistics.Win.UltraWinGrid
 
 ''' <summary>
-''' A first use on a fresh database made from SQL_DATA (issue 29): the pickers the first jobs stop at offer the
+''' A first use on a fresh database made from SQL_DATA: the pickers the first jobs stop at offer the
 ''' seeded rows, and a resource of the hotel window's list is edited on its card.
 ''' </summary>
 Public Class FirstUseTests

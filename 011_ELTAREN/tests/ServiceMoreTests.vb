@@ -238,7 +238,7 @@ Public Class ServiceMoreTests
         Assert.Equal(1, iRows)
     End Sub
 
-    ' The operations order (issue 22's joined handlers): partner, kind, status and worker picked through its list
+    ' The operations order (its joined handlers): partner, kind, status and worker picked through its list
     ' buttons and saved; Edit then Cancel restores the stored subject; Edit then Save stores the new one.
     <Fact>
     Public Sub OperationsOrder_ListsEditCancelAndSave()

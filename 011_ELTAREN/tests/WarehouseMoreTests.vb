@@ -165,7 +165,7 @@ Public Class WarehouseMoreTests
         Assert.True(bSpread)
     End Sub
 
-    ' A purchase order's items are typed into its grid (the cell events joined for issue 22): without the articles'
+    ' A purchase order's items are typed into its grid (through its joined cell events): without the articles'
     ' value list, an article's code typed into a line fills the line from the article, and a quantity typed in
     ' recomputes the line's total and the order's. A delivery date before the order date is refused; the order saved,
     ' opened again and printed (Ispis narudžbe) shows both articles in the report window (frm_Report).
