@@ -1,5 +1,5 @@
 ''' <summary>
-''' Bill types frm_POS sets (the numbers of frm_POS.3's SetMode/CheckBillType): 11 wholesale; a cleared bill starts
+''' Bill types frm_POS sets (the numbers of frm_POS.BillDataAndModes's SetMode/CheckBillType): 11 wholesale; a cleared bill starts
 ''' again as the retail bill 7 that is still open (not yet closed and fiscalised).
 ''' </summary>
 Partial Public Class frm_POS
