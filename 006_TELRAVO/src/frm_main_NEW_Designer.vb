@@ -1,4 +1,0 @@
-Partial Class frm_Main_NEW
-    Inherits System.Windows.Forms.Form
-
-End Class
