@@ -1,4 +1,4 @@
--- ELTAREN code lists and small updates that DAL_DB_FINANCE.members.vb calls: bill types, bill specifications,
+-- ELTAREN code lists and small updates that DAL_DB_FINANCE.BillNotesTypesAndTouchGroups.vb calls: bill types, bill specifications,
 -- POS touch groups, and the internal notes of bills and bill lines.
 -- BILLS (BL_*) and the bill lines' table BILLS_ARTIKLI (BA_*) belong to whoever writes the bill tables:
 -- these procedures only set their BL_DESC_NO_PRINT / BA_DESC_NO_PRINT columns.
