@@ -4,7 +4,7 @@ Imports System.Diagnostics
 ''' The point of sale through ELTAREN's own code against the SQL stand-in: a sale on the touch till (frm_POS_TOUCH)
 ''' saved as a retail bill and printed on the receipt printer in its file mode, and fiscalised against the tax
 ''' authority's stand-in (stubs/FiskalizacijaService on 127.0.0.1, the host being the fiscal settings' v_HostName).
-''' (frm_POS itself: see the report; its template add row does not work on Mono's DataGridView yet.)
+''' (frm_POS itself is not tested here: its template add row does not work on Mono's DataGridView yet.)
 ''' </summary>
 Public Class PosTests
     Implements IClassFixture(Of StartDatabase)

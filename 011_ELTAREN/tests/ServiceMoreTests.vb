@@ -168,7 +168,7 @@ Public Class ServiceMoreTests
                                      If C(f, "btnClose").Visible Then
                                          Press(f, "btnClose")
                                      Else
-                                         ' The stored bill is left in edit mode (frm_FIN_Bill_MP.modes.vb, see the report):
+                                         ' The stored bill is left in edit mode (frm_FIN_Bill_MP.Modes.vb):
                                          ' its closing question is answered OK.
                                          f.Close()
                                      End If
