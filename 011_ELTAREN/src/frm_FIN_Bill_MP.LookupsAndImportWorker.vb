@@ -102,7 +102,7 @@ Partial Public Class frm_FIN_Bill_MP
     ''' Runs on the worker thread and imports only when m_EXPORT_OPTION is 2. Rows go into
     ''' m_dtDataSource, which is bound to the grid only after the worker completes.
     ''' </summary>
-    Private Sub bwPrint_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
             If m_EXPORT_OPTION = 2 Then
                 Dim _DAL = New DAL_DB_FINANCE(G_ConString)
@@ -263,7 +263,7 @@ Partial Public Class frm_FIN_Bill_MP
         End Try
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
 
 
@@ -279,7 +279,7 @@ Partial Public Class frm_FIN_Bill_MP
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
 
             If _FRM_PROGRESS.IsDisposed = False Then

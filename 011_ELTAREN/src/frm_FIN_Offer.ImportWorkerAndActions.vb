@@ -16,7 +16,7 @@ Partial Public Class frm_FIN_Offer
     ''' and 21 reads only code, name and quantity. Any other value imports nothing. Each row has its
     ''' own Try, so a row that fails is skipped and the rest still load.
     ''' </summary>
-    Private Sub bwPrint_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Dim oIDX As Integer
         Dim kolicina, popust, mpc, vpc, bAmount As Double
         Try
@@ -163,7 +163,7 @@ Partial Public Class frm_FIN_Offer
         End Try
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
             If _FRM_PROGRESS IsNot Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -182,7 +182,7 @@ Partial Public Class frm_FIN_Offer
     ''' Recalculate runs only after every row is in the grid, so totals are computed once for the
     ''' whole import.
     ''' </summary>
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
             If Not _FRM_PROGRESS.IsDisposed Then
                 _FRM_PROGRESS.Close()

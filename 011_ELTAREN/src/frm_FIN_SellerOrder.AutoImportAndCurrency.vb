@@ -276,7 +276,7 @@ Partial Public Class frm_FIN_SellerOrder
     ''' failing row does not stop the rest. Quantities are passed as absolute values, so a negative
     ''' KOLICINA is added as positive.
     ''' </summary>
-    Private Sub bwPrint_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
 
 
@@ -353,7 +353,7 @@ Partial Public Class frm_FIN_SellerOrder
         End Try
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
 
 
@@ -369,7 +369,7 @@ Partial Public Class frm_FIN_SellerOrder
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
 
             ' Recalculate and the grid focus run only while the progress form is still undisposed.

@@ -11,7 +11,7 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 	''' row. Each row has its own Try, so a failing row shows its message and the loop moves on.
 	''' Errors outside the loop are swallowed.
 	''' </summary>
-	Private Sub bwPrint_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+	Private Sub bwWORK_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
 		Try
 			Dim x As Integer
 			Dim DAL_FINANCE As New DAL_DB_FINANCE(G_ConString)
@@ -118,10 +118,10 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 		Catch ex As Exception
 		End Try
 	End Sub
-	Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+	Private Sub bwWORK_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
 		' Under Mono a worker reports to the program's first window thread, also when this form runs on
 		' a module's thread of its own (the launcher's): it is handed on to this form's thread.
-		If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
+		If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwWORK_ProgressChanged), sender, e) : Exit Sub
 		Try
 			If _FRM_PROGRESS IsNot Nothing Then
 				If Not _FRM_PROGRESS.IsDisposed Then
@@ -136,8 +136,8 @@ Partial Public Class frm_IZV_FIN_RUC_ARTICAL
 	''' The progress form is closed and the result label set only if the form was not already
 	''' disposed. The item count below is set either way.
 	''' </summary>
-	Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
-		If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
+	Private Sub bwWORK_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+		If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwWORK_RunWorkerCompleted), sender, e) : Exit Sub
 		'RESULT..
 		Try
 			If Not _FRM_PROGRESS.IsDisposed Then

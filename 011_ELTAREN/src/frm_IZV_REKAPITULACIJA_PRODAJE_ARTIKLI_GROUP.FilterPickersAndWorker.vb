@@ -180,7 +180,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
         If cbSelectAll.Checked = True And bIsInAction = False Then cbSelectAll.Checked = False
     End Sub
 
-    Private Sub bwPrint_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
 
         Try
 
@@ -240,7 +240,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
 
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
             ' The progress form may be missing or already closed when a report arrives.
             If Not _FRM_PROGRESS Is Nothing Then
@@ -252,7 +252,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
 
         Try
 

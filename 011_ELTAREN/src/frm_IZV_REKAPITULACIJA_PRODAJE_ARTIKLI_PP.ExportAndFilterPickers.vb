@@ -261,7 +261,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
 
 #Region "BACKGROUND WORKER PRINT"
     'http://www.codeproject.com/Articles/99627/Avoiding-many-UI-update-problems-when-using-BackgroundWorker-for-asynchronous-workload
-    Private Sub bwPrint_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
 
             Dim m_oDb As New DAL_DB_FINANCE(G_ConString)
@@ -319,7 +319,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
 
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
             If _FRM_PROGRESS IsNot Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -330,7 +330,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
             ' Relies on _FRM_PROGRESS having been created before the worker started. If it is
             ' Nothing, the exception is swallowed and neither the grid nor the count is refreshed.

@@ -73,7 +73,7 @@ Partial Public Class frm_RM_INVENTURA
 
         End Try
     End Sub
-    Private Sub bwPrint_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
 
             If _dtImput IsNot Nothing Then
@@ -140,8 +140,8 @@ Partial Public Class frm_RM_INVENTURA
         End Try
 
     End Sub
-    Private Sub bwPrint_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
-        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
+    Private Sub bwWORK_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New ProgressChangedEventHandler(AddressOf bwWORK_ProgressChanged), sender, e) : Exit Sub
         Try
             If _FRM_PROGRESS IsNot Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -153,8 +153,8 @@ Partial Public Class frm_RM_INVENTURA
 
         End Try
     End Sub
-    Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
-        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
+    Private Sub bwWORK_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+        If _FRM_PROGRESS.InvokeRequired Then _FRM_PROGRESS.BeginInvoke(New RunWorkerCompletedEventHandler(AddressOf bwWORK_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' Recalculation and grid appearance run only if the progress dialog is not yet
             ' disposed. The grid is rebound in every case.

@@ -4,7 +4,7 @@ Imports System.ComponentModel
 Partial Public Class frm_RM_INVENTURA
     Inherits System.Windows.Forms.Form
 
-    Private Sub bwOdjava_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwImportIventuraOld.DoWork
+    Private Sub bwImportIventuraOld_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwImportIventuraOld.DoWork
         Try
             ' This must be True before the first ReportProgress call, which otherwise throws
             ' InvalidOperationException.
@@ -76,7 +76,7 @@ Partial Public Class frm_RM_INVENTURA
         End Try
     End Sub
 
-    Private Sub bwOdjava_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwImportIventuraOld.ProgressChanged
+    Private Sub bwImportIventuraOld_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwImportIventuraOld.ProgressChanged
         Try
             ' Progress can arrive after the progress form is closed, so a missing or disposed form
             ' is skipped.
@@ -87,7 +87,7 @@ Partial Public Class frm_RM_INVENTURA
         End Try
     End Sub
 
-    Private Sub bwOdjava_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwImportIventuraOld.RunWorkerCompleted
+    Private Sub bwImportIventuraOld_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwImportIventuraOld.RunWorkerCompleted
         Try
             ' The totals are recalculated only while the progress form is still open. The grid is
             ' rebound in either case.

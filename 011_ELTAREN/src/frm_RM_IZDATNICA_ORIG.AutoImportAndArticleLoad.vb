@@ -317,7 +317,7 @@ Partial Class frm_RM_IZDATNICA_ORIG
 
 #Region "LOAD ARTICLES"
 
-    Private Sub bwPrint_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
 
 
@@ -472,7 +472,7 @@ Partial Class frm_RM_IZDATNICA_ORIG
     End Sub
 
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
 
         Try
             If Not _FRM_PROGRESS Is Nothing Then
@@ -486,7 +486,7 @@ Partial Class frm_RM_IZDATNICA_ORIG
     End Sub
 
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
 
             ' Recalculation and focus happen only while the progress form is not disposed. The

@@ -144,7 +144,7 @@ Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
             btnListNadGroups_Click(Nothing, Nothing)
         End If
     End Sub
-    Private Sub bwPrint_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
             Dim DAL_Finance As New DAL_DB_FINANCE(DRATATO.mod_Global.G_ConString)
             For i As Integer = 0 To m_dvArtikli.Count - 1
@@ -215,10 +215,10 @@ Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub bwPrint_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         ' Under Mono a worker reports to the program's first window thread, also when this form runs on
         ' a module's thread of its own (the launcher's): it is handed on to this form's thread.
-        If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwPrint_ProgressChanged), sender, e) : Exit Sub
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwWORK_ProgressChanged), sender, e) : Exit Sub
         Try
             If Not _FRM_PROGRESS Is Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -228,8 +228,8 @@ Partial Public Class frm_RM_IZV_SkladisteZaDan_orig
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub bwPrint_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
-        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
+    Private Sub bwWORK_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwWORK_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' _FRM_PROGRESS must be assigned before the worker starts. If it is Nothing, the empty
             ' Catch swallows the error and the grid is never bound. If the form was already

@@ -5,7 +5,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
 
     'prva linija iz tabele mora imati sve podatke
-    Private Sub bwPrint_DoWork(sender As Object, e As DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(sender As Object, e As DoWorkEventArgs) Handles bwWORK.DoWork
         ' Every branch below catches errors per row, so a bad row is skipped and the rest still
         ' import. This outer catch ends the whole run and passes the error on, for example when
         ' option 62 meets an empty table.

@@ -6,7 +6,7 @@ Imports DRATATO
 Partial Public Class frm_RM_PRIMKA_ORIG
     Inherits System.Windows.Forms.Form
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
 
             If _FRM_PROGRESS IsNot Nothing Then
@@ -19,7 +19,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
 
             ' Only an existing progress form is closed; recalculation and focusing the grid
@@ -52,7 +52,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                 Next
             End If
 
-            ' A run that ended on an error (bwPrint_DoWork passes it on) is reported, and its
+            ' A run that ended on an error (bwWORK_DoWork passes it on) is reported, and its
             ' import is not marked as consumed.
             If e.Error IsNot Nothing Then
                 SHOW_EXCEPTION_MESSAGE(e.Error.Message)

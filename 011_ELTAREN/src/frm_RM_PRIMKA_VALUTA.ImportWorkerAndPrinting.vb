@@ -84,7 +84,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
     End Function
 
-    Private Sub bwPrint_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
             Dim DAL As DAL_DB_FINANCE = New DAL_DB_FINANCE(G_ConString)
 
@@ -175,13 +175,13 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
             Next
 
         Catch ex As Exception
-            ' Passed on to bwPrint_RunWorkerCompleted as e.Error.
+            ' Passed on to bwWORK_RunWorkerCompleted as e.Error.
             Throw
         End Try
 
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
 
         Try
             If _FRM_PROGRESS IsNot Nothing Then
@@ -195,7 +195,7 @@ Partial Public Class frm_RM_PRIMKA_VALUTA
 
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
             ' Recalculation and focus happen only when the progress form is still open. The grid
             ' is bound and the header refreshed either way.

@@ -99,7 +99,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     End Sub
 
     ' PRIMANJE EVENTA FROM WORDER
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
             If _FRM_PROGRESS IsNot Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -114,7 +114,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
 
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         Try
 
 

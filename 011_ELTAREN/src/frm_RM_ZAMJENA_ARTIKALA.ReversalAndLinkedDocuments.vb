@@ -487,7 +487,7 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
     End Sub
 
 
-    Private Sub bwPrint_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
             bwWORK.WorkerReportsProgress = True
             Dim art_id As Integer

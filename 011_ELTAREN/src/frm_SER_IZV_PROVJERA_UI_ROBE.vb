@@ -538,7 +538,7 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
             Call Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try
     End Sub
-    Private Sub bwPrint_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
+    Private Sub bwWORK_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwWORK.DoWork
         Try
             Dim i As Integer
 
@@ -610,7 +610,7 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
         End Try
     End Sub
 
-    Private Sub bwPrint_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+    Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
         Try
             If Not _FRM_PROGRESS Is Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then
@@ -622,10 +622,10 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
         End Try
     End Sub
 
-    Private Sub bwPrint_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
+    Private Sub bwWORK_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bwWORK.RunWorkerCompleted
         ' Under Mono a worker's completion comes to the launcher's first window thread, with nothing to check before this
         ' form's thread has made its progress window: it is handed on to this form's thread, which shows that window.
-        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwPrint_RunWorkerCompleted), sender, e) : Exit Sub
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bwWORK_RunWorkerCompleted), sender, e) : Exit Sub
         Try
             ' The dialog is closed from here only if it has not been disposed. The item count
             ' below is refreshed in either case.
