@@ -1042,6 +1042,9 @@ Public Class CoreMoreTests
         Dim bDebt As Boolean = CBool(Scalar("SELECT IFNULL(FIN_AUTO_DEBT_ON_BILL, 0) FROM DB_SETTINGS"))
         Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = 1")
         Dim bShown As Boolean = False
+        ' The screen loads the fiscal settings with their warehouses, as on first use: a class run before may have left
+        ' settings of its own without them.
+        varConfig_FISKALIZACIJA = Nothing
         Try
             G_TaxGroups = New DataTable
             G_TaxGroups.Columns.Add("TAX_ID", GetType(Integer))
@@ -1060,6 +1063,7 @@ Public Class CoreMoreTests
             Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = @p0", bDebt)
             G_TaxGroups = oTaxes
             G_Postavke_DB = New BASE_Postavke_System
+            varConfig_FISKALIZACIJA = Nothing
         End Try
     End Sub
 

@@ -117,10 +117,13 @@ Public Module FormDriving
     ''' </summary>
     Public Function MessagesOf(ByVal oStep As Action, Optional ByVal sAccept As String = Nothing) As List(Of String)
         Dim lShown As New List(Of String)
+        ' A box closed at one tick may still be open at the next on a loaded machine: each box is noted once.
+        Dim lSeen As New List(Of Form)
         Using oTimer As New Timer With {.Interval = 200}
             AddHandler oTimer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                            If f.GetType().Name.Contains("MessageBox") Then
+                                            If f.GetType().Name.Contains("MessageBox") AndAlso Not lSeen.Contains(f) Then
+                                                lSeen.Add(f)
                                                 Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                                 Dim sText As String = If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
                                                 lShown.Add(sText)

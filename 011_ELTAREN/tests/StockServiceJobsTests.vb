@@ -294,12 +294,13 @@ Public Class StockServiceJobsTests
                     Dim iNalog As Integer = crd.m_Nalog.ID
                     Dim iDoc As Integer = CInt(Scalar("INSERT INTO SKL_DOK_ZAGLAVLJE (SDZ_SKL_ID, SDZ_DOCUMENT_ID, SDZ_SN_ID, SDZ_DATE_DOCUMENT) VALUES (" & G_Postavke_DB.SER_SKLADISTE_ID & ", 2, " & iNalog & ", NOW()); SELECT LAST_INSERT_ID()"))
                     Scalar("INSERT INTO SKL_DOK_STAVKE (SDS_SDZ_ID, SDS_ART_ID, SDS_COUNT) VALUES (" & iDoc & ", " & aArt(0) & ", 2)")
-                    Assert.Equal(1, WhileOpen(Of frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO)(
+                    Assert.Equal(1, WhileOpen(Of frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO)(WhenReady(Of frm_RM_SO_BL_DOSTAVLJENO_FACTURIRANO)(
+                        Function(f) Ctl(Of UltraGrid)(f, "grdItems").Rows.Count > 0,
                         Sub(f)
                             lDostava = Ctl(Of UltraGrid)(f, "grdItems").Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("ART_NAZIV").Value) & "|" &
                                 CDbl(r.Cells("KOL_DOSTAVLJENO").Value) & "|" & CDbl(r.Cells("KOL_FAKTURIRANO").Value) & "|" & CDbl(r.Cells("ODSTUPANJE").Value)).ToList()
                             f.Close()
-                        End Sub, Sub() Press(crd, "btnDostavljenoFacturirano")))
+                        End Sub), Sub() Press(crd, "btnDostavljenoFacturirano")))
                 End Sub)
         Finally
             G_Postavke_LOCAL.SER_NALOG_TYPE_INDEX = 0
