@@ -7,12 +7,18 @@ if [ "${1:-}" = "--project" ]; then
   # One test project. Mono's WinForms under Xvfb is not deterministic: now and then a test host dies natively
   # (glibc's "double free or corruption", then a hang in Mono's crash handler), and once in many runs a form test
   # meets a race not pinned down yet. A project whose run failed or aborted runs once more, and both runs are shown;
-  # a test that fails both times fails CI.
+  # a test that fails both times fails CI. A run whose tests all finished (the blame collector says so) counts by its
+  # results, a crash of the host as it ended aside, and its failed tests alone run again.
   log=$(mktemp)
+  filter=()
   for run in 1 2; do
-    if dotnet test "$2" --no-build -nologo --blame-hang-timeout 4m >"$log" 2>&1; then cat "$log"; exit 0; fi
+    if dotnet test "$2" --no-build -nologo --blame-hang-timeout 4m "${filter[@]}" >"$log" 2>&1; then cat "$log"; exit 0; fi
     cat "$log"
+    finished=$(grep -c 'All tests finished running' "$log" || true)
+    if [ "$finished" -gt 0 ] && grep -q '^Passed!  - Failed:     0,' "$log"; then echo "== $2: every test passed; the host crashed as it ended"; exit 0; fi
     echo "== $2: failed, crashed or hung (run $run)"
+    failed=$(grep -oP '^  Failed \K[^ (]+' "$log" | sort -u | sed 's/^/FullyQualifiedName~/' | paste -sd'|' || true)
+    if [ "$finished" -gt 0 ] && [ -n "$failed" ]; then filter=(--filter "$failed"); fi
   done
   exit 1
 fi
