@@ -23,6 +23,9 @@ Public Class CoreMoreTests
         G_Postavke_LOCAL = New BASE_Postavke_Local With {.GRID_FONT_SIZE = 8}
         G_ApplicationPath = Path.Combine(Path.GetTempPath(), "eltaren_coremore_" & Guid.NewGuid().ToString("N").Substring(0, 6)) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(G_ApplicationPath)
+        ' The fiscal settings (with their warehouses) load from this folder on first use, as in a program just started:
+        ' a class run before may have left settings of its own without them.
+        varConfig_FISKALIZACIJA = Nothing
     End Sub
 
     ''' <summary>The lists these tests load stay cached in globals: none is left for a test of another database.</summary>
@@ -959,7 +962,6 @@ Public Class CoreMoreTests
     ' and the automatic discount to DB_SETTINGS (action 12). Read again, both screens show the saved values.
     <Fact>
     Public Sub FinanceLocalAndSystemSettingsAreSavedAndShownAgain()
-        varConfig_FISKALIZACIJA = Nothing
         ' A computer set up before has a real tax as the default tax of dependent costs (0, no tax, is left unselected).
         G_Postavke_LOCAL.FIN_URA_ZAVISNI_DEFAULT_TAX_ID = 1
         Dim iValuta As Integer = CInt(Scalar("SELECT IFNULL(FIN_BILL_VALUTA, 0) FROM DB_SETTINGS"))
@@ -1042,9 +1044,6 @@ Public Class CoreMoreTests
         Dim bDebt As Boolean = CBool(Scalar("SELECT IFNULL(FIN_AUTO_DEBT_ON_BILL, 0) FROM DB_SETTINGS"))
         Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = 1")
         Dim bShown As Boolean = False
-        ' The screen loads the fiscal settings with their warehouses, as on first use: a class run before may have left
-        ' settings of its own without them.
-        varConfig_FISKALIZACIJA = Nothing
         Try
             G_TaxGroups = New DataTable
             G_TaxGroups.Columns.Add("TAX_ID", GetType(Integer))
@@ -1063,7 +1062,6 @@ Public Class CoreMoreTests
             Scalar("UPDATE DB_SETTINGS SET FIN_AUTO_DEBT_ON_BILL = @p0", bDebt)
             G_TaxGroups = oTaxes
             G_Postavke_DB = New BASE_Postavke_System
-            varConfig_FISKALIZACIJA = Nothing
         End Try
     End Sub
 
