@@ -50,9 +50,13 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
    End Sub
    Public Sub LoadData()
       Try
-         ' Only the names are shown. The IDs stay in m_PostavkeLocal until they are changed by a
-         ' picker or by the clear command.
-         m_PostavkeLocal = mod_Global.G_Postavke_LOCAL
+         ' Only the names are shown. The IDs stay in m_PostavkeLocal, a copy that SetData hands
+         ' back on OK, until they are changed by a picker or by the clear command.
+         Dim oLocal As BASE_Postavke_Local = mod_Global.G_Postavke_LOCAL
+         m_PostavkeLocal = New BASE_Postavke_Local With {.BLAGAJNA_ID = oLocal.BLAGAJNA_ID, .BLAGAJNA = oLocal.BLAGAJNA, .BLAGAJNA_DEFAULT_COMPANY_ID = oLocal.BLAGAJNA_DEFAULT_COMPANY_ID,
+            .BLAGAJNA_DEFAULT_COMPANY = oLocal.BLAGAJNA_DEFAULT_COMPANY, .SER_DEFAULT_NALOG_SERVISER = oLocal.SER_DEFAULT_NALOG_SERVISER,
+            .SER_DEFAULT_NALOG_SERVISER_ID = oLocal.SER_DEFAULT_NALOG_SERVISER_ID, .SER_DEFAULT_NALOG_STATUS = oLocal.SER_DEFAULT_NALOG_STATUS,
+            .SER_DEFAULT_NALOG_STATUS_ID = oLocal.SER_DEFAULT_NALOG_STATUS_ID, .SER_DEFAULT_NALOG_VRSTA = oLocal.SER_DEFAULT_NALOG_VRSTA, .SER_DEFAULT_NALOG_VRSTA_ID = oLocal.SER_DEFAULT_NALOG_VRSTA_ID}
 
          lblBlagajna.Text = m_PostavkeLocal.BLAGAJNA
          lblCompany.Text = m_PostavkeLocal.BLAGAJNA_DEFAULT_COMPANY
@@ -71,6 +75,10 @@ Public Class frm_ADMIN_LOCAL_BLAGAJNA
          DRATATO.mod_Global.G_Postavke_LOCAL.SER_DEFAULT_NALOG_STATUS_ID = m_PostavkeLocal.SER_DEFAULT_NALOG_STATUS_ID
          DRATATO.mod_Global.G_Postavke_LOCAL.SER_DEFAULT_NALOG_VRSTA = m_PostavkeLocal.SER_DEFAULT_NALOG_VRSTA
          DRATATO.mod_Global.G_Postavke_LOCAL.SER_DEFAULT_NALOG_VRSTA_ID = m_PostavkeLocal.SER_DEFAULT_NALOG_VRSTA_ID
+         DRATATO.mod_Global.G_Postavke_LOCAL.BLAGAJNA_ID = m_PostavkeLocal.BLAGAJNA_ID
+         DRATATO.mod_Global.G_Postavke_LOCAL.BLAGAJNA = m_PostavkeLocal.BLAGAJNA
+         DRATATO.mod_Global.G_Postavke_LOCAL.BLAGAJNA_DEFAULT_COMPANY_ID = m_PostavkeLocal.BLAGAJNA_DEFAULT_COMPANY_ID
+         DRATATO.mod_Global.G_Postavke_LOCAL.BLAGAJNA_DEFAULT_COMPANY = m_PostavkeLocal.BLAGAJNA_DEFAULT_COMPANY
 
       Catch ex As Exception
          MessageBox.Show(ex.Message, SetControlStatic("Greška", "BASE_ERROR", False), MessageBoxButtons.OK, MessageBoxIcon.Error)

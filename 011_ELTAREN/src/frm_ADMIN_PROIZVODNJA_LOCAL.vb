@@ -57,8 +57,11 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
     End Sub
     Public Sub LoadData()
         Try
-            ' All edits in this dialog go through m_PostavkeLocal; the labels only show names.
-            m_PostavkeLocal = G_Postavke_LOCAL
+            ' All edits in this dialog go through m_PostavkeLocal, a copy of the picked fields that
+            ' SetData hands back on OK; the labels only show names.
+            m_PostavkeLocal = New BASE_Postavke_Local With {.PROIZVODNJA_SKLAD_ID_PRIMKE = G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_PRIMKE, .PROIZVODNJA_SKLAD_ID_IZDATNICE = G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_IZDATNICE,
+                .PROIZVODNJA_STATUS_ID_DEFAULT = G_Postavke_LOCAL.PROIZVODNJA_STATUS_ID_DEFAULT, .PROIZVODNJA_STATUS_DEFAULT = G_Postavke_LOCAL.PROIZVODNJA_STATUS_DEFAULT,
+                .PROIZVODNJA_MT_ID_DEFAULT = G_Postavke_LOCAL.PROIZVODNJA_MT_ID_DEFAULT, .PROIZVODNJA_MT_DEFAULT = G_Postavke_LOCAL.PROIZVODNJA_MT_DEFAULT}
 
             ' Warehouses are stored by ID only, so their names are looked up again on every load.
             ' Status and cost centre are shown from their stored names.
@@ -75,10 +78,12 @@ Public Class frm_ADMIN_PROIZVODNJA_LOCAL
     Public Sub SetData()
         Try
 
-            ' Only the two warehouse IDs and the checkbox are assigned here. Status and
-            ' cost-centre fields are set on m_PostavkeLocal by their picker handlers.
             G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_IZDATNICE = m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_IZDATNICE
             G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_PRIMKE = m_PostavkeLocal.PROIZVODNJA_SKLAD_ID_PRIMKE
+            G_Postavke_LOCAL.PROIZVODNJA_STATUS_ID_DEFAULT = m_PostavkeLocal.PROIZVODNJA_STATUS_ID_DEFAULT
+            G_Postavke_LOCAL.PROIZVODNJA_STATUS_DEFAULT = m_PostavkeLocal.PROIZVODNJA_STATUS_DEFAULT
+            G_Postavke_LOCAL.PROIZVODNJA_MT_ID_DEFAULT = m_PostavkeLocal.PROIZVODNJA_MT_ID_DEFAULT
+            G_Postavke_LOCAL.PROIZVODNJA_MT_DEFAULT = m_PostavkeLocal.PROIZVODNJA_MT_DEFAULT
 
 
             G_Postavke_LOCAL.PROIZVODNJA_ARTIVAL_WITH_NO_NORMATIV_CHOSE = cbPROIZVODNJA_ARTIVAL_WITH_NO_NORMATIV_CHOSE.Checked

@@ -82,9 +82,10 @@ Public Class frm_ADMIN_REZERVACIJE_LOCAL
     Public Sub LoadData()
        Try
 
-          ' The status buttons and the context menu write the chosen status IDs here. SetData
-          ' copies them from here into G_Postavke_LOCAL.
-          m_PostavkeLocal = G_Postavke_LOCAL
+          ' The status buttons and the context menu write the chosen status IDs here, into a copy.
+          ' SetData copies them from here into G_Postavke_LOCAL.
+          m_PostavkeLocal = New BASE_Postavke_Local With {.REZ_DEFAULT_STATUS_ID = G_Postavke_LOCAL.REZ_DEFAULT_STATUS_ID,
+             .REZ_DEFAULT_FACTURED_STATUS_ID = G_Postavke_LOCAL.REZ_DEFAULT_FACTURED_STATUS_ID, .REZ_DEFAULT_NALOG_STATUS_ID = G_Postavke_LOCAL.REZ_DEFAULT_NALOG_STATUS_ID}
 
           cbResorseGroup.Checked = G_Postavke_LOCAL.REZ_GROUP_RESOURCE
 

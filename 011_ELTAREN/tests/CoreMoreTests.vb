@@ -803,10 +803,16 @@ Public Class CoreMoreTests
 
     ' The local settings screens of reservations, production, service, salon, memberships and warehouse: a switch
     ' (and a number) changed on each is saved by its OK / Spremi to the local settings file; read again from the
-    ' file, each screen shows what was saved. Reservations refuse working hours that end before they start.
+    ' file, each screen shows what was saved. Reservations refuse working hours that end before they start; a
+    ' warehouse picked on production's screen, or an order type on the service's, and then cancelled is not kept.
     <Fact>
     Public Sub LocalSettingsScreensSaveTheirSwitchesToTheSettingsFile()
         Dim sFile As String = G_ApplicationPath & G_ConfigFile
+        Dim iSkl As Integer = CInt(Scalar("INSERT INTO SKLADISTA (SKL_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Proizvodnja " & Tag()))
+        G_SKLADISTA = Nothing
+        Dim iPrimke As Integer = G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_PRIMKE
+        Dim iVrsta As Integer = CInt(Scalar("INSERT INTO SERVISNINALOZI_VRSTA (SNV_NAME) VALUES (@p0); SELECT LAST_INSERT_ID()", "Vrsta " & Tag()))
+        Dim iVrstaBefore As Integer = G_Postavke_LOCAL.SER_DEFAULT_NALOG_VRSTA_ID
         Dim lShown As List(Of String) = MessageBoxesOf(
             Sub()
                 Using frm As New frm_ADMIN_REZERVACIJE_LOCAL
@@ -822,6 +828,18 @@ Public Class CoreMoreTests
                     Press(frm, "btnOK")
                 End Using
                 Assert.True(File.Exists(sFile))
+                Using frm As New frm_ADMIN_PROIZVODNJA_LOCAL
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_RM_SkladisteLista)(Sub(l) ProductionOperationsTests.PickRow(l, "SKL_ID", iSkl, "btnOK"), Sub() Press(frm, "btnListSkladistePrimke")))
+                    Press(frm, "btnCANCEL")
+                End Using
+                Assert.Equal(iPrimke, G_Postavke_LOCAL.PROIZVODNJA_SKLAD_ID_PRIMKE)
+                Using frm As New frm_ADMIN_LOCAL_SERVIS_ORIG
+                    frm.Show()
+                    Assert.Equal(1, WhileOpen(Of frm_SER_VrstaLista_ORG)(Sub(l) ProductionOperationsTests.PickRow(l, "SNV_ID", iVrsta, "btnOK"), Sub() Press(frm, "btnListNalogType")))
+                    Press(frm, "btnCANCEL")
+                End Using
+                Assert.Equal(iVrstaBefore, G_Postavke_LOCAL.SER_DEFAULT_NALOG_VRSTA_ID)
                 Using frm As New frm_ADMIN_PROIZVODNJA_LOCAL
                     frm.Show()
                     Chk(frm, "cbPROIZVODNJA_ARTIVAL_WITH_NO_NORMATIV_CHOSE").Checked = True
