@@ -240,7 +240,7 @@ Partial Public Class frm_ADMIN_SUPER_ADMIN
                 Dim nazivnaselja As String = ""
 
                 ' Only the first e-mail address is taken.
-                If Not firma.email_adrese Is Nothing Then email = firma.email_adrese(0).adresa
+                If Not firma.email_adrese Is Nothing AndAlso firma.email_adrese.Length > 0 Then email = firma.email_adrese(0).adresa
                 If Not firma.skracena_tvrtka Is Nothing Then ime = firma.skracena_tvrtka.ime
                 If Not firma.sjediste Is Nothing Then
                     sjediste = firma.sjediste.ulica & " " & firma.sjediste.kucni_broj.ToString & " " & firma.sjediste.kucni_podbroj

@@ -232,7 +232,7 @@ Partial Public Class frm_BASE_Company_FOOL
                     Dim grad As String = ""
 
 
-                    If Detalji_tvrtke.email_adrese IsNot Nothing Then
+                    If Detalji_tvrtke.email_adrese IsNot Nothing AndAlso Detalji_tvrtke.email_adrese.Length > 0 Then
                         ' Only the first e-mail address is used.
                         email = Detalji_tvrtke.email_adrese(0).adresa
                     End If

@@ -752,7 +752,8 @@ Public Class JobsTests
 
     ' "Provjera OIB-a" on a partner's card, "Sudski registar": a malformed OIB is refused; a
     ' registered one is asked of the court register (its stand-in on 127.0.0.1, at the program's
-    ' setting) and, on the user's OK, fills name, street, town and e-mail. "CRM" hands the partner
+    ' setting) and, on the user's OK, fills name, street, town and e-mail (left empty for a company
+    ' the register knows no e-mail of). "CRM" hands the partner
     ' to the launcher's CRM options (G_BASE_EVENTS).
     <Fact>
     Public Sub PartnerCardChecksItsOibInTheCourtRegisterAndOpensCrm()
@@ -797,6 +798,9 @@ Public Class JobsTests
                     Assert.Equal("Rijeka", C(frm, "cmbTown").Text)
                     Assert.Equal("info@kvarner-servis.hr", C(frm, "txtMail").Text)
                     Assert.Contains("identifikator=12345678903", File.ReadAllText(sJournal))
+                    Assert.Empty(Check("94577403194"))
+                    Assert.Equal("Brod obrt", C(frm, "txtCompanyName").Text)
+                    Assert.Equal("", C(frm, "txtMail").Text)
                     Dim iCRM As Integer = 0
                     G_BASE_EVENTS = New cls_BaseEvents
                     AddHandler G_BASE_EVENTS.ShowCompany_CRM_Options, Sub(iCompany, sName, sOIB) iCRM = iCompany

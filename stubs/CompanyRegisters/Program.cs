@@ -5,7 +5,7 @@
 //   (address as VIES gives it: "STREET NUMBER\nZIP TOWN" in capitals; a country outside the EU: INVALID_INPUT);
 // - the Croatian court register's public data (sudreg, cls_SudskiRegistarAPI):
 //   GET .../detalji_subjekta?tip_identifikatora=oib|mbs&identifikator=X -> 200 the subject (oib, mbs, tvrtka,
-//   skracena_tvrtka, sjediste, email_adrese) of a Croatian company, 404 {greska} for none, 400 for another identifier.
+//   skracena_tvrtka, sjediste, email_adrese: none for a company without one) of a Croatian company, 404 {greska} for none, 400 for another identifier.
 // Any prefix before /ms/ or /detalji_subjekta is accepted (the program's settings: .../vies and .../sudreg).
 // Every request is journalled.
 using System.Net;
@@ -85,7 +85,7 @@ JsonObject Vies(string country, string number)
         ["tvrtka"] = new JsonObject { ["ime"] = (string)c["name"] },
         ["skracena_tvrtka"] = new JsonObject { ["ime"] = (string)c["shortName"] },
         ["sjediste"] = new JsonObject { ["ulica"] = (string)c["street"], ["kucni_broj"] = (int)c["houseNumber"], ["kucni_podbroj"] = (string)c["houseSub"], ["naziv_naselja"] = (string)c["town"] },
-        ["email_adrese"] = new JsonArray(new JsonObject { ["adresa"] = (string)c["email"] })
+        ["email_adrese"] = string.IsNullOrEmpty((string)c["email"]) ? new JsonArray() : new JsonArray(new JsonObject { ["adresa"] = (string)c["email"] })
     };
     return (200, subject.ToJsonString());
 }
