@@ -96,8 +96,8 @@ Public Class cls_fis_certifikat
         Try
             Dim Text As String = ""
             Text &= v_oib
-            ' Gives, e.g., "05.03.2013. 14:07:09", with a dot after the year and a 24-hour clock.
-            Text &= v_vrijeme_racuna.ToString("dd.MM.yyyy. HH:mm:ss")
+            ' Gives, e.g., "05.03.2013 14:07:09", with a 24-hour clock.
+            Text &= v_vrijeme_racuna.ToString("dd.MM.yyyy HH:mm:ss")
             Text &= BrojOznakaRacuna
             Text &= OznakaPoslovnogProstora
             Text &= OznakaNaplatnogUredaja

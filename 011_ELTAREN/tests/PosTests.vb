@@ -235,6 +235,15 @@ Public Class PosTests
             Assert.Contains("EchoRequest", sSent)
             Assert.Contains(oSigned.Fisk_zastitni_kod, sSent)
             Assert.Contains(oSigned.Fisk_fis_jir, sSent)
+            ' The protection code is what the tax service computes from the bill's own fields as sent: the MD5 of the
+            ' RSA-SHA1 signature (UTF-8) of OIB, issue time "dd.MM.yyyy HH:mm:ss", number, premises, device and total.
+            Dim oRacun As New System.Xml.XmlDocument
+            oRacun.LoadXml(sSent.Split(ControlChars.Lf).First(Function(l) l.StartsWith("<< ") AndAlso l.Contains("RacunZahtjev")).Substring(3))
+            Dim F As Func(Of String, String) = Function(s) oRacun.GetElementsByTagName(s, "http://www.apis-it.hr/fin/2012/types/f73")(0).InnerText
+            Dim sText As String = F("Oib") & F("DatVrijeme").Replace("T", " ") & F("BrOznRac") & F("OznPosPr") & F("OznNapUr") & F("IznosUkupno")
+            Dim oKey = CType(New System.Security.Cryptography.X509Certificates.X509Certificate2(G_ApplicationPath & str_CONFIG_FILE_NAME_Certifikat, "tajna").PrivateKey, System.Security.Cryptography.RSACryptoServiceProvider)
+            Dim bMD5 As Byte() = System.Security.Cryptography.MD5.Create().ComputeHash(oKey.SignData(System.Text.Encoding.UTF8.GetBytes(sText), "SHA1"))
+            Assert.Equal(String.Concat(bMD5.Select(Function(b) b.ToString("x2"))), oSigned.Fisk_zastitni_kod)
 
             ' The service is gone: the bill is stored all the same, without a JIR, and the cashier is told.
             varConfig_FISKALIZACIJA.v_HostName = "http://127.0.0.1:" & FreePort() & "/FiskalizacijaService"
