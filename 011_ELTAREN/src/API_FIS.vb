@@ -366,6 +366,7 @@ Public Class API_FIS
                 If _FRM_PROGRESS.ShowDialog = DialogResult.Cancel Then
                     m_bwWORK.CancelAsync()
                 End If
+                Return True
 
                 '-------------------------------------------------------------------------------------------
             Else

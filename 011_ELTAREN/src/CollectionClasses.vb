@@ -511,7 +511,7 @@ Public Class FIN_Napojnica
 
         Try
 
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
 
 
             Else

@@ -10,8 +10,7 @@ Public Class FIN_ArticalLokacija
     Public SL_NAZIV As String
     Public SKL_NAME As String
     ''' <summary>
-    ''' Reloads this location by ID. Only ID and ART_ID are read from the row, so AL_SL_ID, SL_NAZIV
-    ''' and SKL_NAME keep their current values. When no row is found, every field stays unchanged.
+    ''' Reloads this location by ID. When no row is found, every field stays unchanged.
     ''' </summary>
     Public Sub Refresh()
         Dim DAL_DB As New DAL_DB_FINANCE(G_ConString)
@@ -24,6 +23,9 @@ Public Class FIN_ArticalLokacija
                 ID = GetValue(DT.Rows(0), "AL_ID")
 
                 ART_ID = GetValue(DT.Rows(0), "AL_ART_ID")
+                AL_SL_ID = GetValue(DT.Rows(0), "AL_SL_ID")
+                SL_NAZIV = GetValue(DT.Rows(0), "SL_NAZIV")
+                SKL_NAME = GetValue(DT.Rows(0), "SKL_NAME")
             End If
         Catch ex As Exception
             ' The error is shown to the user and then rethrown, so the caller still has to handle

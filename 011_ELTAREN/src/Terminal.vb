@@ -15,7 +15,7 @@ Public Class Terminal
     ''' Scans G_MEMBERSHIP_TERMINALS and returns the first match. It returns an empty string when
     ''' nothing matches or on any error.
     ''' </summary>
-    Public Function GetTerminalUsername_BY_IP(ByVal sIP As Integer) As String
+    Public Function GetTerminalUsername_BY_IP(ByVal sIP As String) As String
         Dim s As String = ""
         Try
             For i As Integer = 0 To G_MEMBERSHIP_TERMINALS.Rows.Count - 1
@@ -33,7 +33,7 @@ Public Class Terminal
     ''' Never returns Nothing. With no match or on error, the result is a new Terminal with
     ''' defaults, MT_ID 0 and both flags False. This method does not use its own instance's fields.
     ''' </summary>
-    Public Function GetTerminal_BY_IP(ByVal sIP As Integer) As Terminal
+    Public Function GetTerminal_BY_IP(ByVal sIP As String) As Terminal
         Dim s As New Terminal
         Try
             For i As Integer = 0 To G_MEMBERSHIP_TERMINALS.Rows.Count - 1

@@ -98,7 +98,7 @@ Public Class WooCommerceAPI
                 Dim existing As JObject = Nothing
 
                 ' A SKU not found in the store is created only when the setting allows it;
-                ' otherwise it is left out of the payload.
+                ' otherwise it is left out of the payload and reported as an error.
                 existingDict.TryGetValue(item.SKU, existing)
                 If existing IsNot Nothing Then
                     ' --- Update ---
@@ -140,6 +140,8 @@ Public Class WooCommerceAPI
                             .manage_stock = True,
                             .type = "simple"
                         })
+                    Else
+                        result(item.SKU) = "ERROR: SKU ne postoji u trgovini"
                     End If
                 End If
             Next
@@ -150,7 +152,7 @@ Public Class WooCommerceAPI
                 Dim jsonBatch = JsonConvert.SerializeObject(batchPayload)
                 Dim content As New StringContent(jsonBatch, System.Text.Encoding.UTF8, "application/json")
 
-                ' Only the HTTP status decides the result, and every item in the batch gets the
+                ' Only the HTTP status decides the result, and every item sent in the batch gets the
                 ' same status.
                 Dim responseBatch = Await Me.client.PostAsync("products/batch", content)
                 Dim responseBatchJson = Await responseBatch.Content.ReadAsStringAsync()
@@ -159,7 +161,7 @@ Public Class WooCommerceAPI
 
 
                     For Each item In currentBatch
-                        result(item.SKU) = "OK"
+                        If existingDict.ContainsKey(item.SKU) OrElse G_Postavke_DB.WOOCOMERCE_CREATE_NEW Then result(item.SKU) = "OK"
                     Next
 
                 Else

@@ -558,10 +558,7 @@ Partial Public Class cls_prt_pos_printer
 
                     dblSUM_TOTAL_AMOUNT += dbl_TOTAL_AMOUNT_TEMP
                     dblSUM_BILL_COUNT += int_BILL_COUNT
-                    ' Each row shows the running totals up to and including that day, not that
-                    ' day's own bill count and amount. The last row therefore equals the UKUPNO
-                    ' line below.
-                    Call PRINT_NORMAL_3_COLUMNS(str_DAY_NAME, dblSUM_BILL_COUNT.ToString("####,##0"), dblSUM_TOTAL_AMOUNT.ToString("####,##0.00"))
+                    Call PRINT_NORMAL_3_COLUMNS(str_DAY_NAME, int_BILL_COUNT.ToString("####,##0"), dbl_TOTAL_AMOUNT_TEMP.ToString("####,##0.00"))
                     Call PRINT_NORMAL_ENTER()
                 Next
 

@@ -524,13 +524,15 @@ Partial Public Class frm_FIN_SellerOrder
 
                             _frmGet.Dispose()
 
-                            _AttachmentFileName = (_AttachmentFileName & "\" & _FN & ".pdf").Replace("\", "\\")
+                            If _FN <> "" Then
+                                _AttachmentFileName = (_AttachmentFileName & "\" & _FN & ".pdf").Replace("\", "\\")
 
-                            Dim _SendMail As New BASE_MAPI
-                            _SendMail.AddAttachment(_AttachmentFileName)
-                            _SendMail.AddRecipientTo(m_SellerOrder.GetMail)
+                                Dim _SendMail As New BASE_MAPI
+                                _SendMail.AddAttachment(_AttachmentFileName)
+                                _SendMail.AddRecipientTo(m_SellerOrder.GetMail)
 
-                            _SendMail.SendMailPopup("Ugovor: " & m_SellerOrder.NAME & " - Uplatnica", "")
+                                _SendMail.SendMailPopup("Ugovor: " & m_SellerOrder.NAME & " - Uplatnica", "")
+                            End If
 
                         Catch ex As Exception
                             SHOW_EXCEPTION_MESSAGE(ex.Message)

@@ -228,14 +228,14 @@ Public Class frm_FIN_ZaduzenjaLista
                 panDate.Visible = False
             End If
 
-            ' Runs after the IS_OZ block and drives the same checkbox and combo, so IS_PLACANJE
-            ' decides their final state.
+            ' Runs after the IS_OZ block and drives the same checkbox and combo: a set IS_PLACANJE
+            ' decides their final state, an unset one leaves what IS_OZ set.
             If m_Filter.IS_PLACANJE = True Then
                 Me.cbOtvoreneZatvorene.Checked = True
                 Me.cmbOtvoreneZatvorene.Visible = True
                 Me.cmbOtvoreneZatvorene.SelectedIndex = m_Filter.PLACANJE_INDEX
 
-            Else
+            ElseIf Not m_Filter.IS_OZ Then
                 Me.cbOtvoreneZatvorene.Checked = False
                 Me.cmbOtvoreneZatvorene.Visible = False
             End If

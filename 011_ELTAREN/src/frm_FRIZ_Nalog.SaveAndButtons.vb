@@ -83,7 +83,7 @@ Partial Public Class frm_FRIZ_Nalog
                                     Artikal_VF.TAXES_ID = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_TAX_ID")
                                     Artikal_VF.DISCOUNT = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_DISCOUNT")
                                     Artikal_VF.USER_ID = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_USR_ID")
-                                    Artikal_VF.USER = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_MPC_WITH_DISCOUNT")
+                                    Artikal_VF.USER = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "USER_ASSIGNED")
                                     Artikal_VF.ARTIKAL_OPIS = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_ART_OPIS")
                                     Artikal_VF.ARTIKAL_OPIS2 = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_ART_OPIS2")
                                     Artikal_VF.COUNT = GetValue(m_Rezervacija.DT_ARTIKLI.Rows(i), "RA_COUNT")

@@ -152,6 +152,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
                             End If
                         Else
                             MessageBox.Show(users_select.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            SetData = False
                         End If
                         users_select.Dispose()
                     Else
