@@ -427,13 +427,11 @@ Public Class CAMP_UrerRight
     End Sub
 
     ''' <summary>
-    ''' Only Nothing is accepted, which leaves a blank object. Any non-null row shows the
-    ''' message box and throws.
+    ''' A row leaves a blank object; Nothing shows the message box and throws.
     ''' </summary>
     Public Sub New(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow)
         Try
-            If oRow Is Nothing Then
-                'new
+            If oRow IsNot Nothing Then
             Else
                 Throw New Exception("Ne postoji!", New Exception)
             End If

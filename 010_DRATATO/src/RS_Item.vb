@@ -125,7 +125,7 @@ Public Class RS_Item
     End Sub
     Public Sub New(oRow As UltraWinGrid.UltraGridRow)
         Try
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)

@@ -131,7 +131,7 @@ Public Class API_FIS
                     MessageBox.Show(responseFromServer & vbNewLine & sJSON, "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
             End If
-        Catch ex As WebException
+        Catch ex As WebException When ex.Response IsNot Nothing
             Dim respStream As HttpWebResponse = ex.Response
 
             Dim reader As New StreamReader(respStream.GetResponseStream())
@@ -194,7 +194,7 @@ Public Class API_FIS
                     MessageBox.Show(responseFromServer & vbNewLine & sJSON, "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
             End If
-        Catch ex As WebException
+        Catch ex As WebException When ex.Response IsNot Nothing
             Dim respStream As HttpWebResponse = ex.Response
 
             Dim reader As New StreamReader(respStream.GetResponseStream())
@@ -256,7 +256,7 @@ Public Class API_FIS
                     MessageBox.Show(responseFromServer & vbNewLine & sJSON, "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
             End If
-        Catch ex As WebException
+        Catch ex As WebException When ex.Response IsNot Nothing
             Dim respStream As HttpWebResponse = ex.Response
 
             Dim reader As New StreamReader(respStream.GetResponseStream())
@@ -374,7 +374,7 @@ Public Class API_FIS
                     MessageBox.Show(responseFromServer & vbNewLine & sJSON, "Info", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
             End If
-        Catch ex As WebException
+        Catch ex As WebException When ex.Response IsNot Nothing
             Dim respStream As HttpWebResponse = ex.Response
 
             Dim reader As New StreamReader(respStream.GetResponseStream())

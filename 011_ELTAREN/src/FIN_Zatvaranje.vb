@@ -293,7 +293,7 @@ Public Class FIN_Zatvaranje
     Public Sub New(ByVal oRow As Infragistics.Win.UltraWinGrid.UltraGridRow)
 
         Try
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)

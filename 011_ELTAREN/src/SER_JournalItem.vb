@@ -131,7 +131,7 @@ Public Class SER_JournalItem
 
     Public Sub New(ByVal oRow As UltraGridRow)
         Try
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)

@@ -107,7 +107,7 @@ Public Class SER_RADNJA
     End Sub
     Sub New(oRow As UltraGridRow)
         Try
-            If oRow Is Nothing Then
+            If oRow IsNot Nothing Then
 
             Else
                 Throw New Exception("Ne postoji!", New Exception)

@@ -322,9 +322,10 @@ Partial Public Class frm_FRIZ_Nalog
 
 
                         Else
-                            ' A failed lookup only shows its message. G_Korisnik_Autentificated
-                            ' then keeps its previous value and the form stays open.
+                            ' A failed lookup shows its message and closes the form, as a wrong code does.
                             MessageBox.Show(m_frm_BASE_DB_Get.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            Me.Close()
+                            Me.Dispose()
                         End If
 
                         m_frm_BASE_DB_Get.Dispose()

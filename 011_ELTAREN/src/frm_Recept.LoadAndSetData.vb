@@ -169,6 +169,7 @@ Partial Public Class frm_Recept
                             End If
                         Else
                             MessageBox.Show(oFB.m_bw_ErrMess, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            SetData = False
                         End If
                         oFB.Dispose()
                     Else

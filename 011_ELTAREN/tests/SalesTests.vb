@@ -1343,6 +1343,24 @@ Public Class SalesTests
         Assert.Equal("7002|Herbicid B|0|vreća|1|neprofesionalna|2020-03-01|2021-03-01", Row(8003))
     End Sub
 
+    ' The FIS connector's four calls with nothing listening at its address (the connector down or unreachable, so the
+    ' error carries no answer): each shows the connection's error and returns False, as the bill's save expects.
+    <Fact>
+    Public Sub FisCallsWithNoConnectorShowTheErrorAndReturnFalse()
+        G_Postavke_LOCAL.FIS_API_URL = "http://127.0.0.1:" & PosTests.FreePort() & "/fis"
+        Dim lResults As New List(Of Boolean)
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Dim oApi As New API_FIS
+                lResults.Add(oApi.FIS_VERIFIKACIJA_SUDIONIKA("41839206575", 2))
+                lResults.Add(oApi.FIS_VERIFIKACIJA_PRODUCT_LIST(New FIS_VERIFIKACIJA With {.customerOib = "41839206575", .products = New List(Of FIS_PRODUCT)}))
+                lResults.Add(oApi.FIS_SEND_BILL_DATA(New List(Of FIS_BILL_ITEM_SEND)))
+                lResults.Add(oApi.FIS_KATALOG_GET())
+            End Sub)
+        Assert.Equal(New Boolean() {False, False, False, False}, lResults.ToArray())
+        Assert.Equal(4, lShown.Where(Function(s) s.StartsWith("Error: ConnectFailure")).Count())
+    End Sub
+
     ' The sales settings menu (the sales window's Postavke) on a computer with no settings yet: its fiscal settings take the premises
     ' and the device of wholesale bills, stored in the computer's settings file; the menu also opens the e-invoice page.
     <Fact>
