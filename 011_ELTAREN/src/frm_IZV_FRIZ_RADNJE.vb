@@ -294,7 +294,7 @@ Public Class frm_IZV_FRIZ_RADNJE
 
 #Region "GRID"
 
-    Private Sub grdAccount_DoubleClick(sender as Object, e as EventArgs) Handles grdItems.DoubleClick
+    Private Sub grdAccount_DoubleClick(sender as Object, e as EventArgs)
         Try
             Dim apt As Point = Cursor.Position
 

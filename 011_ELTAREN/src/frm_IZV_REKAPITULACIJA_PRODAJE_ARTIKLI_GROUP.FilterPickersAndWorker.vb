@@ -194,7 +194,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                 M_DT_RES.Columns.Add("NABAVNI_IZNOS")
             End If
 
-
+            Dim BF As New DRATATO.BASE_FILTER
             For iROW As Integer = 0 To Me.M_DT_RES.Rows.Count - 1
 
                 Try
@@ -203,16 +203,15 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                     ' and the rest stay DBNull.
                     If bwWORK.CancellationPending Then Exit For
 
-                    ' The loop writes ARTIKL_ID, SKLADISTE_ID, DateFrom and BILL_ID into the
-                    ' shared filter for each sale line. When it ends, those fields hold the last
-                    ' processed row's values, not what the user picked.
-                    m_Filter.ARTIKL_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "ART_ID")
-                    m_Filter.SKLADISTE_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_SKLADISTE_ID")
-                    m_Filter.DateFrom = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_DATE_DOCUMENT")
-                    m_Filter.BILL_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_ID")
+                    ' Each sale line's ARTIKL_ID, SKLADISTE_ID, DateFrom and BILL_ID go into the
+                    ' price lookup's own filter, so the user's filter keeps what was picked.
+                    BF.ARTIKL_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "ART_ID")
+                    BF.SKLADISTE_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_SKLADISTE_ID")
+                    BF.DateFrom = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_DATE_DOCUMENT")
+                    BF.BILL_ID = DRATATO.mod_Global.GetValue(M_DT_RES.Rows(iROW), "BL_ID")
 
                     g_dal = New DAL_DB_FINANCE(DRATATO.mod_Global.G_ConString)
-                    Dim DT_CENA_NABAVE As DataTable = g_dal.FIN_ARTICAL_PRICES(m_Filter)
+                    Dim DT_CENA_NABAVE As DataTable = g_dal.FIN_ARTICAL_PRICES(BF)
                     ' Only the first returned row is read. If the lookup returns no rows, this
                     ' line throws, the message is shown, and that sale line keeps no cost while
                     ' the loop moves on.

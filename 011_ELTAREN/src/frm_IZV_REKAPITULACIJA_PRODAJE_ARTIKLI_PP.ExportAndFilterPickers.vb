@@ -274,7 +274,7 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                 M_DT_RES.Columns.Add("NABAVNI_IZNOS")
             End If
 
-
+            Dim BF As New BASE_FILTER
             For i As Integer = 0 To M_DT_RES.Rows.Count - 1
 
                 Try
@@ -284,17 +284,16 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                         Exit For
                     End If
 
-                    ' These assignments overwrite the shared filter for every row. After the loop,
-                    ' m_Filter holds the article, warehouse, date and bill of the last row
-                    ' processed, replacing any warehouse the user picked.
-                    Me.m_Filter.ARTIKL_ID = GetValue(M_DT_RES.Rows(i), "ART_ID")
-                    Me.m_Filter.SKLADISTE_ID = GetValue(M_DT_RES.Rows(i), "BL_SKLADISTE_ID")
-                    Me.m_Filter.DateFrom = GetValue(M_DT_RES.Rows(i), "BL_DATE_DOCUMENT")
-                    Me.m_Filter.BILL_ID = GetValue(M_DT_RES.Rows(i), "BL_ID")
+                    ' Each row's article, warehouse, date and bill go into the price lookup's own
+                    ' filter, so m_Filter keeps the warehouse and period the user picked.
+                    BF.ARTIKL_ID = GetValue(M_DT_RES.Rows(i), "ART_ID")
+                    BF.SKLADISTE_ID = GetValue(M_DT_RES.Rows(i), "BL_SKLADISTE_ID")
+                    BF.DateFrom = GetValue(M_DT_RES.Rows(i), "BL_DATE_DOCUMENT")
+                    BF.BILL_ID = GetValue(M_DT_RES.Rows(i), "BL_ID")
 
                     m_oDb = New DAL_DB_FINANCE(G_ConString)
 
-                    Dim oRes As DataTable = m_oDb.FIN_ARTICAL_PRICES(Me.m_Filter)
+                    Dim oRes As DataTable = m_oDb.FIN_ARTICAL_PRICES(BF)
                     ' Only the first row of the price lookup is read. An empty result throws here,
                     ' and the inner catch skips this row, leaving its purchase value empty and
                     ' counted as 0 in the totals.

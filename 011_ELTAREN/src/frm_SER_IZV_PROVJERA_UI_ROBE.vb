@@ -208,7 +208,7 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
         End Try
     End Sub
 
-    Private Sub grdAccount_DoubleClick(sender As Object, e As EventArgs) Handles grdItems.DoubleClick
+    Private Sub grdAccount_DoubleClick(sender As Object, e As EventArgs)
         Try
             Dim point As Point = Cursor.Position
             point = Me.grdItems.PointToClient(point)

@@ -133,7 +133,7 @@ Public Class ProductionIssueTests
     End Sub
 
     ' The goods check's Zatvoreni lists the closed order of two (one open, one with the final status Završen) and
-    ' Svi both, as its combo reads (Otvoreni, Zatvoreni, Svi).
+    ' Svi both, as its combo reads (Otvoreni, Zatvoreni, Svi); a double-click on a cell opens the order once.
     <Fact>
     Public Sub GoodsCheckListsClosedOrAllOrdersAsItsComboReads()
         Dim dDay As Date = DateSerial(2003, 5, 7)
@@ -144,7 +144,7 @@ Public Class ProductionIssueTests
             oNalog.Insert()
             aNalog.Add(oNalog.ID)
         Next
-        Dim lListed As New List(Of String)
+        Dim lListed As New List(Of String), iOpened As Integer = 0
         Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = dDay, .DateTo = dDay, .TIP_ID = 4, .INDEX = 1}, False)
             frm.Show()
             Ctl(Of DateTimePicker)(frm, "dtStart").Value = dDay
@@ -155,8 +155,15 @@ Public Class ProductionIssueTests
                 Dim dv As DataView = CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView)
                 lListed.Add(String.Join(",", aNalog.Where(Function(id) dv.Table.Select("SN_ID = " & id).Length > 0).Select(Function(id) aNalog.IndexOf(id).ToString())))
             Next
+            Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdItems"), g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+            Dim rc As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
+            grd.ActiveRow = grd.Rows(0)
+            Cursor.Position = g.PointToScreen(New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2))
+            iOpened = WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Sub(f) f.Close(),
+                Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty}))
         End Using
         Assert.Equal({"1", "0,1"}, lListed)
+        Assert.Equal(1, iOpened)
     End Sub
 
     ' The goods check's search that finds no order, on a module's thread as the work-order module opens it, ends by

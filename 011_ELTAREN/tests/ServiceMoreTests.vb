@@ -125,7 +125,7 @@ Public Class ServiceMoreTests
     ' A salon order: the contact list opens with the new order and a contact is picked; Save without a status is
     ' refused; with the status it is stored; two articles are added from the article list (2 and 1 pieces); its Bill
     ' button opens the retail bill with them, saved for cash; a second Bill only offers to open that bill; the client's
-    ' visit history (the salon's report) lists the items with their bill.
+    ' visit history (the salon's report) lists the items with their bill, and a double-click on one opens the order once.
     <Fact>
     Public Sub SalonOrder_StoredWithItems()
         Dim sKontakt As String = "Klijentica" & m_sTag
@@ -140,7 +140,7 @@ Public Class ServiceMoreTests
         SetUpRetail()
         Dim iBillsBefore As Integer = CInt(Exec("SELECT COUNT(*) FROM BILLS"))
         Dim frm As frm_FRIZ_Nalog = Nothing
-        Dim lHistory As List(Of String) = Nothing
+        Dim lHistory As List(Of String) = Nothing, iOpened As Integer = 0
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 frm = New frm_FRIZ_Nalog
@@ -183,6 +183,14 @@ Public Class ServiceMoreTests
                                  Sub(f)
                                      Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
                                      lHistory = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("ART_NAZIV").Value) & "|" & CStr(r.Cells("BL_LABEL").Value)).ToList()
+                                     ' A double-click on a cell of the history opens its order once.
+                                     Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+                                     Dim rc As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
+                                     grd.ActiveRow = grd.Rows(0)
+                                     Cursor.Position = g.PointToScreen(New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2))
+                                     WhileOpen(Of frm_FRIZ_Nalog)(Sub(n)
+                                                                     If n IsNot frm Then iOpened += 1 : n.Close()
+                                                                 End Sub, Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty}))
                                      f.Close()
                                  End Sub), Sub() Press(frm, "btnHistoryVisit")))
                 Finally
@@ -202,6 +210,7 @@ Public Class ServiceMoreTests
         Assert.Equal(iNalog, oBill.SERVICE_NALOG_ID)
         Assert.Equal(2 * 8.5 + 15, oBill.Fisk_total, 2)
         Assert.Equal({sSampon & "|" & oNalog.BILL_LABEL, sSisanje & "|" & oNalog.BILL_LABEL}, lHistory.OrderBy(Function(x) x).ToArray())
+        Assert.Equal(1, iOpened)
     End Sub
 
     ' A stored salon order gets a service line through "Dodavanje stavke" (btnAdd): the item dialog's article list
