@@ -54,7 +54,7 @@ Public Class SER_RADNJA
                 SERVISNI_NALOG_ID_U = GetValue(dt.Rows(0), "SN_ID_U")
                 SERVISNI_NALOG_LABEL = GetValue(dt.Rows(0), "SN_LABEL")
 
-                EQUIPMENT_ID = GetValue(dt.Rows(0), "RAD_ID")
+                EQUIPMENT_ID = GetValue(dt.Rows(0), "RAD_EQ_ID")
                 EQUIPMENT_NAME = GetStringValue(dt.Rows(0), "EQUIPMENT_NAME")
                 EQUIPMENT_MAIN_ID = GetValue(dt.Rows(0), "RAD_EQ_MAIN_ID")
                 EQUIPMENT_MAIN_NAME = GetStringValue(dt.Rows(0), "EQUIPMENT_MAIN_NAME")

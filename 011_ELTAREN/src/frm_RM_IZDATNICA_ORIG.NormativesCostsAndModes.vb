@@ -181,6 +181,14 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             Dim dTotalRedistributed As Double = 0
             Dim dZavTrosakStavka As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        dTotalZavisniTrosak = dTotalZavisniTrosak + GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
 
             For i = 0 To grdStavke.Rows.Count - 1
 
@@ -266,6 +274,14 @@ Partial Public Class frm_RM_IZDATNICA_ORIG
             Dim dTotalZavisniTrosak As Double = 0
             Dim dTotalZavisniTrosakStavke As Double = 0
             Dim dTotal As Double = 0
+
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        dTotalZavisniTrosak = dTotalZavisniTrosak + GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
 
 
             For i = 0 To grdStavke.Rows.Count - 1

@@ -67,6 +67,14 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
             Dim zTrosak As Double = 0, dInitVrProd As Double = 0
             Dim iQnt As Double = 0, curSumZavisniTrosak As Double = 0, curArtZavisniTrosak As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For I = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(I), "DELETED") Then
+                        zTrosak = zTrosak + GetValue(m_ds_ZavisniTroskovi.Rows(I), "PRICE")
+                    End If
+                Next
+            End If
+
             ' The grid is bound to the DELETED=FALSE view, so its rows are only undeleted items.
             ' The DELETED check here is a second guard.
             For I = 0 To grdStavke.Rows.Count - 1
@@ -108,6 +116,14 @@ Partial Public Class frm_RM_MEDUSKLADISNICA_ORIG
 
             Dim TOTAL As Double = 0, zTrosak As Double = 0
             Dim iQnt As Double = 0, curZavisniTrosak As Double = 0
+
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For I = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(I), "DELETED") Then
+                        zTrosak = zTrosak + GetValue(m_ds_ZavisniTroskovi.Rows(I), "PRICE")
+                    End If
+                Next
+            End If
 
             For I = 0 To grdStavke.Rows.Count - 1
 

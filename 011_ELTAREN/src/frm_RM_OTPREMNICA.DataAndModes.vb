@@ -12,6 +12,14 @@ Partial Public Class frm_RM_OTPREMNICA
             Dim dTotalTroskovnika As Double = 0
             Dim dZavisniTrosakPC As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        dTotalSTShow = dTotalSTShow + GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
                     ' Each line's weight is its discounted value, price × (1 − RABAT / 100) ×
@@ -58,6 +66,14 @@ Partial Public Class frm_RM_OTPREMNICA
             Dim TotalTroskovnika As Double = 0
             Dim totalStavky As Double = 0
             Dim totalOtpremnice As Double = 0
+
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        TotalTroskovnika = TotalTroskovnika + GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
                     totalStavky = totalStavky + (GetValue(grdStavke.Rows(i), "PRICE_ZAV") * GetValue(grdStavke.Rows(i), "QUANTITY"))

@@ -268,6 +268,14 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             Dim iZavTrosak_Total As Double = 0
             Dim iZavTrosak_Kom As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For intCount = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(intCount), "DELETED") Then
+                        iZzavisniTrosak = iZzavisniTrosak + GetValue(m_ds_ZavisniTroskovi.Rows(intCount), "PRICE")
+                    End If
+                Next
+            End If
+
             For intCount = 0 To Me.grdStavke.Rows.Count - 1
                 If Not GetValue(Me.grdStavke.Rows(intCount), "DELETED") Then
                     ' The distribution base is the discounted value of every line not flagged

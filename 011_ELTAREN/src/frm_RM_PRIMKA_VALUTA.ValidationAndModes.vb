@@ -310,8 +310,8 @@ end_sub:
         Me.btnClose.Visible = False
 
 
-        ' Header fields and the company, contact and currency pickers are editable only when
-        ' RM_ALLOW_EDIT is set or the receipt is new.
+        ' The header dates, the exchange rate and the company, contact and currency pickers are
+        ' editable only when RM_ALLOW_EDIT is set or the receipt is new.
         If My.Settings.RM_ALLOW_EDIT = True Or Me.m_mode = 3 Then
             Me.btnListComp.Visible = True
             Me.btnListContacts.Visible = True
@@ -321,7 +321,7 @@ end_sub:
             SET_GUI_FORM_CALENDAR_COMBO(Me.dtDateDobavljac, True)
             SET_GUI_TEXTBOX(Me.txtDescription, True, False, False)
             SET_GUI_TEXTBOX(Me.txtDobavljacLabel, True, False, False)
-            SET_GUI_NUMERIC_EDITOR(Me.neTecaj, False, True, 6)
+            SET_GUI_NUMERIC_EDITOR(Me.neTecaj, True, True, 6)
             ' The label is shortened by the button width plus a 5-pixel gap so that the picker
             ' button fits beside it.
             Me.lblCompany.Width = Me.lblDocLabel.Width - Me.btnListaSkladista.Width - 5
@@ -336,7 +336,7 @@ end_sub:
             SET_GUI_FORM_CALENDAR_COMBO(Me.dtDateDobavljac, False)
             SET_GUI_TEXTBOX(Me.txtDescription, True, False, False)
             SET_GUI_TEXTBOX(Me.txtDobavljacLabel, True, False, False)
-            SET_GUI_NUMERIC_EDITOR(Me.neTecaj, True, True, 6)
+            SET_GUI_NUMERIC_EDITOR(Me.neTecaj, False, True, 6)
             Me.lblCompany.Width = Me.lblDocLabel.Width - Me.btnListaSkladista.Width - 5
             Me.lblContact.Width = Me.lblDocLabel.Width - Me.btnListaSkladista.Width - 5
 

@@ -414,6 +414,14 @@ Partial Public Class frm_RM_ZAMJENA_ARTIKALA
             Dim dTotalPriceZR As Double = 0
             Dim dDistributed As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        dTotalCostToDistr = dTotalCostToDistr + GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             ' The sum uses unrounded line values, while each share below uses the line value
             ' rounded to 2 decimals.
             For i = 0 To grdStavke.Rows.Count - 1

@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinGrid
 ''' More service-area jobs through ELTAREN's own forms against a fresh database (StartDatabase): the salon work order
 ''' (frm_FRIZ_Nalog) with its articles, billed through the retail bill form as its Bill button does it; production
 ''' normatives (frm_NormativList / frm_Normativ_P1); the operations order's Edit / Cancel / Save; the base, car and
-''' optometry orders billed from their actions menus, a template without its file picked from the optometry order's actions menu, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept), one taken from another branch's database, and its list; the equipment card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
+''' optometry orders billed from their actions menus, a template without its file picked from the optometry order's actions menu, the base order's intake receipt printed, a billed order's prints; a prescription (frm_Recept), one taken from another branch's database, and its list; the equipment card and an equipment action's card; the machine editor (frm_SER_Stroj) from the machines list; a base order's status changed on its card, and the final status refused while its goods are not issued; the status
 ''' changed on the car, operations and optometry cards; the issue document of an order from its normatives; an operations
 ''' normative (frm_Normativ_P2_Operacije) from an order's subject; a production work order from a seller order; the car order's history. Pickers
 ''' and cards the steps open are answered through WhileOpen, message boxes through MessagesOf.
@@ -851,6 +851,37 @@ Public Class ServiceMoreTests
         Assert.Equal("lijevi glavni", oEQ.NAME_ADITIONAL)
         Assert.Equal(2, oEQ.ORDER)
         Assert.Equal({"Snaga=450 kW", "Serijski broj=SN-" & m_sTag}, oEQ.dtPROPERTIES.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PROPERTY_NAME")) & "=" & CStr(r("PROPERTY_VALUE"))))
+    End Sub
+
+    ' An action on a piece of equipment saved by its card (frm_RADNJA_DETAIL, as the equipment's action list adds it)
+    ' and opened again as that list opens it (ShowRadnjaDetail) carries its equipment; saved again, the stored action
+    ' keeps it.
+    <Fact>
+    Public Sub EquipmentAction_OpenedAgainKeepsItsEquipment()
+        Dim gTemplate As Guid = Guid.NewGuid(), gEQ As Guid = Guid.NewGuid(), gRad As Guid, gOpened As Guid
+        Exec("INSERT INTO EQUIPMENT_TEMPLATES (ET_ID, ET_NAME, ET_TYPE_ID) VALUES (@p0, @p1, 1)", gTemplate.ToString(), "Pumpa " & m_sTag)
+        Exec("INSERT INTO EQUIPMENT (EQ_ID, EQ_ET_ID, EQ_USER_ID_CREATED, EQ_DATE_CREATED) VALUES (@p0, @p1, 1, NOW())", gEQ.ToString(), gTemplate.ToString())
+        Dim lShown As List(Of String) = MessagesOf(
+            Sub()
+                Using f As New frm_RADNJA_DETAIL
+                    f.SetMode(3)
+                    f.Load_Equipment_Data(gEQ)
+                    f.Show()
+                    C(f, "txtTitle").Text = "Zamjena brtve"
+                    Press(f, "btnSave")
+                    gRad = f.m_Radnja.ID_UQ
+                End Using
+                Assert.Equal(1, WhileOpen(Of frm_RADNJA_DETAIL)(Safe(Of frm_RADNJA_DETAIL)(
+                    Sub(f)
+                        gOpened = f.m_Radnja.EQUIPMENT_ID
+                        C(f, "txtOpis").Text = "Brtva zamijenjena."
+                        Press(f, "btnSave")
+                    End Sub), Sub() ShowRadnjaDetail(gRad)))
+            End Sub, m_sAccept)
+        Assert.Empty(m_lErrors)
+        Assert.Empty(lShown)
+        Assert.Equal(gEQ, gOpened)
+        Assert.Equal(gEQ.ToString(), Exec("SELECT RAD_EQ_ID FROM SRV_RADNJE WHERE RAD_ID = @p0", gRad.ToString()).ToString())
     End Sub
 
     ' A stored base service order printed from its card as its intake receipt ("Servisna primka", shown before

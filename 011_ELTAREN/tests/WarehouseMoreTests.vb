@@ -45,7 +45,7 @@ Public Class WarehouseMoreTests
     ' A receipt in a foreign currency: the currency is chosen in the currency list (rate 7.5), two articles are put
     ' in and their purchase prices typed in that currency (2 and 4); the grid turns them into domestic prices (15 and
     ' 30). With the second price still 0 the save is refused; once typed, the receipt is stored with its currency and
-    ' rate and the stock rises.
+    ' rate and the stock rises. The rate can be typed on the new receipt, and not when it is edited with RM_ALLOW_EDIT off.
     <Fact>
     Public Sub ForeignCurrencyReceiptConvertsPricesAndRaisesStock()
         Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
@@ -56,6 +56,8 @@ Public Class WarehouseMoreTests
         Dim lSaved As New List(Of Boolean)
         Dim oDoc As RM_Document = Nothing
         Dim dPrices As Double() = Nothing
+        Dim lRateReadOnly As New List(Of Boolean)
+        Dim oSettings = GetType(frm_RM_PRIMKA_VALUTA).Assembly.GetType("ELTAREN.My.MySettings").GetProperty("Default").GetValue(Nothing)
         Dim lShown As List(Of String) = MessageBoxesOf(
             Sub()
                 Using frm As New frm_RM_PRIMKA_VALUTA
@@ -70,6 +72,7 @@ Public Class WarehouseMoreTests
                         End Sub,
                         Sub() Press(frm, "btnListValute")))
                     Assert.Equal(7.5, CDbl(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neTecaj").Value))
+                    lRateReadOnly.Add(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neTecaj").ReadOnly)
                     ' The articles as the article list hands them on (ArticleChosed).
                     frm.AddArticle(iA, 10)
                     frm.AddArticle(iB, 5)
@@ -87,11 +90,20 @@ Public Class WarehouseMoreTests
                     Press(frm, "btnSave")
                     lSaved.Add(frm.ISChanged)
                     oDoc = frm.m_DODUMENT
+                    Dim bAllow As Boolean = oSettings("RM_ALLOW_EDIT")
+                    oSettings("RM_ALLOW_EDIT") = False
+                    Try
+                        frm.SetMode(1)
+                    Finally
+                        oSettings("RM_ALLOW_EDIT") = bAllow
+                    End Try
+                    lRateReadOnly.Add(Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(frm, "neTecaj").ReadOnly)
                 End Using
             End Sub)
         Assert.Equal(New String() {"Info"}, lShown.ToArray())
         Assert.Equal(New Boolean() {False, True}, lSaved.ToArray())
         Assert.Equal(New Double() {15, 30}, dPrices)
+        Assert.Equal(New Boolean() {False, True}, lRateReadOnly.ToArray())
         Dim oRead As New RM_Document(oDoc.DOC_ZAGLAVLJE_ID)
         Assert.Equal(iVal, oRead.VALUTA_ID)
         Assert.Equal(7.5, oRead.VALUTA_TECAJ)
