@@ -235,9 +235,8 @@ Partial Public Class frm_REZ_RezervacijaItem2
                         ' For example, 12.50 × 3 gives 37.5001.
                         newRow("TOTAL_MPC") = newRow("MPC_RABAT") * GetValue(oREZ.DT_ARTIKLI.Rows(i), "RA_COUNT") + 0.0001
                         newRow("USER_ASIGNED") = GetStringValue(oREZ.DT_ARTIKLI.Rows(i), "USER_ASSIGNED")
-                        ' Each copied line takes the logged-in user's ID, while the displayed
-                        ' USER_ASIGNED name comes from the source line.
-                        newRow("USER_ASIGNED_ID") = mod_Global.G_Korisnik_Logged.ID
+                        ' Each copied line keeps the source line's assigned user, ID and name.
+                        newRow("USER_ASIGNED_ID") = GetValue(oREZ.DT_ARTIKLI.Rows(i), "RA_USR_ID")
                     Catch ex As Exception
                         Mod_Main.SHOW_EXCEPTION_MESSAGE(ex.Message)
                     End Try

@@ -64,10 +64,10 @@ Partial Public Class frm_RezervacijeLista
             End If
 
             'Resurs
-            If cbResurs.Checked And m_Filter.RESURS_ID > 0 Then
+            If cbResurs.Checked And m_Filter.KorisnikID > 0 Then
                 SetIspisFilter(cbResurs.Text & " : " & lblResurs.Text)
             Else
-                m_Filter.RESURS_ID = 0
+                m_Filter.KorisnikID = 0
                 lblResurs.Text = ""
             End If
 
@@ -164,10 +164,10 @@ Partial Public Class frm_RezervacijeLista
             End If
 
             'resurs
-            If m_Filter.RESURS_ID > 0 Then
+            If m_Filter.KorisnikID > 0 Then
                 cbResurs.Checked = True
                 panResurs.Visible = True
-                lblResurs.Text = m_Filter.RESURS
+                lblResurs.Text = m_Filter.Korisnik
             Else
                 panResurs.Visible = False
             End If

@@ -384,4 +384,59 @@ Public Class ReservationMoreTests
                    End Sub)
         Assert.Empty(lShown)
     End Sub
+
+    ' A reservation copied on its card ("Dupliciraj", then "Spremi") stores an item assigned to another user with that user's
+    ' ID beside the name (the copy took the logged-in user's ID).
+    <Fact>
+    Public Sub ReservationCard_CopyKeepsTheItemsAssignedUser()
+        Dim oContact As New BASE_Contact With {.FIRST_NAME = "Ana", .FamilyName = "Gost " & Tag()}
+        oContact.Insert()
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(50, Nothing)
+        oRez.CONTACT_ID = oContact.Contact_ID
+        oRez.Update()
+        Dim iUser As Integer = CInt(Scalar("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, IS_ADMIN) VALUES ('rz" & Tag() & "', 'x', 'Iva', 'Ivić', 0); SELECT LAST_INSERT_ID()"))
+        Dim oArt As New FIN_Artical With {.NAZIV = "Noćenje " & Tag(), .SIFRA = "R-" & Tag(), .MJERA = "kom", .TAXES_ID = 1, .PRICE = 80, .MPC = 100, .IS_USLUGA = True}
+        oArt.Insert()
+        Call New REZ_ArticleItem With {.REZERVACIJA_ID = oRez.ID, .ArticleID = oArt.ArticleID, .ARTIKAL_OPIS = oArt.NAZIV, .COUNT = 1, .PRICE = 80,
+            .TAXES_ID = 1, .MPC = 100, .MPC_WITH_DISCOUNT = 100, .ARTIKAL_MJERA = "kom", .USER_ID = iUser}.Insert()
+        G_Postavke_LOCAL.REZ_DEFAULT_STATUS_ID = CInt(Scalar("SELECT RRS_ID FROM RESOURCES_REZERVACIJE_STATUSI WHERE RRS_NAME = 'Potvrđeno'"))
+        Assert.Empty(MessagesOf(Sub()
+                                    Using frm As New frm_REZ_RezervacijaItem2(New REZ_ResoutceRezervacija(oRez.ID), 2)
+                                        frm.Show()
+                                        Press(frm, "btnCoppy")
+                                        Press(frm, "btnSave")
+                                    End Using
+                                End Sub))
+        Assert.Equal(iUser, CInt(Scalar("SELECT RA_USR_ID FROM REZERVACIJE_ARTICALS WHERE RA_ART_ID = " & oArt.ArticleID & " AND RA_RR_ID <> " & oRez.ID)))
+    End Sub
+
+    ' The reservation list's "Resurs" box picks a user: the search keeps the picked name on the panel and in the printed
+    ' filter and lists that user's reservations; unticked, the next search drops the user (the pick was cleared and
+    ' printed nowhere, yet searched for, and unticking never dropped it).
+    <Fact>
+    Public Sub ReservationList_ResourceBoxFiltersByThePickedUser()
+        Dim sLast As String = "Rez" & Tag()
+        Dim iUser As Integer = CInt(Scalar("INSERT INTO USERS (USER_NAME, USER_PASSWORD, FIRST_NAME, LAST_NAME, IS_ADMIN, USER_ACTIVE, USR_IS_ACTIVE) VALUES ('" & sLast & "', 'x', 'Iva', '" & sLast & "', 0, 1, 1); SELECT LAST_INSERT_ID()"))
+        Dim oRez As REZ_ResoutceRezervacija = NewReservation(0, Nothing)
+        oRez.KOR_ID_DODJELJEN = iUser
+        oRez.Update()
+        Dim oOther As REZ_ResoutceRezervacija = NewReservation(0, Nothing)
+        Using frm As New frm_RezervacijeLista(New BASE_FILTER With {.DateFrom = Now.AddDays(-7), .DateTo = Now.AddMonths(3)}, False)
+            Assert.Empty(MessageBoxesOf(AddressOf frm.Show))
+            Dim grd As Infragistics.Win.UltraWinGrid.UltraGrid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems")
+            Dim Listed = Function() grd.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow).Select(Function(r) CInt(r.Cells("RR_ID").Value)).ToList()
+            Assert.Equal(1, WhileOpen(Of frm_BASE_UserList_1)(Sub(f)
+                                                                  C(f, "txtFind").Text = sLast
+                                                                  Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").ActiveRow = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "grdItems").Rows(0)
+                                                                  Press(f, "btnChose")
+                                                              End Sub, Sub() Ctl(Of CheckBox)(frm, "cbResurs").Checked = True))
+            Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
+            Assert.Contains(sLast, C(frm, "lblResurs").Text)
+            Assert.Contains("Resurs : " & C(frm, "lblResurs").Text, C(frm, "lblResult").Text)
+            Assert.Equal({oRez.ID}, Listed().ToArray())
+            Ctl(Of CheckBox)(frm, "cbResurs").Checked = False
+            Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
+            Assert.Contains(oOther.ID, Listed())
+        End Using
+    End Sub
 End Class
