@@ -150,15 +150,15 @@ Partial Public Class frm_REZ_RezervacijaItem2
 
             ClearControls()
 
+            ' Items go into a fresh table, which SetMode below shows in the grid.
+            m_dtDataSource = CreateAccount_DataSource()
+
             ' Mode 3 is the value btnInfo_Click checks when it skips creation info.
             SetMode(3)
 
             ' Replace the form's reservation with a new object. oREZ still points to the old one,
             ' so every field read from oREZ below comes from the source reservation.
             m_Reservation = New REZ_ResoutceRezervacija
-
-            ' Items go into a fresh table, not into the source's DT_ARTIKLI.
-            m_dtDataSource = CreateAccount_DataSource()
 
             'status rezervacije
             m_Reservation.STATUS_ID = mod_Global.G_Postavke_LOCAL.REZ_DEFAULT_STATUS_ID

@@ -385,10 +385,11 @@ Public Class ReservationMoreTests
         Assert.Empty(lShown)
     End Sub
 
-    ' A reservation copied on its card ("Dupliciraj", then "Spremi") stores an item assigned to another user with that user's
-    ' ID beside the name (the copy took the logged-in user's ID).
+    ' A reservation copied on its card ("Dupliciraj", a line's quantity typed in the grid, "Spremi") stores an item assigned
+    ' to another user with that user's ID beside the name (the copy took the logged-in user's ID) and with the typed
+    ' quantity (the grid still showed the source's lines, so the edit was lost).
     <Fact>
-    Public Sub ReservationCard_CopyKeepsTheItemsAssignedUser()
+    Public Sub ReservationCard_CopyKeepsTheItemsAssignedUserAndTheEdit()
         Dim oContact As New BASE_Contact With {.FIRST_NAME = "Ana", .FamilyName = "Gost " & Tag()}
         oContact.Insert()
         Dim oRez As REZ_ResoutceRezervacija = NewReservation(50, Nothing)
@@ -404,10 +405,11 @@ Public Class ReservationMoreTests
                                     Using frm As New frm_REZ_RezervacijaItem2(New REZ_ResoutceRezervacija(oRez.ID), 2)
                                         frm.Show()
                                         Press(frm, "btnCoppy")
+                                        Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows(0).Cells("QUANTITY").Value = 3
                                         Press(frm, "btnSave")
                                     End Using
                                 End Sub))
-        Assert.Equal(iUser, CInt(Scalar("SELECT RA_USR_ID FROM REZERVACIJE_ARTICALS WHERE RA_ART_ID = " & oArt.ArticleID & " AND RA_RR_ID <> " & oRez.ID)))
+        Assert.Equal(iUser & "=3", CStr(Scalar("SELECT CONCAT(RA_USR_ID, '=', ROUND(RA_COUNT)) FROM REZERVACIJE_ARTICALS WHERE RA_ART_ID = " & oArt.ArticleID & " AND RA_RR_ID <> " & oRez.ID)))
     End Sub
 
     ' The reservation list's "Resurs" box picks a user: the search keeps the picked name on the panel and in the printed
