@@ -340,7 +340,7 @@ Partial Public Class frm_RM_IZV_RekapSklDocPoArtiklima
             If m_Filter.GROUP_MAIN_ID > NUM_0 Then
                 Me.cbGroupMain.Checked = True
                 Me.panArtGroupMain.Visible = True
-                Me.lblNadGrupa.Text = m_Filter.GROUP
+                Me.lblNadGrupa.Text = m_Filter.GROUP_MAIN
             Else
                 Me.cbGroupMain.Checked = False
             End If

@@ -338,6 +338,15 @@ Public Class WarehouseTests
         Assert.Equal(New String() {CStr(iA), CStr(iA)}, lFound.ToArray())
     End Sub
 
+    ' The documents per article opened with a parent article group in its filter, as the recap per article hands its
+    ' own filter on: the parent-group panel shows the parent group's name, not the group's.
+    <Fact>
+    Public Sub DocumentsPerArticleShowTheParentGroupTheyWereOpenedWith()
+        Using frm As New frm_RM_IZV_RekapSklDocPoArtiklima(New BASE_FILTER With {.GROUP_ID = 1, .GROUP = "Vijci", .GROUP_MAIN_ID = 2, .GROUP_MAIN = "Spojni materijal", .DateFrom = Today, .DateTo = Now}, False, 3, False)
+            Assert.Equal("Spojni materijal", Ctl(Of Infragistics.Win.Misc.UltraLabel)(frm, "lblNadGrupa").Text)
+        End Using
+    End Sub
+
     ' A transfer's last line given a quantity and Enter pressed (the form moves on to the add row and edits it), then
     ' saved: the saved transfer shows its two lines, where the grid kept only the add row, painted a red cross on the
     ' save and the error boxes came back until the program was killed.
