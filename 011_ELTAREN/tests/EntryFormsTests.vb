@@ -81,6 +81,15 @@ Public Class EntryFormsTests
         Next
     End Sub
 
+    ''' <summary>A double-click on the first shown cell of a grid's first row: the row active and the pointer on the cell.</summary>
+    Friend Shared Sub DoubleClickFirstCell(ByVal grd As UltraGrid)
+        Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
+        Dim r As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
+        grd.ActiveRow = grd.Rows(0)
+        Cursor.Position = g.PointToScreen(New Drawing.Point(r.X + r.Width \ 2, r.Y + r.Height \ 2))
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty})
+    End Sub
+
     ' Two articles put into a new offer as a user does (the name typed into the add row opens the article list, the
     ' article is chosen there): the grid shows the two lines and the add row, and a quantity typed into the second
     ' line, then a click on the first, is kept and saved.

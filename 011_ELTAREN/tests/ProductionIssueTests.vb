@@ -155,12 +155,7 @@ Public Class ProductionIssueTests
                 Dim dv As DataView = CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView)
                 lListed.Add(String.Join(",", aNalog.Where(Function(id) dv.Table.Select("SN_ID = " & id).Length > 0).Select(Function(id) aNalog.IndexOf(id).ToString())))
             Next
-            Dim grd As UltraGrid = Ctl(Of UltraGrid)(frm, "grdItems"), g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
-            Dim rc As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
-            grd.ActiveRow = grd.Rows(0)
-            Cursor.Position = g.PointToScreen(New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2))
-            iOpened = WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Sub(f) f.Close(),
-                Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty}))
+            iOpened = WhileOpen(Of frm_SER_ServisniNalog_OPERACIJE)(Sub(f) f.Close(), Sub() EntryFormsTests.DoubleClickFirstCell(Ctl(Of UltraGrid)(frm, "grdItems")))
         End Using
         Assert.Equal({"1", "0,1"}, lListed)
         Assert.Equal(1, iOpened)

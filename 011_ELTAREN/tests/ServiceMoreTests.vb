@@ -184,13 +184,9 @@ Public Class ServiceMoreTests
                                      Dim grd As UltraGrid = CType(C(f, "grdItems"), UltraGrid)
                                      lHistory = grd.Rows.Cast(Of UltraGridRow).Select(Function(r) CStr(r.Cells("ART_NAZIV").Value) & "|" & CStr(r.Cells("BL_LABEL").Value)).ToList()
                                      ' A double-click on a cell of the history opens its order once.
-                                     Dim g As DataGridView = grd.Controls.OfType(Of DataGridView).First()
-                                     Dim rc As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, 0, False)
-                                     grd.ActiveRow = grd.Rows(0)
-                                     Cursor.Position = g.PointToScreen(New Drawing.Point(rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2))
                                      WhileOpen(Of frm_FRIZ_Nalog)(Sub(n)
                                                                      If n IsNot frm Then iOpened += 1 : n.Close()
-                                                                 End Sub, Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {EventArgs.Empty}))
+                                                                 End Sub, Sub() EntryFormsTests.DoubleClickFirstCell(grd))
                                      f.Close()
                                  End Sub), Sub() Press(frm, "btnHistoryVisit")))
                 Finally
