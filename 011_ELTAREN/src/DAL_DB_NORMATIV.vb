@@ -102,12 +102,11 @@ Public Class DAL_DB_NORMATIV
             AddParameter("@NORM_DATE_CREATED", SqlDbType.DateTime, 50, CheckDate(Now))
             AddParameter("@NORM_ARTIKAL_ID", SqlDbType.Int, 50, CheckInteger(oItem.ARTIKAL_ID))
             AddParameter("@NORM_DESCRIPTION", SqlDbType.NVarChar, 250, CheckString(oItem.OPIS))
-            ' CInt rounds half to even and throws OverflowException outside the Int32 range. The
-            ' parameter is Decimal, but the value sent is whole: 2.5 becomes 2, 3.5 becomes 4, 1.2
-            ' becomes 1. The same applies to the two indices below.
-            AddParameter("@NORM_INDEX_WORK", SqlDbType.Decimal, 50, CheckInteger(CInt(oItem.INDEX_WORK)))
-            AddParameter("@NORM_INDEX_POWER", SqlDbType.Decimal, 50, CheckInteger(CInt(oItem.INDEX_POWER)))
-            AddParameter("@NORM_INDEX_REST", SqlDbType.Decimal, 50, CheckInteger(CInt(oItem.INDEX_REST)))
+            ' The indices go to DECIMAL(18,4) columns as they are, so 2.5 is stored as 2.5. The same
+            ' applies to the two indices below.
+            AddParameter("@NORM_INDEX_WORK", SqlDbType.Decimal, 50, oItem.INDEX_WORK)
+            AddParameter("@NORM_INDEX_POWER", SqlDbType.Decimal, 50, oItem.INDEX_POWER)
+            AddParameter("@NORM_INDEX_REST", SqlDbType.Decimal, 50, oItem.INDEX_REST)
             AddParameter("@NORM_TYPE", SqlDbType.Int, 50, CheckInteger(oItem.NORM_TYPE))
 
             ' The procedure's scalar result is taken as the new norm ID.

@@ -229,7 +229,7 @@ Public Class cls_osn_LOKACIJA_gui_Item
             Dim New_BUTTON_STOL_TAG As New cls_osn_LOKACIJA_Btn_Tag_RESURS
             New_BUTTON_STOL_TAG.v_StolID = mod_convert_data_DB_To_APP_Get_INTEGER(inRow.Item("RES_ID"))
             New_BUTTON_STOL_TAG.v_StolName = mod_convert_data_DB_To_APP_Get_TEXT(inRow.Item("RES_NAZIV"))
-            New_BUTTON_STOL_TAG.v_StolDescription = mod_convert_data_DB_To_APP_Get_TEXT(inRow.Item("RES_NAZIV"))
+            New_BUTTON_STOL_TAG.v_StolDescription = mod_convert_data_DB_To_APP_Get_TEXT(inRow.Item("RES_OPIS"))
             New_BUTTON_STOL_TAG.v_posX = mod_convert_data_DB_To_APP_Get_INTEGER(inRow.Item("RES_POS_X"))
             New_BUTTON_STOL_TAG.v_posY = mod_convert_data_DB_To_APP_Get_INTEGER(inRow.Item("RES_POS_Y"))
             New_BUTTON_STOL_TAG.v_StolShape = mod_convert_data_DB_To_APP_Get_INTEGER(inRow.Item("RES_TIP_ID"))

@@ -267,12 +267,16 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_GROUP
                 'QUERY BY sifra artikla
                 Dim dtResult = From row As DataRow In M_DT_RES.Rows Group By A = row.Field(Of String)("ART_NAZIV"), A1 = row.Field(Of Integer)("ART_ID") Into Group Select New With {.ART_NAZIV = A, .ART_ID = A1, .NABAVNI_IZNOS = Group.Sum(Function(dr) If(dr("NABAVNI_IZNOS") Is DBNull.Value, 0.0, CDbl(dr("NABAVNI_IZNOS"))))}
 
-                ' Clone copies only the schema. Rows.Add fills columns by position, so the first
-                ' three columns of M_DT_RES decide where name, ID and sum land.
+                ' Clone copies only the schema. Name, ID and sum go into their own columns by
+                ' name, whatever the order of the columns of M_DT_RES.
                 Dim DT_TEMP As DataTable = M_DT_RES.Clone
 
                 For Each R In dtResult
-                    DT_TEMP.Rows.Add(R.ART_NAZIV, R.ART_ID, R.NABAVNI_IZNOS)
+                    Dim oRow As DataRow = DT_TEMP.NewRow
+                    oRow("ART_NAZIV") = R.ART_NAZIV
+                    oRow("ART_ID") = R.ART_ID
+                    oRow("NABAVNI_IZNOS") = R.NABAVNI_IZNOS
+                    DT_TEMP.Rows.Add(oRow)
                 Next
 
                 Me.grdItems.DataSource = DT_TEMP

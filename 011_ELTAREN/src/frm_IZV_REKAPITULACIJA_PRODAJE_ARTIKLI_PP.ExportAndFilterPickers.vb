@@ -354,9 +354,13 @@ Partial Public Class frm_IZV_REKAPITULACIJA_PRODAJE_ARTIKLI_PP
                 Dim queryResultDataTable As DataTable = M_DT_RES.Clone()
 
                 For Each ROTI In query
-                    ' Rows.Add fills columns by position, so the clone's first three columns
-                    ' receive name, ID and sum in that order, whatever those columns are named.
-                    queryResultDataTable.Rows.Add(ROTI.ART_NAZIV, ROTI.ART_ID, ROTI.NABAVNI_IZNOS)
+                    ' Name, ID and sum go into the clone's columns of those names, whatever
+                    ' their order.
+                    Dim oRow As DataRow = queryResultDataTable.NewRow
+                    oRow("ART_NAZIV") = ROTI.ART_NAZIV
+                    oRow("ART_ID") = ROTI.ART_ID
+                    oRow("NABAVNI_IZNOS") = ROTI.NABAVNI_IZNOS
+                    queryResultDataTable.Rows.Add(oRow)
                 Next
 
                 Me.grdItems.DataSource = queryResultDataTable

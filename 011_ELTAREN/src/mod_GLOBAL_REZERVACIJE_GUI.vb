@@ -48,7 +48,7 @@ Module mod_GLOBAL_REZERVACIJE_GUI
     '******************    REZERVACIJE GUI SESIJSKE VARIJABLE ****************
     Public var_DTable_STOLOVI As DataTable
     Public var_DTable_TERASE As DataTable
-    Public varConfig_TABLES_Library As cls_settings_stolovi_library
+    Public varConfig_TABLES_Library As New cls_settings_stolovi_library(Init_Config_Default_TABLES())
     Public varConfig_TABLES As cls_settings_stolovi
 
     ''' <summary>

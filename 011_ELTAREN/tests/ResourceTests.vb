@@ -43,5 +43,17 @@ Public Class ResourceTests
         Assert.Equal(iLokacija, CInt(oRows(1)("RES_RL_ID")))
         Assert.Equal(2D, CDec(oRows(1)("RES_NUMERIC")))
         Assert.Equal("Pogled na more", oRows(1)("RES_OPIS"))
+
+        ' The floor plan (frm_LocationsResources_GRAFICS) draws each room, and labels a room's button with its
+        ' description (RES_OPIS), not its name.
+        Dim sLabel As String = Nothing
+        lShown = MessageBoxesOf(
+            Sub()
+                Using frm As New frm_LocationsResources_GRAFICS(False)
+                    sLabel = C(frm, "MyButton_Soba 102").Text
+                End Using
+            End Sub)
+        Assert.Empty(lShown)
+        Assert.Equal("Pogled na more", sLabel)
     End Sub
 End Class
