@@ -245,11 +245,16 @@ Partial Public Class frm_FIN_Bill_MP
                     lblContact.Text = frm.CHOSED_CONTACT_NAME
                     m_Bill.CONTACT_ID = frm.CHOSED_CONTACT_ID
                     ' The contact's company replaces the bill's company only while the company
-                    ' picker button is visible.
+                    ' picker button is visible. As in btnListComp, the discount (the head
+                    ' company's with FIN_AUTO_RABAT), the bill type and the due date follow it.
                     If btnListComp.Visible Then
                         m_Bill.COMPANY_NAME = frm.CHOSED_COMPANY_NAME
                         lblCompany.Text = frm.CHOSED_COMPANY_NAME
                         m_Bill.COMPANY_ID = frm.CHOSED_COMPANY_ID
+                        Dim oComp As New BASE_Company(m_Bill.COMPANY_ID, "")
+                        m_COMPANY_RABAT = If(oComp.HEAD_COMPANY_ID > 0 And G_Postavke_DB.FIN_AUTO_RABAT, oComp.HeadCompany_RABAT, oComp.COMP_RABAT)
+                        CheckBillType()
+                        If oComp.ODGODA_PLACANJA > 0 Then dtDateValuta.Value = CDate(dtDateDelivered.Value).AddDays(oComp.ODGODA_PLACANJA)
                     End If
                 End If
             End If

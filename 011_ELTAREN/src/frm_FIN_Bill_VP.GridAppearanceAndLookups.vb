@@ -275,12 +275,14 @@ Partial Public Class frm_FIN_Bill_VP
                     lblContact.Text = FRM.CHOSED_CONTACT_NAME
                     m_Bill.CONTACT_ID = FRM.CHOSED_CONTACT_ID
                     ' The contact's company replaces the bill's company only while company
-                    ' selection is visible, and its discount, delay and price list are reloaded.
+                    ' selection is visible, its discount, delay and price list are reloaded, and
+                    ' the delay sets the value date as in btnListComp.
                     If btnListComp.Visible Then
                         m_Bill.COMPANY_NAME = FRM.CHOSED_COMPANY_NAME
                         lblCompany.Text = FRM.CHOSED_COMPANY_NAME
                         m_Bill.COMPANY_ID = FRM.CHOSED_COMPANY_ID
                         mod_Functions.SetCompany_AutoRabat_PosebniCjenik(m_dt_CompanyCjenik, m_COMPANY_RABAT, m_Bill.COMPANY_ID, m_COMPANY_ODGODA)
+                        If m_COMPANY_ODGODA > 0 Then dtDateValuta.Value = CDate(dtDateDelivered.Value).AddDays(m_COMPANY_ODGODA)
                     End If
                 End If
             End If

@@ -293,12 +293,14 @@ Partial Public Class frm_FIN_Bill_VP_Otpremnica_BS
                     m_Bill.CONTACT_ID = LISTA_CONTACT.CHOSED_CONTACT_ID
 
                     ' The company is taken from the contact only while the company picker is
-                    ' shown, and its discount, price list and delay are reloaded as btnListComp does.
+                    ' shown, and its discount, price list and delay are reloaded and the delay
+                    ' sets the due date as btnListComp does.
                     If btnListComp.Visible Then
                         m_Bill.COMPANY_NAME = LISTA_CONTACT.CHOSED_COMPANY_NAME
                         lblCompany.Text = LISTA_CONTACT.CHOSED_COMPANY_NAME
                         m_Bill.COMPANY_ID = LISTA_CONTACT.CHOSED_COMPANY_ID
                         Call mod_Functions.SetCompany_AutoRabat_PosebniCjenik(m_dt_CompanyCjenik, m_COMPANY_RABAT, m_Bill.COMPANY_ID, m_COMPANY_ODGODA)
+                        If m_COMPANY_ODGODA > 0 Then dtDateValuta.Value = CDate(dtDateDelivered.Value).AddDays(m_COMPANY_ODGODA)
                     End If
 
                 End If

@@ -1583,4 +1583,51 @@ Public Class SalesTests
         Assert.Equal({True, True}, lReadOnly.ToArray())
     End Sub
 
+    ' A contact of a customer with 10 % off and a 45-day payment delay, picked from the contact list on a new wholesale
+    ' bill, a new delivery-note bill and a new retail bill (automatic discount on): each takes the customer with its
+    ' due date 45 days after delivery, and the retail bill's next line gets the 10 % (the due date stayed the default
+    ' on all three, and the retail bill's discount stayed 0).
+    <Fact>
+    Public Sub ContactPickedOnANewBillBringsItsCustomersTerms()
+        SetUpPremises()
+        G_Postavke_DB.FIN_AUTO_RABAT = True
+        Dim iA As Integer = NewArticle("Kutije", 6)
+        Dim iComp As Integer = NewCompany()
+        Scalar("UPDATE COMPANY SET COMP_RABAT = 10, COMP_ODGODA_PLACANJA = 45 WHERE COMPANY_ID = " & iComp)
+        Dim sKontakt As String = "Kontakt" & Tag()
+        Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME, COMPANY_ID) VALUES ('" & Guid.NewGuid().ToString() & "', 'Ivo', '" & sKontakt & "', " & iComp & ")")
+        Dim lTerms As New List(Of String)
+        Dim fTerms = Sub(f As Form, oBill As FIN_Bill)
+                         Assert.Equal(1, WhileOpen(Of frm_BASE_ContactList)(Sub(l)
+                                                                                 C(l, "txtFind").Text = sKontakt
+                                                                                 Dim grd = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(l, "grdItems")
+                                                                                 grd.ActiveRow = grd.Rows(0)
+                                                                                 Press(l, "btnChose")
+                                                                             End Sub, Sub() Press(f, "btnListContacts")))
+                         Dim dDelivered As Date = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(f, "dtDateDelivered").Value)
+                         Dim dDue As Date = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(f, "dtDateValuta").Value)
+                         lTerms.Add(CStr(oBill.COMPANY_ID = iComp) & ":" & (dDue.Date - dDelivered.Date).TotalDays)
+                     End Sub
+        MessagesOf(Sub()
+                       Using frm As New frm_FIN_Bill_VP
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           fTerms(frm, frm.m_Bill)
+                       End Using
+                       Using frm As New frm_FIN_Bill_VP_Otpremnica_BS
+                           frm.Show()
+                           frm.SetMode(3, New BASE_FILTER)
+                           fTerms(frm, frm.m_Bill)
+                       End Using
+                       Using frm As New frm_FIN_Bill_MP
+                           frm.Show()
+                           frm.SetMode(3)
+                           fTerms(frm, frm.m_Bill)
+                           frm.AddArticle(iA, 1)
+                           lTerms.Add(CDbl(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdStavke").Rows(0).Cells("RABAT").Value).ToString())
+                       End Using
+                   End Sub, "Izlaz bez snimanja promjena?")
+        Assert.Equal({"True:45", "True:45", "True:45", "10"}, lTerms.ToArray())
+    End Sub
+
 End Class
