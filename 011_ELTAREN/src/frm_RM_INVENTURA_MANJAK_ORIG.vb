@@ -451,6 +451,14 @@ Public Class frm_RM_INVENTURA_MANJAK_ORIG
             Dim sumZavisni As Double = 0
             Dim totalArtikal As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not mod_Global.GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        zavisniTrosak = zavisniTrosak + mod_Global.GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not mod_Global.GetValue(grdStavke.Rows(i), "DELETED") Then
                     sumZavisni = sumZavisni + mod_Global.GetValue(grdStavke.Rows(i), "PRICE_ZAV") * mod_Global.GetValue(grdStavke.Rows(i), "QUANTITY")

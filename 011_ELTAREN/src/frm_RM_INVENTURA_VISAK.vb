@@ -439,6 +439,14 @@ Public Class frm_RM_INVENTURA_VISAK
             Dim Total_1 As Double = 0
             Dim Total_2 As Double = 0
 
+            If Not m_ds_ZavisniTroskovi Is Nothing Then
+                For i = 0 To m_ds_ZavisniTroskovi.Rows.Count - 1
+                    If Not GetValue(m_ds_ZavisniTroskovi.Rows(i), "DELETED") Then
+                        TotalZavTrosak += GetValue(m_ds_ZavisniTroskovi.Rows(i), "PRICE")
+                    End If
+                Next
+            End If
+
             For i = 0 To grdStavke.Rows.Count - 1
                 If Not GetValue(grdStavke.Rows(i), "DELETED") Then
                     Total_1 += GetValue(grdStavke.Rows(i), "PRICE_ZAV") * GetValue(grdStavke.Rows(i), "QUANTITY")

@@ -53,7 +53,7 @@ Partial Public Class frm_RM_POVRAT_KUPCA
 
     End Sub
     ''' <summary>
-    ''' Copies the chosen delivery note into a new return document of type 3 held in m_DODUMENT.
+    ''' Copies the chosen delivery note into a new return document of type 4 held in m_DODUMENT.
     ''' oDocument is only read. ClearControls and SetMode(3) run first so that the copied values are
     ''' not cleared afterwards.
     ''' </summary>
@@ -62,14 +62,14 @@ Partial Public Class frm_RM_POVRAT_KUPCA
             ClearControls()
             SetMode(3)
 
-            ' The new document takes type 3, the same type the delivery-note picker filters on and
-            ' checks.
-            m_DODUMENT.DOCUMENT_ID = 3
+            ' The new document is a customer return (type 4), as SetMode(3) makes it, whether it
+            ' reverses a return or a delivery note picked in the delivery-note list.
+            m_DODUMENT.DOCUMENT_ID = 4
             ' SetMode(3) made a new document, so the link to the reversed one is set here.
             m_DODUMENT.DOC_ZAGLAVLJE_STORNED_ID = oDocument.DOC_ZAGLAVLJE_ID
             lblOtpremnica.Text = oDocument.DOC_ZAGLAVLJE_LABEL
 
-            lblTitle.Text = "Unos OTPREMNICE"
+            lblTitle.Text = "Unos povratnice kupca"
             dtDateDocument.Value = Now
             m_DODUMENT.COMPANY_ID = oDocument.COMPANY_ID
             m_DODUMENT.CONTACT_ID = oDocument.CONTACT_ID

@@ -208,7 +208,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             Row("ARTIKAL_ID") = oArticalObj.ArticleID
                             Row("CODE") = oArticalObj.SIFRA
                             Row("RABAT") = 0
-                            Row("JED_MJERE") = oArticalObj.SIFRA
+                            Row("JED_MJERE") = oArticalObj.MJERA
                             Row("PN") = oArticalObj.POVRATNA_NAKNADA
                             Row("PRICE_RABAT") = oArticalObj.PRICE
                             Row("DESCRIPTION_ADDITIONAL") = ""
