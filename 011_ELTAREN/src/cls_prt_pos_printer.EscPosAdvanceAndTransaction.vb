@@ -10,7 +10,8 @@ Partial Public Class cls_prt_pos_printer
     ''' <summary>
     ''' Prints an advance-payment invoice: header, buyer and contact, bill data, the tax split of
     ''' the advance, fiscal codes, footer, then cut and optional drawer. Any exception ends printing
-    ''' silently, so callers get no error back.
+    ''' and goes to ErrorFileWrite (the error log, or a message while logging is off); callers get
+    ''' no error back.
     ''' </summary>
     Public Sub OLD_PRINT_KONOBAR_TISAK_RACUNA_NO_DELAY_AVANS(ByVal InObj As FIN_Bill)
         Try
@@ -225,6 +226,7 @@ Partial Public Class cls_prt_pos_printer
         Catch ex As Exception
             ' The interface is closed on the error path as well as the normal one.
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_RACUN_AVANS" & vbNewLine & ex.ToString())
         End Try
     End Sub
 

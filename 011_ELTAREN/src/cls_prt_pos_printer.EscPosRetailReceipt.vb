@@ -5,8 +5,9 @@ Partial Public Class cls_prt_pos_printer
 
     ''' <summary>
     ''' Prints one retail receipt in a fixed order: header, customer, bill data, item lines, totals,
-    ''' advances, payment split, tax summary, fiscal codes and footer. Any exception is swallowed by
-    ''' the Catch, so printing stops at the failing step and the caller gets no error.
+    ''' advances, payment split, tax summary, fiscal codes and footer. Any exception goes from the
+    ''' Catch to ErrorFileWrite (the error log, or a message while logging is off), so printing stops
+    ''' at the failing step and the caller gets no error.
     ''' </summary>
     Public Sub OLD_PRINT_KONOBAR_TISAK_RACUNA_NO_DELAY_MP(ByVal InObj As FIN_Bill)
 
@@ -512,10 +513,11 @@ Partial Public Class cls_prt_pos_printer
 
             PRINT_INTERFACE_CLOSE()
 
-        Catch
+        Catch ex As Exception
             ' On any failure the interface is closed without cutting the paper or opening the
             ' drawer.
             PRINT_INTERFACE_CLOSE()
+            DRATATO.mod_Log.ErrorFileWrite("ISPIS_RACUN_MP" & vbNewLine & ex.ToString())
         End Try
 
     End Sub

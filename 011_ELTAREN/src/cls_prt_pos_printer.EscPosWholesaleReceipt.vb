@@ -458,6 +458,7 @@ Partial Public Class cls_prt_pos_printer
 
         Catch ex As Exception
             PRINT_INTERFACE_CLOSE()
+            mod_Log.ErrorFileWrite("ISPIS_RACUN_VP" & vbNewLine & ex.ToString())
         End Try
     End Sub
 

@@ -159,8 +159,9 @@ Partial Public Class cls_prt_pos_printer
             Dim dr_NAPONJICE As Double
             Dim dr_UP_total_uplata_gotoven As Double
 
-            ' Tables(3) must hold at least one row; any exception inside the Try ends the report
-            ' silently and leaves what was already drawn on the page.
+            ' Tables(3) must hold at least one row; any exception inside the Try ends the report,
+            ' leaves what was already drawn on the page and is rethrown to the page handler, which
+            ' reports it through ErrorFileWrite.
             dr_IZNOS_U = GetValue(in_OBJ.DS_IMPUT.Tables(3).Rows(0), "PLZ_IZNOS_U")
             dr_IZNOS_I = GetValue(in_OBJ.DS_IMPUT.Tables(3).Rows(0), "PLZ_IZNOS_I")
             dr_NAPONJICE = GetValue(in_OBJ.DS_IMPUT.Tables(3).Rows(0), "NAPOJNICE_GOT")
@@ -326,7 +327,7 @@ Partial Public Class cls_prt_pos_printer
             If G_Postavke_DB.SET_SHOW_FOOTER_IK = True Then WIN_DRIVER_PRINT_NORMAL_Centered(e, "www.pos-vendor.example")
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

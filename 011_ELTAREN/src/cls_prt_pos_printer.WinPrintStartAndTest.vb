@@ -250,9 +250,9 @@ Partial Public Class cls_prt_pos_printer
         var_PrintObject3 = AddParam2
 
         ' A new document is made for every job, so page settings from an earlier job do not carry
-        ' over.
+        ' over. PrintDocument1 is WithEvents, so assigning it hooks PrintDocument1_PrintPage (its
+        ' Handles clause) to the new document once.
         PrintDocument1 = New System.Drawing.Printing.PrintDocument
-        AddHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
 
         PageSetupDialog1 = New System.Windows.Forms.PageSetupDialog
         ' Once Document is assigned, the dialog's PrinterSettings is the document's own settings

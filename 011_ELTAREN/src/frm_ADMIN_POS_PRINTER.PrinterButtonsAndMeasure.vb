@@ -56,7 +56,6 @@ Partial Public Class frm_ADMIN_POS_PRINTER
             If _PD IsNot Nothing Then _PD.Dispose()
             If PageSetupDialog1 IsNot Nothing Then PageSetupDialog1.Dispose()
             _PD = New PrintDocument 'Namespace decleared for C#/VB should be "System.Drawing.Printing"
-            AddHandler Me._PD.PrintPage, AddressOf PrintDocument1_PrintPage
             PageSetupDialog1 = New PageSetupDialog
             PageSetupDialog1.Document = _PD
 

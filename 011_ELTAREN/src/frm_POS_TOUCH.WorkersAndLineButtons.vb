@@ -18,6 +18,9 @@ Partial Public Class frm_POS_TOUCH
     Private Sub bwFileSave_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
 
         Try
+            ' The dialogs are shown on the form's thread, as the till's own modal dialogs; the worker
+            ' waits until they are closed.
+            Me.Invoke(New MethodInvoker(Sub()
             Dim date_form As New frm_HELP_Date_ENTER("Unesite datum za koji želite kreirati dnevni blagajnički izvještaj", Now)
             ' Anything other than OK, including closing the dialog, skips the report.
             If date_form.ShowDialog() <> Windows.Forms.DialogResult.OK Then
@@ -39,6 +42,7 @@ Partial Public Class frm_POS_TOUCH
             Dim frm As New frm_MP_DNEVNI_BLAG_IZVJESTAJ_ORIG(bf, False)
             frm.ShowDialog()
             frm.Dispose()
+                                        End Sub))
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)
         End Try

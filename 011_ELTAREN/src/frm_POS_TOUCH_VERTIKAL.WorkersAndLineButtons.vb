@@ -19,6 +19,9 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
 
     Private Sub bwFileSave_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles bwFileSave.DoWork
         Try
+            ' The dialogs are shown on the form's thread, as the till's own modal dialogs; the worker
+            ' waits until they are closed.
+            Me.Invoke(New MethodInvoker(Sub()
             Dim frm_HELP As New frm_HELP_Date_ENTER("Unesite datum za koji želite kreirati dnevni blagajnički izvještaj", Now)
             Dim BillFilter As BASE_FILTER
             If frm_HELP.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -40,6 +43,7 @@ Partial Public Class frm_POS_TOUCH_VERTIKAL
 
             End If
             frm_HELP.Dispose()
+                                        End Sub))
 
         Catch ex As Exception
             SHOW_EXCEPTION_MESSAGE(ex.Message)

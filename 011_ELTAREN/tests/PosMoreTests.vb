@@ -18,6 +18,8 @@ Public Class PosMoreTests
         G_PAYMENT_TYPES = Nothing
         G_Articles = Nothing
         varConfig_InfoObjPrintMain = Nothing
+        ' The receipt layout (drawer and the like), loaded as the program's main windows load it: no file, the default.
+        Init_Config_IZGLED_RACUNA()
     End Sub
 
     Private Function NewArticle(ByVal sNaziv As String, ByVal dMPC As Double) As Integer
