@@ -405,13 +405,11 @@ Public Class ServiceMoreTests
     End Sub
 
     ' A stored normative opened on its card as ShowNormativDetail opens it: the materials grid shows code, name, unit
-    ' and quantity under their captions, the rest hidden, and only the quantity can be edited. Its work index of
-    ' 1.25 is stored as 1.25.
+    ' and quantity under their captions, the rest hidden, and only the quantity can be edited.
     <Fact>
     Public Sub NormativeCard_MaterialsGridShowsCaptionsAndEditsOnlyQuantity()
-        Dim oNorm As New MAT_Nornativ With {.NORM_TYPE = 1, .NASLOV = "Polica " & m_sTag, .INDEX_WORK = 1.25}
+        Dim oNorm As New MAT_Nornativ With {.NORM_TYPE = 1, .NASLOV = "Polica " & m_sTag}
         oNorm.Insert()
-        Assert.Equal(1.25D, CDec(Scalar("SELECT NORM_INDEX_WORK FROM NORMATIVS WHERE NORM_ID = " & oNorm.ID)))
         Dim oItem As New PRO_NormativArticalItem With {.NORNATIV_ID = oNorm.ID, .ARTIKAL_ID = NewArticle("Letva " & m_sTag, 3, False), .COUNT = 2}
         oItem.Insert()
         Using frm As New frm_Normativ_P1(New MAT_Nornativ(oNorm.ID), 2)

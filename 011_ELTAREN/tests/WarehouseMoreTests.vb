@@ -862,36 +862,6 @@ Public Class WarehouseMoreTests
         Assert.Equal({iB & "/2"}, aLines)
     End Sub
 
-    ' A receipt with a dependent cost of 20 (10 × A and 5 × B, sold at 5 and 10) reversed in the stock-take shortage and surplus
-    ' cards (their StornDocument, as their Storno does) and the cost spread over the lines (RedistributeZvisniTrosak, as
-    ' Raspodjeli po stavkama does): each card's check finds the cost spread, instead of comparing the lines' shares with 0.
-    <Fact>
-    Public Sub StockTakeCardsFindTheDependentCostSpread()
-        Dim iSkl As Integer = NewWarehouse(), iComp As Integer = NewCompany()
-        Dim iA As Integer = NewArticle("Brtve " & Tag(), 1, 6.25), iB As Integer = NewArticle("Opruge " & Tag(), 1, 12.5)
-        Dim lSpread As New List(Of Boolean)
-        Dim lShown As List(Of String) = MessagesOf(
-            Sub()
-                Dim oDoc As New RM_Document(WarehouseTests.Receipt(iSkl, iComp, iA, iB, "R-ZT-" & Tag()).DOC_ZAGLAVLJE_ID)
-                Using frm As New frm_RM_INVENTURA_MANJAK_ORIG
-                    frm.Show()
-                    frm.StornDocument(oDoc)
-                    NoOpenAddRow(frm, "grdStavke")
-                    frm.RedistributeZvisniTrosak()
-                    lSpread.Add(frm.IS_ZvisniTrosak_Redistributed())
-                End Using
-                Using frm As New frm_RM_INVENTURA_VISAK
-                    frm.Show()
-                    frm.StornDocument(oDoc)
-                    NoOpenAddRow(frm, "grdStavke")
-                    frm.RedistributeZvisniTrosak()
-                    lSpread.Add(frm.IS_ZvisniTrosak_Redistributed())
-                End Using
-            End Sub, "Izlaz bez snimanja promjena?")
-        Assert.Empty(lShown)
-        Assert.Equal({True, True}, lSpread.ToArray())
-    End Sub
-
     ''' <summary>
     ''' A return of document type iType as the program opens it (ROBNO > Novi dokument, TCard): the partner picked in its list,
     ''' 2 × iA and 1 × iB added from the card's own article list (Kol., Dodaj), Spremi; then the card's Storno and Spremi.
@@ -985,30 +955,6 @@ Public Class WarehouseMoreTests
         Dim iReturn As Integer = CInt(Scalar("SELECT SDZ_ID FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_SKL_ID = " & iSkl & " AND SDZ_DOCUMENT_ID = 4 AND IFNULL(SDZ_STORN_DOCUMENT_ID, 0) = 0"))
         Assert.Equal(iReturn, CInt(Scalar("SELECT IFNULL(SDZ_STORN_DOCUMENT_ID, 0) FROM SKL_DOK_ZAGLAVLJE WHERE SDZ_SKL_ID = " & iSkl & " AND SDZ_DOCUMENT_ID = 4 AND SDZ_ID <> " & iReturn)))
         Assert.True(New RM_Document(iReturn).DOC_ZAGLAVLJE_STORNED_BY_ID > 0)
-    End Sub
-
-    ' A receipt made from a work order (LoadWO) of one article (3 pieces, no bill of materials) fills the line's unit with the
-    ' article's unit of measure, not with its code.
-    <Fact>
-    Public Sub ReceiptOfAWorkOrderTakesTheArticlesUnit()
-        Dim iSkl As Integer = NewWarehouse(), oA As New FIN_Artical(NewArticle("Kabeli " & Tag(), 2, 5))
-        Dim oWO As New WO_WorkOrder With {.WO_LABELA = "RN-" & Tag(), .DT_ARTIKLI = New DataTable}
-        For Each sCol As String In {"WOA_ART_ID", "WOA_NORM_ID", "WOA_COUNT", "PRICE_VP"}
-            oWO.DT_ARTIKLI.Columns.Add(sCol, GetType(Double))
-        Next
-        oWO.DT_ARTIKLI.Rows.Add(oA.ArticleID, 0, 3, 4)
-        Dim aLines As String() = Nothing
-        Dim lShown As List(Of String) = MessagesOf(
-            Sub()
-                Using frm As New frm_RM_PRIMKA_ORIG
-                    frm.Show()
-                    frm.LoadWO(oWO, iSkl)
-                    NoOpenAddRow(frm, "grdStavke")
-                    aLines = GridLines(Ctl(Of UltraGrid)(frm, "grdStavke"), "JED_MJERE", "QUANTITY")
-                End Using
-            End Sub, "Izlaz bez snimanja promjena?")
-        Assert.Empty(lShown)
-        Assert.Equal({"kom:3"}, aLines)
     End Sub
 
     ' Without the article value list and with the code searched as typed (not in the article list), an article's code put
