@@ -155,21 +155,22 @@ Public Class MEM_Zaduzenja
     Public Sub SetPozivNaBroj()
 
         Try
-            ' ts.Days counts whole days from start to stop. A start on the 1st and a stop on the
-            ' 31st gives 30, which counts as monthly.
+            ' ts.Days counts whole days from start to stop. The stop date is the period's last
+            ' day, as the callers set it: a month from the 1st ends on the last day of that
+            ' month, and a year from 1 January ends on 31 December.
             Dim ts As TimeSpan = Me.DATE_PERIOD_STOP.Subtract(Me.DATE_PERIOD_START)
 
             Me.DESCRIPTION = Me.ContactName & "   Br: " & Me.MEM_IDENTIFICATION & vbNewLine & Me.MTY_NAZIV
             If TIP_ID = 1 Then
-                If ts.Days = 30 Then
-                    ' A 30-day period gives identification-type-MMyy. For identification 123 and
+                If Me.DATE_PERIOD_STOP.Date = Me.DATE_PERIOD_START.Date.AddMonths(1).AddDays(-1) Then
+                    ' A one-month period gives identification-type-MMyy. For identification 123 and
                     ' type 4 that is 123-4- followed by the start month and two-digit year.
                     Me.POZIV_NA_BROJ = Me.MEM_IDENTIFICATION & "-" & Me.MEM_MTY_ID.ToString() & "-" & Me.DATE_PERIOD_START.ToString("MMyy")
 
-                ElseIf ts.Days = 365 Then
+                ElseIf Me.DATE_PERIOD_STOP.Date = Me.DATE_PERIOD_START.Date.AddYears(1).AddDays(-1) Then
                     Me.POZIV_NA_BROJ = Me.MEM_IDENTIFICATION & "-" & Me.MEM_MTY_ID.ToString() & "-" & Me.DATE_PERIOD_START.ToString("yyyy")
                 ElseIf ts.Days > 30 Then
-                    ' Periods over 30 days, other than exactly 365, also add the start day after
+                    ' Periods over 30 days, other than one year, also add the start day after
                     ' month and year.
                     Me.POZIV_NA_BROJ = Me.MEM_IDENTIFICATION & "-" & Me.MEM_MTY_ID.ToString() & "-" & Me.DATE_PERIOD_START.ToString("MMyydd")
                 Else
@@ -188,20 +189,19 @@ Public Class MEM_Zaduzenja
 
     End Sub
     ''' <summary>
-    ''' For TIP_ID 1, only periods of exactly 30 or 365 days get the purpose line. Other lengths
-    ''' keep just the name and membership type, plus the due date when that setting is on.
+    ''' For TIP_ID 1, only periods of one month or one year (stop on the period's last day) get the
+    ''' purpose line. Other lengths keep just the name and membership type, plus the due date when
+    ''' that setting is on.
     ''' </summary>
     Public Sub SetOpisZaduzenja()
 
         Try
             If TIP_ID = 1 Then
-                Dim ts As TimeSpan = Me.DATE_PERIOD_STOP.Subtract(Me.DATE_PERIOD_START)
-
                 Me.DESCRIPTION = Me.ContactName & "   Br: " & Me.MEM_IDENTIFICATION & vbNewLine & Me.MTY_NAZIV
-                If ts.Days = 30 Then
+                If Me.DATE_PERIOD_STOP.Date = Me.DATE_PERIOD_START.Date.AddMonths(1).AddDays(-1) Then
                     Me.DESCRIPTION = Me.DESCRIPTION & vbNewLine & SetControlStatic("Članarina za: ", "MEM_ZAD_HUB_PURPOSE", True) & Me.DATE_PERIOD_START.ToString("MM") & "/" & Me.DATE_PERIOD_START.ToString("yyyy")
 
-                ElseIf ts.Days = 365 Then
+                ElseIf Me.DATE_PERIOD_STOP.Date = Me.DATE_PERIOD_START.Date.AddYears(1).AddDays(-1) Then
                     Me.DESCRIPTION = Me.DESCRIPTION & vbNewLine & SetControlStatic("Članarina za: ", "MEM_ZAD_HUB_PURPOSE", True) & Me.DATE_PERIOD_START.ToString("yyyy")
                 End If
 

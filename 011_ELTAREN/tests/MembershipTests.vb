@@ -63,6 +63,36 @@ Public Class MembershipTests
         Assert.Equal(25D, CDec(dt.Select("ZAD_MEM_ID = " & lCards(1).ID)(0)("ZAD_IZNOS")))
     End Sub
 
+    ' A new charge on a card's charges screen (frm_MEM_Zaduzenje as that screen opens it) runs from the day after the
+    ' card's validity to the period's last day: a yearly type's 1 Jan to 31 Dec 2027 gets the yearly reference and purpose,
+    ' a monthly type's 1 to 30 April 2026 the monthly purpose.
+    <Fact>
+    Public Sub CardChargeForAYearOrAMonthGetsTheirReferenceAndPurpose()
+        Try
+            For Each o In New Object() {New Object() {365, New Date(2026, 12, 31), "2027", "2027"}, New Object() {30, New Date(2026, 3, 31), "0426", "04/2026"}}
+                Dim oTip As New MEM_ClanarinaTip With {.NAZIV = "Period " & Tag(), .IZNOS = 30, .TRAJANJE = CInt(o(0))}
+                oTip.Insert()
+                Dim gContact As Guid = Guid.NewGuid()
+                Scalar("INSERT INTO CONTACTS (ID, FIRST_NAME, LAST_NAME) VALUES ('" & gContact.ToString() & "', 'Tea', 'Član')")
+                Dim oCard As New MEM_MembershipCard With {.CONTACT_ID = gContact, .TYPE_ID = oTip.ID, .IDENTIFICATION = "P" & oTip.ID,
+                    .IZNOS = 30, .IS_ACTIVE = False, .DATE_VALIDITY = CDate(o(1)), .DATE_STARTED = Now.Date}
+                oCard.Insert()
+                Using frm As New frm_MEM_Zaduzenje
+                    frm.SetMode(3)
+                    frm.SetType(1, "Članarina", 0)
+                    G_POSTAVKE_MEMBERSHIP = New MEM_Postavke_System With {.ZATVARANJA_PERIOD_START_NOW = False}
+                    frm.LoadClanskaIskaznica(oCard.ID)
+                    Assert.Equal("P" & oTip.ID & "-" & oTip.ID & "-" & CStr(o(2)), C(frm, "txtPOZIV_NA_BROJ").Text)
+                    Assert.EndsWith(CStr(o(3)), C(frm, "txtDescription").Text)
+                End Using
+            Next
+        Finally
+            G_POSTAVKE_MEMBERSHIP = Nothing
+            G_MEMBERSHIPS_TYPES = Nothing
+            G_MEMBERSHIPS_TITLES = Nothing
+        End Try
+    End Sub
+
     ''' <summary>
     ''' A card of a new type for a new member, valid a year, inactive (the automatic charges above charge every active card);
     ''' EXTERNAL_SN_SNACK_DB_PATH points at this database, which holds the snack system's side too.
