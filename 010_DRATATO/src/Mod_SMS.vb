@@ -292,14 +292,17 @@ Public Module Mod_SMS
                         End If
                     End If
                 Else
-                    ' String.Replace changes every occurrence of 3850, not only the leading one.
-                    If sMobile.StartsWith("3850") Then sMobile = sMobile.Replace("3850", "385")
-                    ' The same 8-or-9 digit rule applies here, and the result is prefixed with 0
-                    ' or 385 exactly as in the Croatian branch.
+                    ' Only the leading 3850 loses its 0, so "+385 (0)91 ..." gives 38591...
+                    If sMobile.StartsWith("3850") Then sMobile = "385" & sMobile.Substring(4)
+                    ' A number of 8 or 9 digits is taken as Croatian and prefixed with 0 or 385
+                    ' exactly as in the Croatian branch. A longer one already has its country
+                    ' code and is kept as it is.
                     If sMobile.Length = 8 Or sMobile.Length = 9 Then
                         If bWithCountryPrefix Then sMobile = "385" & sMobile Else sMobile = "0" & sMobile
                         ' A repeated number overwrites its own entry, so it is kept once and the
                         ' scan goes on.
+                        htMobiles(sMobile) = sMobile
+                    ElseIf sMobile.Length > 9 Then
                         htMobiles(sMobile) = sMobile
                     End If
                 End If

@@ -302,6 +302,15 @@ Public Class ListFormsTests
         Assert.True(ht.ContainsKey("0987654321"))
     End Sub
 
+    ' A contact's numbers with their country code, as the reservation's WhatsApp confirmation asks for them (any
+    ' country): one written with a country code is kept as it is (only the 0 in "+385 (0)" dropped), a local one gets 385.
+    <Fact>
+    Public Sub ValidMobilesOfAnyCountryKeepTheirCountryCode()
+        Dim oContact As New BASE_Contact With {.PhoneMobile = "+385 (0)91 385 0123", .PhoneHome = "+49 176 1234 5678", .PhoneWork = "098 765 4321"}
+        Dim ht As Hashtable = oContact.GetContact_MobilePhone(True, False)
+        Assert.Equal({"385913850123", "385987654321", "4917612345678"}, ht.Keys.Cast(Of String).OrderBy(Function(s) s).ToArray())
+    End Sub
+
     ' The super-admin's MERLIN window needs MERLIN.exe beside the program; without it nothing opens.
     <Fact>
     Public Sub MerlinHandleNeedsTheProgram()
