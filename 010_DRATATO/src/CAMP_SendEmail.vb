@@ -110,9 +110,8 @@ Public Class CAMP_SendEmail
     End Sub
 
     ''' <summary>
-    ''' Single-recipient form with an HTML body and high priority. Only the host and credentials
-    ''' come from the settings, so port and SSL stay at SmtpClient defaults. An empty or Nothing
-    ''' file means no attachment.
+    ''' Single-recipient form with an HTML body and high priority. Host, port, SSL and credentials
+    ''' come from the settings as in the form above. An empty or Nothing file means no attachment.
     ''' </summary>
     Public Sub SendEmailMessage(ByVal strFrom As String, ByVal strTo As String, ByVal strSubject As String, ByVal strMessage As String, ByVal file As String)
 
@@ -132,7 +131,8 @@ Public Class CAMP_SendEmail
 
         Dim s As New System.Net.Mail.SmtpClient
         s.Host = m_smtp_server
-
+        s.EnableSsl = m_smtp_ssl
+        s.Port = m_smtp_port
 
         Dim cr As New System.Net.NetworkCredential(m_smtp_username, m_smtp_password)
         s.Credentials = cr
