@@ -150,6 +150,13 @@ Public Class frm_IZV_FIN_PONUDE_ARTIKLI_POJED
                 m_Filter.IS_RESERVED = cbReserved.Checked
             End If
 
+            If cbGodina.Checked = True Then
+                m_Filter.YEAR = CInt(cmbYear.Text)
+                SetIspisFilter("Poslovna godina: " & m_Filter.YEAR.ToString)
+            Else
+                m_Filter.YEAR = 0
+            End If
+
             If cbDate.Checked = True Then
 
                 m_Filter.DateFrom = DateToMinHour(Me.dtStart.Value)

@@ -325,6 +325,7 @@ Public Class ReportMoreTests
                                             frm = New frm_IZV_FIN_PONUDE_ARTIKLI_POJED()
                                             frm.Show()
                                         End Sub))
+            CType(frm.Controls.Find("cbGodina", True)(0), CheckBox).Checked = False
             CType(frm.Controls.Find("cbDate", True)(0), CheckBox).Checked = True
             CType(frm.Controls.Find("dtStart", True)(0), DateTimePicker).Value = New Date(2050, 1, 1)
             CType(frm.Controls.Find("dtEnd", True)(0), DateTimePicker).Value = New Date(2050, 12, 31)
@@ -341,6 +342,29 @@ Public Class ReportMoreTests
             Assert.Empty(MessageBoxesOf(Sub() Press(frm, "btnFind")))
             Assert.Equal(2, grd.Rows.Count)
             Assert.Equal(145.34, Sum("TOTAL_BRUTO"), 2)
+        Finally
+            If frm IsNot Nothing Then frm.Dispose()
+        End Try
+    End Sub
+
+    ' Offers by article line by the year box: with the year ten years back picked (the list's last), an offer of that
+    ' year is listed and one of the year after is not.
+    <Fact>
+    Public Sub OffersByArticleLine_OfTheYearPicked()
+        Dim s As String = Tag(), iYear As Integer = Now.Year - 10
+        Exec("INSERT INTO OFFERS (OFF_LABEL, OFF_DATE_DOCUMENT) VALUES ('Y1-" & s & "', '" & iYear & "-06-01 10:00'), ('Y2-" & s & "', '" & (iYear + 1) & "-06-01 10:00');" & vbCrLf &
+             "INSERT INTO OFFERS_ARTIKLI (OA_OFF_ID, OA_COUNT, OA_PRICE) SELECT OFF_ID, 1, 10 FROM OFFERS WHERE OFF_LABEL IN ('Y1-" & s & "', 'Y2-" & s & "')")
+        Dim frm As frm_IZV_FIN_PONUDE_ARTIKLI_POJED = Nothing
+        Try
+            Assert.Empty(MessageBoxesOf(Sub()
+                                            frm = New frm_IZV_FIN_PONUDE_ARTIKLI_POJED()
+                                            frm.Show()
+                                            Ctl(Of ComboBox)(frm, "cmbYear").SelectedIndex = 10
+                                            Press(frm, "btnFind")
+                                        End Sub))
+            Dim lLabels As List(Of String) = CType(Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(frm, "grdItems").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("OFF_LABEL"))).ToList()
+            Assert.Contains("Y1-" & s, lLabels)
+            Assert.DoesNotContain("Y2-" & s, lLabels)
         Finally
             If frm IsNot Nothing Then frm.Dispose()
         End Try
