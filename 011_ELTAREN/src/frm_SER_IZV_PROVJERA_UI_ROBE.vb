@@ -573,6 +573,8 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
                     dNABAVA_PRIMKA = CDbl(DRATATO.GetValue(dtResult.Rows(0), "NABAVA_PRIMKA"))
                     dNABAVA_OTPREMNICA = CDbl(DRATATO.GetValue(dtResult.Rows(0), "NABAVA_OTPREMNICA"))
 
+                    ' The rows are bound to the grid, so they are written on the form's thread (the worker waits for it).
+                    Me.Invoke(New MethodInvoker(Sub()
                     M_DT_RES.Rows(i).Item("ODSTUPANJE_COUNT_PROL") = dOdstupanje_Count_Prol
                     M_DT_RES.Rows(i).Item("ODSTUPANJE_NAB_PRICE_PROL") = dOdstupanje_Nab_Price_Prol
                     M_DT_RES.Rows(i).Item("NABAVA_IZDATNICA") = dNABAVA_IZDATNICA
@@ -595,6 +597,7 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
                         M_DT_RES.Rows(i).Item("STATUS") = "OK"
                         M_DT_RES.Rows(i).Item("STATUS_DESC") = ""
                     End If
+                                                End Sub))
                     ' The percentage argument is always 0. The progress position comes from the
                     ' row index in UserState.
                     bwWORK.ReportProgress(0, i)
@@ -611,6 +614,8 @@ Public Class frm_SER_IZV_PROVJERA_UI_ROBE
     End Sub
 
     Private Sub bwWORK_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bwWORK.ProgressChanged
+        ' As the completion below: under Mono the report comes to the launcher's first window thread, and is handed on.
+        If InvokeRequired Then BeginInvoke(New System.ComponentModel.ProgressChangedEventHandler(AddressOf bwWORK_ProgressChanged), sender, e) : Exit Sub
         Try
             If Not _FRM_PROGRESS Is Nothing Then
                 If Not _FRM_PROGRESS.IsDisposed Then

@@ -104,11 +104,18 @@ Public Class ProductionIssueTests
         Next
         Scalar("UPDATE SKL_POSTAVKE SET SER_SKLAD_ID_TRANZIT_PROIZVODNJA = " & iTranzit)
         G_RM_POSTAVKE = Nothing
-        Dim dvResult As DataView = Nothing
+        Dim dvResult As DataView = Nothing, iElsewhere As Integer = 0
         Try
             ' This month's production orders, Svi (open and closed).
             Using frm As New frm_SER_IZV_PROVJERA_UI_ROBE(New BASE_FILTER With {.DateFrom = DateSerial(Now.Year, Now.Month, 1), .DateTo = Now.AddMinutes(1), .TIP_ID = 4, .INDEX = 2}, False)
                 frm.Show()
+                ' The worker's results change the rows bound to the grid on the form's own thread only.
+                Dim iFormThread As Integer = Threading.Thread.CurrentThread.ManagedThreadId
+                AddHandler Ctl(Of UltraGrid)(frm, "grdItems").InitializeLayout,
+                    Sub(o, e)
+                        AddHandler CType(Ctl(Of UltraGrid)(frm, "grdItems").DataSource, DataView).ListChanged,
+                            Sub(o2, e2) If Threading.Thread.CurrentThread.ManagedThreadId <> iFormThread Then Threading.Interlocked.Increment(iElsewhere)
+                    End Sub
                 Assert.Empty(MessagesOf(Sub() WhileOpen(Of frm_HELP_PROGRES)(
                     Sub(f)
                         ' The worker fills each order's row; the dialog is closed here if it is still up when the last row is done.
@@ -130,6 +137,7 @@ Public Class ProductionIssueTests
         Assert.Equal({"OK", "0", "20", "20"}, {CStr(r1("STATUS")), CStr(r1("ODSTUPANJE_COUNT_PROL")), CStr(r1("NABAVA_IZDATNICA")), CStr(r1("NABAVA_PRIMKA"))})
         Assert.Equal({"", "Nije razdužena sva roba sa prolaznog skladišta proizvodnje!", "2", "6"},
                      {CStr(r2("STATUS")), CStr(r2("STATUS_DESC")), CStr(r2("ODSTUPANJE_COUNT_PROL")), CStr(r2("ODSTUPANJE_NAB_PRICE_PROL"))})
+        Assert.Equal(0, iElsewhere)
     End Sub
 
     ' The goods check's Zatvoreni lists the closed order of two (one open, one with the final status Završen) and
