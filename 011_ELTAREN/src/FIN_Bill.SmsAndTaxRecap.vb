@@ -484,7 +484,7 @@ Partial Public Class FIN_Bill
                 Next
             End While
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 End Class
