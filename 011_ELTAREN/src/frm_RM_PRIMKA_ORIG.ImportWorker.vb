@@ -6,9 +6,9 @@ Partial Public Class frm_RM_PRIMKA_ORIG
 
     'prva linija iz tabele mora imati sve podatke
     Private Sub bwWORK_DoWork(sender As Object, e As DoWorkEventArgs) Handles bwWORK.DoWork
-        ' Every branch below catches errors per row, so a bad row is skipped and the rest still
-        ' import. This outer catch ends the whole run and passes the error on, for example when
-        ' option 62 meets an empty table.
+        ' Every branch below catches errors per row, so a bad row is reported and skipped and the
+        ' rest still import. This outer catch ends the whole run and passes the error on, for
+        ' example when option 62 meets an empty table.
         Try
             If m_EXPORT_OPTION = 1 Then
                 Dim dbFin As New DAL_DB_FINANCE(mod_Global.G_ConString)
@@ -50,6 +50,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             AddArticleToGrid(artId, kolicina, nabCijena, 0, 0, False)
                         End If
                     Catch ex As Exception
+                        MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     ' The percentage is always 0; the row index goes as UserState.
                     bwWORK.ReportProgress(0, i)
@@ -107,6 +108,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             AddArticleToGrid(artId, Math.Abs(kolicina), nabCijena, 0, 0, False)
                         End If
                     Catch ex As Exception
+                        MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     bwWORK.ReportProgress(0, i)
                 Next
@@ -153,6 +155,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         ' Only this format passes the line amount. The others pass 0.
                         AddArticleToGrid(artId, kolicina, nabCijena, mpc, iznos, False)
                     Catch ex As Exception
+                        MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     bwWORK.ReportProgress(0, i)
                 Next
@@ -205,6 +208,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         End If
                         AddArticleToGrid(artId, Math.Abs(kolicina), nabCijena, 0, 0, False)
                     Catch ex As Exception
+                        MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     bwWORK.ReportProgress(0, i)
                 Next
@@ -254,6 +258,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                         End If
                         AddArticleToGrid(artId, Math.Abs(kolicina), nabCijena, 0, 0, False)
                     Catch ex As Exception
+                        MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                     bwWORK.ReportProgress(0, i)
                 Next
@@ -302,6 +307,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                             ' so this runs after it is created.
                             AddArticleToGrid(artId, Math.Abs(kolicina), nabCijena, nabCijena * (1 + artikl.TAX_value / 100 + artikl.TAX_PNP_VALUE / 100) + artikl.POVRATNA_NAKNADA, iznos, False)
                         Catch ex As Exception
+                            MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     Catch ex As Exception
                     End Try
@@ -422,6 +428,7 @@ Partial Public Class frm_RM_PRIMKA_ORIG
                                 Dim artikl As New FIN_Artical(artId)
                                 AddArticleToGrid(artId, Math.Abs(kolicina), nabCijena, nabCijena * (1 + artikl.TAX_value / 100 + artikl.TAX_PNP_VALUE / 100) + artikl.POVRATNA_NAKNADA, iznos, False)
                             Catch ex As Exception
+                                MessageBox.Show("Stavka " & (i + 1).ToString & " nije učitana: " & ex.Message, "Greška", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             End Try
                         End If
                     Catch ex As Exception

@@ -330,6 +330,37 @@ Public Class WarehouseMoreTests
         Assert.Equal(6.0, New FIN_Artical(iNovi, iSkl).ART_COUNT_ON_SKLADISTE)
     End Sub
 
+    ' A receipt's document file (btnAutoImport) whose second row has a purchase price that is no number: the first row is
+    ' added and the second is named to the user ("Stavka 2 nije učitana"); it was left out without a word before.
+    <Fact>
+    Public Sub ReceiptImportNamesTheRowItCannotRead()
+        Dim iSkl As Integer = NewWarehouse()
+        Dim oA As New FIN_Artical(NewArticle("Spojnice " & Tag(), 2, 10))
+        Dim sFile As String = Path.Combine(Path.GetTempPath(), "primka_" & Tag() & ".px"), iRows As Integer = -1
+        File.WriteAllLines(sFile, {"COMPANY_OIB;DOC_LABEL;DOC_DATE;ART_SIFRA;ART_NAZIV;ART_MJERA;PRICE_NABAVA;STAVKA_COUNT;STAVKA_PRODAJNI_MPC;ART_GROUP",
+                                   ";U-56/2026;20261201;" & oA.SIFRA & ";" & oA.NAZIV & ";kom;2;8;10;Opće",
+                                   ";U-56/2026;20261201;WX-" & Tag() & ";Zakovice;kom;dva;6;12;Opće"}, Text.Encoding.GetEncoding(1250))
+        Dim lShown As List(Of String)
+        Try
+            lShown = MessagesOf(
+                Sub()
+                    Using frm As New frm_RM_PRIMKA_ORIG
+                        frm.Show()
+                        frm.SetMode(3)
+                        frm.SetSkladiste(iSkl)
+                        NoOpenAddRow(frm, "grdStavke")
+                        PickingFile(sFile, Sub() Press(frm, "btnAutoImport"))
+                        NoOpenAddRow(frm, "grdStavke")
+                        iRows = Ctl(Of UltraGrid)(frm, "grdStavke").Rows.Count
+                    End Using
+                End Sub)
+        Finally
+            File.Delete(sFile)
+        End Try
+        Assert.Equal(1, iRows)
+        Assert.True(lShown.Count = 1 AndAlso lShown(0).StartsWith("Stavka 2 nije učitana"), "shown: [" & String.Join(" | ", lShown) & "]")
+    End Sub
+
     ''' <summary>Runs oStep (an export), answering its folder dialog with a new folder; returns the one file written there.</summary>
     Friend Shared Function Exported(ByVal oStep As Action) As String
         Dim sDir As String = Path.Combine(Path.GetTempPath(), "izvoz_" & Tag())
