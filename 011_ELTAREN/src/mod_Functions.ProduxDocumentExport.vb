@@ -571,7 +571,7 @@ Partial Public Module mod_Functions
                 End If
 
                 'SN_PROIZVOD_OPREMA
-                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_PROIZVOD_OPREMA").Replace(sz, ",")
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_PROIZVOD_OPREMA").Replace(sz, ",").Replace(vbNewLine, "*!*")
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_PROIZVOD_MODEL
@@ -583,15 +583,15 @@ Partial Public Module mod_Functions
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_PRILOZI
-                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_PRILOZI").Replace(sz, ",")
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_PRILOZI").Replace(sz, ",").Replace(vbNewLine, "*!*")
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_NAPOMENA
-                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_NAPOMENA").Replace(sz, ",")
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_NAPOMENA").Replace(sz, ",").Replace(vbNewLine, "*!*")
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_NAPOMENA_INTERNAL
-                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_NAPOMENA_INTERNAL").Replace(sz, ",")
+                myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SN_NAPOMENA_INTERNAL").Replace(sz, ",").Replace(vbNewLine, "*!*")
                 sWriteLine = sWriteLine & myValue & sz
 
                 'SN_SNV_ID
@@ -779,8 +779,9 @@ Partial Public Module mod_Functions
 
                 'SI_DESCRIPTION
                 myValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SI_DESCRIPTION")
-                ' Semicolons become commas to keep the field count fixed.
-                sWriteLine = sWriteLine & myValue.Replace(sz, ",") & sz
+                ' Semicolons become commas to keep the field count fixed, and line breaks become
+                ' "*!*" so the record stays on one line.
+                sWriteLine = sWriteLine & myValue.Replace(sz, ",").Replace(vbNewLine, "*!*") & sz
 
                 'SIS_ART_ID
                 dTempValue = DRATATO.mod_Global.GetStringValue(oDT.Rows(ix), "SIS_ART_ID")

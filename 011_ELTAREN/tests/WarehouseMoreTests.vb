@@ -410,11 +410,12 @@ Public Class WarehouseMoreTests
     End Sub
 
     ' The stock-take card's Izvoz drop-down holds its two tools: Početno stanje lists the counted article with its count,
-    ' and the export writes the count to a .pxi file (number, label, year, article and counted quantity).
+    ' and the export writes the count to a .pxi file (number, label, year, description, article and counted quantity), the
+    ' description's line break as "*!*" (it split the record before).
     <Fact>
     Public Sub StockTakeToolsListTheOpeningStockAndExportTheCount()
         Dim oA As New FIN_Artical(NewArticle("Brtve " & Tag(), 1, 5))
-        Dim iSI As Integer = CInt(Scalar("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_DATE_DOCUMENT) VALUES (" & NewWarehouse() & ", '2026-03-02'); SELECT LAST_INSERT_ID()"))
+        Dim iSI As Integer = CInt(Scalar("INSERT INTO RM_IVENTURA (SI_SKL_ID, SI_DATE_DOCUMENT, SI_DESCRIPTION) VALUES (" & NewWarehouse() & ", '2026-03-02', 'Godišnji" & vbCrLf & "popis'); SELECT LAST_INSERT_ID()"))
         Scalar("INSERT INTO RM_IVENTURA_STAVKE (SIS_SI_ID, SIS_ART_ID, SIS_COUNT_KNJIGOVOTSTVO, SIS_COUNT_STVARNO, SIS_VPC, SIS_MPC, SIS_TAX_ID, SIS_PN) VALUES (" & iSI & ", " & oA.ArticleID & ", 5, 7, 4, 5, 1, 0)")
         Dim lStanje As New List(Of String), lShown As New List(Of String), aLines As String() = Nothing
         Using frm As New frm_RM_INVENTURA
@@ -430,7 +431,7 @@ Public Class WarehouseMoreTests
         Assert.Equal(New String() {oA.NAZIV & ":7"}, lStanje.ToArray())
         Assert.Single(lShown)
         Assert.Equal(New String() {"SI_BROJ;SI_LABEL;SI_GODINA;SI_DATE_DOCUMENT;SI_DESCRIPTION;SIS_ART_ID;SIS_COUNT_STVARNO;ART_SIFRA;ART_NAZIV",
-                                   iSI & ";" & iSI & "/2026;2026;20260302;;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
+                                   iSI & ";" & iSI & "/2026;2026;20260302;Godišnji*!*popis;" & oA.ArticleID & ";7;" & oA.SIFRA & ";" & oA.NAZIV}, aLines)
     End Sub
 
     ' A new stock-take of a warehouse (book 10 of A) takes its counts from earlier stock-takes (Uvoz): first keeping
