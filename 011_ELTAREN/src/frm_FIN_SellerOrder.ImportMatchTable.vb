@@ -30,8 +30,8 @@ Partial Public Class frm_FIN_SellerOrder
 
 
     ''' <summary>
-    ''' Any exception ends the import silently. Lines and header values set before the failure stay
-    ''' on the form.
+    ''' Any exception ends the import and is passed on to the caller, which shows it. Lines and header
+    ''' values set before the failure stay on the form.
     ''' </summary>
     Public Sub LoadToMatchTable(dtImput As DataTable, Optional ByVal bIS_TELRAVO_DATOTEKA As Boolean = True)
 
@@ -178,10 +178,11 @@ Partial Public Class frm_FIN_SellerOrder
                     Dim str As String = DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "DOC_DATE")
                     Dim dt_doc As DateTime
                     ' DOC_DATE is accepted only as eight digits: a four-digit year, then a
-                    ' two-digit month, then a two-digit day. Any other length or a parse error is
-                    ' ignored.
+                    ' two-digit month, then a two-digit day. It becomes the order's document date;
+                    ' any other length or a parse error is ignored.
                     If str.Length = 8 Then
                         dt_doc = New DateTime(CInt(str.Substring(0, 4)), CInt(str.Substring(4, 2)), CInt(str.Substring(6, 2)))
+                        dtOrderDate.Value = dt_doc
                     End If
                 Catch ex As Exception
                 End Try
@@ -418,6 +419,7 @@ Partial Public Class frm_FIN_SellerOrder
             ' order data matches what is shown.
             grdStavke.UpdateData()
         Catch ex As Exception
+            Throw
         End Try
 
 

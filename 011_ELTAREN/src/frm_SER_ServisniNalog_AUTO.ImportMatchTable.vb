@@ -4,8 +4,9 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
     ''' <summary>
     ''' Builds the article-matching table from the imported rows held in _dt and shows it for
     ''' confirmation. It then adds the confirmed lines to the order and recalculates it.
-    ''' bIS_TELRAVO_DATOTEKA picks which column names are read from each row. Every exception is
-    ''' swallowed, so whatever ran before a failure stays applied.
+    ''' bIS_TELRAVO_DATOTEKA picks which column names are read from each row. A failing date or row
+    ''' is skipped; any other exception ends the import and is passed on to the caller, which shows
+    ''' it, and whatever ran before the failure stays applied.
     ''' </summary>
     Public Sub LoadToMatchTable(ByVal dtImput As DataTable, ByVal Optional bIS_TELRAVO_DATOTEKA As Boolean = True)
         Try
@@ -363,6 +364,7 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
 
 
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class

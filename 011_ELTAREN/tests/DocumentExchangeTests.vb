@@ -116,22 +116,23 @@ Public Class DocumentExchangeTests
                      Rows(sFile, "DOC_LABEL", "COMPANY_OIB", "CONTACT_FIRST_NAME", "CONTACT_OIB", "ART_SIFRA", "STAVKA_COUNT", "PRICE_NABAVA", "OFF_DESCRIPTION"))
     End Sub
 
-    ' A seller order of 3 × Kabel to a customer and its contact, with a note, exported from its actions menu (option 7, action
-    ' 514): the file's row has the contact's OIB and the article's purchase price (PRICE_NABAVA, shown as the import's price);
-    ' imported into a new seller order (Uvoz, "Uvoz artikala iz telravo datoteke") it gives the order the customer, the
-    ' contact, the note and the line.
+    ' A seller order of 3 × Kabel to a customer and its contact, with a note, dated three days ago, exported from its actions
+    ' menu (option 7, action 514): the file's row has the contact's OIB and the article's purchase price (PRICE_NABAVA, shown
+    ' as the import's price); imported into a new seller order (Uvoz, "Uvoz artikala iz telravo datoteke") it gives the order
+    ' the customer, the contact, the note, the line and the date (it kept today's before).
     <Fact>
     Public Sub SellerOrderExportedImportsIntoNewOrder()
         Dim gContact As Guid, iComp As Integer = NewCustomer(gContact)
         Dim iA As Integer = NewArticle("S-" & m_sTag, "Kabel " & m_sTag, 2, 4)
         Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing
-        Dim sShown As String() = {}
+        Dim sShown As String() = {}, dDate As Date
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_FIN_SellerOrder
                     frm.Show()
                     frm.SetMode(3, New BASE_FILTER With {.CompanyID = iComp, .CompanyName = "Kupac", .ContactID = gContact, .ContactName = "Ana"})
                     frm.AddArticleToGrid(iA, 3)
+                    Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtOrderDate").Value = Today.AddDays(-3)
                     frm.m_SellerOrder.STATUS_ID = CInt(Scalar("SELECT MIN(SOS_ID) FROM SELLERORDER_STATUSES"))
                     Ctl(Of Control)(frm, "txtDescription").Text = "Dostava petkom"
                     Press(frm, "btnSave")
@@ -142,12 +143,14 @@ Public Class DocumentExchangeTests
                     frm.Show()
                     frm.SetMode(3)
                     sShown = ImportInto(frm, "btnAutoImport", sFile, lPrices, "lblCompany", "lblContact", "txtDescription")
+                    dDate = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtOrderDate").Value)
                 End Using
             End Sub)
         AssertOnlyFileCreated(lShown)
         Assert.Equal({m_sContactOIB & "|3|2"}, Rows(sFile, "CONTACT_OIB", "STAVKA_COUNT", "PRICE_NABAVA"))
         Assert.Equal({"Kupac " & m_sTag, "Ana Anić " & m_sTag, "Dostava petkom", "1"}, sShown)
         Assert.Equal({2.0}, lPrices.ToArray())
+        Assert.Equal(Today.AddDays(-3), dDate.Date)
     End Sub
 
     ' A service order (subject Perilica, the customer's note of two lines and the internal one, 4 × Brtva, customer and
