@@ -156,11 +156,13 @@ Partial Public Class frm_SER_ServisniNalog_AUTO
                         DOC_DATE_STR = DRATATO.mod_Global.GetStringValue(_dt.Rows(0), "DOC_DATE")
                         Dim _DOC_DATE As Date
 
-                        ' Expects 8 digits: year in positions 0-3, month in 4-5, day in 6-7. Any
-                        ' other length is skipped, and an impossible month or day throws into the
-                        ' empty Catch.
+                        ' Expects 8 digits: year in positions 0-3, month in 4-5, day in 6-7. The
+                        ' date (the exported order's reception date) becomes this order's reception
+                        ' date. Any other length is skipped, and an impossible month or day throws
+                        ' into the empty Catch.
                         If DOC_DATE_STR.Length = 8 Then
                             _DOC_DATE = New Date(CInt(DOC_DATE_STR.Substring(0, 4)), CInt(DOC_DATE_STR.Substring(4, 2)), CInt(DOC_DATE_STR.Substring(6, 2)))
+                            dtDatePrijem.Value = _DOC_DATE
                         End If
                     Catch ex As Exception
 

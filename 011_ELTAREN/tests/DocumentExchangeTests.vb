@@ -154,20 +154,21 @@ Public Class DocumentExchangeTests
     End Sub
 
     ' A service order (subject Perilica, the customer's note of two lines and the internal one, 4 × Brtva, customer and
-    ' contact) exported from its actions menu ("Izvezi nalog u produx datoteku", action 515): the file's one row has the
-    ' contact's OIB, the own company's OIB (MAIN_OIB), the article's purchase price and each field of the order in its own
-    ' column, the note's line break as "*!*" (it split the row before); imported into a new service order (Uvoz, "Uvoz
-    ' artikala iz produx datoteke") it gives the subject, both notes, the contact and the line.
+    ' contact, received three days ago) exported from its actions menu ("Izvezi nalog u produx datoteku", action 515): the
+    ' file's one row has the contact's OIB, the own company's OIB (MAIN_OIB), the article's purchase price and each field of
+    ' the order in its own column, the note's line break as "*!*" (it split the row before); imported into a new service
+    ' order (Uvoz, "Uvoz artikala iz produx datoteke") it gives the subject, both notes, the contact, the line and the
+    ' reception date (it kept today's before).
     <Fact>
     Public Sub ServiceOrderExportedImportsIntoNewOrder()
         Dim gContact As Guid, iComp As Integer = NewCustomer(gContact)
-        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .COMPANY_ID = iComp, .CONTACT_ID = gContact, .USR_ID_CREATED = 1, .USR_ID_ODRADIO = 1, .DATE_PRIJEM = Now,
+        Dim oNalog As New SER_Nalog With {.TIP_ID = 2, .COMPANY_ID = iComp, .CONTACT_ID = gContact, .USR_ID_CREATED = 1, .USR_ID_ODRADIO = 1, .DATE_PRIJEM = Today.AddDays(-3),
                                          .PROIZVOD_OPREMA = "Perilica", .NAPOMENA = "Kupac čeka" & vbCrLf & "do petka", .NAPOMENA_INTERNA = "Provjeriti pumpu"}
         oNalog.Insert()
         Dim oItem As New SER_NalogArticleItem With {.NALOG_ID = oNalog.ID, .ArticleID = NewArticle("B-" & m_sTag, "Brtva " & m_sTag, 2, 3), .COUNT = 4, .PRICE = 3,
                                                     .MPC = 3.75, .MPC_WITH_DISCOUNT = 3.75, .TAXES_ID = 1, .USER_ID = 1}
         oItem.Insert()
-        Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing, sShown As String() = {}
+        Dim sFile As String = Nothing, lPrices As List(Of Double) = Nothing, sShown As String() = {}, dDate As Date
         Dim lShown As List(Of String) = MessagesOf(
             Sub()
                 Using frm As New frm_SER_ServisniNalog_AUTO
@@ -179,6 +180,7 @@ Public Class DocumentExchangeTests
                     frm.Show()
                     frm.SetMode(3)
                     sShown = ImportInto(frm, "btnImport", sFile, lPrices, "txtPredmetServisa", "txtNapomena", "txtNapomena_INTERNA", "lblContact")
+                    dDate = CDate(Ctl(Of Infragistics.Win.UltraWinSchedule.UltraCalendarCombo)(frm, "dtDatePrijem").Value)
                 End Using
             End Sub)
         AssertOnlyFileCreated(lShown)
@@ -186,6 +188,7 @@ Public Class DocumentExchangeTests
                      Rows(sFile, "CONTACT_OIB", "MAIN_OIB", "STAVKA_COUNT", "PRICE_NABAVA", "SN_PROIZVOD_OPREMA", "SN_NAPOMENA", "SN_NAPOMENA_INTERNAL"))
         Assert.Equal({2.0}, lPrices.ToArray())
         Assert.Equal({"Perilica", "Kupac čeka" & vbCrLf & "do petka", "Provjeriti pumpu", "Ana Anić " & m_sTag, "1"}, sShown)
+        Assert.Equal(Today.AddDays(-3), dDate.Date)
     End Sub
 
     ' A goods receipt of a supplier saved without an OIB (the partner card does not ask for one) of 10 × Kopče and 5 × Opruge,
