@@ -141,10 +141,11 @@ Public Class DAL_DB_NORMATIV
                     Next
 
                 Catch ex As Exception
-                    ' A failure on any component row is only shown to the user and is not
-                    ' rethrown. The method still returns the new ID with the norm header already
-                    ' saved. Rows after the failing one in the table are not processed.
+                    ' A failure on any component row is shown and rethrown, so the caller gets
+                    ' the error instead of the new ID. The norm header and the rows before the
+                    ' failing one stay saved; rows after it are not processed.
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
             End If
 
@@ -554,10 +555,11 @@ Public Class DAL_DB_NORMATIV
                     Next
 
                 Catch ex As Exception
-                    ' As with norm components, a failing item row is only shown to the user. The
-                    ' operation stays saved, the new ID is still returned, and later rows in the
-                    ' table are skipped.
+                    ' As with norm components, a failing item row is shown and rethrown. The
+                    ' operation stays saved (its ID is already on oImput), later rows in the
+                    ' table are skipped, and the caller gets the error.
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
             End If
 
@@ -618,9 +620,10 @@ Public Class DAL_DB_NORMATIV
                     Next
 
                 Catch ex As Exception
-                    ' An item row failure is shown but not rethrown, so the update reports success
-                    ' even when some rows after the failing one were never saved.
+                    ' An item row failure is shown and rethrown, so the update reports the error;
+                    ' rows after the failing one are not saved.
                     SHOW_EXCEPTION_MESSAGE(ex.Message)
+                    Throw
                 End Try
             End If
 
